@@ -1,0 +1,4 @@
+Partial Class AcDBNote
+    Inherits System.Windows.Forms.Form
+
+End Class

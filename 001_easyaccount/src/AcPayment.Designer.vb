@@ -1,0 +1,60 @@
+Partial Class AcPayment
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents LedMastQueryBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents QLedgerName As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents QSubGroup As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents QLedgerID As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents GroupControl5 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents SimpleButton2 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents SimpleButton1 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents ToolStripSplitButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ComboBoxEdit4 As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents ComboBoxEdit3 As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents ComboBoxEdit2 As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents PopupContainerControl1 As DevExpress.XtraEditors.PopupContainerControl
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents ToolStripMenuItem5 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents ComboBoxEdit5 As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents DrCrCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DetailsCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DebitCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents CreditCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents LedgerIDCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents CurAmt As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents CurDrCr As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents TaxTypeCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents TaxPerCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents GroupControl7 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents PopupContainerEdit2 As DevExpress.XtraEditors.PopupContainerEdit
+    Friend WithEvents GroupControl4 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents SimpleButton3 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
+    Friend WithEvents DateEdit3 As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents DateEdit2 As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents DataGridView3 As System.Windows.Forms.DataGridView
+    Friend WithEvents ToolStrip2 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripButton6 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripLabel3 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents ToolStripLabel5 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents ToolStripButton11 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton7 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton12 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton9 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripLabel4 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents ToolStripSeparator10 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton8 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton3 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents TextEdit5 As DevExpress.XtraEditors.TextEdit
+
+End Class

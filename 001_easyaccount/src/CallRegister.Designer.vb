@@ -1,0 +1,57 @@
+Partial Class CallRegister
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents GroupControl1 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents TextEdit6 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl7 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents TextEdit5 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TextEdit4 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TextEdit3 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl6 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents TextEdit2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl5 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl4 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl8 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents TextEdit1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl9 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents GroupControl5 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents SimpleButton2 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents SimpleButton1 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents FileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NewCallToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents DeleteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripButton2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton3 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents PartyMastQueryDataGridView As System.Windows.Forms.DataGridView
+    Friend WithEvents TransportCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DiscountCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents PriceGroupCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents NameCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents PlaceCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents StreetCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents AreaCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents PincodeCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents PartyIDCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents LedgerIDCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DueDaysCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents PartyMastQueryBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents EasyaccountDataSet As easyaccount.easyaccountDataSet
+    Friend WithEvents TAPartyMastQuery As easyaccount.easyaccountDataSetTableAdapters.PartyMastQueryTableAdapter
+    Friend WithEvents DefaultLookAndFeel1 As DevExpress.LookAndFeel.DefaultLookAndFeel
+    Friend WithEvents ComboBoxEdit1 As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents DateEdit1 As DevExpress.XtraEditors.DateEdit
+End Class

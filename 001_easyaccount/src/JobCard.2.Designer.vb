@@ -1,0 +1,55 @@
+Partial Class JobCard
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents ToolStripLabel4 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents ToolStripSeparator11 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton8 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton4 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents DGVRaw As System.Windows.Forms.DataGridView
+    Friend WithEvents ComboBoxEdit6 As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents TextEdit10 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TextEdit22 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TextEdit23 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl10 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ComboBoxEdit5 As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GroupControl6 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents LabelControl20 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl19 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl18 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl11 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents DGVSubOrder As System.Windows.Forms.DataGridView
+    Friend WithEvents LabelControl21 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents NameCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents PlaceCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents StreetCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents AreaCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents PincodeCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents PartyIDCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents LedgerIDCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents LabelControl15 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents OrderNoCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents OrderDateCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents CustomerNameCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents RawItemCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents FinishItemCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents QtyCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents QtyUnitCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents JobCardIDCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents TextEdit1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl22 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents TextEdit7 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents SlNoCol2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ItemCodeCol2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ItemNameCol2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents LotCol2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents QtyCol2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents QtyUnitCol2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents MainUnitCol2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents InnerUnitCol2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents UnitNosCol2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DecPlaceCol2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents UnitTypeCol2 As System.Windows.Forms.DataGridViewTextBoxColumn
+End Class

@@ -1,0 +1,4 @@
+Partial Public Class Kit
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,57 @@
+Partial Class KitYield
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents ComboBoxEdit4 As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents TextEdit6 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents CheckEdit1 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents GroupControl4 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents LabelControl7 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl6 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl4 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl3 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl11 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl10 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl9 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl8 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents TextEdit4 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents DGVEmployee As System.Windows.Forms.DataGridView
+    Friend WithEvents EmpMasterBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents EasyaccountDataSet1 As easyaccount.easyaccountDataSet
+    Friend WithEvents TAEmpMaster As easyaccount.easyaccountDataSetTableAdapters.EmpMasterTableAdapter
+    Friend WithEvents EmpNameCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents EmpIDCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGVSubInDCMain As System.Windows.Forms.DataGridView
+    Friend WithEvents SubInDCMainBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents EasyaccountDataSet11 As easyaccount.easyaccountDataSet1
+    Friend WithEvents TASubInDCMain As easyaccount.easyaccountDataSet1TableAdapters.SubInDCMainTableAdapter
+    Friend WithEvents DCRefNoCol2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ContractorNamecol2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ItemCodeCol2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ItemNameCol2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents QtyCol2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents QtyUnitCol2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents SubDCIDCol2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents GroupControl9 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents SlNoCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents NameCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ItemCodeCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ItemNameCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents QtyCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents QtyUnitCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents MainUnitCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents InnerUnitCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents UnitNosCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents UnitTypeCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DecPlaceCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ItemIDCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents EmployeeIDCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents GodIDCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents GodNameCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents OldItemIDCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ComboBoxEdit21 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents GodownMastDataGridView As System.Windows.Forms.DataGridView
+    Friend WithEvents GodownNameCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents GodownIDCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents GodownMastBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents TAGodownMast As easyaccount.easyaccountDataSet1TableAdapters.GodownMastTableAdapter
+End Class

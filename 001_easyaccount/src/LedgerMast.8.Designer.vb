@@ -1,0 +1,57 @@
+Partial Class LedgerMast
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents CheckEdit8 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents CheckEdit7 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents TextEdit20 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TextEdit19 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents ComboBoxEdit8 As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents TextEdit24 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TextEdit23 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TextEdit8 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TextEdit3 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents CheckEdit13 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents TextEdit25 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TextEdit1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents GroupControl5 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents SimpleButton2 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents SimpleButton1 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents PopupContainerEdit10 As DevExpress.XtraEditors.PopupContainerEdit
+    Friend WithEvents PopupContainerControl10 As DevExpress.XtraEditors.PopupContainerControl
+    Friend WithEvents STMastQueryBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents EasyaccountDataSet As easyaccount.easyaccountDataSet
+    Friend WithEvents TASTMastQuery As easyaccount.easyaccountDataSetTableAdapters.STMastQueryTableAdapter
+    Friend WithEvents STMastQueryDataGridView As System.Windows.Forms.DataGridView
+    Friend WithEvents DxErrorProvider1 As DevExpress.XtraEditors.DXErrorProvider.DXErrorProvider
+    Friend WithEvents ServiceTaxID As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents VATID As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents FBTID As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents STNameCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents STIDCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents VATMastQueryBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents TAVATMastQuery As easyaccount.easyaccountDataSetTableAdapters.VATMastQueryTableAdapter
+    Friend WithEvents VATMastQueryDataGridView As System.Windows.Forms.DataGridView
+    Friend WithEvents TDSCatQueryBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents TATDSCatQuery As easyaccount.easyaccountDataSetTableAdapters.TDSCatQueryTableAdapter
+    Friend WithEvents TDSCatQueryDataGridView As System.Windows.Forms.DataGridView
+    Friend WithEvents TDSCatCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents SectionCodeCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents TDSIDCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents TCSCatQueryBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents TATCSCatQuery As easyaccount.easyaccountDataSetTableAdapters.TCSCatQueryTableAdapter
+    Friend WithEvents TCSCatQueryDataGridView As System.Windows.Forms.DataGridView
+    Friend WithEvents TCSCatCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents TCSSectCodeCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents TCSIDCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ExciseMastQueryBindingSource As System.Windows.Forms.BindingSource
+End Class

@@ -1,0 +1,56 @@
+Partial Class LedgerMast
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TAExciseMastQuery As easyaccount.easyaccountDataSetTableAdapters.ExciseMastQueryTableAdapter
+    Friend WithEvents ExciseMastQueryDataGridView As System.Windows.Forms.DataGridView
+    Friend WithEvents FBTCatQueryBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents TAFBTCatQuery As easyaccount.easyaccountDataSetTableAdapters.FBTCatQueryTableAdapter
+    Friend WithEvents FBTCatQueryDataGridView As System.Windows.Forms.DataGridView
+    Friend WithEvents FBTIDCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents FBTCatCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents FBTSectionCodeCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents PanelDutyTax As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents CheckEdit15 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents TextEdit11 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TextEdit10 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ComboBoxEdit7 As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents GroupControl4 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents TextEdit12 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents CheckEdit17 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents ComboBoxEdit12 As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents CheckEdit5 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents Label42 As System.Windows.Forms.Label
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents PanelFBT As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents PanelDepri As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents PanelST As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents PanelTDSTCS As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents PanelVAT As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents CloseBtnVAT As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents CloseBtnST As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents CloseBtnTCSTDS As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents CloseBtnFBT As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents CloseBtnDepri As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents DutyTaxID As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ExciseIDCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ExciseDutyCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ExTaxCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents CalcMethodCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents VATDescCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents VATPerCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents VATIDCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents IsSalesCol As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents GroupControl6 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents TextEdit4 As DevExpress.XtraEditors.TextEdit
+End Class

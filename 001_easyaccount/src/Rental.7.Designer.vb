@@ -1,0 +1,52 @@
+Partial Class Rental
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ToolStripButton9 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripLabel4 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents ToolStripSeparator10 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton8 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents EasyaccountDataSet1 As easyaccountDataSet1
+    Friend WithEvents DGVPOItems As System.Windows.Forms.DataGridView
+    Friend WithEvents SalesOrderSelDetailBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents TASalesOrderSelDetail As easyaccount.easyaccountDataSet1TableAdapters.SalesOrderSelDetailTableAdapter
+    Friend WithEvents ComboBoxEdit12 As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents LabelControl37 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents TextEdit15 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl43 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl44 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ComboBoxEdit17 As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents TextEdit16 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl38 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl45 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl46 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GroupControl10 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents GroupControl11 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents TextBox2 As System.Windows.Forms.TextBox
+    Friend WithEvents SimpleButton6 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents SimpleButton4 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents PanelManPODC As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents TextEdit10 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TextEdit28 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl47 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ToolStripMenuItem5 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TextEdit29 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents PurItemCodeCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents PurItemNameCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents PurItemIDCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents GroupControl12 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents TextEdit30 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents Timer3 As System.Windows.Forms.Timer
+    Friend WithEvents LabelControl48 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ToolStripMenuItem6 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripButton10 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ComboBoxEdit18 As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents LabelControl49 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ItemCodeCol2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ItemNameCol2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ItemIDCol2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents SalesOrdIDCol2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents GroupControl13 As DevExpress.XtraEditors.GroupControl
+End Class

@@ -1,0 +1,836 @@
+Partial Class Rental
+    Inherits System.Windows.Forms.Form
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponentPart4()
+        Dim DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim DataGridViewCellStyle3 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim DataGridViewCellStyle10 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim DataGridViewCellStyle8 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim DataGridViewCellStyle9 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim DataGridViewCellStyle11 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim DataGridViewCellStyle16 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim DataGridViewCellStyle12 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim DataGridViewCellStyle13 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim DataGridViewCellStyle14 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim DataGridViewCellStyle15 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim DataGridViewCellStyle17 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim DataGridViewCellStyle18 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim DataGridViewCellStyle19 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim DataGridViewCellStyle20 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        '
+        'TextEdit23
+        '
+        Me.TextEdit23.Properties.Appearance.Options.UseTextOptions = True
+        Me.TextEdit23.Properties.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
+        Me.TextEdit23.Properties.Mask.BeepOnError = True
+        Me.TextEdit23.Properties.Mask.EditMask = "f"
+        Me.TextEdit23.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.Numeric
+        Me.TextEdit23.Size = New System.Drawing.Size(66, 20)
+        Me.TextEdit23.TabIndex = 9
+        Me.TextEdit23.Visible = False
+        '
+        'TextEdit22
+        '
+        Me.TextEdit22.Location = New System.Drawing.Point(371, 201)
+        Me.TextEdit22.Name = "TextEdit22"
+        Me.TextEdit22.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
+        Me.TextEdit22.Properties.Appearance.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.TextEdit22.Properties.Appearance.Options.UseFont = True
+        Me.TextEdit22.Properties.Appearance.Options.UseForeColor = True
+        Me.TextEdit22.Properties.Appearance.Options.UseTextOptions = True
+        Me.TextEdit22.Properties.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
+        Me.TextEdit22.Properties.Mask.BeepOnError = True
+        Me.TextEdit22.Properties.Mask.EditMask = "f2"
+        Me.TextEdit22.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.Numeric
+        Me.TextEdit22.Size = New System.Drawing.Size(27, 20)
+        Me.TextEdit22.TabIndex = 7
+        Me.TextEdit22.ToolTip = "Press CTRL + Q for PRICE INCLUDE TAX"
+        Me.TextEdit22.ToolTipIconType = DevExpress.Utils.ToolTipIconType.Hand
+        Me.TextEdit22.ToolTipTitle = "PRICE INCLUDE TAX"
+        Me.TextEdit22.Visible = False
+        '
+        'ComboBoxEdit5
+        '
+        Me.ComboBoxEdit5.Location = New System.Drawing.Point(420, 195)
+        Me.ComboBoxEdit5.Name = "ComboBoxEdit5"
+        Me.ComboBoxEdit5.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
+        Me.ComboBoxEdit5.Properties.Appearance.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.ComboBoxEdit5.Properties.Appearance.Options.UseFont = True
+        Me.ComboBoxEdit5.Properties.Appearance.Options.UseForeColor = True
+        Me.ComboBoxEdit5.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.ComboBoxEdit5.Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.DisableTextEditor
+        Me.ComboBoxEdit5.Size = New System.Drawing.Size(28, 20)
+        Me.ComboBoxEdit5.TabIndex = 8
+        Me.ComboBoxEdit5.Visible = False
+        '
+        'TextEdit21
+        '
+        Me.TextEdit21.Location = New System.Drawing.Point(300, 199)
+        Me.TextEdit21.Name = "TextEdit21"
+        Me.TextEdit21.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
+        Me.TextEdit21.Properties.Appearance.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.TextEdit21.Properties.Appearance.Options.UseFont = True
+        Me.TextEdit21.Properties.Appearance.Options.UseForeColor = True
+        Me.TextEdit21.Properties.Appearance.Options.UseTextOptions = True
+        Me.TextEdit21.Properties.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
+        Me.TextEdit21.Properties.Mask.BeepOnError = True
+        Me.TextEdit21.Properties.Mask.EditMask = "d"
+        Me.TextEdit21.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.Numeric
+        Me.TextEdit21.Size = New System.Drawing.Size(41, 20)
+        Me.TextEdit21.TabIndex = 6
+        Me.TextEdit21.Visible = False
+        '
+        'ComboBoxEdit4
+        '
+        Me.ComboBoxEdit4.Location = New System.Drawing.Point(224, 199)
+        Me.ComboBoxEdit4.Name = "ComboBoxEdit4"
+        Me.ComboBoxEdit4.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
+        Me.ComboBoxEdit4.Properties.Appearance.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.ComboBoxEdit4.Properties.Appearance.Options.UseFont = True
+        Me.ComboBoxEdit4.Properties.Appearance.Options.UseForeColor = True
+        Me.ComboBoxEdit4.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.ComboBoxEdit4.Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.DisableTextEditor
+        Me.ComboBoxEdit4.Size = New System.Drawing.Size(57, 20)
+        Me.ComboBoxEdit4.TabIndex = 5
+        Me.ComboBoxEdit4.Visible = False
+        '
+        'TextEdit20
+        '
+        Me.TextEdit20.Location = New System.Drawing.Point(160, 201)
+        Me.TextEdit20.Name = "TextEdit20"
+        Me.TextEdit20.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
+        Me.TextEdit20.Properties.Appearance.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.TextEdit20.Properties.Appearance.Options.UseFont = True
+        Me.TextEdit20.Properties.Appearance.Options.UseForeColor = True
+        Me.TextEdit20.Properties.Appearance.Options.UseTextOptions = True
+        Me.TextEdit20.Properties.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
+        Me.TextEdit20.Properties.LookAndFeel.SkinName = "Money Twins"
+        Me.TextEdit20.Properties.Mask.BeepOnError = True
+        Me.TextEdit20.Properties.Mask.EditMask = "d"
+        Me.TextEdit20.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.Numeric
+        Me.TextEdit20.Size = New System.Drawing.Size(39, 20)
+        Me.TextEdit20.TabIndex = 4
+        Me.TextEdit20.Visible = False
+        '
+        'TextEdit19
+        '
+        Me.TextEdit19.Location = New System.Drawing.Point(89, 200)
+        Me.TextEdit19.Name = "TextEdit19"
+        Me.TextEdit19.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
+        Me.TextEdit19.Properties.Appearance.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.TextEdit19.Properties.Appearance.Options.UseFont = True
+        Me.TextEdit19.Properties.Appearance.Options.UseForeColor = True
+        Me.TextEdit19.Size = New System.Drawing.Size(43, 20)
+        Me.TextEdit19.TabIndex = 3
+        Me.TextEdit19.Visible = False
+        '
+        'TextEdit18
+        '
+        Me.TextEdit18.Location = New System.Drawing.Point(15, 200)
+        Me.TextEdit18.Name = "TextEdit18"
+        Me.TextEdit18.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
+        Me.TextEdit18.Properties.Appearance.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.TextEdit18.Properties.Appearance.Options.UseFont = True
+        Me.TextEdit18.Properties.Appearance.Options.UseForeColor = True
+        Me.TextEdit18.Size = New System.Drawing.Size(49, 20)
+        Me.TextEdit18.TabIndex = 2
+        Me.TextEdit18.Visible = False
+        '
+        'TextEdit17
+        '
+        Me.TextEdit17.EditValue = "0.00"
+        Me.TextEdit17.Location = New System.Drawing.Point(823, 502)
+        Me.TextEdit17.Name = "TextEdit17"
+        Me.TextEdit17.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextEdit17.Properties.Appearance.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.TextEdit17.Properties.Appearance.Options.UseFont = True
+        Me.TextEdit17.Properties.Appearance.Options.UseForeColor = True
+        Me.TextEdit17.Properties.Appearance.Options.UseTextOptions = True
+        Me.TextEdit17.Properties.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
+        Me.TextEdit17.Size = New System.Drawing.Size(65, 20)
+        Me.TextEdit17.TabIndex = 11
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label2.ForeColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label2.Location = New System.Drawing.Point(852, 367)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(36, 16)
+        Me.Label2.TabIndex = 9
+        Me.Label2.Text = "0.00"
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Font = New System.Drawing.Font("Tahoma", 18.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label1.ForeColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label1.Location = New System.Drawing.Point(826, 561)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(66, 29)
+        Me.Label1.TabIndex = 8
+        Me.Label1.Text = "0.00"
+        '
+        'LabelControl20
+        '
+        Me.LabelControl20.Appearance.Font = New System.Drawing.Font("Tahoma", 15.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl20.Appearance.ForeColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.LabelControl20.Appearance.Options.UseFont = True
+        Me.LabelControl20.Appearance.Options.UseForeColor = True
+        Me.LabelControl20.Location = New System.Drawing.Point(535, 564)
+        Me.LabelControl20.Name = "LabelControl20"
+        Me.LabelControl20.Size = New System.Drawing.Size(120, 25)
+        Me.LabelControl20.TabIndex = 7
+        Me.LabelControl20.Text = "Bill Amount"
+        '
+        'LabelControl19
+        '
+        Me.LabelControl19.Appearance.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
+        Me.LabelControl19.Appearance.ForeColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.LabelControl19.Appearance.Options.UseFont = True
+        Me.LabelControl19.Appearance.Options.UseForeColor = True
+        Me.LabelControl19.Location = New System.Drawing.Point(762, 505)
+        Me.LabelControl19.Name = "LabelControl19"
+        Me.LabelControl19.Size = New System.Drawing.Size(55, 13)
+        Me.LabelControl19.TabIndex = 6
+        Me.LabelControl19.Text = "Round Off"
+        '
+        'LabelControl18
+        '
+        Me.LabelControl18.Appearance.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl18.Appearance.ForeColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.LabelControl18.Appearance.Options.UseFont = True
+        Me.LabelControl18.Appearance.Options.UseForeColor = True
+        Me.LabelControl18.Location = New System.Drawing.Point(635, 367)
+        Me.LabelControl18.Name = "LabelControl18"
+        Me.LabelControl18.Size = New System.Drawing.Size(60, 16)
+        Me.LabelControl18.TabIndex = 5
+        Me.LabelControl18.Text = "Sub Total"
+        '
+        'DataGridView2
+        '
+        Me.DataGridView2.AllowUserToAddRows = False
+        Me.DataGridView2.AllowUserToDeleteRows = False
+        Me.DataGridView2.AllowUserToResizeRows = False
+        DataGridViewCellStyle2.BackColor = System.Drawing.Color.LightSkyBlue
+        Me.DataGridView2.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle2
+        Me.DataGridView2.BackgroundColor = System.Drawing.Color.FromArgb(CType(CType(227, Byte), Integer), CType(CType(241, Byte), Integer), CType(CType(254, Byte), Integer))
+        Me.DataGridView2.BorderStyle = System.Windows.Forms.BorderStyle.None
+        DataGridViewCellStyle3.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle3.BackColor = System.Drawing.SystemColors.Control
+        DataGridViewCellStyle3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle3.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(192, Byte), Integer))
+        DataGridViewCellStyle3.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle3.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle3.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.DataGridView2.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle3
+        Me.DataGridView2.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.DataGridView2.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.AddLessCol, Me.DetailsCol, Me.AmountCol1, Me.LedgerIDCol1, Me.TaxPerCol, Me.TaxTypeCol})
+        DataGridViewCellStyle10.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle10.BackColor = System.Drawing.Color.PowderBlue
+        DataGridViewCellStyle10.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle10.ForeColor = System.Drawing.SystemColors.ControlText
+        DataGridViewCellStyle10.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle10.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle10.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.DataGridView2.DefaultCellStyle = DataGridViewCellStyle10
+        Me.DataGridView2.GridColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.DataGridView2.Location = New System.Drawing.Point(426, 393)
+        Me.DataGridView2.Name = "DataGridView2"
+        Me.DataGridView2.ReadOnly = True
+        Me.DataGridView2.RowHeadersVisible = False
+        Me.DataGridView2.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.DataGridView2.Size = New System.Drawing.Size(484, 107)
+        Me.DataGridView2.TabIndex = 4
+        '
+        'AddLessCol
+        '
+        Me.AddLessCol.HeaderText = "Add/Less"
+        Me.AddLessCol.Name = "AddLessCol"
+        Me.AddLessCol.ReadOnly = True
+        Me.AddLessCol.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.AddLessCol.Width = 75
+        '
+        'DetailsCol
+        '
+        Me.DetailsCol.HeaderText = "Details"
+        Me.DetailsCol.Name = "DetailsCol"
+        Me.DetailsCol.ReadOnly = True
+        Me.DetailsCol.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.DetailsCol.Width = 285
+        '
+        'AmountCol1
+        '
+        DataGridViewCellStyle11.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle11.Format = "N2"
+        DataGridViewCellStyle11.NullValue = Nothing
+        Me.AmountCol1.DefaultCellStyle = DataGridViewCellStyle11
+        Me.AmountCol1.HeaderText = "Amount"
+        Me.AmountCol1.Name = "AmountCol1"
+        Me.AmountCol1.ReadOnly = True
+        Me.AmountCol1.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        '
+        'LedgerIDCol1
+        '
+        Me.LedgerIDCol1.HeaderText = "LedgerID"
+        Me.LedgerIDCol1.Name = "LedgerIDCol1"
+        Me.LedgerIDCol1.ReadOnly = True
+        Me.LedgerIDCol1.Visible = False
+        '
+        'TaxPerCol
+        '
+        Me.TaxPerCol.HeaderText = "TaxPer"
+        Me.TaxPerCol.Name = "TaxPerCol"
+        Me.TaxPerCol.ReadOnly = True
+        Me.TaxPerCol.Visible = False
+        '
+        'TaxTypeCol
+        '
+        Me.TaxTypeCol.HeaderText = "taxtype"
+        Me.TaxTypeCol.Name = "TaxTypeCol"
+        Me.TaxTypeCol.ReadOnly = True
+        Me.TaxTypeCol.Visible = False
+        '
+        'DataGridView1
+        '
+        Me.DataGridView1.AllowUserToAddRows = False
+        Me.DataGridView1.AllowUserToDeleteRows = False
+        Me.DataGridView1.AllowUserToResizeColumns = False
+        Me.DataGridView1.AllowUserToResizeRows = False
+        DataGridViewCellStyle16.BackColor = System.Drawing.Color.LightSkyBlue
+        Me.DataGridView1.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle16
+        Me.DataGridView1.BackgroundColor = System.Drawing.Color.LightSkyBlue
+        Me.DataGridView1.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.DataGridView1.CellBorderStyle = System.Windows.Forms.DataGridViewCellBorderStyle.Raised
+        DataGridViewCellStyle12.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle12.BackColor = System.Drawing.SystemColors.Control
+        DataGridViewCellStyle12.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle12.ForeColor = System.Drawing.SystemColors.WindowText
+        DataGridViewCellStyle12.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle12.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle12.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.DataGridView1.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle12
+        Me.DataGridView1.ColumnHeadersHeight = 20
+        Me.DataGridView1.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.DisableResizing
+        Me.DataGridView1.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.SlNoCol, Me.ItemCodeCol, Me.ItemNameCol, Me.QtyCol, Me.QtyUnitCol, Me.FreeCol, Me.PriceCol, Me.PriceUnitCol, Me.DisCol, Me.SchemeDisCol, Me.AmountCol, Me.MainUnitCol, Me.InnerUnitCol, Me.UnitNosCol, Me.DecPlaceCol, Me.UnitTypeCol, Me.SalesPerCol, Me.ItemIDCol, Me.VATPerCol, Me.DutyTypeCol, Me.DescriptionCol, Me.PurPriceCol, Me.SalesOrdIDCol, Me.GodNameCol, Me.GodIDCol, Me.OldItemIDCol})
+        DataGridViewCellStyle17.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle17.BackColor = System.Drawing.Color.PowderBlue
+        DataGridViewCellStyle17.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle17.ForeColor = System.Drawing.SystemColors.ControlText
+        DataGridViewCellStyle17.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle17.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle17.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.DataGridView1.DefaultCellStyle = DataGridViewCellStyle17
+        Me.DataGridView1.GridColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.DataGridView1.Location = New System.Drawing.Point(5, 167)
+        Me.DataGridView1.Name = "DataGridView1"
+        Me.DataGridView1.ReadOnly = True
+        Me.DataGridView1.RowHeadersVisible = False
+        Me.DataGridView1.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.DataGridView1.Size = New System.Drawing.Size(904, 189)
+        Me.DataGridView1.TabIndex = 2
+        '
+        'SlNoCol
+        '
+        DataGridViewCellStyle18.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        Me.SlNoCol.DefaultCellStyle = DataGridViewCellStyle18
+        Me.SlNoCol.HeaderText = "SlNo"
+        Me.SlNoCol.Name = "SlNoCol"
+        Me.SlNoCol.ReadOnly = True
+        Me.SlNoCol.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.SlNoCol.Width = 40
+        '
+        'ItemCodeCol
+        '
+        Me.ItemCodeCol.HeaderText = "Item Code"
+        Me.ItemCodeCol.Name = "ItemCodeCol"
+        Me.ItemCodeCol.ReadOnly = True
+        Me.ItemCodeCol.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        '
+        'ItemNameCol
+        '
+        Me.ItemNameCol.HeaderText = "Item Name"
+        Me.ItemNameCol.Name = "ItemNameCol"
+        Me.ItemNameCol.ReadOnly = True
+        Me.ItemNameCol.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.ItemNameCol.Width = 190
+        '
+        'QtyCol
+        '
+        DataGridViewCellStyle13.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        Me.QtyCol.DefaultCellStyle = DataGridViewCellStyle13
+        Me.QtyCol.HeaderText = "Quantity"
+        Me.QtyCol.Name = "QtyCol"
+        Me.QtyCol.ReadOnly = True
+        Me.QtyCol.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.QtyCol.Width = 75
+        '
+        'QtyUnitCol
+        '
+        Me.QtyUnitCol.HeaderText = "Unit"
+        Me.QtyUnitCol.Name = "QtyUnitCol"
+        Me.QtyUnitCol.ReadOnly = True
+        Me.QtyUnitCol.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.QtyUnitCol.Width = 60
+        '
+        'FreeCol
+        '
+        DataGridViewCellStyle14.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        Me.FreeCol.DefaultCellStyle = DataGridViewCellStyle14
+        Me.FreeCol.HeaderText = "Free Nos"
+        Me.FreeCol.Name = "FreeCol"
+        Me.FreeCol.ReadOnly = True
+        Me.FreeCol.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.FreeCol.Width = 60
+        '
+        'PriceCol
+        '
+        DataGridViewCellStyle15.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        Me.PriceCol.DefaultCellStyle = DataGridViewCellStyle15
+        Me.PriceCol.HeaderText = "Price"
+        Me.PriceCol.Name = "PriceCol"
+        Me.PriceCol.ReadOnly = True
+        Me.PriceCol.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.PriceCol.Width = 70
+        '
+        'PriceUnitCol
+        '
+        Me.PriceUnitCol.HeaderText = "Per Unit"
+        Me.PriceUnitCol.Name = "PriceUnitCol"
+        Me.PriceUnitCol.ReadOnly = True
+        Me.PriceUnitCol.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.PriceUnitCol.Width = 60
+        '
+        'DisCol
+        '
+        DataGridViewCellStyle19.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        Me.DisCol.DefaultCellStyle = DataGridViewCellStyle19
+        Me.DisCol.HeaderText = "Pr Dis %"
+        Me.DisCol.Name = "DisCol"
+        Me.DisCol.ReadOnly = True
+        Me.DisCol.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.DisCol.Width = 65
+        '
+        'SchemeDisCol
+        '
+        Me.SchemeDisCol.HeaderText = "Sch.Dis %"
+        Me.SchemeDisCol.Name = "SchemeDisCol"
+        Me.SchemeDisCol.ReadOnly = True
+        Me.SchemeDisCol.Width = 70
+        '
+        'AmountCol
+        '
+        DataGridViewCellStyle20.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        Me.AmountCol.DefaultCellStyle = DataGridViewCellStyle20
+        Me.AmountCol.HeaderText = "Amount"
+        Me.AmountCol.Name = "AmountCol"
+        Me.AmountCol.ReadOnly = True
+        Me.AmountCol.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.AmountCol.Width = 95
+        '
+        'MainUnitCol
+        '
+        Me.MainUnitCol.HeaderText = "mainunit"
+        Me.MainUnitCol.Name = "MainUnitCol"
+        Me.MainUnitCol.ReadOnly = True
+        Me.MainUnitCol.Visible = False
+        '
+        'InnerUnitCol
+        '
+        Me.InnerUnitCol.HeaderText = "innerunit"
+        Me.InnerUnitCol.Name = "InnerUnitCol"
+        Me.InnerUnitCol.ReadOnly = True
+        Me.InnerUnitCol.Visible = False
+        '
+        'UnitNosCol
+        '
+        DataGridViewCellStyle8.Format = "N2"
+        DataGridViewCellStyle8.NullValue = Nothing
+        Me.UnitNosCol.DefaultCellStyle = DataGridViewCellStyle8
+        Me.UnitNosCol.HeaderText = "unitnos"
+        Me.UnitNosCol.Name = "UnitNosCol"
+        Me.UnitNosCol.ReadOnly = True
+        Me.UnitNosCol.Visible = False
+        '
+        'DecPlaceCol
+        '
+        DataGridViewCellStyle9.Format = "N2"
+        DataGridViewCellStyle9.NullValue = Nothing
+        Me.DecPlaceCol.DefaultCellStyle = DataGridViewCellStyle9
+        Me.DecPlaceCol.HeaderText = "DecPlace"
+        Me.DecPlaceCol.Name = "DecPlaceCol"
+        Me.DecPlaceCol.ReadOnly = True
+        Me.DecPlaceCol.Visible = False
+        '
+        'UnitTypeCol
+        '
+        Me.UnitTypeCol.HeaderText = "UnitType"
+        Me.UnitTypeCol.Name = "UnitTypeCol"
+        Me.UnitTypeCol.ReadOnly = True
+        Me.UnitTypeCol.Visible = False
+        '
+        'SalesPerCol
+        '
+        Me.SalesPerCol.HeaderText = "SalesPer"
+        Me.SalesPerCol.Name = "SalesPerCol"
+        Me.SalesPerCol.ReadOnly = True
+        Me.SalesPerCol.Visible = False
+        '
+        'ItemIDCol
+        '
+        Me.ItemIDCol.HeaderText = "ItemID"
+        Me.ItemIDCol.Name = "ItemIDCol"
+        Me.ItemIDCol.ReadOnly = True
+        Me.ItemIDCol.Visible = False
+        '
+        'VATPerCol
+        '
+        Me.VATPerCol.HeaderText = "VATPerCol"
+        Me.VATPerCol.Name = "VATPerCol"
+        Me.VATPerCol.ReadOnly = True
+        Me.VATPerCol.Visible = False
+        '
+        'DutyTypeCol
+        '
+        Me.DutyTypeCol.HeaderText = "dutytype"
+        Me.DutyTypeCol.Name = "DutyTypeCol"
+        Me.DutyTypeCol.ReadOnly = True
+        Me.DutyTypeCol.Visible = False
+        '
+        'DescriptionCol
+        '
+        Me.DescriptionCol.HeaderText = "Description"
+        Me.DescriptionCol.Name = "DescriptionCol"
+        Me.DescriptionCol.ReadOnly = True
+        Me.DescriptionCol.Visible = False
+        '
+        'PurPriceCol
+        '
+        Me.PurPriceCol.HeaderText = "PurPrice"
+        Me.PurPriceCol.Name = "PurPriceCol"
+        Me.PurPriceCol.ReadOnly = True
+        Me.PurPriceCol.Visible = False
+        '
+        'SalesOrdIDCol
+        '
+        Me.SalesOrdIDCol.HeaderText = "SalesOrdID"
+        Me.SalesOrdIDCol.Name = "SalesOrdIDCol"
+        Me.SalesOrdIDCol.ReadOnly = True
+        Me.SalesOrdIDCol.Visible = False
+        '
+        'GodNameCol
+        '
+        Me.GodNameCol.HeaderText = "GodName"
+        Me.GodNameCol.Name = "GodNameCol"
+        Me.GodNameCol.ReadOnly = True
+        Me.GodNameCol.Visible = False
+        '
+        'GodIDCol
+        '
+        Me.GodIDCol.HeaderText = "GodID"
+        Me.GodIDCol.Name = "GodIDCol"
+        Me.GodIDCol.ReadOnly = True
+        Me.GodIDCol.Visible = False
+        '
+        'OldItemIDCol
+        '
+        Me.OldItemIDCol.HeaderText = "OldItemID"
+        Me.OldItemIDCol.Name = "OldItemIDCol"
+        Me.OldItemIDCol.ReadOnly = True
+        Me.OldItemIDCol.Visible = False
+        '
+        'GroupControl2
+        '
+        Me.GroupControl2.AppearanceCaption.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
+        Me.GroupControl2.AppearanceCaption.Options.UseFont = True
+        Me.GroupControl2.Controls.Add(Me.TextEdit6)
+        Me.GroupControl2.Controls.Add(Me.LabelControl7)
+        Me.GroupControl2.Controls.Add(Me.TextEdit5)
+        Me.GroupControl2.Controls.Add(Me.TextEdit4)
+        Me.GroupControl2.Controls.Add(Me.TextEdit3)
+        Me.GroupControl2.Controls.Add(Me.LabelControl6)
+        Me.GroupControl2.Controls.Add(Me.DateEdit1)
+        Me.GroupControl2.Controls.Add(Me.TextEdit2)
+        Me.GroupControl2.Controls.Add(Me.LabelControl5)
+        Me.GroupControl2.Controls.Add(Me.LabelControl2)
+        Me.GroupControl2.Controls.Add(Me.LabelControl4)
+        Me.GroupControl2.Controls.Add(Me.LabelControl3)
+        Me.GroupControl2.Controls.Add(Me.LabelControl1)
+        Me.GroupControl2.Controls.Add(Me.TextEdit26)
+        Me.GroupControl2.Controls.Add(Me.LabelControl25)
+        Me.GroupControl2.Controls.Add(Me.LabelControl24)
+        Me.GroupControl2.Controls.Add(Me.LabelControl16)
+        Me.GroupControl2.Controls.Add(Me.LabelControl17)
+        Me.GroupControl2.Location = New System.Drawing.Point(5, 23)
+        Me.GroupControl2.Name = "GroupControl2"
+        Me.GroupControl2.Size = New System.Drawing.Size(449, 142)
+        Me.GroupControl2.TabIndex = 0
+        Me.GroupControl2.Text = "Customer Details"
+        '
+        'TextEdit6
+        '
+        Me.TextEdit6.Location = New System.Drawing.Point(359, 93)
+        Me.TextEdit6.Name = "TextEdit6"
+        Me.TextEdit6.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
+        Me.TextEdit6.Properties.Appearance.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.TextEdit6.Properties.Appearance.Options.UseFont = True
+        Me.TextEdit6.Properties.Appearance.Options.UseForeColor = True
+        Me.TextEdit6.Properties.ReadOnly = True
+        Me.TextEdit6.Size = New System.Drawing.Size(73, 20)
+        Me.TextEdit6.TabIndex = 6
+        '
+        'LabelControl7
+        '
+        Me.LabelControl7.Appearance.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
+        Me.LabelControl7.Appearance.ForeColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.LabelControl7.Appearance.Options.UseFont = True
+        Me.LabelControl7.Appearance.Options.UseForeColor = True
+        Me.LabelControl7.Location = New System.Drawing.Point(314, 95)
+        Me.LabelControl7.Name = "LabelControl7"
+        Me.LabelControl7.Size = New System.Drawing.Size(44, 13)
+        Me.LabelControl7.TabIndex = 12
+        Me.LabelControl7.Text = "Pincode"
+        '
+        'TextEdit5
+        '
+        Me.TextEdit5.Location = New System.Drawing.Point(120, 93)
+        Me.TextEdit5.Name = "TextEdit5"
+        Me.TextEdit5.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
+        Me.TextEdit5.Properties.Appearance.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.TextEdit5.Properties.Appearance.Options.UseFont = True
+        Me.TextEdit5.Properties.Appearance.Options.UseForeColor = True
+        Me.TextEdit5.Properties.ReadOnly = True
+        Me.TextEdit5.Size = New System.Drawing.Size(188, 20)
+        Me.TextEdit5.TabIndex = 5
+        '
+        'TextEdit4
+        '
+        Me.TextEdit4.Location = New System.Drawing.Point(294, 72)
+        Me.TextEdit4.Name = "TextEdit4"
+        Me.TextEdit4.Properties.Appearance.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.TextEdit4.Properties.Appearance.Options.UseForeColor = True
+        Me.TextEdit4.Properties.ReadOnly = True
+        Me.TextEdit4.Size = New System.Drawing.Size(138, 20)
+        Me.TextEdit4.TabIndex = 4
+        '
+        'TextEdit3
+        '
+        Me.TextEdit3.Location = New System.Drawing.Point(120, 72)
+        Me.TextEdit3.Name = "TextEdit3"
+        Me.TextEdit3.Properties.Appearance.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.TextEdit3.Properties.Appearance.Options.UseForeColor = True
+        Me.TextEdit3.Properties.ReadOnly = True
+        Me.TextEdit3.Size = New System.Drawing.Size(138, 20)
+        Me.TextEdit3.TabIndex = 3
+        '
+        'LabelControl6
+        '
+        Me.LabelControl6.Appearance.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
+        Me.LabelControl6.Appearance.ForeColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.LabelControl6.Appearance.Options.UseFont = True
+        Me.LabelControl6.Appearance.Options.UseForeColor = True
+        Me.LabelControl6.Location = New System.Drawing.Point(264, 74)
+        Me.LabelControl6.Name = "LabelControl6"
+        Me.LabelControl6.Size = New System.Drawing.Size(27, 13)
+        Me.LabelControl6.TabIndex = 8
+        Me.LabelControl6.Text = "Area"
+        '
+        'DateEdit1
+        '
+        Me.DateEdit1.EditValue = New Date(2008, 5, 20, 0, 0, 0, 0)
+        Me.DateEdit1.Location = New System.Drawing.Point(307, 30)
+        Me.DateEdit1.Name = "DateEdit1"
+        Me.DateEdit1.Properties.AllowNullInput = DevExpress.Utils.DefaultBoolean.[False]
+        Me.DateEdit1.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
+        Me.DateEdit1.Properties.Appearance.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.DateEdit1.Properties.Appearance.Options.UseFont = True
+        Me.DateEdit1.Properties.Appearance.Options.UseForeColor = True
+        Me.DateEdit1.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.DateEdit1.Properties.Mask.BeepOnError = True
+        Me.DateEdit1.Properties.Mask.UseMaskAsDisplayFormat = True
+        Me.DateEdit1.Properties.ShowToday = False
+        Me.DateEdit1.Properties.VistaTimeProperties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.DateEdit1.Size = New System.Drawing.Size(98, 20)
+        Me.DateEdit1.TabIndex = 1
+        Me.DateEdit1.ToolTip = "Select Bill Date"
+        '
+        'TextEdit2
+        '
+        Me.TextEdit2.Location = New System.Drawing.Point(120, 51)
+        Me.TextEdit2.Name = "TextEdit2"
+        Me.TextEdit2.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
+        Me.TextEdit2.Properties.Appearance.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.TextEdit2.Properties.Appearance.Options.UseFont = True
+        Me.TextEdit2.Properties.Appearance.Options.UseForeColor = True
+        Me.TextEdit2.Size = New System.Drawing.Size(312, 20)
+        Me.TextEdit2.TabIndex = 2
+        Me.TextEdit2.ToolTip = "Select Customer Name"
+        '
+        'LabelControl5
+        '
+        Me.LabelControl5.Appearance.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
+        Me.LabelControl5.Appearance.ForeColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.LabelControl5.Appearance.Options.UseFont = True
+        Me.LabelControl5.Appearance.Options.UseForeColor = True
+        Me.LabelControl5.Location = New System.Drawing.Point(78, 75)
+        Me.LabelControl5.Name = "LabelControl5"
+        Me.LabelControl5.Size = New System.Drawing.Size(36, 13)
+        Me.LabelControl5.TabIndex = 7
+        Me.LabelControl5.Text = "Street"
+        '
+        'LabelControl2
+        '
+        Me.LabelControl2.Appearance.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
+        Me.LabelControl2.Appearance.ForeColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.LabelControl2.Appearance.Options.UseFont = True
+        Me.LabelControl2.Appearance.Options.UseForeColor = True
+        Me.LabelControl2.Location = New System.Drawing.Point(84, 96)
+        Me.LabelControl2.Name = "LabelControl2"
+        Me.LabelControl2.Size = New System.Drawing.Size(30, 13)
+        Me.LabelControl2.TabIndex = 1
+        Me.LabelControl2.Text = "Place"
+        '
+        'LabelControl4
+        '
+        Me.LabelControl4.Appearance.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
+        Me.LabelControl4.Appearance.ForeColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.LabelControl4.Appearance.Options.UseFont = True
+        Me.LabelControl4.Appearance.Options.UseForeColor = True
+        Me.LabelControl4.Location = New System.Drawing.Point(216, 33)
+        Me.LabelControl4.Name = "LabelControl4"
+        Me.LabelControl4.Size = New System.Drawing.Size(86, 13)
+        Me.LabelControl4.TabIndex = 3
+        Me.LabelControl4.Text = "Rental Bill Date"
+        '
+        'LabelControl3
+        '
+        Me.LabelControl3.Appearance.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
+        Me.LabelControl3.Appearance.ForeColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.LabelControl3.Appearance.Options.UseFont = True
+        Me.LabelControl3.Appearance.Options.UseForeColor = True
+        Me.LabelControl3.Location = New System.Drawing.Point(24, 54)
+        Me.LabelControl3.Name = "LabelControl3"
+        Me.LabelControl3.Size = New System.Drawing.Size(90, 13)
+        Me.LabelControl3.TabIndex = 2
+        Me.LabelControl3.Text = "Customer Name"
+        '
+        'LabelControl1
+        '
+        Me.LabelControl1.Appearance.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
+        Me.LabelControl1.Appearance.ForeColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.LabelControl1.Appearance.Options.UseFont = True
+        Me.LabelControl1.Appearance.Options.UseForeColor = True
+        Me.LabelControl1.Location = New System.Drawing.Point(41, 32)
+        Me.LabelControl1.Name = "LabelControl1"
+        Me.LabelControl1.Size = New System.Drawing.Size(73, 13)
+        Me.LabelControl1.TabIndex = 0
+        Me.LabelControl1.Text = "Rental Bill No"
+        '
+        'TextEdit26
+        '
+        Me.TextEdit26.Location = New System.Drawing.Point(120, 30)
+        Me.TextEdit26.Name = "TextEdit26"
+        Me.TextEdit26.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextEdit26.Properties.Appearance.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.TextEdit26.Properties.Appearance.Options.UseFont = True
+        Me.TextEdit26.Properties.Appearance.Options.UseForeColor = True
+        Me.TextEdit26.Properties.Appearance.Options.UseTextOptions = True
+        Me.TextEdit26.Properties.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
+        Me.TextEdit26.Properties.Mask.BeepOnError = True
+        Me.TextEdit26.Properties.Mask.EditMask = "d"
+        Me.TextEdit26.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.Numeric
+        Me.TextEdit26.Size = New System.Drawing.Size(90, 20)
+        Me.TextEdit26.TabIndex = 0
+        Me.TextEdit26.ToolTip = "Select Sales Bill No"
+        '
+        'LabelControl25
+        '
+        Me.LabelControl25.Appearance.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
+        Me.LabelControl25.Appearance.ForeColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.LabelControl25.Appearance.Options.UseFont = True
+        Me.LabelControl25.Appearance.Options.UseForeColor = True
+        Me.LabelControl25.Location = New System.Drawing.Point(352, 121)
+        Me.LabelControl25.Name = "LabelControl25"
+        Me.LabelControl25.Size = New System.Drawing.Size(24, 13)
+        Me.LabelControl25.TabIndex = 155
+        Me.LabelControl25.Text = "0.00"
+        '
+        'LabelControl24
+        '
+        Me.LabelControl24.Appearance.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
+        Me.LabelControl24.Appearance.ForeColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.LabelControl24.Appearance.Options.UseFont = True
+        Me.LabelControl24.Appearance.Options.UseForeColor = True
+        Me.LabelControl24.Location = New System.Drawing.Point(124, 121)
+        Me.LabelControl24.Name = "LabelControl24"
+        Me.LabelControl24.Size = New System.Drawing.Size(24, 13)
+        Me.LabelControl24.TabIndex = 154
+        Me.LabelControl24.Text = "0.00"
+        '
+        'LabelControl16
+        '
+        Me.LabelControl16.Appearance.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
+        Me.LabelControl16.Appearance.ForeColor = System.Drawing.Color.MidnightBlue
+        Me.LabelControl16.Appearance.Options.UseFont = True
+        Me.LabelControl16.Appearance.Options.UseForeColor = True
+        Me.LabelControl16.Location = New System.Drawing.Point(10, 121)
+        Me.LabelControl16.Name = "LabelControl16"
+        Me.LabelControl16.Size = New System.Drawing.Size(108, 13)
+        Me.LabelControl16.TabIndex = 152
+        Me.LabelControl16.Text = "Customer Balance :"
+        '
+        'LabelControl17
+        '
+        Me.LabelControl17.Appearance.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
+        Me.LabelControl17.Appearance.ForeColor = System.Drawing.Color.MidnightBlue
+        Me.LabelControl17.Appearance.Options.UseFont = True
+        Me.LabelControl17.Appearance.Options.UseForeColor = True
+        Me.LabelControl17.Location = New System.Drawing.Point(203, 121)
+        Me.LabelControl17.Name = "LabelControl17"
+        Me.LabelControl17.Size = New System.Drawing.Size(143, 13)
+        Me.LabelControl17.TabIndex = 153
+        Me.LabelControl17.Text = "Total Sales of the Month :"
+        '
+        'GroupControl3
+        '
+        Me.GroupControl3.AppearanceCaption.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
+        Me.GroupControl3.AppearanceCaption.Options.UseFont = True
+        Me.GroupControl3.Controls.Add(Me.LabelControl35)
+        Me.GroupControl3.Controls.Add(Me.ComboBoxEdit19)
+        Me.GroupControl3.Controls.Add(Me.DateEdit8)
+        Me.GroupControl3.Controls.Add(Me.LabelControl52)
+        Me.GroupControl3.Controls.Add(Me.DateEdit7)
+        Me.GroupControl3.Controls.Add(Me.PanelManPODC)
+        Me.GroupControl3.Controls.Add(Me.LabelControl53)
+        Me.GroupControl3.Controls.Add(Me.CheckedComboBoxEdit1)
+        Me.GroupControl3.Controls.Add(Me.TextEdit11)
+        Me.GroupControl3.Controls.Add(Me.LabelControl13)
+        Me.GroupControl3.Controls.Add(Me.LabelControl12)
+        Me.GroupControl3.Controls.Add(Me.ComboBoxEdit10)
+        Me.GroupControl3.Controls.Add(Me.LabelControl11)
+        Me.GroupControl3.Controls.Add(Me.ComboBoxEdit9)
+        Me.GroupControl3.Controls.Add(Me.ComboBoxEdit8)
+        Me.GroupControl3.Controls.Add(Me.LabelControl10)
+        Me.GroupControl3.Controls.Add(Me.LabelControl8)
+        Me.GroupControl3.Location = New System.Drawing.Point(460, 23)
+        Me.GroupControl3.Name = "GroupControl3"
+        Me.GroupControl3.Size = New System.Drawing.Size(449, 142)
+        Me.GroupControl3.TabIndex = 1
+        Me.GroupControl3.Text = "Bill Details"
+        '
+        'LabelControl35
+        '
+        Me.LabelControl35.Appearance.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
+        Me.LabelControl35.Appearance.ForeColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.LabelControl35.Appearance.Options.UseFont = True
+        Me.LabelControl35.Appearance.Options.UseForeColor = True
+        Me.LabelControl35.Location = New System.Drawing.Point(33, 70)
+        Me.LabelControl35.Name = "LabelControl35"
+    End Sub
+
+End Class

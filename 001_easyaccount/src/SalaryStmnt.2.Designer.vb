@@ -1,0 +1,56 @@
+Partial Class SalaryStmnt
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents GroupControl1 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents DefaultLookAndFeel1 As DevExpress.LookAndFeel.DefaultLookAndFeel
+    Friend WithEvents DateEdit1 As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents SimpleButton3 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents XtraTabControl1 As DevExpress.XtraTab.XtraTabControl
+    Friend WithEvents TabSummery As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents GroupControl3 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents DGVSalaryStatement As System.Windows.Forms.DataGridView
+    Friend WithEvents TabLeave As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents GroupControl5 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents DGVNonAttendace As System.Windows.Forms.DataGridView
+    Friend WithEvents DateCol2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DayCol2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents GroupControl2 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents DGVWorkDays As System.Windows.Forms.DataGridView
+    Friend WithEvents DateCol1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DayCol1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents FullDayCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents GroupControl4 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents DGVNonWorkDays As System.Windows.Forms.DataGridView
+    Friend WithEvents RadioGroup2 As DevExpress.XtraEditors.RadioGroup
+    Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripLabel1 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TxtDebit As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TxtDed1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TxtDeposit As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ToolStripButton2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton3 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents FileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RefreshToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents DeleteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents GroupControl6 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents SimpleButton2 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents SimpleButton1 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents DateCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DayCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents HolidayNameCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents IsPaidCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents HoliTypeCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ReasonCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+End Class

@@ -1,0 +1,52 @@
+Partial Class SaleBill
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ComboBoxEdit19 As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents PanelManPODC As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents TextEdit10 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TextEdit27 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TextEdit28 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl47 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ToolStripMenuItem5 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TextEdit29 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents DGVPurBillDetailDesc As System.Windows.Forms.DataGridView
+    Friend WithEvents PurItemCodeCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents PurItemNameCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents PurItemIDCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents PurBillAllDetailBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents TAPurBillAllDetail As easyaccount.easyaccountDataSet1TableAdapters.PurBillAllDetailTableAdapter
+    Friend WithEvents PurDescCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents PurQtyCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents GroupControl12 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents TextEdit30 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents Timer3 As System.Windows.Forms.Timer
+    Friend WithEvents LabelControl48 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ToolStripMenuItem6 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripButton10 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ComboBoxEdit18 As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents LabelControl49 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ItemCodeCol2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ItemNameCol2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ItemIDCol2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents SalesOrdIDCol2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents GroupControl13 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents XtraTabControl1 As DevExpress.XtraTab.XtraTabControl
+    Friend WithEvents XtraTabPage1 As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents XtraTabPage2 As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents LabelControl50 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents DateEdit6 As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents GroupControl4 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents PanelControl2 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents SimpleButton8 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents RadioGroup1 As DevExpress.XtraEditors.RadioGroup
+    Friend WithEvents SimpleButton7 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents LabelControl54 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents TextEdit31 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl56 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl55 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents TextEdit33 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TextEdit32 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TextEdit34 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents SlNoCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ItemCodeCol As System.Windows.Forms.DataGridViewTextBoxColumn
+End Class

@@ -1,0 +1,4 @@
+Partial Class SubInDC
+    Inherits System.Windows.Forms.Form
+
+End Class

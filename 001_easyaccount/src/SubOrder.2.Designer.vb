@@ -1,0 +1,55 @@
+Partial Class SubOrder
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton7 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton12 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton9 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator10 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripLabel4 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents ToolStripSeparator11 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton8 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton4 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents DGVRaw As System.Windows.Forms.DataGridView
+    Friend WithEvents ComboBoxEdit6 As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents TextEdit10 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TextEdit22 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TextEdit23 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl10 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ComboBoxEdit5 As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GroupControl6 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents LabelControl20 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl19 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl18 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl11 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents TextEdit1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl15 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents EasyaccountDataSet1 As easyaccount.easyaccountDataSet1
+    Friend WithEvents SubOrderBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents TASubOrder As easyaccount.easyaccountDataSet1TableAdapters.SubOrderTableAdapter
+    Friend WithEvents DGVSubOrder As System.Windows.Forms.DataGridView
+    Friend WithEvents DCRefNoCol3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DCRefDate3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ContractorNameCol3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ItemCodeCol3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ItemNameCol3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents QtyCol3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents QyuUnitCol3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents SubDCIDCol3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ItemIDCol3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents OrderNoCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents OrderDateCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ContractorNameCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents PreparedByCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents IsCompletedCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents OrderIDCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents LabelControl21 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents SlNoCol2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ItemCodeCol2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ItemNameCol2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents QtyCol2 As System.Windows.Forms.DataGridViewTextBoxColumn
+End Class

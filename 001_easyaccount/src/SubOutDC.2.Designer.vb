@@ -1,0 +1,54 @@
+Partial Class SubOutDC
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents ToolStripButton6 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripLabel2 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents ToolStripLabel3 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents ToolStripButton11 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton7 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton12 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton9 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator10 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripLabel4 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents ToolStripSeparator11 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton8 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton4 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents DCDateCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DCNoCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents SupNameCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents IsDCUsedCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents PurBillNoCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents PurBillDateCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents PurDCIDCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents EasyaccountDataSet1 As easyaccount.easyaccountDataSet1
+    Friend WithEvents SubOrderFinishItemBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents TASubOrderFinishItem As easyaccount.easyaccountDataSet1TableAdapters.SubOrderFinishItemTableAdapter
+    Friend WithEvents DGVSubOrderFinishItem As System.Windows.Forms.DataGridView
+    Friend WithEvents SubOrderSubItemBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents TASubOrderSubItem As easyaccount.easyaccountDataSet1TableAdapters.SubOrderSubItemTableAdapter
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GroupControl10 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents TextEdit29 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents DGVPurBillDetailDesc As System.Windows.Forms.DataGridView
+    Friend WithEvents PurDescCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents PurQtyCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents PurBillAllDetailBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents TAPurBillAllDetail As easyaccount.easyaccountDataSet1TableAdapters.PurBillAllDetailTableAdapter
+    Friend WithEvents GroupControl9 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents TextEdit16 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl10 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ComboBoxEdit6 As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents ComboBoxEdit9 As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents ComboBoxEdit10 As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents LabelControl11 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl20 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents TextEdit17 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TextEdit21 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TextEdit22 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl19 As DevExpress.XtraEditors.LabelControl
+End Class

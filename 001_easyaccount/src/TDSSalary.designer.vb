@@ -1,0 +1,51 @@
+Partial Class TDSSalary
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents DxErrorProvider1 As DevExpress.XtraEditors.DXErrorProvider.DXErrorProvider
+    Friend WithEvents DefaultLookAndFeel1 As DevExpress.LookAndFeel.DefaultLookAndFeel
+    Friend WithEvents DefaultToolTipController1 As DevExpress.Utils.DefaultToolTipController
+    Friend WithEvents GroupControl1 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton3 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents FileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NewTDSPayeeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DeleteTDSPayeeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ExiToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LabelControl5 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl4 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl3 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl7 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl9 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents TextEdit3 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TextEdit2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TextEdit1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents GroupControl2 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents TextEdit9 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TextEdit8 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TextEdit7 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TextEdit6 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TextEdit5 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TextEdit4 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents GroupControl3 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents SimpleButton2 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents SimpleButton1 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents TDSPayeeListQueryBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents EasyaccountDataSet As easyaccount.easyaccountDataSet
+    Friend WithEvents TATDSPayeeListQuery As easyaccount.easyaccountDataSetTableAdapters.TDSPayeeListQueryTableAdapter
+    Friend WithEvents TDSPayeeListQueryDataGridView As System.Windows.Forms.DataGridView
+    Friend WithEvents TDSCatQueryBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents TATDSCatQuery As easyaccount.easyaccountDataSetTableAdapters.TDSCatQueryTableAdapter
+    Friend WithEvents TDSCatQueryDataGridView As System.Windows.Forms.DataGridView
+    Friend WithEvents TDSCatCol1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents SectionCodeCol1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents PaymentCodeCol1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents TDSIDCol1 As System.Windows.Forms.DataGridViewTextBoxColumn
+End Class

@@ -1,0 +1,54 @@
+Partial Class WarrentyDelivery
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ComboBoxEdit21 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TAGodownMast As easyaccount.easyaccountDataSet1TableAdapters.GodownMastTableAdapter
+    Friend WithEvents TextEdit10 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl8 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents DateCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents BillNoCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents BillNameCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents MaterialNameCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DescriptionCol1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents BillIDCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGVClaimSubmitSub As System.Windows.Forms.DataGridView
+    Friend WithEvents TextEdit11 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl10 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ComboBoxEdit5 As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents DateEdit7 As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents LabelControl11 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl12 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ComboBoxEdit6 As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents LabelControl20 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ComboBoxEdit8 As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents LabelControl19 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents TextEdit12 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl16 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ComboBoxEdit9 As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents LabelControl13 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ItemCodeCol1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ItemNameCol1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents QtyCol1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents QtyUnitCol1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DescriptionCol2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ItemIDCol1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents IsReturnCol1 As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents ReturnIDCol1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents IsDeliveryCol1 As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents DeliveryIDCol1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ClaimIDCol1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ClaimRefNoCol1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents SlNoCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ItemCodeCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ItemNameCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents QtyCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents QtyUnitCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DescriptionCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ItemIDCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents GodIDCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents GodNameCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents OldItemIDCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ReturnIDCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents IsReturnCol As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents IsDeliveryCol As System.Windows.Forms.DataGridViewCheckBoxColumn
+End Class

@@ -1,0 +1,57 @@
+Partial Class WarrentyInfo
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents SalesBillMainBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents TASalesBillMain As easyaccount.easyaccountDataSet1TableAdapters.SalesBillMainTableAdapter
+    Friend WithEvents DGVSalesBillMain As System.Windows.Forms.DataGridView
+    Friend WithEvents DGVBills As System.Windows.Forms.DataGridView
+    Friend WithEvents TextEdit11 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents SalesBillDetailBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents TASalesBillDetail As easyaccount.easyaccountDataSet1TableAdapters.SalesBillDetailTableAdapter
+    Friend WithEvents DGVSalesBillDetail As System.Windows.Forms.DataGridView
+    Friend WithEvents ItemCodeCol2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ItemNameCol2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ItemIDCol2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton5 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents ComboBoxEdit1 As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ComboBoxEdit18 As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents GroupControl6 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents GodownMastDataGridView As System.Windows.Forms.DataGridView
+    Friend WithEvents GodownNameCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents GodownIDCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents GodownMastBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents ComboBoxEdit21 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TAGodownMast As easyaccount.easyaccountDataSet1TableAdapters.GodownMastTableAdapter
+    Friend WithEvents BillNoCol1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents BillDateCol1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents BillAmtCol1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents BillIDCol1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents TextEdit10 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl8 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents BillNoCol2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents BillDateCol2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents BillAmtCol2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents BillIDCol2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DateCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents BillNoCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents BillNameCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents MaterialNameCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DescriptionCol1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents BillIDCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents SlNoCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ItemCodeCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ItemNameCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents QtyCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents QtyUnitCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DescriptionCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents MainUnitCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents InnerUnitCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents UnitNosCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DecPlaceCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents UnitTypeCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents SalesPerCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ItemIDCol As System.Windows.Forms.DataGridViewTextBoxColumn
+End Class

@@ -1,0 +1,53 @@
+Partial Class WarrentyReceive
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ComboBoxEdit21 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TAGodownMast As easyaccount.easyaccountDataSet1TableAdapters.GodownMastTableAdapter
+    Friend WithEvents TextEdit10 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl8 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents DateCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents BillNoCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents BillNameCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents MaterialNameCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DescriptionCol1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents BillIDCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents NameCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents PlaceCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents StreetCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents AreaCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents PincodeCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents PartyIDCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents LedgerIDCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents PriceGroupCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ClaimSubmitSubBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents TAClaimSubmitSub As easyaccount.easyaccountDataSet1TableAdapters.ClaimSubmitSubTableAdapter
+    Friend WithEvents DGVClaimSubmitSub As System.Windows.Forms.DataGridView
+    Friend WithEvents TextEdit11 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl10 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ComboBoxEdit5 As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents DateEdit7 As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents LabelControl11 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl12 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ComboBoxEdit6 As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents LabelControl20 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ComboBoxEdit8 As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents LabelControl19 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents TextEdit12 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl16 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ComboBoxEdit9 As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents LabelControl13 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ItemCodeCol1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ItemNameCol1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents QtyCol1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents QtyUnitCol1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DescriptionCol2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ItemIDCol1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents IsReturnCol1 As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents ReturnIDCol1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents IsDeliveryCol1 As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents DeliveryIDCol1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ClaimIDCol1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ClaimRefNoCol1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents SlNoCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ItemCodeCol As System.Windows.Forms.DataGridViewTextBoxColumn
+End Class

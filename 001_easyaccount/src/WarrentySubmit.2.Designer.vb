@@ -1,0 +1,4 @@
+Partial Class WarrentySubmit
+    Inherits System.Windows.Forms.Form
+
+End Class

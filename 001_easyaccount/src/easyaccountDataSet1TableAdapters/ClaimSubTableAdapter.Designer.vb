@@ -1,0 +1,391 @@
+Namespace easyaccountDataSet1TableAdapters
+    
+    '''<summary>
+    '''Represents the connection and commands used to retrieve and save data.
+    '''</summary>
+    <Global.System.ComponentModel.DesignerCategoryAttribute("code"),  _
+     Global.System.ComponentModel.ToolboxItem(true),  _
+     Global.System.ComponentModel.DataObjectAttribute(true),  _
+     Global.System.ComponentModel.DesignerAttribute("Microsoft.VSDesigner.DataSource.Design.TableAdapterDesigner, Microsoft.VSDesigner"& _ 
+        ", Version=8.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a"),  _
+     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "2.0.0.0"),  _
+     Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter")>  _
+    Public Class ClaimSubTableAdapter
+        Inherits Global.System.ComponentModel.Component
+        
+        Private WithEvents _adapter As Global.System.Data.SqlClient.SqlDataAdapter
+        
+        Private _connection As Global.System.Data.SqlClient.SqlConnection
+        
+        Private _commandCollection() As Global.System.Data.SqlClient.SqlCommand
+        
+        Private _clearBeforeFill As Boolean
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub New()
+            MyBase.New
+            Me.ClearBeforeFill = true
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Private ReadOnly Property Adapter() As Global.System.Data.SqlClient.SqlDataAdapter
+            Get
+                If (Me._adapter Is Nothing) Then
+                    Me.InitAdapter
+                End If
+                Return Me._adapter
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Friend Property Connection() As Global.System.Data.SqlClient.SqlConnection
+            Get
+                If (Me._connection Is Nothing) Then
+                    Me.InitConnection
+                End If
+                Return Me._connection
+            End Get
+            Set
+                Me._connection = value
+                If (Not (Me.Adapter.InsertCommand) Is Nothing) Then
+                    Me.Adapter.InsertCommand.Connection = value
+                End If
+                If (Not (Me.Adapter.DeleteCommand) Is Nothing) Then
+                    Me.Adapter.DeleteCommand.Connection = value
+                End If
+                If (Not (Me.Adapter.UpdateCommand) Is Nothing) Then
+                    Me.Adapter.UpdateCommand.Connection = value
+                End If
+                Dim i As Integer = 0
+                Do While (i < Me.CommandCollection.Length)
+                    If (Not (Me.CommandCollection(i)) Is Nothing) Then
+                        CType(Me.CommandCollection(i),Global.System.Data.SqlClient.SqlCommand).Connection = value
+                    End If
+                    i = (i + 1)
+                Loop
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected ReadOnly Property CommandCollection() As Global.System.Data.SqlClient.SqlCommand()
+            Get
+                If (Me._commandCollection Is Nothing) Then
+                    Me.InitCommandCollection
+                End If
+                Return Me._commandCollection
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property ClearBeforeFill() As Boolean
+            Get
+                Return Me._clearBeforeFill
+            End Get
+            Set
+                Me._clearBeforeFill = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Private Sub InitAdapter()
+            Me._adapter = New Global.System.Data.SqlClient.SqlDataAdapter
+            Dim tableMapping As Global.System.Data.Common.DataTableMapping = New Global.System.Data.Common.DataTableMapping
+            tableMapping.SourceTable = "Table"
+            tableMapping.DataSetTable = "ClaimSub"
+            tableMapping.ColumnMappings.Add("ClaimID", "ClaimID")
+            tableMapping.ColumnMappings.Add("ClaimRefNo", "ClaimRefNo")
+            tableMapping.ColumnMappings.Add("ItemCode", "ItemCode")
+            tableMapping.ColumnMappings.Add("ItemName", "ItemName")
+            tableMapping.ColumnMappings.Add("Qty", "Qty")
+            tableMapping.ColumnMappings.Add("QtyUnit", "QtyUnit")
+            tableMapping.ColumnMappings.Add("ItemID", "ItemID")
+            tableMapping.ColumnMappings.Add("SlNo", "SlNo")
+            tableMapping.ColumnMappings.Add("Description", "Description")
+            tableMapping.ColumnMappings.Add("GodID", "GodID")
+            tableMapping.ColumnMappings.Add("GodName", "GodName")
+            tableMapping.ColumnMappings.Add("IsReturn", "IsReturn")
+            tableMapping.ColumnMappings.Add("ReturnID", "ReturnID")
+            tableMapping.ColumnMappings.Add("IsDelivery", "IsDelivery")
+            tableMapping.ColumnMappings.Add("DeliveryID", "DeliveryID")
+            Me._adapter.TableMappings.Add(tableMapping)
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Private Sub InitConnection()
+            Me._connection = New Global.System.Data.SqlClient.SqlConnection
+            Me._connection.ConnectionString = Global.easyaccount.My.MySettings.Default.easyaccountConnectionString
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Private Sub InitCommandCollection()
+            Me._commandCollection = New Global.System.Data.SqlClient.SqlCommand(5) {}
+            Me._commandCollection(0) = New Global.System.Data.SqlClient.SqlCommand
+            Me._commandCollection(0).Connection = Me.Connection
+            Me._commandCollection(0).CommandText = "SELECT     ClaimID, ClaimRefNo, ItemCode, ItemName, Qty, QtyUnit, ItemID, SlNo, Des"& _ 
+                "cription, GodID, GodName, IsReturn, ReturnID, IsDelivery, DeliveryID"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"FROM         ClaimSub"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"WHERE  "& _ 
+                "   (CompID = @CompID) AND (CustomerID = @CustomerID) AND (IsDelivery = 'False"& _ 
+                "')"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"ORDER BY ItemCode"
+            Me._commandCollection(0).CommandType = Global.System.Data.CommandType.Text
+            Me._commandCollection(0).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@CompID", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "CompID", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me._commandCollection(0).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@CustomerID", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "CustomerID", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me._commandCollection(1) = New Global.System.Data.SqlClient.SqlCommand
+            Me._commandCollection(1).Connection = Me.Connection
+            Me._commandCollection(1).CommandText = "SELECT ClaimID, ClaimRefNo, DeliveryID, Description, GodID, GodName, IsDelivery,"& _ 
+                " IsReturn, ItemCode, ItemID, ItemName, Qty, QtyUnit, ReturnID, SlNo FROM Claim"& _ 
+                "Sub WHERE (CompID = @CompID) AND (CustomerID = @CustomerID) AND (IsDelivery = '"& _ 
+                "False') AND (ItemCode LIKE @ItemCode + '%') ORDER BY ItemCode"
+            Me._commandCollection(1).CommandType = Global.System.Data.CommandType.Text
+            Me._commandCollection(1).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@CompID", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "CompID", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me._commandCollection(1).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@CustomerID", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "CustomerID", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me._commandCollection(1).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@ItemCode", Global.System.Data.SqlDbType.NVarChar, 250, Global.System.Data.ParameterDirection.Input, 0, 0, "ItemCode", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me._commandCollection(2) = New Global.System.Data.SqlClient.SqlCommand
+            Me._commandCollection(2).Connection = Me.Connection
+            Me._commandCollection(2).CommandText = "SELECT ClaimID, ClaimRefNo, DeliveryID, Description, GodID, GodName, IsDelivery,"& _ 
+                " IsReturn, ItemCode, ItemID, ItemName, Qty, QtyUnit, ReturnID, SlNo FROM Claim"& _ 
+                "Sub WHERE (CompID = @CompID) AND (CustomerID = @CustomerID) AND (IsDelivery = '"& _ 
+                "False') AND (ItemCode = @ItemCode) ORDER BY ItemName"
+            Me._commandCollection(2).CommandType = Global.System.Data.CommandType.Text
+            Me._commandCollection(2).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@CompID", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "CompID", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me._commandCollection(2).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@CustomerID", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "CustomerID", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me._commandCollection(2).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@ItemCode", Global.System.Data.SqlDbType.NVarChar, 250, Global.System.Data.ParameterDirection.Input, 0, 0, "ItemCode", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me._commandCollection(3) = New Global.System.Data.SqlClient.SqlCommand
+            Me._commandCollection(3).Connection = Me.Connection
+            Me._commandCollection(3).CommandText = "SELECT ClaimID, ClaimRefNo, DeliveryID, Description, GodID, GodName, IsDelivery,"& _ 
+                " IsReturn, ItemCode, ItemID, ItemName, Qty, QtyUnit, ReturnID, SlNo FROM Claim"& _ 
+                "Sub WHERE (CompID = @CompID) AND (CustomerID = @CustomerID) AND (IsDelivery = '"& _ 
+                "False') AND (ItemCode = @Itemcode) AND (ItemName LIKE @ItemName + '%') ORDER BY"& _ 
+                " ItemName"
+            Me._commandCollection(3).CommandType = Global.System.Data.CommandType.Text
+            Me._commandCollection(3).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@CompID", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "CompID", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me._commandCollection(3).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@CustomerID", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "CustomerID", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me._commandCollection(3).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@Itemcode", Global.System.Data.SqlDbType.NVarChar, 250, Global.System.Data.ParameterDirection.Input, 0, 0, "ItemCode", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me._commandCollection(3).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@ItemName", Global.System.Data.SqlDbType.NVarChar, 250, Global.System.Data.ParameterDirection.Input, 0, 0, "ItemName", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me._commandCollection(4) = New Global.System.Data.SqlClient.SqlCommand
+            Me._commandCollection(4).Connection = Me.Connection
+            Me._commandCollection(4).CommandText = "SELECT ClaimID, ClaimRefNo, DeliveryID, Description, GodID, GodName, IsDelivery,"& _ 
+                " IsReturn, ItemCode, ItemID, ItemName, Qty, QtyUnit, ReturnID, SlNo FROM Claim"& _ 
+                "Sub WHERE (CompID = @CompID) AND (CustomerID = @CustomerID) AND (IsDelivery = '"& _ 
+                "False') ORDER BY ItemName"
+            Me._commandCollection(4).CommandType = Global.System.Data.CommandType.Text
+            Me._commandCollection(4).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@CompID", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "CompID", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me._commandCollection(4).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@CustomerID", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "CustomerID", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me._commandCollection(5) = New Global.System.Data.SqlClient.SqlCommand
+            Me._commandCollection(5).Connection = Me.Connection
+            Me._commandCollection(5).CommandText = "SELECT ClaimID, ClaimRefNo, DeliveryID, Description, GodID, GodName, IsDelivery,"& _ 
+                " IsReturn, ItemCode, ItemID, ItemName, Qty, QtyUnit, ReturnID, SlNo FROM Claim"& _ 
+                "Sub WHERE (CompID = @CompID) AND (CustomerID = @CustomerID) AND (IsDelivery = '"& _ 
+                "False') AND (ItemName LIKE @ItemName + '%') ORDER BY ItemName"
+            Me._commandCollection(5).CommandType = Global.System.Data.CommandType.Text
+            Me._commandCollection(5).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@CompID", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "CompID", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me._commandCollection(5).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@CustomerID", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "CustomerID", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me._commandCollection(5).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@ItemName", Global.System.Data.SqlDbType.NVarChar, 250, Global.System.Data.ParameterDirection.Input, 0, 0, "ItemName", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.Fill, true)>  _
+        Public Overloads Overridable Function FillByItemCode(ByVal dataTable As easyaccountDataSet1.ClaimSubDataTable, ByVal CompID As Integer, ByVal CustomerID As Integer) As Integer
+            Me.Adapter.SelectCommand = Me.CommandCollection(0)
+            Me.Adapter.SelectCommand.Parameters(0).Value = CType(CompID,Integer)
+            Me.Adapter.SelectCommand.Parameters(1).Value = CType(CustomerID,Integer)
+            If (Me.ClearBeforeFill = true) Then
+                dataTable.Clear
+            End If
+            Dim returnValue As Integer = Me.Adapter.Fill(dataTable)
+            Return returnValue
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.[Select], true)>  _
+        Public Overloads Overridable Function GetData(ByVal CompID As Integer, ByVal CustomerID As Integer) As easyaccountDataSet1.ClaimSubDataTable
+            Me.Adapter.SelectCommand = Me.CommandCollection(0)
+            Me.Adapter.SelectCommand.Parameters(0).Value = CType(CompID,Integer)
+            Me.Adapter.SelectCommand.Parameters(1).Value = CType(CustomerID,Integer)
+            Dim dataTable As easyaccountDataSet1.ClaimSubDataTable = New easyaccountDataSet1.ClaimSubDataTable
+            Me.Adapter.Fill(dataTable)
+            Return dataTable
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.Fill, false)>  _
+        Public Overloads Overridable Function FillByItemCodeLike(ByVal dataTable As easyaccountDataSet1.ClaimSubDataTable, ByVal CompID As Integer, ByVal CustomerID As Integer, ByVal ItemCode As String) As Integer
+            Me.Adapter.SelectCommand = Me.CommandCollection(1)
+            Me.Adapter.SelectCommand.Parameters(0).Value = CType(CompID,Integer)
+            Me.Adapter.SelectCommand.Parameters(1).Value = CType(CustomerID,Integer)
+            If (ItemCode Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("ItemCode")
+            Else
+                Me.Adapter.SelectCommand.Parameters(2).Value = CType(ItemCode,String)
+            End If
+            If (Me.ClearBeforeFill = true) Then
+                dataTable.Clear
+            End If
+            Dim returnValue As Integer = Me.Adapter.Fill(dataTable)
+            Return returnValue
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.[Select], false)>  _
+        Public Overloads Overridable Function GetDataBy(ByVal CompID As Integer, ByVal CustomerID As Integer, ByVal ItemCode As String) As easyaccountDataSet1.ClaimSubDataTable
+            Me.Adapter.SelectCommand = Me.CommandCollection(1)
+            Me.Adapter.SelectCommand.Parameters(0).Value = CType(CompID,Integer)
+            Me.Adapter.SelectCommand.Parameters(1).Value = CType(CustomerID,Integer)
+            If (ItemCode Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("ItemCode")
+            Else
+                Me.Adapter.SelectCommand.Parameters(2).Value = CType(ItemCode,String)
+            End If
+            Dim dataTable As easyaccountDataSet1.ClaimSubDataTable = New easyaccountDataSet1.ClaimSubDataTable
+            Me.Adapter.Fill(dataTable)
+            Return dataTable
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.Fill, false)>  _
+        Public Overloads Overridable Function FillByItemCodeName(ByVal dataTable As easyaccountDataSet1.ClaimSubDataTable, ByVal CompID As Integer, ByVal CustomerID As Integer, ByVal ItemCode As String) As Integer
+            Me.Adapter.SelectCommand = Me.CommandCollection(2)
+            Me.Adapter.SelectCommand.Parameters(0).Value = CType(CompID,Integer)
+            Me.Adapter.SelectCommand.Parameters(1).Value = CType(CustomerID,Integer)
+            If (ItemCode Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("ItemCode")
+            Else
+                Me.Adapter.SelectCommand.Parameters(2).Value = CType(ItemCode,String)
+            End If
+            If (Me.ClearBeforeFill = true) Then
+                dataTable.Clear
+            End If
+            Dim returnValue As Integer = Me.Adapter.Fill(dataTable)
+            Return returnValue
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.[Select], false)>  _
+        Public Overloads Overridable Function GetDataBy3(ByVal CompID As Integer, ByVal CustomerID As Integer, ByVal ItemCode As String) As easyaccountDataSet1.ClaimSubDataTable
+            Me.Adapter.SelectCommand = Me.CommandCollection(2)
+            Me.Adapter.SelectCommand.Parameters(0).Value = CType(CompID,Integer)
+            Me.Adapter.SelectCommand.Parameters(1).Value = CType(CustomerID,Integer)
+            If (ItemCode Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("ItemCode")
+            Else
+                Me.Adapter.SelectCommand.Parameters(2).Value = CType(ItemCode,String)
+            End If
+            Dim dataTable As easyaccountDataSet1.ClaimSubDataTable = New easyaccountDataSet1.ClaimSubDataTable
+            Me.Adapter.Fill(dataTable)
+            Return dataTable
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.Fill, false)>  _
+        Public Overloads Overridable Function FillByItemCodeNameLike(ByVal dataTable As easyaccountDataSet1.ClaimSubDataTable, ByVal CompID As Integer, ByVal CustomerID As Integer, ByVal Itemcode As String, ByVal ItemName As String) As Integer
+            Me.Adapter.SelectCommand = Me.CommandCollection(3)
+            Me.Adapter.SelectCommand.Parameters(0).Value = CType(CompID,Integer)
+            Me.Adapter.SelectCommand.Parameters(1).Value = CType(CustomerID,Integer)
+            If (Itemcode Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("Itemcode")
+            Else
+                Me.Adapter.SelectCommand.Parameters(2).Value = CType(Itemcode,String)
+            End If
+            If (ItemName Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("ItemName")
+            Else
+                Me.Adapter.SelectCommand.Parameters(3).Value = CType(ItemName,String)
+            End If
+            If (Me.ClearBeforeFill = true) Then
+                dataTable.Clear
+            End If
+            Dim returnValue As Integer = Me.Adapter.Fill(dataTable)
+            Return returnValue
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.[Select], false)>  _
+        Public Overloads Overridable Function GetDataBy4(ByVal CompID As Integer, ByVal CustomerID As Integer, ByVal Itemcode As String, ByVal ItemName As String) As easyaccountDataSet1.ClaimSubDataTable
+            Me.Adapter.SelectCommand = Me.CommandCollection(3)
+            Me.Adapter.SelectCommand.Parameters(0).Value = CType(CompID,Integer)
+            Me.Adapter.SelectCommand.Parameters(1).Value = CType(CustomerID,Integer)
+            If (Itemcode Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("Itemcode")
+            Else
+                Me.Adapter.SelectCommand.Parameters(2).Value = CType(Itemcode,String)
+            End If
+            If (ItemName Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("ItemName")
+            Else
+                Me.Adapter.SelectCommand.Parameters(3).Value = CType(ItemName,String)
+            End If
+            Dim dataTable As easyaccountDataSet1.ClaimSubDataTable = New easyaccountDataSet1.ClaimSubDataTable
+            Me.Adapter.Fill(dataTable)
+            Return dataTable
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.Fill, false)>  _
+        Public Overloads Overridable Function FillByItemName(ByVal dataTable As easyaccountDataSet1.ClaimSubDataTable, ByVal CompID As Integer, ByVal CustomerID As Integer) As Integer
+            Me.Adapter.SelectCommand = Me.CommandCollection(4)
+            Me.Adapter.SelectCommand.Parameters(0).Value = CType(CompID,Integer)
+            Me.Adapter.SelectCommand.Parameters(1).Value = CType(CustomerID,Integer)
+            If (Me.ClearBeforeFill = true) Then
+                dataTable.Clear
+            End If
+            Dim returnValue As Integer = Me.Adapter.Fill(dataTable)
+            Return returnValue
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.[Select], false)>  _
+        Public Overloads Overridable Function GetDataBy1(ByVal CompID As Integer, ByVal CustomerID As Integer) As easyaccountDataSet1.ClaimSubDataTable
+            Me.Adapter.SelectCommand = Me.CommandCollection(4)
+            Me.Adapter.SelectCommand.Parameters(0).Value = CType(CompID,Integer)
+            Me.Adapter.SelectCommand.Parameters(1).Value = CType(CustomerID,Integer)
+            Dim dataTable As easyaccountDataSet1.ClaimSubDataTable = New easyaccountDataSet1.ClaimSubDataTable
+            Me.Adapter.Fill(dataTable)
+            Return dataTable
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.Fill, false)>  _
+        Public Overloads Overridable Function FillByItemNameLike(ByVal dataTable As easyaccountDataSet1.ClaimSubDataTable, ByVal CompID As Integer, ByVal CustomerID As Integer, ByVal ItemName As String) As Integer
+            Me.Adapter.SelectCommand = Me.CommandCollection(5)
+            Me.Adapter.SelectCommand.Parameters(0).Value = CType(CompID,Integer)
+            Me.Adapter.SelectCommand.Parameters(1).Value = CType(CustomerID,Integer)
+            If (ItemName Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("ItemName")
+            Else
+                Me.Adapter.SelectCommand.Parameters(2).Value = CType(ItemName,String)
+            End If
+            If (Me.ClearBeforeFill = true) Then
+                dataTable.Clear
+            End If
+            Dim returnValue As Integer = Me.Adapter.Fill(dataTable)
+            Return returnValue
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.[Select], false)>  _
+        Public Overloads Overridable Function GetDataBy2(ByVal CompID As Integer, ByVal CustomerID As Integer, ByVal ItemName As String) As easyaccountDataSet1.ClaimSubDataTable
+            Me.Adapter.SelectCommand = Me.CommandCollection(5)
+            Me.Adapter.SelectCommand.Parameters(0).Value = CType(CompID,Integer)
+            Me.Adapter.SelectCommand.Parameters(1).Value = CType(CustomerID,Integer)
+            If (ItemName Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("ItemName")
+            Else
+                Me.Adapter.SelectCommand.Parameters(2).Value = CType(ItemName,String)
+            End If
+            Dim dataTable As easyaccountDataSet1.ClaimSubDataTable = New easyaccountDataSet1.ClaimSubDataTable
+            Me.Adapter.Fill(dataTable)
+            Return dataTable
+        End Function
+    End Class
+    
+End Namespace

@@ -1,0 +1,479 @@
+Namespace easyaccountDataSet1TableAdapters
+    
+    '''<summary>
+    '''Represents the connection and commands used to retrieve and save data.
+    '''</summary>
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "2.0.0.0"),  _
+     Global.System.ComponentModel.DesignerCategoryAttribute("code"),  _
+     Global.System.ComponentModel.ToolboxItem(true),  _
+     Global.System.ComponentModel.DataObjectAttribute(true),  _
+     Global.System.ComponentModel.DesignerAttribute("Microsoft.VSDesigner.DataSource.Design.TableAdapterDesigner, Microsoft.VSDesigner"& _ 
+        ", Version=8.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a"),  _
+     Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter")>  _
+    Public Class SalesBillDetailTableAdapter
+        Inherits Global.System.ComponentModel.Component
+        
+        Private WithEvents _adapter As Global.System.Data.SqlClient.SqlDataAdapter
+        
+        Private _connection As Global.System.Data.SqlClient.SqlConnection
+        
+        Private _commandCollection() As Global.System.Data.SqlClient.SqlCommand
+        
+        Private _clearBeforeFill As Boolean
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub New()
+            MyBase.New
+            Me.ClearBeforeFill = true
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Private ReadOnly Property Adapter() As Global.System.Data.SqlClient.SqlDataAdapter
+            Get
+                If (Me._adapter Is Nothing) Then
+                    Me.InitAdapter
+                End If
+                Return Me._adapter
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Friend Property Connection() As Global.System.Data.SqlClient.SqlConnection
+            Get
+                If (Me._connection Is Nothing) Then
+                    Me.InitConnection
+                End If
+                Return Me._connection
+            End Get
+            Set
+                Me._connection = value
+                If (Not (Me.Adapter.InsertCommand) Is Nothing) Then
+                    Me.Adapter.InsertCommand.Connection = value
+                End If
+                If (Not (Me.Adapter.DeleteCommand) Is Nothing) Then
+                    Me.Adapter.DeleteCommand.Connection = value
+                End If
+                If (Not (Me.Adapter.UpdateCommand) Is Nothing) Then
+                    Me.Adapter.UpdateCommand.Connection = value
+                End If
+                Dim i As Integer = 0
+                Do While (i < Me.CommandCollection.Length)
+                    If (Not (Me.CommandCollection(i)) Is Nothing) Then
+                        CType(Me.CommandCollection(i),Global.System.Data.SqlClient.SqlCommand).Connection = value
+                    End If
+                    i = (i + 1)
+                Loop
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected ReadOnly Property CommandCollection() As Global.System.Data.SqlClient.SqlCommand()
+            Get
+                If (Me._commandCollection Is Nothing) Then
+                    Me.InitCommandCollection
+                End If
+                Return Me._commandCollection
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property ClearBeforeFill() As Boolean
+            Get
+                Return Me._clearBeforeFill
+            End Get
+            Set
+                Me._clearBeforeFill = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Private Sub InitAdapter()
+            Me._adapter = New Global.System.Data.SqlClient.SqlDataAdapter
+            Dim tableMapping As Global.System.Data.Common.DataTableMapping = New Global.System.Data.Common.DataTableMapping
+            tableMapping.SourceTable = "Table"
+            tableMapping.DataSetTable = "SalesBillDetail"
+            tableMapping.ColumnMappings.Add("ItemCode", "ItemCode")
+            tableMapping.ColumnMappings.Add("ItemName", "ItemName")
+            tableMapping.ColumnMappings.Add("ItemID", "ItemID")
+            tableMapping.ColumnMappings.Add("Price", "Price")
+            tableMapping.ColumnMappings.Add("PriceUnit", "PriceUnit")
+            Me._adapter.TableMappings.Add(tableMapping)
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Private Sub InitConnection()
+            Me._connection = New Global.System.Data.SqlClient.SqlConnection
+            Me._connection.ConnectionString = My.MySettings.Default.easyaccountConnectionString
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Private Sub InitCommandCollection()
+            Me._commandCollection = New Global.System.Data.SqlClient.SqlCommand(5) {}
+            Me._commandCollection(0) = New Global.System.Data.SqlClient.SqlCommand
+            Me._commandCollection(0).Connection = Me.Connection
+            Me._commandCollection(0).CommandText = "SELECT     SalesBillDetail.ItemCode, SalesBillDetail.ItemName, SalesBillDetail.I"& _ 
+                "temID, SalesBillDetail.Price, SalesBillDetail.PriceUnit"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"FROM         Sa"& _ 
+                "lesBillDetail INNER JOIN"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"                      SalesBillMain ON SalesBillDeta"& _ 
+                "il.SalesBillID = SalesBillMain.SalesBillID"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"WHERE     (SalesBillMain.Is"& _ 
+                "Selected = 'True') AND (SalesBillMain.CustomerID = @CustomerID) AND (SalesBillM"& _ 
+                "ain.CompID = @CompID) AND "&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"                      (SalesBillMain.Year = @Year)"& _ 
+                ""&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"GROUP BY SalesBillDetail.ItemCode, SalesBillDetail.ItemName, SalesBillDetail.Ite"& _ 
+                "mID, SalesBillDetail.Price, SalesBillDetail.PriceUnit"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"ORDER BY Sales"& _ 
+                "BillDetail.ItemCode"
+            Me._commandCollection(0).CommandType = Global.System.Data.CommandType.Text
+            Me._commandCollection(0).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@CustomerID", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "CustomerID", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me._commandCollection(0).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@CompID", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "CompID", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me._commandCollection(0).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@Year", Global.System.Data.SqlDbType.NVarChar, 10, Global.System.Data.ParameterDirection.Input, 0, 0, "Year", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me._commandCollection(1) = New Global.System.Data.SqlClient.SqlCommand
+            Me._commandCollection(1).Connection = Me.Connection
+            Me._commandCollection(1).CommandText = "SELECT     SalesBillDetail.ItemCode, SalesBillDetail.ItemID, SalesBillDetail.I"& _ 
+                "temName, SalesBillDetail.Price, SalesBillDetail.PriceUnit"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"FROM         Sa"& _ 
+                "lesBillDetail INNER JOIN"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"                      SalesBillMain ON SalesBillDeta"& _ 
+                "il.SalesBillID = SalesBillMain.SalesBillID"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"WHERE     (SalesBillMain.Is"& _ 
+                "Selected = 'True') AND (SalesBillMain.CustomerID = @CustomerID) AND (SalesBillM"& _ 
+                "ain.CompID = @CompID) AND "&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"                      (SalesBillMain.Year = @Year) "& _ 
+                "AND (SalesBillDetail.ItemCode LIKE @ItemCode + '%')"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"GROUP BY SalesB"& _ 
+                "illDetail.ItemCode, SalesBillDetail.ItemName, SalesBillDetail.ItemID, SalesBill"& _ 
+                "Detail.Price, SalesBillDetail.PriceUnit"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"ORDER BY SalesBillDetail.ItemC"& _ 
+                "ode"
+            Me._commandCollection(1).CommandType = Global.System.Data.CommandType.Text
+            Me._commandCollection(1).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@CustomerID", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "CustomerID", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me._commandCollection(1).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@CompID", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "CompID", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me._commandCollection(1).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@Year", Global.System.Data.SqlDbType.NVarChar, 10, Global.System.Data.ParameterDirection.Input, 0, 0, "Year", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me._commandCollection(1).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@ItemCode", Global.System.Data.SqlDbType.NVarChar, 250, Global.System.Data.ParameterDirection.Input, 0, 0, "ItemCode", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me._commandCollection(2) = New Global.System.Data.SqlClient.SqlCommand
+            Me._commandCollection(2).Connection = Me.Connection
+            Me._commandCollection(2).CommandText = "SELECT     SalesBillDetail.ItemCode, SalesBillDetail.ItemID, SalesBillDetail.I"& _ 
+                "temName, SalesBillDetail.Price, SalesBillDetail.PriceUnit"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"FROM         Sa"& _ 
+                "lesBillDetail INNER JOIN"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"                      SalesBillMain ON SalesBillDeta"& _ 
+                "il.SalesBillID = SalesBillMain.SalesBillID"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"WHERE     (SalesBillMain.Is"& _ 
+                "Selected = 'True') AND (SalesBillMain.CustomerID = @CustomerID) AND (SalesBillM"& _ 
+                "ain.CompID = @CompID) AND "&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"                      (SalesBillMain.Year = @Year) "& _ 
+                "AND (SalesBillDetail.ItemCode = @ItemCode)"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"GROUP BY SalesBillDetai"& _ 
+                "l.ItemCode, SalesBillDetail.ItemName, SalesBillDetail.ItemID, SalesBillDetail.Pr"& _ 
+                "ice, SalesBillDetail.PriceUnit"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"ORDER BY SalesBillDetail.ItemName"
+            Me._commandCollection(2).CommandType = Global.System.Data.CommandType.Text
+            Me._commandCollection(2).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@CustomerID", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "CustomerID", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me._commandCollection(2).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@CompID", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "CompID", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me._commandCollection(2).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@Year", Global.System.Data.SqlDbType.NVarChar, 10, Global.System.Data.ParameterDirection.Input, 0, 0, "Year", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me._commandCollection(2).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@ItemCode", Global.System.Data.SqlDbType.NVarChar, 250, Global.System.Data.ParameterDirection.Input, 0, 0, "ItemCode", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me._commandCollection(3) = New Global.System.Data.SqlClient.SqlCommand
+            Me._commandCollection(3).Connection = Me.Connection
+            Me._commandCollection(3).CommandText = "SELECT     SalesBillDetail.ItemCode, SalesBillDetail.ItemID, SalesBillDetail.I"& _ 
+                "temName, SalesBillDetail.Price, SalesBillDetail.PriceUnit"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"FROM         Sa"& _ 
+                "lesBillDetail INNER JOIN"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"                      SalesBillMain ON SalesBillDeta"& _ 
+                "il.SalesBillID = SalesBillMain.SalesBillID"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"WHERE     (SalesBillMain.Is"& _ 
+                "Selected = 'True') AND (SalesBillMain.CustomerID = @CustomerID) AND (SalesBillM"& _ 
+                "ain.CompID = @CompID) AND "&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"                      (SalesBillMain.Year = @Year) "& _ 
+                "AND (SalesBillDetail.ItemCode = @ItemCode) AND (SalesBillDetail.ItemName LIKE @I"& _ 
+                "temName + '%')"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"GROUP BY SalesBillDetail.ItemCode, SalesBillDetail.I"& _ 
+                "temName, SalesBillDetail.ItemID, SalesBillDetail.Price, SalesBillDetail.PriceUni"& _ 
+                "t"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"ORDER BY SalesBillDetail.ItemName"
+            Me._commandCollection(3).CommandType = Global.System.Data.CommandType.Text
+            Me._commandCollection(3).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@CustomerID", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "CustomerID", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me._commandCollection(3).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@CompID", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "CompID", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me._commandCollection(3).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@Year", Global.System.Data.SqlDbType.NVarChar, 10, Global.System.Data.ParameterDirection.Input, 0, 0, "Year", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me._commandCollection(3).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@ItemCode", Global.System.Data.SqlDbType.NVarChar, 250, Global.System.Data.ParameterDirection.Input, 0, 0, "ItemCode", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me._commandCollection(3).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@ItemName", Global.System.Data.SqlDbType.NVarChar, 250, Global.System.Data.ParameterDirection.Input, 0, 0, "ItemName", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me._commandCollection(4) = New Global.System.Data.SqlClient.SqlCommand
+            Me._commandCollection(4).Connection = Me.Connection
+            Me._commandCollection(4).CommandText = "SELECT     SalesBillDetail.ItemCode, SalesBillDetail.ItemID, SalesBillDetail.I"& _ 
+                "temName, SalesBillDetail.Price, SalesBillDetail.PriceUnit"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"FROM         Sa"& _ 
+                "lesBillDetail INNER JOIN"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"                      SalesBillMain ON SalesBillDeta"& _ 
+                "il.SalesBillID = SalesBillMain.SalesBillID"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"WHERE     (SalesBillMain.Is"& _ 
+                "Selected = 'True') AND (SalesBillMain.CustomerID = @CustomerID) AND (SalesBillM"& _ 
+                "ain.CompID = @CompID) AND "&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"                      (SalesBillMain.Year = @Year)"& _ 
+                ""&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"GROUP BY SalesBillDetail.ItemCode, SalesBillDetail.ItemName, SalesBillDetail.Ite"& _ 
+                "mID, SalesBillDetail.Price, SalesBillDetail.PriceUnit"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"ORDER BY Sales"& _ 
+                "BillDetail.ItemName"
+            Me._commandCollection(4).CommandType = Global.System.Data.CommandType.Text
+            Me._commandCollection(4).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@CustomerID", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "CustomerID", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me._commandCollection(4).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@CompID", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "CompID", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me._commandCollection(4).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@Year", Global.System.Data.SqlDbType.NVarChar, 10, Global.System.Data.ParameterDirection.Input, 0, 0, "Year", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me._commandCollection(5) = New Global.System.Data.SqlClient.SqlCommand
+            Me._commandCollection(5).Connection = Me.Connection
+            Me._commandCollection(5).CommandText = "SELECT     SalesBillDetail.ItemCode, SalesBillDetail.ItemID, SalesBillDetail.I"& _ 
+                "temName, SalesBillDetail.Price, SalesBillDetail.PriceUnit"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"FROM         Sa"& _ 
+                "lesBillDetail INNER JOIN"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"                      SalesBillMain ON SalesBillDeta"& _ 
+                "il.SalesBillID = SalesBillMain.SalesBillID"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"WHERE     (SalesBillMain.Is"& _ 
+                "Selected = 'True') AND (SalesBillMain.CustomerID = @CustomerID) AND (SalesBillM"& _ 
+                "ain.CompID = @CompID) AND "&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"                      (SalesBillMain.Year = @Year) "& _ 
+                "AND (SalesBillDetail.ItemName LIKE @ItemName + '%')"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"GROUP BY SalesB"& _ 
+                "illDetail.ItemCode, SalesBillDetail.ItemName, SalesBillDetail.ItemID, SalesBill"& _ 
+                "Detail.Price, SalesBillDetail.PriceUnit"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"ORDER BY SalesBillDetail.ItemN"& _ 
+                "ame"
+            Me._commandCollection(5).CommandType = Global.System.Data.CommandType.Text
+            Me._commandCollection(5).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@CustomerID", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "CustomerID", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me._commandCollection(5).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@CompID", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "CompID", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me._commandCollection(5).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@Year", Global.System.Data.SqlDbType.NVarChar, 10, Global.System.Data.ParameterDirection.Input, 0, 0, "Year", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me._commandCollection(5).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@ItemName", Global.System.Data.SqlDbType.NVarChar, 250, Global.System.Data.ParameterDirection.Input, 0, 0, "ItemName", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.Fill, true)>  _
+        Public Overloads Overridable Function FillByItemCode(ByVal dataTable As easyaccountDataSet1.SalesBillDetailDataTable, ByVal CustomerID As Integer, ByVal CompID As Integer, ByVal Year As String) As Integer
+            Me.Adapter.SelectCommand = Me.CommandCollection(0)
+            Me.Adapter.SelectCommand.Parameters(0).Value = CType(CustomerID,Integer)
+            Me.Adapter.SelectCommand.Parameters(1).Value = CType(CompID,Integer)
+            If (Year Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("Year")
+            Else
+                Me.Adapter.SelectCommand.Parameters(2).Value = CType(Year,String)
+            End If
+            If (Me.ClearBeforeFill = true) Then
+                dataTable.Clear
+            End If
+            Dim returnValue As Integer = Me.Adapter.Fill(dataTable)
+            Return returnValue
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.[Select], true)>  _
+        Public Overloads Overridable Function GetData(ByVal CustomerID As Integer, ByVal CompID As Integer, ByVal Year As String) As easyaccountDataSet1.SalesBillDetailDataTable
+            Me.Adapter.SelectCommand = Me.CommandCollection(0)
+            Me.Adapter.SelectCommand.Parameters(0).Value = CType(CustomerID,Integer)
+            Me.Adapter.SelectCommand.Parameters(1).Value = CType(CompID,Integer)
+            If (Year Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("Year")
+            Else
+                Me.Adapter.SelectCommand.Parameters(2).Value = CType(Year,String)
+            End If
+            Dim dataTable As easyaccountDataSet1.SalesBillDetailDataTable = New easyaccountDataSet1.SalesBillDetailDataTable
+            Me.Adapter.Fill(dataTable)
+            Return dataTable
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.Fill, false)>  _
+        Public Overloads Overridable Function FillByItemCodeLike(ByVal dataTable As easyaccountDataSet1.SalesBillDetailDataTable, ByVal CustomerID As Integer, ByVal CompID As Integer, ByVal Year As String, ByVal ItemCode As String) As Integer
+            Me.Adapter.SelectCommand = Me.CommandCollection(1)
+            Me.Adapter.SelectCommand.Parameters(0).Value = CType(CustomerID,Integer)
+            Me.Adapter.SelectCommand.Parameters(1).Value = CType(CompID,Integer)
+            If (Year Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("Year")
+            Else
+                Me.Adapter.SelectCommand.Parameters(2).Value = CType(Year,String)
+            End If
+            If (ItemCode Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("ItemCode")
+            Else
+                Me.Adapter.SelectCommand.Parameters(3).Value = CType(ItemCode,String)
+            End If
+            If (Me.ClearBeforeFill = true) Then
+                dataTable.Clear
+            End If
+            Dim returnValue As Integer = Me.Adapter.Fill(dataTable)
+            Return returnValue
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.[Select], false)>  _
+        Public Overloads Overridable Function GetDataBy(ByVal CustomerID As Integer, ByVal CompID As Integer, ByVal Year As String, ByVal ItemCode As String) As easyaccountDataSet1.SalesBillDetailDataTable
+            Me.Adapter.SelectCommand = Me.CommandCollection(1)
+            Me.Adapter.SelectCommand.Parameters(0).Value = CType(CustomerID,Integer)
+            Me.Adapter.SelectCommand.Parameters(1).Value = CType(CompID,Integer)
+            If (Year Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("Year")
+            Else
+                Me.Adapter.SelectCommand.Parameters(2).Value = CType(Year,String)
+            End If
+            If (ItemCode Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("ItemCode")
+            Else
+                Me.Adapter.SelectCommand.Parameters(3).Value = CType(ItemCode,String)
+            End If
+            Dim dataTable As easyaccountDataSet1.SalesBillDetailDataTable = New easyaccountDataSet1.SalesBillDetailDataTable
+            Me.Adapter.Fill(dataTable)
+            Return dataTable
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.Fill, false)>  _
+        Public Overloads Overridable Function FillByItemCodeName(ByVal dataTable As easyaccountDataSet1.SalesBillDetailDataTable, ByVal CustomerID As Integer, ByVal CompID As Integer, ByVal Year As String, ByVal ItemCode As String) As Integer
+            Me.Adapter.SelectCommand = Me.CommandCollection(2)
+            Me.Adapter.SelectCommand.Parameters(0).Value = CType(CustomerID,Integer)
+            Me.Adapter.SelectCommand.Parameters(1).Value = CType(CompID,Integer)
+            If (Year Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("Year")
+            Else
+                Me.Adapter.SelectCommand.Parameters(2).Value = CType(Year,String)
+            End If
+            If (ItemCode Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("ItemCode")
+            Else
+                Me.Adapter.SelectCommand.Parameters(3).Value = CType(ItemCode,String)
+            End If
+            If (Me.ClearBeforeFill = true) Then
+                dataTable.Clear
+            End If
+            Dim returnValue As Integer = Me.Adapter.Fill(dataTable)
+            Return returnValue
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.[Select], false)>  _
+        Public Overloads Overridable Function GetDataBy3(ByVal CustomerID As Integer, ByVal CompID As Integer, ByVal Year As String, ByVal ItemCode As String) As easyaccountDataSet1.SalesBillDetailDataTable
+            Me.Adapter.SelectCommand = Me.CommandCollection(2)
+            Me.Adapter.SelectCommand.Parameters(0).Value = CType(CustomerID,Integer)
+            Me.Adapter.SelectCommand.Parameters(1).Value = CType(CompID,Integer)
+            If (Year Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("Year")
+            Else
+                Me.Adapter.SelectCommand.Parameters(2).Value = CType(Year,String)
+            End If
+            If (ItemCode Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("ItemCode")
+            Else
+                Me.Adapter.SelectCommand.Parameters(3).Value = CType(ItemCode,String)
+            End If
+            Dim dataTable As easyaccountDataSet1.SalesBillDetailDataTable = New easyaccountDataSet1.SalesBillDetailDataTable
+            Me.Adapter.Fill(dataTable)
+            Return dataTable
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.Fill, false)>  _
+        Public Overloads Overridable Function FillByItemCodeNameLike(ByVal dataTable As easyaccountDataSet1.SalesBillDetailDataTable, ByVal CustomerID As Integer, ByVal CompID As Integer, ByVal Year As String, ByVal ItemCode As String, ByVal ItemName As String) As Integer
+            Me.Adapter.SelectCommand = Me.CommandCollection(3)
+            Me.Adapter.SelectCommand.Parameters(0).Value = CType(CustomerID,Integer)
+            Me.Adapter.SelectCommand.Parameters(1).Value = CType(CompID,Integer)
+            If (Year Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("Year")
+            Else
+                Me.Adapter.SelectCommand.Parameters(2).Value = CType(Year,String)
+            End If
+            If (ItemCode Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("ItemCode")
+            Else
+                Me.Adapter.SelectCommand.Parameters(3).Value = CType(ItemCode,String)
+            End If
+            If (ItemName Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("ItemName")
+            Else
+                Me.Adapter.SelectCommand.Parameters(4).Value = CType(ItemName,String)
+            End If
+            If (Me.ClearBeforeFill = true) Then
+                dataTable.Clear
+            End If
+            Dim returnValue As Integer = Me.Adapter.Fill(dataTable)
+            Return returnValue
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.[Select], false)>  _
+        Public Overloads Overridable Function GetDataBy4(ByVal CustomerID As Integer, ByVal CompID As Integer, ByVal Year As String, ByVal ItemCode As String, ByVal ItemName As String) As easyaccountDataSet1.SalesBillDetailDataTable
+            Me.Adapter.SelectCommand = Me.CommandCollection(3)
+            Me.Adapter.SelectCommand.Parameters(0).Value = CType(CustomerID,Integer)
+            Me.Adapter.SelectCommand.Parameters(1).Value = CType(CompID,Integer)
+            If (Year Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("Year")
+            Else
+                Me.Adapter.SelectCommand.Parameters(2).Value = CType(Year,String)
+            End If
+            If (ItemCode Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("ItemCode")
+            Else
+                Me.Adapter.SelectCommand.Parameters(3).Value = CType(ItemCode,String)
+            End If
+            If (ItemName Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("ItemName")
+            Else
+                Me.Adapter.SelectCommand.Parameters(4).Value = CType(ItemName,String)
+            End If
+            Dim dataTable As easyaccountDataSet1.SalesBillDetailDataTable = New easyaccountDataSet1.SalesBillDetailDataTable
+            Me.Adapter.Fill(dataTable)
+            Return dataTable
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.Fill, false)>  _
+        Public Overloads Overridable Function FillByItemName(ByVal dataTable As easyaccountDataSet1.SalesBillDetailDataTable, ByVal CustomerID As Integer, ByVal CompID As Integer, ByVal Year As String) As Integer
+            Me.Adapter.SelectCommand = Me.CommandCollection(4)
+            Me.Adapter.SelectCommand.Parameters(0).Value = CType(CustomerID,Integer)
+            Me.Adapter.SelectCommand.Parameters(1).Value = CType(CompID,Integer)
+            If (Year Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("Year")
+            Else
+                Me.Adapter.SelectCommand.Parameters(2).Value = CType(Year,String)
+            End If
+            If (Me.ClearBeforeFill = true) Then
+                dataTable.Clear
+            End If
+            Dim returnValue As Integer = Me.Adapter.Fill(dataTable)
+            Return returnValue
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.[Select], false)>  _
+        Public Overloads Overridable Function GetDataBy1(ByVal CustomerID As Integer, ByVal CompID As Integer, ByVal Year As String) As easyaccountDataSet1.SalesBillDetailDataTable
+            Me.Adapter.SelectCommand = Me.CommandCollection(4)
+            Me.Adapter.SelectCommand.Parameters(0).Value = CType(CustomerID,Integer)
+            Me.Adapter.SelectCommand.Parameters(1).Value = CType(CompID,Integer)
+            If (Year Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("Year")
+            Else
+                Me.Adapter.SelectCommand.Parameters(2).Value = CType(Year,String)
+            End If
+            Dim dataTable As easyaccountDataSet1.SalesBillDetailDataTable = New easyaccountDataSet1.SalesBillDetailDataTable
+            Me.Adapter.Fill(dataTable)
+            Return dataTable
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.Fill, false)>  _
+        Public Overloads Overridable Function FillByItemNameLike(ByVal dataTable As easyaccountDataSet1.SalesBillDetailDataTable, ByVal CustomerID As Integer, ByVal CompID As Integer, ByVal Year As String, ByVal ItemName As String) As Integer
+            Me.Adapter.SelectCommand = Me.CommandCollection(5)
+            Me.Adapter.SelectCommand.Parameters(0).Value = CType(CustomerID,Integer)
+            Me.Adapter.SelectCommand.Parameters(1).Value = CType(CompID,Integer)
+            If (Year Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("Year")
+            Else
+                Me.Adapter.SelectCommand.Parameters(2).Value = CType(Year,String)
+            End If
+            If (ItemName Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("ItemName")
+            Else
+                Me.Adapter.SelectCommand.Parameters(3).Value = CType(ItemName,String)
+            End If
+            If (Me.ClearBeforeFill = true) Then
+                dataTable.Clear
+            End If
+            Dim returnValue As Integer = Me.Adapter.Fill(dataTable)
+            Return returnValue
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.[Select], false)>  _
+        Public Overloads Overridable Function GetDataBy2(ByVal CustomerID As Integer, ByVal CompID As Integer, ByVal Year As String, ByVal ItemName As String) As easyaccountDataSet1.SalesBillDetailDataTable
+            Me.Adapter.SelectCommand = Me.CommandCollection(5)
+            Me.Adapter.SelectCommand.Parameters(0).Value = CType(CustomerID,Integer)
+            Me.Adapter.SelectCommand.Parameters(1).Value = CType(CompID,Integer)
+            If (Year Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("Year")
+            Else
+                Me.Adapter.SelectCommand.Parameters(2).Value = CType(Year,String)
+            End If
+            If (ItemName Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("ItemName")
+            Else
+                Me.Adapter.SelectCommand.Parameters(3).Value = CType(ItemName,String)
+            End If
+            Dim dataTable As easyaccountDataSet1.SalesBillDetailDataTable = New easyaccountDataSet1.SalesBillDetailDataTable
+            Me.Adapter.Fill(dataTable)
+            Return dataTable
+        End Function
+    End Class
+    
+End Namespace
