@@ -18,7 +18,7 @@ Public Module Ui
         Shown.Clear()
         Dim Worker As New Thread(
             Sub()
-                Dim Ticker As New Timer With {.Interval = 50}
+                Dim Ticker As New System.Windows.Forms.Timer With {.Interval = 50}
                 AddHandler Ticker.Tick, AddressOf AnswerBoxes
                 Ticker.Start()
                 Try
