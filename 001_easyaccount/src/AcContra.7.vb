@@ -31,7 +31,7 @@ Partial Public Class AcContra
         Dim CR As Integer = 1
         ' The title is merged across one column fewer than the grid has, because the last grid
         ' column is never exported. With 7 grid columns this merges A1:F1.
-        With ExcelSheet.Range("A" & CR, "A" & CR).Resize(Columns:=DataGridView3.ColumnCount - 1)
+        With ExcelSheet.Range("A" & CR, "A" & CR).Resize(ColumnSize:=DataGridView3.ColumnCount - 1)
             .Font.Bold = True
             .Font.Size = 16
             .HorizontalAlignment = Microsoft.Office.Interop.Excel.XlHAlign.xlHAlignCenter
@@ -41,7 +41,7 @@ Partial Public Class AcContra
         End With
 
         CR = CR + 2
-        With ExcelSheet.Range("A" & CR, "A" & CR).Resize(Columns:=DataGridView3.ColumnCount - 1)
+        With ExcelSheet.Range("A" & CR, "A" & CR).Resize(ColumnSize:=DataGridView3.ColumnCount - 1)
             .Font.Bold = True
             .Font.Size = 12
             .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignCenter
@@ -51,7 +51,7 @@ Partial Public Class AcContra
         ' Each step of 2 leaves a blank row: title in row 1, period in row 3, headers in row 5 and
         ' data from row 6.
         CR = CR + 2
-        With ExcelSheet.Range("A" & CR, "A" & CR).Resize(Columns:=DataGridView3.ColumnCount - 1)
+        With ExcelSheet.Range("A" & CR, "A" & CR).Resize(ColumnSize:=DataGridView3.ColumnCount - 1)
             .Font.Bold = True
             .Interior.ColorIndex = 36
         End With
@@ -70,12 +70,12 @@ Partial Public Class AcContra
         End With
         ' After the loop, row equals RowCount, so the border block starts at the header row and
         ' spans RowCount + 2 rows. Its columns are fixed at A to F whatever the grid width.
-        Rng = ExcelSheet.Range("A" & CR - 1, "F" & CR - 1).Resize(Rows:=row + 2)
+        Rng = ExcelSheet.Range("A" & CR - 1, "F" & CR - 1).Resize(RowSize:=row + 2)
         Rng.Borders.Weight = Microsoft.Office.Interop.Excel.XlBorderWeight.xlThin
 
         Rng = ExcelSheet.Range("E2", "D2")
         Rng.NumberFormat = "0.00"
-        Rng = ExcelSheet.Range("A1", "A1").Resize(Columns:=DataGridView3.ColumnCount - 1)
+        Rng = ExcelSheet.Range("A1", "A1").Resize(ColumnSize:=DataGridView3.ColumnCount - 1)
         Rng.EntireColumn.AutoFit()
 
         ' Handing control to the user keeps Excel open for them once the references below are

@@ -49,6 +49,7 @@ Namespace Microsoft.Office.Interop.Excel
         xlPie = 5
         xlColumnStacked = 52
         xlAreaStacked = 76
+        xl3DColumn = -4100
     End Enum
     Public Enum XlChartLocation
         xlLocationAsObject = 2
@@ -90,7 +91,15 @@ Namespace Microsoft.Office.Interop.Excel
     End Class
 
     Public Class Workbook
-        Public ReadOnly Property Worksheets As New List(Of Worksheet) From {New Worksheet}
+        Inherits _Workbook
+    End Class
+
+    Public Class _Workbook
+        Public ReadOnly Property Worksheets As New List(Of Worksheet)
+        Public ReadOnly Property Charts As New Charts
+        Public Sub New()
+            Worksheets.Add(New Worksheet With {.Parent = Me})
+        End Sub
         Public ReadOnly Property ActiveSheet As Worksheet
             Get
                 Return Worksheets(0)
@@ -101,10 +110,47 @@ Namespace Microsoft.Office.Interop.Excel
     End Class
 
     Public Class Worksheet
+        Inherits _Worksheet
+    End Class
+
+    Public Class Charts
+        Public Function Add() As Chart
+            Return New Chart(Nothing)
+        End Function
+    End Class
+
+    Public Class Shape
+        Public Property Top As Double
+        Public Property Left As Double
+    End Class
+
+    Public Class Shapes
+        Private ReadOnly Items As New Dictionary(Of String, Shape)
+        Default Public ReadOnly Property Item(ByVal Name As Object) As Shape
+            Get
+                If Not Items.ContainsKey(CStr(Name)) Then Items(CStr(Name)) = New Shape
+                Return Items(CStr(Name))
+            End Get
+        End Property
+    End Class
+
+    Public Class _Worksheet
         ' Cell values, keyed by row and column (both from 1).
         Friend ReadOnly Values As New Dictionary(Of Point, Object)
         Private ReadOnly Charts As New ChartObjects
         Public Property Name As String = "Sheet1"
+        Public Property Parent As _Workbook
+        Public ReadOnly Property Shapes As New Shapes
+        Public ReadOnly Property Rows(ByVal Index As Object) As Range
+            Get
+                Return New Range(Me, CInt(Index), 1, 1, 16384)
+            End Get
+        End Property
+        Public ReadOnly Property Columns(ByVal Index As Object) As Range
+            Get
+                Return New Range(Me, 1, CInt(Index), 1048576, 1)
+            End Get
+        End Property
         Public ReadOnly Property Cells As Range
             Get
                 Return New Range(Me, 1, 1, 1048576, 16384)
@@ -112,8 +158,9 @@ Namespace Microsoft.Office.Interop.Excel
         End Property
         Public ReadOnly Property Range(ByVal Cell1 As Object, Optional ByVal Cell2 As Object = Nothing) As Range
             Get
-                Dim First = ParseAddress(CStr(Cell1))
-                Dim Last = If(Cell2 Is Nothing, First, ParseAddress(CStr(Cell2)))
+                Dim Corners = CStr(Cell1).Split(":"c)
+                Dim First = ParseAddress(Corners(0))
+                Dim Last = If(Cell2 IsNot Nothing, ParseAddress(CStr(Cell2)), ParseAddress(Corners(Corners.Length - 1)))
                 Return New Range(Me, First.Y, First.X, Last.Y - First.Y + 1, Last.X - First.X + 1)
             End Get
         End Property
@@ -157,7 +204,7 @@ Namespace Microsoft.Office.Interop.Excel
     End Class
 
     Public Class Range
-        Private ReadOnly Sheet As Worksheet
+        Private ReadOnly Sheet As _Worksheet
         Private ReadOnly Row, Col, Rows, Cols As Integer
         Public ReadOnly Property Font As New Font
         Public ReadOnly Property Interior As New Interior
@@ -169,13 +216,20 @@ Namespace Microsoft.Office.Interop.Excel
         Public Property WrapText As Boolean
         Public Property ColumnWidth As Object
         Public Property MergeCells As Boolean
-        Friend Sub New(ByVal OnSheet As Worksheet, ByVal FirstRow As Integer, ByVal FirstCol As Integer, ByVal RowCount As Integer, ByVal ColCount As Integer)
+        Public Property Top As Double
+        Public Property Left As Double
+        Friend Sub New(ByVal OnSheet As _Worksheet, ByVal FirstRow As Integer, ByVal FirstCol As Integer, ByVal RowCount As Integer, ByVal ColCount As Integer)
             Sheet = OnSheet : Row = FirstRow : Col = FirstCol : Rows = RowCount : Cols = ColCount
         End Sub
-        Default Public ReadOnly Property Item(ByVal RowIndex As Object, Optional ByVal ColumnIndex As Object = Nothing) As Range
+        ' A cell of the block; assigning to it, as Cells(r, c) = x does, sets that cell's value.
+        Default Public Property Item(ByVal RowIndex As Object, Optional ByVal ColumnIndex As Object = Nothing) As Object
             Get
                 Return New Range(Sheet, Row + CInt(RowIndex) - 1, Col + If(ColumnIndex Is Nothing, 0, CInt(ColumnIndex) - 1), 1, 1)
             End Get
+            Set(ByVal NewValue As Object)
+                Dim Cell As Range = Item(RowIndex, ColumnIndex)
+                Cell.Value = If(TypeOf NewValue Is Range, CType(NewValue, Range).Value, NewValue)
+            End Set
         End Property
         Public ReadOnly Property Resize(Optional ByVal RowSize As Object = Nothing, Optional ByVal ColumnSize As Object = Nothing) As Range
             Get
@@ -261,6 +315,7 @@ Namespace Microsoft.Office.Interop.Excel
     End Class
 
     Public Class Series
+        Public Property Name As String
         Public Property XValues As Object
         Public Property Values As Object
     End Class
@@ -275,6 +330,19 @@ Namespace Microsoft.Office.Interop.Excel
         Public ReadOnly Property ChartTitle As New ChartTitle
         Public ReadOnly Property Legend As New Legend
         Public Property Source As Range
+        Private ReadOnly SeriesList As New List(Of Series)
+        Public Sub ChartWizard(Optional ByVal Source As Object = Nothing, Optional ByVal Gallery As Object = Nothing, Optional ByVal Format As Object = Nothing, Optional ByVal PlotBy As Object = Nothing)
+            Me.Source = TryCast(Source, Range)
+            If Gallery IsNot Nothing Then ChartType = CType(Gallery, XlChartType)
+        End Sub
+        Public Function SeriesCollection(ByVal Index As Object) As Object
+            While SeriesList.Count < CInt(Index)
+                SeriesList.Add(New Series)
+            End While
+            Return SeriesList(CInt(Index) - 1)
+        End Function
+        Public Sub Location(ByVal Where As XlChartLocation, Optional ByVal Name As Object = Nothing)
+        End Sub
         Friend Sub New(ByVal Parent As ChartObject)
             Owner = Parent
         End Sub
@@ -287,7 +355,7 @@ Namespace Microsoft.Office.Interop.Excel
         End Function
         ' Drawing the chart is Excel's work: the picture written is a blank one of the chart's size.
         Public Function Export(ByVal Filename As String, Optional ByVal FilterName As Object = Nothing, Optional ByVal Interactive As Object = Nothing) As Boolean
-            Using Picture As New Bitmap(Math.Max(1, CInt(Owner.Width)), Math.Max(1, CInt(Owner.Height)))
+            Using Picture As New Bitmap(If(Owner Is Nothing, 480, Math.Max(1, CInt(Owner.Width))), If(Owner Is Nothing, 288, Math.Max(1, CInt(Owner.Height))))
                 Picture.Save(Filename, Imaging.ImageFormat.Png)
             End Using
             Return True
