@@ -17,6 +17,7 @@ db=$repo/001_easyaccount/db
 as_pg() { if [ "$(id -u)" = 0 ]; then runuser -u postgres -- "$@"; else "$@"; fi; }
 
 mkdir -p "$root"
+mkdir -p /tmp/easyaccount-mail   # app.config's mail pickup folder
 [ "$(id -u)" = 0 ] && chown postgres "$root"
 
 # The replacement: the newest build, or a fresh one when there is none or the sources are newer.
