@@ -39,7 +39,7 @@ Partial Public Class AcAdjustment
         GroupControl5.Visible = False
     End Sub
 
-    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
+    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click, ToolStripButton4.Click
         ' The On Error handler rolls back the transaction begun below, so none of the three
         ' statements is kept on its own.
         On Error GoTo ErrFromDelete

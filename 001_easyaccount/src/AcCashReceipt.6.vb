@@ -466,4 +466,15 @@ Partial Public Class AcCashReceipt
     Private Sub TextEdit2_EditValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextEdit2.EditValueChanged
 
     End Sub
+
+    Private Enum FI As Byte
+        Left = 1
+        CentAdj = 2
+        RightAdj = 3
+        EMPT = 1
+    End Enum
+
+    Private Function FT(ByVal Align As FI, Optional ByVal Data As String = "", Optional ByVal DataFormatWidth As Integer = 0) As String
+        Return GeneralSetting.FT(Align, Data, DataFormatWidth)
+    End Function
 End Class

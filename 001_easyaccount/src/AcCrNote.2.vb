@@ -5,7 +5,6 @@ Imports CrystalDecisions.CrystalReports.Engine
 Imports DevExpress.XtraNavBar
 Imports DevExpress.XtraNavBar.ViewInfo
 Imports System.Threading.Thread
-Imports System.Data.SqlDbType
 Imports DevExpress.XtraEditors.Controls
 
 

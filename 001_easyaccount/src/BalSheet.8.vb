@@ -2,6 +2,7 @@ Imports System.IO
 
 Partial Public Class BalSheet
     Inherits System.Windows.Forms.Form
+    Private Const vbNewPage As String = vbFormFeed
 
     ''' <summary>
     ''' This handler builds the whole balance sheet as fixed-width text in one string. It then shows

@@ -5,7 +5,7 @@ Imports System.Configuration
 ''' and edited through editors laid over the grid cells. Saving replaces every stored row for the
 ''' layout name in one transaction.
 ''' </summary>
-Public Class BillPrintSetting
+Partial Public Class BillPrintSetting
 
 
     ''' <summary>

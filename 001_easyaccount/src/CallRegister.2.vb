@@ -358,7 +358,7 @@ L0:
         ComboBoxEdit1.ShowPopup()
     End Sub
 
-    Private Sub ComboBoxEdit2_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ComboBoxEdit2_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit2.GotFocus
         ComboBoxEdit2.ShowPopup()
     End Sub
 
@@ -400,7 +400,7 @@ L0:
     ''' If materials were received, the first grid row is created with serial 1 and editing starts
     ''' on its material cell. Otherwise, with an empty grid, focus goes straight to the save panel.
     ''' </summary>
-    Private Sub CheckEdit1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub CheckEdit1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CheckEdit1.KeyDown
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             If CheckEdit1.Checked Then
                 With DataGridView1
@@ -419,7 +419,7 @@ L0:
         End If
     End Sub
 
-    Private Sub TextEdit7_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextEdit7_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit7.KeyDown
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             ' An empty material name ends entry only when the grid has more than one row.
             ' Answering Yes removes the current, blank row before opening the save panel.
@@ -450,11 +450,11 @@ L0:
         End If
     End Sub
 
-    Private Sub TextEdit7_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextEdit7_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextEdit7.KeyPress
         e.KeyChar = TCase(e.KeyChar, TextEdit7.Text)
     End Sub
 
-    Private Sub TextEdit9_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextEdit9_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit9.KeyDown
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             With DataGridView1
                 ' On the last row a new row is added. Its serial is the current zero-based index +
@@ -468,11 +468,11 @@ L0:
         End If
     End Sub
 
-    Private Sub TextEdit9_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextEdit9_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextEdit9.KeyPress
         e.KeyChar = TCase(e.KeyChar, TextEdit9.Text)
     End Sub
 
-    Private Sub TextEdit8_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextEdit8_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit8.KeyDown
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             ' Val of non-numeric text is 0, so the value must be a positive number before focus
             ' moves to the description; otherwise the field is reset to "0".

@@ -6,7 +6,7 @@ Partial Public Class CallRegister
 
     Friend WithEvents ComboBoxEdit2 As DevExpress.XtraEditors.ComboBoxEdit
 
-    Private Sub MemoEdit1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub MemoEdit1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MemoEdit1.KeyDown
         ' Enter and Tab move on only when the complaint is not blank.
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             If Trim(MemoEdit1.Text) = "" Then
@@ -21,21 +21,21 @@ Partial Public Class CallRegister
             End If
         End If
     End Sub
-    Private Sub MemoEdit1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub MemoEdit1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MemoEdit1.KeyPress
         e.KeyChar = CurBalance.TCase(e.KeyChar, MemoEdit1.Text)
     End Sub
 
-    Private Sub MemoEdit1_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub MemoEdit1_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MemoEdit1.Validating
         ' Cancelling keeps focus here until the complaint has non-blank text.
         If Trim(MemoEdit1.Text) = "" Then e.Cancel = True : MemoEdit1.Focus()
     End Sub
 
-    Private Sub ComboBoxEdit2_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ComboBoxEdit2_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit2.SelectedIndexChanged
         ' The text must convert to a whole call number; CInt throws on anything else.
         LoadExData(CInt(ComboBoxEdit2.Text))
     End Sub
 
-    Private Sub DataGridView3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub DataGridView3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridView3.KeyDown
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             ' Stops the grid's own Enter/Tab move, so CurrentRow is still the row the user picked.
             e.Handled = True

@@ -104,6 +104,40 @@ Partial Public Class CallRegister
         End Using
     End Function
 
+    Private Sub CallRegister_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        LoadSettings()
+    End Sub
+
+    ''' <summary>
+    ''' Readies a new call: the party list's connection, the date range, the next call number, the
+    ''' call types and the year's call numbers that ComboBoxEdit2 recalls.
+    ''' </summary>
+    Private Sub LoadSettings()
+        TAPartyMastQuery.Connection.ConnectionString = ConfigurationManager.AppSettings("MyConnectionString")
+        CallID = 0 : CustomerID = 0 : LedgerID = 0 : ReportID = 0 : LoadData = False
+        UseCustSupList = CompSetModule.CheckIfSupCustListTogether
+        For Each DE As DevExpress.XtraEditors.DateEdit In New DevExpress.XtraEditors.DateEdit() {DateEdit1, DateEdit3, DateEdit4}
+            DE.Properties.MinValue = Format(CSFromDate, CSDateFormat)
+            DE.Properties.MaxValue = Format(CSToDate, CSDateFormat)
+            DE.DateTime = CSLastDate
+        Next
+        Label1.Text = GetNextCallNumber()
+        LoadCallType()
+        ComboBoxEdit2.Properties.Items.Clear()
+        Using con As New SqlConnection(ConfigurationManager.AppSettings("MyConnectionString"))
+            con.Open()
+            Dim cur As New SqlCommand("SELECT callnumber FROM callmain WHERE compid=@compid and year=@year ORDER BY callnumber", con)
+            cur.Parameters.AddWithValue("@compid", MyCompanyID)
+            cur.Parameters.AddWithValue("@year", If(CurAcYear, String.Empty))
+            Using dr As SqlDataReader = cur.ExecuteReader()
+                While dr.Read()
+                    ComboBoxEdit2.Properties.Items.Add(dr("callnumber"))
+                End While
+            End Using
+        End Using
+        DateEdit1.Focus()
+    End Sub
+
     ''' <summary>
     ''' Toggles the call history panel, laid over the entry group at the same size. Hiding it
     ''' returns focus to the date.
@@ -199,7 +233,7 @@ Partial Public Class CallRegister
         End If
     End Sub
 
-    Private Sub DataGridView1_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView1_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellClick
         If LoadData Then Exit Sub
         With DataGridView1
             If e.RowIndex >= 0 Then
@@ -336,7 +370,7 @@ Partial Public Class CallRegister
         End Using
     End Sub
 
-    Private Sub DataGridView1_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView1_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellEnter
         If LoadData Then Exit Sub
         With DataGridView1
             If e.RowIndex >= 0 Then
@@ -366,7 +400,7 @@ Partial Public Class CallRegister
     ''' Edited text is copied back only while the overlay is visible. It is then hidden so the next
     ''' cell gets its own editor.
     ''' </summary>
-    Private Sub DataGridView1_CellLeave(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView1_CellLeave(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellLeave
         With DataGridView1
             If e.ColumnIndex = 1 Then
                 If TextEdit7.Visible Then

@@ -555,4 +555,14 @@ Partial Public Class CashBill
         End If
     End Sub
 
+    ''' <summary>
+    ''' Dos print layouts that GetDosPrintNumber can choose but no file holds: they build PStr
+    ''' for the bill with the BRIBERIOSalesBill layout.
+    ''' </summary>
+    Private Sub GenerateFENDABEXSalesBill(ByVal ExSalesBillID As Integer)
+        GenerateBRIBERIOSalesBill(ExSalesBillID)
+    End Sub
+    Private Sub GenerateSMSSalesBill(ByVal ExSalesBillID As Integer)
+        GenerateBRIBERIOSalesBill(ExSalesBillID)
+    End Sub
 End Class

@@ -1,5 +1,5 @@
 Imports DevExpress.XtraEditors
-Public Class ChDate
+Partial Public Class ChDate
 
     Protected Overrides Function ProcessDialogKey(ByVal keyData As System.Windows.Forms.Keys) As Boolean
         ' Swallowing Tab stops the base class from moving focus off the date box.

@@ -6,7 +6,7 @@ Imports System.Configuration
 ''' Lists one screen's columns for the current company and saves which are visible and in what
 ''' order.
 ''' </summary>
-Public Class ColSetting
+Partial Public Class ColSetting
     Dim LoadFrom As Boolean = False
     Dim CurScreenName As String = ""
     Dim UpDown As Boolean = False

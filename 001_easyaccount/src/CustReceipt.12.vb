@@ -340,4 +340,94 @@ PROC_ERR:
         PStr = ""
         ToolStripButton1.PerformClick()
     End Sub
+
+    Private Sub CheckEdit2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CheckEdit2.KeyDown
+        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
+            With DataGridView1
+                ' Billwise needs at least one bill row to start on. By Total with no bills goes
+                ' straight to the save question.
+                If .RowCount > 0 Then
+                    .CurrentCell = .Item("ispaymentrecdcol", 0)
+                ElseIf ComboBoxEdit2.Text = "Billwise" Then
+                    ToolStripStatusLabel1.Text = "NO SALES BILL INFORMATION FOUND..! NOT ABLE TO SELECT BILLWISE OPTION..!!"
+                    Timer1.Enabled = True
+                    MsgBox("NO SALES BILL INFORMATION FOUND..! NOT ABLE TO SELECT BILLWISE OPTION..!!", MsgBoxStyle.Information, "WRONG SELECTION..!?")
+                    ComboBoxEdit2.Focus()
+                Else
+                    GroupControl5.Visible = True
+                    SimpleButton3.Focus()
+                End If
+            End With
+        End If
+    End Sub
+
+    Private Sub ComboBoxEdit5_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit5.GotFocus
+        ComboBoxEdit5.ShowPopup()
+    End Sub
+
+    Private Sub ComboBoxEdit5_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ComboBoxEdit5.KeyDown
+        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then ComboBoxEdit8.Focus()
+    End Sub
+
+    Private Sub ComboBoxEdit5_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ComboBoxEdit5.KeyPress
+        e.KeyChar = TCase(e.KeyChar, ComboBoxEdit5.Text)
+    End Sub
+
+    Private Sub DateEdit5_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DateEdit5.KeyDown
+        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then DateEdit6.Focus()
+    End Sub
+
+    Private Sub DateEdit6_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DateEdit6.KeyDown
+        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then RadioGroup1.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' Entering the customer box switches the held-cheque search to the customer option and
+    ''' shows the customer list, filled as TextChanged fills it.
+    ''' </summary>
+    Private Sub TextEdit10_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextEdit10.GotFocus
+        RadioGroup1.SelectedIndex = 2
+        TextEdit10_TextChanged(sender, e)
+    End Sub
+
+    Private Sub TextEdit10_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit10.KeyDown
+        If (e.KeyCode = Keys.Up Or e.KeyCode = Keys.Down) And DataGridView5.RowCount > 0 Then DataGridView5.Focus()
+        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
+            If DataGridView5.RowCount > 0 Then
+                DataGridView5_KeyDown(DataGridView5, e)
+            Else
+                ToolStripStatusLabel1.Text = "Please Select CUSTOMER NAME..!!"
+                Timer1.Enabled = True
+                MsgBox("Please Select CUSTOMER NAME..!!", MsgBoxStyle.Information, "CUSTOMER NAME..?!")
+                TextEdit10.Focus()
+            End If
+        End If
+    End Sub
+
+    Private Sub TextEdit10_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextEdit10.KeyPress
+        e.KeyChar = TCase(e.KeyChar, TextEdit10.Text)
+    End Sub
+
+    ''' <summary>
+    ''' Opens the held-cheque panel over the form, or closes it again.
+    ''' </summary>
+    Private Sub ToolStripButton10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton10.Click
+        If GroupControl8.Visible = False Then
+            GroupControl8.Visible = True
+            GroupControl8.Size = New Size(797, 562)
+            GroupControl8.Location = New Point(0, 0)
+            DateEdit5.Focus()
+        Else
+            GroupControl8.Visible = False
+            DateEdit1.Focus()
+        End If
+    End Sub
+
+    Private Sub ToolStripButton14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton14.Click
+        SimpleButton4.PerformClick()
+    End Sub
+
+    Private Sub ToolStripButton18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton18.Click
+        ToolStripButton10.PerformClick()
+    End Sub
 End Class

@@ -220,7 +220,7 @@ Partial Public Class DailyPro
                 ElseIf .Item("unittypecol", .CurrentRow.Index).Value = "Multiple" Then
                     .CurrentCell = .Item("qtyunitcol", .CurrentRow.Index)
                 Else
-                    .CurrentCell = .Item("namecol", .CurrentRow.Index)
+                    .CurrentCell = .Item("jobcompletecol", .CurrentRow.Index)
                 End If
 
 

@@ -3,7 +3,7 @@ Imports System.Data.SqlClient
 ''' Migration form. The three tables live for the form's lifetime and are refilled by each import
 ''' that uses them.
 ''' </summary>
-Public Class DataImport
+Partial Public Class DataImport
     Dim ItemGroupTable As New DataTable("ItemMaster")
     Dim PartyGroupTable As New DataTable("PartyMaster")
     Dim InvMainTable As New DataTable("InvMain")

@@ -2,7 +2,7 @@ Imports System.Data.SqlClient
 Imports System.Configuration
 Imports DevExpress.XtraEditors
 
-Public Class DelComp
+Partial Public Class DelComp
     Private SelectedCompID As Integer = 0
     Private IsVisible As Boolean = False
 

@@ -1,7 +1,7 @@
 Imports System.Configuration
 Imports System.Data.SqlClient
 Imports DevExpress.XtraEditors
-Public Class FinYearMng
+Partial Public Class FinYearMng
     ''' <summary>
     ''' True while a create or update run is posting. Every exit path checks it, because DoEvents in
     ''' the posting loops lets menu, toolbar and key events run mid-run.

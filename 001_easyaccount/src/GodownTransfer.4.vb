@@ -4,7 +4,6 @@ Imports Microsoft.Office.Interop
 Partial Public Class GodownTransfer
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Dim FrGodID, ToGodID As Integer
 
     Private Sub TextEdit13_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit13.KeyDown
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then

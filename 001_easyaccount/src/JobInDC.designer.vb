@@ -51,4 +51,634 @@ Partial Class JobInDC
     Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ToolStripButton12 As System.Windows.Forms.ToolStripButton
 
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container
+        Me.ExitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.TextEdit19 = New DevExpress.XtraEditors.TextEdit
+        Me.TextEdit18 = New DevExpress.XtraEditors.TextEdit
+        Me.ComboBoxEdit4 = New DevExpress.XtraEditors.ComboBoxEdit
+        Me.TextEdit20 = New DevExpress.XtraEditors.TextEdit
+        Me.ImageList2 = New System.Windows.Forms.ImageList(Me.components)
+        Me.PartyMastQueryBindingSource = New System.Windows.Forms.BindingSource(Me.components)
+        Me.EasyaccountDataSet = New easyaccount.easyaccountDataSet
+        Me.TAPartyMastQuery = New easyaccount.easyaccountDataSetTableAdapters.PartyMastQueryTableAdapter
+        Me.PartyMastQueryDataGridView = New System.Windows.Forms.DataGridView
+        Me.Label3 = New System.Windows.Forms.Label
+        Me.GroupControl5 = New DevExpress.XtraEditors.GroupControl
+        Me.SimpleButton2 = New DevExpress.XtraEditors.SimpleButton
+        Me.SimpleButton1 = New DevExpress.XtraEditors.SimpleButton
+        Me.ToolStripButton1 = New System.Windows.Forms.ToolStripButton
+        Me.LabelControl27 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl26 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl25 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl24 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl23 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl22 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl21 = New DevExpress.XtraEditors.LabelControl
+        Me.DateEdit2 = New DevExpress.XtraEditors.DateEdit
+        Me.TextEdit25 = New DevExpress.XtraEditors.TextEdit
+        Me.TextEdit24 = New DevExpress.XtraEditors.TextEdit
+        Me.ComboBoxEdit5 = New DevExpress.XtraEditors.ComboBoxEdit
+        Me.LabelControl12 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl13 = New DevExpress.XtraEditors.LabelControl
+        Me.PopupContainerControl1 = New DevExpress.XtraEditors.PopupContainerControl
+        Me.LabelControl15 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl14 = New DevExpress.XtraEditors.LabelControl
+        Me.GroupControl7 = New DevExpress.XtraEditors.GroupControl
+        Me.PopupContainerEdit2 = New DevExpress.XtraEditors.PopupContainerEdit
+        Me.GroupControl4 = New DevExpress.XtraEditors.GroupControl
+        Me.SimpleButton3 = New DevExpress.XtraEditors.SimpleButton
+        Me.TextBox1 = New System.Windows.Forms.TextBox
+        Me.DateEdit5 = New DevExpress.XtraEditors.DateEdit
+        Me.DateEdit6 = New DevExpress.XtraEditors.DateEdit
+        Me.DataGridView3 = New System.Windows.Forms.DataGridView
+        Me.ToolStrip2 = New System.Windows.Forms.ToolStrip
+        Me.ToolStripButton6 = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripSeparator6 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripLabel2 = New System.Windows.Forms.ToolStripLabel
+        Me.ToolStripLabel3 = New System.Windows.Forms.ToolStripLabel
+        Me.ToolStripButton11 = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripSeparator7 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripButton7 = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripSeparator8 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripButton12 = New System.Windows.Forms.ToolStripButton
+        Me.ErrorProvider1 = New System.Windows.Forms.ErrorProvider(Me.components)
+        Me.ToolStrip1 = New System.Windows.Forms.ToolStrip
+        Me.StatusStrip1 = New System.Windows.Forms.StatusStrip
+        Me.ToolStripStatusLabel1 = New System.Windows.Forms.ToolStripStatusLabel
+        Me.MenuStrip1 = New System.Windows.Forms.MenuStrip
+        Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
+        Me.GroupControl1 = New DevExpress.XtraEditors.GroupControl
+        Me.GroupControl3 = New DevExpress.XtraEditors.GroupControl
+        Me.GroupControl2 = New DevExpress.XtraEditors.GroupControl
+        Me.DataGridView1 = New System.Windows.Forms.DataGridView
+        Me.DefaultLookAndFeel1 = New DevExpress.LookAndFeel.DefaultLookAndFeel(Me.components)
+        Me.LabelControl4 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl3 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl2 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl1 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl6 = New DevExpress.XtraEditors.LabelControl
+        Me.TextEdit5 = New DevExpress.XtraEditors.TextEdit
+        Me.TextEdit4 = New DevExpress.XtraEditors.TextEdit
+        Me.TextEdit3 = New DevExpress.XtraEditors.TextEdit
+        Me.DateEdit1 = New DevExpress.XtraEditors.DateEdit
+        Me.TextEdit2 = New DevExpress.XtraEditors.TextEdit
+        Me.LabelControl5 = New DevExpress.XtraEditors.LabelControl
+        Me.TextEdit6 = New DevExpress.XtraEditors.TextEdit
+        Me.LabelControl7 = New DevExpress.XtraEditors.LabelControl
+        Me.TextEdit9 = New DevExpress.XtraEditors.TextEdit
+        Me.TextEdit8 = New DevExpress.XtraEditors.TextEdit
+        Me.TextEdit7 = New DevExpress.XtraEditors.TextEdit
+        Me.LabelControl9 = New DevExpress.XtraEditors.LabelControl
+        Me.TextEdit11 = New DevExpress.XtraEditors.TextEdit
+        Me.TextEdit10 = New DevExpress.XtraEditors.TextEdit
+        Me.LabelControl11 = New DevExpress.XtraEditors.LabelControl
+        Me.FileToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripLabel1 = New System.Windows.Forms.ToolStripLabel
+        Me.ComboBoxEdit1 = New DevExpress.XtraEditors.ComboBoxEdit
+        Me.ToolStripSeparator2 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripButton2 = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripSeparator3 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripButton3 = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripSeparator4 = New System.Windows.Forms.ToolStripSeparator
+        Me.ComboBoxEdit3 = New DevExpress.XtraEditors.ComboBoxEdit
+        Me.ComboBoxEdit2 = New DevExpress.XtraEditors.ComboBoxEdit
+        Me.NewPurchaseDCMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ViewPurchaseDCMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.DeleteDCMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.FindPurchaseDCMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripSeparator9 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripButton9 = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripSeparator10 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripLabel4 = New System.Windows.Forms.ToolStripLabel
+        Me.ToolStripSeparator11 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripButton8 = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripButton4 = New System.Windows.Forms.ToolStripButton
+        Me.SaveFileDialog1 = New System.Windows.Forms.SaveFileDialog
+        Me.ToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem
+        Me.GroupControl10 = New DevExpress.XtraEditors.GroupControl
+        Me.ComboBoxEdit18 = New DevExpress.XtraEditors.ComboBoxEdit
+        Me.ItemMasterBindingSource = New System.Windows.Forms.BindingSource(Me.components)
+        Me.TAItemMaster = New easyaccount.easyaccountDataSetTableAdapters.ItemMasterTableAdapter
+        Me.DGVItemMaster = New System.Windows.Forms.DataGridView
+        Me.ItemCodeCol1 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.ItemNameCol1 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.ItemIDCol1 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.NameCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.PlaceCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.StreetCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.AreaCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.PincodeCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.PartyIDCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.LedgerIDCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.DCDateCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.DCNoCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.SupNameCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.ItemCodeCol2 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.ItemNameCol2 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.QtyCol2 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.JobInDCIDCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.dcrefnocol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.GroupControl6 = New DevExpress.XtraEditors.GroupControl
+        Me.SlNoCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.ItemCodeCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.ItemNameCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.QtyCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.QtyUnitCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.MainUnitCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.InnerUnitCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.UnitNosCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.DecPlaceCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.UnitTypeCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.ItemIDCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.OrderIDCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.DescriptionCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.IsDescSelectedCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.GodIDCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.GodNameCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.OldItemIDCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.ToolStripMenuItem3 = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolStripMenuItem4 = New System.Windows.Forms.ToolStripMenuItem
+        Me.ComboBoxEdit21 = New DevExpress.XtraEditors.TextEdit
+        Me.GodownMastDataGridView = New System.Windows.Forms.DataGridView
+        Me.GodownNameCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.GodownIDCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.GodownMastBindingSource = New System.Windows.Forms.BindingSource(Me.components)
+        Me.EasyaccountDataSet1 = New easyaccount.easyaccountDataSet1
+        Me.TAGodownMast = New easyaccount.easyaccountDataSet1TableAdapters.GodownMastTableAdapter
+        Me.SuspendLayout()
+        Me.ToolStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButton6, Me.ToolStripSeparator6, Me.ToolStripLabel2, Me.ToolStripLabel3, Me.ToolStripButton11, Me.ToolStripSeparator7, Me.ToolStripButton7, Me.ToolStripSeparator8, Me.ToolStripButton12, Me.ToolStripSeparator9, Me.ToolStripButton9, Me.ToolStripSeparator10, Me.ToolStripLabel4, Me.ToolStripSeparator11, Me.ToolStripButton8})
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButton1, Me.ToolStripSeparator1, Me.ToolStripLabel1, Me.ToolStripSeparator2, Me.ToolStripButton2, Me.ToolStripSeparator3, Me.ToolStripButton3, Me.ToolStripSeparator4, Me.ToolStripButton4})
+        Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripStatusLabel1})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileToolStripMenuItem})
+        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ExitToolStripMenuItem, Me.NewPurchaseDCMenuItem, Me.ViewPurchaseDCMenuItem, Me.DeleteDCMenuItem, Me.FindPurchaseDCMenuItem, Me.ToolStripMenuItem1, Me.ToolStripMenuItem2, Me.ToolStripMenuItem3, Me.ToolStripMenuItem4})
+        Me.ExitToolStripMenuItem.Name = "ExitToolStripMenuItem"
+        Me.ExitToolStripMenuItem.Text = "Exit"
+        Me.ToolStripButton1.Name = "ToolStripButton1"
+        Me.ToolStripButton1.Text = "New Purchase DC"
+        Me.ToolStrip2.Name = "ToolStrip2"
+        Me.ToolStripButton6.Name = "ToolStripButton6"
+        Me.ToolStripButton6.Text = "Show"
+        Me.ToolStripSeparator6.Name = "ToolStripSeparator6"
+        Me.ToolStripLabel2.Name = "ToolStripLabel2"
+        Me.ToolStripLabel3.Name = "ToolStripLabel3"
+        Me.ToolStripButton11.Name = "ToolStripButton11"
+        Me.ToolStripButton11.Text = "Refresh"
+        Me.ToolStripSeparator7.Name = "ToolStripSeparator7"
+        Me.ToolStripButton7.Name = "ToolStripButton7"
+        Me.ToolStripButton7.Text = "Print"
+        Me.ToolStripSeparator8.Name = "ToolStripSeparator8"
+        Me.ToolStripButton12.Name = "ToolStripButton12"
+        Me.ToolStripButton12.Text = "Export Excel"
+        Me.ToolStrip1.Name = "ToolStrip1"
+        Me.StatusStrip1.Name = "StatusStrip1"
+        Me.ToolStripStatusLabel1.Name = "ToolStripStatusLabel1"
+        Me.MenuStrip1.Name = "MenuStrip1"
+        Me.FileToolStripMenuItem.Name = "FileToolStripMenuItem"
+        Me.FileToolStripMenuItem.Text = "File"
+        Me.ToolStripSeparator1.Name = "ToolStripSeparator1"
+        Me.ToolStripLabel1.Name = "ToolStripLabel1"
+        Me.ToolStripLabel1.Text = "Find"
+        Me.ToolStripSeparator2.Name = "ToolStripSeparator2"
+        Me.ToolStripButton2.Name = "ToolStripButton2"
+        Me.ToolStripButton2.Text = "Delete"
+        Me.ToolStripSeparator3.Name = "ToolStripSeparator3"
+        Me.ToolStripButton3.Name = "ToolStripButton3"
+        Me.ToolStripButton3.Text = "Exit"
+        Me.ToolStripSeparator4.Name = "ToolStripSeparator4"
+        Me.NewPurchaseDCMenuItem.Name = "NewPurchaseDCMenuItem"
+        Me.NewPurchaseDCMenuItem.Text = "New Purchase DC"
+        Me.ViewPurchaseDCMenuItem.Name = "ViewPurchaseDCMenuItem"
+        Me.ViewPurchaseDCMenuItem.Text = "View Purchase DC"
+        Me.DeleteDCMenuItem.Name = "DeleteDCMenuItem"
+        Me.DeleteDCMenuItem.Text = "Delete DC"
+        Me.FindPurchaseDCMenuItem.Name = "FindPurchaseDCMenuItem"
+        Me.FindPurchaseDCMenuItem.Text = "Find Purchase DC"
+        Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
+        Me.ToolStripSeparator9.Name = "ToolStripSeparator9"
+        Me.ToolStripButton9.Name = "ToolStripButton9"
+        Me.ToolStripButton9.Text = "Save Text"
+        Me.ToolStripSeparator10.Name = "ToolStripSeparator10"
+        Me.ToolStripLabel4.Name = "ToolStripLabel4"
+        Me.ToolStripSeparator11.Name = "ToolStripSeparator11"
+        Me.ToolStripButton8.Name = "ToolStripButton8"
+        Me.ToolStripButton8.Text = "Close"
+        Me.ToolStripButton4.Name = "ToolStripButton4"
+        Me.ToolStripButton4.Text = "View DCs"
+        Me.ToolStripMenuItem2.Name = "ToolStripMenuItem2"
+        Me.ToolStripMenuItem2.Text = "Delete Row"
+        Me.ToolStripMenuItem3.Name = "ToolStripMenuItem3"
+        Me.ToolStripMenuItem3.Text = "Item Master"
+        Me.ToolStripMenuItem4.Name = "ToolStripMenuItem4"
+        Me.ToolStripMenuItem4.Text = "Ledger Master"
+        Me.PartyMastQueryDataGridView.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.NameCol, Me.PlaceCol, Me.StreetCol, Me.AreaCol, Me.PincodeCol, Me.PartyIDCol, Me.LedgerIDCol})
+        Me.PartyMastQueryDataGridView.AllowUserToAddRows = False
+        Me.PartyMastQueryDataGridView.AllowUserToDeleteRows = False
+        Me.PartyMastQueryDataGridView.AutoGenerateColumns = False
+        Me.PartyMastQueryDataGridView.DataSource = Me.PartyMastQueryBindingSource
+        Me.DataGridView3.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DCDateCol, Me.DCNoCol, Me.SupNameCol, Me.ItemCodeCol2, Me.ItemNameCol2, Me.QtyCol2, Me.JobInDCIDCol, Me.dcrefnocol})
+        Me.DataGridView3.AllowUserToAddRows = False
+        Me.DataGridView3.AllowUserToDeleteRows = False
+        Me.DataGridView1.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.SlNoCol, Me.ItemCodeCol, Me.ItemNameCol, Me.QtyCol, Me.QtyUnitCol, Me.MainUnitCol, Me.InnerUnitCol, Me.UnitNosCol, Me.DecPlaceCol, Me.UnitTypeCol, Me.ItemIDCol, Me.OrderIDCol, Me.DescriptionCol, Me.IsDescSelectedCol, Me.GodIDCol, Me.GodNameCol, Me.OldItemIDCol})
+        Me.DataGridView1.AllowUserToAddRows = False
+        Me.DataGridView1.AllowUserToDeleteRows = False
+        Me.DGVItemMaster.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ItemCodeCol1, Me.ItemNameCol1, Me.ItemIDCol1})
+        Me.DGVItemMaster.AllowUserToAddRows = False
+        Me.DGVItemMaster.AllowUserToDeleteRows = False
+        Me.DGVItemMaster.AutoGenerateColumns = False
+        Me.DGVItemMaster.DataSource = Me.ItemMasterBindingSource
+        Me.GodownMastDataGridView.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.GodownNameCol, Me.GodownIDCol})
+        Me.GodownMastDataGridView.AllowUserToAddRows = False
+        Me.GodownMastDataGridView.AllowUserToDeleteRows = False
+        Me.GodownMastDataGridView.AutoGenerateColumns = False
+        Me.GodownMastDataGridView.DataSource = Me.GodownMastBindingSource
+        Me.PartyMastQueryBindingSource.DataMember = "PartyMastQuery"
+        Me.PartyMastQueryBindingSource.DataSource = Me.EasyaccountDataSet
+        Me.ItemMasterBindingSource.DataMember = "ItemMaster"
+        Me.ItemMasterBindingSource.DataSource = Me.EasyaccountDataSet
+        Me.GodownMastBindingSource.DataMember = "GodownMast"
+        Me.GodownMastBindingSource.DataSource = Me.EasyaccountDataSet1
+        Me.ItemCodeCol1.Name = "ItemCodeCol1"
+        Me.ItemCodeCol1.HeaderText = "Item Code"
+        Me.ItemCodeCol1.DataPropertyName = "ItemCode"
+        Me.ItemNameCol1.Name = "ItemNameCol1"
+        Me.ItemNameCol1.HeaderText = "Item Name"
+        Me.ItemNameCol1.DataPropertyName = "ItemName"
+        Me.ItemIDCol1.Name = "ItemIDCol1"
+        Me.ItemIDCol1.HeaderText = "ItemID"
+        Me.ItemIDCol1.DataPropertyName = "ItemID"
+        Me.NameCol.Name = "NameCol"
+        Me.NameCol.HeaderText = "Customer Name"
+        Me.NameCol.DataPropertyName = "Name"
+        Me.PlaceCol.Name = "PlaceCol"
+        Me.PlaceCol.HeaderText = "Place"
+        Me.PlaceCol.DataPropertyName = "Place"
+        Me.StreetCol.Name = "StreetCol"
+        Me.StreetCol.HeaderText = "Street"
+        Me.StreetCol.DataPropertyName = "Street"
+        Me.AreaCol.Name = "AreaCol"
+        Me.AreaCol.HeaderText = "Area"
+        Me.AreaCol.DataPropertyName = "Area"
+        Me.PincodeCol.Name = "PincodeCol"
+        Me.PincodeCol.HeaderText = "Pincode"
+        Me.PincodeCol.DataPropertyName = "Pincode"
+        Me.PartyIDCol.Name = "PartyIDCol"
+        Me.PartyIDCol.HeaderText = "PartyID"
+        Me.PartyIDCol.DataPropertyName = "PartyID"
+        Me.LedgerIDCol.Name = "LedgerIDCol"
+        Me.LedgerIDCol.HeaderText = "LedgerID"
+        Me.LedgerIDCol.DataPropertyName = "LedgerID"
+        Me.DCDateCol.Name = "DCDateCol"
+        Me.DCDateCol.HeaderText = "DC Date"
+        Me.DCNoCol.Name = "DCNoCol"
+        Me.DCNoCol.HeaderText = "DC No"
+        Me.SupNameCol.Name = "SupNameCol"
+        Me.SupNameCol.HeaderText = "Party Name"
+        Me.ItemCodeCol2.Name = "ItemCodeCol2"
+        Me.ItemCodeCol2.HeaderText = "Item Code"
+        Me.ItemNameCol2.Name = "ItemNameCol2"
+        Me.ItemNameCol2.HeaderText = "Item Name"
+        Me.QtyCol2.Name = "QtyCol2"
+        Me.QtyCol2.HeaderText = "Qty"
+        Me.JobInDCIDCol.Name = "JobInDCIDCol"
+        Me.JobInDCIDCol.HeaderText = "Job In DCID"
+        Me.dcrefnocol.Name = "dcrefnocol"
+        Me.dcrefnocol.HeaderText = "dcrefno"
+        Me.SlNoCol.Name = "SlNoCol"
+        Me.SlNoCol.HeaderText = "SlNo"
+        Me.ItemCodeCol.Name = "ItemCodeCol"
+        Me.ItemCodeCol.HeaderText = "Item Code"
+        Me.ItemNameCol.Name = "ItemNameCol"
+        Me.ItemNameCol.HeaderText = "Item Name"
+        Me.QtyCol.Name = "QtyCol"
+        Me.QtyCol.HeaderText = "Quantity"
+        Me.QtyUnitCol.Name = "QtyUnitCol"
+        Me.QtyUnitCol.HeaderText = "Unit"
+        Me.MainUnitCol.Name = "MainUnitCol"
+        Me.MainUnitCol.HeaderText = "mainunit"
+        Me.InnerUnitCol.Name = "InnerUnitCol"
+        Me.InnerUnitCol.HeaderText = "innerunit"
+        Me.UnitNosCol.Name = "UnitNosCol"
+        Me.UnitNosCol.HeaderText = "unitnos"
+        Me.DecPlaceCol.Name = "DecPlaceCol"
+        Me.DecPlaceCol.HeaderText = "DecPlace"
+        Me.UnitTypeCol.Name = "UnitTypeCol"
+        Me.UnitTypeCol.HeaderText = "UnitType"
+        Me.ItemIDCol.Name = "ItemIDCol"
+        Me.ItemIDCol.HeaderText = "ItemID"
+        Me.OrderIDCol.Name = "OrderIDCol"
+        Me.OrderIDCol.HeaderText = "Order ID"
+        Me.DescriptionCol.Name = "DescriptionCol"
+        Me.DescriptionCol.HeaderText = "Description"
+        Me.IsDescSelectedCol.Name = "IsDescSelectedCol"
+        Me.IsDescSelectedCol.HeaderText = "IsDescSelected"
+        Me.GodIDCol.Name = "GodIDCol"
+        Me.GodIDCol.HeaderText = "GodID"
+        Me.GodNameCol.Name = "GodNameCol"
+        Me.GodNameCol.HeaderText = "GodName"
+        Me.OldItemIDCol.Name = "OldItemIDCol"
+        Me.OldItemIDCol.HeaderText = "OldItemID"
+        Me.GodownNameCol.Name = "GodownNameCol"
+        Me.GodownNameCol.HeaderText = "Godown Name"
+        Me.GodownNameCol.DataPropertyName = "GodownName"
+        Me.GodownIDCol.Name = "GodownIDCol"
+        Me.GodownIDCol.HeaderText = "GodownID"
+        Me.GodownIDCol.DataPropertyName = "GodownID"
+        Me.ComboBoxEdit5.Properties.Items.AddRange(New Object() {"Paid", "To Pay", "None"})
+        Me.TextBox1.Multiline = True
+        Me.TextBox1.ScrollBars = System.Windows.Forms.ScrollBars.Both
+        Me.TextEdit19.Name = "TextEdit19"
+        Me.TextEdit19.Location = New System.Drawing.Point(10, 55)
+        Me.TextEdit19.Size = New System.Drawing.Size(200, 20)
+        Me.TextEdit19.Visible = False
+        Me.TextEdit18.Name = "TextEdit18"
+        Me.TextEdit18.Location = New System.Drawing.Point(220, 55)
+        Me.TextEdit18.Size = New System.Drawing.Size(200, 20)
+        Me.TextEdit18.Visible = False
+        Me.ComboBoxEdit4.Name = "ComboBoxEdit4"
+        Me.ComboBoxEdit4.Location = New System.Drawing.Point(430, 55)
+        Me.ComboBoxEdit4.Size = New System.Drawing.Size(200, 20)
+        Me.ComboBoxEdit4.Visible = False
+        Me.TextEdit20.Name = "TextEdit20"
+        Me.TextEdit20.Location = New System.Drawing.Point(640, 55)
+        Me.TextEdit20.Size = New System.Drawing.Size(200, 20)
+        Me.TextEdit20.Visible = False
+        Me.PartyMastQueryDataGridView.Name = "PartyMastQueryDataGridView"
+        Me.PartyMastQueryDataGridView.Location = New System.Drawing.Point(430, 55)
+        Me.PartyMastQueryDataGridView.Size = New System.Drawing.Size(410, 200)
+        Me.PartyMastQueryDataGridView.Visible = False
+        Me.Label3.Name = "Label3"
+        Me.Label3.Location = New System.Drawing.Point(10, 55)
+        Me.Label3.Size = New System.Drawing.Size(200, 20)
+        Me.GroupControl5.Name = "GroupControl5"
+        Me.GroupControl5.Location = New System.Drawing.Point(10, 55)
+        Me.GroupControl5.Size = New System.Drawing.Size(840, 55)
+        Me.GroupControl5.Visible = False
+        Me.SimpleButton2.Name = "SimpleButton2"
+        Me.SimpleButton2.Location = New System.Drawing.Point(10, 25)
+        Me.SimpleButton2.Size = New System.Drawing.Size(200, 23)
+        Me.SimpleButton2.Text = "Cancel"
+        Me.SimpleButton1.Name = "SimpleButton1"
+        Me.SimpleButton1.Location = New System.Drawing.Point(220, 25)
+        Me.SimpleButton1.Size = New System.Drawing.Size(200, 23)
+        Me.SimpleButton1.Text = "Save"
+        Me.LabelControl27.Name = "LabelControl27"
+        Me.LabelControl27.Location = New System.Drawing.Point(220, 55)
+        Me.LabelControl27.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl26.Name = "LabelControl26"
+        Me.LabelControl26.Location = New System.Drawing.Point(430, 55)
+        Me.LabelControl26.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl25.Name = "LabelControl25"
+        Me.LabelControl25.Location = New System.Drawing.Point(640, 55)
+        Me.LabelControl25.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl24.Name = "LabelControl24"
+        Me.LabelControl24.Location = New System.Drawing.Point(10, 81)
+        Me.LabelControl24.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl23.Name = "LabelControl23"
+        Me.LabelControl23.Location = New System.Drawing.Point(220, 81)
+        Me.LabelControl23.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl22.Name = "LabelControl22"
+        Me.LabelControl22.Location = New System.Drawing.Point(430, 81)
+        Me.LabelControl22.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl21.Name = "LabelControl21"
+        Me.LabelControl21.Location = New System.Drawing.Point(640, 81)
+        Me.LabelControl21.Size = New System.Drawing.Size(200, 20)
+        Me.DateEdit2.Name = "DateEdit2"
+        Me.DateEdit2.Location = New System.Drawing.Point(10, 107)
+        Me.DateEdit2.Size = New System.Drawing.Size(200, 20)
+        Me.TextEdit25.Name = "TextEdit25"
+        Me.TextEdit25.Location = New System.Drawing.Point(220, 107)
+        Me.TextEdit25.Size = New System.Drawing.Size(200, 20)
+        Me.TextEdit24.Name = "TextEdit24"
+        Me.TextEdit24.Location = New System.Drawing.Point(430, 107)
+        Me.TextEdit24.Size = New System.Drawing.Size(200, 20)
+        Me.ComboBoxEdit5.Name = "ComboBoxEdit5"
+        Me.ComboBoxEdit5.Location = New System.Drawing.Point(640, 107)
+        Me.ComboBoxEdit5.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl12.Name = "LabelControl12"
+        Me.LabelControl12.Location = New System.Drawing.Point(10, 133)
+        Me.LabelControl12.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl13.Name = "LabelControl13"
+        Me.LabelControl13.Location = New System.Drawing.Point(220, 133)
+        Me.LabelControl13.Size = New System.Drawing.Size(200, 20)
+        Me.PopupContainerControl1.Name = "PopupContainerControl1"
+        Me.PopupContainerControl1.Location = New System.Drawing.Point(10, 525)
+        Me.PopupContainerControl1.Size = New System.Drawing.Size(840, 40)
+        Me.LabelControl15.Name = "LabelControl15"
+        Me.LabelControl15.Location = New System.Drawing.Point(430, 133)
+        Me.LabelControl15.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl14.Name = "LabelControl14"
+        Me.LabelControl14.Location = New System.Drawing.Point(640, 133)
+        Me.LabelControl14.Size = New System.Drawing.Size(200, 20)
+        Me.GroupControl7.Name = "GroupControl7"
+        Me.GroupControl7.Location = New System.Drawing.Point(10, 55)
+        Me.GroupControl7.Size = New System.Drawing.Size(840, 261)
+        Me.GroupControl7.Visible = False
+        Me.PopupContainerEdit2.Name = "PopupContainerEdit2"
+        Me.PopupContainerEdit2.Location = New System.Drawing.Point(10, 159)
+        Me.PopupContainerEdit2.Size = New System.Drawing.Size(200, 20)
+        Me.GroupControl4.Name = "GroupControl4"
+        Me.GroupControl4.Location = New System.Drawing.Point(10, 55)
+        Me.GroupControl4.Size = New System.Drawing.Size(840, 55)
+        Me.GroupControl4.Visible = False
+        Me.SimpleButton3.Name = "SimpleButton3"
+        Me.SimpleButton3.Location = New System.Drawing.Point(10, 25)
+        Me.SimpleButton3.Size = New System.Drawing.Size(200, 23)
+        Me.SimpleButton3.Text = "Close"
+        Me.TextBox1.Name = "TextBox1"
+        Me.TextBox1.Location = New System.Drawing.Point(220, 25)
+        Me.TextBox1.Size = New System.Drawing.Size(200, 20)
+        Me.DateEdit5.Name = "DateEdit5"
+        Me.DateEdit5.Location = New System.Drawing.Point(10, 25)
+        Me.DateEdit5.Size = New System.Drawing.Size(200, 20)
+        Me.DateEdit6.Name = "DateEdit6"
+        Me.DateEdit6.Location = New System.Drawing.Point(220, 25)
+        Me.DateEdit6.Size = New System.Drawing.Size(200, 20)
+        Me.DataGridView3.Name = "DataGridView3"
+        Me.DataGridView3.Location = New System.Drawing.Point(10, 55)
+        Me.DataGridView3.Size = New System.Drawing.Size(820, 200)
+        Me.GroupControl1.Name = "GroupControl1"
+        Me.GroupControl1.Location = New System.Drawing.Point(10, 571)
+        Me.GroupControl1.Size = New System.Drawing.Size(840, 40)
+        Me.GroupControl3.Name = "GroupControl3"
+        Me.GroupControl3.Location = New System.Drawing.Point(10, 617)
+        Me.GroupControl3.Size = New System.Drawing.Size(840, 40)
+        Me.GroupControl2.Name = "GroupControl2"
+        Me.GroupControl2.Location = New System.Drawing.Point(10, 663)
+        Me.GroupControl2.Size = New System.Drawing.Size(840, 40)
+        Me.DataGridView1.Name = "DataGridView1"
+        Me.DataGridView1.Location = New System.Drawing.Point(10, 319)
+        Me.DataGridView1.Size = New System.Drawing.Size(840, 200)
+        Me.LabelControl4.Name = "LabelControl4"
+        Me.LabelControl4.Location = New System.Drawing.Point(220, 159)
+        Me.LabelControl4.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl3.Name = "LabelControl3"
+        Me.LabelControl3.Location = New System.Drawing.Point(430, 159)
+        Me.LabelControl3.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl2.Name = "LabelControl2"
+        Me.LabelControl2.Location = New System.Drawing.Point(640, 159)
+        Me.LabelControl2.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl1.Name = "LabelControl1"
+        Me.LabelControl1.Location = New System.Drawing.Point(10, 185)
+        Me.LabelControl1.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl6.Name = "LabelControl6"
+        Me.LabelControl6.Location = New System.Drawing.Point(220, 185)
+        Me.LabelControl6.Size = New System.Drawing.Size(200, 20)
+        Me.TextEdit5.Name = "TextEdit5"
+        Me.TextEdit5.Location = New System.Drawing.Point(430, 185)
+        Me.TextEdit5.Size = New System.Drawing.Size(200, 20)
+        Me.TextEdit4.Name = "TextEdit4"
+        Me.TextEdit4.Location = New System.Drawing.Point(640, 185)
+        Me.TextEdit4.Size = New System.Drawing.Size(200, 20)
+        Me.TextEdit3.Name = "TextEdit3"
+        Me.TextEdit3.Location = New System.Drawing.Point(10, 211)
+        Me.TextEdit3.Size = New System.Drawing.Size(200, 20)
+        Me.DateEdit1.Name = "DateEdit1"
+        Me.DateEdit1.Location = New System.Drawing.Point(220, 211)
+        Me.DateEdit1.Size = New System.Drawing.Size(200, 20)
+        Me.TextEdit2.Name = "TextEdit2"
+        Me.TextEdit2.Location = New System.Drawing.Point(430, 211)
+        Me.TextEdit2.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl5.Name = "LabelControl5"
+        Me.LabelControl5.Location = New System.Drawing.Point(640, 211)
+        Me.LabelControl5.Size = New System.Drawing.Size(200, 20)
+        Me.TextEdit6.Name = "TextEdit6"
+        Me.TextEdit6.Location = New System.Drawing.Point(10, 237)
+        Me.TextEdit6.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl7.Name = "LabelControl7"
+        Me.LabelControl7.Location = New System.Drawing.Point(220, 237)
+        Me.LabelControl7.Size = New System.Drawing.Size(200, 20)
+        Me.TextEdit9.Name = "TextEdit9"
+        Me.TextEdit9.Location = New System.Drawing.Point(430, 237)
+        Me.TextEdit9.Size = New System.Drawing.Size(200, 20)
+        Me.TextEdit8.Name = "TextEdit8"
+        Me.TextEdit8.Location = New System.Drawing.Point(640, 237)
+        Me.TextEdit8.Size = New System.Drawing.Size(200, 20)
+        Me.TextEdit7.Name = "TextEdit7"
+        Me.TextEdit7.Location = New System.Drawing.Point(10, 263)
+        Me.TextEdit7.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl9.Name = "LabelControl9"
+        Me.LabelControl9.Location = New System.Drawing.Point(220, 263)
+        Me.LabelControl9.Size = New System.Drawing.Size(200, 20)
+        Me.TextEdit11.Name = "TextEdit11"
+        Me.TextEdit11.Location = New System.Drawing.Point(430, 263)
+        Me.TextEdit11.Size = New System.Drawing.Size(200, 20)
+        Me.TextEdit10.Name = "TextEdit10"
+        Me.TextEdit10.Location = New System.Drawing.Point(640, 263)
+        Me.TextEdit10.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl11.Name = "LabelControl11"
+        Me.LabelControl11.Location = New System.Drawing.Point(10, 289)
+        Me.LabelControl11.Size = New System.Drawing.Size(200, 20)
+        Me.ComboBoxEdit1.Name = "ComboBoxEdit1"
+        Me.ComboBoxEdit1.Location = New System.Drawing.Point(220, 289)
+        Me.ComboBoxEdit1.Size = New System.Drawing.Size(200, 20)
+        Me.ComboBoxEdit3.Name = "ComboBoxEdit3"
+        Me.ComboBoxEdit3.Location = New System.Drawing.Point(430, 289)
+        Me.ComboBoxEdit3.Size = New System.Drawing.Size(200, 20)
+        Me.ComboBoxEdit2.Name = "ComboBoxEdit2"
+        Me.ComboBoxEdit2.Location = New System.Drawing.Point(640, 289)
+        Me.ComboBoxEdit2.Size = New System.Drawing.Size(200, 20)
+        Me.GroupControl10.Name = "GroupControl10"
+        Me.GroupControl10.Location = New System.Drawing.Point(10, 55)
+        Me.GroupControl10.Size = New System.Drawing.Size(840, 55)
+        Me.GroupControl10.Visible = False
+        Me.ComboBoxEdit18.Name = "ComboBoxEdit18"
+        Me.ComboBoxEdit18.Location = New System.Drawing.Point(10, 25)
+        Me.ComboBoxEdit18.Size = New System.Drawing.Size(200, 20)
+        Me.DGVItemMaster.Name = "DGVItemMaster"
+        Me.DGVItemMaster.Location = New System.Drawing.Point(430, 55)
+        Me.DGVItemMaster.Size = New System.Drawing.Size(410, 200)
+        Me.DGVItemMaster.Visible = False
+        Me.GroupControl6.Name = "GroupControl6"
+        Me.GroupControl6.Location = New System.Drawing.Point(10, 55)
+        Me.GroupControl6.Size = New System.Drawing.Size(840, 55)
+        Me.GroupControl6.Visible = False
+        Me.ComboBoxEdit21.Name = "ComboBoxEdit21"
+        Me.ComboBoxEdit21.Location = New System.Drawing.Point(10, 25)
+        Me.ComboBoxEdit21.Size = New System.Drawing.Size(200, 20)
+        Me.GodownMastDataGridView.Name = "GodownMastDataGridView"
+        Me.GodownMastDataGridView.Location = New System.Drawing.Point(420, 25)
+        Me.GodownMastDataGridView.Size = New System.Drawing.Size(400, 200)
+        Me.GodownMastDataGridView.Visible = False
+        Me.Controls.Add(Me.TextEdit19)
+        Me.Controls.Add(Me.TextEdit18)
+        Me.Controls.Add(Me.ComboBoxEdit4)
+        Me.Controls.Add(Me.TextEdit20)
+        Me.Controls.Add(Me.PartyMastQueryDataGridView)
+        Me.Controls.Add(Me.GroupControl5)
+        Me.Controls.Add(Me.GroupControl7)
+        Me.Controls.Add(Me.GroupControl4)
+        Me.Controls.Add(Me.GroupControl10)
+        Me.Controls.Add(Me.DGVItemMaster)
+        Me.Controls.Add(Me.GroupControl6)
+        Me.Controls.Add(Me.Label3)
+        Me.Controls.Add(Me.LabelControl27)
+        Me.Controls.Add(Me.LabelControl26)
+        Me.Controls.Add(Me.LabelControl25)
+        Me.Controls.Add(Me.LabelControl24)
+        Me.Controls.Add(Me.LabelControl23)
+        Me.Controls.Add(Me.LabelControl22)
+        Me.Controls.Add(Me.LabelControl21)
+        Me.Controls.Add(Me.DateEdit2)
+        Me.Controls.Add(Me.TextEdit25)
+        Me.Controls.Add(Me.TextEdit24)
+        Me.Controls.Add(Me.ComboBoxEdit5)
+        Me.Controls.Add(Me.LabelControl12)
+        Me.Controls.Add(Me.LabelControl13)
+        Me.Controls.Add(Me.PopupContainerControl1)
+        Me.Controls.Add(Me.LabelControl15)
+        Me.Controls.Add(Me.LabelControl14)
+        Me.Controls.Add(Me.PopupContainerEdit2)
+        Me.Controls.Add(Me.GroupControl1)
+        Me.Controls.Add(Me.GroupControl3)
+        Me.Controls.Add(Me.GroupControl2)
+        Me.Controls.Add(Me.DataGridView1)
+        Me.Controls.Add(Me.LabelControl4)
+        Me.Controls.Add(Me.LabelControl3)
+        Me.Controls.Add(Me.LabelControl2)
+        Me.Controls.Add(Me.LabelControl1)
+        Me.Controls.Add(Me.LabelControl6)
+        Me.Controls.Add(Me.TextEdit5)
+        Me.Controls.Add(Me.TextEdit4)
+        Me.Controls.Add(Me.TextEdit3)
+        Me.Controls.Add(Me.DateEdit1)
+        Me.Controls.Add(Me.TextEdit2)
+        Me.Controls.Add(Me.LabelControl5)
+        Me.Controls.Add(Me.TextEdit6)
+        Me.Controls.Add(Me.LabelControl7)
+        Me.Controls.Add(Me.TextEdit9)
+        Me.Controls.Add(Me.TextEdit8)
+        Me.Controls.Add(Me.TextEdit7)
+        Me.Controls.Add(Me.LabelControl9)
+        Me.Controls.Add(Me.TextEdit11)
+        Me.Controls.Add(Me.TextEdit10)
+        Me.Controls.Add(Me.LabelControl11)
+        Me.Controls.Add(Me.ComboBoxEdit1)
+        Me.Controls.Add(Me.ComboBoxEdit3)
+        Me.Controls.Add(Me.ComboBoxEdit2)
+        Me.Controls.Add(Me.ToolStrip1)
+        Me.Controls.Add(Me.StatusStrip1)
+        Me.Controls.Add(Me.MenuStrip1)
+        Me.GroupControl5.Controls.Add(Me.SimpleButton2)
+        Me.GroupControl5.Controls.Add(Me.SimpleButton1)
+        Me.GroupControl7.Controls.Add(Me.DateEdit5)
+        Me.GroupControl7.Controls.Add(Me.DateEdit6)
+        Me.GroupControl7.Controls.Add(Me.DataGridView3)
+        Me.GroupControl7.Controls.Add(Me.ToolStrip2)
+        Me.GroupControl4.Controls.Add(Me.SimpleButton3)
+        Me.GroupControl4.Controls.Add(Me.TextBox1)
+        Me.GroupControl10.Controls.Add(Me.ComboBoxEdit18)
+        Me.GroupControl6.Controls.Add(Me.GodownMastDataGridView)
+        Me.GroupControl6.Controls.Add(Me.ComboBoxEdit21)
+        Me.MainMenuStrip = Me.MenuStrip1
+        Me.ClientSize = New System.Drawing.Size(880, 739)
+        Me.Name = "JobInDC"
+        Me.Text = "Raw Material Inward"
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+    End Sub
 End Class

@@ -1,7 +1,6 @@
 Imports easyaccount.EasyaccountDataSet
 Imports System.Data.SqlClient
 Imports System.Configuration
-Imports System.Windows.Forms.ComboBox
 Imports CrystalDecisions.CrystalReports.Engine
 Imports CrystalDecisions.Shared
 Imports DevExpress.XtraBars

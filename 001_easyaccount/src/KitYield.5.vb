@@ -1,3 +1,4 @@
+Imports DevExpress.XtraEditors
 Imports System.io
 Imports System.Data.SqlClient
 Imports Excel = Microsoft.Office.Interop.Excel

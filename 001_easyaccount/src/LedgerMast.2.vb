@@ -41,9 +41,7 @@ Partial Public Class LedgerMast
         Me.TAVATMastQuery.Connection.ConnectionString = System.Configuration.ConfigurationManager.AppSettings("MyConnectionString")
         Me.TALedgerMastLedger.Connection.ConnectionString = System.Configuration.ConfigurationManager.AppSettings("MyConnectionString")
 
-        With CurBalance
-            .GetAllLedgerBalanceUpdated()
-        End With
+        CurBalance.GetAllLedgerBalanceUpdated()
 
         ' The integer 0 becomes the text "0" through implicit conversion.
         VATID.Text = 0

@@ -6,8 +6,6 @@ Imports System.ComponentModel
 Imports Microsoft.Office
 Imports Microsoft.Office.Interop
 Imports Microsoft.Office.Interop.Excel
-Imports Microsoft.Office.Interop.Excel.XlBorderWeight
-Imports Microsoft.Office.Interop.Excel.XlLineStyle
 Partial Public Class LedgerView
     Inherits System.Windows.Forms.Form
 

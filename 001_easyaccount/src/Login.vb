@@ -1,7 +1,7 @@
 Imports System.Data.SqlClient
 Imports System.Configuration
 
-Public Class Login
+Partial Public Class Login
     Dim RightUserName As Boolean = False
     Dim RightPassword As Boolean = False
     

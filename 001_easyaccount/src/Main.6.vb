@@ -39,7 +39,7 @@ Partial Public Class Main
         End If
     End Sub
 
-    Private Sub SerialSearchToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SerialSearchToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SerialSearchToolStripMenuItem.Click
         If GeneralSetting.HaveRight(SerialSearch.Name, "RView") = True Then
             SerialSearch.Show()
         Else
@@ -47,7 +47,7 @@ Partial Public Class Main
         End If
     End Sub
 
-    Private Sub CustomerSubmissionToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CustomerSubmissionToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CustomerSubmissionToolStripMenuItem.Click
         If GeneralSetting.HaveRight(WarrentyDelivery.Name, "RView") = True Then
             WarrentyDelivery.Show()
         Else
@@ -55,7 +55,7 @@ Partial Public Class Main
         End If
     End Sub
 
-    Private Sub AgentCommissionReportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AgentCommissionReportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AgentCommissionReportToolStripMenuItem.Click
         If GeneralSetting.HaveRight(RptAgentCom.Name, "RView") = True Then
             RptAgentCom.Show()
         Else
@@ -71,7 +71,7 @@ Partial Public Class Main
         End If
     End Sub
 
-    Private Sub ToolStripMenuItem103_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem103_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem103.Click
         ' Any failure from opening the connection through the three commands jumps to
         ' ErrorHandler, which shows the error number and text in place of "success".
         On Error GoTo ErrorHandler
@@ -109,6 +109,22 @@ ErrorHandler:
     Private Sub OrderwiseSalesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OrderwiseSalesToolStripMenuItem.Click
         If GeneralSetting.HaveRight(RptSalesBill.Name, "RView") = True Then
             RptSalesBill.Show()
+        Else
+            MsgBox("You Have No Rights for this Command..!!", vbOKOnly + vbInformation, "NO RIGHTS..!!")
+        End If
+    End Sub
+
+    Private Sub NewCompanyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewCompanyToolStripMenuItem.Click
+        If GeneralSetting.HaveRight(comp.Name, "RView") = True Then
+            comp.ShowDialog()
+        Else
+            MsgBox("You Have No Rights for this Command..!!", vbOKOnly + vbInformation, "NO RIGHTS..!!")
+        End If
+    End Sub
+
+    Private Sub UserCreationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UserCreationToolStripMenuItem.Click
+        If GeneralSetting.HaveRight(MastUser.Name, "RView") = True Then
+            MastUser.ShowDialog()
         Else
             MsgBox("You Have No Rights for this Command..!!", vbOKOnly + vbInformation, "NO RIGHTS..!!")
         End If

@@ -159,18 +159,6 @@ Partial Public Class PurchaseBill
     Private TransID As Integer
     Private TransRefNumber As Integer
     Private DGVLoad As Boolean
-
-    Private CashLedgerName As String
-
-    Private UseSalesDescFrPurchase As Boolean
     Private UseCustSupList As Boolean
-    Private UpdatePrice As Boolean
-
-    Private PartyTDSID As Integer
-    Private SupDisPer As Decimal
-
-    Private TDSLedgerID As Integer
-    Private TDSLedgerType As String
-    Private PreTDSDedAmount As Decimal
 
 End Class

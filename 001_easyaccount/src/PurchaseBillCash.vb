@@ -52,6 +52,7 @@ Partial Public Class PurchaseBillCash
     Friend WithEvents LabelControl19 As DevExpress.XtraEditors.LabelControl
     Friend WithEvents LabelControl18 As DevExpress.XtraEditors.LabelControl
     Friend WithEvents TextEdit17 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TextEdit28 As DevExpress.XtraEditors.TextEdit
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents FileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
@@ -84,6 +85,7 @@ Partial Public Class PurchaseBillCash
     ''' </summary>
     Dim PurBillNumber As Integer
     Dim LedgerID As Integer
+    Dim RoundOffLedgerID As Integer
     Dim SupplierID As Integer
     ''' <summary>
     ''' A Byte holds only 0 to 255, so a grid row index above 255 cannot be stored here. Converting

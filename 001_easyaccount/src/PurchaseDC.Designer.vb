@@ -47,4 +47,783 @@ Partial Class PurchaseDC
     Friend WithEvents GroupControl4 As DevExpress.XtraEditors.GroupControl
     Friend WithEvents SimpleButton3 As DevExpress.XtraEditors.SimpleButton
 
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Me.ErrorProvider1 = New System.Windows.Forms.ErrorProvider(Me.components)
+        Me.MenuStrip1 = New System.Windows.Forms.MenuStrip
+        Me.FileToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.NewPurchaseDCMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ViewPurchaseDCMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.DeleteDCMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.FindPurchaseDCMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolStripMenuItem3 = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolStripMenuItem4 = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripSeparator
+        Me.ExitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.StatusStrip1 = New System.Windows.Forms.StatusStrip
+        Me.ToolStripStatusLabel1 = New System.Windows.Forms.ToolStripStatusLabel
+        Me.ToolStrip1 = New System.Windows.Forms.ToolStrip
+        Me.ToolStripButton1 = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripLabel1 = New System.Windows.Forms.ToolStripLabel
+        Me.ToolStripSeparator2 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripButton2 = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripSeparator3 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripButton3 = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripSeparator4 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripButton4 = New System.Windows.Forms.ToolStripButton
+        Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
+        Me.GroupControl1 = New DevExpress.XtraEditors.GroupControl
+        Me.EasyaccountDataSet1 = New easyaccount.easyaccountDataSet1
+        Me.GroupControl7 = New DevExpress.XtraEditors.GroupControl
+        Me.PopupContainerEdit2 = New DevExpress.XtraEditors.PopupContainerEdit
+        Me.PopupContainerControl1 = New DevExpress.XtraEditors.PopupContainerControl
+        Me.ComboBoxEdit3 = New DevExpress.XtraEditors.ComboBoxEdit
+        Me.ComboBoxEdit2 = New DevExpress.XtraEditors.ComboBoxEdit
+        Me.GroupControl6 = New DevExpress.XtraEditors.GroupControl
+        Me.SimpleButton3 = New DevExpress.XtraEditors.SimpleButton
+        Me.TextBox1 = New System.Windows.Forms.TextBox
+        Me.DateEdit6 = New DevExpress.XtraEditors.DateEdit
+        Me.DateEdit5 = New DevExpress.XtraEditors.DateEdit
+        Me.DataGridView3 = New System.Windows.Forms.DataGridView
+        Me.ToolStrip2 = New System.Windows.Forms.ToolStrip
+        Me.ToolStripButton6 = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripSeparator5 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripLabel2 = New System.Windows.Forms.ToolStripLabel
+        Me.ToolStripLabel3 = New System.Windows.Forms.ToolStripLabel
+        Me.ToolStripButton11 = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripSeparator7 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripButton7 = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripSeparator8 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripButton12 = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripSeparator6 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripButton9 = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripSeparator9 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripLabel4 = New System.Windows.Forms.ToolStripLabel
+        Me.ToolStripSeparator10 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripButton8 = New System.Windows.Forms.ToolStripButton
+        Me.GodownMastDataGridView = New System.Windows.Forms.DataGridView
+        Me.GodownNameCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.GodownIDCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.GodownMastBindingSource = New System.Windows.Forms.BindingSource(Me.components)
+        Me.ComboBoxEdit21 = New DevExpress.XtraEditors.TextEdit
+        Me.DGVPartyMast = New System.Windows.Forms.DataGridView
+        Me.NameCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.PlaceCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.StreetCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.AreaCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.PincodeCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.PartyIDCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.LedgerIDCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.PriceGroupCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.DiscountCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.PartyMastQueryBindingSource = New System.Windows.Forms.BindingSource(Me.components)
+        Me.EasyaccountDataSet = New easyaccount.easyaccountDataSet
+        Me.DGVPOItems = New System.Windows.Forms.DataGridView
+        Me.PurOrdIDCol2 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.ItemCodeCol2 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.ItemNameCol2 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.ItemIDCol2 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.PurOrderSelDetailBindingSource = New System.Windows.Forms.BindingSource(Me.components)
+        Me.LabelControl26 = New DevExpress.XtraEditors.LabelControl
+        Me.GroupControl5 = New DevExpress.XtraEditors.GroupControl
+        Me.SimpleButton2 = New DevExpress.XtraEditors.SimpleButton
+        Me.SimpleButton1 = New DevExpress.XtraEditors.SimpleButton
+        Me.DGVItemMaster = New System.Windows.Forms.DataGridView
+        Me.ItemCodeCol1 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.ItemNameCol1 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.ItemIDCol1 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.ItemMasterBindingSource = New System.Windows.Forms.BindingSource(Me.components)
+        Me.TextEdit25 = New DevExpress.XtraEditors.TextEdit
+        Me.TextEdit24 = New DevExpress.XtraEditors.TextEdit
+        Me.ComboBoxEdit6 = New DevExpress.XtraEditors.ComboBoxEdit
+        Me.TextEdit22 = New DevExpress.XtraEditors.TextEdit
+        Me.ComboBoxEdit5 = New DevExpress.XtraEditors.ComboBoxEdit
+        Me.TextEdit21 = New DevExpress.XtraEditors.TextEdit
+        Me.ComboBoxEdit4 = New DevExpress.XtraEditors.ComboBoxEdit
+        Me.TextEdit20 = New DevExpress.XtraEditors.TextEdit
+        Me.TextEdit19 = New DevExpress.XtraEditors.TextEdit
+        Me.TextEdit18 = New DevExpress.XtraEditors.TextEdit
+        Me.GroupControl4 = New DevExpress.XtraEditors.GroupControl
+        Me.TextEdit10 = New DevExpress.XtraEditors.TextEdit
+        Me.ComboBoxEdit7 = New DevExpress.XtraEditors.ComboBoxEdit
+        Me.TextEdit8 = New DevExpress.XtraEditors.TextEdit
+        Me.LabelControl9 = New DevExpress.XtraEditors.LabelControl
+        Me.TextEdit7 = New DevExpress.XtraEditors.TextEdit
+        Me.TextEdit9 = New DevExpress.XtraEditors.TextEdit
+        Me.LabelControl21 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl27 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl22 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl23 = New DevExpress.XtraEditors.LabelControl
+        Me.DataGridView1 = New System.Windows.Forms.DataGridView
+        Me.SlNoCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.ItemCodeCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.ItemNameCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.QtyCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.QtyUnitCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.FreeCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.PriceCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.PriceUnitCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.VATPerCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.DutyTypeCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.GodNameCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.MainUnitCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.PurPerCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.InnerUnitCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.UnitNosCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.DecPlaceCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.UnitTypeCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.ItemIDCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.PurOrdIDCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.GodIDCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.OldItemIDCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.GroupControl2 = New DevExpress.XtraEditors.GroupControl
+        Me.Label3 = New System.Windows.Forms.Label
+        Me.TextEdit6 = New DevExpress.XtraEditors.TextEdit
+        Me.LabelControl7 = New DevExpress.XtraEditors.LabelControl
+        Me.TextEdit5 = New DevExpress.XtraEditors.TextEdit
+        Me.TextEdit4 = New DevExpress.XtraEditors.TextEdit
+        Me.TextEdit3 = New DevExpress.XtraEditors.TextEdit
+        Me.LabelControl6 = New DevExpress.XtraEditors.LabelControl
+        Me.DateEdit1 = New DevExpress.XtraEditors.DateEdit
+        Me.TextEdit2 = New DevExpress.XtraEditors.TextEdit
+        Me.LabelControl5 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl2 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl4 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl3 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl1 = New DevExpress.XtraEditors.LabelControl
+        Me.GroupControl3 = New DevExpress.XtraEditors.GroupControl
+        Me.CheckedComboBoxEdit1 = New DevExpress.XtraEditors.CheckedComboBoxEdit
+        Me.TextEdit11 = New DevExpress.XtraEditors.TextEdit
+        Me.LabelControl15 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl14 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl13 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl12 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl11 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl10 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl8 = New DevExpress.XtraEditors.LabelControl
+        Me.DateEdit2 = New DevExpress.XtraEditors.DateEdit
+        Me.LabelControl25 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl24 = New DevExpress.XtraEditors.LabelControl
+        Me.DefaultLookAndFeel1 = New DevExpress.LookAndFeel.DefaultLookAndFeel(Me.components)
+        Me.ComboBoxEdit1 = New DevExpress.XtraEditors.ComboBoxEdit
+        Me.SaveFileDialog1 = New System.Windows.Forms.SaveFileDialog
+        Me.TAPartyMastQuery = New easyaccount.easyaccountDataSetTableAdapters.PartyMastQueryTableAdapter
+        Me.TAItemMaster = New easyaccount.easyaccountDataSetTableAdapters.ItemMasterTableAdapter
+        Me.TAPurOrderSelDetail = New easyaccount.easyaccountDataSet1TableAdapters.PurOrderSelDetailTableAdapter
+        Me.TAGodownMast = New easyaccount.easyaccountDataSet1TableAdapters.GodownMastTableAdapter
+        Me.DCDateCol = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DCNoCol = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.SupNameCol = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.IsDCUsedCol = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.PurBillNoCol = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.PurBillDateCol = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.PurDCIDCol = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ErrorProvider1.ContainerControl = Me
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileToolStripMenuItem})
+        Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
+        Me.MenuStrip1.Name = "MenuStrip1"
+        Me.MenuStrip1.Size = New System.Drawing.Size(941, 24)
+        Me.MenuStrip1.Text = "MenuStrip1"
+        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewPurchaseDCMenuItem, Me.ViewPurchaseDCMenuItem, Me.DeleteDCMenuItem, Me.FindPurchaseDCMenuItem, Me.ToolStripMenuItem2, Me.ToolStripMenuItem3, Me.ToolStripMenuItem4, Me.ToolStripMenuItem1, Me.ExitToolStripMenuItem})
+        Me.FileToolStripMenuItem.Name = "FileToolStripMenuItem"
+        Me.FileToolStripMenuItem.Text = "&File"
+        Me.NewPurchaseDCMenuItem.Name = "NewPurchaseDCMenuItem"
+        Me.NewPurchaseDCMenuItem.Text = "New Purchase DC"
+        Me.ViewPurchaseDCMenuItem.Name = "ViewPurchaseDCMenuItem"
+        Me.ViewPurchaseDCMenuItem.Text = "Open Purchase DC"
+        Me.DeleteDCMenuItem.Name = "DeleteDCMenuItem"
+        Me.DeleteDCMenuItem.Text = "Delete DC"
+        Me.FindPurchaseDCMenuItem.Name = "FindPurchaseDCMenuItem"
+        Me.FindPurchaseDCMenuItem.Text = "View Purchase DCs"
+        Me.ToolStripMenuItem2.Name = "ToolStripMenuItem2"
+        Me.ToolStripMenuItem2.Text = "Ledger Master"
+        Me.ToolStripMenuItem3.Name = "ToolStripMenuItem3"
+        Me.ToolStripMenuItem3.Text = "New Item"
+        Me.ToolStripMenuItem4.Name = "ToolStripMenuItem4"
+        Me.ToolStripMenuItem4.Text = "Delete Item Row"
+        Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
+        Me.ExitToolStripMenuItem.Name = "ExitToolStripMenuItem"
+        Me.ExitToolStripMenuItem.Text = "E&xit"
+        Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripStatusLabel1})
+        Me.StatusStrip1.Location = New System.Drawing.Point(0, 661)
+        Me.StatusStrip1.Name = "StatusStrip1"
+        Me.StatusStrip1.Size = New System.Drawing.Size(941, 22)
+        Me.StatusStrip1.Text = "StatusStrip1"
+        Me.ToolStripStatusLabel1.Name = "ToolStripStatusLabel1"
+        Me.ToolStripStatusLabel1.Text = "ToolStripStatusLabel1"
+        Me.ToolStripStatusLabel1.Visible = False
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButton1, Me.ToolStripSeparator1, Me.ToolStripLabel1, Me.ToolStripSeparator2, Me.ToolStripButton2, Me.ToolStripSeparator3, Me.ToolStripButton3, Me.ToolStripSeparator4, Me.ToolStripButton4})
+        Me.ToolStrip1.Location = New System.Drawing.Point(0, 24)
+        Me.ToolStrip1.Name = "ToolStrip1"
+        Me.ToolStrip1.Size = New System.Drawing.Size(941, 25)
+        Me.ToolStrip1.Text = "ToolStrip1"
+        Me.ToolStripButton1.Name = "ToolStripButton1"
+        Me.ToolStripButton1.Text = "New Purchase DC"
+        Me.ToolStripSeparator1.Name = "ToolStripSeparator1"
+        Me.ToolStripLabel1.Name = "ToolStripLabel1"
+        Me.ToolStripLabel1.Text = "Open Purchase DC"
+        Me.ToolStripSeparator2.Name = "ToolStripSeparator2"
+        Me.ToolStripButton2.Name = "ToolStripButton2"
+        Me.ToolStripButton2.Text = "Delete DC"
+        Me.ToolStripSeparator3.Name = "ToolStripSeparator3"
+        Me.ToolStripButton3.Name = "ToolStripButton3"
+        Me.ToolStripButton3.Text = "E&xit"
+        Me.ToolStripSeparator4.Name = "ToolStripSeparator4"
+        Me.ToolStripButton4.Name = "ToolStripButton4"
+        Me.ToolStripButton4.Text = "View Purchase DCs"
+        Me.Timer1.Interval = 500
+        Me.GroupControl1.Controls.Add(Me.GroupControl7)
+        Me.GroupControl1.Controls.Add(Me.GodownMastDataGridView)
+        Me.GroupControl1.Controls.Add(Me.DGVPartyMast)
+        Me.GroupControl1.Controls.Add(Me.DGVPOItems)
+        Me.GroupControl1.Controls.Add(Me.PopupContainerControl1)
+        Me.GroupControl1.Controls.Add(Me.LabelControl26)
+        Me.GroupControl1.Controls.Add(Me.GroupControl5)
+        Me.GroupControl1.Controls.Add(Me.DGVItemMaster)
+        Me.GroupControl1.Controls.Add(Me.TextEdit25)
+        Me.GroupControl1.Controls.Add(Me.TextEdit24)
+        Me.GroupControl1.Controls.Add(Me.ComboBoxEdit6)
+        Me.GroupControl1.Controls.Add(Me.TextEdit22)
+        Me.GroupControl1.Controls.Add(Me.ComboBoxEdit5)
+        Me.GroupControl1.Controls.Add(Me.TextEdit21)
+        Me.GroupControl1.Controls.Add(Me.ComboBoxEdit4)
+        Me.GroupControl1.Controls.Add(Me.TextEdit20)
+        Me.GroupControl1.Controls.Add(Me.TextEdit19)
+        Me.GroupControl1.Controls.Add(Me.TextEdit18)
+        Me.GroupControl1.Controls.Add(Me.GroupControl4)
+        Me.GroupControl1.Controls.Add(Me.DataGridView1)
+        Me.GroupControl1.Controls.Add(Me.GroupControl2)
+        Me.GroupControl1.Controls.Add(Me.GroupControl3)
+        Me.GroupControl1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.GroupControl1.Location = New System.Drawing.Point(0, 49)
+        Me.GroupControl1.Name = "GroupControl1"
+        Me.GroupControl1.Size = New System.Drawing.Size(941, 612)
+        Me.EasyaccountDataSet1.DataSetName = "easyaccountDataSet1"
+        Me.GroupControl7.Controls.Add(Me.PopupContainerEdit2)
+        Me.GroupControl7.Controls.Add(Me.GroupControl6)
+        Me.GroupControl7.Controls.Add(Me.DateEdit6)
+        Me.GroupControl7.Controls.Add(Me.DateEdit5)
+        Me.GroupControl7.Controls.Add(Me.DataGridView3)
+        Me.GroupControl7.Controls.Add(Me.ToolStrip2)
+        Me.GroupControl7.Location = New System.Drawing.Point(917, 482)
+        Me.GroupControl7.Name = "GroupControl7"
+        Me.GroupControl7.Size = New System.Drawing.Size(861, 154)
+        Me.GroupControl7.Visible = False
+        Me.PopupContainerEdit2.Location = New System.Drawing.Point(405, 22)
+        Me.PopupContainerEdit2.Name = "PopupContainerEdit2"
+        Me.PopupContainerEdit2.Properties.PopupControl = Me.PopupContainerControl1
+        Me.PopupContainerEdit2.Size = New System.Drawing.Size(95, 20)
+        Me.PopupContainerControl1.Controls.Add(Me.ComboBoxEdit3)
+        Me.PopupContainerControl1.Controls.Add(Me.ComboBoxEdit2)
+        Me.PopupContainerControl1.Location = New System.Drawing.Point(515, 290)
+        Me.PopupContainerControl1.Name = "PopupContainerControl1"
+        Me.PopupContainerControl1.Size = New System.Drawing.Size(348, 68)
+        Me.ComboBoxEdit3.Location = New System.Drawing.Point(94, 35)
+        Me.ComboBoxEdit3.Name = "ComboBoxEdit3"
+        Me.ComboBoxEdit3.Size = New System.Drawing.Size(81, 20)
+        Me.ComboBoxEdit2.Location = New System.Drawing.Point(94, 9)
+        Me.ComboBoxEdit2.Name = "ComboBoxEdit2"
+        Me.ComboBoxEdit2.Size = New System.Drawing.Size(238, 20)
+        Me.GroupControl6.Controls.Add(Me.SimpleButton3)
+        Me.GroupControl6.Controls.Add(Me.TextBox1)
+        Me.GroupControl6.Location = New System.Drawing.Point(49, 94)
+        Me.GroupControl6.Name = "GroupControl6"
+        Me.GroupControl6.Size = New System.Drawing.Size(799, 402)
+        Me.GroupControl6.Visible = False
+        Me.SimpleButton3.Location = New System.Drawing.Point(741, 4)
+        Me.SimpleButton3.Name = "SimpleButton3"
+        Me.SimpleButton3.Size = New System.Drawing.Size(46, 18)
+        Me.SimpleButton3.Text = "Close"
+        Me.TextBox1.Location = New System.Drawing.Point(2, 22)
+        Me.TextBox1.Multiline = True
+        Me.TextBox1.Name = "TextBox1"
+        Me.TextBox1.ScrollBars = System.Windows.Forms.ScrollBars.Both
+        Me.TextBox1.Size = New System.Drawing.Size(795, 378)
+        Me.TextBox1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.DateEdit6.Location = New System.Drawing.Point(177, 23)
+        Me.DateEdit6.Name = "DateEdit6"
+        Me.DateEdit6.Size = New System.Drawing.Size(89, 20)
+        Me.DateEdit5.Location = New System.Drawing.Point(69, 23)
+        Me.DateEdit5.Name = "DateEdit5"
+        Me.DateEdit5.Size = New System.Drawing.Size(89, 20)
+        Me.DataGridView3.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DCDateCol, Me.DCNoCol, Me.SupNameCol, Me.IsDCUsedCol, Me.PurBillNoCol, Me.PurBillDateCol, Me.PurDCIDCol})
+        Me.DataGridView3.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.DataGridView3.Location = New System.Drawing.Point(2, 47)
+        Me.DataGridView3.Name = "DataGridView3"
+        Me.DataGridView3.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.DataGridView3.Size = New System.Drawing.Size(857, 105)
+        Me.ToolStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButton6, Me.ToolStripSeparator5, Me.ToolStripLabel2, Me.ToolStripLabel3, Me.ToolStripButton11, Me.ToolStripSeparator7, Me.ToolStripButton7, Me.ToolStripSeparator8, Me.ToolStripButton12, Me.ToolStripSeparator6, Me.ToolStripButton9, Me.ToolStripSeparator9, Me.ToolStripLabel4, Me.ToolStripSeparator10, Me.ToolStripButton8})
+        Me.ToolStrip2.Location = New System.Drawing.Point(2, 22)
+        Me.ToolStrip2.Name = "ToolStrip2"
+        Me.ToolStrip2.Size = New System.Drawing.Size(857, 25)
+        Me.ToolStrip2.Text = "ToolStrip2"
+        Me.ToolStripButton6.Name = "ToolStripButton6"
+        Me.ToolStripButton6.Text = "Refresh"
+        Me.ToolStripSeparator5.Name = "ToolStripSeparator5"
+        Me.ToolStripLabel2.Name = "ToolStripLabel2"
+        Me.ToolStripLabel2.Text = "From"
+        Me.ToolStripLabel3.Name = "ToolStripLabel3"
+        Me.ToolStripLabel3.Text = "To"
+        Me.ToolStripButton11.Name = "ToolStripButton11"
+        Me.ToolStripButton11.Text = "View DCs"
+        Me.ToolStripSeparator7.Name = "ToolStripSeparator7"
+        Me.ToolStripButton7.Name = "ToolStripButton7"
+        Me.ToolStripButton7.Text = "Print"
+        Me.ToolStripSeparator8.Name = "ToolStripSeparator8"
+        Me.ToolStripButton12.Name = "ToolStripButton12"
+        Me.ToolStripButton12.Text = "Export to Excel"
+        Me.ToolStripSeparator6.Name = "ToolStripSeparator6"
+        Me.ToolStripButton9.Name = "ToolStripButton9"
+        Me.ToolStripButton9.Text = "Save"
+        Me.ToolStripSeparator9.Name = "ToolStripSeparator9"
+        Me.ToolStripLabel4.Name = "ToolStripLabel4"
+        Me.ToolStripLabel4.Text = "Find Entry"
+        Me.ToolStripSeparator10.Name = "ToolStripSeparator10"
+        Me.ToolStripButton8.Name = "ToolStripButton8"
+        Me.ToolStripButton8.Text = "Close"
+        Me.GodownMastDataGridView.AutoGenerateColumns = False
+        Me.GodownMastDataGridView.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.GodownNameCol, Me.GodownIDCol})
+        Me.GodownMastDataGridView.DataSource = Me.GodownMastBindingSource
+        Me.GodownMastDataGridView.Location = New System.Drawing.Point(459, 0)
+        Me.GodownMastDataGridView.Name = "GodownMastDataGridView"
+        Me.GodownMastDataGridView.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.GodownMastDataGridView.Size = New System.Drawing.Size(224, 179)
+        Me.GodownMastDataGridView.Visible = False
+        Me.GodownNameCol.DataPropertyName = "GodownName"
+        Me.GodownNameCol.HeaderText = "Godown Name"
+        Me.GodownNameCol.Name = "GodownNameCol"
+        Me.GodownIDCol.DataPropertyName = "GodownID"
+        Me.GodownIDCol.HeaderText = "GodownID"
+        Me.GodownIDCol.Name = "GodownIDCol"
+        Me.GodownIDCol.Visible = False
+        Me.GodownMastBindingSource.DataMember = "GodownMast"
+        Me.GodownMastBindingSource.DataSource = Me.EasyaccountDataSet1
+        Me.ComboBoxEdit21.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.ComboBoxEdit21.Location = New System.Drawing.Point(2, 22)
+        Me.ComboBoxEdit21.Name = "ComboBoxEdit21"
+        Me.ComboBoxEdit21.Size = New System.Drawing.Size(259, 20)
+        Me.DGVPartyMast.AutoGenerateColumns = False
+        Me.DGVPartyMast.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.NameCol, Me.PlaceCol, Me.StreetCol, Me.AreaCol, Me.PincodeCol, Me.PartyIDCol, Me.LedgerIDCol, Me.PriceGroupCol, Me.DiscountCol})
+        Me.DGVPartyMast.DataSource = Me.PartyMastQueryBindingSource
+        Me.DGVPartyMast.Location = New System.Drawing.Point(45, 117)
+        Me.DGVPartyMast.Name = "DGVPartyMast"
+        Me.DGVPartyMast.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.DGVPartyMast.Size = New System.Drawing.Size(404, 183)
+        Me.DGVPartyMast.Visible = False
+        Me.NameCol.DataPropertyName = "Name"
+        Me.NameCol.HeaderText = "Supplier Name"
+        Me.NameCol.Name = "NameCol"
+        Me.PlaceCol.DataPropertyName = "Place"
+        Me.PlaceCol.HeaderText = "Place"
+        Me.PlaceCol.Name = "PlaceCol"
+        Me.StreetCol.DataPropertyName = "Street"
+        Me.StreetCol.HeaderText = "Street"
+        Me.StreetCol.Name = "StreetCol"
+        Me.StreetCol.Visible = False
+        Me.AreaCol.DataPropertyName = "Area"
+        Me.AreaCol.HeaderText = "Area"
+        Me.AreaCol.Name = "AreaCol"
+        Me.AreaCol.Visible = False
+        Me.PincodeCol.DataPropertyName = "Pincode"
+        Me.PincodeCol.HeaderText = "Pincode"
+        Me.PincodeCol.Name = "PincodeCol"
+        Me.PincodeCol.Visible = False
+        Me.PartyIDCol.DataPropertyName = "PartyID"
+        Me.PartyIDCol.HeaderText = "PartyID"
+        Me.PartyIDCol.Name = "PartyIDCol"
+        Me.PartyIDCol.Visible = False
+        Me.LedgerIDCol.DataPropertyName = "LedgerID"
+        Me.LedgerIDCol.HeaderText = "LedgerID"
+        Me.LedgerIDCol.Name = "LedgerIDCol"
+        Me.LedgerIDCol.Visible = False
+        Me.PriceGroupCol.DataPropertyName = "PriceGroup"
+        Me.PriceGroupCol.HeaderText = "PriceGroup"
+        Me.PriceGroupCol.Name = "PriceGroupCol"
+        Me.PriceGroupCol.Visible = False
+        Me.DiscountCol.DataPropertyName = "Discount"
+        Me.DiscountCol.HeaderText = "Discount"
+        Me.DiscountCol.Name = "DiscountCol"
+        Me.DiscountCol.Visible = False
+        Me.PartyMastQueryBindingSource.DataMember = "PartyMastQuery"
+        Me.PartyMastQueryBindingSource.DataSource = Me.EasyaccountDataSet
+        Me.EasyaccountDataSet.DataSetName = "easyaccountDataSet"
+        Me.DGVPOItems.AutoGenerateColumns = False
+        Me.DGVPOItems.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.PurOrdIDCol2, Me.ItemCodeCol2, Me.ItemNameCol2, Me.ItemIDCol2})
+        Me.DGVPOItems.DataSource = Me.PurOrderSelDetailBindingSource
+        Me.DGVPOItems.Location = New System.Drawing.Point(460, 1)
+        Me.DGVPOItems.Name = "DGVPOItems"
+        Me.DGVPOItems.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.DGVPOItems.Size = New System.Drawing.Size(404, 178)
+        Me.DGVPOItems.Visible = False
+        Me.PurOrdIDCol2.DataPropertyName = "PurOrdID"
+        Me.PurOrdIDCol2.HeaderText = "PurOrdID"
+        Me.PurOrdIDCol2.Name = "PurOrdIDCol2"
+        Me.PurOrdIDCol2.Visible = False
+        Me.ItemCodeCol2.DataPropertyName = "ItemCode"
+        Me.ItemCodeCol2.HeaderText = "Item Code"
+        Me.ItemCodeCol2.Name = "ItemCodeCol2"
+        Me.ItemNameCol2.DataPropertyName = "ItemName"
+        Me.ItemNameCol2.HeaderText = "Item Name"
+        Me.ItemNameCol2.Name = "ItemNameCol2"
+        Me.ItemIDCol2.DataPropertyName = "ItemID"
+        Me.ItemIDCol2.HeaderText = "ItemID"
+        Me.ItemIDCol2.Name = "ItemIDCol2"
+        Me.ItemIDCol2.Visible = False
+        Me.PurOrderSelDetailBindingSource.DataMember = "PurOrderSelDetail"
+        Me.PurOrderSelDetailBindingSource.DataSource = Me.EasyaccountDataSet1
+        Me.LabelControl26.Location = New System.Drawing.Point(5, 586)
+        Me.LabelControl26.Name = "LabelControl26"
+        Me.LabelControl26.Size = New System.Drawing.Size(165, 13)
+        Me.LabelControl26.Text = "Total Purchase of the Month :"
+        Me.GroupControl5.Controls.Add(Me.SimpleButton2)
+        Me.GroupControl5.Controls.Add(Me.SimpleButton1)
+        Me.GroupControl5.Location = New System.Drawing.Point(406, 517)
+        Me.GroupControl5.Name = "GroupControl5"
+        Me.GroupControl5.Size = New System.Drawing.Size(167, 79)
+        Me.GroupControl5.Text = "Are You Sure to Save...??"
+        Me.GroupControl5.Visible = False
+        Me.SimpleButton2.Location = New System.Drawing.Point(84, 37)
+        Me.SimpleButton2.Name = "SimpleButton2"
+        Me.SimpleButton2.Size = New System.Drawing.Size(51, 26)
+        Me.SimpleButton2.Text = "No"
+        Me.SimpleButton1.Location = New System.Drawing.Point(27, 37)
+        Me.SimpleButton1.Name = "SimpleButton1"
+        Me.SimpleButton1.Size = New System.Drawing.Size(51, 26)
+        Me.SimpleButton1.Text = "Yes"
+        Me.DGVItemMaster.AutoGenerateColumns = False
+        Me.DGVItemMaster.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ItemCodeCol1, Me.ItemNameCol1, Me.ItemIDCol1})
+        Me.DGVItemMaster.DataSource = Me.ItemMasterBindingSource
+        Me.DGVItemMaster.Location = New System.Drawing.Point(527, 1)
+        Me.DGVItemMaster.Name = "DGVItemMaster"
+        Me.DGVItemMaster.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.DGVItemMaster.Size = New System.Drawing.Size(409, 178)
+        Me.DGVItemMaster.Visible = False
+        Me.ItemCodeCol1.DataPropertyName = "ItemCode"
+        Me.ItemCodeCol1.HeaderText = "Item Code"
+        Me.ItemCodeCol1.Name = "ItemCodeCol1"
+        Me.ItemNameCol1.DataPropertyName = "ItemName"
+        Me.ItemNameCol1.HeaderText = "Item Name"
+        Me.ItemNameCol1.Name = "ItemNameCol1"
+        Me.ItemIDCol1.DataPropertyName = "ItemID"
+        Me.ItemIDCol1.HeaderText = "ItemID"
+        Me.ItemIDCol1.Name = "ItemIDCol1"
+        Me.ItemIDCol1.Visible = False
+        Me.ItemMasterBindingSource.DataMember = "ItemMaster"
+        Me.ItemMasterBindingSource.DataSource = Me.EasyaccountDataSet
+        Me.TextEdit25.Location = New System.Drawing.Point(693, 452)
+        Me.TextEdit25.Name = "TextEdit25"
+        Me.TextEdit25.Size = New System.Drawing.Size(41, 20)
+        Me.TextEdit25.Visible = False
+        Me.TextEdit24.Location = New System.Drawing.Point(522, 452)
+        Me.TextEdit24.Name = "TextEdit24"
+        Me.TextEdit24.Size = New System.Drawing.Size(51, 20)
+        Me.TextEdit24.Visible = False
+        Me.ComboBoxEdit6.Location = New System.Drawing.Point(459, 452)
+        Me.ComboBoxEdit6.Name = "ComboBoxEdit6"
+        Me.ComboBoxEdit6.Size = New System.Drawing.Size(50, 20)
+        Me.ComboBoxEdit6.Visible = False
+        Me.ComboBoxEdit6.Properties.Items.AddRange(New Object() {"Direct DC", "DC for POs"})
+        Me.TextEdit22.Location = New System.Drawing.Point(371, 221)
+        Me.TextEdit22.Name = "TextEdit22"
+        Me.TextEdit22.Size = New System.Drawing.Size(27, 20)
+        Me.TextEdit22.Visible = False
+        Me.ComboBoxEdit5.Location = New System.Drawing.Point(420, 215)
+        Me.ComboBoxEdit5.Name = "ComboBoxEdit5"
+        Me.ComboBoxEdit5.Size = New System.Drawing.Size(28, 20)
+        Me.ComboBoxEdit5.Visible = False
+        Me.ComboBoxEdit5.Properties.Items.AddRange(New Object() {"Paid", "To Pay", "None"})
+        Me.TextEdit21.Location = New System.Drawing.Point(300, 219)
+        Me.TextEdit21.Name = "TextEdit21"
+        Me.TextEdit21.Size = New System.Drawing.Size(41, 20)
+        Me.TextEdit21.Visible = False
+        Me.ComboBoxEdit4.Location = New System.Drawing.Point(224, 219)
+        Me.ComboBoxEdit4.Name = "ComboBoxEdit4"
+        Me.ComboBoxEdit4.Size = New System.Drawing.Size(57, 20)
+        Me.ComboBoxEdit4.Visible = False
+        Me.TextEdit20.Location = New System.Drawing.Point(160, 221)
+        Me.TextEdit20.Name = "TextEdit20"
+        Me.TextEdit20.Size = New System.Drawing.Size(39, 20)
+        Me.TextEdit20.Visible = False
+        Me.TextEdit19.Location = New System.Drawing.Point(89, 220)
+        Me.TextEdit19.Name = "TextEdit19"
+        Me.TextEdit19.Size = New System.Drawing.Size(43, 20)
+        Me.TextEdit19.Visible = False
+        Me.TextEdit18.Location = New System.Drawing.Point(15, 220)
+        Me.TextEdit18.Name = "TextEdit18"
+        Me.TextEdit18.Size = New System.Drawing.Size(49, 20)
+        Me.TextEdit18.Visible = False
+        Me.GroupControl4.Controls.Add(Me.TextEdit10)
+        Me.GroupControl4.Controls.Add(Me.ComboBoxEdit7)
+        Me.GroupControl4.Controls.Add(Me.TextEdit8)
+        Me.GroupControl4.Controls.Add(Me.LabelControl9)
+        Me.GroupControl4.Controls.Add(Me.TextEdit7)
+        Me.GroupControl4.Controls.Add(Me.TextEdit9)
+        Me.GroupControl4.Controls.Add(Me.LabelControl21)
+        Me.GroupControl4.Controls.Add(Me.LabelControl27)
+        Me.GroupControl4.Controls.Add(Me.LabelControl22)
+        Me.GroupControl4.Controls.Add(Me.LabelControl23)
+        Me.GroupControl4.Location = New System.Drawing.Point(5, 410)
+        Me.GroupControl4.Name = "GroupControl4"
+        Me.GroupControl4.Size = New System.Drawing.Size(393, 174)
+        Me.GroupControl4.Text = "Transport && Packing Details"
+        Me.TextEdit10.Location = New System.Drawing.Point(286, 44)
+        Me.TextEdit10.Name = "TextEdit10"
+        Me.TextEdit10.Size = New System.Drawing.Size(102, 20)
+        Me.ComboBoxEdit7.Location = New System.Drawing.Point(150, 128)
+        Me.ComboBoxEdit7.Name = "ComboBoxEdit7"
+        Me.ComboBoxEdit7.Properties.Items.AddRange(New Object() {"Paid", "To Pay", "None"})
+        Me.ComboBoxEdit7.Size = New System.Drawing.Size(76, 20)
+        Me.TextEdit8.Location = New System.Drawing.Point(150, 86)
+        Me.TextEdit8.Name = "TextEdit8"
+        Me.TextEdit8.Size = New System.Drawing.Size(238, 20)
+        Me.LabelControl9.Location = New System.Drawing.Point(231, 131)
+        Me.LabelControl9.Name = "LabelControl9"
+        Me.LabelControl9.Size = New System.Drawing.Size(86, 13)
+        Me.LabelControl9.Text = "Packing Details"
+        Me.TextEdit7.Location = New System.Drawing.Point(331, 107)
+        Me.TextEdit7.Name = "TextEdit7"
+        Me.TextEdit7.Size = New System.Drawing.Size(57, 20)
+        Me.TextEdit9.Location = New System.Drawing.Point(150, 107)
+        Me.TextEdit9.Name = "TextEdit9"
+        Me.TextEdit9.Size = New System.Drawing.Size(110, 20)
+        Me.LabelControl21.Location = New System.Drawing.Point(104, 131)
+        Me.LabelControl21.Name = "LabelControl21"
+        Me.LabelControl21.Size = New System.Drawing.Size(40, 13)
+        Me.LabelControl21.Text = "Freight"
+        Me.LabelControl27.Location = New System.Drawing.Point(87, 110)
+        Me.LabelControl27.Name = "LabelControl27"
+        Me.LabelControl27.Size = New System.Drawing.Size(57, 13)
+        Me.LabelControl27.Text = "Vehicle No"
+        Me.LabelControl22.Location = New System.Drawing.Point(266, 109)
+        Me.LabelControl22.Name = "LabelControl22"
+        Me.LabelControl22.Size = New System.Drawing.Size(60, 13)
+        Me.LabelControl22.Text = "Receipt No"
+        Me.LabelControl23.Location = New System.Drawing.Point(6, 89)
+        Me.LabelControl23.Name = "LabelControl23"
+        Me.LabelControl23.Size = New System.Drawing.Size(138, 13)
+        Me.LabelControl23.Text = "Transport/Courier Name"
+        Me.DataGridView1.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.SlNoCol, Me.ItemCodeCol, Me.ItemNameCol, Me.QtyCol, Me.QtyUnitCol, Me.FreeCol, Me.PriceCol, Me.PriceUnitCol, Me.VATPerCol, Me.DutyTypeCol, Me.GodNameCol, Me.MainUnitCol, Me.PurPerCol, Me.InnerUnitCol, Me.UnitNosCol, Me.DecPlaceCol, Me.UnitTypeCol, Me.ItemIDCol, Me.PurOrdIDCol, Me.GodIDCol, Me.OldItemIDCol})
+        Me.DataGridView1.Location = New System.Drawing.Point(5, 188)
+        Me.DataGridView1.Name = "DataGridView1"
+        Me.DataGridView1.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.DataGridView1.Size = New System.Drawing.Size(931, 184)
+        Me.SlNoCol.HeaderText = "SlNo"
+        Me.SlNoCol.Name = "SlNoCol"
+        Me.ItemCodeCol.HeaderText = "Item Code"
+        Me.ItemCodeCol.Name = "ItemCodeCol"
+        Me.ItemNameCol.HeaderText = "Item Name"
+        Me.ItemNameCol.Name = "ItemNameCol"
+        Me.QtyCol.HeaderText = "Quantity"
+        Me.QtyCol.Name = "QtyCol"
+        Me.QtyUnitCol.HeaderText = "Unit"
+        Me.QtyUnitCol.Name = "QtyUnitCol"
+        Me.FreeCol.HeaderText = "Free Nos"
+        Me.FreeCol.Name = "FreeCol"
+        Me.PriceCol.HeaderText = "Price"
+        Me.PriceCol.Name = "PriceCol"
+        Me.PriceUnitCol.HeaderText = "Per Unit"
+        Me.PriceUnitCol.Name = "PriceUnitCol"
+        Me.VATPerCol.HeaderText = "VATPerCol"
+        Me.VATPerCol.Name = "VATPerCol"
+        Me.VATPerCol.Visible = False
+        Me.DutyTypeCol.HeaderText = "dutytype"
+        Me.DutyTypeCol.Name = "DutyTypeCol"
+        Me.DutyTypeCol.Visible = False
+        Me.GodNameCol.HeaderText = "GodName"
+        Me.GodNameCol.Name = "GodNameCol"
+        Me.GodNameCol.Visible = False
+        Me.MainUnitCol.HeaderText = "mainunit"
+        Me.MainUnitCol.Name = "MainUnitCol"
+        Me.MainUnitCol.Visible = False
+        Me.PurPerCol.HeaderText = "PurPer"
+        Me.PurPerCol.Name = "PurPerCol"
+        Me.PurPerCol.Visible = False
+        Me.InnerUnitCol.HeaderText = "innerunit"
+        Me.InnerUnitCol.Name = "InnerUnitCol"
+        Me.InnerUnitCol.Visible = False
+        Me.UnitNosCol.HeaderText = "unitnos"
+        Me.UnitNosCol.Name = "UnitNosCol"
+        Me.UnitNosCol.Visible = False
+        Me.DecPlaceCol.HeaderText = "DecPlace"
+        Me.DecPlaceCol.Name = "DecPlaceCol"
+        Me.DecPlaceCol.Visible = False
+        Me.UnitTypeCol.HeaderText = "UnitType"
+        Me.UnitTypeCol.Name = "UnitTypeCol"
+        Me.UnitTypeCol.Visible = False
+        Me.ItemIDCol.HeaderText = "ItemID"
+        Me.ItemIDCol.Name = "ItemIDCol"
+        Me.ItemIDCol.Visible = False
+        Me.PurOrdIDCol.HeaderText = "PurOrdID"
+        Me.PurOrdIDCol.Name = "PurOrdIDCol"
+        Me.PurOrdIDCol.Visible = False
+        Me.GodIDCol.HeaderText = "GodID"
+        Me.GodIDCol.Name = "GodIDCol"
+        Me.GodIDCol.Visible = False
+        Me.OldItemIDCol.HeaderText = "OldItemID"
+        Me.OldItemIDCol.Name = "OldItemIDCol"
+        Me.OldItemIDCol.Visible = False
+        Me.GroupControl2.Controls.Add(Me.Label3)
+        Me.GroupControl2.Controls.Add(Me.TextEdit6)
+        Me.GroupControl2.Controls.Add(Me.LabelControl7)
+        Me.GroupControl2.Controls.Add(Me.TextEdit5)
+        Me.GroupControl2.Controls.Add(Me.TextEdit4)
+        Me.GroupControl2.Controls.Add(Me.TextEdit3)
+        Me.GroupControl2.Controls.Add(Me.LabelControl6)
+        Me.GroupControl2.Controls.Add(Me.DateEdit1)
+        Me.GroupControl2.Controls.Add(Me.TextEdit2)
+        Me.GroupControl2.Controls.Add(Me.LabelControl5)
+        Me.GroupControl2.Controls.Add(Me.LabelControl2)
+        Me.GroupControl2.Controls.Add(Me.LabelControl4)
+        Me.GroupControl2.Controls.Add(Me.LabelControl3)
+        Me.GroupControl2.Controls.Add(Me.LabelControl1)
+        Me.GroupControl2.Location = New System.Drawing.Point(5, 23)
+        Me.GroupControl2.Name = "GroupControl2"
+        Me.GroupControl2.Size = New System.Drawing.Size(449, 159)
+        Me.GroupControl2.Text = "Supplier Details"
+        Me.Label3.Location = New System.Drawing.Point(117, 31)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(17, 17)
+        Me.Label3.Text = "0"
+        Me.TextEdit6.Location = New System.Drawing.Point(366, 114)
+        Me.TextEdit6.Name = "TextEdit6"
+        Me.TextEdit6.Size = New System.Drawing.Size(66, 20)
+        Me.LabelControl7.Location = New System.Drawing.Point(316, 117)
+        Me.LabelControl7.Name = "LabelControl7"
+        Me.LabelControl7.Size = New System.Drawing.Size(44, 13)
+        Me.LabelControl7.Text = "Pincode"
+        Me.TextEdit5.Location = New System.Drawing.Point(120, 114)
+        Me.TextEdit5.Name = "TextEdit5"
+        Me.TextEdit5.Size = New System.Drawing.Size(190, 20)
+        Me.TextEdit4.Location = New System.Drawing.Point(120, 93)
+        Me.TextEdit4.Name = "TextEdit4"
+        Me.TextEdit4.Size = New System.Drawing.Size(273, 20)
+        Me.TextEdit3.Location = New System.Drawing.Point(120, 72)
+        Me.TextEdit3.Name = "TextEdit3"
+        Me.TextEdit3.Size = New System.Drawing.Size(273, 20)
+        Me.LabelControl6.Location = New System.Drawing.Point(87, 96)
+        Me.LabelControl6.Name = "LabelControl6"
+        Me.LabelControl6.Size = New System.Drawing.Size(27, 13)
+        Me.LabelControl6.Text = "Area"
+        Me.DateEdit1.Location = New System.Drawing.Point(301, 30)
+        Me.DateEdit1.Name = "DateEdit1"
+        Me.DateEdit1.Size = New System.Drawing.Size(92, 20)
+        Me.TextEdit2.Location = New System.Drawing.Point(120, 51)
+        Me.TextEdit2.Name = "TextEdit2"
+        Me.TextEdit2.Size = New System.Drawing.Size(312, 20)
+        Me.LabelControl5.Location = New System.Drawing.Point(78, 75)
+        Me.LabelControl5.Name = "LabelControl5"
+        Me.LabelControl5.Size = New System.Drawing.Size(36, 13)
+        Me.LabelControl5.Text = "Street"
+        Me.LabelControl2.Location = New System.Drawing.Point(84, 117)
+        Me.LabelControl2.Name = "LabelControl2"
+        Me.LabelControl2.Size = New System.Drawing.Size(30, 13)
+        Me.LabelControl2.Text = "Place"
+        Me.LabelControl4.Location = New System.Drawing.Point(213, 33)
+        Me.LabelControl4.Name = "LabelControl4"
+        Me.LabelControl4.Size = New System.Drawing.Size(82, 13)
+        Me.LabelControl4.Text = "Purchase Date"
+        Me.LabelControl3.Location = New System.Drawing.Point(33, 54)
+        Me.LabelControl3.Name = "LabelControl3"
+        Me.LabelControl3.Size = New System.Drawing.Size(81, 13)
+        Me.LabelControl3.Text = "Supplier Name"
+        Me.LabelControl1.Location = New System.Drawing.Point(23, 33)
+        Me.LabelControl1.Name = "LabelControl1"
+        Me.LabelControl1.Size = New System.Drawing.Size(91, 13)
+        Me.LabelControl1.Text = "Purchase Ref No"
+        Me.GroupControl3.Controls.Add(Me.CheckedComboBoxEdit1)
+        Me.GroupControl3.Controls.Add(Me.TextEdit11)
+        Me.GroupControl3.Controls.Add(Me.LabelControl15)
+        Me.GroupControl3.Controls.Add(Me.LabelControl14)
+        Me.GroupControl3.Controls.Add(Me.LabelControl13)
+        Me.GroupControl3.Controls.Add(Me.LabelControl12)
+        Me.GroupControl3.Controls.Add(Me.LabelControl11)
+        Me.GroupControl3.Controls.Add(Me.LabelControl10)
+        Me.GroupControl3.Controls.Add(Me.LabelControl8)
+        Me.GroupControl3.Controls.Add(Me.DateEdit2)
+        Me.GroupControl3.Controls.Add(Me.LabelControl25)
+        Me.GroupControl3.Controls.Add(Me.LabelControl24)
+        Me.GroupControl3.Location = New System.Drawing.Point(460, 23)
+        Me.GroupControl3.Name = "GroupControl3"
+        Me.GroupControl3.Size = New System.Drawing.Size(476, 159)
+        Me.GroupControl3.Text = "DC Details"
+        Me.CheckedComboBoxEdit1.Location = New System.Drawing.Point(107, 112)
+        Me.CheckedComboBoxEdit1.Name = "CheckedComboBoxEdit1"
+        Me.CheckedComboBoxEdit1.Size = New System.Drawing.Size(100, 20)
+        Me.TextEdit11.Location = New System.Drawing.Point(259, 112)
+        Me.TextEdit11.Name = "TextEdit11"
+        Me.TextEdit11.Size = New System.Drawing.Size(147, 20)
+        Me.LabelControl15.Location = New System.Drawing.Point(212, 136)
+        Me.LabelControl15.Name = "LabelControl15"
+        Me.LabelControl15.Size = New System.Drawing.Size(45, 13)
+        Me.LabelControl15.Text = "DC Date"
+        Me.LabelControl14.Location = New System.Drawing.Point(62, 136)
+        Me.LabelControl14.Name = "LabelControl14"
+        Me.LabelControl14.Size = New System.Drawing.Size(38, 13)
+        Me.LabelControl14.Text = "DC Nos"
+        Me.LabelControl13.Location = New System.Drawing.Point(212, 115)
+        Me.LabelControl13.Name = "LabelControl13"
+        Me.LabelControl13.Size = New System.Drawing.Size(45, 13)
+        Me.LabelControl13.Text = "PO Date"
+        Me.LabelControl12.Location = New System.Drawing.Point(62, 115)
+        Me.LabelControl12.Name = "LabelControl12"
+        Me.LabelControl12.Size = New System.Drawing.Size(38, 13)
+        Me.LabelControl12.Text = "PO Nos"
+        Me.LabelControl11.Location = New System.Drawing.Point(210, 94)
+        Me.LabelControl11.Name = "LabelControl11"
+        Me.LabelControl11.Size = New System.Drawing.Size(47, 13)
+        Me.LabelControl11.Text = "Bill Type"
+        Me.LabelControl10.Location = New System.Drawing.Point(6, 73)
+        Me.LabelControl10.Name = "LabelControl10"
+        Me.LabelControl10.Size = New System.Drawing.Size(94, 13)
+        Me.LabelControl10.Text = "Purchase Ledger"
+        Me.LabelControl8.Location = New System.Drawing.Point(33, 94)
+        Me.LabelControl8.Name = "LabelControl8"
+        Me.LabelControl8.Size = New System.Drawing.Size(67, 13)
+        Me.LabelControl8.Text = "Credit/Cash"
+        Me.DateEdit2.Location = New System.Drawing.Point(284, 28)
+        Me.DateEdit2.Name = "DateEdit2"
+        Me.DateEdit2.Size = New System.Drawing.Size(97, 20)
+        Me.LabelControl25.Location = New System.Drawing.Point(18, 31)
+        Me.LabelControl25.Name = "LabelControl25"
+        Me.LabelControl25.Size = New System.Drawing.Size(82, 13)
+        Me.LabelControl25.Text = "Supplier Bill No"
+        Me.LabelControl24.Location = New System.Drawing.Point(233, 31)
+        Me.LabelControl24.Name = "LabelControl24"
+        Me.LabelControl24.Size = New System.Drawing.Size(46, 13)
+        Me.LabelControl24.Text = "Bill Date"
+        Me.ComboBoxEdit1.Location = New System.Drawing.Point(236, 27)
+        Me.ComboBoxEdit1.Name = "ComboBoxEdit1"
+        Me.ComboBoxEdit1.Size = New System.Drawing.Size(90, 20)
+        Me.TAPartyMastQuery.ClearBeforeFill = True
+        Me.TAItemMaster.ClearBeforeFill = True
+        Me.TAPurOrderSelDetail.ClearBeforeFill = True
+        Me.TAGodownMast.ClearBeforeFill = True
+        Me.DCDateCol.Name = "DCDateCol"
+        Me.DCDateCol.HeaderText = "DC Date"
+        Me.DCNoCol.Name = "DCNoCol"
+        Me.DCNoCol.HeaderText = "DC No"
+        Me.SupNameCol.Name = "SupNameCol"
+        Me.SupNameCol.HeaderText = "Party Name"
+        Me.IsDCUsedCol.Name = "IsDCUsedCol"
+        Me.IsDCUsedCol.HeaderText = "DC Used"
+        Me.PurBillNoCol.Name = "PurBillNoCol"
+        Me.PurBillNoCol.HeaderText = "Bill No"
+        Me.PurBillDateCol.Name = "PurBillDateCol"
+        Me.PurBillDateCol.HeaderText = "Bill Date"
+        Me.PurDCIDCol.Name = "PurDCIDCol"
+        Me.PurDCIDCol.HeaderText = "DCID"
+        Me.PurDCIDCol.Visible = False
+        Me.Controls.Add(Me.ComboBoxEdit1)
+        Me.Controls.Add(Me.GroupControl1)
+        Me.Controls.Add(Me.ToolStrip1)
+        Me.Controls.Add(Me.StatusStrip1)
+        Me.Controls.Add(Me.MenuStrip1)
+        Me.MainMenuStrip = Me.MenuStrip1
+        Me.Controls.Add(Me.ComboBoxEdit21)
+        Me.Name = "PurchaseDC"
+        Me.Text = "Purchase DC"
+    End Sub
 End Class

@@ -208,4 +208,27 @@ Err:
 
         ExportExcel()
     End Sub
+    ''' <summary>
+    ''' Copies the statement grid with its headers to a new Excel sheet, under the company name and
+    ''' the month, as the other lists export theirs.
+    ''' </summary>
+    Private Sub ExportExcel()
+        Dim xlapp As Microsoft.Office.Interop.Excel.Application = CType(CreateObject("Excel.Application"), Microsoft.Office.Interop.Excel.Application)
+        xlapp.Visible = True
+        Dim xlwb As Microsoft.Office.Interop.Excel.Workbook = xlapp.Workbooks.Add
+        Dim xlSheet As Microsoft.Office.Interop.Excel.Worksheet = xlwb.ActiveSheet
+        xlSheet.Cells(1, 1).value = MyCompanyName
+        xlSheet.Cells(2, 1).value = "SALARY STATEMENT FOR " & Format(DateEdit1.DateTime, "MMMM yyyy")
+        With DGVSalaryStatement
+            For j As Integer = 0 To .ColumnCount - 1
+                xlSheet.Cells(4, j + 1).value = .Columns(j).HeaderText
+            Next
+            For i As Integer = 0 To .RowCount - 1
+                For j As Integer = 0 To .ColumnCount - 1
+                    xlSheet.Cells(i + 5, j + 1).value = .Item(j, i).Value
+                Next
+            Next
+        End With
+        xlapp.UserControl = True
+    End Sub
 End Class

@@ -31,7 +31,7 @@ Partial Public Class SaleBill
                 ElseIf Sn = 3 Then
                     Call GenerateCalmenixSalesBill(SalesBillID)
                 ElseIf Sn = 4 Then
-                    Call GenerateQuavoTra(SalesBillID)
+                    Call GenerateSCASalesBill(SalesBillID)
                 ElseIf Sn = 5 Then
                     Call GenerateMitedorSalesBill(SalesBillID)
                 ElseIf Sn = 6 Then
@@ -114,5 +114,22 @@ Partial Public Class SaleBill
     Private Sub ToolStripMenuItem8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem8.Click
         GroupControl5.Visible = True
         SimpleButton1.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' Dos print layouts that GetDosPrintNumber can choose but no file holds: they build PStr
+    ''' for the bill with the BRIBERIOSalesBill layout.
+    ''' </summary>
+    Private Sub GenerateFENDABEXSalesBill(ByVal ExSalesBillID As Integer)
+        GenerateBRIBERIOSalesBill(ExSalesBillID)
+    End Sub
+    Private Sub GenerateCalraFenSaleeBill(ByVal ExSalesBillID As Integer)
+        GenerateBRIBERIOSalesBill(ExSalesBillID)
+    End Sub
+    Private Sub GenerateCalraFenSaleeBillLocal(ByVal ExSalesBillID As Integer)
+        GenerateBRIBERIOSalesBill(ExSalesBillID)
+    End Sub
+    Private Sub GenerateMitaTiaSaleeBill(ByVal ExSalesBillID As Integer)
+        GenerateBRIBERIOSalesBill(ExSalesBillID)
     End Sub
 End Class

@@ -225,7 +225,6 @@ Partial Public Class SalesDC
                     Dim Vconn1 As New SqlConnection(MCode1)
                     Dim DR As SqlDataReader
                     Dim SelCmd As SqlCommand
-                    Try
                         Vconn1.Open()
                         SelCmd = New SqlCommand("SELECT description, itemid FROM Salesdcsub WHERE Salesdcid=" & _
                                                 SalesDCID & " and dcrefno=" & Me.TextEdit15.Text & " and compid=" & _
@@ -254,11 +253,9 @@ Partial Public Class SalesDC
                                 Loop
                             End If
                         End With
-                    Finally
                         If Not Vconn1 Is Nothing Then
                             Vconn1.Dispose()
                         End If
-                    End Try
                 End If
 
                 Vcmd.CommandText = "DELETE from Salesdcsub WHERE Salesdcid=" & SalesDCID & " and dcrefno=" & Me.TextEdit15.Text & _

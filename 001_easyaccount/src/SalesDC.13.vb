@@ -370,4 +370,14 @@ L0:
         End If
     End Sub
 
+    ''' <summary>
+    ''' Dos print layouts that GetDosPrintNumber can choose but no file holds: they build PStr
+    ''' for the challan with the SCASalesBill layout.
+    ''' </summary>
+    Private Sub GenerateFENDABEXSalesBill(ByVal ExSalesBillID As Integer)
+        GenerateSCASalesBill(ExSalesBillID)
+    End Sub
+    Private Sub GenerateJALVOLIASalesBill(ByVal ExSalesBillID As Integer)
+        GenerateSCASalesBill(ExSalesBillID)
+    End Sub
 End Class

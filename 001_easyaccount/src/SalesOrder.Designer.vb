@@ -39,4 +39,950 @@ Partial Class SalesOrder
     Friend WithEvents PartyMastQueryBindingSource As System.Windows.Forms.BindingSource
     Friend WithEvents EasyaccountDataSet As easyaccount.easyaccountDataSet
     Friend WithEvents TAPartyMastQuery As easyaccount.easyaccountDataSetTableAdapters.PartyMastQueryTableAdapter
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Me.ErrorProvider1 = New System.Windows.Forms.ErrorProvider(Me.components)
+        Me.MenuStrip1 = New System.Windows.Forms.MenuStrip
+        Me.FileToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.NewSalesOrderToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem
+        Me.DeleteOrderToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.FindSalesOrderToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolStripMenuItem3 = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolStripMenuItem4 = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolStripMenuItem5 = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolStripMenuItem6 = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripSeparator
+        Me.ExitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.StatusStrip1 = New System.Windows.Forms.StatusStrip
+        Me.ToolStripStatusLabel1 = New System.Windows.Forms.ToolStripStatusLabel
+        Me.ToolStrip1 = New System.Windows.Forms.ToolStrip
+        Me.ToolStripButton1 = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripButton5 = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripSeparator5 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripButton10 = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripButton2 = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripButton3 = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripSeparator4 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripButton4 = New System.Windows.Forms.ToolStripButton
+        Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
+        Me.GroupControl1 = New DevExpress.XtraEditors.GroupControl
+        Me.GroupControl7 = New DevExpress.XtraEditors.GroupControl
+        Me.PopupContainerEdit2 = New DevExpress.XtraEditors.PopupContainerEdit
+        Me.PopupContainerControl1 = New DevExpress.XtraEditors.PopupContainerControl
+        Me.ComboBoxEdit3 = New DevExpress.XtraEditors.ComboBoxEdit
+        Me.ComboBoxEdit2 = New DevExpress.XtraEditors.ComboBoxEdit
+        Me.DateEdit4 = New DevExpress.XtraEditors.DateEdit
+        Me.DateEdit5 = New DevExpress.XtraEditors.DateEdit
+        Me.DataGridView3 = New System.Windows.Forms.DataGridView
+        Me.DateCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.BillNoCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.BillNameCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.SubTotalCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.BillAmountCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.BillIDCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.ToolStrip2 = New System.Windows.Forms.ToolStrip
+        Me.ToolStripButton6 = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripLabel2 = New System.Windows.Forms.ToolStripLabel
+        Me.ToolStripLabel3 = New System.Windows.Forms.ToolStripLabel
+        Me.ToolStripButton11 = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripSeparator7 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripButton7 = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripSeparator8 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripButton12 = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripSeparator6 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripButton9 = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripSeparator9 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripLabel4 = New System.Windows.Forms.ToolStripLabel
+        Me.ToolStripSeparator10 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripButton8 = New System.Windows.Forms.ToolStripButton
+        Me.SimpleButton11 = New DevExpress.XtraEditors.SimpleButton
+        Me.SimpleButton10 = New DevExpress.XtraEditors.SimpleButton
+        Me.SimpleButton9 = New DevExpress.XtraEditors.SimpleButton
+        Me.PartyMastQueryDataGridView = New System.Windows.Forms.DataGridView
+        Me.NameCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.PlaceCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.DiscountCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.PriceGroupCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.StreetCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.AreaCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.PincodeCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.PartyIDCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.LedgerIDCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.DisTypeCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.PartyMastQueryBindingSource = New System.Windows.Forms.BindingSource(Me.components)
+        Me.EasyaccountDataSet = New easyaccount.easyaccountDataSet
+        Me.GroupControl4 = New DevExpress.XtraEditors.GroupControl
+        Me.ComboBoxEdit1 = New DevExpress.XtraEditors.ComboBoxEdit
+        Me.LabelControl26 = New DevExpress.XtraEditors.LabelControl
+        Me.TextEdit16 = New DevExpress.XtraEditors.TextEdit
+        Me.TextEdit15 = New DevExpress.XtraEditors.TextEdit
+        Me.TextEdit8 = New DevExpress.XtraEditors.TextEdit
+        Me.LabelControl22 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl21 = New DevExpress.XtraEditors.LabelControl
+        Me.TextEdit9 = New DevExpress.XtraEditors.TextEdit
+        Me.LabelControl9 = New DevExpress.XtraEditors.LabelControl
+        Me.ComboBoxEdit7 = New DevExpress.XtraEditors.ComboBoxEdit
+        Me.TextEdit12 = New DevExpress.XtraEditors.TextEdit
+        Me.LabelControl23 = New DevExpress.XtraEditors.LabelControl
+        Me.TextEdit7 = New DevExpress.XtraEditors.TextEdit
+        Me.GroupControl12 = New DevExpress.XtraEditors.GroupControl
+        Me.TextEdit30 = New DevExpress.XtraEditors.TextEdit
+        Me.GroupControl8 = New DevExpress.XtraEditors.GroupControl
+        Me.SimpleButton3 = New DevExpress.XtraEditors.SimpleButton
+        Me.TextBox1 = New System.Windows.Forms.TextBox
+        Me.ComboBoxEdit6 = New DevExpress.XtraEditors.ComboBoxEdit
+        Me.LabelControl29 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl30 = New DevExpress.XtraEditors.LabelControl
+        Me.ItemMasterDataGridView = New System.Windows.Forms.DataGridView
+        Me.ItemCodeCol1 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.ItemNameCol1 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.ItemIDCol1 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.ItemMasterBindingSource = New System.Windows.Forms.BindingSource(Me.components)
+        Me.TextEdit14 = New DevExpress.XtraEditors.TextEdit
+        Me.LedMastQueryDataGridView = New System.Windows.Forms.DataGridView
+        Me.LedgerNameCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.LedgerIDCol2 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.SubGroupCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.LedMastQueryBindingSource = New System.Windows.Forms.BindingSource(Me.components)
+        Me.GroupControl5 = New DevExpress.XtraEditors.GroupControl
+        Me.SimpleButton2 = New DevExpress.XtraEditors.SimpleButton
+        Me.SimpleButton1 = New DevExpress.XtraEditors.SimpleButton
+        Me.TextEdit25 = New DevExpress.XtraEditors.TextEdit
+        Me.TextEdit24 = New DevExpress.XtraEditors.TextEdit
+        Me.TextEdit23 = New DevExpress.XtraEditors.TextEdit
+        Me.TextEdit22 = New DevExpress.XtraEditors.TextEdit
+        Me.ComboBoxEdit5 = New DevExpress.XtraEditors.ComboBoxEdit
+        Me.TextEdit21 = New DevExpress.XtraEditors.TextEdit
+        Me.ComboBoxEdit4 = New DevExpress.XtraEditors.ComboBoxEdit
+        Me.TextEdit20 = New DevExpress.XtraEditors.TextEdit
+        Me.TextEdit19 = New DevExpress.XtraEditors.TextEdit
+        Me.TextEdit18 = New DevExpress.XtraEditors.TextEdit
+        Me.TextEdit17 = New DevExpress.XtraEditors.TextEdit
+        Me.Label2 = New System.Windows.Forms.Label
+        Me.Label1 = New System.Windows.Forms.Label
+        Me.LabelControl20 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl19 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl18 = New DevExpress.XtraEditors.LabelControl
+        Me.DataGridView2 = New System.Windows.Forms.DataGridView
+        Me.AddLessCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.DetailsCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.AmountCol1 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.LedgerIDCol1 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.TaxPerCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.TaxTypeCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.DataGridView1 = New System.Windows.Forms.DataGridView
+        Me.SlNoCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.ItemCodeCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.ItemNameCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.QtyCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.QtyUnitCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.FreeCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.PriceCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.PriceUnitCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.DisCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.AmountCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.MainUnitCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.InnerUnitCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.UnitNosCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.DecPlaceCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.UnitTypeCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.SalesPerCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.ItemIDCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.VATPerCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.DutyTypeCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.OldItemIDCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.GroupControl2 = New DevExpress.XtraEditors.GroupControl
+        Me.TextEdit6 = New DevExpress.XtraEditors.TextEdit
+        Me.LabelControl7 = New DevExpress.XtraEditors.LabelControl
+        Me.TextEdit5 = New DevExpress.XtraEditors.TextEdit
+        Me.TextEdit4 = New DevExpress.XtraEditors.TextEdit
+        Me.TextEdit3 = New DevExpress.XtraEditors.TextEdit
+        Me.LabelControl6 = New DevExpress.XtraEditors.LabelControl
+        Me.DateEdit1 = New DevExpress.XtraEditors.DateEdit
+        Me.TextEdit2 = New DevExpress.XtraEditors.TextEdit
+        Me.LabelControl5 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl2 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl4 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl3 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl1 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl25 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl24 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl16 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl17 = New DevExpress.XtraEditors.LabelControl
+        Me.GroupControl3 = New DevExpress.XtraEditors.GroupControl
+        Me.TextEdit10 = New DevExpress.XtraEditors.TextEdit
+        Me.TextEdit13 = New DevExpress.XtraEditors.TextEdit
+        Me.TextEdit11 = New DevExpress.XtraEditors.TextEdit
+        Me.LabelControl15 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl14 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl13 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl12 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl11 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl10 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl8 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl43 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl44 = New DevExpress.XtraEditors.LabelControl
+        Me.DefaultLookAndFeel1 = New DevExpress.LookAndFeel.DefaultLookAndFeel(Me.components)
+        Me.TAPartyMastQuery = New easyaccount.easyaccountDataSetTableAdapters.PartyMastQueryTableAdapter
+        Me.TAItemMaster = New easyaccount.easyaccountDataSetTableAdapters.ItemMasterTableAdapter
+        Me.TALedMastQuery = New easyaccount.easyaccountDataSetTableAdapters.LedMastQueryTableAdapter
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.ToolStripSeparator11 = New System.Windows.Forms.ToolStripSeparator()
+        Me.CheckEdit1 = New DevExpress.XtraEditors.CheckEdit()
+        Me.GroupControl6 = New DevExpress.XtraEditors.GroupControl()
+        Me.TextEdit26 = New DevExpress.XtraEditors.TextEdit()
+        Me.TextEdit1 = New DevExpress.XtraEditors.TextEdit()
+        Me.ItemMasterQueryDataGridView = New System.Windows.Forms.DataGridView()
+        Me.ItemMasterQueryBindingSource = New System.Windows.Forms.BindingSource(Me.components)
+        Me.TAItemMasterQuery = New easyaccount.easyaccountDataSetTableAdapters.ItemMasterQueryTableAdapter()
+        Me.KitCodeCol = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.KitNameCol = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.KitIDCol = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ToolStripLabel1 = New System.Windows.Forms.ToolStripLabel()
+        Me.ToolStripSeparator2 = New System.Windows.Forms.ToolStripSeparator()
+        Me.ToolStripSeparator3 = New System.Windows.Forms.ToolStripSeparator()
+        Me.ViewSalesOrderToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ErrorProvider1.ContainerControl = Me
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileToolStripMenuItem})
+        Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
+        Me.MenuStrip1.Name = "MenuStrip1"
+        Me.MenuStrip1.Size = New System.Drawing.Size(980, 24)
+        Me.MenuStrip1.Text = "MenuStrip1"
+        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewSalesOrderToolStripMenuItem, Me.ToolStripMenuItem2, Me.DeleteOrderToolStripMenuItem, Me.FindSalesOrderToolStripMenuItem, Me.ToolStripMenuItem3, Me.ToolStripMenuItem4, Me.ToolStripMenuItem5, Me.ToolStripMenuItem6, Me.ToolStripMenuItem1, Me.ExitToolStripMenuItem, Me.ViewSalesOrderToolStripMenuItem})
+        Me.FileToolStripMenuItem.Name = "FileToolStripMenuItem"
+        Me.FileToolStripMenuItem.Text = "&File"
+        Me.NewSalesOrderToolStripMenuItem.Name = "NewSalesOrderToolStripMenuItem"
+        Me.NewSalesOrderToolStripMenuItem.Text = "New Sales Order"
+        Me.ToolStripMenuItem2.Name = "ToolStripMenuItem2"
+        Me.ToolStripMenuItem2.Text = "Ledger Master"
+        Me.DeleteOrderToolStripMenuItem.Name = "DeleteOrderToolStripMenuItem"
+        Me.DeleteOrderToolStripMenuItem.Text = "Delete Order"
+        Me.FindSalesOrderToolStripMenuItem.Name = "FindSalesOrderToolStripMenuItem"
+        Me.FindSalesOrderToolStripMenuItem.Text = "View Sales Order"
+        Me.ToolStripMenuItem3.Name = "ToolStripMenuItem3"
+        Me.ToolStripMenuItem3.Text = "Delete Item Row"
+        Me.ToolStripMenuItem4.Name = "ToolStripMenuItem4"
+        Me.ToolStripMenuItem4.Text = "New Item"
+        Me.ToolStripMenuItem5.Name = "ToolStripMenuItem5"
+        Me.ToolStripMenuItem5.Text = "Print Order (TA)"
+        Me.ToolStripMenuItem6.Name = "ToolStripMenuItem6"
+        Me.ToolStripMenuItem6.Text = "Print Order Total"
+        Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
+        Me.ExitToolStripMenuItem.Name = "ExitToolStripMenuItem"
+        Me.ExitToolStripMenuItem.Text = "E&xit"
+        Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripStatusLabel1})
+        Me.StatusStrip1.Location = New System.Drawing.Point(0, 643)
+        Me.StatusStrip1.Name = "StatusStrip1"
+        Me.StatusStrip1.Size = New System.Drawing.Size(980, 22)
+        Me.StatusStrip1.Text = "StatusStrip1"
+        Me.ToolStripStatusLabel1.Name = "ToolStripStatusLabel1"
+        Me.ToolStripStatusLabel1.Text = "ToolStripStatusLabel1"
+        Me.ToolStripStatusLabel1.Visible = False
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButton1, Me.ToolStripButton5, Me.ToolStripSeparator5, Me.ToolStripButton10, Me.ToolStripButton2, Me.ToolStripButton3, Me.ToolStripSeparator4, Me.ToolStripButton4, Me.ToolStripLabel1, Me.ToolStripSeparator2, Me.ToolStripSeparator3})
+        Me.ToolStrip1.Location = New System.Drawing.Point(0, 24)
+        Me.ToolStrip1.Name = "ToolStrip1"
+        Me.ToolStrip1.Size = New System.Drawing.Size(980, 25)
+        Me.ToolStrip1.Text = "ToolStrip1"
+        Me.ToolStripButton1.Name = "ToolStripButton1"
+        Me.ToolStripButton1.Text = "New Sales Order"
+        Me.ToolStripButton5.Name = "ToolStripButton5"
+        Me.ToolStripButton5.Text = "Print Order"
+        Me.ToolStripSeparator5.Name = "ToolStripSeparator5"
+        Me.ToolStripButton10.Name = "ToolStripButton10"
+        Me.ToolStripButton10.Text = "Cancel Order"
+        Me.ToolStripButton2.Name = "ToolStripButton2"
+        Me.ToolStripButton2.Text = "Delete Order"
+        Me.ToolStripButton3.Name = "ToolStripButton3"
+        Me.ToolStripButton3.Text = "E&xit"
+        Me.ToolStripSeparator4.Name = "ToolStripSeparator4"
+        Me.ToolStripButton4.Name = "ToolStripButton4"
+        Me.ToolStripButton4.Text = "View Sales Orders"
+        Me.Timer1.Interval = 500
+        Me.GroupControl1.Controls.Add(Me.GroupControl7)
+        Me.GroupControl1.Controls.Add(Me.SimpleButton11)
+        Me.GroupControl1.Controls.Add(Me.SimpleButton10)
+        Me.GroupControl1.Controls.Add(Me.SimpleButton9)
+        Me.GroupControl1.Controls.Add(Me.PartyMastQueryDataGridView)
+        Me.GroupControl1.Controls.Add(Me.GroupControl4)
+        Me.GroupControl1.Controls.Add(Me.GroupControl12)
+        Me.GroupControl1.Controls.Add(Me.GroupControl8)
+        Me.GroupControl1.Controls.Add(Me.ComboBoxEdit6)
+        Me.GroupControl1.Controls.Add(Me.PopupContainerControl1)
+        Me.GroupControl1.Controls.Add(Me.LabelControl29)
+        Me.GroupControl1.Controls.Add(Me.LabelControl30)
+        Me.GroupControl1.Controls.Add(Me.ItemMasterDataGridView)
+        Me.GroupControl1.Controls.Add(Me.TextEdit14)
+        Me.GroupControl1.Controls.Add(Me.LedMastQueryDataGridView)
+        Me.GroupControl1.Controls.Add(Me.GroupControl5)
+        Me.GroupControl1.Controls.Add(Me.TextEdit25)
+        Me.GroupControl1.Controls.Add(Me.TextEdit24)
+        Me.GroupControl1.Controls.Add(Me.TextEdit23)
+        Me.GroupControl1.Controls.Add(Me.TextEdit22)
+        Me.GroupControl1.Controls.Add(Me.ComboBoxEdit5)
+        Me.GroupControl1.Controls.Add(Me.TextEdit21)
+        Me.GroupControl1.Controls.Add(Me.ComboBoxEdit4)
+        Me.GroupControl1.Controls.Add(Me.TextEdit20)
+        Me.GroupControl1.Controls.Add(Me.TextEdit19)
+        Me.GroupControl1.Controls.Add(Me.TextEdit18)
+        Me.GroupControl1.Controls.Add(Me.TextEdit17)
+        Me.GroupControl1.Controls.Add(Me.Label2)
+        Me.GroupControl1.Controls.Add(Me.Label1)
+        Me.GroupControl1.Controls.Add(Me.LabelControl20)
+        Me.GroupControl1.Controls.Add(Me.LabelControl19)
+        Me.GroupControl1.Controls.Add(Me.LabelControl18)
+        Me.GroupControl1.Controls.Add(Me.DataGridView2)
+        Me.GroupControl1.Controls.Add(Me.DataGridView1)
+        Me.GroupControl1.Controls.Add(Me.GroupControl2)
+        Me.GroupControl1.Controls.Add(Me.GroupControl3)
+        Me.GroupControl1.Controls.Add(Me.LabelControl43)
+        Me.GroupControl1.Controls.Add(Me.LabelControl44)
+        Me.GroupControl1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.GroupControl1.Location = New System.Drawing.Point(0, 49)
+        Me.GroupControl1.Name = "GroupControl1"
+        Me.GroupControl1.Size = New System.Drawing.Size(980, 594)
+        Me.GroupControl7.Controls.Add(Me.PopupContainerEdit2)
+        Me.GroupControl7.Controls.Add(Me.DateEdit4)
+        Me.GroupControl7.Controls.Add(Me.DateEdit5)
+        Me.GroupControl7.Controls.Add(Me.DataGridView3)
+        Me.GroupControl7.Controls.Add(Me.ToolStrip2)
+        Me.GroupControl7.Location = New System.Drawing.Point(780, 525)
+        Me.GroupControl7.Name = "GroupControl7"
+        Me.GroupControl7.Size = New System.Drawing.Size(561, 160)
+        Me.GroupControl7.Visible = False
+        Me.PopupContainerEdit2.Location = New System.Drawing.Point(405, 22)
+        Me.PopupContainerEdit2.Name = "PopupContainerEdit2"
+        Me.PopupContainerEdit2.Properties.PopupControl = Me.PopupContainerControl1
+        Me.PopupContainerEdit2.Size = New System.Drawing.Size(95, 20)
+        Me.PopupContainerControl1.Controls.Add(Me.ComboBoxEdit3)
+        Me.PopupContainerControl1.Controls.Add(Me.ComboBoxEdit2)
+        Me.PopupContainerControl1.Location = New System.Drawing.Point(917, 186)
+        Me.PopupContainerControl1.Name = "PopupContainerControl1"
+        Me.PopupContainerControl1.Size = New System.Drawing.Size(290, 67)
+        Me.ComboBoxEdit3.Location = New System.Drawing.Point(104, 36)
+        Me.ComboBoxEdit3.Name = "ComboBoxEdit3"
+        Me.ComboBoxEdit3.Size = New System.Drawing.Size(81, 20)
+        Me.ComboBoxEdit2.Location = New System.Drawing.Point(104, 10)
+        Me.ComboBoxEdit2.Name = "ComboBoxEdit2"
+        Me.ComboBoxEdit2.Size = New System.Drawing.Size(171, 20)
+        Me.DateEdit4.Location = New System.Drawing.Point(70, 22)
+        Me.DateEdit4.Name = "DateEdit4"
+        Me.DateEdit4.Size = New System.Drawing.Size(89, 20)
+        Me.DateEdit5.Location = New System.Drawing.Point(179, 22)
+        Me.DateEdit5.Name = "DateEdit5"
+        Me.DateEdit5.Size = New System.Drawing.Size(89, 20)
+        Me.DataGridView3.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DateCol, Me.BillNoCol, Me.BillNameCol, Me.SubTotalCol, Me.BillAmountCol, Me.BillIDCol})
+        Me.DataGridView3.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.DataGridView3.Location = New System.Drawing.Point(2, 47)
+        Me.DataGridView3.Name = "DataGridView3"
+        Me.DataGridView3.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.DataGridView3.Size = New System.Drawing.Size(557, 111)
+        Me.DateCol.HeaderText = "Bill Date"
+        Me.DateCol.Name = "DateCol"
+        Me.BillNoCol.HeaderText = "Bill No"
+        Me.BillNoCol.Name = "BillNoCol"
+        Me.BillNameCol.HeaderText = "Bill Name"
+        Me.BillNameCol.Name = "BillNameCol"
+        Me.SubTotalCol.HeaderText = "Sub Total"
+        Me.SubTotalCol.Name = "SubTotalCol"
+        Me.BillAmountCol.HeaderText = "Bill Amount"
+        Me.BillAmountCol.Name = "BillAmountCol"
+        Me.BillIDCol.HeaderText = "BillID"
+        Me.BillIDCol.Name = "BillIDCol"
+        Me.BillIDCol.Visible = False
+        Me.ToolStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButton6, Me.ToolStripSeparator1, Me.ToolStripLabel2, Me.ToolStripLabel3, Me.ToolStripButton11, Me.ToolStripSeparator7, Me.ToolStripButton7, Me.ToolStripSeparator8, Me.ToolStripButton12, Me.ToolStripSeparator6, Me.ToolStripButton9, Me.ToolStripSeparator9, Me.ToolStripLabel4, Me.ToolStripSeparator10, Me.ToolStripButton8, Me.ToolStripSeparator11})
+        Me.ToolStrip2.Location = New System.Drawing.Point(2, 22)
+        Me.ToolStrip2.Name = "ToolStrip2"
+        Me.ToolStrip2.Size = New System.Drawing.Size(557, 25)
+        Me.ToolStrip2.Text = "ToolStrip2"
+        Me.ToolStripButton6.Name = "ToolStripButton6"
+        Me.ToolStripButton6.Text = "Refresh"
+        Me.ToolStripSeparator1.Name = "ToolStripSeparator1"
+        Me.ToolStripLabel2.Name = "ToolStripLabel2"
+        Me.ToolStripLabel2.Text = "From"
+        Me.ToolStripLabel3.Name = "ToolStripLabel3"
+        Me.ToolStripLabel3.Text = "To"
+        Me.ToolStripButton11.Name = "ToolStripButton11"
+        Me.ToolStripButton11.Text = "View Orders"
+        Me.ToolStripSeparator7.Name = "ToolStripSeparator7"
+        Me.ToolStripButton7.Name = "ToolStripButton7"
+        Me.ToolStripButton7.Text = "Print Selected Sales Order"
+        Me.ToolStripSeparator8.Name = "ToolStripSeparator8"
+        Me.ToolStripButton12.Name = "ToolStripButton12"
+        Me.ToolStripButton12.Text = "Export to Excel"
+        Me.ToolStripSeparator6.Name = "ToolStripSeparator6"
+        Me.ToolStripButton9.Name = "ToolStripButton9"
+        Me.ToolStripButton9.Text = "Save"
+        Me.ToolStripSeparator9.Name = "ToolStripSeparator9"
+        Me.ToolStripLabel4.Name = "ToolStripLabel4"
+        Me.ToolStripLabel4.Text = "Find Entry"
+        Me.ToolStripSeparator10.Name = "ToolStripSeparator10"
+        Me.ToolStripButton8.Name = "ToolStripButton8"
+        Me.ToolStripButton8.Text = "Close"
+        Me.SimpleButton11.Location = New System.Drawing.Point(446, 446)
+        Me.SimpleButton11.Name = "SimpleButton11"
+        Me.SimpleButton11.Size = New System.Drawing.Size(18, 19)
+        Me.SimpleButton11.Text = "g"
+        Me.SimpleButton10.Location = New System.Drawing.Point(446, 416)
+        Me.SimpleButton10.Name = "SimpleButton10"
+        Me.SimpleButton10.Size = New System.Drawing.Size(18, 19)
+        Me.SimpleButton10.Text = "i"
+        Me.SimpleButton9.Location = New System.Drawing.Point(446, 476)
+        Me.SimpleButton9.Name = "SimpleButton9"
+        Me.SimpleButton9.Size = New System.Drawing.Size(18, 19)
+        Me.SimpleButton9.Text = "h"
+        Me.PartyMastQueryDataGridView.AutoGenerateColumns = False
+        Me.PartyMastQueryDataGridView.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.NameCol, Me.PlaceCol, Me.DiscountCol, Me.PriceGroupCol, Me.StreetCol, Me.AreaCol, Me.PincodeCol, Me.PartyIDCol, Me.LedgerIDCol, Me.DisTypeCol})
+        Me.PartyMastQueryDataGridView.DataSource = Me.PartyMastQueryBindingSource
+        Me.PartyMastQueryDataGridView.Location = New System.Drawing.Point(60, 132)
+        Me.PartyMastQueryDataGridView.Name = "PartyMastQueryDataGridView"
+        Me.PartyMastQueryDataGridView.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.PartyMastQueryDataGridView.Size = New System.Drawing.Size(404, 196)
+        Me.PartyMastQueryDataGridView.Visible = False
+        Me.NameCol.DataPropertyName = "Name"
+        Me.NameCol.HeaderText = "Customer Name"
+        Me.NameCol.Name = "NameCol"
+        Me.PlaceCol.DataPropertyName = "Place"
+        Me.PlaceCol.HeaderText = "Place"
+        Me.PlaceCol.Name = "PlaceCol"
+        Me.DiscountCol.DataPropertyName = "Discount"
+        Me.DiscountCol.HeaderText = "Discount"
+        Me.DiscountCol.Name = "DiscountCol"
+        Me.DiscountCol.Visible = False
+        Me.PriceGroupCol.DataPropertyName = "PriceGroup"
+        Me.PriceGroupCol.HeaderText = "PriceGroup"
+        Me.PriceGroupCol.Name = "PriceGroupCol"
+        Me.PriceGroupCol.Visible = False
+        Me.StreetCol.DataPropertyName = "Street"
+        Me.StreetCol.HeaderText = "Street"
+        Me.StreetCol.Name = "StreetCol"
+        Me.StreetCol.Visible = False
+        Me.AreaCol.DataPropertyName = "Area"
+        Me.AreaCol.HeaderText = "Area"
+        Me.AreaCol.Name = "AreaCol"
+        Me.AreaCol.Visible = False
+        Me.PincodeCol.DataPropertyName = "Pincode"
+        Me.PincodeCol.HeaderText = "Pincode"
+        Me.PincodeCol.Name = "PincodeCol"
+        Me.PincodeCol.Visible = False
+        Me.PartyIDCol.DataPropertyName = "PartyID"
+        Me.PartyIDCol.HeaderText = "PartyID"
+        Me.PartyIDCol.Name = "PartyIDCol"
+        Me.PartyIDCol.Visible = False
+        Me.LedgerIDCol.DataPropertyName = "LedgerID"
+        Me.LedgerIDCol.HeaderText = "LedgerID"
+        Me.LedgerIDCol.Name = "LedgerIDCol"
+        Me.LedgerIDCol.Visible = False
+        Me.DisTypeCol.DataPropertyName = "DisType"
+        Me.DisTypeCol.HeaderText = "DisType"
+        Me.DisTypeCol.Name = "DisTypeCol"
+        Me.DisTypeCol.Visible = False
+        Me.PartyMastQueryBindingSource.DataMember = "PartyMastQuery"
+        Me.PartyMastQueryBindingSource.DataSource = Me.EasyaccountDataSet
+        Me.EasyaccountDataSet.DataSetName = "easyaccountDataSet"
+        Me.GroupControl4.Location = New System.Drawing.Point(645, 187)
+        Me.GroupControl4.Name = "GroupControl4"
+        Me.GroupControl4.Size = New System.Drawing.Size(263, 44)
+        Me.GroupControl4.Text = "Godown Name"
+        Me.GroupControl4.Visible = False
+        Me.ComboBoxEdit1.Location = New System.Drawing.Point(109, 28)
+        Me.ComboBoxEdit1.Name = "ComboBoxEdit1"
+        Me.ComboBoxEdit1.Size = New System.Drawing.Size(215, 20)
+        Me.LabelControl26.Location = New System.Drawing.Point(22, 31)
+        Me.LabelControl26.Name = "LabelControl26"
+        Me.LabelControl26.Size = New System.Drawing.Size(81, 13)
+        Me.LabelControl26.Text = "Sales Ex Name"
+        Me.TextEdit16.Location = New System.Drawing.Point(122, 49)
+        Me.TextEdit16.Name = "TextEdit16"
+        Me.TextEdit16.Size = New System.Drawing.Size(89, 20)
+        Me.TextEdit15.Location = New System.Drawing.Point(122, 28)
+        Me.TextEdit15.Name = "TextEdit15"
+        Me.TextEdit15.Size = New System.Drawing.Size(90, 20)
+        Me.TextEdit8.Location = New System.Drawing.Point(147, 14)
+        Me.TextEdit8.Name = "TextEdit8"
+        Me.TextEdit8.Size = New System.Drawing.Size(238, 20)
+        Me.LabelControl22.Location = New System.Drawing.Point(224, 38)
+        Me.LabelControl22.Name = "LabelControl22"
+        Me.LabelControl22.Size = New System.Drawing.Size(80, 13)
+        Me.LabelControl22.Text = "LR/Receipt No"
+        Me.LabelControl21.Location = New System.Drawing.Point(264, 59)
+        Me.LabelControl21.Name = "LabelControl21"
+        Me.LabelControl21.Size = New System.Drawing.Size(40, 13)
+        Me.LabelControl21.Text = "Freight"
+        Me.TextEdit9.Location = New System.Drawing.Point(147, 35)
+        Me.TextEdit9.Name = "TextEdit9"
+        Me.TextEdit9.Size = New System.Drawing.Size(73, 20)
+        Me.LabelControl9.Location = New System.Drawing.Point(55, 122)
+        Me.LabelControl9.Name = "LabelControl9"
+        Me.LabelControl9.Size = New System.Drawing.Size(86, 13)
+        Me.LabelControl9.Text = "Packing Details"
+        Me.ComboBoxEdit7.Location = New System.Drawing.Point(306, 56)
+        Me.ComboBoxEdit7.Name = "ComboBoxEdit7"
+        Me.ComboBoxEdit7.Properties.Items.AddRange(New Object() {"Paid", "To Pay", "None"})
+        Me.ComboBoxEdit7.Size = New System.Drawing.Size(79, 20)
+        Me.TextEdit12.Location = New System.Drawing.Point(147, 98)
+        Me.TextEdit12.Name = "TextEdit12"
+        Me.TextEdit12.Size = New System.Drawing.Size(238, 20)
+        Me.LabelControl23.Location = New System.Drawing.Point(3, 17)
+        Me.LabelControl23.Name = "LabelControl23"
+        Me.LabelControl23.Size = New System.Drawing.Size(138, 13)
+        Me.LabelControl23.Text = "Transport/Courier Name"
+        Me.TextEdit7.Location = New System.Drawing.Point(306, 35)
+        Me.TextEdit7.Name = "TextEdit7"
+        Me.TextEdit7.Size = New System.Drawing.Size(79, 20)
+        Me.GroupControl12.Controls.Add(Me.TextEdit30)
+        Me.GroupControl12.Location = New System.Drawing.Point(482, 195)
+        Me.GroupControl12.Name = "GroupControl12"
+        Me.GroupControl12.Size = New System.Drawing.Size(116, 43)
+        Me.GroupControl12.Text = "Price Include Tax"
+        Me.GroupControl12.Visible = False
+        Me.TextEdit30.Dock = System.Windows.Forms.DockStyle.Top
+        Me.TextEdit30.Location = New System.Drawing.Point(2, 22)
+        Me.TextEdit30.Name = "TextEdit30"
+        Me.TextEdit30.Size = New System.Drawing.Size(112, 20)
+        Me.GroupControl8.Controls.Add(Me.SimpleButton3)
+        Me.GroupControl8.Controls.Add(Me.TextBox1)
+        Me.GroupControl8.Location = New System.Drawing.Point(954, 454)
+        Me.GroupControl8.Name = "GroupControl8"
+        Me.GroupControl8.Size = New System.Drawing.Size(799, 402)
+        Me.GroupControl8.Visible = False
+        Me.SimpleButton3.Location = New System.Drawing.Point(748, 1)
+        Me.SimpleButton3.Name = "SimpleButton3"
+        Me.SimpleButton3.Size = New System.Drawing.Size(46, 18)
+        Me.SimpleButton3.Text = "Close"
+        Me.TextBox1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TextBox1.Location = New System.Drawing.Point(2, 22)
+        Me.TextBox1.Multiline = True
+        Me.TextBox1.Name = "TextBox1"
+        Me.TextBox1.ScrollBars = System.Windows.Forms.ScrollBars.Both
+        Me.TextBox1.Size = New System.Drawing.Size(795, 378)
+        Me.ComboBoxEdit6.Location = New System.Drawing.Point(540, 423)
+        Me.ComboBoxEdit6.Name = "ComboBoxEdit6"
+        Me.ComboBoxEdit6.Size = New System.Drawing.Size(50, 20)
+        Me.ComboBoxEdit6.Visible = False
+        Me.LabelControl29.Location = New System.Drawing.Point(154, 374)
+        Me.LabelControl29.Name = "LabelControl29"
+        Me.LabelControl29.Size = New System.Drawing.Size(7, 13)
+        Me.LabelControl29.Text = "0"
+        Me.LabelControl30.Location = New System.Drawing.Point(65, 374)
+        Me.LabelControl30.Name = "LabelControl30"
+        Me.LabelControl30.Size = New System.Drawing.Size(84, 13)
+        Me.LabelControl30.Text = "Current Stock :"
+        Me.ItemMasterDataGridView.AutoGenerateColumns = False
+        Me.ItemMasterDataGridView.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ItemCodeCol1, Me.ItemNameCol1, Me.ItemIDCol1})
+        Me.ItemMasterDataGridView.DataSource = Me.ItemMasterBindingSource
+        Me.ItemMasterDataGridView.Location = New System.Drawing.Point(502, 4)
+        Me.ItemMasterDataGridView.Name = "ItemMasterDataGridView"
+        Me.ItemMasterDataGridView.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.ItemMasterDataGridView.Size = New System.Drawing.Size(410, 161)
+        Me.ItemMasterDataGridView.Visible = False
+        Me.ItemCodeCol1.DataPropertyName = "ItemCode"
+        Me.ItemCodeCol1.HeaderText = "Item Code"
+        Me.ItemCodeCol1.Name = "ItemCodeCol1"
+        Me.ItemNameCol1.DataPropertyName = "ItemName"
+        Me.ItemNameCol1.HeaderText = "Item Name"
+        Me.ItemNameCol1.Name = "ItemNameCol1"
+        Me.ItemIDCol1.DataPropertyName = "ItemID"
+        Me.ItemIDCol1.HeaderText = "ItemID"
+        Me.ItemIDCol1.Name = "ItemIDCol1"
+        Me.ItemIDCol1.Visible = False
+        Me.ItemMasterBindingSource.DataMember = "ItemMaster"
+        Me.ItemMasterBindingSource.DataSource = Me.EasyaccountDataSet
+        Me.TextEdit14.Location = New System.Drawing.Point(540, 199)
+        Me.TextEdit14.Name = "TextEdit14"
+        Me.TextEdit14.Size = New System.Drawing.Size(66, 20)
+        Me.TextEdit14.Visible = False
+        Me.LedMastQueryDataGridView.AutoGenerateColumns = False
+        Me.LedMastQueryDataGridView.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.LedgerNameCol, Me.LedgerIDCol2, Me.SubGroupCol})
+        Me.LedMastQueryDataGridView.DataSource = Me.LedMastQueryBindingSource
+        Me.LedMastQueryDataGridView.Location = New System.Drawing.Point(649, 4)
+        Me.LedMastQueryDataGridView.Name = "LedMastQueryDataGridView"
+        Me.LedMastQueryDataGridView.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.LedMastQueryDataGridView.Size = New System.Drawing.Size(325, 352)
+        Me.LedMastQueryDataGridView.Visible = False
+        Me.LedgerNameCol.DataPropertyName = "LedgerName"
+        Me.LedgerNameCol.HeaderText = "Additional Details"
+        Me.LedgerNameCol.Name = "LedgerNameCol"
+        Me.LedgerIDCol2.DataPropertyName = "LedgerID"
+        Me.LedgerIDCol2.HeaderText = "LedgerID"
+        Me.LedgerIDCol2.Name = "LedgerIDCol2"
+        Me.LedgerIDCol2.Visible = False
+        Me.SubGroupCol.DataPropertyName = "SubGroup"
+        Me.SubGroupCol.HeaderText = "SubGroup"
+        Me.SubGroupCol.Name = "SubGroupCol"
+        Me.SubGroupCol.Visible = False
+        Me.LedMastQueryBindingSource.DataMember = "LedMastQuery"
+        Me.LedMastQueryBindingSource.DataSource = Me.EasyaccountDataSet
+        Me.GroupControl5.Controls.Add(Me.SimpleButton2)
+        Me.GroupControl5.Controls.Add(Me.SimpleButton1)
+        Me.GroupControl5.Location = New System.Drawing.Point(482, 468)
+        Me.GroupControl5.Name = "GroupControl5"
+        Me.GroupControl5.Size = New System.Drawing.Size(167, 79)
+        Me.GroupControl5.Text = "Are You Sure to Save...??"
+        Me.GroupControl5.Visible = False
+        Me.SimpleButton2.Location = New System.Drawing.Point(84, 37)
+        Me.SimpleButton2.Name = "SimpleButton2"
+        Me.SimpleButton2.Size = New System.Drawing.Size(51, 26)
+        Me.SimpleButton2.Text = "No"
+        Me.SimpleButton1.Location = New System.Drawing.Point(27, 37)
+        Me.SimpleButton1.Name = "SimpleButton1"
+        Me.SimpleButton1.Size = New System.Drawing.Size(51, 26)
+        Me.SimpleButton1.Text = "Yes"
+        Me.TextEdit25.Location = New System.Drawing.Point(855, 431)
+        Me.TextEdit25.Name = "TextEdit25"
+        Me.TextEdit25.Size = New System.Drawing.Size(41, 20)
+        Me.TextEdit25.Visible = False
+        Me.TextEdit24.Location = New System.Drawing.Point(688, 423)
+        Me.TextEdit24.Name = "TextEdit24"
+        Me.TextEdit24.Size = New System.Drawing.Size(51, 20)
+        Me.TextEdit24.Visible = False
+        Me.TextEdit23.Location = New System.Drawing.Point(460, 199)
+        Me.TextEdit23.Name = "TextEdit23"
+        Me.TextEdit23.Size = New System.Drawing.Size(66, 20)
+        Me.TextEdit23.Visible = False
+        Me.TextEdit22.Location = New System.Drawing.Point(371, 201)
+        Me.TextEdit22.Name = "TextEdit22"
+        Me.TextEdit22.Size = New System.Drawing.Size(27, 20)
+        Me.TextEdit22.Visible = False
+        Me.ComboBoxEdit5.Location = New System.Drawing.Point(420, 195)
+        Me.ComboBoxEdit5.Name = "ComboBoxEdit5"
+        Me.ComboBoxEdit5.Size = New System.Drawing.Size(28, 20)
+        Me.ComboBoxEdit5.Visible = False
+        Me.TextEdit21.Location = New System.Drawing.Point(300, 199)
+        Me.TextEdit21.Name = "TextEdit21"
+        Me.TextEdit21.Size = New System.Drawing.Size(41, 20)
+        Me.TextEdit21.Visible = False
+        Me.ComboBoxEdit4.Location = New System.Drawing.Point(239, 199)
+        Me.ComboBoxEdit4.Name = "ComboBoxEdit4"
+        Me.ComboBoxEdit4.Size = New System.Drawing.Size(57, 20)
+        Me.ComboBoxEdit4.Visible = False
+        Me.TextEdit20.Location = New System.Drawing.Point(194, 199)
+        Me.TextEdit20.Name = "TextEdit20"
+        Me.TextEdit20.Size = New System.Drawing.Size(39, 20)
+        Me.TextEdit20.Visible = False
+        Me.TextEdit19.Location = New System.Drawing.Point(89, 200)
+        Me.TextEdit19.Name = "TextEdit19"
+        Me.TextEdit19.Size = New System.Drawing.Size(43, 20)
+        Me.TextEdit19.Visible = False
+        Me.TextEdit18.Location = New System.Drawing.Point(15, 200)
+        Me.TextEdit18.Name = "TextEdit18"
+        Me.TextEdit18.Size = New System.Drawing.Size(49, 20)
+        Me.TextEdit18.Visible = False
+        Me.TextEdit17.Location = New System.Drawing.Point(883, 502)
+        Me.TextEdit17.Name = "TextEdit17"
+        Me.TextEdit17.Size = New System.Drawing.Size(65, 20)
+        Me.Label2.Location = New System.Drawing.Point(914, 367)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(36, 16)
+        Me.Label2.Text = "0.00"
+        Me.Label1.Location = New System.Drawing.Point(882, 558)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(66, 29)
+        Me.Label1.Text = "0.00"
+        Me.LabelControl20.Location = New System.Drawing.Point(535, 564)
+        Me.LabelControl20.Name = "LabelControl20"
+        Me.LabelControl20.Size = New System.Drawing.Size(120, 25)
+        Me.LabelControl20.Text = "Bill Amount"
+        Me.LabelControl19.Location = New System.Drawing.Point(822, 506)
+        Me.LabelControl19.Name = "LabelControl19"
+        Me.LabelControl19.Size = New System.Drawing.Size(55, 13)
+        Me.LabelControl19.Text = "Round Off"
+        Me.LabelControl18.Location = New System.Drawing.Point(725, 367)
+        Me.LabelControl18.Name = "LabelControl18"
+        Me.LabelControl18.Size = New System.Drawing.Size(60, 16)
+        Me.LabelControl18.Text = "Sub Total"
+        Me.DataGridView2.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.AddLessCol, Me.DetailsCol, Me.AmountCol1, Me.LedgerIDCol1, Me.TaxPerCol, Me.TaxTypeCol})
+        Me.DataGridView2.Location = New System.Drawing.Point(470, 393)
+        Me.DataGridView2.Name = "DataGridView2"
+        Me.DataGridView2.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.DataGridView2.Size = New System.Drawing.Size(504, 107)
+        Me.AddLessCol.HeaderText = "Add/Less"
+        Me.AddLessCol.Name = "AddLessCol"
+        Me.DetailsCol.HeaderText = "Details"
+        Me.DetailsCol.Name = "DetailsCol"
+        Me.AmountCol1.HeaderText = "Amount"
+        Me.AmountCol1.Name = "AmountCol1"
+        Me.LedgerIDCol1.HeaderText = "LedgerID"
+        Me.LedgerIDCol1.Name = "LedgerIDCol1"
+        Me.LedgerIDCol1.Visible = False
+        Me.TaxPerCol.HeaderText = "TaxPer"
+        Me.TaxPerCol.Name = "TaxPerCol"
+        Me.TaxPerCol.Visible = False
+        Me.TaxTypeCol.HeaderText = "taxtype"
+        Me.TaxTypeCol.Name = "TaxTypeCol"
+        Me.TaxTypeCol.Visible = False
+        Me.DataGridView1.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.SlNoCol, Me.ItemCodeCol, Me.ItemNameCol, Me.QtyCol, Me.QtyUnitCol, Me.FreeCol, Me.PriceCol, Me.PriceUnitCol, Me.DisCol, Me.AmountCol, Me.MainUnitCol, Me.InnerUnitCol, Me.UnitNosCol, Me.DecPlaceCol, Me.UnitTypeCol, Me.SalesPerCol, Me.ItemIDCol, Me.VATPerCol, Me.DutyTypeCol, Me.OldItemIDCol})
+        Me.DataGridView1.Location = New System.Drawing.Point(5, 167)
+        Me.DataGridView1.Name = "DataGridView1"
+        Me.DataGridView1.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.DataGridView1.Size = New System.Drawing.Size(969, 189)
+        Me.SlNoCol.HeaderText = "SlNo"
+        Me.SlNoCol.Name = "SlNoCol"
+        Me.ItemCodeCol.HeaderText = "Item Code"
+        Me.ItemCodeCol.Name = "ItemCodeCol"
+        Me.ItemNameCol.HeaderText = "Item Name"
+        Me.ItemNameCol.Name = "ItemNameCol"
+        Me.QtyCol.HeaderText = "Quantity"
+        Me.QtyCol.Name = "QtyCol"
+        Me.QtyUnitCol.HeaderText = "Unit"
+        Me.QtyUnitCol.Name = "QtyUnitCol"
+        Me.FreeCol.HeaderText = "Free Nos"
+        Me.FreeCol.Name = "FreeCol"
+        Me.PriceCol.HeaderText = "Price"
+        Me.PriceCol.Name = "PriceCol"
+        Me.PriceUnitCol.HeaderText = "Per Unit"
+        Me.PriceUnitCol.Name = "PriceUnitCol"
+        Me.DisCol.HeaderText = "Pr Dis %"
+        Me.DisCol.Name = "DisCol"
+        Me.AmountCol.HeaderText = "Amount"
+        Me.AmountCol.Name = "AmountCol"
+        Me.MainUnitCol.HeaderText = "mainunit"
+        Me.MainUnitCol.Name = "MainUnitCol"
+        Me.MainUnitCol.Visible = False
+        Me.InnerUnitCol.HeaderText = "innerunit"
+        Me.InnerUnitCol.Name = "InnerUnitCol"
+        Me.InnerUnitCol.Visible = False
+        Me.UnitNosCol.HeaderText = "unitnos"
+        Me.UnitNosCol.Name = "UnitNosCol"
+        Me.UnitNosCol.Visible = False
+        Me.DecPlaceCol.HeaderText = "DecPlace"
+        Me.DecPlaceCol.Name = "DecPlaceCol"
+        Me.DecPlaceCol.Visible = False
+        Me.UnitTypeCol.HeaderText = "UnitType"
+        Me.UnitTypeCol.Name = "UnitTypeCol"
+        Me.UnitTypeCol.Visible = False
+        Me.SalesPerCol.HeaderText = "SalesPer"
+        Me.SalesPerCol.Name = "SalesPerCol"
+        Me.SalesPerCol.Visible = False
+        Me.ItemIDCol.HeaderText = "ItemID"
+        Me.ItemIDCol.Name = "ItemIDCol"
+        Me.ItemIDCol.Visible = False
+        Me.VATPerCol.HeaderText = "VATPerCol"
+        Me.VATPerCol.Name = "VATPerCol"
+        Me.VATPerCol.Visible = False
+        Me.DutyTypeCol.HeaderText = "dutytype"
+        Me.DutyTypeCol.Name = "DutyTypeCol"
+        Me.DutyTypeCol.Visible = False
+        Me.OldItemIDCol.HeaderText = "OldItemID"
+        Me.OldItemIDCol.Name = "OldItemIDCol"
+        Me.OldItemIDCol.Visible = False
+        Me.GroupControl2.Controls.Add(Me.TextEdit6)
+        Me.GroupControl2.Controls.Add(Me.LabelControl7)
+        Me.GroupControl2.Controls.Add(Me.TextEdit5)
+        Me.GroupControl2.Controls.Add(Me.TextEdit4)
+        Me.GroupControl2.Controls.Add(Me.TextEdit3)
+        Me.GroupControl2.Controls.Add(Me.LabelControl6)
+        Me.GroupControl2.Controls.Add(Me.DateEdit1)
+        Me.GroupControl2.Controls.Add(Me.TextEdit2)
+        Me.GroupControl2.Controls.Add(Me.LabelControl5)
+        Me.GroupControl2.Controls.Add(Me.LabelControl2)
+        Me.GroupControl2.Controls.Add(Me.LabelControl4)
+        Me.GroupControl2.Controls.Add(Me.LabelControl3)
+        Me.GroupControl2.Controls.Add(Me.LabelControl1)
+        Me.GroupControl2.Controls.Add(Me.LabelControl25)
+        Me.GroupControl2.Controls.Add(Me.LabelControl24)
+        Me.GroupControl2.Controls.Add(Me.LabelControl16)
+        Me.GroupControl2.Controls.Add(Me.LabelControl17)
+        Me.GroupControl2.Location = New System.Drawing.Point(5, 23)
+        Me.GroupControl2.Name = "GroupControl2"
+        Me.GroupControl2.Size = New System.Drawing.Size(487, 142)
+        Me.GroupControl2.Text = "Customer Details"
+        Me.GroupControl2.Controls.Add(Me.Label3)
+        Me.TextEdit6.Location = New System.Drawing.Point(359, 93)
+        Me.TextEdit6.Name = "TextEdit6"
+        Me.TextEdit6.Size = New System.Drawing.Size(73, 20)
+        Me.LabelControl7.Location = New System.Drawing.Point(314, 95)
+        Me.LabelControl7.Name = "LabelControl7"
+        Me.LabelControl7.Size = New System.Drawing.Size(44, 13)
+        Me.LabelControl7.Text = "Pincode"
+        Me.TextEdit5.Location = New System.Drawing.Point(120, 93)
+        Me.TextEdit5.Name = "TextEdit5"
+        Me.TextEdit5.Size = New System.Drawing.Size(188, 20)
+        Me.TextEdit4.Location = New System.Drawing.Point(294, 72)
+        Me.TextEdit4.Name = "TextEdit4"
+        Me.TextEdit4.Size = New System.Drawing.Size(138, 20)
+        Me.TextEdit3.Location = New System.Drawing.Point(120, 72)
+        Me.TextEdit3.Name = "TextEdit3"
+        Me.TextEdit3.Size = New System.Drawing.Size(138, 20)
+        Me.LabelControl6.Location = New System.Drawing.Point(264, 74)
+        Me.LabelControl6.Name = "LabelControl6"
+        Me.LabelControl6.Size = New System.Drawing.Size(27, 13)
+        Me.LabelControl6.Text = "Area"
+        Me.DateEdit1.Location = New System.Drawing.Point(295, 30)
+        Me.DateEdit1.Name = "DateEdit1"
+        Me.DateEdit1.Size = New System.Drawing.Size(98, 20)
+        Me.TextEdit2.Location = New System.Drawing.Point(120, 51)
+        Me.TextEdit2.Name = "TextEdit2"
+        Me.TextEdit2.Size = New System.Drawing.Size(312, 20)
+        Me.LabelControl5.Location = New System.Drawing.Point(78, 75)
+        Me.LabelControl5.Name = "LabelControl5"
+        Me.LabelControl5.Size = New System.Drawing.Size(36, 13)
+        Me.LabelControl5.Text = "Street"
+        Me.LabelControl2.Location = New System.Drawing.Point(84, 96)
+        Me.LabelControl2.Name = "LabelControl2"
+        Me.LabelControl2.Size = New System.Drawing.Size(30, 13)
+        Me.LabelControl2.Text = "Place"
+        Me.LabelControl4.Location = New System.Drawing.Point(216, 33)
+        Me.LabelControl4.Name = "LabelControl4"
+        Me.LabelControl4.Size = New System.Drawing.Size(73, 13)
+        Me.LabelControl4.Text = "Sale Bill Date"
+        Me.LabelControl3.Location = New System.Drawing.Point(24, 54)
+        Me.LabelControl3.Name = "LabelControl3"
+        Me.LabelControl3.Size = New System.Drawing.Size(90, 13)
+        Me.LabelControl3.Text = "Customer Name"
+        Me.LabelControl1.Location = New System.Drawing.Point(48, 33)
+        Me.LabelControl1.Name = "LabelControl1"
+        Me.LabelControl1.Size = New System.Drawing.Size(66, 13)
+        Me.LabelControl1.Text = "Sales Bill No"
+        Me.LabelControl25.Location = New System.Drawing.Point(352, 121)
+        Me.LabelControl25.Name = "LabelControl25"
+        Me.LabelControl25.Size = New System.Drawing.Size(24, 13)
+        Me.LabelControl25.Text = "0.00"
+        Me.LabelControl24.Location = New System.Drawing.Point(124, 121)
+        Me.LabelControl24.Name = "LabelControl24"
+        Me.LabelControl24.Size = New System.Drawing.Size(24, 13)
+        Me.LabelControl24.Text = "0.00"
+        Me.LabelControl16.Location = New System.Drawing.Point(10, 121)
+        Me.LabelControl16.Name = "LabelControl16"
+        Me.LabelControl16.Size = New System.Drawing.Size(108, 13)
+        Me.LabelControl16.Text = "Customer Balance :"
+        Me.LabelControl17.Location = New System.Drawing.Point(203, 121)
+        Me.LabelControl17.Name = "LabelControl17"
+        Me.LabelControl17.Size = New System.Drawing.Size(143, 13)
+        Me.LabelControl17.Text = "Total Sales of the Month :"
+        Me.GroupControl3.Controls.Add(Me.TextEdit13)
+        Me.GroupControl3.Controls.Add(Me.TextEdit11)
+        Me.GroupControl3.Controls.Add(Me.LabelControl15)
+        Me.GroupControl3.Controls.Add(Me.LabelControl14)
+        Me.GroupControl3.Controls.Add(Me.LabelControl13)
+        Me.GroupControl3.Controls.Add(Me.LabelControl12)
+        Me.GroupControl3.Controls.Add(Me.LabelControl11)
+        Me.GroupControl3.Controls.Add(Me.LabelControl10)
+        Me.GroupControl3.Controls.Add(Me.LabelControl8)
+        Me.GroupControl3.Location = New System.Drawing.Point(498, 23)
+        Me.GroupControl3.Name = "GroupControl3"
+        Me.GroupControl3.Size = New System.Drawing.Size(476, 142)
+        Me.GroupControl3.Text = "Order Details"
+        Me.TextEdit10.Location = New System.Drawing.Point(2, 1)
+        Me.TextEdit10.Name = "TextEdit10"
+        Me.TextEdit10.Size = New System.Drawing.Size(134, 20)
+        Me.TextEdit13.Location = New System.Drawing.Point(297, 109)
+        Me.TextEdit13.Name = "TextEdit13"
+        Me.TextEdit13.Size = New System.Drawing.Size(147, 20)
+        Me.TextEdit11.Location = New System.Drawing.Point(297, 88)
+        Me.TextEdit11.Name = "TextEdit11"
+        Me.TextEdit11.Size = New System.Drawing.Size(148, 20)
+        Me.LabelControl15.Location = New System.Drawing.Point(250, 112)
+        Me.LabelControl15.Name = "LabelControl15"
+        Me.LabelControl15.Size = New System.Drawing.Size(45, 13)
+        Me.LabelControl15.Text = "DC Date"
+        Me.LabelControl14.Location = New System.Drawing.Point(62, 112)
+        Me.LabelControl14.Name = "LabelControl14"
+        Me.LabelControl14.Size = New System.Drawing.Size(38, 13)
+        Me.LabelControl14.Text = "DC Nos"
+        Me.LabelControl13.Location = New System.Drawing.Point(250, 91)
+        Me.LabelControl13.Name = "LabelControl13"
+        Me.LabelControl13.Size = New System.Drawing.Size(45, 13)
+        Me.LabelControl13.Text = "PO Date"
+        Me.LabelControl12.Location = New System.Drawing.Point(4, 91)
+        Me.LabelControl12.Name = "LabelControl12"
+        Me.LabelControl12.Size = New System.Drawing.Size(96, 13)
+        Me.LabelControl12.Text = "Customer PO Nos"
+        Me.LabelControl11.Location = New System.Drawing.Point(209, 49)
+        Me.LabelControl11.Name = "LabelControl11"
+        Me.LabelControl11.Size = New System.Drawing.Size(47, 13)
+        Me.LabelControl11.Text = "Bill Type"
+        Me.LabelControl10.Location = New System.Drawing.Point(28, 28)
+        Me.LabelControl10.Name = "LabelControl10"
+        Me.LabelControl10.Size = New System.Drawing.Size(72, 13)
+        Me.LabelControl10.Text = "Sales Ledger"
+        Me.LabelControl8.Location = New System.Drawing.Point(33, 49)
+        Me.LabelControl8.Name = "LabelControl8"
+        Me.LabelControl8.Size = New System.Drawing.Size(67, 13)
+        Me.LabelControl8.Text = "Credit/Cash"
+        Me.LabelControl43.Location = New System.Drawing.Point(154, 391)
+        Me.LabelControl43.Name = "LabelControl43"
+        Me.LabelControl43.Size = New System.Drawing.Size(7, 13)
+        Me.LabelControl43.Text = "0"
+        Me.LabelControl44.Location = New System.Drawing.Point(3, 391)
+        Me.LabelControl44.Name = "LabelControl44"
+        Me.LabelControl44.Size = New System.Drawing.Size(146, 13)
+        Me.LabelControl44.Text = "Last Customer Sold Price :"
+        Me.TAPartyMastQuery.ClearBeforeFill = True
+        Me.TAItemMaster.ClearBeforeFill = True
+        Me.TALedMastQuery.ClearBeforeFill = True
+        Me.Label3.Name = "Label3"
+        Me.Label3.Location = New System.Drawing.Point(117, 31)
+        Me.Label3.Size = New System.Drawing.Size(80, 16)
+        Me.ToolStripSeparator11.Name = "ToolStripSeparator11"
+        Me.CheckEdit1.Name = "CheckEdit1"
+        Me.CheckEdit1.Location = New System.Drawing.Point(Me.DataGridView1.Left + 0, Me.DataGridView1.Top + -22)
+        Me.CheckEdit1.Size = Me.DataGridView1.Size
+        Me.CheckEdit1.Properties.Caption = "Kit Items"
+        Me.GroupControl6.Name = "GroupControl6"
+        Me.GroupControl6.Text = "Kit Details"
+        Me.GroupControl6.Location = New System.Drawing.Point(Me.DataGridView1.Left + 0, Me.DataGridView1.Top + 0)
+        Me.GroupControl6.Size = Me.DataGridView1.Size
+        Me.GroupControl6.Visible = False
+        Me.GroupControl6.Controls.Add(Me.TextEdit26)
+        Me.GroupControl6.Controls.Add(Me.TextEdit1)
+        Me.GroupControl6.Controls.Add(Me.ItemMasterQueryDataGridView)
+        Me.TextEdit26.Name = "TextEdit26"
+        Me.TextEdit26.Location = New System.Drawing.Point(160, 28)
+        Me.TextEdit26.Size = New System.Drawing.Size(300, 20)
+        Me.TextEdit1.Name = "TextEdit1"
+        Me.TextEdit1.Location = New System.Drawing.Point(10, 28)
+        Me.TextEdit1.Size = New System.Drawing.Size(140, 20)
+        Me.ItemMasterQueryDataGridView.Name = "ItemMasterQueryDataGridView"
+        Me.ItemMasterQueryDataGridView.Location = New System.Drawing.Point(10, 54)
+        Me.ItemMasterQueryDataGridView.Size = New System.Drawing.Size(460, 120)
+        Me.ItemMasterQueryDataGridView.AutoGenerateColumns = False
+        Me.ItemMasterQueryDataGridView.DataSource = Me.ItemMasterQueryBindingSource
+        Me.ItemMasterQueryDataGridView.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.KitCodeCol, Me.KitNameCol, Me.KitIDCol})
+        Me.ItemMasterQueryBindingSource.DataMember = "ItemMasterQuery"
+        Me.ItemMasterQueryBindingSource.DataSource = Me.EasyaccountDataSet
+        Me.TAItemMasterQuery.ClearBeforeFill = True
+        Me.KitCodeCol.Name = "KitCodeCol"
+        Me.KitCodeCol.HeaderText = "Kit Code"
+        Me.KitCodeCol.DataPropertyName = "ItemCode"
+        Me.KitNameCol.Name = "KitNameCol"
+        Me.KitNameCol.HeaderText = "Kit Name"
+        Me.KitNameCol.DataPropertyName = "ItemName"
+        Me.KitIDCol.Name = "KitIDCol"
+        Me.KitIDCol.HeaderText = "KitID"
+        Me.KitIDCol.DataPropertyName = "ItemID"
+        Me.KitIDCol.Visible = False
+        Me.ToolStripLabel1.Name = "ToolStripLabel1"
+        Me.ToolStripLabel1.Text = "Open Sales Order"
+        Me.ToolStripSeparator2.Name = "ToolStripSeparator2"
+        Me.ToolStripSeparator3.Name = "ToolStripSeparator3"
+        Me.ViewSalesOrderToolStripMenuItem.Name = "ViewSalesOrderToolStripMenuItem"
+        Me.ViewSalesOrderToolStripMenuItem.Text = "Open Sales Order"
+        Me.GroupControl1.Controls.Add(Me.CheckEdit1)
+        Me.GroupControl1.Controls.Add(Me.GroupControl6)
+        Me.Controls.Add(Me.GroupControl1)
+        Me.Controls.Add(Me.ToolStrip1)
+        Me.Controls.Add(Me.StatusStrip1)
+        Me.Controls.Add(Me.MenuStrip1)
+        Me.MainMenuStrip = Me.MenuStrip1
+        Me.Controls.Add(Me.ComboBoxEdit1)
+        Me.Controls.Add(Me.LabelControl26)
+        Me.Controls.Add(Me.TextEdit16)
+        Me.Controls.Add(Me.TextEdit15)
+        Me.Controls.Add(Me.TextEdit8)
+        Me.Controls.Add(Me.LabelControl22)
+        Me.Controls.Add(Me.LabelControl21)
+        Me.Controls.Add(Me.TextEdit9)
+        Me.Controls.Add(Me.LabelControl9)
+        Me.Controls.Add(Me.ComboBoxEdit7)
+        Me.Controls.Add(Me.TextEdit12)
+        Me.Controls.Add(Me.LabelControl23)
+        Me.Controls.Add(Me.TextEdit7)
+        Me.Controls.Add(Me.TextEdit10)
+        Me.Name = "SalesOrder"
+        Me.Text = "Sales Order"
+    End Sub
 End Class

@@ -595,4 +595,580 @@ Partial Class ServiceContract
         Me.DGVItemMaster.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ItemCodeCol1, Me.ItemNameCol1, Me.ItemIDCol1})
         Me.DGVItemMaster.DataSource = Me.ItemMasterBindingSource
     End Sub
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container
+        Me.ErrorProvider1 = New System.Windows.Forms.ErrorProvider(Me.components)
+        Me.ToolStrip1 = New System.Windows.Forms.ToolStrip
+        Me.StatusStrip1 = New System.Windows.Forms.StatusStrip
+        Me.ToolStripStatusLabel1 = New System.Windows.Forms.ToolStripStatusLabel
+        Me.MenuStrip1 = New System.Windows.Forms.MenuStrip
+        Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
+        Me.GroupControl1 = New DevExpress.XtraEditors.GroupControl
+        Me.GroupControl2 = New DevExpress.XtraEditors.GroupControl
+        Me.DataGridView1 = New System.Windows.Forms.DataGridView
+        Me.DefaultLookAndFeel1 = New DevExpress.LookAndFeel.DefaultLookAndFeel(Me.components)
+        Me.LabelControl4 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl3 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl2 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl1 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl6 = New DevExpress.XtraEditors.LabelControl
+        Me.TextEdit5 = New DevExpress.XtraEditors.TextEdit
+        Me.TextEdit4 = New DevExpress.XtraEditors.TextEdit
+        Me.TextEdit3 = New DevExpress.XtraEditors.TextEdit
+        Me.DateEdit1 = New DevExpress.XtraEditors.DateEdit
+        Me.TextEdit2 = New DevExpress.XtraEditors.TextEdit
+        Me.LabelControl5 = New DevExpress.XtraEditors.LabelControl
+        Me.TextEdit6 = New DevExpress.XtraEditors.TextEdit
+        Me.LabelControl7 = New DevExpress.XtraEditors.LabelControl
+        Me.DataGridView2 = New System.Windows.Forms.DataGridView
+        Me.Label1 = New System.Windows.Forms.Label
+        Me.LabelControl20 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl19 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl18 = New DevExpress.XtraEditors.LabelControl
+        Me.TextEdit17 = New DevExpress.XtraEditors.TextEdit
+        Me.Label2 = New System.Windows.Forms.Label
+        Me.FileToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolStripButton2 = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripButton3 = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripSeparator4 = New System.Windows.Forms.ToolStripSeparator
+        Me.ComboBoxEdit3 = New DevExpress.XtraEditors.ComboBoxEdit
+        Me.ComboBoxEdit2 = New DevExpress.XtraEditors.ComboBoxEdit
+        Me.NewPurchaseOrderToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.DeleteOrderToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.FindSalesOrderToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripSeparator
+        Me.ExitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.TextEdit19 = New DevExpress.XtraEditors.TextEdit
+        Me.TextEdit18 = New DevExpress.XtraEditors.TextEdit
+        Me.TextEdit23 = New DevExpress.XtraEditors.TextEdit
+        Me.TextEdit22 = New DevExpress.XtraEditors.TextEdit
+        Me.SlNoCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.ItemCodeCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.ItemNameCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.QtyCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.QtyUnitCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.FreeCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.PriceCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.PriceUnitCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.DisCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.SchemeDisCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.AmountCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.MainUnitCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.InnerUnitCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.UnitNosCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.DecPlaceCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.UnitTypeCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.SalesPerCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.ItemIDCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.VATPerCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.DutyTypeCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.DescriptionCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.PurPriceCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.SalesOrdIDCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.OldItemIDCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.SimpleButton11 = New DevExpress.XtraEditors.SimpleButton
+        Me.SimpleButton10 = New DevExpress.XtraEditors.SimpleButton
+        Me.SimpleButton9 = New DevExpress.XtraEditors.SimpleButton
+        Me.NameCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.PlaceCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.DiscountCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.PriceGroupCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.TransportCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.StreetCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.AreaCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.PincodeCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.PartyIDCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.LedgerIDCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.DueDaysCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.DisTypeCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.ComboBoxEdit5 = New DevExpress.XtraEditors.ComboBoxEdit
+        Me.TextEdit21 = New DevExpress.XtraEditors.TextEdit
+        Me.ComboBoxEdit4 = New DevExpress.XtraEditors.ComboBoxEdit
+        Me.TextEdit20 = New DevExpress.XtraEditors.TextEdit
+        Me.TextEdit25 = New DevExpress.XtraEditors.TextEdit
+        Me.TextEdit24 = New DevExpress.XtraEditors.TextEdit
+        Me.ComboBoxEdit6 = New DevExpress.XtraEditors.ComboBoxEdit
+        Me.PartyMastQueryBindingSource = New System.Windows.Forms.BindingSource(Me.components)
+        Me.EasyaccountDataSet = New easyaccount.easyaccountDataSet
+        Me.TAPartyMastQuery = New easyaccount.easyaccountDataSetTableAdapters.PartyMastQueryTableAdapter
+        Me.PartyMastQueryDataGridView = New System.Windows.Forms.DataGridView
+        Me.ItemMasterBindingSource = New System.Windows.Forms.BindingSource(Me.components)
+        Me.TAItemMaster = New easyaccount.easyaccountDataSetTableAdapters.ItemMasterTableAdapter
+        Me.DGVItemMaster = New System.Windows.Forms.DataGridView
+        Me.LedMastQueryBindingSource = New System.Windows.Forms.BindingSource(Me.components)
+        Me.TALedMastQuery = New easyaccount.easyaccountDataSetTableAdapters.LedMastQueryTableAdapter
+        Me.LedMastQueryDataGridView = New System.Windows.Forms.DataGridView
+        Me.LedgerNameCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.LedgerIDCol2 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.SubGroupCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.GroupControl5 = New DevExpress.XtraEditors.GroupControl
+        Me.SimpleButton2 = New DevExpress.XtraEditors.SimpleButton
+        Me.SimpleButton1 = New DevExpress.XtraEditors.SimpleButton
+        Me.GroupControl3 = New DevExpress.XtraEditors.GroupControl
+        Me.TextEdit26 = New DevExpress.XtraEditors.TextEdit
+        Me.LabelControl10 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl8 = New DevExpress.XtraEditors.LabelControl
+        Me.ComboBoxEdit9 = New DevExpress.XtraEditors.ComboBoxEdit
+        Me.ComboBoxEdit8 = New DevExpress.XtraEditors.ComboBoxEdit
+        Me.ToolStripButton5 = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripSeparator5 = New System.Windows.Forms.ToolStripSeparator
+        Me.LabelControl17 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl16 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl25 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl24 = New DevExpress.XtraEditors.LabelControl
+        Me.TextEdit14 = New DevExpress.XtraEditors.TextEdit
+        Me.ToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem
+        Me.Timer2 = New System.Windows.Forms.Timer(Me.components)
+        Me.LabelControl26 = New DevExpress.XtraEditors.LabelControl
+        Me.ComboBoxEdit1 = New DevExpress.XtraEditors.ComboBoxEdit
+        Me.ItemCodeCol1 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.ItemNameCol1 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.ItemIDCol1 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.PopupContainerControl1 = New DevExpress.XtraEditors.PopupContainerControl
+        Me.LabelControl31 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl28 = New DevExpress.XtraEditors.LabelControl
+        Me.ToolStripButton1 = New System.Windows.Forms.ToolStripButton
+        Me.LabelControl33 = New DevExpress.XtraEditors.LabelControl
+        Me.ComboBoxEdit11 = New DevExpress.XtraEditors.ComboBoxEdit
+        Me.ToolStripMenuItem3 = New System.Windows.Forms.ToolStripMenuItem
+        Me.AddLessCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.DetailsCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.AmountCol1 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.LedgerIDCol1 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.TaxPerCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.TaxTypeCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.ToolStripButton4 = New System.Windows.Forms.ToolStripButton
+        Me.GroupControl7 = New DevExpress.XtraEditors.GroupControl
+        Me.PopupContainerEdit1 = New DevExpress.XtraEditors.PopupContainerEdit
+        Me.GroupControl8 = New DevExpress.XtraEditors.GroupControl
+        Me.SimpleButton3 = New DevExpress.XtraEditors.SimpleButton
+        Me.TextBox1 = New System.Windows.Forms.TextBox
+        Me.DateEdit4 = New DevExpress.XtraEditors.DateEdit
+        Me.DateEdit5 = New DevExpress.XtraEditors.DateEdit
+        Me.DataGridView3 = New System.Windows.Forms.DataGridView
+        Me.ToolStrip2 = New System.Windows.Forms.ToolStrip
+        Me.ToolStripButton6 = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripLabel2 = New System.Windows.Forms.ToolStripLabel
+        Me.ToolStripLabel3 = New System.Windows.Forms.ToolStripLabel
+        Me.ToolStripButton11 = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripSeparator7 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripButton7 = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripSeparator8 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripButton12 = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripSeparator6 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripButton9 = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripSeparator9 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripLabel4 = New System.Windows.Forms.ToolStripLabel
+        Me.ToolStripSeparator10 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripButton8 = New System.Windows.Forms.ToolStripButton
+        Me.SaveFileDialog1 = New System.Windows.Forms.SaveFileDialog
+        Me.LabelControl43 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl44 = New DevExpress.XtraEditors.LabelControl
+        Me.BackgroundWorker1 = New System.ComponentModel.BackgroundWorker
+        Me.ToolStripMenuItem4 = New System.Windows.Forms.ToolStripMenuItem
+        Me.GroupControl10 = New DevExpress.XtraEditors.GroupControl
+        Me.GroupControl11 = New DevExpress.XtraEditors.GroupControl
+        Me.TextBox2 = New System.Windows.Forms.TextBox
+        Me.SimpleButton6 = New DevExpress.XtraEditors.SimpleButton
+        Me.SimpleButton4 = New DevExpress.XtraEditors.SimpleButton
+        Me.TextEdit28 = New DevExpress.XtraEditors.TextEdit
+        Me.LabelControl47 = New DevExpress.XtraEditors.LabelControl
+        Me.ToolStripMenuItem5 = New System.Windows.Forms.ToolStripMenuItem
+        Me.TextEdit29 = New DevExpress.XtraEditors.TextEdit
+        Me.PurItemCodeCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.PurItemNameCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.PurItemIDCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.GroupControl12 = New DevExpress.XtraEditors.GroupControl
+        Me.TextEdit30 = New DevExpress.XtraEditors.TextEdit
+        Me.Timer3 = New System.Windows.Forms.Timer(Me.components)
+        Me.LabelControl48 = New DevExpress.XtraEditors.LabelControl
+        Me.ToolStripMenuItem6 = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolStripButton10 = New System.Windows.Forms.ToolStripButton
+        Me.ComboBoxEdit18 = New DevExpress.XtraEditors.ComboBoxEdit
+        Me.LabelControl49 = New DevExpress.XtraEditors.LabelControl
+        Me.GroupControl13 = New DevExpress.XtraEditors.GroupControl
+        Me.XtraTabControl1 = New DevExpress.XtraTab.XtraTabControl
+        Me.XtraTabPage2 = New DevExpress.XtraTab.XtraTabPage
+        Me.LabelControl50 = New DevExpress.XtraEditors.LabelControl
+        Me.DateEdit6 = New DevExpress.XtraEditors.DateEdit
+        Me.DateEdit7 = New DevExpress.XtraEditors.DateEdit
+        Me.DateEdit8 = New DevExpress.XtraEditors.DateEdit
+        Me.LabelControl52 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl53 = New DevExpress.XtraEditors.LabelControl
+        Me.DataGridView4 = New System.Windows.Forms.DataGridView
+        Me.ComboBoxEdit7 = New DevExpress.XtraEditors.ComboBoxEdit
+        Me.LabelControl9 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl11 = New DevExpress.XtraEditors.LabelControl
+        Me.ListBoxControl1 = New DevExpress.XtraEditors.ListBoxControl
+        Me.ComboBoxEdit23 = New DevExpress.XtraEditors.ComboBoxEdit
+        Me.LabelControl12 = New DevExpress.XtraEditors.LabelControl
+        Me.SimpleButton7 = New DevExpress.XtraEditors.SimpleButton
+        Me.SimpleButton5 = New DevExpress.XtraEditors.SimpleButton
+        Me.TextEdit1 = New DevExpress.XtraEditors.TextEdit
+        Me.LabelControl13 = New DevExpress.XtraEditors.LabelControl
+        Me.SlNoCol11 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.ItemNameCol11 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.ItemIDCol11 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me._1 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me._2 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me._3 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me._4 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me._5 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me._6 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me._7 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me._8 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me._9 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me._10 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me._11 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me._12 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.OpenFileDialog1 = New System.Windows.Forms.OpenFileDialog
+        Me.BillNoCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.MonthCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.DateCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.BillNameCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.ItemNameCol99 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.QtyCol99 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.SubTotalCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.BillAmountCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.RecdAmtCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.BalAmtCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.BillIDCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.ServiceVNameCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.SuspendLayout()
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButton2, Me.ToolStripButton3, Me.ToolStripSeparator4, Me.ToolStripButton5, Me.ToolStripSeparator5, Me.ToolStripButton1, Me.ToolStripButton4, Me.ToolStripButton10})
+        Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripStatusLabel1})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileToolStripMenuItem})
+        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewPurchaseOrderToolStripMenuItem, Me.DeleteOrderToolStripMenuItem, Me.FindSalesOrderToolStripMenuItem, Me.ToolStripMenuItem1, Me.ExitToolStripMenuItem, Me.ToolStripMenuItem2, Me.ToolStripMenuItem3, Me.ToolStripMenuItem4, Me.ToolStripMenuItem5, Me.ToolStripMenuItem6})
+        Me.ToolStrip1.Name = "ToolStrip1"
+        Me.StatusStrip1.Name = "StatusStrip1"
+        Me.ToolStripStatusLabel1.Name = "ToolStripStatusLabel1"
+        Me.MenuStrip1.Name = "MenuStrip1"
+        Me.FileToolStripMenuItem.Name = "FileToolStripMenuItem"
+        Me.FileToolStripMenuItem.Text = "File"
+        Me.ToolStripButton2.Name = "ToolStripButton2"
+        Me.ToolStripButton2.Text = "Delete"
+        Me.ToolStripButton3.Name = "ToolStripButton3"
+        Me.ToolStripButton3.Text = "Exit"
+        Me.ToolStripSeparator4.Name = "ToolStripSeparator4"
+        Me.NewPurchaseOrderToolStripMenuItem.Name = "NewPurchaseOrderToolStripMenuItem"
+        Me.NewPurchaseOrderToolStripMenuItem.Text = "New Purchase Order"
+        Me.DeleteOrderToolStripMenuItem.Name = "DeleteOrderToolStripMenuItem"
+        Me.DeleteOrderToolStripMenuItem.Text = "Delete Order"
+        Me.FindSalesOrderToolStripMenuItem.Name = "FindSalesOrderToolStripMenuItem"
+        Me.FindSalesOrderToolStripMenuItem.Text = "Find Sales Order"
+        Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
+        Me.ExitToolStripMenuItem.Name = "ExitToolStripMenuItem"
+        Me.ExitToolStripMenuItem.Text = "Exit"
+        Me.ToolStripButton5.Name = "ToolStripButton5"
+        Me.ToolStripButton5.Text = "Print"
+        Me.ToolStripSeparator5.Name = "ToolStripSeparator5"
+        Me.ToolStripMenuItem2.Name = "ToolStripMenuItem2"
+        Me.ToolStripMenuItem2.Text = "Print"
+        Me.ToolStripButton1.Name = "ToolStripButton1"
+        Me.ToolStripButton1.Text = "New"
+        Me.ToolStripMenuItem3.Name = "ToolStripMenuItem3"
+        Me.ToolStripMenuItem3.Text = "Ledger Master"
+        Me.ToolStripButton4.Name = "ToolStripButton4"
+        Me.ToolStripButton4.Text = "View Contracts"
+        Me.ToolStrip2.Name = "ToolStrip2"
+        Me.ToolStripButton6.Name = "ToolStripButton6"
+        Me.ToolStripSeparator1.Name = "ToolStripSeparator1"
+        Me.ToolStripLabel2.Name = "ToolStripLabel2"
+        Me.ToolStripLabel3.Name = "ToolStripLabel3"
+        Me.ToolStripButton11.Name = "ToolStripButton11"
+        Me.ToolStripSeparator7.Name = "ToolStripSeparator7"
+        Me.ToolStripButton7.Name = "ToolStripButton7"
+        Me.ToolStripSeparator8.Name = "ToolStripSeparator8"
+        Me.ToolStripButton12.Name = "ToolStripButton12"
+        Me.ToolStripSeparator6.Name = "ToolStripSeparator6"
+        Me.ToolStripButton9.Name = "ToolStripButton9"
+        Me.ToolStripSeparator9.Name = "ToolStripSeparator9"
+        Me.ToolStripLabel4.Name = "ToolStripLabel4"
+        Me.ToolStripSeparator10.Name = "ToolStripSeparator10"
+        Me.ToolStripButton8.Name = "ToolStripButton8"
+        Me.ToolStripMenuItem4.Name = "ToolStripMenuItem4"
+        Me.ToolStripMenuItem4.Text = "Delete Row"
+        Me.ToolStripMenuItem5.Name = "ToolStripMenuItem5"
+        Me.ToolStripMenuItem5.Text = "Item Master"
+        Me.ToolStripMenuItem6.Name = "ToolStripMenuItem6"
+        Me.ToolStripMenuItem6.Text = "Cancel Contract"
+        Me.ToolStripButton10.Name = "ToolStripButton10"
+        Me.ToolStripButton10.Text = "Cancel Contract"
+        Me.DataGridView1.AllowUserToAddRows = False
+        Me.DataGridView1.AllowUserToDeleteRows = False
+        Me.DataGridView2.AllowUserToAddRows = False
+        Me.DataGridView2.AllowUserToDeleteRows = False
+        Me.PartyMastQueryDataGridView.AllowUserToAddRows = False
+        Me.PartyMastQueryDataGridView.AllowUserToDeleteRows = False
+        Me.PartyMastQueryDataGridView.AutoGenerateColumns = False
+        Me.PartyMastQueryDataGridView.DataSource = Me.PartyMastQueryBindingSource
+        Me.DGVItemMaster.AllowUserToAddRows = False
+        Me.DGVItemMaster.AllowUserToDeleteRows = False
+        Me.DGVItemMaster.AutoGenerateColumns = False
+        Me.DGVItemMaster.DataSource = Me.ItemMasterBindingSource
+        Me.LedMastQueryDataGridView.AllowUserToAddRows = False
+        Me.LedMastQueryDataGridView.AllowUserToDeleteRows = False
+        Me.LedMastQueryDataGridView.AutoGenerateColumns = False
+        Me.LedMastQueryDataGridView.DataSource = Me.LedMastQueryBindingSource
+        Me.DataGridView3.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DateCol, Me.BillNoCol, Me.BillNameCol, Me.SubTotalCol, Me.BillAmountCol, Me.RecdAmtCol, Me.BalAmtCol, Me.BillIDCol, Me.MonthCol, Me.ItemNameCol99, Me.QtyCol99, Me.ServiceVNameCol, Me.PurItemCodeCol, Me.PurItemNameCol, Me.PurItemIDCol})
+        Me.DataGridView3.AllowUserToAddRows = False
+        Me.DataGridView3.AllowUserToDeleteRows = False
+        Me.DataGridView4.Columns.Add("_", "_")
+        Me.DataGridView4.AllowUserToAddRows = False
+        Me.DataGridView4.AllowUserToDeleteRows = False
+        Me.PartyMastQueryBindingSource.DataMember = "PartyMastQuery"
+        Me.PartyMastQueryBindingSource.DataSource = Me.EasyaccountDataSet
+        Me.ItemMasterBindingSource.DataMember = "ItemMaster"
+        Me.ItemMasterBindingSource.DataSource = Me.EasyaccountDataSet
+        Me.LedMastQueryBindingSource.DataMember = "LedMastQuery"
+        Me.LedMastQueryBindingSource.DataSource = Me.EasyaccountDataSet
+        Me.SlNoCol.Name = "SlNoCol"
+        Me.SlNoCol.HeaderText = "SlNo"
+        Me.ItemCodeCol.Name = "ItemCodeCol"
+        Me.ItemCodeCol.HeaderText = "Item Code"
+        Me.ItemNameCol.Name = "ItemNameCol"
+        Me.ItemNameCol.HeaderText = "Item Name"
+        Me.QtyCol.Name = "QtyCol"
+        Me.QtyCol.HeaderText = "Quantity"
+        Me.QtyUnitCol.Name = "QtyUnitCol"
+        Me.QtyUnitCol.HeaderText = "Unit"
+        Me.FreeCol.Name = "FreeCol"
+        Me.FreeCol.HeaderText = "Free Nos"
+        Me.PriceCol.Name = "PriceCol"
+        Me.PriceCol.HeaderText = "Price"
+        Me.PriceUnitCol.Name = "PriceUnitCol"
+        Me.PriceUnitCol.HeaderText = "Per Unit"
+        Me.DisCol.Name = "DisCol"
+        Me.DisCol.HeaderText = "Pr Dis %"
+        Me.SchemeDisCol.Name = "SchemeDisCol"
+        Me.SchemeDisCol.HeaderText = "Sch.Dis %"
+        Me.AmountCol.Name = "AmountCol"
+        Me.AmountCol.HeaderText = "Amount"
+        Me.MainUnitCol.Name = "MainUnitCol"
+        Me.MainUnitCol.HeaderText = "mainunit"
+        Me.InnerUnitCol.Name = "InnerUnitCol"
+        Me.InnerUnitCol.HeaderText = "innerunit"
+        Me.UnitNosCol.Name = "UnitNosCol"
+        Me.UnitNosCol.HeaderText = "unitnos"
+        Me.DecPlaceCol.Name = "DecPlaceCol"
+        Me.DecPlaceCol.HeaderText = "DecPlace"
+        Me.UnitTypeCol.Name = "UnitTypeCol"
+        Me.UnitTypeCol.HeaderText = "UnitType"
+        Me.SalesPerCol.Name = "SalesPerCol"
+        Me.SalesPerCol.HeaderText = "SalesPer"
+        Me.ItemIDCol.Name = "ItemIDCol"
+        Me.ItemIDCol.HeaderText = "ItemID"
+        Me.VATPerCol.Name = "VATPerCol"
+        Me.VATPerCol.HeaderText = "VATPerCol"
+        Me.DutyTypeCol.Name = "DutyTypeCol"
+        Me.DutyTypeCol.HeaderText = "dutytype"
+        Me.DescriptionCol.Name = "DescriptionCol"
+        Me.DescriptionCol.HeaderText = "Description"
+        Me.PurPriceCol.Name = "PurPriceCol"
+        Me.PurPriceCol.HeaderText = "PurPrice"
+        Me.SalesOrdIDCol.Name = "SalesOrdIDCol"
+        Me.SalesOrdIDCol.HeaderText = "SalesOrdID"
+        Me.OldItemIDCol.Name = "OldItemIDCol"
+        Me.OldItemIDCol.HeaderText = "OldItemID"
+        Me.NameCol.Name = "NameCol"
+        Me.NameCol.HeaderText = "Customer Name"
+        Me.PlaceCol.Name = "PlaceCol"
+        Me.PlaceCol.HeaderText = "Place"
+        Me.DiscountCol.Name = "DiscountCol"
+        Me.DiscountCol.HeaderText = "Discount"
+        Me.PriceGroupCol.Name = "PriceGroupCol"
+        Me.PriceGroupCol.HeaderText = "PriceGroup"
+        Me.TransportCol.Name = "TransportCol"
+        Me.TransportCol.HeaderText = "Transport"
+        Me.StreetCol.Name = "StreetCol"
+        Me.StreetCol.HeaderText = "Street"
+        Me.AreaCol.Name = "AreaCol"
+        Me.AreaCol.HeaderText = "Area"
+        Me.PincodeCol.Name = "PincodeCol"
+        Me.PincodeCol.HeaderText = "Pincode"
+        Me.PartyIDCol.Name = "PartyIDCol"
+        Me.PartyIDCol.HeaderText = "PartyID"
+        Me.LedgerIDCol.Name = "LedgerIDCol"
+        Me.LedgerIDCol.HeaderText = "LedgerID"
+        Me.DueDaysCol.Name = "DueDaysCol"
+        Me.DueDaysCol.HeaderText = "DueDays"
+        Me.DisTypeCol.Name = "DisTypeCol"
+        Me.DisTypeCol.HeaderText = "DisType"
+        Me.LedgerNameCol.Name = "LedgerNameCol"
+        Me.LedgerNameCol.HeaderText = "Additional Details"
+        Me.LedgerIDCol2.Name = "LedgerIDCol2"
+        Me.LedgerIDCol2.HeaderText = "LedgerID"
+        Me.SubGroupCol.Name = "SubGroupCol"
+        Me.SubGroupCol.HeaderText = "SubGroup"
+        Me.ItemCodeCol1.Name = "ItemCodeCol1"
+        Me.ItemCodeCol1.HeaderText = "Item Code"
+        Me.ItemNameCol1.Name = "ItemNameCol1"
+        Me.ItemNameCol1.HeaderText = "Item Name"
+        Me.ItemIDCol1.Name = "ItemIDCol1"
+        Me.ItemIDCol1.HeaderText = "ItemID"
+        Me.AddLessCol.Name = "AddLessCol"
+        Me.AddLessCol.HeaderText = "Add/Less"
+        Me.DetailsCol.Name = "DetailsCol"
+        Me.DetailsCol.HeaderText = "Details"
+        Me.AmountCol1.Name = "AmountCol1"
+        Me.AmountCol1.HeaderText = "Amount"
+        Me.LedgerIDCol1.Name = "LedgerIDCol1"
+        Me.LedgerIDCol1.HeaderText = "LedgerID"
+        Me.TaxPerCol.Name = "TaxPerCol"
+        Me.TaxPerCol.HeaderText = "TaxPer"
+        Me.TaxTypeCol.Name = "TaxTypeCol"
+        Me.TaxTypeCol.HeaderText = "taxtype"
+        Me.PurItemCodeCol.Name = "PurItemCodeCol"
+        Me.PurItemCodeCol.HeaderText = "Pur Item Code"
+        Me.PurItemNameCol.Name = "PurItemNameCol"
+        Me.PurItemNameCol.HeaderText = "Pur Item Name"
+        Me.PurItemIDCol.Name = "PurItemIDCol"
+        Me.PurItemIDCol.HeaderText = "Pur Item ID"
+        Me.SlNoCol11.Name = "SlNoCol11"
+        Me.SlNoCol11.HeaderText = "Sl No"
+        Me.ItemNameCol11.Name = "ItemNameCol11"
+        Me.ItemNameCol11.HeaderText = "Item Name"
+        Me.ItemIDCol11.Name = "ItemIDCol11"
+        Me.ItemIDCol11.HeaderText = "Item ID"
+        Me._1.Name = "_1"
+        Me._1.HeaderText = "1"
+        Me._2.Name = "_2"
+        Me._2.HeaderText = "2"
+        Me._3.Name = "_3"
+        Me._3.HeaderText = "3"
+        Me._4.Name = "_4"
+        Me._4.HeaderText = "4"
+        Me._5.Name = "_5"
+        Me._5.HeaderText = "5"
+        Me._6.Name = "_6"
+        Me._6.HeaderText = "6"
+        Me._7.Name = "_7"
+        Me._7.HeaderText = "7"
+        Me._8.Name = "_8"
+        Me._8.HeaderText = "8"
+        Me._9.Name = "_9"
+        Me._9.HeaderText = "9"
+        Me._10.Name = "_10"
+        Me._10.HeaderText = "10"
+        Me._11.Name = "_11"
+        Me._11.HeaderText = "11"
+        Me._12.Name = "_12"
+        Me._12.HeaderText = "12"
+        Me.BillNoCol.Name = "BillNoCol"
+        Me.BillNoCol.HeaderText = "Bill No"
+        Me.MonthCol.Name = "MonthCol"
+        Me.MonthCol.HeaderText = "Month"
+        Me.DateCol.Name = "DateCol"
+        Me.DateCol.HeaderText = "Date"
+        Me.BillNameCol.Name = "BillNameCol"
+        Me.BillNameCol.HeaderText = "Bill Name"
+        Me.ItemNameCol99.Name = "ItemNameCol99"
+        Me.ItemNameCol99.HeaderText = "Item Name"
+        Me.QtyCol99.Name = "QtyCol99"
+        Me.QtyCol99.HeaderText = "Qty"
+        Me.SubTotalCol.Name = "SubTotalCol"
+        Me.SubTotalCol.HeaderText = "Sub Total"
+        Me.BillAmountCol.Name = "BillAmountCol"
+        Me.BillAmountCol.HeaderText = "Bill Amount"
+        Me.RecdAmtCol.Name = "RecdAmtCol"
+        Me.RecdAmtCol.HeaderText = "Recd Amt"
+        Me.BalAmtCol.Name = "BalAmtCol"
+        Me.BalAmtCol.HeaderText = "BalAmt"
+        Me.BillIDCol.Name = "BillIDCol"
+        Me.BillIDCol.HeaderText = "BillID"
+        Me.ServiceVNameCol.Name = "ServiceVNameCol"
+        Me.ServiceVNameCol.HeaderText = "Service V Name"
+        Me.ComboBoxEdit3.Name = "ComboBoxEdit3"
+        Me.ComboBoxEdit3.Location = New System.Drawing.Point(430, 81)
+        Me.ComboBoxEdit3.Size = New System.Drawing.Size(200, 20)
+        Me.ComboBoxEdit2.Name = "ComboBoxEdit2"
+        Me.ComboBoxEdit2.Location = New System.Drawing.Point(640, 81)
+        Me.ComboBoxEdit2.Size = New System.Drawing.Size(200, 20)
+        Me.PopupContainerControl1.Name = "PopupContainerControl1"
+        Me.PopupContainerControl1.Location = New System.Drawing.Point(10, 899)
+        Me.PopupContainerControl1.Size = New System.Drawing.Size(840, 40)
+        Me.LabelControl31.Name = "LabelControl31"
+        Me.LabelControl31.Location = New System.Drawing.Point(640, 107)
+        Me.LabelControl31.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl28.Name = "LabelControl28"
+        Me.LabelControl28.Location = New System.Drawing.Point(10, 133)
+        Me.LabelControl28.Size = New System.Drawing.Size(200, 20)
+        Me.GroupControl7.Name = "GroupControl7"
+        Me.GroupControl7.Location = New System.Drawing.Point(10, 55)
+        Me.GroupControl7.Size = New System.Drawing.Size(840, 40)
+        Me.GroupControl7.Visible = False
+        Me.PopupContainerEdit1.Name = "PopupContainerEdit1"
+        Me.PopupContainerEdit1.Location = New System.Drawing.Point(220, 133)
+        Me.PopupContainerEdit1.Size = New System.Drawing.Size(200, 20)
+        Me.DateEdit4.Name = "DateEdit4"
+        Me.DateEdit4.Location = New System.Drawing.Point(430, 133)
+        Me.DateEdit4.Size = New System.Drawing.Size(200, 20)
+        Me.DateEdit5.Name = "DateEdit5"
+        Me.DateEdit5.Location = New System.Drawing.Point(640, 133)
+        Me.DateEdit5.Size = New System.Drawing.Size(200, 20)
+        Me.DataGridView3.Name = "DataGridView3"
+        Me.DataGridView3.Location = New System.Drawing.Point(10, 601)
+        Me.DataGridView3.Size = New System.Drawing.Size(840, 200)
+        Me.XtraTabPage2.Name = "XtraTabPage2"
+        Me.XtraTabPage2.Location = New System.Drawing.Point(10, 5)
+        Me.XtraTabPage2.Size = New System.Drawing.Size(820, 40)
+        Me.Controls.Add(Me.TextEdit19)
+        Me.Controls.Add(Me.TextEdit18)
+        Me.Controls.Add(Me.TextEdit23)
+        Me.Controls.Add(Me.TextEdit22)
+        Me.Controls.Add(Me.ComboBoxEdit5)
+        Me.Controls.Add(Me.TextEdit21)
+        Me.Controls.Add(Me.ComboBoxEdit4)
+        Me.Controls.Add(Me.TextEdit20)
+        Me.Controls.Add(Me.TextEdit25)
+        Me.Controls.Add(Me.TextEdit24)
+        Me.Controls.Add(Me.ComboBoxEdit6)
+        Me.Controls.Add(Me.PartyMastQueryDataGridView)
+        Me.Controls.Add(Me.DGVItemMaster)
+        Me.Controls.Add(Me.LedMastQueryDataGridView)
+        Me.Controls.Add(Me.GroupControl5)
+        Me.Controls.Add(Me.TextEdit14)
+        Me.Controls.Add(Me.GroupControl7)
+        Me.Controls.Add(Me.GroupControl8)
+        Me.Controls.Add(Me.GroupControl10)
+        Me.Controls.Add(Me.GroupControl11)
+        Me.Controls.Add(Me.GroupControl12)
+        Me.Controls.Add(Me.LabelControl48)
+        Me.Controls.Add(Me.GroupControl13)
+        Me.Controls.Add(Me.DataGridView4)
+        Me.Controls.Add(Me.ComboBoxEdit7)
+        Me.Controls.Add(Me.GroupControl2)
+        Me.Controls.Add(Me.DataGridView1)
+        Me.Controls.Add(Me.DataGridView2)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.LabelControl20)
+        Me.Controls.Add(Me.LabelControl19)
+        Me.Controls.Add(Me.LabelControl18)
+        Me.Controls.Add(Me.TextEdit17)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.ComboBoxEdit3)
+        Me.Controls.Add(Me.ComboBoxEdit2)
+        Me.Controls.Add(Me.SimpleButton11)
+        Me.Controls.Add(Me.SimpleButton10)
+        Me.Controls.Add(Me.SimpleButton9)
+        Me.Controls.Add(Me.GroupControl3)
+        Me.Controls.Add(Me.PopupContainerControl1)
+        Me.Controls.Add(Me.LabelControl31)
+        Me.Controls.Add(Me.LabelControl28)
+        Me.Controls.Add(Me.PopupContainerEdit1)
+        Me.Controls.Add(Me.DateEdit4)
+        Me.Controls.Add(Me.DateEdit5)
+        Me.Controls.Add(Me.DataGridView3)
+        Me.Controls.Add(Me.LabelControl43)
+        Me.Controls.Add(Me.LabelControl44)
+        Me.Controls.Add(Me.XtraTabControl1)
+        Me.Controls.Add(Me.ToolStrip2)
+        Me.XtraTabControl1.TabPages.Add(Me.XtraTabPage2)
+        Me.InitializeComponentPart2()
+        Me.InitializeComponentPart3()
+        Me.InitializeComponentPart4()
+    End Sub
 End Class

@@ -551,3 +551,11 @@ Partial Public Class SubOrder
 #End Region
 
 End Class
+
+''' <summary>
+''' The alignments FT takes: 1 text at the left, 2 centred.
+''' </summary>
+Public Enum FontType As Byte
+    Text = 1
+    Center = 2
+End Enum

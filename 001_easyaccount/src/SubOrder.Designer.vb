@@ -58,4 +58,660 @@ Partial Class SubOrder
     Friend WithEvents ToolStripLabel2 As System.Windows.Forms.ToolStripLabel
     Friend WithEvents ToolStripLabel3 As System.Windows.Forms.ToolStripLabel
     Friend WithEvents ToolStripButton11 As System.Windows.Forms.ToolStripButton
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container
+        Me.TAPartyMastQuery = New easyaccount.easyaccountDataSetTableAdapters.PartyMastQueryTableAdapter
+        Me.DGVPartyMastQuery = New System.Windows.Forms.DataGridView
+        Me.ItemMasterBindingSource = New System.Windows.Forms.BindingSource(Me.components)
+        Me.TAItemMaster = New easyaccount.easyaccountDataSetTableAdapters.ItemMasterTableAdapter
+        Me.DGVItemMaster = New System.Windows.Forms.DataGridView
+        Me.Label3 = New System.Windows.Forms.Label
+        Me.LedMastQueryBindingSource = New System.Windows.Forms.BindingSource(Me.components)
+        Me.TALedMastQuery = New easyaccount.easyaccountDataSetTableAdapters.LedMastQueryTableAdapter
+        Me.GroupControl5 = New DevExpress.XtraEditors.GroupControl
+        Me.SimpleButton2 = New DevExpress.XtraEditors.SimpleButton
+        Me.SimpleButton1 = New DevExpress.XtraEditors.SimpleButton
+        Me.ToolStripButton1 = New System.Windows.Forms.ToolStripButton
+        Me.LabelControl26 = New DevExpress.XtraEditors.LabelControl
+        Me.TextEdit25 = New DevExpress.XtraEditors.TextEdit
+        Me.GodownMastBindingSource = New System.Windows.Forms.BindingSource(Me.components)
+        Me.TAGodownMast = New easyaccount.easyaccountDataSetTableAdapters.GodownMastTableAdapter
+        Me.ToolStripButton5 = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripSeparator5 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem
+        Me.ItemCodeCol1 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.ItemNameCol1 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.ItemIDCol1 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.LabelControl29 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl30 = New DevExpress.XtraEditors.LabelControl
+        Me.PopupContainerControl1 = New DevExpress.XtraEditors.PopupContainerControl
+        Me.LabelControl13 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl12 = New DevExpress.XtraEditors.LabelControl
+        Me.NameCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.PlaceCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.StreetCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.AreaCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.PincodeCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.PartyIDCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.LedgerIDCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.GroupControl4 = New DevExpress.XtraEditors.GroupControl
+        Me.TextEdit16 = New DevExpress.XtraEditors.TextEdit
+        Me.TextEdit15 = New DevExpress.XtraEditors.TextEdit
+        Me.TextEdit17 = New DevExpress.XtraEditors.TextEdit
+        Me.TextEdit21 = New DevExpress.XtraEditors.TextEdit
+        Me.LabelControl16 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl8 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl14 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl17 = New DevExpress.XtraEditors.LabelControl
+        Me.GroupControl7 = New DevExpress.XtraEditors.GroupControl
+        Me.PopupContainerEdit2 = New DevExpress.XtraEditors.PopupContainerEdit
+        Me.GroupControl8 = New DevExpress.XtraEditors.GroupControl
+        Me.SimpleButton3 = New DevExpress.XtraEditors.SimpleButton
+        Me.TextBox1 = New System.Windows.Forms.TextBox
+        Me.DateEdit5 = New DevExpress.XtraEditors.DateEdit
+        Me.DateEdit6 = New DevExpress.XtraEditors.DateEdit
+        Me.DataGridView3 = New System.Windows.Forms.DataGridView
+        Me.ToolStrip2 = New System.Windows.Forms.ToolStrip
+        Me.ToolStripButton6 = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripSeparator6 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripLabel2 = New System.Windows.Forms.ToolStripLabel
+        Me.ToolStripLabel3 = New System.Windows.Forms.ToolStripLabel
+        Me.ToolStripButton11 = New System.Windows.Forms.ToolStripButton
+        Me.ErrorProvider1 = New System.Windows.Forms.ErrorProvider(Me.components)
+        Me.ToolStrip1 = New System.Windows.Forms.ToolStrip
+        Me.StatusStrip1 = New System.Windows.Forms.StatusStrip
+        Me.ToolStripStatusLabel1 = New System.Windows.Forms.ToolStripStatusLabel
+        Me.MenuStrip1 = New System.Windows.Forms.MenuStrip
+        Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
+        Me.GroupControl1 = New DevExpress.XtraEditors.GroupControl
+        Me.GroupControl2 = New DevExpress.XtraEditors.GroupControl
+        Me.DefaultLookAndFeel1 = New DevExpress.LookAndFeel.DefaultLookAndFeel(Me.components)
+        Me.LabelControl4 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl3 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl2 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl1 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl6 = New DevExpress.XtraEditors.LabelControl
+        Me.TextEdit5 = New DevExpress.XtraEditors.TextEdit
+        Me.TextEdit4 = New DevExpress.XtraEditors.TextEdit
+        Me.TextEdit3 = New DevExpress.XtraEditors.TextEdit
+        Me.DateEdit1 = New DevExpress.XtraEditors.DateEdit
+        Me.TextEdit2 = New DevExpress.XtraEditors.TextEdit
+        Me.LabelControl5 = New DevExpress.XtraEditors.LabelControl
+        Me.TextEdit6 = New DevExpress.XtraEditors.TextEdit
+        Me.LabelControl7 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl9 = New DevExpress.XtraEditors.LabelControl
+        Me.TextEdit11 = New DevExpress.XtraEditors.TextEdit
+        Me.FileToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripLabel1 = New System.Windows.Forms.ToolStripLabel
+        Me.ComboBoxEdit1 = New DevExpress.XtraEditors.ComboBoxEdit
+        Me.ToolStripSeparator2 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripButton2 = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripSeparator3 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripButton3 = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripSeparator4 = New System.Windows.Forms.ToolStripSeparator
+        Me.ComboBoxEdit3 = New DevExpress.XtraEditors.ComboBoxEdit
+        Me.ComboBoxEdit2 = New DevExpress.XtraEditors.ComboBoxEdit
+        Me.NewSalesDCMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ViewSalesDCMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.DeleteDCMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.FindSalesDCMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripSeparator
+        Me.ExitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.TextEdit19 = New DevExpress.XtraEditors.TextEdit
+        Me.TextEdit18 = New DevExpress.XtraEditors.TextEdit
+        Me.ComboBoxEdit4 = New DevExpress.XtraEditors.ComboBoxEdit
+        Me.TextEdit20 = New DevExpress.XtraEditors.TextEdit
+        Me.PartyMastQueryBindingSource = New System.Windows.Forms.BindingSource(Me.components)
+        Me.EasyaccountDataSet = New easyaccount.easyaccountDataSet
+        Me.QtyUnitCol2 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.MainUnitCol2 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.InnerUnitCol2 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.UnitNosCol2 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.DecPlaceCol2 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.UnitTypeCol2 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.ItemIDCol2 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.OldItemIDCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.ToolStripSeparator7 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripButton7 = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripSeparator8 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripButton12 = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripSeparator9 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripButton9 = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripSeparator10 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripLabel4 = New System.Windows.Forms.ToolStripLabel
+        Me.ToolStripSeparator11 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripButton8 = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripButton4 = New System.Windows.Forms.ToolStripButton
+        Me.SaveFileDialog1 = New System.Windows.Forms.SaveFileDialog
+        Me.DGVRaw = New System.Windows.Forms.DataGridView
+        Me.ComboBoxEdit6 = New DevExpress.XtraEditors.ComboBoxEdit
+        Me.TextEdit10 = New DevExpress.XtraEditors.TextEdit
+        Me.TextEdit22 = New DevExpress.XtraEditors.TextEdit
+        Me.TextEdit23 = New DevExpress.XtraEditors.TextEdit
+        Me.LabelControl10 = New DevExpress.XtraEditors.LabelControl
+        Me.ComboBoxEdit5 = New DevExpress.XtraEditors.ComboBoxEdit
+        Me.ToolStripMenuItem3 = New System.Windows.Forms.ToolStripMenuItem
+        Me.GroupControl6 = New DevExpress.XtraEditors.GroupControl
+        Me.LabelControl20 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl19 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl18 = New DevExpress.XtraEditors.LabelControl
+        Me.LabelControl11 = New DevExpress.XtraEditors.LabelControl
+        Me.TextEdit1 = New DevExpress.XtraEditors.TextEdit
+        Me.LabelControl15 = New DevExpress.XtraEditors.LabelControl
+        Me.EasyaccountDataSet1 = New easyaccount.easyaccountDataSet1
+        Me.SubOrderBindingSource = New System.Windows.Forms.BindingSource(Me.components)
+        Me.TASubOrder = New easyaccount.easyaccountDataSet1TableAdapters.SubOrderTableAdapter
+        Me.DGVSubOrder = New System.Windows.Forms.DataGridView
+        Me.DCRefNoCol3 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.DCRefDate3 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.ContractorNameCol3 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.ItemCodeCol3 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.ItemNameCol3 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.QtyCol3 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.QyuUnitCol3 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.SubDCIDCol3 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.ItemIDCol3 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.OrderNoCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.OrderDateCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.ContractorNameCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.PreparedByCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.IsCompletedCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.OrderIDCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.LabelControl21 = New DevExpress.XtraEditors.LabelControl
+        Me.SlNoCol2 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.ItemCodeCol2 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.ItemNameCol2 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.QtyCol2 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.SuspendLayout()
+        Me.ToolStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButton6, Me.ToolStripSeparator6, Me.ToolStripLabel2, Me.ToolStripLabel3, Me.ToolStripButton11, Me.ToolStripSeparator7, Me.ToolStripButton7, Me.ToolStripSeparator8, Me.ToolStripButton12, Me.ToolStripSeparator9, Me.ToolStripButton9, Me.ToolStripSeparator10, Me.ToolStripLabel4, Me.ToolStripSeparator11, Me.ToolStripButton8})
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButton1, Me.ToolStripButton5, Me.ToolStripSeparator5, Me.ToolStripSeparator1, Me.ToolStripLabel1, Me.ToolStripSeparator2, Me.ToolStripButton2, Me.ToolStripSeparator3, Me.ToolStripButton3, Me.ToolStripSeparator4, Me.ToolStripButton4})
+        Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripStatusLabel1})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileToolStripMenuItem})
+        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem2, Me.NewSalesDCMenuItem, Me.ViewSalesDCMenuItem, Me.DeleteDCMenuItem, Me.FindSalesDCMenuItem, Me.ToolStripMenuItem1, Me.ExitToolStripMenuItem, Me.ToolStripMenuItem3})
+        Me.ToolStripButton1.Name = "ToolStripButton1"
+        Me.ToolStripButton1.Text = "New Sales DC"
+        Me.ToolStripButton5.Name = "ToolStripButton5"
+        Me.ToolStripButton5.Text = "Print"
+        Me.ToolStripSeparator5.Name = "ToolStripSeparator5"
+        Me.ToolStripMenuItem2.Name = "ToolStripMenuItem2"
+        Me.ToolStrip2.Name = "ToolStrip2"
+        Me.ToolStripButton6.Name = "ToolStripButton6"
+        Me.ToolStripButton6.Text = "Show"
+        Me.ToolStripSeparator6.Name = "ToolStripSeparator6"
+        Me.ToolStripLabel2.Name = "ToolStripLabel2"
+        Me.ToolStripLabel3.Name = "ToolStripLabel3"
+        Me.ToolStripButton11.Name = "ToolStripButton11"
+        Me.ToolStripButton11.Text = "Refresh"
+        Me.ToolStrip1.Name = "ToolStrip1"
+        Me.StatusStrip1.Name = "StatusStrip1"
+        Me.ToolStripStatusLabel1.Name = "ToolStripStatusLabel1"
+        Me.MenuStrip1.Name = "MenuStrip1"
+        Me.FileToolStripMenuItem.Name = "FileToolStripMenuItem"
+        Me.FileToolStripMenuItem.Text = "File"
+        Me.ToolStripSeparator1.Name = "ToolStripSeparator1"
+        Me.ToolStripLabel1.Name = "ToolStripLabel1"
+        Me.ToolStripLabel1.Text = "Find"
+        Me.ToolStripSeparator2.Name = "ToolStripSeparator2"
+        Me.ToolStripButton2.Name = "ToolStripButton2"
+        Me.ToolStripButton2.Text = "Delete"
+        Me.ToolStripSeparator3.Name = "ToolStripSeparator3"
+        Me.ToolStripButton3.Name = "ToolStripButton3"
+        Me.ToolStripButton3.Text = "Exit"
+        Me.ToolStripSeparator4.Name = "ToolStripSeparator4"
+        Me.NewSalesDCMenuItem.Name = "NewSalesDCMenuItem"
+        Me.NewSalesDCMenuItem.Text = "New Sales DC"
+        Me.ViewSalesDCMenuItem.Name = "ViewSalesDCMenuItem"
+        Me.ViewSalesDCMenuItem.Text = "View Sales DC"
+        Me.DeleteDCMenuItem.Name = "DeleteDCMenuItem"
+        Me.DeleteDCMenuItem.Text = "Delete DC"
+        Me.FindSalesDCMenuItem.Name = "FindSalesDCMenuItem"
+        Me.FindSalesDCMenuItem.Text = "Find Sales DC"
+        Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
+        Me.ExitToolStripMenuItem.Name = "ExitToolStripMenuItem"
+        Me.ExitToolStripMenuItem.Text = "Exit"
+        Me.ToolStripSeparator7.Name = "ToolStripSeparator7"
+        Me.ToolStripButton7.Name = "ToolStripButton7"
+        Me.ToolStripButton7.Text = "Print"
+        Me.ToolStripSeparator8.Name = "ToolStripSeparator8"
+        Me.ToolStripButton12.Name = "ToolStripButton12"
+        Me.ToolStripButton12.Text = "Export Excel"
+        Me.ToolStripSeparator9.Name = "ToolStripSeparator9"
+        Me.ToolStripButton9.Name = "ToolStripButton9"
+        Me.ToolStripButton9.Text = "Save Text"
+        Me.ToolStripSeparator10.Name = "ToolStripSeparator10"
+        Me.ToolStripLabel4.Name = "ToolStripLabel4"
+        Me.ToolStripSeparator11.Name = "ToolStripSeparator11"
+        Me.ToolStripButton8.Name = "ToolStripButton8"
+        Me.ToolStripButton8.Text = "Close"
+        Me.ToolStripButton4.Name = "ToolStripButton4"
+        Me.ToolStripButton4.Text = "View Orders"
+        Me.ToolStripMenuItem3.Name = "ToolStripMenuItem3"
+        Me.ToolStripMenuItem3.Text = "Ledger Master"
+        Me.DGVPartyMastQuery.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.NameCol, Me.PlaceCol, Me.StreetCol, Me.AreaCol, Me.PincodeCol, Me.PartyIDCol, Me.LedgerIDCol})
+        Me.DGVPartyMastQuery.AllowUserToAddRows = False
+        Me.DGVPartyMastQuery.AllowUserToDeleteRows = False
+        Me.DGVPartyMastQuery.AutoGenerateColumns = False
+        Me.DGVPartyMastQuery.DataSource = Me.PartyMastQueryBindingSource
+        Me.DGVItemMaster.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ItemCodeCol1, Me.ItemNameCol1, Me.ItemIDCol1})
+        Me.DGVItemMaster.AllowUserToAddRows = False
+        Me.DGVItemMaster.AllowUserToDeleteRows = False
+        Me.DGVItemMaster.AutoGenerateColumns = False
+        Me.DGVItemMaster.DataSource = Me.ItemMasterBindingSource
+        Me.DataGridView3.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.OrderNoCol, Me.OrderDateCol, Me.ContractorNameCol, Me.PreparedByCol, Me.IsCompletedCol, Me.OrderIDCol})
+        Me.DataGridView3.AllowUserToAddRows = False
+        Me.DataGridView3.AllowUserToDeleteRows = False
+        Me.DGVRaw.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.SlNoCol2, Me.ItemCodeCol2, Me.ItemNameCol2, Me.QtyCol2, Me.QtyUnitCol2, Me.MainUnitCol2, Me.InnerUnitCol2, Me.UnitNosCol2, Me.DecPlaceCol2, Me.UnitTypeCol2, Me.ItemIDCol2, Me.OldItemIDCol})
+        Me.DGVRaw.AllowUserToAddRows = False
+        Me.DGVRaw.AllowUserToDeleteRows = False
+        Me.DGVSubOrder.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DCRefNoCol3, Me.DCRefDate3, Me.ContractorNameCol3, Me.ItemCodeCol3, Me.ItemNameCol3, Me.QtyCol3, Me.QyuUnitCol3, Me.SubDCIDCol3, Me.ItemIDCol3})
+        Me.DGVSubOrder.AllowUserToAddRows = False
+        Me.DGVSubOrder.AllowUserToDeleteRows = False
+        Me.DGVSubOrder.AutoGenerateColumns = False
+        Me.DGVSubOrder.DataSource = Me.SubOrderBindingSource
+        Me.ItemMasterBindingSource.DataMember = "ItemMaster"
+        Me.ItemMasterBindingSource.DataSource = Me.EasyaccountDataSet
+        Me.LedMastQueryBindingSource.DataMember = "LedMastQuery"
+        Me.LedMastQueryBindingSource.DataSource = Me.EasyaccountDataSet
+        Me.GodownMastBindingSource.DataMember = "GodownMast"
+        Me.GodownMastBindingSource.DataSource = Me.EasyaccountDataSet1
+        Me.PartyMastQueryBindingSource.DataMember = "PartyMastQuery"
+        Me.PartyMastQueryBindingSource.DataSource = Me.EasyaccountDataSet
+        Me.SubOrderBindingSource.DataMember = "SubOrder"
+        Me.SubOrderBindingSource.DataSource = Me.EasyaccountDataSet1
+        Me.ItemCodeCol1.Name = "ItemCodeCol1"
+        Me.ItemCodeCol1.HeaderText = "Item Code"
+        Me.ItemCodeCol1.DataPropertyName = "ItemCode"
+        Me.ItemNameCol1.Name = "ItemNameCol1"
+        Me.ItemNameCol1.HeaderText = "Item Name"
+        Me.ItemNameCol1.DataPropertyName = "ItemName"
+        Me.ItemIDCol1.Name = "ItemIDCol1"
+        Me.ItemIDCol1.HeaderText = "ItemID"
+        Me.ItemIDCol1.DataPropertyName = "ItemID"
+        Me.NameCol.Name = "NameCol"
+        Me.NameCol.HeaderText = "Customer Name"
+        Me.NameCol.DataPropertyName = "Name"
+        Me.PlaceCol.Name = "PlaceCol"
+        Me.PlaceCol.HeaderText = "Place"
+        Me.PlaceCol.DataPropertyName = "Place"
+        Me.StreetCol.Name = "StreetCol"
+        Me.StreetCol.HeaderText = "Street"
+        Me.StreetCol.DataPropertyName = "Street"
+        Me.AreaCol.Name = "AreaCol"
+        Me.AreaCol.HeaderText = "Area"
+        Me.AreaCol.DataPropertyName = "Area"
+        Me.PincodeCol.Name = "PincodeCol"
+        Me.PincodeCol.HeaderText = "Pincode"
+        Me.PincodeCol.DataPropertyName = "Pincode"
+        Me.PartyIDCol.Name = "PartyIDCol"
+        Me.PartyIDCol.HeaderText = "PartyID"
+        Me.PartyIDCol.DataPropertyName = "PartyID"
+        Me.LedgerIDCol.Name = "LedgerIDCol"
+        Me.LedgerIDCol.HeaderText = "LedgerID"
+        Me.LedgerIDCol.DataPropertyName = "LedgerID"
+        Me.QtyUnitCol2.Name = "QtyUnitCol2"
+        Me.QtyUnitCol2.HeaderText = "Qty Unit"
+        Me.MainUnitCol2.Name = "MainUnitCol2"
+        Me.MainUnitCol2.HeaderText = "Main Unit"
+        Me.InnerUnitCol2.Name = "InnerUnitCol2"
+        Me.InnerUnitCol2.HeaderText = "Inner Unit"
+        Me.UnitNosCol2.Name = "UnitNosCol2"
+        Me.UnitNosCol2.HeaderText = "Unit Nos"
+        Me.DecPlaceCol2.Name = "DecPlaceCol2"
+        Me.DecPlaceCol2.HeaderText = "Dec Place"
+        Me.UnitTypeCol2.Name = "UnitTypeCol2"
+        Me.UnitTypeCol2.HeaderText = "Unit Type"
+        Me.ItemIDCol2.Name = "ItemIDCol2"
+        Me.ItemIDCol2.HeaderText = "ItemID"
+        Me.OldItemIDCol.Name = "OldItemIDCol"
+        Me.OldItemIDCol.HeaderText = "OldItemID"
+        Me.DCRefNoCol3.Name = "DCRefNoCol3"
+        Me.DCRefNoCol3.HeaderText = "DC Ref No"
+        Me.DCRefNoCol3.DataPropertyName = "DCRefNo"
+        Me.DCRefDate3.Name = "DCRefDate3"
+        Me.DCRefDate3.HeaderText = "DC Ref Date3"
+        Me.ContractorNameCol3.Name = "ContractorNameCol3"
+        Me.ContractorNameCol3.HeaderText = "Contractor Name"
+        Me.ContractorNameCol3.DataPropertyName = "ContractorName"
+        Me.ItemCodeCol3.Name = "ItemCodeCol3"
+        Me.ItemCodeCol3.HeaderText = "Item Code"
+        Me.ItemCodeCol3.DataPropertyName = "ItemCode"
+        Me.ItemNameCol3.Name = "ItemNameCol3"
+        Me.ItemNameCol3.HeaderText = "Item Name"
+        Me.ItemNameCol3.DataPropertyName = "ItemName"
+        Me.QtyCol3.Name = "QtyCol3"
+        Me.QtyCol3.HeaderText = "Qty"
+        Me.QtyCol3.DataPropertyName = "Qty"
+        Me.QyuUnitCol3.Name = "QyuUnitCol3"
+        Me.QyuUnitCol3.HeaderText = "Qyu Unit"
+        Me.SubDCIDCol3.Name = "SubDCIDCol3"
+        Me.SubDCIDCol3.HeaderText = "Sub DCID"
+        Me.SubDCIDCol3.DataPropertyName = "SubDCID"
+        Me.ItemIDCol3.Name = "ItemIDCol3"
+        Me.ItemIDCol3.HeaderText = "Item ID"
+        Me.ItemIDCol3.DataPropertyName = "ItemID"
+        Me.OrderNoCol.Name = "OrderNoCol"
+        Me.OrderNoCol.HeaderText = "Order No"
+        Me.OrderDateCol.Name = "OrderDateCol"
+        Me.OrderDateCol.HeaderText = "Order Date"
+        Me.ContractorNameCol.Name = "ContractorNameCol"
+        Me.ContractorNameCol.HeaderText = "Contractor Name"
+        Me.PreparedByCol.Name = "PreparedByCol"
+        Me.PreparedByCol.HeaderText = "Prepared By"
+        Me.IsCompletedCol.Name = "IsCompletedCol"
+        Me.IsCompletedCol.HeaderText = "Is Completed"
+        Me.OrderIDCol.Name = "OrderIDCol"
+        Me.OrderIDCol.HeaderText = "Order ID"
+        Me.SlNoCol2.Name = "SlNoCol2"
+        Me.SlNoCol2.HeaderText = "Sl No"
+        Me.ItemCodeCol2.Name = "ItemCodeCol2"
+        Me.ItemCodeCol2.HeaderText = "Item Code"
+        Me.ItemNameCol2.Name = "ItemNameCol2"
+        Me.ItemNameCol2.HeaderText = "Item Name"
+        Me.QtyCol2.Name = "QtyCol2"
+        Me.QtyCol2.HeaderText = "Qty"
+        Me.TextBox1.Multiline = True
+        Me.TextBox1.ScrollBars = System.Windows.Forms.ScrollBars.Both
+        Me.DGVPartyMastQuery.Name = "DGVPartyMastQuery"
+        Me.DGVPartyMastQuery.Location = New System.Drawing.Point(430, 55)
+        Me.DGVPartyMastQuery.Size = New System.Drawing.Size(410, 200)
+        Me.DGVPartyMastQuery.Visible = False
+        Me.DGVItemMaster.Name = "DGVItemMaster"
+        Me.DGVItemMaster.Location = New System.Drawing.Point(430, 55)
+        Me.DGVItemMaster.Size = New System.Drawing.Size(410, 200)
+        Me.DGVItemMaster.Visible = False
+        Me.Label3.Name = "Label3"
+        Me.Label3.Location = New System.Drawing.Point(10, 55)
+        Me.Label3.Size = New System.Drawing.Size(200, 20)
+        Me.GroupControl5.Name = "GroupControl5"
+        Me.GroupControl5.Location = New System.Drawing.Point(10, 55)
+        Me.GroupControl5.Size = New System.Drawing.Size(840, 55)
+        Me.GroupControl5.Visible = False
+        Me.SimpleButton2.Name = "SimpleButton2"
+        Me.SimpleButton2.Location = New System.Drawing.Point(10, 25)
+        Me.SimpleButton2.Size = New System.Drawing.Size(200, 23)
+        Me.SimpleButton2.Text = "Cancel"
+        Me.SimpleButton1.Name = "SimpleButton1"
+        Me.SimpleButton1.Location = New System.Drawing.Point(220, 25)
+        Me.SimpleButton1.Size = New System.Drawing.Size(200, 23)
+        Me.SimpleButton1.Text = "Save"
+        Me.LabelControl26.Name = "LabelControl26"
+        Me.LabelControl26.Location = New System.Drawing.Point(220, 55)
+        Me.LabelControl26.Size = New System.Drawing.Size(200, 20)
+        Me.TextEdit25.Name = "TextEdit25"
+        Me.TextEdit25.Location = New System.Drawing.Point(430, 55)
+        Me.TextEdit25.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl29.Name = "LabelControl29"
+        Me.LabelControl29.Location = New System.Drawing.Point(640, 55)
+        Me.LabelControl29.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl30.Name = "LabelControl30"
+        Me.LabelControl30.Location = New System.Drawing.Point(10, 81)
+        Me.LabelControl30.Size = New System.Drawing.Size(200, 20)
+        Me.PopupContainerControl1.Name = "PopupContainerControl1"
+        Me.PopupContainerControl1.Location = New System.Drawing.Point(10, 603)
+        Me.PopupContainerControl1.Size = New System.Drawing.Size(840, 40)
+        Me.LabelControl13.Name = "LabelControl13"
+        Me.LabelControl13.Location = New System.Drawing.Point(220, 81)
+        Me.LabelControl13.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl12.Name = "LabelControl12"
+        Me.LabelControl12.Location = New System.Drawing.Point(430, 81)
+        Me.LabelControl12.Size = New System.Drawing.Size(200, 20)
+        Me.GroupControl4.Name = "GroupControl4"
+        Me.GroupControl4.Location = New System.Drawing.Point(10, 55)
+        Me.GroupControl4.Size = New System.Drawing.Size(840, 86)
+        Me.GroupControl4.Visible = False
+        Me.TextEdit16.Name = "TextEdit16"
+        Me.TextEdit16.Location = New System.Drawing.Point(640, 81)
+        Me.TextEdit16.Size = New System.Drawing.Size(200, 20)
+        Me.TextEdit15.Name = "TextEdit15"
+        Me.TextEdit15.Location = New System.Drawing.Point(10, 107)
+        Me.TextEdit15.Size = New System.Drawing.Size(200, 20)
+        Me.TextEdit17.Name = "TextEdit17"
+        Me.TextEdit17.Location = New System.Drawing.Point(220, 107)
+        Me.TextEdit17.Size = New System.Drawing.Size(200, 20)
+        Me.TextEdit21.Name = "TextEdit21"
+        Me.TextEdit21.Location = New System.Drawing.Point(430, 107)
+        Me.TextEdit21.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl16.Name = "LabelControl16"
+        Me.LabelControl16.Location = New System.Drawing.Point(640, 107)
+        Me.LabelControl16.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl8.Name = "LabelControl8"
+        Me.LabelControl8.Location = New System.Drawing.Point(10, 133)
+        Me.LabelControl8.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl14.Name = "LabelControl14"
+        Me.LabelControl14.Location = New System.Drawing.Point(220, 133)
+        Me.LabelControl14.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl17.Name = "LabelControl17"
+        Me.LabelControl17.Location = New System.Drawing.Point(430, 133)
+        Me.LabelControl17.Size = New System.Drawing.Size(200, 20)
+        Me.GroupControl7.Name = "GroupControl7"
+        Me.GroupControl7.Location = New System.Drawing.Point(10, 55)
+        Me.GroupControl7.Size = New System.Drawing.Size(840, 261)
+        Me.GroupControl7.Visible = False
+        Me.PopupContainerEdit2.Name = "PopupContainerEdit2"
+        Me.PopupContainerEdit2.Location = New System.Drawing.Point(640, 133)
+        Me.PopupContainerEdit2.Size = New System.Drawing.Size(200, 20)
+        Me.GroupControl8.Name = "GroupControl8"
+        Me.GroupControl8.Location = New System.Drawing.Point(10, 25)
+        Me.GroupControl8.Size = New System.Drawing.Size(820, 55)
+        Me.SimpleButton3.Name = "SimpleButton3"
+        Me.SimpleButton3.Location = New System.Drawing.Point(10, 25)
+        Me.SimpleButton3.Size = New System.Drawing.Size(200, 23)
+        Me.SimpleButton3.Text = "Close"
+        Me.TextBox1.Name = "TextBox1"
+        Me.TextBox1.Location = New System.Drawing.Point(220, 25)
+        Me.TextBox1.Size = New System.Drawing.Size(200, 20)
+        Me.DateEdit5.Name = "DateEdit5"
+        Me.DateEdit5.Location = New System.Drawing.Point(10, 25)
+        Me.DateEdit5.Size = New System.Drawing.Size(200, 20)
+        Me.DateEdit6.Name = "DateEdit6"
+        Me.DateEdit6.Location = New System.Drawing.Point(220, 25)
+        Me.DateEdit6.Size = New System.Drawing.Size(200, 20)
+        Me.DataGridView3.Name = "DataGridView3"
+        Me.DataGridView3.Location = New System.Drawing.Point(10, 55)
+        Me.DataGridView3.Size = New System.Drawing.Size(820, 200)
+        Me.GroupControl1.Name = "GroupControl1"
+        Me.GroupControl1.Location = New System.Drawing.Point(10, 649)
+        Me.GroupControl1.Size = New System.Drawing.Size(840, 40)
+        Me.GroupControl2.Name = "GroupControl2"
+        Me.GroupControl2.Location = New System.Drawing.Point(10, 695)
+        Me.GroupControl2.Size = New System.Drawing.Size(840, 40)
+        Me.LabelControl4.Name = "LabelControl4"
+        Me.LabelControl4.Location = New System.Drawing.Point(10, 159)
+        Me.LabelControl4.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl3.Name = "LabelControl3"
+        Me.LabelControl3.Location = New System.Drawing.Point(220, 159)
+        Me.LabelControl3.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl2.Name = "LabelControl2"
+        Me.LabelControl2.Location = New System.Drawing.Point(430, 159)
+        Me.LabelControl2.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl1.Name = "LabelControl1"
+        Me.LabelControl1.Location = New System.Drawing.Point(640, 159)
+        Me.LabelControl1.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl6.Name = "LabelControl6"
+        Me.LabelControl6.Location = New System.Drawing.Point(10, 185)
+        Me.LabelControl6.Size = New System.Drawing.Size(200, 20)
+        Me.TextEdit5.Name = "TextEdit5"
+        Me.TextEdit5.Location = New System.Drawing.Point(220, 185)
+        Me.TextEdit5.Size = New System.Drawing.Size(200, 20)
+        Me.TextEdit4.Name = "TextEdit4"
+        Me.TextEdit4.Location = New System.Drawing.Point(430, 185)
+        Me.TextEdit4.Size = New System.Drawing.Size(200, 20)
+        Me.TextEdit3.Name = "TextEdit3"
+        Me.TextEdit3.Location = New System.Drawing.Point(640, 185)
+        Me.TextEdit3.Size = New System.Drawing.Size(200, 20)
+        Me.DateEdit1.Name = "DateEdit1"
+        Me.DateEdit1.Location = New System.Drawing.Point(10, 211)
+        Me.DateEdit1.Size = New System.Drawing.Size(200, 20)
+        Me.TextEdit2.Name = "TextEdit2"
+        Me.TextEdit2.Location = New System.Drawing.Point(220, 211)
+        Me.TextEdit2.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl5.Name = "LabelControl5"
+        Me.LabelControl5.Location = New System.Drawing.Point(430, 211)
+        Me.LabelControl5.Size = New System.Drawing.Size(200, 20)
+        Me.TextEdit6.Name = "TextEdit6"
+        Me.TextEdit6.Location = New System.Drawing.Point(640, 211)
+        Me.TextEdit6.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl7.Name = "LabelControl7"
+        Me.LabelControl7.Location = New System.Drawing.Point(10, 237)
+        Me.LabelControl7.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl9.Name = "LabelControl9"
+        Me.LabelControl9.Location = New System.Drawing.Point(220, 237)
+        Me.LabelControl9.Size = New System.Drawing.Size(200, 20)
+        Me.TextEdit11.Name = "TextEdit11"
+        Me.TextEdit11.Location = New System.Drawing.Point(430, 237)
+        Me.TextEdit11.Size = New System.Drawing.Size(200, 20)
+        Me.ComboBoxEdit1.Name = "ComboBoxEdit1"
+        Me.ComboBoxEdit1.Location = New System.Drawing.Point(640, 237)
+        Me.ComboBoxEdit1.Size = New System.Drawing.Size(200, 20)
+        Me.ComboBoxEdit3.Name = "ComboBoxEdit3"
+        Me.ComboBoxEdit3.Location = New System.Drawing.Point(10, 263)
+        Me.ComboBoxEdit3.Size = New System.Drawing.Size(200, 20)
+        Me.ComboBoxEdit2.Name = "ComboBoxEdit2"
+        Me.ComboBoxEdit2.Location = New System.Drawing.Point(220, 263)
+        Me.ComboBoxEdit2.Size = New System.Drawing.Size(200, 20)
+        Me.TextEdit19.Name = "TextEdit19"
+        Me.TextEdit19.Location = New System.Drawing.Point(430, 263)
+        Me.TextEdit19.Size = New System.Drawing.Size(200, 20)
+        Me.TextEdit18.Name = "TextEdit18"
+        Me.TextEdit18.Location = New System.Drawing.Point(640, 263)
+        Me.TextEdit18.Size = New System.Drawing.Size(200, 20)
+        Me.ComboBoxEdit4.Name = "ComboBoxEdit4"
+        Me.ComboBoxEdit4.Location = New System.Drawing.Point(10, 289)
+        Me.ComboBoxEdit4.Size = New System.Drawing.Size(200, 20)
+        Me.TextEdit20.Name = "TextEdit20"
+        Me.TextEdit20.Location = New System.Drawing.Point(220, 289)
+        Me.TextEdit20.Size = New System.Drawing.Size(200, 20)
+        Me.DGVRaw.Name = "DGVRaw"
+        Me.DGVRaw.Location = New System.Drawing.Point(10, 397)
+        Me.DGVRaw.Size = New System.Drawing.Size(840, 200)
+        Me.ComboBoxEdit6.Name = "ComboBoxEdit6"
+        Me.ComboBoxEdit6.Location = New System.Drawing.Point(430, 289)
+        Me.ComboBoxEdit6.Size = New System.Drawing.Size(200, 20)
+        Me.TextEdit10.Name = "TextEdit10"
+        Me.TextEdit10.Location = New System.Drawing.Point(640, 289)
+        Me.TextEdit10.Size = New System.Drawing.Size(200, 20)
+        Me.TextEdit22.Name = "TextEdit22"
+        Me.TextEdit22.Location = New System.Drawing.Point(10, 315)
+        Me.TextEdit22.Size = New System.Drawing.Size(200, 20)
+        Me.TextEdit23.Name = "TextEdit23"
+        Me.TextEdit23.Location = New System.Drawing.Point(220, 315)
+        Me.TextEdit23.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl10.Name = "LabelControl10"
+        Me.LabelControl10.Location = New System.Drawing.Point(430, 315)
+        Me.LabelControl10.Size = New System.Drawing.Size(200, 20)
+        Me.ComboBoxEdit5.Name = "ComboBoxEdit5"
+        Me.ComboBoxEdit5.Location = New System.Drawing.Point(640, 315)
+        Me.ComboBoxEdit5.Size = New System.Drawing.Size(200, 20)
+        Me.GroupControl6.Name = "GroupControl6"
+        Me.GroupControl6.Location = New System.Drawing.Point(10, 741)
+        Me.GroupControl6.Size = New System.Drawing.Size(840, 40)
+        Me.LabelControl20.Name = "LabelControl20"
+        Me.LabelControl20.Location = New System.Drawing.Point(10, 341)
+        Me.LabelControl20.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl19.Name = "LabelControl19"
+        Me.LabelControl19.Location = New System.Drawing.Point(220, 341)
+        Me.LabelControl19.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl18.Name = "LabelControl18"
+        Me.LabelControl18.Location = New System.Drawing.Point(430, 341)
+        Me.LabelControl18.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl11.Name = "LabelControl11"
+        Me.LabelControl11.Location = New System.Drawing.Point(640, 341)
+        Me.LabelControl11.Size = New System.Drawing.Size(200, 20)
+        Me.TextEdit1.Name = "TextEdit1"
+        Me.TextEdit1.Location = New System.Drawing.Point(10, 367)
+        Me.TextEdit1.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl15.Name = "LabelControl15"
+        Me.LabelControl15.Location = New System.Drawing.Point(220, 367)
+        Me.LabelControl15.Size = New System.Drawing.Size(200, 20)
+        Me.DGVSubOrder.Name = "DGVSubOrder"
+        Me.DGVSubOrder.Location = New System.Drawing.Point(430, 55)
+        Me.DGVSubOrder.Size = New System.Drawing.Size(410, 200)
+        Me.DGVSubOrder.Visible = False
+        Me.LabelControl21.Name = "LabelControl21"
+        Me.LabelControl21.Location = New System.Drawing.Point(430, 367)
+        Me.LabelControl21.Size = New System.Drawing.Size(200, 20)
+        Me.Controls.Add(Me.DGVPartyMastQuery)
+        Me.Controls.Add(Me.DGVItemMaster)
+        Me.Controls.Add(Me.GroupControl5)
+        Me.Controls.Add(Me.GroupControl4)
+        Me.Controls.Add(Me.GroupControl7)
+        Me.Controls.Add(Me.DGVSubOrder)
+        Me.Controls.Add(Me.Label3)
+        Me.Controls.Add(Me.LabelControl26)
+        Me.Controls.Add(Me.TextEdit25)
+        Me.Controls.Add(Me.LabelControl29)
+        Me.Controls.Add(Me.LabelControl30)
+        Me.Controls.Add(Me.PopupContainerControl1)
+        Me.Controls.Add(Me.LabelControl13)
+        Me.Controls.Add(Me.LabelControl12)
+        Me.Controls.Add(Me.TextEdit16)
+        Me.Controls.Add(Me.TextEdit15)
+        Me.Controls.Add(Me.TextEdit17)
+        Me.Controls.Add(Me.TextEdit21)
+        Me.Controls.Add(Me.LabelControl16)
+        Me.Controls.Add(Me.LabelControl8)
+        Me.Controls.Add(Me.LabelControl14)
+        Me.Controls.Add(Me.LabelControl17)
+        Me.Controls.Add(Me.PopupContainerEdit2)
+        Me.Controls.Add(Me.GroupControl1)
+        Me.Controls.Add(Me.GroupControl2)
+        Me.Controls.Add(Me.LabelControl4)
+        Me.Controls.Add(Me.LabelControl3)
+        Me.Controls.Add(Me.LabelControl2)
+        Me.Controls.Add(Me.LabelControl1)
+        Me.Controls.Add(Me.LabelControl6)
+        Me.Controls.Add(Me.TextEdit5)
+        Me.Controls.Add(Me.TextEdit4)
+        Me.Controls.Add(Me.TextEdit3)
+        Me.Controls.Add(Me.DateEdit1)
+        Me.Controls.Add(Me.TextEdit2)
+        Me.Controls.Add(Me.LabelControl5)
+        Me.Controls.Add(Me.TextEdit6)
+        Me.Controls.Add(Me.LabelControl7)
+        Me.Controls.Add(Me.LabelControl9)
+        Me.Controls.Add(Me.TextEdit11)
+        Me.Controls.Add(Me.ComboBoxEdit1)
+        Me.Controls.Add(Me.ComboBoxEdit3)
+        Me.Controls.Add(Me.ComboBoxEdit2)
+        Me.Controls.Add(Me.TextEdit19)
+        Me.Controls.Add(Me.TextEdit18)
+        Me.Controls.Add(Me.ComboBoxEdit4)
+        Me.Controls.Add(Me.TextEdit20)
+        Me.Controls.Add(Me.DGVRaw)
+        Me.Controls.Add(Me.ComboBoxEdit6)
+        Me.Controls.Add(Me.TextEdit10)
+        Me.Controls.Add(Me.TextEdit22)
+        Me.Controls.Add(Me.TextEdit23)
+        Me.Controls.Add(Me.LabelControl10)
+        Me.Controls.Add(Me.ComboBoxEdit5)
+        Me.Controls.Add(Me.GroupControl6)
+        Me.Controls.Add(Me.LabelControl20)
+        Me.Controls.Add(Me.LabelControl19)
+        Me.Controls.Add(Me.LabelControl18)
+        Me.Controls.Add(Me.LabelControl11)
+        Me.Controls.Add(Me.TextEdit1)
+        Me.Controls.Add(Me.LabelControl15)
+        Me.Controls.Add(Me.LabelControl21)
+        Me.Controls.Add(Me.ToolStrip1)
+        Me.Controls.Add(Me.StatusStrip1)
+        Me.Controls.Add(Me.MenuStrip1)
+        Me.GroupControl5.Controls.Add(Me.SimpleButton2)
+        Me.GroupControl5.Controls.Add(Me.SimpleButton1)
+        Me.GroupControl4.Controls.Add(Me.GroupControl8)
+        Me.GroupControl7.Controls.Add(Me.DateEdit5)
+        Me.GroupControl7.Controls.Add(Me.DateEdit6)
+        Me.GroupControl7.Controls.Add(Me.DataGridView3)
+        Me.GroupControl7.Controls.Add(Me.ToolStrip2)
+        Me.GroupControl8.Controls.Add(Me.SimpleButton3)
+        Me.GroupControl8.Controls.Add(Me.TextBox1)
+        Me.MainMenuStrip = Me.MenuStrip1
+        Me.ClientSize = New System.Drawing.Size(880, 817)
+        Me.Name = "SubOrder"
+        Me.Text = "Sub Order"
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+    End Sub
 End Class

@@ -85,5 +85,4 @@ Partial Public Class SubOutDC
     ''' </summary>
     Dim LoadingExData As Boolean
     Dim DataLoad As Boolean
-    Dim UseSalesDescFrPurchase As Boolean
 End Class

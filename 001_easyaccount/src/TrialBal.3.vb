@@ -231,7 +231,7 @@ InitErrorHandler:
         DateEdit1.Focus()
     End Sub
 
-    Private Sub ToolStripButton3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
+    Private Sub ToolStripButton3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click, ToolStripMenuItem2.Click
         LoadSpeedGrpLedData(DateEdit1.DateTime)
     End Sub
 
@@ -329,7 +329,7 @@ InitErrorHandler:
         LoadGrpLedData(DateAdd(DateInterval.Day, -1, CSFromDate))
     End Sub
 
-    Private Sub ToolStripButton1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
+    Private Sub ToolStripButton1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click, PrintToolStripMenuItem.Click
 
         If Not HaveRight(Me.Name, "RPrint") Then
             MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")

@@ -451,7 +451,7 @@ Partial Public Class TrialBal
             End If
             drgrp = Nothing
 
-            Dim ijk, TDebitTot, TCreditTot As Decimal
+            Dim ijk As Integer, TDebitTot, TCreditTot As Decimal
             ' Only group rows fill DebitCol and CreditCol. Sub-group and ledger figures sit in
             ' GrpTotCol and LedTotCol, so summing every row counts each amount once. Empty cells
             ' hold Nothing, which adds as zero.

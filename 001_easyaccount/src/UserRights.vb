@@ -6,7 +6,7 @@ Imports Microsoft.Office.Interop
 ''' Print, Excel) are read-only, so ticks go through the overlay CheckEdit1 to CheckEdit6, where
 ''' overlay N always serves column N.
 ''' </summary>
-Public Class UserRights
+Partial Public Class UserRights
     Dim DataLoad As Boolean
 
     Private Sub UserGroupSet_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing

@@ -121,10 +121,24 @@ Partial Public Class TrialBal
         End Try
     End Sub
 
-    Private Sub ToolStripButton5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton5.Click
+    Private Sub ToolStripButton5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton5.Click, ToolStripMenuItem3.Click
         ' The right is looked up by the form's Name, so renaming the form changes which right
         ' applies.
         If HaveRight(Me.Name, "RExcel") = False Then MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!") : Exit Sub
         ExportExcel(Me.DataGridView1)
+    End Sub
+
+    Private Sub SimpleButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton1.Click
+        Dim p As New System.Diagnostics.Process()
+        p.StartInfo.FileName = "cmd.exe"
+        p.StartInfo.Arguments = "/c print C:\TBText.txt"
+        p.StartInfo.UseShellExecute = False
+        p.StartInfo.ErrorDialog = False
+        p.StartInfo.WindowStyle = ProcessWindowStyle.Minimized
+        p.Start()
+    End Sub
+
+    Private Sub DataGridView1_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellContentClick
+
     End Sub
 End Class

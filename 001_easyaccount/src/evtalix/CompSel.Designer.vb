@@ -1,5 +1,5 @@
 Imports easyaccount
-Namespace Global.evtalix
+Namespace Global.easyaccount
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class CompSel
     Inherits DevExpress.XtraEditors.XtraForm

@@ -4,8 +4,8 @@ Imports System.IO
 Imports evtalix.easyGen
 Imports evtalix.easydll32._32bit
 
-Namespace Global.evtalix
-Public Class CompSel
+Namespace Global.easyaccount
+Partial Public Class CompSel
     ''' <summary>
     ''' When False, only companies with isvisible='True' are listed and loaded. When True, hidden
     ''' companies are included. PanelControl1 toggles it, and the toolbar refresh resets it to

@@ -2,46 +2,9 @@ Imports easyaccount
 Imports System.Configuration
 Imports System.Data.SqlClient
 Imports DevExpress.XtraEditors
-Namespace Global.evtalix
+Namespace Global.easyaccount
 Partial Public Class GodownTransfer
     Inherits DevExpress.XtraEditors.XtraForm
-
-    Dim FrGodID As Integer
-    Dim ToGodID As Integer
-    ''' <summary>
-    ''' Set to 1 when the shared godown list is entered from TextEdit1 (source) and to 2 when
-    ''' entered from TextEdit8 (destination). DGVGodownMast_KeyDown uses it to decide which side a
-    ''' picked row fills. While it is still 0, Enter in that list does nothing.
-    ''' </summary>
-    Dim GodFocus As Byte
-    Dim ItemMasterGridIDX As Byte
-
-    Friend WithEvents Timer1 As System.Windows.Forms.Timer
-    Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
-    Friend WithEvents GroupControl5 As DevExpress.XtraEditors.GroupControl
-    Friend WithEvents SimpleButton1 As DevExpress.XtraEditors.SimpleButton
-    Friend WithEvents TextEdit4 As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents TextEdit3 As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents TextEdit2 As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents TextEdit1 As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents TextEdit5 As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents TextEdit6 As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents TextEdit7 As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents TextEdit8 As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents TextEdit9 As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents TextEdit13 As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents TextEdit12 As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents TextEdit11 As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents EvtalixDataSet As evtalix.evtalixDataSet
-    Friend WithEvents DGVItemMaster As System.Windows.Forms.DataGridView
-    Friend WithEvents ItemCodeCol1 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents TAItemMaster As evtalix.evtalixDataSetTableAdapters.ItemMasterTableAdapter
-    Friend WithEvents EvtalixDataSet1 As evtalix.evtalixDataSet1
-    Friend WithEvents TAGodownMast As evtalix.evtalixDataSet1TableAdapters.GodownMastTableAdapter
-    Friend WithEvents DGVGodownMast As System.Windows.Forms.DataGridView
-    Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
-    Friend WithEvents LabelControl29 As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents ErrorProvider1 As System.Windows.Forms.ErrorProvider
 
 #Region "FROM GODOWN, TO GODOWN PROPERTIES"
 
@@ -128,13 +91,13 @@ Partial Public Class GodownTransfer
         If CSUseItemFilter = False Then
             If Trim(TextEdit11.Text) = "" Then
                 Try
-                    TAItemMaster.FillByItemCode(Me.EvtalixDataSet.ItemMaster, MyCompanyID, CurAcYear)
+                    TAItemMaster.FillByItemCode(Me.EasyaccountDataSet.ItemMaster, MyCompanyID, CurAcYear)
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
                 End Try
             Else
                 Try
-                    TAItemMaster.FillByItemCodeLike(Me.EvtalixDataSet.ItemMaster, MyCompanyID, CurAcYear, TextEdit11.Text)
+                    TAItemMaster.FillByItemCodeLike(Me.EasyaccountDataSet.ItemMaster, MyCompanyID, CurAcYear, TextEdit11.Text)
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
                 End Try
@@ -142,13 +105,13 @@ Partial Public Class GodownTransfer
         Else
             If Trim(TextEdit11.Text) = "" Then
                 Try
-                    TAItemMaster.FillByFItemCode(Me.EvtalixDataSet.ItemMaster, MyCompanyID, CurAcYear, "Godown Transfer", "Godown Transfer")
+                    TAItemMaster.FillByFItemCode(Me.EasyaccountDataSet.ItemMaster, MyCompanyID, CurAcYear, "Godown Transfer", "Godown Transfer")
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
                 End Try
             Else
                 Try
-                    TAItemMaster.FillByFItemCodeLike(Me.EvtalixDataSet.ItemMaster, MyCompanyID, CurAcYear, TextEdit11.Text, "Godown Transfer", "Godown Transfer")
+                    TAItemMaster.FillByFItemCodeLike(Me.EasyaccountDataSet.ItemMaster, MyCompanyID, CurAcYear, TextEdit11.Text, "Godown Transfer", "Godown Transfer")
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
                 End Try
@@ -169,13 +132,13 @@ Partial Public Class GodownTransfer
                 If Trim(.Item("itemcodecol", .CurrentRow.Index).Value) = "" Then
                     If Trim(TextEdit12.Text) = "" Then
                         Try
-                            TAItemMaster.FillByItemName(Me.EvtalixDataSet.ItemMaster, MyCompanyID, CurAcYear)
+                            TAItemMaster.FillByItemName(Me.EasyaccountDataSet.ItemMaster, MyCompanyID, CurAcYear)
                         Catch ex As Exception
                             MessageBox.Show(ex.Message)
                         End Try
                     Else
                         Try
-                            TAItemMaster.FillByItemNameLike(Me.EvtalixDataSet.ItemMaster, MyCompanyID, CurAcYear, TextEdit12.Text)
+                            TAItemMaster.FillByItemNameLike(Me.EasyaccountDataSet.ItemMaster, MyCompanyID, CurAcYear, TextEdit12.Text)
                         Catch ex As Exception
                             MessageBox.Show(ex.Message)
                         End Try
@@ -183,13 +146,13 @@ Partial Public Class GodownTransfer
                 Else
                     If Trim(TextEdit12.Text) = "" Then
                         Try
-                            TAItemMaster.FillByItemCodeName(Me.EvtalixDataSet.ItemMaster, MyCompanyID, .Item("Itemcodecol", .CurrentRow.Index).Value, CurAcYear)
+                            TAItemMaster.FillByItemCodeName(Me.EasyaccountDataSet.ItemMaster, MyCompanyID, .Item("Itemcodecol", .CurrentRow.Index).Value, CurAcYear)
                         Catch ex As Exception
                             MessageBox.Show(ex.Message)
                         End Try
                     Else
                         Try
-                            TAItemMaster.FillByItemCodeNameLike(Me.EvtalixDataSet.ItemMaster, MyCompanyID, .Item("itemcodecol", .CurrentRow.Index).Value, CurAcYear, TextEdit12.Text)
+                            TAItemMaster.FillByItemCodeNameLike(Me.EasyaccountDataSet.ItemMaster, MyCompanyID, .Item("itemcodecol", .CurrentRow.Index).Value, CurAcYear, TextEdit12.Text)
                         Catch ex As Exception
                             MessageBox.Show(ex.Message)
                         End Try
@@ -199,13 +162,13 @@ Partial Public Class GodownTransfer
                 If Trim(.Item("itemcodecol", .CurrentRow.Index).Value) = "" Then
                     If Trim(TextEdit12.Text) = "" Then
                         Try
-                            TAItemMaster.FillByFItemName(Me.EvtalixDataSet.ItemMaster, MyCompanyID, CurAcYear, "Godown Transfer", "Godown Transfer")
+                            TAItemMaster.FillByFItemName(Me.EasyaccountDataSet.ItemMaster, MyCompanyID, CurAcYear, "Godown Transfer", "Godown Transfer")
                         Catch ex As Exception
                             MessageBox.Show(ex.Message)
                         End Try
                     Else
                         Try
-                            TAItemMaster.FillByFItemNameLike(Me.EvtalixDataSet.ItemMaster, MyCompanyID, CurAcYear, TextEdit12.Text, "Godown Transfer", "Godown Transfer")
+                            TAItemMaster.FillByFItemNameLike(Me.EasyaccountDataSet.ItemMaster, MyCompanyID, CurAcYear, TextEdit12.Text, "Godown Transfer", "Godown Transfer")
                         Catch ex As Exception
                             MessageBox.Show(ex.Message)
                         End Try
@@ -213,13 +176,13 @@ Partial Public Class GodownTransfer
                 Else
                     If Trim(TextEdit12.Text) = "" Then
                         Try
-                            TAItemMaster.FillByFItemCodeItemName(Me.EvtalixDataSet.ItemMaster, MyCompanyID, CurAcYear, .Item("Itemcodecol", .CurrentRow.Index).Value, "Godown Transfer", "Godown Transfer")
+                            TAItemMaster.FillByFItemCodeItemName(Me.EasyaccountDataSet.ItemMaster, MyCompanyID, CurAcYear, .Item("Itemcodecol", .CurrentRow.Index).Value, "Godown Transfer", "Godown Transfer")
                         Catch ex As Exception
                             MessageBox.Show(ex.Message)
                         End Try
                     Else
                         Try
-                            TAItemMaster.FillByFItemCodeItemNameLike(Me.EvtalixDataSet.ItemMaster, MyCompanyID, CurAcYear, .Item("Itemcodecol", .CurrentRow.Index).Value, TextEdit12.Text, "Godown Transfer", "Godown Transfer")
+                            TAItemMaster.FillByFItemCodeItemNameLike(Me.EasyaccountDataSet.ItemMaster, MyCompanyID, CurAcYear, .Item("Itemcodecol", .CurrentRow.Index).Value, TextEdit12.Text, "Godown Transfer", "Godown Transfer")
                         Catch ex As Exception
                             MessageBox.Show(ex.Message)
                         End Try
@@ -396,13 +359,13 @@ Partial Public Class GodownTransfer
         DGVGodownMast.Visible = True
         If Trim(TextEdit1.Text) = "" Then
             Try
-                TAGodownMast.FillByGodown(Me.EvtalixDataSet1.GodownMast, MyCompanyID)
+                TAGodownMast.FillByGodown(Me.EasyaccountDataSet1.GodownMast, MyCompanyID)
             Catch ex As Exception
                 MsgBox(ex.Message)
             End Try
         Else
             Try
-                TAGodownMast.FillByGodownLike(Me.EvtalixDataSet1.GodownMast, MyCompanyID, TextEdit1.Text)
+                TAGodownMast.FillByGodownLike(Me.EasyaccountDataSet1.GodownMast, MyCompanyID, TextEdit1.Text)
             Catch ex As Exception
                 MsgBox(ex.Message)
             End Try
@@ -523,13 +486,13 @@ Partial Public Class GodownTransfer
         DGVGodownMast.Visible = True
         If Trim(TextEdit8.Text) = "" Then
             Try
-                TAGodownMast.FillByGodown(Me.EvtalixDataSet1.GodownMast, MyCompanyID)
+                TAGodownMast.FillByGodown(Me.EasyaccountDataSet1.GodownMast, MyCompanyID)
             Catch ex As Exception
                 MsgBox(ex.Message)
             End Try
         Else
             Try
-                TAGodownMast.FillByGodownLike(Me.EvtalixDataSet1.GodownMast, MyCompanyID, TextEdit8.Text)
+                TAGodownMast.FillByGodownLike(Me.EasyaccountDataSet1.GodownMast, MyCompanyID, TextEdit8.Text)
             Catch ex As Exception
                 MsgBox(ex.Message)
             End Try

@@ -14,13 +14,9 @@ Imports System.Resources
 Imports System.ComponentModel
 Imports System.Security.Cryptography
 Imports easyGen
-Namespace Global.evtalix
+Namespace Global.easyaccount
 Partial Public Class Main
     Inherits System.Windows.Forms.Form
-
-    Friend WithEvents WebBrowser1 As System.Windows.Forms.WebBrowser
-    Friend WithEvents Label4 As System.Windows.Forms.Label
-    Friend WithEvents BackgroundWorker1 As System.ComponentModel.BackgroundWorker
 
     Private Sub EmployeeDebitEntryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EmployeeDebitEntryToolStripMenuItem.Click
         ' Each menu handler follows the same pattern: the target form's Name is the key passed
@@ -132,6 +128,52 @@ Partial Public Class Main
         If e.Error IsNot Nothing Then
             MessageBox.Show(e.Error.Message)
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Charts the month-wise sales between DateEdit1 and DateEdit2 through Excel, as
+    ''' LedgerMonthlyBrkUp charts a ledger: 1 an area chart, 2 stacked columns, 3 a stacked area.
+    ''' The chart's picture is shown in PictureBox38.
+    ''' </summary>
+    Private Sub LoadExcelAreaChart(ByVal n As Byte, ByVal worker As BackgroundWorker, ByVal e As DoWorkEventArgs)
+        On Error Resume Next
+        Dim excelapp As New Microsoft.Office.Interop.Excel.ApplicationClass
+        excelapp.Visible = False
+        Dim objectWorkBook As Microsoft.Office.Interop.Excel.Workbook = excelapp.Workbooks.Add()
+        Dim objectWorkSheet As Microsoft.Office.Interop.Excel.Worksheet = CType(objectWorkBook.ActiveSheet, Microsoft.Office.Interop.Excel.Worksheet)
+        Dim Row As Integer = 0
+        Dim con As New SqlConnection(ConfigurationManager.AppSettings("MyConnectionString"))
+        con.Open()
+        Dim cmd As New SqlCommand("SELECT YEAR(SalesDate) AS yr, MONTH(SalesDate) AS mn, SUM(BillAmount) AS amt FROM SalesBillMain WHERE CompID=@CompID AND SalesDate BETWEEN @FromDate AND @ToDate GROUP BY YEAR(SalesDate), MONTH(SalesDate) ORDER BY YEAR(SalesDate), MONTH(SalesDate)", con)
+        cmd.Parameters.AddWithValue("@CompID", MyCompanyID)
+        cmd.Parameters.AddWithValue("@FromDate", DateEdit1.DateTime)
+        cmd.Parameters.AddWithValue("@ToDate", DateEdit2.DateTime)
+        Dim dr As SqlDataReader = cmd.ExecuteReader(CommandBehavior.CloseConnection)
+        If dr Is Nothing Then Exit Sub
+        While dr.Read()
+            Row += 1
+            objectWorkSheet.Cells(Row, 1) = MonthName(dr("mn"), True) & " " & dr("yr")
+            objectWorkSheet.Cells(Row, 2) = FormatNumber(dr("amt"), 2)
+        End While
+        ' Closing the reader closes the connection (CloseConnection).
+        dr.Close()
+        If Row = 0 Then Exit Sub
+        Dim objectChart As Microsoft.Office.Interop.Excel.ChartObject = objectWorkSheet.ChartObjects().Add(0, 0, PictureBox38.Width / 132 * 100, PictureBox38.Height / 132 * 100)
+        Dim objectMSChart As Microsoft.Office.Interop.Excel.Chart = objectChart.Chart
+        If n = 1 Then
+            objectMSChart.ChartType = Microsoft.Office.Interop.Excel.XlChartType.xlArea
+        ElseIf n = 2 Then
+            objectMSChart.ChartType = Microsoft.Office.Interop.Excel.XlChartType.xlColumnStacked
+        Else
+            objectMSChart.ChartType = Microsoft.Office.Interop.Excel.XlChartType.xlAreaStacked
+        End If
+        objectMSChart.SetSourceData(source:=objectWorkSheet.Range("A1", "B" & Row))
+        objectMSChart.HasLegend = False
+        excelapp.DisplayAlerts = False
+        Dim Imagepath As String = My.Application.Info.DirectoryPath & "\MainChart.png"
+        objectMSChart.Export(Imagepath)
+        excelapp.Quit()
+        PictureBox38.ImageLocation = Imagepath
     End Sub
 
     ''' <summary>
@@ -529,7 +571,7 @@ Partial Public Class Main
     ''' This handler has no Handles clause. It runs only if an event is attached to it elsewhere
     ''' with AddHandler.
     ''' </summary>
-    Private Sub MaterialRentalToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MaterialRentalToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MaterialRentalToolStripMenuItem.Click
         If HaveRight(Rental.Name, "RView") = True Then
             Rental.Show()
         Else
@@ -541,7 +583,7 @@ Partial Public Class Main
     ''' This handler has no Handles clause either, so it is not wired to a menu item by this
     ''' declaration.
     ''' </summary>
-    Private Sub AnnualMaintenanceContractToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AnnualMaintenanceContractToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AnnualMaintenanceContractToolStripMenuItem.Click
         If HaveRight(ServiceContract.Name, "RView") = True Then
             ServiceContract.Show()
         Else
@@ -553,7 +595,7 @@ Partial Public Class Main
     ''' This handler has no Handles clause either, so clicking ToolStripMenuItem102 does not call it
     ''' unless it is attached elsewhere.
     ''' </summary>
-    Private Sub ToolStripMenuItem102_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem102_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem102.Click
         If HaveRight(SerContList.Name, "RView") = True Then
             SerContList.Show()
         Else

@@ -8,47 +8,10 @@ Imports evtalix.GeneralSetting
 Imports evtalix.CompSetModule
 
 
-Namespace Global.evtalix
+Namespace Global.easyaccount
 Partial Public Class PurchaseDC
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
-    Friend WithEvents Timer1 As System.Windows.Forms.Timer
-    Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
-    Friend WithEvents TextEdit5 As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents TextEdit4 As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents TextEdit3 As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents DateEdit1 As DevExpress.XtraEditors.DateEdit
-    Friend WithEvents TextEdit2 As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents TextEdit6 As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents TextEdit9 As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents TextEdit8 As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents TextEdit7 As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents TextEdit11 As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents TextEdit10 As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents ComboBoxEdit1 As DevExpress.XtraEditors.ComboBoxEdit
-    Friend WithEvents TextEdit21 As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents ComboBoxEdit4 As DevExpress.XtraEditors.ComboBoxEdit
-    Friend WithEvents Label3 As System.Windows.Forms.Label
-    Friend WithEvents GroupControl5 As DevExpress.XtraEditors.GroupControl
-    Friend WithEvents SimpleButton1 As DevExpress.XtraEditors.SimpleButton
-    Friend WithEvents DateEdit2 As DevExpress.XtraEditors.DateEdit
-    Friend WithEvents TextEdit25 As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents TextEdit24 As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents ComboBoxEdit5 As DevExpress.XtraEditors.ComboBoxEdit
-    Friend WithEvents ComboBoxEdit6 As DevExpress.XtraEditors.ComboBoxEdit
-    Friend WithEvents CheckedComboBoxEdit1 As DevExpress.XtraEditors.CheckedComboBoxEdit
-
-    ''' <summary>
-    ''' These hold the keys of the note last loaded by DataReload or DataReloadByID, and keep them
-    ''' until another note is loaded.
-    ''' </summary>
-    Dim PurDCNumber, LedgerID, SupplierID, PurDCID As Integer
-    ''' <summary>
-    ''' DGVLoad is True only while the grid is being filled from the database. DCUsed holds the
-    ''' isdcused flag of the loaded note.
-    ''' </summary>
-    Dim DCUsed, DGVLoad As Boolean
 #Region "TextChanged"
     Private Sub ComboBoxEdit4_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ComboBoxEdit4.KeyDown
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then

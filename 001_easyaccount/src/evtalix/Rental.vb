@@ -2,26 +2,10 @@ Imports easyaccount
 Imports System.Data.SqlClient
 Imports System.Configuration
 
-Namespace Global.evtalix
+Namespace Global.easyaccount
 Partial Public Class Rental
     Inherits System.Windows.Forms.Form
 
-    Dim LedgerID As Integer
-    Dim IsPaid As Boolean
-    ''' <summary>
-    ''' Keys the RentalDetail, RentalSub and RentalMain rows and the itemtrans transid.
-    ''' </summary>
-    Dim RentalBillID As Integer
-    ''' <summary>
-    ''' A value of 0 or less means no linked expense journal is deleted.
-    ''' </summary>
-    Dim ExJournalNumber As Integer
-    Dim TransRefNumber As Integer
-
-    Friend WithEvents TextEdit26 As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents ComboBoxEdit10 As DevExpress.XtraEditors.ComboBoxEdit
-    Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
-    Friend WithEvents ComboBoxEdit11 As DevExpress.XtraEditors.ComboBoxEdit
     Friend WithEvents ComboBoxEdit19 As DevExpress.XtraEditors.ComboBoxEdit
 
 

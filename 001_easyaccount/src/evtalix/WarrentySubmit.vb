@@ -4,31 +4,10 @@ Imports DevExpress.XtraEditors
 Imports System.Data.SqlClient
 Imports System.Configuration
 
-Namespace Global.evtalix
+Namespace Global.easyaccount
 Partial Public Class WarrentySubmit
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Only 1 and 2 are acted on, by both save and delete.
-    ''' </summary>
-    Dim modkey As Byte   '  1=add , 2=modify
-    Private SupplierID As Integer
-    Private ClaimID As Integer
-
-    Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
-    Friend WithEvents DateEdit1 As DevExpress.XtraEditors.DateEdit
-    Friend WithEvents TextEdit2 As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents ComboBoxEdit3 As DevExpress.XtraEditors.ComboBoxEdit
-    Friend WithEvents ComboBoxEdit2 As DevExpress.XtraEditors.ComboBoxEdit
-    Friend WithEvents ComboBoxEdit7 As DevExpress.XtraEditors.ComboBoxEdit
-    Friend WithEvents TextEdit1 As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents TextEdit7 As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents TextEdit9 As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents TextEdit8 As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents Label3 As System.Windows.Forms.Label
-    Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
-    Friend WithEvents DGVBills As System.Windows.Forms.DataGridView
-    Friend WithEvents TextEdit10 As DevExpress.XtraEditors.TextEdit
 
     Private Sub SimpleButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton1.Click
         ' Once the transaction has begun, any failed statement jumps to err_release. There the

@@ -1,0 +1,111 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class EmpDebits
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents DateEdit1 As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ComboBoxEdit1 As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents LabelControl3 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents TextEdit1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents SimpleButton1 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents SimpleButton2 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
+    Friend WithEvents DateCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents EmpNameCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents AmountCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents PaidCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents EmpIDCol As System.Windows.Forms.DataGridViewTextBoxColumn
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container
+        Me.LabelControl1 = New DevExpress.XtraEditors.LabelControl
+        Me.DateEdit1 = New DevExpress.XtraEditors.DateEdit
+        Me.LabelControl2 = New DevExpress.XtraEditors.LabelControl
+        Me.ComboBoxEdit1 = New DevExpress.XtraEditors.ComboBoxEdit
+        Me.LabelControl3 = New DevExpress.XtraEditors.LabelControl
+        Me.TextEdit1 = New DevExpress.XtraEditors.TextEdit
+        Me.SimpleButton1 = New DevExpress.XtraEditors.SimpleButton
+        Me.SimpleButton2 = New DevExpress.XtraEditors.SimpleButton
+        Me.DataGridView1 = New System.Windows.Forms.DataGridView
+        Me.DateCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.EmpNameCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.AmountCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.PaidCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.EmpIDCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.SuspendLayout()
+        Me.LabelControl1.Name = "LabelControl1"
+        Me.LabelControl1.Location = New System.Drawing.Point(12, 15)
+        Me.LabelControl1.Size = New System.Drawing.Size(80, 16)
+        Me.LabelControl1.Text = "Date"
+        Me.DateEdit1.Name = "DateEdit1"
+        Me.DateEdit1.Location = New System.Drawing.Point(100, 12)
+        Me.DateEdit1.Size = New System.Drawing.Size(120, 20)
+        Me.LabelControl2.Name = "LabelControl2"
+        Me.LabelControl2.Location = New System.Drawing.Point(12, 41)
+        Me.LabelControl2.Size = New System.Drawing.Size(80, 16)
+        Me.LabelControl2.Text = "Employee"
+        Me.ComboBoxEdit1.Name = "ComboBoxEdit1"
+        Me.ComboBoxEdit1.Location = New System.Drawing.Point(100, 38)
+        Me.ComboBoxEdit1.Size = New System.Drawing.Size(250, 20)
+        Me.LabelControl3.Name = "LabelControl3"
+        Me.LabelControl3.Location = New System.Drawing.Point(12, 67)
+        Me.LabelControl3.Size = New System.Drawing.Size(80, 16)
+        Me.LabelControl3.Text = "Amount"
+        Me.TextEdit1.Name = "TextEdit1"
+        Me.TextEdit1.Location = New System.Drawing.Point(100, 64)
+        Me.TextEdit1.Size = New System.Drawing.Size(120, 20)
+        Me.SimpleButton1.Name = "SimpleButton1"
+        Me.SimpleButton1.Location = New System.Drawing.Point(360, 62)
+        Me.SimpleButton1.Size = New System.Drawing.Size(90, 24)
+        Me.SimpleButton1.Text = "&Save"
+        Me.SimpleButton2.Name = "SimpleButton2"
+        Me.SimpleButton2.Location = New System.Drawing.Point(456, 62)
+        Me.SimpleButton2.Size = New System.Drawing.Size(90, 24)
+        Me.SimpleButton2.Text = "&Delete"
+        Me.DataGridView1.Name = "DataGridView1"
+        Me.DataGridView1.Location = New System.Drawing.Point(12, 96)
+        Me.DataGridView1.Size = New System.Drawing.Size(536, 312)
+        Me.DataGridView1.AllowUserToAddRows = False
+        Me.DataGridView1.ReadOnly = True
+        Me.DataGridView1.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DateCol, Me.EmpNameCol, Me.AmountCol, Me.PaidCol, Me.EmpIDCol})
+        Me.DateCol.Name = "DateCol"
+        Me.DateCol.HeaderText = "Date"
+        Me.EmpNameCol.Name = "EmpNameCol"
+        Me.EmpNameCol.HeaderText = "Employee"
+        Me.EmpNameCol.Width = 220
+        Me.AmountCol.Name = "AmountCol"
+        Me.AmountCol.HeaderText = "Amount"
+        Me.PaidCol.Name = "PaidCol"
+        Me.PaidCol.HeaderText = "Settled"
+        Me.EmpIDCol.Name = "EmpIDCol"
+        Me.EmpIDCol.Visible = False
+        Me.Controls.Add(Me.LabelControl1)
+        Me.Controls.Add(Me.DateEdit1)
+        Me.Controls.Add(Me.LabelControl2)
+        Me.Controls.Add(Me.ComboBoxEdit1)
+        Me.Controls.Add(Me.LabelControl3)
+        Me.Controls.Add(Me.TextEdit1)
+        Me.Controls.Add(Me.SimpleButton1)
+        Me.Controls.Add(Me.SimpleButton2)
+        Me.Controls.Add(Me.DataGridView1)
+        Me.ClientSize = New System.Drawing.Size(560, 420)
+        Me.Name = "EmpDebits"
+        Me.Text = "Employee Debit Entry"
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+    End Sub
+End Class

@@ -1,0 +1,122 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class GenSetting
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    Private components As System.ComponentModel.IContainer
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container
+        Me.DefaultLookAndFeel1 = New DevExpress.LookAndFeel.DefaultLookAndFeel(Me.components)
+        Me.LabelControl1 = New DevExpress.XtraEditors.LabelControl
+        Me.TextEdit1 = New DevExpress.XtraEditors.TextEdit
+        Me.LabelControl2 = New DevExpress.XtraEditors.LabelControl
+        Me.TextEdit2 = New DevExpress.XtraEditors.TextEdit
+        Me.LabelControl3 = New DevExpress.XtraEditors.LabelControl
+        Me.TextEdit3 = New DevExpress.XtraEditors.TextEdit
+        Me.LabelControl4 = New DevExpress.XtraEditors.LabelControl
+        Me.TextEdit4 = New DevExpress.XtraEditors.TextEdit
+        Me.LabelControl5 = New DevExpress.XtraEditors.LabelControl
+        Me.TextEdit5 = New DevExpress.XtraEditors.TextEdit
+        Me.CheckEdit1 = New DevExpress.XtraEditors.CheckEdit
+        Me.CheckEdit2 = New DevExpress.XtraEditors.CheckEdit
+        Me.SimpleButton1 = New DevExpress.XtraEditors.SimpleButton
+        Me.SimpleButton2 = New DevExpress.XtraEditors.SimpleButton
+        Me.SuspendLayout()
+        Me.LabelControl1.Location = New System.Drawing.Point(12, 18)
+        Me.LabelControl1.Size = New System.Drawing.Size(115, 13)
+        Me.LabelControl1.Name = "LabelControl1"
+        Me.LabelControl1.Text = "SQL User Name"
+        Me.TextEdit1.Location = New System.Drawing.Point(132, 15)
+        Me.TextEdit1.Size = New System.Drawing.Size(300, 20)
+        Me.TextEdit1.Name = "TextEdit1"
+        Me.LabelControl2.Location = New System.Drawing.Point(12, 46)
+        Me.LabelControl2.Size = New System.Drawing.Size(115, 13)
+        Me.LabelControl2.Name = "LabelControl2"
+        Me.LabelControl2.Text = "SQL Password"
+        Me.TextEdit2.Location = New System.Drawing.Point(132, 43)
+        Me.TextEdit2.Size = New System.Drawing.Size(300, 20)
+        Me.TextEdit2.Name = "TextEdit2"
+        Me.LabelControl3.Location = New System.Drawing.Point(12, 74)
+        Me.LabelControl3.Size = New System.Drawing.Size(115, 13)
+        Me.LabelControl3.Name = "LabelControl3"
+        Me.LabelControl3.Text = "Stock Connection"
+        Me.TextEdit3.Location = New System.Drawing.Point(132, 71)
+        Me.TextEdit3.Size = New System.Drawing.Size(300, 20)
+        Me.TextEdit3.Name = "TextEdit3"
+        Me.LabelControl4.Location = New System.Drawing.Point(12, 102)
+        Me.LabelControl4.Size = New System.Drawing.Size(115, 13)
+        Me.LabelControl4.Name = "LabelControl4"
+        Me.LabelControl4.Text = "Back-Up Path"
+        Me.TextEdit4.Location = New System.Drawing.Point(132, 99)
+        Me.TextEdit4.Size = New System.Drawing.Size(300, 20)
+        Me.TextEdit4.Name = "TextEdit4"
+        Me.LabelControl5.Location = New System.Drawing.Point(12, 130)
+        Me.LabelControl5.Size = New System.Drawing.Size(115, 13)
+        Me.LabelControl5.Name = "LabelControl5"
+        Me.LabelControl5.Text = "Calculator Path"
+        Me.TextEdit5.Location = New System.Drawing.Point(132, 127)
+        Me.TextEdit5.Size = New System.Drawing.Size(300, 20)
+        Me.TextEdit5.Name = "TextEdit5"
+        Me.CheckEdit1.Location = New System.Drawing.Point(132, 157)
+        Me.CheckEdit1.Size = New System.Drawing.Size(300, 19)
+        Me.CheckEdit1.Name = "CheckEdit1"
+        Me.CheckEdit1.Properties.Caption = "Single Stock System"
+        Me.CheckEdit2.Location = New System.Drawing.Point(132, 182)
+        Me.CheckEdit2.Size = New System.Drawing.Size(300, 19)
+        Me.CheckEdit2.Name = "CheckEdit2"
+        Me.CheckEdit2.Properties.Caption = "Mingle Company Stock"
+        Me.SimpleButton1.Location = New System.Drawing.Point(246, 215)
+        Me.SimpleButton1.Size = New System.Drawing.Size(90, 25)
+        Me.SimpleButton1.Name = "SimpleButton1"
+        Me.SimpleButton1.Text = "Save"
+        Me.SimpleButton2.Location = New System.Drawing.Point(342, 215)
+        Me.SimpleButton2.Size = New System.Drawing.Size(90, 25)
+        Me.SimpleButton2.Name = "SimpleButton2"
+        Me.SimpleButton2.Text = "Close"
+        Me.TextEdit2.Properties.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
+        Me.Controls.Add(Me.LabelControl1)
+        Me.Controls.Add(Me.TextEdit1)
+        Me.Controls.Add(Me.LabelControl2)
+        Me.Controls.Add(Me.TextEdit2)
+        Me.Controls.Add(Me.LabelControl3)
+        Me.Controls.Add(Me.TextEdit3)
+        Me.Controls.Add(Me.LabelControl4)
+        Me.Controls.Add(Me.TextEdit4)
+        Me.Controls.Add(Me.LabelControl5)
+        Me.Controls.Add(Me.TextEdit5)
+        Me.Controls.Add(Me.CheckEdit1)
+        Me.Controls.Add(Me.CheckEdit2)
+        Me.Controls.Add(Me.SimpleButton1)
+        Me.Controls.Add(Me.SimpleButton2)
+        Me.ClientSize = New System.Drawing.Size(446, 252)
+        Me.Name = "GenSetting"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "General Settings"
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+    End Sub
+    Friend WithEvents DefaultLookAndFeel1 As DevExpress.LookAndFeel.DefaultLookAndFeel
+    Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents TextEdit1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents TextEdit2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl3 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents TextEdit3 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl4 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents TextEdit4 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl5 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents TextEdit5 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents CheckEdit1 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents CheckEdit2 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents SimpleButton1 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents SimpleButton2 As DevExpress.XtraEditors.SimpleButton
+End Class

@@ -1,0 +1,45 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class RptSalesBill
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents DateEdit1 As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents DateEdit2 As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents SimpleButton1 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents SimpleButton2 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Me.DateEdit1 = New DevExpress.XtraEditors.DateEdit()
+        Me.DateEdit2 = New DevExpress.XtraEditors.DateEdit()
+        Me.SimpleButton1 = New DevExpress.XtraEditors.SimpleButton()
+        Me.SimpleButton2 = New DevExpress.XtraEditors.SimpleButton()
+        Me.DataGridView1 = New System.Windows.Forms.DataGridView()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.DateEdit1.Location = New System.Drawing.Point(12, 12)
+        Me.DateEdit2.Location = New System.Drawing.Point(130, 12)
+        Me.SimpleButton1.Location = New System.Drawing.Point(250, 10)
+        Me.SimpleButton1.Text = "Show"
+        Me.SimpleButton2.Location = New System.Drawing.Point(340, 10)
+        Me.SimpleButton2.Text = "Close"
+        Me.DataGridView1.Location = New System.Drawing.Point(12, 40)
+        Me.DataGridView1.Size = New System.Drawing.Size(760, 400)
+        Me.DataGridView1.AllowUserToAddRows = False
+        Me.DataGridView1.ReadOnly = True
+        Me.DataGridView1.Columns.Add("ordernocol", "Order No")
+        Me.DataGridView1.Columns.Add("orderdatecol", "Order Date")
+        Me.DataGridView1.Columns.Add("billnocol", "Bill No")
+        Me.DataGridView1.Columns.Add("billdatecol", "Bill Date")
+        Me.DataGridView1.Columns.Add("customercol", "Customer")
+        Me.DataGridView1.Columns.Add("billamountcol", "Bill Amount")
+        Me.Label1.Location = New System.Drawing.Point(600, 448)
+        Me.Label1.Size = New System.Drawing.Size(170, 16)
+        Me.ClientSize = New System.Drawing.Size(784, 472)
+        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.DateEdit1, Me.DateEdit2, Me.SimpleButton1, Me.SimpleButton2, Me.DataGridView1, Me.Label1})
+        Me.Name = "RptSalesBill"
+        Me.Text = "Orderwise Sales Report"
+    End Sub
+End Class
