@@ -2520,11 +2520,14 @@ Partial Class Main
         Me.XtraTabControl1.SelectedTabPage = Me.XtraTabPage1
         Me.XtraTabPage1.Text = "Home"
         Me.XtraTabPage2.Text = "Web"
+        Me.SplitContainer1.Size = New System.Drawing.Size(1016, 630)
+        Me.SplitContainer1.FixedPanel = System.Windows.Forms.FixedPanel.Panel1
         Me.SplitContainer1.SplitterDistance = 200
         Me.Timer2.Enabled = True
         Me.Timer2.Interval = 1000
         Me.Timer3.Enabled = True
         Me.Timer3.Interval = 500
+        Me.SplitContainer1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.Controls.Add(Me.SplitContainer1)
         Me.Controls.Add(Me.ToolStrip1)
         Me.Controls.Add(Me.MenuStrip1)
