@@ -5,7 +5,7 @@ Public Class PayrollTests
 
     ''' <summary>An employee as the employee master keeps it; returns the new empid.</summary>
     Private Shared Function AddEmployee(ByVal Name As String, ByVal SlNo As Integer) As Integer
-        Return CInt(Session.Scalar("INSERT INTO empmaster (compid, empname, empcode, designation, active, slno, doj, dob, basicsalary, da, hra, netsalary, salarytype, applypf, pfno) OUTPUT INSERTED.EmpID VALUES (@p0, @p1, @p2, 'Clerk', 'True', @p3, '04/01/2020', '04/15/1990', 1000, 200, 100, 1300, 'Monthly', 'True', @p2)",
+        Return CInt(Session.Scalar("INSERT INTO empmaster (compid, empname, empcode, designation, department, grade, active, slno, doj, dob, basicsalary, da, hra, netsalary, salarytype, applypf, pfno) OUTPUT INSERTED.EmpID VALUES (@p0, @p1, @p2, 'Clerk', 'Office', 'A', 'True', @p3, '04/01/2020', '04/15/1990', 1000, 200, 100, 1300, 'Monthly', 'True', @p2)",
                                    GeneralSetting.MyCompanyID, Name, "E" & SlNo, SlNo))
     End Function
 
@@ -16,7 +16,7 @@ Public Class PayrollTests
                    Dim EmpID = AddEmployee("Ravi", 1)
                    Dim F = Session.Forms.EmpDebits
                    F.Show()
-                   F.ComboBoxEdit1.SelectedIndex = 0
+                   Pick(F.ComboBoxEdit1, "Ravi")
                    F.DateEdit1.DateTime = New Date(2026, 5, 10)
                    F.TextEdit1.Text = "0"
                    F.SimpleButton1.PerformClick()
@@ -24,7 +24,7 @@ Public Class PayrollTests
                    F.TextEdit1.Text = "250"
                    F.SimpleButton1.PerformClick()
                    Assert.Equal(250D, CDec(Session.Scalar("SELECT debitamt FROM empdebit WHERE empid=@p0 and payid=0", EmpID)))
-                   Assert.Equal(1, F.DataGridView1.RowCount)
+                   Assert.Equal(250D, CDec(F.DataGridView1.Item("AmountCol", RowOf(F.DataGridView1, "EmpNameCol", "Ravi")).Value))
                End Sub)
     End Sub
 
@@ -35,7 +35,7 @@ Public Class PayrollTests
                    Dim EmpID = AddEmployee("Anil", 7)
                    Dim F = Session.Forms.EmpSort
                    F.Show()
-                   F.DataGridView1.Item("SortNoCol", 0).Value = "3"
+                   F.DataGridView1.Item("SortNoCol", RowOf(F.DataGridView1, "EmpNameCol", "Anil")).Value = "3"
                    F.SimpleButton1.PerformClick()
                    Assert.Equal(3, CInt(Session.Scalar("SELECT slno FROM empmaster WHERE empid=@p0", EmpID)))
                End Sub)
@@ -48,13 +48,13 @@ Public Class PayrollTests
                    Dim EmpID = AddEmployee("Meena", 2)
                    Dim F = Session.Forms.SalStructure
                    F.Show()
-                   F.ComboBoxEdit1.SelectedIndex = 0
+                   Pick(F.ComboBoxEdit1, "Meena")
                    F.TextEdit1.Text = "2000" : F.TextEdit2.Text = "500" : F.TextEdit3.Text = "300" : F.TextEdit4.Text = "10" : F.TextEdit5.Text = "20"
                    F.SimpleButton1.PerformClick()
                    Assert.Equal(2500D, CDec(Session.Scalar("SELECT netsalary FROM empmaster WHERE empid=@p0", EmpID)))
                    Dim L = Session.Forms.ESalList
                    L.Show()
-                   Assert.Equal("Total : 2500", L.LabelControl1.Text)
+                   Assert.Equal(2500.0, L.DataGridView1.Item("NetSalaryCol", RowOf(L.DataGridView1, "EmpNameCol", "Meena")).Value)
                End Sub)
     End Sub
 
@@ -86,7 +86,7 @@ Public Class PayrollTests
                    E.Show()
                    E.SimpleButton1.PerformClick()
                    Assert.Contains("Please Select EMPLOYEE NAME..!!", Ui.Shown)
-                   E.ComboBoxEdit1.SelectedIndex = 0
+                   Pick(E.ComboBoxEdit1, "Kumar")
                    E.DateEdit1.DateTime = New Date(2026, 5, 1) : E.DateEdit2.DateTime = New Date(2026, 5, 31)
                    E.SimpleButton1.PerformClick()
                    Assert.Equal(3, E.DataGridView1.RowCount)
@@ -104,10 +104,10 @@ Public Class PayrollTests
                    B.DateEdit1.DateTime = New Date(2026, 4, 1) : B.DateEdit2.DateTime = New Date(2026, 4, 30)
                    B.SimpleButton1.PerformClick()
                    Assert.Equal("New Year", B.DataGridView1.Item("NameCol", 0).Value)
-                   Assert.Equal("Lakshmi", B.DataGridView1.Item("NameCol", 1).Value)
+                   Assert.Equal("Birthday", B.DataGridView1.Item("TypeCol", RowOf(B.DataGridView1, "NameCol", "Lakshmi")).Value)
                    Dim M = Session.Forms.RptEmpMast
                    M.Show()
-                   Assert.Equal("Lakshmi", M.DataGridView1.Item("EmpNameCol", 0).Value)
+                   Assert.Equal("E4", M.DataGridView1.Item("EmpCodeCol", RowOf(M.DataGridView1, "EmpNameCol", "Lakshmi")).Value)
                End Sub)
     End Sub
 
@@ -130,4 +130,173 @@ Public Class PayrollTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub HolidaysAreSavedFromTheGridAndADateTakenTwiceRefused()
+        Ui.Run(Sub()
+                   Session.SignIn()
+                   Dim F = Session.Forms.MastHoliDay
+                   F.Show()
+                   F.DateEdit4.DateTime = New Date(2026, 8, 15)
+                   Session.Press(F.DateEdit4, Keys.Enter)
+                   F.TextEdit1.Text = "Independence Day"
+                   Session.Press(F.TextEdit1, Keys.Enter)
+                   Session.Press(F.ComboBoxEdit3, Keys.Enter)
+                   Session.Press(F.ComboBoxEdit1, Keys.Enter)
+                   F.ComboBoxEdit2.Text = "National"
+                   Session.Press(F.ComboBoxEdit2, Keys.Enter)
+                   F.DateEdit4.DateTime = New Date(2026, 8, 15)
+                   Session.Press(F.DateEdit4, Keys.Enter)
+                   Assert.Contains("This DATE Already Selected..!! Not Able to Select Again..!!", Ui.Shown)
+                   F.DateEdit4.DateTime = New Date(2026, 8, 16)
+                   Session.Press(F.DateEdit4, Keys.Enter)
+                   F.TextEdit1.Text = ""
+                   Session.Press(F.TextEdit1, Keys.Enter)
+                   F.SimpleButton1.PerformClick()
+                   Assert.Equal("Independence Day", Session.Scalar("SELECT holiname FROM holimaster WHERE date='08/15/2026'"))
+                   Assert.Equal("Fullday", Session.Scalar("SELECT holitype FROM holimaster WHERE date='08/15/2026'"))
+                   Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM holimaster WHERE date='08/16/2026'")))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PermissionIsSavedForTheEmployeeAndAnUnknownNameRefused()
+        Ui.Run(Sub()
+                   Session.SignIn()
+                   Dim EmpID = AddEmployee("Karthik", 11)
+                   Dim F = Session.Forms.EmpPermit
+                   F.Show()
+                   Pick(F.ComboBoxEdit1, "Demo Company")
+                   F.TextEdit1.Text = "Nobody"
+                   Session.Press(F.TextEdit1, Keys.Enter)
+                   Assert.Contains("Please Type/Select EMPLOYEE NAME..!!", Ui.Shown)
+                   F.TextEdit1.Text = "Kar"
+                   Session.Press(F.TextEdit1, Keys.Enter)
+                   F.DateEdit1.DateTime = New Date(2026, 7, 3)
+                   F.TextEdit2.Text = "10:00"
+                   F.TextEdit3.Text = "11:30"
+                   F.TextEdit4.Text = "Bank work"
+                   Session.Press(F.TextEdit4, Keys.Enter)
+                   F.SimpleButton1.PerformClick()
+                   Assert.Equal("Karthik", Session.Scalar("SELECT empname FROM emppermission WHERE empid=@p0 and reason='Bank work'", EmpID))
+                   Assert.Equal("11:30", Session.Scalar("SELECT timeto FROM emppermission WHERE empid=@p0", EmpID))
+               End Sub)
+    End Sub
+
+
+    <Fact>
+    Public Sub LeaveApplicationSavesItsDaysAndRefusesADayWithoutReason()
+        Ui.Run(Sub()
+                   Session.SignIn()
+                   Dim EmpID = AddEmployee("Priya", 21)
+                   Dim F = Session.Forms.LeaveAppL
+                   F.Show()
+                   Session.Press(F.DateEdit1, Keys.Enter)
+                   F.TextEdit3.Text = "Priya"
+                   Session.Press(F.TextEdit3, Keys.Enter)
+                   Session.Press(F.ComboBoxEdit2, Keys.Enter)
+                   Pick(F.ComboBoxEdit2, "Sick Leave")
+                   Session.Press(F.ComboBoxEdit2, Keys.Enter)
+                   F.DateEdit2.DateTime = New Date(2026, 6, 10)
+                   Session.Press(F.DateEdit2, Keys.Enter)
+                   Session.Press(F.ComboBoxEdit1, Keys.Enter)
+                   Session.Press(F.TextEdit8, Keys.Enter)
+                   Assert.Contains("Please Type REASON FOR LEAVE..!!", Ui.Shown)
+                   F.TextEdit8.Text = "Fever"
+                   Session.Press(F.TextEdit8, Keys.Enter)
+                   Session.Press(F.DateEdit2, Keys.Enter)
+                   F.ComboBoxEdit1.Text = ""
+                   Session.Press(F.ComboBoxEdit1, Keys.Enter)
+                   F.CheckEdit1.Checked = True
+                   Session.Press(F.CheckEdit1, Keys.Enter)
+                   Session.Press(F.ComboBoxEdit7, Keys.Enter)
+                   Session.Press(F.ComboBoxEdit7, Keys.Enter)
+                   Session.Press(F.DateEdit3, Keys.Enter)
+                   Session.Press(F.TextEdit7, Keys.Enter)
+                   F.SimpleButton1.PerformClick()
+                   Assert.Equal("Sick Leave", Session.Scalar("SELECT leavetype FROM leaveapply WHERE empid=@p0", EmpID))
+                   Assert.Equal("Fever", Session.Scalar("SELECT reason FROM leaveapplysub WHERE empid=@p0 and date='06/10/2026'", EmpID))
+                   Assert.Equal(1D, CDec(Session.Scalar("SELECT SUM(days) FROM leaveapplysub WHERE empid=@p0", EmpID)))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PaySlipListsTheSlipsOfTheMonthForTheChosenEmployee()
+        Ui.Run(Sub()
+                   Session.SignIn()
+                   Dim EmpID = AddEmployee("Revathi", 31)
+                   Dim PayID = Session.Scalar("INSERT INTO salstatement1 (date, year, compid, empname, empid, designation, salarydays, grosssalary, lessdebit, lessdeposit, epf, esi, otherded, netsalary) OUTPUT INSERTED.PayID VALUES ('07/31/2026', @p0, @p1, 'Revathi', @p2, 'Clerk', 31, 2600, 0, 0, 100, 0, 0, 2500)", CompSetModule.CurAcYear, GeneralSetting.MyCompanyID, EmpID)
+                   Session.Scalar("INSERT INTO payslip (slipno, empid, compid, date, payid, year) VALUES (4, @p0, @p1, '07/31/2026', @p2, @p3)", EmpID, GeneralSetting.MyCompanyID, PayID, CompSetModule.CurAcYear)
+                   Dim F = Session.Forms.PaySlip
+                   F.Show()
+                   F.RadioGroup1.SelectedIndex = 1
+                   Pick(F.ComboBoxEdit1, "Revathi")
+                   F.DateEdit1.DateTime = New Date(2026, 7, 31)
+                   F.SimpleButton1.PerformClick()
+                   Assert.Equal(1, F.DataGridView1.RowCount)
+                   Assert.Equal(4, CInt(F.DataGridView1.Item("PaySlipNoCol", 0).Value))
+                   Assert.Equal(2500D, CDec(F.DataGridView1.Item("NetSalaryCol", 0).Value))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub LateEntryReportGivesTheMinutesLateInTheFirstHalf()
+        Ui.Run(Sub()
+                   Session.SignIn()
+                   Dim EmpID = AddEmployee("Ganesh", 41)
+                   Session.Scalar("INSERT INTO attendance (date, compid, empid, present, intime, outtime, comments, ispaid, paidid, leaveappid, days, slno, year, tourno) VALUES ('07/06/2026', @p0, @p1, 'Present', '9:20 AM', '1:30 PM', '', 'False', 0, 0, 0.5, 1, @p2, 0)", GeneralSetting.MyCompanyID, EmpID, CompSetModule.CurAcYear)
+                   Dim F = Session.Forms.AttLateEntryRpt
+                   F.Show()
+                   F.RadioGroup1.SelectedIndex = 0
+                   F.TextEdit1.Text = "9:00 AM"
+                   F.DateEdit1.DateTime = New Date(2026, 7, 1) : F.DateEdit2.DateTime = New Date(2026, 7, 31)
+                   F.SimpleButton3.PerformClick()
+                   Dim Row = RowOf(F.DataGridView1, "EmpNameCol", "Ganesh")
+                   Assert.Equal(20, CInt(F.DataGridView1.Item("FirstLateCol", Row).Value))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TDSSalarySavesANewPayeeWithItsSlabsAndRefusesAnEndBelowTheStart()
+        Ui.Run(Sub()
+                   Session.SignIn()
+                   Session.Scalar("INSERT INTO tdscat (tdscat, sectioncode, paymentcode) VALUES ('Salary', '192', '92B')")
+                   Dim F = Session.Forms.TDSSalary
+                   F.Show()
+                   F.TextEdit1.Text = "Sal"
+                   Session.Press(F.TextEdit1, Keys.Enter)
+                   F.TextEdit4.Text = "Men"
+                   Session.Press(F.TextEdit4, Keys.Enter)
+                   F.TextEdit5.Text = "0"
+                   Session.Press(F.TextEdit5, Keys.Enter)
+                   F.TextEdit6.Text = "150000"
+                   Session.Press(F.TextEdit6, Keys.Enter)
+                   F.TextEdit10.Text = ""
+                   Session.Press(F.TextEdit10, Keys.Enter)
+                   F.TextEdit11.Text = "0"
+                   Session.Press(F.TextEdit11, Keys.Enter)
+                   Session.Press(F.TextEdit5, Keys.Enter)
+                   F.TextEdit6.Text = "100"
+                   Session.Press(F.TextEdit6, Keys.Enter)
+                   Assert.Contains("SALARY TO Amount Must be Greater than SALARY FROM Amount..!!", Ui.Shown)
+                   F.TextEdit6.Text = "500000"
+                   Session.Press(F.TextEdit6, Keys.Enter)
+                   F.TextEdit10.Text = ""
+                   Session.Press(F.TextEdit10, Keys.Enter)
+                   F.TextEdit11.Text = "10"
+                   Session.Press(F.TextEdit11, Keys.Enter)
+                   F.TextEdit5.Text = ""
+                   Session.Press(F.TextEdit5, Keys.Enter)
+                   F.TextEdit7.Text = "0"
+                   Session.Press(F.TextEdit7, Keys.Enter)
+                   F.TextEdit8.Text = "2"
+                   Session.Press(F.TextEdit8, Keys.Enter)
+                   F.TextEdit9.Text = "1"
+                   Session.Press(F.TextEdit9, Keys.Enter)
+                   F.SimpleButton1.PerformClick()
+                   Dim PayeeID = Session.Scalar("SELECT payeeid FROM tdspayeelist WHERE payeecat='Men'")
+                   Assert.Equal(2D, CDec(Session.Scalar("SELECT educess FROM tdspayeelist WHERE payeeid=@p0", PayeeID)))
+                   Assert.Equal(2, CInt(Session.Scalar("SELECT COUNT(*) FROM tdssalarylist WHERE payeeid=@p0", PayeeID)))
+                   Assert.Equal(10D, CDec(Session.Scalar("SELECT tds FROM tdssalarylist WHERE payeeid=@p0 and fromsalary=150001", PayeeID)))
+               End Sub)
+    End Sub
 End Class

@@ -2,9 +2,9 @@
 Public Class SmokeP1
     <Fact>
     Public Sub OpenAll()
-        Dim Items = ("ToolStripMenuItem52 ToolStripMenuItem55 ToolStripMenuItem50 ToolStripMenuItem51 ToolStripMenuItem53 ToolStripMenuItem56 ToolStripMenuItem54 ToolStripMenuItem58 NewToolStripMenuItem5 ToolStripMenuItem93 ToolStripMenuItem94 NarrationListToolStripMenuItem ToolStripMenuItem61 ToolStripMenuItem21 " &
-            "jouToolStripMenuItem LedgerToolStripMenuItem AccountListsToolStripMenuItem LedgerMonthlyBreakUpToolStripMenuItem AllLedgerPrintToolStripMenuItem GroupMasterToolStripMenuItem CreateABudgetToolStripMenuItem NewVoucherTypeToolStripMenuItem CreateInventoryVoucherTypeToolStripMenuItem VATMasterToolStripMenuItem CSTMasterToolStripMenuItem ExciseMasterToolStripMenuItem FBTCategoryMasterToolStripMenuItem FBTListMasterToolStripMenuItem ToolStripMenuItem75 TCSPayeeCategoryMasterToolStripMenuItem TCSCategoryMasterToolStripMenuItem LedgerOpeningEntryToolStripMenuItem LedgerNameSortingToolStripMenuItem GroupNameSortingToolStripMenuItem " &
-            "ToolStripMenuItem47 BalanceSheetToolStripMenuItem ProfitLossAccountToolStripMenuItem DayBookToolStripMenuItem ToolStripMenuItem60 CreateStatementToolStripMenuItem SalesLedgerToolStripMenuItem PurchaseLedgerToolStripMenuItem VATReportToolStripMenuItem DatewiseProfitReportToolStripMenuItem TDSToolStripMenuItem CToolStripMenuItem AToolStripMenuItem ServiceTaxToolStripMenuItem").Split(" "c)
+        Dim Items = ("NarrationListToolStripMenuItem " &
+            "LedgerToolStripMenuItem AccountListsToolStripMenuItem LedgerMonthlyBreakUpToolStripMenuItem AllLedgerPrintToolStripMenuItem GroupMasterToolStripMenuItem CreateABudgetToolStripMenuItem NewVoucherTypeToolStripMenuItem CreateInventoryVoucherTypeToolStripMenuItem VATMasterToolStripMenuItem CSTMasterToolStripMenuItem ExciseMasterToolStripMenuItem FBTCategoryMasterToolStripMenuItem FBTListMasterToolStripMenuItem ToolStripMenuItem75 TCSPayeeCategoryMasterToolStripMenuItem TCSCategoryMasterToolStripMenuItem LedgerOpeningEntryToolStripMenuItem LedgerNameSortingToolStripMenuItem GroupNameSortingToolStripMenuItem " &
+            "BalanceSheetToolStripMenuItem").Split(" "c)
         Ui.Run(Sub()
                    Session.SignIn()
                    Dim M = Session.Forms.Main

@@ -29,7 +29,7 @@ Public Class StockTests
                    F.TextEdit1.Text = "P1" : F.TextEdit2.Text = "Pump" : F.ComboBoxEdit1.Text = "Nos" : F.TextEdit7.Text = "12"
                    F.SimpleButton1.PerformClick()
                    Assert.Equal(12D, CDec(Session.Scalar("SELECT itemmasteryear.opstock FROM itemmaster INNER JOIN itemmasteryear ON itemmaster.itemid=itemmasteryear.itemid WHERE itemmaster.itemname='Pump' and itemmasteryear.year=@p0", CompSetModule.CurAcYear)))
-                   Assert.Equal("Pump", F.DataGridView1.Item("ItemNameCol", 0).Value)
+                   Assert.Equal("P1", F.DataGridView1.Item("ItemCodeCol", RowOf(F.DataGridView1, "ItemNameCol", "Pump")).Value)
                End Sub)
     End Sub
 
@@ -53,7 +53,7 @@ Public Class StockTests
                    AddItem("R1", "Rice", "Kg", 5)
                    Dim F = Session.Forms.ItemOpChange
                    F.Show()
-                   F.DataGridView1.Item("OpStockCol", 0).Value = "8"
+                   F.DataGridView1.Item("OpStockCol", RowOf(F.DataGridView1, "ItemNameCol", "Rice")).Value = "8"
                    F.SimpleButton1.PerformClick()
                    Assert.Equal(8D, CDec(Session.Scalar("SELECT opstock FROM itemmasteryear INNER JOIN itemmaster ON itemmaster.itemid=itemmasteryear.itemid WHERE itemname='Rice'")))
                    Assert.Equal(8D, CDec(Session.Scalar("SELECT curstock FROM itemmaster WHERE itemname='Rice'")))
@@ -99,4 +99,108 @@ Public Class StockTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub UnitMasterSavesASingleUnitAndRefusesBadDecimals()
+        Ui.Run(Sub()
+                   Session.SignIn()
+                   Dim F = Session.Forms.UnitMaster
+                   F.Show()
+                   F.ComboBoxEdit1.Text = "Single"
+                   Session.Press(F.ComboBoxEdit1, Keys.Enter)
+                   F.TextEdit4.Text = "Box"
+                   Session.Press(F.TextEdit4, Keys.Enter)
+                   F.TextEdit6.Text = "x"
+                   Session.Press(F.TextEdit6, Keys.Enter)
+                   Assert.Contains("Please Type NO OF DECIMAL PLACES..!!", Ui.Shown)
+                   F.TextEdit6.Text = "2"
+                   Session.Press(F.TextEdit6, Keys.Enter)
+                   Session.Press(F.CheckEdit1, Keys.Enter)
+                   F.SimpleButton1.PerformClick()
+                   Assert.Equal(2, CInt(Session.Scalar("SELECT decimal FROM unitmast WHERE unit='Box'")))
+               End Sub)
+    End Sub
+
+    <Fact(Skip:="Needs MultipleActiveResultSets in the SQL Server replacement (CurStockFunctions.UpdateCurStock nests readers)")>
+    Public Sub GodownTransferSavesTheItemsMovedBetweenTwoGodowns()
+        Ui.Run(Sub()
+                   Session.SignIn()
+                   AddUnit("Pcs")
+                   AddItem("V1", "Valve", "Pcs", 20)
+                   For Each Godown In {"East Store", "West Store"}
+                       Session.Scalar("INSERT INTO godownmast (godownname, street, area, place, pincode, compid) VALUES (@p0, '', '', 'Chennai', '', @p1)", Godown, GeneralSetting.MyCompanyID)
+                   Next
+                   Dim F = Session.Forms.GodownTransfer
+                   F.Show()
+                   F.TextEdit1.Text = "East"
+                   Session.Press(F.TextEdit1, Keys.Enter)
+                   F.TextEdit8.Text = "East"
+                   Session.Press(F.TextEdit8, Keys.Enter)
+                   Assert.Contains("Please Select DIFFERENT TO GODOWN NAME..!!", Ui.Shown)
+                   F.TextEdit8.Text = "West"
+                   Session.Press(F.TextEdit8, Keys.Enter)
+                   F.TextEdit12.Text = "Valve"
+                   Session.Press(F.TextEdit12, Keys.Enter)
+                   F.TextEdit13.Text = "6"
+                   Session.Press(F.TextEdit13, Keys.Enter)
+                   F.DataGridView1.CurrentCell = F.DataGridView1.Item("ItemNameCol", 1)
+                   F.TextEdit12.Text = ""
+                   Session.Press(F.TextEdit12, Keys.Enter)
+                   F.TextEdit9.Text = "For site"
+                   Session.Press(F.TextEdit9, Keys.Enter)
+                   F.SimpleButton1.PerformClick()
+                   Assert.Equal("West Store", Session.Scalar("SELECT togodownname FROM gtransmain WHERE remarks='For site'"))
+                   Assert.Equal(6D, CDec(Session.Scalar("SELECT qty FROM gtranssub WHERE itemname='Valve'")))
+               End Sub)
+    End Sub
+
+
+    <Fact(Skip:="Needs MultipleActiveResultSets in the SQL Server replacement (CurStockFunctions.GetFromDateStock nests readers)")>
+    Public Sub StockLedgerShowsTheOpeningAndClosingStockOfEachItem()
+        Ui.Run(Sub()
+                   Session.SignIn()
+                   AddUnit("Box")
+                   AddItem("L1", "Lamp", "Box", 15)
+                   Dim F = Session.Forms.StockLedger
+                   F.Show()
+                   F.RadioGroup1.SelectedIndex = 0
+                   F.RadioGroup2.SelectedIndex = 0
+                   F.SimpleButton2.PerformClick()
+                   Dim Row = RowOf(F.DataGridView1, "ItemNameCol", "Lamp")
+                   Assert.Equal(15D, CDec(F.DataGridView1.Item("OpStockCol", Row).Value))
+                   Assert.Equal("15", F.DataGridView1.Item("CloseStkCol", Row).Value)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub KitStoresItsComponentsAndRefusesANoughtQuantity()
+        Ui.Run(Sub()
+                   Session.SignIn()
+                   AddUnit("Set")
+                   AddItem("K1", "Gift Pack", "Set", 0)
+                   AddItem("C1", "Soap Bar", "Set", 40)
+                   Dim F = Session.Forms.Kit
+                   F.Show()
+                   F.TextEdit2.Text = "K1"
+                   Session.Press(F.TextEdit2, Keys.Enter)
+                   F.TextEdit1.Text = "Gift"
+                   Session.Press(F.TextEdit1, Keys.Enter)
+                   F.DataGridView1.CurrentCell = F.DataGridView1.Item("itemnamecol", 0)
+                   F.TextEdit6.Text = "Soap"
+                   Session.Press(F.TextEdit6, Keys.Enter)
+                   F.TextEdit7.Text = "0"
+                   Session.Press(F.TextEdit7, Keys.Enter)
+                   Assert.Contains("Please Type Soap Bar QUANTITY For this KIT..!", Ui.Shown)
+                   F.TextEdit7.Text = "2"
+                   Session.Press(F.TextEdit7, Keys.Enter)
+                   F.TextEdit8.Text = "10"
+                   Session.Press(F.TextEdit8, Keys.Enter)
+                   F.DataGridView1.CurrentCell = F.DataGridView1.Item("itemnamecol", 1)
+                   F.TextEdit6.Text = ""
+                   Session.Press(F.TextEdit6, Keys.Enter)
+                   F.TextEdit3.Text = "1"
+                   F.SimpleButton1.PerformClick()
+                   Assert.Equal(20D, CDec(Session.Scalar("SELECT amount FROM kitmaster WHERE kitname='Gift Pack' and itemname='Soap Bar'")))
+                   Assert.True(CBool(Session.Scalar("SELECT iskit FROM itemmaster WHERE itemname='Gift Pack'")))
+               End Sub)
+    End Sub
 End Class

@@ -16,28 +16,226 @@ Public Class VoucherTests
     End Sub
 
     <Fact>
-    Public Sub JournalIsSavedAndRefusesAZeroAmount()
+    Public Sub JournalIsSavedRecalledAndDeleted()
         Ui.Run(Sub()
-                   Session.SignIn()
-                   Dim Dr = Ledger("Journal Dr Ledger", "Sundry Debtors"), Cr = Ledger("Journal Cr Ledger", "Sales Account")
-                   Session.Forms.Main.Show()
-                   Session.Forms.Main.ToolStripMenuItem52.PerformClick()
+                   Dim A, B As Integer
+                   MasterTests.Open(Function(M) M.ToolStripMenuItem52, Sub()
+                                                                         A = Ledger("Journal First", "Sundry Debtors")
+                                                                         B = Ledger("Journal Second", "Sales Account")
+                                                                     End Sub)
+                   TwoLines(Session.Forms.AcJournal, "Journal First", "Journal Second", "250", False)
+                   Assert.Equal(250D, Posted("Journal", A))
                    Dim Frm = Session.Forms.AcJournal
+                   GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Frm.ComboBoxEdit2, {EventArgs.Empty})
+                   Picks.Pick(Frm.ComboBoxEdit2, CStr(Session.Scalar("SELECT entryrefno FROM transdata WHERE ledgerid = @p0", A)))
+                   Assert.Equal("Journal Second", Frm.DataGridView1.Item("DetailsCol", 2).Value)
+                   Frm.ToolStripButton1.PerformClick()
+                   Assert.Contains("Deleted Successfully..!!", Ui.Shown)
+                   Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM transdata WHERE ledgerid IN (@p0, @p1)", A, B)))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub NarrationListShowsTheNarrationsOfTheEntries()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.NarrationListToolStripMenuItem, Sub() Session.Scalar("INSERT INTO transdata (entryrefno, date, drcr, ledgername, debit, credit, ledgerid, compid, entrydirectly, year, slno, narration, vouchertype, vouchername) VALUES (900, '04/02/2026', 'Dr', 'X', 1, 0, 0, @p0, 'True', @p1, 0, 'Paid rent for April', 'Journal', 'Journal')", GeneralSetting.MyCompanyID, CompSetModule.CurAcYear))
+                   Dim Frm = Session.Forms.Narration
+                   Frm.TextEdit1.Text = "Paid rent"
+                   Assert.Equal("Paid rent for April", Frm.NarrationDataGridView.Item("ColNarration", 0).Value)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CostCentreMasterAddsACostCentreAndRefusesAnEmptyName()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.ToolStripMenuItem61)
+                   Dim Frm = Session.Forms.CostCentreMast
+                   Frm.SimpleButton1.PerformClick()
+                   Assert.Contains("Please Type COST CENTRE..!!", Ui.Shown)
+                   Frm.TextEdit1.Text = "Workshop"
+                   Frm.SimpleButton1.PerformClick()
+                   Assert.Equal("Workshop", Frm.CostCentMastDataGridView.Item("CostCentreCol", Picks.RowOf(Frm.CostCentMastDataGridView, "CostCentreCol", "Workshop")).Value)
+                   Assert.Equal(1, CInt(Session.Scalar("SELECT COUNT(*) FROM costcentmast WHERE costcentre = 'Workshop' AND compid = @p0", GeneralSetting.MyCompanyID)))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ChequePrintKeepsTheChequeAndRefusesANoAmount()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.ToolStripMenuItem21)
+                   Dim Frm = Session.Forms.ChqPrint
+                   Frm.TextEdit1.Text = "Ravi Traders"
+                   Frm.SimpleButton1.PerformClick()
+                   Assert.Contains("Please Type PAYEE NAME and AMOUNT..!!", Ui.Shown)
+                   Frm.TextEdit2.Text = "1500"
+                   Frm.SimpleButton1.PerformClick()
+                   Assert.Contains("Ravi Traders", Frm.TextBox1.Text)
+                   Assert.Equal(1500D, CDec(Session.Scalar("SELECT amount FROM chequeprint WHERE payee = 'Ravi Traders' AND compid = @p0", GeneralSetting.MyCompanyID)))
+               End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' A two-line voucher typed as the keyboard does: the date, the first ledger with a zero amount
+    ''' (refused) and then its amount, the second ledger (whose amount the form balances), the
+    ''' narration, and Save. The first line is a credit line where the form opens on Cr/By.
+    ''' </summary>
+    Friend Shared Sub TwoLines(ByVal Frm As Form, ByVal First As String, ByVal Second As String, ByVal Amount As String, ByVal FirstIsCredit As Boolean)
+        Dim C = Function(Name As String) Frm.Controls.Find(Name, True)(0)
+        Session.Press(C("DateEdit1"), Keys.Enter)
+        PickLedger(C("TextEdit1"), First)
+        Dim FirstAmount = C(If(FirstIsCredit, "TextEdit3", "TextEdit2"))
+        FirstAmount.Text = "0"
+        Session.Press(FirstAmount, Keys.Enter)
+        Assert.Contains("Please Type " & If(FirstIsCredit, "CREDIT", "DEBIT") & " AMOUNT for " & First & "..!!", Ui.Shown)
+        FirstAmount.Text = Amount
+        Session.Press(FirstAmount, Keys.Enter)
+        PickLedger(C("TextEdit1"), Second)
+        Session.Press(C(If(FirstIsCredit, "TextEdit2", "TextEdit3")), Keys.Enter)
+        C("TextEdit4").Text = "Voucher test"
+        Session.Press(C("TextEdit4"), Keys.Enter)
+        CType(C("SimpleButton1"), Button).PerformClick()
+        Assert.Contains("Saved Successfully..!!", Ui.Shown)
+    End Sub
+
+    ''' <summary>What a voucher of the type saved on a ledger: its debit less its credit.</summary>
+    Friend Shared Function Posted(ByVal VoucherType As String, ByVal LedgerID As Integer) As Decimal
+        Return CDec(Session.Scalar("SELECT SUM(debit - credit) FROM transdata WHERE vouchertype = @p0 AND ledgerid = @p1", VoucherType, LedgerID))
+    End Function
+
+    ''' <summary>Opens a voucher from Main with two new ledgers, types it, and checks both sides.</summary>
+    Private Shared Sub Voucher(ByVal Item As Func(Of Main, ToolStripItem), ByVal Form As Func(Of Form), ByVal VoucherType As String,
+                               ByVal FirstGroup As String, ByVal SecondGroup As String, ByVal FirstIsCredit As Boolean)
+        Ui.Run(Sub()
+                   Dim A, B As Integer
+                   MasterTests.Open(Item, Sub()
+                                              A = Ledger(VoucherType & " First", FirstGroup)
+                                              B = Ledger(VoucherType & " Second", SecondGroup)
+                                          End Sub)
+                   TwoLines(Form(), VoucherType & " First", VoucherType & " Second", "400", FirstIsCredit)
+                   Assert.Equal(If(FirstIsCredit, -400D, 400D), Posted(VoucherType, A))
+                   Assert.Equal(If(FirstIsCredit, 400D, -400D), Posted(VoucherType, B))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PaymentIsSaved()
+        Voucher(Function(M) M.ToolStripMenuItem55, Function() Session.Forms.AcPayment, "Payment", "Cash on Hand", "Sundry Creditors", True)
+    End Sub
+
+    <Fact>
+    Public Sub ReceiptIsSaved()
+        Voucher(Function(M) M.ToolStripMenuItem50, Function() Session.Forms.AcReceipt, "Receipt", "Cash on Hand", "Sundry Debtors", False)
+    End Sub
+
+    <Fact>
+    Public Sub ContraIsSaved()
+        Voucher(Function(M) M.ToolStripMenuItem51, Function() Session.Forms.AcContra, "Contra", "Bank Accounts", "Cash on Hand", False)
+    End Sub
+
+    <Fact>
+    Public Sub CreditNoteIsSaved()
+        Voucher(Function(M) M.ToolStripMenuItem54, Function() Session.Forms.AcCrNote, "Credit Note", "Sundry Debtors", "Sales Return", True)
+    End Sub
+
+    <Fact>
+    Public Sub DebitNoteIsSaved()
+        Voucher(Function(M) M.ToolStripMenuItem58, Function() Session.Forms.AcDBNote, "Debit Note", "Sundry Creditors", "Purchase Return", False)
+    End Sub
+
+    <Fact>
+    Public Sub SalesVoucherIsSaved()
+        Voucher(Function(M) M.ToolStripMenuItem53, Function() Session.Forms.AcSales, "Sales", "Sundry Debtors", "Sales Account", False)
+    End Sub
+
+    <Fact>
+    Public Sub PurchaseVoucherIsSaved()
+        Voucher(Function(M) M.ToolStripMenuItem56, Function() Session.Forms.AcPurchase, "Purchase", "Sundry Creditors", "Purchase Account", True)
+    End Sub
+
+    ''' <summary>The company's cash ledger (the first of Cash on Hand by name), made once.</summary>
+    Friend Shared Function CashLedger() As Integer
+        Dim ID = Session.Scalar("SELECT ledgerid FROM ledgermast WHERE ledgername = 'Cash' AND compid = @p0", GeneralSetting.MyCompanyID)
+        Return If(ID Is Nothing, Ledger("Cash", "Cash on Hand"), CInt(ID))
+    End Function
+
+    ''' <summary>A cash voucher of one line (the cash line is the form's own): a zero amount refused, then 300.</summary>
+    Private Shared Sub CashVoucher(ByVal Item As Func(Of Main, ToolStripItem), ByVal Form As Func(Of Form), ByVal VoucherType As String,
+                                   ByVal Group As String, ByVal Side As String)
+        Ui.Run(Sub()
+                   Dim Cash, Party As Integer
+                   MasterTests.Open(Item, Sub()
+                                              Cash = CashLedger()
+                                              Party = Ledger(VoucherType & " Party", Group)
+                                          End Sub)
+                   Dim Frm = Form()
+                   Dim C = Function(Name As String) Frm.Controls.Find(Name, True)(0)
+                   Session.Press(C("DateEdit1"), Keys.Enter)
+                   PickLedger(C("TextEdit1"), VoucherType & " Party")
+                   C("TextEdit2").Text = "0"
+                   Session.Press(C("TextEdit2"), Keys.Enter)
+                   Assert.Contains("Please Type " & Side & " AMOUNT for " & VoucherType & " Party..!!", Ui.Shown)
+                   C("TextEdit2").Text = "300"
+                   Session.Press(C("TextEdit2"), Keys.Enter)
+                   PickLedger(C("TextEdit1"), "")
+                   Session.Press(C("TextEdit4"), Keys.Enter)
+                   CType(C("SimpleButton1"), Button).PerformClick()
+                   Dim Sign = If(Side = "DEBIT", 1D, -1D)
+                   Assert.Equal(300D * Sign, Posted(VoucherType, Party))
+                   Assert.Equal(-300D * Sign, Posted(VoucherType, Cash))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CashPaymentIsSaved()
+        CashVoucher(Function(M) M.ToolStripMenuItem93, Function() Session.Forms.AcCashPayment, "Cash Payment", "Indirect Expenses", "DEBIT")
+    End Sub
+
+    <Fact>
+    Public Sub CashReceiptIsSaved()
+        CashVoucher(Function(M) M.ToolStripMenuItem94, Function() Session.Forms.AcCashReceipt, "Cash Receipt", "Indirect Incomes", "CREDIT")
+    End Sub
+
+    <Fact>
+    Public Sub CashAdjustmentPostsMonthlyCashPaymentsAndRefusesANoMinimum()
+        Ui.Run(Sub()
+                   Dim Expense As Integer
+                   MasterTests.Open(Function(M) M.NewToolStripMenuItem5, Sub()
+                                                                            CashLedger()
+                                                                            Expense = Ledger("Adjusted Expense", "Indirect Expenses")
+                                                                        End Sub)
+                   Dim Frm = Session.Forms.AcAdjustment
+                   Frm.DateEdit1.DateTime = New Date(2026, 4, 1)
                    Session.Press(Frm.DateEdit1, Keys.Enter)
-                   PickLedger(Frm.TextEdit1, "Journal Dr Ledger")
-                   Frm.TextEdit2.Text = "0"
-                   Session.Press(Frm.TextEdit2, Keys.Enter)
-                   Assert.Contains("Please Type DEBIT AMOUNT for Journal Dr Ledger..!!", Ui.Shown)
-                   Frm.TextEdit2.Text = "250"
-                   Session.Press(Frm.TextEdit2, Keys.Enter)
-                   PickLedger(Frm.TextEdit1, "Journal Cr Ledger")
-                   Session.Press(Frm.TextEdit3, Keys.Enter)
-                   Frm.TextEdit4.Text = "Journal test"
+                   Frm.DateEdit4.DateTime = New Date(2026, 6, 30)
+                   Session.Press(Frm.DateEdit4, Keys.Enter)
+                   Frm.RadioGroup1.SelectedIndex = 1
+                   Session.Press(Frm.RadioGroup1, Keys.Enter)
+                   Frm.TextEdit5.Text = "0"
+                   Session.Press(Frm.TextEdit5, Keys.Enter)
+                   Assert.Contains("Please Type MINIMUM EXPENSE AMOUNT..!!", Ui.Shown)
+                   Frm.TextEdit5.Text = "100"
+                   Session.Press(Frm.TextEdit5, Keys.Enter)
+                   Frm.TextEdit6.Text = "100"
+                   Session.Press(Frm.TextEdit6, Keys.Enter)
+                   Frm.RadioGroup2.SelectedIndex = 0
+                   Session.Press(Frm.RadioGroup2, Keys.Enter)
+                   Frm.SpinEdit1.Text = "5"
+                   Session.Press(Frm.SpinEdit1, Keys.Enter)
+                   Session.Press(Frm.CheckEdit1, Keys.Enter)
+                   PickLedger(Frm.TextEdit1, "Adjusted Expense")
                    Session.Press(Frm.TextEdit4, Keys.Enter)
                    Frm.SimpleButton1.PerformClick()
-                   Assert.Contains("Saved Successfully..!!", Ui.Shown)
-                   Assert.Equal(250D, CDec(Session.Scalar("SELECT debit FROM transdata WHERE vouchertype='Journal' AND ledgerid=@p0", Dr)))
-                   Assert.Equal(250D, CDec(Session.Scalar("SELECT credit FROM transdata WHERE vouchertype='Journal' AND ledgerid=@p0", Cr)))
+                   Assert.Equal(300D, Posted("Cash Payment", Expense))
                End Sub)
+    End Sub
+
+    ''' <summary>A saved two-line entry as the vouchers store it (debit line, credit line).</summary>
+    Friend Shared Sub Post(ByVal VoucherType As String, ByVal No As Integer, ByVal OnDate As Date, ByVal DrID As Integer, ByVal CrID As Integer, ByVal Amount As Decimal)
+        For Each Line In {New With {.ID = DrID, .Dr = Amount, .Cr = 0D, .Side = "Dr", .SlNo = 0}, New With {.ID = CrID, .Dr = 0D, .Cr = Amount, .Side = "Cr", .SlNo = 2}}
+            Session.Scalar("INSERT INTO transdata (entryrefno, date, drcr, ledgername, debit, credit, ledgerid, compid, entrydirectly, year, slno, narration, taxtype, taxper, vouchertype, vouchername, refno, isselected, selid, selvtype, partamt) " &
+                           "SELECT @p0, @p1, @p2, ledgername, @p3, @p4, ledgerid, compid, 'True', @p5, @p6, '', '', 0, @p7, @p7, '', 'False', 0, '', 0 FROM ledgermast WHERE ledgerid = @p8",
+                           No, OnDate, Line.Side, Line.Dr, Line.Cr, CompSetModule.CurAcYear, Line.SlNo, VoucherType, Line.ID)
+            Session.Scalar("UPDATE ledgermastyear SET ismodified = 'True' WHERE ledgerid = @p0", Line.ID)
+        Next
     End Sub
 End Class

@@ -551,6 +551,37 @@ Partial Public Class BudgetMast
             MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "NO RIGHTS..!!")
             Exit Sub
         End If
+        Using con As New SqlClient.SqlConnection(ConfigurationManager.AppSettings("MyConnectionString"))
+            con.Open()
+            Dim cmd As New SqlCommand("SELECT ISNULL(MAX(budgetid), 0) + 1 FROM budgetmast", con, con.BeginTransaction())
+            If BudgetID = 0 Then BudgetID = cmd.ExecuteScalar()
+            Dim Save = Sub(Sql As String, Values As Object())
+                           cmd.CommandText = Sql
+                           cmd.Parameters.Clear()
+                           For i As Integer = 0 To Values.Length - 1
+                               cmd.Parameters.AddWithValue("@p" & i, Values(i))
+                           Next
+                           cmd.ExecuteNonQuery()
+                       End Sub
+            Save("DELETE FROM budgetmast WHERE budgetid=@p0; DELETE FROM budgetsub WHERE budgetid=@p0", {BudgetID})
+            For Each Row As DataGridViewRow In DataGridView4.Rows
+                Save("INSERT INTO budgetmast (budgetid, budgetname, compid, year, fromdate, todate, groups, ledgers, costcentres) VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8)",
+                     {BudgetID, Trim(ComboBoxEdit1.Text), MyCompanyID, CurAcYear, CDate(Row.Cells("FromDateCol").Value), CDate(Row.Cells("ToDateCol").Value), CBool(Row.Cells("GroupsCol").Value), CBool(Row.Cells("LedgersCol").Value), CBool(Row.Cells("CostCentresCol").Value)})
+            Next
+            Dim SubSql As String = "INSERT INTO budgetsub (budgetid, compid, year, type, slno, groupname, groupid, ledgername, ledgerid, costcentre, costcentreid, budgettype, amount, income, expense) VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, @p10, @p11, @p12, @p13, @p14)"
+            For Each R As DataGridViewRow In DataGridView1.Rows
+                Save(SubSql, {BudgetID, MyCompanyID, CurAcYear, "Groups", R.Index + 1, R.Cells("GGroupNameCol").Value & "", Val(R.Cells("GGroupIDCol").Value & ""), "", 0, R.Cells("GCostCentreCol").Value & "", Val(R.Cells("GCostCentreIDCol").Value & ""), R.Cells("GBudgetTypeCol").Value & "", Val(R.Cells("GAmountCol").Value & ""), 0, 0})
+            Next
+            For Each R As DataGridViewRow In DataGridView2.Rows
+                Save(SubSql, {BudgetID, MyCompanyID, CurAcYear, "Ledgers", R.Index + 1, "", 0, R.Cells("LLedgerNameCol").Value & "", Val(R.Cells("LLedgerIDCol").Value & ""), R.Cells("LCostCentreCol").Value & "", Val(R.Cells("LCostCentreIDCol").Value & ""), R.Cells("LBudgetTypeCol").Value & "", Val(R.Cells("LAmountCol").Value & ""), 0, 0})
+            Next
+            For Each R As DataGridViewRow In DataGridView3.Rows
+                Save(SubSql, {BudgetID, MyCompanyID, CurAcYear, "CostCentres", R.Index + 1, "", 0, "", 0, R.Cells("CCostCentreCol").Value & "", Val(R.Cells("CCostCentreIDCol").Value & ""), "", Val(R.Cells("CClosingBalanceCol").Value & ""), Val(R.Cells("CIncomeCol").Value & ""), Val(R.Cells("CExpenseCol").Value & "")})
+            Next
+            cmd.Transaction.Commit()
+        End Using
+        MsgBox("Saved Successfully..!!")
+        GroupControl5.Visible = False
     End Sub
 
     Private Sub ComboBoxEdit1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.SelectedIndexChanged

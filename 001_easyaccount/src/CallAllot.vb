@@ -80,7 +80,7 @@ Public Class CallAllot
             End Try
         Else
             Try
-                TAEmpMaster.FillByEmpTypeNameLike(EasyaccountDataSet1.EmpMaster, MyCompanyID, "Service Engineer", TextEdit1.Text)
+                TAEmpMaster.FillByEmpTypeNameLike(EasyaccountDataSet1.EmpMaster, MyCompanyID, TextEdit1.Text, "Service Engineer")
             Catch ex As Exception
                 MsgBox(ex.Message)
             End Try
@@ -119,7 +119,7 @@ Public Class CallAllot
             End Try
         Else
             Try
-                TAEmpMaster.FillByEmpTypeNameLike(EasyaccountDataSet1.EmpMaster, MyCompanyID, "Service Engineer", TextEdit1.Text)
+                TAEmpMaster.FillByEmpTypeNameLike(EasyaccountDataSet1.EmpMaster, MyCompanyID, TextEdit1.Text, "Service Engineer")
             Catch ex As Exception
                 MsgBox(ex.Message)
             End Try

@@ -268,6 +268,9 @@ Partial Public Class ChProSerPrice
         Me.DGVItemMaster.Name = "DGVItemMaster"
         Me.DGVItemMaster.Location = New System.Drawing.Point(5, 145)
         Me.DGVItemMaster.Size = New System.Drawing.Size(790, 380)
+        Me.DGVItemMaster.AllowUserToAddRows = False
+        Me.DGVItemMaster.ReadOnly = True
+        Me.DGVItemMaster.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.DGVItemMaster.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ItemCodeCol, Me.ItemNameCol, Me.PurPriceCol, Me.PurUnitCol, Me.SalesPriceCol, Me.SalesUnitCol, Me.MRPPriceCol, Me.MRPUnitCol, Me.ItemDisCol, Me.ItemIDCol, Me.OldPurPriceCol, Me.OldSalesPriceCol, Me.OldMRPPriceCol, Me.OldItemDisCol, Me.mainunitcol, Me.innerunitcol, Me.unitnoscol, Me.unittypecol, Me.decimalcol})
         Me.DataGridViewTextBoxColumn10.Name = "DataGridViewTextBoxColumn10"
         Me.DataGridViewTextBoxColumn10.Visible = False
@@ -428,6 +431,9 @@ Partial Public Class ChProSerPrice
         Me.ItemMasterDataGridView.Location = New System.Drawing.Point(345, 52)
         Me.ItemMasterDataGridView.Size = New System.Drawing.Size(250, 150)
         Me.ItemMasterDataGridView.Visible = False
+        Me.ItemMasterDataGridView.AllowUserToAddRows = False
+        Me.ItemMasterDataGridView.ReadOnly = True
+        Me.ItemMasterDataGridView.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.ItemMasterDataGridView.AutoGenerateColumns = False
         Me.ItemMasterDataGridView.DataSource = Me.ItemMasterBindingSource
         Me.ItemMasterDataGridView.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ItemCodeCol1, Me.DataGridViewTextBoxColumn10, Me.DataGridViewCheckBoxColumn2, Me.DataGridViewCheckBoxColumn3, Me.DataGridViewCheckBoxColumn4, Me.DataGridViewCheckBoxColumn6, Me.DataGridViewTextBoxColumn18, Me.DataGridViewTextBoxColumn19, Me.DataGridViewTextBoxColumn26, Me.DataGridViewTextBoxColumn27, Me.DataGridViewTextBoxColumn28, Me.DataGridViewCheckBoxColumn7})

@@ -275,6 +275,8 @@ Partial Class CustReceipt
         Me.DataGridView2.Name = "DataGridView2"
         Me.DataGridView2.Location = New System.Drawing.Point(5, 408)
         Me.DataGridView2.Size = New System.Drawing.Size(500, 100)
+        Me.DataGridView2.AllowUserToAddRows = False
+        Me.DataGridView2.ReadOnly = True
         Me.DataGridView2.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.LessCol, Me.DetailsCol, Me.AmountCol1, Me.LedgerIDCol1})
         Me.LedgerNameCol2.Name = "LedgerNameCol2"
         Me.LedgerNameCol2.HeaderText = "Ledger Name"
@@ -299,6 +301,8 @@ Partial Class CustReceipt
         Me.NarrationDataGridView.Location = New System.Drawing.Point(120, 300)
         Me.NarrationDataGridView.Size = New System.Drawing.Size(400, 150)
         Me.NarrationDataGridView.Visible = False
+        Me.NarrationDataGridView.AllowUserToAddRows = False
+        Me.NarrationDataGridView.ReadOnly = True
         Me.NarrationDataGridView.AutoGenerateColumns = False
         Me.NarrationDataGridView.DataSource = Me.NarrationBindingSource
         Me.NarrationDataGridView.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ColNarration})
@@ -336,6 +340,7 @@ Partial Class CustReceipt
         Me.TextEdit9.Size = New System.Drawing.Size(100, 20)
         Me.TextEdit9.Visible = False
         Me.Label2.Name = "Label2"
+        Me.Label2.Text = "0.00"
         Me.Label2.Location = New System.Drawing.Point(103, 383)
         Me.Label2.Size = New System.Drawing.Size(120, 20)
         Me.LabelControl14.Name = "LabelControl14"
@@ -345,6 +350,7 @@ Partial Class CustReceipt
         Me.ToolStripMenuItem4.Name = "ToolStripMenuItem4"
         Me.ToolStripMenuItem4.Text = "Ledger Master"
         Me.Label5.Name = "Label5"
+        Me.Label5.Text = "0.00"
         Me.Label5.Location = New System.Drawing.Point(623, 383)
         Me.Label5.Size = New System.Drawing.Size(120, 20)
         Me.LabelControl17.Name = "LabelControl17"
@@ -425,6 +431,7 @@ Partial Class CustReceipt
         Me.DateEdit2.Location = New System.Drawing.Point(623, 28)
         Me.DateEdit2.Size = New System.Drawing.Size(150, 20)
         Me.Label4.Name = "Label4"
+        Me.Label4.Text = "0.00"
         Me.Label4.Location = New System.Drawing.Point(363, 383)
         Me.Label4.Size = New System.Drawing.Size(120, 20)
         Me.LabelControl25.Name = "LabelControl25"
@@ -434,6 +441,9 @@ Partial Class CustReceipt
         Me.PartyMastQueryDataGridView.Location = New System.Drawing.Point(120, 85)
         Me.PartyMastQueryDataGridView.Size = New System.Drawing.Size(600, 200)
         Me.PartyMastQueryDataGridView.Visible = False
+        Me.PartyMastQueryDataGridView.AllowUserToAddRows = False
+        Me.PartyMastQueryDataGridView.ReadOnly = True
+        Me.PartyMastQueryDataGridView.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.PartyMastQueryDataGridView.AutoGenerateColumns = False
         Me.PartyMastQueryDataGridView.DataSource = Me.PartyMastQueryBindingSource
         Me.PartyMastQueryDataGridView.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.NameCol, Me.StreetCol, Me.AreaCol, Me.PlaceCol, Me.PincodeCol, Me.PartyIDCol, Me.LedgerIDCol, Me.PriceGroupCol})
@@ -526,6 +536,9 @@ Partial Class CustReceipt
         Me.DataGridView3.Name = "DataGridView3"
         Me.DataGridView3.Location = New System.Drawing.Point(2, 75)
         Me.DataGridView3.Size = New System.Drawing.Size(793, 485)
+        Me.DataGridView3.AllowUserToAddRows = False
+        Me.DataGridView3.ReadOnly = True
+        Me.DataGridView3.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.DataGridView3.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DateCol, Me.CustomerNameCol, Me.BankNameCol, Me.AmountCol, Me.ChqDateCol, Me.ChqNoCol, Me.ReceiptIDCol})
         Me.ToolStrip2.Name = "ToolStrip2"
         Me.ToolStrip2.Dock = System.Windows.Forms.DockStyle.Top
@@ -565,6 +578,9 @@ Partial Class CustReceipt
         Me.LedMastQueryDataGridView.Location = New System.Drawing.Point(120, 300)
         Me.LedMastQueryDataGridView.Size = New System.Drawing.Size(400, 150)
         Me.LedMastQueryDataGridView.Visible = False
+        Me.LedMastQueryDataGridView.AllowUserToAddRows = False
+        Me.LedMastQueryDataGridView.ReadOnly = True
+        Me.LedMastQueryDataGridView.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.LedMastQueryDataGridView.AutoGenerateColumns = False
         Me.LedMastQueryDataGridView.DataSource = Me.LedMastQueryBindingSource
         Me.LedMastQueryDataGridView.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.LedgerNameCol2, Me.LedgerIDCol2, Me.SubGroupCol})
@@ -651,6 +667,8 @@ Partial Class CustReceipt
         Me.DataGridView1.Name = "DataGridView1"
         Me.DataGridView1.Location = New System.Drawing.Point(5, 230)
         Me.DataGridView1.Size = New System.Drawing.Size(785, 150)
+        Me.DataGridView1.AllowUserToAddRows = False
+        Me.DataGridView1.ReadOnly = True
         Me.DataGridView1.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.SalesBillRefNoCol, Me.AccountYearCol, Me.SalesDateCol, Me.BillAmountCol, Me.PartAmtCol, Me.BalAmtCol, Me.CurAmountCol, Me.IsPaymentRecdCol, Me.Salesmannamecol, Me.SalesBillIDCol, Me.SalesManIDCol, Me.IsDirectCol, Me.VtypeCol})
         Me.GroupControl5.Name = "GroupControl5"
         Me.GroupControl5.Text = "Are You Sure to Save...??"
@@ -793,6 +811,9 @@ Partial Class CustReceipt
         Me.DataGridView4.Name = "DataGridView4"
         Me.DataGridView4.Location = New System.Drawing.Point(2, 105)
         Me.DataGridView4.Size = New System.Drawing.Size(793, 450)
+        Me.DataGridView4.AllowUserToAddRows = False
+        Me.DataGridView4.ReadOnly = True
+        Me.DataGridView4.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.DataGridView4.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.CustomerNameCol4, Me.BankCashLedgerNameCol4, Me.ChqDDNoCol4, Me.ChqDDDateCol4, Me.HoldChqCol4, Me.AmountCol4, Me.NarrationCol4, Me.ExHoldChqCol4, Me.EntryRefNoCol4, Me.CustLedgerIDCol4, Me.BankCashLedgerIDCol4, Me.ReceiptRefNoCol4, Me.CustomerIDCol4, Me.ReceiptIDCol4})
         Me.ToolStrip3.Name = "ToolStrip3"
         Me.ToolStrip3.Dock = System.Windows.Forms.DockStyle.Top
@@ -837,6 +858,9 @@ Partial Class CustReceipt
         Me.DataGridView5.Location = New System.Drawing.Point(620, 70)
         Me.DataGridView5.Size = New System.Drawing.Size(300, 200)
         Me.DataGridView5.Visible = False
+        Me.DataGridView5.AllowUserToAddRows = False
+        Me.DataGridView5.ReadOnly = True
+        Me.DataGridView5.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.DataGridView5.AutoGenerateColumns = False
         Me.DataGridView5.DataSource = Me.PartyMastQueryBindingSource
         Me.DataGridView5.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.CustomerNameCol3, Me.PlaceCol3, Me.PartyIDCol3, Me.LedgerIDCol3})

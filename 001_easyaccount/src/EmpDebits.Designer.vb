@@ -15,9 +15,9 @@ Partial Class EmpDebits
     Private components As System.ComponentModel.IContainer
 
     Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents DateEdit1 As DevExpress.XtraEditors.DateEdit
-    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
     Friend WithEvents ComboBoxEdit1 As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents DateEdit1 As DevExpress.XtraEditors.DateEdit
     Friend WithEvents LabelControl3 As DevExpress.XtraEditors.LabelControl
     Friend WithEvents TextEdit1 As DevExpress.XtraEditors.TextEdit
     Friend WithEvents SimpleButton1 As DevExpress.XtraEditors.SimpleButton
@@ -33,9 +33,9 @@ Partial Class EmpDebits
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Me.LabelControl1 = New DevExpress.XtraEditors.LabelControl
-        Me.DateEdit1 = New DevExpress.XtraEditors.DateEdit
-        Me.LabelControl2 = New DevExpress.XtraEditors.LabelControl
         Me.ComboBoxEdit1 = New DevExpress.XtraEditors.ComboBoxEdit
+        Me.LabelControl2 = New DevExpress.XtraEditors.LabelControl
+        Me.DateEdit1 = New DevExpress.XtraEditors.DateEdit
         Me.LabelControl3 = New DevExpress.XtraEditors.LabelControl
         Me.TextEdit1 = New DevExpress.XtraEditors.TextEdit
         Me.SimpleButton1 = New DevExpress.XtraEditors.SimpleButton
@@ -47,62 +47,49 @@ Partial Class EmpDebits
         Me.PaidCol = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.EmpIDCol = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.SuspendLayout()
-        Me.LabelControl1.Name = "LabelControl1"
-        Me.LabelControl1.Location = New System.Drawing.Point(12, 15)
-        Me.LabelControl1.Size = New System.Drawing.Size(80, 16)
-        Me.LabelControl1.Text = "Date"
-        Me.DateEdit1.Name = "DateEdit1"
-        Me.DateEdit1.Location = New System.Drawing.Point(100, 12)
-        Me.DateEdit1.Size = New System.Drawing.Size(120, 20)
-        Me.LabelControl2.Name = "LabelControl2"
-        Me.LabelControl2.Location = New System.Drawing.Point(12, 41)
-        Me.LabelControl2.Size = New System.Drawing.Size(80, 16)
-        Me.LabelControl2.Text = "Employee"
+        Me.LabelControl1.Location = New System.Drawing.Point(10, 12)
+        Me.LabelControl1.Text = "Employee"
         Me.ComboBoxEdit1.Name = "ComboBoxEdit1"
-        Me.ComboBoxEdit1.Location = New System.Drawing.Point(100, 38)
+        Me.ComboBoxEdit1.Location = New System.Drawing.Point(130, 9)
         Me.ComboBoxEdit1.Size = New System.Drawing.Size(250, 20)
-        Me.LabelControl3.Name = "LabelControl3"
-        Me.LabelControl3.Location = New System.Drawing.Point(12, 67)
-        Me.LabelControl3.Size = New System.Drawing.Size(80, 16)
-        Me.LabelControl3.Text = "Amount"
+        Me.LabelControl2.Location = New System.Drawing.Point(10, 38)
+        Me.LabelControl2.Text = "Date"
+        Me.DateEdit1.Name = "DateEdit1"
+        Me.DateEdit1.Location = New System.Drawing.Point(130, 35)
+        Me.DateEdit1.Size = New System.Drawing.Size(120, 20)
+        Me.LabelControl3.Location = New System.Drawing.Point(10, 64)
+        Me.LabelControl3.Text = "Debit Amount"
         Me.TextEdit1.Name = "TextEdit1"
-        Me.TextEdit1.Location = New System.Drawing.Point(100, 64)
+        Me.TextEdit1.Location = New System.Drawing.Point(130, 61)
         Me.TextEdit1.Size = New System.Drawing.Size(120, 20)
         Me.SimpleButton1.Name = "SimpleButton1"
-        Me.SimpleButton1.Location = New System.Drawing.Point(360, 62)
+        Me.SimpleButton1.Location = New System.Drawing.Point(10, 91)
         Me.SimpleButton1.Size = New System.Drawing.Size(90, 24)
         Me.SimpleButton1.Text = "&Save"
         Me.SimpleButton2.Name = "SimpleButton2"
-        Me.SimpleButton2.Location = New System.Drawing.Point(456, 62)
+        Me.SimpleButton2.Location = New System.Drawing.Point(110, 91)
         Me.SimpleButton2.Size = New System.Drawing.Size(90, 24)
         Me.SimpleButton2.Text = "&Delete"
         Me.DataGridView1.Name = "DataGridView1"
-        Me.DataGridView1.Location = New System.Drawing.Point(12, 96)
-        Me.DataGridView1.Size = New System.Drawing.Size(536, 312)
-        Me.DataGridView1.AllowUserToAddRows = False
+        Me.DataGridView1.Location = New System.Drawing.Point(10, 123)
+        Me.DataGridView1.Size = New System.Drawing.Size(560, 300)
         Me.DataGridView1.ReadOnly = True
+        Me.DataGridView1.AllowUserToAddRows = False
+        Me.DataGridView1.AllowUserToDeleteRows = False
         Me.DataGridView1.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DateCol, Me.EmpNameCol, Me.AmountCol, Me.PaidCol, Me.EmpIDCol})
         Me.DateCol.Name = "DateCol"
         Me.DateCol.HeaderText = "Date"
         Me.EmpNameCol.Name = "EmpNameCol"
         Me.EmpNameCol.HeaderText = "Employee"
-        Me.EmpNameCol.Width = 220
         Me.AmountCol.Name = "AmountCol"
         Me.AmountCol.HeaderText = "Amount"
         Me.PaidCol.Name = "PaidCol"
-        Me.PaidCol.HeaderText = "Settled"
+        Me.PaidCol.HeaderText = "Paid"
         Me.EmpIDCol.Name = "EmpIDCol"
+        Me.EmpIDCol.HeaderText = "EmpID"
         Me.EmpIDCol.Visible = False
-        Me.Controls.Add(Me.LabelControl1)
-        Me.Controls.Add(Me.DateEdit1)
-        Me.Controls.Add(Me.LabelControl2)
-        Me.Controls.Add(Me.ComboBoxEdit1)
-        Me.Controls.Add(Me.LabelControl3)
-        Me.Controls.Add(Me.TextEdit1)
-        Me.Controls.Add(Me.SimpleButton1)
-        Me.Controls.Add(Me.SimpleButton2)
-        Me.Controls.Add(Me.DataGridView1)
-        Me.ClientSize = New System.Drawing.Size(560, 420)
+        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.LabelControl1, Me.ComboBoxEdit1, Me.LabelControl2, Me.DateEdit1, Me.LabelControl3, Me.TextEdit1, Me.SimpleButton1, Me.SimpleButton2, Me.DataGridView1})
+        Me.ClientSize = New System.Drawing.Size(580, 433)
         Me.Name = "EmpDebits"
         Me.Text = "Employee Debit Entry"
         Me.ResumeLayout(False)

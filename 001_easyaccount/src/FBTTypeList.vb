@@ -339,7 +339,7 @@ Public Class FBTTypeList
 
         ' The branch depends on FBTID alone. Insert needs the "RSave" right and update needs
         ' "RModify", both checked against this form's name.
-        If FBTID = 0 Then
+        If FBTTypeID = 0 Then
             If HaveRight(Me.Name, "RSave") = False Then
                 MsgBox("You Have No Rights for this Command..!!", vbInformation + vbOKOnly, "NO RIGHTS..!!")
                 Exit Sub

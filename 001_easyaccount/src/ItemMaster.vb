@@ -103,7 +103,7 @@ Public Class ItemMaster
                 Exit Sub
             End If
             ' The unit's main/inner units, count, type and decimals are copied onto the item, as the
-            ' bills read them from itemmaster.
+            ' bills read them from itemmaster; the unit is also its purchase, sales and MRP unit.
             Cmd = New SqlCommand("SELECT * FROM unitmast WHERE unit=@unit", Con)
             Cmd.Parameters.AddWithValue("@unit", Trim(ComboBoxEdit1.Text))
             Dim MainUnit As String = Trim(ComboBoxEdit1.Text), InnerUnit As String = "", UnitType As String = "Single"
@@ -137,7 +137,7 @@ Public Class ItemMaster
             Cmd.Parameters.AddWithValue("@year", CurAcYear)
             Try
                 If ItemID = 0 Then
-                    Cmd.CommandText = "INSERT INTO [dbo].[ItemMaster] ([ItemName], [ItemCode], [Unit], [PurchaseRate], [SalesRate], [MRP], [DutyType], [VATPer], [Active], [IsKit], [CompID], [MainUnit], [InnerUnit], [UnitNos], [Decimal], [UnitType], [year], [IsExciseStock], [CurStock], [CurStockVal], [CurDamageStock], [CurDamageVal], [CommissionSale], [IsUpdate]) OUTPUT INSERTED.ItemID VALUES (@itemname, @itemcode, @unit, @purchaserate, @salesrate, @mrp, @dutytype, @vatper, @active, @iskit, @compid, @mainunit, @innerunit, @unitnos, @decimal, @unittype, @year, 'False', @opstock, 0, 0, 0, 'False', 'True')"
+                    Cmd.CommandText = "INSERT INTO [dbo].[ItemMaster] ([ItemName], [ItemCode], [Unit], [PurPer], [SalesPer], [MRPPer], [PurchaseRate], [SalesRate], [MRP], [DutyType], [VATPer], [Active], [IsKit], [CompID], [MainUnit], [InnerUnit], [UnitNos], [Decimal], [UnitType], [year], [IsExciseStock], [CurStock], [CurStockVal], [CurDamageStock], [CurDamageVal], [CommissionSale], [IsUpdate], [IsServiceItem]) OUTPUT INSERTED.ItemID VALUES (@itemname, @itemcode, @unit, @unit, @unit, @unit, @purchaserate, @salesrate, @mrp, @dutytype, @vatper, @active, @iskit, @compid, @mainunit, @innerunit, @unitnos, @decimal, @unittype, @year, 'False', @opstock, 0, 0, 0, 'False', 'True', 'False')"
                     ItemID = CInt(Cmd.ExecuteScalar())
                     Cmd.Parameters.AddWithValue("@itemid", ItemID)
                     Cmd.CommandText = "INSERT INTO [dbo].[ItemMasteryear] ([itemid], [year], [opstock], [opdamagestock], [compid]) VALUES (@itemid, @year, @opstock, 0, @compid)"
@@ -147,7 +147,7 @@ Public Class ItemMaster
                     ' The current stock moves by the change of the opening stock.
                     Cmd.CommandText = "UPDATE itemmaster SET curstock=curstock + @opstock - (SELECT opstock FROM itemmasteryear WHERE itemid=@itemid and year=@year) WHERE itemid=@itemid"
                     Cmd.ExecuteNonQuery()
-                    Cmd.CommandText = "UPDATE itemmaster SET itemname=@itemname, itemcode=@itemcode, unit=@unit, purchaserate=@purchaserate, salesrate=@salesrate, mrp=@mrp, dutytype=@dutytype, vatper=@vatper, active=@active, iskit=@iskit, mainunit=@mainunit, innerunit=@innerunit, unitnos=@unitnos, decimal=@decimal, unittype=@unittype WHERE itemid=@itemid"
+                    Cmd.CommandText = "UPDATE itemmaster SET itemname=@itemname, itemcode=@itemcode, unit=@unit, purper=@unit, salesper=@unit, mrpper=@unit, purchaserate=@purchaserate, salesrate=@salesrate, mrp=@mrp, dutytype=@dutytype, vatper=@vatper, active=@active, iskit=@iskit, mainunit=@mainunit, innerunit=@innerunit, unitnos=@unitnos, decimal=@decimal, unittype=@unittype WHERE itemid=@itemid"
                     Cmd.ExecuteNonQuery()
                     Cmd.CommandText = "UPDATE itemmasteryear SET opstock=@opstock WHERE itemid=@itemid and year=@year"
                     Cmd.ExecuteNonQuery()

@@ -136,11 +136,7 @@ Partial Class PurchaseDC
         Me.ItemNameCol1 = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.ItemIDCol1 = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.ItemMasterBindingSource = New System.Windows.Forms.BindingSource(Me.components)
-        Me.TextEdit25 = New DevExpress.XtraEditors.TextEdit
-        Me.TextEdit24 = New DevExpress.XtraEditors.TextEdit
-        Me.ComboBoxEdit6 = New DevExpress.XtraEditors.ComboBoxEdit
         Me.TextEdit22 = New DevExpress.XtraEditors.TextEdit
-        Me.ComboBoxEdit5 = New DevExpress.XtraEditors.ComboBoxEdit
         Me.TextEdit21 = New DevExpress.XtraEditors.TextEdit
         Me.ComboBoxEdit4 = New DevExpress.XtraEditors.ComboBoxEdit
         Me.TextEdit20 = New DevExpress.XtraEditors.TextEdit
@@ -221,6 +217,10 @@ Partial Class PurchaseDC
         Me.PurBillNoCol = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.PurBillDateCol = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.PurDCIDCol = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.TextEdit25 = New DevExpress.XtraEditors.TextEdit()
+        Me.TextEdit24 = New DevExpress.XtraEditors.TextEdit()
+        Me.ComboBoxEdit5 = New DevExpress.XtraEditors.ComboBoxEdit()
+        Me.ComboBoxEdit6 = New DevExpress.XtraEditors.ComboBoxEdit()
         Me.ErrorProvider1.ContainerControl = Me
         Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileToolStripMenuItem})
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
@@ -283,11 +283,7 @@ Partial Class PurchaseDC
         Me.GroupControl1.Controls.Add(Me.LabelControl26)
         Me.GroupControl1.Controls.Add(Me.GroupControl5)
         Me.GroupControl1.Controls.Add(Me.DGVItemMaster)
-        Me.GroupControl1.Controls.Add(Me.TextEdit25)
-        Me.GroupControl1.Controls.Add(Me.TextEdit24)
-        Me.GroupControl1.Controls.Add(Me.ComboBoxEdit6)
         Me.GroupControl1.Controls.Add(Me.TextEdit22)
-        Me.GroupControl1.Controls.Add(Me.ComboBoxEdit5)
         Me.GroupControl1.Controls.Add(Me.TextEdit21)
         Me.GroupControl1.Controls.Add(Me.ComboBoxEdit4)
         Me.GroupControl1.Controls.Add(Me.TextEdit20)
@@ -312,6 +308,7 @@ Partial Class PurchaseDC
         Me.GroupControl7.Name = "GroupControl7"
         Me.GroupControl7.Size = New System.Drawing.Size(861, 154)
         Me.GroupControl7.Visible = False
+        Me.PopupContainerEdit2.EditValue = "Find Entry..."
         Me.PopupContainerEdit2.Location = New System.Drawing.Point(405, 22)
         Me.PopupContainerEdit2.Name = "PopupContainerEdit2"
         Me.PopupContainerEdit2.Properties.PopupControl = Me.PopupContainerControl1
@@ -343,17 +340,23 @@ Partial Class PurchaseDC
         Me.TextBox1.ScrollBars = System.Windows.Forms.ScrollBars.Both
         Me.TextBox1.Size = New System.Drawing.Size(795, 378)
         Me.TextBox1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.DateEdit6.EditValue = New Date(2008, 5, 20, 0, 0, 0, 0)
         Me.DateEdit6.Location = New System.Drawing.Point(177, 23)
         Me.DateEdit6.Name = "DateEdit6"
         Me.DateEdit6.Size = New System.Drawing.Size(89, 20)
+        Me.DateEdit5.EditValue = New Date(2008, 5, 20, 0, 0, 0, 0)
         Me.DateEdit5.Location = New System.Drawing.Point(69, 23)
         Me.DateEdit5.Name = "DateEdit5"
         Me.DateEdit5.Size = New System.Drawing.Size(89, 20)
+        Me.DataGridView3.AllowUserToAddRows = False
+        Me.DataGridView3.AllowUserToDeleteRows = False
         Me.DataGridView3.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DCDateCol, Me.DCNoCol, Me.SupNameCol, Me.IsDCUsedCol, Me.PurBillNoCol, Me.PurBillDateCol, Me.PurDCIDCol})
         Me.DataGridView3.Dock = System.Windows.Forms.DockStyle.Fill
         Me.DataGridView3.Location = New System.Drawing.Point(2, 47)
         Me.DataGridView3.Name = "DataGridView3"
+        Me.DataGridView3.ReadOnly = True
         Me.DataGridView3.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.DataGridView3.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.DataGridView3.Size = New System.Drawing.Size(857, 105)
         Me.ToolStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButton6, Me.ToolStripSeparator5, Me.ToolStripLabel2, Me.ToolStripLabel3, Me.ToolStripButton11, Me.ToolStripSeparator7, Me.ToolStripButton7, Me.ToolStripSeparator8, Me.ToolStripButton12, Me.ToolStripSeparator6, Me.ToolStripButton9, Me.ToolStripSeparator9, Me.ToolStripLabel4, Me.ToolStripSeparator10, Me.ToolStripButton8})
         Me.ToolStrip2.Location = New System.Drawing.Point(2, 22)
@@ -384,20 +387,26 @@ Partial Class PurchaseDC
         Me.ToolStripSeparator10.Name = "ToolStripSeparator10"
         Me.ToolStripButton8.Name = "ToolStripButton8"
         Me.ToolStripButton8.Text = "Close"
+        Me.GodownMastDataGridView.AllowUserToAddRows = False
+        Me.GodownMastDataGridView.AllowUserToDeleteRows = False
         Me.GodownMastDataGridView.AutoGenerateColumns = False
         Me.GodownMastDataGridView.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.GodownNameCol, Me.GodownIDCol})
         Me.GodownMastDataGridView.DataSource = Me.GodownMastBindingSource
         Me.GodownMastDataGridView.Location = New System.Drawing.Point(459, 0)
         Me.GodownMastDataGridView.Name = "GodownMastDataGridView"
+        Me.GodownMastDataGridView.ReadOnly = True
         Me.GodownMastDataGridView.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.GodownMastDataGridView.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.GodownMastDataGridView.Size = New System.Drawing.Size(224, 179)
         Me.GodownMastDataGridView.Visible = False
         Me.GodownNameCol.DataPropertyName = "GodownName"
         Me.GodownNameCol.HeaderText = "Godown Name"
         Me.GodownNameCol.Name = "GodownNameCol"
+        Me.GodownNameCol.ReadOnly = True
         Me.GodownIDCol.DataPropertyName = "GodownID"
         Me.GodownIDCol.HeaderText = "GodownID"
         Me.GodownIDCol.Name = "GodownIDCol"
+        Me.GodownIDCol.ReadOnly = True
         Me.GodownIDCol.Visible = False
         Me.GodownMastBindingSource.DataMember = "GodownMast"
         Me.GodownMastBindingSource.DataSource = Me.EasyaccountDataSet1
@@ -405,72 +414,93 @@ Partial Class PurchaseDC
         Me.ComboBoxEdit21.Location = New System.Drawing.Point(2, 22)
         Me.ComboBoxEdit21.Name = "ComboBoxEdit21"
         Me.ComboBoxEdit21.Size = New System.Drawing.Size(259, 20)
+        Me.DGVPartyMast.AllowUserToAddRows = False
+        Me.DGVPartyMast.AllowUserToDeleteRows = False
         Me.DGVPartyMast.AutoGenerateColumns = False
         Me.DGVPartyMast.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.NameCol, Me.PlaceCol, Me.StreetCol, Me.AreaCol, Me.PincodeCol, Me.PartyIDCol, Me.LedgerIDCol, Me.PriceGroupCol, Me.DiscountCol})
         Me.DGVPartyMast.DataSource = Me.PartyMastQueryBindingSource
         Me.DGVPartyMast.Location = New System.Drawing.Point(45, 117)
         Me.DGVPartyMast.Name = "DGVPartyMast"
+        Me.DGVPartyMast.ReadOnly = True
         Me.DGVPartyMast.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.DGVPartyMast.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.DGVPartyMast.Size = New System.Drawing.Size(404, 183)
         Me.DGVPartyMast.Visible = False
         Me.NameCol.DataPropertyName = "Name"
         Me.NameCol.HeaderText = "Supplier Name"
         Me.NameCol.Name = "NameCol"
+        Me.NameCol.ReadOnly = True
         Me.PlaceCol.DataPropertyName = "Place"
         Me.PlaceCol.HeaderText = "Place"
         Me.PlaceCol.Name = "PlaceCol"
+        Me.PlaceCol.ReadOnly = True
         Me.StreetCol.DataPropertyName = "Street"
         Me.StreetCol.HeaderText = "Street"
         Me.StreetCol.Name = "StreetCol"
+        Me.StreetCol.ReadOnly = True
         Me.StreetCol.Visible = False
         Me.AreaCol.DataPropertyName = "Area"
         Me.AreaCol.HeaderText = "Area"
         Me.AreaCol.Name = "AreaCol"
+        Me.AreaCol.ReadOnly = True
         Me.AreaCol.Visible = False
         Me.PincodeCol.DataPropertyName = "Pincode"
         Me.PincodeCol.HeaderText = "Pincode"
         Me.PincodeCol.Name = "PincodeCol"
+        Me.PincodeCol.ReadOnly = True
         Me.PincodeCol.Visible = False
         Me.PartyIDCol.DataPropertyName = "PartyID"
         Me.PartyIDCol.HeaderText = "PartyID"
         Me.PartyIDCol.Name = "PartyIDCol"
+        Me.PartyIDCol.ReadOnly = True
         Me.PartyIDCol.Visible = False
         Me.LedgerIDCol.DataPropertyName = "LedgerID"
         Me.LedgerIDCol.HeaderText = "LedgerID"
         Me.LedgerIDCol.Name = "LedgerIDCol"
+        Me.LedgerIDCol.ReadOnly = True
         Me.LedgerIDCol.Visible = False
         Me.PriceGroupCol.DataPropertyName = "PriceGroup"
         Me.PriceGroupCol.HeaderText = "PriceGroup"
         Me.PriceGroupCol.Name = "PriceGroupCol"
+        Me.PriceGroupCol.ReadOnly = True
         Me.PriceGroupCol.Visible = False
         Me.DiscountCol.DataPropertyName = "Discount"
         Me.DiscountCol.HeaderText = "Discount"
         Me.DiscountCol.Name = "DiscountCol"
+        Me.DiscountCol.ReadOnly = True
         Me.DiscountCol.Visible = False
         Me.PartyMastQueryBindingSource.DataMember = "PartyMastQuery"
         Me.PartyMastQueryBindingSource.DataSource = Me.EasyaccountDataSet
         Me.EasyaccountDataSet.DataSetName = "easyaccountDataSet"
+        Me.DGVPOItems.AllowUserToAddRows = False
+        Me.DGVPOItems.AllowUserToDeleteRows = False
         Me.DGVPOItems.AutoGenerateColumns = False
         Me.DGVPOItems.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.PurOrdIDCol2, Me.ItemCodeCol2, Me.ItemNameCol2, Me.ItemIDCol2})
         Me.DGVPOItems.DataSource = Me.PurOrderSelDetailBindingSource
         Me.DGVPOItems.Location = New System.Drawing.Point(460, 1)
         Me.DGVPOItems.Name = "DGVPOItems"
+        Me.DGVPOItems.ReadOnly = True
         Me.DGVPOItems.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.DGVPOItems.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.DGVPOItems.Size = New System.Drawing.Size(404, 178)
         Me.DGVPOItems.Visible = False
         Me.PurOrdIDCol2.DataPropertyName = "PurOrdID"
         Me.PurOrdIDCol2.HeaderText = "PurOrdID"
         Me.PurOrdIDCol2.Name = "PurOrdIDCol2"
+        Me.PurOrdIDCol2.ReadOnly = True
         Me.PurOrdIDCol2.Visible = False
         Me.ItemCodeCol2.DataPropertyName = "ItemCode"
         Me.ItemCodeCol2.HeaderText = "Item Code"
         Me.ItemCodeCol2.Name = "ItemCodeCol2"
+        Me.ItemCodeCol2.ReadOnly = True
         Me.ItemNameCol2.DataPropertyName = "ItemName"
         Me.ItemNameCol2.HeaderText = "Item Name"
         Me.ItemNameCol2.Name = "ItemNameCol2"
+        Me.ItemNameCol2.ReadOnly = True
         Me.ItemIDCol2.DataPropertyName = "ItemID"
         Me.ItemIDCol2.HeaderText = "ItemID"
         Me.ItemIDCol2.Name = "ItemIDCol2"
+        Me.ItemIDCol2.ReadOnly = True
         Me.ItemIDCol2.Visible = False
         Me.PurOrderSelDetailBindingSource.DataMember = "PurOrderSelDetail"
         Me.PurOrderSelDetailBindingSource.DataSource = Me.EasyaccountDataSet1
@@ -493,48 +523,37 @@ Partial Class PurchaseDC
         Me.SimpleButton1.Name = "SimpleButton1"
         Me.SimpleButton1.Size = New System.Drawing.Size(51, 26)
         Me.SimpleButton1.Text = "Yes"
+        Me.DGVItemMaster.AllowUserToAddRows = False
+        Me.DGVItemMaster.AllowUserToDeleteRows = False
         Me.DGVItemMaster.AutoGenerateColumns = False
         Me.DGVItemMaster.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ItemCodeCol1, Me.ItemNameCol1, Me.ItemIDCol1})
         Me.DGVItemMaster.DataSource = Me.ItemMasterBindingSource
         Me.DGVItemMaster.Location = New System.Drawing.Point(527, 1)
         Me.DGVItemMaster.Name = "DGVItemMaster"
+        Me.DGVItemMaster.ReadOnly = True
         Me.DGVItemMaster.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.DGVItemMaster.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.DGVItemMaster.Size = New System.Drawing.Size(409, 178)
         Me.DGVItemMaster.Visible = False
         Me.ItemCodeCol1.DataPropertyName = "ItemCode"
         Me.ItemCodeCol1.HeaderText = "Item Code"
         Me.ItemCodeCol1.Name = "ItemCodeCol1"
+        Me.ItemCodeCol1.ReadOnly = True
         Me.ItemNameCol1.DataPropertyName = "ItemName"
         Me.ItemNameCol1.HeaderText = "Item Name"
         Me.ItemNameCol1.Name = "ItemNameCol1"
+        Me.ItemNameCol1.ReadOnly = True
         Me.ItemIDCol1.DataPropertyName = "ItemID"
         Me.ItemIDCol1.HeaderText = "ItemID"
         Me.ItemIDCol1.Name = "ItemIDCol1"
+        Me.ItemIDCol1.ReadOnly = True
         Me.ItemIDCol1.Visible = False
         Me.ItemMasterBindingSource.DataMember = "ItemMaster"
         Me.ItemMasterBindingSource.DataSource = Me.EasyaccountDataSet
-        Me.TextEdit25.Location = New System.Drawing.Point(693, 452)
-        Me.TextEdit25.Name = "TextEdit25"
-        Me.TextEdit25.Size = New System.Drawing.Size(41, 20)
-        Me.TextEdit25.Visible = False
-        Me.TextEdit24.Location = New System.Drawing.Point(522, 452)
-        Me.TextEdit24.Name = "TextEdit24"
-        Me.TextEdit24.Size = New System.Drawing.Size(51, 20)
-        Me.TextEdit24.Visible = False
-        Me.ComboBoxEdit6.Location = New System.Drawing.Point(459, 452)
-        Me.ComboBoxEdit6.Name = "ComboBoxEdit6"
-        Me.ComboBoxEdit6.Size = New System.Drawing.Size(50, 20)
-        Me.ComboBoxEdit6.Visible = False
-        Me.ComboBoxEdit6.Properties.Items.AddRange(New Object() {"Direct DC", "DC for POs"})
         Me.TextEdit22.Location = New System.Drawing.Point(371, 221)
         Me.TextEdit22.Name = "TextEdit22"
         Me.TextEdit22.Size = New System.Drawing.Size(27, 20)
         Me.TextEdit22.Visible = False
-        Me.ComboBoxEdit5.Location = New System.Drawing.Point(420, 215)
-        Me.ComboBoxEdit5.Name = "ComboBoxEdit5"
-        Me.ComboBoxEdit5.Size = New System.Drawing.Size(28, 20)
-        Me.ComboBoxEdit5.Visible = False
-        Me.ComboBoxEdit5.Properties.Items.AddRange(New Object() {"Paid", "To Pay", "None"})
         Me.TextEdit21.Location = New System.Drawing.Point(300, 219)
         Me.TextEdit21.Name = "TextEdit21"
         Me.TextEdit21.Size = New System.Drawing.Size(41, 20)
@@ -569,9 +588,11 @@ Partial Class PurchaseDC
         Me.GroupControl4.Name = "GroupControl4"
         Me.GroupControl4.Size = New System.Drawing.Size(393, 174)
         Me.GroupControl4.Text = "Transport && Packing Details"
+        Me.TextEdit10.EditValue = "0.00"
         Me.TextEdit10.Location = New System.Drawing.Point(286, 44)
         Me.TextEdit10.Name = "TextEdit10"
         Me.TextEdit10.Size = New System.Drawing.Size(102, 20)
+        Me.ComboBoxEdit7.EditValue = "None"
         Me.ComboBoxEdit7.Location = New System.Drawing.Point(150, 128)
         Me.ComboBoxEdit7.Name = "ComboBoxEdit7"
         Me.ComboBoxEdit7.Properties.Items.AddRange(New Object() {"Paid", "To Pay", "None"})
@@ -605,65 +626,89 @@ Partial Class PurchaseDC
         Me.LabelControl23.Name = "LabelControl23"
         Me.LabelControl23.Size = New System.Drawing.Size(138, 13)
         Me.LabelControl23.Text = "Transport/Courier Name"
+        Me.DataGridView1.AllowUserToAddRows = False
+        Me.DataGridView1.AllowUserToDeleteRows = False
         Me.DataGridView1.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.SlNoCol, Me.ItemCodeCol, Me.ItemNameCol, Me.QtyCol, Me.QtyUnitCol, Me.FreeCol, Me.PriceCol, Me.PriceUnitCol, Me.VATPerCol, Me.DutyTypeCol, Me.GodNameCol, Me.MainUnitCol, Me.PurPerCol, Me.InnerUnitCol, Me.UnitNosCol, Me.DecPlaceCol, Me.UnitTypeCol, Me.ItemIDCol, Me.PurOrdIDCol, Me.GodIDCol, Me.OldItemIDCol})
         Me.DataGridView1.Location = New System.Drawing.Point(5, 188)
         Me.DataGridView1.Name = "DataGridView1"
+        Me.DataGridView1.ReadOnly = True
         Me.DataGridView1.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
         Me.DataGridView1.Size = New System.Drawing.Size(931, 184)
         Me.SlNoCol.HeaderText = "SlNo"
         Me.SlNoCol.Name = "SlNoCol"
+        Me.SlNoCol.ReadOnly = True
         Me.ItemCodeCol.HeaderText = "Item Code"
         Me.ItemCodeCol.Name = "ItemCodeCol"
+        Me.ItemCodeCol.ReadOnly = True
         Me.ItemNameCol.HeaderText = "Item Name"
         Me.ItemNameCol.Name = "ItemNameCol"
+        Me.ItemNameCol.ReadOnly = True
         Me.QtyCol.HeaderText = "Quantity"
         Me.QtyCol.Name = "QtyCol"
+        Me.QtyCol.ReadOnly = True
         Me.QtyUnitCol.HeaderText = "Unit"
         Me.QtyUnitCol.Name = "QtyUnitCol"
+        Me.QtyUnitCol.ReadOnly = True
         Me.FreeCol.HeaderText = "Free Nos"
         Me.FreeCol.Name = "FreeCol"
+        Me.FreeCol.ReadOnly = True
         Me.PriceCol.HeaderText = "Price"
         Me.PriceCol.Name = "PriceCol"
+        Me.PriceCol.ReadOnly = True
         Me.PriceUnitCol.HeaderText = "Per Unit"
         Me.PriceUnitCol.Name = "PriceUnitCol"
+        Me.PriceUnitCol.ReadOnly = True
         Me.VATPerCol.HeaderText = "VATPerCol"
         Me.VATPerCol.Name = "VATPerCol"
+        Me.VATPerCol.ReadOnly = True
         Me.VATPerCol.Visible = False
         Me.DutyTypeCol.HeaderText = "dutytype"
         Me.DutyTypeCol.Name = "DutyTypeCol"
+        Me.DutyTypeCol.ReadOnly = True
         Me.DutyTypeCol.Visible = False
         Me.GodNameCol.HeaderText = "GodName"
         Me.GodNameCol.Name = "GodNameCol"
+        Me.GodNameCol.ReadOnly = True
         Me.GodNameCol.Visible = False
         Me.MainUnitCol.HeaderText = "mainunit"
         Me.MainUnitCol.Name = "MainUnitCol"
+        Me.MainUnitCol.ReadOnly = True
         Me.MainUnitCol.Visible = False
         Me.PurPerCol.HeaderText = "PurPer"
         Me.PurPerCol.Name = "PurPerCol"
+        Me.PurPerCol.ReadOnly = True
         Me.PurPerCol.Visible = False
         Me.InnerUnitCol.HeaderText = "innerunit"
         Me.InnerUnitCol.Name = "InnerUnitCol"
+        Me.InnerUnitCol.ReadOnly = True
         Me.InnerUnitCol.Visible = False
         Me.UnitNosCol.HeaderText = "unitnos"
         Me.UnitNosCol.Name = "UnitNosCol"
+        Me.UnitNosCol.ReadOnly = True
         Me.UnitNosCol.Visible = False
         Me.DecPlaceCol.HeaderText = "DecPlace"
         Me.DecPlaceCol.Name = "DecPlaceCol"
+        Me.DecPlaceCol.ReadOnly = True
         Me.DecPlaceCol.Visible = False
         Me.UnitTypeCol.HeaderText = "UnitType"
         Me.UnitTypeCol.Name = "UnitTypeCol"
+        Me.UnitTypeCol.ReadOnly = True
         Me.UnitTypeCol.Visible = False
         Me.ItemIDCol.HeaderText = "ItemID"
         Me.ItemIDCol.Name = "ItemIDCol"
+        Me.ItemIDCol.ReadOnly = True
         Me.ItemIDCol.Visible = False
         Me.PurOrdIDCol.HeaderText = "PurOrdID"
         Me.PurOrdIDCol.Name = "PurOrdIDCol"
+        Me.PurOrdIDCol.ReadOnly = True
         Me.PurOrdIDCol.Visible = False
         Me.GodIDCol.HeaderText = "GodID"
         Me.GodIDCol.Name = "GodIDCol"
+        Me.GodIDCol.ReadOnly = True
         Me.GodIDCol.Visible = False
         Me.OldItemIDCol.HeaderText = "OldItemID"
         Me.OldItemIDCol.Name = "OldItemIDCol"
+        Me.OldItemIDCol.ReadOnly = True
         Me.OldItemIDCol.Visible = False
         Me.GroupControl2.Controls.Add(Me.Label3)
         Me.GroupControl2.Controls.Add(Me.TextEdit6)
@@ -687,6 +732,7 @@ Partial Class PurchaseDC
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(17, 17)
         Me.Label3.Text = "0"
+        Me.TextEdit6.EditValue = ""
         Me.TextEdit6.Location = New System.Drawing.Point(366, 114)
         Me.TextEdit6.Name = "TextEdit6"
         Me.TextEdit6.Size = New System.Drawing.Size(66, 20)
@@ -707,6 +753,7 @@ Partial Class PurchaseDC
         Me.LabelControl6.Name = "LabelControl6"
         Me.LabelControl6.Size = New System.Drawing.Size(27, 13)
         Me.LabelControl6.Text = "Area"
+        Me.DateEdit1.EditValue = New Date(2008, 5, 20, 0, 0, 0, 0)
         Me.DateEdit1.Location = New System.Drawing.Point(301, 30)
         Me.DateEdit1.Name = "DateEdit1"
         Me.DateEdit1.Size = New System.Drawing.Size(92, 20)
@@ -749,6 +796,7 @@ Partial Class PurchaseDC
         Me.GroupControl3.Name = "GroupControl3"
         Me.GroupControl3.Size = New System.Drawing.Size(476, 159)
         Me.GroupControl3.Text = "DC Details"
+        Me.CheckedComboBoxEdit1.EditValue = ""
         Me.CheckedComboBoxEdit1.Location = New System.Drawing.Point(107, 112)
         Me.CheckedComboBoxEdit1.Name = "CheckedComboBoxEdit1"
         Me.CheckedComboBoxEdit1.Size = New System.Drawing.Size(100, 20)
@@ -783,6 +831,7 @@ Partial Class PurchaseDC
         Me.LabelControl8.Name = "LabelControl8"
         Me.LabelControl8.Size = New System.Drawing.Size(67, 13)
         Me.LabelControl8.Text = "Credit/Cash"
+        Me.DateEdit2.EditValue = New Date(2008, 5, 20, 0, 0, 0, 0)
         Me.DateEdit2.Location = New System.Drawing.Point(284, 28)
         Me.DateEdit2.Name = "DateEdit2"
         Me.DateEdit2.Size = New System.Drawing.Size(97, 20)
@@ -816,6 +865,24 @@ Partial Class PurchaseDC
         Me.PurDCIDCol.Name = "PurDCIDCol"
         Me.PurDCIDCol.HeaderText = "DCID"
         Me.PurDCIDCol.Visible = False
+        Me.TextEdit25.Name = "TextEdit25"
+        Me.TextEdit25.Location = New System.Drawing.Point(Me.TextEdit8.Left + 160, Me.TextEdit8.Top + 0)
+        Me.TextEdit25.Size = Me.TextEdit8.Size
+        Me.TextEdit24.Name = "TextEdit24"
+        Me.TextEdit24.Location = New System.Drawing.Point(Me.TextEdit9.Left + 270, Me.TextEdit9.Top + 0)
+        Me.TextEdit24.Size = Me.TextEdit9.Size
+        Me.ComboBoxEdit5.Name = "ComboBoxEdit5"
+        Me.ComboBoxEdit5.Location = New System.Drawing.Point(Me.TextEdit9.Left + 160, Me.TextEdit9.Top + 0)
+        Me.ComboBoxEdit5.Size = Me.TextEdit9.Size
+        Me.ComboBoxEdit5.Properties.Items.AddRange(New Object() {"Paid", "To Pay", "None"})
+        Me.ComboBoxEdit6.Name = "ComboBoxEdit6"
+        Me.ComboBoxEdit6.Location = New System.Drawing.Point(Me.DateEdit2.Left + 110, Me.DateEdit2.Top + 0)
+        Me.ComboBoxEdit6.Size = Me.DateEdit2.Size
+        Me.ComboBoxEdit6.Properties.Items.AddRange(New Object() {"Direct DC", "DC for POs"})
+        Me.GroupControl4.Controls.Add(Me.TextEdit25)
+        Me.GroupControl4.Controls.Add(Me.TextEdit24)
+        Me.GroupControl4.Controls.Add(Me.ComboBoxEdit5)
+        Me.GroupControl3.Controls.Add(Me.ComboBoxEdit6)
         Me.Controls.Add(Me.ComboBoxEdit1)
         Me.Controls.Add(Me.GroupControl1)
         Me.Controls.Add(Me.ToolStrip1)

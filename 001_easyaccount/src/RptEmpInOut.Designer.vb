@@ -15,11 +15,11 @@ Partial Class RptEmpInOut
     Private components As System.ComponentModel.IContainer
 
     Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents DateEdit1 As DevExpress.XtraEditors.DateEdit
-    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents DateEdit2 As DevExpress.XtraEditors.DateEdit
-    Friend WithEvents LabelControl3 As DevExpress.XtraEditors.LabelControl
     Friend WithEvents ComboBoxEdit1 As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents DateEdit1 As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents LabelControl3 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents DateEdit2 As DevExpress.XtraEditors.DateEdit
     Friend WithEvents SimpleButton1 As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
     Friend WithEvents DateCol As System.Windows.Forms.DataGridViewTextBoxColumn
@@ -32,11 +32,11 @@ Partial Class RptEmpInOut
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Me.LabelControl1 = New DevExpress.XtraEditors.LabelControl
-        Me.DateEdit1 = New DevExpress.XtraEditors.DateEdit
-        Me.LabelControl2 = New DevExpress.XtraEditors.LabelControl
-        Me.DateEdit2 = New DevExpress.XtraEditors.DateEdit
-        Me.LabelControl3 = New DevExpress.XtraEditors.LabelControl
         Me.ComboBoxEdit1 = New DevExpress.XtraEditors.ComboBoxEdit
+        Me.LabelControl2 = New DevExpress.XtraEditors.LabelControl
+        Me.DateEdit1 = New DevExpress.XtraEditors.DateEdit
+        Me.LabelControl3 = New DevExpress.XtraEditors.LabelControl
+        Me.DateEdit2 = New DevExpress.XtraEditors.DateEdit
         Me.SimpleButton1 = New DevExpress.XtraEditors.SimpleButton
         Me.DataGridView1 = New System.Windows.Forms.DataGridView
         Me.DateCol = New System.Windows.Forms.DataGridViewTextBoxColumn
@@ -45,36 +45,31 @@ Partial Class RptEmpInOut
         Me.OutCol = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.CommentsCol = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.SuspendLayout()
-        Me.LabelControl1.Name = "LabelControl1"
-        Me.LabelControl1.Location = New System.Drawing.Point(12, 15)
-        Me.LabelControl1.Size = New System.Drawing.Size(80, 16)
-        Me.LabelControl1.Text = "From Date"
-        Me.DateEdit1.Name = "DateEdit1"
-        Me.DateEdit1.Location = New System.Drawing.Point(100, 12)
-        Me.DateEdit1.Size = New System.Drawing.Size(120, 20)
-        Me.LabelControl2.Name = "LabelControl2"
-        Me.LabelControl2.Location = New System.Drawing.Point(240, 15)
-        Me.LabelControl2.Size = New System.Drawing.Size(80, 16)
-        Me.LabelControl2.Text = "To Date"
-        Me.DateEdit2.Name = "DateEdit2"
-        Me.DateEdit2.Location = New System.Drawing.Point(320, 12)
-        Me.DateEdit2.Size = New System.Drawing.Size(120, 20)
-        Me.LabelControl3.Name = "LabelControl3"
-        Me.LabelControl3.Location = New System.Drawing.Point(12, 43)
-        Me.LabelControl3.Size = New System.Drawing.Size(80, 16)
-        Me.LabelControl3.Text = "Employee"
+        Me.LabelControl1.Location = New System.Drawing.Point(10, 12)
+        Me.LabelControl1.Text = "Employee"
         Me.ComboBoxEdit1.Name = "ComboBoxEdit1"
-        Me.ComboBoxEdit1.Location = New System.Drawing.Point(100, 40)
-        Me.ComboBoxEdit1.Size = New System.Drawing.Size(340, 20)
+        Me.ComboBoxEdit1.Location = New System.Drawing.Point(130, 9)
+        Me.ComboBoxEdit1.Size = New System.Drawing.Size(250, 20)
+        Me.LabelControl2.Location = New System.Drawing.Point(10, 38)
+        Me.LabelControl2.Text = "From Date"
+        Me.DateEdit1.Name = "DateEdit1"
+        Me.DateEdit1.Location = New System.Drawing.Point(130, 35)
+        Me.DateEdit1.Size = New System.Drawing.Size(120, 20)
+        Me.LabelControl3.Location = New System.Drawing.Point(10, 64)
+        Me.LabelControl3.Text = "To Date"
+        Me.DateEdit2.Name = "DateEdit2"
+        Me.DateEdit2.Location = New System.Drawing.Point(130, 61)
+        Me.DateEdit2.Size = New System.Drawing.Size(120, 20)
         Me.SimpleButton1.Name = "SimpleButton1"
-        Me.SimpleButton1.Location = New System.Drawing.Point(660, 12)
+        Me.SimpleButton1.Location = New System.Drawing.Point(10, 91)
         Me.SimpleButton1.Size = New System.Drawing.Size(90, 24)
         Me.SimpleButton1.Text = "&Show"
         Me.DataGridView1.Name = "DataGridView1"
-        Me.DataGridView1.Location = New System.Drawing.Point(12, 72)
-        Me.DataGridView1.Size = New System.Drawing.Size(736, 380)
-        Me.DataGridView1.AllowUserToAddRows = False
+        Me.DataGridView1.Location = New System.Drawing.Point(10, 123)
+        Me.DataGridView1.Size = New System.Drawing.Size(560, 330)
         Me.DataGridView1.ReadOnly = True
+        Me.DataGridView1.AllowUserToAddRows = False
+        Me.DataGridView1.AllowUserToDeleteRows = False
         Me.DataGridView1.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DateCol, Me.PresentCol, Me.InCol, Me.OutCol, Me.CommentsCol})
         Me.DateCol.Name = "DateCol"
         Me.DateCol.HeaderText = "Date"
@@ -86,16 +81,8 @@ Partial Class RptEmpInOut
         Me.OutCol.HeaderText = "Out Time"
         Me.CommentsCol.Name = "CommentsCol"
         Me.CommentsCol.HeaderText = "Comments"
-        Me.CommentsCol.Width = 250
-        Me.Controls.Add(Me.LabelControl1)
-        Me.Controls.Add(Me.DateEdit1)
-        Me.Controls.Add(Me.LabelControl2)
-        Me.Controls.Add(Me.DateEdit2)
-        Me.Controls.Add(Me.LabelControl3)
-        Me.Controls.Add(Me.ComboBoxEdit1)
-        Me.Controls.Add(Me.SimpleButton1)
-        Me.Controls.Add(Me.DataGridView1)
-        Me.ClientSize = New System.Drawing.Size(760, 464)
+        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.LabelControl1, Me.ComboBoxEdit1, Me.LabelControl2, Me.DateEdit1, Me.LabelControl3, Me.DateEdit2, Me.SimpleButton1, Me.DataGridView1})
+        Me.ClientSize = New System.Drawing.Size(580, 463)
         Me.Name = "RptEmpInOut"
         Me.Text = "Employee In Out Report"
         Me.ResumeLayout(False)

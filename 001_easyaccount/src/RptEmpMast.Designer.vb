@@ -36,31 +36,30 @@ Partial Class RptEmpMast
         Me.MobileCol = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.SuspendLayout()
         Me.SimpleButton1.Name = "SimpleButton1"
-        Me.SimpleButton1.Location = New System.Drawing.Point(660, 12)
+        Me.SimpleButton1.Location = New System.Drawing.Point(10, 13)
         Me.SimpleButton1.Size = New System.Drawing.Size(90, 24)
         Me.SimpleButton1.Text = "&Show"
         Me.DataGridView1.Name = "DataGridView1"
-        Me.DataGridView1.Location = New System.Drawing.Point(12, 72)
-        Me.DataGridView1.Size = New System.Drawing.Size(736, 380)
-        Me.DataGridView1.AllowUserToAddRows = False
+        Me.DataGridView1.Location = New System.Drawing.Point(10, 45)
+        Me.DataGridView1.Size = New System.Drawing.Size(560, 380)
         Me.DataGridView1.ReadOnly = True
+        Me.DataGridView1.AllowUserToAddRows = False
+        Me.DataGridView1.AllowUserToDeleteRows = False
         Me.DataGridView1.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.EmpCodeCol, Me.EmpNameCol, Me.DesignationCol, Me.DepartmentCol, Me.DOJCol, Me.MobileCol})
         Me.EmpCodeCol.Name = "EmpCodeCol"
-        Me.EmpCodeCol.HeaderText = "Code"
+        Me.EmpCodeCol.HeaderText = "Emp Code"
         Me.EmpNameCol.Name = "EmpNameCol"
         Me.EmpNameCol.HeaderText = "Employee"
-        Me.EmpNameCol.Width = 200
         Me.DesignationCol.Name = "DesignationCol"
         Me.DesignationCol.HeaderText = "Designation"
         Me.DepartmentCol.Name = "DepartmentCol"
         Me.DepartmentCol.HeaderText = "Department"
         Me.DOJCol.Name = "DOJCol"
-        Me.DOJCol.HeaderText = "Date of Joining"
+        Me.DOJCol.HeaderText = "Joined"
         Me.MobileCol.Name = "MobileCol"
         Me.MobileCol.HeaderText = "Mobile"
-        Me.Controls.Add(Me.SimpleButton1)
-        Me.Controls.Add(Me.DataGridView1)
-        Me.ClientSize = New System.Drawing.Size(760, 464)
+        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.SimpleButton1, Me.DataGridView1})
+        Me.ClientSize = New System.Drawing.Size(580, 435)
         Me.Name = "RptEmpMast"
         Me.Text = "Employee Master Report"
         Me.ResumeLayout(False)

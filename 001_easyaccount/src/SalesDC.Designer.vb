@@ -149,9 +149,7 @@ Partial Class SalesDC
         Me.ItemIDCol2 = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.SalesOrdIDCol2 = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.SalesOrderSelDetailBindingSource = New System.Windows.Forms.BindingSource(Me.components)
-        Me.ComboBoxEdit6 = New DevExpress.XtraEditors.ComboBoxEdit
         Me.GroupControl6 = New DevExpress.XtraEditors.GroupControl
-        Me.DateEdit2 = New DevExpress.XtraEditors.DateEdit
         Me.LabelControl29 = New DevExpress.XtraEditors.LabelControl
         Me.LabelControl30 = New DevExpress.XtraEditors.LabelControl
         Me.DGVItemMaster = New System.Windows.Forms.DataGridView
@@ -162,11 +160,8 @@ Partial Class SalesDC
         Me.GroupControl5 = New DevExpress.XtraEditors.GroupControl
         Me.SimpleButton2 = New DevExpress.XtraEditors.SimpleButton
         Me.SimpleButton1 = New DevExpress.XtraEditors.SimpleButton
-        Me.TextEdit25 = New DevExpress.XtraEditors.TextEdit
-        Me.TextEdit24 = New DevExpress.XtraEditors.TextEdit
         Me.TextEdit23 = New DevExpress.XtraEditors.TextEdit
         Me.TextEdit22 = New DevExpress.XtraEditors.TextEdit
-        Me.ComboBoxEdit5 = New DevExpress.XtraEditors.ComboBoxEdit
         Me.TextEdit21 = New DevExpress.XtraEditors.TextEdit
         Me.ComboBoxEdit4 = New DevExpress.XtraEditors.ComboBoxEdit
         Me.TextEdit20 = New DevExpress.XtraEditors.TextEdit
@@ -239,6 +234,11 @@ Partial Class SalesDC
         Me.PurBillDateCol = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.PurDCIDCol = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.ToolStripSeparator11 = New System.Windows.Forms.ToolStripSeparator()
+        Me.DateEdit2 = New DevExpress.XtraEditors.DateEdit()
+        Me.TextEdit25 = New DevExpress.XtraEditors.TextEdit()
+        Me.TextEdit24 = New DevExpress.XtraEditors.TextEdit()
+        Me.ComboBoxEdit5 = New DevExpress.XtraEditors.ComboBoxEdit()
+        Me.ComboBoxEdit6 = New DevExpress.XtraEditors.ComboBoxEdit()
         Me.ToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripLabel1 = New System.Windows.Forms.ToolStripLabel()
         Me.ToolStripSeparator2 = New System.Windows.Forms.ToolStripSeparator()
@@ -301,18 +301,14 @@ Partial Class SalesDC
         Me.GroupControl1.Controls.Add(Me.DGVPurBillDetailDesc)
         Me.GroupControl1.Controls.Add(Me.GroupControl10)
         Me.GroupControl1.Controls.Add(Me.DGVSalesItems)
-        Me.GroupControl1.Controls.Add(Me.ComboBoxEdit6)
         Me.GroupControl1.Controls.Add(Me.GroupControl6)
         Me.GroupControl1.Controls.Add(Me.PopupContainerControl1)
         Me.GroupControl1.Controls.Add(Me.LabelControl29)
         Me.GroupControl1.Controls.Add(Me.LabelControl30)
         Me.GroupControl1.Controls.Add(Me.DGVItemMaster)
         Me.GroupControl1.Controls.Add(Me.GroupControl5)
-        Me.GroupControl1.Controls.Add(Me.TextEdit25)
-        Me.GroupControl1.Controls.Add(Me.TextEdit24)
         Me.GroupControl1.Controls.Add(Me.TextEdit23)
         Me.GroupControl1.Controls.Add(Me.TextEdit22)
-        Me.GroupControl1.Controls.Add(Me.ComboBoxEdit5)
         Me.GroupControl1.Controls.Add(Me.TextEdit21)
         Me.GroupControl1.Controls.Add(Me.ComboBoxEdit4)
         Me.GroupControl1.Controls.Add(Me.TextEdit20)
@@ -350,6 +346,7 @@ Partial Class SalesDC
         Me.GroupControl7.Name = "GroupControl7"
         Me.GroupControl7.Size = New System.Drawing.Size(561, 160)
         Me.GroupControl7.Visible = False
+        Me.PopupContainerEdit2.EditValue = "Find Entry..."
         Me.PopupContainerEdit2.Location = New System.Drawing.Point(405, 22)
         Me.PopupContainerEdit2.Name = "PopupContainerEdit2"
         Me.PopupContainerEdit2.Properties.PopupControl = Me.PopupContainerControl1
@@ -365,17 +362,23 @@ Partial Class SalesDC
         Me.ComboBoxEdit2.Location = New System.Drawing.Point(104, 10)
         Me.ComboBoxEdit2.Name = "ComboBoxEdit2"
         Me.ComboBoxEdit2.Size = New System.Drawing.Size(171, 20)
+        Me.DateEdit5.EditValue = New Date(2008, 5, 20, 0, 0, 0, 0)
         Me.DateEdit5.Location = New System.Drawing.Point(70, 22)
         Me.DateEdit5.Name = "DateEdit5"
         Me.DateEdit5.Size = New System.Drawing.Size(89, 20)
+        Me.DateEdit6.EditValue = New Date(2008, 5, 20, 0, 0, 0, 0)
         Me.DateEdit6.Location = New System.Drawing.Point(179, 22)
         Me.DateEdit6.Name = "DateEdit6"
         Me.DateEdit6.Size = New System.Drawing.Size(89, 20)
+        Me.DataGridView3.AllowUserToAddRows = False
+        Me.DataGridView3.AllowUserToDeleteRows = False
         Me.DataGridView3.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DCDateCol, Me.DCNoCol, Me.SupNameCol, Me.IsDCUsedCol, Me.PurBillNoCol, Me.PurBillDateCol, Me.PurDCIDCol})
         Me.DataGridView3.Dock = System.Windows.Forms.DockStyle.Fill
         Me.DataGridView3.Location = New System.Drawing.Point(2, 47)
         Me.DataGridView3.Name = "DataGridView3"
+        Me.DataGridView3.ReadOnly = True
         Me.DataGridView3.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.DataGridView3.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.DataGridView3.Size = New System.Drawing.Size(557, 111)
         Me.ToolStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButton6, Me.ToolStripSeparator1, Me.ToolStripLabel2, Me.ToolStripLabel3, Me.ToolStripButton11, Me.ToolStripSeparator7, Me.ToolStripButton7, Me.ToolStripSeparator8, Me.ToolStripButton12, Me.ToolStripSeparator6, Me.ToolStripButton9, Me.ToolStripSeparator9, Me.ToolStripLabel4, Me.ToolStripSeparator10, Me.ToolStripButton8, Me.ToolStripSeparator11})
         Me.ToolStrip2.Location = New System.Drawing.Point(2, 22)
@@ -407,64 +410,83 @@ Partial Class SalesDC
         Me.ToolStripButton8.Name = "ToolStripButton8"
         Me.ToolStripButton8.Text = "Close"
         Me.EasyaccountDataSet1.DataSetName = "easyaccountDataSet1"
+        Me.GodownMastDataGridView.AllowUserToAddRows = False
+        Me.GodownMastDataGridView.AllowUserToDeleteRows = False
         Me.GodownMastDataGridView.AutoGenerateColumns = False
         Me.GodownMastDataGridView.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.GodownNameCol, Me.GodownIDCol})
         Me.GodownMastDataGridView.DataSource = Me.GodownMastBindingSource
         Me.GodownMastDataGridView.Location = New System.Drawing.Point(653, 3)
         Me.GodownMastDataGridView.Name = "GodownMastDataGridView"
+        Me.GodownMastDataGridView.ReadOnly = True
         Me.GodownMastDataGridView.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.GodownMastDataGridView.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.GodownMastDataGridView.Size = New System.Drawing.Size(224, 163)
         Me.GodownMastDataGridView.Visible = False
         Me.GodownNameCol.DataPropertyName = "GodownName"
         Me.GodownNameCol.HeaderText = "Godown Name"
         Me.GodownNameCol.Name = "GodownNameCol"
+        Me.GodownNameCol.ReadOnly = True
         Me.GodownIDCol.DataPropertyName = "GodownID"
         Me.GodownIDCol.HeaderText = "GodownID"
         Me.GodownIDCol.Name = "GodownIDCol"
+        Me.GodownIDCol.ReadOnly = True
         Me.GodownIDCol.Visible = False
         Me.GodownMastBindingSource.DataMember = "GodownMast"
         Me.GodownMastBindingSource.DataSource = Me.EasyaccountDataSet1
+        Me.PartyMastQueryDataGridView.AllowUserToAddRows = False
+        Me.PartyMastQueryDataGridView.AllowUserToDeleteRows = False
         Me.PartyMastQueryDataGridView.AutoGenerateColumns = False
         Me.PartyMastQueryDataGridView.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.NameCol, Me.PlaceCol, Me.DiscountCol, Me.StreetCol, Me.AreaCol, Me.PincodeCol, Me.PartyIDCol, Me.LedgerIDCol, Me.DisTypeCol})
         Me.PartyMastQueryDataGridView.DataSource = Me.PartyMastQueryBindingSource
         Me.PartyMastQueryDataGridView.Location = New System.Drawing.Point(60, 132)
         Me.PartyMastQueryDataGridView.Name = "PartyMastQueryDataGridView"
+        Me.PartyMastQueryDataGridView.ReadOnly = True
         Me.PartyMastQueryDataGridView.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.PartyMastQueryDataGridView.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.PartyMastQueryDataGridView.Size = New System.Drawing.Size(404, 196)
         Me.PartyMastQueryDataGridView.Visible = False
         Me.NameCol.DataPropertyName = "Name"
         Me.NameCol.HeaderText = "Customer Name"
         Me.NameCol.Name = "NameCol"
+        Me.NameCol.ReadOnly = True
         Me.PlaceCol.DataPropertyName = "Place"
         Me.PlaceCol.HeaderText = "Place"
         Me.PlaceCol.Name = "PlaceCol"
+        Me.PlaceCol.ReadOnly = True
         Me.DiscountCol.DataPropertyName = "Discount"
         Me.DiscountCol.HeaderText = "Discount"
         Me.DiscountCol.Name = "DiscountCol"
+        Me.DiscountCol.ReadOnly = True
         Me.DiscountCol.Visible = False
         Me.StreetCol.DataPropertyName = "Street"
         Me.StreetCol.HeaderText = "Street"
         Me.StreetCol.Name = "StreetCol"
+        Me.StreetCol.ReadOnly = True
         Me.StreetCol.Visible = False
         Me.AreaCol.DataPropertyName = "Area"
         Me.AreaCol.HeaderText = "Area"
         Me.AreaCol.Name = "AreaCol"
+        Me.AreaCol.ReadOnly = True
         Me.AreaCol.Visible = False
         Me.PincodeCol.DataPropertyName = "Pincode"
         Me.PincodeCol.HeaderText = "Pincode"
         Me.PincodeCol.Name = "PincodeCol"
+        Me.PincodeCol.ReadOnly = True
         Me.PincodeCol.Visible = False
         Me.PartyIDCol.DataPropertyName = "PartyID"
         Me.PartyIDCol.HeaderText = "PartyID"
         Me.PartyIDCol.Name = "PartyIDCol"
+        Me.PartyIDCol.ReadOnly = True
         Me.PartyIDCol.Visible = False
         Me.LedgerIDCol.DataPropertyName = "LedgerID"
         Me.LedgerIDCol.HeaderText = "LedgerID"
         Me.LedgerIDCol.Name = "LedgerIDCol"
+        Me.LedgerIDCol.ReadOnly = True
         Me.LedgerIDCol.Visible = False
         Me.DisTypeCol.DataPropertyName = "DisType"
         Me.DisTypeCol.HeaderText = "DisType"
         Me.DisTypeCol.Name = "DisTypeCol"
+        Me.DisTypeCol.ReadOnly = True
         Me.DisTypeCol.Visible = False
         Me.PartyMastQueryBindingSource.DataMember = "PartyMastQuery"
         Me.PartyMastQueryBindingSource.DataSource = Me.EasyaccountDataSet
@@ -489,6 +511,7 @@ Partial Class SalesDC
         Me.LabelControl26.Name = "LabelControl26"
         Me.LabelControl26.Size = New System.Drawing.Size(81, 13)
         Me.LabelControl26.Text = "Sales Ex Name"
+        Me.TextEdit15.EditValue = "0.00"
         Me.TextEdit15.Location = New System.Drawing.Point(122, 28)
         Me.TextEdit15.Name = "TextEdit15"
         Me.TextEdit15.Size = New System.Drawing.Size(90, 20)
@@ -517,6 +540,7 @@ Partial Class SalesDC
         Me.TextEdit1.Location = New System.Drawing.Point(147, 119)
         Me.TextEdit1.Name = "TextEdit1"
         Me.TextEdit1.Size = New System.Drawing.Size(238, 20)
+        Me.ComboBoxEdit7.EditValue = "None"
         Me.ComboBoxEdit7.Location = New System.Drawing.Point(306, 56)
         Me.ComboBoxEdit7.Name = "ComboBoxEdit7"
         Me.ComboBoxEdit7.Properties.Items.AddRange(New Object() {"Paid", "To Pay", "None"})
@@ -528,20 +552,26 @@ Partial Class SalesDC
         Me.TextEdit7.Location = New System.Drawing.Point(306, 35)
         Me.TextEdit7.Name = "TextEdit7"
         Me.TextEdit7.Size = New System.Drawing.Size(79, 20)
+        Me.DGVPurBillDetailDesc.AllowUserToAddRows = False
+        Me.DGVPurBillDetailDesc.AllowUserToDeleteRows = False
         Me.DGVPurBillDetailDesc.AutoGenerateColumns = False
         Me.DGVPurBillDetailDesc.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.PurQtyCol, Me.PurDescCol})
         Me.DGVPurBillDetailDesc.DataSource = Me.PurBillAllDetailBindingSource
         Me.DGVPurBillDetailDesc.Location = New System.Drawing.Point(501, 3)
         Me.DGVPurBillDetailDesc.Name = "DGVPurBillDetailDesc"
+        Me.DGVPurBillDetailDesc.ReadOnly = True
         Me.DGVPurBillDetailDesc.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.DGVPurBillDetailDesc.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.DGVPurBillDetailDesc.Size = New System.Drawing.Size(326, 161)
         Me.DGVPurBillDetailDesc.Visible = False
         Me.PurQtyCol.DataPropertyName = "Qty"
         Me.PurQtyCol.HeaderText = "Qty"
         Me.PurQtyCol.Name = "PurQtyCol"
+        Me.PurQtyCol.ReadOnly = True
         Me.PurDescCol.DataPropertyName = "Description"
         Me.PurDescCol.HeaderText = "Description"
         Me.PurDescCol.Name = "PurDescCol"
+        Me.PurDescCol.ReadOnly = True
         Me.PurBillAllDetailBindingSource.DataMember = "PurBillAllDetail"
         Me.PurBillAllDetailBindingSource.DataSource = Me.EasyaccountDataSet1
         Me.SimpleButton3.Location = New System.Drawing.Point(748, 1)
@@ -563,44 +593,43 @@ Partial Class SalesDC
         Me.SimpleButton5.Name = "SimpleButton5"
         Me.SimpleButton5.Size = New System.Drawing.Size(90, 20)
         Me.SimpleButton5.Text = "Clear All Data"
+        Me.DGVSalesItems.AllowUserToAddRows = False
+        Me.DGVSalesItems.AllowUserToDeleteRows = False
         Me.DGVSalesItems.AutoGenerateColumns = False
         Me.DGVSalesItems.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ItemCodeCol2, Me.ItemNameCol2, Me.ItemIDCol2, Me.SalesOrdIDCol2})
         Me.DGVSalesItems.DataSource = Me.SalesOrderSelDetailBindingSource
         Me.DGVSalesItems.Location = New System.Drawing.Point(501, 3)
         Me.DGVSalesItems.Name = "DGVSalesItems"
+        Me.DGVSalesItems.ReadOnly = True
         Me.DGVSalesItems.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.DGVSalesItems.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.DGVSalesItems.Size = New System.Drawing.Size(410, 161)
         Me.DGVSalesItems.Visible = False
         Me.ItemCodeCol2.DataPropertyName = "ItemCode"
         Me.ItemCodeCol2.HeaderText = "Item Code"
         Me.ItemCodeCol2.Name = "ItemCodeCol2"
+        Me.ItemCodeCol2.ReadOnly = True
         Me.ItemNameCol2.DataPropertyName = "ItemName"
         Me.ItemNameCol2.HeaderText = "Item Name"
         Me.ItemNameCol2.Name = "ItemNameCol2"
+        Me.ItemNameCol2.ReadOnly = True
         Me.ItemIDCol2.DataPropertyName = "ItemID"
         Me.ItemIDCol2.HeaderText = "ItemID"
         Me.ItemIDCol2.Name = "ItemIDCol2"
+        Me.ItemIDCol2.ReadOnly = True
         Me.ItemIDCol2.Visible = False
         Me.SalesOrdIDCol2.DataPropertyName = "SalesOrdID"
         Me.SalesOrdIDCol2.HeaderText = "SalesOrdID"
         Me.SalesOrdIDCol2.Name = "SalesOrdIDCol2"
+        Me.SalesOrdIDCol2.ReadOnly = True
         Me.SalesOrdIDCol2.Visible = False
         Me.SalesOrderSelDetailBindingSource.DataMember = "SalesOrderSelDetail"
         Me.SalesOrderSelDetailBindingSource.DataSource = Me.EasyaccountDataSet1
-        Me.ComboBoxEdit6.Location = New System.Drawing.Point(540, 423)
-        Me.ComboBoxEdit6.Name = "ComboBoxEdit6"
-        Me.ComboBoxEdit6.Size = New System.Drawing.Size(50, 20)
-        Me.ComboBoxEdit6.Visible = False
-        Me.ComboBoxEdit6.Properties.Items.AddRange(New Object() {"Direct DC", "PO DC"})
-        Me.GroupControl6.Controls.Add(Me.DateEdit2)
         Me.GroupControl6.Location = New System.Drawing.Point(12, 264)
         Me.GroupControl6.Name = "GroupControl6"
         Me.GroupControl6.Size = New System.Drawing.Size(290, 92)
         Me.GroupControl6.Text = "Additional Details"
         Me.GroupControl6.Visible = False
-        Me.DateEdit2.Location = New System.Drawing.Point(118, 23)
-        Me.DateEdit2.Name = "DateEdit2"
-        Me.DateEdit2.Size = New System.Drawing.Size(143, 20)
         Me.LabelControl29.Location = New System.Drawing.Point(154, 374)
         Me.LabelControl29.Name = "LabelControl29"
         Me.LabelControl29.Size = New System.Drawing.Size(7, 13)
@@ -609,23 +638,30 @@ Partial Class SalesDC
         Me.LabelControl30.Name = "LabelControl30"
         Me.LabelControl30.Size = New System.Drawing.Size(84, 13)
         Me.LabelControl30.Text = "Current Stock :"
+        Me.DGVItemMaster.AllowUserToAddRows = False
+        Me.DGVItemMaster.AllowUserToDeleteRows = False
         Me.DGVItemMaster.AutoGenerateColumns = False
         Me.DGVItemMaster.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ItemCodeCol1, Me.ItemNameCol1, Me.ItemIDCol1})
         Me.DGVItemMaster.DataSource = Me.ItemMasterBindingSource
         Me.DGVItemMaster.Location = New System.Drawing.Point(502, 4)
         Me.DGVItemMaster.Name = "DGVItemMaster"
+        Me.DGVItemMaster.ReadOnly = True
         Me.DGVItemMaster.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.DGVItemMaster.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.DGVItemMaster.Size = New System.Drawing.Size(410, 161)
         Me.DGVItemMaster.Visible = False
         Me.ItemCodeCol1.DataPropertyName = "ItemCode"
         Me.ItemCodeCol1.HeaderText = "Item Code"
         Me.ItemCodeCol1.Name = "ItemCodeCol1"
+        Me.ItemCodeCol1.ReadOnly = True
         Me.ItemNameCol1.DataPropertyName = "ItemName"
         Me.ItemNameCol1.HeaderText = "Item Name"
         Me.ItemNameCol1.Name = "ItemNameCol1"
+        Me.ItemNameCol1.ReadOnly = True
         Me.ItemIDCol1.DataPropertyName = "ItemID"
         Me.ItemIDCol1.HeaderText = "ItemID"
         Me.ItemIDCol1.Name = "ItemIDCol1"
+        Me.ItemIDCol1.ReadOnly = True
         Me.ItemIDCol1.Visible = False
         Me.ItemMasterBindingSource.DataMember = "ItemMaster"
         Me.ItemMasterBindingSource.DataSource = Me.EasyaccountDataSet
@@ -644,14 +680,6 @@ Partial Class SalesDC
         Me.SimpleButton1.Name = "SimpleButton1"
         Me.SimpleButton1.Size = New System.Drawing.Size(51, 26)
         Me.SimpleButton1.Text = "Yes"
-        Me.TextEdit25.Location = New System.Drawing.Point(855, 431)
-        Me.TextEdit25.Name = "TextEdit25"
-        Me.TextEdit25.Size = New System.Drawing.Size(41, 20)
-        Me.TextEdit25.Visible = False
-        Me.TextEdit24.Location = New System.Drawing.Point(688, 423)
-        Me.TextEdit24.Name = "TextEdit24"
-        Me.TextEdit24.Size = New System.Drawing.Size(51, 20)
-        Me.TextEdit24.Visible = False
         Me.TextEdit23.Location = New System.Drawing.Point(460, 199)
         Me.TextEdit23.Name = "TextEdit23"
         Me.TextEdit23.Size = New System.Drawing.Size(66, 20)
@@ -660,11 +688,6 @@ Partial Class SalesDC
         Me.TextEdit22.Name = "TextEdit22"
         Me.TextEdit22.Size = New System.Drawing.Size(27, 20)
         Me.TextEdit22.Visible = False
-        Me.ComboBoxEdit5.Location = New System.Drawing.Point(420, 195)
-        Me.ComboBoxEdit5.Name = "ComboBoxEdit5"
-        Me.ComboBoxEdit5.Size = New System.Drawing.Size(28, 20)
-        Me.ComboBoxEdit5.Visible = False
-        Me.ComboBoxEdit5.Properties.Items.AddRange(New Object() {"Paid", "To Pay", "None"})
         Me.TextEdit21.Location = New System.Drawing.Point(300, 199)
         Me.TextEdit21.Name = "TextEdit21"
         Me.TextEdit21.Size = New System.Drawing.Size(41, 20)
@@ -685,72 +708,99 @@ Partial Class SalesDC
         Me.TextEdit18.Name = "TextEdit18"
         Me.TextEdit18.Size = New System.Drawing.Size(49, 20)
         Me.TextEdit18.Visible = False
+        Me.DataGridView1.AllowUserToAddRows = False
+        Me.DataGridView1.AllowUserToDeleteRows = False
         Me.DataGridView1.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.SlNoCol, Me.ItemCodeCol, Me.ItemNameCol, Me.QtyCol, Me.QtyUnitCol, Me.FreeCol, Me.PriceCol, Me.PriceUnitCol, Me.DisCol, Me.AmountCol, Me.MainUnitCol, Me.InnerUnitCol, Me.UnitNosCol, Me.DecPlaceCol, Me.UnitTypeCol, Me.SalesPerCol, Me.ItemIDCol, Me.VATPerCol, Me.DutyTypeCol, Me.DescriptionCol, Me.SalesOrdIDCol, Me.GodNameCol, Me.GodIDCol, Me.OldItemIDCol})
         Me.DataGridView1.Location = New System.Drawing.Point(5, 167)
         Me.DataGridView1.Name = "DataGridView1"
+        Me.DataGridView1.ReadOnly = True
         Me.DataGridView1.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
         Me.DataGridView1.Size = New System.Drawing.Size(969, 189)
         Me.SlNoCol.HeaderText = "SlNo"
         Me.SlNoCol.Name = "SlNoCol"
+        Me.SlNoCol.ReadOnly = True
         Me.ItemCodeCol.HeaderText = "Item Code"
         Me.ItemCodeCol.Name = "ItemCodeCol"
+        Me.ItemCodeCol.ReadOnly = True
         Me.ItemNameCol.HeaderText = "Item Name"
         Me.ItemNameCol.Name = "ItemNameCol"
+        Me.ItemNameCol.ReadOnly = True
         Me.QtyCol.HeaderText = "Quantity"
         Me.QtyCol.Name = "QtyCol"
+        Me.QtyCol.ReadOnly = True
         Me.QtyUnitCol.HeaderText = "Unit"
         Me.QtyUnitCol.Name = "QtyUnitCol"
+        Me.QtyUnitCol.ReadOnly = True
         Me.FreeCol.HeaderText = "Free Nos"
         Me.FreeCol.Name = "FreeCol"
+        Me.FreeCol.ReadOnly = True
         Me.PriceCol.HeaderText = "Price"
         Me.PriceCol.Name = "PriceCol"
+        Me.PriceCol.ReadOnly = True
         Me.PriceUnitCol.HeaderText = "Per Unit"
         Me.PriceUnitCol.Name = "PriceUnitCol"
+        Me.PriceUnitCol.ReadOnly = True
         Me.DisCol.HeaderText = "Pr Dis %"
         Me.DisCol.Name = "DisCol"
+        Me.DisCol.ReadOnly = True
         Me.AmountCol.HeaderText = "Amount"
         Me.AmountCol.Name = "AmountCol"
+        Me.AmountCol.ReadOnly = True
         Me.MainUnitCol.HeaderText = "mainunit"
         Me.MainUnitCol.Name = "MainUnitCol"
+        Me.MainUnitCol.ReadOnly = True
         Me.MainUnitCol.Visible = False
         Me.InnerUnitCol.HeaderText = "innerunit"
         Me.InnerUnitCol.Name = "InnerUnitCol"
+        Me.InnerUnitCol.ReadOnly = True
         Me.InnerUnitCol.Visible = False
         Me.UnitNosCol.HeaderText = "unitnos"
         Me.UnitNosCol.Name = "UnitNosCol"
+        Me.UnitNosCol.ReadOnly = True
         Me.UnitNosCol.Visible = False
         Me.DecPlaceCol.HeaderText = "DecPlace"
         Me.DecPlaceCol.Name = "DecPlaceCol"
+        Me.DecPlaceCol.ReadOnly = True
         Me.DecPlaceCol.Visible = False
         Me.UnitTypeCol.HeaderText = "UnitType"
         Me.UnitTypeCol.Name = "UnitTypeCol"
+        Me.UnitTypeCol.ReadOnly = True
         Me.UnitTypeCol.Visible = False
         Me.SalesPerCol.HeaderText = "SalesPer"
         Me.SalesPerCol.Name = "SalesPerCol"
+        Me.SalesPerCol.ReadOnly = True
         Me.SalesPerCol.Visible = False
         Me.ItemIDCol.HeaderText = "ItemID"
         Me.ItemIDCol.Name = "ItemIDCol"
+        Me.ItemIDCol.ReadOnly = True
         Me.ItemIDCol.Visible = False
         Me.VATPerCol.HeaderText = "VATPerCol"
         Me.VATPerCol.Name = "VATPerCol"
+        Me.VATPerCol.ReadOnly = True
         Me.VATPerCol.Visible = False
         Me.DutyTypeCol.HeaderText = "dutytype"
         Me.DutyTypeCol.Name = "DutyTypeCol"
+        Me.DutyTypeCol.ReadOnly = True
         Me.DutyTypeCol.Visible = False
         Me.DescriptionCol.HeaderText = "Description"
         Me.DescriptionCol.Name = "DescriptionCol"
+        Me.DescriptionCol.ReadOnly = True
         Me.DescriptionCol.Visible = False
         Me.SalesOrdIDCol.HeaderText = "SalesOrdID"
         Me.SalesOrdIDCol.Name = "SalesOrdIDCol"
+        Me.SalesOrdIDCol.ReadOnly = True
         Me.SalesOrdIDCol.Visible = False
         Me.GodNameCol.HeaderText = "GodName"
         Me.GodNameCol.Name = "GodNameCol"
+        Me.GodNameCol.ReadOnly = True
         Me.GodNameCol.Visible = False
         Me.GodIDCol.HeaderText = "GodID"
         Me.GodIDCol.Name = "GodIDCol"
+        Me.GodIDCol.ReadOnly = True
         Me.GodIDCol.Visible = False
         Me.OldItemIDCol.HeaderText = "OldItemID"
         Me.OldItemIDCol.Name = "OldItemIDCol"
+        Me.OldItemIDCol.ReadOnly = True
         Me.OldItemIDCol.Visible = False
         Me.GroupControl2.Controls.Add(Me.TextEdit6)
         Me.GroupControl2.Controls.Add(Me.LabelControl7)
@@ -791,6 +841,7 @@ Partial Class SalesDC
         Me.LabelControl6.Name = "LabelControl6"
         Me.LabelControl6.Size = New System.Drawing.Size(27, 13)
         Me.LabelControl6.Text = "Area"
+        Me.DateEdit1.EditValue = New Date(2008, 5, 20, 0, 0, 0, 0)
         Me.DateEdit1.Location = New System.Drawing.Point(295, 30)
         Me.DateEdit1.Name = "DateEdit1"
         Me.DateEdit1.Size = New System.Drawing.Size(98, 20)
@@ -841,6 +892,7 @@ Partial Class SalesDC
         Me.TextEdit10.Location = New System.Drawing.Point(2, 1)
         Me.TextEdit10.Name = "TextEdit10"
         Me.TextEdit10.Size = New System.Drawing.Size(134, 20)
+        Me.CheckedComboBoxEdit1.EditValue = ""
         Me.CheckedComboBoxEdit1.Location = New System.Drawing.Point(107, 88)
         Me.CheckedComboBoxEdit1.Name = "CheckedComboBoxEdit1"
         Me.CheckedComboBoxEdit1.Size = New System.Drawing.Size(137, 20)
@@ -896,12 +948,34 @@ Partial Class SalesDC
         Me.PurDCIDCol.HeaderText = "DCID"
         Me.PurDCIDCol.Visible = False
         Me.ToolStripSeparator11.Name = "ToolStripSeparator11"
+        Me.DateEdit2.Name = "DateEdit2"
+        Me.DateEdit2.Location = New System.Drawing.Point(Me.TextEdit7.Left + 110, Me.TextEdit7.Top + 0)
+        Me.DateEdit2.Size = Me.TextEdit7.Size
+        Me.TextEdit25.Name = "TextEdit25"
+        Me.TextEdit25.Location = New System.Drawing.Point(Me.TextEdit8.Left + 160, Me.TextEdit8.Top + 0)
+        Me.TextEdit25.Size = Me.TextEdit8.Size
+        Me.TextEdit24.Name = "TextEdit24"
+        Me.TextEdit24.Location = New System.Drawing.Point(Me.TextEdit9.Left + 270, Me.TextEdit9.Top + 0)
+        Me.TextEdit24.Size = Me.TextEdit9.Size
+        Me.ComboBoxEdit5.Name = "ComboBoxEdit5"
+        Me.ComboBoxEdit5.Location = New System.Drawing.Point(Me.TextEdit9.Left + 160, Me.TextEdit9.Top + 0)
+        Me.ComboBoxEdit5.Size = Me.TextEdit9.Size
+        Me.ComboBoxEdit5.Properties.Items.AddRange(New Object() {"Paid", "To Pay", "None"})
+        Me.ComboBoxEdit6.Name = "ComboBoxEdit6"
+        Me.ComboBoxEdit6.Location = New System.Drawing.Point(Me.TextEdit7.Left + 220, Me.TextEdit7.Top + 0)
+        Me.ComboBoxEdit6.Size = Me.TextEdit7.Size
+        Me.ComboBoxEdit6.Properties.Items.AddRange(New Object() {"Direct DC", "PO DC"})
         Me.ToolStripMenuItem2.Name = "ToolStripMenuItem2"
         Me.ToolStripMenuItem2.Text = "Print"
         Me.ToolStripLabel1.Name = "ToolStripLabel1"
         Me.ToolStripLabel1.Text = "Open Sales DC"
         Me.ToolStripSeparator2.Name = "ToolStripSeparator2"
         Me.ToolStripSeparator3.Name = "ToolStripSeparator3"
+        Me.Controls.Add(Me.DateEdit2)
+        Me.Controls.Add(Me.TextEdit25)
+        Me.Controls.Add(Me.TextEdit24)
+        Me.Controls.Add(Me.ComboBoxEdit5)
+        Me.Controls.Add(Me.ComboBoxEdit6)
         Me.Controls.Add(Me.GroupControl1)
         Me.Controls.Add(Me.ToolStrip1)
         Me.Controls.Add(Me.StatusStrip1)

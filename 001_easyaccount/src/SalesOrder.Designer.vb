@@ -142,7 +142,6 @@ Partial Class SalesOrder
         Me.ItemNameCol1 = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.ItemIDCol1 = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.ItemMasterBindingSource = New System.Windows.Forms.BindingSource(Me.components)
-        Me.TextEdit14 = New DevExpress.XtraEditors.TextEdit
         Me.LedMastQueryDataGridView = New System.Windows.Forms.DataGridView
         Me.LedgerNameCol = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.LedgerIDCol2 = New System.Windows.Forms.DataGridViewTextBoxColumn
@@ -246,6 +245,7 @@ Partial Class SalesOrder
         Me.ToolStripSeparator2 = New System.Windows.Forms.ToolStripSeparator()
         Me.ToolStripSeparator3 = New System.Windows.Forms.ToolStripSeparator()
         Me.ViewSalesOrderToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.TextEdit14 = New DevExpress.XtraEditors.TextEdit()
         Me.ErrorProvider1.ContainerControl = Me
         Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileToolStripMenuItem})
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
@@ -315,7 +315,6 @@ Partial Class SalesOrder
         Me.GroupControl1.Controls.Add(Me.LabelControl29)
         Me.GroupControl1.Controls.Add(Me.LabelControl30)
         Me.GroupControl1.Controls.Add(Me.ItemMasterDataGridView)
-        Me.GroupControl1.Controls.Add(Me.TextEdit14)
         Me.GroupControl1.Controls.Add(Me.LedMastQueryDataGridView)
         Me.GroupControl1.Controls.Add(Me.GroupControl5)
         Me.GroupControl1.Controls.Add(Me.TextEdit25)
@@ -353,6 +352,7 @@ Partial Class SalesOrder
         Me.GroupControl7.Name = "GroupControl7"
         Me.GroupControl7.Size = New System.Drawing.Size(561, 160)
         Me.GroupControl7.Visible = False
+        Me.PopupContainerEdit2.EditValue = "Find Entry..."
         Me.PopupContainerEdit2.Location = New System.Drawing.Point(405, 22)
         Me.PopupContainerEdit2.Name = "PopupContainerEdit2"
         Me.PopupContainerEdit2.Properties.PopupControl = Me.PopupContainerControl1
@@ -368,30 +368,42 @@ Partial Class SalesOrder
         Me.ComboBoxEdit2.Location = New System.Drawing.Point(104, 10)
         Me.ComboBoxEdit2.Name = "ComboBoxEdit2"
         Me.ComboBoxEdit2.Size = New System.Drawing.Size(171, 20)
+        Me.DateEdit4.EditValue = New Date(2008, 5, 20, 0, 0, 0, 0)
         Me.DateEdit4.Location = New System.Drawing.Point(70, 22)
         Me.DateEdit4.Name = "DateEdit4"
         Me.DateEdit4.Size = New System.Drawing.Size(89, 20)
+        Me.DateEdit5.EditValue = New Date(2008, 5, 20, 0, 0, 0, 0)
         Me.DateEdit5.Location = New System.Drawing.Point(179, 22)
         Me.DateEdit5.Name = "DateEdit5"
         Me.DateEdit5.Size = New System.Drawing.Size(89, 20)
+        Me.DataGridView3.AllowUserToAddRows = False
+        Me.DataGridView3.AllowUserToDeleteRows = False
         Me.DataGridView3.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DateCol, Me.BillNoCol, Me.BillNameCol, Me.SubTotalCol, Me.BillAmountCol, Me.BillIDCol})
         Me.DataGridView3.Dock = System.Windows.Forms.DockStyle.Fill
         Me.DataGridView3.Location = New System.Drawing.Point(2, 47)
         Me.DataGridView3.Name = "DataGridView3"
+        Me.DataGridView3.ReadOnly = True
         Me.DataGridView3.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.DataGridView3.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.DataGridView3.Size = New System.Drawing.Size(557, 111)
         Me.DateCol.HeaderText = "Bill Date"
         Me.DateCol.Name = "DateCol"
+        Me.DateCol.ReadOnly = True
         Me.BillNoCol.HeaderText = "Bill No"
         Me.BillNoCol.Name = "BillNoCol"
+        Me.BillNoCol.ReadOnly = True
         Me.BillNameCol.HeaderText = "Bill Name"
         Me.BillNameCol.Name = "BillNameCol"
+        Me.BillNameCol.ReadOnly = True
         Me.SubTotalCol.HeaderText = "Sub Total"
         Me.SubTotalCol.Name = "SubTotalCol"
+        Me.SubTotalCol.ReadOnly = True
         Me.BillAmountCol.HeaderText = "Bill Amount"
         Me.BillAmountCol.Name = "BillAmountCol"
+        Me.BillAmountCol.ReadOnly = True
         Me.BillIDCol.HeaderText = "BillID"
         Me.BillIDCol.Name = "BillIDCol"
+        Me.BillIDCol.ReadOnly = True
         Me.BillIDCol.Visible = False
         Me.ToolStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButton6, Me.ToolStripSeparator1, Me.ToolStripLabel2, Me.ToolStripLabel3, Me.ToolStripButton11, Me.ToolStripSeparator7, Me.ToolStripButton7, Me.ToolStripSeparator8, Me.ToolStripButton12, Me.ToolStripSeparator6, Me.ToolStripButton9, Me.ToolStripSeparator9, Me.ToolStripLabel4, Me.ToolStripSeparator10, Me.ToolStripButton8, Me.ToolStripSeparator11})
         Me.ToolStrip2.Location = New System.Drawing.Point(2, 22)
@@ -434,51 +446,65 @@ Partial Class SalesOrder
         Me.SimpleButton9.Name = "SimpleButton9"
         Me.SimpleButton9.Size = New System.Drawing.Size(18, 19)
         Me.SimpleButton9.Text = "h"
+        Me.PartyMastQueryDataGridView.AllowUserToAddRows = False
+        Me.PartyMastQueryDataGridView.AllowUserToDeleteRows = False
         Me.PartyMastQueryDataGridView.AutoGenerateColumns = False
         Me.PartyMastQueryDataGridView.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.NameCol, Me.PlaceCol, Me.DiscountCol, Me.PriceGroupCol, Me.StreetCol, Me.AreaCol, Me.PincodeCol, Me.PartyIDCol, Me.LedgerIDCol, Me.DisTypeCol})
         Me.PartyMastQueryDataGridView.DataSource = Me.PartyMastQueryBindingSource
         Me.PartyMastQueryDataGridView.Location = New System.Drawing.Point(60, 132)
         Me.PartyMastQueryDataGridView.Name = "PartyMastQueryDataGridView"
+        Me.PartyMastQueryDataGridView.ReadOnly = True
         Me.PartyMastQueryDataGridView.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.PartyMastQueryDataGridView.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.PartyMastQueryDataGridView.Size = New System.Drawing.Size(404, 196)
         Me.PartyMastQueryDataGridView.Visible = False
         Me.NameCol.DataPropertyName = "Name"
         Me.NameCol.HeaderText = "Customer Name"
         Me.NameCol.Name = "NameCol"
+        Me.NameCol.ReadOnly = True
         Me.PlaceCol.DataPropertyName = "Place"
         Me.PlaceCol.HeaderText = "Place"
         Me.PlaceCol.Name = "PlaceCol"
+        Me.PlaceCol.ReadOnly = True
         Me.DiscountCol.DataPropertyName = "Discount"
         Me.DiscountCol.HeaderText = "Discount"
         Me.DiscountCol.Name = "DiscountCol"
+        Me.DiscountCol.ReadOnly = True
         Me.DiscountCol.Visible = False
         Me.PriceGroupCol.DataPropertyName = "PriceGroup"
         Me.PriceGroupCol.HeaderText = "PriceGroup"
         Me.PriceGroupCol.Name = "PriceGroupCol"
+        Me.PriceGroupCol.ReadOnly = True
         Me.PriceGroupCol.Visible = False
         Me.StreetCol.DataPropertyName = "Street"
         Me.StreetCol.HeaderText = "Street"
         Me.StreetCol.Name = "StreetCol"
+        Me.StreetCol.ReadOnly = True
         Me.StreetCol.Visible = False
         Me.AreaCol.DataPropertyName = "Area"
         Me.AreaCol.HeaderText = "Area"
         Me.AreaCol.Name = "AreaCol"
+        Me.AreaCol.ReadOnly = True
         Me.AreaCol.Visible = False
         Me.PincodeCol.DataPropertyName = "Pincode"
         Me.PincodeCol.HeaderText = "Pincode"
         Me.PincodeCol.Name = "PincodeCol"
+        Me.PincodeCol.ReadOnly = True
         Me.PincodeCol.Visible = False
         Me.PartyIDCol.DataPropertyName = "PartyID"
         Me.PartyIDCol.HeaderText = "PartyID"
         Me.PartyIDCol.Name = "PartyIDCol"
+        Me.PartyIDCol.ReadOnly = True
         Me.PartyIDCol.Visible = False
         Me.LedgerIDCol.DataPropertyName = "LedgerID"
         Me.LedgerIDCol.HeaderText = "LedgerID"
         Me.LedgerIDCol.Name = "LedgerIDCol"
+        Me.LedgerIDCol.ReadOnly = True
         Me.LedgerIDCol.Visible = False
         Me.DisTypeCol.DataPropertyName = "DisType"
         Me.DisTypeCol.HeaderText = "DisType"
         Me.DisTypeCol.Name = "DisTypeCol"
+        Me.DisTypeCol.ReadOnly = True
         Me.DisTypeCol.Visible = False
         Me.PartyMastQueryBindingSource.DataMember = "PartyMastQuery"
         Me.PartyMastQueryBindingSource.DataSource = Me.EasyaccountDataSet
@@ -495,9 +521,11 @@ Partial Class SalesOrder
         Me.LabelControl26.Name = "LabelControl26"
         Me.LabelControl26.Size = New System.Drawing.Size(81, 13)
         Me.LabelControl26.Text = "Sales Ex Name"
+        Me.TextEdit16.EditValue = "0.00"
         Me.TextEdit16.Location = New System.Drawing.Point(122, 49)
         Me.TextEdit16.Name = "TextEdit16"
         Me.TextEdit16.Size = New System.Drawing.Size(89, 20)
+        Me.TextEdit15.EditValue = "0.00"
         Me.TextEdit15.Location = New System.Drawing.Point(122, 28)
         Me.TextEdit15.Name = "TextEdit15"
         Me.TextEdit15.Size = New System.Drawing.Size(90, 20)
@@ -519,6 +547,7 @@ Partial Class SalesOrder
         Me.LabelControl9.Name = "LabelControl9"
         Me.LabelControl9.Size = New System.Drawing.Size(86, 13)
         Me.LabelControl9.Text = "Packing Details"
+        Me.ComboBoxEdit7.EditValue = "None"
         Me.ComboBoxEdit7.Location = New System.Drawing.Point(306, 56)
         Me.ComboBoxEdit7.Name = "ComboBoxEdit7"
         Me.ComboBoxEdit7.Properties.Items.AddRange(New Object() {"Paid", "To Pay", "None"})
@@ -540,6 +569,7 @@ Partial Class SalesOrder
         Me.GroupControl12.Text = "Price Include Tax"
         Me.GroupControl12.Visible = False
         Me.TextEdit30.Dock = System.Windows.Forms.DockStyle.Top
+        Me.TextEdit30.EditValue = "0.00"
         Me.TextEdit30.Location = New System.Drawing.Point(2, 22)
         Me.TextEdit30.Name = "TextEdit30"
         Me.TextEdit30.Size = New System.Drawing.Size(112, 20)
@@ -559,6 +589,7 @@ Partial Class SalesOrder
         Me.TextBox1.Name = "TextBox1"
         Me.TextBox1.ScrollBars = System.Windows.Forms.ScrollBars.Both
         Me.TextBox1.Size = New System.Drawing.Size(795, 378)
+        Me.ComboBoxEdit6.EditValue = "Add"
         Me.ComboBoxEdit6.Location = New System.Drawing.Point(540, 423)
         Me.ComboBoxEdit6.Name = "ComboBoxEdit6"
         Me.ComboBoxEdit6.Size = New System.Drawing.Size(50, 20)
@@ -571,48 +602,58 @@ Partial Class SalesOrder
         Me.LabelControl30.Name = "LabelControl30"
         Me.LabelControl30.Size = New System.Drawing.Size(84, 13)
         Me.LabelControl30.Text = "Current Stock :"
+        Me.ItemMasterDataGridView.AllowUserToAddRows = False
+        Me.ItemMasterDataGridView.AllowUserToDeleteRows = False
         Me.ItemMasterDataGridView.AutoGenerateColumns = False
         Me.ItemMasterDataGridView.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ItemCodeCol1, Me.ItemNameCol1, Me.ItemIDCol1})
         Me.ItemMasterDataGridView.DataSource = Me.ItemMasterBindingSource
         Me.ItemMasterDataGridView.Location = New System.Drawing.Point(502, 4)
         Me.ItemMasterDataGridView.Name = "ItemMasterDataGridView"
+        Me.ItemMasterDataGridView.ReadOnly = True
         Me.ItemMasterDataGridView.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.ItemMasterDataGridView.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.ItemMasterDataGridView.Size = New System.Drawing.Size(410, 161)
         Me.ItemMasterDataGridView.Visible = False
         Me.ItemCodeCol1.DataPropertyName = "ItemCode"
         Me.ItemCodeCol1.HeaderText = "Item Code"
         Me.ItemCodeCol1.Name = "ItemCodeCol1"
+        Me.ItemCodeCol1.ReadOnly = True
         Me.ItemNameCol1.DataPropertyName = "ItemName"
         Me.ItemNameCol1.HeaderText = "Item Name"
         Me.ItemNameCol1.Name = "ItemNameCol1"
+        Me.ItemNameCol1.ReadOnly = True
         Me.ItemIDCol1.DataPropertyName = "ItemID"
         Me.ItemIDCol1.HeaderText = "ItemID"
         Me.ItemIDCol1.Name = "ItemIDCol1"
+        Me.ItemIDCol1.ReadOnly = True
         Me.ItemIDCol1.Visible = False
         Me.ItemMasterBindingSource.DataMember = "ItemMaster"
         Me.ItemMasterBindingSource.DataSource = Me.EasyaccountDataSet
-        Me.TextEdit14.Location = New System.Drawing.Point(540, 199)
-        Me.TextEdit14.Name = "TextEdit14"
-        Me.TextEdit14.Size = New System.Drawing.Size(66, 20)
-        Me.TextEdit14.Visible = False
+        Me.LedMastQueryDataGridView.AllowUserToAddRows = False
+        Me.LedMastQueryDataGridView.AllowUserToDeleteRows = False
         Me.LedMastQueryDataGridView.AutoGenerateColumns = False
         Me.LedMastQueryDataGridView.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.LedgerNameCol, Me.LedgerIDCol2, Me.SubGroupCol})
         Me.LedMastQueryDataGridView.DataSource = Me.LedMastQueryBindingSource
         Me.LedMastQueryDataGridView.Location = New System.Drawing.Point(649, 4)
         Me.LedMastQueryDataGridView.Name = "LedMastQueryDataGridView"
+        Me.LedMastQueryDataGridView.ReadOnly = True
         Me.LedMastQueryDataGridView.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.LedMastQueryDataGridView.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.LedMastQueryDataGridView.Size = New System.Drawing.Size(325, 352)
         Me.LedMastQueryDataGridView.Visible = False
         Me.LedgerNameCol.DataPropertyName = "LedgerName"
         Me.LedgerNameCol.HeaderText = "Additional Details"
         Me.LedgerNameCol.Name = "LedgerNameCol"
+        Me.LedgerNameCol.ReadOnly = True
         Me.LedgerIDCol2.DataPropertyName = "LedgerID"
         Me.LedgerIDCol2.HeaderText = "LedgerID"
         Me.LedgerIDCol2.Name = "LedgerIDCol2"
+        Me.LedgerIDCol2.ReadOnly = True
         Me.LedgerIDCol2.Visible = False
         Me.SubGroupCol.DataPropertyName = "SubGroup"
         Me.SubGroupCol.HeaderText = "SubGroup"
         Me.SubGroupCol.Name = "SubGroupCol"
+        Me.SubGroupCol.ReadOnly = True
         Me.SubGroupCol.Visible = False
         Me.LedMastQueryBindingSource.DataMember = "LedMastQuery"
         Me.LedMastQueryBindingSource.DataSource = Me.EasyaccountDataSet
@@ -671,6 +712,7 @@ Partial Class SalesOrder
         Me.TextEdit18.Name = "TextEdit18"
         Me.TextEdit18.Size = New System.Drawing.Size(49, 20)
         Me.TextEdit18.Visible = False
+        Me.TextEdit17.EditValue = "0.00"
         Me.TextEdit17.Location = New System.Drawing.Point(883, 502)
         Me.TextEdit17.Name = "TextEdit17"
         Me.TextEdit17.Size = New System.Drawing.Size(65, 20)
@@ -694,80 +736,112 @@ Partial Class SalesOrder
         Me.LabelControl18.Name = "LabelControl18"
         Me.LabelControl18.Size = New System.Drawing.Size(60, 16)
         Me.LabelControl18.Text = "Sub Total"
+        Me.DataGridView2.AllowUserToAddRows = False
+        Me.DataGridView2.AllowUserToDeleteRows = False
         Me.DataGridView2.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.AddLessCol, Me.DetailsCol, Me.AmountCol1, Me.LedgerIDCol1, Me.TaxPerCol, Me.TaxTypeCol})
         Me.DataGridView2.Location = New System.Drawing.Point(470, 393)
         Me.DataGridView2.Name = "DataGridView2"
+        Me.DataGridView2.ReadOnly = True
         Me.DataGridView2.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
         Me.DataGridView2.Size = New System.Drawing.Size(504, 107)
         Me.AddLessCol.HeaderText = "Add/Less"
         Me.AddLessCol.Name = "AddLessCol"
+        Me.AddLessCol.ReadOnly = True
         Me.DetailsCol.HeaderText = "Details"
         Me.DetailsCol.Name = "DetailsCol"
+        Me.DetailsCol.ReadOnly = True
         Me.AmountCol1.HeaderText = "Amount"
         Me.AmountCol1.Name = "AmountCol1"
+        Me.AmountCol1.ReadOnly = True
         Me.LedgerIDCol1.HeaderText = "LedgerID"
         Me.LedgerIDCol1.Name = "LedgerIDCol1"
+        Me.LedgerIDCol1.ReadOnly = True
         Me.LedgerIDCol1.Visible = False
         Me.TaxPerCol.HeaderText = "TaxPer"
         Me.TaxPerCol.Name = "TaxPerCol"
+        Me.TaxPerCol.ReadOnly = True
         Me.TaxPerCol.Visible = False
         Me.TaxTypeCol.HeaderText = "taxtype"
         Me.TaxTypeCol.Name = "TaxTypeCol"
+        Me.TaxTypeCol.ReadOnly = True
         Me.TaxTypeCol.Visible = False
+        Me.DataGridView1.AllowUserToAddRows = False
+        Me.DataGridView1.AllowUserToDeleteRows = False
         Me.DataGridView1.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.SlNoCol, Me.ItemCodeCol, Me.ItemNameCol, Me.QtyCol, Me.QtyUnitCol, Me.FreeCol, Me.PriceCol, Me.PriceUnitCol, Me.DisCol, Me.AmountCol, Me.MainUnitCol, Me.InnerUnitCol, Me.UnitNosCol, Me.DecPlaceCol, Me.UnitTypeCol, Me.SalesPerCol, Me.ItemIDCol, Me.VATPerCol, Me.DutyTypeCol, Me.OldItemIDCol})
         Me.DataGridView1.Location = New System.Drawing.Point(5, 167)
         Me.DataGridView1.Name = "DataGridView1"
+        Me.DataGridView1.ReadOnly = True
         Me.DataGridView1.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
         Me.DataGridView1.Size = New System.Drawing.Size(969, 189)
         Me.SlNoCol.HeaderText = "SlNo"
         Me.SlNoCol.Name = "SlNoCol"
+        Me.SlNoCol.ReadOnly = True
         Me.ItemCodeCol.HeaderText = "Item Code"
         Me.ItemCodeCol.Name = "ItemCodeCol"
+        Me.ItemCodeCol.ReadOnly = True
         Me.ItemNameCol.HeaderText = "Item Name"
         Me.ItemNameCol.Name = "ItemNameCol"
+        Me.ItemNameCol.ReadOnly = True
         Me.QtyCol.HeaderText = "Quantity"
         Me.QtyCol.Name = "QtyCol"
+        Me.QtyCol.ReadOnly = True
         Me.QtyUnitCol.HeaderText = "Unit"
         Me.QtyUnitCol.Name = "QtyUnitCol"
+        Me.QtyUnitCol.ReadOnly = True
         Me.FreeCol.HeaderText = "Free Nos"
         Me.FreeCol.Name = "FreeCol"
+        Me.FreeCol.ReadOnly = True
         Me.PriceCol.HeaderText = "Price"
         Me.PriceCol.Name = "PriceCol"
+        Me.PriceCol.ReadOnly = True
         Me.PriceUnitCol.HeaderText = "Per Unit"
         Me.PriceUnitCol.Name = "PriceUnitCol"
+        Me.PriceUnitCol.ReadOnly = True
         Me.DisCol.HeaderText = "Pr Dis %"
         Me.DisCol.Name = "DisCol"
+        Me.DisCol.ReadOnly = True
         Me.AmountCol.HeaderText = "Amount"
         Me.AmountCol.Name = "AmountCol"
+        Me.AmountCol.ReadOnly = True
         Me.MainUnitCol.HeaderText = "mainunit"
         Me.MainUnitCol.Name = "MainUnitCol"
+        Me.MainUnitCol.ReadOnly = True
         Me.MainUnitCol.Visible = False
         Me.InnerUnitCol.HeaderText = "innerunit"
         Me.InnerUnitCol.Name = "InnerUnitCol"
+        Me.InnerUnitCol.ReadOnly = True
         Me.InnerUnitCol.Visible = False
         Me.UnitNosCol.HeaderText = "unitnos"
         Me.UnitNosCol.Name = "UnitNosCol"
+        Me.UnitNosCol.ReadOnly = True
         Me.UnitNosCol.Visible = False
         Me.DecPlaceCol.HeaderText = "DecPlace"
         Me.DecPlaceCol.Name = "DecPlaceCol"
+        Me.DecPlaceCol.ReadOnly = True
         Me.DecPlaceCol.Visible = False
         Me.UnitTypeCol.HeaderText = "UnitType"
         Me.UnitTypeCol.Name = "UnitTypeCol"
+        Me.UnitTypeCol.ReadOnly = True
         Me.UnitTypeCol.Visible = False
         Me.SalesPerCol.HeaderText = "SalesPer"
         Me.SalesPerCol.Name = "SalesPerCol"
+        Me.SalesPerCol.ReadOnly = True
         Me.SalesPerCol.Visible = False
         Me.ItemIDCol.HeaderText = "ItemID"
         Me.ItemIDCol.Name = "ItemIDCol"
+        Me.ItemIDCol.ReadOnly = True
         Me.ItemIDCol.Visible = False
         Me.VATPerCol.HeaderText = "VATPerCol"
         Me.VATPerCol.Name = "VATPerCol"
+        Me.VATPerCol.ReadOnly = True
         Me.VATPerCol.Visible = False
         Me.DutyTypeCol.HeaderText = "dutytype"
         Me.DutyTypeCol.Name = "DutyTypeCol"
+        Me.DutyTypeCol.ReadOnly = True
         Me.DutyTypeCol.Visible = False
         Me.OldItemIDCol.HeaderText = "OldItemID"
         Me.OldItemIDCol.Name = "OldItemIDCol"
+        Me.OldItemIDCol.ReadOnly = True
         Me.OldItemIDCol.Visible = False
         Me.GroupControl2.Controls.Add(Me.TextEdit6)
         Me.GroupControl2.Controls.Add(Me.LabelControl7)
@@ -811,6 +885,7 @@ Partial Class SalesOrder
         Me.LabelControl6.Name = "LabelControl6"
         Me.LabelControl6.Size = New System.Drawing.Size(27, 13)
         Me.LabelControl6.Text = "Area"
+        Me.DateEdit1.EditValue = New Date(2008, 5, 20, 0, 0, 0, 0)
         Me.DateEdit1.Location = New System.Drawing.Point(295, 30)
         Me.DateEdit1.Name = "DateEdit1"
         Me.DateEdit1.Size = New System.Drawing.Size(98, 20)
@@ -961,8 +1036,12 @@ Partial Class SalesOrder
         Me.ToolStripSeparator3.Name = "ToolStripSeparator3"
         Me.ViewSalesOrderToolStripMenuItem.Name = "ViewSalesOrderToolStripMenuItem"
         Me.ViewSalesOrderToolStripMenuItem.Text = "Open Sales Order"
+        Me.TextEdit14.Name = "TextEdit14"
+        Me.TextEdit14.Location = New System.Drawing.Point(Me.TextEdit13.Left + 0, Me.TextEdit13.Top + 22)
+        Me.TextEdit14.Size = Me.TextEdit13.Size
         Me.GroupControl1.Controls.Add(Me.CheckEdit1)
         Me.GroupControl1.Controls.Add(Me.GroupControl6)
+        Me.GroupControl3.Controls.Add(Me.TextEdit14)
         Me.Controls.Add(Me.GroupControl1)
         Me.Controls.Add(Me.ToolStrip1)
         Me.Controls.Add(Me.StatusStrip1)

@@ -243,10 +243,10 @@ Partial Public Class TDSSalary
         sqlcmd.Parameters.AddWithValue("@payeecat", Trim(TextEdit4.Text))
         sqlcmd.Parameters.AddWithValue("@tdscat", Trim(TextEdit1.Text))
 
-        ' TaxDedID is an Integer, so comparing it with Nothing is comparing it with 0. A zero id
-        ' takes the insert path and needs the RSave right. Any other value takes the update path
-        ' and needs RModify.
-        If TaxDedID = Nothing Then
+        ' TDSPayeeID is an Integer, so comparing it with Nothing is comparing it with 0. A zero id
+        ' (a payee not yet stored) takes the insert path and needs the RSave right. Any other value
+        ' takes the update path and needs RModify.
+        If TDSPayeeID = Nothing Then
             If Not (GeneralSetting.HaveRight(Me.Name, "RSave")) Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
                 Exit Sub

@@ -1,0 +1,328 @@
+Imports System.IO
+Imports System.Reflection
+Imports easyaccount
+
+''' <summary>The company, user and settings jobs of Main (issue 6), each opened from Main.</summary>
+Public Class CompanyUserTests
+    ''' <summary>Runs the steps inside a form that the next command shows modally (ShowDialog), once it is up.</summary>
+    Private Shared Sub WhenShown(ByVal Frm As Form, ByVal Steps As Action)
+        AddHandler Frm.Shown, Sub(s, e) Frm.BeginInvoke(Steps)
+    End Sub
+
+    ''' <summary>A mouse click on a control that has no PerformClick (a label).</summary>
+    Private Shared Sub ClickOn(ByVal Target As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Target, New Object() {EventArgs.Empty})
+    End Sub
+
+    Private Shared Function Main() As easyaccount.Main
+        Session.SignIn()
+        Session.Forms.Main.Show()
+        Return Session.Forms.Main
+    End Function
+
+    <Fact>
+    Public Sub OpenCompanyLoadsTheChosenCompany()
+        Ui.Run(Sub()
+                   Dim Frm = Main()
+                   While Frm.BackgroundWorker1.IsBusy
+                       Ui.Pump()
+                   End While
+                   GeneralSetting.MyCompanyName = ""
+                   Dim Chooser = Session.Forms.CompSel
+                   WhenShown(Chooser, Sub() Session.Press(Chooser.CompmastDataGridView, Keys.Enter))
+                   Frm.OpenCompanyToolStripMenuItem.PerformClick()
+                   Assert.Equal("Demo Company", GeneralSetting.MyCompanyName)
+                   Assert.Equal("Current Period : 2026-2027", Frm.Label7.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub NewCompanyIsHiddenInDemoModeAndCompSavesACompany()
+        Ui.Run(Sub()
+                   Dim Frm = Main()
+                   Assert.False(Frm.NewCompanyToolStripMenuItem.Available)
+                   Dim Comp = Session.Forms.comp
+                   WhenShown(Comp, Sub()
+                                       Comp.TextEdit1.Text = "Test Traders"
+                                       Session.Press(Comp.TextEdit1, Keys.Enter)
+                                       Comp.TextEdit6.Text = "TT"
+                                       Comp.TextEdit4.Text = "Chennai"
+                                       Comp.TextEdit12.Text = "Rupees"
+                                       Comp.TextEdit18.Text = "Rs"
+                                       Comp.TextEdit19.Text = "."
+                                       Comp.ComboBoxEdit3.Text = "99,99,99,999.00"
+                                       Comp.ComboBoxEdit4.Text = "0.00"
+                                       Comp.ComboBoxEdit2.Text = "dd/MM/yyyy"
+                                       Comp.SimpleButton1.PerformClick()
+                                       Comp.ToolStripButton3.PerformClick()
+                                   End Sub)
+                   Frm.SimpleButton43.PerformClick()
+                   Assert.Contains("Saved Successfully..!!", Ui.Shown)
+                   Dim ID = Session.Scalar("SELECT compid FROM compmast WHERE compname=@p0", "Test Traders")
+                   Assert.Equal(1, CInt(Session.Scalar("SELECT COUNT(*) FROM finyear WHERE compid=@p0", ID)))
+                   Assert.True(CInt(Session.Scalar("SELECT COUNT(*) FROM grpmast WHERE compid=@p0", ID)) > 0)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CompanySettingsAreSavedAndTakeEffect()
+        Ui.Run(Sub()
+                   Dim Frm = Main()
+                   Dim Before = CBool(Session.Scalar("SELECT usedrcr FROM compmast WHERE compid=@p0", GeneralSetting.MyCompanyID))
+                   Dim Settings = Session.Forms.CompSetting
+                   WhenShown(Settings, Sub()
+                                           Settings.CheckEdit2.Checked = Not Before
+                                           Settings.SimpleButton1.PerformClick()
+                                       End Sub)
+                   Frm.CompanySettingsToolStripMenuItem.PerformClick()
+                   Assert.Equal(Not Before, CBool(Session.Scalar("SELECT usedrcr FROM compmast WHERE compid=@p0", GeneralSetting.MyCompanyID)))
+                   Assert.Equal(If(Before, "To", "Dr"), CompSetModule.DrTo)
+                   Session.Scalar("UPDATE compmast SET usedrcr=@p0 WHERE compid=@p1", Before, GeneralSetting.MyCompanyID)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub GeneralSettingsAreSavedAndASingleStockNeedsItsConnection()
+        Ui.Run(Sub()
+                   Dim Frm = Main()
+                   Dim Settings = Session.Forms.GenSetting
+                   WhenShown(Settings, Sub()
+                                           Settings.CheckEdit1.Checked = True
+                                           Settings.TextEdit3.Text = ""
+                                           Settings.SimpleButton1.PerformClick()
+                                           Settings.CheckEdit1.Checked = False
+                                           Settings.TextEdit4.Text = "/tmp/easyaccount-backup"
+                                           Settings.SimpleButton1.PerformClick()
+                                       End Sub)
+                   Frm.ToolStripMenuItem27.PerformClick()
+                   Assert.Contains("Please Type STOCK CONNECTION for the Single Stock System..!!", Ui.Shown)
+                   Assert.Equal("/tmp/easyaccount-backup", CStr(Session.Scalar("SELECT backuppath FROM genoptions")))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub QuickStartKeepsItsStartUpFlag()
+        Ui.Run(Sub()
+                   Main().QuickStartToolStripMenuItem.PerformClick()
+                   Session.Forms.QuickStart.CheckEdit1.Checked = True
+                   Assert.True(CBool(Session.Scalar("SELECT showquickstart FROM genoptions")))
+                   Session.Forms.QuickStart.CheckEdit1.Checked = False
+                   Assert.False(CBool(Session.Scalar("SELECT showquickstart FROM genoptions")))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub UserCreationAddsALoginAndRefusesAShortName()
+        Ui.Run(Sub()
+                   Dim Frm = Main()
+                   Dim NewUser = Session.Forms.MastUser
+                   WhenShown(NewUser, Sub()
+                                          NewUser.TextEdit1.Text = "clerk"
+                                          NewUser.SimpleButton1.PerformClick()
+                                          NewUser.TextEdit1.Text = "clerk01"
+                                          NewUser.TextEdit2.Text = "secret"
+                                          NewUser.TextEdit3.Text = "secret"
+                                          NewUser.ComboBoxEdit1.Text = "Accountant"
+                                          NewUser.SimpleButton1.PerformClick()
+                                      End Sub)
+                   Frm.UserCreationToolStripMenuItem.PerformClick()
+                   Assert.Contains("Username must be 6 - 10 Characters Only...", Ui.Shown)
+                   Session.LogIn("clerk01", "secret")
+                   Assert.Equal("clerk01", GeneralSetting.MyUserName)
+                   Assert.Equal("Accountant", GeneralSetting.MyUserGrp)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub UserSettingsGiveAUserTypeTheRightToAForm()
+        Ui.Run(Sub()
+                   Main().UserSettingsToolStripMenuItem.PerformClick()
+                   Dim Rights = Session.Forms.UserRights
+                   Rights.ComboBoxEdit1.Text = "Guest"
+                   Session.Press(Rights.ComboBoxEdit1, Keys.Enter)
+                   With Rights.DataGridView1
+                       For Each Row As DataGridViewRow In .Rows
+                           If CStr(Row.Cells("formnamecol").Value) = "SQLWindow" Then Row.Cells("viewcol").Value = True
+                       Next
+                   End With
+                   Rights.ToolStripButton6.PerformClick()
+                   GeneralSetting.MyUserGrp = "Guest"
+                   Assert.True(GeneralSetting.HaveRight("SQLWindow", "RView"))
+                   Assert.False(GeneralSetting.HaveRight("DelComp", "RView"))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AdminSettingsChangeThePasswordOnlyWithTheOldOne()
+        Ui.Run(Sub()
+                   Session.Scalar("INSERT INTO usermast (username, pass, usertype) VALUES (@p0, @p1, 'Admin')", "owner01", MastUser.EncodePass("first1"))
+                   Session.LogIn("owner01", "first1")
+                   Session.Forms.Main.Show()
+                   Session.Forms.Main.AdminSettingsToolStripMenuItem.PerformClick()
+                   Dim Frm = Session.Forms.adminPass
+                   Frm.TextEdit1.Text = "bad"
+                   Frm.TextEdit2.Text = "second"
+                   Frm.TextEdit3.Text = "second"
+                   Frm.SimpleButton1.PerformClick()
+                   Assert.Contains("YOU DIDN'T PROVIDE A VALID PASSWORD..!!", Ui.Shown)
+                   Frm.TextEdit1.Text = "first1"
+                   Frm.SimpleButton1.PerformClick()
+                   GeneralSetting.MyUserName = ""
+                   Session.LogIn("owner01", "second")
+                   Assert.Equal("owner01", GeneralSetting.MyUserName)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ManageFinancialYearIsRefusedInDemoMode()
+        Ui.Run(Sub()
+                   Dim Frm = Main()
+                   Dim Years = CInt(Session.Scalar("SELECT COUNT(*) FROM finyear"))
+                   Dim Manage = Session.Forms.FinYearMng
+                   WhenShown(Manage, Sub()
+                                         Manage.SimpleButton1.PerformClick()
+                                         Manage.ToolStripButton2.PerformClick()
+                                     End Sub)
+                   Frm.ManageFinancialYearToolStripMenuItem.PerformClick()
+                   Assert.Equal(Years, CInt(Session.Scalar("SELECT COUNT(*) FROM finyear")))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DeleteCompanyAsksThePasswordAndDemoModeKeepsTheCompany()
+        Ui.Run(Sub()
+                   Dim Frm = Main()
+                   Dim Delete = Session.Forms.DelComp
+                   WhenShown(Delete, Sub()
+                                         Delete.ComboBoxEdit1.SelectedIndex = 0
+                                         Delete.ComboBoxEdit2.SelectedIndex = 0
+                                         Delete.TextEdit1.Text = "wrong"
+                                         Session.Press(Delete.TextEdit1, Keys.Enter)
+                                         Assert.False(Delete.SimpleButton1.Enabled)
+                                         Delete.TextEdit1.Text = Session.SeededPassword
+                                         Session.Press(Delete.TextEdit1, Keys.Enter)
+                                         Assert.True(Delete.SimpleButton1.Enabled)
+                                         Delete.SimpleButton1.PerformClick()
+                                         Delete.ToolStripButton2.PerformClick()
+                                     End Sub)
+                   Frm.ToolStripMenuItem31.PerformClick()
+                   Assert.Contains("YOU DIDN'T PROVIDE A VALID PASSWORD..!!", Ui.Shown)
+                   Assert.Equal(1, CInt(Session.Scalar("SELECT COUNT(*) FROM finyear WHERE compid=@p0", GeneralSetting.MyCompanyID)))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ChangeDateSetsTheEntryDate()
+        Ui.Run(Sub()
+                   Main().ToolStripMenuItem64.PerformClick()
+                   Session.Forms.ChDate.DateEdit1.DateTime = New Date(2026, 6, 15)
+                   Session.Press(Session.Forms.ChDate.DateEdit1, Keys.Enter)
+                   Assert.Equal(New Date(2026, 6, 15), CompSetModule.CSLastDate)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub BillPrintSettingSavesTheBillLayout()
+        Ui.Run(Sub()
+                   ClickOn(Main().Label4)
+                   Dim Frm = Session.Forms.BillPrintSetting
+                   Frm.TextEdit1.Text = "Test Layout"
+                   Session.Press(Frm.TextEdit1, Keys.Enter)
+                   Frm.TextEdit2.Text = "30"
+                   Frm.TextEdit3.Text = "80"
+                   Session.Press(Frm.TextEdit3, Keys.Enter)
+                   With Frm.DataGridView1
+                       .Item("colnamecol", 0).Value = "Item Name"
+                       .Item("topcol", 0).Value = 2
+                       .Item("leftcol", 0).Value = 5
+                       .Item("visiblecol", 0).Value = True
+                       .Item("boldcol", 0).Value = False
+                   End With
+                   Frm.SimpleButton1.PerformClick()
+                   Assert.Equal(5, CInt(Session.Scalar("SELECT colleft FROM salesbillstru WHERE billstruname=@p0 AND colname=@p1", "Test Layout", "Item Name")))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DataImportBringsInTheOldItems()
+        Ui.Run(Sub()
+                   Dim Frm = Main()
+                   Session.Scalar("INSERT INTO itemquery (itemname, itemcode, itemno, description, unit, purchaserate, salesrate, purper, salesper, stock, stockvalue, puralertqty, manufacturer, mrp, damageqty, mainunit, innerunit, unitnos, decimal, unittype, vatper) VALUES ('Old Item', 'OLD1', '1', '', 'Nos', 10, 12, 'Nos', 'Nos', 5, 50, 0, '', 15, 0, 'Nos', 'Nos', 1, 0, 'Single', 4)")
+                   ClickOn(Frm.Label1)
+                   Session.Forms.DataImport.SimpleButton1.PerformClick()
+                   Assert.Equal(12D, CDec(Session.Scalar("SELECT salesrate FROM itemmaster WHERE itemname=@p0 AND compid=@p1", "Old Item", GeneralSetting.MyCompanyID)))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SqlWindowShowsWhatTheQueryReturns()
+        Ui.Run(Sub()
+                   Main().ToolStripMenuItem24.PerformClick()
+                   Dim Frm = Session.Forms.SQLWindow
+                   Frm.TextBox1.Text = "SELECT compname FROM compmast WHERE compid=" & GeneralSetting.MyCompanyID
+                   Frm.SimpleButton1.PerformClick()
+                   Assert.Equal("Demo Company", CStr(CType(Frm.DataGridView1.DataSource, DataTable).Rows(0)(0)))
+                   Frm.TextBox1.Text = "SELECT nothing FROM nowhere"
+                   Frm.SimpleButton1.PerformClick()
+                   Assert.Single(Ui.Shown)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub BackUpCopiesTheDatabaseToTheBackUpFolder()
+        Ui.Run(Sub()
+                   Dim Frm = Main()
+                   Dim Folder = Path.Combine(Path.GetTempPath(), "easyaccount-backup-test")
+                   Directory.CreateDirectory(Folder)
+                   Session.Scalar("UPDATE genoptions SET backuppath=@p0", Folder)
+                   Frm.BackUpToolStripMenuItem.PerformClick()
+                   Assert.Contains("SUCCESSFULLY DATABASE BACK-UP COMPLETED..!!", Ui.Shown)
+                   Assert.True(File.Exists(Path.Combine(Folder, "easy" & Format(Today, "ddMMyyyy") & ".MDF.bak")))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub LoginAgainSignsTheUserIn()
+        Ui.Run(Sub()
+                   Dim Frm = Main()
+                   GeneralSetting.MyUserName = ""
+                   Dim Again = Session.Forms.Login
+                   WhenShown(Again, Sub()
+                                        Again.TextEdit1.Text = Session.SeededUser
+                                        Session.Press(Again.TextEdit1, Keys.Enter)
+                                        Again.TextEdit2.Text = Session.SeededPassword
+                                        Session.Press(Again.TextEdit2, Keys.Enter)
+                                    End Sub)
+                   Frm.ToolStripMenuItem113.PerformClick()
+                   Assert.Equal("User Name : admin", Frm.ToolStripStatusLabel1.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CustomerFeedbackIsMailed()
+        Ui.Run(Sub()
+                   Main().TSBtnCustFeedBack.PerformClick()
+                   Dim Frm = Session.Forms.email
+                   Frm.TextEdit1.Text = "support@example.com"
+                   Frm.TextEdit2.Text = "owner@example.com"
+                   Frm.SimpleButton1.PerformClick()
+                   Assert.Contains("Please Type E-MAIL ADDRESSES and MESSAGE..!!", Ui.Shown)
+                   Dim Message = "Feedback test " & Now.Ticks
+                   Frm.TextBox1.Text = Message
+                   Frm.SimpleButton1.PerformClick()
+                   Dim Folder = "/tmp/easyaccount-mail"
+                   Assert.Contains(Directory.GetFiles(Folder), Function(f) File.ReadAllText(f).Contains(Message))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub WebBrowserOpensTheTypedAddress()
+        Ui.Run(Sub()
+                   Main().ToolStripButton15.PerformClick()
+                   Dim Frm = Application.OpenForms.OfType(Of Browser)().Last()
+                   Frm.ToolStripTextBox1.Text = "about:blank"
+                   Frm.ToolStripButton1.PerformClick()
+                   Assert.Equal("about:blank", Frm.WebBrowser1.Url.ToString())
+               End Sub)
+    End Sub
+End Class

@@ -1,0 +1,325 @@
+Imports easyaccount
+
+''' <summary>Ledgers, groups, voucher types, budgets and tax masters (issue 8), each opened from Main's menu.</summary>
+Public Class MasterTests
+    ''' <summary>Signs in, makes the rows a test needs (Data), and presses one of Main's menu items.</summary>
+    Friend Shared Sub Open(ByVal Item As Func(Of Main, ToolStripItem), Optional ByVal Data As Action = Nothing)
+        Session.SignIn()
+        If Data IsNot Nothing Then Data()
+        Session.Forms.Main.Show()
+        Item(Session.Forms.Main).PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub VATMasterSavesAVatAndRefusesAnEmptyDescription()
+        Ui.Run(Sub()
+                   Open(Function(M) M.VATMasterToolStripMenuItem)
+                   Dim Frm = Session.Forms.VATMast
+                   Frm.ComboBoxEdit1.Text = "Exempt"
+                   Session.Press(Frm.TextEdit1, Keys.Enter)
+                   Assert.Contains("Please Select/Type VAT Description..!!", Ui.Shown)
+                   Frm.ComboBoxEdit1.Text = "VAT"
+                   Frm.TextEdit1.Text = "Test VAT 5"
+                   Session.Press(Frm.TextEdit1, Keys.Enter)
+                   Frm.TextEdit2.Text = "5"
+                   Session.Press(Frm.TextEdit2, Keys.Enter)
+                   Session.Press(Frm.CheckEdit2, Keys.Enter)
+                   Frm.SimpleButton1.PerformClick()
+                   Assert.Contains("Saved Successfully..!!", Ui.Shown)
+                   Assert.Equal(5D, CDec(Session.Scalar("SELECT vatper FROM vatmast WHERE vatdesc = 'Test VAT 5' AND taxtype = 'VAT'")))
+               End Sub)
+    End Sub
+    <Fact>
+    Public Sub ExciseMasterSavesADutyAndRefusesAnEmptyName()
+        Ui.Run(Sub()
+                   Open(Function(M) M.ExciseMasterToolStripMenuItem)
+                   Dim Frm = Session.Forms.MastExcise
+                   Session.Press(Frm.TextEdit1, Keys.Enter)
+                   Assert.Contains("Please Select/Type EXCISE DUTY..!!", Ui.Shown)
+                   Frm.TextEdit1.Text = "Test Excise Duty"
+                   Session.Press(Frm.TextEdit1, Keys.Enter)
+                   Frm.TextEdit2.Text = "12"
+                   Session.Press(Frm.TextEdit2, Keys.Enter)
+                   Session.Press(Frm.ComboBoxEdit1, Keys.Enter)
+                   Session.Press(Frm.CheckEdit2, Keys.Enter)
+                   Frm.SimpleButton1.PerformClick()
+                   Assert.Equal(12D, CDec(Session.Scalar("SELECT tax FROM excisemast WHERE exciseduty = 'Test Excise Duty'")))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub FBTCategoryMasterSavesACategoryAndRefusesAnEmptyName()
+        Ui.Run(Sub()
+                   Open(Function(M) M.FBTCategoryMasterToolStripMenuItem)
+                   Dim Frm = Session.Forms.MastFBT
+                   Session.Press(Frm.TextEdit1, Keys.Enter)
+                   Assert.Contains("Please Select/Type FRINGE BENEFIT TAX GATEGORY..!!", Ui.Shown)
+                   Frm.TextEdit1.Text = "Test FBT Category"
+                   Session.Press(Frm.TextEdit1, Keys.Enter)
+                   Frm.TextEdit2.Text = "115WB(2)(A)"
+                   Session.Press(Frm.TextEdit2, Keys.Enter)
+                   Frm.TextEdit3.Text = "20"
+                   Session.Press(Frm.TextEdit3, Keys.Enter)
+                   Frm.SimpleButton1.PerformClick()
+                   Assert.Equal(20D, CDec(Session.Scalar("SELECT percentage FROM fbtcat WHERE fbtcat = 'Test FBT Category'")))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub FBTListMasterAddsATypeToACategoryAndRefusesAZeroRate()
+        Ui.Run(Sub()
+                   Session.Scalar("INSERT INTO fbtcat (fbtcat, sectioncode, percentage) VALUES ('List FBT Category', '115WB', 30)")
+                   Open(Function(M) M.FBTListMasterToolStripMenuItem)
+                   Dim Frm = Session.Forms.FBTTypeList
+                   Frm.TextEdit1.Text = "List FBT Category"
+                   Frm.TextEdit1.Focus()
+                   Session.Press(Frm.TextEdit1, Keys.Enter)
+                   Frm.TextEdit4.Text = "Test Assessee Type"
+                   Session.Press(Frm.TextEdit4, Keys.Enter)
+                   Frm.TextEdit6.Text = "0"
+                   Session.Press(Frm.TextEdit6, Keys.Enter)
+                   Assert.Contains("Please Type FBT %..!!", Ui.Shown)
+                   Frm.TextEdit6.Text = "30"
+                   For Each Edit In {Frm.TextEdit6, Frm.TextEdit7, Frm.TextEdit8, Frm.TextEdit9}
+                       Session.Press(Edit, Keys.Enter)
+                   Next
+                   Frm.SimpleButton1.PerformClick()
+                   Assert.Equal(30D, CDec(Session.Scalar("SELECT fbt FROM fbtlist INNER JOIN fbtcat ON fbtlist.fbtid = fbtcat.fbtid WHERE typename = 'Test Assessee Type' AND fbtcat.fbtcat = 'List FBT Category'")))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TDSTCSCategoryMasterSavesATdsCategoryAndRefusesAnEmptyName()
+        Ui.Run(Sub()
+                   Open(Function(M) M.TCSCategoryMasterToolStripMenuItem)
+                   Dim Frm = Session.Forms.TDSTCSMast
+                   Session.Press(Frm.ComboBoxEdit1, Keys.Enter)
+                   Session.Press(Frm.TextEdit1, Keys.Enter)
+                   Assert.Contains("Please Select/Type TDS GATEGORY..!!", Ui.Shown)
+                   Frm.TextEdit1.Text = "Test TDS Category"
+                   Session.Press(Frm.TextEdit1, Keys.Enter)
+                   Frm.TextEdit2.Text = "194C"
+                   Session.Press(Frm.TextEdit2, Keys.Enter)
+                   Frm.TextEdit3.Text = "94C"
+                   Session.Press(Frm.TextEdit3, Keys.Enter)
+                   Frm.SimpleButton1.PerformClick()
+                   Assert.Equal("194C", Session.Scalar("SELECT sectioncode FROM tdscat WHERE tdscat = 'Test TDS Category'"))
+               End Sub)
+    End Sub
+
+    ''' <summary>A payee category with its rates, under a TDS or TCS category picked by name: the two payee masters.</summary>
+    Private Shared Sub SavePayee(ByVal Frm As Form, ByVal Category As String, ByVal Payee As String)
+        Dim C = Function(Name As String) Frm.Controls.Find(Name, True)(0)
+        C("TextEdit1").Text = Category
+        C("TextEdit1").Focus()
+        Session.Press(C("TextEdit1"), Keys.Enter)
+        C("ComboBoxEdit1").Text = Payee
+        Session.Press(C("ComboBoxEdit1"), Keys.Enter)
+        C("TextEdit5").Text = "0"
+        Session.Press(C("TextEdit5"), Keys.Enter)
+        C("TextEdit5").Text = "50000"
+        C("TextEdit6").Text = "2"
+        For Each Edit In {"TextEdit5", "TextEdit6", "TextEdit7", "TextEdit8", "TextEdit9"}
+            Session.Press(C(Edit), Keys.Enter)
+        Next
+        CType(C("SimpleButton1"), Button).PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub TDSPayeeCategorySavesRatesAndRefusesANoLimit()
+        Ui.Run(Sub()
+                   Session.Scalar("INSERT INTO tdscat (tdscat, sectioncode, paymentcode) VALUES ('Payee TDS Category', '194J', '94J')")
+                   Open(Function(M) M.ToolStripMenuItem75)
+                   SavePayee(Session.Forms.TDSCategory, "Payee TDS Category", "Company")
+                   Assert.Contains("Please Type THRESHOLD LIMIT AMOUNT..!!", Ui.Shown)
+                   Assert.Equal(2D, CDec(Session.Scalar("SELECT tds FROM tdspayeelist WHERE tdscat = 'Payee TDS Category' AND payeecat = 'Company'")))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TCSPayeeCategorySavesRatesAndRefusesANoLimit()
+        Ui.Run(Sub()
+                   Session.Scalar("INSERT INTO tcscat (tcscat, sectioncode, paymentcode) VALUES ('Payee TCS Category', '206C', '6CE')")
+                   Open(Function(M) M.TCSPayeeCategoryMasterToolStripMenuItem)
+                   SavePayee(Session.Forms.TCSCategory, "Payee TCS Category", "Company")
+                   Assert.Contains("Please Type EXEMPTION LIMIT AMOUNT..!!", Ui.Shown)
+                   Assert.Equal(2D, CDec(Session.Scalar("SELECT tcs FROM tcspayeelist WHERE tcscat = 'Payee TCS Category' AND payeecat = 'Company'")))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub LedgerOpeningEntryChangesAnOpeningAndRefusesANegativeOne()
+        Ui.Run(Sub()
+                   Dim ID As Integer
+                   Open(Function(M) M.LedgerOpeningEntryToolStripMenuItem, Sub() ID = VoucherTests.Ledger("Opening Test Ledger", "Sundry Debtors", 100))
+                   Dim Frm = Session.Forms.LedgerOpenChange
+                   Dim Row = Frm.DataGridView1.Rows(Picks.RowOf(Frm.DataGridView1, "LedgerIDCol", ID))
+                   Row.Cells("OpBalanceCol").Value = "-5"
+                   Frm.SimpleButton1.PerformClick()
+                   Assert.Contains("Please Type OPENING BALANCE for Opening Test Ledger..!!", Ui.Shown)
+                   Row.Cells("OpBalanceCol").Value = "750"
+                   Row.Cells("DrCrCol").Value = "Cr"
+                   Frm.SimpleButton1.PerformClick()
+                   Assert.Equal(750D, CDec(Session.Scalar("SELECT opbalance FROM ledgermastyear WHERE ledgerid = @p0 AND drcr = 'Cr'", ID)))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub LedgerNameSortingSavesSortNumbersAndRefusesAnEmptyOne()
+        Ui.Run(Sub()
+                   Dim ID As Integer
+                   Open(Function(M) M.LedgerNameSortingToolStripMenuItem, Sub() ID = VoucherTests.Ledger("Sorting Test Ledger", "Sundry Debtors"))
+                   Dim Frm = Session.Forms.LedgerSort
+                   Dim Row = Frm.DataGridView1.Rows(Picks.RowOf(Frm.DataGridView1, "LedgerIDCol", ID))
+                   Row.Cells("SortNoCol").Value = ""
+                   Frm.SimpleButton1.PerformClick()
+                   Assert.Contains("Please Type SORT NUMBER for Sorting Test Ledger..!!", Ui.Shown)
+                   Row.Cells("SortNoCol").Value = "7"
+                   Frm.SimpleButton1.PerformClick()
+                   Assert.Equal(7, CInt(Session.Scalar("SELECT sortno FROM ledgermast WHERE ledgerid = @p0", ID)))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub GroupNameSortingSavesSortNumbers()
+        Ui.Run(Sub()
+                   Open(Function(M) M.GroupNameSortingToolStripMenuItem)
+                   Dim Frm = Session.Forms.GroupSort
+                   Dim ID = CInt(Session.Scalar("SELECT groupid FROM grpmast WHERE subgroup = 'Sundry Debtors' AND groupname IS NULL AND compid = @p0", GeneralSetting.MyCompanyID))
+                   Frm.DataGridView1.Rows(Picks.RowOf(Frm.DataGridView1, "GroupIDCol", ID)).Cells("SortNoCol").Value = "3"
+                   Frm.SimpleButton1.PerformClick()
+                   Assert.Equal(3, CInt(Session.Scalar("SELECT sortno FROM grpmast WHERE groupid = @p0", ID)))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub GroupMasterAddsAGroupUnderASubGroupAndRefusesAnEmptyName()
+        Ui.Run(Sub()
+                   Open(Function(M) M.GroupMasterToolStripMenuItem)
+                   Dim Frm = Session.Forms.MastGroup
+                   Frm.RadioGroup1.SelectedIndex = 0
+                   Frm.ComboBoxEdit1.Focus()
+                   Picks.Pick(Frm.ComboBoxEdit1, "Assets")
+                   Frm.ComboBoxEdit2.Focus()
+                   Picks.Pick(Frm.ComboBoxEdit2, "Sundry Debtors")
+                   Session.Press(Frm.ComboBoxEdit3, Keys.Enter)
+                   Assert.Contains("Please Type GROUP NAME..!!", Ui.Shown)
+                   Frm.ComboBoxEdit3.Text = "North Debtors"
+                   Session.Press(Frm.ComboBoxEdit3, Keys.Enter)
+                   Frm.CheckEdit1.Checked = True
+                   Session.Press(Frm.CheckEdit1, Keys.Enter)
+                   Frm.SimpleButton1.PerformClick()
+                   Assert.Equal("Sundry Debtors", Session.Scalar("SELECT subgroup FROM grpmast WHERE groupname = 'North Debtors' AND compid = @p0", GeneralSetting.MyCompanyID))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub NewVoucherTypeSavesItsGroupsAndRefusesARowWithoutSide()
+        Ui.Run(Sub()
+                   Open(Function(M) M.NewVoucherTypeToolStripMenuItem)
+                   Dim Frm = Session.Forms.VoucherType
+                   Frm.ComboBoxEdit2.Text = "Staff Journal"
+                   Frm.ComboBoxEdit1.Text = "Journal"
+                   Session.Press(Frm.ComboBoxEdit1, Keys.Enter)
+                   Frm.TextEdit1.Text = "Sundry Debtors"
+                   Session.Press(Frm.TextEdit1, Keys.Enter)
+                   Session.Press(Frm.CheckEdit1, Keys.Enter)
+                   Session.Press(Frm.CheckEdit2, Keys.Enter)
+                   Assert.Contains("Please Select DEBIT or CREDIT..!!", Ui.Shown)
+                   Frm.CheckEdit2.Checked = True
+                   Session.Press(Frm.CheckEdit2, Keys.Enter)
+                   Session.Press(Frm.TextEdit1, Keys.Enter)
+                   Frm.SimpleButton1.PerformClick()
+                   Assert.Equal("Sundry Debtors", Session.Scalar("SELECT groupname FROM vtypestru WHERE vouchername = 'Staff Journal' AND vouchertype = 'Journal' AND credit = 'True'"))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub InventoryVoucherTypeSavesItsItems()
+        Ui.Run(Sub()
+                   Open(Function(M) M.CreateInventoryVoucherTypeToolStripMenuItem,
+                        Sub() Session.Scalar("INSERT INTO itemmaster (itemcode, itemname, compid, active) VALUES ('VT-001', 'Voucher Item', @p0, 'True')", GeneralSetting.MyCompanyID))
+                   Dim Frm = Session.Forms.VTypeItems
+                   Frm.ComboBoxEdit1.Text = "Sales"
+                   Session.Press(Frm.ComboBoxEdit1, Keys.Enter)
+                   Frm.ComboBoxEdit2.Text = "Sales"
+                   Session.Press(Frm.ComboBoxEdit2, Keys.Enter)
+                   Frm.TextEdit18.Text = "VT-001"
+                   Session.Press(Frm.TextEdit18, Keys.Enter)
+                   Session.Press(Frm.TextEdit18, Keys.Enter)
+                   Frm.SimpleButton1.PerformClick()
+                   Assert.Equal("VT-001", Session.Scalar("SELECT itemcode FROM vtypeitems WHERE vouchertype = 'Sales' AND vouchername = 'Sales' AND compid = @p0", GeneralSetting.MyCompanyID))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub BudgetIsSavedForAPeriodAndRefusesAnEmptyName()
+        Ui.Run(Sub()
+                   Open(Function(M) M.CreateABudgetToolStripMenuItem)
+                   Dim Frm = Session.Forms.BudgetMast
+                   Session.Press(Frm.ComboBoxEdit1, Keys.Enter)
+                   Assert.Contains("Please Select/Type BUDGET NAME..!!", Ui.Shown)
+                   Frm.ComboBoxEdit1.Text = "First Quarter"
+                   Session.Press(Frm.ComboBoxEdit1, Keys.Enter)
+                   Frm.TextEdit11.Text = "01/04/2026"
+                   Session.Press(Frm.TextEdit11, Keys.Enter)
+                   Frm.TextEdit12.Text = "30/06/2026"
+                   Session.Press(Frm.TextEdit12, Keys.Enter)
+                   Frm.CheckEdit1.Checked = True
+                   For Each Edit As Control In {Frm.CheckEdit1, Frm.CheckEdit2, Frm.CheckEdit3, Frm.TextEdit11}
+                       Session.Press(Edit, Keys.Enter)
+                   Next
+                   Frm.SimpleButton1.PerformClick()
+                   Assert.Equal(New Date(2026, 6, 30), CDate(Session.Scalar("SELECT todate FROM budgetmast WHERE budgetname = 'First Quarter' AND groups = 'True' AND compid = @p0", GeneralSetting.MyCompanyID)))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub LedgerViewShowsTheEntriesAndRefusesFromAfterTo()
+        Ui.Run(Sub()
+                   Open(Function(M) M.LedgerToolStripMenuItem, Sub() VoucherTests.Post("Journal", 501, New Date(2026, 4, 10), VoucherTests.Ledger("Viewed Debtor", "Sundry Debtors"), VoucherTests.Ledger("Viewed Sales", "Sales Account"), 500))
+                   Dim Frm = Session.Forms.LedgerView
+                   Frm.DateEdit1.DateTime = New Date(2026, 9, 1)
+                   Frm.DateEdit2.DateTime = New Date(2026, 8, 1)
+                   Session.Press(Frm.DateEdit1, Keys.Enter)
+                   Assert.Contains("Please Select Proper FROM - TO Date..!!", Ui.Shown)
+                   Frm.DateEdit1.DateTime = CompSetModule.CSFromDate
+                   Frm.DateEdit2.DateTime = CompSetModule.CSToDate
+                   Session.Press(Frm.DateEdit2, Keys.Enter)
+                   VoucherTests.PickLedger(Frm.TextEdit1, "Viewed Debtor")
+                   Assert.Contains(Frm.TransDataDataGridView.Rows.Cast(Of DataGridViewRow), Function(R) Val(R.Cells("DebitCol").Value & "") = 500)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AccountListShowsOpeningAndClosingBalances()
+        Ui.Run(Sub()
+                   Open(Function(M) M.AccountListsToolStripMenuItem, Sub() VoucherTests.Post("Journal", 502, New Date(2026, 4, 11), VoucherTests.Ledger("Listed Debtor", "Sundry Debtors", 100), VoucherTests.Ledger("Listed Sales", "Sales Account"), 50))
+                   Dim Grid = Session.Forms.LedgersList.DGVLedgersList
+                   Dim Row = Grid.Rows(Picks.RowOf(Grid, "LedgerNameCol", "Listed Debtor"))
+                   Assert.Equal("100.00 Dr", Row.Cells("OpBalanceCol").Value)
+                   Assert.Equal("150.00 Dr", Row.Cells("ClosingBalanceCol").Value)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub LedgerMonthlyBreakUpTotalsTheMonthsSales()
+        Ui.Run(Sub()
+                   Open(Function(M) M.LedgerMonthlyBreakUpToolStripMenuItem, Sub() Session.Scalar("INSERT INTO salesbillmain (salesbillrefno, salesdate, customername, creditcash, billamount, compid, year) VALUES (1, '05/15/2026', 'Monthly Customer', 'Credit Bill', 1200, @p0, @p1)", GeneralSetting.MyCompanyID, CompSetModule.CurAcYear))
+                   Dim Frm = Session.Forms.LedgerMonthlyBrkUp
+                   Frm.RadioGroup2.SelectedIndex = 0
+                   Frm.SimpleButton1.PerformClick()
+                   Assert.Equal("1,200.00", Frm.DataGridView1.Item("AmountCol", Picks.RowOf(Frm.DataGridView1, "MonthCol", "May")).Value)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AllLedgerPrintPrintsTheLedgersWithEntries()
+        Ui.Run(Sub()
+                   Open(Function(M) M.AllLedgerPrintToolStripMenuItem, Sub() VoucherTests.Post("Journal", 503, New Date(2026, 4, 12), VoucherTests.Ledger("Printed Debtor", "Sundry Debtors"), VoucherTests.Ledger("Printed Sales", "Sales Account"), 75))
+                   Dim Frm = Session.Forms.AllLedgerPrint
+                   Frm.SimpleButton1.PerformClick()
+                   Assert.Contains("Printed Debtor", Frm.TextBox1.Text)
+               End Sub)
+    End Sub
+End Class

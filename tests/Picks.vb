@@ -1,0 +1,21 @@
+''' <summary>
+''' Picking as a user picks: an entry of a list by its text, a grid row by what one of its cells shows.
+''' </summary>
+Public Module Picks
+    Public Sub Pick(ByVal Box As DevExpress.XtraEditors.ComboBoxEdit, ByVal Text As String)
+        For i = 0 To Box.Properties.Items.Count - 1
+            If Box.Properties.Items(i).ToString() = Text Then Box.SelectedIndex = i
+        Next
+    End Sub
+
+    Public Function RowOf(ByVal Grid As DataGridView, ByVal Col As String, ByVal Value As Object) As Integer
+        Return Grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) Equals(r.Cells(Col).Value, Value)).Index
+    End Function
+
+    ''' <summary>A party of the seeded company (Customer, Supplier, Contractor ...) with its ledger; gives its PartyID.</summary>
+    Public Function AddParty(ByVal Name As String, ByVal Type As String) As Integer
+        Dim LedgerID = VoucherTests.Ledger(Name, If(Type = "Customer", "Sundry Debtors", "Sundry Creditors"))
+        Return CInt(Session.Scalar("INSERT INTO partymast (type, name, partyno, street, area, place, pincode, phone, mobile, active, compid, ledgerid, transport, discount, duedays) OUTPUT INSERTED.PartyID VALUES (@p0, @p1, '', '1 North St', 'Anna Nagar', 'Chennai', '600040', '', '', 'True', @p2, @p3, '', 0, 0)",
+                                   Type, Name, GeneralSetting.MyCompanyID, LedgerID))
+    End Function
+End Module

@@ -1,0 +1,186 @@
+Imports easyaccount
+
+''' <summary>Rental, service contracts, warranty, calls, calendar and sales tours (issue 15).</summary>
+Public Class ServiceTests
+
+    ''' <summary>Runs the steps once the dialog that the next click opens is showing.</summary>
+    Private Shared Sub WhenDialogShows(ByVal Steps As Action)
+        Dim Once As New System.Windows.Forms.Timer With {.Interval = 100}
+        AddHandler Once.Tick, Sub()
+                                  Once.Stop()
+                                  Steps()
+                              End Sub
+        Once.Start()
+    End Sub
+
+    <Fact>
+    Public Sub CalendarScheduleAddsAnEventThroughCalEventAndListsIt()
+        Ui.Run(Sub()
+                   Session.SignIn()
+                   Session.Scalar("INSERT INTO calendarmast (calendar, description, shared, active, username, userid, year) VALUES ('Service', '', 'True', 'True', 'admin', @p0, @p1)", GeneralSetting.MyUserID, CompSetModule.CurAcYear)
+                   Dim F = Session.Forms.CalendarSchedule
+                   F.Show()
+                   Pick(F.ComboBoxEdit1, "Service")
+                   F.DateEdit1.DateTime = New Date(2026, 6, 1)
+                   WhenDialogShows(Sub()
+                                       Dim E = Session.Forms.CalEvent
+                                       E.SimpleButton1.PerformClick()
+                                       E.DateEdit1.DateTime = New Date(2026, 6, 12)
+                                       E.TextEdit1.Text = "Visit Acme"
+                                       E.SimpleButton1.PerformClick()
+                                   End Sub)
+                   F.SimpleButton2.PerformClick()
+                   Assert.Contains("Please Type EVENT..!!", Ui.Shown)
+                   Assert.Equal("Visit Acme", F.DataGridView1.Item("SubjectCol", 0).Value)
+                   Assert.Equal(1, CInt(Session.Scalar("SELECT COUNT(*) FROM eventtable WHERE subject='Visit Acme'")))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TourPlaceIsSavedOnceAndAnEmptyPlaceRefused()
+        Ui.Run(Sub()
+                   Session.SignIn()
+                   Dim F = Session.Forms.MastTourPlace
+                   F.Show()
+                   Session.Press(F.TextEdit1, Keys.Enter)
+                   Assert.Contains("Please Type/Select TOUR PLACE..!!", Ui.Shown)
+                   For Each Round In {1, 2}
+                       F.TextEdit1.Text = "Madurai"
+                       Session.Press(F.TextEdit1, Keys.Enter)
+                       F.SimpleButton1.PerformClick()
+                   Next
+                   Assert.Equal(1, CInt(Session.Scalar("SELECT COUNT(*) FROM mastplace WHERE place='Madurai'")))
+               End Sub)
+    End Sub
+
+
+    <Fact>
+    Public Sub ServiceCallIsRegisteredForTheCustomerAndAnEmptyComplaintRefused()
+        Ui.Run(Sub()
+                   Session.SignIn()
+                   Dim PartyID = AddParty("Acme Traders", "Customer")
+                   Dim F = Session.Forms.CallRegister
+                   F.Show()
+                   Session.Press(F.DateEdit1, Keys.Enter)
+                   F.TextEdit2.Text = "Acme"
+                   Session.Press(F.TextEdit2, Keys.Enter)
+                   Session.Press(F.MemoEdit1, Keys.Enter)
+                   Assert.Contains("Please Type CUSTOMER COMPLAINT DETAILS..!!", Ui.Shown)
+                   F.MemoEdit1.Text = "Printer Not Starting"
+                   Session.Press(F.MemoEdit1, Keys.Enter)
+                   F.TextEdit1.Text = "Mani"
+                   Session.Press(F.TextEdit1, Keys.Enter)
+                   Pick(F.ComboBoxEdit1, "Warrenty Without Charge")
+                   Session.Press(F.ComboBoxEdit1, Keys.Enter)
+                   Session.Press(F.CheckEdit1, Keys.Enter)
+                   F.SimpleButton1.PerformClick()
+                   Assert.Equal("Printer Not Starting", Session.Scalar("SELECT complaint FROM callmain WHERE customerid=@p0", PartyID))
+                   Assert.Equal("Anna Nagar", Session.Scalar("SELECT area FROM callmain WHERE customerid=@p0", PartyID))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CallAllotmentGivesTheOpenCallToAServiceEngineer()
+        Ui.Run(Sub()
+                   Session.SignIn()
+                   Dim EmpID = CInt(Session.Scalar("INSERT INTO empmaster (compid, empname, empcode, emptype, department, designation, grade, active, slno) OUTPUT INSERTED.EmpID VALUES (@p0, 'Sekar', 'S1', 'Service Engineer', 'Service', 'Engineer', 'A', 'True', 1)", GeneralSetting.MyCompanyID))
+                   Dim CallID = CInt(Session.Scalar("INSERT INTO callmain (callnumber, customerid, customername, street, area, place, pincode, date, complaint, callreceivedby, calltype, ismaterialrecd, compid, year, reportid, serviceengineer, empid, callnumberstr, ledgerid) OUTPUT INSERTED.CallID VALUES (90, 0, 'Walk In', '', '', '', '', '06/02/2026', 'No Display', 'Mani', 'Paid', 'False', @p0, @p1, 0, '', 0, '90', 0)", GeneralSetting.MyCompanyID, CompSetModule.CurAcYear))
+                   Dim F = Session.Forms.CallAllot
+                   F.Show()
+                   F.RadioGroup1.SelectedIndex = 0
+                   F.SimpleButton2.PerformClick()
+                   Dim Row = RowOf(F.DataGridView3, "CallIDCol", CallID)
+                   F.DataGridView3.CurrentCell = F.DataGridView3.Item("ServiceEngCol", Row)
+                   F.TextEdit1.Text = "Sek"
+                   Session.Press(F.TextEdit1, Keys.Enter)
+                   F.ToolStripButton4.PerformClick()
+                   Assert.Contains("Call Allotment SAVED Successfully..!!", Ui.Shown)
+                   Assert.Equal("Sekar", Session.Scalar("SELECT serviceengineer FROM callmain WHERE callid=@p0", CallID))
+                   Assert.Equal(EmpID, CInt(Session.Scalar("SELECT empid FROM callmain WHERE callid=@p0", CallID)))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CallReportPostsTheServiceChargeToTheCustomerAndRefusesNoCharge()
+        Ui.Run(Sub()
+                   Session.SignIn()
+                   Dim PartyID = AddParty("Bala Stores", "Customer")
+                   Dim CustLedger = CInt(Session.Scalar("SELECT ledgerid FROM partymast WHERE partyid=@p0", PartyID))
+                   Dim ServiceLedger = CInt(Session.Scalar("INSERT INTO LedgerMast (LedgerName, GroupID, CompID, Reserved, Active, IsDutyTax, DTTax, sortno) OUTPUT INSERTED.LedgerID SELECT 'Service Charges', GroupID, @p0, 'False', 'True', 'False', 0, 0 FROM GrpMast WHERE GroupName = 'Service Income' AND CompID = @p0", GeneralSetting.MyCompanyID))
+                   Session.Scalar("INSERT INTO LedgerMastYear (LedgerID, Year, OpBalance, DrCr, CompID, CurBalance, CurDrCr, IsModified) VALUES (@p0, @p1, 0, 'Cr', @p2, 0, 'Cr', 'True')", ServiceLedger, CompSetModule.CurAcYear, GeneralSetting.MyCompanyID)
+                   Dim CallID = CInt(Session.Scalar("INSERT INTO callmain (callnumber, customerid, customername, street, area, place, pincode, date, complaint, callreceivedby, calltype, ismaterialrecd, compid, year, reportid, serviceengineer, empid, callnumberstr, ledgerid) OUTPUT INSERTED.CallID VALUES (77, @p0, 'Bala Stores', '', '', 'Chennai', '', '06/02/2026', 'No Power', 'Mani', 'Paid', 'False', @p1, @p2, 0, 'Suresh', 0, '77', @p3)", PartyID, GeneralSetting.MyCompanyID, CompSetModule.CurAcYear, CustLedger))
+                   Dim F = Session.Forms.CallReport
+                   F.Show()
+                   F.TextEdit7.Text = "77"
+                   Session.Press(F.TextEdit7, Keys.Enter)
+                   F.ComboBoxEdit2.Text = "Mains"
+                   F.ComboBoxEdit3.Text = "Good"
+                   F.MemoEdit2.Text = "Fuse Replaced"
+                   F.ComboBoxEdit4.Text = "Closed"
+                   F.TextEdit3.Text = "0"
+                   Session.Press(F.TextEdit3, Keys.Enter)
+                   Assert.Contains("Please Type SERVICE CHARGE..!!", Ui.Shown)
+                   F.TextEdit3.Text = "500"
+                   Session.Press(F.TextEdit3, Keys.Enter)
+                   F.TextEdit6.Text = "SB1"
+                   Pick(F.ComboBoxEdit5, "Service Charges")
+                   Session.Press(F.CheckEdit1, Keys.Enter)
+                   F.SimpleButton1.PerformClick()
+                   Assert.Contains("CALL REPORT SAVED SUCCESSFULLY..!!", Ui.Shown)
+                   Assert.Equal(500D, CDec(Session.Scalar("SELECT debit FROM transdata WHERE vouchertype='Service' AND ledgerid=@p0", CustLedger)))
+                   Assert.Equal(500D, CDec(Session.Scalar("SELECT credit FROM transdata WHERE vouchertype='Service' AND ledgerid=@p0", ServiceLedger)))
+                   Assert.Equal("Fuse Replaced", Session.Scalar("SELECT callreport.reportdetail FROM callreport INNER JOIN callmain ON callmain.reportid=callreport.reportid WHERE callmain.callid=@p0", CallID))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SalesRepTourSavesTheDaysPlacesAndRefusesAnEndBeforeTheStart()
+        Ui.Run(Sub()
+                   Session.SignIn()
+                   Session.Scalar("INSERT INTO empmaster (compid, empname, empcode, emptype, department, designation, grade, active, slno) VALUES (@p0, 'Vijay', 'S7', 'Sales Executive', 'Sales', 'Executive', 'A', 'True', 7)", GeneralSetting.MyCompanyID)
+                   Session.Scalar("INSERT INTO mastplace (place) VALUES ('Salem')")
+                   Dim F = Session.Forms.SalesRepTour
+                   F.Show()
+                   Pick(F.ComboBoxEdit1, "Demo Company")
+                   F.ComboBoxEdit2.Focus()
+                   Pick(F.ComboBoxEdit2, "Vijay")
+                   F.DateEdit1.DateTime = New Date(2026, 8, 4)
+                   F.DateEdit2.DateTime = New Date(2026, 8, 3)
+                   Session.Press(F.DateEdit2, Keys.Enter)
+                   Assert.Contains("Please Type PROPER FROM - TO DATE..!!", Ui.Shown)
+                   F.DateEdit2.DateTime = New Date(2026, 8, 4)
+                   Session.Press(F.DateEdit2, Keys.Enter)
+                   Session.Press(F.ComboBoxEdit7, Keys.Enter)
+                   Session.Press(F.ComboBoxEdit7, Keys.Enter)
+                   F.CheckedComboBoxEdit1.Properties.Items(0).CheckState = CheckState.Checked
+                   Session.Press(F.CheckedComboBoxEdit1, Keys.Enter)
+                   Session.Press(F.CheckedComboBoxEdit1, Keys.Enter)
+                   F.SimpleButton3.PerformClick()
+                   Assert.Equal("Salem", Session.Scalar("SELECT place FROM salesreptour WHERE empname='Vijay' and date='08/04/2026'"))
+                   Assert.Equal("Full Day", Session.Scalar("SELECT tourday FROM salesreptour WHERE empname='Vijay' and date='08/04/2026'"))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub NewCalendarIsSavedSharedAndAnEmptyNameRefused()
+        Ui.Run(Sub()
+                   Session.SignIn()
+                   Dim F = Session.Forms.CalendarNew
+                   F.Show()
+                   Session.Press(F.ComboBoxEdit1, Keys.Enter)
+                   Assert.Contains("Please Type/Select CALENDER NAME..!!", Ui.Shown)
+                   F.ComboBoxEdit1.Text = "Field Visits"
+                   Session.Press(F.ComboBoxEdit1, Keys.Enter)
+                   F.TextBox1.Text = "Engineers on site"
+                   Session.Press(F.TextBox1, Keys.Enter)
+                   F.RadioGroup1.SelectedIndex = 1
+                   Session.Press(F.RadioGroup1, Keys.Enter)
+                   F.CheckEdit1.Checked = True
+                   Session.Press(F.CheckEdit1, Keys.Enter)
+                   F.SimpleButton1.PerformClick()
+                   Assert.Contains("Saved Successfully...!", Ui.Shown)
+                   Assert.True(CBool(Session.Scalar("SELECT shared FROM calendarmast WHERE calendar='Field Visits'")))
+                   Assert.Equal("Engineers on site", Session.Scalar("SELECT description FROM calendarmast WHERE calendar='Field Visits'"))
+               End Sub)
+    End Sub
+End Class
