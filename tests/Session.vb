@@ -31,9 +31,11 @@ Public Module Session
         Press(LoginForm.TextEdit2, Keys.Enter)
     End Sub
 
-    ''' <summary>Logs in as the seeded user and loads the seeded company's settings through CompSel.</summary>
+    ''' <summary>Logs in as the seeded user and loads the seeded company's settings through CompSel, as the start does.</summary>
     Public Sub SignIn()
         LogIn(SeededUser, SeededPassword)
+        DBUpdate.DbaseUpdate()
+        CompSetModule.SqlUPSettings()
         Dim Chooser = Forms.CompSel
         Chooser.Show()
         Press(Chooser.CompmastDataGridView, Keys.Enter)

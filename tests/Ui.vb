@@ -15,7 +15,9 @@ Public Module Ui
 
     Public Sub Run(ByVal Steps As Action)
         Dim Failure As Exception = Nothing
+        WinFormsCompat.Apply()
         Shown.Clear()
+        Answer = "Yes"
         Dim Worker As New Thread(
             Sub()
                 Dim Ticker As New System.Windows.Forms.Timer With {.Interval = 50}

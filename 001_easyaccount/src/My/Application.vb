@@ -18,6 +18,11 @@ Namespace My
         End Sub
 
         Private Sub MyApplication_Startup(ByVal sender As Object, ByVal e As Global.Microsoft.VisualBasic.ApplicationServices.StartupEventArgs) Handles Me.Startup
+            ' Under Mono: grid columns found by name in any case, as the .NET Framework finds them.
+            WinFormsCompat.Apply()
+            ' Main is made before Login shows, so that its menus are not owned by Login, which
+            ' disposes itself once the user is in.
+            Me.MainForm = Global.easyaccount.Main
             ' Login sets the user only on the right password; closing it leaves the user empty.
             Login.ShowDialog()
             If MyUserName = "" Then
