@@ -209,7 +209,15 @@ Namespace DevExpress.XtraEditors
             End Set
         End Property
 
+        ''' <summary>
+        ''' The edit value starts empty, so the first item whose value is empty is the one selected.
+        ''' </summary>
         Private Sub ItemsChanged() Handles _items.Changed
+            If _selectedIndex = -1 Then
+                For i = 0 To _items.Count - 1
+                    If _items(i).Value Is Nothing Then _selectedIndex = i : Exit For
+                Next
+            End If
             Invalidate()
         End Sub
 

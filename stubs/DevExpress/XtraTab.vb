@@ -1,6 +1,7 @@
 ' Stand-in for DevExpress WinForms (DevExpress.XtraTab), written from the program's callers: a tab
 ' control on the Windows Forms TabControl, whose pages can be hidden (PageVisible) and shown again in
 ' their place.
+Imports System.Collections.Generic
 Imports System.ComponentModel
 Imports System.Windows.Forms
 Imports DevExpress.Utils
@@ -23,6 +24,7 @@ Namespace DevExpress.XtraTab
 
         Private _headerLocation As TabHeaderLocation
         Private _pendingPage As XtraTabPage
+        Private ReadOnly _allPages As New List(Of TabPage)
 
         Public Property PaintStyleName As String = ""
         Public Property ToolTipController As ToolTipController
@@ -37,12 +39,13 @@ Namespace DevExpress.XtraTab
             End Set
         End Property
 
+        ''' <summary>The index counts hidden pages too, in the order the pages were added.</summary>
         Public Property SelectedTabPageIndex As Integer
             Get
-                Return SelectedIndex
+                Return _allPages.IndexOf(SelectedTab)
             End Get
             Set(ByVal value As Integer)
-                SelectedIndex = value
+                If value >= 0 AndAlso value < _allPages.Count AndAlso TabPages.Contains(_allPages(value)) Then SelectedTab = _allPages(value)
             End Set
         End Property
 
@@ -59,6 +62,7 @@ Namespace DevExpress.XtraTab
         ''' <summary>A page chosen before it was added is selected once it is added.</summary>
         Protected Overrides Sub OnControlAdded(ByVal e As ControlEventArgs)
             MyBase.OnControlAdded(e)
+            If TypeOf e.Control Is TabPage AndAlso Not _allPages.Contains(e.Control) Then _allPages.Add(DirectCast(e.Control, TabPage))
             If e.Control Is _pendingPage Then
                 _pendingPage = Nothing
                 SelectedTab = DirectCast(e.Control, TabPage)
