@@ -36,7 +36,11 @@ Public Module Ui
             End Sub)
         Worker.SetApartmentState(ApartmentState.STA)
         Worker.Start()
-        Worker.Join()
+        ' A step that waits for a window no test answers ends the test instead of the run.
+        If Not Worker.Join(TimeSpan.FromMinutes(2)) Then
+            Worker.Abort()
+            Throw New TimeoutException("The steps did not finish within two minutes; message boxes shown: " & String.Join(" | ", Shown))
+        End If
         If Failure IsNot Nothing Then Throw New Exception(Failure.Message, Failure)
     End Sub
 
