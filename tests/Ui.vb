@@ -32,6 +32,10 @@ Public Module Ui
                     For Each Open As Form In Application.OpenForms.Cast(Of Form).ToList()
                         Open.Dispose()
                     Next
+                    ' The default instances made on this thread, shown or not, go with it.
+                    For Each Field In GetType(easyaccount.My.MyProject.MyForms).GetFields(BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+                        TryCast(Field.GetValue(easyaccount.My.MyProject.Forms), Form)?.Dispose()
+                    Next
                 End Try
             End Sub)
         Worker.SetApartmentState(ApartmentState.STA)
