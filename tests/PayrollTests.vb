@@ -299,4 +299,82 @@ Public Class PayrollTests
                    Assert.Equal(10D, CDec(Session.Scalar("SELECT tds FROM tdssalarylist WHERE payeeid=@p0 and fromsalary=150001", PayeeID)))
                End Sub)
     End Sub
+
+    <Fact(Skip:="Needs MultipleActiveResultSets in the SQL Server replacement (Attendance's day list nests readers per employee)")>
+    Public Sub DayAttendanceSavesBothHalvesAndRefusesAnEmptyInTime()
+        Ui.Run(Sub()
+                   Session.SignIn()
+                   Dim EmpID = AddEmployee("Bala", 90)
+                   Dim F = Session.Forms.Attendance
+                   F.Show()
+                   F.DateEdit2.DateTime = New Date(2026, 9, 7)
+                   F.ToolStripButton3.PerformClick()
+                   Dim Row = RowOf(F.DGVDayAttendance, "EmpCol", "Bala")
+                   F.DGVDayAttendance.CurrentCell = F.DGVDayAttendance.Item("InCol", Row)
+                   F.TextEdit2.Text = ""
+                   Session.Press(F.TextEdit2, Keys.Enter)
+                   Assert.Contains("Please Select EMPLOYEE IN TIME..!!", Ui.Shown)
+                   F.TextEdit2.Text = "9:10"
+                   Session.Press(F.TextEdit2, Keys.Enter)
+                   F.DGVDayAttendance.CurrentCell = F.DGVDayAttendance.Item("AttendanceCol", Row + 1)
+                   F.ComboBoxEdit1.Text = "Absent"
+                   Session.Press(F.ComboBoxEdit1, Keys.Enter)
+                   F.DGVDayAttendance.CurrentCell = F.DGVDayAttendance.Item("CommentsCol", F.DGVDayAttendance.RowCount - 1)
+                   Session.Press(F.TextEdit1, Keys.Enter)
+                   F.SimpleButton1.PerformClick()
+                   Assert.Equal("9:10AM", Session.Scalar("SELECT intime FROM attendance WHERE empid=@p0 and date='09/07/2026' and slno=1", EmpID))
+                   Assert.Equal("Absent", Session.Scalar("SELECT present FROM attendance WHERE empid=@p0 and date='09/07/2026' and slno=2", EmpID))
+               End Sub)
+    End Sub
+
+    <Fact(Skip:="Needs MultipleActiveResultSets in the SQL Server replacement (the statement nests readers per employee)")>
+    Public Sub SalaryStatementSavesTheMonthWithItsDeductionAndRefusesANegativeOne()
+        Ui.Run(Sub()
+                   Session.SignIn()
+                   Dim EmpID = CInt(Session.Scalar("INSERT INTO empmaster (compid, compname, empname, empcode, designation, department, grade, active, slno, doj, basicsalary, da, hra, netsalary, salarytype, applypf, applyesi, isaccountable, allowleave, clearreserveleave, deductamt, deductper) OUTPUT INSERTED.EmpID VALUES (@p0, 'Demo Company', 'Hari', 'H1', 'Clerk', 'Office', 'A', 'True', 99, '04/01/2020', 3100, 0, 0, 3100, 'Monthly', 'False', 'False', 'True', 0, 'False', 0, 0)", GeneralSetting.MyCompanyID))
+                   For Each Day In {"10/05/2026", "10/06/2026"}
+                       For Each Half In {1, 2}
+                           Session.Scalar("INSERT INTO attendance (date, compid, empid, present, intime, outtime, comments, ispaid, paidid, leaveappid, days, slno, year, tourno) VALUES (@p0, @p1, @p2, @p3, '9:00 AM', '1:30 PM', '', 'False', 0, 0, 0.5, @p4, @p5, 0)", Day, GeneralSetting.MyCompanyID, EmpID, If(Half = 1, "First Half", "Second Half"), Half, CompSetModule.CurAcYear)
+                       Next
+                   Next
+                   Dim F = Session.Forms.SalaryStmnt
+                   F.Show()
+                   F.DateEdit1.DateTime = New Date(2026, 10, 31)
+                   F.RadioGroup2.SelectedIndex = 3
+                   F.SimpleButton3.PerformClick()
+                   Dim Last = F.DGVSalaryStatement.RowCount - 1
+                   Assert.Equal("Hari", F.DGVSalaryStatement.Item("EmpNameCol", Last).Value)
+                   F.DGVSalaryStatement.CurrentCell = F.DGVSalaryStatement.Item("OtherDedCol", Last)
+                   F.TxtDed1.Text = "-5"
+                   Session.Press(F.TxtDed1, Keys.Enter)
+                   Assert.Contains("Please Type EMPLOYEE OTHER DEDUCTIONS IF ANY..!!", Ui.Shown)
+                   F.TxtDed1.Text = "100"
+                   Session.Press(F.TxtDed1, Keys.Enter)
+                   F.SimpleButton1.PerformClick()
+                   Assert.Equal(3000D, CDec(Session.Scalar("SELECT netsalary FROM salstatement1 WHERE empid=@p0", EmpID)))
+                   Assert.Equal(100D, CDec(Session.Scalar("SELECT otherded FROM salstatement1 WHERE empid=@p0", EmpID)))
+                   Assert.Equal(1, CInt(Session.Scalar("SELECT COUNT(*) FROM payslip WHERE empid=@p0", EmpID)))
+               End Sub)
+    End Sub
+
+    <Fact(Skip:="Needs MultipleActiveResultSets in the SQL Server replacement (the summary nests readers per day and employee)")>
+    Public Sub AttendanceSummaryCountsPresentAndAbsentDaysOfTheMonth()
+        Ui.Run(Sub()
+                   Session.SignIn()
+                   Dim EmpID = CInt(Session.Scalar("INSERT INTO empmaster (compid, compname, empname, empcode, designation, department, grade, active, slno, doj, allowleave, salarytype) OUTPUT INSERTED.EmpID VALUES (@p0, 'Demo Company', 'Selvi', 'S9', 'Clerk', 'Office', 'A', 'True', 70, '04/01/2020', 1, 'Monthly')", GeneralSetting.MyCompanyID))
+                   For Each Day In {({"11/02/2026", "Present"}), ({"11/03/2026", "Present"}), ({"11/04/2026", "Absent"})}
+                       For Each Half In {1, 2}
+                           Session.Scalar("INSERT INTO attendance (date, compid, empid, present, intime, outtime, comments, ispaid, paidid, leaveappid, days, slno, year, tourno) VALUES (@p0, @p1, @p2, @p3, '', '', '', 'False', 0, 0, @p4, @p5, @p6, 0)", Day(0), GeneralSetting.MyCompanyID, EmpID, If(Day(1) = "Absent", "Absent", If(Half = 1, "First Half", "Second Half")), If(Day(1) = "Absent", 0, 0.5), Half, CompSetModule.CurAcYear)
+                       Next
+                   Next
+                   Dim F = Session.Forms.AttendSummery
+                   F.Show()
+                   F.DateEdit1.DateTime = New Date(2026, 11, 30)
+                   F.RadioGroup1.SelectedIndex = 0
+                   F.SimpleButton3.PerformClick()
+                   Dim Row = RowOf(F.DGVDayAttendance, "EmpNameCol", "Selvi")
+                   Assert.Equal("2.0", F.DGVDayAttendance.Item("PDCol", Row).Value)
+                   Assert.Equal("1.0", F.DGVDayAttendance.Item("ADCol", Row).Value)
+               End Sub)
+    End Sub
 End Class

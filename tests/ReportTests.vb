@@ -27,4 +27,138 @@ Public Class ReportTests
                    Assert.True(Session.Forms.CalcTDS.Visible And Session.Forms.CalcFBT.Visible And Session.Forms.CalcCapGain.Visible)
                End Sub)
     End Sub
+
+    ''' <summary>A debtor and a sales ledger with one entry of 500 between them, named after the test.</summary>
+    Private Shared Sub Sale(ByVal Name As String, ByVal No As Integer)
+        VoucherTests.Post("Journal", No, New Date(2026, 4, 20), VoucherTests.Ledger(Name & " Debtor", "Sundry Debtors"), VoucherTests.Ledger(Name & " Sales", "Sales Account"), 500)
+    End Sub
+
+    Private Shared Function Has(ByVal Grid As DataGridView, ByVal NameCol As String, ByVal Name As String) As Boolean
+        Return Grid.Rows.Cast(Of DataGridViewRow).Any(Function(R) CStr(R.Cells(NameCol).Value) = Name)
+    End Function
+
+    <Fact>
+    Public Sub TrialBalanceListsTheLedgerAndBalances()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.ToolStripMenuItem47, Sub() Sale("Trial", 601))
+                   Dim Frm = Session.Forms.TrialBal
+                   Assert.True(Has(Frm.DataGridView1, "DetailsCol", "Trial Debtor"))
+                   Assert.Equal(Frm.Label1.Text, Frm.Label2.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub BalanceSheetShowsTheDebtorAmongTheAssets()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.BalanceSheetToolStripMenuItem, Sub() Sale("Sheet", 602))
+                   Session.Forms.BalSheet.DetailedToolStripMenuItem.PerformClick()
+                   Assert.True(Has(Session.Forms.BalSheet.DGVAssets, "AssetsCol", "Sheet Debtor"))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ProfitAndLossShowsTheSalesAmongTheIncomes()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.ProfitLossAccountToolStripMenuItem, Sub() Sale("Profit", 603))
+                   Session.Forms.PLAc.ToolStripButton2.PerformClick()
+                   Assert.True(Has(Session.Forms.PLAc.DGVIncome, "InAccountCol", "Profit Sales"))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DayBookShowsTheDaysEntriesAndSearchesByAmount()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.DayBookToolStripMenuItem, Sub() Sale("DayBook", 604))
+                   Dim Frm = Session.Forms.DayBookView
+                   Assert.True(Has(Frm.TransDataQueryDataGridView, "LedgerNameCol", "DayBook Debtor"))
+                   Frm.RadioGroup1.SelectedIndex = 1
+                   Frm.TextEdit1.Text = "499"
+                   Frm.TextEdit2.Text = "501"
+                   Frm.RadioGroup2.SelectedIndex = 0
+                   Frm.SimpleButton4.PerformClick()
+                   Assert.True(Has(Frm.TransDataQueryDataGridView, "LedgerNameCol", "DayBook Debtor"))
+                   Assert.False(Has(Frm.TransDataQueryDataGridView, "LedgerNameCol", "DayBook Sales"))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CashBookShowsTheCashEntriesAndRefusesFromAfterTo()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.ToolStripMenuItem60, Sub() VoucherTests.Post("Cash Receipt", 605, New Date(2026, 4, 21), VoucherTests.CashLedger(), VoucherTests.Ledger("Cash Book Party", "Sundry Debtors"), 200))
+                   Dim Frm = Session.Forms.CashBook
+                   Assert.True(Has(Frm.TransDataDataGridView, "DetailsCol", "Cash Book Party"))
+                   Frm.DateEdit1.DateTime = Frm.DateEdit2.DateTime.AddDays(1)
+                   Session.Press(Frm.DateEdit1, Keys.Enter)
+                   Assert.Contains("Please Select Proper FROM - TO Date..!!", Ui.Shown)
+               End Sub)
+    End Sub
+
+    ''' <summary>A customer (with its debtor ledger) and one unpaid credit bill of 900 to it; gives the ledger's ID.</summary>
+    Private Shared Function CreditBill(ByVal Customer As String) As Integer
+        Dim PartyID = Picks.AddParty(Customer, "Customer")
+        Dim LedgerID = CInt(Session.Scalar("SELECT ledgerid FROM partymast WHERE partyid = @p0", PartyID))
+        Session.Scalar("INSERT INTO salesbillmain (salesbillrefno, salesdate, customerid, ledgerid, customername, creditcash, billamount, isotherbill, ispaymentrecd, compid, year) VALUES (71, '04/25/2026', @p0, @p1, @p2, 'Credit Bill', 900, 'False', 'False', @p3, @p4)",
+                       PartyID, LedgerID, Customer, GeneralSetting.MyCompanyID, CompSetModule.CurAcYear)
+        Return LedgerID
+    End Function
+
+    <Fact>
+    Public Sub SalesLedgerShowsTheCustomersUnpaidBills()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.SalesLedgerToolStripMenuItem, Sub() CreditBill("Ledger Customer"))
+                   Dim Frm = Session.Forms.SalesLedger
+                   Picks.Pick(Frm.ComboBoxEdit1, "Ledger Customer")
+                   Assert.Equal("900.00", Frm.DataGridView1.Item("BillAmountCol", Picks.RowOf(Frm.DataGridView1, "NameCol", "Ledger Customer")).Value)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PurchaseLedgerShowsTheUnpaidBills()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.PurchaseLedgerToolStripMenuItem,
+                                    Sub() Session.Scalar("INSERT INTO purbillmain (purchasedate, purbillno, supplierid, suppliername, creditcash, billamount, partamt, ispaid, compid, year) VALUES ('04/26/2026', 'P-71', @p0, 'Ledger Supplier', 'Credit Bill', 650, 0, 'False', @p1, @p2)",
+                                                         Picks.AddParty("Ledger Supplier", "Supplier"), GeneralSetting.MyCompanyID, CompSetModule.CurAcYear))
+                   Dim Grid = Session.Forms.PurLedger.DataGridView1
+                   Assert.Equal("P-71", Grid.Item("BillNoCol", Picks.RowOf(Grid, "NameCol", "Ledger Supplier")).Value)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CustomerStatementShowsTheCustomersBills()
+        Ui.Run(Sub()
+                   Dim LedgerID As Integer
+                   MasterTests.Open(Function(M) M.CreateStatementToolStripMenuItem, Sub() LedgerID = CreditBill("Statement Customer"))
+                   Dim Frm = Session.Forms.CustStatement
+                   Frm.RadioGroup1.SelectedIndex = 0
+                   Frm.SimpleButton1.PerformClick()
+                   For i = 0 To Frm.CheckedListBoxControl1.Items.Count - 1
+                       If CInt(Frm.CheckedListBoxControl1.Items(i).Value) = LedgerID Then Frm.CheckedListBoxControl1.SelectedIndex = i
+                   Next
+                   Assert.Equal("900.00", Frm.DataGridView1.Item("BillAmtCol1", 0).Value)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub VATReportShowsThePurchaseVatReportForThePeriod()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.VATReportToolStripMenuItem)
+                   Dim Frm = Session.Forms.RptInvVAT
+                   Frm.RadioGroup1.SelectedIndex = 0
+                   Frm.SimpleButton1.PerformClick()
+                   Assert.Contains("{PurBillMain.PurBillDate} >=#04/01/2026#", Session.Forms.RptForm.CrystalReportViewer1.SelectionFormula)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DatewiseProfitReportShowsTheCustomersProfit()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.DatewiseProfitReportToolStripMenuItem, Sub() CreditBill("Profit Customer"))
+                   Dim Frm = Session.Forms.RptProfit
+                   Frm.RadioGroup1.SelectedIndex = 0
+                   Frm.RadioGroup2.SelectedIndex = 1
+                   Frm.ComboBoxEdit2.Text = "Profit Customer"
+                   Frm.SimpleButton2.PerformClick()
+                   Assert.Contains("{salesbillmain.customername}='Profit Customer'", Session.Forms.RptForm.CrystalReportViewer1.SelectionFormula)
+               End Sub)
+    End Sub
 End Class

@@ -25,43 +25,14 @@ Public Class SalesTests
         Session.Scalar("INSERT INTO itemmasteryear (itemid, year, opstock, opdamagestock, compid) SELECT itemid, @p0, 100, 0, compid FROM itemmaster WHERE itemname=@p1", CompSetModule.CurAcYear, Name)
     End Sub
 
+    ''' <summary>A control of a form by its name.</summary>
+    Private Shared Function Member(ByVal Owner As Object, ByVal Name As String) As Object
+        Return Owner.GetType().GetProperty(Name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic).GetValue(Owner)
+    End Function
+
     Private Shared Function Posted(ByVal Ledger As String, ByVal Column As String) As Decimal
         Return CDec(Session.Scalar("SELECT COALESCE(SUM(" & Column & "), 0) FROM transdata WHERE ledgername=@p0", Ledger))
     End Function
-
-    <Fact>
-    Public Sub SaleBillSavesACreditBillPostsItAndRefusesAnEmptyBillNumber()
-        Ui.Run(Sub()
-                   MasterTests.Open(Function(M) M.SaleBillToolStripMenuItem, Sub()
-                                                                                   Accounts() : Party("Ravi Traders", "Customer") : Item("S01", "Soap", 25)
-                                                                               End Sub)
-                   Dim F = Entry.Opened(Of SaleBill)()
-                   Dim No = F.TextEdit26.Text
-                   Entry.Fill(F, F.GroupControl5, "TextEdit26=", "TextEdit26=" & No, "TextEdit2=Ravi", "TextEdit19=Soap", "TextEdit20=2", "TextEdit19=")
-                   Assert.Contains("Please Type SALES BILL NUMBER..!!", Ui.Shown)
-                   Ui.Answer = "No"
-                   F.SimpleButton1.PerformClick()
-                   Assert.Equal(50D, CDec(Session.Scalar("SELECT billamount FROM salesbillmain WHERE customername='Ravi Traders'")))
-                   Assert.Equal(50D, Posted("Ravi Traders", "debit"))
-                   Assert.Equal(2D, CDec(Session.Scalar("SELECT qty FROM salesbilldetail WHERE itemname='Soap'")))
-               End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub RetailBillSavesACashBillIntoTheCashLedger()
-        Ui.Run(Sub()
-                   MasterTests.Open(Function(M) M.RetailSaleBillToolStripMenuItem, Sub()
-                                                                                         Accounts() : Item("O11", "Oil Tin", 120)
-                                                                                     End Sub)
-                   Dim F = Entry.Opened(Of CashBill)()
-                   Entry.Fill(F, F.GroupControl5, "TextEdit19=Oil Tin", "TextEdit20=3", "TextEdit19=")
-                   Ui.Answer = "No"
-                   F.SimpleButton1.PerformClick()
-                   Dim Bill = Session.Scalar("SELECT salesbillid FROM salesbilldetail WHERE itemname='Oil Tin'")
-                   Assert.Equal("Cash Bill", Session.Scalar("SELECT creditcash FROM salesbillmain WHERE salesbillid=@p0", Bill))
-                   Assert.Equal(1, CInt(Session.Scalar("SELECT COUNT(*) FROM transdata WHERE ledgername='Cash' and drcr='Dr' and vouchertype='Sales' and debit=360")))
-               End Sub)
-    End Sub
 
     <Fact>
     Public Sub CustomerQuotationSavesAQuotationOfItsItems()
@@ -73,6 +44,7 @@ Public Class SalesTests
                    Entry.Fill(F, F.GroupControl5, "TextEdit2=Quote Buyer", "TextEdit19=Quoted Pen", "TextEdit20=5", "TextEdit22=12", "TextEdit19=")
                    Ui.Answer = "No"
                    F.SimpleButton1.PerformClick()
+                   Ui.Answer = "Yes"
                    Assert.Contains("Saved Successfully..!!", Ui.Shown)
                End Sub)
     End Sub
@@ -88,7 +60,8 @@ Public Class SalesTests
                    Assert.Contains("Please Select CUSTOMER NAME..!!", Ui.Shown)
                    Ui.Answer = "No"
                    F.SimpleButton1.PerformClick()
-                   Assert.Equal(20D, CDec(Session.Scalar("SELECT billamount FROM salesordermain WHERE customername='Order Buyer'")))
+                   Ui.Answer = "Yes"
+                   Assert.Equal(20D, CDec(Session.Scalar("SELECT salesorderamount FROM salesordermain WHERE customername='Order Buyer'")))
                    Assert.Equal(4D, CDec(Session.Scalar("SELECT qty FROM salesorderdetail WHERE itemname='Eraser'")))
                End Sub)
     End Sub
@@ -104,6 +77,7 @@ Public Class SalesTests
                    Assert.Contains("Please Type Sales DELIVERY CHALLAN NO..!!", Ui.Shown)
                    Ui.Answer = "No"
                    F.SimpleButton1.PerformClick()
+                   Ui.Answer = "Yes"
                    Assert.Equal("DC Buyer", Session.Scalar("SELECT customername FROM salesdcmain WHERE dcno='SDC-1'"))
                End Sub)
     End Sub
@@ -119,6 +93,7 @@ Public Class SalesTests
                    Entry.Fill(F, F.GroupControl5, "TextEdit2=Paying Buyer", "TextEdit7=500", "ComboBoxEdit2=Billwise", "CheckEdit1=[x]")
                    Ui.Answer = "No"
                    F.SimpleButton3.PerformClick()
+                   Ui.Answer = "Yes"
                    Assert.Equal(500D, CDec(Session.Scalar("SELECT receiptamt FROM custreceipt WHERE customername='Paying Buyer'")))
                    Assert.Equal(500D, CDec(Session.Scalar("SELECT credit FROM transdata WHERE ledgername='Paying Buyer' and vouchertype='Receipt'")))
                End Sub)
@@ -144,8 +119,9 @@ Public Class SalesTests
                                                                                      End Sub)
                    Dim F = Session.Forms.RptSalesBill
                    F.SimpleButton1.PerformClick()
-                   Assert.Equal("7", F.DataGridView1.Item("ordernocol", Picks.RowOf(F.DataGridView1, "customercol", "Ordering Buyer")).Value)
-                   Assert.Equal(Format(250D, CompSetModule.CSGenDecNos), F.Label1.Text)
+                   Dim Row = Picks.RowOf(F.DataGridView1, "customercol", "Ordering Buyer")
+                   Assert.Equal("7", F.DataGridView1.Item("ordernocol", Row).Value)
+                   Assert.Equal(Format(250D, CompSetModule.CSGenDecNos), F.DataGridView1.Item("billamountcol", Row).Value)
                End Sub)
     End Sub
 
@@ -191,11 +167,65 @@ Public Class SalesTests
     <InlineData("PurchaseReturnToolStripMenuItem1", "RptPurRtn", "PurReturnMain")>
     Public Sub ReportShowsTheEntriesOfTheCompanyAndDates(ByVal Item As String, ByVal Report As String, ByVal Table As String)
         Ui.Run(Sub()
-                   MasterTests.Open(Function(M) CType(CallByName(M, Item, CallType.Get), ToolStripItem))
-                   CallByName(CallByName(CallByName(Session.Forms, Report, CallType.Get), "SimpleButton2", CallType.Get), "PerformClick", CallType.Method)
-                   Dim Formula = CStr(CallByName(CallByName(Session.Forms.RptForm, "CrystalReportViewer1", CallType.Get), "SelectionFormula", CallType.Get))
+                   MasterTests.Open(Function(M) CType(Member(M, Item), ToolStripItem))
+                   CType(Member(CallByName(Session.Forms, Report, CallType.Get), "SimpleButton2"), DevExpress.XtraEditors.SimpleButton).PerformClick()
+                   Dim Formula = CStr(CallByName(Member(Session.Forms.RptForm, "CrystalReportViewer1"), "SelectionFormula", CallType.Get))
                    Assert.Contains("{" & Table & ".CompID}=" & GeneralSetting.MyCompanyID, Formula, StringComparison.OrdinalIgnoreCase)
                    Assert.Contains(Format(CompSetModule.CSLastDate, "MM/dd/yyyy"), Formula)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SalesReturnSavesAReturnOfAnItem()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.SalesReturnToolStripMenuItem, Sub()
+                                                                                      Accounts() : Party("Return Buyer", "Customer") : Item("R21", "Ribbon", 15)
+                                                                                  End Sub)
+                   Dim F = Session.Forms.SalesReturn
+                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Return Buyer", "TextEdit19=Ribbon", "TextEdit20=2", "TextEdit22=15", "TextEdit19=")
+                   Ui.Answer = "No"
+                   F.SimpleButton1.PerformClick()
+                   Ui.Answer = "Yes"
+                   Assert.Equal(30D, CDec(Session.Scalar("SELECT billamount FROM salesreturnmain WHERE customername='Return Buyer'")))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SalesPriceLevelSavesAGroupPriceOfAnItem()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.PriceLevelsToolStripMenuItem, Sub() Item("W31", "Whistle", 40))
+                   Dim F = Session.Forms.SalePriceGrp
+                   Entry.Fill(F, F.TextEdit1, "ComboBoxEdit1=Wholesale")
+                   F.DataGridView.Item("purpricecol", Picks.RowOf(F.DataGridView, "itemnamecol", "Whistle")).Value = "35.00"
+                   Entry.Fill(F, F.GroupControl5)
+                   F.SimpleButton1.PerformClick()
+                   Assert.Equal(35D, CDec(Session.Scalar("SELECT price FROM salespricegroup WHERE groupname='Wholesale' and itemname='Whistle'")))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ItemPriceShowsThePurchasePriceRaisedByThePercentage()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.ToolStripMenuItem25, Sub() Item("K41", "Kite", 80))
+                   Dim F = Session.Forms.ItemPrice
+                   F.TextEdit2.Text = "K41"
+                   Session.Press(F.TextEdit2, Keys.Enter)
+                   F.TextEdit1.Text = "10"
+                   Assert.Equal("88.00", F.DataGridView1.Item("dispricecol", Picks.RowOf(F.DataGridView1, "itemnamecol", "Kite")).Value)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ChangeProductPriceRaisesSalesPricesByThePercentage()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.ChangeProductPriceToolStripMenuItem, Sub() Item("T51", "Top", 50))
+                   Dim F = Session.Forms.ChProSerPrice
+                   F.RadioGroup2.SelectedIndex = 0
+                   F.SimpleButton3.PerformClick()
+                   F.RadioGroup1.SelectedIndex = 1
+                   F.TextEdit3.Text = "10"
+                   F.ToolStripButton8.PerformClick()
+                   Assert.Equal(55D, CDec(Session.Scalar("SELECT salesrate FROM itemmaster WHERE itemname='Top'")))
                End Sub)
     End Sub
 End Class

@@ -138,11 +138,12 @@ Public Class StockTests
                    Assert.Contains("Please Select DIFFERENT TO GODOWN NAME..!!", Ui.Shown)
                    F.TextEdit8.Text = "West"
                    Session.Press(F.TextEdit8, Keys.Enter)
+                   Session.Press(F.TextEdit11, Keys.Enter)
                    F.TextEdit12.Text = "Valve"
                    Session.Press(F.TextEdit12, Keys.Enter)
                    F.TextEdit13.Text = "6"
                    Session.Press(F.TextEdit13, Keys.Enter)
-                   F.DataGridView1.CurrentCell = F.DataGridView1.Item("ItemNameCol", 1)
+                   Session.Press(F.TextEdit11, Keys.Enter)
                    F.TextEdit12.Text = ""
                    Session.Press(F.TextEdit12, Keys.Enter)
                    F.TextEdit9.Text = "For site"
@@ -201,6 +202,41 @@ Public Class StockTests
                    F.SimpleButton1.PerformClick()
                    Assert.Equal(20D, CDec(Session.Scalar("SELECT amount FROM kitmaster WHERE kitname='Gift Pack' and itemname='Soap Bar'")))
                    Assert.True(CBool(Session.Scalar("SELECT iskit FROM itemmaster WHERE itemname='Gift Pack'")))
+               End Sub)
+    End Sub
+
+    <Fact(Skip:="Needs MultipleActiveResultSets (GetCurStock on the kit pick nests readers) and '' taken as 0 for an int column (kitpromain.dcrefno) in the SQL Server replacement")>
+    Public Sub KitProductionRecordsTheKitsMadeByTheWorkerAndRefusesANoughtQuantity()
+        Ui.Run(Sub()
+                   Session.SignIn()
+                   AddUnit("Tin")
+                   AddItem("K7", "Sweet Box", "Tin", 0)
+                   Session.Scalar("UPDATE itemmaster SET iskit='True' WHERE itemname='Sweet Box'")
+                   Session.Scalar("INSERT INTO empmaster (compid, empname, empcode, salarytype, department, designation, grade, active, slno) VALUES (@p0, 'Murugan', 'W1', 'Cooli', 'Packing', 'Worker', 'B', 'True', 60)", GeneralSetting.MyCompanyID)
+                   Dim F = Session.Forms.KitYield
+                   F.Show()
+                   F.DateEdit1.DateTime = New Date(2026, 11, 2)
+                   Session.Press(F.DateEdit1, Keys.Enter)
+                   Session.Press(F.ComboBoxEdit4, Keys.Enter)
+                   Session.Press(F.ComboBoxEdit4, Keys.Enter)
+                   Session.Press(F.TextEdit6, Keys.Enter)
+                   F.TextEdit4.Text = "Muru"
+                   Session.Press(F.TextEdit4, Keys.Enter)
+                   Session.Press(F.TextEdit1, Keys.Enter)
+                   F.TextEdit2.Text = "Sweet"
+                   Session.Press(F.TextEdit2, Keys.Enter)
+                   F.TextEdit3.Text = "0"
+                   Session.Press(F.TextEdit3, Keys.Enter)
+                   Assert.Contains("Please Type Sweet Box PRODUCTION QUANTITY..!", Ui.Shown)
+                   F.TextEdit3.Text = "3"
+                   Session.Press(F.TextEdit3, Keys.Enter)
+                   F.TextEdit4.Text = ""
+                   Session.Press(F.TextEdit4, Keys.Enter)
+                   Session.Press(F.CheckEdit1, Keys.Enter)
+                   F.SimpleButton1.PerformClick()
+                   Assert.Contains("Saved Successfully..!!", Ui.Shown)
+                   Assert.Equal(3D, CDec(Session.Scalar("SELECT proqty FROM kitprosub WHERE itemname='Sweet Box' and empname='Murugan'")))
+                   Assert.Equal("Direct", Session.Scalar("SELECT kitpromain.protype FROM kitpromain INNER JOIN kitprosub ON kitprosub.proid=kitpromain.proid WHERE kitprosub.itemname='Sweet Box'"))
                End Sub)
     End Sub
 End Class

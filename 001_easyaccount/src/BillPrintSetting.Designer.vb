@@ -65,6 +65,11 @@ Partial Class BillPrintSetting
         Me.IsReplicateCol = New System.Windows.Forms.DataGridViewCheckBoxColumn
         Me.RepTimeCol = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.IsBoldCol = New System.Windows.Forms.DataGridViewCheckBoxColumn
+        Me.ColNameCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.TopCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.LeftCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.VisibleCol = New System.Windows.Forms.DataGridViewCheckBoxColumn
+        Me.BoldCol = New System.Windows.Forms.DataGridViewCheckBoxColumn
         Me.TextEdit1 = New DevExpress.XtraEditors.TextEdit
         Me.LabelControl1 = New DevExpress.XtraEditors.LabelControl
         Me.DefaultLookAndFeel1 = New DevExpress.LookAndFeel.DefaultLookAndFeel(Me.components)
@@ -387,7 +392,19 @@ Partial Class BillPrintSetting
         Me.DataGridView1.BackgroundColor = System.Drawing.Color.LightSkyBlue
         Me.DataGridView1.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.DataGridView1.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.DataGridView1.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.LineCol, Me.IsEmptyCol, Me.FieldNoCol, Me.DataTypeCol, Me.FieldNameCol, Me.LengthCol, Me.AlignCol, Me.IsReplicateCol, Me.RepTimeCol, Me.IsBoldCol})
+        ' The columns the code reads by name and by index (0 name, 1 top, 2 left, 3 visible, 4 bold).
+        Me.DataGridView1.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ColNameCol, Me.TopCol, Me.LeftCol, Me.VisibleCol, Me.BoldCol})
+        Me.ColNameCol.HeaderText = "Column Name"
+        Me.ColNameCol.Name = "colnamecol"
+        Me.ColNameCol.Width = 250
+        Me.TopCol.HeaderText = "Top"
+        Me.TopCol.Name = "topcol"
+        Me.LeftCol.HeaderText = "Left"
+        Me.LeftCol.Name = "leftcol"
+        Me.VisibleCol.HeaderText = "Visible"
+        Me.VisibleCol.Name = "visiblecol"
+        Me.BoldCol.HeaderText = "Bold"
+        Me.BoldCol.Name = "boldcol"
         DataGridViewCellStyle3.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
         DataGridViewCellStyle3.BackColor = System.Drawing.Color.PowderBlue
         DataGridViewCellStyle3.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
@@ -594,6 +611,11 @@ Partial Class BillPrintSetting
     Friend WithEvents IsReplicateCol As System.Windows.Forms.DataGridViewCheckBoxColumn
     Friend WithEvents RepTimeCol As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents IsBoldCol As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents ColNameCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents TopCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents LeftCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents VisibleCol As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents BoldCol As System.Windows.Forms.DataGridViewCheckBoxColumn
     Friend WithEvents CheckEdit3 As DevExpress.XtraEditors.CheckEdit
     Friend WithEvents ComboBoxEdit3 As DevExpress.XtraEditors.ComboBoxEdit
     Friend WithEvents ComboBoxEdit2 As DevExpress.XtraEditors.ComboBoxEdit

@@ -304,7 +304,7 @@ Partial Public Class SalaryStmnt
                 With Me.DGVSalaryStatement
                     ' The cell is written before CalcSalary runs, so the new value is already in
                     ' the grid when the net is computed.
-                    .Item("lessdebitcol", .CurrentRow.Index).Value = Format(TxtDebit.Text, 0)
+                    .Item("lessdebitcol", .CurrentRow.Index).Value = Format(CDec(TxtDebit.Text), 0)
                     .Item("nettcol", .CurrentRow.Index).Value = Format(CalcSalary(), 0)
                     ' Moving CurrentCell raises CellLeave for this column and CellEnter for the
                     ' deposit column, which opens its editor.
@@ -348,7 +348,7 @@ Partial Public Class SalaryStmnt
                 If (Val(TxtDeposit.Text) < 0) Or Trim(TxtDeposit.Text) = "" Then TxtDeposit.Text = 0
                 TxtDeposit.Text = FormatNumber(CDec(TxtDeposit.Text), 0)
                 With Me.DGVSalaryStatement
-                    .Item("lessdepositcol", .CurrentRow.Index).Value = Format(TxtDeposit.Text, 0)
+                    .Item("lessdepositcol", .CurrentRow.Index).Value = Format(CDec(TxtDeposit.Text), 0)
                     .Item("nettcol", .CurrentRow.Index).Value = Format(CalcSalary(), 0)
                     .CurrentCell = .Item("otherdedcol", .CurrentRow.Index)
                 End With

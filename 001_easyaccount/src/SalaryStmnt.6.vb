@@ -26,7 +26,7 @@ Partial Public Class SalaryStmnt
                 With DGVSalaryStatement
                     ' This must be written before CalcSalary runs, because CalcSalary reads
                     ' otherdedcol from the same row.
-                    .Item("otherdedcol", .CurrentRow.Index).Value = Format(TxtDed1.Text, 0)
+                    .Item("otherdedcol", .CurrentRow.Index).Value = Format(CDec(TxtDed1.Text), 0)
                     .Item("nettcol", .CurrentRow.Index).Value = Format(CalcSalary(), 0)
                     ' On the last row the save panel is shown. Otherwise input moves to the next
                     ' row's debit cell.

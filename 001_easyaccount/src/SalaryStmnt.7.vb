@@ -53,7 +53,7 @@ Partial Public Class SalaryStmnt
                         If my_reader.Item("lessdeposit") <> 0 Then .Item("lessdepositcol", Count).Value = Format(my_reader.Item("lessdeposit"), "0")
                         If my_reader.Item("epf") <> 0 Then .Item("epfcol", Count).Value = Format(my_reader.Item("epf"), "0")
                         If my_reader.Item("esi") <> 0 Then .Item("esicol", Count).Value = Format(my_reader.Item("esi"), "0")
-                        If my_reader.Item("otherded") <> 0 Then .Item("otherdedcol1", Count).Value = Format(my_reader.Item("otherded"), "0")
+                        If my_reader.Item("otherded") <> 0 Then .Item("otherdedcol", Count).Value = Format(my_reader.Item("otherded"), "0")
 
                         If my_reader.Item("netsalary") <> 0 Then .Item("nettcol", Count).Value = Format(my_reader.Item("netsalary"), "0")
                         .Item("isclearreservecol", Count).Value = my_reader.Item("reservecleared")

@@ -114,6 +114,8 @@ Partial Class SalaryStmnt
         Me.EmpIDCol = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.SlNoCol = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.IsClearReserveCol = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.CompCol = New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "CompCol", .HeaderText = "Company", .ReadOnly = True}
+        Me.CompIDCol = New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "CompIDCol", .Visible = False}
         Me.TabLeave = New DevExpress.XtraTab.XtraTabPage
         Me.GroupControl5 = New DevExpress.XtraEditors.GroupControl
         Me.DGVNonAttendace = New System.Windows.Forms.DataGridView
@@ -699,7 +701,7 @@ Partial Class SalaryStmnt
         DataGridViewCellStyle7.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
         Me.DGVSalaryStatement.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle7
         Me.DGVSalaryStatement.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.DGVSalaryStatement.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.EmpNameCol, Me.EmpCodeCol, Me.DesignCol, Me.PresentDaysCol, Me.WeekOffCol, Me.LveResCol, Me.LveDaysCol, Me.LOPCol, Me.SalaryDaysCol, Me.BasicCol, Me.DACol, Me.HRACol, Me.TotSalaryCol, Me.LssCol, Me.GrossSalaryCol, Me.LessDebitCol, Me.LessDepositCol, Me.EPFCol, Me.ESICol, Me.OtherDedCol1, Me.OtherDedCol2, Me.OtherDedCol3, Me.OtherDedCol4, Me.OtherAllCol1, Me.OtherAllCol2, Me.OtherAllCol3, Me.OtherAllCol4, Me.NettCol, Me.EmpIDCol, Me.SlNoCol, Me.IsClearReserveCol})
+        Me.DGVSalaryStatement.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.CompCol, Me.EmpNameCol, Me.EmpCodeCol, Me.DesignCol, Me.PresentDaysCol, Me.WeekOffCol, Me.LveResCol, Me.LveDaysCol, Me.LOPCol, Me.SalaryDaysCol, Me.BasicCol, Me.DACol, Me.HRACol, Me.TotSalaryCol, Me.LssCol, Me.GrossSalaryCol, Me.LessDebitCol, Me.LessDepositCol, Me.EPFCol, Me.ESICol, Me.OtherDedCol1, Me.OtherDedCol2, Me.OtherDedCol3, Me.OtherDedCol4, Me.OtherAllCol1, Me.OtherAllCol2, Me.OtherAllCol3, Me.OtherAllCol4, Me.NettCol, Me.EmpIDCol, Me.SlNoCol, Me.IsClearReserveCol, Me.CompIDCol})
         DataGridViewCellStyle20.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
         DataGridViewCellStyle20.BackColor = System.Drawing.Color.PowderBlue
         DataGridViewCellStyle20.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
@@ -897,7 +899,7 @@ Partial Class SalaryStmnt
         DataGridViewCellStyle19.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         Me.OtherDedCol1.DefaultCellStyle = DataGridViewCellStyle19
         Me.OtherDedCol1.HeaderText = "Other Ded"
-        Me.OtherDedCol1.Name = "OtherDedCol1"
+        Me.OtherDedCol1.Name = "OtherDedCol"
         Me.OtherDedCol1.ReadOnly = True
         Me.OtherDedCol1.Width = 55
         '

@@ -38,6 +38,7 @@ Partial Public Class SalaryStmnt
     Friend WithEvents EPFCol As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents ESICol As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents OtherDedCol1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents CompCol, CompIDCol As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents OtherDedCol2 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents OtherDedCol3 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents OtherDedCol4 As System.Windows.Forms.DataGridViewTextBoxColumn

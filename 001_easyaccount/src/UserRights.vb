@@ -107,7 +107,7 @@ Err:
             Dim sec As String = "'File', 'Company', 'Supplier', 'Customer', 'Accounts', 'Company Report', 'Inventory Report'"
 
             Dim cmd1 As New SqlCommand("SELECT * FROM genoptions", conn)
-            Dim dr2 As SqlDataReader = cmd1.ExecuteReader(CommandBehavior.CloseConnection)
+            Dim dr2 As SqlDataReader = cmd1.ExecuteReader()
             ' Only the first genoptions row is read. With no rows, only the base sections are
             ' listed.
             With dr2
@@ -133,17 +133,20 @@ Err:
                     End If
                 End If
             End With
+            ' Closed before the next command, as one connection holds one open reader at a time.
+            dr2.Close()
 
             ' Uses the same section filter as the row query below, so the progress bar's Maximum
             ' equals the number of rows added.
             Dim cmd As New SqlCommand("SELECT Count(*) as FCount FROM FormList where section in (" & sec & ")", conn)
-            dr1 = cmd.ExecuteReader(CommandBehavior.CloseConnection)
+            dr1 = cmd.ExecuteReader()
             With dr1
                 If .HasRows Then
                     .Read()
                     cntr = dr1("Fcount")
                 End If
             End With
+            dr1.Close()
             ProgressBarControl1.Properties.Maximum = cntr
             ' cntr is reset here and from now on is the grid row index.
             cntr = 0

@@ -16,6 +16,15 @@ Public Class email
         Try
             Using Mail As New System.Net.Mail.MailMessage(Trim(TextEdit2.Text), Trim(TextEdit1.Text), TextEdit3.Text, TextBox1.Text)
                 Dim Client As New System.Net.Mail.SmtpClient
+                ' The server or pickup folder of the configuration's mailSettings, set here as well
+                ' because Mono's SmtpClient does not read them itself.
+                Dim Smtp = CType(System.Configuration.ConfigurationManager.GetSection("system.net/mailSettings/smtp"), System.Net.Configuration.SmtpSection)
+                If Smtp IsNot Nothing Then
+                    Client.DeliveryMethod = Smtp.DeliveryMethod
+                    Client.PickupDirectoryLocation = Smtp.SpecifiedPickupDirectory.PickupDirectoryLocation
+                    If Smtp.Network.Host <> "" Then Client.Host = Smtp.Network.Host
+                    Client.Port = Smtp.Network.Port
+                End If
                 Client.Send(Mail)
             End Using
             MsgBox("Feedback Sent..!!")

@@ -1,7 +1,8 @@
 ' Part of the SQL Server replacement (stubs/SqlServer): one client connection, spoken to in the
 ' TDS 7.4 that Mono's SqlClient sends. PRELOGIN (no encryption), LOGIN7, SQL batches, RPC
 ' sp_executesql with typed parameters, transaction-manager requests and attention are answered;
-' each statement runs in PostgreSQL through Postgres.Execute.
+' each statement runs in PostgreSQL through Postgres.Execute. With MARS the connection carries
+' several TDS sessions in SMP packets; they share its PostgreSQL connection and transaction.
 Imports System.IO
 Imports System.Net.Sockets
 Imports System.Text
@@ -16,6 +17,9 @@ Public Class TdsSession
     Private packetSize As Integer = 4096
     Private database As String
     Private Shared lastTx As Long
+    Private mars As Boolean
+    Private ReadOnly sessions As New Dictionary(Of Integer, SmpSession)
+    Private current As SmpSession ' the MARS session whose request is being answered
 
     Public Sub New(client As TcpClient)
         Me.client = client
@@ -27,14 +31,14 @@ Public Class TdsSession
             While True
                 Dim status As Byte
                 Dim kind As Integer
-                Dim p = ReadMessage(kind, status)
+                Dim p = If(mars, NextSmpMessage(kind, status), ReadMessage(kind, status))
                 If p Is Nothing Then Exit While
                 If (status And &H8) <> 0 AndAlso tx IsNot Nothing Then
                     ' RESETCONNECTION: a pooled connection starts afresh.
                     tx.Rollback() : tx = Nothing
                 End If
                 Select Case kind
-                    Case &H12 : PreLogin()
+                    Case &H12 : PreLogin(p)
                     Case &H10 : If Not Login(p) Then Exit While
                     Case &H1 : Batch(p)
                     Case &H3 : Rpc(p)
@@ -96,15 +100,77 @@ Public Class TdsSession
             packet(3) = CByte((n + 8) And 255)
             packet(6) = CByte(id And 255)
             Array.Copy(data, pos, packet, 8, n)
-            net.Write(packet, 0, packet.Length)
+            If mars Then
+                current.Pending.Enqueue(packet)
+                Flush(current)
+            Else
+                net.Write(packet, 0, packet.Length)
+            End If
             pos += n : id += 1
         Loop While pos < data.Length
     End Sub
 
-    Private Sub PreLogin()
-        ' VERSION 11.0, ENCRYPTION 2 (not supported), INSTOPT 0, THREADID, MARS 0.
+    ' MARS: reads SMP packets until a session holds a whole message, and makes it the current one.
+    ' Each DATA packet is acknowledged at once; replies wait for the client's window.
+    Private Function NextSmpMessage(ByRef kind As Integer, ByRef status As Byte) As Byte()
+        Dim head(15) As Byte
+        Do
+            For Each s In sessions.Values
+                Dim msg = s.TakeMessage(kind, status)
+                If msg IsNot Nothing Then current = s : Return msg
+            Next
+            If Not ReadFull(head, 16) OrElse head(0) <> &H53 Then Return Nothing
+            Dim id = BitConverter.ToUInt16(head, 2)
+            Console.Error.WriteLine("DBG smp " & BitConverter.ToString(head))
+            Dim data(BitConverter.ToInt32(head, 4) - 17) As Byte
+            If Not ReadFull(data, data.Length) Then Return Nothing
+            If head(1) = 1 Then sessions(id) = New SmpSession With {.Id = id}
+            Dim session As SmpSession = Nothing
+            If Not sessions.TryGetValue(id, session) Then Continue Do
+            session.PeerWindow = BitConverter.ToUInt32(head, 12)
+            Select Case head(1)
+                Case 4 : sessions.Remove(id)
+                Case 8
+                    session.Input.Write(data, 0, data.Length)
+                    session.SeqRecv = BitConverter.ToUInt32(head, 8)
+                    SmpWrite(session, 2, {})
+            End Select
+            Flush(session)
+        Loop
+    End Function
+
+    ' Sends a session's waiting packets as far as the client's window allows.
+    Private Sub Flush(s As SmpSession)
+        While s.Pending.Count > 0 AndAlso s.SeqSend < s.PeerWindow
+            s.SeqSend += 1UI
+            SmpWrite(s, 8, s.Pending.Dequeue())
+        End While
+    End Sub
+
+    ' An SMP packet: SMID 0x53, flags (2 ACK, 8 DATA), session, length, sequence number, window.
+    Private Sub SmpWrite(s As SmpSession, flags As Byte, data As Byte())
+        Dim packet(15 + data.Length) As Byte
+        packet(0) = &H53 : packet(1) = flags
+        BitConverter.GetBytes(CUShort(s.Id)).CopyTo(packet, 2)
+        BitConverter.GetBytes(packet.Length).CopyTo(packet, 4)
+        BitConverter.GetBytes(s.SeqSend).CopyTo(packet, 8)
+        BitConverter.GetBytes(s.SeqRecv + 4UI).CopyTo(packet, 12)
+        data.CopyTo(packet, 16)
+        Console.Error.WriteLine("DBG out " & BitConverter.ToString(packet, 0, Math.Min(packet.Length, 40)))
+        net.Write(packet, 0, packet.Length)
+    End Sub
+
+    Private Sub PreLogin(p As Byte())
+        ' MARS (option 4) is on when the client asks for it.
+        Dim askedMars = False
+        Dim pos = 0
+        While pos + 4 < p.Length AndAlso p(pos) <> &HFF
+            If p(pos) = 4 AndAlso p(pos + 4) > 0 Then askedMars = p(p(pos + 1) * 256 + p(pos + 2)) = 1
+            pos += 5
+        End While
+        ' VERSION 11.0, ENCRYPTION 2 (not supported), INSTOPT 0, THREADID, MARS.
         Dim w As New TdsWriter
-        Dim data As Byte()() = {New Byte() {11, 0, 8, &H34, 0, 0}, New Byte() {2}, New Byte() {0}, New Byte() {}, New Byte() {0}}
+        Dim data As Byte()() = {New Byte() {11, 0, 8, &H34, 0, 0}, New Byte() {2}, New Byte() {0}, New Byte() {}, New Byte() {If(askedMars, CByte(1), CByte(0))}}
         Dim offset = data.Length * 5 + 1
         For i = 0 To data.Length - 1
             w.Byte1(CByte(i))
@@ -117,6 +183,7 @@ Public Class TdsSession
             w.Bytes(d)
         Next
         Send(w)
+        mars = askedMars
     End Sub
 
     Private Function Login(p As Byte()) As Boolean
@@ -294,6 +361,35 @@ Public Class TdsSession
         End Try
         Send(w)
     End Sub
+End Class
+
+' One TDS session of a MARS connection: what the client has sent of its next request, the
+' sequence numbers of SMP, the client's window, and the reply packets waiting for it.
+Public Class SmpSession
+    Public Id As Integer
+    Public Input As New MemoryStream
+    Public SeqRecv, SeqSend, PeerWindow As UInteger
+    Public Pending As New Queue(Of Byte())
+
+    ' Takes a whole message (its TDS packets joined) from the input; Nothing until all is there.
+    Public Function TakeMessage(ByRef kind As Integer, ByRef status As Byte) As Byte()
+        Dim buf = Input.ToArray()
+        Dim body As New MemoryStream
+        Dim pos = 0
+        While pos + 8 <= buf.Length
+            Dim length = buf(pos + 2) * 256 + buf(pos + 3)
+            If pos + length > buf.Length Then Exit While
+            If pos = 0 Then kind = buf(0) : status = buf(1)
+            body.Write(buf, pos + 8, length - 8)
+            pos += length
+            If (buf(pos - length + 1) And 1) = 1 Then
+                Input = New MemoryStream
+                Input.Write(buf, pos, buf.Length - pos)
+                Return body.ToArray()
+            End If
+        End While
+        Return Nothing
+    End Function
 End Class
 
 ' Builds the tokens of a reply.
