@@ -322,4 +322,49 @@ Public Class MasterTests
                    Assert.Contains("Printed Debtor", Frm.TextBox1.Text)
                End Sub)
     End Sub
+
+    ''' <summary>Works a form that Main shows with ShowDialog: Steps run once it is up, then it is closed.</summary>
+    Friend Shared Sub OnDialog(Of T As Form)(ByVal Open As Action, ByVal Steps As Action(Of T))
+        Dim Failure As Exception = Nothing
+        Dim Driver As New Timer With {.Interval = 50}
+        AddHandler Driver.Tick, Sub()
+                                    Dim Dialog = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(F) F.Visible)
+                                    If Dialog Is Nothing Then Exit Sub
+                                    Driver.Stop()
+                                    Try
+                                        Steps(Dialog)
+                                    Catch ex As Exception
+                                        Failure = ex
+                                    End Try
+                                    Dialog.Close()
+                                End Sub
+        Driver.Start()
+        Open()
+        Driver.Stop()
+        If Failure IsNot Nothing Then Throw New Exception(Failure.Message, Failure)
+    End Sub
+
+    <Fact>
+    Public Sub LedgerMasterCreatesALedgerWithItsOpeningAndRefusesANegativeOne()
+        Ui.Run(Sub()
+                   Session.SignIn()
+                   Session.Forms.Main.Show()
+                   OnDialog(Of LedgerMast)(Sub() Session.Forms.Main.jouToolStripMenuItem.PerformClick(),
+                                           Sub(Frm)
+                                               Frm.TextEdit30.Text = "Master Debtor"
+                                               Session.Press(Frm.TextEdit30, Keys.Enter)
+                                               Picks.Pick(Frm.ComboBoxEdit3, "Sundry Debtors")
+                                               Session.Press(Frm.ComboBoxEdit3, Keys.Enter)
+                                               Frm.TextEdit2.Text = "-1"
+                                               Session.Press(Frm.TextEdit2, Keys.Enter)
+                                               Assert.Contains("Please Type OPENING BALANCE AMOUNT for Master Debtor..!!", Ui.Shown)
+                                               Frm.TextEdit2.Text = "250"
+                                               Session.Press(Frm.TextEdit2, Keys.Enter)
+                                               Session.Press(Frm.ComboBoxEdit4, Keys.Enter)
+                                               Session.Press(Frm.CheckEdit1, Keys.Enter)
+                                               Frm.SimpleButton1.PerformClick()
+                                           End Sub)
+                   Assert.Equal(250D, CDec(Session.Scalar("SELECT opbalance FROM ledgermastyear INNER JOIN ledgermast ON ledgermast.ledgerid = ledgermastyear.ledgerid WHERE ledgername = 'Master Debtor'")))
+               End Sub)
+    End Sub
 End Class

@@ -12,10 +12,9 @@ Public Class PayrollTests
     <Fact>
     Public Sub EmployeeDebitIsSavedForTheSalaryAndAnEmptyAmountRefused()
         Ui.Run(Sub()
-                   Session.SignIn()
-                   Dim EmpID = AddEmployee("Ravi", 1)
+                   Dim EmpID As Integer
+                   MasterTests.Open(Function(M) M.EmployeeDebitEntryToolStripMenuItem, Sub() EmpID = AddEmployee("Ravi", 1))
                    Dim F = Session.Forms.EmpDebits
-                   F.Show()
                    Pick(F.ComboBoxEdit1, "Ravi")
                    F.DateEdit1.DateTime = New Date(2026, 5, 10)
                    F.TextEdit1.Text = "0"
@@ -161,10 +160,9 @@ Public Class PayrollTests
     <Fact>
     Public Sub PermissionIsSavedForTheEmployeeAndAnUnknownNameRefused()
         Ui.Run(Sub()
-                   Session.SignIn()
-                   Dim EmpID = AddEmployee("Karthik", 11)
+                   Dim EmpID As Integer
+                   MasterTests.Open(Function(M) M.EmployeePermissionEntryToolStripMenuItem, Sub() EmpID = AddEmployee("Karthik", 11))
                    Dim F = Session.Forms.EmpPermit
-                   F.Show()
                    Pick(F.ComboBoxEdit1, "Demo Company")
                    F.TextEdit1.Text = "Nobody"
                    Session.Press(F.TextEdit1, Keys.Enter)
@@ -186,10 +184,9 @@ Public Class PayrollTests
     <Fact>
     Public Sub LeaveApplicationSavesItsDaysAndRefusesADayWithoutReason()
         Ui.Run(Sub()
-                   Session.SignIn()
-                   Dim EmpID = AddEmployee("Priya", 21)
+                   Dim EmpID As Integer
+                   MasterTests.Open(Function(M) M.ToolStripMenuItem44, Sub() EmpID = AddEmployee("Priya", 21))
                    Dim F = Session.Forms.LeaveAppL
-                   F.Show()
                    Session.Press(F.DateEdit1, Keys.Enter)
                    F.TextEdit3.Text = "Priya"
                    Session.Press(F.TextEdit3, Keys.Enter)
@@ -226,8 +223,9 @@ Public Class PayrollTests
                    Dim EmpID = AddEmployee("Revathi", 31)
                    Dim PayID = Session.Scalar("INSERT INTO salstatement1 (date, year, compid, empname, empid, designation, salarydays, grosssalary, lessdebit, lessdeposit, epf, esi, otherded, netsalary) OUTPUT INSERTED.PayID VALUES ('07/31/2026', @p0, @p1, 'Revathi', @p2, 'Clerk', 31, 2600, 0, 0, 100, 0, 0, 2500)", CompSetModule.CurAcYear, GeneralSetting.MyCompanyID, EmpID)
                    Session.Scalar("INSERT INTO payslip (slipno, empid, compid, date, payid, year) VALUES (4, @p0, @p1, '07/31/2026', @p2, @p3)", EmpID, GeneralSetting.MyCompanyID, PayID, CompSetModule.CurAcYear)
+                   Session.Forms.Main.Show()
+                   Session.Forms.Main.PayslipPrintToolStripMenuItem.PerformClick()
                    Dim F = Session.Forms.PaySlip
-                   F.Show()
                    F.RadioGroup1.SelectedIndex = 1
                    Pick(F.ComboBoxEdit1, "Revathi")
                    F.DateEdit1.DateTime = New Date(2026, 7, 31)
@@ -258,10 +256,8 @@ Public Class PayrollTests
     <Fact>
     Public Sub TDSSalarySavesANewPayeeWithItsSlabsAndRefusesAnEndBelowTheStart()
         Ui.Run(Sub()
-                   Session.SignIn()
-                   Session.Scalar("INSERT INTO tdscat (tdscat, sectioncode, paymentcode) VALUES ('Salary', '192', '92B')")
+                   MasterTests.Open(Function(M) M.ToolStripMenuItem76, Sub() Session.Scalar("INSERT INTO tdscat (tdscat, sectioncode, paymentcode) VALUES ('Salary', '192', '92B')"))
                    Dim F = Session.Forms.TDSSalary
-                   F.Show()
                    F.TextEdit1.Text = "Sal"
                    Session.Press(F.TextEdit1, Keys.Enter)
                    F.TextEdit4.Text = "Men"
@@ -300,13 +296,12 @@ Public Class PayrollTests
                End Sub)
     End Sub
 
-    <Fact(Skip:="Needs MultipleActiveResultSets in the SQL Server replacement (Attendance's day list nests readers per employee)")>
+    <Fact>
     Public Sub DayAttendanceSavesBothHalvesAndRefusesAnEmptyInTime()
         Ui.Run(Sub()
-                   Session.SignIn()
-                   Dim EmpID = AddEmployee("Bala", 90)
+                   Dim EmpID As Integer
+                   MasterTests.Open(Function(M) M.AttendanceTimeSheetToolStripMenuItem, Sub() EmpID = AddEmployee("Bala", 90))
                    Dim F = Session.Forms.Attendance
-                   F.Show()
                    F.DateEdit2.DateTime = New Date(2026, 9, 7)
                    F.ToolStripButton3.PerformClick()
                    Dim Row = RowOf(F.DGVDayAttendance, "EmpCol", "Bala")
@@ -327,7 +322,7 @@ Public Class PayrollTests
                End Sub)
     End Sub
 
-    <Fact(Skip:="Needs MultipleActiveResultSets in the SQL Server replacement (the statement nests readers per employee)")>
+    <Fact>
     Public Sub SalaryStatementSavesTheMonthWithItsDeductionAndRefusesANegativeOne()
         Ui.Run(Sub()
                    Session.SignIn()
@@ -337,8 +332,9 @@ Public Class PayrollTests
                            Session.Scalar("INSERT INTO attendance (date, compid, empid, present, intime, outtime, comments, ispaid, paidid, leaveappid, days, slno, year, tourno) VALUES (@p0, @p1, @p2, @p3, '9:00 AM', '1:30 PM', '', 'False', 0, 0, 0.5, @p4, @p5, 0)", Day, GeneralSetting.MyCompanyID, EmpID, If(Half = 1, "First Half", "Second Half"), Half, CompSetModule.CurAcYear)
                        Next
                    Next
+                   Session.Forms.Main.Show()
+                   Session.Forms.Main.SalaryStatementToolStripMenuItem.PerformClick()
                    Dim F = Session.Forms.SalaryStmnt
-                   F.Show()
                    F.DateEdit1.DateTime = New Date(2026, 10, 31)
                    F.RadioGroup2.SelectedIndex = 3
                    F.SimpleButton3.PerformClick()
@@ -357,7 +353,7 @@ Public Class PayrollTests
                End Sub)
     End Sub
 
-    <Fact(Skip:="Needs MultipleActiveResultSets in the SQL Server replacement (the summary nests readers per day and employee)")>
+    <Fact>
     Public Sub AttendanceSummaryCountsPresentAndAbsentDaysOfTheMonth()
         Ui.Run(Sub()
                    Session.SignIn()
@@ -367,8 +363,9 @@ Public Class PayrollTests
                            Session.Scalar("INSERT INTO attendance (date, compid, empid, present, intime, outtime, comments, ispaid, paidid, leaveappid, days, slno, year, tourno) VALUES (@p0, @p1, @p2, @p3, '', '', '', 'False', 0, 0, @p4, @p5, @p6, 0)", Day(0), GeneralSetting.MyCompanyID, EmpID, If(Day(1) = "Absent", "Absent", If(Half = 1, "First Half", "Second Half")), If(Day(1) = "Absent", 0, 0.5), Half, CompSetModule.CurAcYear)
                        Next
                    Next
+                   Session.Forms.Main.Show()
+                   Session.Forms.Main.AttendanceSummaryToolStripMenuItem.PerformClick()
                    Dim F = Session.Forms.AttendSummery
-                   F.Show()
                    F.DateEdit1.DateTime = New Date(2026, 11, 30)
                    F.RadioGroup1.SelectedIndex = 0
                    F.SimpleButton3.PerformClick()

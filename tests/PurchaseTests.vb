@@ -1,3 +1,4 @@
+Imports System.Reflection
 Imports easyaccount
 
 ''' <summary>Purchase orders, challans, bills, returns, payments and lists (issue 12), each opened from Main.</summary>
@@ -7,77 +8,170 @@ Public Class PurchaseTests
         SalesTests.Accounts() : SalesTests.Party(Supplier, "Supplier") : SalesTests.Item(Code, ItemName, 20)
     End Sub
 
+    ''' <summary>
+    ''' A 5% input VAT ledger, and Duties &amp; Taxes in the tax grid of the purchase voucher types on the side
+    ''' each entry takes it (New Voucher Type's tax grid): a purchase adds it as a debit, a return as a credit.
+    ''' </summary>
+    Private Shared Sub Tax()
+        Dim ID = VoucherTests.Ledger("Input VAT 5", "Duties & Taxes")
+        Session.Scalar("UPDATE ledgermast SET isdutytax='True', dttax=5, dutytaxtype='VAT', calcmethod='On Total Sales', indirectaffect='False' WHERE ledgerid=@p0", ID)
+        Session.Scalar("UPDATE vtypestru SET credit='False' WHERE vouchername='Purchase' and groupname='Duties & Taxes' and grptype=3")
+        Session.Scalar("UPDATE vtypestru SET debit='False' WHERE vouchername='Purchase Return' and groupname='Duties & Taxes' and grptype=3")
+    End Sub
+
+    ''' <summary>What a ledger is owed (credits less debits) by the entries posted to it.</summary>
+    Private Shared Function Owed(ByVal Ledger As String) As Decimal
+        Return CDec(Session.Scalar("SELECT COALESCE(SUM(credit - debit), 0) FROM transdata WHERE ledgername=@p0", Ledger))
+    End Function
+
+    ''' <summary>An item's stock as the entry screens show it when the item is picked.</summary>
+    Private Shared Function Stock(ByVal ItemName As String) As Decimal
+        Dim ID = Session.Scalar("SELECT itemid FROM itemmaster WHERE itemname=@p0", ItemName)
+        Return CDec(CurStockFunctions.GetCurStock(ID, ItemName, CompSetModule.CSToDate, True))
+    End Function
+
+    ''' <summary>A control or menu item of a form by its name.</summary>
+    Private Shared Function Part(ByVal Owner As Object, ByVal Name As String) As Object
+        Return Owner.GetType().GetProperty(Name, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic).GetValue(Owner)
+    End Function
+
+    ''' <summary>
+    ''' The form's list of entries (its View button), printed to its preview, then the supplier's entry
+    ''' recalled into the form with Enter on its row, as the user does.
+    ''' </summary>
+    Private Shared Sub Recall(ByVal F As Form, ByVal NameCol As String, ByVal Supplier As String)
+        CType(Part(F, "ToolStripButton4"), ToolStripButton).PerformClick()
+        CType(Part(F, "ToolStripButton7"), ToolStripButton).PerformClick()
+        Assert.Contains(Supplier, CType(Part(F, "TextBox1"), TextBox).Text)
+        CType(Part(F, "SimpleButton3"), DevExpress.XtraEditors.SimpleButton).PerformClick()
+        Dim List = CType(Part(F, "DataGridView3"), DataGridView)
+        List.CurrentCell = List.Item(0, Picks.RowOf(List, NameCol, Supplier))
+        Session.Press(List, Keys.Enter)
+        Ui.Pump()
+    End Sub
+
     <Fact>
-    Public Sub PurchaseOrderSavesAnOrderAndRefusesAnEmptyPrice()
+    Public Sub PurchaseOrderIsSavedWithTaxRecalledEditedPrintedAndDeleted()
         Ui.Run(Sub()
-                   MasterTests.Open(Function(M) M.PurchaseOrderToolStripMenuItem, Sub() Data("Order Seller", "P01", "Pencil"))
+                   MasterTests.Open(Function(M) M.PurchaseOrderToolStripMenuItem, Sub()
+                                                                                        Data("Order Seller", "P01", "Pencil") : Tax()
+                                                                                    End Sub)
                    Dim F = Session.Forms.PurchaseOrder
-                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Order Seller", "TextEdit19=Pencil", "TextEdit20=5", "TextEdit22=", "TextEdit22=20", "TextEdit19=")
+                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Order Seller", "TextEdit19=Pencil", "TextEdit20=5", "TextEdit22=", "TextEdit22=20", "TextEdit19=", "TextEdit24=Input VAT 5")
                    Assert.Contains("Please Type Pencil PRICE..!!", Ui.Shown)
-                   Ui.Answer = "No"
                    F.SimpleButton1.PerformClick()
-                   Ui.Answer = "Yes"
-                   Assert.Equal(100D, CDec(Session.Scalar("SELECT amount FROM purorderdetail WHERE itemname='Pencil'")))
+                   Assert.Equal(105D, CDec(Session.Scalar("SELECT purorderamount FROM purordermain WHERE suppliername='Order Seller'")))
+                   Recall(F, "billnamecol", "Order Seller")
+                   Assert.Equal("Pencil", F.DataGridView1.Item("itemnamecol", 0).Value)
+                   F.ToolStripButton5.PerformClick()
+                   Assert.Equal("PURCHASE ORDER NO : " & F.TextEdit1.Text & " PRINT", Session.Forms.RptForm.Text)
+                   Entry.Fill(F, F.GroupControl5, "TextEdit20=2")
+                   F.SimpleButton1.PerformClick()
+                   Assert.Equal(42D, CDec(Session.Scalar("SELECT purorderamount FROM purordermain WHERE suppliername='Order Seller'")))
+                   Recall(F, "billnamecol", "Order Seller")
+                   F.ToolStripButton2.PerformClick()
+                   Assert.Equal(0, Session.Scalar("SELECT COUNT(*) FROM purorderdetail WHERE itemname='Pencil'"))
                End Sub)
     End Sub
 
     <Fact>
-    Public Sub PurchaseDCSavesADirectChallanAndRefusesAnEmptyChallanNumber()
+    Public Sub PurchaseDCTakesStockInAndIsRecalledEditedPrintedAndDeleted()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.PurchaseDCMenuItem, Sub() Data("DC Seller", "P02", "Scale"))
                    Dim F = Session.Forms.PurchaseDC
                    Entry.Fill(F, F.GroupControl5, "TextEdit2=DC Seller", "TextEdit7=", "TextEdit7=PDC-1", "ComboBoxEdit6=Direct DC", "TextEdit19=Scale", "TextEdit20=5", "TextEdit22=20", "TextEdit19=")
                    Assert.Contains("Please Type PURCHASE DELIVERY CHALLAN NO..!!", Ui.Shown)
-                   Ui.Answer = "No"
                    F.SimpleButton1.PerformClick()
-                   Ui.Answer = "Yes"
                    Assert.Equal("DC Seller", Session.Scalar("SELECT suppliername FROM purdcmain WHERE dcno='PDC-1'"))
+                   Assert.Equal(105D, Stock("Scale"))
+                   Recall(F, "supnamecol", "DC Seller")
+                   Entry.Fill(F, F.GroupControl5, "TextEdit20=2")
+                   F.SimpleButton1.PerformClick()
+                   Assert.Equal(102D, Stock("Scale"))
+                   Recall(F, "supnamecol", "DC Seller")
+                   F.ToolStripButton2.PerformClick()
+                   Assert.Equal(100D, Stock("Scale"))
                End Sub)
     End Sub
 
     <Fact>
-    Public Sub PurchaseBillSavesACreditBillPostsItAndRefusesAnEmptySupplierBillNumber()
+    Public Sub PurchaseBillPostsACreditBillWithTaxAndIsRecalledEditedPrintedAndDeleted()
         Ui.Run(Sub()
-                   MasterTests.Open(Function(M) M.PurchaseBillToolStripMenuItem, Sub() Data("Bill Seller", "P03", "Ruler"))
+                   MasterTests.Open(Function(M) M.PurchaseBillToolStripMenuItem, Sub()
+                                                                                       Data("Bill Seller", "P03", "Ruler") : Tax()
+                                                                                   End Sub)
                    Dim F = Entry.Opened(Of PurchaseBill)()
-                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Bill Seller", "TextEdit26=", "TextEdit26=SB-9", "TextEdit14=100", "TextEdit19=Ruler", "TextEdit20=5", "TextEdit22=20", "TextEdit19=")
+                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Bill Seller", "TextEdit26=", "TextEdit26=SB-9", "TextEdit14=105", "TextEdit19=Ruler", "TextEdit20=5", "TextEdit22=20", "TextEdit19=", "TextEdit24=Input VAT 5")
                    Assert.Contains("Please Type SUPPLIER BILL NUMBER..!!", Ui.Shown)
-                   Ui.Answer = "No"
                    F.SimpleButton1.PerformClick()
-                   Ui.Answer = "Yes"
                    Assert.Equal("Credit Bill", Session.Scalar("SELECT creditcash FROM purbillmain WHERE purbillno='SB-9'"))
-                   Assert.Equal(100D, CDec(Session.Scalar("SELECT credit FROM transdata WHERE ledgername='Bill Seller' and vouchertype='Purchase'")))
+                   Assert.Equal(105D, Owed("Bill Seller"))
+                   Assert.Equal(-5D, Owed("Input VAT 5"))
+                   Assert.Equal(105D, Stock("Ruler"))
+                   F = Entry.Opened(Of PurchaseBill)()
+                   Recall(F, "billnamecol", "Bill Seller")
+                   Entry.Fill(F, F.GroupControl5, "TextEdit14=42", "TextEdit20=2")
+                   F.SimpleButton1.PerformClick()
+                   Assert.Equal(42D, Owed("Bill Seller"))
+                   Assert.Equal(102D, Stock("Ruler"))
+                   F = Entry.Opened(Of PurchaseBill)()
+                   Recall(F, "billnamecol", "Bill Seller")
+                   F.ToolStripButton2.PerformClick()
+                   Assert.Equal(0D, Owed("Bill Seller"))
+                   Assert.Equal(100D, Stock("Ruler"))
                End Sub)
     End Sub
 
     <Fact>
     Public Sub CashPurchaseBillPaysFromCashAndRefusesABillAmountThatDiffers()
         Ui.Run(Sub()
-                   MasterTests.Open(Function(M) M.ToolStripMenuItem26, Sub() Data("Cash Seller", "P04", "Stapler"))
+                   MasterTests.Open(Function(M) M.ToolStripMenuItem26, Sub()
+                                                                             Data("Cash Seller", "P04", "Stapler") : Tax()
+                                                                         End Sub)
                    Dim F = Entry.Opened(Of PurchaseBillCash)()
-                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Cash Seller", "TextEdit26=CB-4", "TextEdit19=Stapler", "TextEdit20=5", "TextEdit22=20", "TextEdit19=")
-                   F.TextEdit10.Text = "90.00"
+                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Cash Seller", "TextEdit26=CB-4", "TextEdit19=Stapler", "TextEdit20=5", "TextEdit22=20", "TextEdit19=", "TextEdit24=Input VAT 5")
+                   F.TextEdit10.Text = "100.00"
                    F.SimpleButton1.PerformClick()
                    Assert.Contains("Please Verify BILL AMOUNT..!!", Ui.Shown)
-                   F.TextEdit10.Text = "100.00"
-                   Ui.Answer = "No"
+                   F.TextEdit10.Text = "105.00"
                    F.SimpleButton1.PerformClick()
-                   Ui.Answer = "Yes"
                    Assert.Equal("Cash Bill", Session.Scalar("SELECT creditcash FROM purbillmain WHERE purbillno='CB-4'"))
-                   Assert.Equal(100D, CDec(Session.Scalar("SELECT credit FROM transdata WHERE ledgername='Cash' and vouchertype='Purchase' and credit=100")))
+                   Assert.Equal(105D, CDec(Session.Scalar("SELECT credit FROM transdata WHERE ledgername='Cash' and vouchertype='Purchase' and credit=105")))
+                   Assert.Equal(105D, Stock("Stapler"))
+                   F = Entry.Opened(Of PurchaseBillCash)()
+                   Recall(F, "billnamecol", "Cash Seller")
+                   Entry.Fill(F, F.GroupControl5, "TextEdit20=2")
+                   F.TextEdit10.Text = "42.00"
+                   F.SimpleButton1.PerformClick()
+                   Assert.Equal(42D, CDec(Session.Scalar("SELECT billamount FROM purbillmain WHERE purbillno='CB-4'")))
+                   F = Entry.Opened(Of PurchaseBillCash)()
+                   Recall(F, "billnamecol", "Cash Seller")
+                   F.ToolStripButton2.PerformClick()
+                   Assert.Equal(0, Session.Scalar("SELECT COUNT(*) FROM purbillmain WHERE purbillno='CB-4'"))
+                   Assert.Equal(100D, Stock("Stapler"))
                End Sub)
     End Sub
 
     <Fact>
-    Public Sub PurchaseReturnSavesAReturnOfAnItem()
+    Public Sub PurchaseReturnSendsStockBackWithTaxAndIsRecalledEditedPrintedAndDeleted()
         Ui.Run(Sub()
-                   MasterTests.Open(Function(M) M.PurchaseReturnToolStripMenuItem, Sub() Data("Return Seller", "P05", "Glue"))
+                   MasterTests.Open(Function(M) M.PurchaseReturnToolStripMenuItem, Sub()
+                                                                                         Data("Return Seller", "P05", "Glue") : Tax()
+                                                                                     End Sub)
                    Dim F = Session.Forms.PurchaseReturn
-                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Return Seller", "TextEdit19=Glue", "TextEdit20=1", "TextEdit22=20", "TextEdit19=")
-                   Ui.Answer = "No"
+                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Return Seller", "TextEdit19=Glue", "TextEdit20=1", "TextEdit22=20", "TextEdit19=", "TextEdit24=Input VAT 5")
                    F.SimpleButton1.PerformClick()
-                   Ui.Answer = "Yes"
-                   Assert.Equal(20D, CDec(Session.Scalar("SELECT billamount FROM purreturnmain WHERE suppliername='Return Seller'")))
+                   Assert.Equal(21D, CDec(Session.Scalar("SELECT billamount FROM purreturnmain WHERE suppliername='Return Seller'")))
+                   Assert.Equal(-21D, Owed("Return Seller"))
+                   Assert.Equal(99D, Stock("Glue"))
+                   Recall(F, "billnamecol", "Return Seller")
+                   Entry.Fill(F, F.GroupControl5, "TextEdit20=2")
+                   F.SimpleButton1.PerformClick()
+                   Assert.Equal(98D, Stock("Glue"))
+                   Recall(F, "billnamecol", "Return Seller")
+                   F.ToolStripButton2.PerformClick()
+                   Assert.Equal(0D, Owed("Return Seller"))
+                   Assert.Equal(100D, Stock("Glue"))
                End Sub)
     End Sub
 

@@ -138,14 +138,31 @@ Public Class ReportTests
                End Sub)
     End Sub
 
+    ''' <summary>Presses a report button and closes each report viewer it opens, as a user does; gives their selection formulas.</summary>
+    Private Shared Function Reports(ByVal Button As Button) As List(Of String)
+        Dim Seen As New List(Of String)
+        Dim Close = Sub()
+                        For Each Viewer In Application.OpenForms.OfType(Of RptForm)().Where(Function(F) F.Visible).ToList()
+                            Seen.Add(Viewer.CrystalReportViewer1.SelectionFormula)
+                            Viewer.Close()
+                        Next
+                    End Sub
+        Dim Closer As New Timer With {.Interval = 50}
+        AddHandler Closer.Tick, Sub() Close()
+        Closer.Start()
+        Button.PerformClick()
+        Closer.Stop()
+        Close()
+        Return Seen
+    End Function
+
     <Fact>
     Public Sub VATReportShowsThePurchaseVatReportForThePeriod()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.VATReportToolStripMenuItem)
                    Dim Frm = Session.Forms.RptInvVAT
                    Frm.RadioGroup1.SelectedIndex = 0
-                   Frm.SimpleButton1.PerformClick()
-                   Assert.Contains("{PurBillMain.PurBillDate} >=#04/01/2026#", Session.Forms.RptForm.CrystalReportViewer1.SelectionFormula)
+                   Assert.Contains(Reports(Frm.SimpleButton1), Function(F) F.Contains("{PurBillMain.PurBillDate} >=#04/01/2026#"))
                End Sub)
     End Sub
 
@@ -154,11 +171,11 @@ Public Class ReportTests
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.DatewiseProfitReportToolStripMenuItem, Sub() CreditBill("Profit Customer"))
                    Dim Frm = Session.Forms.RptProfit
+                   Frm.RadioGroup3.SelectedIndex = 1
                    Frm.RadioGroup1.SelectedIndex = 0
                    Frm.RadioGroup2.SelectedIndex = 1
                    Frm.ComboBoxEdit2.Text = "Profit Customer"
-                   Frm.SimpleButton2.PerformClick()
-                   Assert.Contains("{salesbillmain.customername}='Profit Customer'", Session.Forms.RptForm.CrystalReportViewer1.SelectionFormula)
+                   Assert.Contains(Reports(Frm.SimpleButton2), Function(F) F.Contains("{salesbillmain.customername}='Profit Customer'"))
                End Sub)
     End Sub
 End Class

@@ -169,7 +169,7 @@ Public Class SalesTests
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) CType(Member(M, Item), ToolStripItem))
                    CType(Member(CallByName(Session.Forms, Report, CallType.Get), "SimpleButton2"), DevExpress.XtraEditors.SimpleButton).PerformClick()
-                   Dim Formula = CStr(CallByName(Member(Session.Forms.RptForm, "CrystalReportViewer1"), "SelectionFormula", CallType.Get))
+                   Dim Formula = Application.OpenForms.OfType(Of RptForm)().Last().CrystalReportViewer1.SelectionFormula
                    Assert.Contains("{" & Table & ".CompID}=" & GeneralSetting.MyCompanyID, Formula, StringComparison.OrdinalIgnoreCase)
                    Assert.Contains(Format(CompSetModule.CSLastDate, "MM/dd/yyyy"), Formula)
                End Sub)

@@ -13,13 +13,36 @@ Public Class ServiceTests
         Once.Start()
     End Sub
 
+    ''' <summary>An income ledger under a group of the chart (Service Income, Rental Income) with its year row, as Ledger Master saves it.</summary>
+    Private Shared Function IncomeLedger(ByVal Name As String, ByVal Group As String) As Integer
+        Dim ID = CInt(Session.Scalar("INSERT INTO LedgerMast (LedgerName, GroupID, CompID, Reserved, Active, IsDutyTax, DTTax, sortno) OUTPUT INSERTED.LedgerID SELECT @p0, GroupID, @p1, 'False', 'True', 'False', 0, 0 FROM GrpMast WHERE GroupName = @p2 AND CompID = @p1", Name, GeneralSetting.MyCompanyID, Group))
+        Session.Scalar("INSERT INTO LedgerMastYear (LedgerID, Year, OpBalance, DrCr, CompID, CurBalance, CurDrCr, IsModified) VALUES (@p0, @p1, 0, 'Cr', @p2, 0, 'Cr', 'True')", ID, CompSetModule.CurAcYear, GeneralSetting.MyCompanyID)
+        Return ID
+    End Function
+
+    <Fact>
+    Public Sub MaterialRentalBillsTheCustomerIntoTheRentalLedgerAndRefusesAnEmptyPrice()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.MaterialRentalToolStripMenuItem,
+                                    Sub()
+                                        SalesTests.Accounts() : SalesTests.Party("Rent Buyer", "Customer") : SalesTests.Item("T01", "Tent", 100) : IncomeLedger("Rent Income", "Rental Income")
+                                    End Sub)
+                   Dim F = Session.Forms.Rental
+                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Rent Buyer", "TextEdit19=Tent", "TextEdit20=2", "TextEdit22=", "TextEdit22=50", "TextEdit19=")
+                   Assert.Contains("Please Type Tent PRICE..!!", Ui.Shown)
+                   Ui.Answer = "No"
+                   F.SimpleButton1.PerformClick()
+                   Assert.Equal(100D, CDec(Session.Scalar("SELECT billamount FROM rentalmain WHERE customername='Rent Buyer'")))
+                   Assert.Equal(100D, CDec(Session.Scalar("SELECT SUM(debit) FROM transdata WHERE vouchertype='Rental' and ledgername='Rent Buyer'")))
+                   Assert.Equal(100D, CDec(Session.Scalar("SELECT SUM(credit) FROM transdata WHERE vouchertype='Rental' and ledgername='Rent Income'")))
+               End Sub)
+    End Sub
+
     <Fact>
     Public Sub CalendarScheduleAddsAnEventThroughCalEventAndListsIt()
         Ui.Run(Sub()
-                   Session.SignIn()
-                   Session.Scalar("INSERT INTO calendarmast (calendar, description, shared, active, username, userid, year) VALUES ('Service', '', 'True', 'True', 'admin', @p0, @p1)", GeneralSetting.MyUserID, CompSetModule.CurAcYear)
+                   MasterTests.Open(Function(M) M.ToolStripMenuItem118, Sub() Session.Scalar("INSERT INTO calendarmast (calendar, description, shared, active, username, userid, year) VALUES ('Service', '', 'True', 'True', 'admin', @p0, @p1)", GeneralSetting.MyUserID, CompSetModule.CurAcYear))
                    Dim F = Session.Forms.CalendarSchedule
-                   F.Show()
                    Pick(F.ComboBoxEdit1, "Service")
                    F.DateEdit1.DateTime = New Date(2026, 6, 1)
                    WhenDialogShows(Sub()
@@ -57,10 +80,9 @@ Public Class ServiceTests
     <Fact>
     Public Sub ServiceCallIsRegisteredForTheCustomerAndAnEmptyComplaintRefused()
         Ui.Run(Sub()
-                   Session.SignIn()
-                   Dim PartyID = AddParty("Acme Traders", "Customer")
+                   Dim PartyID As Integer
+                   MasterTests.Open(Function(M) M.CallRegisterToolStripMenuItem, Sub() PartyID = AddParty("Acme Traders", "Customer"))
                    Dim F = Session.Forms.CallRegister
-                   F.Show()
                    Session.Press(F.DateEdit1, Keys.Enter)
                    F.TextEdit2.Text = "Acme"
                    Session.Press(F.TextEdit2, Keys.Enter)
@@ -82,11 +104,13 @@ Public Class ServiceTests
     <Fact>
     Public Sub CallAllotmentGivesTheOpenCallToAServiceEngineer()
         Ui.Run(Sub()
-                   Session.SignIn()
-                   Dim EmpID = CInt(Session.Scalar("INSERT INTO empmaster (compid, empname, empcode, emptype, department, designation, grade, active, slno) OUTPUT INSERTED.EmpID VALUES (@p0, 'Sekar', 'S1', 'Service Engineer', 'Service', 'Engineer', 'A', 'True', 1)", GeneralSetting.MyCompanyID))
-                   Dim CallID = CInt(Session.Scalar("INSERT INTO callmain (callnumber, customerid, customername, street, area, place, pincode, date, complaint, callreceivedby, calltype, ismaterialrecd, compid, year, reportid, serviceengineer, empid, callnumberstr, ledgerid) OUTPUT INSERTED.CallID VALUES (90, 0, 'Walk In', '', '', '', '', '06/02/2026', 'No Display', 'Mani', 'Paid', 'False', @p0, @p1, 0, '', 0, '90', 0)", GeneralSetting.MyCompanyID, CompSetModule.CurAcYear))
+                   Dim EmpID, CallID As Integer
+                   MasterTests.Open(Function(M) M.CallAllotmentToolStripMenuItem,
+                                    Sub()
+                                        EmpID = CInt(Session.Scalar("INSERT INTO empmaster (compid, empname, empcode, emptype, department, designation, grade, active, slno) OUTPUT INSERTED.EmpID VALUES (@p0, 'Sekar', 'S1', 'Service Engineer', 'Service', 'Engineer', 'A', 'True', 1)", GeneralSetting.MyCompanyID))
+                                        CallID = CInt(Session.Scalar("INSERT INTO callmain (callnumber, customerid, customername, street, area, place, pincode, date, complaint, callreceivedby, calltype, ismaterialrecd, compid, year, reportid, serviceengineer, empid, callnumberstr, ledgerid) OUTPUT INSERTED.CallID VALUES (90, 0, 'Walk In', '', '', '', '', '06/02/2026', 'No Display', 'Mani', 'Paid', 'False', @p0, @p1, 0, '', 0, '90', 0)", GeneralSetting.MyCompanyID, CompSetModule.CurAcYear))
+                                    End Sub)
                    Dim F = Session.Forms.CallAllot
-                   F.Show()
                    F.RadioGroup1.SelectedIndex = 0
                    F.SimpleButton2.PerformClick()
                    Dim Row = RowOf(F.DataGridView3, "CallIDCol", CallID)
@@ -106,11 +130,11 @@ Public Class ServiceTests
                    Session.SignIn()
                    Dim PartyID = AddParty("Bala Stores", "Customer")
                    Dim CustLedger = CInt(Session.Scalar("SELECT ledgerid FROM partymast WHERE partyid=@p0", PartyID))
-                   Dim ServiceLedger = CInt(Session.Scalar("INSERT INTO LedgerMast (LedgerName, GroupID, CompID, Reserved, Active, IsDutyTax, DTTax, sortno) OUTPUT INSERTED.LedgerID SELECT 'Service Charges', GroupID, @p0, 'False', 'True', 'False', 0, 0 FROM GrpMast WHERE GroupName = 'Service Income' AND CompID = @p0", GeneralSetting.MyCompanyID))
-                   Session.Scalar("INSERT INTO LedgerMastYear (LedgerID, Year, OpBalance, DrCr, CompID, CurBalance, CurDrCr, IsModified) VALUES (@p0, @p1, 0, 'Cr', @p2, 0, 'Cr', 'True')", ServiceLedger, CompSetModule.CurAcYear, GeneralSetting.MyCompanyID)
+                   Dim ServiceLedger = IncomeLedger("Service Charges", "Service Income")
                    Dim CallID = CInt(Session.Scalar("INSERT INTO callmain (callnumber, customerid, customername, street, area, place, pincode, date, complaint, callreceivedby, calltype, ismaterialrecd, compid, year, reportid, serviceengineer, empid, callnumberstr, ledgerid) OUTPUT INSERTED.CallID VALUES (77, @p0, 'Bala Stores', '', '', 'Chennai', '', '06/02/2026', 'No Power', 'Mani', 'Paid', 'False', @p1, @p2, 0, 'Suresh', 0, '77', @p3)", PartyID, GeneralSetting.MyCompanyID, CompSetModule.CurAcYear, CustLedger))
+                   Session.Forms.Main.Show()
+                   Session.Forms.Main.CallReportToolStripMenuItem.PerformClick()
                    Dim F = Session.Forms.CallReport
-                   F.Show()
                    F.TextEdit7.Text = "77"
                    Session.Press(F.TextEdit7, Keys.Enter)
                    F.ComboBoxEdit2.Text = "Mains"
@@ -136,11 +160,12 @@ Public Class ServiceTests
     <Fact>
     Public Sub SalesRepTourSavesTheDaysPlacesAndRefusesAnEndBeforeTheStart()
         Ui.Run(Sub()
-                   Session.SignIn()
-                   Session.Scalar("INSERT INTO empmaster (compid, empname, empcode, emptype, department, designation, grade, active, slno) VALUES (@p0, 'Vijay', 'S7', 'Sales Executive', 'Sales', 'Executive', 'A', 'True', 7)", GeneralSetting.MyCompanyID)
-                   Session.Scalar("INSERT INTO mastplace (place) VALUES ('Salem')")
+                   MasterTests.Open(Function(M) M.SalesRepTourInfoToolStripMenuItem,
+                                    Sub()
+                                        Session.Scalar("INSERT INTO empmaster (compid, empname, empcode, emptype, department, designation, grade, active, slno) VALUES (@p0, 'Vijay', 'S7', 'Sales Executive', 'Sales', 'Executive', 'A', 'True', 7)", GeneralSetting.MyCompanyID)
+                                        Session.Scalar("INSERT INTO mastplace (place) VALUES ('Salem')")
+                                    End Sub)
                    Dim F = Session.Forms.SalesRepTour
-                   F.Show()
                    Pick(F.ComboBoxEdit1, "Demo Company")
                    F.ComboBoxEdit2.Focus()
                    Pick(F.ComboBoxEdit2, "Vijay")
@@ -164,9 +189,8 @@ Public Class ServiceTests
     <Fact>
     Public Sub NewCalendarIsSavedSharedAndAnEmptyNameRefused()
         Ui.Run(Sub()
-                   Session.SignIn()
+                   MasterTests.Open(Function(M) M.ToolStripMenuItem117)
                    Dim F = Session.Forms.CalendarNew
-                   F.Show()
                    Session.Press(F.ComboBoxEdit1, Keys.Enter)
                    Assert.Contains("Please Type/Select CALENDER NAME..!!", Ui.Shown)
                    F.ComboBoxEdit1.Text = "Field Visits"

@@ -1,59 +1,109 @@
 Imports easyaccount
 
-''' <summary>Stock items, godowns, units, stock reports, kits and production (issue 13).</summary>
+''' <summary>Stock items, godowns, units, stock reports, kits and production (issue 13), each opened from Main.</summary>
 Public Class StockTests
 
     ''' <summary>A unit as UnitMaster keeps it, for the items a test makes.</summary>
-    Private Shared Sub AddUnit(ByVal Unit As String)
+    Friend Shared Sub AddUnit(ByVal Unit As String)
         Session.Scalar("INSERT INTO unitmast (unit, decimal, mainunit, innerunit, unitnos, unittype, active) VALUES (@p0, 0, @p0, '', 1, 'Single', 'True')", Unit)
     End Sub
 
     ''' <summary>An item with its opening stock, made through ItemMaster as a user makes it.</summary>
-    Private Shared Sub AddItem(ByVal Code As String, ByVal Name As String, ByVal Unit As String, ByVal OpStock As Decimal)
+    Friend Shared Sub AddItem(ByVal Code As String, ByVal Name As String, ByVal Unit As String, ByVal OpStock As Decimal, Optional ByVal Rate As Decimal = 0)
         Dim F = Session.Forms.ItemMaster
         F.Show()
-        F.TextEdit1.Text = Code : F.TextEdit2.Text = Name : F.ComboBoxEdit1.Text = Unit : F.TextEdit7.Text = OpStock
+        F.TextEdit1.Text = Code : F.TextEdit2.Text = Name : F.ComboBoxEdit1.Text = Unit : F.TextEdit7.Text = OpStock : F.TextEdit3.Text = Rate : F.TextEdit4.Text = Rate
         F.SimpleButton1.PerformClick()
         F.Close()
     End Sub
 
+    ''' <summary>Signs in, makes the rows a test needs and shows Main, whose menu opens the jobs.</summary>
+    Friend Shared Function Main(Optional ByVal Data As Action = Nothing) As Main
+        Session.SignIn()
+        If Data IsNot Nothing Then Data()
+        Session.Forms.Main.Show()
+        Return Session.Forms.Main
+    End Function
+
+    ''' <summary>Runs the steps in a form that Open shows modally (ShowDialog), once it is up, then closes it.</summary>
+    Friend Shared Sub Modal(ByVal Frm As Form, ByVal Open As Action, ByVal Steps As Action)
+        Dim Failure As Exception = Nothing
+        AddHandler Frm.Shown, Sub(s, e) Frm.BeginInvoke(Sub()
+                                                           Try
+                                                               Steps()
+                                                           Catch ex As Exception
+                                                               Failure = ex
+                                                           End Try
+                                                           Frm.Close()
+                                                       End Sub)
+        Open()
+        If Failure IsNot Nothing Then Throw New Exception(Failure.Message, Failure)
+    End Sub
+
+    ''' <summary>A double click on a grid row, as the user picks an entry of a list.</summary>
+    Friend Shared Sub DoubleClick(ByVal Grid As DataGridView, ByVal Row As Integer)
+        GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Grid, {New DataGridViewCellEventArgs(0, Row)})
+    End Sub
+
     <Fact>
-    Public Sub ItemMasterSavesAnItemWithItsOpeningStockAndRefusesAnEmptyName()
+    Public Sub ItemMasterSavesRecallsEditsAndDeletesAnItemAndRefusesAnEmptyName()
         Ui.Run(Sub()
-                   Session.SignIn()
-                   AddUnit("Nos")
+                   Dim M = Main(Sub() AddUnit("Nos"))
                    Dim F = Session.Forms.ItemMaster
-                   F.Show()
-                   F.SimpleButton1.PerformClick()
-                   Assert.Contains("Please Type ITEM NAME..!!", Ui.Shown)
-                   F.TextEdit1.Text = "P1" : F.TextEdit2.Text = "Pump" : F.ComboBoxEdit1.Text = "Nos" : F.TextEdit7.Text = "12"
-                   F.SimpleButton1.PerformClick()
-                   Assert.Equal(12D, CDec(Session.Scalar("SELECT itemmasteryear.opstock FROM itemmaster INNER JOIN itemmasteryear ON itemmaster.itemid=itemmasteryear.itemid WHERE itemmaster.itemname='Pump' and itemmasteryear.year=@p0", CompSetModule.CurAcYear)))
-                   Assert.Equal("P1", F.DataGridView1.Item("ItemCodeCol", RowOf(F.DataGridView1, "ItemNameCol", "Pump")).Value)
+                   Modal(F, Sub() M.ItemMasterToolStripMenuItem.PerformClick(),
+                         Sub()
+                             F.SimpleButton1.PerformClick()
+                             Assert.Contains("Please Type ITEM NAME..!!", Ui.Shown)
+                             F.TextEdit1.Text = "P1" : F.TextEdit2.Text = "Pump" : F.ComboBoxEdit1.Text = "Nos"
+                             F.TextEdit3.Text = "400" : F.TextEdit4.Text = "500" : F.TextEdit6.Text = "5" : F.TextEdit7.Text = "12"
+                             F.SimpleButton1.PerformClick()
+                             Assert.Equal(12D, CDec(Session.Scalar("SELECT itemmasteryear.opstock FROM itemmaster INNER JOIN itemmasteryear ON itemmaster.itemid=itemmasteryear.itemid WHERE itemmaster.itemname='Pump' and itemmasteryear.year=@p0", CompSetModule.CurAcYear)))
+                             Assert.Equal("VAT", Session.Scalar("SELECT dutytype FROM itemmaster WHERE itemname='Pump'"))
+                             DoubleClick(F.DataGridView1, RowOf(F.DataGridView1, "ItemNameCol", "Pump"))
+                             Assert.Equal("500", F.TextEdit4.Text)
+                             F.TextEdit7.Text = "15"
+                             F.SimpleButton1.PerformClick()
+                             Assert.Equal(15D, CDec(Session.Scalar("SELECT curstock FROM itemmaster WHERE itemname='Pump'")))
+                             DoubleClick(F.DataGridView1, RowOf(F.DataGridView1, "ItemNameCol", "Pump"))
+                             F.SimpleButton2.PerformClick()
+                             Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM itemmaster WHERE itemname='Pump'")))
+                         End Sub)
                End Sub)
     End Sub
 
     <Fact>
-    Public Sub GodownMasterSavesAGodown()
+    Public Sub GodownMasterSavesEditsAndDeletesAGodownAndRefusesAnEmptyName()
         Ui.Run(Sub()
-                   Session.SignIn()
+                   Main().NewGodownToolStripMenuItem.PerformClick()
                    Dim F = Session.Forms.GodownMast
-                   F.Show()
+                   F.SimpleButton1.PerformClick()
+                   Assert.Contains("Please Type GODOWN NAME..!!", Ui.Shown)
                    F.TextEdit1.Text = "Main Store" : F.TextEdit4.Text = "Chennai"
                    F.SimpleButton1.PerformClick()
                    Assert.Equal("Chennai", Session.Scalar("SELECT place FROM godownmast WHERE godownname='Main Store'"))
+                   DoubleClick(F.DataGridView1, RowOf(F.DataGridView1, "GodownNameCol", "Main Store"))
+                   F.TextEdit4.Text = "Madurai"
+                   F.SimpleButton1.PerformClick()
+                   Assert.Equal("Madurai", Session.Scalar("SELECT place FROM godownmast WHERE godownname='Main Store'"))
+                   DoubleClick(F.DataGridView1, RowOf(F.DataGridView1, "GodownNameCol", "Main Store"))
+                   F.SimpleButton2.PerformClick()
+                   Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM godownmast WHERE godownname='Main Store'")))
                End Sub)
     End Sub
 
     <Fact>
-    Public Sub ItemOpeningChangeMovesOpeningAndCurrentStock()
+    Public Sub ItemOpeningChangeMovesOpeningAndCurrentStockAndRefusesANegativeStock()
         Ui.Run(Sub()
-                   Session.SignIn()
-                   AddUnit("Kg")
-                   AddItem("R1", "Rice", "Kg", 5)
+                   Main(Sub()
+                            AddUnit("Kg")
+                            AddItem("R1", "Rice", "Kg", 5)
+                        End Sub).ItemOpeningChangeToolStripMenuItem.PerformClick()
                    Dim F = Session.Forms.ItemOpChange
-                   F.Show()
-                   F.DataGridView1.Item("OpStockCol", RowOf(F.DataGridView1, "ItemNameCol", "Rice")).Value = "8"
+                   Dim Row = RowOf(F.DataGridView1, "ItemNameCol", "Rice")
+                   F.DataGridView1.Item("OpStockCol", Row).Value = "-1"
+                   F.SimpleButton1.PerformClick()
+                   Assert.Contains("Please Type OPENING STOCK for Rice..!!", Ui.Shown)
+                   F.DataGridView1.Item("OpStockCol", Row).Value = "8"
                    F.SimpleButton1.PerformClick()
                    Assert.Equal(8D, CDec(Session.Scalar("SELECT opstock FROM itemmasteryear INNER JOIN itemmaster ON itemmaster.itemid=itemmasteryear.itemid WHERE itemname='Rice'")))
                    Assert.Equal(8D, CDec(Session.Scalar("SELECT curstock FROM itemmaster WHERE itemname='Rice'")))
@@ -63,11 +113,11 @@ Public Class StockTests
     <Fact>
     Public Sub SerialSearchFindsThePurchaseLineOfASerialAndRefusesAnEmptyOne()
         Ui.Run(Sub()
-                   Session.SignIn()
-                   Session.Scalar("INSERT INTO purbillmain (purbillrefno, purchasedate, suppliername, purbillno, compid, year) VALUES (1, '04/10/2026', 'Acme', 'B-7', @p0, @p1)", GeneralSetting.MyCompanyID, CompSetModule.CurAcYear)
-                   Session.Scalar("INSERT INTO purbilldetail (purbillid, itemcode, itemname, qty, description) SELECT purbillid, 'P1', 'Pump', 1, 'SN-4711' FROM purbillmain WHERE purbillno='B-7'")
+                   Main(Sub()
+                            Session.Scalar("INSERT INTO purbillmain (purbillrefno, purchasedate, suppliername, purbillno, compid, year) VALUES (1, '04/10/2026', 'Acme', 'B-7', @p0, @p1)", GeneralSetting.MyCompanyID, CompSetModule.CurAcYear)
+                            Session.Scalar("INSERT INTO purbilldetail (purbillid, itemcode, itemname, qty, description) SELECT purbillid, 'P1', 'Pump', 1, 'SN-4711' FROM purbillmain WHERE purbillno='B-7'")
+                        End Sub).SerialSearchToolStripMenuItem.PerformClick()
                    Dim F = Session.Forms.SerialSearch
-                   F.Show()
                    F.SimpleButton1.PerformClick()
                    Assert.Contains("Please Type SERIAL NUMBER..!!", Ui.Shown)
                    F.TextEdit1.Text = "4711"
@@ -78,21 +128,25 @@ Public Class StockTests
     End Sub
 
     <Fact>
-    Public Sub ProductionAndUsageReportsTotalTheEntriesBetweenTheDates()
+    Public Sub ProductionAndUsageReportsTotalTheEntriesBetweenTheDatesAndRefuseCrossedDates()
         Ui.Run(Sub()
-                   Session.SignIn()
-                   Dim Comp = GeneralSetting.MyCompanyID, Yr = CompSetModule.CurAcYear
-                   Session.Scalar("INSERT INTO dailypro (date, slno, itemcode, itemname, proqty, prounit, compid, year) VALUES ('04/10/2026', 1, 'P1', 'Pump', 3, 'Nos', @p0, @p1)", Comp, Yr)
-                   Session.Scalar("INSERT INTO dailypro (date, slno, itemcode, itemname, proqty, prounit, compid, year) VALUES ('05/20/2026', 1, 'P1', 'Pump', 4, 'Nos', @p0, @p1)", Comp, Yr)
-                   Session.Scalar("INSERT INTO dailyusage (date, slno, itemcode, itemname, qty, qtyunit, compid, year) VALUES ('04/12/2026', 1, 'R1', 'Rice', 2.5, 'Kg', @p0, @p1)", Comp, Yr)
+                   Dim M = Main(Sub()
+                                    Dim Comp = GeneralSetting.MyCompanyID, Yr = CompSetModule.CurAcYear
+                                    Session.Scalar("INSERT INTO dailypro (date, slno, itemcode, itemname, proqty, prounit, compid, year) VALUES ('04/10/2026', 1, 'P1', 'Pump', 3, 'Nos', @p0, @p1)", Comp, Yr)
+                                    Session.Scalar("INSERT INTO dailypro (date, slno, itemcode, itemname, proqty, prounit, compid, year) VALUES ('05/20/2026', 1, 'P1', 'Pump', 4, 'Nos', @p0, @p1)", Comp, Yr)
+                                    Session.Scalar("INSERT INTO dailyusage (date, slno, itemcode, itemname, qty, qtyunit, compid, year) VALUES ('04/12/2026', 1, 'R1', 'Rice', 2.5, 'Kg', @p0, @p1)", Comp, Yr)
+                                End Sub)
+                   M.ToolStripMenuItem101.PerformClick()
                    Dim P = Session.Forms.RptPro
-                   P.Show()
-                   P.DateEdit1.DateTime = New Date(2026, 4, 1) : P.DateEdit2.DateTime = New Date(2026, 4, 30)
+                   P.DateEdit1.DateTime = New Date(2026, 5, 1) : P.DateEdit2.DateTime = New Date(2026, 4, 30)
+                   P.SimpleButton1.PerformClick()
+                   Assert.Contains("FROM DATE is after TO DATE..!!", Ui.Shown)
+                   P.DateEdit1.DateTime = New Date(2026, 4, 1)
                    P.SimpleButton1.PerformClick()
                    Assert.Equal(1, P.DataGridView1.RowCount)
                    Assert.Equal("Total : 3.000", P.LabelControl3.Text)
+                   M.DailyUsageReportToolStripMenuItem.PerformClick()
                    Dim U = Session.Forms.RptUsage
-                   U.Show()
                    U.DateEdit1.DateTime = New Date(2026, 4, 1) : U.DateEdit2.DateTime = New Date(2026, 4, 30)
                    U.SimpleButton1.PerformClick()
                    Assert.Equal("Total : 2.500", U.LabelControl3.Text)
@@ -100,12 +154,10 @@ Public Class StockTests
     End Sub
 
     <Fact>
-    Public Sub UnitMasterSavesASingleUnitAndRefusesBadDecimals()
+    Public Sub UnitMasterSavesASingleUnitRefusesBadDecimalsAndDeletesIt()
         Ui.Run(Sub()
-                   Session.SignIn()
+                   Main().ToolStripMenuItem4.PerformClick()
                    Dim F = Session.Forms.UnitMaster
-                   F.Show()
-                   F.ComboBoxEdit1.Text = "Single"
                    Session.Press(F.ComboBoxEdit1, Keys.Enter)
                    F.TextEdit4.Text = "Box"
                    Session.Press(F.TextEdit4, Keys.Enter)
@@ -117,10 +169,14 @@ Public Class StockTests
                    Session.Press(F.CheckEdit1, Keys.Enter)
                    F.SimpleButton1.PerformClick()
                    Assert.Equal(2, CInt(Session.Scalar("SELECT decimal FROM unitmast WHERE unit='Box'")))
+                   F.TextEdit4.Text = "Box"
+                   F.ToolStripButton2.PerformClick()
+                   Assert.Contains("Successfully Deleted..!!", Ui.Shown)
+                   Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM unitmast WHERE unit='Box'")))
                End Sub)
     End Sub
 
-    <Fact(Skip:="Needs MultipleActiveResultSets in the SQL Server replacement (CurStockFunctions.UpdateCurStock nests readers)")>
+    <Fact>
     Public Sub GodownTransferSavesTheItemsMovedBetweenTwoGodowns()
         Ui.Run(Sub()
                    Session.SignIn()
@@ -155,7 +211,7 @@ Public Class StockTests
     End Sub
 
 
-    <Fact(Skip:="Needs MultipleActiveResultSets in the SQL Server replacement (CurStockFunctions.GetFromDateStock nests readers)")>
+    <Fact>
     Public Sub StockLedgerShowsTheOpeningAndClosingStockOfEachItem()
         Ui.Run(Sub()
                    Session.SignIn()
@@ -175,37 +231,47 @@ Public Class StockTests
     <Fact>
     Public Sub KitStoresItsComponentsAndRefusesANoughtQuantity()
         Ui.Run(Sub()
-                   Session.SignIn()
-                   AddUnit("Set")
-                   AddItem("K1", "Gift Pack", "Set", 0)
-                   AddItem("C1", "Soap Bar", "Set", 40)
+                   Dim M = Main(Sub()
+                                    AddUnit("Set")
+                                    AddItem("K1", "Gift Pack", "Set", 0)
+                                    AddItem("C1", "Soap Bar", "Set", 40)
+                                End Sub)
                    Dim F = Session.Forms.Kit
-                   F.Show()
-                   F.TextEdit2.Text = "K1"
-                   Session.Press(F.TextEdit2, Keys.Enter)
-                   F.TextEdit1.Text = "Gift"
-                   Session.Press(F.TextEdit1, Keys.Enter)
-                   F.DataGridView1.CurrentCell = F.DataGridView1.Item("itemnamecol", 0)
-                   F.TextEdit6.Text = "Soap"
-                   Session.Press(F.TextEdit6, Keys.Enter)
-                   F.TextEdit7.Text = "0"
-                   Session.Press(F.TextEdit7, Keys.Enter)
-                   Assert.Contains("Please Type Soap Bar QUANTITY For this KIT..!", Ui.Shown)
-                   F.TextEdit7.Text = "2"
-                   Session.Press(F.TextEdit7, Keys.Enter)
-                   F.TextEdit8.Text = "10"
-                   Session.Press(F.TextEdit8, Keys.Enter)
-                   F.DataGridView1.CurrentCell = F.DataGridView1.Item("itemnamecol", 1)
-                   F.TextEdit6.Text = ""
-                   Session.Press(F.TextEdit6, Keys.Enter)
-                   F.TextEdit3.Text = "1"
-                   F.SimpleButton1.PerformClick()
-                   Assert.Equal(20D, CDec(Session.Scalar("SELECT amount FROM kitmaster WHERE kitname='Gift Pack' and itemname='Soap Bar'")))
-                   Assert.True(CBool(Session.Scalar("SELECT iskit FROM itemmaster WHERE itemname='Gift Pack'")))
+                   Modal(F, Sub() M.KitMasterToolStripMenuItem.PerformClick(),
+                         Sub()
+                             F.TextEdit2.Text = "K1"
+                             Session.Press(F.TextEdit2, Keys.Enter)
+                             F.TextEdit1.Text = "Gift"
+                             Session.Press(F.TextEdit1, Keys.Enter)
+                             F.DataGridView1.CurrentCell = F.DataGridView1.Item("itemnamecol", 0)
+                             F.TextEdit6.Text = "Soap"
+                             Session.Press(F.TextEdit6, Keys.Enter)
+                             F.TextEdit7.Text = "0"
+                             Session.Press(F.TextEdit7, Keys.Enter)
+                             Assert.Contains("Please Type Soap Bar QUANTITY For this KIT..!", Ui.Shown)
+                             F.TextEdit7.Text = "2"
+                             Session.Press(F.TextEdit7, Keys.Enter)
+                             F.TextEdit8.Text = "10"
+                             Session.Press(F.TextEdit8, Keys.Enter)
+                             F.DataGridView1.CurrentCell = F.DataGridView1.Item("itemnamecol", 1)
+                             F.TextEdit6.Text = ""
+                             Session.Press(F.TextEdit6, Keys.Enter)
+                             F.TextEdit3.Text = "1"
+                             F.SimpleButton1.PerformClick()
+                             Assert.Equal(20D, CDec(Session.Scalar("SELECT amount FROM kitmaster WHERE kitname='Gift Pack' and itemname='Soap Bar'")))
+                             Assert.True(CBool(Session.Scalar("SELECT iskit FROM itemmaster WHERE itemname='Gift Pack'")))
+                             F.TextEdit2.Text = "K1"
+                             Session.Press(F.TextEdit2, Keys.Enter)
+                             F.TextEdit1.Text = "Gift"
+                             Session.Press(F.TextEdit1, Keys.Enter)
+                             Assert.Equal("Soap Bar", F.DataGridView1.Item("itemnamecol", 0).Value)
+                             F.ToolStripButton2.PerformClick()
+                             Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM kitmaster WHERE kitname='Gift Pack'")))
+                         End Sub)
                End Sub)
     End Sub
 
-    <Fact(Skip:="Needs MultipleActiveResultSets (GetCurStock on the kit pick nests readers) and '' taken as 0 for an int column (kitpromain.dcrefno) in the SQL Server replacement")>
+    <Fact(Skip:="Needs '' taken as 0 for an int column (kitpromain.dcrefno) in the SQL Server replacement, as SQL Server takes it")>
     Public Sub KitProductionRecordsTheKitsMadeByTheWorkerAndRefusesANoughtQuantity()
         Ui.Run(Sub()
                    Session.SignIn()

@@ -281,12 +281,12 @@ Partial Public Class JobCard
                 TextEdit20.Focus()
             Else
                 With DGVRaw
-                    ' For a Multiple unit row entered in its main unit, the value DecExtract
-                    ' returns must be less than the row's unit count. Otherwise the quantity is
+                    ' For a Multiple unit order item entered in its main unit, the value DecExtract
+                    ' returns must be less than the item's unit count. Otherwise the quantity is
                     ' reset to 0 and must be typed again.
-                    If .Item("unittypecol2", .CurrentRow.Index).Value = "Multiple" Then
-                        If .Item("mainunitcol2", .CurrentRow.Index).Value = .Item("qtyunitcol2", .CurrentRow.Index).Value Then
-                            If DecExtract(TextEdit20.Text, 0) >= CInt(.Item("unitnoscol2", .CurrentRow.Index).Value) Then
+                    If IUnitType = "Multiple" Then
+                        If IMainUnit = ComboBoxEdit4.Text Then
+                            If DecExtract(TextEdit20.Text, 0) >= IUnitNos Then
                                 TextEdit20.Text = "0"
                                 ToolStripStatusLabel1.Text = "Please Type EXACT QUANTITY..!!"
                                 Timer1.Enabled = True

@@ -114,6 +114,30 @@ ErrorHandler:
         End If
     End Sub
 
+    Private Sub SalesReturnToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesReturnToolStripMenuItem1.Click
+        If GeneralSetting.HaveRight(RptSalesRtn.Name, "RView") = True Then
+            RptSalesRtn.Show()
+        Else
+            MsgBox("You Have No Rights for this Command..!!", vbOKOnly + vbInformation, "NO RIGHTS..!!")
+        End If
+    End Sub
+
+    Private Sub CustomerOrderPendingReportsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CustomerOrderPendingReportsToolStripMenuItem.Click
+        If GeneralSetting.HaveRight(RptSalesOrder.Name, "RView") = True Then
+            RptSalesOrder.Show()
+        Else
+            MsgBox("You Have No Rights for this Command..!!", vbOKOnly + vbInformation, "NO RIGHTS..!!")
+        End If
+    End Sub
+
+    Private Sub InwardReportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InwardReportToolStripMenuItem.Click
+        If GeneralSetting.HaveRight(RptPurOrder.Name, "RView") = True Then
+            RptPurOrder.Show()
+        Else
+            MsgBox("You Have No Rights for this Command..!!", vbOKOnly + vbInformation, "NO RIGHTS..!!")
+        End If
+    End Sub
+
     Private Sub NewCompanyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewCompanyToolStripMenuItem.Click
         If GeneralSetting.HaveRight(comp.Name, "RView") = True Then
             comp.ShowDialog()

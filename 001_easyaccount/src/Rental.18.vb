@@ -490,7 +490,7 @@ DskErr:
     ''' When the whole date is selected, the selection is dropped so the next key does not replace
     ''' the entire date.
     ''' </summary>
-    Private Sub DateEdit6_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub DateEdit6_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DateEdit6.KeyDown
         If DateEdit6.SelectionLength = DateEdit6.Text.Length Then
             DateEdit6.SelectionLength = 0
         End If
@@ -511,7 +511,7 @@ DskErr:
         End If
     End Sub
 
-    Private Sub DateEdit7_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub DateEdit7_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DateEdit7.KeyDown
         If DateEdit7.SelectionLength = DateEdit7.Text.Length Then
             DateEdit7.SelectionLength = 0
         End If
@@ -525,7 +525,7 @@ DskErr:
     ''' On Enter or Tab with an empty grid, a first row is added with zero item and godown ids and a
     ''' blank godown name. The cursor then goes to its second column.
     ''' </summary>
-    Private Sub DateEdit8_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub DateEdit8_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DateEdit8.KeyDown
         If DateEdit8.SelectionLength = DateEdit8.Text.Length Then
             DateEdit8.SelectionLength = 0
         End If
@@ -543,7 +543,7 @@ DskErr:
         End If
     End Sub
 
-    Private Sub SimpleButton5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SimpleButton5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton5.Click
         With ListBoxControl1
             OpenFileDialog1.FileName = .Items(.SelectedIndex)
             OpenFileDialog1.ShowDialog()
@@ -551,7 +551,7 @@ DskErr:
         End With
     End Sub
 
-    Private Sub ListBoxControl1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub ListBoxControl1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ListBoxControl1.KeyDown
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             GroupControl5.Visible = True
             SimpleButton1.Focus()
@@ -562,7 +562,7 @@ DskErr:
     ''' Enter or Tab goes to the PO selector for a PO Bill, or opens the manual entry panel for a
     ''' Direct Bill. Any other bill type leaves focus where it is.
     ''' </summary>
-    Private Sub ComboBoxEdit19_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub ComboBoxEdit19_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ComboBoxEdit19.KeyDown
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             If ComboBoxEdit10.Text = "PO Bill" Then
                 CheckedComboBoxEdit1.Focus()
@@ -573,13 +573,13 @@ DskErr:
         End If
     End Sub
 
-    Private Sub TextEdit13_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextEdit13_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit13.KeyDown
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             DateEdit6.Focus()
         End If
     End Sub
 
-    Private Sub TextEdit13_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextEdit13_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextEdit13.KeyPress
         e.KeyChar = TCase(e.KeyChar, TextEdit13.Text)
     End Sub
 

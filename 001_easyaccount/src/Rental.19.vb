@@ -109,7 +109,7 @@ Partial Public Class Rental
 
     End Sub
 
-    Private Sub GodownMastDataGridView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub GodownMastDataGridView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles GodownMastDataGridView.KeyDown
 
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             With DataGridView1

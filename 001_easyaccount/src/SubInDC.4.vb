@@ -54,7 +54,7 @@ Partial Public Class SubInDC
 
             ' OUTPUT INSERTED.subdcid returns the new key through ExecuteScalar. A new challan
             ' always starts as not billed, with BillID 0 and not selected.
-            cmd.CommandText = "INSERT INTO [dbo].[subindcmain] ([dcrefno], [dcrefdate], [ledgerid], [contractorid], [contractorname], [street], [area], [place], [pincode], [dcno], [dcdate], [transportname], [vehicleno], [receiptno], [freight], [packingdetails], [remarks], [dcby], [compid], [year], [IsBilled], [BillID], [isselected]) OUTPUT INSERTED.subdcid VALUES(@dcrefno, @dcrefdate, @ledgerid, @contractorid, @contractorname, @street, @area, @place, @pincode, @dcno, @dcdate, @transportname, @vehicleno, @receiptno, @freight, @packingdetails, @remarks, @dcby, @compid, @year, 'False', '0', 'False');"
+            cmd.CommandText = "INSERT INTO [dbo].[subindcmain] ([dcrefno], [dcrefdate], [ledgerid], [contractorid], [contractorname], [street], [area], [place], [pincode], [dcno], [dcdate], [transportname], [vehicleno], [receiptno], [freight], [packingdetails], [remarks], [dcby], [compid], [year], [IsBilled], [BillID], [isselected], [SubBillID]) OUTPUT INSERTED.subdcid VALUES(@dcrefno, @dcrefdate, @ledgerid, @contractorid, @contractorname, @street, @area, @place, @pincode, @dcno, @dcdate, @transportname, @vehicleno, @receiptno, @freight, @packingdetails, @remarks, @dcby, @compid, @year, 'False', '0', 'False', '0');"
             cmd.Parameters.Clear()
             cmd.Parameters.AddWithValue("@dcrefno", Label3.Text)
             ' The date is sent as text in month/day/year order, so the receiving column's

@@ -191,7 +191,7 @@ Errorhandler:
         End If
     End Sub
 
-    Private Sub DGVPurBillDetail_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub DGVPurBillDetail_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DGVPurBillDetail.KeyDown
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             ' Value 1 means the code was picked, so only the code is taken and focus moves to the
             ' name column; value 2 fills the whole row.

@@ -144,7 +144,7 @@ Public Module Postgres
         For i = 0 To r.FieldCount - 1
             Dim c = schema(i)
             Dim info As String() = Nothing
-            Dim name = c.ColumnName
+            Dim name = r.GetName(i)
             If c.TableOID <> 0 AndAlso known.TryGetValue(c.TableOID & ":" & c.ColumnAttributeNumber, info) AndAlso info(0).ToLowerInvariant() = name Then
                 name = info(0)
                 types(i) = info(1).ToLowerInvariant()

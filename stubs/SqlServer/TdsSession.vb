@@ -17,7 +17,7 @@ Public Class TdsSession
     Private packetSize As Integer = 4096
     Private database As String
     Private Shared lastTx As Long
-    Private mars As Boolean
+    Private mars, marsAsked As Boolean ' MARS: SMP packets from the login on, when the client asked
     Private ReadOnly sessions As New Dictionary(Of Integer, SmpSession)
     Private current As SmpSession ' the MARS session whose request is being answered
 
@@ -121,7 +121,6 @@ Public Class TdsSession
             Next
             If Not ReadFull(head, 16) OrElse head(0) <> &H53 Then Return Nothing
             Dim id = BitConverter.ToUInt16(head, 2)
-            Console.Error.WriteLine("DBG smp " & BitConverter.ToString(head))
             Dim data(BitConverter.ToInt32(head, 4) - 17) As Byte
             If Not ReadFull(data, data.Length) Then Return Nothing
             If head(1) = 1 Then sessions(id) = New SmpSession With {.Id = id}
@@ -156,21 +155,19 @@ Public Class TdsSession
         BitConverter.GetBytes(s.SeqSend).CopyTo(packet, 8)
         BitConverter.GetBytes(s.SeqRecv + 4UI).CopyTo(packet, 12)
         data.CopyTo(packet, 16)
-        Console.Error.WriteLine("DBG out " & BitConverter.ToString(packet, 0, Math.Min(packet.Length, 40)))
         net.Write(packet, 0, packet.Length)
     End Sub
 
     Private Sub PreLogin(p As Byte())
         ' MARS (option 4) is on when the client asks for it.
-        Dim askedMars = False
         Dim pos = 0
         While pos + 4 < p.Length AndAlso p(pos) <> &HFF
-            If p(pos) = 4 AndAlso p(pos + 4) > 0 Then askedMars = p(p(pos + 1) * 256 + p(pos + 2)) = 1
+            If p(pos) = 4 AndAlso p(pos + 4) > 0 Then marsAsked = p(p(pos + 1) * 256 + p(pos + 2)) = 1
             pos += 5
         End While
         ' VERSION 11.0, ENCRYPTION 2 (not supported), INSTOPT 0, THREADID, MARS.
         Dim w As New TdsWriter
-        Dim data As Byte()() = {New Byte() {11, 0, 8, &H34, 0, 0}, New Byte() {2}, New Byte() {0}, New Byte() {}, New Byte() {If(askedMars, CByte(1), CByte(0))}}
+        Dim data As Byte()() = {New Byte() {11, 0, 8, &H34, 0, 0}, New Byte() {2}, New Byte() {0}, New Byte() {}, New Byte() {If(marsAsked, CByte(1), CByte(0))}}
         Dim offset = data.Length * 5 + 1
         For i = 0 To data.Length - 1
             w.Byte1(CByte(i))
@@ -183,7 +180,6 @@ Public Class TdsSession
             w.Bytes(d)
         Next
         Send(w)
-        mars = askedMars
     End Sub
 
     Private Function Login(p As Byte()) As Boolean
@@ -222,6 +218,7 @@ Public Class TdsSession
         w.Bytes(ack.ToArray())
         w.Done(&HFD, 0, 0, 0)
         Send(w)
+        mars = marsAsked
         Return True
     End Function
 
