@@ -241,8 +241,10 @@ Public Class MasterTests
                         Sub() Session.Scalar("INSERT INTO itemmaster (itemcode, itemname, compid, active) VALUES ('VT-001', 'Voucher Item', @p0, 'True')", GeneralSetting.MyCompanyID))
                    Dim Frm = Session.Forms.VTypeItems
                    Frm.ComboBoxEdit1.Text = "Sales"
+                   Frm.ComboBoxEdit1.ClosePopup()
                    Session.Press(Frm.ComboBoxEdit1, Keys.Enter)
                    Frm.ComboBoxEdit2.Text = "Sales"
+                   Frm.ComboBoxEdit2.ClosePopup()
                    Session.Press(Frm.ComboBoxEdit2, Keys.Enter)
                    Frm.TextEdit18.Text = "VT-001"
                    Session.Press(Frm.TextEdit18, Keys.Enter)
@@ -318,6 +320,8 @@ Public Class MasterTests
         Ui.Run(Sub()
                    Open(Function(M) M.AllLedgerPrintToolStripMenuItem, Sub() VoucherTests.Post("Journal", 503, New Date(2026, 4, 12), VoucherTests.Ledger("Printed Debtor", "Sundry Debtors"), VoucherTests.Ledger("Printed Sales", "Sales Account"), 75))
                    Dim Frm = Session.Forms.AllLedgerPrint
+                   ' The print is written to C:\AllLedger.txt; Mono reads it as the relative path C:/AllLedger.txt.
+                   If Not IO.Directory.Exists("C:") Then Process.Start("ln", "-s / C:").WaitForExit()
                    Frm.SimpleButton1.PerformClick()
                    Assert.Contains("Printed Debtor", Frm.TextBox1.Text)
                End Sub)

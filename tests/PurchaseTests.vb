@@ -36,14 +36,13 @@ Public Class PurchaseTests
     End Function
 
     ''' <summary>
-    ''' The form's list of entries (its View button), printed to its preview, then the supplier's entry
-    ''' recalled into the form with Enter on its row, as the user does.
+    ''' The form's list of entries (its View button), printed to its preview (which shows the supplier, or
+    ''' what Printed says), then the supplier's entry recalled into the form with Enter on its row.
     ''' </summary>
-    Private Shared Sub Recall(ByVal F As Form, ByVal NameCol As String, ByVal Supplier As String)
-        CType(Part(F, "ToolStripButton4"), ToolStripButton).PerformClick()
+    Private Shared Sub Recall(ByVal F As Form, ByVal View As ToolStripButton, ByVal NameCol As String, ByVal Supplier As String, Optional ByVal Printed As String = Nothing)
+        View.PerformClick()
         CType(Part(F, "ToolStripButton7"), ToolStripButton).PerformClick()
-        Assert.Contains(Supplier, CType(Part(F, "TextBox1"), TextBox).Text)
-        CType(Part(F, "SimpleButton3"), DevExpress.XtraEditors.SimpleButton).PerformClick()
+        Assert.Contains(If(Printed, Supplier), CType(Part(F, "TextBox1"), TextBox).Text)
         Dim List = CType(Part(F, "DataGridView3"), DataGridView)
         List.CurrentCell = List.Item(0, Picks.RowOf(List, NameCol, Supplier))
         Session.Press(List, Keys.Enter)
@@ -61,14 +60,15 @@ Public Class PurchaseTests
                    Assert.Contains("Please Type Pencil PRICE..!!", Ui.Shown)
                    F.SimpleButton1.PerformClick()
                    Assert.Equal(105D, CDec(Session.Scalar("SELECT purorderamount FROM purordermain WHERE suppliername='Order Seller'")))
-                   Recall(F, "billnamecol", "Order Seller")
+                   Recall(F, F.ToolStripButton4, "billnamecol", "Order Seller")
                    Assert.Equal("Pencil", F.DataGridView1.Item("itemnamecol", 0).Value)
                    F.ToolStripButton5.PerformClick()
-                   Assert.Equal("PURCHASE ORDER NO : " & F.TextEdit1.Text & " PRINT", Session.Forms.RptForm.Text)
+                   Dim Printed As Object = CallByName(Part(Session.Forms.RptForm, "CrystalReportViewer1"), "ReportSource", CallType.Get)
+                   Assert.Equal(Session.Scalar("SELECT purordid FROM purordermain WHERE suppliername='Order Seller'"), Printed.ParameterValues("PurOrderID"))
                    Entry.Fill(F, F.GroupControl5, "TextEdit20=2")
                    F.SimpleButton1.PerformClick()
                    Assert.Equal(42D, CDec(Session.Scalar("SELECT purorderamount FROM purordermain WHERE suppliername='Order Seller'")))
-                   Recall(F, "billnamecol", "Order Seller")
+                   Recall(F, F.ToolStripButton4, "billnamecol", "Order Seller")
                    F.ToolStripButton2.PerformClick()
                    Assert.Equal(0, Session.Scalar("SELECT COUNT(*) FROM purorderdetail WHERE itemname='Pencil'"))
                End Sub)
@@ -84,11 +84,11 @@ Public Class PurchaseTests
                    F.SimpleButton1.PerformClick()
                    Assert.Equal("DC Seller", Session.Scalar("SELECT suppliername FROM purdcmain WHERE dcno='PDC-1'"))
                    Assert.Equal(105D, Stock("Scale"))
-                   Recall(F, "supnamecol", "DC Seller")
+                   Recall(F, F.ToolStripButton4, "supnamecol", "DC Seller")
                    Entry.Fill(F, F.GroupControl5, "TextEdit20=2")
                    F.SimpleButton1.PerformClick()
                    Assert.Equal(102D, Stock("Scale"))
-                   Recall(F, "supnamecol", "DC Seller")
+                   Recall(F, F.ToolStripButton4, "supnamecol", "DC Seller")
                    F.ToolStripButton2.PerformClick()
                    Assert.Equal(100D, Stock("Scale"))
                End Sub)
@@ -109,13 +109,13 @@ Public Class PurchaseTests
                    Assert.Equal(-5D, Owed("Input VAT 5"))
                    Assert.Equal(105D, Stock("Ruler"))
                    F = Entry.Opened(Of PurchaseBill)()
-                   Recall(F, "billnamecol", "Bill Seller")
+                   Recall(F, F.ToolStripButton4, "billnamecol", "Bill Seller")
                    Entry.Fill(F, F.GroupControl5, "TextEdit14=42", "TextEdit20=2")
                    F.SimpleButton1.PerformClick()
                    Assert.Equal(42D, Owed("Bill Seller"))
                    Assert.Equal(102D, Stock("Ruler"))
                    F = Entry.Opened(Of PurchaseBill)()
-                   Recall(F, "billnamecol", "Bill Seller")
+                   Recall(F, F.ToolStripButton4, "billnamecol", "Bill Seller")
                    F.ToolStripButton2.PerformClick()
                    Assert.Equal(0D, Owed("Bill Seller"))
                    Assert.Equal(100D, Stock("Ruler"))
@@ -139,13 +139,13 @@ Public Class PurchaseTests
                    Assert.Equal(105D, CDec(Session.Scalar("SELECT credit FROM transdata WHERE ledgername='Cash' and vouchertype='Purchase' and credit=105")))
                    Assert.Equal(105D, Stock("Stapler"))
                    F = Entry.Opened(Of PurchaseBillCash)()
-                   Recall(F, "billnamecol", "Cash Seller")
+                   Recall(F, F.ToolStripButton4, "billnamecol", "Cash Seller")
                    Entry.Fill(F, F.GroupControl5, "TextEdit20=2")
                    F.TextEdit10.Text = "42.00"
                    F.SimpleButton1.PerformClick()
                    Assert.Equal(42D, CDec(Session.Scalar("SELECT billamount FROM purbillmain WHERE purbillno='CB-4'")))
                    F = Entry.Opened(Of PurchaseBillCash)()
-                   Recall(F, "billnamecol", "Cash Seller")
+                   Recall(F, F.ToolStripButton4, "billnamecol", "Cash Seller")
                    F.ToolStripButton2.PerformClick()
                    Assert.Equal(0, Session.Scalar("SELECT COUNT(*) FROM purbillmain WHERE purbillno='CB-4'"))
                    Assert.Equal(100D, Stock("Stapler"))
@@ -159,16 +159,17 @@ Public Class PurchaseTests
                                                                                          Data("Return Seller", "P05", "Glue") : Tax()
                                                                                      End Sub)
                    Dim F = Session.Forms.PurchaseReturn
-                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Return Seller", "TextEdit19=Glue", "TextEdit20=1", "TextEdit22=20", "TextEdit19=", "TextEdit24=Input VAT 5")
+                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Return Seller", "TextEdit19=Glue", "TextEdit20=-1", "TextEdit20=1", "TextEdit22=20", "TextEdit19=", "TextEdit24=Input VAT 5")
+                   Assert.Contains("Please Type Glue QUANTITY..!!", Ui.Shown)
                    F.SimpleButton1.PerformClick()
                    Assert.Equal(21D, CDec(Session.Scalar("SELECT billamount FROM purreturnmain WHERE suppliername='Return Seller'")))
                    Assert.Equal(-21D, Owed("Return Seller"))
                    Assert.Equal(99D, Stock("Glue"))
-                   Recall(F, "billnamecol", "Return Seller")
+                   Recall(F, F.ToolStripButton4, "billnamecol", "Return Seller")
                    Entry.Fill(F, F.GroupControl5, "TextEdit20=2")
                    F.SimpleButton1.PerformClick()
                    Assert.Equal(98D, Stock("Glue"))
-                   Recall(F, "billnamecol", "Return Seller")
+                   Recall(F, F.ToolStripButton4, "billnamecol", "Return Seller")
                    F.ToolStripButton2.PerformClick()
                    Assert.Equal(0D, Owed("Return Seller"))
                    Assert.Equal(100D, Stock("Glue"))
@@ -176,32 +177,85 @@ Public Class PurchaseTests
     End Sub
 
     <Fact>
-    Public Sub SupplierPaymentPaysAPurchaseBillBillwise()
+    Public Sub PurchaseOrderReportSelectsTheOrdersOfTheSupplierPicked()
         Ui.Run(Sub()
-                   MasterTests.Open(Function(M) M.PaymentToolStripMenuItem, Sub()
-                                                                                  Data("Paid Seller", "P06", "Chalk")
-                                                                                  Session.Scalar("INSERT INTO purbillmain (purbillrefno, purchasedate, supplierid, ledgerid, suppliername, purbillno, creditcash, billamount, partamt, ispaid, compid, year) SELECT 801, @p0, partyid, ledgerid, name, 'PB-801', 'Credit Bill', 300, 0, 'False', compid, @p1 FROM partymast WHERE name='Paid Seller'", CompSetModule.CSLastDate, CompSetModule.CurAcYear)
-                                                                              End Sub)
-                   Dim F = Session.Forms.PurPayment
-                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Paid Seller", "TextEdit7=300", "ComboBoxEdit2=Billwise", "CheckEdit1=[x]")
-                   Ui.Answer = "No"
-                   F.SimpleButton3.PerformClick()
-                   Ui.Answer = "Yes"
-                   Assert.Equal(300D, CDec(Session.Scalar("SELECT paymentamt FROM supplierpayment WHERE suppliername='Paid Seller'")))
-                   Assert.Equal(300D, CDec(Session.Scalar("SELECT debit FROM transdata WHERE ledgername='Paid Seller' and vouchertype='Payment'")))
+                   MasterTests.Open(Function(M) M.InwardReportToolStripMenuItem, Sub() SalesTests.Party("Reported Seller", "Supplier"))
+                   Dim F = Session.Forms.RptPurOrder
+                   F.ComboBoxEdit2.Focus()
+                   Picks.Pick(F.ComboBoxEdit2, "Reported Seller")
+                   F.SimpleButton2.PerformClick()
+                   Dim Formula = CStr(CallByName(Part(Session.Forms.RptForm, "CrystalReportViewer1"), "SelectionFormula", CallType.Get))
+                   Assert.Contains("{PurBillMain.CompID}=" & GeneralSetting.MyCompanyID, Formula)
+                   Assert.Contains("{Purbillmain.suppliername}='Reported Seller'", Formula)
                End Sub)
     End Sub
 
     <Fact>
-    Public Sub PurchasePriceLevelSavesAGroupPriceOfAnItem()
+    Public Sub CreditSalesReportSelectsTheCashBillsOfSalesWhenSalesIsChosen()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.CreditSalesToolStripMenuItem)
+                   Dim F = Session.Forms.RptPurCC
+                   F.RadioGroup2.SelectedIndex = 1
+                   F.RadioGroup1.SelectedIndex = 1
+                   F.SimpleButton2.PerformClick()
+                   Dim Formula = CStr(CallByName(Part(Session.Forms.RptForm, "CrystalReportViewer1"), "SelectionFormula", CallType.Get))
+                   Assert.Contains("{SalesBillMain.creditcash} ='Cash Bill'", Formula)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SupplierPaymentPaysAPurchaseBillBillwiseAndIsRecalledEditedPrintedAndDeleted()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.PaymentToolStripMenuItem, Sub()
+                                                                                  Data("Paid Seller", "P06", "Chalk")
+                                                                                  Session.Scalar("INSERT INTO purbillmain (purbillrefno, purchasedate, supplierid, ledgerid, suppliername, purbillno, creditcash, subtotal, billamount, partamt, ispaid, compid, year) SELECT 801, @p0, partyid, ledgerid, name, 'PB-801', 'Credit Bill', 300, 300, 0, 'False', compid, @p1 FROM partymast WHERE name='Paid Seller'", CompSetModule.CSLastDate, CompSetModule.CurAcYear)
+                                                                              End Sub)
+                   Dim F = Session.Forms.PurPayment
+                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Paid Seller", "TextEdit7=0", "TextEdit7=300", "ComboBoxEdit2=Billwise", "CheckEdit1=[x]")
+                   Assert.Contains("Please Type SUPPLIER PAYMENT..!!", Ui.Shown)
+                   Ui.Answer = "No"
+                   F.SimpleButton3.PerformClick()
+                   Ui.Answer = "Yes"
+                   Assert.Equal(-300D, Owed("Paid Seller"))
+                   Assert.Equal(300D, Owed("Cash"))
+                   Assert.True(CBool(Session.Scalar("SELECT ispaid FROM purbillmain WHERE purbillno='PB-801'")))
+                   Recall(F, F.ToolStripButton5, "customernamecol", "Paid Seller", Format(300D, CompSetModule.CSGenDecNos))
+                   Entry.Fill(F, F.GroupControl5, "TextEdit1=123456", "CheckEdit1=[x]")
+                   Ui.Answer = "No"
+                   F.SimpleButton3.PerformClick()
+                   Ui.Answer = "Yes"
+                   Assert.Equal("123456", Session.Scalar("SELECT chqddno FROM supplierpayment WHERE suppliername='Paid Seller'"))
+                   Assert.Equal(-300D, Owed("Paid Seller"))
+                   Recall(F, F.ToolStripButton5, "customernamecol", "Paid Seller", Format(300D, CompSetModule.CSGenDecNos))
+                   F.ToolStripButton3.PerformClick()
+                   Assert.Equal(0D, Owed("Paid Seller"))
+                   Assert.False(CBool(Session.Scalar("SELECT ispaid FROM purbillmain WHERE purbillno='PB-801'")))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PurchasePriceLevelSavesAGroupPriceOfAnItemAndIsRecalledEditedPrintedAndDeleted()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.PriceLevelToolStripMenuItem, Sub() SalesTests.Item("G61", "Gum", 12))
                    Dim F = Session.Forms.PurPriceGrp
+                   Session.Press(F.ComboBoxEdit1, Keys.Enter)
+                   Assert.Equal(0, F.DataGridView.RowCount)
+                   For Each Price In {"10.00", "11.00"}
+                       Entry.Fill(F, F.TextEdit1, "ComboBoxEdit1=Dealer")
+                       Dim Row = Picks.RowOf(F.DataGridView, "itemnamecol", "Gum")
+                       If Price = "11.00" Then Assert.Equal("10.00", F.DataGridView.Item("purpricecol", Row).Value)
+                       F.DataGridView.Item("purpricecol", Row).Value = Price
+                       Entry.Fill(F, F.GroupControl5)
+                       F.SimpleButton1.PerformClick()
+                       Assert.Equal(CDec(Price), CDec(Session.Scalar("SELECT price FROM purpricegroup WHERE groupname='Dealer' and itemname='Gum'")))
+                   Next
                    Entry.Fill(F, F.TextEdit1, "ComboBoxEdit1=Dealer")
-                   F.DataGridView.Item("purpricecol", Picks.RowOf(F.DataGridView, "itemnamecol", "Gum")).Value = "10.00"
-                   Entry.Fill(F, F.GroupControl5)
-                   F.SimpleButton1.PerformClick()
-                   Assert.Equal(10D, CDec(Session.Scalar("SELECT price FROM purpricegroup WHERE groupname='Dealer' and itemname='Gum'")))
+                   ' The list is printed through C:\LBText.txt: drive C: as Mono reads it, a folder here (as CompanyUserTests makes it).
+                   If Not IO.Directory.Exists("C:") Then Process.Start("ln", "-s / C:").WaitForExit()
+                   F.ToolStripButton5.PerformClick()
+                   Assert.Contains("Gum", F.TextBox1.Text)
+                   F.ToolStripButton2.PerformClick()
+                   Assert.Equal(0, Session.Scalar("SELECT COUNT(*) FROM purpricegroup WHERE groupname='Dealer'"))
                End Sub)
     End Sub
 

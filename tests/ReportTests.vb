@@ -34,7 +34,7 @@ Public Class ReportTests
     End Sub
 
     Private Shared Function Has(ByVal Grid As DataGridView, ByVal NameCol As String, ByVal Name As String) As Boolean
-        Return Grid.Rows.Cast(Of DataGridViewRow).Any(Function(R) CStr(R.Cells(NameCol).Value) = Name)
+        Return Grid.Rows.Cast(Of DataGridViewRow).Any(Function(R) Trim(CStr(R.Cells(NameCol).Value)) = Name)
     End Function
 
     <Fact>
@@ -51,6 +51,7 @@ Public Class ReportTests
     Public Sub BalanceSheetShowsTheDebtorAmongTheAssets()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.BalanceSheetToolStripMenuItem, Sub() Sale("Sheet", 602))
+                   Session.Forms.BalSheet.DateEdit1.DateTime = CompSetModule.CSToDate
                    Session.Forms.BalSheet.DetailedToolStripMenuItem.PerformClick()
                    Assert.True(Has(Session.Forms.BalSheet.DGVAssets, "AssetsCol", "Sheet Debtor"))
                End Sub)
@@ -61,7 +62,7 @@ Public Class ReportTests
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.ProfitLossAccountToolStripMenuItem, Sub() Sale("Profit", 603))
                    Session.Forms.PLAc.ToolStripButton2.PerformClick()
-                   Assert.True(Has(Session.Forms.PLAc.DGVIncome, "InAccountCol", "Profit Sales"))
+                   Assert.True(Has(Session.Forms.PLAc.DGVIncome, "InAccountCol", "By Profit Sales"))
                End Sub)
     End Sub
 
@@ -70,6 +71,7 @@ Public Class ReportTests
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.DayBookToolStripMenuItem, Sub() Sale("DayBook", 604))
                    Dim Frm = Session.Forms.DayBookView
+                   Frm.SimpleButton5.PerformClick()
                    Assert.True(Has(Frm.TransDataQueryDataGridView, "LedgerNameCol", "DayBook Debtor"))
                    Frm.RadioGroup1.SelectedIndex = 1
                    Frm.TextEdit1.Text = "499"

@@ -60,8 +60,53 @@ Public Class S13Explore
         Select Case Job
             Case "job"
                 SalesTests.Accounts() : SalesTests.Party("Card Buyer", "Job Work") : SalesTests.Item("J01", "Shirt", 50) : SalesTests.Item("J02", "Cloth", 20)
+            Case "jobcard"
+                SalesTests.Accounts() : SalesTests.Party("Card Buyer", "Job Work") : SalesTests.Item("J01", "Shirt", 50) : SalesTests.Item("J02", "Cloth", 20)
+                Dim M = Session.Forms.Main
+                M.Show()
+                M.JobCardToolStripMenuItem.PerformClick()
+                Dim F = Session.Forms.JobCard
+                Entry.Fill(F, F.GroupControl5, "TextEdit2=Card Buyer", "TextEdit1=PR-1", "TextEdit18=J01", "TextEdit19=Shirt", "TextEdit20=10", "ComboBoxEdit5=Stitching", "TextEdit10=J02", "TextEdit22=Cloth", "TextEdit7=L1", "TextEdit23=5", "TextEdit10=")
+                F.SimpleButton1.PerformClick()
+                F.Close()
+                Dim ds As New easyaccount.easyaccountDataSet1
+                Dim ta As New easyaccount.easyaccountDataSet1TableAdapters.JobCardInfoTableAdapter
+                ta.Connection.ConnectionString = Configuration.ConfigurationManager.AppSettings("MyConnectionString")
+                ds.EnforceConstraints = False
+                Using cn As New SqlClient.SqlConnection(Configuration.ConfigurationManager.AppSettings("MyConnectionString"))
+                    cn.Open()
+                    Dim cm As New SqlClient.SqlCommand(ta.GetType().GetProperty("CommandCollection", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(ta)(7).CommandText, cn)
+                    Log("SQL " & cm.CommandText)
+                    cm.Parameters.AddWithValue("@Compid", GeneralSetting.MyCompanyID) : cm.Parameters.AddWithValue("@year", CompSetModule.CurAcYear) : cm.Parameters.AddWithValue("@PartyRefNo", "PR-1%")
+                    Using r = cm.ExecuteReader()
+                        While r.Read()
+                            For q = 0 To r.FieldCount - 1
+                                Log("R " & r.GetName(q) & "=" & r(q).ToString())
+                            Next
+                        End While
+                    End Using
+                End Using
+                For k = 0 To 1
+                    ds.JobCardInfo.Clear()
+                    If k = 0 Then ta.FillByPartyRefNoLike(ds.JobCardInfo, GeneralSetting.MyCompanyID, CompSetModule.CurAcYear, "PR-1") Else ta.FillByPartyLot(ds.JobCardInfo, GeneralSetting.MyCompanyID, CompSetModule.CurAcYear, "PR-1")
+                    For Each r As DataRow In ds.JobCardInfo.Rows
+                        For Each c As DataColumn In ds.JobCardInfo.Columns
+                            If Not c.AllowDBNull AndAlso r.IsNull(c) Then Log(k & " NULL in non-null col " & c.ColumnName)
+                            Log(k & " " & c.ColumnName & "=" & r(c).ToString())
+                        Next
+                    Next
+                Next
+            Case "jobbill"
+                SalesTests.Accounts() : SalesTests.Party("Card Buyer", "Job Work") : SalesTests.Item("J01", "Shirt", 50) : SalesTests.Item("J02", "Cloth", 20)
+                Session.Scalar("INSERT INTO LedgerMast (LedgerName, GroupID, CompID, Reserved, Active, IsDutyTax, DTTax, sortno) OUTPUT INSERTED.LedgerID SELECT 'Job Work Charges', GroupID, @p0, 'False', 'True', 'False', 0, 0 FROM GrpMast WHERE GroupName = 'Job Work Income' AND CompID = @p0", GeneralSetting.MyCompanyID)
+                Session.Scalar("INSERT INTO LedgerMastYear (LedgerID, Year, OpBalance, DrCr, CompID, CurBalance, CurDrCr, IsModified) SELECT LedgerID, @p0, 0, 'Dr', CompID, 0, 'Dr', 'True' FROM LedgerMast WHERE LedgerName='Job Work Charges'", CompSetModule.CurAcYear)
+            Case "suborder"
+                SubContractTests.Data("Raja Works", "Contractor")
+                Session.Forms.Main.Show()
+                SubContractTests.AddSubOrder(Session.Forms.Main)
+                Session.Forms.SubOrder.Close()
             Case "sub"
-                SalesTests.Accounts() : SalesTests.Party("Raja Works", "Sub Order") : SalesTests.Item("J01", "Shirt", 50) : SalesTests.Item("J02", "Cloth", 20)
+                SalesTests.Accounts() : SalesTests.Party("Raja Works", "Contractor") : SalesTests.Item("J01", "Shirt", 50) : SalesTests.Item("J02", "Cloth", 20)
         End Select
     End Sub
 End Class

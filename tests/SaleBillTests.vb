@@ -1,45 +1,194 @@
 Imports easyaccount
+Imports CrystalDecisions.CrystalReports.Engine
 
 ''' <summary>Sale bills and retail (cash) bills (issue 10), each opened from Main.</summary>
 Public Class SaleBillTests
 
-    Private Shared Function Posted(ByVal Ledger As String, ByVal Column As String) As Decimal
-        Return CDec(Session.Scalar("SELECT COALESCE(SUM(" & Column & "), 0) FROM transdata WHERE ledgername=@p0", Ledger))
+    ''' <summary>The bill that sold an item (each test sells its own item).</summary>
+    Private Shared Function BillOf(ByVal Item As String) As Object
+        Return Session.Scalar("SELECT salesbillid FROM salesbilldetail WHERE itemname=@p0", Item)
+    End Function
+
+    ''' <summary>A column of a bill's header.</summary>
+    Private Shared Function Header(ByVal Bill As Object, ByVal Column As String) As Object
+        Return Session.Scalar("SELECT " & Column & " FROM salesbillmain WHERE salesbillid=@p0", Bill)
+    End Function
+
+    ''' <summary>The voucher number under which a bill posts its Sales rows.</summary>
+    Private Shared Function VoucherOf(ByVal Bill As Object) As Object
+        Return Header(Bill, "transrefno")
+    End Function
+
+    ''' <summary>What a bill's voucher posted to a ledger.</summary>
+    Private Shared Function Posted(ByVal Ledger As Object, ByVal Column As String, ByVal Voucher As Object) As Decimal
+        Return CDec(Session.Scalar("SELECT COALESCE(SUM(" & Column & "), 0) FROM transdata WHERE ledgername=@p0 and vouchertype='Sales' and entryrefno=@p1", Ledger, Voucher))
+    End Function
+
+    ''' <summary>What a bill's voucher posted as VAT.</summary>
+    Private Shared Function Taxed(ByVal Voucher As Object) As Decimal
+        Return CDec(Session.Scalar("SELECT COALESCE(SUM(credit), 0) FROM transdata WHERE taxtype='VAT' and vouchertype='Sales' and entryrefno=@p0", Voucher))
+    End Function
+
+    ''' <summary>The ledgers a bill posts to, an item taxed at 5% VAT and the sales tax ledger of that rate.</summary>
+    Private Shared Sub TaxedItem(ByVal Code As String, ByVal Name As String, ByVal Rate As Decimal)
+        SalesTests.Accounts()
+        SalesTests.Item(Code, Name, Rate)
+        Session.Scalar("UPDATE itemmaster SET vatper=5 WHERE itemname=@p0", Name)
+        If CInt(Session.Scalar("SELECT COUNT(*) FROM ledgermast WHERE dtissalestax='True' and dutytaxtype='VAT' and dttax=5")) > 0 Then Exit Sub
+        Dim Tax = VoucherTests.Ledger("Output VAT 5", "Duties & Taxes")
+        Session.Scalar("UPDATE ledgermast SET isdutytax='True', dttax=5, dutytaxtype='VAT', dtissalestax='True', calcmethod='On Total Sales', indirectaffect='False' WHERE ledgerid=@p0", Tax)
+    End Sub
+
+    Private Shared Function Stock(ByVal Name As String) As String
+        Return CurStockFunctions.GetCurStock(CInt(Session.Scalar("SELECT itemid FROM itemmaster WHERE itemname=@p0", Name)), Name, CompSetModule.CSToDate, True)
+    End Function
+
+    ''' <summary>Yes on the bill's save question, No on its print question.</summary>
+    Private Shared Sub Save(ByVal Yes As DevExpress.XtraEditors.SimpleButton)
+        Ui.Answer = "No"
+        Yes.PerformClick()
+        Ui.Answer = "Yes"
+    End Sub
+
+    ''' <summary>A bill picked in the bill list and recalled with Enter, as the user does.</summary>
+    Private Shared Sub Recall(ByVal List As ToolStripButton, ByVal Bills As DataGridView, ByVal Bill As Object)
+        List.PerformClick()
+        Bills.CurrentCell = Bills.Item(0, Picks.RowOf(Bills, "billidcol", Bill))
+        Session.Press(Bills, Keys.Enter)
+        Ui.Pump()
+    End Sub
+
+    ''' <summary>The report the Print button hands to the report window, which is closed once shown.</summary>
+    Private Shared Function Printed(ByVal Print As ToolStripButton) As ReportDocument
+        Dim Report As ReportDocument = Nothing
+        Dim Closer As New Timer With {.Interval = 100}
+        AddHandler Closer.Tick, Sub()
+                                    If Not Session.Forms.RptForm.Visible Then Exit Sub
+                                    Report = CType(Session.Forms.RptForm.CrystalReportViewer1.ReportSource, ReportDocument)
+                                    Session.Forms.RptForm.Close()
+                                End Sub
+        Closer.Start()
+        Print.PerformClick()
+        Closer.Stop()
+        Return Report
     End Function
 
     <Fact>
-    Public Sub SaleBillSavesACreditBillPostsItAndRefusesAnEmptyBillNumber()
+    Public Sub SaleBillSavesACreditBillWithItsTaxPostsItAndRefusesAnEmptyBillNumber()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.SaleBillToolStripMenuItem, Sub()
-                                                                                   SalesTests.Accounts() : SalesTests.Party("Ravi Traders", "Customer") : SalesTests.Item("S01", "Soap", 25)
+                                                                                   SalesTests.Party("Ravi Traders", "Customer") : TaxedItem("S01", "Soap", 25)
                                                                                End Sub)
                    Dim F = Entry.Opened(Of SaleBill)()
                    Dim No = F.TextEdit26.Text
-                   Entry.Fill(F, F.GroupControl5, "TextEdit26=", "TextEdit26=" & No, "TextEdit2=Ravi", "TextEdit19=Soap", "TextEdit20=2", "TextEdit19=")
+                   Entry.Fill(F, F.GroupControl5, "TextEdit26=", "TextEdit26=" & No, "TextEdit2=Ravi", "TextEdit19=Soap", "TextEdit20=2", "TextEdit22=30", "TextEdit19=")
                    Assert.Contains("Please Type SALES BILL NUMBER..!!", Ui.Shown)
-                   Ui.Answer = "No"
-                   F.SimpleButton1.PerformClick()
-                   Ui.Answer = "Yes"
-                   Assert.Equal(50D, CDec(Session.Scalar("SELECT billamount FROM salesbillmain WHERE customername='Ravi Traders'")))
-                   Assert.Equal(50D, Posted("Ravi Traders", "debit"))
-                   Assert.Equal(2D, CDec(Session.Scalar("SELECT qty FROM salesbilldetail WHERE itemname='Soap'")))
+                   Save(F.SimpleButton1)
+                   Dim Bill = BillOf("Soap"), Voucher = VoucherOf(Bill)
+                   Assert.Equal(63D, CDec(Header(Bill, "billamount")))
+                   Assert.Equal(63D, Posted("Ravi Traders", "debit", Voucher))
+                   Assert.Equal(60D, Posted(Header(Bill, "salesledger"), "credit", Voucher))
+                   Assert.Equal(3D, Taxed(Voucher))
+                   Assert.Equal("98", Stock("Soap"))
                End Sub)
     End Sub
 
     <Fact>
-    Public Sub RetailBillSavesACashBillIntoTheCashLedger()
+    Public Sub SaleBillIsListedRecalledEditedPrintedAndDeleted()
         Ui.Run(Sub()
-                   MasterTests.Open(Function(M) M.RetailSaleBillToolStripMenuItem, Sub()
-                                                                                         SalesTests.Accounts() : SalesTests.Item("O11", "Oil Tin", 120)
-                                                                                     End Sub)
+                   MasterTests.Open(Function(M) M.SaleBillToolStripMenuItem, Sub()
+                                                                                   SalesTests.Party("Mani Stores", "Customer") : TaxedItem("S02", "Comb", 10)
+                                                                               End Sub)
+                   Dim F = Entry.Opened(Of SaleBill)()
+                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Mani", "TextEdit19=Comb", "TextEdit20=2", "TextEdit19=")
+                   Save(F.SimpleButton1)
+                   Dim Bill = BillOf("Comb"), Voucher = VoucherOf(Bill)
+                   Recall(F.ToolStripButton4, F.DataGridView3, Bill)
+                   Assert.Equal("21.00", F.DataGridView3.Item("billamountcol", Picks.RowOf(F.DataGridView3, "billidcol", Bill)).Value)
+                   Assert.Equal("Mani Stores", F.TextEdit2.Text)
+                   F.DataGridView1.CurrentCell = F.DataGridView1.Item("qtycol", 0)
+                   Entry.Fill(F, F.GroupControl5, "TextEdit20=4", "TextEdit19=")
+                   Save(F.SimpleButton1)
+                   Assert.Equal(42D, Posted("Mani Stores", "debit", Voucher))
+                   Assert.Equal(2D, Taxed(Voucher))
+                   Recall(F.ToolStripButton4, F.DataGridView3, Bill)
+                   Assert.Equal(Bill, Printed(F.ToolStripButton5).ParameterValues("SalesBillID"))
+                   F.ToolStripButton2.PerformClick()
+                   Assert.Contains("Deleted Successfully..!!", Ui.Shown)
+                   Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM salesbillmain WHERE salesbillid=@p0", Bill)))
+                   Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM transdata WHERE vouchertype='Sales' and entryrefno=@p0", Voucher)))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SaleBillLeavesABillWhosePaymentIsReceivedAsItWas()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.SaleBillToolStripMenuItem, Sub()
+                                                                                   SalesTests.Party("Paid Buyer", "Customer") : TaxedItem("S03", "Brush", 40)
+                                                                               End Sub)
+                   Dim F = Entry.Opened(Of SaleBill)()
+                   Dim No = F.TextEdit26.Text
+                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Paid Buyer", "TextEdit19=Brush", "TextEdit20=1", "TextEdit19=")
+                   Save(F.SimpleButton1)
+                   Dim Bill = BillOf("Brush")
+                   Session.Scalar("UPDATE salesbillmain SET ispaymentrecd='True' WHERE salesbillid=@p0", Bill)
+                   F.TextEdit26.Text = No
+                   Session.Press(F.TextEdit26, Keys.Enter)
+                   F.DataGridView1.CurrentCell = F.DataGridView1.Item("qtycol", 0)
+                   Entry.Fill(F, F.GroupControl5, "TextEdit20=5", "TextEdit19=")
+                   Save(F.SimpleButton1)
+                   Assert.Contains(Ui.Shown, Function(Text) Text.StartsWith("PAYMENT RECEIVED for this BILL..!"))
+                   Assert.Equal(42D, CDec(Header(Bill, "billamount")))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RetailBillSavesACashBillWithItsTaxIntoTheCashLedgerAndRefusesAZeroPrice()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.RetailSaleBillToolStripMenuItem, Sub() TaxedItem("O11", "Oil Tin", 120))
                    Dim F = Entry.Opened(Of CashBill)()
-                   Entry.Fill(F, F.GroupControl5, "TextEdit19=Oil Tin", "TextEdit20=3", "TextEdit19=")
-                   Ui.Answer = "No"
-                   F.SimpleButton1.PerformClick()
-                   Ui.Answer = "Yes"
-                   Dim Bill = Session.Scalar("SELECT salesbillid FROM salesbilldetail WHERE itemname='Oil Tin'")
-                   Assert.Equal("Cash Bill", Session.Scalar("SELECT creditcash FROM salesbillmain WHERE salesbillid=@p0", Bill))
-                   Assert.Equal(360D, CDec(Session.Scalar("SELECT debit FROM transdata WHERE ledgername='Cash' and drcr='Dr' and vouchertype='Sales' and entryrefno=(SELECT MAX(entryrefno) FROM transdata WHERE vouchertype='Sales')")))
+                   Entry.Fill(F, F.GroupControl5, "TextEdit19=Oil Tin", "TextEdit20=3", "TextEdit22=0", "TextEdit22=100", "TextEdit19=")
+                   Assert.Contains("Please Type Oil Tin PRICE..!!", Ui.Shown)
+                   Save(F.SimpleButton1)
+                   Dim Bill = BillOf("Oil Tin"), Voucher = VoucherOf(Bill)
+                   Assert.Equal("Cash Bill", Header(Bill, "creditcash"))
+                   Assert.Equal(315D, Posted(Header(Bill, "cashledgername"), "debit", Voucher))
+                   Assert.Equal(15D, Taxed(Voucher))
+                   Assert.Equal("97", Stock("Oil Tin"))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RetailBillIsListedRecalledEditedPrintedAndDeleted()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.RetailSaleBillToolStripMenuItem, Sub() TaxedItem("O12", "Ghee Jar", 100))
+                   Dim F = Entry.Opened(Of CashBill)()
+                   Entry.Fill(F, F.GroupControl5, "TextEdit19=Ghee Jar", "TextEdit20=3", "TextEdit19=")
+                   Save(F.SimpleButton1)
+                   Dim Bill = BillOf("Ghee Jar"), Voucher = VoucherOf(Bill)
+                   Recall(F.ToolStripButton10, F.DataGridView3, Bill)
+                   Assert.Equal("315.00", F.DataGridView3.Item("billamountcol", Picks.RowOf(F.DataGridView3, "billidcol", Bill)).Value)
+                   F.DataGridView1.CurrentCell = F.DataGridView1.Item("qtycol", 0)
+                   Entry.Fill(F, F.GroupControl5, "TextEdit20=4", "TextEdit19=")
+                   Save(F.SimpleButton1)
+                   Assert.Equal(420D, Posted(Header(Bill, "cashledgername"), "debit", Voucher))
+                   Assert.Equal(20D, Taxed(Voucher))
+                   Recall(F.ToolStripButton10, F.DataGridView3, Bill)
+                   Assert.Equal(Bill, Printed(F.ToolStripButton5).ParameterValues("SalesBillID"))
+                   F.ToolStripButton2.PerformClick()
+                   Assert.Contains("Deleted Successfully..!!", Ui.Shown)
+                   Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM transdata WHERE vouchertype='Sales' and entryrefno=@p0", Voucher)))
+                   Assert.Equal("100", Stock("Ghee Jar"))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RetailBillOpensThePointOfSaleWhenTheCompanyUsesIt()
+        Ui.Run(Sub()
+                   ' Company Settings' "Use POS for Cash Bill", as it sets it for the session.
+                   MasterTests.Open(Function(M) M.RetailSaleBillToolStripMenuItem, Sub() CompSetModule.CSInvUsePOStoCASHBILL = True)
+                   Assert.Empty(Application.OpenForms.OfType(Of CashBill)())
+                   Assert.StartsWith("Retail POS (Point Of Sale)", Entry.Opened(Of POS)().Text)
                End Sub)
     End Sub
 End Class

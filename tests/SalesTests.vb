@@ -18,11 +18,17 @@ Public Class SalesTests
                        Type, Name, GeneralSetting.MyCompanyID, LedgerID)
     End Sub
 
-    ''' <summary>An item in single units with its rates, as Item Master saves it.</summary>
-    Friend Shared Sub Item(ByVal Code As String, ByVal Name As String, ByVal Rate As Decimal)
-        Session.Scalar("INSERT INTO itemmaster (itemname, itemcode, itemno, description, unit, purchaserate, salesrate, purper, salesper, mrpper, commoditycode, stock, stockvalue, puralertqty, manufacturer, mrp, damageqty, active, commissionsale, compid, mainunit, innerunit, unitnos, decimal, unittype, dutytype, vatper, year, isexcisestock, curstock, curstockval, iskit, isupdate, curdamagestock, curdamageval, compname, disper, isserviceitem, localname) VALUES (@p0, @p1, '', '', 'Nos', @p2, @p2, 'Nos', 'Nos', 'Nos', '', 0, 0, 0, '', @p2, 0, 'True', 'False', @p3, 'Nos', 'Nos', 1, 0, 'Single', 'VAT', 0, @p4, 'False', 100, 0, 'False', 'True', 0, 0, '', 0, 'False', '')",
-                       Name, Code, Rate, GeneralSetting.MyCompanyID, CompSetModule.CurAcYear)
-        Session.Scalar("INSERT INTO itemmasteryear (itemid, year, opstock, opdamagestock, compid) SELECT itemid, @p0, 100, 0, compid FROM itemmaster WHERE itemname=@p1", CompSetModule.CurAcYear, Name)
+    ''' <summary>An item in single units with its rates and VAT, as Item Master saves it.</summary>
+    Friend Shared Sub Item(ByVal Code As String, ByVal Name As String, ByVal Rate As Decimal, Optional ByVal Vat As Decimal = 0)
+        Dim ID = Session.Scalar("INSERT INTO itemmaster (itemname, itemcode, itemno, description, unit, purchaserate, salesrate, purper, salesper, mrpper, commoditycode, stock, stockvalue, puralertqty, manufacturer, mrp, damageqty, active, commissionsale, compid, mainunit, innerunit, unitnos, decimal, unittype, dutytype, vatper, year, isexcisestock, curstock, curstockval, iskit, isupdate, curdamagestock, curdamageval, compname, disper, isserviceitem, localname) OUTPUT INSERTED.itemid VALUES (@p0, @p1, '', '', 'Nos', @p2, @p2, 'Nos', 'Nos', 'Nos', '', 0, 0, 0, '', @p2, 0, 'True', 'False', @p3, 'Nos', 'Nos', 1, 0, 'Single', 'VAT', @p5, @p4, 'False', 100, 0, 'False', 'True', 0, 0, '', 0, 'False', '')",
+                       Name, Code, Rate, GeneralSetting.MyCompanyID, CompSetModule.CurAcYear, Vat)
+        Session.Scalar("INSERT INTO itemmasteryear (itemid, year, opstock, opdamagestock, compid) VALUES (@p0, @p1, 100, 0, @p2)", ID, CompSetModule.CurAcYear, GeneralSetting.MyCompanyID)
+    End Sub
+
+    ''' <summary>A 5% output VAT ledger among Duties &amp; Taxes, which the sales entries add for an item of 5% VAT.</summary>
+    Friend Shared Sub TaxLedger()
+        If Session.Scalar("SELECT COUNT(*) FROM ledgermast WHERE ledgername='Output VAT 5'") > 0 Then Exit Sub
+        Session.Scalar("UPDATE ledgermast SET isdutytax='True', dttax=5, dutytaxtype='VAT', dtissalestax='True', calcmethod='VAT Rate', indirectaffect='False' WHERE ledgerid=@p0", VoucherTests.Ledger("Output VAT 5", "Duties & Taxes"))
     End Sub
 
     ''' <summary>A control of a form by its name.</summary>
@@ -34,68 +40,123 @@ Public Class SalesTests
         Return CDec(Session.Scalar("SELECT COALESCE(SUM(" & Column & "), 0) FROM transdata WHERE ledgername=@p0", Ledger))
     End Function
 
+    ''' <summary>Yes on the form's save question, then No to printing, which starts a new entry.</summary>
+    Private Shared Sub Save(ByVal Yes As DevExpress.XtraEditors.SimpleButton)
+        Ui.Answer = "No"
+        Yes.PerformClick()
+        Ui.Answer = "Yes"
+        Assert.Contains(Ui.Shown, Function(Box) Box.StartsWith("Saved Successfully"))
+    End Sub
+
+    ''' <summary>The form's list of entries (its View button), and the entry of that id recalled with Enter on its row.</summary>
+    Private Shared Sub Recall(ByVal View As ToolStripButton, ByVal List As DataGridView, ByVal IDCol As String, ByVal ID As Object)
+        View.PerformClick()
+        List.CurrentCell = List.Rows(Picks.RowOf(List, IDCol, ID)).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+        Session.Press(List, Keys.Enter)
+        Ui.Pump()
+    End Sub
+
     <Fact>
-    Public Sub CustomerQuotationSavesAQuotationOfItsItems()
+    Public Sub CustomerQuotationAddsTheItemsTaxAndIsSavedRecalledEditedPrintedAndDeleted()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.CustomerQuotationToolStripMenuItem, Sub()
-                                                                                            Accounts() : Party("Quote Buyer", "Customer") : Item("Q01", "Quoted Pen", 10)
+                                                                                            Accounts() : Party("Quote Buyer", "Customer") : Item("Q01", "Quoted Pen", 10, 5) : TaxLedger()
                                                                                         End Sub)
                    Dim F = Session.Forms.SalesQuote
-                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Quote Buyer", "TextEdit19=Quoted Pen", "TextEdit20=5", "TextEdit22=12", "TextEdit19=")
-                   Ui.Answer = "No"
-                   F.SimpleButton1.PerformClick()
-                   Ui.Answer = "Yes"
-                   Assert.Contains("Saved Successfully..!!", Ui.Shown)
+                   Dim No = F.TextEdit26.Text
+                   Entry.Fill(F, F.GroupControl5, "TextEdit26=", "TextEdit26=" & No, "TextEdit2=Quote Buyer", "TextEdit19=Quoted Pen", "TextEdit20=5", "TextEdit22=12", "TextEdit19=")
+                   Assert.Contains("Please Type PROFORMA INVOICE NUMBER..!!", Ui.Shown)
+                   Save(F.SimpleButton1)
+                   Dim ID = Session.Scalar("SELECT salesbillid FROM salespromain WHERE customername='Quote Buyer'")
+                   Assert.Equal(63D, CDec(Session.Scalar("SELECT billamount FROM salespromain WHERE salesbillid=@p0", ID)))
+                   Assert.Equal(3D, CDec(Session.Scalar("SELECT amount FROM salesprosub WHERE salesbillid=@p0 and ledgername='Output VAT 5'", ID)))
+                   F.TextEdit26.Text = No
+                   Session.Press(F.TextEdit26, Keys.Enter)
+                   Assert.Equal("Quote Buyer", F.TextEdit2.Text)
+                   Entry.Fill(F, F.GroupControl5, "TextEdit19=Quoted Pen", "TextEdit20=6", "TextEdit19=")
+                   Save(F.SimpleButton1)
+                   Assert.Equal(76D, CDec(Session.Scalar("SELECT billamount FROM salespromain WHERE salesbillid=@p0", ID)))
+                   F.TextEdit26.Text = No
+                   Session.Press(F.TextEdit26, Keys.Enter)
+                   F.ToolStripButton5.PerformClick()
+                   Assert.Equal(ID, CType(Session.Forms.RptForm.CrystalReportViewer1.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument).ParameterValues("SalesBillID"))
+                   F.ToolStripButton2.PerformClick()
+                   Assert.Equal(0, Session.Scalar("SELECT COUNT(*) FROM salesprodetail WHERE salesbillid=@p0", ID))
                End Sub)
     End Sub
 
     <Fact>
-    Public Sub OrderEstimateSavesAnOrderAndRefusesAnEmptyCustomer()
+    Public Sub OrderEstimateRefusesAnEmptyCustomerAndIsSavedWithTaxRecalledEditedPrintedAndDeleted()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.OrderEstimateToolStripMenuItem, Sub()
-                                                                                        Accounts() : Party("Order Buyer", "Customer") : Item("E01", "Eraser", 5)
+                                                                                        Accounts() : Party("Order Buyer", "Customer") : Item("E01", "Eraser", 5, 5) : TaxLedger()
                                                                                     End Sub)
                    Dim F = Session.Forms.SalesOrder
                    Entry.Fill(F, F.GroupControl5, "TextEdit2=", "TextEdit2=Order Buyer", "TextEdit19=Eraser", "TextEdit20=4", "TextEdit22=5", "TextEdit19=")
                    Assert.Contains("Please Select CUSTOMER NAME..!!", Ui.Shown)
-                   Ui.Answer = "No"
-                   F.SimpleButton1.PerformClick()
-                   Ui.Answer = "Yes"
-                   Assert.Equal(20D, CDec(Session.Scalar("SELECT salesorderamount FROM salesordermain WHERE customername='Order Buyer'")))
-                   Assert.Equal(4D, CDec(Session.Scalar("SELECT qty FROM salesorderdetail WHERE itemname='Eraser'")))
+                   Save(F.SimpleButton1)
+                   Dim ID = Session.Scalar("SELECT salesordid FROM salesordermain WHERE customername='Order Buyer'")
+                   Assert.Equal(21D, CDec(Session.Scalar("SELECT salesorderamount FROM salesordermain WHERE salesordid=@p0", ID)))
+                   Recall(F.ToolStripButton4, F.DataGridView3, "billidcol", ID)
+                   Entry.Fill(F, F.GroupControl5, "TextEdit19=Eraser", "TextEdit20=6", "TextEdit19=")
+                   Save(F.SimpleButton1)
+                   Assert.Equal(6D, CDec(Session.Scalar("SELECT qty FROM salesorderdetail WHERE salesordid=@p0", ID)))
+                   Assert.Equal(31D, CDec(Session.Scalar("SELECT salesorderamount FROM salesordermain WHERE salesordid=@p0", ID)))
+                   Recall(F.ToolStripButton4, F.DataGridView3, "billidcol", ID)
+                   F.ToolStripButton5.PerformClick()
+                   Assert.Contains("{SalesOrderMain.SalesOrdID}=" & ID.ToString(), Session.Forms.RptForm.CrystalReportViewer1.SelectionFormula)
+                   F.ToolStripButton2.PerformClick()
+                   Assert.Equal(0, Session.Scalar("SELECT COUNT(*) FROM salesordermain WHERE salesordid=@p0", ID))
                End Sub)
     End Sub
 
     <Fact>
-    Public Sub DeliveryChallanSavesADirectChallanAndRefusesAnEmptyChallanNumber()
+    Public Sub DeliveryChallanRefusesAnEmptyChallanNumberTakesStockOutAndIsRecalledEditedPrintedAndDeleted()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.DeliveryChallanToolStripMenuItem, Sub()
                                                                                           Accounts() : Party("DC Buyer", "Customer") : Item("D01", "Duster", 8)
                                                                                       End Sub)
                    Dim F = Entry.Opened(Of SalesDC)()
-                   Entry.Fill(F, F.GroupControl5, "TextEdit2=DC Buyer", "TextEdit7=", "TextEdit7=SDC-1", "ComboBoxEdit6=Direct DC", "TextEdit19=Duster", "TextEdit20=6", "TextEdit22=8", "TextEdit19=")
+                   Entry.Fill(F, F.GroupControl5, "TextEdit2=DC Buyer", "TextEdit7=", "TextEdit7=SDC-1", "ComboBoxEdit6=Direct DC", "TextEdit1=PO 12", "TextEdit19=Duster", "TextEdit20=6", "TextEdit22=8", "TextEdit19=")
                    Assert.Contains("Please Type Sales DELIVERY CHALLAN NO..!!", Ui.Shown)
-                   Ui.Answer = "No"
-                   F.SimpleButton1.PerformClick()
-                   Ui.Answer = "Yes"
-                   Assert.Equal("DC Buyer", Session.Scalar("SELECT customername FROM salesdcmain WHERE dcno='SDC-1'"))
+                   Save(F.SimpleButton1)
+                   Dim ID = Session.Scalar("SELECT salesdcid FROM salesdcmain WHERE dcno='SDC-1'")
+                   Assert.Equal("PO 12", Session.Scalar("SELECT ponos FROM salesdcmain WHERE salesdcid=@p0", ID))
+                   Recall(F.ToolStripButton4, F.DataGridView3, "purdcidcol", ID)
+                   Entry.Fill(F, F.GroupControl5, "TextEdit19=Duster", "TextEdit20=7", "TextEdit19=")
+                   Assert.Equal(" Duster : 94 Nos ", F.LabelControl29.Text)
+                   Save(F.SimpleButton1)
+                   Assert.Equal(7D, CDec(Session.Scalar("SELECT qty FROM salesdcsub WHERE salesdcid=@p0", ID)))
+                   Recall(F.ToolStripButton4, F.DataGridView3, "purdcidcol", ID)
+                   F.ToolStripButton5.PerformClick()
+                   Assert.Contains("{salesdcmain.SalesDCID}=" & ID.ToString(), Session.Forms.RptForm.CrystalReportViewer1.SelectionFormula)
+                   F.ToolStripButton2.PerformClick()
+                   Assert.Equal(0, Session.Scalar("SELECT COUNT(*) FROM salesdcsub WHERE salesdcid=@p0", ID))
                End Sub)
     End Sub
 
     <Fact>
-    Public Sub CustomerReceiptTakesABillwisePaymentIntoCash()
+    Public Sub CustomerReceiptRefusesAnEmptyAmountTakesABillwisePaymentIntoCashAndIsRecalledPrintedAndDeleted()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.ReToolStripMenuItem, Sub()
                                                                             Accounts() : Party("Paying Buyer", "Customer")
                                                                             Session.Scalar("INSERT INTO salesbillmain (salesbillrefno, salesdate, customerid, ledgerid, customername, creditcash, billamount, partamt, ispaymentrecd, isotherbill, iscancelled, compid, year, salesmanname, salesmanempid) SELECT 901, @p0, partyid, ledgerid, name, 'Credit Bill', 500, 0, 'False', 'False', 'False', compid, @p1, '', 0 FROM partymast WHERE name='Paying Buyer'", CompSetModule.CSLastDate, CompSetModule.CurAcYear)
                                                                         End Sub)
                    Dim F = Session.Forms.CustReceipt
-                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Paying Buyer", "TextEdit7=500", "ComboBoxEdit2=Billwise", "CheckEdit1=[x]")
-                   Ui.Answer = "No"
-                   F.SimpleButton3.PerformClick()
-                   Ui.Answer = "Yes"
-                   Assert.Equal(500D, CDec(Session.Scalar("SELECT receiptamt FROM custreceipt WHERE customername='Paying Buyer'")))
-                   Assert.Equal(500D, CDec(Session.Scalar("SELECT credit FROM transdata WHERE ledgername='Paying Buyer' and vouchertype='Receipt'")))
+                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Paying Buyer", "TextEdit7=", "TextEdit7=500", "ComboBoxEdit2=Billwise", "CheckEdit1=[x]")
+                   Assert.Contains("Please Type CUSTOMER PAYMENT..!!", Ui.Shown)
+                   Save(F.SimpleButton3)
+                   Assert.Equal(500D, Posted("Paying Buyer", "credit"))
+                   Assert.Equal(True, Session.Scalar("SELECT ispaymentrecd FROM salesbillmain WHERE customername='Paying Buyer'"))
+                   Dim ID = Session.Scalar("SELECT receiptid FROM custreceipt WHERE customername='Paying Buyer'")
+                   Recall(F.ToolStripButton5, F.DataGridView3, "receiptidcol", ID)
+                   ' The receipt's print writes its slip on drive C:, which here is the root folder.
+                   If Not IO.Directory.Exists("C:") Then Process.Start("ln", "-s / C:").WaitForExit()
+                   F.ToolStripButton2.PerformClick()
+                   Assert.Contains("RECEIVED FROM : PAYING BUYER", F.TextBox2.Text)
+                   F.ToolStripButton3.PerformClick()
+                   Assert.Equal(0D, Posted("Paying Buyer", "credit"))
+                   Assert.Equal(False, Session.Scalar("SELECT ispaymentrecd FROM salesbillmain WHERE customername='Paying Buyer'"))
                End Sub)
     End Sub
 
@@ -155,6 +216,24 @@ Public Class SalesTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub LastPurchasePriceListGivesEachItemsLatestPurchasePrice()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.LastPurchasePriceListToolStripMenuItem, Sub()
+                                                                                                For Each Bill In {New With {.No = 907, .Day = 0, .Seller = "Early Seller", .Price = 7D}, New With {.No = 908, .Day = 1, .Seller = "Late Seller", .Price = 8D}}
+                                                                                                    Dim ID = Session.Scalar("INSERT INTO purbillmain (purbillrefno, purchasedate, suppliername, compid, year) OUTPUT INSERTED.purbillid VALUES (@p0, @p1, @p2, @p3, @p4)", Bill.No, CompSetModule.CSFromDate.AddDays(Bill.Day), Bill.Seller, GeneralSetting.MyCompanyID, CompSetModule.CurAcYear)
+                                                                                                    Session.Scalar("INSERT INTO purbilldetail (purbillid, itemcode, itemname, price, priceunit, itemid, compid) VALUES (@p0, 'L02', 'Ink Pot', @p1, 'Nos', 778, @p2)", ID, Bill.Price, GeneralSetting.MyCompanyID)
+                                                                                                Next
+                                                                                            End Sub)
+                   Dim F = Session.Forms.PurSalesPrePrice
+                   F.DateEdit1.DateTime = CompSetModule.CSToDate
+                   F.SimpleButton1.PerformClick()
+                   Dim Row = Picks.RowOf(F.DataGridView1, "itemnamecol", "Ink Pot")
+                   Assert.Equal("Late Seller", F.DataGridView1.Item("partycol", Row).Value)
+                   Assert.Equal(Format(8D, CompSetModule.CSGenDecNos), F.DataGridView1.Item("pricecol", Row).Value)
+               End Sub)
+    End Sub
+
     ''' <summary>The Crystal reports of sales and purchase: each opens RptForm on the company's entries of the dates chosen.</summary>
     <Theory>
     <InlineData("DatewiseSalesToolStripMenuItem", "RptSales", "SalesBillMain")>
@@ -176,38 +255,80 @@ Public Class SalesTests
     End Sub
 
     <Fact>
-    Public Sub SalesReturnSavesAReturnOfAnItem()
+    Public Sub SalesReturnRefusesAnEmptyQuantityPostsTheReturnWithTaxAndIsRecalledEditedPrintedAndDeleted()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.SalesReturnToolStripMenuItem, Sub()
-                                                                                      Accounts() : Party("Return Buyer", "Customer") : Item("R21", "Ribbon", 15)
+                                                                                      Accounts() : Party("Return Buyer", "Customer") : Item("R21", "Ribbon", 15, 5) : TaxLedger()
                                                                                   End Sub)
                    Dim F = Session.Forms.SalesReturn
-                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Return Buyer", "TextEdit19=Ribbon", "TextEdit20=2", "TextEdit22=15", "TextEdit19=")
-                   Ui.Answer = "No"
-                   F.SimpleButton1.PerformClick()
-                   Ui.Answer = "Yes"
-                   Assert.Equal(30D, CDec(Session.Scalar("SELECT billamount FROM salesreturnmain WHERE customername='Return Buyer'")))
+                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Return Buyer", "TextEdit19=Ribbon", "TextEdit20=", "TextEdit20=2", "TextEdit22=15", "TextEdit19=")
+                   Assert.Contains("Please Type Ribbon QUANTITY..!!", Ui.Shown)
+                   Save(F.SimpleButton1)
+                   Dim ID = Session.Scalar("SELECT salesreturnid FROM salesreturnmain WHERE customername='Return Buyer'")
+                   Assert.Equal(31D, Posted("Return Buyer", "credit"))
+                   Assert.Equal(1.5D, Posted("Output VAT 5", "debit") - Posted("Output VAT 5", "credit"))
+                   Recall(F.ToolStripButton4, F.DataGridView3, "billidcol", ID)
+                   Entry.Fill(F, F.GroupControl5, "TextEdit19=Ribbon", "TextEdit20=3", "TextEdit19=")
+                   Save(F.SimpleButton1)
+                   Assert.Equal(47D, Posted("Return Buyer", "credit"))
+                   F.ToolStripButton4.PerformClick()
+                   F.ToolStripButton7.PerformClick()
+                   Assert.Contains("Return Buyer", F.TextBox1.Text)
+                   Recall(F.ToolStripButton4, F.DataGridView3, "billidcol", ID)
+                   F.ToolStripButton2.PerformClick()
+                   Assert.Equal(0D, Posted("Return Buyer", "credit"))
                End Sub)
     End Sub
 
     <Fact>
-    Public Sub SalesPriceLevelSavesAGroupPriceOfAnItem()
+    Public Sub PriceListRefusesAnEmptyNumberAndIsMadeFromTheItemsSavedRecalledAndDeleted()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.ToolStripMenuItem39, Sub() Item("P71", "Pencil Box", 40))
+                   Dim F = Session.Forms.PriceList
+                   Dim No = F.TextEdit1.Text
+                   F.TextEdit1.Text = ""
+                   Session.Press(F.TextEdit1, Keys.Enter)
+                   Assert.Contains("Please Type PRICE LIST NUMBER..!!", Ui.Shown)
+                   F.TextEdit1.Text = No
+                   Session.Press(F.TextEdit1, Keys.Enter)
+                   F.DataGridView1.CurrentCell = F.DataGridView1.Item("pricecol", Picks.RowOf(F.DataGridView1, "itemnamecol", "Pencil Box"))
+                   F.TextEdit4.Text = "33"
+                   Session.Press(F.TextEdit4, Keys.Enter)
+                   F.ToolStripButton5.PerformClick()
+                   Assert.Equal(33D, CDec(Session.Scalar("SELECT price FROM pricelist WHERE itemname='Pencil Box' and pricelistno=@p0", CInt(No))))
+                   F.TextEdit1.Text = No
+                   Session.Press(F.TextEdit1, Keys.Enter)
+                   Assert.Equal("33.00", F.DataGridView1.Item("pricecol", Picks.RowOf(F.DataGridView1, "itemnamecol", "Pencil Box")).Value)
+                   F.ToolStripButton3.PerformClick()
+                   Assert.Equal(0, Session.Scalar("SELECT COUNT(*) FROM pricelist WHERE pricelistno=@p0", CInt(No)))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SalesPriceLevelRefusesANegativePriceAndSavesRecallsAndDeletesAGroupPrice()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.PriceLevelsToolStripMenuItem, Sub() Item("W31", "Whistle", 40))
                    Dim F = Session.Forms.SalePriceGrp
                    Entry.Fill(F, F.TextEdit1, "ComboBoxEdit1=Wholesale")
-                   F.DataGridView.Item("purpricecol", Picks.RowOf(F.DataGridView, "itemnamecol", "Whistle")).Value = "35.00"
-                   Entry.Fill(F, F.GroupControl5)
+                   F.DataGridView.CurrentCell = F.DataGridView.Item("purpricecol", Picks.RowOf(F.DataGridView, "itemnamecol", "Whistle"))
+                   Entry.Fill(F, F.GroupControl5, "TextEdit1=-5", "TextEdit1=35")
                    F.SimpleButton1.PerformClick()
                    Assert.Equal(35D, CDec(Session.Scalar("SELECT price FROM salespricegroup WHERE groupname='Wholesale' and itemname='Whistle'")))
+                   Entry.Fill(F, F.TextEdit1, "ComboBoxEdit1=Wholesale")
+                   Assert.Equal("35.00", F.DataGridView.Item("purpricecol", Picks.RowOf(F.DataGridView, "itemnamecol", "Whistle")).Value)
+                   F.ToolStripButton2.PerformClick()
+                   Assert.Equal(0, Session.Scalar("SELECT COUNT(*) FROM salespricegroup WHERE groupname='Wholesale'"))
                End Sub)
     End Sub
 
     <Fact>
-    Public Sub ItemPriceShowsThePurchasePriceRaisedByThePercentage()
+    Public Sub ItemPriceRefusesAnUnknownCodeAndShowsThePurchasePriceRaisedByThePercentage()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.ToolStripMenuItem25, Sub() Item("K41", "Kite", 80))
                    Dim F = Session.Forms.ItemPrice
+                   F.TextEdit2.Text = "NONE"
+                   Session.Press(F.TextEdit2, Keys.Enter)
+                   Assert.Contains("Please Type/Select ITEM CODE..!!", Ui.Shown)
                    F.TextEdit2.Text = "K41"
                    Session.Press(F.TextEdit2, Keys.Enter)
                    F.TextEdit1.Text = "10"
@@ -216,16 +337,19 @@ Public Class SalesTests
     End Sub
 
     <Fact>
-    Public Sub ChangeProductPriceRaisesSalesPricesByThePercentage()
+    Public Sub ChangeProductPriceRefusesAnUnknownCodeAndRaisesTheItemsSalesPriceByThePercentage()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.ChangeProductPriceToolStripMenuItem, Sub() Item("T51", "Top", 50))
                    Dim F = Session.Forms.ChProSerPrice
-                   F.RadioGroup2.SelectedIndex = 0
-                   F.SimpleButton3.PerformClick()
+                   F.TextEdit4.Text = "NONE"
+                   Session.Press(F.TextEdit4, Keys.Enter)
+                   Assert.Contains("Please Type/Select ITEM CODE..!!", Ui.Shown)
+                   F.TextEdit4.Text = "T51"
+                   Session.Press(F.TextEdit4, Keys.Enter)
                    F.RadioGroup1.SelectedIndex = 1
                    F.TextEdit3.Text = "10"
                    F.ToolStripButton8.PerformClick()
-                   Assert.Equal(55D, CDec(Session.Scalar("SELECT salesrate FROM itemmaster WHERE itemname='Top'")))
+                   Assert.Equal(55D, CDec(Session.Scalar("SELECT salesrate FROM itemmaster WHERE itemcode='T51'")))
                End Sub)
     End Sub
 End Class

@@ -15,6 +15,8 @@ Public Class ServiceTests
 
     ''' <summary>An income ledger under a group of the chart (Service Income, Rental Income) with its year row, as Ledger Master saves it.</summary>
     Private Shared Function IncomeLedger(ByVal Name As String, ByVal Group As String) As Integer
+        Dim Found = Session.Scalar("SELECT ledgerid FROM ledgermast WHERE ledgername=@p0 and compid=@p1", Name, GeneralSetting.MyCompanyID)
+        If Found IsNot Nothing Then Return CInt(Found)
         Dim ID = CInt(Session.Scalar("INSERT INTO LedgerMast (LedgerName, GroupID, CompID, Reserved, Active, IsDutyTax, DTTax, sortno) OUTPUT INSERTED.LedgerID SELECT @p0, GroupID, @p1, 'False', 'True', 'False', 0, 0 FROM GrpMast WHERE GroupName = @p2 AND CompID = @p1", Name, GeneralSetting.MyCompanyID, Group))
         Session.Scalar("INSERT INTO LedgerMastYear (LedgerID, Year, OpBalance, DrCr, CompID, CurBalance, CurDrCr, IsModified) VALUES (@p0, @p1, 0, 'Cr', @p2, 0, 'Cr', 'True')", ID, CompSetModule.CurAcYear, GeneralSetting.MyCompanyID)
         Return ID
@@ -35,6 +37,93 @@ Public Class ServiceTests
                    Assert.Equal(100D, CDec(Session.Scalar("SELECT billamount FROM rentalmain WHERE customername='Rent Buyer'")))
                    Assert.Equal(100D, CDec(Session.Scalar("SELECT SUM(debit) FROM transdata WHERE vouchertype='Rental' and ledgername='Rent Buyer'")))
                    Assert.Equal(100D, CDec(Session.Scalar("SELECT SUM(credit) FROM transdata WHERE vouchertype='Rental' and ledgername='Rent Income'")))
+               End Sub)
+    End Sub
+
+    ''' <summary>The party, the item it bought or sold, and the service ledger that warranty charges go to.</summary>
+    Private Shared Sub ClaimData(ByVal Party As String, ByVal Type As String, ByVal Code As String, ByVal ItemName As String)
+        SalesTests.Accounts() : SalesTests.Party(Party, Type) : SalesTests.Item(Code, ItemName, 2000)
+        IncomeLedger("Service Charges", "Service Income")
+    End Sub
+
+    <Fact>
+    Public Sub CustomersClaimIsRecordedAgainstItsSaleBillAndDeliveredBackWithTheServiceCharge()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.SaleBillToolStripMenuItem, Sub() ClaimData("Claim Buyer", "Customer", "W01", "Mixer"))
+                   Dim S = Entry.Opened(Of SaleBill)()
+                   Entry.Fill(S, S.GroupControl5, "TextEdit2=Claim Buyer", "TextEdit19=Mixer", "TextEdit20=1", "TextEdit19=")
+                   Ui.Answer = "No"
+                   S.SimpleButton1.PerformClick()
+                   Ui.Answer = "Yes"
+                   S.Close()
+                   Session.Forms.Main.WarrentyInfoRecordToolStripMenuItem.PerformClick()
+                   Dim F = Session.Forms.WarrentyInfo
+                   Dim Bill = Session.Scalar("SELECT salesbillrefno FROM salesbillmain WHERE customername='Claim Buyer'")
+                   Entry.Fill(F, F.SimpleButton1, "TextEdit2=Nobody", "TextEdit2=Claim Buyer", "TextEdit11=" & Bill, "TextEdit11=", "TextEdit19=Mixer", "TextEdit20=1", "TextEdit19=")
+                   Assert.Contains("Please Select CUSTOMER NAME..!!", Ui.Shown)
+                   F.SimpleButton1.PerformClick()
+                   Assert.Equal(1D, CDec(Session.Scalar("SELECT claimsub.qty FROM claimsub INNER JOIN claimmain ON claimmain.claimid=claimsub.claimid WHERE claimmain.customername='Claim Buyer' and claimsub.itemname='Mixer'")))
+                   Session.Forms.Main.CustomerSubmissionToolStripMenuItem.PerformClick()
+                   Dim D = Session.Forms.WarrentyDelivery
+                   Entry.Fill(D, D.SimpleButton1, "TextEdit2=Claim Buyer", "TextEdit19=Mixer", "TextEdit19=", "ComboBoxEdit9=Repair", "ComboBoxEdit9=Repair", "TextEdit12=0", "TextEdit12=300", "TextEdit11=CSB-3")
+                   Assert.Contains("Please Type SERVICE CHARGE..!!", Ui.Shown)
+                   D.SimpleButton1.PerformClick()
+                   Assert.True(CBool(Session.Scalar("SELECT isdelivery FROM claimsub WHERE itemname='Mixer'")))
+                   Assert.Equal(300D, CDec(Session.Scalar("SELECT SUM(debit) FROM transdata WHERE vouchertype='Service' and ledgername='Claim Buyer'")))
+                   Assert.Equal(300D, CDec(Session.Scalar("SELECT servicecharge FROM claimdelivery WHERE customername='Claim Buyer'")))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ItemSubmittedToItsSupplierIsReceivedBackAsReplacementWithTheServiceCharge()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.PurchaseBillToolStripMenuItem, Sub() ClaimData("Claim Seller", "Supplier", "W02", "Grinder"))
+                   Dim P = Entry.Opened(Of PurchaseBill)()
+                   Entry.Fill(P, P.GroupControl5, "TextEdit2=Claim Seller", "TextEdit26=SB-21", "TextEdit14=4000", "TextEdit19=Grinder", "TextEdit20=2", "TextEdit22=2000", "TextEdit19=")
+                   P.SimpleButton1.PerformClick()
+                   P.Close()
+                   Session.Forms.Main.SupplierSubmissionToolStripMenuItem.PerformClick()
+                   Dim F = Session.Forms.WarrentySubmit
+                   Entry.Fill(F, F.SimpleButton1, "TextEdit2=Nobody", "TextEdit2=Claim Seller", "TextEdit11=SB-21", "TextEdit11=", "TextEdit19=Grinder", "TextEdit20=1", "TextEdit19=")
+                   Assert.Contains("Please Select SUPPLIER NAME..!!", Ui.Shown)
+                   F.SimpleButton1.PerformClick()
+                   Assert.Equal(1D, CDec(Session.Scalar("SELECT qty FROM claimsubmitsub WHERE itemname='Grinder'")))
+                   Session.Forms.Main.ReplacementReceiveToolStripMenuItem.PerformClick()
+                   Dim R = Session.Forms.WarrentyReceive
+                   Entry.Fill(R, R.SimpleButton1, "TextEdit2=Claim Seller", "TextEdit19=Grinder", "TextEdit19=", "ComboBoxEdit9=Repair", "ComboBoxEdit9=Repair", "TextEdit12=0", "TextEdit12=250", "TextEdit11=SSB-7")
+                   Assert.Contains("Please Type SERVICE CHARGE..!!", Ui.Shown)
+                   R.SimpleButton1.PerformClick()
+                   Assert.True(CBool(Session.Scalar("SELECT isreturn FROM claimsubmitsub WHERE itemname='Grinder'")))
+                   Assert.Equal(250D, CDec(Session.Scalar("SELECT SUM(credit) FROM transdata WHERE vouchertype='Service' and ledgername='Claim Seller'")))
+                   Assert.Equal(250D, CDec(Session.Scalar("SELECT servicecharge FROM claimreceive WHERE suppliername='Claim Seller'")))
+               End Sub)
+    End Sub
+
+    <Fact(Skip:="Needs .NET's DataGridViewColumn.Width rule (a width below MinimumWidth is taken) in stubs/MonoWinForms: see /work/coord/notes-s15.md")>
+    Public Sub MaintenanceContractBillsTheCustomerAndTheContractListShowsItsServiceMonths()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.AnnualMaintenanceContractToolStripMenuItem, Sub() ClaimData("AMC Buyer", "Customer", "A01", "Copier"))
+                   Dim F = Session.Forms.ServiceContract
+                   Entry.Fill(F, F.GroupControl5, "TextEdit2=AMC Buyer", "DateEdit7=01/12/2026", "DateEdit8=01/12/2027", "TextEdit19=Copier", "TextEdit20=1", "TextEdit22=", "TextEdit22=1200", "TextEdit19=")
+                   Assert.Contains("Please Type Copier SERVICE PRICE..!!", Ui.Shown)
+                   Ui.Answer = "No"
+                   F.SimpleButton1.PerformClick()
+                   Ui.Answer = "Yes"
+                   Assert.Equal(1200D, CDec(Session.Scalar("SELECT billamount FROM sercontractmain WHERE customername='AMC Buyer'")))
+                   Assert.Equal(1200D, CDec(Session.Scalar("SELECT SUM(debit) FROM transdata WHERE vouchertype='Service' and ledgername='AMC Buyer'")))
+                   Session.Forms.Main.ToolStripMenuItem102.PerformClick()
+                   Dim L = Session.Forms.SerContList
+                   L.DateEdit1.DateTime = New Date(2026, 12, 1) : L.DateEdit2.DateTime = New Date(2027, 2, 28)
+                   L.RadioGroup1.SelectedIndex = 1
+                   L.TextEdit1.Text = "Nobody"
+                   Session.Press(L.TextEdit1, Keys.Enter)
+                   Assert.Contains("Please Select CUSTOMER NAME..!!", Ui.Shown)
+                   L.TextEdit1.Text = "AMC"
+                   Session.Press(L.TextEdit1, Keys.Enter)
+                   L.SimpleButton1.PerformClick()
+                   Assert.Equal("AMC Buyer", L.DataGridView1.Item("ClientsCol", 0).Value)
+                   Assert.Equal({"Dec-26", "Jan-27", "Feb-27"}, L.DataGridView1.Columns.Cast(Of DataGridViewColumn).Skip(4).Select(Function(c) c.HeaderText))
+                   Assert.Equal("GC", L.DataGridView1.Item(4, 0).Value)
                End Sub)
     End Sub
 

@@ -91,7 +91,7 @@ Public Class VoucherTests
         Session.Press(FirstAmount, Keys.Enter)
         PickLedger(C("TextEdit1"), Second)
         Session.Press(C(If(FirstIsCredit, "TextEdit2", "TextEdit3")), Keys.Enter)
-        C("TextEdit4").Text = "Voucher test"
+        C("TextEdit4").Text = First & " entry" ' a narration of its own: a known one is offered again on Enter
         Session.Press(C("TextEdit4"), Keys.Enter)
         CType(C("SimpleButton1"), Button).PerformClick()
         Assert.Contains("Saved Successfully..!!", Ui.Shown)
@@ -99,7 +99,7 @@ Public Class VoucherTests
 
     ''' <summary>What a voucher of the type saved on a ledger: its debit less its credit.</summary>
     Friend Shared Function Posted(ByVal VoucherType As String, ByVal LedgerID As Integer) As Decimal
-        Return CDec(Session.Scalar("SELECT SUM(debit - credit) FROM transdata WHERE vouchertype = @p0 AND ledgerid = @p1", VoucherType, LedgerID))
+        Return CDec(Session.Scalar("SELECT COALESCE(SUM(debit - credit), 0) FROM transdata WHERE vouchertype = @p0 AND ledgerid = @p1", VoucherType, LedgerID))
     End Function
 
     ''' <summary>Opens a voucher from Main with two new ledgers, types it, and checks both sides.</summary>
@@ -162,9 +162,10 @@ Public Class VoucherTests
     Private Shared Sub CashVoucher(ByVal Item As Func(Of Main, ToolStripItem), ByVal Form As Func(Of Form), ByVal VoucherType As String,
                                    ByVal Group As String, ByVal Side As String)
         Ui.Run(Sub()
-                   Dim Cash, Party As Integer
+                   Dim Cash, Party As Integer, Before As Decimal
                    MasterTests.Open(Item, Sub()
                                               Cash = CashLedger()
+                                              Before = Posted(VoucherType, Cash)
                                               Party = Ledger(VoucherType & " Party", Group)
                                           End Sub)
                    Dim Frm = Form()
@@ -181,7 +182,7 @@ Public Class VoucherTests
                    CType(C("SimpleButton1"), Button).PerformClick()
                    Dim Sign = If(Side = "DEBIT", 1D, -1D)
                    Assert.Equal(300D * Sign, Posted(VoucherType, Party))
-                   Assert.Equal(-300D * Sign, Posted(VoucherType, Cash))
+                   Assert.Equal(-300D * Sign, Posted(VoucherType, Cash) - Before)
                End Sub)
     End Sub
 

@@ -105,7 +105,7 @@ INSERT INTO [vtypestru] ([vouchername], [vouchertype], [groupname], [issubgroup]
 ('Sales Return', 'Sales Return', 'Sales Return', 'True', 'Profit & Loss Income Account', 'True', 'False', 1, 1),
 ('Sales Return', 'Sales Return', 'Sundry Debtors', 'True', 'Assets', 'False', 'True', 2, 1),
 ('Sales Return', 'Sales Return', 'Cash on Hand', 'True', 'Assets', 'False', 'True', 3, 1),
-('Sales Return', 'Sales Return', 'Duties & Taxes', 'True', 'Liabilities', 'True', 'True', 1, 3),
+('Sales Return', 'Sales Return', 'Duties & Taxes', 'True', 'Liabilities', 'True', 'False', 1, 3),
 ('Purchase Return', 'Purchase Return', 'Purchase Return', 'True', 'Profit & Loss Expense Account', 'False', 'True', 1, 1),
 ('Purchase Return', 'Purchase Return', 'Sundry Creditors', 'True', 'Liabilities', 'True', 'False', 2, 1),
 ('Purchase Return', 'Purchase Return', 'Cash on Hand', 'True', 'Assets', 'True', 'False', 3, 1),

@@ -308,12 +308,12 @@ Partial Public Class AcJournal
             If ComboBoxEdit1.Text = DrTo Then
                 ' Unlike the key handler, this uses >= 0. A blank cell (Val gives 0) is still
                 ' copied, which blanks the other column. A negative amount stays where it is.
-                If Val(.Item(3, .CurrentRow.Index).Value) >= 0 Then
+                If Val(.Item(3, .CurrentRow.Index).Value) > 0 Then
                     .Item(2, .CurrentRow.Index).Value = .Item(3, .CurrentRow.Index).Value
                     .Item(3, .CurrentRow.Index).Value = ""
                 End If
             ElseIf ComboBoxEdit1.Text = CrBy Then
-                If Val(.Item(2, .CurrentRow.Index).Value) >= 0 Then
+                If Val(.Item(2, .CurrentRow.Index).Value) > 0 Then
                     .Item(3, .CurrentRow.Index).Value = .Item(2, .CurrentRow.Index).Value
                     .Item(2, .CurrentRow.Index).Value = ""
                 End If

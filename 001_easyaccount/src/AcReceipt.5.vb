@@ -19,14 +19,14 @@ Partial Public Class AcReceipt
 
         ' The row side decides which ledgers are listed. Cr/By gives a credit lookup, and Dr/To
         ' gives a debit lookup. Any other value leaves TransTypeGen empty and TransType False.
-        If (DataGridView1.Item("Voucherstypecol", DataGridView1.CurrentRow.Index).Value = "Cr" Or DataGridView1.Item("Voucherstypecol", DataGridView1.CurrentRow.Index).Value = "By") Then
+        If (DataGridView1.Item("DrCrCol", DataGridView1.CurrentRow.Index).Value = "Cr" Or DataGridView1.Item("DrCrCol", DataGridView1.CurrentRow.Index).Value = "By") Then
             TransType = False 'for cr or by
 
             IsSalesOrPurchase = True
 
             TransTypeGen = "Credit"
 
-        ElseIf (DataGridView1.Item("Voucherstypecol", DataGridView1.CurrentRow.Index).Value = "Dr" Or DataGridView1.Item("Voucherstypecol", DataGridView1.CurrentRow.Index).Value = "To") Then
+        ElseIf (DataGridView1.Item("DrCrCol", DataGridView1.CurrentRow.Index).Value = "Dr" Or DataGridView1.Item("DrCrCol", DataGridView1.CurrentRow.Index).Value = "To") Then
             TransType = True 'for dr or to
 
             IsSalesOrPurchase = False
@@ -335,14 +335,14 @@ Partial Public Class AcReceipt
 
         Dim TransTypeGen As String = "" 'whether sales or purchase
 
-        If (DataGridView1.Item("Voucherstypecol", DataGridView1.CurrentRow.Index).Value = "Cr" Or DataGridView1.Item("Voucherstypecol", DataGridView1.CurrentRow.Index).Value = "By") Then
+        If (DataGridView1.Item("DrCrCol", DataGridView1.CurrentRow.Index).Value = "Cr" Or DataGridView1.Item("DrCrCol", DataGridView1.CurrentRow.Index).Value = "By") Then
             TransType = False 'for cr or by
 
             IsSalesOrPurchase = True
 
             TransTypeGen = "Credit"
 
-        ElseIf (DataGridView1.Item("Voucherstypecol", DataGridView1.CurrentRow.Index).Value = "Dr" Or DataGridView1.Item("Voucherstypecol", DataGridView1.CurrentRow.Index).Value = "To") Then
+        ElseIf (DataGridView1.Item("DrCrCol", DataGridView1.CurrentRow.Index).Value = "Dr" Or DataGridView1.Item("DrCrCol", DataGridView1.CurrentRow.Index).Value = "To") Then
             TransType = True 'for dr or to
 
             IsSalesOrPurchase = False

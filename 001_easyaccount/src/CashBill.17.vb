@@ -467,7 +467,7 @@ CashLedgerID & ", @CustomerName, @Street, " & _
                             SetSqlParameter(transCR, "@UnitNos", .Item("unitnoscol", I).Value)
                             SetSqlParameter(transCR, "@SalesPer", Trim(.Item("Salespercol", I).Value))
                             SetSqlParameter(transCR, "@DutyType", .Item("dutytypecol", I).Value & "")
-                            SetSqlParameter(transCR, "@Description", CStr(.Item("descriptioncol", I).Value))
+                            SetSqlParameter(transCR, "@Description", .Item("descriptioncol", I).Value & "")
                             SetSqlParameter(transCR, "@GodName", .Item("godnamecol", I).Value & "")
                             SetSqlParameter(transCR, "@GodID", .Item("godidcol", I).Value)
 
@@ -524,7 +524,7 @@ CashLedgerID & ", @CustomerName, @Street, " & _
                                 If IsDummyBill = False Then
                                     transCR.CommandText = "INSERT INTO [dbo].[transdata] ([entryrefno], [date], [DrCr], [ledgername], [debit], [credit], [ledgerid], " & _
                                         " [compid], [entrydirectly], [year], [slno], [narration], [taxtype], [taxper], [vouchertype], [vouchername], [refno], [isselected], [selid], [selvtype], [partamt]) OUTPUT INSERTED.TransID VALUES(" & _
-                                        TransRefNo & ", '" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "', '" & DrCr & "', @Details, " & _
+                                        ExTransRefNumber & ", '" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "', '" & DrCr & "', @Details, " & _
                                         DrAmount & ", " & _
                                         CrAmount & ", " & _
                                         "@RowLedgerID, " & _

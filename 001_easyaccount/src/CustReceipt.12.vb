@@ -334,6 +334,38 @@ PROC_ERR:
         p.Start()
     End Sub
 
+    ''' <summary>
+    ''' Builds the receipt slip of ReceiptID into PStr, shows it in the Receipt Print panel and
+    ''' writes it to C:\CustReceipt.txt, which SimpleButton9 sends to the printer.
+    ''' </summary>
+    Private Sub ToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton2.Click
+        If HaveRight(Me.Name, "RPrint") = False Then
+            MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+            Exit Sub
+        End If
+        PStr = ""
+        Using MyConn As New SqlConnection(ConfigurationManager.AppSettings("MyConnectionString"))
+            MyConn.Open()
+            Dim MyCmd As New SqlCommand("SELECT * FROM custreceipt WHERE receiptid=@receiptid", MyConn)
+            MyCmd.Parameters.AddWithValue("@receiptid", ReceiptID)
+            Dim MyReader As SqlDataReader = MyCmd.ExecuteReader(CommandBehavior.CloseConnection)
+            If MyReader.HasRows = False Then Exit Sub
+            MyReader.Read()
+            PStr = PStr & GeneralSetting.FT(2, UCase(GeneralSetting.MyCompanyName), 60) & vbCrLf
+            PStr = PStr & GeneralSetting.FT(2, "RECEIPT", 60) & vbCrLf & CurBalance.Replicate("-", 60) & vbCrLf
+            PStr = PStr & "RECEIPT NO : " & GeneralSetting.FT(1, MyReader("receiptrefno"), 30) & "DATE : " & Format(MyReader("date"), CSDateFormat) & vbCrLf
+            PStr = PStr & "RECEIVED FROM : " & UCase(MyReader("customername")) & vbCrLf
+            PStr = PStr & "THE SUM OF : " & Format(MyReader("amount"), CSGenDecNos) & " BY " & MyReader("bankcashledgername") & " " & MyReader("chqddno") & vbCrLf
+            PStr = PStr & "NARRATION : " & MyReader("narration") & vbCrLf & CurBalance.Replicate("-", 60) & vbCrLf
+        End Using
+        TextBox2.Text = PStr
+        GroupControl11.Visible = True
+        GroupControl11.BringToFront()
+        Dim OutFile As New System.IO.StreamWriter("C:\CustReceipt.txt")
+        OutFile.WriteLine(PStr)
+        OutFile.Close()
+    End Sub
+
     Private Sub SimpleButton8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton8.Click
         GroupControl11.Visible = False
         TextBox2.Text = ""

@@ -438,8 +438,8 @@ Partial Public Class JobBill
     End Sub
 
     Private Sub ComboBoxEdit1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxEdit1.SelectedIndexChanged
-        ' The index refers to the list as ordered in ComboBoxEdit1_Click.
-        DataReload(ComboBoxEdit1.SelectedIndex)
+        ' The chosen reference number, as listed in ComboBoxEdit1_Click.
+        DataReload(ComboBoxEdit1.Text)
     End Sub
 
 

@@ -643,6 +643,7 @@ Partial Class JobBill
         Me.Label1.Name = "Label1"
         Me.Label1.Location = New System.Drawing.Point(220, 263)
         Me.Label1.Size = New System.Drawing.Size(200, 20)
+        Me.Label1.Text = "0.00"
         Me.LabelControl20.Name = "LabelControl20"
         Me.LabelControl20.Location = New System.Drawing.Point(430, 263)
         Me.LabelControl20.Size = New System.Drawing.Size(200, 20)
@@ -655,9 +656,11 @@ Partial Class JobBill
         Me.TextEdit17.Name = "TextEdit17"
         Me.TextEdit17.Location = New System.Drawing.Point(220, 289)
         Me.TextEdit17.Size = New System.Drawing.Size(200, 20)
+        Me.TextEdit17.Text = "0.00"
         Me.Label2.Name = "Label2"
         Me.Label2.Location = New System.Drawing.Point(430, 289)
         Me.Label2.Size = New System.Drawing.Size(200, 20)
+        Me.Label2.Text = "0.00"
         Me.ComboBoxEdit1.Name = "ComboBoxEdit1"
         Me.ComboBoxEdit1.Location = New System.Drawing.Point(640, 289)
         Me.ComboBoxEdit1.Size = New System.Drawing.Size(200, 20)

@@ -289,10 +289,10 @@ Partial Class JobOutDC
         Me.PartyMastQueryDataGridView.AllowUserToDeleteRows = False
         Me.PartyMastQueryDataGridView.AutoGenerateColumns = False
         Me.PartyMastQueryDataGridView.DataSource = Me.PartyMastQueryBindingSource
-        Me.DataGridView3.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DCDateCol, Me.DCNoCol, Me.SupNameCol, Me.JobDCIDCol2})
+        Me.DataGridView3.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DCDateCol, Me.DCNoCol, Me.SupNameCol, Me.ItemCodeCol2, Me.ItemNameCol2, Me.QtyCol2, Me.JobDCIDCol2})
         Me.DataGridView3.AllowUserToAddRows = False
         Me.DataGridView3.AllowUserToDeleteRows = False
-        Me.DataGridView1.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ItemCodeCol2, Me.ItemNameCol2, Me.QtyCol2, Me.SlNoCol, Me.PartyRefNoCol, Me.LotCol, Me.ItemCodeCol, Me.ItemNameCol, Me.QtyCol, Me.QtyUnitCol, Me.MainUnitCol, Me.InnerUnitCol, Me.UnitNosCol, Me.DecPlaceCol, Me.UnitTypeCol, Me.ItemIDCol, Me.DescriptionCol, Me.GodIDCol, Me.GodNameCol, Me.OldItemIDCol, Me.JobCardIDCol})
+        Me.DataGridView1.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.SlNoCol, Me.PartyRefNoCol, Me.LotCol, Me.ItemCodeCol, Me.ItemNameCol, Me.QtyCol, Me.QtyUnitCol, Me.MainUnitCol, Me.InnerUnitCol, Me.UnitNosCol, Me.DecPlaceCol, Me.UnitTypeCol, Me.ItemIDCol, Me.DescriptionCol, Me.GodIDCol, Me.GodNameCol, Me.OldItemIDCol, Me.JobCardIDCol})
         Me.DataGridView1.AllowUserToAddRows = False
         Me.DataGridView1.AllowUserToDeleteRows = False
         Me.JobCardInfoDataGridView.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.PartyRefNoCol1, Me.LotCol1, Me.ItemCodeCol1, Me.ItemNameCol1, Me.CustomerNameCol1, Me.ProcessCol1, Me.ItemIDCol1, Me.JobCardIDCol1})

@@ -110,12 +110,12 @@ Partial Public Class LedgerMast
         MemoryManagement.FlushMemory()
     End Sub
 
-    Private Sub LedgerMast_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub LedgerMast_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Me.Dispose()
         MemoryManagement.FlushMemory()
     End Sub
 
-    Private Sub LedgerMast_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub LedgerMast_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Call LoadSettings()
     End Sub
 

@@ -535,7 +535,7 @@ Partial Class PurPayment
         Me.DataGridView3.AllowUserToAddRows = False
         Me.DataGridView3.ReadOnly = True
         Me.DataGridView3.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        Me.DataGridView3.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DateCol, Me.CustomerNameCol, Me.BankNameCol, Me.AmountCol, Me.ChqDateCol, Me.ChqNoCol, Me.ReceiptIDCol})
+        Me.DataGridView3.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DateCol, Me.CustomerNameCol, Me.AmountCol, Me.BankNameCol, Me.ChqNoCol, Me.ChqDateCol, Me.ReceiptIDCol})
         Me.ToolStrip2.Name = "ToolStrip2"
         Me.ToolStrip2.Dock = System.Windows.Forms.DockStyle.Top
         Me.ToolStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButton6, Me.ToolStripSeparator5, Me.ToolStripLabel3, Me.ToolStripLabel4, Me.ToolStripSeparator6, Me.ToolStripButton11, Me.ToolStripSeparator7, Me.ToolStripButton7, Me.ToolStripSeparator8, Me.ToolStripButton12, Me.ToolStripSeparator9, Me.ToolStripButton9, Me.ToolStripSeparator10, Me.ToolStripLabel5, Me.ToolStripButton8})

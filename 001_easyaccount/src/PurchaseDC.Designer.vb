@@ -348,7 +348,6 @@ Partial Class PurchaseDC
         Me.DateEdit5.Location = New System.Drawing.Point(69, 23)
         Me.DateEdit5.Name = "DateEdit5"
         Me.DateEdit5.Size = New System.Drawing.Size(89, 20)
-        Me.DataGridView3.AllowUserToAddRows = False
         Me.DataGridView3.AllowUserToDeleteRows = False
         Me.DataGridView3.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DCDateCol, Me.DCNoCol, Me.SupNameCol, Me.IsDCUsedCol, Me.PurBillNoCol, Me.PurBillDateCol, Me.PurDCIDCol})
         Me.DataGridView3.Dock = System.Windows.Forms.DockStyle.Fill

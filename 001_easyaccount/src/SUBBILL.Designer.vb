@@ -645,6 +645,7 @@ Partial Class SubBill
         Me.Label1.Name = "Label1"
         Me.Label1.Location = New System.Drawing.Point(640, 263)
         Me.Label1.Size = New System.Drawing.Size(200, 20)
+        Me.Label1.Text = "0.00"
         Me.LabelControl20.Name = "LabelControl20"
         Me.LabelControl20.Location = New System.Drawing.Point(10, 289)
         Me.LabelControl20.Size = New System.Drawing.Size(200, 20)
@@ -657,9 +658,11 @@ Partial Class SubBill
         Me.TextEdit17.Name = "TextEdit17"
         Me.TextEdit17.Location = New System.Drawing.Point(640, 289)
         Me.TextEdit17.Size = New System.Drawing.Size(200, 20)
+        Me.TextEdit17.Text = "0.00"
         Me.Label2.Name = "Label2"
         Me.Label2.Location = New System.Drawing.Point(10, 315)
         Me.Label2.Size = New System.Drawing.Size(200, 20)
+        Me.Label2.Text = "0.00"
         Me.ComboBoxEdit1.Name = "ComboBoxEdit1"
         Me.ComboBoxEdit1.Location = New System.Drawing.Point(220, 315)
         Me.ComboBoxEdit1.Size = New System.Drawing.Size(200, 20)

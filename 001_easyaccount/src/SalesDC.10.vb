@@ -31,7 +31,7 @@ Partial Public Class SalesDC
 
         Dim PONosStr As String = ""
         If ComboBoxEdit6.Text = "Direct DC" Then
-            PONosStr = Me.TextEdit1.Visible
+            PONosStr = Me.TextEdit1.Text
         ElseIf ComboBoxEdit6.Text = "PO DC" Then
             PONosStr = Me.CheckedComboBoxEdit1.Text
         End If

@@ -379,8 +379,7 @@ Partial Public Class SubBill
     End Sub
 
     Private Sub ComboBoxEdit1_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ComboBoxEdit1.SelectedIndexChanged
-        ' The index follows the descending order loaded on click, so index 0 is the highest bill
-        ' number.
-        DataReload(Me.ComboBoxEdit1.SelectedIndex)
+        ' The chosen bill number, as listed in descending order on click.
+        DataReload(Me.ComboBoxEdit1.Text)
     End Sub
 End Class

@@ -296,9 +296,9 @@ ErrEP:
         If Me.DataLoad Then Exit Sub
         With Me.DataGridView1
             If e.RowIndex >= 0 Then
-                ' Rows whose unit type is "Single" get no editor on column 4.
+                ' Rows whose unit type is "Single" get no editor on column 5, the unit.
                 If .Item("unittypecol", e.RowIndex).Value = "Single" Then
-                    If e.ColumnIndex = 4 Then Exit Sub
+                    If e.ColumnIndex = 5 Then Exit Sub
                 End If
                 ' Columns 1 to 4 each have their own text editor, which is filled from the cell
                 ' and placed over it.
@@ -362,7 +362,7 @@ ErrEP:
         With Me.DataGridView1
             If e.RowIndex >= 0 Then
                 If .Item("unittypecol", e.RowIndex).Value = "Single" Then
-                    If e.ColumnIndex = 4 Then Exit Sub
+                    If e.ColumnIndex = 5 Then Exit Sub
                 End If
                 If e.ColumnIndex = 1 Then
                     TextEdit18.Text = .Item(e.ColumnIndex, e.RowIndex).Value

@@ -790,9 +790,11 @@ Partial Class SubOutDC
         Me.LabelControl28.Name = "LabelControl28"
         Me.LabelControl28.Location = New System.Drawing.Point(430, 393)
         Me.LabelControl28.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl28.Text = "-"
         Me.LabelControl17.Name = "LabelControl17"
         Me.LabelControl17.Location = New System.Drawing.Point(640, 393)
         Me.LabelControl17.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl17.Text = "0"
         Me.Label1.Name = "Label1"
         Me.Label1.Location = New System.Drawing.Point(10, 419)
         Me.Label1.Size = New System.Drawing.Size(200, 20)

@@ -687,6 +687,7 @@ Partial Class SubPayment
         Me.Label2.Name = "Label2"
         Me.Label2.Location = New System.Drawing.Point(10, 289)
         Me.Label2.Size = New System.Drawing.Size(200, 20)
+        Me.Label2.Text = "0.00"
         Me.LabelControl14.Name = "LabelControl14"
         Me.LabelControl14.Location = New System.Drawing.Point(220, 289)
         Me.LabelControl14.Size = New System.Drawing.Size(200, 20)

@@ -121,10 +121,41 @@ Public Module Postgres
             If tx IsNot Nothing Then tx.Release("tds_statement")
         Catch ex As Exception
             If tx IsNot Nothing AndAlso pg.FullState = Data.ConnectionState.Open Then tx.Rollback("tds_statement")
+            Dim pe = TryCast(ex, PostgresException)
+            If pe IsNot Nothing AndAlso pe.SqlState = "22P02" AndAlso pe.MessageText.EndsWith(": """"") AndAlso params.ContainsValue("") Then
+                Dim fixedParams = EmptyAsZero(pg, tx, st, params)
+                If fixedParams IsNot Nothing Then Return Execute(pg, tx, st, fixedParams)
+            End If
             Throw
         End Try
         If st.ChangesSchema Then LoadColumns(pg, tx)
         Return result
+    End Function
+
+    ' SQL Server converts an empty string to 0 for a number and to 1900-01-01 for a date, where
+    ' PostgreSQL refuses it: the parameters that PostgreSQL reads as such get those values.
+    ' Nothing when no parameter changes.
+    Private Function EmptyAsZero(pg As NpgsqlConnection, tx As NpgsqlTransaction, st As PgStatement, params As Dictionary(Of String, Object)) As Dictionary(Of String, Object)
+        Dim result As New Dictionary(Of String, Object)(params, StringComparer.OrdinalIgnoreCase)
+        Dim changed = False
+        Using cmd As New NpgsqlCommand(st.Sql, pg, tx)
+            Try
+                NpgsqlCommandBuilder.DeriveParameters(cmd)
+            Catch ex As PostgresException
+                If tx IsNot Nothing Then tx.Rollback("tds_statement")
+                Return Nothing
+            End Try
+            For Each p As NpgsqlParameter In cmd.Parameters
+                If Not result.ContainsKey(p.ParameterName) OrElse Not "".Equals(result(p.ParameterName)) Then Continue For
+                Select Case p.NpgsqlDbType
+                    Case NpgsqlDbType.Smallint, NpgsqlDbType.Integer, NpgsqlDbType.Bigint, NpgsqlDbType.Real, NpgsqlDbType.Double
+                        result(p.ParameterName) = 0 : changed = True
+                    Case NpgsqlDbType.Timestamp
+                        result(p.ParameterName) = New DateTime(1900, 1, 1) : changed = True
+                End Select
+            Next
+        End Using
+        Return If(changed, result, Nothing)
     End Function
 
     ' Parameters go as text of unknown type, so that PostgreSQL reads them as the column they

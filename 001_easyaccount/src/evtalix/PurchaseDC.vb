@@ -250,7 +250,7 @@ Partial Public Class PurchaseDC
                 With rs
                     Label3.Text = .Item("dcrefno")
                     PurDCNumber = .Item("dcrefno")
-                    PurDCID = .Item("purdcid")
+                    Me.PurDCID = .Item("purdcid")
                     DateEdit1.DateTime = Format(.Item("dcrefdate"), CSDateFormat)
                     TextEdit2.Text = .Item("suppliername")
                     TextEdit2.Properties.ReadOnly = True
@@ -281,7 +281,7 @@ Partial Public Class PurchaseDC
                 Dim strsql2 As String = "SELECT * FROM purdcsub WHERE purdcid=@purdcid and dcrefno=@dcrefno and dcno=@dcno and CompID =@compid and year=@year order by slno"
                 Dim cmd2 As New SqlCommand(strsql2, MyConnection)
                 cmd2.Parameters.AddWithValue("@purdcid", PurDCID)
-                cmd2.Parameters.AddWithValue("@dcrefno", If(ComboBoxEdit1.Text, ""))
+                cmd2.Parameters.AddWithValue("@dcrefno", PurDCNumber)
                 cmd2.Parameters.AddWithValue("@dcno", Trim(TextEdit7.Text))
                 cmd2.Parameters.AddWithValue("@compid", MyCompanyID)
                 cmd2.Parameters.AddWithValue("@year", If(CurAcYear, ""))
