@@ -28,6 +28,48 @@ Public Class PayrollTests
     End Sub
 
     <Fact>
+    Public Sub SingleEmployeeAttendanceShowsTheMonthAndSavesItsChangesRefusingLeaveWithoutALetter()
+        Ui.Run(Sub()
+                   Dim EmpID As Integer
+                   MasterTests.Open(Function(M) M.SingleEmployeeAttendanceToolStripMenuItem,
+                                    Sub()
+                                        EmpID = AddEmployee("Latha", 61)
+                                        For Each Half In {1, 2}
+                                            Session.Scalar("INSERT INTO attendance (date, compid, empid, present, intime, outtime, comments, ispaid, paidid, leaveappid, days, slno, year, tourno) VALUES ('08/03/2026', @p0, @p1, @p2, @p3, @p4, '', 'False', 0, 0, 0.5, @p5, @p6, 0)", GeneralSetting.MyCompanyID, EmpID, If(Half = 1, "First Half", "Second Half"), If(Half = 1, "9:00AM", "2:00PM"), If(Half = 1, "1:00PM", "6:00PM"), Half, CompSetModule.CurAcYear)
+                                        Next
+                                    End Sub)
+                   Dim F = Session.Forms.EmpAttLedger
+                   F.ComboBoxEdit2.Focus()
+                   Pick(F.ComboBoxEdit2, "Latha")
+                   F.DateEdit1.DateTime = New Date(2026, 8, 10)
+                   F.SimpleButton3.PerformClick()
+                   Assert.Equal(2, F.DGVDayAttendance.RowCount)
+                   Assert.Equal("2:00PM", F.DGVDayAttendance.Item("InCol", 1).Value)
+                   Entry.Fill(F, F.GroupControl2, "ComboBoxEdit1=Leave", "ComboBoxEdit1=Second Half", "TextEdit6=2:30")
+                   Assert.Contains("WITHOUT APPROVED LEAVE LETTER, NOT ABLE TO SELECT LEAVE..!!", Ui.Shown)
+                   F.SimpleButton5.PerformClick()
+                   Assert.Equal("Absent", Session.Scalar("SELECT present FROM attendance WHERE empid=@p0 and slno=1", EmpID))
+                   Assert.Equal(0D, CDec(Session.Scalar("SELECT days FROM attendance WHERE empid=@p0 and slno=1", EmpID)))
+                   Assert.Equal("2:30PM", Session.Scalar("SELECT intime FROM attendance WHERE empid=@p0 and slno=2", EmpID))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Form3AContributionCardListsTheMonthsWagesAndPFShares()
+        Ui.Run(Sub()
+                   Session.SignIn()
+                   Dim EmpID = AddEmployee("Mohan", 62)
+                   Session.Scalar("INSERT INTO salstatement1 (date, year, compid, empname, empid, salarydays, grosssalary, lessdebit, lessdeposit, epf, esi, otherded, netsalary) VALUES ('05/31/2026', @p0, @p1, 'Mohan', @p2, 31, 6500, 0, 0, 780, 0, 0, 5720)", CompSetModule.CurAcYear, GeneralSetting.MyCompanyID, EmpID)
+                   Dim F = Session.Forms.Form3ADos
+                   F.Show()
+                   F.DateEdit1.DateTime = New Date(2026, 4, 1) : F.DateEdit2.DateTime = New Date(2026, 6, 30)
+                   F.SimpleButton1.PerformClick()
+                   Assert.Contains("2. Nama/Surname :Mohan", F.TextBox1.Text)
+                   Assert.Contains("   May 2026  |    6,500.00|  780.00|      173.55|       541.45|", F.TextBox1.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub EmployeeSortingStoresTheOrder()
         Ui.Run(Sub()
                    Session.SignIn()

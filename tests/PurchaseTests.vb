@@ -9,14 +9,16 @@ Public Class PurchaseTests
     End Sub
 
     ''' <summary>
-    ''' A 5% input VAT ledger, and Duties &amp; Taxes in the tax grid of the purchase voucher types on the side
-    ''' each entry takes it (New Voucher Type's tax grid): a purchase adds it as a debit, a return as a credit.
+    ''' The item taxed at 5% VAT, the input VAT ledger of that rate that the purchase entries add for it, and
+    ''' Duties &amp; Taxes in the tax grid of the purchase voucher types on the side each entry takes it, as New
+    ''' Voucher Type saves it: a purchase adds the tax as a debit, a return as a credit.
     ''' </summary>
-    Private Shared Sub Tax()
-        Dim ID = VoucherTests.Ledger("Input VAT 5", "Duties & Taxes")
-        Session.Scalar("UPDATE ledgermast SET isdutytax='True', dttax=5, dutytaxtype='VAT', calcmethod='On Total Sales', indirectaffect='False' WHERE ledgerid=@p0", ID)
+    Private Shared Sub Tax(ByVal ItemName As String)
+        Session.Scalar("UPDATE itemmaster SET vatper=5 WHERE itemname=@p0", ItemName)
         Session.Scalar("UPDATE vtypestru SET credit='False' WHERE vouchername='Purchase' and groupname='Duties & Taxes' and grptype=3")
         Session.Scalar("UPDATE vtypestru SET debit='False' WHERE vouchername='Purchase Return' and groupname='Duties & Taxes' and grptype=3")
+        If CInt(Session.Scalar("SELECT COUNT(*) FROM ledgermast WHERE ledgername='Input VAT 5'")) > 0 Then Exit Sub
+        Session.Scalar("UPDATE ledgermast SET isdutytax='True', dttax=5, dutytaxtype='VAT', dtissalestax='False', calcmethod='VAT Rate', indirectaffect='False' WHERE ledgerid=@p0", VoucherTests.Ledger("Input VAT 5", "Duties & Taxes"))
     End Sub
 
     ''' <summary>What a ledger is owed (credits less debits) by the entries posted to it.</summary>
@@ -53,10 +55,10 @@ Public Class PurchaseTests
     Public Sub PurchaseOrderIsSavedWithTaxRecalledEditedPrintedAndDeleted()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.PurchaseOrderToolStripMenuItem, Sub()
-                                                                                        Data("Order Seller", "P01", "Pencil") : Tax()
+                                                                                        Data("Order Seller", "P01", "Pencil") : Tax("Pencil")
                                                                                     End Sub)
                    Dim F = Session.Forms.PurchaseOrder
-                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Order Seller", "TextEdit19=Pencil", "TextEdit20=5", "TextEdit22=", "TextEdit22=20", "TextEdit19=", "TextEdit24=Input VAT 5")
+                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Order Seller", "TextEdit19=Pencil", "TextEdit20=5", "TextEdit22=", "TextEdit22=20", "TextEdit19=")
                    Assert.Contains("Please Type Pencil PRICE..!!", Ui.Shown)
                    F.SimpleButton1.PerformClick()
                    Assert.Equal(105D, CDec(Session.Scalar("SELECT purorderamount FROM purordermain WHERE suppliername='Order Seller'")))
@@ -98,10 +100,10 @@ Public Class PurchaseTests
     Public Sub PurchaseBillPostsACreditBillWithTaxAndIsRecalledEditedPrintedAndDeleted()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.PurchaseBillToolStripMenuItem, Sub()
-                                                                                       Data("Bill Seller", "P03", "Ruler") : Tax()
+                                                                                       Data("Bill Seller", "P03", "Ruler") : Tax("Ruler")
                                                                                    End Sub)
                    Dim F = Entry.Opened(Of PurchaseBill)()
-                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Bill Seller", "TextEdit26=", "TextEdit26=SB-9", "TextEdit14=105", "TextEdit19=Ruler", "TextEdit20=5", "TextEdit22=20", "TextEdit19=", "TextEdit24=Input VAT 5")
+                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Bill Seller", "TextEdit26=", "TextEdit26=SB-9", "TextEdit14=105", "TextEdit19=Ruler", "TextEdit20=5", "TextEdit22=20", "TextEdit19=")
                    Assert.Contains("Please Type SUPPLIER BILL NUMBER..!!", Ui.Shown)
                    F.SimpleButton1.PerformClick()
                    Assert.Equal("Credit Bill", Session.Scalar("SELECT creditcash FROM purbillmain WHERE purbillno='SB-9'"))
@@ -126,10 +128,10 @@ Public Class PurchaseTests
     Public Sub CashPurchaseBillPaysFromCashAndRefusesABillAmountThatDiffers()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.ToolStripMenuItem26, Sub()
-                                                                             Data("Cash Seller", "P04", "Stapler") : Tax()
+                                                                             Data("Cash Seller", "P04", "Stapler") : Tax("Stapler")
                                                                          End Sub)
                    Dim F = Entry.Opened(Of PurchaseBillCash)()
-                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Cash Seller", "TextEdit26=CB-4", "TextEdit19=Stapler", "TextEdit20=5", "TextEdit22=20", "TextEdit19=", "TextEdit24=Input VAT 5")
+                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Cash Seller", "TextEdit26=CB-4", "TextEdit19=Stapler", "TextEdit20=5", "TextEdit22=20", "TextEdit19=")
                    F.TextEdit10.Text = "100.00"
                    F.SimpleButton1.PerformClick()
                    Assert.Contains("Please Verify BILL AMOUNT..!!", Ui.Shown)
@@ -156,10 +158,10 @@ Public Class PurchaseTests
     Public Sub PurchaseReturnSendsStockBackWithTaxAndIsRecalledEditedPrintedAndDeleted()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.PurchaseReturnToolStripMenuItem, Sub()
-                                                                                         Data("Return Seller", "P05", "Glue") : Tax()
+                                                                                         Data("Return Seller", "P05", "Glue") : Tax("Glue")
                                                                                      End Sub)
                    Dim F = Session.Forms.PurchaseReturn
-                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Return Seller", "TextEdit19=Glue", "TextEdit20=-1", "TextEdit20=1", "TextEdit22=20", "TextEdit19=", "TextEdit24=Input VAT 5")
+                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Return Seller", "TextEdit19=Glue", "TextEdit20=-1", "TextEdit20=1", "TextEdit22=20", "TextEdit19=")
                    Assert.Contains("Please Type Glue QUANTITY..!!", Ui.Shown)
                    F.SimpleButton1.PerformClick()
                    Assert.Equal(21D, CDec(Session.Scalar("SELECT billamount FROM purreturnmain WHERE suppliername='Return Seller'")))

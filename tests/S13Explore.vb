@@ -46,6 +46,9 @@ Public Class S13Explore
                    Dim Parts = Environment.GetEnvironmentVariable("S13WALK").Split("|"c)
                    Item(M, Parts(0)).PerformClick()
                    Dim F = Application.OpenForms.Cast(Of Form).Last()
+                   For Each pre In (If(Environment.GetEnvironmentVariable("S13PRE"), "")).Split(","c).Where(Function(x) x <> "")
+                       CallByName(Ctl(F, pre.Split("="c)(0)), "SelectedIndex", CallType.Let, CInt(pre.Split("="c)(1)))
+                   Next
                    Log("== " & Job & " form " & F.Name & " focus " & Entry.Focused(F)?.Name)
                    Try
                        Walk(F, Ctl(F, Parts(1)), Parts.Skip(2).ToArray())
@@ -105,6 +108,18 @@ Public Class S13Explore
                 Session.Forms.Main.Show()
                 SubContractTests.AddSubOrder(Session.Forms.Main)
                 Session.Forms.SubOrder.Close()
+            Case "subbill"
+                SubContractTests.Data("Raja Works", "Contractor")
+                Session.Forms.Main.Show()
+                SubContractTests.AddSubOrder(Session.Forms.Main)
+                SubContractTests.AddReceipt(Session.Forms.Main)
+                Session.Scalar("INSERT INTO LedgerMast (LedgerName, GroupID, CompID, Reserved, Active, IsDutyTax, DTTax, sortno) SELECT 'Stitching Charges', GroupID, @p0, 'False', 'True', 'False', 0, 0 FROM GrpMast WHERE GroupName = 'Job Work Expense' AND CompID = @p0", GeneralSetting.MyCompanyID)
+                Session.Scalar("INSERT INTO LedgerMastYear (LedgerID, Year, OpBalance, DrCr, CompID, CurBalance, CurDrCr, IsModified) SELECT LedgerID, @p0, 0, 'Dr', CompID, 0, 'Dr', 'True' FROM LedgerMast WHERE LedgerName='Stitching Charges'", CompSetModule.CurAcYear)
+            Case "subpay"
+                SubContractTests.Data("Raja Works", "Contractor")
+                Session.Forms.Main.Show()
+                SubContractTests.AddSubBill(Session.Forms.Main)
+                Session.Forms.SubBill.Close()
             Case "sub"
                 SalesTests.Accounts() : SalesTests.Party("Raja Works", "Contractor") : SalesTests.Item("J01", "Shirt", 50) : SalesTests.Item("J02", "Cloth", 20)
         End Select

@@ -50,6 +50,11 @@ Public Class SaleBillTests
         Ui.Answer = "Yes"
     End Sub
 
+    ''' <summary>A day of the year no other test dates its bills on: the bill lists show the bills of the last entry's day.</summary>
+    Private Shared Function ListedDay() As Date
+        Return CompSetModule.CSFromDate.AddDays(9)
+    End Function
+
     ''' <summary>A bill picked in the bill list and recalled with Enter, as the user does.</summary>
     Private Shared Sub Recall(ByVal List As ToolStripButton, ByVal Bills As DataGridView, ByVal Bill As Object)
         List.PerformClick()
@@ -100,6 +105,7 @@ Public Class SaleBillTests
                                                                                    SalesTests.Party("Mani Stores", "Customer") : TaxedItem("S02", "Comb", 10)
                                                                                End Sub)
                    Dim F = Entry.Opened(Of SaleBill)()
+                   F.DateEdit1.DateTime = ListedDay()
                    Entry.Fill(F, F.GroupControl5, "TextEdit2=Mani", "TextEdit19=Comb", "TextEdit20=2", "TextEdit19=")
                    Save(F.SimpleButton1)
                    Dim Bill = BillOf("Comb"), Voucher = VoucherOf(Bill)
@@ -163,6 +169,7 @@ Public Class SaleBillTests
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.RetailSaleBillToolStripMenuItem, Sub() TaxedItem("O12", "Ghee Jar", 100))
                    Dim F = Entry.Opened(Of CashBill)()
+                   F.DateEdit1.DateTime = ListedDay()
                    Entry.Fill(F, F.GroupControl5, "TextEdit19=Ghee Jar", "TextEdit20=3", "TextEdit19=")
                    Save(F.SimpleButton1)
                    Dim Bill = BillOf("Ghee Jar"), Voucher = VoucherOf(Bill)

@@ -28,7 +28,7 @@ Public Class SalesTests
     ''' <summary>A 5% output VAT ledger among Duties &amp; Taxes, which the sales entries add for an item of 5% VAT.</summary>
     Friend Shared Sub TaxLedger()
         If Session.Scalar("SELECT COUNT(*) FROM ledgermast WHERE ledgername='Output VAT 5'") > 0 Then Exit Sub
-        Session.Scalar("UPDATE ledgermast SET isdutytax='True', dttax=5, dutytaxtype='VAT', dtissalestax='True', calcmethod='VAT Rate', indirectaffect='False' WHERE ledgerid=@p0", VoucherTests.Ledger("Output VAT 5", "Duties & Taxes"))
+        Session.Scalar("UPDATE ledgermast SET isdutytax='True', dttax=5, dutytaxtype='VAT', dtissalestax='True', calcmethod='On Total Sales', indirectaffect='False' WHERE ledgerid=@p0", VoucherTests.Ledger("Output VAT 5", "Duties & Taxes"))
     End Sub
 
     ''' <summary>A control of a form by its name.</summary>
@@ -247,10 +247,11 @@ Public Class SalesTests
     Public Sub ReportShowsTheEntriesOfTheCompanyAndDates(ByVal Item As String, ByVal Report As String, ByVal Table As String)
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) CType(Member(M, Item), ToolStripItem))
-                   CType(Member(CallByName(Session.Forms, Report, CallType.Get), "SimpleButton2"), DevExpress.XtraEditors.SimpleButton).PerformClick()
+                   Dim Dialog = CallByName(Session.Forms, Report, CallType.Get)
+                   CType(Member(Dialog, "SimpleButton2"), DevExpress.XtraEditors.SimpleButton).PerformClick()
                    Dim Formula = Application.OpenForms.OfType(Of RptForm)().Last().CrystalReportViewer1.SelectionFormula
                    Assert.Contains("{" & Table & ".CompID}=" & GeneralSetting.MyCompanyID, Formula, StringComparison.OrdinalIgnoreCase)
-                   Assert.Contains(Format(CompSetModule.CSLastDate, "MM/dd/yyyy"), Formula)
+                   Assert.Contains(Format(CType(Member(Dialog, "DateEdit2"), DevExpress.XtraEditors.DateEdit).DateTime, "MM/dd/yyyy"), Formula)
                End Sub)
     End Sub
 
@@ -266,7 +267,7 @@ Public Class SalesTests
                    Save(F.SimpleButton1)
                    Dim ID = Session.Scalar("SELECT salesreturnid FROM salesreturnmain WHERE customername='Return Buyer'")
                    Assert.Equal(31D, Posted("Return Buyer", "credit"))
-                   Assert.Equal(1.5D, Posted("Output VAT 5", "debit") - Posted("Output VAT 5", "credit"))
+                   Assert.Equal(1.5D, CDec(Session.Scalar("SELECT debit FROM transdata WHERE ledgername='Output VAT 5' and vouchertype='Sales Return'")))
                    Recall(F.ToolStripButton4, F.DataGridView3, "billidcol", ID)
                    Entry.Fill(F, F.GroupControl5, "TextEdit19=Ribbon", "TextEdit20=3", "TextEdit19=")
                    Save(F.SimpleButton1)

@@ -2,43 +2,45 @@
 Public Class ScratchP1
     <Fact>
     Public Sub Dump()
-        Call New VoucherTests().DebitNoteIsSaved()
         Ui.Run(Sub()
-                   MasterTests.Open(Function(M) M.ToolStripMenuItem51, Sub()
-                                                                         VoucherTests.CashLedger()
-                                                                         VoucherTests.Ledger("Contra First", "Bank Accounts")
-                                                                         VoucherTests.Ledger("Contra Second", "Cash on Hand")
-                                                                     End Sub)
-                   Dim Frm = Session.Forms.AcContra
-                   Dim C = Function(Name As String) Frm.Controls.Find(Name, True)(0)
-                   Dim D = Sub(s As String)
-                               Console.WriteLine("== " & s & " shown=" & String.Join("|", Ui.Shown) & " focus=" & If(Frm.ActiveControl Is Nothing, "", Frm.ActiveControl.Name))
-                               For r = 0 To Frm.DataGridView1.RowCount - 1
-                                   Dim l = ""
-                                   For Each col As DataGridViewColumn In Frm.DataGridView1.Columns
-                                       l &= col.Name & "=" & Convert.ToString(Frm.DataGridView1.Item(col.Index, r).Value) & "; "
-                                   Next
-                                   Console.WriteLine(l)
-                               Next
-                           End Sub
-                   Session.Press(C("DateEdit1"), Keys.Enter)
-                   VoucherTests.PickLedger(C("TextEdit1"), "Contra First")
-                   D("first")
-                   C("TextEdit2").Text = "0"
-                   Session.Press(C("TextEdit2"), Keys.Enter)
-                   D("zero")
-                   C("TextEdit2").Text = "400"
-                   Session.Press(C("TextEdit2"), Keys.Enter)
-                   D("amt")
-                   VoucherTests.PickLedger(C("TextEdit1"), "Contra Second")
-                   D("second")
-                   Session.Press(C("TextEdit3"), Keys.Enter)
-                   D("second amt")
-                   C("TextEdit4").Text = "Voucher test"
-                   Session.Press(C("TextEdit4"), Keys.Enter)
-                   D("narr")
-                   CType(C("SimpleButton1"), Button).PerformClick()
-                   D("save")
+                   Session.SignIn()
+                   Session.Forms.Main.Show()
+                   MasterTests.OnDialog(Of LedgerMast)(Sub() Session.Forms.Main.jouToolStripMenuItem.PerformClick(),
+                                           Sub(Frm)
+                                               Frm.TextEdit30.Text = "Master Debtor"
+                                               Session.Press(Frm.TextEdit30, Keys.Enter)
+                                               Picks.Pick(Frm.ComboBoxEdit3, "Sundry Debtors")
+                                               Session.Press(Frm.ComboBoxEdit3, Keys.Enter)
+                                               Frm.TextEdit2.Text = "250"
+                                               Session.Press(Frm.TextEdit2, Keys.Enter)
+                                               Session.Press(Frm.ComboBoxEdit4, Keys.Enter)
+                                               Session.Press(Frm.CheckEdit1, Keys.Enter)
+                                               Frm.SimpleButton1.PerformClick()
+                                           End Sub)
+                   Console.WriteLine("grp=" & Convert.ToString(Session.Scalar("SELECT g.subgroup + '/' + ISNULL(g.groupname,'-') FROM ledgermast l JOIN grpmast g ON g.groupid = l.groupid WHERE l.ledgername = 'Master Debtor'")))
+                   Console.WriteLine("party=" & Convert.ToString(Session.Scalar("SELECT COUNT(*) FROM partymast WHERE name = 'Master Debtor'")))
+                   MasterTests.OnDialog(Of LedgerMast)(Sub() Session.Forms.Main.jouToolStripMenuItem.PerformClick(),
+                                           Sub(Frm)
+                                               Frm.TextEdit30.Text = "Master Debtor"
+                                               Session.Press(Frm.TextEdit30, Keys.Enter)
+                                               Console.WriteLine("loaded grp=" & Frm.ComboBoxEdit3.Text & " op=" & Frm.TextEdit2.Text & " lbl51=" & Frm.Label51.Text & " shown=" & String.Join("|", Ui.Shown) & " focus=" & If(Frm.ActiveControl Is Nothing, "", Frm.ActiveControl.Name))
+                                               Session.Press(Frm.ComboBoxEdit3, Keys.Enter)
+                                               Frm.TextEdit2.Text = "300"
+                                               Session.Press(Frm.TextEdit2, Keys.Enter)
+                                               Session.Press(Frm.ComboBoxEdit4, Keys.Enter)
+                                               Session.Press(Frm.CheckEdit1, Keys.Enter)
+                                               Frm.SimpleButton1.PerformClick()
+                                               Console.WriteLine("after edit; shown=" & String.Join("|", Ui.Shown))
+                                           End Sub)
+                   Console.WriteLine("op=" & Convert.ToString(Session.Scalar("SELECT opbalance FROM ledgermastyear INNER JOIN ledgermast ON ledgermast.ledgerid = ledgermastyear.ledgerid WHERE ledgername = 'Master Debtor'")))
+                   MasterTests.OnDialog(Of LedgerMast)(Sub() Session.Forms.Main.jouToolStripMenuItem.PerformClick(),
+                                           Sub(Frm)
+                                               Frm.TextEdit30.Text = "Master Debtor"
+                                               Session.Press(Frm.TextEdit30, Keys.Enter)
+                                               Frm.ToolStripButton2.PerformClick()
+                                               Console.WriteLine("after del; shown=" & String.Join("|", Ui.Shown))
+                                           End Sub)
+                   Console.WriteLine("n=" & Convert.ToString(Session.Scalar("SELECT COUNT(*) FROM ledgermast WHERE ledgername = 'Master Debtor'")))
                End Sub)
     End Sub
 End Class

@@ -23,7 +23,7 @@ Public Class ServiceTests
     End Function
 
     <Fact>
-    Public Sub MaterialRentalBillsTheCustomerIntoTheRentalLedgerAndRefusesAnEmptyPrice()
+    Public Sub MaterialRentalBillsTheCustomerIntoTheRentalLedgerIsRecalledEditedAndDeletedAndRefusesAnEmptyPrice()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.MaterialRentalToolStripMenuItem,
                                     Sub()
@@ -34,9 +34,27 @@ Public Class ServiceTests
                    Assert.Contains("Please Type Tent PRICE..!!", Ui.Shown)
                    Ui.Answer = "No"
                    F.SimpleButton1.PerformClick()
+                   Ui.Answer = "Yes"
                    Assert.Equal(100D, CDec(Session.Scalar("SELECT billamount FROM rentalmain WHERE customername='Rent Buyer'")))
                    Assert.Equal(100D, CDec(Session.Scalar("SELECT SUM(debit) FROM transdata WHERE vouchertype='Rental' and ledgername='Rent Buyer'")))
                    Assert.Equal(100D, CDec(Session.Scalar("SELECT SUM(credit) FROM transdata WHERE vouchertype='Rental' and ledgername='Rent Income'")))
+                   For Each Change In {"Edit", "Delete"}
+                       F.ToolStripButton4.PerformClick()
+                       F.DataGridView3.CurrentCell = F.DataGridView3.Item(0, RowOf(F.DataGridView3, "BillNameCol", "Rent Buyer"))
+                       Session.Press(F.DataGridView3, Keys.Enter)
+                       If Change = "Edit" Then
+                           Entry.Fill(F, F.GroupControl5, "TextEdit20=3")
+                           Ui.Answer = "No"
+                           F.SimpleButton1.PerformClick()
+                           Ui.Answer = "Yes"
+                           Assert.Equal(150D, CDec(Session.Scalar("SELECT SUM(credit) FROM transdata WHERE vouchertype='Rental' and ledgername='Rent Income'")))
+                       Else
+                           F.ToolStripButton2.PerformClick()
+                       End If
+                   Next
+                   Assert.Contains("Deleted Successfully..!!", Ui.Shown)
+                   Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM rentalmain WHERE customername='Rent Buyer'")))
+                   Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM transdata WHERE vouchertype='Rental'")))
                End Sub)
     End Sub
 
@@ -241,7 +259,7 @@ Public Class ServiceTests
                    F.SimpleButton1.PerformClick()
                    Assert.Contains("CALL REPORT SAVED SUCCESSFULLY..!!", Ui.Shown)
                    Assert.Equal(500D, CDec(Session.Scalar("SELECT debit FROM transdata WHERE vouchertype='Service' AND ledgerid=@p0", CustLedger)))
-                   Assert.Equal(500D, CDec(Session.Scalar("SELECT credit FROM transdata WHERE vouchertype='Service' AND ledgerid=@p0", ServiceLedger)))
+                   Assert.Equal(500D, CDec(Session.Scalar("SELECT credit FROM transdata WHERE vouchertype='Service' AND ledgerid=@p0 AND entryrefno=(SELECT entryrefno FROM transdata WHERE vouchertype='Service' AND ledgerid=@p1)", ServiceLedger, CustLedger)))
                    Assert.Equal("Fuse Replaced", Session.Scalar("SELECT callreport.reportdetail FROM callreport INNER JOIN callmain ON callmain.reportid=callreport.reportid WHERE callmain.callid=@p0", CallID))
                End Sub)
     End Sub

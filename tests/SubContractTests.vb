@@ -151,7 +151,7 @@ Public Class SubContractTests
     Friend Shared Sub AddReceipt(ByVal M As Main, ParamArray Values() As String)
         M.InputDCToolStripMenuItem.PerformClick()
         Dim F = Session.Forms.SubInDC
-        Entry.Fill(F, F.GroupControl5, {"TextEdit2=Raja Works", "TextEdit7=IN-9", "TextEdit15=1", "TextEdit19=Shirt"}.Concat(Values).Concat({"TextEdit20=8", "TextEdit15="}).ToArray())
+        Entry.Fill(F, F.GroupControl5, {"TextEdit2=Raja Works", "TextEdit7=IN-9", "TextEdit15=1", "TextEdit19=Shirt"}.Concat(Values).Concat({"TextEdit20=8", "TextEdit16=0", "TextEdit15="}).ToArray())
         F.SimpleButton1.PerformClick()
     End Sub
 
@@ -171,6 +171,35 @@ Public Class SubContractTests
                    F.ToolStripButton2.PerformClick()
                    Saw("Deleted Successfully..!!")
                    Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM subindcmain")))
+               End Sub)
+    End Sub
+
+    ''' <summary>Raja Works' credit bill CB-1 for 8 shirts at 12, charged to Stitching Charges, made through SubBill as a user makes it.</summary>
+    Friend Shared Sub AddSubBill(ByVal M As Main, ParamArray Values() As String)
+        GroupLedger("Stitching Charges", "Job Work Expense")
+        M.SubOrderBillToolStripMenuItem.PerformClick()
+        Dim F = Session.Forms.SubBill
+        F.ComboBoxEdit9.SelectedIndex = 1
+        Entry.Fill(F, F.GroupControl5, {"TextEdit2=Raja Works", "TextEdit26=CB-1", "TextEdit19=Shirt"}.Concat(Values).Concat({"TextEdit20=8", "TextEdit22=12", "TextEdit19="}).ToArray())
+        F.SimpleButton1.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub SubOrderBillSavesACreditBillPostsItRecallsAndDeletesItAndRefusesANoughtQuantity()
+        Ui.Run(Sub()
+                   AddSubBill(StockTests.Main(Sub() Data("Raja Works", "Contractor")), "TextEdit20=0")
+                   Saw("Please Type Shirt QUANTITY..!!")
+                   Saw("Saved Successfully..!!")
+                   Assert.Equal("Credit Bill", Session.Scalar("SELECT creditcash FROM subbillmain WHERE subbillno='CB-1'"))
+                   Assert.Equal(96D, CDec(Session.Scalar("SELECT billamount FROM subbillmain WHERE subbillno='CB-1'")))
+                   Assert.Equal(96D, CDec(Session.Scalar("SELECT SUM(debit) FROM transdata WHERE ledgername='Stitching Charges'")))
+                   Assert.Equal(96D, CDec(Session.Scalar("SELECT SUM(credit) FROM transdata WHERE ledgername='Raja Works'")))
+                   Dim F = Session.Forms.SubBill
+                   Recall(F.ComboBoxEdit1, Session.Scalar("SELECT subbillrefno FROM subbillmain WHERE subbillno='CB-1'"))
+                   Assert.Equal("Shirt", F.DataGridView1.Item("itemnamecol", 0).Value)
+                   F.ToolStripButton2.PerformClick()
+                   Saw("Deleted Successfully..!!")
+                   Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM transdata WHERE ledgername='Stitching Charges'")))
                End Sub)
     End Sub
 

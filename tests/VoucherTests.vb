@@ -104,7 +104,7 @@ Public Class VoucherTests
 
     ''' <summary>Opens a voucher from Main with two new ledgers, types it, and checks both sides.</summary>
     Private Shared Sub Voucher(ByVal Item As Func(Of Main, ToolStripItem), ByVal Form As Func(Of Form), ByVal VoucherType As String,
-                               ByVal FirstGroup As String, ByVal SecondGroup As String, ByVal FirstIsCredit As Boolean)
+                               ByVal FirstGroup As String, ByVal SecondGroup As String, ByVal FirstIsCredit As Boolean, Optional ByVal Recall As Boolean = True)
         Ui.Run(Sub()
                    Dim A, B As Integer
                    MasterTests.Open(Item, Sub()
@@ -114,7 +114,36 @@ Public Class VoucherTests
                    TwoLines(Form(), VoucherType & " First", VoucherType & " Second", "400", FirstIsCredit)
                    Assert.Equal(If(FirstIsCredit, -400D, 400D), Posted(VoucherType, A))
                    Assert.Equal(If(FirstIsCredit, 400D, -400D), Posted(VoucherType, B))
+                   If Recall Then RecallSaveAndDelete(Form(), VoucherType, A, 2, VoucherType & " Second")
                End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Recalls the entry from the entry-number list (ComboBoxEdit2, filled on click), saves it with
+    ''' its narration changed (the edit path: old rows out, rows back) and deletes it.
+    ''' </summary>
+    Friend Shared Sub RecallSaveAndDelete(ByVal Frm As Form, ByVal VoucherType As String, ByVal A As Integer, ByVal Line As Integer, ByVal Name As String)
+        Dim C = Function(Ctl As String) Frm.Controls.Find(Ctl, True)(0)
+        Dim No = CStr(Session.Scalar("SELECT entryrefno FROM transdata WHERE vouchertype = @p0 AND ledgerid = @p1", VoucherType, A))
+        Dim Recall = Sub()
+                         Dim EntryNo = C("ComboBoxEdit2")
+                         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(EntryNo, {EventArgs.Empty})
+                         Picks.Pick(CType(EntryNo, DevExpress.XtraEditors.ComboBoxEdit), No)
+                     End Sub
+        Dim Rows = Function(Narration As String) CInt(Session.Scalar("SELECT COUNT(*) FROM transdata WHERE vouchertype = @p0 AND entryrefno = @p1 AND narration LIKE @p2", VoucherType, No, Narration))
+        Recall()
+        Assert.Equal(Name, CType(C("DataGridView1"), DataGridView).Item("DetailsCol", Line).Value)
+        Dim Saved = Rows("%")
+        Ui.Shown.Clear()
+        C("TextEdit4").Text &= " again"
+        Session.Press(C("TextEdit4"), Keys.Enter)
+        CType(C("SimpleButton1"), Button).PerformClick()
+        Assert.Contains("Saved Successfully..!!", Ui.Shown)
+        Assert.Equal(Saved, Rows("%again"))
+        Recall()
+        CType(Frm.Controls.Find("ToolStrip1", True)(0), ToolStrip).Items("ToolStripButton1").PerformClick()
+        Assert.Contains("Deleted Successfully..!!", Ui.Shown)
+        Assert.Equal(0, Rows("%"))
     End Sub
 
     <Fact>
@@ -144,12 +173,45 @@ Public Class VoucherTests
 
     <Fact>
     Public Sub SalesVoucherIsSaved()
-        Voucher(Function(M) M.ToolStripMenuItem53, Function() Session.Forms.AcSales, "Sales", "Sundry Debtors", "Sales Account", False)
+        Voucher(Function(M) M.ToolStripMenuItem53, Function() Session.Forms.AcSales, "Sales", "Sundry Debtors", "Sales Account", False, False)
     End Sub
 
     <Fact>
     Public Sub PurchaseVoucherIsSaved()
-        Voucher(Function(M) M.ToolStripMenuItem56, Function() Session.Forms.AcPurchase, "Purchase", "Sundry Creditors", "Purchase Account", True)
+        Voucher(Function(M) M.ToolStripMenuItem56, Function() Session.Forms.AcPurchase, "Purchase", "Sundry Creditors", "Purchase Account", True, False)
+    End Sub
+
+    ''' <summary>
+    ''' Sales and purchase vouchers are recalled from the day book (Enter on the entry opens the voucher
+    ''' with its lines) and deleted there.
+    ''' </summary>
+    <Fact>
+    Public Sub SalesAndPurchaseVouchersAreRecalledFromTheDayBookAndDeleted()
+        Ui.Run(Sub()
+                   Dim IDs As New Dictionary(Of String, Integer())
+                   MasterTests.Open(Function(M) M.DayBookToolStripMenuItem,
+                                    Sub()
+                                        IDs("Sales") = {Ledger("Recalled Debtor", "Sundry Debtors"), Ledger("Recalled Sales", "Sales Account")}
+                                        IDs("Purchase") = {Ledger("Recalled Purchases", "Purchase Account"), Ledger("Recalled Creditor", "Sundry Creditors")}
+                                        Post("Sales", 701, New Date(2026, 4, 6), IDs("Sales")(0), IDs("Sales")(1), 350)
+                                        Post("Purchase", 702, New Date(2026, 4, 6), IDs("Purchase")(0), IDs("Purchase")(1), 150)
+                                    End Sub)
+                   Dim Book = Session.Forms.DayBookView
+                   Book.SimpleButton5.PerformClick()
+                   For Each Pair In {New With {.Type = "Sales", .Voucher = GetType(AcSales), .Second = "Recalled Sales"},
+                                     New With {.Type = "Purchase", .Voucher = GetType(AcPurchase), .Second = "Recalled Creditor"}}
+                       Dim Grid = Book.TransDataQueryDataGridView
+                       Grid.CurrentCell = Grid.Item("LedgerNameCol", Picks.RowOf(Grid, "LedgerNameCol", Pair.Second))
+                       Session.Press(Grid, Keys.Enter)
+                       Dim Frm = Application.OpenForms.Cast(Of Form)().Last(Function(F) F.GetType() Is Pair.Voucher)
+                       Dim Lines = CType(Frm.Controls.Find("DataGridView1", True)(0), DataGridView)
+                       Assert.Equal(Pair.Second, Lines.Item("DetailsCol", 2).Value)
+                       CType(Frm.Controls.Find("ToolStrip1", True)(0), ToolStrip).Items("ToolStripButton1").PerformClick()
+                       Assert.Contains("Deleted Successfully..!!", Ui.Shown)
+                       Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM transdata WHERE ledgerid IN (@p0, @p1)", IDs(Pair.Type)(0), IDs(Pair.Type)(1))))
+                       Ui.Shown.Clear()
+                   Next
+               End Sub)
     End Sub
 
     ''' <summary>The company's cash ledger (the first of Cash on Hand by name), made once.</summary>
@@ -183,6 +245,7 @@ Public Class VoucherTests
                    Dim Sign = If(Side = "DEBIT", 1D, -1D)
                    Assert.Equal(300D * Sign, Posted(VoucherType, Party))
                    Assert.Equal(-300D * Sign, Posted(VoucherType, Cash) - Before)
+                   RecallSaveAndDelete(Frm, VoucherType, Party, 0, VoucherType & " Party")
                End Sub)
     End Sub
 

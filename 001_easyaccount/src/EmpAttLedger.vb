@@ -575,7 +575,7 @@ Public Class EmpAttLedger
         End With
     End Sub
 
-    Private Sub SimpleButton5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton5.Click
+    Private Sub SimpleButton5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton5.Click, SimpleButton1.Click
         ' Any error from here on jumps to label 10, which rolls back the whole transaction. No row
         ' of the month is saved unless all of them are.
         On Error GoTo 10
