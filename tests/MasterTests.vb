@@ -348,27 +348,57 @@ Public Class MasterTests
         If Failure IsNot Nothing Then Throw New Exception(Failure.Message, Failure)
     End Sub
 
+    ''' <summary>
+    ''' Ledger master: a new ledger under Sundry Debtors with its opening (a negative one refused), then
+    ''' recalled by name and its opening changed, then recalled and deleted (the form opened each time
+    ''' from Main, as it is a dialog).
+    ''' </summary>
     <Fact>
-    Public Sub LedgerMasterCreatesALedgerWithItsOpeningAndRefusesANegativeOne()
+    Public Sub LedgerMasterCreatesEditsAndDeletesALedgerAndRefusesANegativeOpening()
         Ui.Run(Sub()
                    Session.SignIn()
                    Session.Forms.Main.Show()
+                   Dim Opening = Sub(Frm As LedgerMast, Amount As String)
+                                     Frm.TextEdit2.Text = Amount
+                                     Session.Press(Frm.TextEdit2, Keys.Enter)
+                                     Session.Press(Frm.ComboBoxEdit4, Keys.Enter)
+                                     Session.Press(Frm.CheckEdit1, Keys.Enter)
+                                     Frm.SimpleButton1.PerformClick()
+                                 End Sub
+                   Dim Recall = Sub(Frm As LedgerMast)
+                                    Frm.TextEdit30.Text = "Master Debtor"
+                                    Session.Press(Frm.TextEdit30, Keys.Enter)
+                                End Sub
+                   Dim Stored = Function(Sql As String) Session.Scalar(Sql & " FROM ledgermast INNER JOIN ledgermastyear ON ledgermast.ledgerid = ledgermastyear.ledgerid INNER JOIN grpmast ON grpmast.groupid = ledgermast.groupid WHERE ledgername = 'Master Debtor'")
                    OnDialog(Of LedgerMast)(Sub() Session.Forms.Main.jouToolStripMenuItem.PerformClick(),
                                            Sub(Frm)
-                                               Frm.TextEdit30.Text = "Master Debtor"
-                                               Session.Press(Frm.TextEdit30, Keys.Enter)
+                                               Recall(Frm)
                                                Picks.Pick(Frm.ComboBoxEdit3, "Sundry Debtors")
+                                               Frm.ComboBoxEdit3.ClosePopup()
                                                Session.Press(Frm.ComboBoxEdit3, Keys.Enter)
                                                Frm.TextEdit2.Text = "-1"
                                                Session.Press(Frm.TextEdit2, Keys.Enter)
                                                Assert.Contains("Please Type OPENING BALANCE AMOUNT for Master Debtor..!!", Ui.Shown)
-                                               Frm.TextEdit2.Text = "250"
-                                               Session.Press(Frm.TextEdit2, Keys.Enter)
-                                               Session.Press(Frm.ComboBoxEdit4, Keys.Enter)
-                                               Session.Press(Frm.CheckEdit1, Keys.Enter)
-                                               Frm.SimpleButton1.PerformClick()
+                                               Opening(Frm, "250")
                                            End Sub)
-                   Assert.Equal(250D, CDec(Session.Scalar("SELECT opbalance FROM ledgermastyear INNER JOIN ledgermast ON ledgermast.ledgerid = ledgermastyear.ledgerid WHERE ledgername = 'Master Debtor'")))
+                   Assert.Equal(250D, CDec(Stored("SELECT opbalance")))
+                   Assert.Equal("Sundry Debtors", Stored("SELECT subgroup"))
+                   OnDialog(Of LedgerMast)(Sub() Session.Forms.Main.jouToolStripMenuItem.PerformClick(),
+                                           Sub(Frm)
+                                               Recall(Frm)
+                                               Assert.Equal("250.00", Frm.TextEdit2.Text)
+                                               Session.Press(Frm.ComboBoxEdit3, Keys.Enter)
+                                               Opening(Frm, "300")
+                                           End Sub)
+                   Assert.Equal(300D, CDec(Stored("SELECT opbalance")))
+                   OnDialog(Of LedgerMast)(Sub() Session.Forms.Main.jouToolStripMenuItem.PerformClick(),
+                                           Sub(Frm)
+                                               Recall(Frm)
+                                               Frm.ToolStripButton2.PerformClick()
+                                               Assert.Contains("Successfully Deleted..!!", Ui.Shown)
+                                           End Sub)
+                   Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM ledgermast WHERE ledgername = 'Master Debtor'")))
                End Sub)
     End Sub
 End Class
+

@@ -43,7 +43,9 @@ Public Class ReportTests
                    MasterTests.Open(Function(M) M.ToolStripMenuItem47, Sub() Sale("Trial", 601))
                    Dim Frm = Session.Forms.TrialBal
                    Assert.True(Has(Frm.DataGridView1, "DetailsCol", "Trial Debtor"))
-                   Assert.Equal(Frm.Label1.Text, Frm.Label2.Text)
+                   ' Debit and credit totals differ only by what the openings left unbalanced (other tests' openings).
+                   Dim Openings = CDec(Session.Scalar("SELECT COALESCE(SUM(CASE drcr WHEN 'Dr' THEN opbalance ELSE -opbalance END), 0) FROM ledgermastyear WHERE compid = @p0 AND year = @p1", GeneralSetting.MyCompanyID, CompSetModule.CurAcYear))
+                   Assert.Equal(Openings, CDec(Trim(Frm.Label1.Text)) - CDec(Trim(Frm.Label2.Text)))
                End Sub)
     End Sub
 

@@ -1,6 +1,6 @@
 Imports easyaccount
 
-''' <summary>Sale bills, retail bills and the rest of sales (issues 10 and 11), each opened from Main.</summary>
+''' <summary>Quotations, orders, challans, returns, receipts, customers, price lists and sales reports (issue 11), each opened from Main.</summary>
 Public Class SalesTests
 
     ''' <summary>The ledgers the bills post to, each made once as Ledger Master makes it.</summary>
@@ -42,6 +42,7 @@ Public Class SalesTests
 
     ''' <summary>Yes on the form's save question, then No to printing, which starts a new entry.</summary>
     Private Shared Sub Save(ByVal Yes As DevExpress.XtraEditors.SimpleButton)
+        Ui.Shown.Clear()
         Ui.Answer = "No"
         Yes.PerformClick()
         Ui.Answer = "Yes"

@@ -13,6 +13,12 @@ Public Class ServiceTests
         Once.Start()
     End Sub
 
+    ''' <summary>A customer as Ledger Master saves it; gives its PartyID.</summary>
+    Private Shared Function Party(ByVal Name As String) As Integer
+        SalesTests.Party(Name, "Customer")
+        Return CInt(Session.Scalar("SELECT partyid FROM partymast WHERE name=@p0", Name))
+    End Function
+
     ''' <summary>An income ledger under a group of the chart (Service Income, Rental Income) with its year row, as Ledger Master saves it.</summary>
     Private Shared Function IncomeLedger(ByVal Name As String, ByVal Group As String) As Integer
         Dim Found = Session.Scalar("SELECT ledgerid FROM ledgermast WHERE ledgername=@p0 and compid=@p1", Name, GeneralSetting.MyCompanyID)
@@ -188,7 +194,7 @@ Public Class ServiceTests
     Public Sub ServiceCallIsRegisteredForTheCustomerAndAnEmptyComplaintRefused()
         Ui.Run(Sub()
                    Dim PartyID As Integer
-                   MasterTests.Open(Function(M) M.CallRegisterToolStripMenuItem, Sub() PartyID = AddParty("Acme Traders", "Customer"))
+                   MasterTests.Open(Function(M) M.CallRegisterToolStripMenuItem, Sub() PartyID = Party("Acme Traders"))
                    Dim F = Session.Forms.CallRegister
                    Session.Press(F.DateEdit1, Keys.Enter)
                    F.TextEdit2.Text = "Acme"
@@ -232,10 +238,10 @@ Public Class ServiceTests
     End Sub
 
     <Fact>
-    Public Sub CallReportPostsTheServiceChargeToTheCustomerAndRefusesNoCharge()
+    Public Sub CallReportPostsTheServiceChargeKeepsItsCallFromDeletionIsPrintedAndDeletedAndRefusesNoCharge()
         Ui.Run(Sub()
                    Session.SignIn()
-                   Dim PartyID = AddParty("Bala Stores", "Customer")
+                   Dim PartyID = Party("Bala Stores")
                    Dim CustLedger = CInt(Session.Scalar("SELECT ledgerid FROM partymast WHERE partyid=@p0", PartyID))
                    Dim ServiceLedger = IncomeLedger("Service Charges", "Service Income")
                    Dim CallID = CInt(Session.Scalar("INSERT INTO callmain (callnumber, customerid, customername, street, area, place, pincode, date, complaint, callreceivedby, calltype, ismaterialrecd, compid, year, reportid, serviceengineer, empid, callnumberstr, ledgerid) OUTPUT INSERTED.CallID VALUES (77, @p0, 'Bala Stores', '', '', 'Chennai', '', '06/02/2026', 'No Power', 'Mani', 'Paid', 'False', @p1, @p2, 0, 'Suresh', 0, '77', @p3)", PartyID, GeneralSetting.MyCompanyID, CompSetModule.CurAcYear, CustLedger))
@@ -261,6 +267,18 @@ Public Class ServiceTests
                    Assert.Equal(500D, CDec(Session.Scalar("SELECT debit FROM transdata WHERE vouchertype='Service' AND ledgerid=@p0", CustLedger)))
                    Assert.Equal(500D, CDec(Session.Scalar("SELECT credit FROM transdata WHERE vouchertype='Service' AND ledgerid=@p0 AND entryrefno=(SELECT entryrefno FROM transdata WHERE vouchertype='Service' AND ledgerid=@p1)", ServiceLedger, CustLedger)))
                    Assert.Equal("Fuse Replaced", Session.Scalar("SELECT callreport.reportdetail FROM callreport INNER JOIN callmain ON callmain.reportid=callreport.reportid WHERE callmain.callid=@p0", CallID))
+                   F.TextEdit7.Text = "77"
+                   Session.Press(F.TextEdit7, Keys.Enter)
+                   F.ToolStripButton5.PerformClick()
+                   Assert.Contains("CUSTOMER NAME   : Bala Stores", F.TextBox2.Text)
+                   Session.Forms.Main.CallRegisterToolStripMenuItem.PerformClick()
+                   Pick(Session.Forms.CallRegister.ComboBoxEdit2, "77")
+                   Session.Forms.CallRegister.ToolStripButton2.PerformClick()
+                   Assert.Contains("This SERVICE CALL REPORT ALREADY SUBMITTED..! NOT ABLE TO MODIFY/DELETE..!!", Ui.Shown)
+                   Assert.Equal(1, CInt(Session.Scalar("SELECT COUNT(*) FROM callmain WHERE callid=@p0", CallID)))
+                   F.ToolStripButton2.PerformClick()
+                   Assert.Contains("CALL REPORT DELETED SUCCESSFULLY..!!", Ui.Shown)
+                   Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM transdata WHERE vouchertype='Service' AND ledgerid=@p0", CustLedger)))
                End Sub)
     End Sub
 
