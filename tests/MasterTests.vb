@@ -350,8 +350,8 @@ Public Class MasterTests
 
     ''' <summary>
     ''' Ledger master: a new ledger under Sundry Debtors with its opening (a negative one refused), then
-    ''' recalled by name and its opening changed, then recalled and deleted (the form opened each time
-    ''' from Main, as it is a dialog).
+    ''' recalled by name and its opening changed, then recalled and deleted (the dialog opened again from
+    ''' Main each time: after a save the rebuilt form's name list shows empty rows under Mono).
     ''' </summary>
     <Fact>
     Public Sub LedgerMasterCreatesEditsAndDeletesALedgerAndRefusesANegativeOpening()

@@ -10,7 +10,7 @@ Public Class PayrollTests
     End Function
 
     <Fact>
-    Public Sub EmployeeDebitIsSavedForTheSalaryAndAnEmptyAmountRefused()
+    Public Sub EmployeeDebitIsSavedForTheSalaryDeletedAndAnEmptyAmountRefused()
         Ui.Run(Sub()
                    Dim EmpID As Integer
                    MasterTests.Open(Function(M) M.EmployeeDebitEntryToolStripMenuItem, Sub() EmpID = AddEmployee("Ravi", 1))
@@ -24,6 +24,9 @@ Public Class PayrollTests
                    F.SimpleButton1.PerformClick()
                    Assert.Equal(250D, CDec(Session.Scalar("SELECT debitamt FROM empdebit WHERE empid=@p0 and payid=0", EmpID)))
                    Assert.Equal(250D, CDec(F.DataGridView1.Item("AmountCol", RowOf(F.DataGridView1, "EmpNameCol", "Ravi")).Value))
+                   F.DataGridView1.CurrentCell = F.DataGridView1.Item("AmountCol", RowOf(F.DataGridView1, "EmpNameCol", "Ravi"))
+                   F.SimpleButton2.PerformClick()
+                   Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM empdebit WHERE empid=@p0", EmpID)))
                End Sub)
     End Sub
 
@@ -200,7 +203,7 @@ Public Class PayrollTests
     End Sub
 
     <Fact>
-    Public Sub PermissionIsSavedForTheEmployeeAndAnUnknownNameRefused()
+    Public Sub PermissionIsSavedForTheEmployeeRecalledAndDeletedAndAnUnknownNameRefused()
         Ui.Run(Sub()
                    Dim EmpID As Integer
                    MasterTests.Open(Function(M) M.EmployeePermissionEntryToolStripMenuItem, Sub() EmpID = AddEmployee("Karthik", 11))
@@ -219,6 +222,10 @@ Public Class PayrollTests
                    F.SimpleButton1.PerformClick()
                    Assert.Equal("Karthik", Session.Scalar("SELECT empname FROM emppermission WHERE empid=@p0 and reason='Bank work'", EmpID))
                    Assert.Equal("11:30", Session.Scalar("SELECT timeto FROM emppermission WHERE empid=@p0", EmpID))
+                   Pick(F.ComboBoxEdit2, CStr(Session.Scalar("SELECT permissionno FROM emppermission WHERE empid=@p0", EmpID)))
+                   Assert.Equal("Bank work", F.TextEdit4.Text)
+                   F.ToolStripButton2.PerformClick()
+                   Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM emppermission WHERE empid=@p0", EmpID)))
                End Sub)
     End Sub
 

@@ -173,19 +173,20 @@ Public Class ServiceTests
     End Sub
 
     <Fact>
-    Public Sub TourPlaceIsSavedOnceAndAnEmptyPlaceRefused()
+    Public Sub TourPlaceFromTheSalesRepToursButtonIsSavedOnceDeletedAndAnEmptyPlaceRefused()
         Ui.Run(Sub()
-                   Session.SignIn()
-                   Dim F = Session.Forms.MastTourPlace
-                   F.Show()
-                   Session.Press(F.TextEdit1, Keys.Enter)
-                   Assert.Contains("Please Type/Select TOUR PLACE..!!", Ui.Shown)
-                   For Each Round In {1, 2}
+                   MasterTests.Open(Function(M) M.SalesRepTourInfoToolStripMenuItem)
+                   For Each Round In {"Save", "Save", "Delete"}
+                       Session.Forms.SalesRepTour.ToolStripButton4.PerformClick()
+                       Dim F = Session.Forms.MastTourPlace
+                       Session.Press(F.TextEdit1, Keys.Enter)
+                       Assert.Contains("Please Type/Select TOUR PLACE..!!", Ui.Shown)
                        F.TextEdit1.Text = "Madurai"
                        Session.Press(F.TextEdit1, Keys.Enter)
-                       F.SimpleButton1.PerformClick()
+                       If Round = "Save" Then F.SimpleButton1.PerformClick() Else F.ToolStripButton2.PerformClick()
+                       Assert.Equal(If(Round = "Save", 1, 0), CInt(Session.Scalar("SELECT COUNT(*) FROM mastplace WHERE place='Madurai'")))
+                       F.Close()
                    Next
-                   Assert.Equal(1, CInt(Session.Scalar("SELECT COUNT(*) FROM mastplace WHERE place='Madurai'")))
                End Sub)
     End Sub
 
@@ -312,7 +313,7 @@ Public Class ServiceTests
     End Sub
 
     <Fact>
-    Public Sub NewCalendarIsSavedSharedAndAnEmptyNameRefused()
+    Public Sub NewCalendarIsSavedSharedRecalledAndDeletedAndAnEmptyNameRefused()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.ToolStripMenuItem117)
                    Dim F = Session.Forms.CalendarNew
@@ -330,6 +331,15 @@ Public Class ServiceTests
                    Assert.Contains("Saved Successfully...!", Ui.Shown)
                    Assert.True(CBool(Session.Scalar("SELECT shared FROM calendarmast WHERE calendar='Field Visits'")))
                    Assert.Equal("Engineers on site", Session.Scalar("SELECT description FROM calendarmast WHERE calendar='Field Visits'"))
+                   F.Close()
+                   Session.Forms.Main.ToolStripMenuItem117.PerformClick()
+                   F = Session.Forms.CalendarNew
+                   F.ComboBoxEdit1.Text = "Field"
+                   F.DataGridView1.CurrentCell = F.DataGridView1.Item("CalendarCol", RowOf(F.DataGridView1, "CalendarCol", "Field Visits"))
+                   Session.Press(F.DataGridView1, Keys.Enter)
+                   Assert.Equal("Engineers on site", F.TextBox1.Text)
+                   F.ToolStripButton2.PerformClick()
+                   Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM calendarmast WHERE calendar='Field Visits'")))
                End Sub)
     End Sub
 End Class

@@ -204,6 +204,29 @@ Public Class SubContractTests
     End Sub
 
     <Fact>
+    Public Sub SubOrderPaymentPaysTheBillByCashRecallsAndDeletesItAndRefusesNoBillTicked()
+        Ui.Run(Sub()
+                   Dim M = StockTests.Main(Sub() Data("Raja Works", "Contractor"))
+                   AddSubBill(M)
+                   M.PaymentToolStripMenuItem1.PerformClick()
+                   Dim F = Session.Forms.SubPayment
+                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Raja Works", "TextEdit7=96", "ComboBoxEdit2=Billwise", "CheckEdit1=", "CheckEdit1=[x]")
+                   F.SimpleButton1.PerformClick()
+                   Saw("NO SINGLE SUB ORDER BILL SELECTED FOR THIS PAYMENT..! PLEASE SELECT AT LEAST ONE PURCHASE BILL..!!")
+                   Saw("Saved Successfully..!!")
+                   Assert.True(CBool(Session.Scalar("SELECT ispaid FROM subbillmain WHERE subbillno='CB-1'")))
+                   Assert.Equal(96D, CDec(Session.Scalar("SELECT SUM(credit) FROM transdata WHERE ledgername='Cash' and vouchertype='Sub Payment'")))
+                   Assert.Equal(96D, CDec(Session.Scalar("SELECT SUM(debit) FROM transdata WHERE ledgername='Raja Works'")))
+                   F.ComboBoxEdit1.Focus()
+                   Picks.Pick(F.ComboBoxEdit1, CStr(Session.Scalar("SELECT paymentrefno FROM subpayment")))
+                   Assert.Equal("Raja Works", F.TextEdit2.Text)
+                   F.ToolStripButton3.PerformClick()
+                   Saw("DELETED Successfully..!!")
+                   Assert.False(CBool(Session.Scalar("SELECT ispaid FROM subbillmain WHERE subbillno='CB-1'")))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub JobCardSavesAnOrderWithItsRawLotsRecallsAndDeletesItAndRefusesAnEmptyReference()
         Ui.Run(Sub()
                    AddJobCard(StockTests.Main(Sub() Data("Card Buyer", "Job Work")))

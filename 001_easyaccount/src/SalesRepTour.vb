@@ -920,6 +920,7 @@ ErrorHandler:
 
     End Sub
     Private Sub ToolStripButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton4.Click
+        MastTourPlace.Show()
     End Sub
     ''' <summary>
     ''' Refreshed on click so the numbers follow the popup's current company and rep.

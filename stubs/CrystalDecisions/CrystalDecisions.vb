@@ -177,7 +177,7 @@ Namespace CrystalDecisions.Windows.Forms
         Public Property ActiveViewIndex As Integer
         Public Property DisplayGroupTree As Boolean
         Public Property ShowGroupTreeButton As Boolean
-        Public Property SelectionFormula As String = ""
+        Private MySelection As String = ""
         Public Property ViewTimeSelectionFormula As String = ""
         Public Sub New()
             Controls.Add(ReportText)
@@ -188,6 +188,16 @@ Namespace CrystalDecisions.Windows.Forms
             End Get
             Set(ByVal value As Object)
                 MySource = value
+                RefreshReport()
+            End Set
+        End Property
+        ' The forms set the selection after the report: the text shown follows it.
+        Public Property SelectionFormula As String
+            Get
+                Return MySelection
+            End Get
+            Set(ByVal value As String)
+                MySelection = value
                 RefreshReport()
             End Set
         End Property
