@@ -5,7 +5,7 @@ Public Class PayrollTests
 
     ''' <summary>An employee as the employee master keeps it; returns the new empid.</summary>
     Private Shared Function AddEmployee(ByVal Name As String, ByVal SlNo As Integer) As Integer
-        Return CInt(Session.Scalar("INSERT INTO empmaster (compid, empname, empcode, designation, department, grade, active, slno, doj, dob, basicsalary, da, hra, netsalary, salarytype, applypf, pfno) OUTPUT INSERTED.EmpID VALUES (@p0, @p1, @p2, 'Clerk', 'Office', 'A', 'True', @p3, '04/01/2020', '04/15/1990', 1000, 200, 100, 1300, 'Monthly', 'True', @p2)",
+        Return CInt(Session.Scalar("INSERT INTO empmaster (compid, compname, empname, empcode, designation, department, grade, active, slno, doj, dob, basicsalary, da, hra, netsalary, salarytype, applypf, pfno) OUTPUT INSERTED.EmpID VALUES (@p0, 'Demo Company', @p1, @p2, 'Clerk', 'Office', 'A', 'True', @p3, '04/01/2020', '04/15/1990', 1000, 200, 100, 1300, 'Monthly', 'True', @p2)",
                                    GeneralSetting.MyCompanyID, Name, "E" & SlNo, SlNo))
     End Function
 
@@ -222,6 +222,7 @@ Public Class PayrollTests
                    F.SimpleButton1.PerformClick()
                    Assert.Equal("Karthik", Session.Scalar("SELECT empname FROM emppermission WHERE empid=@p0 and reason='Bank work'", EmpID))
                    Assert.Equal("11:30", Session.Scalar("SELECT timeto FROM emppermission WHERE empid=@p0", EmpID))
+                   GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F.ComboBoxEdit2, {EventArgs.Empty})
                    Pick(F.ComboBoxEdit2, CStr(Session.Scalar("SELECT permissionno FROM emppermission WHERE empid=@p0", EmpID)))
                    Assert.Equal("Bank work", F.TextEdit4.Text)
                    F.ToolStripButton2.PerformClick()

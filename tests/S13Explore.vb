@@ -106,19 +106,19 @@ Public Class S13Explore
             Case "suborder"
                 SubContractTests.Data("Raja Works", "Contractor")
                 Session.Forms.Main.Show()
-                SubContractTests.AddSubOrder(Session.Forms.Main)
+                SubContractTests.AddSubOrder(Session.Forms.Main, "Raja Works")
                 Session.Forms.SubOrder.Close()
             Case "subbill"
                 SubContractTests.Data("Raja Works", "Contractor")
                 Session.Forms.Main.Show()
-                SubContractTests.AddSubOrder(Session.Forms.Main)
-                SubContractTests.AddReceipt(Session.Forms.Main)
+                SubContractTests.AddSubOrder(Session.Forms.Main, "Raja Works")
+                SubContractTests.AddReceipt(Session.Forms.Main, "Raja Works")
                 Session.Scalar("INSERT INTO LedgerMast (LedgerName, GroupID, CompID, Reserved, Active, IsDutyTax, DTTax, sortno) SELECT 'Stitching Charges', GroupID, @p0, 'False', 'True', 'False', 0, 0 FROM GrpMast WHERE GroupName = 'Job Work Expense' AND CompID = @p0", GeneralSetting.MyCompanyID)
                 Session.Scalar("INSERT INTO LedgerMastYear (LedgerID, Year, OpBalance, DrCr, CompID, CurBalance, CurDrCr, IsModified) SELECT LedgerID, @p0, 0, 'Dr', CompID, 0, 'Dr', 'True' FROM LedgerMast WHERE LedgerName='Stitching Charges'", CompSetModule.CurAcYear)
             Case "subpay"
                 SubContractTests.Data("Raja Works", "Contractor")
                 Session.Forms.Main.Show()
-                SubContractTests.AddSubBill(Session.Forms.Main)
+                SubContractTests.AddSubBill(Session.Forms.Main, "Raja Works")
                 Session.Forms.SubBill.Close()
             Case "sub"
                 SalesTests.Accounts() : SalesTests.Party("Raja Works", "Contractor") : SalesTests.Item("J01", "Shirt", 50) : SalesTests.Item("J02", "Cloth", 20)

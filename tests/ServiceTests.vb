@@ -284,7 +284,7 @@ Public Class ServiceTests
     End Sub
 
     <Fact>
-    Public Sub SalesRepTourSavesTheDaysPlacesAndRefusesAnEndBeforeTheStart()
+    Public Sub SalesRepTourSavesTheDaysPlacesIsRecalledAndDeletedAndRefusesAnEndBeforeTheStart()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.SalesRepTourInfoToolStripMenuItem,
                                     Sub()
@@ -309,6 +309,10 @@ Public Class ServiceTests
                    F.SimpleButton3.PerformClick()
                    Assert.Equal("Salem", Session.Scalar("SELECT place FROM salesreptour WHERE empname='Vijay' and date='08/04/2026'"))
                    Assert.Equal("Full Day", Session.Scalar("SELECT tourday FROM salesreptour WHERE empname='Vijay' and date='08/04/2026'"))
+                   Pick(F.ComboBoxEdit3, CStr(Session.Scalar("SELECT tourno FROM salesreptour WHERE empname='Vijay'")))
+                   Assert.Equal("Salem", F.DataGridView1.Item("TourCol", 0).Value)
+                   F.ToolStripButton2.PerformClick()
+                   Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM salesreptour WHERE empname='Vijay'")))
                End Sub)
     End Sub
 

@@ -130,25 +130,25 @@ Public Class StockTests
     <Fact>
     Public Sub ProductionEntrySavesTheDaysOutputOfAJobCardLotWhichTheProductionReportTotals()
         Ui.Run(Sub()
-                   Dim M = Main(Sub() SubContractTests.Data("Card Buyer", "Job Work"))
-                   SubContractTests.AddJobCard(M)
+                   Dim M = Main(Sub() SubContractTests.Data("Mill Buyer", "Job Work"))
+                   SubContractTests.AddJobCard(M, "Mill Buyer", "PR-3", "L3")
                    M.ProductionEntryToolStripMenuItem.PerformClick()
                    Dim F = Session.Forms.DailyPro
-                   Entry.Fill(F, F.GroupControl3, "TextEdit1=PR-1", "TextEdit2=L1", "TextEdit3=0", "TextEdit3=3", "TextEdit1=")
+                   Entry.Fill(F, F.GroupControl3, "TextEdit1=PR-3", "TextEdit2=L3", "TextEdit3=0", "TextEdit3=3", "TextEdit1=")
                    F.SimpleButton1.PerformClick()
                    Assert.Contains("Please Type Cloth PRODUCTION QUANTITY..!", Ui.Shown)
                    Assert.Contains("Saved Successfully..!!", Ui.Shown)
-                   Assert.Equal(3D, CDec(Session.Scalar("SELECT proqty FROM dailypro WHERE lot='L1' and partyrefno='PR-1'")))
+                   Assert.Equal(3D, CDec(Session.Scalar("SELECT proqty FROM dailypro WHERE lot='L3' and partyrefno='PR-3'")))
                    M.ToolStripMenuItem101.PerformClick()
                    Dim P = Session.Forms.RptPro
                    P.SimpleButton1.PerformClick()
-                   Assert.Equal("L1", P.DataGridView1.Item("LotCol", 0).Value)
+                   Assert.Equal("L3", P.DataGridView1.Item("LotCol", 0).Value)
                    Assert.Equal("Total : 3.000", P.LabelControl3.Text)
                    Dim D = Session.Forms.DailyPro
                    Session.Press(D.DateEdit1, Keys.Enter)
-                   Assert.Equal("L1", D.DataGridView1.Item("lotcol", 0).Value)
+                   Assert.Equal("L3", D.DataGridView1.Item("lotcol", 0).Value)
                    D.ToolStripButton3.PerformClick()
-                   Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM dailypro WHERE lot='L1'")))
+                   Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM dailypro WHERE lot='L3'")))
                End Sub)
     End Sub
 

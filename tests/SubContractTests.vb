@@ -8,17 +8,17 @@ Public Class SubContractTests
         Assert.True(Ui.Shown.Contains(Text), Text & " was not shown; shown: " & String.Join(" | ", Ui.Shown))
     End Sub
 
-    ''' <summary>A job work customer or sub-order contractor with its ledger, and two items: a finished one and its raw cloth.</summary>
+    ''' <summary>A job work customer or sub-order contractor of its own with its ledger, and the two items once: a finished shirt and its raw cloth.</summary>
     Friend Shared Sub Data(ByVal Party As String, ByVal Type As String)
-        SalesTests.Accounts() : SalesTests.Party(Party, Type) : SalesTests.Item("J01", "Shirt", 50) : SalesTests.Item("J02", "Cloth", 20)
+        SalesTests.Accounts() : SalesTests.Party(Party, Type)
+        If Session.Scalar("SELECT COUNT(*) FROM itemmaster WHERE itemname='Shirt'") = 0 Then SalesTests.Item("J01", "Shirt", 50) : SalesTests.Item("J02", "Cloth", 20)
     End Sub
 
-    ''' <summary>A job card of Card Buyer for 10 shirts, with lot L1 of 5 cloth, made through JobCard as a user makes it.</summary>
-    Friend Shared Sub AddJobCard(ByVal M As Main)
-        M.JobCardToolStripMenuItem.PerformClick()
-        Dim F = Session.Forms.JobCard
-        Entry.Fill(F, F.GroupControl5, "TextEdit2=Card Buyer", "TextEdit1=", "TextEdit1=PR-1", "TextEdit18=J01", "TextEdit19=Shirt", "TextEdit20=10", "ComboBoxEdit5=Stitching", "TextEdit10=J02", "TextEdit22=Cloth", "TextEdit7=L1", "TextEdit23=5", "TextEdit10=")
-        F.SimpleButton1.PerformClick()
+    ''' <summary>A ledger under one of the seeded groups by its group name (Job Work Income, Job Work Expense), made once.</summary>
+    Private Shared Sub GroupLedger(ByVal Name As String, ByVal GroupName As String)
+        If Session.Scalar("SELECT COUNT(*) FROM ledgermast WHERE ledgername=@p0", Name) > 0 Then Return
+        Session.Scalar("INSERT INTO LedgerMast (LedgerName, GroupID, CompID, Reserved, Active, IsDutyTax, DTTax, sortno) SELECT @p0, GroupID, @p1, 'False', 'True', 'False', 0, 0 FROM GrpMast WHERE GroupName = @p2 AND CompID = @p1", Name, GeneralSetting.MyCompanyID, GroupName)
+        Session.Scalar("INSERT INTO LedgerMastYear (LedgerID, Year, OpBalance, DrCr, CompID, CurBalance, CurDrCr, IsModified) SELECT LedgerID, @p0, 0, 'Dr', CompID, 0, 'Dr', 'True' FROM LedgerMast WHERE LedgerName = @p1", CompSetModule.CurAcYear, Name)
     End Sub
 
     ''' <summary>Recalls a saved entry as the user does: a click on the number box lists the numbers, then one is picked.</summary>
@@ -27,18 +27,71 @@ Public Class SubContractTests
         Picks.Pick(Box, CStr(Number))
     End Sub
 
+    ''' <summary>The customer's job card (party reference Ref) for 10 shirts, with lot Lot of 5 cloth, made through JobCard as a user makes it.</summary>
+    Friend Shared Sub AddJobCard(ByVal M As Main, ByVal Party As String, ByVal Ref As String, ByVal Lot As String)
+        M.JobCardToolStripMenuItem.PerformClick()
+        Dim F = Session.Forms.JobCard
+        Entry.Fill(F, F.GroupControl5, "TextEdit2=" & Party, "TextEdit1=", "TextEdit1=" & Ref, "TextEdit18=J01", "TextEdit19=Shirt", "TextEdit20=10", "ComboBoxEdit5=Stitching", "TextEdit10=J02", "TextEdit22=Cloth", "TextEdit7=" & Lot, "TextEdit23=5", "TextEdit10=")
+        F.SimpleButton1.PerformClick()
+    End Sub
+
+    ''' <summary>The contractor's sub-order for 10 shirts, with 5 cloth as its raw item, made through SubOrder as a user makes it.</summary>
+    Friend Shared Sub AddSubOrder(ByVal M As Main, ByVal Party As String)
+        M.SubOrderToolStripMenuItem.PerformClick()
+        Dim F = Session.Forms.SubOrder
+        Entry.Fill(F, F.GroupControl5, "TextEdit2=" & Party, "TextEdit18=J01", "TextEdit19=Shirt", "TextEdit20=0", "TextEdit20=10", "ComboBoxEdit5=Stitching", "TextEdit10=J02", "TextEdit22=Cloth", "TextEdit23=5", "TextEdit10=")
+        F.SimpleButton1.PerformClick()
+    End Sub
+
+    ''' <summary>8 shirts received from the contractor against its sub-order on challan IN-9, made through SubInDC as a user makes it.</summary>
+    Friend Shared Sub AddReceipt(ByVal M As Main, ByVal Party As String, ParamArray Values() As String)
+        M.InputDCToolStripMenuItem.PerformClick()
+        Dim F = Session.Forms.SubInDC
+        Dim Order = CStr(Session.Scalar("SELECT suborderno FROM subordermain WHERE contractorname=@p0", Party))
+        Entry.Fill(F, F.GroupControl5, {"TextEdit2=" & Party, "TextEdit7=IN-9", "TextEdit15=" & Order, "TextEdit19=Shirt"}.Concat(Values).Concat({"TextEdit20=8", "TextEdit16=0", "TextEdit15="}).ToArray())
+        F.SimpleButton1.PerformClick()
+    End Sub
+
+    ''' <summary>The contractor's credit bill CB-1 for 8 shirts at 12, charged to Stitching Charges, made through SubBill as a user makes it.</summary>
+    Friend Shared Sub AddSubBill(ByVal M As Main, ByVal Party As String, ParamArray Values() As String)
+        GroupLedger("Stitching Charges", "Job Work Expense")
+        M.SubOrderBillToolStripMenuItem.PerformClick()
+        Dim F = Session.Forms.SubBill
+        F.ComboBoxEdit9.SelectedIndex = 1
+        Entry.Fill(F, F.GroupControl5, {"TextEdit2=" & Party, "TextEdit26=CB-1", "TextEdit19=Shirt"}.Concat(Values).Concat({"TextEdit20=8", "TextEdit22=12", "TextEdit19="}).ToArray())
+        F.SimpleButton1.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub JobCardSavesAnOrderWithItsRawLotsRecallsAndDeletesItAndRefusesAnEmptyReference()
+        Ui.Run(Sub()
+                   AddJobCard(StockTests.Main(Sub() Data("Card Buyer", "Job Work")), "Card Buyer", "PR-1", "L1")
+                   Saw("Please Type PARTY REFERENCE NUMBER FOR THIS JOB CARD..!!")
+                   Saw("New JOB WORK ORDER SAVED Successfully..!!")
+                   Assert.Equal(10D, CDec(Session.Scalar("SELECT qty FROM jobcardmain WHERE partyrefno='PR-1' and customername='Card Buyer'")))
+                   Assert.Equal(5D, CDec(Session.Scalar("SELECT qty FROM jobcardsub WHERE lot='L1' and itemname='Cloth'")))
+                   Dim F = Session.Forms.JobCard
+                   Recall(F.ComboBoxEdit1, Session.Scalar("SELECT jobcardno FROM jobcardmain WHERE partyrefno='PR-1'"))
+                   Assert.Equal("Card Buyer", F.TextEdit2.Text)
+                   Assert.Equal("L1", F.DGVRaw.Item("lotcol2", 0).Value)
+                   F.ToolStripButton2.PerformClick()
+                   Saw("Deleted Successfully..!!")
+                   Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM jobcardsub WHERE lot='L1'")))
+               End Sub)
+    End Sub
+
     <Fact>
     Public Sub RawMaterialInwardSavesRecallsAndDeletesAChallanAndRefusesAnEmptyChallanNumber()
         Ui.Run(Sub()
-                   StockTests.Main(Sub() Data("Card Buyer", "Job Work")).RawMaterialInwardToolStripMenuItem.PerformClick()
+                   StockTests.Main(Sub() Data("Inward Buyer", "Job Work")).RawMaterialInwardToolStripMenuItem.PerformClick()
                    Dim F = Session.Forms.JobInDC
-                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Card Buyer", "TextEdit7=", "TextEdit7=IN-1", "TextEdit19=Cloth", "TextEdit20=5", "TextEdit19=")
+                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Inward Buyer", "TextEdit7=", "TextEdit7=IN-1", "TextEdit19=Cloth", "TextEdit20=5", "TextEdit19=")
                    F.SimpleButton1.PerformClick()
                    Saw("Please Type SUB ORDER FINISHED INWARD DELIVERY CHALLAN NO..!!")
                    Saw("Saved Successfully..!!")
                    Assert.Equal(5D, CDec(Session.Scalar("SELECT jobindcsub.qty FROM jobindcsub INNER JOIN jobindcmain ON jobindcmain.jobindcid=jobindcsub.jobindcid WHERE jobindcmain.dcno='IN-1' and jobindcsub.itemname='Cloth'")))
                    Recall(F.ComboBoxEdit1, Session.Scalar("SELECT dcrefno FROM jobindcmain WHERE dcno='IN-1'"))
-                   Assert.Equal("Card Buyer", F.TextEdit2.Text)
+                   Assert.Equal("Inward Buyer", F.TextEdit2.Text)
                    Assert.Equal("Cloth", F.DataGridView1.Item("itemnamecol", 0).Value)
                    F.ToolStripButton2.PerformClick()
                    Saw("Deleted Successfully..!!")
@@ -49,199 +102,174 @@ Public Class SubContractTests
     <Fact>
     Public Sub OutwardDCSavesTheLotReturnedRecallsAndDeletesItAndRefusesANoughtQuantity()
         Ui.Run(Sub()
-                   Dim M = StockTests.Main(Sub() Data("Card Buyer", "Job Work"))
-                   AddJobCard(M)
+                   Dim M = StockTests.Main(Sub() Data("Outward Buyer", "Job Work"))
+                   AddJobCard(M, "Outward Buyer", "PR-2", "L2")
                    M.OutwardDCToolStripMenuItem.PerformClick()
                    Dim F = Session.Forms.JobOutDC
-                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Card Buyer", "TextEdit7=OUT-1", "TextEdit18=PR-1", "TextEdit19=L1", "TextEdit20=0", "TextEdit20=4", "TextEdit18=")
+                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Outward Buyer", "TextEdit7=OUT-1", "TextEdit18=PR-2", "TextEdit19=L2", "TextEdit20=0", "TextEdit20=4", "TextEdit18=")
                    F.SimpleButton1.PerformClick()
                    Saw("Please Type Cloth QUANTITY..!!")
                    Saw("Saved Successfully..!!")
-                   Assert.Equal(4D, CDec(Session.Scalar("SELECT joboutdcsub.qty FROM joboutdcsub INNER JOIN joboutdcmain ON joboutdcmain.jobdcid=joboutdcsub.jobdcid WHERE joboutdcmain.dcno='OUT-1' and joboutdcsub.lot='L1'")))
+                   Assert.Equal(4D, CDec(Session.Scalar("SELECT joboutdcsub.qty FROM joboutdcsub INNER JOIN joboutdcmain ON joboutdcmain.jobdcid=joboutdcsub.jobdcid WHERE joboutdcmain.dcno='OUT-1' and joboutdcsub.lot='L2'")))
                    Recall(F.ComboBoxEdit1, Session.Scalar("SELECT dcrefno FROM joboutdcmain WHERE dcno='OUT-1'"))
-                   Assert.Equal("PR-1", F.DataGridView1.Item("partyrefnocol", 0).Value)
+                   Assert.Equal("PR-2", F.DataGridView1.Item("partyrefnocol", 0).Value)
                    F.ToolStripButton2.PerformClick()
                    Saw("Deleted Successfully..!!")
                    Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM joboutdcmain WHERE dcno='OUT-1'")))
                End Sub)
     End Sub
 
-    ''' <summary>A ledger under one of the seeded groups by its group name (Job Work Income, Job Work Expense).</summary>
-    Private Shared Sub GroupLedger(ByVal Name As String, ByVal GroupName As String)
-        Session.Scalar("INSERT INTO LedgerMast (LedgerName, GroupID, CompID, Reserved, Active, IsDutyTax, DTTax, sortno) SELECT @p0, GroupID, @p1, 'False', 'True', 'False', 0, 0 FROM GrpMast WHERE GroupName = @p2 AND CompID = @p1", Name, GeneralSetting.MyCompanyID, GroupName)
-        Session.Scalar("INSERT INTO LedgerMastYear (LedgerID, Year, OpBalance, DrCr, CompID, CurBalance, CurDrCr, IsModified) SELECT LedgerID, @p0, 0, 'Dr', CompID, 0, 'Dr', 'True' FROM LedgerMast WHERE LedgerName = @p1", CompSetModule.CurAcYear, Name)
-    End Sub
-
     <Fact>
     Public Sub JobWorkBillSavesACashBillPostsItRecallsAndDeletesItAndRefusesANoughtQuantity()
         Ui.Run(Sub()
                    StockTests.Main(Sub()
-                                       Data("Card Buyer", "Job Work")
+                                       Data("Bill Buyer", "Job Work")
                                        GroupLedger("Job Work Charges", "Job Work Income")
                                    End Sub).JobWorkBillToolStripMenuItem.PerformClick()
                    Dim F = Session.Forms.JobBill
-                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Card Buyer", "TextEdit19=Shirt", "TextEdit20=0", "TextEdit20=4", "TextEdit22=15", "TextEdit19=")
+                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Bill Buyer", "TextEdit19=Shirt", "TextEdit20=0", "TextEdit20=4", "TextEdit22=15", "TextEdit19=")
                    F.SimpleButton1.PerformClick()
                    Saw("Please Type Shirt QUANTITY..!!")
                    Saw("Saved Successfully..!!")
-                   Assert.Equal(60D, CDec(Session.Scalar("SELECT billamount FROM jobbillmain WHERE customername='Card Buyer'")))
+                   Assert.Equal(60D, CDec(Session.Scalar("SELECT billamount FROM jobbillmain WHERE customername='Bill Buyer'")))
                    Assert.Equal(60D, CDec(Session.Scalar("SELECT SUM(credit) FROM transdata WHERE ledgername='Job Work Charges'")))
-                   Recall(F.ComboBoxEdit1, Session.Scalar("SELECT jobbillrefno FROM jobbillmain WHERE customername='Card Buyer'"))
+                   Recall(F.ComboBoxEdit1, Session.Scalar("SELECT jobbillrefno FROM jobbillmain WHERE customername='Bill Buyer'"))
                    Assert.Equal("Shirt", F.DataGridView1.Item("itemnamecol", 0).Value)
                    F.ToolStripButton2.PerformClick()
                    Saw("Deleted Successfully..!!")
-                   Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM jobbillmain")))
+                   Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM jobbillmain WHERE customername='Bill Buyer'")))
                    Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM transdata WHERE ledgername='Job Work Charges'")))
                End Sub)
-    End Sub
-
-    ''' <summary>A sub-order to Raja Works for 10 shirts, with 5 cloth as its raw item, made through SubOrder as a user makes it.</summary>
-    Friend Shared Sub AddSubOrder(ByVal M As Main)
-        M.SubOrderToolStripMenuItem.PerformClick()
-        Dim F = Session.Forms.SubOrder
-        Entry.Fill(F, F.GroupControl5, "TextEdit2=Raja Works", "TextEdit18=J01", "TextEdit19=Shirt", "TextEdit20=0", "TextEdit20=10", "ComboBoxEdit5=Stitching", "TextEdit10=J02", "TextEdit22=Cloth", "TextEdit23=5", "TextEdit10=")
-        F.SimpleButton1.PerformClick()
     End Sub
 
     <Fact>
     Public Sub SubOrderSavesAnOrderWithItsRawItemsRecallsAndDeletesItAndRefusesANoughtQuantity()
         Ui.Run(Sub()
-                   AddSubOrder(StockTests.Main(Sub() Data("Raja Works", "Contractor")))
+                   AddSubOrder(StockTests.Main(Sub() Data("Order Works", "Contractor")), "Order Works")
                    Saw("Please Type Shirt QUANTITY..!!")
                    Saw("New JOB WORK ORDER SAVED Successfully..!!")
-                   Assert.Equal(10D, CDec(Session.Scalar("SELECT qty FROM subordermain WHERE contractorname='Raja Works'")))
-                   Assert.Equal(5D, CDec(Session.Scalar("SELECT qty FROM subordersub WHERE itemname='Cloth'")))
+                   Assert.Equal(10D, CDec(Session.Scalar("SELECT qty FROM subordermain WHERE contractorname='Order Works'")))
+                   Assert.Equal(5D, CDec(Session.Scalar("SELECT subordersub.qty FROM subordersub INNER JOIN subordermain ON subordermain.suborderid=subordersub.suborderid WHERE contractorname='Order Works' and subordersub.itemname='Cloth'")))
                    Dim F = Session.Forms.SubOrder
-                   Recall(F.ComboBoxEdit1, Session.Scalar("SELECT suborderno FROM subordermain WHERE contractorname='Raja Works'"))
-                   Assert.Equal("Raja Works", F.TextEdit2.Text)
+                   Recall(F.ComboBoxEdit1, Session.Scalar("SELECT suborderno FROM subordermain WHERE contractorname='Order Works'"))
+                   Assert.Equal("Order Works", F.TextEdit2.Text)
                    Assert.Equal("Cloth", F.DGVRaw.Item("itemnamecol2", 0).Value)
                    F.ToolStripButton2.PerformClick()
                    Saw("Deleted Successfully..!!")
-                   Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM subordersub")))
+                   Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM subordermain WHERE contractorname='Order Works'")))
                End Sub)
-    End Sub
-
-    ''' <summary>5 cloth issued to Raja Works on a direct challan OUT-9 for 10 shirts, made through SubOutDC as a user makes it.</summary>
-    Friend Shared Sub AddIssue(ByVal M As Main, ParamArray Values() As String)
-        M.ItemReturnToolStripMenuItem.PerformClick()
-        Dim F = Session.Forms.SubOutDC
-        Entry.Fill(F, F.GroupControl5, {"TextEdit2=Raja Works", "TextEdit7=OUT-9", "TextEdit22=Shirt", "TextEdit17=10", "ComboBoxEdit10=Stitching", "TextEdit19=Cloth"}.Concat(Values).Concat({"TextEdit20=5", "TextEdit18="}).ToArray())
-        F.SimpleButton1.PerformClick()
     End Sub
 
     <Fact>
     Public Sub ItemIssueSavesADirectChallanToTheContractorRecallsAndDeletesItAndRefusesANoughtQuantity()
         Ui.Run(Sub()
-                   AddIssue(StockTests.Main(Sub() Data("Raja Works", "Contractor")), "TextEdit20=0")
+                   StockTests.Main(Sub() Data("Issue Works", "Contractor")).ItemReturnToolStripMenuItem.PerformClick()
+                   Dim F = Session.Forms.SubOutDC
+                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Issue Works", "TextEdit7=OUT-9", "TextEdit22=Shirt", "TextEdit17=10", "ComboBoxEdit10=Stitching", "TextEdit19=Cloth", "TextEdit20=0", "TextEdit20=5", "TextEdit18=")
+                   F.SimpleButton1.PerformClick()
                    Saw("Please Type Cloth QUANTITY..!!")
                    Saw("Saved Successfully..!!")
                    Assert.Equal(5D, CDec(Session.Scalar("SELECT suboutdcsub.qty FROM suboutdcsub INNER JOIN suboutdcmain ON suboutdcmain.subdcid=suboutdcsub.subdcid WHERE suboutdcmain.dcno='OUT-9' and suboutdcsub.itemname='Cloth'")))
                    Assert.Equal(0, CInt(Session.Scalar("SELECT subbillid FROM suboutdcmain WHERE dcno='OUT-9'")))
-                   Dim F = Session.Forms.SubOutDC
                    Recall(F.ComboBoxEdit1, Session.Scalar("SELECT dcrefno FROM suboutdcmain WHERE dcno='OUT-9'"))
                    Assert.Equal("Shirt", F.TextEdit22.Text)
                    Assert.Equal("Cloth", F.DataGridView1.Item("itemnamecol", 0).Value)
                    F.ToolStripButton2.PerformClick()
                    Saw("Deleted Successfully..!!")
-                   Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM suboutdcmain")))
+                   Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM suboutdcmain WHERE dcno='OUT-9'")))
                End Sub)
-    End Sub
-
-    ''' <summary>8 shirts received from Raja Works against the sub-order on challan IN-9, made through SubInDC as a user makes it.</summary>
-    Friend Shared Sub AddReceipt(ByVal M As Main, ParamArray Values() As String)
-        M.InputDCToolStripMenuItem.PerformClick()
-        Dim F = Session.Forms.SubInDC
-        Entry.Fill(F, F.GroupControl5, {"TextEdit2=Raja Works", "TextEdit7=IN-9", "TextEdit15=1", "TextEdit19=Shirt"}.Concat(Values).Concat({"TextEdit20=8", "TextEdit16=0", "TextEdit15="}).ToArray())
-        F.SimpleButton1.PerformClick()
     End Sub
 
     <Fact>
     Public Sub InputDCSavesTheFinishedItemsReceivedAgainstTheOrderRecallsAndDeletesThemAndRefusesANoughtQuantity()
         Ui.Run(Sub()
-                   Dim M = StockTests.Main(Sub() Data("Raja Works", "Contractor"))
-                   AddSubOrder(M)
-                   AddReceipt(M, "TextEdit20=0")
+                   Dim M = StockTests.Main(Sub() Data("Receipt Works", "Contractor"))
+                   AddSubOrder(M, "Receipt Works")
+                   AddReceipt(M, "Receipt Works", "TextEdit20=0")
                    Saw("Please Type Shirt OK QUANTITY..!!")
                    Saw("Saved Successfully..!!")
-                   Assert.Equal(8D, CDec(Session.Scalar("SELECT subindcsub.qty FROM subindcsub INNER JOIN subindcmain ON subindcmain.subdcid=subindcsub.subdcid WHERE subindcmain.dcno='IN-9' and subindcsub.itemname='Shirt'")))
-                   Assert.Equal(0, CInt(Session.Scalar("SELECT subbillid FROM subindcmain WHERE dcno='IN-9'")))
+                   Assert.Equal(8D, CDec(Session.Scalar("SELECT subindcsub.qty FROM subindcsub INNER JOIN subindcmain ON subindcmain.subdcid=subindcsub.subdcid WHERE subindcmain.contractorname='Receipt Works' and subindcsub.itemname='Shirt'")))
+                   Assert.Equal(0, CInt(Session.Scalar("SELECT subbillid FROM subindcmain WHERE contractorname='Receipt Works'")))
                    Dim F = Session.Forms.SubInDC
-                   Recall(F.ComboBoxEdit1, Session.Scalar("SELECT dcrefno FROM subindcmain WHERE dcno='IN-9'"))
+                   Recall(F.ComboBoxEdit1, Session.Scalar("SELECT dcrefno FROM subindcmain WHERE contractorname='Receipt Works'"))
                    Assert.Equal("Shirt", F.DataGridView1.Item("itemnamecol", 0).Value)
                    F.ToolStripButton2.PerformClick()
                    Saw("Deleted Successfully..!!")
-                   Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM subindcmain")))
+                   Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM subindcmain WHERE contractorname='Receipt Works'")))
                End Sub)
-    End Sub
-
-    ''' <summary>Raja Works' credit bill CB-1 for 8 shirts at 12, charged to Stitching Charges, made through SubBill as a user makes it.</summary>
-    Friend Shared Sub AddSubBill(ByVal M As Main, ParamArray Values() As String)
-        GroupLedger("Stitching Charges", "Job Work Expense")
-        M.SubOrderBillToolStripMenuItem.PerformClick()
-        Dim F = Session.Forms.SubBill
-        F.ComboBoxEdit9.SelectedIndex = 1
-        Entry.Fill(F, F.GroupControl5, {"TextEdit2=Raja Works", "TextEdit26=CB-1", "TextEdit19=Shirt"}.Concat(Values).Concat({"TextEdit20=8", "TextEdit22=12", "TextEdit19="}).ToArray())
-        F.SimpleButton1.PerformClick()
     End Sub
 
     <Fact>
     Public Sub SubOrderBillSavesACreditBillPostsItRecallsAndDeletesItAndRefusesANoughtQuantity()
         Ui.Run(Sub()
-                   AddSubBill(StockTests.Main(Sub() Data("Raja Works", "Contractor")), "TextEdit20=0")
+                   AddSubBill(StockTests.Main(Sub() Data("Bill Works", "Contractor")), "Bill Works", "TextEdit20=0")
                    Saw("Please Type Shirt QUANTITY..!!")
                    Saw("Saved Successfully..!!")
-                   Assert.Equal("Credit Bill", Session.Scalar("SELECT creditcash FROM subbillmain WHERE subbillno='CB-1'"))
-                   Assert.Equal(96D, CDec(Session.Scalar("SELECT billamount FROM subbillmain WHERE subbillno='CB-1'")))
-                   Assert.Equal(96D, CDec(Session.Scalar("SELECT SUM(debit) FROM transdata WHERE ledgername='Stitching Charges'")))
-                   Assert.Equal(96D, CDec(Session.Scalar("SELECT SUM(credit) FROM transdata WHERE ledgername='Raja Works'")))
+                   Assert.Equal("Credit Bill", Session.Scalar("SELECT creditcash FROM subbillmain WHERE contractorname='Bill Works'"))
+                   Assert.Equal(96D, CDec(Session.Scalar("SELECT billamount FROM subbillmain WHERE contractorname='Bill Works'")))
+                   Assert.Equal(96D, CDec(Session.Scalar("SELECT SUM(debit) FROM transdata WHERE ledgername='Stitching Charges' and entryrefno=(SELECT transrefno FROM subbillmain WHERE contractorname='Bill Works')")))
+                   Assert.Equal(96D, CDec(Session.Scalar("SELECT SUM(credit) FROM transdata WHERE ledgername='Bill Works'")))
                    Dim F = Session.Forms.SubBill
-                   Recall(F.ComboBoxEdit1, Session.Scalar("SELECT subbillrefno FROM subbillmain WHERE subbillno='CB-1'"))
+                   Recall(F.ComboBoxEdit1, Session.Scalar("SELECT subbillrefno FROM subbillmain WHERE contractorname='Bill Works'"))
                    Assert.Equal("Shirt", F.DataGridView1.Item("itemnamecol", 0).Value)
                    F.ToolStripButton2.PerformClick()
                    Saw("Deleted Successfully..!!")
-                   Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM transdata WHERE ledgername='Stitching Charges'")))
+                   Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM transdata WHERE ledgername='Bill Works'")))
                End Sub)
     End Sub
 
     <Fact>
     Public Sub SubOrderPaymentPaysTheBillByCashRecallsAndDeletesItAndRefusesNoBillTicked()
         Ui.Run(Sub()
-                   Dim M = StockTests.Main(Sub() Data("Raja Works", "Contractor"))
-                   AddSubBill(M)
+                   Dim M = StockTests.Main(Sub() Data("Pay Works", "Contractor"))
+                   AddSubBill(M, "Pay Works")
                    M.PaymentToolStripMenuItem1.PerformClick()
                    Dim F = Session.Forms.SubPayment
-                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Raja Works", "TextEdit7=96", "ComboBoxEdit2=Billwise", "CheckEdit1=", "CheckEdit1=[x]")
-                   F.SimpleButton1.PerformClick()
+                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Pay Works", "TextEdit7=96", "ComboBoxEdit2=Billwise", "CheckEdit1=", "CheckEdit1=[x]")
+                   F.SimpleButton3.PerformClick()
                    Saw("NO SINGLE SUB ORDER BILL SELECTED FOR THIS PAYMENT..! PLEASE SELECT AT LEAST ONE PURCHASE BILL..!!")
                    Saw("Saved Successfully..!!")
-                   Assert.True(CBool(Session.Scalar("SELECT ispaid FROM subbillmain WHERE subbillno='CB-1'")))
+                   Assert.True(CBool(Session.Scalar("SELECT ispaid FROM subbillmain WHERE contractorname='Pay Works'")))
+                   Assert.Equal(96D, CDec(Session.Scalar("SELECT SUM(debit) FROM transdata WHERE ledgername='Pay Works'")))
                    Assert.Equal(96D, CDec(Session.Scalar("SELECT SUM(credit) FROM transdata WHERE ledgername='Cash' and vouchertype='Sub Payment'")))
-                   Assert.Equal(96D, CDec(Session.Scalar("SELECT SUM(debit) FROM transdata WHERE ledgername='Raja Works'")))
                    F.ComboBoxEdit1.Focus()
-                   Picks.Pick(F.ComboBoxEdit1, CStr(Session.Scalar("SELECT paymentrefno FROM subpayment")))
-                   Assert.Equal("Raja Works", F.TextEdit2.Text)
+                   Picks.Pick(F.ComboBoxEdit1, CStr(Session.Scalar("SELECT paymentrefno FROM subpayment WHERE contractorname='Pay Works'")))
+                   Assert.Equal("Pay Works", F.TextEdit2.Text)
                    F.ToolStripButton3.PerformClick()
                    Saw("DELETED Successfully..!!")
-                   Assert.False(CBool(Session.Scalar("SELECT ispaid FROM subbillmain WHERE subbillno='CB-1'")))
+                   Assert.False(CBool(Session.Scalar("SELECT ispaid FROM subbillmain WHERE contractorname='Pay Works'")))
                End Sub)
     End Sub
 
     <Fact>
-    Public Sub JobCardSavesAnOrderWithItsRawLotsRecallsAndDeletesItAndRefusesAnEmptyReference()
+    Public Sub SubOrderPartyListAndLedgerShowTheContractorsBillBalance()
         Ui.Run(Sub()
-                   AddJobCard(StockTests.Main(Sub() Data("Card Buyer", "Job Work")))
-                   Saw("Please Type PARTY REFERENCE NUMBER FOR THIS JOB CARD..!!")
-                   Saw("New JOB WORK ORDER SAVED Successfully..!!")
-                   Assert.Equal(10D, CDec(Session.Scalar("SELECT qty FROM jobcardmain WHERE partyrefno='PR-1' and customername='Card Buyer'")))
-                   Assert.Equal(5D, CDec(Session.Scalar("SELECT qty FROM jobcardsub WHERE lot='L1' and itemname='Cloth'")))
-                   Dim F = Session.Forms.JobCard
-                   GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F.ComboBoxEdit1, {EventArgs.Empty})
-                   Picks.Pick(F.ComboBoxEdit1, CStr(Session.Scalar("SELECT jobcardno FROM jobcardmain WHERE partyrefno='PR-1'")))
-                   Assert.Equal("Card Buyer", F.TextEdit2.Text)
-                   Assert.Equal("L1", F.DGVRaw.Item("lotcol2", 0).Value)
-                   F.ToolStripButton2.PerformClick()
-                   Saw("Deleted Successfully..!!")
-                   Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM jobcardsub WHERE lot='L1'")))
+                   Dim M = StockTests.Main(Sub() Data("List Works", "Contractor"))
+                   AddSubBill(M, "List Works")
+                   M.SubOrderPartyListToolStripMenuItem.PerformClick()
+                   Dim L = Session.Forms.SubList
+                   Assert.Equal("96.00 Cr", L.DataGridView1.Item("curbalancecol", RowOf(L.DataGridView1, "contractornamecol", "List Works")).Value)
+                   M.SubOrderPartyLedgerToolStripMenuItem.PerformClick()
+                   Dim G = Session.Forms.SubLedger
+                   G.ComboBoxEdit1.Focus()
+                   Picks.Pick(G.ComboBoxEdit1, "List Works")
+                   Assert.Equal("96.00", G.DataGridView1.Item("creditcol", 1).Value)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub IssueReceiveListShowsEachOpenOrderWithTheQuantityReceived()
+        Ui.Run(Sub()
+                   Dim M = StockTests.Main(Sub() Data("Track Works", "Contractor"))
+                   AddSubOrder(M, "Track Works")
+                   AddReceipt(M, "Track Works")
+                   M.IssueReceiveListToolStripMenuItem.PerformClick()
+                   Dim F = Session.Forms.SubProFullList
+                   F.ComboBoxEdit1.Focus()
+                   Picks.Pick(F.ComboBoxEdit1, "Track Works")
+                   F.SimpleButton1.PerformClick()
+                   Assert.Equal("Shirt", F.DataGridView1.Item("itemnamecol", 0).Value)
+                   Assert.Equal("8", F.DataGridView1.Item("okqtycol", 0).Value)
                End Sub)
     End Sub
 
@@ -250,7 +278,7 @@ Public Class SubContractTests
         Ui.Run(Sub()
                    StockTests.Main(Sub()
                                        For Each Bill In {New With {.No = "SB-1", .Paid = "False", .PaidOn = CObj(DBNull.Value)}, New With {.No = "SB-2", .Paid = "True", .PaidOn = CObj("06/12/2026")}}
-                                           Session.Scalar("INSERT INTO subbillmain (subbillno, subbilldate, contractorname, billamount, ispaid, paiddate, compid) VALUES (@p0, '06/02/2026', 'Raja Works', 1500, @p1, @p2, @p3)", Bill.No, Bill.Paid, Bill.PaidOn, GeneralSetting.MyCompanyID)
+                                           Session.Scalar("INSERT INTO subbillmain (subbillno, subbilldate, contractorname, billamount, ispaid, paiddate, compid) VALUES (@p0, '06/02/2026', 'Due Works', 1500, @p1, @p2, @p3)", Bill.No, Bill.Paid, Bill.PaidOn, GeneralSetting.MyCompanyID)
                                        Next
                                    End Sub).ToolStripMenuItem91.PerformClick()
                    Dim F = Session.Forms.SubBillDueList

@@ -237,6 +237,7 @@ Public Class EmpPermit
                     .Read()
 
                     PermitID = MySqlDataReader("permitid")
+                    modkey = 2
                     LabelControl11.Text = MySqlDataReader("permissionno")
                     DateEdit1.DateTime = MySqlDataReader("date")
                     ' EmpID must be set before LoadEmpDetails. That call fills the code, company,

@@ -600,7 +600,7 @@ Public Class SalesRepTour
                         sql3.Parameters.AddWithValue("@tourno", CInt(Label1.Text))
                         sql3.Parameters.AddWithValue("@compid", CompID)
                         sql3.Parameters.AddWithValue("@empid", EmpID)
-                        sql3.Parameters.AddWithValue("@date", CStr(CDate(Format(.Item("datecol", i).Value, "MM/dd/yyyy"))))
+                        sql3.Parameters.AddWithValue("@date", Format(CDate(.Item("datecol", i).Value), "MM/dd/yyyy"))
                         sql3.ExecuteNonQuery()
                     End If
                 Next
@@ -687,7 +687,7 @@ ErrorHandler:
                     sql3.Parameters.AddWithValue("@tourno", CInt(Label1.Text))
                     sql3.Parameters.AddWithValue("@compid", CompID)
                     sql3.Parameters.AddWithValue("@empid", EmpID)
-                    sql3.Parameters.AddWithValue("@date", CStr(CDate(Format(.Item("datecol", i).Value, "MM/dd/yyyy"))))
+                    sql3.Parameters.AddWithValue("@date", Format(CDate(.Item("datecol", i).Value), "MM/dd/yyyy"))
                     sql3.ExecuteNonQuery()
                 Next
             End With
