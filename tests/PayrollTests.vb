@@ -73,6 +73,28 @@ Public Class PayrollTests
     End Sub
 
     <Fact>
+    Public Sub AttendanceMonthlyViewMarksTheHalvesOfEachDayAndCountsThem()
+        Ui.Run(Sub()
+                   Dim EmpID As Integer
+                   MasterTests.Open(Function(M) M.AttendanceTimeSheetToolStripMenuItem,
+                                    Sub()
+                                        EmpID = AddEmployee("Mala", 63)
+                                        For Each Day In {"08/03/2026", "08/13/2026"}
+                                            For Each Half In {1, 2}
+                                                Session.Scalar("INSERT INTO attendance (date, compid, empid, present, intime, outtime, comments, ispaid, paidid, leaveappid, days, slno, year, tourno) VALUES (@p0, @p1, @p2, @p3, '', '', '', 'False', 0, 0, 0.5, @p4, @p5, 0)", Day, GeneralSetting.MyCompanyID, EmpID, If(Half = 1, "First Half", "Second Half"), Half, CompSetModule.CurAcYear)
+                                            Next
+                                        Next
+                                    End Sub)
+                   Dim F = Session.Forms.Attendance
+                   F.DateEdit1.DateTime = New Date(2026, 8, 20)
+                   F.ToolStripButton2.PerformClick()
+                   Dim Row = RowOf(F.DGVFullAttendance, "EmpNameCol", "Mala")
+                   Assert.Equal("P/P", F.DGVFullAttendance.Item(F.DGVFullAttendance.Columns("EmpNoCol").Index + 13, Row).Value)
+                   Assert.Equal(2D, CDec(F.DGVFullAttendance.Item("PresentCol", Row).Value))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub EmployeeSortingStoresTheOrder()
         Ui.Run(Sub()
                    Session.SignIn()
@@ -232,11 +254,12 @@ Public Class PayrollTests
 
 
     <Fact>
-    Public Sub LeaveApplicationSavesItsDaysAndRefusesADayWithoutReason()
+    Public Sub LeaveApplicationSavesItsDaysIsRecalledAndDeletedAndRefusesADayWithoutReason()
         Ui.Run(Sub()
                    Dim EmpID As Integer
                    MasterTests.Open(Function(M) M.ToolStripMenuItem44, Sub() EmpID = AddEmployee("Priya", 21))
                    Dim F = Session.Forms.LeaveAppL
+                   F.DateEdit1.DateTime = New Date(2026, 6, 9)
                    Session.Press(F.DateEdit1, Keys.Enter)
                    F.TextEdit3.Text = "Priya"
                    Session.Press(F.TextEdit3, Keys.Enter)
@@ -257,12 +280,19 @@ Public Class PayrollTests
                    Session.Press(F.CheckEdit1, Keys.Enter)
                    Session.Press(F.ComboBoxEdit7, Keys.Enter)
                    Session.Press(F.ComboBoxEdit7, Keys.Enter)
+                   F.DateEdit3.DateTime = New Date(2026, 6, 9)
                    Session.Press(F.DateEdit3, Keys.Enter)
                    Session.Press(F.TextEdit7, Keys.Enter)
                    F.SimpleButton1.PerformClick()
                    Assert.Equal("Sick Leave", Session.Scalar("SELECT leavetype FROM leaveapply WHERE empid=@p0", EmpID))
                    Assert.Equal("Fever", Session.Scalar("SELECT reason FROM leaveapplysub WHERE empid=@p0 and date='06/10/2026'", EmpID))
                    Assert.Equal(1D, CDec(Session.Scalar("SELECT SUM(days) FROM leaveapplysub WHERE empid=@p0", EmpID)))
+                   GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F.ComboBoxEdit5, {EventArgs.Empty})
+                   Pick(F.ComboBoxEdit5, CStr(Session.Scalar("SELECT leaveappno FROM leaveapply WHERE empid=@p0", EmpID)))
+                   Assert.Equal("Priya", F.TextEdit3.Text)
+                   F.ToolStripButton2.PerformClick()
+                   Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM leaveapply WHERE empid=@p0", EmpID)))
+                   Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM leaveapplysub WHERE empid=@p0", EmpID)))
                End Sub)
     End Sub
 
@@ -304,7 +334,7 @@ Public Class PayrollTests
     End Sub
 
     <Fact>
-    Public Sub TDSSalarySavesANewPayeeWithItsSlabsAndRefusesAnEndBelowTheStart()
+    Public Sub TDSSalarySavesANewPayeeWithItsSlabsIsRecalledAndDeletedAndRefusesAnEndBelowTheStart()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.ToolStripMenuItem76, Sub() Session.Scalar("INSERT INTO tdscat (tdscat, sectioncode, paymentcode) VALUES ('Salary', '192', '92B')"))
                    Dim F = Session.Forms.TDSSalary
@@ -343,6 +373,16 @@ Public Class PayrollTests
                    Assert.Equal(2D, CDec(Session.Scalar("SELECT educess FROM tdspayeelist WHERE payeeid=@p0", PayeeID)))
                    Assert.Equal(2, CInt(Session.Scalar("SELECT COUNT(*) FROM tdssalarylist WHERE payeeid=@p0", PayeeID)))
                    Assert.Equal(10D, CDec(Session.Scalar("SELECT tds FROM tdssalarylist WHERE payeeid=@p0 and fromsalary=150001", PayeeID)))
+                   F.ToolStripButton3.PerformClick()
+                   Session.Forms.Main.ToolStripMenuItem76.PerformClick()
+                   F = Session.Forms.TDSSalary
+                   F.TextEdit1.Text = "Sal"
+                   Session.Press(F.TextEdit1, Keys.Enter)
+                   F.TextEdit4.Text = "Men"
+                   Session.Press(F.TextEdit4, Keys.Enter)
+                   Assert.Equal(2, F.TDSSalaryListDataGridView.RowCount)
+                   F.ToolStripButton2.PerformClick()
+                   Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM tdssalarylist WHERE payeeid=@p0", PayeeID)))
                End Sub)
     End Sub
 

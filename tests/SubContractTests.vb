@@ -246,6 +246,7 @@ Public Class SubContractTests
         Ui.Run(Sub()
                    Dim M = StockTests.Main(Sub() Data("List Works", "Contractor"))
                    AddSubBill(M, "List Works")
+                   Saw("Saved Successfully..!!")
                    M.SubOrderPartyListToolStripMenuItem.PerformClick()
                    Dim L = Session.Forms.SubList
                    Assert.Equal("96.00 Cr", L.DataGridView1.Item("curbalancecol", RowOf(L.DataGridView1, "contractornamecol", "List Works")).Value)

@@ -78,7 +78,7 @@ Partial Public Class Attendance
                 Dim SQLReader As SqlDataReader
                 Dim SQLCommand As New SqlCommand(str, SQLConnection)
                 ' The time part is dropped. Only the month and year matter to the query.
-                SQLCommand.Parameters.Add("@SelDate", SqlDbType.DateTime).Value = CDate(Format(DateEdit1.DateTime, "MM/dd/yyyy"))
+                SQLCommand.Parameters.Add("@SelDate", SqlDbType.DateTime).Value = CDate(Format(DateEdit1.DateTime, CSDateFormat))
                 SQLReader = SQLCommand.ExecuteReader(CommandBehavior.CloseConnection)
                 If SQLReader.HasRows Then
                     While SQLReader.Read()
@@ -106,7 +106,7 @@ Partial Public Class Attendance
                             SQLCommand2.Parameters.AddWithValue("@EmpID", SQLReader("empid"))
                             ' Builds day i of the selected month as text, day first, then passes
                             ' it as a date parameter.
-                            SQLCommand2.Parameters.Add("@AttDate", SqlDbType.DateTime).Value = CDate(Format(CDate(i & "/" & Month(DateEdit1.DateTime) & "/" & Year(DateEdit1.DateTime)), "MM/dd/yyyy"))
+                            SQLCommand2.Parameters.Add("@AttDate", SqlDbType.DateTime).Value = CDate(Format(CDate(i & "/" & Month(DateEdit1.DateTime) & "/" & Year(DateEdit1.DateTime)), CSDateFormat))
                             Dim SQLReader2 As SqlDataReader = SQLCommand2.ExecuteReader(CommandBehavior.CloseConnection)
                             If SQLReader2.HasRows Then
                                 ' Cleared once per day, so the first-half code and the second-half

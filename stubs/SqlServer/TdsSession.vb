@@ -23,6 +23,7 @@ Public Class TdsSession
 
     Public Sub New(client As TcpClient)
         Me.client = client
+        client.NoDelay = True ' SMP's small ACK packets would otherwise hold each reply back
         net = client.GetStream()
     End Sub
 
