@@ -73,7 +73,7 @@ Public Class PayrollTests
     End Sub
 
     <Fact>
-    Public Sub AttendanceMonthlyViewMarksTheHalvesOfEachDayAndCountsThem()
+    Public Sub AttendanceMonthlyViewMarksTheHalvesOfEachDayCountsThemAndPrints()
         Ui.Run(Sub()
                    Dim EmpID As Integer
                    MasterTests.Open(Function(M) M.AttendanceTimeSheetToolStripMenuItem,
@@ -91,6 +91,8 @@ Public Class PayrollTests
                    Dim Row = RowOf(F.DGVFullAttendance, "EmpNameCol", "Mala")
                    Assert.Equal("P/P", F.DGVFullAttendance.Item(F.DGVFullAttendance.Columns("EmpNoCol").Index + 13, Row).Value)
                    Assert.Equal(2D, CDec(F.DGVFullAttendance.Item("PresentCol", Row).Value))
+                   F.SimpleButton3.PerformClick()
+                   Assert.Contains(Application.OpenForms.Cast(Of Form)(), Function(Shown) Shown.Name = "RptForm")
                End Sub)
     End Sub
 
@@ -197,7 +199,7 @@ Public Class PayrollTests
     End Sub
 
     <Fact>
-    Public Sub HolidaysAreSavedFromTheGridAndADateTakenTwiceRefused()
+    Public Sub HolidaysAreSavedFromTheGridFoundAndDeletedAndADateTakenTwiceRefused()
         Ui.Run(Sub()
                    Session.SignIn()
                    Dim F = Session.Forms.MastHoliDay
@@ -221,6 +223,11 @@ Public Class PayrollTests
                    Assert.Equal("Independence Day", Session.Scalar("SELECT holiname FROM holimaster WHERE date='08/15/2026'"))
                    Assert.Equal("Fullday", Session.Scalar("SELECT holitype FROM holimaster WHERE date='08/15/2026'"))
                    Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM holimaster WHERE date='08/16/2026'")))
+                   F.DateEdit1.DateTime = New Date(2026, 8, 1) : F.DateEdit2.DateTime = New Date(2026, 8, 31)
+                   F.ToolStripButton1.PerformClick()
+                   Assert.Equal("Independence Day", F.DataGridView1.Item("HolidayNameCol", 0).Value)
+                   F.ToolStripButton4.PerformClick()
+                   Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM holimaster WHERE date='08/15/2026'")))
                End Sub)
     End Sub
 
@@ -297,7 +304,7 @@ Public Class PayrollTests
     End Sub
 
     <Fact>
-    Public Sub PaySlipListsTheSlipsOfTheMonthForTheChosenEmployee()
+    Public Sub PaySlipListsTheSlipsOfTheMonthForTheChosenEmployeeAndPrintsThem()
         Ui.Run(Sub()
                    Session.SignIn()
                    Dim EmpID = AddEmployee("Revathi", 31)
@@ -313,6 +320,8 @@ Public Class PayrollTests
                    Assert.Equal(1, F.DataGridView1.RowCount)
                    Assert.Equal(4, CInt(F.DataGridView1.Item("PaySlipNoCol", 0).Value))
                    Assert.Equal(2500D, CDec(F.DataGridView1.Item("NetSalaryCol", 0).Value))
+                   F.ToolStripButton3.PerformClick()
+                   Assert.Contains(Application.OpenForms.Cast(Of Form)(), Function(Shown) Shown.Name = "RptForm")
                End Sub)
     End Sub
 
@@ -381,13 +390,14 @@ Public Class PayrollTests
                    F.TextEdit4.Text = "Men"
                    Session.Press(F.TextEdit4, Keys.Enter)
                    Assert.Equal(2, F.TDSSalaryListDataGridView.RowCount)
+                   Assert.Equal("2.00", F.TextEdit8.Text)
                    F.ToolStripButton2.PerformClick()
                    Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM tdssalarylist WHERE payeeid=@p0", PayeeID)))
                End Sub)
     End Sub
 
     <Fact>
-    Public Sub DayAttendanceSavesBothHalvesAndRefusesAnEmptyInTime()
+    Public Sub DayAttendanceSavesBothHalvesIsDeletedAndRefusesAnEmptyInTime()
         Ui.Run(Sub()
                    Dim EmpID As Integer
                    MasterTests.Open(Function(M) M.AttendanceTimeSheetToolStripMenuItem, Sub() EmpID = AddEmployee("Bala", 90))
@@ -409,11 +419,14 @@ Public Class PayrollTests
                    F.SimpleButton1.PerformClick()
                    Assert.Equal("9:10AM", Session.Scalar("SELECT intime FROM attendance WHERE empid=@p0 and date='09/07/2026' and slno=1", EmpID))
                    Assert.Equal("Absent", Session.Scalar("SELECT present FROM attendance WHERE empid=@p0 and date='09/07/2026' and slno=2", EmpID))
+                   F.DateEdit2.DateTime = New Date(2026, 9, 7)
+                   F.ToolStripButton4.PerformClick()
+                   Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM attendance WHERE empid=@p0 and date='09/07/2026'", EmpID)))
                End Sub)
     End Sub
 
     <Fact>
-    Public Sub SalaryStatementSavesTheMonthWithItsDeductionAndRefusesANegativeOne()
+    Public Sub SalaryStatementSavesTheMonthWithItsDeductionIsPrintedAndDeletedAndRefusesANegativeOne()
         Ui.Run(Sub()
                    Session.SignIn()
                    Dim EmpID = CInt(Session.Scalar("INSERT INTO empmaster (compid, compname, empname, empcode, designation, department, grade, active, slno, doj, basicsalary, da, hra, netsalary, salarytype, applypf, applyesi, isaccountable, allowleave, clearreserveleave, deductamt, deductper) OUTPUT INSERTED.EmpID VALUES (@p0, 'Demo Company', 'Hari', 'H1', 'Clerk', 'Office', 'A', 'True', 99, '04/01/2020', 3100, 0, 0, 3100, 'Monthly', 'False', 'False', 'True', 0, 'False', 0, 0)", GeneralSetting.MyCompanyID))
@@ -440,6 +453,16 @@ Public Class PayrollTests
                    Assert.Equal(3000D, CDec(Session.Scalar("SELECT netsalary FROM salstatement1 WHERE empid=@p0", EmpID)))
                    Assert.Equal(100D, CDec(Session.Scalar("SELECT otherded FROM salstatement1 WHERE empid=@p0", EmpID)))
                    Assert.Equal(1, CInt(Session.Scalar("SELECT COUNT(*) FROM payslip WHERE empid=@p0", EmpID)))
+                   Assert.True(CBool(Session.Scalar("SELECT ispaid FROM attendance WHERE empid=@p0 and date='10/05/2026' and slno=1", EmpID)))
+                   F.DateEdit1.DateTime = New Date(2026, 10, 31)
+                   F.SimpleButton3.PerformClick()
+                   F.PopupContainerEdit1.ShowPopup()
+                   F.SimpleButton4.PerformClick()
+                   F.SimpleButton5.PerformClick()
+                   Assert.Contains(Application.OpenForms.Cast(Of Form)(), Function(Shown) Shown.Name = "RptForm")
+                   F.ToolStripButton2.PerformClick()
+                   Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM salstatement1 WHERE empid=@p0", EmpID)))
+                   Assert.False(CBool(Session.Scalar("SELECT ispaid FROM attendance WHERE empid=@p0 and date='10/05/2026' and slno=1", EmpID)))
                End Sub)
     End Sub
 

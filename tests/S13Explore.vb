@@ -120,6 +120,8 @@ Public Class S13Explore
                 Session.Forms.Main.Show()
                 SubContractTests.AddSubBill(Session.Forms.Main, "Raja Works")
                 Session.Forms.SubBill.Close()
+            Case "usage"
+                StockTests.AddUnit("Ltr") : StockTests.AddItem("O1", "Oil", "Ltr", 30) : Session.Scalar("INSERT INTO costcentmast (costcentre, compid) VALUES (@p0, @p1)", "Boiler", GeneralSetting.MyCompanyID)
             Case "sub"
                 SalesTests.Accounts() : SalesTests.Party("Raja Works", "Contractor") : SalesTests.Item("J01", "Shirt", 50) : SalesTests.Item("J02", "Cloth", 20)
         End Select

@@ -152,6 +152,58 @@ Public Class StockTests
                End Sub)
     End Sub
 
+    ''' <summary>The day's usage of an item at the Boiler cost centre, entered through DailyUsage as a user enters it.</summary>
+    Private Shared Sub AddUsage(ByVal M As Main, ByVal Item As String, ParamArray Values() As String)
+        If Session.Scalar("SELECT COUNT(*) FROM costcentmast WHERE costcentre='Boiler'") = 0 Then Session.Scalar("INSERT INTO costcentmast (costcentre, compid) VALUES ('Boiler', @p0)", GeneralSetting.MyCompanyID)
+        M.ToolStripMenuItem112.PerformClick()
+        Dim F = Session.Forms.DailyUsage
+        Entry.Fill(F, F.GroupControl3, {"TextEdit2=" & Item}.Concat(Values).Concat({"TextEdit4=Boiler", "TextEdit2="}).ToArray())
+        F.SimpleButton1.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub DailyUsageSavesTheDaysUsageWhichTheUsageReportTotalsAndRefusesANoughtQuantity()
+        Ui.Run(Sub()
+                   Dim M = Main(Sub()
+                                    AddUnit("Ltr")
+                                    AddItem("O1", "Oil", "Ltr", 30)
+                                End Sub)
+                   AddUsage(M, "Oil", "TextEdit3=0", "TextEdit3=4")
+                   SubContractTests.Saw("Please Type Oil USAGE QUANTITY..!")
+                   SubContractTests.Saw("Saved Successfully..!!")
+                   Assert.Equal(4D, CDec(Session.Scalar("SELECT qty FROM dailyusage WHERE itemname='Oil' and costcentre='Boiler'")))
+                   M.DailyUsageReportToolStripMenuItem.PerformClick()
+                   Dim U = Session.Forms.RptUsage
+                   U.SimpleButton1.PerformClick()
+                   Assert.Equal("Total : 4.000", U.LabelControl3.Text)
+                   Dim F = Session.Forms.DailyUsage
+                   Session.Press(F.DateEdit1, Keys.Enter)
+                   Assert.Equal("Oil", F.DataGridView1.Item("itemnamecol", 0).Value)
+                   F.ToolStripButton5.PerformClick()
+                   SubContractTests.Saw("DELETED Successfully..!!")
+                   Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM dailyusage WHERE itemname='Oil'")))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SingleItemStockLedgerShowsTheOpeningAndTheDaysUsageOfTheItem()
+        Ui.Run(Sub()
+                   Dim M = Main(Sub()
+                                    AddUnit("Mtr")
+                                    AddItem("W1", "Wire", "Mtr", 50)
+                                End Sub)
+                   AddUsage(M, "Wire", "TextEdit3=7")
+                   M.ToolStripMenuItem42.PerformClick()
+                   Dim F = Session.Forms.StockLedgerSingle
+                   F.TextEdit1.Text = "Wire"
+                   Session.Press(F.TextEdit1, Keys.Enter)
+                   F.SimpleButton2.PerformClick()
+                   Assert.Equal("50", F.DataGridView1.Item("inqtycol", 0).Value)
+                   Dim Row = RowOf(F.DataGridView1, "outqtycol", "7")
+                   Assert.Equal("43", F.DataGridView1.Item("balqtycol", Row).Value)
+               End Sub)
+    End Sub
+
     <Fact>
     Public Sub ProductionAndUsageReportsTotalTheEntriesBetweenTheDatesAndRefuseCrossedDates()
         Ui.Run(Sub()
@@ -184,7 +236,7 @@ Public Class StockTests
                    Main().ToolStripMenuItem4.PerformClick()
                    Dim F = Session.Forms.UnitMaster
                    Session.Press(F.ComboBoxEdit1, Keys.Enter)
-                   F.TextEdit4.Text = "Box"
+                   F.TextEdit4.Text = "Carton"
                    Session.Press(F.TextEdit4, Keys.Enter)
                    F.TextEdit6.Text = "x"
                    Session.Press(F.TextEdit6, Keys.Enter)
@@ -193,45 +245,69 @@ Public Class StockTests
                    Session.Press(F.TextEdit6, Keys.Enter)
                    Session.Press(F.CheckEdit1, Keys.Enter)
                    F.SimpleButton1.PerformClick()
-                   Assert.Equal(2, CInt(Session.Scalar("SELECT decimal FROM unitmast WHERE unit='Box'")))
-                   F.TextEdit4.Text = "Box"
+                   Assert.Equal(2, CInt(Session.Scalar("SELECT decimal FROM unitmast WHERE unit='Carton'")))
+                   F.TextEdit4.Text = "Carton"
                    F.ToolStripButton2.PerformClick()
                    Assert.Contains("Successfully Deleted..!!", Ui.Shown)
-                   Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM unitmast WHERE unit='Box'")))
+                   Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM unitmast WHERE unit='Carton'")))
+               End Sub)
+    End Sub
+
+    ''' <summary>6 valves moved from East Store to West Store through GodownTransfer as a user moves them (first naming East Store twice).</summary>
+    Private Shared Sub AddTransfer(ByVal M As Main)
+        M.GodownStockTransferToolStripMenuItem.PerformClick()
+        Dim F = Session.Forms.GodownTransfer
+        F.TextEdit1.Text = "East"
+        Session.Press(F.TextEdit1, Keys.Enter)
+        F.TextEdit8.Text = "East"
+        Session.Press(F.TextEdit8, Keys.Enter)
+        F.TextEdit8.Text = "West"
+        Session.Press(F.TextEdit8, Keys.Enter)
+        Session.Press(F.TextEdit11, Keys.Enter)
+        F.TextEdit12.Text = "Valve"
+        Session.Press(F.TextEdit12, Keys.Enter)
+        F.TextEdit13.Text = "6"
+        Session.Press(F.TextEdit13, Keys.Enter)
+        Session.Press(F.TextEdit11, Keys.Enter)
+        F.TextEdit12.Text = ""
+        Session.Press(F.TextEdit12, Keys.Enter)
+        F.TextEdit9.Text = "For site"
+        Session.Press(F.TextEdit9, Keys.Enter)
+        F.SimpleButton1.PerformClick()
+    End Sub
+
+    ''' <summary>The valve with its opening stock and the two godowns a transfer moves it between.</summary>
+    Private Shared Sub TransferData()
+        AddUnit("Pcs")
+        AddItem("V1", "Valve", "Pcs", 20)
+        For Each Godown In {"East Store", "West Store"}
+            If Session.Scalar("SELECT COUNT(*) FROM godownmast WHERE godownname=@p0", Godown) = 0 Then Session.Scalar("INSERT INTO godownmast (godownname, street, area, place, pincode, compid) VALUES (@p0, '', '', 'Chennai', '', @p1)", Godown, GeneralSetting.MyCompanyID)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub GodownTransferSavesTheItemsMovedBetweenTwoGodownsAndRefusesTheSameGodownTwice()
+        Ui.Run(Sub()
+                   AddTransfer(Main(AddressOf TransferData))
+                   SubContractTests.Saw("Please Select DIFFERENT TO GODOWN NAME..!!")
+                   SubContractTests.Saw("Saved Successfully..!!")
+                   Assert.Equal("West Store", Session.Scalar("SELECT togodownname FROM gtransmain WHERE remarks='For site'"))
+                   Assert.Equal(6D, CDec(Session.Scalar("SELECT qty FROM gtranssub WHERE itemname='Valve'")))
                End Sub)
     End Sub
 
     <Fact>
-    Public Sub GodownTransferSavesTheItemsMovedBetweenTwoGodowns()
+    Public Sub GodownItemTrackingShowsTheItemsMovedIntoTheGodown()
         Ui.Run(Sub()
-                   Session.SignIn()
-                   AddUnit("Pcs")
-                   AddItem("V1", "Valve", "Pcs", 20)
-                   For Each Godown In {"East Store", "West Store"}
-                       Session.Scalar("INSERT INTO godownmast (godownname, street, area, place, pincode, compid) VALUES (@p0, '', '', 'Chennai', '', @p1)", Godown, GeneralSetting.MyCompanyID)
-                   Next
-                   Dim F = Session.Forms.GodownTransfer
-                   F.Show()
-                   F.TextEdit1.Text = "East"
+                   Dim M = Main(AddressOf TransferData)
+                   AddTransfer(M)
+                   M.GodownItemStockTrackingToolStripMenuItem.PerformClick()
+                   Dim F = Session.Forms.GodItemTracking
+                   Picks.Pick(F.ComboBoxEdit1, "West Store")
+                   F.TextEdit1.Text = "Valve"
                    Session.Press(F.TextEdit1, Keys.Enter)
-                   F.TextEdit8.Text = "East"
-                   Session.Press(F.TextEdit8, Keys.Enter)
-                   Assert.Contains("Please Select DIFFERENT TO GODOWN NAME..!!", Ui.Shown)
-                   F.TextEdit8.Text = "West"
-                   Session.Press(F.TextEdit8, Keys.Enter)
-                   Session.Press(F.TextEdit11, Keys.Enter)
-                   F.TextEdit12.Text = "Valve"
-                   Session.Press(F.TextEdit12, Keys.Enter)
-                   F.TextEdit13.Text = "6"
-                   Session.Press(F.TextEdit13, Keys.Enter)
-                   Session.Press(F.TextEdit11, Keys.Enter)
-                   F.TextEdit12.Text = ""
-                   Session.Press(F.TextEdit12, Keys.Enter)
-                   F.TextEdit9.Text = "For site"
-                   Session.Press(F.TextEdit9, Keys.Enter)
-                   F.SimpleButton1.PerformClick()
-                   Assert.Equal("West Store", Session.Scalar("SELECT togodownname FROM gtransmain WHERE remarks='For site'"))
-                   Assert.Equal(6D, CDec(Session.Scalar("SELECT qty FROM gtranssub WHERE itemname='Valve'")))
+                   Dim Row = RowOf(F.DataGridView1, "inqtycol", "6")
+                   Assert.Equal("6", F.DataGridView1.Item("balqtycol", Row).Value)
                End Sub)
     End Sub
 
@@ -239,11 +315,11 @@ Public Class StockTests
     <Fact>
     Public Sub StockLedgerShowsTheOpeningAndClosingStockOfEachItem()
         Ui.Run(Sub()
-                   Session.SignIn()
-                   AddUnit("Box")
-                   AddItem("L1", "Lamp", "Box", 15)
+                   Main(Sub()
+                            AddUnit("Box")
+                            AddItem("L1", "Lamp", "Box", 15)
+                        End Sub).ToolStripMenuItem87.PerformClick()
                    Dim F = Session.Forms.StockLedger
-                   F.Show()
                    F.RadioGroup1.SelectedIndex = 0
                    F.RadioGroup2.SelectedIndex = 0
                    F.SimpleButton2.PerformClick()
@@ -296,16 +372,16 @@ Public Class StockTests
                End Sub)
     End Sub
 
-    <Fact(Skip:="Needs '' taken as 0 for an int column (kitpromain.dcrefno) in the SQL Server replacement, as SQL Server takes it")>
+    <Fact>
     Public Sub KitProductionRecordsTheKitsMadeByTheWorkerAndRefusesANoughtQuantity()
         Ui.Run(Sub()
-                   Session.SignIn()
-                   AddUnit("Tin")
-                   AddItem("K7", "Sweet Box", "Tin", 0)
-                   Session.Scalar("UPDATE itemmaster SET iskit='True' WHERE itemname='Sweet Box'")
-                   Session.Scalar("INSERT INTO empmaster (compid, empname, empcode, salarytype, department, designation, grade, active, slno) VALUES (@p0, 'Murugan', 'W1', 'Cooli', 'Packing', 'Worker', 'B', 'True', 60)", GeneralSetting.MyCompanyID)
+                   Main(Sub()
+                            AddUnit("Tin")
+                            AddItem("K7", "Sweet Box", "Tin", 0)
+                            Session.Scalar("UPDATE itemmaster SET iskit='True' WHERE itemname='Sweet Box'")
+                            Session.Scalar("INSERT INTO empmaster (compid, empname, empcode, salarytype, department, designation, grade, active, slno) VALUES (@p0, 'Murugan', 'W1', 'Cooli', 'Packing', 'Worker', 'B', 'True', 60)", GeneralSetting.MyCompanyID)
+                        End Sub).ToolStripMenuItem30.PerformClick()
                    Dim F = Session.Forms.KitYield
-                   F.Show()
                    F.DateEdit1.DateTime = New Date(2026, 11, 2)
                    Session.Press(F.DateEdit1, Keys.Enter)
                    Session.Press(F.ComboBoxEdit4, Keys.Enter)

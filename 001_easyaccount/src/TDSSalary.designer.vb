@@ -142,7 +142,7 @@ Partial Class TDSSalary
         Me.ExiToolStripMenuItem.Name = "ExiToolStripMenuItem"
         Me.ExiToolStripMenuItem.Text = "Exi"
         Me.ToolStripStatusLabel1.Name = "ToolStripStatusLabel1"
-        Me.TDSPayeeListQueryDataGridView.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.PayeeCatCol, Me.TDSCatCol, Me.PayeeIDCol, Me.TDSIDCol})
+        Me.TDSPayeeListQueryDataGridView.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.PayeeCatCol, Me.TDSCatCol, Me.PayeeIDCol, Me.TDSIDCol, Me.SurchargeCol, Me.EduCessCol, Me.SHECessCol})
         Me.TDSPayeeListQueryDataGridView.AllowUserToAddRows = False
         Me.TDSPayeeListQueryDataGridView.AllowUserToDeleteRows = False
         Me.TDSPayeeListQueryDataGridView.AutoGenerateColumns = False
@@ -152,7 +152,7 @@ Partial Class TDSSalary
         Me.TDSCatQueryDataGridView.AllowUserToDeleteRows = False
         Me.TDSCatQueryDataGridView.AutoGenerateColumns = False
         Me.TDSCatQueryDataGridView.DataSource = Me.TDSCatQueryBindingSource
-        Me.TDSSalaryListDataGridView.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.FromSalaryCol, Me.ToSalaryCol, Me.FixAmountCol, Me.TDSPerCol, Me.SurchargeCol, Me.EduCessCol, Me.SHECessCol})
+        Me.TDSSalaryListDataGridView.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.FromSalaryCol, Me.ToSalaryCol, Me.FixAmountCol, Me.TDSPerCol})
         Me.TDSSalaryListDataGridView.AllowUserToAddRows = False
         Me.TDSSalaryListDataGridView.AllowUserToDeleteRows = False
         Me.TDSPayeeListQueryBindingSource.DataMember = "TDSPayeeListQuery"
@@ -195,10 +195,13 @@ Partial Class TDSSalary
         Me.TDSIDCol.DataPropertyName = "TDSID"
         Me.SurchargeCol.Name = "SurchargeCol"
         Me.SurchargeCol.HeaderText = "Surcharge %"
+        Me.SurchargeCol.DataPropertyName = "Surcharge"
         Me.EduCessCol.Name = "EduCessCol"
         Me.EduCessCol.HeaderText = "Edu.Cess %"
+        Me.EduCessCol.DataPropertyName = "EduCess"
         Me.SHECessCol.Name = "SHECessCol"
         Me.SHECessCol.HeaderText = "SHE Cess %"
+        Me.SHECessCol.DataPropertyName = "SHECess"
         Me.GroupControl1.Name = "GroupControl1"
         Me.GroupControl1.Location = New System.Drawing.Point(10, 369)
         Me.GroupControl1.Size = New System.Drawing.Size(840, 40)
