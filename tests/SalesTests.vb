@@ -222,7 +222,7 @@ Public Class SalesTests
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.LastPurchasePriceListToolStripMenuItem, Sub()
                                                                                                 For Each Bill In {New With {.No = 907, .Day = 0, .Seller = "Early Seller", .Price = 7D}, New With {.No = 908, .Day = 1, .Seller = "Late Seller", .Price = 8D}}
-                                                                                                    Dim ID = Session.Scalar("INSERT INTO purbillmain (purbillrefno, purchasedate, suppliername, compid, year) OUTPUT INSERTED.purbillid VALUES (@p0, @p1, @p2, @p3, @p4)", Bill.No, CompSetModule.CSFromDate.AddDays(Bill.Day), Bill.Seller, GeneralSetting.MyCompanyID, CompSetModule.CurAcYear)
+                                                                                                    Dim ID = Session.Scalar("INSERT INTO purbillmain (purbillrefno, purchasedate, suppliername, subtotal, billamount, compid, year) OUTPUT INSERTED.purbillid VALUES (@p0, @p1, @p2, 0, 0, @p3, @p4)", Bill.No, CompSetModule.CSFromDate.AddDays(Bill.Day), Bill.Seller, GeneralSetting.MyCompanyID, CompSetModule.CurAcYear)
                                                                                                     Session.Scalar("INSERT INTO purbilldetail (purbillid, itemcode, itemname, price, priceunit, itemid, compid) VALUES (@p0, 'L02', 'Ink Pot', @p1, 'Nos', 778, @p2)", ID, Bill.Price, GeneralSetting.MyCompanyID)
                                                                                                 Next
                                                                                             End Sub)

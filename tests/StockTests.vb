@@ -114,7 +114,7 @@ Public Class StockTests
     Public Sub SerialSearchFindsThePurchaseLineOfASerialAndRefusesAnEmptyOne()
         Ui.Run(Sub()
                    Main(Sub()
-                            Session.Scalar("INSERT INTO purbillmain (purbillrefno, purchasedate, suppliername, purbillno, compid, year) VALUES (1, '04/10/2026', 'Acme', 'B-7', @p0, @p1)", GeneralSetting.MyCompanyID, CompSetModule.CurAcYear)
+                            Session.Scalar("INSERT INTO purbillmain (purbillrefno, purchasedate, suppliername, purbillno, subtotal, billamount, compid, year) VALUES (1, '04/10/2026', 'Acme', 'B-7', 0, 0, @p0, @p1)", GeneralSetting.MyCompanyID, CompSetModule.CurAcYear)
                             Session.Scalar("INSERT INTO purbilldetail (purbillid, itemcode, itemname, qty, description) SELECT purbillid, 'P1', 'Pump', 1, 'SN-4711' FROM purbillmain WHERE purbillno='B-7'")
                         End Sub).SerialSearchToolStripMenuItem.PerformClick()
                    Dim F = Session.Forms.SerialSearch
@@ -142,8 +142,7 @@ Public Class StockTests
                    M.ToolStripMenuItem101.PerformClick()
                    Dim P = Session.Forms.RptPro
                    P.SimpleButton1.PerformClick()
-                   Assert.Equal("L3", P.DataGridView1.Item("LotCol", 0).Value)
-                   Assert.Equal("Total : 3.000", P.LabelControl3.Text)
+                   Assert.Equal(3D, CDec(P.DataGridView1.Item("QtyCol", RowOf(P.DataGridView1, "LotCol", "L3")).Value))
                    Dim D = Session.Forms.DailyPro
                    Session.Press(D.DateEdit1, Keys.Enter)
                    Assert.Equal("L3", D.DataGridView1.Item("lotcol", 0).Value)
@@ -166,22 +165,22 @@ Public Class StockTests
         Ui.Run(Sub()
                    Dim M = Main(Sub()
                                     AddUnit("Ltr")
-                                    AddItem("O1", "Oil", "Ltr", 30)
+                                    AddItem("O1", "Lube Oil", "Ltr", 30)
                                 End Sub)
-                   AddUsage(M, "Oil", "TextEdit3=0", "TextEdit3=4")
-                   SubContractTests.Saw("Please Type Oil USAGE QUANTITY..!")
+                   AddUsage(M, "Lube Oil", "TextEdit3=0", "TextEdit3=4")
+                   SubContractTests.Saw("Please Type Lube Oil USAGE QUANTITY..!")
                    SubContractTests.Saw("Saved Successfully..!!")
-                   Assert.Equal(4D, CDec(Session.Scalar("SELECT qty FROM dailyusage WHERE itemname='Oil' and costcentre='Boiler'")))
+                   Assert.Equal(4D, CDec(Session.Scalar("SELECT qty FROM dailyusage WHERE itemname='Lube Oil' and costcentre='Boiler'")))
                    M.DailyUsageReportToolStripMenuItem.PerformClick()
                    Dim U = Session.Forms.RptUsage
                    U.SimpleButton1.PerformClick()
-                   Assert.Equal("Total : 4.000", U.LabelControl3.Text)
+                   Assert.Equal(4D, CDec(U.DataGridView1.Item("QtyCol", RowOf(U.DataGridView1, "ItemNameCol", "Lube Oil")).Value))
                    Dim F = Session.Forms.DailyUsage
                    Session.Press(F.DateEdit1, Keys.Enter)
-                   Assert.Equal("Oil", F.DataGridView1.Item("itemnamecol", 0).Value)
+                   RowOf(F.DataGridView1, "itemnamecol", "Lube Oil")
                    F.ToolStripButton5.PerformClick()
                    SubContractTests.Saw("DELETED Successfully..!!")
-                   Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM dailyusage WHERE itemname='Oil'")))
+                   Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM dailyusage WHERE itemname='Lube Oil'")))
                End Sub)
     End Sub
 
@@ -209,22 +208,22 @@ Public Class StockTests
         Ui.Run(Sub()
                    Dim M = Main(Sub()
                                     Dim Comp = GeneralSetting.MyCompanyID, Yr = CompSetModule.CurAcYear
-                                    Session.Scalar("INSERT INTO dailypro (date, slno, itemcode, itemname, proqty, prounit, compid, year) VALUES ('04/10/2026', 1, 'P1', 'Pump', 3, 'Nos', @p0, @p1)", Comp, Yr)
-                                    Session.Scalar("INSERT INTO dailypro (date, slno, itemcode, itemname, proqty, prounit, compid, year) VALUES ('05/20/2026', 1, 'P1', 'Pump', 4, 'Nos', @p0, @p1)", Comp, Yr)
-                                    Session.Scalar("INSERT INTO dailyusage (date, slno, itemcode, itemname, qty, qtyunit, compid, year) VALUES ('04/12/2026', 1, 'R1', 'Rice', 2.5, 'Kg', @p0, @p1)", Comp, Yr)
+                                    Session.Scalar("INSERT INTO dailypro (date, slno, partyrefno, lot, itemcode, itemname, proqty, prounit, compid, year) VALUES ('03/10/2027', 1, 'PR-9', 'L9', 'P1', 'Pump', 3, 'Nos', @p0, @p1)", Comp, Yr)
+                                    Session.Scalar("INSERT INTO dailypro (date, slno, partyrefno, lot, itemcode, itemname, proqty, prounit, compid, year) VALUES ('03/20/2027', 1, 'PR-9', 'L9', 'P1', 'Pump', 4, 'Nos', @p0, @p1)", Comp, Yr)
+                                    Session.Scalar("INSERT INTO dailyusage (date, slno, itemcode, itemname, qty, qtyunit, costcentre, compid, year) VALUES ('03/12/2027', 1, 'R1', 'Rice', 2.5, 'Kg', 'Boiler', @p0, @p1)", Comp, Yr)
                                 End Sub)
                    M.ToolStripMenuItem101.PerformClick()
                    Dim P = Session.Forms.RptPro
-                   P.DateEdit1.DateTime = New Date(2026, 5, 1) : P.DateEdit2.DateTime = New Date(2026, 4, 30)
+                   P.DateEdit1.DateTime = New Date(2027, 3, 16) : P.DateEdit2.DateTime = New Date(2027, 3, 15)
                    P.SimpleButton1.PerformClick()
                    Assert.Contains("FROM DATE is after TO DATE..!!", Ui.Shown)
-                   P.DateEdit1.DateTime = New Date(2026, 4, 1)
+                   P.DateEdit1.DateTime = New Date(2027, 3, 1)
                    P.SimpleButton1.PerformClick()
                    Assert.Equal(1, P.DataGridView1.RowCount)
                    Assert.Equal("Total : 3.000", P.LabelControl3.Text)
                    M.DailyUsageReportToolStripMenuItem.PerformClick()
                    Dim U = Session.Forms.RptUsage
-                   U.DateEdit1.DateTime = New Date(2026, 4, 1) : U.DateEdit2.DateTime = New Date(2026, 4, 30)
+                   U.DateEdit1.DateTime = New Date(2027, 3, 1) : U.DateEdit2.DateTime = New Date(2027, 3, 15)
                    U.SimpleButton1.PerformClick()
                    Assert.Equal("Total : 2.500", U.LabelControl3.Text)
                End Sub)
@@ -345,7 +344,7 @@ Public Class StockTests
                              F.TextEdit1.Text = "Gift"
                              Session.Press(F.TextEdit1, Keys.Enter)
                              F.DataGridView1.CurrentCell = F.DataGridView1.Item("itemnamecol", 0)
-                             F.TextEdit6.Text = "Soap"
+                             F.TextEdit6.Text = "Soap Bar"
                              Session.Press(F.TextEdit6, Keys.Enter)
                              F.TextEdit7.Text = "0"
                              Session.Press(F.TextEdit7, Keys.Enter)
