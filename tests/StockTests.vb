@@ -153,7 +153,7 @@ Public Class StockTests
 
     ''' <summary>The day's usage of an item at the Boiler cost centre, entered through DailyUsage as a user enters it.</summary>
     Private Shared Sub AddUsage(ByVal M As Main, ByVal Item As String, ParamArray Values() As String)
-        If Session.Scalar("SELECT COUNT(*) FROM costcentmast WHERE costcentre='Boiler'") = 0 Then Session.Scalar("INSERT INTO costcentmast (costcentre, compid) VALUES ('Boiler', @p0)", GeneralSetting.MyCompanyID)
+        If Session.Scalar("SELECT COUNT(*) FROM costcentmast WHERE costcentre='Boiler' and compid=@p0", GeneralSetting.MyCompanyID) = 0 Then Session.Scalar("INSERT INTO costcentmast (costcentre, compid) VALUES ('Boiler', @p0)", GeneralSetting.MyCompanyID)
         M.ToolStripMenuItem112.PerformClick()
         Dim F = Session.Forms.DailyUsage
         Entry.Fill(F, F.GroupControl3, {"TextEdit2=" & Item}.Concat(Values).Concat({"TextEdit4=Boiler", "TextEdit2="}).ToArray())
@@ -253,7 +253,7 @@ Public Class StockTests
     End Sub
 
     ''' <summary>6 valves moved from East Store to West Store through GodownTransfer as a user moves them (first naming East Store twice).</summary>
-    Private Shared Sub AddTransfer(ByVal M As Main)
+    Private Shared Sub AddTransfer(ByVal M As Main, ByVal Remarks As String)
         M.GodownStockTransferToolStripMenuItem.PerformClick()
         Dim F = Session.Forms.GodownTransfer
         F.TextEdit1.Text = "East"
@@ -270,7 +270,7 @@ Public Class StockTests
         Session.Press(F.TextEdit11, Keys.Enter)
         F.TextEdit12.Text = ""
         Session.Press(F.TextEdit12, Keys.Enter)
-        F.TextEdit9.Text = "For site"
+        F.TextEdit9.Text = Remarks
         Session.Press(F.TextEdit9, Keys.Enter)
         F.SimpleButton1.PerformClick()
     End Sub
@@ -280,18 +280,25 @@ Public Class StockTests
         AddUnit("Pcs")
         AddItem("V1", "Valve", "Pcs", 20)
         For Each Godown In {"East Store", "West Store"}
-            If Session.Scalar("SELECT COUNT(*) FROM godownmast WHERE godownname=@p0", Godown) = 0 Then Session.Scalar("INSERT INTO godownmast (godownname, street, area, place, pincode, compid) VALUES (@p0, '', '', 'Chennai', '', @p1)", Godown, GeneralSetting.MyCompanyID)
+            If Session.Scalar("SELECT COUNT(*) FROM godownmast WHERE godownname=@p0 and compid=@p1", Godown, GeneralSetting.MyCompanyID) = 0 Then Session.Scalar("INSERT INTO godownmast (godownname, street, area, place, pincode, compid) VALUES (@p0, '', '', 'Chennai', '', @p1)", Godown, GeneralSetting.MyCompanyID)
         Next
     End Sub
 
     <Fact>
-    Public Sub GodownTransferSavesTheItemsMovedBetweenTwoGodownsAndRefusesTheSameGodownTwice()
+    Public Sub GodownTransferSavesRecallsAndDeletesTheItemsMovedBetweenTwoGodownsAndRefusesTheSameGodownTwice()
         Ui.Run(Sub()
-                   AddTransfer(Main(AddressOf TransferData))
+                   AddTransfer(Main(AddressOf TransferData), "For site")
                    SubContractTests.Saw("Please Select DIFFERENT TO GODOWN NAME..!!")
                    SubContractTests.Saw("Saved Successfully..!!")
                    Assert.Equal("West Store", Session.Scalar("SELECT togodownname FROM gtransmain WHERE remarks='For site'"))
-                   Assert.Equal(6D, CDec(Session.Scalar("SELECT qty FROM gtranssub WHERE itemname='Valve'")))
+                   Assert.Equal(6D, CDec(Session.Scalar("SELECT gtranssub.qty FROM gtranssub INNER JOIN gtransmain ON gtransmain.transid=gtranssub.transid WHERE gtransmain.remarks='For site'")))
+                   Dim F = Session.Forms.GodownTransfer
+                   F.TextEdit10.Text = CStr(Session.Scalar("SELECT transno FROM gtransmain WHERE remarks='For site'"))
+                   Session.Press(F.TextEdit10, Keys.Enter)
+                   Assert.Equal("Valve", F.DataGridView1.Item("itemnamecol", 0).Value)
+                   F.ToolStripButton2.PerformClick()
+                   SubContractTests.Saw("DELETED Successfully..!!")
+                   Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM gtransmain WHERE remarks='For site'")))
                End Sub)
     End Sub
 
@@ -299,7 +306,7 @@ Public Class StockTests
     Public Sub GodownItemTrackingShowsTheItemsMovedIntoTheGodown()
         Ui.Run(Sub()
                    Dim M = Main(AddressOf TransferData)
-                   AddTransfer(M)
+                   AddTransfer(M, "For stock")
                    M.GodownItemStockTrackingToolStripMenuItem.PerformClick()
                    Dim F = Session.Forms.GodItemTracking
                    Picks.Pick(F.ComboBoxEdit1, "West Store")

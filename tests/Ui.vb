@@ -23,6 +23,8 @@ Public Module Ui
                 Dim Ticker As New System.Windows.Forms.Timer With {.Interval = 50}
                 AddHandler Ticker.Tick, AddressOf AnswerBoxes
                 Ticker.Start()
+                ' An error in a form's Load comes here, as it would to the user, instead of ending the run.
+                AddHandler Application.ThreadException, Sub(Source, Args) If Failure Is Nothing Then Failure = Args.Exception
                 Try
                     Steps()
                 Catch ex As Exception
