@@ -38,6 +38,11 @@ Public Module Session
         CompSetModule.SqlUPSettings()
         Dim Chooser = Forms.CompSel
         Chooser.Show()
+        With Chooser.CompmastDataGridView
+            For Each Row As DataGridViewRow In .Rows
+                If CStr(Row.Cells(1).Value) = "Demo Company" Then .CurrentCell = Row.Cells(1)
+            Next
+        End With
         Press(Chooser.CompmastDataGridView, Keys.Enter)
     End Sub
 

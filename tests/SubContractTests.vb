@@ -120,7 +120,7 @@ Public Class SubContractTests
     End Sub
 
     <Fact>
-    Public Sub JobWorkBillSavesACashBillPostsItRecallsAndDeletesItAndRefusesANoughtQuantity()
+    Public Sub JobWorkBillSavesACashBillPostsPrintsRecallsAndDeletesItAndRefusesANoughtQuantity()
         Ui.Run(Sub()
                    StockTests.Main(Sub()
                                        Data("Bill Buyer", "Job Work")
@@ -204,7 +204,7 @@ Public Class SubContractTests
     End Sub
 
     <Fact>
-    Public Sub SubOrderBillSavesACreditBillPostsItRecallsAndDeletesItAndRefusesANoughtQuantity()
+    Public Sub SubOrderBillSavesACreditBillPostsPrintsRecallsAndDeletesItAndRefusesANoughtQuantity()
         Ui.Run(Sub()
                    AddSubBill(StockTests.Main(Sub() Data("Bill Works", "Contractor")), "Bill Works", "TextEdit20=0")
                    Saw("Please Type Shirt QUANTITY..!!")
