@@ -54,6 +54,14 @@ Public Class PayrollTests
                    Assert.Equal("Absent", Session.Scalar("SELECT present FROM attendance WHERE empid=@p0 and slno=1", EmpID))
                    Assert.Equal(0D, CDec(Session.Scalar("SELECT days FROM attendance WHERE empid=@p0 and slno=1", EmpID)))
                    Assert.Equal("2:30PM", Session.Scalar("SELECT intime FROM attendance WHERE empid=@p0 and slno=2", EmpID))
+                   F.ComboBoxEdit2.Focus()
+                   Pick(F.ComboBoxEdit2, "Latha")
+                   F.DateEdit1.DateTime = New Date(2026, 8, 10)
+                   F.SimpleButton3.PerformClick()
+                   Entry.Fill(F, F.GroupControl5, "ComboBoxEdit1=First Half", "TextEdit6=9:30", "ComboBoxEdit1=Absent")
+                   F.SimpleButton1.PerformClick()
+                   Assert.Equal("9:30AM", Session.Scalar("SELECT intime FROM attendance WHERE empid=@p0 and slno=1", EmpID))
+                   Assert.Equal("Absent", Session.Scalar("SELECT present FROM attendance WHERE empid=@p0 and slno=2", EmpID))
                End Sub)
     End Sub
 

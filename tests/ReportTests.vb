@@ -120,7 +120,7 @@ Public Class ReportTests
     Public Sub PurchaseLedgerShowsTheUnpaidBills()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.PurchaseLedgerToolStripMenuItem,
-                                    Sub() Session.Scalar("INSERT INTO purbillmain (purchasedate, purbillno, supplierid, suppliername, creditcash, subtotal, billamount, partamt, ispaid, compid, year) VALUES ('04/26/2026', 'P-71', @p0, 'Ledger Supplier', 'Credit Bill', 650, 650, 0, 'False', @p1, @p2)",
+                                    Sub() Session.Scalar("INSERT INTO purbillmain (purchasedate, purbillno, purbillrefno, supplierid, suppliername, creditcash, subtotal, billamount, partamt, ispaid, compid, year) VALUES ('04/26/2026', 'P-71', 71, @p0, 'Ledger Supplier', 'Credit Bill', 650, 650, 0, 'False', @p1, @p2)",
                                                          Picks.AddParty("Ledger Supplier", "Supplier"), GeneralSetting.MyCompanyID, CompSetModule.CurAcYear))
                    Dim Grid = Session.Forms.PurLedger.DataGridView1
                    Assert.Equal("P-71", Grid.Item("BillNoCol", Picks.RowOf(Grid, "NameCol", "Ledger Supplier")).Value)

@@ -70,8 +70,16 @@ Public Class ServiceTests
         IncomeLedger("Service Charges", "Service Income")
     End Sub
 
+    ''' <summary>An entry recalled from its form's list (Find, then Enter on the party's row) and deleted.</summary>
+    Private Shared Sub RecallAndDelete(ByVal Find As ToolStripButton, ByVal List As DataGridView, ByVal Delete As ToolStripButton, ByVal Party As String)
+        Find.PerformClick()
+        List.CurrentCell = List.Item(0, RowOf(List, "BillNameCol", Party))
+        Session.Press(List, Keys.Enter)
+        Delete.PerformClick()
+    End Sub
+
     <Fact>
-    Public Sub CustomersClaimIsRecordedAgainstItsSaleBillAndDeliveredBackWithTheServiceCharge()
+    Public Sub CustomersClaimIsRecordedAgainstItsSaleBillDeliveredBackWithTheServiceChargeAndBothAreDeleted()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.SaleBillToolStripMenuItem, Sub() ClaimData("Claim Buyer", "Customer", "W01", "Mixer"))
                    Dim S = Entry.Opened(Of SaleBill)()
@@ -95,11 +103,16 @@ Public Class ServiceTests
                    Assert.True(CBool(Session.Scalar("SELECT isdelivery FROM claimsub WHERE itemname='Mixer'")))
                    Assert.Equal(300D, CDec(Session.Scalar("SELECT SUM(debit) FROM transdata WHERE vouchertype='Service' and ledgername='Claim Buyer'")))
                    Assert.Equal(300D, CDec(Session.Scalar("SELECT servicecharge FROM claimdelivery WHERE customername='Claim Buyer'")))
+                   RecallAndDelete(D.ToolStripButton4, D.DataGridView3, D.ToolStripButton2, "Claim Buyer")
+                   Assert.False(CBool(Session.Scalar("SELECT isdelivery FROM claimsub WHERE itemname='Mixer'")))
+                   Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM transdata WHERE vouchertype='Service' and ledgername='Claim Buyer'")))
+                   RecallAndDelete(F.ToolStripButton4, F.DataGridView3, F.ToolStripButton2, "Claim Buyer")
+                   Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM claimmain WHERE customername='Claim Buyer'")))
                End Sub)
     End Sub
 
     <Fact>
-    Public Sub ItemSubmittedToItsSupplierIsReceivedBackAsReplacementWithTheServiceCharge()
+    Public Sub ItemSubmittedToItsSupplierIsReceivedBackAsReplacementWithTheServiceChargeAndBothAreDeleted()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.PurchaseBillToolStripMenuItem, Sub() ClaimData("Claim Seller", "Supplier", "W02", "Grinder"))
                    Dim P = Entry.Opened(Of PurchaseBill)()
@@ -120,6 +133,10 @@ Public Class ServiceTests
                    Assert.True(CBool(Session.Scalar("SELECT isreturn FROM claimsubmitsub WHERE itemname='Grinder'")))
                    Assert.Equal(250D, CDec(Session.Scalar("SELECT SUM(credit) FROM transdata WHERE vouchertype='Service' and ledgername='Claim Seller'")))
                    Assert.Equal(250D, CDec(Session.Scalar("SELECT servicecharge FROM claimreceive WHERE suppliername='Claim Seller'")))
+                   RecallAndDelete(R.ToolStripButton4, R.DataGridView3, R.ToolStripButton2, "Claim Seller")
+                   Assert.False(CBool(Session.Scalar("SELECT isreturn FROM claimsubmitsub WHERE itemname='Grinder'")))
+                   RecallAndDelete(F.ToolStripButton4, F.DataGridView3, F.ToolStripButton2, "Claim Seller")
+                   Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM claimsubmitsub WHERE itemname='Grinder'")))
                End Sub)
     End Sub
 
