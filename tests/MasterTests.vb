@@ -238,7 +238,7 @@ Public Class MasterTests
     Public Sub InventoryVoucherTypeSavesItsItems()
         Ui.Run(Sub()
                    Open(Function(M) M.CreateInventoryVoucherTypeToolStripMenuItem,
-                        Sub() Session.Scalar("INSERT INTO itemmaster (itemcode, itemname, compid, active) VALUES ('VT-001', 'Voucher Item', @p0, 'True')", GeneralSetting.MyCompanyID))
+                        Sub() SalesTests.Item("VT-001", "Voucher Item", 10))
                    Dim Frm = Session.Forms.VTypeItems
                    Frm.ComboBoxEdit1.Text = "Sales"
                    Frm.ComboBoxEdit1.ClosePopup()

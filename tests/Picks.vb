@@ -15,7 +15,7 @@ Public Module Picks
     ''' <summary>A party of the seeded company (Customer, Supplier, Contractor ...) with its ledger; gives its PartyID.</summary>
     Public Function AddParty(ByVal Name As String, ByVal Type As String) As Integer
         Dim LedgerID = VoucherTests.Ledger(Name, If(Type = "Customer", "Sundry Debtors", "Sundry Creditors"))
-        Return CInt(Session.Scalar("INSERT INTO partymast (type, name, partyno, street, area, place, pincode, phone, mobile, active, compid, ledgerid, transport, discount, duedays) OUTPUT INSERTED.PartyID VALUES (@p0, @p1, '', '1 North St', 'Anna Nagar', 'Chennai', '600040', '', '', 'True', @p2, @p3, '', 0, 0)",
+        Return CInt(Session.Scalar("INSERT INTO partymast (type, name, partyno, street, area, place, pincode, phone, mobile, fax, email, web, tin, cst, crlimit, active, compid, ledgerid, pricegroup, pan, line, transport, discount, printname, address3, duedays, pricetype, distype) OUTPUT INSERTED.PartyID VALUES (@p0, @p1, '', '2 North St', 'Anna Nagar', 'Chennai', '600040', '', '', '', '', '', '', '', 0, 'True', @p2, @p3, '', '', '', '', 0, '', '', 0, '', 'LESS')",
                                    Type, Name, GeneralSetting.MyCompanyID, LedgerID))
     End Function
 End Module

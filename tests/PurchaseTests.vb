@@ -96,7 +96,7 @@ Public Class PurchaseTests
                End Sub)
     End Sub
 
-    <Fact(Skip:="Passes alone; in the full run a purchase bill another test leaves without totals stops the bill list (open point).")>
+    <Fact>
     Public Sub PurchaseBillPostsACreditBillWithTaxAndIsRecalledEditedPrintedAndDeleted()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.PurchaseBillToolStripMenuItem, Sub()

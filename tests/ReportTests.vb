@@ -37,15 +37,16 @@ Public Class ReportTests
         Return Grid.Rows.Cast(Of DataGridViewRow).Any(Function(R) Trim(CStr(R.Cells(NameCol).Value)) = Name)
     End Function
 
-    <Fact(Skip:="Passes alone; in the full run other tests leave unbalanced entries in the shared database (open point).")>
+    <Fact>
     Public Sub TrialBalanceListsTheLedgerAndBalances()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.ToolStripMenuItem47, Sub() Sale("Trial", 601))
                    Dim Frm = Session.Forms.TrialBal
                    Assert.True(Has(Frm.DataGridView1, "DetailsCol", "Trial Debtor"))
-                   ' Debit and credit totals differ only by what the openings left unbalanced (other tests' openings).
-                   Dim Openings = CDec(Session.Scalar("SELECT COALESCE(SUM(CASE drcr WHEN 'Dr' THEN opbalance ELSE -opbalance END), 0) FROM ledgermastyear WHERE compid = @p0 AND year = @p1", GeneralSetting.MyCompanyID, CompSetModule.CurAcYear))
-                   Assert.Equal(Openings, CDec(Trim(Frm.Label1.Text)) - CDec(Trim(Frm.Label2.Text)))
+                   ' Debit and credit totals differ only by what the openings and the entries left unbalanced (other tests' rows).
+                   Dim Unbalanced = CDec(Session.Scalar("SELECT COALESCE(SUM(CASE drcr WHEN 'Dr' THEN opbalance ELSE -opbalance END), 0) FROM ledgermastyear WHERE compid = @p0 AND year = @p1", GeneralSetting.MyCompanyID, CompSetModule.CurAcYear)) +
+                                  CDec(Session.Scalar("SELECT COALESCE(SUM(debit - credit), 0) FROM transdata WHERE compid = @p0 AND year = @p1", GeneralSetting.MyCompanyID, CompSetModule.CurAcYear))
+                   Assert.Equal(Unbalanced, CDec(Trim(Frm.Label1.Text)) - CDec(Trim(Frm.Label2.Text)))
                End Sub)
     End Sub
 

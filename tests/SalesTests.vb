@@ -13,9 +13,7 @@ Public Class SalesTests
 
     ''' <summary>A customer or supplier with the party row Ledger Master saves beside its ledger.</summary>
     Friend Shared Sub Party(ByVal Name As String, ByVal Type As String)
-        Dim LedgerID = VoucherTests.Ledger(Name, If(Type = "Customer", "Sundry Debtors", "Sundry Creditors"))
-        Session.Scalar("INSERT INTO partymast (type, name, partyno, street, area, place, pincode, phone, mobile, fax, email, web, tin, cst, crlimit, active, compid, ledgerid, pricegroup, pan, line, transport, discount, printname, address3, duedays, pricetype, distype) VALUES (@p0, @p1, '', '2 North St', 'Anna Nagar', 'Chennai', '600040', '', '', '', '', '', '', '', 0, 'True', @p2, @p3, '', '', '', '', 0, '', '', 0, '', 'LESS')",
-                       Type, Name, GeneralSetting.MyCompanyID, LedgerID)
+        Picks.AddParty(Name, Type)
     End Sub
 
     ''' <summary>An item in single units with its rates and VAT, as Item Master saves it.</summary>

@@ -140,7 +140,7 @@ Public Class ServiceTests
                End Sub)
     End Sub
 
-    <Fact(Skip:="Needs .NET's DataGridViewColumn.Width rule (a width below MinimumWidth is taken) in stubs/MonoWinForms: see /work/coord/notes-s15.md")>
+    <Fact>
     Public Sub MaintenanceContractBillsTheCustomerAndTheContractListShowsItsServiceMonths()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.AnnualMaintenanceContractToolStripMenuItem, Sub() ClaimData("AMC Buyer", "Customer", "A01", "Copier"))
@@ -193,16 +193,15 @@ Public Class ServiceTests
     Public Sub TourPlaceFromTheSalesRepToursButtonIsSavedOnceDeletedAndAnEmptyPlaceRefused()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.SalesRepTourInfoToolStripMenuItem)
+                   Session.Forms.SalesRepTour.ToolStripButton4.PerformClick()
+                   Dim F = Session.Forms.MastTourPlace
                    For Each Round In {"Save", "Save", "Delete"}
-                       Session.Forms.SalesRepTour.ToolStripButton4.PerformClick()
-                       Dim F = Session.Forms.MastTourPlace
                        Session.Press(F.TextEdit1, Keys.Enter)
                        Assert.Contains("Please Type/Select TOUR PLACE..!!", Ui.Shown)
                        F.TextEdit1.Text = "Madurai"
                        Session.Press(F.TextEdit1, Keys.Enter)
                        If Round = "Save" Then F.SimpleButton1.PerformClick() Else F.ToolStripButton2.PerformClick()
                        Assert.Equal(If(Round = "Save", 1, 0), CInt(Session.Scalar("SELECT COUNT(*) FROM mastplace WHERE place='Madurai'")))
-                       F.Close()
                    Next
                End Sub)
     End Sub

@@ -464,6 +464,10 @@ Namespace DevExpress.XtraEditors
 
         Private Sub CheckIndex()
             Dim index = SelectedIndex
+            If IsPopupOpen Then
+                _list.Index = index
+                _list.Invalidate()
+            End If
             If index = _lastIndex Then Return
             _lastIndex = index
             If Properties.IsLoading Then Return

@@ -1,7 +1,10 @@
 ' Stand-in for the .NET Framework's Windows Forms where Mono's, which runs the program here, does
 ' otherwise. The program finds grid columns by name in any case ("itemcodecol" for ItemCodeCol),
 ' as .NET's DataGridView allows; Mono's compares names case-sensitively. Apply puts .NET's rule
-' in place, through Harmony, for the lookups the program makes.
+' in place, through Harmony, for the lookups the program makes. A column's Width set below its
+' MinimumWidth takes the minimum, as on .NET; Mono throws. A bound grid whose list is reset finds
+' its columns' fields again by DataPropertyName, as on .NET; Mono maps them only when it binds, so a
+' grid bound before its BindingSource had its list (a form's InitializeComponent run again) stays blank.
 Imports System.Reflection
 Imports System.Windows.Forms
 Imports HarmonyLib
@@ -17,6 +20,8 @@ Public Module WinFormsCompat
         Patcher.Patch(Columns.GetProperty("Item", New Type() {GetType(String)}).GetGetMethod(), Prefix("ColumnByName"))
         Patcher.Patch(Columns.GetMethod("Contains", New Type() {GetType(String)}), Prefix("ContainsByName"))
         Patcher.Patch(GetType(DataGridView).GetProperty("Item", New Type() {GetType(String), GetType(Integer)}).GetGetMethod(), Prefix("CellByName"))
+        Patcher.Patch(GetType(DataGridViewColumn).GetProperty("Width").GetSetMethod(), Prefix("WidthAtLeastMinimum"))
+        Patcher.Patch(GetType(DataGridView).GetMethod("ResetRows", BindingFlags.NonPublic Or BindingFlags.Instance), Prefix("MapBoundColumns"))
     End Sub
 
     Private Function Prefix(ByVal Name As String) As HarmonyMethod
@@ -46,4 +51,16 @@ Public Module WinFormsCompat
         __result = __instance.Rows(rowIndex).Cells(Column.Index)
         Return False
     End Function
+
+    Private Sub MapBoundColumns(ByVal __instance As DataGridView)
+        Dim FindIndex = GetType(DataGridView).GetMethod("FindDataColumnIndex", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Dim DataColumnIndex = GetType(DataGridViewColumn).GetProperty("DataColumnIndex", BindingFlags.NonPublic Or BindingFlags.Instance)
+        For Each Column As DataGridViewColumn In __instance.Columns
+            DataColumnIndex.SetValue(Column, FindIndex.Invoke(__instance, New Object() {Column}))
+        Next
+    End Sub
+
+    Private Sub WidthAtLeastMinimum(ByVal __instance As DataGridViewColumn, ByRef value As Integer)
+        If value < __instance.MinimumWidth Then value = __instance.MinimumWidth
+    End Sub
 End Module
