@@ -66,7 +66,7 @@ Public Class PayrollTests
     End Sub
 
     <Fact>
-    Public Sub Form3AContributionCardListsTheMonthsWagesAndPFShares()
+    Public Sub Form3AContributionCardListsTheMonthsWagesAndPFSharesAndPrints()
         Ui.Run(Sub()
                    Session.SignIn()
                    Dim EmpID = AddEmployee("Mohan", 62)
@@ -77,6 +77,8 @@ Public Class PayrollTests
                    F.SimpleButton1.PerformClick()
                    Assert.Contains("2. Nama/Surname :Mohan", F.TextBox1.Text)
                    Assert.Contains("   May 2026  |    6,500.00|  780.00|      173.55|       541.45|", F.TextBox1.Text)
+                   F.SimpleButton2.PerformClick()
+                   Assert.Contains(Application.OpenForms.Cast(Of Form)(), Function(Shown) Shown.Name = "RptForm")
                End Sub)
     End Sub
 
@@ -105,12 +107,15 @@ Public Class PayrollTests
     End Sub
 
     <Fact>
-    Public Sub EmployeeSortingStoresTheOrder()
+    Public Sub EmployeeSortingStoresTheOrderAndRefusesAnEmptyNumber()
         Ui.Run(Sub()
                    Session.SignIn()
                    Dim EmpID = AddEmployee("Anil", 7)
                    Dim F = Session.Forms.EmpSort
                    F.Show()
+                   F.DataGridView1.Item("SortNoCol", RowOf(F.DataGridView1, "EmpNameCol", "Anil")).Value = ""
+                   F.SimpleButton1.PerformClick()
+                   Assert.Contains("Please Type SORT NUMBER for Anil..!!", Ui.Shown)
                    F.DataGridView1.Item("SortNoCol", RowOf(F.DataGridView1, "EmpNameCol", "Anil")).Value = "3"
                    F.SimpleButton1.PerformClick()
                    Assert.Equal(3, CInt(Session.Scalar("SELECT slno FROM empmaster WHERE empid=@p0", EmpID)))
@@ -118,14 +123,17 @@ Public Class PayrollTests
     End Sub
 
     <Fact>
-    Public Sub SalaryStructureStoresTheNetSalaryThatTheListShows()
+    Public Sub SalaryStructureStoresTheNetSalaryThatTheListShowsAndRefusesDeductionsAboveTheSalary()
         Ui.Run(Sub()
                    Session.SignIn()
                    Dim EmpID = AddEmployee("Meena", 2)
                    Dim F = Session.Forms.SalStructure
                    F.Show()
                    Pick(F.ComboBoxEdit1, "Meena")
-                   F.TextEdit1.Text = "2000" : F.TextEdit2.Text = "500" : F.TextEdit3.Text = "300" : F.TextEdit4.Text = "10" : F.TextEdit5.Text = "20"
+                   F.TextEdit1.Text = "2000" : F.TextEdit2.Text = "500" : F.TextEdit3.Text = "300" : F.TextEdit4.Text = "10" : F.TextEdit5.Text = "3000"
+                   F.SimpleButton1.PerformClick()
+                   Assert.Contains("Deductions are more than the SALARY..!!", Ui.Shown)
+                   F.TextEdit5.Text = "20"
                    F.SimpleButton1.PerformClick()
                    Assert.Equal(2500D, CDec(Session.Scalar("SELECT netsalary FROM empmaster WHERE empid=@p0", EmpID)))
                    Dim L = Session.Forms.ESalList
@@ -135,7 +143,7 @@ Public Class PayrollTests
     End Sub
 
     <Fact>
-    Public Sub AttendanceReportsCountPresentDaysAndListInOutTimes()
+    Public Sub AttendanceReportsCountPresentDaysListInOutTimesAndRefuseAStartAfterTheEnd()
         Ui.Run(Sub()
                    Session.SignIn()
                    Dim EmpID = AddEmployee("Kumar", 3)
@@ -145,7 +153,10 @@ Public Class PayrollTests
                    Session.Scalar("INSERT INTO attendance (date, compid, empid, present, intime, outtime, days, slno, year) VALUES ('05/05/2026', @p0, @p1, 'Leave', '', '', 0.5, 1, @p2)", Comp, EmpID, Yr)
                    Dim P = Session.Forms.RptAttPreSum
                    P.Show()
-                   P.DateEdit1.DateTime = New Date(2026, 5, 1) : P.DateEdit2.DateTime = New Date(2026, 5, 31)
+                   P.DateEdit1.DateTime = New Date(2026, 6, 1) : P.DateEdit2.DateTime = New Date(2026, 5, 31)
+                   P.SimpleButton1.PerformClick()
+                   Assert.Contains("FROM DATE is after TO DATE..!!", Ui.Shown)
+                   P.DateEdit1.DateTime = New Date(2026, 5, 1)
                    P.SimpleButton1.PerformClick()
                    Assert.Equal(1D, CDec(P.DataGridView1.Item("PresentCol", 0).Value))
                    Dim S = Session.Forms.RptAttSum
@@ -274,6 +285,7 @@ Public Class PayrollTests
                    Dim EmpID As Integer
                    MasterTests.Open(Function(M) M.ToolStripMenuItem44, Sub() EmpID = AddEmployee("Priya", 21))
                    Dim F = Session.Forms.LeaveAppL
+                   F.ToolStripButton1.PerformClick() ' the entry is made on the form New rebuilt, whose employee list binds anew
                    F.DateEdit1.DateTime = New Date(2026, 6, 9)
                    Session.Press(F.DateEdit1, Keys.Enter)
                    F.TextEdit3.Text = "Priya"
@@ -334,7 +346,7 @@ Public Class PayrollTests
     End Sub
 
     <Fact>
-    Public Sub LateEntryReportGivesTheMinutesLateInTheFirstHalf()
+    Public Sub LateEntryReportGivesTheMinutesLateInTheFirstHalfAndPrintsThem()
         Ui.Run(Sub()
                    Session.SignIn()
                    Dim EmpID = AddEmployee("Ganesh", 41)
@@ -347,11 +359,13 @@ Public Class PayrollTests
                    F.SimpleButton3.PerformClick()
                    Dim Row = RowOf(F.DataGridView1, "EmpNameCol", "Ganesh")
                    Assert.Equal(20, CInt(F.DataGridView1.Item("FirstLateCol", Row).Value))
+                   F.ToolStripButton2.PerformClick()
+                   Assert.Equal(20, CInt(Session.Scalar("SELECT late FROM prlateentry WHERE empid=@p0", EmpID)))
                End Sub)
     End Sub
 
     <Fact>
-    Public Sub TDSSalarySavesANewPayeeWithItsSlabsIsRecalledAndDeletedAndRefusesAnEndBelowTheStart()
+    Public Sub TDSSalarySavesANewPayeeWithItsSlabsIsRecalledModifiedAndDeletedAndRefusesAnEndBelowTheStart()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.ToolStripMenuItem76, Sub() Session.Scalar("INSERT INTO tdscat (tdscat, sectioncode, paymentcode) VALUES ('Salary', '192', '92B')"))
                    Dim F = Session.Forms.TDSSalary
@@ -390,15 +404,23 @@ Public Class PayrollTests
                    Assert.Equal(2D, CDec(Session.Scalar("SELECT educess FROM tdspayeelist WHERE payeeid=@p0", PayeeID)))
                    Assert.Equal(2, CInt(Session.Scalar("SELECT COUNT(*) FROM tdssalarylist WHERE payeeid=@p0", PayeeID)))
                    Assert.Equal(10D, CDec(Session.Scalar("SELECT tds FROM tdssalarylist WHERE payeeid=@p0 and fromsalary=150001", PayeeID)))
-                   F.ToolStripButton3.PerformClick()
-                   Session.Forms.Main.ToolStripMenuItem76.PerformClick()
-                   F = Session.Forms.TDSSalary
                    F.TextEdit1.Text = "Sal"
                    Session.Press(F.TextEdit1, Keys.Enter)
                    F.TextEdit4.Text = "Men"
                    Session.Press(F.TextEdit4, Keys.Enter)
                    Assert.Equal(2, F.TDSSalaryListDataGridView.RowCount)
                    Assert.Equal("2.00", F.TextEdit8.Text)
+                   F.TextEdit8.Focus()
+                   F.TextEdit8.Text = "3"
+                   Session.Press(F.TextEdit8, Keys.Enter)
+                   Session.Press(F.TextEdit9, Keys.Enter)
+                   F.SimpleButton1.PerformClick()
+                   Assert.Equal(3D, CDec(Session.Scalar("SELECT educess FROM tdspayeelist WHERE payeeid=@p0", PayeeID)))
+                   Assert.Equal(2, CInt(Session.Scalar("SELECT COUNT(*) FROM tdssalarylist WHERE payeeid=@p0", PayeeID)))
+                   F.TextEdit1.Text = "Sal"
+                   Session.Press(F.TextEdit1, Keys.Enter)
+                   F.TextEdit4.Text = "Men"
+                   Session.Press(F.TextEdit4, Keys.Enter)
                    F.ToolStripButton2.PerformClick()
                    Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM tdssalarylist WHERE payeeid=@p0", PayeeID)))
                End Sub)

@@ -42,11 +42,10 @@ Public Class ReportTests
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.ToolStripMenuItem47, Sub() Sale("Trial", 601))
                    Dim Frm = Session.Forms.TrialBal
-                   Assert.True(Has(Frm.DataGridView1, "DetailsCol", "Trial Debtor"))
-                   ' Debit and credit totals differ only by what the openings and the entries left unbalanced (other tests' rows).
-                   Dim Unbalanced = CDec(Session.Scalar("SELECT COALESCE(SUM(CASE drcr WHEN 'Dr' THEN opbalance ELSE -opbalance END), 0) FROM ledgermastyear WHERE compid = @p0 AND year = @p1", GeneralSetting.MyCompanyID, CompSetModule.CurAcYear)) +
-                                  CDec(Session.Scalar("SELECT COALESCE(SUM(debit - credit), 0) FROM transdata WHERE compid = @p0 AND year = @p1", GeneralSetting.MyCompanyID, CompSetModule.CurAcYear))
-                   Assert.Equal(Unbalanced, CDec(Trim(Frm.Label1.Text)) - CDec(Trim(Frm.Label2.Text)))
+                   ' The debtor's balance stands on the debit side, the sales ledger's on the credit side.
+                   Dim Balance = Function(Name As String, Side As String) Frm.DataGridView1.Rows.Cast(Of DataGridViewRow).First(Function(R) Trim(CStr(R.Cells("DetailsCol").Value)) = Name).Cells(Side).Value
+                   Assert.Equal("500.00", Balance("Trial Debtor", "DebitCol"))
+                   Assert.Equal("500.00", Balance("Trial Sales", "CreditCol"))
                End Sub)
     End Sub
 

@@ -260,9 +260,8 @@ Partial Class LeaveAppL
         Me.ComboBoxEdit5.Location = New System.Drawing.Point(430, 107)
         Me.ComboBoxEdit5.Size = New System.Drawing.Size(200, 20)
         Me.EmpMasterDataGridView.Name = "EmpMasterDataGridView"
-        Me.EmpMasterDataGridView.Location = New System.Drawing.Point(430, 55)
+        Me.EmpMasterDataGridView.Location = New System.Drawing.Point(860, 55)
         Me.EmpMasterDataGridView.Size = New System.Drawing.Size(410, 200)
-        Me.EmpMasterDataGridView.Visible = False
         Me.TextEdit6.Name = "TextEdit6"
         Me.TextEdit6.Location = New System.Drawing.Point(640, 107)
         Me.TextEdit6.Size = New System.Drawing.Size(200, 20)
@@ -418,7 +417,7 @@ Partial Class LeaveAppL
         Me.PopupContainerControl1.Controls.Add(Me.LabelControl10)
         Me.PopupContainerControl1.Controls.Add(Me.SimpleButton4)
         Me.MainMenuStrip = Me.MenuStrip1
-        Me.ClientSize = New System.Drawing.Size(880, 668)
+        Me.ClientSize = New System.Drawing.Size(1280, 668)
         Me.Name = "LeaveAppL"
         Me.Text = "Leave Approval"
         Me.ResumeLayout(False)

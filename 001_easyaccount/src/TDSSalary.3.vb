@@ -81,11 +81,11 @@ Partial Public Class TDSSalary
     ''' every row except the first. Cancelling the event keeps focus in the field.
     ''' </summary>
     Private Sub TextEdit5_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TextEdit5.Validating
-        If CDec(TextEdit5.Text) < 0 Then
+        If Val(TextEdit5.Text) < 0 Then
             e.Cancel = True
             TextEdit5.Focus()
         ElseIf TDSSalaryListDataGridView.CurrentRow.Index > 0 Then
-            If CDec(TextEdit5.Text) = 0 Then
+            If Val(TextEdit5.Text) = 0 Then
                 e.Cancel = True
                 TextEdit5.Focus()
             End If

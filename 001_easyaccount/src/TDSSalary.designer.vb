@@ -271,9 +271,8 @@ Partial Class TDSSalary
         Me.SimpleButton1.Size = New System.Drawing.Size(200, 23)
         Me.SimpleButton1.Text = "Save"
         Me.TDSPayeeListQueryDataGridView.Name = "TDSPayeeListQueryDataGridView"
-        Me.TDSPayeeListQueryDataGridView.Location = New System.Drawing.Point(430, 55)
+        Me.TDSPayeeListQueryDataGridView.Location = New System.Drawing.Point(860, 55)
         Me.TDSPayeeListQueryDataGridView.Size = New System.Drawing.Size(410, 200)
-        Me.TDSPayeeListQueryDataGridView.Visible = False
         Me.TDSCatQueryDataGridView.Name = "TDSCatQueryDataGridView"
         Me.TDSCatQueryDataGridView.Location = New System.Drawing.Point(430, 55)
         Me.TDSCatQueryDataGridView.Size = New System.Drawing.Size(410, 200)
@@ -319,7 +318,7 @@ Partial Class TDSSalary
         Me.GroupControl3.Controls.Add(Me.SimpleButton2)
         Me.GroupControl3.Controls.Add(Me.SimpleButton1)
         Me.MainMenuStrip = Me.MenuStrip1
-        Me.ClientSize = New System.Drawing.Size(880, 491)
+        Me.ClientSize = New System.Drawing.Size(1280, 491)
         Me.Name = "TDSSalary"
         Me.Text = "TDS on Salary"
         Me.ResumeLayout(False)
