@@ -5,7 +5,7 @@ Imports easyaccount
 Public Class PurchaseTests
 
     Private Shared Sub Data(ByVal Supplier As String, ByVal Code As String, ByVal ItemName As String)
-        SalesTests.Accounts() : SalesTests.Party(Supplier, "Supplier") : SalesTests.Item(Code, ItemName, 20)
+        SalesTests.Accounts() : Picks.AddParty(Supplier, "Supplier") : SalesTests.Item(Code, ItemName, 20)
     End Sub
 
     ''' <summary>
@@ -178,7 +178,7 @@ Public Class PurchaseTests
     <Fact>
     Public Sub PurchaseOrderReportSelectsTheOrdersOfTheSupplierPicked()
         Ui.Run(Sub()
-                   MasterTests.Open(Function(M) M.InwardReportToolStripMenuItem, Sub() SalesTests.Party("Reported Seller", "Supplier"))
+                   MasterTests.Open(Function(M) M.InwardReportToolStripMenuItem, Sub() Picks.AddParty("Reported Seller", "Supplier"))
                    Dim F = Session.Forms.RptPurOrder
                    F.ComboBoxEdit2.Focus()
                    Picks.Pick(F.ComboBoxEdit2, "Reported Seller")
@@ -261,7 +261,7 @@ Public Class PurchaseTests
     Public Sub SupplierListShowsASuppliersBalance()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.SupplierListsToolStripMenuItem, Sub()
-                                                                                        SalesTests.Party("Listed Seller", "Supplier")
+                                                                                        Picks.AddParty("Listed Seller", "Supplier")
                                                                                         Session.Scalar("INSERT INTO transdata (entryrefno, date, drcr, ledgername, debit, credit, ledgerid, compid, entrydirectly, year, slno, vouchertype, vouchername, refno, isselected, partamt) SELECT 802, @p0, 'Cr', ledgername, 0, 45, ledgerid, compid, 'False', @p1, 0, 'Purchase', 'Purchase', '802', 'False', 0 FROM ledgermast WHERE ledgername='Listed Seller'", CompSetModule.CSLastDate, CompSetModule.CurAcYear)
                                                                                     End Sub)
                    Dim G = Session.Forms.SupplierList.DataGridView1

@@ -82,7 +82,7 @@ Public Class SaleBillTests
     Public Sub SaleBillSavesACreditBillWithItsTaxPostsItAndRefusesAnEmptyBillNumber()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.SaleBillToolStripMenuItem, Sub()
-                                                                                   SalesTests.Party("Ravi Traders", "Customer") : TaxedItem("S01", "Soap", 25)
+                                                                                   Picks.AddParty("Ravi Traders", "Customer") : TaxedItem("S01", "Soap", 25)
                                                                                End Sub)
                    Dim F = Entry.Opened(Of SaleBill)()
                    Dim No = F.TextEdit26.Text
@@ -102,7 +102,7 @@ Public Class SaleBillTests
     Public Sub SaleBillIsListedRecalledEditedPrintedAndDeleted()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.SaleBillToolStripMenuItem, Sub()
-                                                                                   SalesTests.Party("Mani Stores", "Customer") : TaxedItem("S02", "Comb", 10)
+                                                                                   Picks.AddParty("Mani Stores", "Customer") : TaxedItem("S02", "Comb", 10)
                                                                                End Sub)
                    Dim F = Entry.Opened(Of SaleBill)()
                    F.DateEdit1.DateTime = ListedDay()
@@ -130,7 +130,7 @@ Public Class SaleBillTests
     Public Sub SaleBillLeavesABillWhosePaymentIsReceivedAsItWas()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.SaleBillToolStripMenuItem, Sub()
-                                                                                   SalesTests.Party("Paid Buyer", "Customer") : TaxedItem("S03", "Brush", 40)
+                                                                                   Picks.AddParty("Paid Buyer", "Customer") : TaxedItem("S03", "Brush", 40)
                                                                                End Sub)
                    Dim F = Entry.Opened(Of SaleBill)()
                    Dim No = F.TextEdit26.Text

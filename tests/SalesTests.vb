@@ -11,11 +11,6 @@ Public Class SalesTests
         Next
     End Sub
 
-    ''' <summary>A customer or supplier with the party row Ledger Master saves beside its ledger.</summary>
-    Friend Shared Sub Party(ByVal Name As String, ByVal Type As String)
-        Picks.AddParty(Name, Type)
-    End Sub
-
     ''' <summary>An item in single units with its rates and VAT, as Item Master saves it.</summary>
     Friend Shared Sub Item(ByVal Code As String, ByVal Name As String, ByVal Rate As Decimal, Optional ByVal Vat As Decimal = 0)
         Dim ID = Session.Scalar("INSERT INTO itemmaster (itemname, itemcode, itemno, description, unit, purchaserate, salesrate, purper, salesper, mrpper, commoditycode, stock, stockvalue, puralertqty, manufacturer, mrp, damageqty, active, commissionsale, compid, mainunit, innerunit, unitnos, decimal, unittype, dutytype, vatper, year, isexcisestock, curstock, curstockval, iskit, isupdate, curdamagestock, curdamageval, compname, disper, isserviceitem, localname) OUTPUT INSERTED.itemid VALUES (@p0, @p1, '', '', 'Nos', @p2, @p2, 'Nos', 'Nos', 'Nos', '', 0, 0, 0, '', @p2, 0, 'True', 'False', @p3, 'Nos', 'Nos', 1, 0, 'Single', 'VAT', @p5, @p4, 'False', 100, 0, 'False', 'True', 0, 0, '', 0, 'False', '')",
@@ -59,7 +54,7 @@ Public Class SalesTests
     Public Sub CustomerQuotationAddsTheItemsTaxAndIsSavedRecalledEditedPrintedAndDeleted()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.CustomerQuotationToolStripMenuItem, Sub()
-                                                                                            Accounts() : Party("Quote Buyer", "Customer") : Item("Q01", "Quoted Pen", 10, 5) : TaxLedger()
+                                                                                            Accounts() : Picks.AddParty("Quote Buyer", "Customer") : Item("Q01", "Quoted Pen", 10, 5) : TaxLedger()
                                                                                         End Sub)
                    Dim F = Session.Forms.SalesQuote
                    Dim No = F.TextEdit26.Text
@@ -88,7 +83,7 @@ Public Class SalesTests
     Public Sub OrderEstimateRefusesAnEmptyCustomerAndIsSavedWithTaxRecalledEditedPrintedAndDeleted()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.OrderEstimateToolStripMenuItem, Sub()
-                                                                                        Accounts() : Party("Order Buyer", "Customer") : Item("E01", "Eraser", 5, 5) : TaxLedger()
+                                                                                        Accounts() : Picks.AddParty("Order Buyer", "Customer") : Item("E01", "Eraser", 5, 5) : TaxLedger()
                                                                                     End Sub)
                    Dim F = Session.Forms.SalesOrder
                    Entry.Fill(F, F.GroupControl5, "TextEdit2=", "TextEdit2=Order Buyer", "TextEdit19=Eraser", "TextEdit20=4", "TextEdit22=5", "TextEdit19=")
@@ -113,7 +108,7 @@ Public Class SalesTests
     Public Sub DeliveryChallanRefusesAnEmptyChallanNumberTakesStockOutAndIsRecalledEditedPrintedAndDeleted()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.DeliveryChallanToolStripMenuItem, Sub()
-                                                                                          Accounts() : Party("DC Buyer", "Customer") : Item("D01", "Duster", 8)
+                                                                                          Accounts() : Picks.AddParty("DC Buyer", "Customer") : Item("D01", "Duster", 8)
                                                                                       End Sub)
                    Dim F = Entry.Opened(Of SalesDC)()
                    Entry.Fill(F, F.GroupControl5, "TextEdit2=DC Buyer", "TextEdit7=", "TextEdit7=SDC-1", "ComboBoxEdit6=Direct DC", "TextEdit1=PO 12", "TextEdit19=Duster", "TextEdit20=6", "TextEdit22=8", "TextEdit19=")
@@ -138,7 +133,7 @@ Public Class SalesTests
     Public Sub CustomerReceiptRefusesAnEmptyAmountTakesABillwisePaymentIntoCashAndIsRecalledPrintedAndDeleted()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.ReToolStripMenuItem, Sub()
-                                                                            Accounts() : Party("Paying Buyer", "Customer")
+                                                                            Accounts() : Picks.AddParty("Paying Buyer", "Customer")
                                                                             Session.Scalar("INSERT INTO salesbillmain (salesbillrefno, salesdate, customerid, ledgerid, customername, creditcash, billamount, partamt, ispaymentrecd, isotherbill, iscancelled, compid, year, salesmanname, salesmanempid) SELECT 901, @p0, partyid, ledgerid, name, 'Credit Bill', 500, 0, 'False', 'False', 'False', compid, @p1, '', 0 FROM partymast WHERE name='Paying Buyer'", CompSetModule.CSLastDate, CompSetModule.CurAcYear)
                                                                         End Sub)
                    Dim F = Session.Forms.CustReceipt
@@ -163,7 +158,7 @@ Public Class SalesTests
     Public Sub CustomerListShowsACustomersBalance()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.CustomerListToolStripMenuItem, Sub()
-                                                                                       Party("Listed Buyer", "Customer")
+                                                                                       Picks.AddParty("Listed Buyer", "Customer")
                                                                                        Session.Scalar("INSERT INTO transdata (entryrefno, date, drcr, ledgername, debit, credit, ledgerid, compid, entrydirectly, year, slno, vouchertype, vouchername, refno, isselected, partamt) SELECT 902, @p0, 'Dr', ledgername, 75, 0, ledgerid, compid, 'False', @p1, 0, 'Sales', 'Sales', '902', 'False', 0 FROM ledgermast WHERE ledgername='Listed Buyer'", CompSetModule.CSLastDate, CompSetModule.CurAcYear)
                                                                                    End Sub)
                    Dim G = Session.Forms.CustomerList.DataGridView1
@@ -220,7 +215,7 @@ Public Class SalesTests
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.LastPurchasePriceListToolStripMenuItem, Sub()
                                                                                                 For Each Bill In {New With {.No = 907, .Day = 0, .Seller = "Early Seller", .Price = 7D}, New With {.No = 908, .Day = 1, .Seller = "Late Seller", .Price = 8D}}
-                                                                                                    Dim ID = Session.Scalar("INSERT INTO purbillmain (purbillrefno, purchasedate, suppliername, subtotal, billamount, compid, year) OUTPUT INSERTED.purbillid VALUES (@p0, @p1, @p2, 0, 0, @p3, @p4)", Bill.No, CompSetModule.CSFromDate.AddDays(Bill.Day), Bill.Seller, GeneralSetting.MyCompanyID, CompSetModule.CurAcYear)
+                                                                                                    Dim ID = Session.Scalar("INSERT INTO purbillmain (purbillrefno, purbillno, purchasedate, suppliername, subtotal, billamount, compid, year) OUTPUT INSERTED.purbillid VALUES (@p0, @p5, @p1, @p2, 0, 0, @p3, @p4)", Bill.No, CompSetModule.CSFromDate.AddDays(Bill.Day), Bill.Seller, GeneralSetting.MyCompanyID, CompSetModule.CurAcYear, "P-" & Bill.No)
                                                                                                     Session.Scalar("INSERT INTO purbilldetail (purbillid, itemcode, itemname, price, priceunit, itemid, compid) VALUES (@p0, 'L02', 'Ink Pot', @p1, 'Nos', 778, @p2)", ID, Bill.Price, GeneralSetting.MyCompanyID)
                                                                                                 Next
                                                                                             End Sub)
@@ -258,7 +253,7 @@ Public Class SalesTests
     Public Sub SalesReturnRefusesAnEmptyQuantityPostsTheReturnWithTaxAndIsRecalledEditedPrintedAndDeleted()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.SalesReturnToolStripMenuItem, Sub()
-                                                                                      Accounts() : Party("Return Buyer", "Customer") : Item("R21", "Ribbon", 15, 5) : TaxLedger()
+                                                                                      Accounts() : Picks.AddParty("Return Buyer", "Customer") : Item("R21", "Ribbon", 15, 5) : TaxLedger()
                                                                                   End Sub)
                    Dim F = Session.Forms.SalesReturn
                    Entry.Fill(F, F.GroupControl5, "TextEdit2=Return Buyer", "TextEdit19=Ribbon", "TextEdit20=", "TextEdit20=2", "TextEdit22=15", "TextEdit19=")

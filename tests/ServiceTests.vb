@@ -13,27 +13,12 @@ Public Class ServiceTests
         Once.Start()
     End Sub
 
-    ''' <summary>A customer as Ledger Master saves it; gives its PartyID.</summary>
-    Private Shared Function Party(ByVal Name As String) As Integer
-        SalesTests.Party(Name, "Customer")
-        Return CInt(Session.Scalar("SELECT partyid FROM partymast WHERE name=@p0", Name))
-    End Function
-
-    ''' <summary>An income ledger under a group of the chart (Service Income, Rental Income) with its year row, as Ledger Master saves it.</summary>
-    Private Shared Function IncomeLedger(ByVal Name As String, ByVal Group As String) As Integer
-        Dim Found = Session.Scalar("SELECT ledgerid FROM ledgermast WHERE ledgername=@p0 and compid=@p1", Name, GeneralSetting.MyCompanyID)
-        If Found IsNot Nothing Then Return CInt(Found)
-        Dim ID = CInt(Session.Scalar("INSERT INTO LedgerMast (LedgerName, GroupID, CompID, Reserved, Active, IsDutyTax, DTTax, sortno) OUTPUT INSERTED.LedgerID SELECT @p0, GroupID, @p1, 'False', 'True', 'False', 0, 0 FROM GrpMast WHERE GroupName = @p2 AND CompID = @p1", Name, GeneralSetting.MyCompanyID, Group))
-        Session.Scalar("INSERT INTO LedgerMastYear (LedgerID, Year, OpBalance, DrCr, CompID, CurBalance, CurDrCr, IsModified) VALUES (@p0, @p1, 0, 'Cr', @p2, 0, 'Cr', 'True')", ID, CompSetModule.CurAcYear, GeneralSetting.MyCompanyID)
-        Return ID
-    End Function
-
     <Fact>
     Public Sub MaterialRentalBillsTheCustomerIntoTheRentalLedgerIsRecalledEditedAndDeletedAndRefusesAnEmptyPrice()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.MaterialRentalToolStripMenuItem,
                                     Sub()
-                                        SalesTests.Accounts() : SalesTests.Party("Rent Buyer", "Customer") : SalesTests.Item("T01", "Tent", 100) : IncomeLedger("Rent Income", "Rental Income")
+                                        SalesTests.Accounts() : Picks.AddParty("Rent Buyer", "Customer") : SalesTests.Item("T01", "Tent", 100) : Picks.GroupLedger("Rent Income", "Rental Income")
                                     End Sub)
                    Dim F = Session.Forms.Rental
                    Entry.Fill(F, F.GroupControl5, "TextEdit2=Rent Buyer", "TextEdit19=Tent", "TextEdit20=2", "TextEdit22=", "TextEdit22=50", "TextEdit19=")
@@ -66,8 +51,8 @@ Public Class ServiceTests
 
     ''' <summary>The party, the item it bought or sold, and the service ledger that warranty charges go to.</summary>
     Private Shared Sub ClaimData(ByVal Party As String, ByVal Type As String, ByVal Code As String, ByVal ItemName As String)
-        SalesTests.Accounts() : SalesTests.Party(Party, Type) : SalesTests.Item(Code, ItemName, 2000)
-        IncomeLedger("Service Charges", "Service Income")
+        SalesTests.Accounts() : Picks.AddParty(Party, Type) : SalesTests.Item(Code, ItemName, 2000)
+        Picks.GroupLedger("Service Charges", "Service Income")
     End Sub
 
     ''' <summary>An entry recalled from its form's list (Find, then Enter on the party's row) and deleted.</summary>
@@ -145,13 +130,16 @@ Public Class ServiceTests
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.AnnualMaintenanceContractToolStripMenuItem, Sub() ClaimData("AMC Buyer", "Customer", "A01", "Copier"))
                    Dim F = Session.Forms.ServiceContract
-                   Entry.Fill(F, F.GroupControl5, "TextEdit2=AMC Buyer", "DateEdit7=01/12/2026", "DateEdit8=01/12/2027", "TextEdit19=Copier", "TextEdit20=1", "TextEdit22=", "TextEdit22=1200", "TextEdit19=")
+                   ' The second contract is typed into the form that the first one's save renewed.
+                   For Each Price In {"1200", "800"}
+                       Entry.Fill(F, F.GroupControl5, "TextEdit2=AMC Buyer", "DateEdit7=01/12/2026", "DateEdit8=01/12/2027", "TextEdit19=Copier", "TextEdit20=1", "TextEdit22=", "TextEdit22=" & Price, "TextEdit19=")
+                       Ui.Answer = "No"
+                       F.SimpleButton1.PerformClick()
+                       Ui.Answer = "Yes"
+                   Next
                    Assert.Contains("Please Type Copier SERVICE PRICE..!!", Ui.Shown)
-                   Ui.Answer = "No"
-                   F.SimpleButton1.PerformClick()
-                   Ui.Answer = "Yes"
-                   Assert.Equal(1200D, CDec(Session.Scalar("SELECT billamount FROM sercontractmain WHERE customername='AMC Buyer'")))
-                   Assert.Equal(1200D, CDec(Session.Scalar("SELECT SUM(debit) FROM transdata WHERE vouchertype='Service' and ledgername='AMC Buyer'")))
+                   Assert.Equal(2000D, CDec(Session.Scalar("SELECT SUM(billamount) FROM sercontractmain WHERE customername='AMC Buyer'")))
+                   Assert.Equal(2000D, CDec(Session.Scalar("SELECT SUM(debit) FROM transdata WHERE vouchertype='Service' and ledgername='AMC Buyer'")))
                    Session.Forms.Main.ToolStripMenuItem102.PerformClick()
                    Dim L = Session.Forms.SerContList
                    L.DateEdit1.DateTime = New Date(2026, 12, 1) : L.DateEdit2.DateTime = New Date(2027, 2, 28)
@@ -211,7 +199,7 @@ Public Class ServiceTests
     Public Sub ServiceCallIsRegisteredForTheCustomerAndAnEmptyComplaintRefused()
         Ui.Run(Sub()
                    Dim PartyID As Integer
-                   MasterTests.Open(Function(M) M.CallRegisterToolStripMenuItem, Sub() PartyID = Party("Acme Traders"))
+                   MasterTests.Open(Function(M) M.CallRegisterToolStripMenuItem, Sub() PartyID = Picks.AddParty("Acme Traders", "Customer"))
                    Dim F = Session.Forms.CallRegister
                    Session.Press(F.DateEdit1, Keys.Enter)
                    F.TextEdit2.Text = "Acme"
@@ -258,9 +246,9 @@ Public Class ServiceTests
     Public Sub CallReportPostsTheServiceChargeKeepsItsCallFromDeletionIsPrintedAndDeletedAndRefusesNoCharge()
         Ui.Run(Sub()
                    Session.SignIn()
-                   Dim PartyID = Party("Bala Stores")
+                   Dim PartyID = Picks.AddParty("Bala Stores", "Customer")
                    Dim CustLedger = CInt(Session.Scalar("SELECT ledgerid FROM partymast WHERE partyid=@p0", PartyID))
-                   Dim ServiceLedger = IncomeLedger("Service Charges", "Service Income")
+                   Dim ServiceLedger = Picks.GroupLedger("Service Charges", "Service Income")
                    Dim CallID = CInt(Session.Scalar("INSERT INTO callmain (callnumber, customerid, customername, street, area, place, pincode, date, complaint, callreceivedby, calltype, ismaterialrecd, compid, year, reportid, serviceengineer, empid, callnumberstr, ledgerid) OUTPUT INSERTED.CallID VALUES (77, @p0, 'Bala Stores', '', '', 'Chennai', '', '06/02/2026', 'No Power', 'Mani', 'Paid', 'False', @p1, @p2, 0, 'Suresh', 0, '77', @p3)", PartyID, GeneralSetting.MyCompanyID, CompSetModule.CurAcYear, CustLedger))
                    Session.Forms.Main.Show()
                    Session.Forms.Main.CallReportToolStripMenuItem.PerformClick()

@@ -10,15 +10,8 @@ Public Class SubContractTests
 
     ''' <summary>A job work customer or sub-order contractor of its own with its ledger, and the two items once: a finished shirt and its raw cloth.</summary>
     Friend Shared Sub Data(ByVal Party As String, ByVal Type As String)
-        SalesTests.Accounts() : SalesTests.Party(Party, Type)
+        SalesTests.Accounts() : Picks.AddParty(Party, Type)
         If Session.Scalar("SELECT COUNT(*) FROM itemmaster WHERE itemname='Shirt' and compid=@p0", GeneralSetting.MyCompanyID) = 0 Then SalesTests.Item("J01", "Shirt", 50) : SalesTests.Item("J02", "Cloth", 20)
-    End Sub
-
-    ''' <summary>A ledger under one of the seeded groups by its group name (Job Work Income, Job Work Expense), made once.</summary>
-    Private Shared Sub GroupLedger(ByVal Name As String, ByVal GroupName As String)
-        If Session.Scalar("SELECT COUNT(*) FROM ledgermast WHERE ledgername=@p0 and compid=@p1", Name, GeneralSetting.MyCompanyID) > 0 Then Return
-        Session.Scalar("INSERT INTO LedgerMast (LedgerName, GroupID, CompID, Reserved, Active, IsDutyTax, DTTax, sortno) SELECT @p0, GroupID, @p1, 'False', 'True', 'False', 0, 0 FROM GrpMast WHERE GroupName = @p2 AND CompID = @p1", Name, GeneralSetting.MyCompanyID, GroupName)
-        Session.Scalar("INSERT INTO LedgerMastYear (LedgerID, Year, OpBalance, DrCr, CompID, CurBalance, CurDrCr, IsModified) SELECT LedgerID, @p0, 0, 'Dr', CompID, 0, 'Dr', 'True' FROM LedgerMast WHERE LedgerName = @p1 AND CompID = @p2", CompSetModule.CurAcYear, Name, GeneralSetting.MyCompanyID)
     End Sub
 
     ''' <summary>Recalls a saved entry as the user does: a click on the number box lists the numbers, then one is picked.</summary>
@@ -54,7 +47,7 @@ Public Class SubContractTests
 
     ''' <summary>The contractor's credit bill CB-1 for 8 shirts at 12, charged to Stitching Charges, made through SubBill as a user makes it.</summary>
     Friend Shared Sub AddSubBill(ByVal M As Main, ByVal Party As String, ParamArray Values() As String)
-        GroupLedger("Stitching Charges", "Job Work Expense")
+        Picks.GroupLedger("Stitching Charges", "Job Work Expense")
         M.SubOrderBillToolStripMenuItem.PerformClick()
         Dim F = Session.Forms.SubBill
         F.ComboBoxEdit9.SelectedIndex = 1
@@ -124,7 +117,7 @@ Public Class SubContractTests
         Ui.Run(Sub()
                    StockTests.Main(Sub()
                                        Data("Bill Buyer", "Job Work")
-                                       GroupLedger("Job Work Charges", "Job Work Income")
+                                       Picks.GroupLedger("Job Work Charges", "Job Work Income")
                                    End Sub).JobWorkBillToolStripMenuItem.PerformClick()
                    Dim F = Session.Forms.JobBill
                    Entry.Fill(F, F.GroupControl5, "TextEdit2=Bill Buyer", "TextEdit19=Shirt", "TextEdit20=0", "TextEdit20=4", "TextEdit22=15", "TextEdit19=")

@@ -1166,7 +1166,6 @@ Partial Class ServiceContract
         Me.Controls.Add(Me.LabelControl44)
         Me.Controls.Add(Me.XtraTabControl1)
         Me.Controls.Add(Me.ToolStrip2)
-        Me.XtraTabControl1.TabPages.Add(Me.XtraTabPage2)
         Me.InitializeComponentPart2()
         Me.InitializeComponentPart3()
         Me.InitializeComponentPart4()
