@@ -4,7 +4,7 @@ Imports easyaccount
 Public Class PayrollTests
 
     ''' <summary>An employee as the employee master keeps it; returns the new empid.</summary>
-    Private Shared Function AddEmployee(ByVal Name As String, ByVal SlNo As Integer) As Integer
+    Friend Shared Function AddEmployee(ByVal Name As String, ByVal SlNo As Integer) As Integer
         Return CInt(Session.Scalar("INSERT INTO empmaster (compid, compname, empname, empcode, designation, department, grade, active, slno, doj, dob, basicsalary, da, hra, netsalary, salarytype, applypf, pfno) OUTPUT INSERTED.EmpID VALUES (@p0, 'Demo Company', @p1, @p2, 'Clerk', 'Office', 'A', 'True', @p3, '04/01/2020', '04/15/1990', 1000, 200, 100, 1300, 'Monthly', 'True', @p2)",
                                    GeneralSetting.MyCompanyID, Name, "E" & SlNo, SlNo))
     End Function
