@@ -22,4 +22,17 @@ Public Class StartTests
                    Assert.True(Session.Forms.Main.MenuStrip1.Items.Count > 0)
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub MainTakesClicksAgainAfterADialogDisposesItself()
+        Ui.Run(Sub()
+                   Dim Settings = Session.Forms.GenSetting
+                   AddHandler Settings.Shown, Sub(s, e) Settings.BeginInvoke(Sub() Settings.SimpleButton2.PerformClick())
+                   MasterTests.Open(Function(M) M.ToolStripMenuItem27)
+                   Assert.True(Settings.IsDisposed)
+                   Assert.True(Session.Forms.Main.Enabled)
+                   Session.Forms.Main.VATMasterToolStripMenuItem.PerformClick()
+                   Assert.True(Session.Forms.VATMast.Visible)
+               End Sub)
+    End Sub
 End Class

@@ -5,6 +5,8 @@
 ' MinimumWidth takes the minimum, as on .NET; Mono throws. A bound grid whose list is reset finds
 ' its columns' fields again by DataPropertyName, as on .NET; Mono maps them only when it binds, so a
 ' grid bound before its BindingSource had its list (a form's InitializeComponent run again) stays blank.
+' A modal form disposed while in ShowDialog ends its dialog and enables the forms it disabled again, as
+' on .NET; Mono ends the dialog but enables them only when the form is closed, so its owner stayed disabled.
 Imports System.Reflection
 Imports System.Windows.Forms
 Imports HarmonyLib
@@ -22,6 +24,7 @@ Public Module WinFormsCompat
         Patcher.Patch(GetType(DataGridView).GetProperty("Item", New Type() {GetType(String), GetType(Integer)}).GetGetMethod(), Prefix("CellByName"))
         Patcher.Patch(GetType(DataGridViewColumn).GetProperty("Width").GetSetMethod(), Prefix("WidthAtLeastMinimum"))
         Patcher.Patch(GetType(DataGridView).GetMethod("ResetRows", BindingFlags.NonPublic Or BindingFlags.Instance), Prefix("MapBoundColumns"))
+        Patcher.Patch(GetType(Form).GetMethod("Dispose", BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, New Type() {GetType(Boolean)}, Nothing), Prefix("EnableOwnersOfModal"))
     End Sub
 
     Private Function Prefix(ByVal Name As String) As HarmonyMethod
@@ -58,6 +61,16 @@ Public Module WinFormsCompat
         For Each Column As DataGridViewColumn In __instance.Columns
             DataColumnIndex.SetValue(Column, FindIndex.Invoke(__instance, New Object() {Column}))
         Next
+    End Sub
+
+    Private Sub EnableOwnersOfModal(ByVal __instance As Form, ByVal disposing As Boolean)
+        If Not disposing OrElse Not __instance.Modal Then Exit Sub
+        Dim Disabled = CType(GetType(Form).GetField("disabled_by_showdialog", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(__instance), ArrayList)
+        For Each Owner As Form In Disabled
+            Owner.Enabled = True
+        Next
+        Disabled.Clear()
+        CType(GetType(Form).GetField("modal_dialogs", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), ArrayList).Remove(__instance)
     End Sub
 
     Private Sub WidthAtLeastMinimum(ByVal __instance As DataGridViewColumn, ByRef value As Integer)
