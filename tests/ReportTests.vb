@@ -50,6 +50,31 @@ Public Class ReportTests
     End Sub
 
     <Fact>
+    Public Sub TrialBalancePrintLeavesThePreviewedPageInThePrintFolder()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.ToolStripMenuItem47, Sub() Sale("Paper", 606))
+                   Dim Frm = Session.Forms.TrialBal
+                   ' The preview is written to C:\TBText.txt; Mono reads it as the relative path C:/TBText.txt.
+                   If Not IO.Directory.Exists("C:") Then Process.Start("ln", "-s / C:").WaitForExit()
+                   Frm.ToolStripButton1.PerformClick()
+                   Dim Folder = "/tmp/easyaccount-print"
+                   Dim Before = If(IO.Directory.Exists(Folder), IO.Directory.GetFiles(Folder), {})
+                   Frm.SimpleButton1.PerformClick()
+                   ' cmd.exe's stand-in puts the page into the print folder while the program goes on.
+                   Dim Job As String = Nothing
+                   For i = 1 To 100
+                       If IO.Directory.Exists(Folder) Then Job = IO.Directory.GetFiles(Folder, "*TBText.txt").Except(Before).FirstOrDefault()
+                       If Job IsNot Nothing Then Exit For
+                       Threading.Thread.Sleep(100)
+                   Next
+                   Assert.NotNull(Job)
+                   Dim Page = IO.File.ReadAllText(Job)
+                   Assert.Equal(Frm.TextBox1.Text & Environment.NewLine, Page)
+                   Assert.Contains("500.00", Page.Split(vbLf(0)).First(Function(Line) Line.Contains("Paper Debtor")))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub BalanceSheetShowsTheDebtorAmongTheAssets()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.BalanceSheetToolStripMenuItem, Sub() Sale("Sheet", 602))
