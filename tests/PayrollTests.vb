@@ -517,4 +517,63 @@ Public Class PayrollTests
                    Assert.Equal("1.0", F.DGVDayAttendance.Item("ADCol", Row).Value)
                End Sub)
     End Sub
+
+    ''' <summary>
+    ''' An employee as a user makes one (Ledger Master, a ledger under a Staff group) with a salary
+    ''' structure from Main's Salary Structure item is listed by the attendance sheet; two days marked
+    ''' absent in January leave 29 of 31 days of the basic 3100, less the deduction amount (issue 24).
+    ''' </summary>
+    <Fact>
+    Public Sub EmployeeMadeInLedgerMasterIsMarkedAndPaidFromItsSalaryStructure()
+        Ui.Run(Sub()
+                   Session.SignIn()
+                   If Session.Scalar("SELECT groupid FROM grpmast WHERE groupname='Staff' and compid=@p0", GeneralSetting.MyCompanyID) Is Nothing Then
+                       Session.Scalar("INSERT INTO grpmast (primarygrp, subprimary, subgroup, groupname, compid, reserved, active, slno, vatreturn, svat, pvat, cst, st, tds, tcs, excise, fbt, depriciation, sortno) SELECT primarygrp, subprimary, subgroup, 'Staff', compid, reserved, active, slno, vatreturn, svat, pvat, cst, st, tds, tcs, excise, fbt, depriciation, sortno FROM grpmast WHERE groupname='Agents' and compid=@p0", GeneralSetting.MyCompanyID)
+                   End If
+                   Session.Forms.Main.Show()
+                   MasterTests.OnDialog(Of LedgerMast)(Sub() Session.Forms.Main.jouToolStripMenuItem.PerformClick(),
+                                                       Sub(Frm)
+                                                           Frm.TextEdit30.Text = "Anand"
+                                                           Session.Press(Frm.TextEdit30, Keys.Enter)
+                                                           Pick(Frm.ComboBoxEdit3, "Staff")
+                                                           Frm.ComboBoxEdit3.ClosePopup()
+                                                           Session.Press(Frm.ComboBoxEdit3, Keys.Enter)
+                                                           Frm.ComboBoxEdit18.Text = "Clerk"
+                                                           Frm.DateEdit1.DateTime = New Date(2026, 4, 1)
+                                                           Frm.TextEdit44.Text = "3100"
+                                                           Session.Press(Frm.ComboBoxEdit4, Keys.Enter)
+                                                           Session.Press(Frm.CheckEdit1, Keys.Enter)
+                                                           Frm.SimpleButton1.PerformClick()
+                                                       End Sub)
+                   Session.Forms.Main.SalaryStructureToolStripMenuItem.PerformClick()
+                   Dim S = Session.Forms.SalStructure
+                   Pick(S.ComboBoxEdit1, "Anand")
+                   S.TextEdit1.Text = "3100" : S.TextEdit5.Text = "100"
+                   S.SimpleButton1.PerformClick()
+                   Session.Forms.Main.AttendanceTimeSheetToolStripMenuItem.PerformClick()
+                   Dim A = Session.Forms.Attendance
+                   For Each Day In {5, 6}
+                       A.DateEdit2.DateTime = New Date(2027, 1, Day)
+                       A.ToolStripButton3.PerformClick()
+                       Dim Row = RowOf(A.DGVDayAttendance, "EmpCol", "Anand")
+                       For Each Half In {0, 1}
+                           A.DGVDayAttendance.CurrentCell = A.DGVDayAttendance.Item("AttendanceCol", Row + Half)
+                           A.ComboBoxEdit1.Text = "Absent"
+                           Session.Press(A.ComboBoxEdit1, Keys.Enter)
+                       Next
+                       A.DGVDayAttendance.CurrentCell = A.DGVDayAttendance.Item("CommentsCol", A.DGVDayAttendance.RowCount - 1)
+                       Session.Press(A.TextEdit1, Keys.Enter)
+                       A.SimpleButton1.PerformClick()
+                   Next
+                   Session.Forms.Main.SalaryStatementToolStripMenuItem.PerformClick()
+                   Dim F = Session.Forms.SalaryStmnt
+                   F.DateEdit1.DateTime = New Date(2027, 1, 31)
+                   F.RadioGroup2.SelectedIndex = 1
+                   F.SimpleButton3.PerformClick()
+                   Dim Line = RowOf(F.DGVSalaryStatement, "EmpNameCol", "Anand")
+                   Assert.Equal(29D, CDec(F.DGVSalaryStatement.Item("SalaryDaysCol", Line).Value))
+                   Assert.Equal(2900D, CDec(F.DGVSalaryStatement.Item("BasicCol", Line).Value))
+                   Assert.Equal(2800D, CDec(F.DGVSalaryStatement.Item("NettCol", Line).Value))
+               End Sub)
+    End Sub
 End Class

@@ -52,6 +52,7 @@ Partial Class EmpDebits
         Me.ComboBoxEdit1.Name = "ComboBoxEdit1"
         Me.ComboBoxEdit1.Location = New System.Drawing.Point(130, 9)
         Me.ComboBoxEdit1.Size = New System.Drawing.Size(250, 20)
+        Me.ComboBoxEdit1.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
         Me.LabelControl2.Location = New System.Drawing.Point(10, 38)
         Me.LabelControl2.Text = "Date"
         Me.DateEdit1.Name = "DateEdit1"

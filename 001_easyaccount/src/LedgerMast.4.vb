@@ -152,7 +152,7 @@ Partial Public Class LedgerMast
                 sCmd.CommandText = "UPDATE empmaster SET photo = @Picture WHERE empid=" & EmpID
                 ' This path needs an image in PictureBox1. With no image, Save raises an error
                 ' and the whole ledger save rolls back.
-                Using img2 As Image = PictureBox1.Image
+                Using img2 As Image = New Bitmap(PictureBox1.Image)
                     Using stream = New MemoryStream()
                         img2.Save(stream, System.Drawing.Imaging.ImageFormat.Jpeg)
                         sCmd.Parameters.Add("@Picture", SqlDbType.VarBinary).Value = stream.GetBuffer()
@@ -312,7 +312,7 @@ Partial Public Class LedgerMast
                     ' The parameters are not cleared, so the photo parameter gets its own
                     ' name, distinct from those already in the collection.
                     sCmd.CommandText = "UPDATE empmaster SET photo = @Picture1 WHERE empid=" & EmpID
-                    Using img2 As Image = PictureBox1.Image
+                    Using img2 As Image = New Bitmap(PictureBox1.Image)
                         Using stream = New MemoryStream()
                             img2.Save(stream, System.Drawing.Imaging.ImageFormat.Jpeg)
                             sCmd.Parameters.Add("@Picture1", SqlDbType.VarBinary).Value = stream.GetBuffer()
@@ -323,7 +323,7 @@ Partial Public Class LedgerMast
                     ' An existing employee always has its photo replaced with the current
                     ' picture, so PictureBox1 must hold an image on this path too.
                     sCmd.CommandText = "UPDATE empmaster SET photo = @Picture2 WHERE ledgerid=" & LedgerID & " and compid=" & GeneralSetting.MyCompanyID
-                    Using img2 As Image = PictureBox1.Image
+                    Using img2 As Image = New Bitmap(PictureBox1.Image)
                         Using stream = New MemoryStream()
                             img2.Save(stream, System.Drawing.Imaging.ImageFormat.Jpeg)
                             sCmd.Parameters.Add("@Picture2", SqlDbType.VarBinary).Value = stream.GetBuffer()

@@ -586,6 +586,7 @@ Partial Class Main
         Me.EmployeePermissionEntryToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem18 = New System.Windows.Forms.ToolStripSeparator
         Me.SalaryStatementToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.SalaryStructureToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.EmployeeDebitEntryToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.PayslipPrintToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem19 = New System.Windows.Forms.ToolStripSeparator
@@ -702,7 +703,7 @@ Partial Class Main
         Me.ToolStripMenuItem71.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FBTCategoryMasterToolStripMenuItem, Me.FBTListMasterToolStripMenuItem})
         Me.ToolStripMenuItem74.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ExciseMasterToolStripMenuItem})
         Me.ToolStripMenuItem78.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.TDSToolStripMenuItem, Me.CToolStripMenuItem, Me.ToolStripMenuItem80, Me.AToolStripMenuItem})
-        Me.EmpolyeeToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.EToolStripMenuItem, Me.ToolStripMenuItem23, Me.AttendanceTimeSheetToolStripMenuItem, Me.SingleEmployeeAttendanceToolStripMenuItem, Me.AttendanceSummaryToolStripMenuItem, Me.EmployeePermissionEntryToolStripMenuItem, Me.ToolStripMenuItem44, Me.LeaveReserveEncashToolStripMenuItem, Me.LeaveOpeningToolStripMenuItem, Me.ToolStripMenuItem18, Me.SalaryStatementToolStripMenuItem, Me.EmployeeDebitEntryToolStripMenuItem, Me.PayslipPrintToolStripMenuItem, Me.ToolStripMenuItem19, Me.SalesRepTourInfoToolStripMenuItem})
+        Me.EmpolyeeToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.EToolStripMenuItem, Me.ToolStripMenuItem23, Me.AttendanceTimeSheetToolStripMenuItem, Me.SingleEmployeeAttendanceToolStripMenuItem, Me.AttendanceSummaryToolStripMenuItem, Me.EmployeePermissionEntryToolStripMenuItem, Me.ToolStripMenuItem44, Me.LeaveReserveEncashToolStripMenuItem, Me.LeaveOpeningToolStripMenuItem, Me.ToolStripMenuItem18, Me.SalaryStructureToolStripMenuItem, Me.SalaryStatementToolStripMenuItem, Me.EmployeeDebitEntryToolStripMenuItem, Me.PayslipPrintToolStripMenuItem, Me.ToolStripMenuItem19, Me.SalesRepTourInfoToolStripMenuItem})
         Me.MenuJobIn.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.RawMaterialInwardToolStripMenuItem, Me.ToolStripMenuItem45, Me.JobCardToolStripMenuItem, Me.ProductionEntryToolStripMenuItem, Me.ToolStripMenuItem101, Me.OutwardDCToolStripMenuItem, Me.ToolStripMenuItem46, Me.JobWorkBillToolStripMenuItem, Me.BillDueDaysListToolStripMenuItem, Me.ReceiptToolStripMenuItem, Me.ToolStripMenuItem48, Me.JobWorkReceivablesToolStripMenuItem})
         Me.MenuJobOut.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SubOrderToolStripMenuItem, Me.ItemReturnToolStripMenuItem, Me.ToolStripMenuItem89, Me.InputDCToolStripMenuItem, Me.SubOrderBillToolStripMenuItem, Me.PaymentToolStripMenuItem1, Me.ToolStripMenuItem90, Me.SubOrderPartyListToolStripMenuItem, Me.ToolStripMenuItem91, Me.SubOrderPartyLedgerToolStripMenuItem, Me.IssueReceiveListToolStripMenuItem})
         Me.menuServiceItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CallRegisterToolStripMenuItem, Me.CallAllotmentToolStripMenuItem, Me.CallReportToolStripMenuItem, Me.ToolStripMenuItem85, Me.WarrentyInfoRecordToolStripMenuItem, Me.SupplierSubmissionToolStripMenuItem, Me.ReplacementReceiveToolStripMenuItem, Me.CustomerSubmissionToolStripMenuItem, Me.ToolStripMenuItem41, Me.ToolStripMenuItem86, Me.ToolStripMenuItem96, Me.AnnualMaintenanceContractToolStripMenuItem, Me.ToolStripMenuItem102, Me.ToolStripMenuItem97, Me.MaterialRentalToolStripMenuItem, Me.SerialSearchToolStripMenuItem})
@@ -1284,6 +1285,8 @@ Partial Class Main
         Me.ToolStripMenuItem18.Name = "ToolStripMenuItem18"
         Me.SalaryStatementToolStripMenuItem.Name = "SalaryStatementToolStripMenuItem"
         Me.SalaryStatementToolStripMenuItem.Text = "Salary Statement"
+        Me.SalaryStructureToolStripMenuItem.Name = "SalaryStructureToolStripMenuItem"
+        Me.SalaryStructureToolStripMenuItem.Text = "Salary Structure"
         Me.EmployeeDebitEntryToolStripMenuItem.Name = "EmployeeDebitEntryToolStripMenuItem"
         Me.EmployeeDebitEntryToolStripMenuItem.Text = "Employee Debit Entry"
         Me.PayslipPrintToolStripMenuItem.Name = "PayslipPrintToolStripMenuItem"

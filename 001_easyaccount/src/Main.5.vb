@@ -605,4 +605,13 @@ Partial Public Class Main
         End If
     End Sub
 
+    Private Sub SalaryStructureToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalaryStructureToolStripMenuItem.Click
+        If HaveRight(SalStructure.Name, "RView") Then
+            SalStructure.Show()
+        Else
+            MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+            Exit Sub
+        End If
+    End Sub
+
 End Class

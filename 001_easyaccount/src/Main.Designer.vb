@@ -585,6 +585,7 @@ Partial Class Main
     Friend WithEvents EmployeePermissionEntryToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem18 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents SalaryStatementToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SalaryStructureToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents EmployeeDebitEntryToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents PayslipPrintToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem19 As System.Windows.Forms.ToolStripSeparator

@@ -56,11 +56,13 @@ Partial Class SalStructure
         Me.ComboBoxEdit1.Name = "ComboBoxEdit1"
         Me.ComboBoxEdit1.Location = New System.Drawing.Point(130, 9)
         Me.ComboBoxEdit1.Size = New System.Drawing.Size(250, 20)
+        Me.ComboBoxEdit1.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
         Me.LabelControl2.Location = New System.Drawing.Point(10, 38)
         Me.LabelControl2.Text = "Salary Type"
         Me.ComboBoxEdit2.Name = "ComboBoxEdit2"
         Me.ComboBoxEdit2.Location = New System.Drawing.Point(130, 35)
         Me.ComboBoxEdit2.Size = New System.Drawing.Size(150, 20)
+        Me.ComboBoxEdit2.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
         Me.ComboBoxEdit2.Properties.Items.AddRange(New Object() {"Monthly", "Daily"})
         Me.LabelControl3.Location = New System.Drawing.Point(10, 64)
         Me.LabelControl3.Text = "Basic"
