@@ -211,13 +211,25 @@ Public Class CompanyUserTests
                End Sub)
     End Sub
 
+    ''' <summary>Characters typed into a control as the keyboard sends them: each key down, then its character.</summary>
+    Private Shared Sub TypeKeys(ByVal Target As Control, ByVal Typed As String)
+        Dim WndProc = GetType(Control).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance)
+        For Each Ch In Typed
+            Dim Key = If(Char.IsDigit(Ch), CType(AscW(Ch), Keys), Keys.OemQuestion)
+            WndProc.Invoke(Target, New Object() {Message.Create(Target.Handle, &H100, New IntPtr(Key), IntPtr.Zero)})
+            WndProc.Invoke(Target, New Object() {Message.Create(Target.Handle, &H102, New IntPtr(AscW(Ch)), IntPtr.Zero)})
+        Next
+    End Sub
+
     <Fact>
     Public Sub ChangeDateSetsTheEntryDate()
         Ui.Run(Sub()
                    Main().ToolStripMenuItem64.PerformClick()
-                   Session.Forms.ChDate.DateEdit1.DateTime = New Date(2026, 6, 15)
-                   Session.Press(Session.Forms.ChDate.DateEdit1, Keys.Enter)
-                   Assert.Equal(New Date(2026, 6, 15), CompSetModule.CSLastDate)
+                   Dim Box = Session.Forms.ChDate.DateEdit1
+                   Box.SelectAll()
+                   TypeKeys(Box, "20/09/2026")
+                   Session.Press(Box, Keys.Enter)
+                   Assert.Equal(New Date(2026, 9, 20), CompSetModule.CSLastDate)
                End Sub)
     End Sub
 

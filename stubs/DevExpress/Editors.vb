@@ -582,6 +582,29 @@ Namespace DevExpress.XtraEditors
             ShowValue()
         End Sub
 
+        ''' <summary>
+        ''' Typing edits the shown date in place, as a masked date box does: a digit overwrites the digit at the
+        ''' caret, the caret stepping over the separators before it; a separator steps over the one at the caret.
+        ''' </summary>
+        Protected Overrides Sub OnKeyPress(ByVal e As KeyPressEventArgs)
+            MyBase.OnKeyPress(e)
+            If e.Handled OrElse [ReadOnly] OrElse Text = "" OrElse Char.IsControl(e.KeyChar) OrElse Char.IsLetter(e.KeyChar) Then Return
+            Dim At = SelectionStart
+            If Char.IsDigit(e.KeyChar) Then
+                Do While At < Text.Length AndAlso Not Char.IsLetterOrDigit(Text(At))
+                    At += 1
+                Loop
+                If At < Text.Length AndAlso Char.IsDigit(Text(At)) Then
+                    Text = Text.Remove(At, 1).Insert(At, e.KeyChar)
+                    At += 1
+                End If
+            ElseIf At < Text.Length AndAlso Not Char.IsLetterOrDigit(Text(At)) Then
+                At += 1
+            End If
+            [Select](At, 0)
+            e.Handled = True
+        End Sub
+
         Protected Overrides Function PreparePopup() As Control
             If _calendar Is Nothing Then _calendar = New PopupCalendar
             _calendar.ShowToday = Properties.ShowToday
