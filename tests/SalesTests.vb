@@ -349,4 +349,18 @@ Public Class SalesTests
                    Assert.Equal(55D, CDec(Session.Scalar("SELECT salesrate FROM itemmaster WHERE itemcode='T51'")))
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub CustomerReceiptByTotalWithNoOpenBillsTakesTheWholeAmountIntoCash()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.ReToolStripMenuItem, Sub()
+                                                                            Accounts() : Picks.AddParty("Advance Buyer", "Customer")
+                                                                        End Sub)
+                   Dim F = Session.Forms.CustReceipt
+                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Advance Buyer", "TextEdit7=250", "ComboBoxEdit2=By Total")
+                   Save(F.SimpleButton3)
+                   Assert.Equal(250D, CDec(Session.Scalar("SELECT receiptamt FROM custreceipt WHERE customername='Advance Buyer'")))
+                   Assert.Equal(250D, CDec(Session.Scalar("SELECT SUM(debit) FROM transdata WHERE vouchertype='Receipt' AND entryrefno=(SELECT entryrefno FROM custreceipt WHERE customername='Advance Buyer')")))
+               End Sub)
+    End Sub
 End Class

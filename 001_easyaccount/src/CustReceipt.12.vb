@@ -386,6 +386,8 @@ PROC_ERR:
                     MsgBox("NO SALES BILL INFORMATION FOUND..! NOT ABLE TO SELECT BILLWISE OPTION..!!", MsgBoxStyle.Information, "WRONG SELECTION..!?")
                     ComboBoxEdit2.Focus()
                 Else
+                    ' With no bills to tick the whole amount is received.
+                    Label4.Text = GetLabelAlign(Label4, Label4.Left, Label4.Width, CDec(TextEdit7.Text))
                     GroupControl5.Visible = True
                     SimpleButton3.Focus()
                 End If
