@@ -245,6 +245,12 @@ Public Class VoucherTests
                    Dim Sign = If(Side = "DEBIT", 1D, -1D)
                    Assert.Equal(300D * Sign, Posted(VoucherType, Party))
                    Assert.Equal(-300D * Sign, Posted(VoucherType, Cash) - Before)
+                   ' The list of the entries (List) keeps the entry when read again with its Show button.
+                   CType(C("ToolStrip1"), ToolStrip).Items("ToolStripButton3").PerformClick()
+                   CType(C("ToolStrip2"), ToolStrip).Items("ToolStripButton11").PerformClick()
+                   Dim No = Session.Scalar("SELECT entryrefno FROM transdata WHERE vouchertype = @p0 AND ledgerid = @p1", VoucherType, Party)
+                   Assert.Contains(CType(C("DataGridView3"), DataGridView).Rows.Cast(Of DataGridViewRow), Function(r) Equals(r.Cells("BillNoCol").Value, No))
+                   CType(C("ToolStrip1"), ToolStrip).Items("ToolStripButton3").PerformClick()
                    RecallSaveAndDelete(Frm, VoucherType, Party, 0, VoucherType & " Party")
                End Sub)
     End Sub

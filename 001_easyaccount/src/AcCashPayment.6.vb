@@ -374,12 +374,12 @@ Partial Public Class AcCashPayment
     End Sub
 
     Private Sub ToolStripButton6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton6.Click
-        LoadGroupData("Journal")
+        LoadGroupData("Cash Payment")
         GroupControl4.Visible = False
     End Sub
 
     Private Sub ToolStripButton11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton11.Click
-        LoadGroupData("Journal")
+        LoadGroupData("Cash Payment")
     End Sub
 
     Private Sub ToolStripButton7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton7.Click

@@ -370,12 +370,12 @@ Partial Public Class AcCashReceipt
     End Sub
 
     Private Sub ToolStripButton6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton6.Click
-        LoadGroupData("Journal")
+        LoadGroupData("Cash Receipt")
         GroupControl4.Visible = False
     End Sub
 
     Private Sub ToolStripButton11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton11.Click
-        LoadGroupData("Journal")
+        LoadGroupData("Cash Receipt")
     End Sub
 
     Private Sub ToolStripButton7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton7.Click
