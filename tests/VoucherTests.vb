@@ -308,4 +308,35 @@ Public Class VoucherTests
             Session.Scalar("UPDATE ledgermastyear SET ismodified = 'True' WHERE ledgerid = @p0", Line.ID)
         Next
     End Sub
+
+    <Fact>
+    Public Sub CashAdjustmentMovesAFirstDateOnASundayToTheMonday()
+        Ui.Run(Sub()
+                   Dim Expense As Integer
+                   MasterTests.Open(Function(M) M.NewToolStripMenuItem5, Sub()
+                                                                            CashLedger()
+                                                                            Expense = Ledger("Sunday Expense", "Indirect Expenses")
+                                                                        End Sub)
+                   Dim Frm = Session.Forms.AcAdjustment
+                   Frm.DateEdit1.DateTime = New Date(2026, 7, 1)
+                   Session.Press(Frm.DateEdit1, Keys.Enter)
+                   Frm.DateEdit4.DateTime = New Date(2026, 7, 31)
+                   Session.Press(Frm.DateEdit4, Keys.Enter)
+                   Frm.RadioGroup1.SelectedIndex = 1
+                   Session.Press(Frm.RadioGroup1, Keys.Enter)
+                   For Each Limit In {Frm.TextEdit5, Frm.TextEdit6}
+                       Limit.Text = "100"
+                       Session.Press(Limit, Keys.Enter)
+                   Next
+                   Frm.RadioGroup2.SelectedIndex = 0
+                   Session.Press(Frm.RadioGroup2, Keys.Enter)
+                   Frm.SpinEdit1.Text = "12"
+                   Session.Press(Frm.SpinEdit1, Keys.Enter)
+                   Session.Press(Frm.CheckEdit1, Keys.Enter)
+                   PickLedger(Frm.TextEdit1, "Sunday Expense")
+                   Session.Press(Frm.TextEdit4, Keys.Enter)
+                   Frm.SimpleButton1.PerformClick()
+                   Assert.Equal(New Date(2026, 7, 13), CDate(Session.Scalar("SELECT date FROM transdata WHERE ledgerid = @p0", Expense)))
+               End Sub)
+    End Sub
 End Class

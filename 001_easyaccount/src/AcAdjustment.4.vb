@@ -111,10 +111,10 @@ Partial Public Class AcAdjustment
                 ' following month. Unless Sundays are included, a Sunday moves to the Monday.
                 If Dates < DateEdit1.DateTime Then
                     Dates = Dates.AddMonths(1)
-                    If CheckEdit1.Checked = False Then
-                        If Dates.DayOfWeek = System.DayOfWeek.Sunday Then
-                            Dates = Dates.AddDays(1)
-                        End If
+                End If
+                If CheckEdit1.Checked = False Then
+                    If Dates.DayOfWeek = System.DayOfWeek.Sunday Then
+                        Dates = Dates.AddDays(1)
                     End If
                 End If
                 For P As Integer = 1 To cmns
