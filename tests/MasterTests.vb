@@ -400,5 +400,40 @@ Public Class MasterTests
                    Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM ledgermast WHERE ledgername = 'Master Debtor'")))
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub TDSTCSCategoryMasterSavesANewCategoryTypedAfterEditingAnother()
+        Ui.Run(Sub()
+                   Session.Scalar("INSERT INTO tdscat (tdscat, sectioncode, paymentcode) VALUES ('Edited TDS Category', '194A', '94A')")
+                   Open(Function(M) M.TCSCategoryMasterToolStripMenuItem)
+                   Dim Frm = Session.Forms.TDSTCSMast
+                   For Each Name In {"Edited TDS Category", "Fresh TDS Category"}
+                       Session.Press(Frm.ComboBoxEdit1, Keys.Enter)
+                       Frm.TextEdit1.Text = Name
+                       Session.Press(Frm.TextEdit1, Keys.Enter)
+                       Frm.TextEdit2.Text = "194H"
+                       Session.Press(Frm.TextEdit2, Keys.Enter)
+                       Frm.TextEdit3.Text = "94H"
+                       Session.Press(Frm.TextEdit3, Keys.Enter)
+                       Frm.SimpleButton1.PerformClick()
+                   Next
+                   Assert.Equal("194H", Session.Scalar("SELECT sectioncode FROM tdscat WHERE tdscat = 'Edited TDS Category'"))
+                   Assert.Equal("194H", Session.Scalar("SELECT sectioncode FROM tdscat WHERE tdscat = 'Fresh TDS Category'"))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ExciseMasterRecallsADutyWithItsDecimalsAndDeletesIt()
+        Ui.Run(Sub()
+                   Session.Scalar("INSERT INTO excisemast (exciseduty, tax, calcmethod, active) VALUES ('Decimal Excise Duty', 8.24, 'On Total', 'True')")
+                   Open(Function(M) M.ExciseMasterToolStripMenuItem)
+                   Dim Frm = Session.Forms.MastExcise
+                   Frm.TextEdit1.Text = "Decimal Excise Duty"
+                   Session.Press(Frm.TextEdit1, Keys.Enter)
+                   Assert.Equal(8.24D, CDec(Frm.TextEdit2.Text))
+                   Frm.ToolStripButton2.PerformClick()
+                   Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM excisemast WHERE exciseduty = 'Decimal Excise Duty'")))
+               End Sub)
+    End Sub
 End Class
 

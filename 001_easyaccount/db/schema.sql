@@ -375,9 +375,9 @@ CREATE TABLE [compmast] (
     [STDateofReg] datetime,
     [STAssesseCode] nvarchar(50),
     [STProvidedSTName] nvarchar(250),
-    [STServiceTax] decimal(18,0),
-    [STEduCess] decimal(18,0),
-    [STSheCess] decimal(18,0),
+    [STServiceTax] decimal(18,2),
+    [STEduCess] decimal(18,2),
+    [STSheCess] decimal(18,2),
     [STEnableEduCess] bit,
     [STEnableSheCess] bit,
     [STDivisionCode] nvarchar(50),
@@ -436,12 +436,12 @@ CREATE TABLE [compmast] (
     [FBTAssesseCat] nvarchar(250),
     [FBTAssesseType] nvarchar(250),
     [FBTClause] nvarchar(50),
-    [FBTTax] decimal(18,0),
+    [FBTTax] decimal(18,2),
     [FBTSurchargeEnable] bit,
     [FBTEduCessEnable] bit,
     [FBTSheCessEnable] bit,
     [EnableBCTT] bit,
-    [STAbatement] decimal(18,0),
+    [STAbatement] decimal(18,2),
     [IsSample] bit,
     [cashbillprice] nvarchar(50),
     [compshort] nvarchar(50),
@@ -505,7 +505,7 @@ GO
 CREATE TABLE [CSTMast] (
     [CSTID] int IDENTITY(1,1) PRIMARY KEY,
     [CSTDesc] nvarchar(250),
-    [CSTPer] decimal(18,0),
+    [CSTPer] decimal(18,2),
     [Freight] bit,
     [Active] bit
 )
@@ -690,7 +690,7 @@ GO
 CREATE TABLE [ExciseMast] (
     [ExciseID] int IDENTITY(1,1) PRIMARY KEY,
     [ExciseDuty] nvarchar(250),
-    [Tax] decimal(18,0),
+    [Tax] decimal(18,2),
     [CalcMethod] nvarchar(50),
     [Active] bit
 )
@@ -717,17 +717,17 @@ CREATE TABLE [FBTCat] (
     [FBTID] int IDENTITY(1,1) PRIMARY KEY,
     [FBTCat] nvarchar(250),
     [SectionCode] nvarchar(20),
-    [Percentage] decimal(18,0)
+    [Percentage] decimal(18,2)
 )
 GO
 CREATE TABLE [FBTList] (
     [TypeID] int IDENTITY(1,1) PRIMARY KEY,
     [FBTID] int,
     [TypeName] nvarchar(250),
-    [FBT] decimal(18,0),
-    [Surcharge] decimal(18,0),
-    [EduCess] decimal(18,0),
-    [SHECess] decimal(18,0)
+    [FBT] decimal(18,2),
+    [Surcharge] decimal(18,2),
+    [EduCess] decimal(18,2),
+    [SHECess] decimal(18,2)
 )
 GO
 CREATE TABLE [FinYear] (
@@ -3062,10 +3062,10 @@ CREATE TABLE [TCSPayeeList] (
     [PayeeCat] nvarchar(250),
     [ThresholdLimitFrom] money,
     [LimitTo] money,
-    [TCS] decimal(18,0),
-    [Surcharge] decimal(18,0),
-    [EduCess] decimal(18,0),
-    [SHECess] decimal(18,0),
+    [TCS] decimal(18,2),
+    [Surcharge] decimal(18,2),
+    [EduCess] decimal(18,2),
+    [SHECess] decimal(18,2),
     [TCSCat] nvarchar(250)
 )
 GO
@@ -3082,10 +3082,10 @@ CREATE TABLE [TDSPayeeList] (
     [PayeeCat] nvarchar(250),
     [ThresholdLimitFrom] money,
     [LimitTo] money,
-    [TDS] decimal(18,0),
-    [Surcharge] decimal(18,0),
-    [EduCess] decimal(18,0),
-    [SHECess] decimal(18,0),
+    [TDS] decimal(18,2),
+    [Surcharge] decimal(18,2),
+    [EduCess] decimal(18,2),
+    [SHECess] decimal(18,2),
     [TDSCat] nvarchar(250),
     [Salary] bit NOT NULL DEFAULT 0
 )

@@ -403,6 +403,8 @@ L0:
         Me.Text = GeneralSetting.FText("TDS/TCS Category Master")
         TATDSCatQuery.FillByTDSCat(Me.EasyaccountDataSet.TDSCatQuery)
         TATCSCatQuery.FillByTCSCat(Me.EasyaccountDataSet.TCSCatQuery)
+        ' Zero makes the next save insert a new category.
+        TDSTCSID = 0
         Me.ComboBoxEdit1.Focus()
     End Sub
 
