@@ -412,4 +412,47 @@ Public Class StockTests
                    Assert.Equal("Direct", Session.Scalar("SELECT kitpromain.protype FROM kitpromain INNER JOIN kitprosub ON kitprosub.proid=kitpromain.proid WHERE kitprosub.itemname='Sweet Box'"))
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub EveryKitProductionTakesItsPartsOutOfTheStockAnEntryScreenShows()
+        Ui.Run(Sub()
+                   Dim M = Main(Sub()
+                                    AddUnit("Lot")
+                                    AddItem("K8", "Lamp Kit", "Lot", 0)
+                                    AddItem("B8", "LED Bulb", "Lot", 50)
+                                    Session.Scalar("INSERT INTO kitmaster (kitid, kitname, kitcode, itemname, itemcode, qty, qtyunit, unittype, compid, itemid) SELECT k.itemid, k.itemname, k.itemcode, b.itemname, b.itemcode, 2, 'Lot', 'Single', b.compid, b.itemid FROM itemmaster k, itemmaster b WHERE k.itemname='Lamp Kit' AND b.itemname='LED Bulb'")
+                                    For Each Made In {7, 5}
+                                        Dim ProID = Session.Scalar("INSERT INTO kitpromain (date, protype, compid, year) OUTPUT INSERTED.proid VALUES (@p0, 'Direct', @p1, @p2)", CompSetModule.CSFromDate, GeneralSetting.MyCompanyID, CompSetModule.CurAcYear)
+                                        Session.Scalar("INSERT INTO kitprosub (proid, itemname, itemid, proqty, compid, year) SELECT @p0, itemname, itemid, @p1, compid, @p2 FROM itemmaster WHERE itemname='Lamp Kit'", ProID, Made, CompSetModule.CurAcYear)
+                                    Next
+                                End Sub)
+                   M.ToolStripMenuItem112.PerformClick()
+                   Dim F = Session.Forms.DailyUsage
+                   Entry.Fill(F, F.TextEdit3, "TextEdit2=LED Bulb")
+                   Assert.Contains("LED Bulb : 26 Lot", F.LabelControl29.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub GodownItemTrackingListsTheMovementsByDateWithTheirRunningBalance()
+        Ui.Run(Sub()
+                   Dim M = Main(Sub()
+                                    TransferData()
+                                    AddItem("T7", "Tap", "Pcs", 0)
+                                    For Each Move In {"20|West Store|East Store|2", "12|East Store|West Store|6"}
+                                        Dim P = Move.Split("|"c)
+                                        Dim ID = Session.Scalar("INSERT INTO gtransmain (date, transno, frgodownid, frgodownname, togodownid, togodownname, remarks, compid, year) OUTPUT INSERTED.TransID SELECT TOP 1 @p0, 0, f.godownid, f.godownname, t.godownid, t.godownname, '', f.compid, @p1 FROM godownmast f, godownmast t WHERE f.godownname=@p2 AND t.godownname=@p3",
+                                                                New Date(2026, 5, CInt(P(0))), CompSetModule.CurAcYear, P(1), P(2))
+                                        Session.Scalar("INSERT INTO gtranssub (transid, transno, itemcode, itemname, qty, qtyunit, itemid, mainunit, innerunit, unitnos, unittype, decplace, slno, compid, year) SELECT @p0, 0, itemcode, itemname, @p1, unit, itemid, mainunit, innerunit, unitnos, unittype, decimal, 0, compid, @p2 FROM itemmaster WHERE itemname='Tap'", ID, CDec(P(3)), CompSetModule.CurAcYear)
+                                    Next
+                                End Sub)
+                   M.GodownItemStockTrackingToolStripMenuItem.PerformClick()
+                   Dim F = Session.Forms.GodItemTracking
+                   Picks.Pick(F.ComboBoxEdit1, "West Store")
+                   F.TextEdit1.Text = "Tap"
+                   Session.Press(F.TextEdit1, Keys.Enter)
+                   Assert.Equal("12/05/2026", F.DataGridView1.Item("datecol", 1).Value)
+                   Assert.Equal("4", F.DataGridView1.Item("balqtycol", 2).Value)
+               End Sub)
+    End Sub
 End Class

@@ -386,7 +386,7 @@ Partial Module CurStockFunctions
                                 ' part is 2 and inner part is 3, produced 4 times, gives 8 main
                                 ' and 12 inner. The next two lines turn that into 9 main and 2
                                 ' inner.
-                                decStockKitMQty2 = Int(myReader12.Item("qty")) * myReader12.Item("proQty")
+                                decStockKitMQty2 = decStockKitMQty2 + Int(myReader12.Item("qty")) * myReader12.Item("proQty")
                                 decStockKitMQty = DecExtract(myReader12.Item("qty"), myReader.Item("decimal")) * myReader12.Item("proQty")
                                 ' unitnos must be non-zero for Multiple items; a zero divisor
                                 ' throws here and again when the final balance is brought into
@@ -403,7 +403,7 @@ Partial Module CurStockFunctions
 
                         ElseIf myReader.Item("unittype") = "Single" Then
 
-                            decStockKitMQty2 = myReader12.Item("qty") * myReader12.Item("proQty")
+                            decStockKitMQty2 = decStockKitMQty2 + myReader12.Item("qty") * myReader12.Item("proQty")
                         End If
 
                     Loop

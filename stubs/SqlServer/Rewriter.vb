@@ -186,7 +186,7 @@ Public Module Rewriter
         t = NormalizeNames(t)
         Select Case st.Verb
             Case "SELECT"
-                st.Sql = Render(TopToLimit(Generic(UnionBits(t))))
+                st.Sql = Render(TopToLimit(Generic(UnionOrder(UnionBits(t)))))
             Case "INSERT"
                 st.Sql = Render(InsertStmt(t))
             Case "UPDATE"
@@ -412,6 +412,17 @@ Public Module Rewriter
                 r(i) = W(r(i).Text.Trim("'"c).ToUpperInvariant())
             End If
         Next
+        Return r
+    End Function
+
+    ' SQL Server removes a UNION's duplicates by sorting them, and so hands its rows back sorted where
+    ' the query gives no ORDER BY; PostgreSQL hashes them. Such a UNION is sorted by its whole rows.
+    Private Function UnionOrder(t As List(Of Tok)) As List(Of Tok)
+        Dim at = FindTop(t, 0, "UNION")
+        If at < 0 OrElse t(at + 1).IsWord("ALL") OrElse FindTop(t, 0, "ORDER") >= 0 Then Return t
+        Dim r As New List(Of Tok) From {W("SELECT"), S("*"), W("FROM"), S("(")}
+        r.AddRange(t)
+        r.AddRange({S(")"), W("AS"), W("tsql_union"), W("ORDER"), W("BY"), W("tsql_union")})
         Return r
     End Function
 
