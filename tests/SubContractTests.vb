@@ -126,6 +126,7 @@ Public Class SubContractTests
                    Saw("Saved Successfully..!!")
                    Assert.Equal(60D, CDec(Session.Scalar("SELECT billamount FROM jobbillmain WHERE customername='Bill Buyer'")))
                    Assert.Equal(60D, CDec(Session.Scalar("SELECT SUM(credit) FROM transdata WHERE ledgername='Job Work Charges'")))
+                   Assert.Equal("Cash", Session.Scalar("SELECT ledgername FROM transdata WHERE transid = (SELECT transid FROM jobbillmain WHERE customername='Bill Buyer')"))
                    F.ToolStripButton4.PerformClick()
                    F.ToolStripButton7.PerformClick()
                    Assert.Contains("Bill Buyer", F.TextBox1.Text)

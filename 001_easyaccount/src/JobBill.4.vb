@@ -326,6 +326,8 @@ Partial Public Class JobBill
                     LedgerID = .Item("ledgeridcol", .CurrentRow.Index).Value
                     PriceGrp = .Item("pricegroupcol", .CurrentRow.Index).Value
                     DisType = .Item("distypecol", .CurrentRow.Index).Value
+                    ' A named customer's bill may be a Cash Bill too, whose debit goes to the cash ledger.
+                    FindCashLedgerID()
                     If ShowBalOnEntryDate Then
                         Dim AmtTO As Dictionary(Of Decimal, String) = CurLedBalance(LedgerID, _
                                                                              DateEdit1.DateTime, CurAcYear)
