@@ -201,6 +201,11 @@ Namespace CrystalDecisions.Windows.Forms
                 RefreshReport()
             End Set
         End Property
+        ' The forms give parameters after the report too (Pending Box Info's Title): shown, the text is built again.
+        Protected Overrides Sub OnVisibleChanged(ByVal e As EventArgs)
+            MyBase.OnVisibleChanged(e)
+            If Visible Then RefreshReport()
+        End Sub
         Public Sub RefreshReport()
             Dim Doc = TryCast(MySource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
             ReportText.Text = If(Doc Is Nothing, Convert.ToString(MySource), Doc.Describe(SelectionFormula))
