@@ -384,44 +384,50 @@ Partial Class Attendance
         Me.TextEdit3.Visible = False
         Me.GroupControl4.Name = "GroupControl4"
         Me.GroupControl4.Location = New System.Drawing.Point(10, 55)
-        Me.GroupControl4.Size = New System.Drawing.Size(840, 40)
+        Me.GroupControl4.Size = New System.Drawing.Size(840, 107)
         Me.GroupControl4.Visible = False
         Me.LabelControl1.Name = "LabelControl1"
-        Me.LabelControl1.Location = New System.Drawing.Point(430, 55)
+        Me.LabelControl1.Location = New System.Drawing.Point(430, 28)
         Me.LabelControl1.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl1.Text = "Leave Application No"
         Me.LabelControl3.Name = "LabelControl3"
-        Me.LabelControl3.Location = New System.Drawing.Point(640, 55)
+        Me.LabelControl3.Location = New System.Drawing.Point(10, 54)
         Me.LabelControl3.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl3.Text = "Leave Type"
         Me.LabelControl2.Name = "LabelControl2"
-        Me.LabelControl2.Location = New System.Drawing.Point(10, 81)
+        Me.LabelControl2.Location = New System.Drawing.Point(430, 54)
         Me.LabelControl2.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl2.Text = "Leave Reason"
         Me.LabelControl5.Name = "LabelControl5"
-        Me.LabelControl5.Location = New System.Drawing.Point(220, 81)
+        Me.LabelControl5.Location = New System.Drawing.Point(430, 80)
         Me.LabelControl5.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl5.Text = "Approved By"
         Me.LabelControl4.Name = "LabelControl4"
-        Me.LabelControl4.Location = New System.Drawing.Point(430, 81)
+        Me.LabelControl4.Location = New System.Drawing.Point(10, 80)
         Me.LabelControl4.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl4.Text = "Is Leave Approved"
         Me.Label5.Name = "Label5"
-        Me.Label5.Location = New System.Drawing.Point(640, 81)
+        Me.Label5.Location = New System.Drawing.Point(640, 80)
         Me.Label5.Size = New System.Drawing.Size(200, 20)
         Me.Label3.Name = "Label3"
-        Me.Label3.Location = New System.Drawing.Point(10, 107)
+        Me.Label3.Location = New System.Drawing.Point(220, 54)
         Me.Label3.Size = New System.Drawing.Size(200, 20)
         Me.Label2.Name = "Label2"
-        Me.Label2.Location = New System.Drawing.Point(220, 107)
+        Me.Label2.Location = New System.Drawing.Point(640, 28)
         Me.Label2.Size = New System.Drawing.Size(200, 20)
         Me.Label1.Name = "Label1"
-        Me.Label1.Location = New System.Drawing.Point(430, 107)
+        Me.Label1.Location = New System.Drawing.Point(220, 28)
         Me.Label1.Size = New System.Drawing.Size(200, 20)
         Me.CheckEdit1.Name = "CheckEdit1"
-        Me.CheckEdit1.Location = New System.Drawing.Point(640, 107)
+        Me.CheckEdit1.Location = New System.Drawing.Point(220, 77)
         Me.CheckEdit1.Size = New System.Drawing.Size(200, 20)
         Me.Label4.Name = "Label4"
-        Me.Label4.Location = New System.Drawing.Point(10, 133)
+        Me.Label4.Location = New System.Drawing.Point(640, 54)
         Me.Label4.Size = New System.Drawing.Size(200, 20)
         Me.LabelControl6.Name = "LabelControl6"
-        Me.LabelControl6.Location = New System.Drawing.Point(220, 133)
+        Me.LabelControl6.Location = New System.Drawing.Point(10, 28)
         Me.LabelControl6.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl6.Text = "Employee Name"
         Me.SimpleButton3.Name = "SimpleButton3"
         Me.SimpleButton3.Location = New System.Drawing.Point(430, 133)
         Me.SimpleButton3.Size = New System.Drawing.Size(200, 23)
@@ -440,18 +446,18 @@ Partial Class Attendance
         Me.Controls.Add(Me.XtraTabControl1)
         Me.Controls.Add(Me.DateEdit1)
         Me.Controls.Add(Me.DateEdit2)
-        Me.Controls.Add(Me.LabelControl1)
-        Me.Controls.Add(Me.LabelControl3)
-        Me.Controls.Add(Me.LabelControl2)
-        Me.Controls.Add(Me.LabelControl5)
-        Me.Controls.Add(Me.LabelControl4)
-        Me.Controls.Add(Me.Label5)
-        Me.Controls.Add(Me.Label3)
-        Me.Controls.Add(Me.Label2)
-        Me.Controls.Add(Me.Label1)
-        Me.Controls.Add(Me.CheckEdit1)
-        Me.Controls.Add(Me.Label4)
-        Me.Controls.Add(Me.LabelControl6)
+        Me.GroupControl4.Controls.Add(Me.LabelControl1)
+        Me.GroupControl4.Controls.Add(Me.LabelControl3)
+        Me.GroupControl4.Controls.Add(Me.LabelControl2)
+        Me.GroupControl4.Controls.Add(Me.LabelControl5)
+        Me.GroupControl4.Controls.Add(Me.LabelControl4)
+        Me.GroupControl4.Controls.Add(Me.Label5)
+        Me.GroupControl4.Controls.Add(Me.Label3)
+        Me.GroupControl4.Controls.Add(Me.Label2)
+        Me.GroupControl4.Controls.Add(Me.Label1)
+        Me.GroupControl4.Controls.Add(Me.CheckEdit1)
+        Me.GroupControl4.Controls.Add(Me.Label4)
+        Me.GroupControl4.Controls.Add(Me.LabelControl6)
         Me.Controls.Add(Me.SimpleButton3)
         Me.Controls.Add(Me.ComboBoxEdit3)
         Me.Controls.Add(Me.ToolStrip1)

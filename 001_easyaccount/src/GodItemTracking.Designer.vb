@@ -218,22 +218,25 @@ Partial Class GodItemTracking
         Me.GroupControl1.Location = New System.Drawing.Point(10, 343)
         Me.GroupControl1.Size = New System.Drawing.Size(840, 40)
         Me.LabelControl3.Name = "LabelControl3"
-        Me.LabelControl3.Location = New System.Drawing.Point(10, 55)
+        Me.LabelControl3.Location = New System.Drawing.Point(10, 84)
         Me.LabelControl3.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl3.Text = "Godown"
         Me.LabelControl2.Name = "LabelControl2"
-        Me.LabelControl2.Location = New System.Drawing.Point(220, 55)
+        Me.LabelControl2.Location = New System.Drawing.Point(430, 58)
         Me.LabelControl2.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl2.Text = "To Date"
         Me.LabelControl1.Name = "LabelControl1"
-        Me.LabelControl1.Location = New System.Drawing.Point(430, 55)
+        Me.LabelControl1.Location = New System.Drawing.Point(10, 58)
         Me.LabelControl1.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl1.Text = "From Date"
         Me.TextEdit1.Name = "TextEdit1"
-        Me.TextEdit1.Location = New System.Drawing.Point(640, 55)
+        Me.TextEdit1.Location = New System.Drawing.Point(640, 81)
         Me.TextEdit1.Size = New System.Drawing.Size(200, 20)
         Me.DateEdit2.Name = "DateEdit2"
-        Me.DateEdit2.Location = New System.Drawing.Point(10, 81)
+        Me.DateEdit2.Location = New System.Drawing.Point(640, 55)
         Me.DateEdit2.Size = New System.Drawing.Size(200, 20)
         Me.DateEdit1.Name = "DateEdit1"
-        Me.DateEdit1.Location = New System.Drawing.Point(220, 81)
+        Me.DateEdit1.Location = New System.Drawing.Point(220, 55)
         Me.DateEdit1.Size = New System.Drawing.Size(200, 20)
         Me.DataGridView1.Name = "DataGridView1"
         Me.DataGridView1.Location = New System.Drawing.Point(10, 137)
@@ -243,11 +246,12 @@ Partial Class GodItemTracking
         Me.DGVItemMaster.Size = New System.Drawing.Size(410, 200)
         Me.DGVItemMaster.Visible = False
         Me.TextEdit2.Name = "TextEdit2"
-        Me.TextEdit2.Location = New System.Drawing.Point(430, 81)
+        Me.TextEdit2.Location = New System.Drawing.Point(220, 107)
         Me.TextEdit2.Size = New System.Drawing.Size(200, 20)
         Me.LabelControl4.Name = "LabelControl4"
-        Me.LabelControl4.Location = New System.Drawing.Point(640, 81)
+        Me.LabelControl4.Location = New System.Drawing.Point(430, 84)
         Me.LabelControl4.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl4.Text = "Item Name"
         Me.SimpleButton1.Name = "SimpleButton1"
         Me.SimpleButton1.Location = New System.Drawing.Point(10, 55)
         Me.SimpleButton1.Size = New System.Drawing.Size(200, 20)
@@ -261,15 +265,16 @@ Partial Class GodItemTracking
         Me.DGVStockDetail.Location = New System.Drawing.Point(10, 25)
         Me.DGVStockDetail.Size = New System.Drawing.Size(820, 200)
         Me.CheckEdit1.Name = "CheckEdit1"
-        Me.CheckEdit1.Location = New System.Drawing.Point(10, 107)
+        Me.CheckEdit1.Location = New System.Drawing.Point(430, 107)
         Me.CheckEdit1.Size = New System.Drawing.Size(200, 20)
         Me.CheckEdit1.Properties.Caption = "Price Including VAT"
         Me.ComboBoxEdit1.Name = "ComboBoxEdit1"
-        Me.ComboBoxEdit1.Location = New System.Drawing.Point(220, 107)
+        Me.ComboBoxEdit1.Location = New System.Drawing.Point(220, 81)
         Me.ComboBoxEdit1.Size = New System.Drawing.Size(200, 20)
         Me.LabelControl5.Name = "LabelControl5"
-        Me.LabelControl5.Location = New System.Drawing.Point(430, 107)
+        Me.LabelControl5.Location = New System.Drawing.Point(10, 110)
         Me.LabelControl5.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl5.Text = "Item Code"
         Me.Controls.Add(Me.DGVItemMaster)
         Me.Controls.Add(Me.SimpleButton1)
         Me.Controls.Add(Me.GroupControl2)

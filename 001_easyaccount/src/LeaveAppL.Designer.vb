@@ -212,23 +212,29 @@ Partial Class LeaveAppL
         Me.GroupControl1.Location = New System.Drawing.Point(10, 473)
         Me.GroupControl1.Size = New System.Drawing.Size(840, 40)
         Me.LabelControl53.Name = "LabelControl53"
-        Me.LabelControl53.Location = New System.Drawing.Point(10, 55)
+        Me.LabelControl53.Location = New System.Drawing.Point(10, 58)
         Me.LabelControl53.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl53.Text = "Application No"
         Me.LabelControl1.Name = "LabelControl1"
-        Me.LabelControl1.Location = New System.Drawing.Point(220, 55)
+        Me.LabelControl1.Location = New System.Drawing.Point(10, 84)
         Me.LabelControl1.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl1.Text = "Date"
         Me.LabelControl6.Name = "LabelControl6"
-        Me.LabelControl6.Location = New System.Drawing.Point(430, 55)
+        Me.LabelControl6.Location = New System.Drawing.Point(430, 84)
         Me.LabelControl6.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl6.Text = "Leave Type"
         Me.LabelControl4.Name = "LabelControl4"
-        Me.LabelControl4.Location = New System.Drawing.Point(640, 55)
+        Me.LabelControl4.Location = New System.Drawing.Point(10, 110)
         Me.LabelControl4.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl4.Text = "Employee Name"
         Me.LabelControl27.Name = "LabelControl27"
-        Me.LabelControl27.Location = New System.Drawing.Point(10, 81)
+        Me.LabelControl27.Location = New System.Drawing.Point(10, 136)
         Me.LabelControl27.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl27.Text = "Emp Code"
         Me.LabelControl26.Name = "LabelControl26"
-        Me.LabelControl26.Location = New System.Drawing.Point(220, 81)
+        Me.LabelControl26.Location = New System.Drawing.Point(430, 136)
         Me.LabelControl26.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl26.Text = "Title"
         Me.DataGridView1.Name = "DataGridView1"
         Me.DataGridView1.Location = New System.Drawing.Point(10, 267)
         Me.DataGridView1.Size = New System.Drawing.Size(840, 200)
@@ -245,37 +251,39 @@ Partial Class LeaveAppL
         Me.SimpleButton1.Size = New System.Drawing.Size(200, 23)
         Me.SimpleButton1.Text = "Save"
         Me.TextEdit1.Name = "TextEdit1"
-        Me.TextEdit1.Location = New System.Drawing.Point(430, 81)
+        Me.TextEdit1.Location = New System.Drawing.Point(220, 133)
         Me.TextEdit1.Size = New System.Drawing.Size(200, 20)
         Me.LabelControl2.Name = "LabelControl2"
-        Me.LabelControl2.Location = New System.Drawing.Point(640, 81)
+        Me.LabelControl2.Location = New System.Drawing.Point(10, 162)
         Me.LabelControl2.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl2.Text = "Designation"
         Me.LabelControl5.Name = "LabelControl5"
-        Me.LabelControl5.Location = New System.Drawing.Point(10, 107)
+        Me.LabelControl5.Location = New System.Drawing.Point(220, 58)
         Me.LabelControl5.Size = New System.Drawing.Size(200, 20)
         Me.LabelControl3.Name = "LabelControl3"
-        Me.LabelControl3.Location = New System.Drawing.Point(220, 107)
+        Me.LabelControl3.Location = New System.Drawing.Point(430, 162)
         Me.LabelControl3.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl3.Text = "Department"
         Me.ComboBoxEdit5.Name = "ComboBoxEdit5"
-        Me.ComboBoxEdit5.Location = New System.Drawing.Point(430, 107)
+        Me.ComboBoxEdit5.Location = New System.Drawing.Point(430, 55)
         Me.ComboBoxEdit5.Size = New System.Drawing.Size(200, 20)
         Me.EmpMasterDataGridView.Name = "EmpMasterDataGridView"
         Me.EmpMasterDataGridView.Location = New System.Drawing.Point(860, 55)
         Me.EmpMasterDataGridView.Size = New System.Drawing.Size(410, 200)
         Me.TextEdit6.Name = "TextEdit6"
-        Me.TextEdit6.Location = New System.Drawing.Point(640, 107)
+        Me.TextEdit6.Location = New System.Drawing.Point(220, 185)
         Me.TextEdit6.Size = New System.Drawing.Size(200, 20)
         Me.TextEdit5.Name = "TextEdit5"
-        Me.TextEdit5.Location = New System.Drawing.Point(10, 133)
+        Me.TextEdit5.Location = New System.Drawing.Point(220, 159)
         Me.TextEdit5.Size = New System.Drawing.Size(200, 20)
         Me.TextEdit4.Name = "TextEdit4"
-        Me.TextEdit4.Location = New System.Drawing.Point(220, 133)
+        Me.TextEdit4.Location = New System.Drawing.Point(640, 159)
         Me.TextEdit4.Size = New System.Drawing.Size(200, 20)
         Me.TextEdit3.Name = "TextEdit3"
-        Me.TextEdit3.Location = New System.Drawing.Point(430, 133)
+        Me.TextEdit3.Location = New System.Drawing.Point(220, 107)
         Me.TextEdit3.Size = New System.Drawing.Size(200, 20)
         Me.TextEdit9.Name = "TextEdit9"
-        Me.TextEdit9.Location = New System.Drawing.Point(640, 133)
+        Me.TextEdit9.Location = New System.Drawing.Point(640, 185)
         Me.TextEdit9.Size = New System.Drawing.Size(200, 20)
         Me.TextEdit8.Name = "TextEdit8"
         Me.TextEdit8.Location = New System.Drawing.Point(10, 55)
@@ -286,20 +294,22 @@ Partial Class LeaveAppL
         Me.ComboBoxEdit1.Size = New System.Drawing.Size(200, 20)
         Me.ComboBoxEdit1.Visible = False
         Me.DateEdit1.Name = "DateEdit1"
-        Me.DateEdit1.Location = New System.Drawing.Point(10, 159)
+        Me.DateEdit1.Location = New System.Drawing.Point(220, 81)
         Me.DateEdit1.Size = New System.Drawing.Size(200, 20)
         Me.LabelControl7.Name = "LabelControl7"
-        Me.LabelControl7.Location = New System.Drawing.Point(220, 159)
+        Me.LabelControl7.Location = New System.Drawing.Point(10, 188)
         Me.LabelControl7.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl7.Text = "Grade"
         Me.TextEdit2.Name = "TextEdit2"
-        Me.TextEdit2.Location = New System.Drawing.Point(430, 159)
+        Me.TextEdit2.Location = New System.Drawing.Point(640, 133)
         Me.TextEdit2.Size = New System.Drawing.Size(200, 20)
         Me.ComboBoxEdit2.Name = "ComboBoxEdit2"
-        Me.ComboBoxEdit2.Location = New System.Drawing.Point(640, 159)
+        Me.ComboBoxEdit2.Location = New System.Drawing.Point(640, 81)
         Me.ComboBoxEdit2.Size = New System.Drawing.Size(200, 20)
         Me.LabelControl8.Name = "LabelControl8"
-        Me.LabelControl8.Location = New System.Drawing.Point(10, 185)
+        Me.LabelControl8.Location = New System.Drawing.Point(430, 188)
         Me.LabelControl8.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl8.Text = "Remarks"
         Me.DateEdit2.Name = "DateEdit2"
         Me.DateEdit2.Location = New System.Drawing.Point(430, 55)
         Me.DateEdit2.Size = New System.Drawing.Size(200, 20)
@@ -308,62 +318,64 @@ Partial Class LeaveAppL
         Me.PopupContainerControl1.Location = New System.Drawing.Point(10, 519)
         Me.PopupContainerControl1.Size = New System.Drawing.Size(840, 113)
         Me.LabelControl13.Name = "LabelControl13"
-        Me.LabelControl13.Location = New System.Drawing.Point(10, 5)
-        Me.LabelControl13.Size = New System.Drawing.Size(200, 20)
         Me.ComboBoxEdit3.Name = "ComboBoxEdit3"
         Me.ComboBoxEdit3.Location = New System.Drawing.Point(220, 5)
         Me.ComboBoxEdit3.Size = New System.Drawing.Size(200, 20)
         Me.SimpleButton3.Name = "SimpleButton3"
-        Me.SimpleButton3.Location = New System.Drawing.Point(430, 5)
+        Me.SimpleButton3.Location = New System.Drawing.Point(430, 31)
         Me.SimpleButton3.Size = New System.Drawing.Size(200, 23)
         Me.SimpleButton3.Text = "Load"
         Me.LabelControl12.Name = "LabelControl12"
-        Me.LabelControl12.Location = New System.Drawing.Point(10, 31)
+        Me.LabelControl12.Location = New System.Drawing.Point(430, 8)
         Me.LabelControl12.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl12.Text = "Designation"
         Me.LabelControl11.Name = "LabelControl11"
-        Me.LabelControl11.Location = New System.Drawing.Point(220, 31)
+        Me.LabelControl11.Location = New System.Drawing.Point(10, 8)
         Me.LabelControl11.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl11.Text = "Employee Name"
         Me.PopupContainerEdit1.Name = "PopupContainerEdit1"
-        Me.PopupContainerEdit1.Location = New System.Drawing.Point(220, 185)
+        Me.PopupContainerEdit1.Location = New System.Drawing.Point(430, 107)
         Me.PopupContainerEdit1.Size = New System.Drawing.Size(200, 20)
         Me.ComboBoxEdit4.Name = "ComboBoxEdit4"
-        Me.ComboBoxEdit4.Location = New System.Drawing.Point(430, 31)
+        Me.ComboBoxEdit4.Location = New System.Drawing.Point(640, 5)
         Me.ComboBoxEdit4.Size = New System.Drawing.Size(200, 20)
         Me.LabelControl9.Name = "LabelControl9"
-        Me.LabelControl9.Location = New System.Drawing.Point(10, 57)
+        Me.LabelControl9.Location = New System.Drawing.Point(10, 34)
         Me.LabelControl9.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl9.Text = "Department"
         Me.ComboBoxEdit6.Name = "ComboBoxEdit6"
-        Me.ComboBoxEdit6.Location = New System.Drawing.Point(220, 57)
+        Me.ComboBoxEdit6.Location = New System.Drawing.Point(220, 31)
         Me.ComboBoxEdit6.Size = New System.Drawing.Size(200, 20)
         Me.LabelControl10.Name = "LabelControl10"
-        Me.LabelControl10.Location = New System.Drawing.Point(430, 57)
-        Me.LabelControl10.Size = New System.Drawing.Size(200, 20)
         Me.SimpleButton4.Name = "SimpleButton4"
-        Me.SimpleButton4.Location = New System.Drawing.Point(10, 83)
+        Me.SimpleButton4.Location = New System.Drawing.Point(640, 31)
         Me.SimpleButton4.Size = New System.Drawing.Size(200, 23)
         Me.SimpleButton4.Text = "Clear"
         Me.TextEdit7.Name = "TextEdit7"
-        Me.TextEdit7.Location = New System.Drawing.Point(430, 185)
+        Me.TextEdit7.Location = New System.Drawing.Point(220, 211)
         Me.TextEdit7.Size = New System.Drawing.Size(200, 20)
         Me.LabelControl14.Name = "LabelControl14"
-        Me.LabelControl14.Location = New System.Drawing.Point(640, 185)
+        Me.LabelControl14.Location = New System.Drawing.Point(10, 214)
         Me.LabelControl14.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl14.Text = "Comments"
         Me.DateEdit3.Name = "DateEdit3"
-        Me.DateEdit3.Location = New System.Drawing.Point(10, 211)
+        Me.DateEdit3.Location = New System.Drawing.Point(220, 237)
         Me.DateEdit3.Size = New System.Drawing.Size(200, 20)
         Me.ComboBoxEdit7.Name = "ComboBoxEdit7"
-        Me.ComboBoxEdit7.Location = New System.Drawing.Point(220, 211)
+        Me.ComboBoxEdit7.Location = New System.Drawing.Point(640, 211)
         Me.ComboBoxEdit7.Size = New System.Drawing.Size(200, 20)
         Me.CheckEdit1.Name = "CheckEdit1"
-        Me.CheckEdit1.Location = New System.Drawing.Point(430, 211)
+        Me.CheckEdit1.Location = New System.Drawing.Point(430, 237)
         Me.CheckEdit1.Size = New System.Drawing.Size(200, 20)
         Me.CheckEdit1.Properties.Caption = "Approved"
         Me.LabelControl15.Name = "LabelControl15"
-        Me.LabelControl15.Location = New System.Drawing.Point(640, 211)
+        Me.LabelControl15.Location = New System.Drawing.Point(430, 214)
         Me.LabelControl15.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl15.Text = "Approved By"
         Me.LabelControl16.Name = "LabelControl16"
-        Me.LabelControl16.Location = New System.Drawing.Point(10, 237)
+        Me.LabelControl16.Location = New System.Drawing.Point(10, 240)
         Me.LabelControl16.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl16.Text = "Approved On"
         Me.Controls.Add(Me.GroupControl5)
         Me.Controls.Add(Me.EmpMasterDataGridView)
         Me.Controls.Add(Me.TextEdit8)
@@ -406,7 +418,6 @@ Partial Class LeaveAppL
         Me.Controls.Add(Me.MenuStrip1)
         Me.GroupControl5.Controls.Add(Me.SimpleButton2)
         Me.GroupControl5.Controls.Add(Me.SimpleButton1)
-        Me.PopupContainerControl1.Controls.Add(Me.LabelControl13)
         Me.PopupContainerControl1.Controls.Add(Me.ComboBoxEdit3)
         Me.PopupContainerControl1.Controls.Add(Me.SimpleButton3)
         Me.PopupContainerControl1.Controls.Add(Me.LabelControl12)
@@ -414,7 +425,6 @@ Partial Class LeaveAppL
         Me.PopupContainerControl1.Controls.Add(Me.ComboBoxEdit4)
         Me.PopupContainerControl1.Controls.Add(Me.LabelControl9)
         Me.PopupContainerControl1.Controls.Add(Me.ComboBoxEdit6)
-        Me.PopupContainerControl1.Controls.Add(Me.LabelControl10)
         Me.PopupContainerControl1.Controls.Add(Me.SimpleButton4)
         Me.MainMenuStrip = Me.MenuStrip1
         Me.ClientSize = New System.Drawing.Size(1280, 668)

@@ -854,11 +854,11 @@ Partial Class ServiceContract
         Me.ToolStripButton3.Text = "Exit"
         Me.ToolStripSeparator4.Name = "ToolStripSeparator4"
         Me.NewPurchaseOrderToolStripMenuItem.Name = "NewPurchaseOrderToolStripMenuItem"
-        Me.NewPurchaseOrderToolStripMenuItem.Text = "New Purchase Order"
+        Me.NewPurchaseOrderToolStripMenuItem.Text = "New Contract"
         Me.DeleteOrderToolStripMenuItem.Name = "DeleteOrderToolStripMenuItem"
-        Me.DeleteOrderToolStripMenuItem.Text = "Delete Order"
+        Me.DeleteOrderToolStripMenuItem.Text = "Delete Contract"
         Me.FindSalesOrderToolStripMenuItem.Name = "FindSalesOrderToolStripMenuItem"
-        Me.FindSalesOrderToolStripMenuItem.Text = "Find Sales Order"
+        Me.FindSalesOrderToolStripMenuItem.Text = "Find Contract"
         Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
         Me.ExitToolStripMenuItem.Name = "ExitToolStripMenuItem"
         Me.ExitToolStripMenuItem.Text = "Exit"
@@ -1082,90 +1082,95 @@ Partial Class ServiceContract
         Me.ServiceVNameCol.Name = "ServiceVNameCol"
         Me.ServiceVNameCol.HeaderText = "Service V Name"
         Me.ComboBoxEdit3.Name = "ComboBoxEdit3"
-        Me.ComboBoxEdit3.Location = New System.Drawing.Point(430, 81)
-        Me.ComboBoxEdit3.Size = New System.Drawing.Size(200, 20)
+        Me.ComboBoxEdit3.Location = New System.Drawing.Point(104, 36)
+        Me.ComboBoxEdit3.Size = New System.Drawing.Size(81, 20)
         Me.ComboBoxEdit2.Name = "ComboBoxEdit2"
-        Me.ComboBoxEdit2.Location = New System.Drawing.Point(640, 81)
-        Me.ComboBoxEdit2.Size = New System.Drawing.Size(200, 20)
+        Me.ComboBoxEdit2.Location = New System.Drawing.Point(104, 10)
+        Me.ComboBoxEdit2.Size = New System.Drawing.Size(216, 20)
         Me.PopupContainerControl1.Name = "PopupContainerControl1"
         Me.PopupContainerControl1.Location = New System.Drawing.Point(10, 899)
-        Me.PopupContainerControl1.Size = New System.Drawing.Size(840, 40)
+        Me.PopupContainerControl1.Size = New System.Drawing.Size(333, 67)
         Me.LabelControl31.Name = "LabelControl31"
-        Me.LabelControl31.Location = New System.Drawing.Point(640, 107)
-        Me.LabelControl31.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl31.Location = New System.Drawing.Point(35, 39)
+        Me.LabelControl31.Size = New System.Drawing.Size(66, 13)
+        Me.LabelControl31.Text = "Contract No"
         Me.LabelControl28.Name = "LabelControl28"
-        Me.LabelControl28.Location = New System.Drawing.Point(10, 133)
-        Me.LabelControl28.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl28.Location = New System.Drawing.Point(11, 13)
+        Me.LabelControl28.Size = New System.Drawing.Size(90, 13)
+        Me.LabelControl28.Text = "Customer Name"
         Me.GroupControl7.Name = "GroupControl7"
         Me.GroupControl7.Location = New System.Drawing.Point(10, 55)
         Me.GroupControl7.Size = New System.Drawing.Size(840, 40)
         Me.GroupControl7.Visible = False
         Me.PopupContainerEdit1.Name = "PopupContainerEdit1"
-        Me.PopupContainerEdit1.Location = New System.Drawing.Point(220, 133)
-        Me.PopupContainerEdit1.Size = New System.Drawing.Size(200, 20)
+        Me.PopupContainerEdit1.Location = New System.Drawing.Point(405, 22)
+        Me.PopupContainerEdit1.Size = New System.Drawing.Size(95, 20)
+        Me.PopupContainerEdit1.Properties.PopupControl = Me.PopupContainerControl1
         Me.DateEdit4.Name = "DateEdit4"
-        Me.DateEdit4.Location = New System.Drawing.Point(430, 133)
-        Me.DateEdit4.Size = New System.Drawing.Size(200, 20)
+        Me.DateEdit4.Location = New System.Drawing.Point(69, 23)
+        Me.DateEdit4.Size = New System.Drawing.Size(89, 20)
         Me.DateEdit5.Name = "DateEdit5"
-        Me.DateEdit5.Location = New System.Drawing.Point(640, 133)
-        Me.DateEdit5.Size = New System.Drawing.Size(200, 20)
+        Me.DateEdit5.Location = New System.Drawing.Point(177, 23)
+        Me.DateEdit5.Size = New System.Drawing.Size(89, 20)
         Me.DataGridView3.Name = "DataGridView3"
         Me.DataGridView3.Location = New System.Drawing.Point(10, 601)
         Me.DataGridView3.Size = New System.Drawing.Size(840, 200)
+        Me.DataGridView3.Dock = System.Windows.Forms.DockStyle.Fill
         Me.XtraTabPage2.Name = "XtraTabPage2"
         Me.XtraTabPage2.Location = New System.Drawing.Point(10, 5)
         Me.XtraTabPage2.Size = New System.Drawing.Size(820, 40)
-        Me.Controls.Add(Me.TextEdit19)
-        Me.Controls.Add(Me.TextEdit18)
-        Me.Controls.Add(Me.TextEdit23)
-        Me.Controls.Add(Me.TextEdit22)
-        Me.Controls.Add(Me.ComboBoxEdit5)
-        Me.Controls.Add(Me.TextEdit21)
-        Me.Controls.Add(Me.ComboBoxEdit4)
-        Me.Controls.Add(Me.TextEdit20)
-        Me.Controls.Add(Me.TextEdit25)
-        Me.Controls.Add(Me.TextEdit24)
-        Me.Controls.Add(Me.ComboBoxEdit6)
-        Me.Controls.Add(Me.PartyMastQueryDataGridView)
-        Me.Controls.Add(Me.DGVItemMaster)
-        Me.Controls.Add(Me.LedMastQueryDataGridView)
-        Me.Controls.Add(Me.GroupControl5)
-        Me.Controls.Add(Me.TextEdit14)
-        Me.Controls.Add(Me.GroupControl7)
-        Me.Controls.Add(Me.GroupControl8)
-        Me.Controls.Add(Me.GroupControl10)
-        Me.Controls.Add(Me.GroupControl11)
-        Me.Controls.Add(Me.GroupControl12)
-        Me.Controls.Add(Me.LabelControl48)
-        Me.Controls.Add(Me.GroupControl13)
-        Me.Controls.Add(Me.DataGridView4)
-        Me.Controls.Add(Me.ComboBoxEdit7)
-        Me.Controls.Add(Me.GroupControl2)
-        Me.Controls.Add(Me.DataGridView1)
-        Me.Controls.Add(Me.DataGridView2)
-        Me.Controls.Add(Me.Label1)
-        Me.Controls.Add(Me.LabelControl20)
-        Me.Controls.Add(Me.LabelControl19)
-        Me.Controls.Add(Me.LabelControl18)
-        Me.Controls.Add(Me.TextEdit17)
-        Me.Controls.Add(Me.Label2)
-        Me.Controls.Add(Me.ComboBoxEdit3)
-        Me.Controls.Add(Me.ComboBoxEdit2)
-        Me.Controls.Add(Me.SimpleButton11)
-        Me.Controls.Add(Me.SimpleButton10)
-        Me.Controls.Add(Me.SimpleButton9)
-        Me.Controls.Add(Me.GroupControl3)
-        Me.Controls.Add(Me.PopupContainerControl1)
-        Me.Controls.Add(Me.LabelControl31)
-        Me.Controls.Add(Me.LabelControl28)
-        Me.Controls.Add(Me.PopupContainerEdit1)
-        Me.Controls.Add(Me.DateEdit4)
-        Me.Controls.Add(Me.DateEdit5)
-        Me.Controls.Add(Me.DataGridView3)
-        Me.Controls.Add(Me.LabelControl43)
-        Me.Controls.Add(Me.LabelControl44)
-        Me.Controls.Add(Me.XtraTabControl1)
-        Me.Controls.Add(Me.ToolStrip2)
+        Me.GroupControl1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.GroupControl1.Controls.Add(Me.TextEdit19)
+        Me.GroupControl1.Controls.Add(Me.TextEdit18)
+        Me.GroupControl1.Controls.Add(Me.TextEdit23)
+        Me.GroupControl1.Controls.Add(Me.TextEdit22)
+        Me.GroupControl1.Controls.Add(Me.ComboBoxEdit5)
+        Me.GroupControl1.Controls.Add(Me.TextEdit21)
+        Me.GroupControl1.Controls.Add(Me.ComboBoxEdit4)
+        Me.GroupControl1.Controls.Add(Me.TextEdit20)
+        Me.GroupControl1.Controls.Add(Me.TextEdit25)
+        Me.GroupControl1.Controls.Add(Me.TextEdit24)
+        Me.GroupControl1.Controls.Add(Me.ComboBoxEdit6)
+        Me.GroupControl1.Controls.Add(Me.PartyMastQueryDataGridView)
+        Me.GroupControl1.Controls.Add(Me.DGVItemMaster)
+        Me.GroupControl1.Controls.Add(Me.LedMastQueryDataGridView)
+        Me.GroupControl1.Controls.Add(Me.GroupControl5)
+        Me.GroupControl1.Controls.Add(Me.TextEdit14)
+        Me.GroupControl1.Controls.Add(Me.GroupControl7)
+        Me.GroupControl1.Controls.Add(Me.GroupControl8)
+        Me.GroupControl1.Controls.Add(Me.GroupControl10)
+        Me.GroupControl1.Controls.Add(Me.GroupControl11)
+        Me.GroupControl1.Controls.Add(Me.GroupControl12)
+        Me.GroupControl1.Controls.Add(Me.LabelControl48)
+        Me.GroupControl1.Controls.Add(Me.GroupControl13)
+        Me.GroupControl1.Controls.Add(Me.DataGridView4)
+        Me.GroupControl1.Controls.Add(Me.ComboBoxEdit7)
+        Me.GroupControl1.Controls.Add(Me.GroupControl2)
+        Me.GroupControl1.Controls.Add(Me.DataGridView1)
+        Me.GroupControl1.Controls.Add(Me.DataGridView2)
+        Me.GroupControl1.Controls.Add(Me.Label1)
+        Me.GroupControl1.Controls.Add(Me.LabelControl20)
+        Me.GroupControl1.Controls.Add(Me.LabelControl19)
+        Me.GroupControl1.Controls.Add(Me.LabelControl18)
+        Me.GroupControl1.Controls.Add(Me.TextEdit17)
+        Me.GroupControl1.Controls.Add(Me.Label2)
+        Me.PopupContainerControl1.Controls.Add(Me.ComboBoxEdit3)
+        Me.PopupContainerControl1.Controls.Add(Me.ComboBoxEdit2)
+        Me.GroupControl1.Controls.Add(Me.SimpleButton11)
+        Me.GroupControl1.Controls.Add(Me.SimpleButton10)
+        Me.GroupControl1.Controls.Add(Me.SimpleButton9)
+        Me.GroupControl1.Controls.Add(Me.GroupControl3)
+        Me.GroupControl1.Controls.Add(Me.PopupContainerControl1)
+        Me.PopupContainerControl1.Controls.Add(Me.LabelControl31)
+        Me.PopupContainerControl1.Controls.Add(Me.LabelControl28)
+        Me.GroupControl7.Controls.Add(Me.PopupContainerEdit1)
+        Me.GroupControl7.Controls.Add(Me.DateEdit4)
+        Me.GroupControl7.Controls.Add(Me.DateEdit5)
+        Me.GroupControl7.Controls.Add(Me.DataGridView3)
+        Me.GroupControl1.Controls.Add(Me.LabelControl43)
+        Me.GroupControl1.Controls.Add(Me.LabelControl44)
+        Me.GroupControl1.Controls.Add(Me.XtraTabControl1)
+        Me.GroupControl7.Controls.Add(Me.ToolStrip2)
         Me.InitializeComponentPart2()
         Me.InitializeComponentPart3()
         Me.InitializeComponentPart4()

@@ -295,11 +295,11 @@ Partial Class SubPayment
         Me.FileToolStripMenuItem.Name = "FileToolStripMenuItem"
         Me.FileToolStripMenuItem.Text = "File"
         Me.NewReceiptToolStripMenuItem.Name = "NewReceiptToolStripMenuItem"
-        Me.NewReceiptToolStripMenuItem.Text = "New Receipt"
+        Me.NewReceiptToolStripMenuItem.Text = "New Payment"
         Me.PrintReceiptToolStripMenuItem.Name = "PrintReceiptToolStripMenuItem"
-        Me.PrintReceiptToolStripMenuItem.Text = "Print Receipt"
+        Me.PrintReceiptToolStripMenuItem.Text = "Print Payment"
         Me.DeleteReceiptToolStripMenuItem.Name = "DeleteReceiptToolStripMenuItem"
-        Me.DeleteReceiptToolStripMenuItem.Text = "Delete Receipt"
+        Me.DeleteReceiptToolStripMenuItem.Text = "Delete Payment"
         Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
         Me.ExitToolStripMenuItem.Name = "ExitToolStripMenuItem"
         Me.ExitToolStripMenuItem.Text = "Exit"
@@ -481,43 +481,46 @@ Partial Class SubPayment
         Me.TextBox1.Multiline = True
         Me.TextBox1.ScrollBars = System.Windows.Forms.ScrollBars.Both
         Me.ComboBoxEdit3.Name = "ComboBoxEdit3"
-        Me.ComboBoxEdit3.Location = New System.Drawing.Point(10, 55)
+        Me.ComboBoxEdit3.Location = New System.Drawing.Point(10, 10)
         Me.ComboBoxEdit3.Size = New System.Drawing.Size(200, 20)
         Me.DateEdit2.Name = "DateEdit2"
-        Me.DateEdit2.Location = New System.Drawing.Point(220, 55)
+        Me.DateEdit2.Location = New System.Drawing.Point(220, 211)
         Me.DateEdit2.Size = New System.Drawing.Size(200, 20)
         Me.Label4.Name = "Label4"
-        Me.Label4.Location = New System.Drawing.Point(430, 55)
+        Me.Label4.Location = New System.Drawing.Point(640, 240)
         Me.Label4.Size = New System.Drawing.Size(200, 20)
         Me.LabelControl25.Name = "LabelControl25"
-        Me.LabelControl25.Location = New System.Drawing.Point(640, 55)
+        Me.LabelControl25.Location = New System.Drawing.Point(10, 214)
         Me.LabelControl25.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl25.Text = "Chq/DD Date"
         Me.PartyMastQueryDataGridView.Name = "PartyMastQueryDataGridView"
         Me.PartyMastQueryDataGridView.Location = New System.Drawing.Point(430, 55)
         Me.PartyMastQueryDataGridView.Size = New System.Drawing.Size(410, 200)
         Me.PartyMastQueryDataGridView.Visible = False
         Me.ComboBoxEdit2.Name = "ComboBoxEdit2"
-        Me.ComboBoxEdit2.Location = New System.Drawing.Point(10, 81)
+        Me.ComboBoxEdit2.Location = New System.Drawing.Point(640, 159)
         Me.ComboBoxEdit2.Size = New System.Drawing.Size(200, 20)
         Me.LabelControl15.Name = "LabelControl15"
-        Me.LabelControl15.Location = New System.Drawing.Point(220, 81)
+        Me.LabelControl15.Location = New System.Drawing.Point(10, 240)
         Me.LabelControl15.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl15.Text = "Balance"
         Me.CheckEdit1.Name = "CheckEdit1"
         Me.CheckEdit1.Location = New System.Drawing.Point(10, 55)
         Me.CheckEdit1.Size = New System.Drawing.Size(200, 20)
         Me.CheckEdit1.Visible = False
         Me.Label3.Name = "Label3"
-        Me.Label3.Location = New System.Drawing.Point(430, 81)
+        Me.Label3.Location = New System.Drawing.Point(220, 162)
         Me.Label3.Size = New System.Drawing.Size(200, 20)
         Me.LabelControl16.Name = "LabelControl16"
-        Me.LabelControl16.Location = New System.Drawing.Point(640, 81)
+        Me.LabelControl16.Location = New System.Drawing.Point(430, 240)
         Me.LabelControl16.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl16.Text = "Payment Amount"
         Me.GroupControl7.Name = "GroupControl7"
         Me.GroupControl7.Location = New System.Drawing.Point(10, 55)
         Me.GroupControl7.Size = New System.Drawing.Size(840, 261)
         Me.GroupControl7.Visible = False
         Me.PopupContainerEdit2.Name = "PopupContainerEdit2"
-        Me.PopupContainerEdit2.Location = New System.Drawing.Point(10, 107)
+        Me.PopupContainerEdit2.Location = New System.Drawing.Point(640, 55)
         Me.PopupContainerEdit2.Size = New System.Drawing.Size(200, 20)
         Me.GroupControl6.Name = "GroupControl6"
         Me.GroupControl6.Location = New System.Drawing.Point(10, 55)
@@ -583,92 +586,105 @@ Partial Class SubPayment
         Me.SimpleButton3.Size = New System.Drawing.Size(200, 23)
         Me.SimpleButton3.Text = "Save"
         Me.LabelControl5.Name = "LabelControl5"
-        Me.LabelControl5.Location = New System.Drawing.Point(220, 107)
+        Me.LabelControl5.Location = New System.Drawing.Point(430, 110)
         Me.LabelControl5.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl5.Text = "Area"
         Me.LabelControl4.Name = "LabelControl4"
-        Me.LabelControl4.Location = New System.Drawing.Point(430, 107)
+        Me.LabelControl4.Location = New System.Drawing.Point(10, 110)
         Me.LabelControl4.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl4.Text = "Place"
         Me.LabelControl3.Name = "LabelControl3"
-        Me.LabelControl3.Location = New System.Drawing.Point(640, 107)
+        Me.LabelControl3.Location = New System.Drawing.Point(430, 84)
         Me.LabelControl3.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl3.Text = "Contractor Name"
         Me.LabelControl2.Name = "LabelControl2"
-        Me.LabelControl2.Location = New System.Drawing.Point(10, 133)
+        Me.LabelControl2.Location = New System.Drawing.Point(10, 84)
         Me.LabelControl2.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl2.Text = "Date"
         Me.LabelControl1.Name = "LabelControl1"
-        Me.LabelControl1.Location = New System.Drawing.Point(220, 133)
+        Me.LabelControl1.Location = New System.Drawing.Point(10, 58)
         Me.LabelControl1.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl1.Text = "Payment No"
         Me.TextEdit6.Name = "TextEdit6"
-        Me.TextEdit6.Location = New System.Drawing.Point(430, 133)
+        Me.TextEdit6.Location = New System.Drawing.Point(640, 133)
         Me.TextEdit6.Size = New System.Drawing.Size(200, 20)
         Me.LabelControl7.Name = "LabelControl7"
-        Me.LabelControl7.Location = New System.Drawing.Point(640, 133)
+        Me.LabelControl7.Location = New System.Drawing.Point(430, 136)
         Me.LabelControl7.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl7.Text = "Pincode"
         Me.TextEdit5.Name = "TextEdit5"
-        Me.TextEdit5.Location = New System.Drawing.Point(10, 159)
+        Me.TextEdit5.Location = New System.Drawing.Point(220, 107)
         Me.TextEdit5.Size = New System.Drawing.Size(200, 20)
         Me.TextEdit4.Name = "TextEdit4"
-        Me.TextEdit4.Location = New System.Drawing.Point(220, 159)
+        Me.TextEdit4.Location = New System.Drawing.Point(640, 107)
         Me.TextEdit4.Size = New System.Drawing.Size(200, 20)
         Me.TextEdit3.Name = "TextEdit3"
-        Me.TextEdit3.Location = New System.Drawing.Point(430, 159)
+        Me.TextEdit3.Location = New System.Drawing.Point(220, 133)
         Me.TextEdit3.Size = New System.Drawing.Size(200, 20)
         Me.LabelControl6.Name = "LabelControl6"
-        Me.LabelControl6.Location = New System.Drawing.Point(640, 159)
+        Me.LabelControl6.Location = New System.Drawing.Point(10, 136)
         Me.LabelControl6.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl6.Text = "Street"
         Me.DateEdit1.Name = "DateEdit1"
-        Me.DateEdit1.Location = New System.Drawing.Point(10, 185)
+        Me.DateEdit1.Location = New System.Drawing.Point(220, 81)
         Me.DateEdit1.Size = New System.Drawing.Size(200, 20)
         Me.TextEdit2.Name = "TextEdit2"
-        Me.TextEdit2.Location = New System.Drawing.Point(220, 185)
+        Me.TextEdit2.Location = New System.Drawing.Point(640, 81)
         Me.TextEdit2.Size = New System.Drawing.Size(200, 20)
         Me.LabelControl8.Name = "LabelControl8"
-        Me.LabelControl8.Location = New System.Drawing.Point(430, 185)
+        Me.LabelControl8.Location = New System.Drawing.Point(10, 162)
         Me.LabelControl8.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl8.Text = "Contractor Balance :"
         Me.LabelControl9.Name = "LabelControl9"
-        Me.LabelControl9.Location = New System.Drawing.Point(640, 185)
+        Me.LabelControl9.Location = New System.Drawing.Point(430, 162)
         Me.LabelControl9.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl9.Text = "Pay Type"
         Me.LabelControl10.Name = "LabelControl10"
-        Me.LabelControl10.Location = New System.Drawing.Point(10, 211)
+        Me.LabelControl10.Location = New System.Drawing.Point(10, 188)
         Me.LabelControl10.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl10.Text = "Bank/Cash Ledger"
         Me.Label1.Name = "Label1"
-        Me.Label1.Location = New System.Drawing.Point(220, 211)
+        Me.Label1.Location = New System.Drawing.Point(220, 58)
         Me.Label1.Size = New System.Drawing.Size(200, 20)
         Me.LabelControl11.Name = "LabelControl11"
-        Me.LabelControl11.Location = New System.Drawing.Point(430, 211)
+        Me.LabelControl11.Location = New System.Drawing.Point(430, 188)
         Me.LabelControl11.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl11.Text = "Chq/DD No"
         Me.ComboBoxEdit8.Name = "ComboBoxEdit8"
-        Me.ComboBoxEdit8.Location = New System.Drawing.Point(640, 211)
+        Me.ComboBoxEdit8.Location = New System.Drawing.Point(220, 185)
         Me.ComboBoxEdit8.Size = New System.Drawing.Size(200, 20)
         Me.TextEdit7.Name = "TextEdit7"
-        Me.TextEdit7.Location = New System.Drawing.Point(10, 237)
+        Me.TextEdit7.Location = New System.Drawing.Point(640, 211)
         Me.TextEdit7.Size = New System.Drawing.Size(200, 20)
         Me.TextEdit1.Name = "TextEdit1"
-        Me.TextEdit1.Location = New System.Drawing.Point(220, 237)
+        Me.TextEdit1.Location = New System.Drawing.Point(640, 185)
         Me.TextEdit1.Size = New System.Drawing.Size(200, 20)
         Me.ComboBoxEdit1.Name = "ComboBoxEdit1"
-        Me.ComboBoxEdit1.Location = New System.Drawing.Point(430, 237)
+        Me.ComboBoxEdit1.Location = New System.Drawing.Point(430, 55)
         Me.ComboBoxEdit1.Size = New System.Drawing.Size(200, 20)
         Me.PopupContainerControl1.Name = "PopupContainerControl1"
         Me.PopupContainerControl1.Location = New System.Drawing.Point(10, 921)
         Me.PopupContainerControl1.Size = New System.Drawing.Size(840, 40)
         Me.SimpleButton1.Name = "SimpleButton1"
-        Me.SimpleButton1.Location = New System.Drawing.Point(640, 237)
+        Me.SimpleButton1.Location = New System.Drawing.Point(430, 289)
         Me.SimpleButton1.Size = New System.Drawing.Size(200, 23)
         Me.SimpleButton1.Text = "Load"
         Me.LabelControl12.Name = "LabelControl12"
-        Me.LabelControl12.Location = New System.Drawing.Point(10, 263)
+        Me.LabelControl12.Location = New System.Drawing.Point(10, 292)
         Me.LabelControl12.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl12.Text = "Find Payment No"
         Me.LabelControl13.Name = "LabelControl13"
-        Me.LabelControl13.Location = New System.Drawing.Point(220, 263)
+        Me.LabelControl13.Location = New System.Drawing.Point(430, 266)
         Me.LabelControl13.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl13.Text = "Narration"
         Me.ComboBoxEdit4.Name = "ComboBoxEdit4"
-        Me.ComboBoxEdit4.Location = New System.Drawing.Point(430, 263)
+        Me.ComboBoxEdit4.Location = New System.Drawing.Point(220, 289)
         Me.ComboBoxEdit4.Size = New System.Drawing.Size(200, 20)
         Me.DateEdit6.Name = "DateEdit6"
-        Me.DateEdit6.Location = New System.Drawing.Point(10, 25)
+        Me.DateEdit6.Location = New System.Drawing.Point(640, 25)
         Me.DateEdit6.Size = New System.Drawing.Size(200, 20)
         Me.DataGridView4.Name = "DataGridView4"
-        Me.DataGridView4.Location = New System.Drawing.Point(10, 81)
+        Me.DataGridView4.Location = New System.Drawing.Point(10, 107)
         Me.DataGridView4.Size = New System.Drawing.Size(820, 200)
         Me.GroupControl4.Name = "GroupControl4"
         Me.GroupControl4.Location = New System.Drawing.Point(10, 967)
@@ -685,25 +701,27 @@ Partial Class SubPayment
         Me.TextEdit9.Size = New System.Drawing.Size(200, 20)
         Me.TextEdit9.Visible = False
         Me.Label2.Name = "Label2"
-        Me.Label2.Location = New System.Drawing.Point(10, 289)
+        Me.Label2.Location = New System.Drawing.Point(220, 266)
         Me.Label2.Size = New System.Drawing.Size(200, 20)
         Me.Label2.Text = "0.00"
         Me.LabelControl14.Name = "LabelControl14"
-        Me.LabelControl14.Location = New System.Drawing.Point(220, 289)
+        Me.LabelControl14.Location = New System.Drawing.Point(430, 214)
         Me.LabelControl14.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl14.Text = "Amount"
         Me.LabelControl17.Name = "LabelControl17"
-        Me.LabelControl17.Location = New System.Drawing.Point(430, 289)
+        Me.LabelControl17.Location = New System.Drawing.Point(10, 266)
         Me.LabelControl17.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl17.Text = "Total Balance"
         Me.Label5.Name = "Label5"
-        Me.Label5.Location = New System.Drawing.Point(640, 289)
+        Me.Label5.Location = New System.Drawing.Point(220, 240)
         Me.Label5.Size = New System.Drawing.Size(200, 20)
         Me.CheckEdit2.Name = "CheckEdit2"
-        Me.CheckEdit2.Location = New System.Drawing.Point(10, 315)
+        Me.CheckEdit2.Location = New System.Drawing.Point(640, 289)
         Me.CheckEdit2.Size = New System.Drawing.Size(200, 20)
         Me.CheckEdit2.Properties.Caption = "Hold Cheque"
         Me.GroupControl8.Name = "GroupControl8"
         Me.GroupControl8.Location = New System.Drawing.Point(10, 55)
-        Me.GroupControl8.Size = New System.Drawing.Size(840, 287)
+        Me.GroupControl8.Size = New System.Drawing.Size(840, 313)
         Me.GroupControl8.Visible = False
         Me.GroupControl9.Name = "GroupControl9"
         Me.GroupControl9.Location = New System.Drawing.Point(10, 55)
@@ -722,37 +740,41 @@ Partial Class SubPayment
         Me.DateEdit7.Size = New System.Drawing.Size(200, 20)
         Me.DateEdit7.Visible = False
         Me.LabelControl22.Name = "LabelControl22"
-        Me.LabelControl22.Location = New System.Drawing.Point(220, 315)
+        Me.LabelControl22.Location = New System.Drawing.Point(10, 80)
         Me.LabelControl22.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl22.Text = "Cheques"
         Me.LabelControl21.Name = "LabelControl21"
-        Me.LabelControl21.Location = New System.Drawing.Point(430, 315)
+        Me.LabelControl21.Location = New System.Drawing.Point(10, 54)
         Me.LabelControl21.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl21.Text = "Contractor Name"
         Me.DataGridView5.Name = "DataGridView5"
         Me.DataGridView5.Location = New System.Drawing.Point(420, 25)
         Me.DataGridView5.Size = New System.Drawing.Size(400, 200)
         Me.DataGridView5.Visible = False
         Me.TextEdit10.Name = "TextEdit10"
-        Me.TextEdit10.Location = New System.Drawing.Point(220, 25)
+        Me.TextEdit10.Location = New System.Drawing.Point(220, 51)
         Me.TextEdit10.Size = New System.Drawing.Size(200, 20)
         Me.SimpleButton4.Name = "SimpleButton4"
-        Me.SimpleButton4.Location = New System.Drawing.Point(430, 25)
+        Me.SimpleButton4.Location = New System.Drawing.Point(430, 51)
         Me.SimpleButton4.Size = New System.Drawing.Size(200, 23)
         Me.SimpleButton4.Text = "Show"
         Me.RadioGroup1.Name = "RadioGroup1"
-        Me.RadioGroup1.Location = New System.Drawing.Point(10, 51)
+        Me.RadioGroup1.Location = New System.Drawing.Point(220, 77)
         Me.RadioGroup1.Size = New System.Drawing.Size(200, 20)
         Me.LabelControl20.Name = "LabelControl20"
-        Me.LabelControl20.Location = New System.Drawing.Point(640, 315)
+        Me.LabelControl20.Location = New System.Drawing.Point(430, 28)
         Me.LabelControl20.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl20.Text = "To Date"
         Me.LabelControl19.Name = "LabelControl19"
-        Me.LabelControl19.Location = New System.Drawing.Point(10, 341)
+        Me.LabelControl19.Location = New System.Drawing.Point(10, 28)
         Me.LabelControl19.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl19.Text = "From Date"
         Me.CheckEdit3.Name = "CheckEdit3"
         Me.CheckEdit3.Location = New System.Drawing.Point(220, 25)
         Me.CheckEdit3.Size = New System.Drawing.Size(200, 20)
         Me.CheckEdit3.Visible = False
         Me.DateEdit5.Name = "DateEdit5"
-        Me.DateEdit5.Location = New System.Drawing.Point(220, 51)
+        Me.DateEdit5.Location = New System.Drawing.Point(220, 25)
         Me.DateEdit5.Size = New System.Drawing.Size(200, 20)
         Me.Controls.Add(Me.PartyMastQueryDataGridView)
         Me.Controls.Add(Me.CheckEdit1)
@@ -767,7 +789,7 @@ Partial Class SubPayment
         Me.Controls.Add(Me.TextEdit9)
         Me.Controls.Add(Me.GroupControl8)
         Me.Controls.Add(Me.GroupControl9)
-        Me.Controls.Add(Me.ComboBoxEdit3)
+        Me.PopupContainerControl1.Controls.Add(Me.ComboBoxEdit3)
         Me.Controls.Add(Me.DateEdit2)
         Me.Controls.Add(Me.Label4)
         Me.Controls.Add(Me.LabelControl25)
@@ -815,10 +837,10 @@ Partial Class SubPayment
         Me.Controls.Add(Me.LabelControl17)
         Me.Controls.Add(Me.Label5)
         Me.Controls.Add(Me.CheckEdit2)
-        Me.Controls.Add(Me.LabelControl22)
-        Me.Controls.Add(Me.LabelControl21)
-        Me.Controls.Add(Me.LabelControl20)
-        Me.Controls.Add(Me.LabelControl19)
+        Me.GroupControl8.Controls.Add(Me.LabelControl22)
+        Me.GroupControl8.Controls.Add(Me.LabelControl21)
+        Me.GroupControl8.Controls.Add(Me.LabelControl20)
+        Me.GroupControl8.Controls.Add(Me.LabelControl19)
         Me.Controls.Add(Me.ToolStrip1)
         Me.Controls.Add(Me.StatusStrip1)
         Me.Controls.Add(Me.MenuStrip1)
