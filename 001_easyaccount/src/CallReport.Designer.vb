@@ -207,9 +207,13 @@ Partial Class CallReport
         Me.ToolStripButton6.Text = "Show"
         Me.ToolStripSeparator5.Name = "ToolStripSeparator5"
         Me.ToolStripLabel2.Name = "ToolStripLabel2"
+        Me.ToolStripLabel2.Text = "From"
         Me.ToolStripLabel3.Name = "ToolStripLabel3"
+        Me.ToolStripLabel3.Text = "To"
+        Me.ToolStripLabel3.Margin = New System.Windows.Forms.Padding(90, 1, 0, 2)
         Me.ToolStripButton11.Name = "ToolStripButton11"
         Me.ToolStripButton11.Text = "Refresh"
+        Me.ToolStripButton11.Margin = New System.Windows.Forms.Padding(90, 1, 0, 2)
         Me.ToolStripSeparator7.Name = "ToolStripSeparator7"
         Me.ToolStripButton12.Name = "ToolStripButton12"
         Me.ToolStripButton12.Text = "Export Excel"
@@ -297,123 +301,124 @@ Partial Class CallReport
         Me.GroupControl1.Name = "GroupControl1"
         Me.GroupControl1.Location = New System.Drawing.Point(10, 783)
         Me.GroupControl1.Size = New System.Drawing.Size(840, 40)
+        Me.GroupControl1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.MemoEdit1.Name = "MemoEdit1"
-        Me.MemoEdit1.Location = New System.Drawing.Point(10, 371)
+        Me.MemoEdit1.Location = New System.Drawing.Point(10, 338)
         Me.MemoEdit1.Size = New System.Drawing.Size(840, 180)
         Me.TextEdit2.Name = "TextEdit2"
-        Me.TextEdit2.Location = New System.Drawing.Point(220, 81)
+        Me.TextEdit2.Location = New System.Drawing.Point(220, 48)
         Me.TextEdit2.Size = New System.Drawing.Size(200, 20)
         Me.LabelControl14.Name = "LabelControl14"
-        Me.LabelControl14.Location = New System.Drawing.Point(430, 214)
+        Me.LabelControl14.Location = New System.Drawing.Point(430, 181)
         Me.LabelControl14.Size = New System.Drawing.Size(200, 20)
         Me.LabelControl14.Text = "Call Status"
         Me.LabelControl1.Name = "LabelControl1"
-        Me.LabelControl1.Location = New System.Drawing.Point(10, 58)
+        Me.LabelControl1.Location = New System.Drawing.Point(10, 25)
         Me.LabelControl1.Size = New System.Drawing.Size(200, 20)
         Me.LabelControl1.Text = "Call No"
         Me.LabelControl13.Name = "LabelControl13"
-        Me.LabelControl13.Location = New System.Drawing.Point(10, 214)
+        Me.LabelControl13.Location = New System.Drawing.Point(10, 181)
         Me.LabelControl13.Size = New System.Drawing.Size(200, 20)
         Me.LabelControl13.Text = "Earth Status"
         Me.LabelControl2.Name = "LabelControl2"
-        Me.LabelControl2.Location = New System.Drawing.Point(430, 58)
+        Me.LabelControl2.Location = New System.Drawing.Point(430, 25)
         Me.LabelControl2.Size = New System.Drawing.Size(200, 20)
         Me.LabelControl2.Text = "Call Date"
         Me.LabelControl8.Name = "LabelControl8"
-        Me.LabelControl8.Location = New System.Drawing.Point(430, 136)
+        Me.LabelControl8.Location = New System.Drawing.Point(430, 103)
         Me.LabelControl8.Size = New System.Drawing.Size(200, 20)
         Me.LabelControl8.Text = "Report Date"
         Me.ComboBoxEdit1.Name = "ComboBoxEdit1"
-        Me.ComboBoxEdit1.Location = New System.Drawing.Point(220, 107)
+        Me.ComboBoxEdit1.Location = New System.Drawing.Point(220, 74)
         Me.ComboBoxEdit1.Size = New System.Drawing.Size(200, 20)
         Me.LabelControl4.Name = "LabelControl4"
-        Me.LabelControl4.Location = New System.Drawing.Point(430, 84)
+        Me.LabelControl4.Location = New System.Drawing.Point(430, 51)
         Me.LabelControl4.Size = New System.Drawing.Size(200, 20)
         Me.LabelControl4.Text = "Place"
         Me.DateEdit1.Name = "DateEdit1"
-        Me.DateEdit1.Location = New System.Drawing.Point(640, 55)
+        Me.DateEdit1.Location = New System.Drawing.Point(640, 22)
         Me.DateEdit1.Size = New System.Drawing.Size(200, 20)
         Me.LabelControl9.Name = "LabelControl9"
-        Me.LabelControl9.Location = New System.Drawing.Point(10, 162)
+        Me.LabelControl9.Location = New System.Drawing.Point(10, 129)
         Me.LabelControl9.Size = New System.Drawing.Size(200, 20)
         Me.LabelControl9.Text = "From Time"
         Me.TextEdit1.Name = "TextEdit1"
-        Me.TextEdit1.Location = New System.Drawing.Point(640, 107)
+        Me.TextEdit1.Location = New System.Drawing.Point(640, 74)
         Me.TextEdit1.Size = New System.Drawing.Size(200, 20)
         Me.TextEdit5.Name = "TextEdit5"
-        Me.TextEdit5.Location = New System.Drawing.Point(640, 81)
+        Me.TextEdit5.Location = New System.Drawing.Point(640, 48)
         Me.TextEdit5.Size = New System.Drawing.Size(200, 20)
         Me.TextEdit7.Name = "TextEdit7"
-        Me.TextEdit7.Location = New System.Drawing.Point(220, 55)
+        Me.TextEdit7.Location = New System.Drawing.Point(220, 22)
         Me.TextEdit7.Size = New System.Drawing.Size(200, 20)
         Me.DateEdit4.Name = "DateEdit4"
-        Me.DateEdit4.Location = New System.Drawing.Point(640, 159)
+        Me.DateEdit4.Location = New System.Drawing.Point(640, 126)
         Me.DateEdit4.Size = New System.Drawing.Size(200, 20)
         Me.DateEdit3.Name = "DateEdit3"
-        Me.DateEdit3.Location = New System.Drawing.Point(220, 159)
+        Me.DateEdit3.Location = New System.Drawing.Point(220, 126)
         Me.DateEdit3.Size = New System.Drawing.Size(200, 20)
         Me.DateEdit2.Name = "DateEdit2"
-        Me.DateEdit2.Location = New System.Drawing.Point(640, 133)
+        Me.DateEdit2.Location = New System.Drawing.Point(640, 100)
         Me.DateEdit2.Size = New System.Drawing.Size(200, 20)
         Me.LabelControl7.Name = "LabelControl7"
-        Me.LabelControl7.Location = New System.Drawing.Point(10, 136)
+        Me.LabelControl7.Location = New System.Drawing.Point(10, 103)
         Me.LabelControl7.Size = New System.Drawing.Size(200, 20)
         Me.LabelControl7.Text = "Service Engineer"
         Me.LabelControl6.Name = "LabelControl6"
-        Me.LabelControl6.Location = New System.Drawing.Point(430, 110)
+        Me.LabelControl6.Location = New System.Drawing.Point(430, 77)
         Me.LabelControl6.Size = New System.Drawing.Size(200, 20)
         Me.LabelControl6.Text = "Call Received By"
         Me.LabelControl5.Name = "LabelControl5"
-        Me.LabelControl5.Location = New System.Drawing.Point(10, 110)
+        Me.LabelControl5.Location = New System.Drawing.Point(10, 77)
         Me.LabelControl5.Size = New System.Drawing.Size(200, 20)
         Me.LabelControl5.Text = "Call Type"
         Me.LabelControl3.Name = "LabelControl3"
-        Me.LabelControl3.Location = New System.Drawing.Point(10, 84)
+        Me.LabelControl3.Location = New System.Drawing.Point(10, 51)
         Me.LabelControl3.Size = New System.Drawing.Size(200, 20)
         Me.LabelControl3.Text = "Customer Name"
         Me.LabelControl15.Name = "LabelControl15"
-        Me.LabelControl15.Location = New System.Drawing.Point(10, 240)
+        Me.LabelControl15.Location = New System.Drawing.Point(10, 207)
         Me.LabelControl15.Size = New System.Drawing.Size(200, 20)
         Me.LabelControl15.Text = "Customer Report"
         Me.LabelControl12.Name = "LabelControl12"
-        Me.LabelControl12.Location = New System.Drawing.Point(430, 188)
+        Me.LabelControl12.Location = New System.Drawing.Point(430, 155)
         Me.LabelControl12.Size = New System.Drawing.Size(200, 20)
         Me.LabelControl12.Text = "Phase"
         Me.LabelControl11.Name = "LabelControl11"
-        Me.LabelControl11.Location = New System.Drawing.Point(10, 188)
+        Me.LabelControl11.Location = New System.Drawing.Point(10, 155)
         Me.LabelControl11.Size = New System.Drawing.Size(200, 20)
         Me.LabelControl11.Text = "Power Source"
         Me.LabelControl10.Name = "LabelControl10"
-        Me.LabelControl10.Location = New System.Drawing.Point(430, 162)
+        Me.LabelControl10.Location = New System.Drawing.Point(430, 129)
         Me.LabelControl10.Size = New System.Drawing.Size(200, 20)
         Me.LabelControl10.Text = "To Time"
         Me.RadioGroup1.Name = "RadioGroup1"
-        Me.RadioGroup1.Location = New System.Drawing.Point(220, 237)
+        Me.RadioGroup1.Location = New System.Drawing.Point(220, 204)
         Me.RadioGroup1.Size = New System.Drawing.Size(200, 20)
         Me.LabelControl16.Name = "LabelControl16"
-        Me.LabelControl16.Location = New System.Drawing.Point(430, 240)
+        Me.LabelControl16.Location = New System.Drawing.Point(430, 207)
         Me.LabelControl16.Size = New System.Drawing.Size(200, 20)
         Me.LabelControl16.Text = "Service Charge"
         Me.ComboBoxEdit2.Name = "ComboBoxEdit2"
-        Me.ComboBoxEdit2.Location = New System.Drawing.Point(220, 185)
+        Me.ComboBoxEdit2.Location = New System.Drawing.Point(220, 152)
         Me.ComboBoxEdit2.Size = New System.Drawing.Size(200, 20)
         Me.RadioGroup2.Name = "RadioGroup2"
-        Me.RadioGroup2.Location = New System.Drawing.Point(640, 185)
+        Me.RadioGroup2.Location = New System.Drawing.Point(640, 152)
         Me.RadioGroup2.Size = New System.Drawing.Size(200, 20)
         Me.ComboBoxEdit3.Name = "ComboBoxEdit3"
-        Me.ComboBoxEdit3.Location = New System.Drawing.Point(220, 211)
+        Me.ComboBoxEdit3.Location = New System.Drawing.Point(220, 178)
         Me.ComboBoxEdit3.Size = New System.Drawing.Size(200, 20)
         Me.MemoEdit2.Name = "MemoEdit2"
-        Me.MemoEdit2.Location = New System.Drawing.Point(10, 577)
+        Me.MemoEdit2.Location = New System.Drawing.Point(10, 544)
         Me.MemoEdit2.Size = New System.Drawing.Size(840, 200)
         Me.ComboBoxEdit4.Name = "ComboBoxEdit4"
-        Me.ComboBoxEdit4.Location = New System.Drawing.Point(640, 211)
+        Me.ComboBoxEdit4.Location = New System.Drawing.Point(640, 178)
         Me.ComboBoxEdit4.Size = New System.Drawing.Size(200, 20)
         Me.TextEdit3.Name = "TextEdit3"
-        Me.TextEdit3.Location = New System.Drawing.Point(640, 237)
+        Me.TextEdit3.Location = New System.Drawing.Point(640, 204)
         Me.TextEdit3.Size = New System.Drawing.Size(200, 20)
         Me.GroupControl5.Name = "GroupControl5"
-        Me.GroupControl5.Location = New System.Drawing.Point(10, 55)
+        Me.GroupControl5.Location = New System.Drawing.Point(10, 22)
         Me.GroupControl5.Size = New System.Drawing.Size(840, 55)
         Me.GroupControl5.Visible = False
         Me.SimpleButton2.Name = "SimpleButton2"
@@ -425,11 +430,11 @@ Partial Class CallReport
         Me.SimpleButton1.Size = New System.Drawing.Size(200, 23)
         Me.SimpleButton1.Text = "Save"
         Me.CheckEdit1.Name = "CheckEdit1"
-        Me.CheckEdit1.Location = New System.Drawing.Point(430, 315)
+        Me.CheckEdit1.Location = New System.Drawing.Point(430, 282)
         Me.CheckEdit1.Size = New System.Drawing.Size(200, 20)
         Me.CheckEdit1.Properties.Caption = "Receipt"
         Me.GroupControl11.Name = "GroupControl11"
-        Me.GroupControl11.Location = New System.Drawing.Point(10, 55)
+        Me.GroupControl11.Location = New System.Drawing.Point(10, 22)
         Me.GroupControl11.Size = New System.Drawing.Size(840, 55)
         Me.GroupControl11.Visible = False
         Me.SimpleButton6.Name = "SimpleButton6"
@@ -444,120 +449,120 @@ Partial Class CallReport
         Me.TextBox2.Location = New System.Drawing.Point(430, 25)
         Me.TextBox2.Size = New System.Drawing.Size(200, 20)
         Me.GroupControl7.Name = "GroupControl7"
-        Me.GroupControl7.Location = New System.Drawing.Point(10, 55)
+        Me.GroupControl7.Location = New System.Drawing.Point(10, 22)
         Me.GroupControl7.Size = New System.Drawing.Size(840, 261)
         Me.GroupControl7.Visible = False
         Me.DateEdit5.Name = "DateEdit5"
-        Me.DateEdit5.Location = New System.Drawing.Point(10, 25)
-        Me.DateEdit5.Size = New System.Drawing.Size(200, 20)
+        Me.DateEdit5.Location = New System.Drawing.Point(227, 18)
+        Me.DateEdit5.Size = New System.Drawing.Size(86, 20)
         Me.DateEdit6.Name = "DateEdit6"
-        Me.DateEdit6.Location = New System.Drawing.Point(220, 25)
-        Me.DateEdit6.Size = New System.Drawing.Size(200, 20)
+        Me.DateEdit6.Location = New System.Drawing.Point(112, 18)
+        Me.DateEdit6.Size = New System.Drawing.Size(86, 20)
         Me.DataGridView3.Name = "DataGridView3"
         Me.DataGridView3.Location = New System.Drawing.Point(10, 55)
         Me.DataGridView3.Size = New System.Drawing.Size(820, 200)
         Me.CallMainDataGridView.Name = "CallMainDataGridView"
-        Me.CallMainDataGridView.Location = New System.Drawing.Point(430, 55)
+        Me.CallMainDataGridView.Location = New System.Drawing.Point(430, 22)
         Me.CallMainDataGridView.Size = New System.Drawing.Size(410, 200)
         Me.CallMainDataGridView.Visible = False
         Me.LabelControl17.Name = "LabelControl17"
-        Me.LabelControl17.Location = New System.Drawing.Point(10, 266)
+        Me.LabelControl17.Location = New System.Drawing.Point(10, 233)
         Me.LabelControl17.Size = New System.Drawing.Size(200, 20)
         Me.LabelControl17.Text = "Service Ledger"
         Me.TextEdit4.Name = "TextEdit4"
-        Me.TextEdit4.Location = New System.Drawing.Point(220, 133)
+        Me.TextEdit4.Location = New System.Drawing.Point(220, 100)
         Me.TextEdit4.Size = New System.Drawing.Size(200, 20)
         Me.LabelControl18.Name = "LabelControl18"
-        Me.LabelControl18.Location = New System.Drawing.Point(430, 266)
+        Me.LabelControl18.Location = New System.Drawing.Point(430, 233)
         Me.LabelControl18.Size = New System.Drawing.Size(200, 20)
         Me.LabelControl18.Text = "Payment By"
         Me.ComboBoxEdit5.Name = "ComboBoxEdit5"
-        Me.ComboBoxEdit5.Location = New System.Drawing.Point(220, 263)
+        Me.ComboBoxEdit5.Location = New System.Drawing.Point(220, 230)
         Me.ComboBoxEdit5.Size = New System.Drawing.Size(200, 20)
         Me.LabelControl19.Name = "LabelControl19"
-        Me.LabelControl19.Location = New System.Drawing.Point(10, 292)
+        Me.LabelControl19.Location = New System.Drawing.Point(10, 259)
         Me.LabelControl19.Size = New System.Drawing.Size(200, 20)
         Me.LabelControl19.Text = "Bank/Cash Ledger"
         Me.ComboBoxEdit6.Name = "ComboBoxEdit6"
-        Me.ComboBoxEdit6.Location = New System.Drawing.Point(640, 263)
+        Me.ComboBoxEdit6.Location = New System.Drawing.Point(640, 230)
         Me.ComboBoxEdit6.Size = New System.Drawing.Size(200, 20)
         Me.LabelControl20.Name = "LabelControl20"
-        Me.LabelControl20.Location = New System.Drawing.Point(430, 292)
+        Me.LabelControl20.Location = New System.Drawing.Point(430, 259)
         Me.LabelControl20.Size = New System.Drawing.Size(200, 20)
         Me.LabelControl20.Text = "Chq/DD Date"
         Me.LabelControl23.Name = "LabelControl23"
-        Me.LabelControl23.Location = New System.Drawing.Point(10, 557)
+        Me.LabelControl23.Location = New System.Drawing.Point(10, 524)
         Me.LabelControl23.Size = New System.Drawing.Size(200, 20)
         Me.LabelControl23.Text = "Report Details"
         Me.LabelControl22.Name = "LabelControl22"
-        Me.LabelControl22.Location = New System.Drawing.Point(10, 318)
+        Me.LabelControl22.Location = New System.Drawing.Point(10, 285)
         Me.LabelControl22.Size = New System.Drawing.Size(200, 20)
         Me.LabelControl22.Text = "Bill No"
         Me.ComboBoxEdit7.Name = "ComboBoxEdit7"
-        Me.ComboBoxEdit7.Location = New System.Drawing.Point(220, 289)
+        Me.ComboBoxEdit7.Location = New System.Drawing.Point(220, 256)
         Me.ComboBoxEdit7.Size = New System.Drawing.Size(200, 20)
         Me.DateEdit7.Name = "DateEdit7"
-        Me.DateEdit7.Location = New System.Drawing.Point(640, 289)
+        Me.DateEdit7.Location = New System.Drawing.Point(640, 256)
         Me.DateEdit7.Size = New System.Drawing.Size(200, 20)
         Me.TextEdit6.Name = "TextEdit6"
-        Me.TextEdit6.Location = New System.Drawing.Point(220, 315)
+        Me.TextEdit6.Location = New System.Drawing.Point(220, 282)
         Me.TextEdit6.Size = New System.Drawing.Size(200, 20)
         Me.LabelControl21.Name = "LabelControl21"
-        Me.LabelControl21.Location = New System.Drawing.Point(10, 351)
+        Me.LabelControl21.Location = New System.Drawing.Point(10, 318)
         Me.LabelControl21.Size = New System.Drawing.Size(200, 20)
         Me.LabelControl21.Text = "Complaint"
-        Me.Controls.Add(Me.GroupControl5)
-        Me.Controls.Add(Me.GroupControl11)
-        Me.Controls.Add(Me.GroupControl7)
-        Me.Controls.Add(Me.CallMainDataGridView)
+        Me.GroupControl1.Controls.Add(Me.GroupControl5)
+        Me.GroupControl1.Controls.Add(Me.GroupControl11)
+        Me.GroupControl1.Controls.Add(Me.GroupControl7)
+        Me.GroupControl1.Controls.Add(Me.CallMainDataGridView)
         Me.Controls.Add(Me.GroupControl1)
-        Me.Controls.Add(Me.MemoEdit1)
-        Me.Controls.Add(Me.TextEdit2)
-        Me.Controls.Add(Me.LabelControl14)
-        Me.Controls.Add(Me.LabelControl1)
-        Me.Controls.Add(Me.LabelControl13)
-        Me.Controls.Add(Me.LabelControl2)
-        Me.Controls.Add(Me.LabelControl8)
-        Me.Controls.Add(Me.ComboBoxEdit1)
-        Me.Controls.Add(Me.LabelControl4)
-        Me.Controls.Add(Me.DateEdit1)
-        Me.Controls.Add(Me.LabelControl9)
-        Me.Controls.Add(Me.TextEdit1)
-        Me.Controls.Add(Me.TextEdit5)
-        Me.Controls.Add(Me.TextEdit7)
-        Me.Controls.Add(Me.DateEdit4)
-        Me.Controls.Add(Me.DateEdit3)
-        Me.Controls.Add(Me.DateEdit2)
-        Me.Controls.Add(Me.LabelControl7)
-        Me.Controls.Add(Me.LabelControl6)
-        Me.Controls.Add(Me.LabelControl5)
-        Me.Controls.Add(Me.LabelControl3)
-        Me.Controls.Add(Me.LabelControl15)
-        Me.Controls.Add(Me.LabelControl12)
-        Me.Controls.Add(Me.LabelControl11)
-        Me.Controls.Add(Me.LabelControl10)
-        Me.Controls.Add(Me.RadioGroup1)
-        Me.Controls.Add(Me.LabelControl16)
-        Me.Controls.Add(Me.ComboBoxEdit2)
-        Me.Controls.Add(Me.RadioGroup2)
-        Me.Controls.Add(Me.ComboBoxEdit3)
-        Me.Controls.Add(Me.MemoEdit2)
-        Me.Controls.Add(Me.ComboBoxEdit4)
-        Me.Controls.Add(Me.TextEdit3)
-        Me.Controls.Add(Me.CheckEdit1)
-        Me.Controls.Add(Me.LabelControl17)
-        Me.Controls.Add(Me.TextEdit4)
-        Me.Controls.Add(Me.LabelControl18)
-        Me.Controls.Add(Me.ComboBoxEdit5)
-        Me.Controls.Add(Me.LabelControl19)
-        Me.Controls.Add(Me.ComboBoxEdit6)
-        Me.Controls.Add(Me.LabelControl20)
-        Me.Controls.Add(Me.LabelControl23)
-        Me.Controls.Add(Me.LabelControl22)
-        Me.Controls.Add(Me.ComboBoxEdit7)
-        Me.Controls.Add(Me.DateEdit7)
-        Me.Controls.Add(Me.TextEdit6)
-        Me.Controls.Add(Me.LabelControl21)
+        Me.GroupControl1.Controls.Add(Me.MemoEdit1)
+        Me.GroupControl1.Controls.Add(Me.TextEdit2)
+        Me.GroupControl1.Controls.Add(Me.LabelControl14)
+        Me.GroupControl1.Controls.Add(Me.LabelControl1)
+        Me.GroupControl1.Controls.Add(Me.LabelControl13)
+        Me.GroupControl1.Controls.Add(Me.LabelControl2)
+        Me.GroupControl1.Controls.Add(Me.LabelControl8)
+        Me.GroupControl1.Controls.Add(Me.ComboBoxEdit1)
+        Me.GroupControl1.Controls.Add(Me.LabelControl4)
+        Me.GroupControl1.Controls.Add(Me.DateEdit1)
+        Me.GroupControl1.Controls.Add(Me.LabelControl9)
+        Me.GroupControl1.Controls.Add(Me.TextEdit1)
+        Me.GroupControl1.Controls.Add(Me.TextEdit5)
+        Me.GroupControl1.Controls.Add(Me.TextEdit7)
+        Me.GroupControl1.Controls.Add(Me.DateEdit4)
+        Me.GroupControl1.Controls.Add(Me.DateEdit3)
+        Me.GroupControl1.Controls.Add(Me.DateEdit2)
+        Me.GroupControl1.Controls.Add(Me.LabelControl7)
+        Me.GroupControl1.Controls.Add(Me.LabelControl6)
+        Me.GroupControl1.Controls.Add(Me.LabelControl5)
+        Me.GroupControl1.Controls.Add(Me.LabelControl3)
+        Me.GroupControl1.Controls.Add(Me.LabelControl15)
+        Me.GroupControl1.Controls.Add(Me.LabelControl12)
+        Me.GroupControl1.Controls.Add(Me.LabelControl11)
+        Me.GroupControl1.Controls.Add(Me.LabelControl10)
+        Me.GroupControl1.Controls.Add(Me.RadioGroup1)
+        Me.GroupControl1.Controls.Add(Me.LabelControl16)
+        Me.GroupControl1.Controls.Add(Me.ComboBoxEdit2)
+        Me.GroupControl1.Controls.Add(Me.RadioGroup2)
+        Me.GroupControl1.Controls.Add(Me.ComboBoxEdit3)
+        Me.GroupControl1.Controls.Add(Me.MemoEdit2)
+        Me.GroupControl1.Controls.Add(Me.ComboBoxEdit4)
+        Me.GroupControl1.Controls.Add(Me.TextEdit3)
+        Me.GroupControl1.Controls.Add(Me.CheckEdit1)
+        Me.GroupControl1.Controls.Add(Me.LabelControl17)
+        Me.GroupControl1.Controls.Add(Me.TextEdit4)
+        Me.GroupControl1.Controls.Add(Me.LabelControl18)
+        Me.GroupControl1.Controls.Add(Me.ComboBoxEdit5)
+        Me.GroupControl1.Controls.Add(Me.LabelControl19)
+        Me.GroupControl1.Controls.Add(Me.ComboBoxEdit6)
+        Me.GroupControl1.Controls.Add(Me.LabelControl20)
+        Me.GroupControl1.Controls.Add(Me.LabelControl23)
+        Me.GroupControl1.Controls.Add(Me.LabelControl22)
+        Me.GroupControl1.Controls.Add(Me.ComboBoxEdit7)
+        Me.GroupControl1.Controls.Add(Me.DateEdit7)
+        Me.GroupControl1.Controls.Add(Me.TextEdit6)
+        Me.GroupControl1.Controls.Add(Me.LabelControl21)
         Me.Controls.Add(Me.ToolStrip1)
         Me.Controls.Add(Me.StatusStrip1)
         Me.Controls.Add(Me.MenuStrip1)

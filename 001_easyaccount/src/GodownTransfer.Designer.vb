@@ -186,13 +186,16 @@ Partial Class GodownTransfer
         Me.TransIDCol = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.SuspendLayout()
         Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButton2, Me.ToolStripSeparator2, Me.ToolStripButton3, Me.ToolStripButton4, Me.ToolStripButton1, Me.ToolStripSeparator1})
-        Me.ToolStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripLabel3, Me.ToolStripButton11, Me.ToolStripSeparator7, Me.ToolStripButton7, Me.ToolStripSeparator8, Me.ToolStripButton12, Me.ToolStripSeparator6, Me.ToolStripButton9, Me.ToolStripSeparator10, Me.ToolStripButton8, Me.ToolStripButton6, Me.ToolStripSeparator5, Me.ToolStripLabel2})
+        Me.ToolStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripLabel2, Me.ToolStripLabel3, Me.ToolStripButton11, Me.ToolStripSeparator7, Me.ToolStripButton7, Me.ToolStripSeparator8, Me.ToolStripButton12, Me.ToolStripSeparator6, Me.ToolStripButton9, Me.ToolStripSeparator10, Me.ToolStripButton8, Me.ToolStripButton6, Me.ToolStripSeparator5})
         Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripStatusLabel1})
         Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileToolStripMenuItem})
         Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewTransferToolStripMenuItem, Me.ToolStripMenuItem1, Me.DeleteToolStripMenuItem, Me.ToolStripMenuItem2, Me.ViewTransferToolStripMenuItem, Me.ItemMasterToolStripMenuItem, Me.GodownMasterToolStripMenuItem, Me.ToolStripMenuItem3, Me.ExitToolStripMenuItem})
         Me.ToolStripLabel3.Name = "ToolStripLabel3"
+        Me.ToolStripLabel3.Text = "To"
+        Me.ToolStripLabel3.Margin = New System.Windows.Forms.Padding(90, 1, 0, 2)
         Me.ToolStripButton11.Name = "ToolStripButton11"
         Me.ToolStripButton11.Text = "Refresh"
+        Me.ToolStripButton11.Margin = New System.Windows.Forms.Padding(90, 1, 0, 2)
         Me.ToolStripSeparator7.Name = "ToolStripSeparator7"
         Me.ToolStripButton7.Name = "ToolStripButton7"
         Me.ToolStripButton7.Text = "Print"
@@ -240,6 +243,7 @@ Partial Class GodownTransfer
         Me.ToolStripButton6.Name = "ToolStripButton6"
         Me.ToolStripSeparator5.Name = "ToolStripSeparator5"
         Me.ToolStripLabel2.Name = "ToolStripLabel2"
+        Me.ToolStripLabel2.Text = "From"
         Me.DGVItemMaster.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ItemCodeCol1, Me.ItemNameCol1, Me.ItemIDCol1})
         Me.DGVItemMaster.AllowUserToAddRows = False
         Me.DGVItemMaster.AllowUserToDeleteRows = False
@@ -474,11 +478,11 @@ Partial Class GodownTransfer
         Me.GroupControl7.Size = New System.Drawing.Size(840, 261)
         Me.GroupControl7.Visible = False
         Me.DateEdit4.Name = "DateEdit4"
-        Me.DateEdit4.Location = New System.Drawing.Point(10, 25)
-        Me.DateEdit4.Size = New System.Drawing.Size(200, 20)
+        Me.DateEdit4.Location = New System.Drawing.Point(169, 18)
+        Me.DateEdit4.Size = New System.Drawing.Size(86, 20)
         Me.DateEdit3.Name = "DateEdit3"
-        Me.DateEdit3.Location = New System.Drawing.Point(220, 25)
-        Me.DateEdit3.Size = New System.Drawing.Size(200, 20)
+        Me.DateEdit3.Location = New System.Drawing.Point(54, 18)
+        Me.DateEdit3.Size = New System.Drawing.Size(86, 20)
         Me.DataGridView3.Name = "DataGridView3"
         Me.DataGridView3.Location = New System.Drawing.Point(10, 55)
         Me.DataGridView3.Size = New System.Drawing.Size(820, 200)
