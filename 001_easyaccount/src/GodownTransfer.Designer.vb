@@ -186,13 +186,16 @@ Partial Class GodownTransfer
         Me.TransIDCol = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.SuspendLayout()
         Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButton2, Me.ToolStripSeparator2, Me.ToolStripButton3, Me.ToolStripButton4, Me.ToolStripButton1, Me.ToolStripSeparator1})
-        Me.ToolStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripLabel3, Me.ToolStripButton11, Me.ToolStripSeparator7, Me.ToolStripButton7, Me.ToolStripSeparator8, Me.ToolStripButton12, Me.ToolStripSeparator6, Me.ToolStripButton9, Me.ToolStripSeparator10, Me.ToolStripButton8, Me.ToolStripButton6, Me.ToolStripSeparator5, Me.ToolStripLabel2})
+        Me.ToolStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripLabel2, Me.ToolStripLabel3, Me.ToolStripButton11, Me.ToolStripSeparator7, Me.ToolStripButton7, Me.ToolStripSeparator8, Me.ToolStripButton12, Me.ToolStripSeparator6, Me.ToolStripButton9, Me.ToolStripSeparator10, Me.ToolStripButton8, Me.ToolStripButton6, Me.ToolStripSeparator5})
         Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripStatusLabel1})
         Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileToolStripMenuItem})
         Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewTransferToolStripMenuItem, Me.ToolStripMenuItem1, Me.DeleteToolStripMenuItem, Me.ToolStripMenuItem2, Me.ViewTransferToolStripMenuItem, Me.ItemMasterToolStripMenuItem, Me.GodownMasterToolStripMenuItem, Me.ToolStripMenuItem3, Me.ExitToolStripMenuItem})
         Me.ToolStripLabel3.Name = "ToolStripLabel3"
+        Me.ToolStripLabel3.Text = "To"
+        Me.ToolStripLabel3.Margin = New System.Windows.Forms.Padding(90, 1, 0, 2)
         Me.ToolStripButton11.Name = "ToolStripButton11"
         Me.ToolStripButton11.Text = "Refresh"
+        Me.ToolStripButton11.Margin = New System.Windows.Forms.Padding(90, 1, 0, 2)
         Me.ToolStripSeparator7.Name = "ToolStripSeparator7"
         Me.ToolStripButton7.Name = "ToolStripButton7"
         Me.ToolStripButton7.Text = "Print"
@@ -240,6 +243,7 @@ Partial Class GodownTransfer
         Me.ToolStripButton6.Name = "ToolStripButton6"
         Me.ToolStripSeparator5.Name = "ToolStripSeparator5"
         Me.ToolStripLabel2.Name = "ToolStripLabel2"
+        Me.ToolStripLabel2.Text = "From"
         Me.DGVItemMaster.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ItemCodeCol1, Me.ItemNameCol1, Me.ItemIDCol1})
         Me.DGVItemMaster.AllowUserToAddRows = False
         Me.DGVItemMaster.AllowUserToDeleteRows = False
@@ -340,17 +344,14 @@ Partial Class GodownTransfer
         Me.DGVGodownMast.Size = New System.Drawing.Size(410, 200)
         Me.DGVGodownMast.Visible = False
         Me.LabelControl29.Name = "LabelControl29"
-        Me.LabelControl29.Location = New System.Drawing.Point(10, 55)
+        Me.LabelControl29.Location = New System.Drawing.Point(640, 188)
         Me.LabelControl29.Size = New System.Drawing.Size(200, 20)
         Me.LabelControl30.Name = "LabelControl30"
-        Me.LabelControl30.Location = New System.Drawing.Point(220, 55)
+        Me.LabelControl30.Location = New System.Drawing.Point(430, 188)
         Me.LabelControl30.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl30.Text = "Current Stock :"
         Me.LabelControl12.Name = "LabelControl12"
-        Me.LabelControl12.Location = New System.Drawing.Point(430, 55)
-        Me.LabelControl12.Size = New System.Drawing.Size(200, 20)
         Me.LabelControl13.Name = "LabelControl13"
-        Me.LabelControl13.Location = New System.Drawing.Point(640, 55)
-        Me.LabelControl13.Size = New System.Drawing.Size(200, 20)
         Me.GroupControl6.Name = "GroupControl6"
         Me.GroupControl6.Location = New System.Drawing.Point(10, 55)
         Me.GroupControl6.Size = New System.Drawing.Size(840, 55)
@@ -380,70 +381,81 @@ Partial Class GodownTransfer
         Me.SimpleButton1.Size = New System.Drawing.Size(200, 23)
         Me.SimpleButton1.Text = "Save"
         Me.LabelControl1.Name = "LabelControl1"
-        Me.LabelControl1.Location = New System.Drawing.Point(10, 81)
+        Me.LabelControl1.Location = New System.Drawing.Point(10, 84)
         Me.LabelControl1.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl1.Text = "From Godown"
         Me.TextEdit4.Name = "TextEdit4"
-        Me.TextEdit4.Location = New System.Drawing.Point(220, 81)
+        Me.TextEdit4.Location = New System.Drawing.Point(220, 107)
         Me.TextEdit4.Size = New System.Drawing.Size(200, 20)
         Me.TextEdit3.Name = "TextEdit3"
-        Me.TextEdit3.Location = New System.Drawing.Point(430, 81)
+        Me.TextEdit3.Location = New System.Drawing.Point(220, 133)
         Me.TextEdit3.Size = New System.Drawing.Size(200, 20)
         Me.TextEdit2.Name = "TextEdit2"
-        Me.TextEdit2.Location = New System.Drawing.Point(640, 81)
+        Me.TextEdit2.Location = New System.Drawing.Point(220, 159)
         Me.TextEdit2.Size = New System.Drawing.Size(200, 20)
         Me.TextEdit1.Name = "TextEdit1"
-        Me.TextEdit1.Location = New System.Drawing.Point(10, 107)
+        Me.TextEdit1.Location = New System.Drawing.Point(220, 81)
         Me.TextEdit1.Size = New System.Drawing.Size(200, 20)
         Me.LabelControl5.Name = "LabelControl5"
-        Me.LabelControl5.Location = New System.Drawing.Point(220, 107)
+        Me.LabelControl5.Location = New System.Drawing.Point(430, 136)
         Me.LabelControl5.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl5.Text = "Area"
         Me.LabelControl4.Name = "LabelControl4"
-        Me.LabelControl4.Location = New System.Drawing.Point(430, 107)
+        Me.LabelControl4.Location = New System.Drawing.Point(10, 136)
         Me.LabelControl4.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl4.Text = "Area"
         Me.LabelControl3.Name = "LabelControl3"
-        Me.LabelControl3.Location = New System.Drawing.Point(640, 107)
+        Me.LabelControl3.Location = New System.Drawing.Point(430, 110)
         Me.LabelControl3.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl3.Text = "Place"
         Me.LabelControl6.Name = "LabelControl6"
-        Me.LabelControl6.Location = New System.Drawing.Point(10, 133)
+        Me.LabelControl6.Location = New System.Drawing.Point(10, 162)
         Me.LabelControl6.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl6.Text = "Street"
         Me.TextEdit5.Name = "TextEdit5"
-        Me.TextEdit5.Location = New System.Drawing.Point(220, 133)
+        Me.TextEdit5.Location = New System.Drawing.Point(640, 107)
         Me.TextEdit5.Size = New System.Drawing.Size(200, 20)
         Me.TextEdit6.Name = "TextEdit6"
-        Me.TextEdit6.Location = New System.Drawing.Point(430, 133)
+        Me.TextEdit6.Location = New System.Drawing.Point(640, 133)
         Me.TextEdit6.Size = New System.Drawing.Size(200, 20)
         Me.TextEdit7.Name = "TextEdit7"
-        Me.TextEdit7.Location = New System.Drawing.Point(640, 133)
+        Me.TextEdit7.Location = New System.Drawing.Point(640, 159)
         Me.TextEdit7.Size = New System.Drawing.Size(200, 20)
         Me.TextEdit8.Name = "TextEdit8"
-        Me.TextEdit8.Location = New System.Drawing.Point(10, 159)
+        Me.TextEdit8.Location = New System.Drawing.Point(640, 81)
         Me.TextEdit8.Size = New System.Drawing.Size(200, 20)
         Me.LabelControl2.Name = "LabelControl2"
-        Me.LabelControl2.Location = New System.Drawing.Point(220, 159)
+        Me.LabelControl2.Location = New System.Drawing.Point(10, 110)
         Me.LabelControl2.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl2.Text = "Place"
         Me.LabelControl7.Name = "LabelControl7"
-        Me.LabelControl7.Location = New System.Drawing.Point(430, 159)
+        Me.LabelControl7.Location = New System.Drawing.Point(430, 162)
         Me.LabelControl7.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl7.Text = "Street"
         Me.LabelControl8.Name = "LabelControl8"
-        Me.LabelControl8.Location = New System.Drawing.Point(640, 159)
+        Me.LabelControl8.Location = New System.Drawing.Point(10, 188)
         Me.LabelControl8.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl8.Text = "Remarks"
         Me.LabelControl9.Name = "LabelControl9"
-        Me.LabelControl9.Location = New System.Drawing.Point(10, 185)
+        Me.LabelControl9.Location = New System.Drawing.Point(430, 84)
         Me.LabelControl9.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl9.Text = "To Godown"
         Me.TextEdit9.Name = "TextEdit9"
         Me.TextEdit9.Location = New System.Drawing.Point(220, 185)
         Me.TextEdit9.Size = New System.Drawing.Size(200, 20)
         Me.LabelControl11.Name = "LabelControl11"
-        Me.LabelControl11.Location = New System.Drawing.Point(430, 185)
+        Me.LabelControl11.Location = New System.Drawing.Point(430, 58)
         Me.LabelControl11.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl11.Text = "Transfer No"
         Me.LabelControl10.Name = "LabelControl10"
-        Me.LabelControl10.Location = New System.Drawing.Point(640, 185)
+        Me.LabelControl10.Location = New System.Drawing.Point(10, 58)
         Me.LabelControl10.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl10.Text = "Date"
         Me.DateEdit1.Name = "DateEdit1"
-        Me.DateEdit1.Location = New System.Drawing.Point(10, 211)
+        Me.DateEdit1.Location = New System.Drawing.Point(220, 55)
         Me.DateEdit1.Size = New System.Drawing.Size(200, 20)
         Me.TextEdit10.Name = "TextEdit10"
-        Me.TextEdit10.Location = New System.Drawing.Point(220, 211)
+        Me.TextEdit10.Location = New System.Drawing.Point(640, 55)
         Me.TextEdit10.Size = New System.Drawing.Size(200, 20)
         Me.ComboBoxEdit1.Name = "ComboBoxEdit1"
         Me.ComboBoxEdit1.Location = New System.Drawing.Point(10, 55)
@@ -466,11 +478,11 @@ Partial Class GodownTransfer
         Me.GroupControl7.Size = New System.Drawing.Size(840, 261)
         Me.GroupControl7.Visible = False
         Me.DateEdit4.Name = "DateEdit4"
-        Me.DateEdit4.Location = New System.Drawing.Point(10, 25)
-        Me.DateEdit4.Size = New System.Drawing.Size(200, 20)
+        Me.DateEdit4.Location = New System.Drawing.Point(169, 18)
+        Me.DateEdit4.Size = New System.Drawing.Size(86, 20)
         Me.DateEdit3.Name = "DateEdit3"
-        Me.DateEdit3.Location = New System.Drawing.Point(220, 25)
-        Me.DateEdit3.Size = New System.Drawing.Size(200, 20)
+        Me.DateEdit3.Location = New System.Drawing.Point(54, 18)
+        Me.DateEdit3.Size = New System.Drawing.Size(86, 20)
         Me.DataGridView3.Name = "DataGridView3"
         Me.DataGridView3.Location = New System.Drawing.Point(10, 55)
         Me.DataGridView3.Size = New System.Drawing.Size(820, 200)
@@ -492,8 +504,6 @@ Partial Class GodownTransfer
         Me.Controls.Add(Me.GroupControl7)
         Me.Controls.Add(Me.LabelControl29)
         Me.Controls.Add(Me.LabelControl30)
-        Me.Controls.Add(Me.LabelControl12)
-        Me.Controls.Add(Me.LabelControl13)
         Me.Controls.Add(Me.GroupControl1)
         Me.Controls.Add(Me.GroupControl3)
         Me.Controls.Add(Me.GroupControl2)
