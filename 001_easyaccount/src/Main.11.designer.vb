@@ -715,6 +715,7 @@ Partial Class Main
         Me.ToolStripMenuItem95.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.VATSalesTaxStatementToolStripMenuItem, Me.VatPurchaseTaxStatementToolStripMenuItem})
         Me.OfficeDeskToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem117, Me.ToolStripMenuItem118, Me.ToolStripSeparator17, Me.ToolStripMenuItem98, Me.ToolStripMenuItem24})
         Me.HelpToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.HelpVideoIndexToolStripMenuItem, Me.AccountsQuickTutorialToolStripMenuItem, Me.EasyaccountQuickViewToolStripMenuItem, Me.ToolStripMenuItem32, Me.CustomerFeedbackToolStripMenuItem, Me.SendErrorReportToolStripMenuItem, Me.TechnicalSupportToolStripMenuItem, Me.OnlineHelpToolStripMenuItem, Me.ToolStripMenuItem38, Me.ToolStripMenuItem33, Me.AboutEasyaccountToolStripMenuItem})
+        Me.ToolStrip1.Size = New System.Drawing.Size(1240, 25)
         Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButton1, Me.ToolStripButton2, Me.ToolStripButton3, Me.ToolStripSeparator1, Me.ToolStripButton4, Me.ToolStripButton5, Me.ToolStripDropDownButton1, Me.ToolStripSeparator2, Me.ToolStripButton6, Me.ToolStripButton7, Me.ToolStripButton8, Me.ToolStripButton9, Me.ToolStripButton10, Me.ToolStripButton11, Me.ToolStripButton12, Me.ToolStripSeparator3, Me.ToolStripButton17, Me.ToolStripButton18, Me.ToolStripSeparator4, Me.ToolStripButton19, Me.ToolStripButton20, Me.ToolStripButton21, Me.ToolStripButton22, Me.ToolStripButton23, Me.ToolStripButton24, Me.ToolStripButton25, Me.ToolStripSeparator5, Me.ToolStripButton26, Me.ToolStripButton27, Me.ToolStripSeparator6, Me.TSBtnCustFeedBack, Me.ToolStripSeparator7, Me.ToolStripButton28, Me.ToolStripButton29, Me.ToolStripSeparator8, Me.ToolStripButton15, Me.ToolStripSeparator14})
         Me.ToolStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripLabel10, New System.Windows.Forms.ToolStripControlHost(Me.DateEdit1), Me.ToolStripLabel11, New System.Windows.Forms.ToolStripControlHost(Me.DateEdit2), Me.ToolStripSeparator15, Me.ToolStripButton30, Me.ToolStripButton16, Me.ToolStripLabel1, New System.Windows.Forms.ToolStripControlHost(Me.DateEdit3)})
         Me.ToolStrip5.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripLabel3})
@@ -2533,7 +2534,7 @@ Partial Class Main
         Me.Controls.Add(Me.MenuStrip1)
         Me.Controls.Add(Me.StatusStrip)
         Me.MainMenuStrip = Me.MenuStrip1
-        Me.ClientSize = New System.Drawing.Size(1016, 700)
+        Me.ClientSize = New System.Drawing.Size(1240, 700)
         Me.Name = "Main"
         Me.Text = "easyaccounts"
         Me.WindowState = System.Windows.Forms.FormWindowState.Maximized

@@ -295,6 +295,7 @@ Partial Class PurchaseBillCash
         Me.ToolStripLabel1.Name = "ToolStripLabel1"
         Me.ToolStripLabel1.Text = "Open Purchase Bill"
         Me.ToolStripSeparator2.Name = "ToolStripSeparator2"
+        Me.ToolStripSeparator2.Margin = New System.Windows.Forms.Padding(94, 0, 0, 0)
         Me.ToolStripButton2.Name = "ToolStripButton2"
         Me.ToolStripButton2.Text = "Delete Bill"
         Me.ToolStripSeparator3.Name = "ToolStripSeparator3"
@@ -771,7 +772,7 @@ Partial Class PurchaseBillCash
         Me.TaxTypeCol.Visible = False
         Me.GroupControl4.Controls.Add(Me.TextEdit12)
         Me.GroupControl4.Controls.Add(Me.LabelControl40)
-        Me.GroupControl4.Controls.Add(Me.TextEdit10)
+        Me.GroupControl3.Controls.Add(Me.TextEdit10)
         Me.GroupControl4.Controls.Add(Me.ComboBoxEdit7)
         Me.GroupControl4.Controls.Add(Me.TextEdit8)
         Me.GroupControl4.Controls.Add(Me.TextEdit1)
@@ -786,53 +787,53 @@ Partial Class PurchaseBillCash
         Me.GroupControl4.Name = "GroupControl4"
         Me.GroupControl4.Size = New System.Drawing.Size(393, 174)
         Me.GroupControl4.Text = "Transport && Packing Details"
-        Me.TextEdit12.Location = New System.Drawing.Point(150, 149)
+        Me.TextEdit12.Location = New System.Drawing.Point(150, 112)
         Me.TextEdit12.Name = "TextEdit12"
         Me.TextEdit12.Size = New System.Drawing.Size(238, 20)
-        Me.LabelControl40.Location = New System.Drawing.Point(93, 152)
+        Me.LabelControl40.Location = New System.Drawing.Point(95, 115)
         Me.LabelControl40.Name = "LabelControl40"
-        Me.LabelControl40.Size = New System.Drawing.Size(51, 13)
+        Me.LabelControl40.Size = New System.Drawing.Size(49, 13)
         Me.LabelControl40.Text = "Remarks"
         Me.TextEdit10.EditValue = "0.00"
-        Me.TextEdit10.Location = New System.Drawing.Point(286, 44)
+        Me.TextEdit10.Location = New System.Drawing.Point(107, 91)
         Me.TextEdit10.Name = "TextEdit10"
-        Me.TextEdit10.Size = New System.Drawing.Size(102, 20)
+        Me.TextEdit10.Size = New System.Drawing.Size(110, 20)
         Me.ComboBoxEdit7.EditValue = "None"
-        Me.ComboBoxEdit7.Location = New System.Drawing.Point(150, 128)
+        Me.ComboBoxEdit7.Location = New System.Drawing.Point(150, 70)
         Me.ComboBoxEdit7.Name = "ComboBoxEdit7"
         Me.ComboBoxEdit7.Properties.Items.AddRange(New Object() {"Paid", "To Pay", "None"})
         Me.ComboBoxEdit7.Size = New System.Drawing.Size(76, 20)
-        Me.TextEdit8.Location = New System.Drawing.Point(150, 86)
+        Me.TextEdit8.Location = New System.Drawing.Point(150, 28)
         Me.TextEdit8.Name = "TextEdit8"
         Me.TextEdit8.Size = New System.Drawing.Size(238, 20)
-        Me.TextEdit1.Location = New System.Drawing.Point(319, 128)
+        Me.TextEdit1.Location = New System.Drawing.Point(150, 91)
         Me.TextEdit1.Name = "TextEdit1"
-        Me.TextEdit1.Size = New System.Drawing.Size(69, 20)
-        Me.LabelControl9.Location = New System.Drawing.Point(231, 131)
+        Me.TextEdit1.Size = New System.Drawing.Size(238, 20)
+        Me.LabelControl9.Location = New System.Drawing.Point(39, 94)
         Me.LabelControl9.Name = "LabelControl9"
-        Me.LabelControl9.Size = New System.Drawing.Size(86, 13)
+        Me.LabelControl9.Size = New System.Drawing.Size(105, 13)
         Me.LabelControl9.Text = "Packing Details"
-        Me.TextEdit7.Location = New System.Drawing.Point(331, 107)
+        Me.TextEdit7.Location = New System.Drawing.Point(333, 49)
         Me.TextEdit7.Name = "TextEdit7"
-        Me.TextEdit7.Size = New System.Drawing.Size(57, 20)
-        Me.TextEdit9.Location = New System.Drawing.Point(150, 107)
+        Me.TextEdit7.Size = New System.Drawing.Size(55, 20)
+        Me.TextEdit9.Location = New System.Drawing.Point(150, 49)
         Me.TextEdit9.Name = "TextEdit9"
-        Me.TextEdit9.Size = New System.Drawing.Size(110, 20)
-        Me.LabelControl21.Location = New System.Drawing.Point(104, 131)
+        Me.TextEdit9.Size = New System.Drawing.Size(95, 20)
+        Me.LabelControl21.Location = New System.Drawing.Point(95, 73)
         Me.LabelControl21.Name = "LabelControl21"
-        Me.LabelControl21.Size = New System.Drawing.Size(40, 13)
+        Me.LabelControl21.Size = New System.Drawing.Size(49, 13)
         Me.LabelControl21.Text = "Freight"
-        Me.LabelControl27.Location = New System.Drawing.Point(87, 110)
+        Me.LabelControl27.Location = New System.Drawing.Point(74, 52)
         Me.LabelControl27.Name = "LabelControl27"
-        Me.LabelControl27.Size = New System.Drawing.Size(57, 13)
+        Me.LabelControl27.Size = New System.Drawing.Size(70, 13)
         Me.LabelControl27.Text = "Vehicle No"
-        Me.LabelControl22.Location = New System.Drawing.Point(266, 109)
+        Me.LabelControl22.Location = New System.Drawing.Point(257, 52)
         Me.LabelControl22.Name = "LabelControl22"
-        Me.LabelControl22.Size = New System.Drawing.Size(60, 13)
+        Me.LabelControl22.Size = New System.Drawing.Size(70, 13)
         Me.LabelControl22.Text = "Receipt No"
-        Me.LabelControl23.Location = New System.Drawing.Point(6, 89)
+        Me.LabelControl23.Location = New System.Drawing.Point(8, 31)
         Me.LabelControl23.Name = "LabelControl23"
-        Me.LabelControl23.Size = New System.Drawing.Size(138, 13)
+        Me.LabelControl23.Size = New System.Drawing.Size(136, 13)
         Me.LabelControl23.Text = "Transport/Courier Name"
         Me.DataGridView1.AllowUserToAddRows = False
         Me.DataGridView1.AllowUserToDeleteRows = False
@@ -1040,10 +1041,10 @@ Partial Class PurchaseBillCash
         Me.LabelControl10.Name = "LabelControl10"
         Me.LabelControl10.Size = New System.Drawing.Size(94, 13)
         Me.LabelControl10.Text = "Purchase Ledger"
-        Me.LabelControl8.Location = New System.Drawing.Point(33, 94)
+        Me.LabelControl8.Location = New System.Drawing.Point(23, 94)
         Me.LabelControl8.Name = "LabelControl8"
-        Me.LabelControl8.Size = New System.Drawing.Size(67, 13)
-        Me.LabelControl8.Text = "Credit/Cash"
+        Me.LabelControl8.Size = New System.Drawing.Size(77, 13)
+        Me.LabelControl8.Text = "Bill Amount"
         Me.DateEdit2.EditValue = New Date(2008, 5, 20, 0, 0, 0, 0)
         Me.DateEdit2.Location = New System.Drawing.Point(284, 28)
         Me.DateEdit2.Name = "DateEdit2"
@@ -1067,9 +1068,9 @@ Partial Class PurchaseBillCash
         Me.LabelControl34.Name = "LabelControl34"
         Me.LabelControl34.Size = New System.Drawing.Size(165, 13)
         Me.LabelControl34.Text = "Last Supplier Purchase Price :"
-        Me.ComboBoxEdit1.Location = New System.Drawing.Point(236, 27)
         Me.ComboBoxEdit1.Name = "ComboBoxEdit1"
         Me.ComboBoxEdit1.Size = New System.Drawing.Size(90, 20)
+        Me.ComboBoxEdit1.Location = New System.Drawing.Point(306, 27)
         Me.Timer2.Enabled = True
         Me.Timer2.Interval = 500
         Me.TAPartyMastQuery.ClearBeforeFill = True
@@ -1082,7 +1083,7 @@ Partial Class PurchaseBillCash
         Me.TextEdit28.Location = New System.Drawing.Point(Me.TextEdit17.Left + 0, Me.TextEdit17.Top + 0)
         Me.TextEdit28.Size = Me.TextEdit17.Size
         Me.TextEdit28.Visible = False
-        Me.PanelControl1.Location = New System.Drawing.Point(5, 386)
+        Me.PanelControl1.Location = New System.Drawing.Point(428, 520)
         Me.PanelControl1.Name = "PanelControl1"
         Me.PanelControl1.Size = New System.Drawing.Size(47, 37)
         Me.GroupControl1.Controls.Add(Me.TextEdit28)
@@ -1092,7 +1093,8 @@ Partial Class PurchaseBillCash
         Me.Controls.Add(Me.StatusStrip1)
         Me.Controls.Add(Me.MenuStrip1)
         Me.MainMenuStrip = Me.MenuStrip1
-        Me.Controls.Add(Me.PanelControl1)
+        Me.GroupControl1.Controls.Add(Me.PanelControl1)
+        Me.ClientSize = New System.Drawing.Size(941, 683)
         Me.Name = "PurchaseBillCash"
         Me.Text = "Cash Purchase Bill"
     End Sub

@@ -266,6 +266,7 @@ Partial Class PurchaseDC
         Me.ToolStripLabel1.Name = "ToolStripLabel1"
         Me.ToolStripLabel1.Text = "Open Purchase DC"
         Me.ToolStripSeparator2.Name = "ToolStripSeparator2"
+        Me.ToolStripSeparator2.Margin = New System.Windows.Forms.Padding(94, 0, 0, 0)
         Me.ToolStripButton2.Name = "ToolStripButton2"
         Me.ToolStripButton2.Text = "Delete DC"
         Me.ToolStripSeparator3.Name = "ToolStripSeparator3"
@@ -289,7 +290,8 @@ Partial Class PurchaseDC
         Me.GroupControl1.Controls.Add(Me.TextEdit20)
         Me.GroupControl1.Controls.Add(Me.TextEdit19)
         Me.GroupControl1.Controls.Add(Me.TextEdit18)
-        Me.GroupControl1.Controls.Add(Me.GroupControl4)
+        Me.GroupControl1.Controls.Add(Me.ComboBoxEdit7)
+        Me.GroupControl1.Controls.Add(Me.GroupControl6)
         Me.GroupControl1.Controls.Add(Me.DataGridView1)
         Me.GroupControl1.Controls.Add(Me.GroupControl2)
         Me.GroupControl1.Controls.Add(Me.GroupControl3)
@@ -299,7 +301,7 @@ Partial Class PurchaseDC
         Me.GroupControl1.Size = New System.Drawing.Size(941, 612)
         Me.EasyaccountDataSet1.DataSetName = "easyaccountDataSet1"
         Me.GroupControl7.Controls.Add(Me.PopupContainerEdit2)
-        Me.GroupControl7.Controls.Add(Me.GroupControl6)
+        Me.GroupControl7.Controls.Add(Me.GroupControl4)
         Me.GroupControl7.Controls.Add(Me.DateEdit6)
         Me.GroupControl7.Controls.Add(Me.DateEdit5)
         Me.GroupControl7.Controls.Add(Me.DataGridView3)
@@ -324,11 +326,12 @@ Partial Class PurchaseDC
         Me.ComboBoxEdit2.Location = New System.Drawing.Point(94, 9)
         Me.ComboBoxEdit2.Name = "ComboBoxEdit2"
         Me.ComboBoxEdit2.Size = New System.Drawing.Size(238, 20)
-        Me.GroupControl6.Controls.Add(Me.SimpleButton3)
-        Me.GroupControl6.Controls.Add(Me.TextBox1)
-        Me.GroupControl6.Location = New System.Drawing.Point(49, 94)
+        Me.GroupControl4.Controls.Add(Me.SimpleButton3)
+        Me.GroupControl4.Controls.Add(Me.TextBox1)
+        Me.GroupControl6.Location = New System.Drawing.Point(593, 216)
         Me.GroupControl6.Name = "GroupControl6"
-        Me.GroupControl6.Size = New System.Drawing.Size(799, 402)
+        Me.GroupControl6.Text = "Godown Name"
+        Me.GroupControl6.Size = New System.Drawing.Size(263, 44)
         Me.GroupControl6.Visible = False
         Me.SimpleButton3.Location = New System.Drawing.Point(741, 4)
         Me.SimpleButton3.Name = "SimpleButton3"
@@ -503,10 +506,10 @@ Partial Class PurchaseDC
         Me.ItemIDCol2.Visible = False
         Me.PurOrderSelDetailBindingSource.DataMember = "PurOrderSelDetail"
         Me.PurOrderSelDetailBindingSource.DataSource = Me.EasyaccountDataSet1
-        Me.LabelControl26.Location = New System.Drawing.Point(5, 586)
+        Me.LabelControl26.Location = New System.Drawing.Point(9, 376)
         Me.LabelControl26.Name = "LabelControl26"
-        Me.LabelControl26.Size = New System.Drawing.Size(165, 13)
-        Me.LabelControl26.Text = "Total Purchase of the Month :"
+        Me.LabelControl26.Size = New System.Drawing.Size(105, 13)
+        Me.LabelControl26.Text = "Current Stock :"
         Me.GroupControl5.Controls.Add(Me.SimpleButton2)
         Me.GroupControl5.Controls.Add(Me.SimpleButton1)
         Me.GroupControl5.Location = New System.Drawing.Point(406, 517)
@@ -573,57 +576,56 @@ Partial Class PurchaseDC
         Me.TextEdit18.Name = "TextEdit18"
         Me.TextEdit18.Size = New System.Drawing.Size(49, 20)
         Me.TextEdit18.Visible = False
-        Me.GroupControl4.Controls.Add(Me.TextEdit10)
-        Me.GroupControl4.Controls.Add(Me.ComboBoxEdit7)
-        Me.GroupControl4.Controls.Add(Me.TextEdit8)
-        Me.GroupControl4.Controls.Add(Me.LabelControl9)
-        Me.GroupControl4.Controls.Add(Me.TextEdit7)
-        Me.GroupControl4.Controls.Add(Me.TextEdit9)
-        Me.GroupControl4.Controls.Add(Me.LabelControl21)
-        Me.GroupControl4.Controls.Add(Me.LabelControl27)
-        Me.GroupControl4.Controls.Add(Me.LabelControl22)
-        Me.GroupControl4.Controls.Add(Me.LabelControl23)
-        Me.GroupControl4.Location = New System.Drawing.Point(5, 410)
+        Me.GroupControl1.Controls.Add(Me.TextEdit10)
+        Me.GroupControl1.Controls.Add(Me.TextEdit8)
+        Me.GroupControl1.Controls.Add(Me.LabelControl9)
+        Me.GroupControl3.Controls.Add(Me.TextEdit7)
+        Me.GroupControl1.Controls.Add(Me.TextEdit9)
+        Me.GroupControl1.Controls.Add(Me.LabelControl21)
+        Me.GroupControl1.Controls.Add(Me.LabelControl27)
+        Me.GroupControl1.Controls.Add(Me.LabelControl22)
+        Me.GroupControl1.Controls.Add(Me.LabelControl23)
+        Me.GroupControl4.Location = New System.Drawing.Point(2, 47)
         Me.GroupControl4.Name = "GroupControl4"
-        Me.GroupControl4.Size = New System.Drawing.Size(393, 174)
-        Me.GroupControl4.Text = "Transport && Packing Details"
-        Me.TextEdit10.EditValue = "0.00"
-        Me.TextEdit10.Location = New System.Drawing.Point(286, 44)
+        Me.GroupControl4.Visible = False
+        Me.GroupControl4.Size = New System.Drawing.Size(778, 432)
+        Me.TextEdit10.Location = New System.Drawing.Point(566, 416)
         Me.TextEdit10.Name = "TextEdit10"
-        Me.TextEdit10.Size = New System.Drawing.Size(102, 20)
+        Me.TextEdit10.Size = New System.Drawing.Size(300, 20)
         Me.ComboBoxEdit7.EditValue = "None"
         Me.ComboBoxEdit7.Location = New System.Drawing.Point(150, 128)
         Me.ComboBoxEdit7.Name = "ComboBoxEdit7"
+        Me.ComboBoxEdit7.Visible = False
         Me.ComboBoxEdit7.Properties.Items.AddRange(New Object() {"Paid", "To Pay", "None"})
         Me.ComboBoxEdit7.Size = New System.Drawing.Size(76, 20)
-        Me.TextEdit8.Location = New System.Drawing.Point(150, 86)
+        Me.TextEdit8.Location = New System.Drawing.Point(166, 395)
         Me.TextEdit8.Name = "TextEdit8"
-        Me.TextEdit8.Size = New System.Drawing.Size(238, 20)
-        Me.LabelControl9.Location = New System.Drawing.Point(231, 131)
+        Me.TextEdit8.Size = New System.Drawing.Size(250, 20)
+        Me.LabelControl9.Location = New System.Drawing.Point(455, 398)
         Me.LabelControl9.Name = "LabelControl9"
-        Me.LabelControl9.Size = New System.Drawing.Size(86, 13)
+        Me.LabelControl9.Size = New System.Drawing.Size(105, 13)
         Me.LabelControl9.Text = "Packing Details"
-        Me.TextEdit7.Location = New System.Drawing.Point(331, 107)
+        Me.TextEdit7.Location = New System.Drawing.Point(106, 28)
         Me.TextEdit7.Name = "TextEdit7"
-        Me.TextEdit7.Size = New System.Drawing.Size(57, 20)
-        Me.TextEdit9.Location = New System.Drawing.Point(150, 107)
+        Me.TextEdit7.Size = New System.Drawing.Size(120, 20)
+        Me.TextEdit9.Location = New System.Drawing.Point(166, 416)
         Me.TextEdit9.Name = "TextEdit9"
-        Me.TextEdit9.Size = New System.Drawing.Size(110, 20)
-        Me.LabelControl21.Location = New System.Drawing.Point(104, 131)
+        Me.TextEdit9.Size = New System.Drawing.Size(120, 20)
+        Me.LabelControl21.Location = New System.Drawing.Point(111, 461)
         Me.LabelControl21.Name = "LabelControl21"
-        Me.LabelControl21.Size = New System.Drawing.Size(40, 13)
+        Me.LabelControl21.Size = New System.Drawing.Size(49, 13)
         Me.LabelControl21.Text = "Freight"
-        Me.LabelControl27.Location = New System.Drawing.Point(87, 110)
+        Me.LabelControl27.Location = New System.Drawing.Point(90, 419)
         Me.LabelControl27.Name = "LabelControl27"
-        Me.LabelControl27.Size = New System.Drawing.Size(57, 13)
+        Me.LabelControl27.Size = New System.Drawing.Size(70, 13)
         Me.LabelControl27.Text = "Vehicle No"
-        Me.LabelControl22.Location = New System.Drawing.Point(266, 109)
+        Me.LabelControl22.Location = New System.Drawing.Point(69, 440)
         Me.LabelControl22.Name = "LabelControl22"
-        Me.LabelControl22.Size = New System.Drawing.Size(60, 13)
-        Me.LabelControl22.Text = "Receipt No"
-        Me.LabelControl23.Location = New System.Drawing.Point(6, 89)
+        Me.LabelControl22.Size = New System.Drawing.Size(91, 13)
+        Me.LabelControl22.Text = "LR/Receipt No"
+        Me.LabelControl23.Location = New System.Drawing.Point(6, 398)
         Me.LabelControl23.Name = "LabelControl23"
-        Me.LabelControl23.Size = New System.Drawing.Size(138, 13)
+        Me.LabelControl23.Size = New System.Drawing.Size(154, 13)
         Me.LabelControl23.Text = "Transport/Courier Name"
         Me.DataGridView1.AllowUserToAddRows = False
         Me.DataGridView1.AllowUserToDeleteRows = False
@@ -767,73 +769,71 @@ Partial Class PurchaseDC
         Me.LabelControl2.Name = "LabelControl2"
         Me.LabelControl2.Size = New System.Drawing.Size(30, 13)
         Me.LabelControl2.Text = "Place"
-        Me.LabelControl4.Location = New System.Drawing.Point(213, 33)
+        Me.LabelControl4.Location = New System.Drawing.Point(267, 33)
         Me.LabelControl4.Name = "LabelControl4"
-        Me.LabelControl4.Size = New System.Drawing.Size(82, 13)
-        Me.LabelControl4.Text = "Purchase Date"
+        Me.LabelControl4.Size = New System.Drawing.Size(28, 13)
+        Me.LabelControl4.Text = "Date"
         Me.LabelControl3.Location = New System.Drawing.Point(33, 54)
         Me.LabelControl3.Name = "LabelControl3"
         Me.LabelControl3.Size = New System.Drawing.Size(81, 13)
         Me.LabelControl3.Text = "Supplier Name"
-        Me.LabelControl1.Location = New System.Drawing.Point(23, 33)
+        Me.LabelControl1.Location = New System.Drawing.Point(51, 33)
         Me.LabelControl1.Name = "LabelControl1"
-        Me.LabelControl1.Size = New System.Drawing.Size(91, 13)
-        Me.LabelControl1.Text = "Purchase Ref No"
+        Me.LabelControl1.Size = New System.Drawing.Size(63, 13)
+        Me.LabelControl1.Text = "DC Ref No"
         Me.GroupControl3.Controls.Add(Me.CheckedComboBoxEdit1)
         Me.GroupControl3.Controls.Add(Me.TextEdit11)
-        Me.GroupControl3.Controls.Add(Me.LabelControl15)
+        Me.GroupControl1.Controls.Add(Me.LabelControl15)
         Me.GroupControl3.Controls.Add(Me.LabelControl14)
         Me.GroupControl3.Controls.Add(Me.LabelControl13)
-        Me.GroupControl3.Controls.Add(Me.LabelControl12)
+        Me.GroupControl1.Controls.Add(Me.LabelControl12)
         Me.GroupControl3.Controls.Add(Me.LabelControl11)
         Me.GroupControl3.Controls.Add(Me.LabelControl10)
         Me.GroupControl3.Controls.Add(Me.LabelControl8)
         Me.GroupControl3.Controls.Add(Me.DateEdit2)
-        Me.GroupControl3.Controls.Add(Me.LabelControl25)
-        Me.GroupControl3.Controls.Add(Me.LabelControl24)
         Me.GroupControl3.Location = New System.Drawing.Point(460, 23)
         Me.GroupControl3.Name = "GroupControl3"
         Me.GroupControl3.Size = New System.Drawing.Size(476, 159)
         Me.GroupControl3.Text = "DC Details"
         Me.CheckedComboBoxEdit1.EditValue = ""
-        Me.CheckedComboBoxEdit1.Location = New System.Drawing.Point(107, 112)
+        Me.CheckedComboBoxEdit1.Location = New System.Drawing.Point(106, 70)
         Me.CheckedComboBoxEdit1.Name = "CheckedComboBoxEdit1"
-        Me.CheckedComboBoxEdit1.Size = New System.Drawing.Size(100, 20)
-        Me.TextEdit11.Location = New System.Drawing.Point(259, 112)
+        Me.CheckedComboBoxEdit1.Size = New System.Drawing.Size(350, 20)
+        Me.TextEdit11.Location = New System.Drawing.Point(106, 91)
         Me.TextEdit11.Name = "TextEdit11"
-        Me.TextEdit11.Size = New System.Drawing.Size(147, 20)
-        Me.LabelControl15.Location = New System.Drawing.Point(212, 136)
+        Me.TextEdit11.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl15.Location = New System.Drawing.Point(511, 419)
         Me.LabelControl15.Name = "LabelControl15"
-        Me.LabelControl15.Size = New System.Drawing.Size(45, 13)
-        Me.LabelControl15.Text = "DC Date"
-        Me.LabelControl14.Location = New System.Drawing.Point(62, 136)
+        Me.LabelControl15.Size = New System.Drawing.Size(49, 13)
+        Me.LabelControl15.Text = "Remarks"
+        Me.LabelControl14.Location = New System.Drawing.Point(65, 94)
         Me.LabelControl14.Name = "LabelControl14"
-        Me.LabelControl14.Size = New System.Drawing.Size(38, 13)
-        Me.LabelControl14.Text = "DC Nos"
-        Me.LabelControl13.Location = New System.Drawing.Point(212, 115)
+        Me.LabelControl14.Size = New System.Drawing.Size(35, 13)
+        Me.LabelControl14.Text = "DC By"
+        Me.LabelControl13.Location = New System.Drawing.Point(58, 73)
         Me.LabelControl13.Name = "LabelControl13"
-        Me.LabelControl13.Size = New System.Drawing.Size(45, 13)
-        Me.LabelControl13.Text = "PO Date"
-        Me.LabelControl12.Location = New System.Drawing.Point(62, 115)
+        Me.LabelControl13.Size = New System.Drawing.Size(42, 13)
+        Me.LabelControl13.Text = "PO Nos"
+        Me.LabelControl12.Location = New System.Drawing.Point(120, 376)
         Me.LabelControl12.Name = "LabelControl12"
-        Me.LabelControl12.Size = New System.Drawing.Size(38, 13)
-        Me.LabelControl12.Text = "PO Nos"
-        Me.LabelControl11.Location = New System.Drawing.Point(210, 94)
+        Me.LabelControl12.Size = New System.Drawing.Size(7, 13)
+        Me.LabelControl12.Text = "0"
+        Me.LabelControl11.Location = New System.Drawing.Point(51, 52)
         Me.LabelControl11.Name = "LabelControl11"
-        Me.LabelControl11.Size = New System.Drawing.Size(47, 13)
-        Me.LabelControl11.Text = "Bill Type"
-        Me.LabelControl10.Location = New System.Drawing.Point(6, 73)
+        Me.LabelControl11.Size = New System.Drawing.Size(49, 13)
+        Me.LabelControl11.Text = "DC Type"
+        Me.LabelControl10.Location = New System.Drawing.Point(251, 31)
         Me.LabelControl10.Name = "LabelControl10"
-        Me.LabelControl10.Size = New System.Drawing.Size(94, 13)
-        Me.LabelControl10.Text = "Purchase Ledger"
-        Me.LabelControl8.Location = New System.Drawing.Point(33, 94)
+        Me.LabelControl10.Size = New System.Drawing.Size(49, 13)
+        Me.LabelControl10.Text = "DC Date"
+        Me.LabelControl8.Location = New System.Drawing.Point(65, 31)
         Me.LabelControl8.Name = "LabelControl8"
-        Me.LabelControl8.Size = New System.Drawing.Size(67, 13)
-        Me.LabelControl8.Text = "Credit/Cash"
+        Me.LabelControl8.Size = New System.Drawing.Size(35, 13)
+        Me.LabelControl8.Text = "DC No"
         Me.DateEdit2.EditValue = New Date(2008, 5, 20, 0, 0, 0, 0)
-        Me.DateEdit2.Location = New System.Drawing.Point(284, 28)
+        Me.DateEdit2.Location = New System.Drawing.Point(306, 28)
         Me.DateEdit2.Name = "DateEdit2"
-        Me.DateEdit2.Size = New System.Drawing.Size(97, 20)
+        Me.DateEdit2.Size = New System.Drawing.Size(100, 20)
         Me.LabelControl25.Location = New System.Drawing.Point(18, 31)
         Me.LabelControl25.Name = "LabelControl25"
         Me.LabelControl25.Size = New System.Drawing.Size(82, 13)
@@ -842,9 +842,9 @@ Partial Class PurchaseDC
         Me.LabelControl24.Name = "LabelControl24"
         Me.LabelControl24.Size = New System.Drawing.Size(46, 13)
         Me.LabelControl24.Text = "Bill Date"
-        Me.ComboBoxEdit1.Location = New System.Drawing.Point(236, 27)
         Me.ComboBoxEdit1.Name = "ComboBoxEdit1"
         Me.ComboBoxEdit1.Size = New System.Drawing.Size(90, 20)
+        Me.ComboBoxEdit1.Location = New System.Drawing.Point(304, 27)
         Me.TAPartyMastQuery.ClearBeforeFill = True
         Me.TAItemMaster.ClearBeforeFill = True
         Me.TAPurOrderSelDetail.ClearBeforeFill = True
@@ -865,22 +865,22 @@ Partial Class PurchaseDC
         Me.PurDCIDCol.HeaderText = "DCID"
         Me.PurDCIDCol.Visible = False
         Me.TextEdit25.Name = "TextEdit25"
-        Me.TextEdit25.Location = New System.Drawing.Point(Me.TextEdit8.Left + 160, Me.TextEdit8.Top + 0)
-        Me.TextEdit25.Size = Me.TextEdit8.Size
+        Me.TextEdit25.Location = New System.Drawing.Point(566, 395)
+        Me.TextEdit25.Size = New System.Drawing.Size(300, 20)
         Me.TextEdit24.Name = "TextEdit24"
-        Me.TextEdit24.Location = New System.Drawing.Point(Me.TextEdit9.Left + 270, Me.TextEdit9.Top + 0)
-        Me.TextEdit24.Size = Me.TextEdit9.Size
+        Me.TextEdit24.Location = New System.Drawing.Point(166, 437)
+        Me.TextEdit24.Size = New System.Drawing.Size(120, 20)
         Me.ComboBoxEdit5.Name = "ComboBoxEdit5"
-        Me.ComboBoxEdit5.Location = New System.Drawing.Point(Me.TextEdit9.Left + 160, Me.TextEdit9.Top + 0)
-        Me.ComboBoxEdit5.Size = Me.TextEdit9.Size
+        Me.ComboBoxEdit5.Location = New System.Drawing.Point(166, 458)
+        Me.ComboBoxEdit5.Size = New System.Drawing.Size(100, 20)
         Me.ComboBoxEdit5.Properties.Items.AddRange(New Object() {"Paid", "To Pay", "None"})
         Me.ComboBoxEdit6.Name = "ComboBoxEdit6"
-        Me.ComboBoxEdit6.Location = New System.Drawing.Point(Me.DateEdit2.Left + 110, Me.DateEdit2.Top + 0)
-        Me.ComboBoxEdit6.Size = Me.DateEdit2.Size
+        Me.ComboBoxEdit6.Location = New System.Drawing.Point(106, 49)
+        Me.ComboBoxEdit6.Size = New System.Drawing.Size(120, 20)
         Me.ComboBoxEdit6.Properties.Items.AddRange(New Object() {"Direct DC", "DC for POs"})
-        Me.GroupControl4.Controls.Add(Me.TextEdit25)
-        Me.GroupControl4.Controls.Add(Me.TextEdit24)
-        Me.GroupControl4.Controls.Add(Me.ComboBoxEdit5)
+        Me.GroupControl1.Controls.Add(Me.TextEdit25)
+        Me.GroupControl1.Controls.Add(Me.TextEdit24)
+        Me.GroupControl1.Controls.Add(Me.ComboBoxEdit5)
         Me.GroupControl3.Controls.Add(Me.ComboBoxEdit6)
         Me.Controls.Add(Me.ComboBoxEdit1)
         Me.Controls.Add(Me.GroupControl1)
@@ -888,7 +888,8 @@ Partial Class PurchaseDC
         Me.Controls.Add(Me.StatusStrip1)
         Me.Controls.Add(Me.MenuStrip1)
         Me.MainMenuStrip = Me.MenuStrip1
-        Me.Controls.Add(Me.ComboBoxEdit21)
+        Me.GroupControl6.Controls.Add(Me.ComboBoxEdit21)
+        Me.ClientSize = New System.Drawing.Size(941, 683)
         Me.Name = "PurchaseDC"
         Me.Text = "Purchase DC"
     End Sub

@@ -282,6 +282,7 @@ Partial Class PurchaseOrder
         Me.ToolStripLabel1.Name = "ToolStripLabel1"
         Me.ToolStripLabel1.Text = "Open Purchase Order"
         Me.ToolStripSeparator2.Name = "ToolStripSeparator2"
+        Me.ToolStripSeparator2.Margin = New System.Windows.Forms.Padding(94, 0, 0, 0)
         Me.ToolStripButton2.Name = "ToolStripButton2"
         Me.ToolStripButton2.Text = "Delete Order"
         Me.ToolStripSeparator3.Name = "ToolStripSeparator3"
@@ -298,8 +299,7 @@ Partial Class PurchaseOrder
         Me.GroupControl1.Controls.Add(Me.PartyMastQueryDataGridView)
         Me.GroupControl1.Controls.Add(Me.GroupControl10)
         Me.GroupControl1.Controls.Add(Me.PopupContainerControl1)
-        Me.GroupControl1.Controls.Add(Me.LabelControl17)
-        Me.GroupControl1.Controls.Add(Me.LabelControl26)
+        Me.GroupControl4.Controls.Add(Me.LabelControl17)
         Me.GroupControl1.Controls.Add(Me.LedMastQueryDataGridView)
         Me.GroupControl1.Controls.Add(Me.GroupControl5)
         Me.GroupControl1.Controls.Add(Me.ItemMasterDataGridView)
@@ -524,10 +524,10 @@ Partial Class PurchaseOrder
         Me.ComboBoxEdit18.Location = New System.Drawing.Point(2, 22)
         Me.ComboBoxEdit18.Name = "ComboBoxEdit18"
         Me.ComboBoxEdit18.Size = New System.Drawing.Size(236, 20)
-        Me.LabelControl17.Location = New System.Drawing.Point(176, 586)
+        Me.LabelControl17.Location = New System.Drawing.Point(23, 112)
         Me.LabelControl17.Name = "LabelControl17"
-        Me.LabelControl17.Size = New System.Drawing.Size(24, 13)
-        Me.LabelControl17.Text = "0.00"
+        Me.LabelControl17.Size = New System.Drawing.Size(77, 13)
+        Me.LabelControl17.Text = "Destination"
         Me.LabelControl26.Location = New System.Drawing.Point(5, 586)
         Me.LabelControl26.Name = "LabelControl26"
         Me.LabelControl26.Size = New System.Drawing.Size(165, 13)
@@ -703,63 +703,61 @@ Partial Class PurchaseOrder
         Me.GroupControl4.Controls.Add(Me.TextEdit12)
         Me.GroupControl4.Controls.Add(Me.TextEdit10)
         Me.GroupControl4.Controls.Add(Me.TextEdit15)
-        Me.GroupControl4.Controls.Add(Me.ComboBoxEdit7)
-        Me.GroupControl4.Controls.Add(Me.TextEdit8)
-        Me.GroupControl4.Controls.Add(Me.TextEdit1)
-        Me.GroupControl4.Controls.Add(Me.LabelControl9)
-        Me.GroupControl4.Controls.Add(Me.TextEdit7)
-        Me.GroupControl4.Controls.Add(Me.TextEdit9)
-        Me.GroupControl4.Controls.Add(Me.LabelControl21)
-        Me.GroupControl4.Controls.Add(Me.LabelControl22)
-        Me.GroupControl4.Controls.Add(Me.LabelControl23)
+        Me.GroupControl3.Controls.Add(Me.ComboBoxEdit7)
+        Me.GroupControl3.Controls.Add(Me.TextEdit8)
+        Me.GroupControl2.Controls.Add(Me.TextEdit1)
+        Me.GroupControl3.Controls.Add(Me.LabelControl9)
+        Me.GroupControl3.Controls.Add(Me.TextEdit7)
+        Me.GroupControl3.Controls.Add(Me.TextEdit9)
+        Me.GroupControl1.Controls.Add(Me.LabelControl21)
+        Me.GroupControl1.Controls.Add(Me.LabelControl22)
+        Me.GroupControl3.Controls.Add(Me.LabelControl23)
         Me.GroupControl4.Location = New System.Drawing.Point(5, 410)
         Me.GroupControl4.Name = "GroupControl4"
         Me.GroupControl4.Size = New System.Drawing.Size(393, 174)
-        Me.GroupControl4.Text = "Transport && Packing Details"
-        Me.TextEdit12.Location = New System.Drawing.Point(150, 149)
+        Me.GroupControl4.Text = "Terms && Conditions"
+        Me.TextEdit12.Location = New System.Drawing.Point(106, 46)
         Me.TextEdit12.Name = "TextEdit12"
-        Me.TextEdit12.Size = New System.Drawing.Size(238, 20)
-        Me.TextEdit10.EditValue = "0.00"
-        Me.TextEdit10.Location = New System.Drawing.Point(286, 44)
+        Me.TextEdit12.Size = New System.Drawing.Size(80, 20)
+        Me.TextEdit10.Location = New System.Drawing.Point(106, 25)
         Me.TextEdit10.Name = "TextEdit10"
-        Me.TextEdit10.Size = New System.Drawing.Size(102, 20)
-        Me.TextEdit15.EditValue = "0.00"
-        Me.TextEdit15.Location = New System.Drawing.Point(150, 44)
+        Me.TextEdit10.Size = New System.Drawing.Size(80, 20)
+        Me.TextEdit15.Location = New System.Drawing.Point(106, 88)
         Me.TextEdit15.Name = "TextEdit15"
-        Me.TextEdit15.Size = New System.Drawing.Size(84, 20)
+        Me.TextEdit15.Size = New System.Drawing.Size(280, 20)
         Me.ComboBoxEdit7.EditValue = "None"
-        Me.ComboBoxEdit7.Location = New System.Drawing.Point(150, 128)
+        Me.ComboBoxEdit7.Location = New System.Drawing.Point(106, 91)
         Me.ComboBoxEdit7.Name = "ComboBoxEdit7"
         Me.ComboBoxEdit7.Properties.Items.AddRange(New Object() {"Paid", "To Pay", "None"})
-        Me.ComboBoxEdit7.Size = New System.Drawing.Size(76, 20)
-        Me.TextEdit8.Location = New System.Drawing.Point(150, 86)
+        Me.ComboBoxEdit7.Size = New System.Drawing.Size(100, 20)
+        Me.TextEdit8.Location = New System.Drawing.Point(106, 49)
         Me.TextEdit8.Name = "TextEdit8"
-        Me.TextEdit8.Size = New System.Drawing.Size(238, 20)
-        Me.TextEdit1.Location = New System.Drawing.Point(319, 128)
+        Me.TextEdit8.Size = New System.Drawing.Size(350, 20)
+        Me.TextEdit1.Location = New System.Drawing.Point(120, 30)
         Me.TextEdit1.Name = "TextEdit1"
-        Me.TextEdit1.Size = New System.Drawing.Size(69, 20)
-        Me.LabelControl9.Location = New System.Drawing.Point(231, 131)
+        Me.TextEdit1.Size = New System.Drawing.Size(80, 20)
+        Me.LabelControl9.Location = New System.Drawing.Point(51, 52)
         Me.LabelControl9.Name = "LabelControl9"
-        Me.LabelControl9.Size = New System.Drawing.Size(86, 13)
-        Me.LabelControl9.Text = "Packing Details"
-        Me.TextEdit7.Location = New System.Drawing.Point(331, 107)
+        Me.LabelControl9.Size = New System.Drawing.Size(49, 13)
+        Me.LabelControl9.Text = "Subject"
+        Me.TextEdit7.Location = New System.Drawing.Point(106, 28)
         Me.TextEdit7.Name = "TextEdit7"
-        Me.TextEdit7.Size = New System.Drawing.Size(57, 20)
-        Me.TextEdit9.Location = New System.Drawing.Point(150, 107)
+        Me.TextEdit7.Size = New System.Drawing.Size(350, 20)
+        Me.TextEdit9.Location = New System.Drawing.Point(106, 70)
         Me.TextEdit9.Name = "TextEdit9"
-        Me.TextEdit9.Size = New System.Drawing.Size(110, 20)
-        Me.LabelControl21.Location = New System.Drawing.Point(104, 131)
+        Me.TextEdit9.Size = New System.Drawing.Size(350, 20)
+        Me.LabelControl21.Location = New System.Drawing.Point(69, 393)
         Me.LabelControl21.Name = "LabelControl21"
-        Me.LabelControl21.Size = New System.Drawing.Size(40, 13)
-        Me.LabelControl21.Text = "Freight"
-        Me.LabelControl22.Location = New System.Drawing.Point(266, 109)
+        Me.LabelControl21.Size = New System.Drawing.Size(105, 13)
+        Me.LabelControl21.Text = "Current Stock :"
+        Me.LabelControl22.Location = New System.Drawing.Point(180, 393)
         Me.LabelControl22.Name = "LabelControl22"
-        Me.LabelControl22.Size = New System.Drawing.Size(60, 13)
-        Me.LabelControl22.Text = "Receipt No"
-        Me.LabelControl23.Location = New System.Drawing.Point(6, 89)
+        Me.LabelControl22.Size = New System.Drawing.Size(7, 13)
+        Me.LabelControl22.Text = "0"
+        Me.LabelControl23.Location = New System.Drawing.Point(44, 94)
         Me.LabelControl23.Name = "LabelControl23"
-        Me.LabelControl23.Size = New System.Drawing.Size(138, 13)
-        Me.LabelControl23.Text = "Transport/Courier Name"
+        Me.LabelControl23.Size = New System.Drawing.Size(56, 13)
+        Me.LabelControl23.Text = "Currency"
         Me.DataGridView1.AllowUserToAddRows = False
         Me.DataGridView1.AllowUserToDeleteRows = False
         Me.DataGridView1.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.SlNoCol, Me.ItemCodeCol, Me.ItemNameCol, Me.QtyCol, Me.QtyUnitCol, Me.FreeCol, Me.PriceCol, Me.PriceUnitCol, Me.DisCol, Me.AmountCol, Me.DescriptionCol, Me.VATPerCol, Me.DutyTypeCol, Me.MainUnitCol, Me.PurPerCol, Me.InnerUnitCol, Me.UnitNosCol, Me.DecPlaceCol, Me.UnitTypeCol, Me.ItemIDCol, Me.OldItemIDCol})
@@ -847,7 +845,7 @@ Partial Class PurchaseOrder
         Me.GroupControl2.Controls.Add(Me.TextEdit5)
         Me.GroupControl2.Controls.Add(Me.TextEdit4)
         Me.GroupControl2.Controls.Add(Me.TextEdit3)
-        Me.GroupControl2.Controls.Add(Me.LabelControl16)
+        Me.GroupControl4.Controls.Add(Me.LabelControl16)
         Me.GroupControl2.Controls.Add(Me.LabelControl6)
         Me.GroupControl2.Controls.Add(Me.DateEdit1)
         Me.GroupControl2.Controls.Add(Me.TextEdit2)
@@ -877,10 +875,10 @@ Partial Class PurchaseOrder
         Me.TextEdit3.Location = New System.Drawing.Point(120, 72)
         Me.TextEdit3.Name = "TextEdit3"
         Me.TextEdit3.Size = New System.Drawing.Size(273, 20)
-        Me.LabelControl16.Location = New System.Drawing.Point(158, 140)
+        Me.LabelControl16.Location = New System.Drawing.Point(51, 91)
         Me.LabelControl16.Name = "LabelControl16"
-        Me.LabelControl16.Size = New System.Drawing.Size(24, 13)
-        Me.LabelControl16.Text = "0.00"
+        Me.LabelControl16.Size = New System.Drawing.Size(49, 13)
+        Me.LabelControl16.Text = "Remarks"
         Me.LabelControl6.Location = New System.Drawing.Point(87, 96)
         Me.LabelControl6.Name = "LabelControl6"
         Me.LabelControl6.Size = New System.Drawing.Size(27, 13)
@@ -900,84 +898,82 @@ Partial Class PurchaseOrder
         Me.LabelControl2.Name = "LabelControl2"
         Me.LabelControl2.Size = New System.Drawing.Size(30, 13)
         Me.LabelControl2.Text = "Place"
-        Me.LabelControl4.Location = New System.Drawing.Point(213, 33)
+        Me.LabelControl4.Location = New System.Drawing.Point(225, 33)
         Me.LabelControl4.Name = "LabelControl4"
-        Me.LabelControl4.Size = New System.Drawing.Size(82, 13)
-        Me.LabelControl4.Text = "Purchase Date"
+        Me.LabelControl4.Size = New System.Drawing.Size(70, 13)
+        Me.LabelControl4.Text = "Order Date"
         Me.LabelControl3.Location = New System.Drawing.Point(33, 54)
         Me.LabelControl3.Name = "LabelControl3"
         Me.LabelControl3.Size = New System.Drawing.Size(81, 13)
         Me.LabelControl3.Text = "Supplier Name"
-        Me.LabelControl1.Location = New System.Drawing.Point(23, 33)
+        Me.LabelControl1.Location = New System.Drawing.Point(58, 33)
         Me.LabelControl1.Name = "LabelControl1"
-        Me.LabelControl1.Size = New System.Drawing.Size(91, 13)
-        Me.LabelControl1.Text = "Purchase Ref No"
-        Me.GroupControl3.Controls.Add(Me.TextEdit14)
-        Me.GroupControl3.Controls.Add(Me.TextEdit13)
-        Me.GroupControl3.Controls.Add(Me.TextEdit11)
-        Me.GroupControl3.Controls.Add(Me.LabelControl15)
-        Me.GroupControl3.Controls.Add(Me.LabelControl14)
-        Me.GroupControl3.Controls.Add(Me.LabelControl13)
-        Me.GroupControl3.Controls.Add(Me.LabelControl12)
-        Me.GroupControl3.Controls.Add(Me.LabelControl11)
+        Me.LabelControl1.Size = New System.Drawing.Size(56, 13)
+        Me.LabelControl1.Text = "Order No"
+        Me.GroupControl4.Controls.Add(Me.TextEdit14)
+        Me.GroupControl4.Controls.Add(Me.TextEdit13)
+        Me.GroupControl4.Controls.Add(Me.TextEdit11)
+        Me.GroupControl4.Controls.Add(Me.LabelControl15)
+        Me.GroupControl4.Controls.Add(Me.LabelControl14)
+        Me.GroupControl4.Controls.Add(Me.LabelControl13)
+        Me.GroupControl4.Controls.Add(Me.LabelControl12)
+        Me.GroupControl4.Controls.Add(Me.LabelControl11)
         Me.GroupControl3.Controls.Add(Me.LabelControl10)
         Me.GroupControl3.Controls.Add(Me.LabelControl8)
-        Me.GroupControl3.Controls.Add(Me.LabelControl25)
-        Me.GroupControl3.Controls.Add(Me.LabelControl24)
-        Me.GroupControl3.Controls.Add(Me.TextEdit26)
+        Me.GroupControl4.Controls.Add(Me.LabelControl24)
+        Me.GroupControl4.Controls.Add(Me.TextEdit26)
         Me.GroupControl3.Location = New System.Drawing.Point(460, 23)
         Me.GroupControl3.Name = "GroupControl3"
         Me.GroupControl3.Size = New System.Drawing.Size(476, 159)
         Me.GroupControl3.Text = "Order Details"
-        Me.TextEdit14.EditValue = "0.00"
-        Me.TextEdit14.Location = New System.Drawing.Point(107, 49)
+        Me.TextEdit14.Location = New System.Drawing.Point(106, 67)
         Me.TextEdit14.Name = "TextEdit14"
-        Me.TextEdit14.Size = New System.Drawing.Size(85, 20)
-        Me.TextEdit13.Location = New System.Drawing.Point(259, 133)
+        Me.TextEdit14.Size = New System.Drawing.Size(280, 20)
+        Me.TextEdit13.Location = New System.Drawing.Point(256, 46)
         Me.TextEdit13.Name = "TextEdit13"
-        Me.TextEdit13.Size = New System.Drawing.Size(147, 20)
-        Me.TextEdit11.Location = New System.Drawing.Point(259, 112)
+        Me.TextEdit13.Size = New System.Drawing.Size(130, 20)
+        Me.TextEdit11.Location = New System.Drawing.Point(256, 25)
         Me.TextEdit11.Name = "TextEdit11"
-        Me.TextEdit11.Size = New System.Drawing.Size(147, 20)
-        Me.LabelControl15.Location = New System.Drawing.Point(212, 136)
+        Me.TextEdit11.Size = New System.Drawing.Size(130, 20)
+        Me.LabelControl15.Location = New System.Drawing.Point(9, 70)
         Me.LabelControl15.Name = "LabelControl15"
-        Me.LabelControl15.Size = New System.Drawing.Size(45, 13)
-        Me.LabelControl15.Text = "DC Date"
-        Me.LabelControl14.Location = New System.Drawing.Point(62, 136)
+        Me.LabelControl15.Size = New System.Drawing.Size(91, 13)
+        Me.LabelControl15.Text = "Payment Terms"
+        Me.LabelControl14.Location = New System.Drawing.Point(194, 49)
         Me.LabelControl14.Name = "LabelControl14"
-        Me.LabelControl14.Size = New System.Drawing.Size(38, 13)
-        Me.LabelControl14.Text = "DC Nos"
-        Me.LabelControl13.Location = New System.Drawing.Point(212, 115)
+        Me.LabelControl14.Size = New System.Drawing.Size(56, 13)
+        Me.LabelControl14.Text = "Delivery"
+        Me.LabelControl13.Location = New System.Drawing.Point(51, 49)
         Me.LabelControl13.Name = "LabelControl13"
-        Me.LabelControl13.Size = New System.Drawing.Size(45, 13)
-        Me.LabelControl13.Text = "PO Date"
-        Me.LabelControl12.Location = New System.Drawing.Point(62, 115)
+        Me.LabelControl13.Size = New System.Drawing.Size(49, 13)
+        Me.LabelControl13.Text = "Freight"
+        Me.LabelControl12.Location = New System.Drawing.Point(229, 28)
         Me.LabelControl12.Name = "LabelControl12"
-        Me.LabelControl12.Size = New System.Drawing.Size(38, 13)
-        Me.LabelControl12.Text = "PO Nos"
-        Me.LabelControl11.Location = New System.Drawing.Point(210, 94)
+        Me.LabelControl12.Size = New System.Drawing.Size(21, 13)
+        Me.LabelControl12.Text = "Tax"
+        Me.LabelControl11.Location = New System.Drawing.Point(65, 28)
         Me.LabelControl11.Name = "LabelControl11"
-        Me.LabelControl11.Size = New System.Drawing.Size(47, 13)
-        Me.LabelControl11.Text = "Bill Type"
-        Me.LabelControl10.Location = New System.Drawing.Point(6, 73)
+        Me.LabelControl11.Size = New System.Drawing.Size(35, 13)
+        Me.LabelControl11.Text = "Price"
+        Me.LabelControl10.Location = New System.Drawing.Point(37, 73)
         Me.LabelControl10.Name = "LabelControl10"
-        Me.LabelControl10.Size = New System.Drawing.Size(94, 13)
-        Me.LabelControl10.Text = "Purchase Ledger"
-        Me.LabelControl8.Location = New System.Drawing.Point(33, 94)
+        Me.LabelControl10.Size = New System.Drawing.Size(63, 13)
+        Me.LabelControl10.Text = "Reference"
+        Me.LabelControl8.Location = New System.Drawing.Point(37, 31)
         Me.LabelControl8.Name = "LabelControl8"
-        Me.LabelControl8.Size = New System.Drawing.Size(67, 13)
-        Me.LabelControl8.Text = "Credit/Cash"
+        Me.LabelControl8.Size = New System.Drawing.Size(63, 13)
+        Me.LabelControl8.Text = "Kind Attn"
         Me.LabelControl25.Location = New System.Drawing.Point(18, 31)
         Me.LabelControl25.Name = "LabelControl25"
         Me.LabelControl25.Size = New System.Drawing.Size(82, 13)
         Me.LabelControl25.Text = "Supplier Bill No"
-        Me.LabelControl24.Location = New System.Drawing.Point(233, 31)
+        Me.LabelControl24.Location = New System.Drawing.Point(44, 133)
         Me.LabelControl24.Name = "LabelControl24"
-        Me.LabelControl24.Size = New System.Drawing.Size(46, 13)
-        Me.LabelControl24.Text = "Bill Date"
-        Me.TextEdit26.Location = New System.Drawing.Point(107, 28)
+        Me.LabelControl24.Size = New System.Drawing.Size(56, 13)
+        Me.LabelControl24.Text = "Order By"
+        Me.TextEdit26.Location = New System.Drawing.Point(106, 130)
         Me.TextEdit26.Name = "TextEdit26"
-        Me.TextEdit26.Size = New System.Drawing.Size(110, 20)
+        Me.TextEdit26.Size = New System.Drawing.Size(280, 20)
         Me.LabelControl35.Location = New System.Drawing.Point(180, 376)
         Me.LabelControl35.Name = "LabelControl35"
         Me.LabelControl35.Size = New System.Drawing.Size(7, 13)
@@ -986,17 +982,17 @@ Partial Class PurchaseOrder
         Me.LabelControl34.Name = "LabelControl34"
         Me.LabelControl34.Size = New System.Drawing.Size(165, 13)
         Me.LabelControl34.Text = "Last Supplier Purchase Price :"
-        Me.ComboBoxEdit1.Location = New System.Drawing.Point(236, 27)
         Me.ComboBoxEdit1.Name = "ComboBoxEdit1"
         Me.ComboBoxEdit1.Size = New System.Drawing.Size(90, 20)
+        Me.ComboBoxEdit1.Location = New System.Drawing.Point(347, 27)
         Me.TAPartyMastQuery.ClearBeforeFill = True
         Me.TAItemMaster.ClearBeforeFill = True
         Me.TALedMastQuery.ClearBeforeFill = True
         Me.ToolStripButton5.Name = "ToolStripButton5"
         Me.ToolStripButton5.Text = "Print"
         Me.TextEdit16.Name = "TextEdit16"
-        Me.TextEdit16.Location = New System.Drawing.Point(Me.TextEdit15.Left + 0, Me.TextEdit15.Top + 26)
-        Me.TextEdit16.Size = Me.TextEdit15.Size
+        Me.TextEdit16.Location = New System.Drawing.Point(106, 109)
+        Me.TextEdit16.Size = New System.Drawing.Size(280, 20)
         Me.GroupControl4.Controls.Add(Me.TextEdit16)
         Me.Controls.Add(Me.ComboBoxEdit1)
         Me.Controls.Add(Me.GroupControl1)
@@ -1004,6 +1000,7 @@ Partial Class PurchaseOrder
         Me.Controls.Add(Me.StatusStrip1)
         Me.Controls.Add(Me.MenuStrip1)
         Me.MainMenuStrip = Me.MenuStrip1
+        Me.ClientSize = New System.Drawing.Size(941, 683)
         Me.Name = "PurchaseOrder"
         Me.Text = "Purchase Order"
     End Sub

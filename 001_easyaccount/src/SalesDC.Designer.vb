@@ -297,7 +297,6 @@ Partial Class SalesDC
         Me.GroupControl1.Controls.Add(Me.GroupControl7)
         Me.GroupControl1.Controls.Add(Me.GodownMastDataGridView)
         Me.GroupControl1.Controls.Add(Me.PartyMastQueryDataGridView)
-        Me.GroupControl1.Controls.Add(Me.GroupControl4)
         Me.GroupControl1.Controls.Add(Me.DGVPurBillDetailDesc)
         Me.GroupControl1.Controls.Add(Me.GroupControl10)
         Me.GroupControl1.Controls.Add(Me.DGVSalesItems)
@@ -314,6 +313,7 @@ Partial Class SalesDC
         Me.GroupControl1.Controls.Add(Me.TextEdit20)
         Me.GroupControl1.Controls.Add(Me.TextEdit19)
         Me.GroupControl1.Controls.Add(Me.TextEdit18)
+        Me.GroupControl1.Controls.Add(Me.ComboBoxEdit7)
         Me.GroupControl1.Controls.Add(Me.DataGridView1)
         Me.GroupControl1.Controls.Add(Me.GroupControl2)
         Me.GroupControl1.Controls.Add(Me.GroupControl3)
@@ -338,6 +338,7 @@ Partial Class SalesDC
         Me.TextBox2.ScrollBars = System.Windows.Forms.ScrollBars.Both
         Me.TextBox2.Size = New System.Drawing.Size(614, 299)
         Me.GroupControl7.Controls.Add(Me.PopupContainerEdit2)
+        Me.GroupControl7.Controls.Add(Me.GroupControl4)
         Me.GroupControl7.Controls.Add(Me.DateEdit5)
         Me.GroupControl7.Controls.Add(Me.DateEdit6)
         Me.GroupControl7.Controls.Add(Me.DataGridView3)
@@ -491,67 +492,66 @@ Partial Class SalesDC
         Me.PartyMastQueryBindingSource.DataMember = "PartyMastQuery"
         Me.PartyMastQueryBindingSource.DataSource = Me.EasyaccountDataSet
         Me.EasyaccountDataSet.DataSetName = "easyaccountDataSet"
-        Me.GroupControl4.Controls.Add(Me.ComboBoxEdit21)
-        Me.GroupControl4.Location = New System.Drawing.Point(645, 187)
+        Me.GroupControl6.Controls.Add(Me.ComboBoxEdit21)
+        Me.GroupControl4.Location = New System.Drawing.Point(2, 47)
         Me.GroupControl4.Name = "GroupControl4"
-        Me.GroupControl4.Size = New System.Drawing.Size(263, 44)
-        Me.GroupControl4.Text = "Godown Name"
+        Me.GroupControl4.Size = New System.Drawing.Size(791, 446)
         Me.GroupControl4.Visible = False
         Me.ComboBoxEdit21.Dock = System.Windows.Forms.DockStyle.Fill
         Me.ComboBoxEdit21.Location = New System.Drawing.Point(2, 22)
         Me.ComboBoxEdit21.Name = "ComboBoxEdit21"
         Me.ComboBoxEdit21.Size = New System.Drawing.Size(259, 20)
-        Me.ComboBoxEdit18.Location = New System.Drawing.Point(109, 7)
+        Me.ComboBoxEdit18.Location = New System.Drawing.Point(2, 22)
         Me.ComboBoxEdit18.Name = "ComboBoxEdit18"
-        Me.ComboBoxEdit18.Size = New System.Drawing.Size(239, 20)
-        Me.ComboBoxEdit1.Location = New System.Drawing.Point(109, 28)
+        Me.ComboBoxEdit18.Size = New System.Drawing.Size(236, 20)
         Me.ComboBoxEdit1.Name = "ComboBoxEdit1"
-        Me.ComboBoxEdit1.Size = New System.Drawing.Size(215, 20)
+        Me.ComboBoxEdit1.Size = New System.Drawing.Size(90, 20)
+        Me.ComboBoxEdit1.Location = New System.Drawing.Point(581, 27)
         Me.LabelControl26.Location = New System.Drawing.Point(22, 31)
         Me.LabelControl26.Name = "LabelControl26"
         Me.LabelControl26.Size = New System.Drawing.Size(81, 13)
         Me.LabelControl26.Text = "Sales Ex Name"
-        Me.TextEdit15.EditValue = "0.00"
-        Me.TextEdit15.Location = New System.Drawing.Point(122, 28)
+        Me.TextEdit15.Location = New System.Drawing.Point(120, 30)
         Me.TextEdit15.Name = "TextEdit15"
-        Me.TextEdit15.Size = New System.Drawing.Size(90, 20)
-        Me.TextEdit8.Location = New System.Drawing.Point(147, 14)
+        Me.TextEdit15.Size = New System.Drawing.Size(80, 20)
+        Me.TextEdit8.Location = New System.Drawing.Point(166, 395)
         Me.TextEdit8.Name = "TextEdit8"
-        Me.TextEdit8.Size = New System.Drawing.Size(238, 20)
-        Me.LabelControl22.Location = New System.Drawing.Point(224, 38)
+        Me.TextEdit8.Size = New System.Drawing.Size(250, 20)
+        Me.LabelControl22.Location = New System.Drawing.Point(69, 440)
         Me.LabelControl22.Name = "LabelControl22"
-        Me.LabelControl22.Size = New System.Drawing.Size(80, 13)
+        Me.LabelControl22.Size = New System.Drawing.Size(91, 13)
         Me.LabelControl22.Text = "LR/Receipt No"
-        Me.LabelControl27.Location = New System.Drawing.Point(84, 38)
+        Me.LabelControl27.Location = New System.Drawing.Point(90, 419)
         Me.LabelControl27.Name = "LabelControl27"
-        Me.LabelControl27.Size = New System.Drawing.Size(57, 13)
+        Me.LabelControl27.Size = New System.Drawing.Size(70, 13)
         Me.LabelControl27.Text = "Vehicle No"
-        Me.LabelControl21.Location = New System.Drawing.Point(264, 59)
+        Me.LabelControl21.Location = New System.Drawing.Point(111, 461)
         Me.LabelControl21.Name = "LabelControl21"
-        Me.LabelControl21.Size = New System.Drawing.Size(40, 13)
+        Me.LabelControl21.Size = New System.Drawing.Size(49, 13)
         Me.LabelControl21.Text = "Freight"
-        Me.TextEdit9.Location = New System.Drawing.Point(147, 35)
+        Me.TextEdit9.Location = New System.Drawing.Point(166, 416)
         Me.TextEdit9.Name = "TextEdit9"
-        Me.TextEdit9.Size = New System.Drawing.Size(73, 20)
-        Me.LabelControl9.Location = New System.Drawing.Point(55, 122)
+        Me.TextEdit9.Size = New System.Drawing.Size(120, 20)
+        Me.LabelControl9.Location = New System.Drawing.Point(455, 398)
         Me.LabelControl9.Name = "LabelControl9"
-        Me.LabelControl9.Size = New System.Drawing.Size(86, 13)
+        Me.LabelControl9.Size = New System.Drawing.Size(105, 13)
         Me.LabelControl9.Text = "Packing Details"
-        Me.TextEdit1.Location = New System.Drawing.Point(147, 119)
+        Me.TextEdit1.Location = New System.Drawing.Point(106, 70)
         Me.TextEdit1.Name = "TextEdit1"
-        Me.TextEdit1.Size = New System.Drawing.Size(238, 20)
+        Me.TextEdit1.Size = New System.Drawing.Size(350, 20)
         Me.ComboBoxEdit7.EditValue = "None"
         Me.ComboBoxEdit7.Location = New System.Drawing.Point(306, 56)
         Me.ComboBoxEdit7.Name = "ComboBoxEdit7"
+        Me.ComboBoxEdit7.Visible = False
         Me.ComboBoxEdit7.Properties.Items.AddRange(New Object() {"Paid", "To Pay", "None"})
         Me.ComboBoxEdit7.Size = New System.Drawing.Size(79, 20)
-        Me.LabelControl23.Location = New System.Drawing.Point(3, 17)
+        Me.LabelControl23.Location = New System.Drawing.Point(6, 398)
         Me.LabelControl23.Name = "LabelControl23"
-        Me.LabelControl23.Size = New System.Drawing.Size(138, 13)
+        Me.LabelControl23.Size = New System.Drawing.Size(154, 13)
         Me.LabelControl23.Text = "Transport/Courier Name"
-        Me.TextEdit7.Location = New System.Drawing.Point(306, 35)
+        Me.TextEdit7.Location = New System.Drawing.Point(106, 28)
         Me.TextEdit7.Name = "TextEdit7"
-        Me.TextEdit7.Size = New System.Drawing.Size(79, 20)
+        Me.TextEdit7.Size = New System.Drawing.Size(120, 20)
         Me.DGVPurBillDetailDesc.AllowUserToAddRows = False
         Me.DGVPurBillDetailDesc.AllowUserToDeleteRows = False
         Me.DGVPurBillDetailDesc.AutoGenerateColumns = False
@@ -589,10 +589,10 @@ Partial Class SalesDC
         Me.GroupControl10.Size = New System.Drawing.Size(240, 44)
         Me.GroupControl10.Text = "Item Description"
         Me.GroupControl10.Visible = False
-        Me.SimpleButton5.Location = New System.Drawing.Point(287, 89)
+        Me.SimpleButton5.Location = New System.Drawing.Point(58, 0)
         Me.SimpleButton5.Name = "SimpleButton5"
-        Me.SimpleButton5.Size = New System.Drawing.Size(90, 20)
-        Me.SimpleButton5.Text = "Clear All Data"
+        Me.SimpleButton5.Size = New System.Drawing.Size(47, 19)
+        Me.SimpleButton5.Text = "Print"
         Me.DGVSalesItems.AllowUserToAddRows = False
         Me.DGVSalesItems.AllowUserToDeleteRows = False
         Me.DGVSalesItems.AutoGenerateColumns = False
@@ -625,10 +625,10 @@ Partial Class SalesDC
         Me.SalesOrdIDCol2.Visible = False
         Me.SalesOrderSelDetailBindingSource.DataMember = "SalesOrderSelDetail"
         Me.SalesOrderSelDetailBindingSource.DataSource = Me.EasyaccountDataSet1
-        Me.GroupControl6.Location = New System.Drawing.Point(12, 264)
+        Me.GroupControl6.Location = New System.Drawing.Point(645, 187)
         Me.GroupControl6.Name = "GroupControl6"
-        Me.GroupControl6.Size = New System.Drawing.Size(290, 92)
-        Me.GroupControl6.Text = "Additional Details"
+        Me.GroupControl6.Size = New System.Drawing.Size(263, 44)
+        Me.GroupControl6.Text = "Godown Name"
         Me.GroupControl6.Visible = False
         Me.LabelControl29.Location = New System.Drawing.Point(154, 374)
         Me.LabelControl29.Name = "LabelControl29"
@@ -812,10 +812,9 @@ Partial Class SalesDC
         Me.GroupControl2.Controls.Add(Me.TextEdit2)
         Me.GroupControl2.Controls.Add(Me.LabelControl5)
         Me.GroupControl2.Controls.Add(Me.LabelControl2)
-        Me.GroupControl2.Controls.Add(Me.LabelControl4)
+        Me.GroupControl1.Controls.Add(Me.LabelControl4)
         Me.GroupControl2.Controls.Add(Me.LabelControl3)
         Me.GroupControl2.Controls.Add(Me.LabelControl1)
-        Me.GroupControl2.Controls.Add(Me.LabelControl25)
         Me.GroupControl2.Controls.Add(Me.LabelControl24)
         Me.GroupControl2.Location = New System.Drawing.Point(5, 23)
         Me.GroupControl2.Name = "GroupControl2"
@@ -856,30 +855,30 @@ Partial Class SalesDC
         Me.LabelControl2.Name = "LabelControl2"
         Me.LabelControl2.Size = New System.Drawing.Size(30, 13)
         Me.LabelControl2.Text = "Place"
-        Me.LabelControl4.Location = New System.Drawing.Point(216, 33)
+        Me.LabelControl4.Location = New System.Drawing.Point(350, 374)
         Me.LabelControl4.Name = "LabelControl4"
-        Me.LabelControl4.Size = New System.Drawing.Size(73, 13)
-        Me.LabelControl4.Text = "Sale Bill Date"
+        Me.LabelControl4.Size = New System.Drawing.Size(24, 13)
+        Me.LabelControl4.Text = "0.00"
         Me.LabelControl3.Location = New System.Drawing.Point(24, 54)
         Me.LabelControl3.Name = "LabelControl3"
         Me.LabelControl3.Size = New System.Drawing.Size(90, 13)
         Me.LabelControl3.Text = "Customer Name"
-        Me.LabelControl1.Location = New System.Drawing.Point(48, 33)
+        Me.LabelControl1.Location = New System.Drawing.Point(51, 33)
         Me.LabelControl1.Name = "LabelControl1"
-        Me.LabelControl1.Size = New System.Drawing.Size(66, 13)
-        Me.LabelControl1.Text = "Sales Bill No"
+        Me.LabelControl1.Size = New System.Drawing.Size(63, 13)
+        Me.LabelControl1.Text = "DC Ref No"
         Me.LabelControl25.Location = New System.Drawing.Point(352, 121)
         Me.LabelControl25.Name = "LabelControl25"
         Me.LabelControl25.Size = New System.Drawing.Size(24, 13)
         Me.LabelControl25.Text = "0.00"
-        Me.LabelControl24.Location = New System.Drawing.Point(124, 121)
+        Me.LabelControl24.Location = New System.Drawing.Point(263, 33)
         Me.LabelControl24.Name = "LabelControl24"
-        Me.LabelControl24.Size = New System.Drawing.Size(24, 13)
-        Me.LabelControl24.Text = "0.00"
+        Me.LabelControl24.Size = New System.Drawing.Size(28, 13)
+        Me.LabelControl24.Text = "Date"
         Me.GroupControl3.Controls.Add(Me.CheckedComboBoxEdit1)
         Me.GroupControl3.Controls.Add(Me.TextEdit11)
-        Me.GroupControl3.Controls.Add(Me.LabelControl15)
-        Me.GroupControl3.Controls.Add(Me.LabelControl14)
+        Me.GroupControl1.Controls.Add(Me.LabelControl15)
+        Me.GroupControl1.Controls.Add(Me.LabelControl14)
         Me.GroupControl3.Controls.Add(Me.LabelControl13)
         Me.GroupControl3.Controls.Add(Me.LabelControl12)
         Me.GroupControl3.Controls.Add(Me.LabelControl11)
@@ -889,44 +888,45 @@ Partial Class SalesDC
         Me.GroupControl3.Name = "GroupControl3"
         Me.GroupControl3.Size = New System.Drawing.Size(476, 142)
         Me.GroupControl3.Text = "DC Details"
-        Me.TextEdit10.Location = New System.Drawing.Point(2, 1)
+        Me.TextEdit10.Location = New System.Drawing.Point(566, 416)
         Me.TextEdit10.Name = "TextEdit10"
-        Me.TextEdit10.Size = New System.Drawing.Size(134, 20)
+        Me.TextEdit10.Size = New System.Drawing.Size(300, 20)
         Me.CheckedComboBoxEdit1.EditValue = ""
-        Me.CheckedComboBoxEdit1.Location = New System.Drawing.Point(107, 88)
+        Me.CheckedComboBoxEdit1.Location = New System.Drawing.Point(106, 70)
         Me.CheckedComboBoxEdit1.Name = "CheckedComboBoxEdit1"
-        Me.CheckedComboBoxEdit1.Size = New System.Drawing.Size(137, 20)
-        Me.TextEdit11.Location = New System.Drawing.Point(297, 88)
+        Me.CheckedComboBoxEdit1.Visible = False
+        Me.CheckedComboBoxEdit1.Size = New System.Drawing.Size(350, 20)
+        Me.TextEdit11.Location = New System.Drawing.Point(106, 91)
         Me.TextEdit11.Name = "TextEdit11"
-        Me.TextEdit11.Size = New System.Drawing.Size(148, 20)
-        Me.LabelControl15.Location = New System.Drawing.Point(250, 112)
+        Me.TextEdit11.Size = New System.Drawing.Size(200, 20)
+        Me.LabelControl15.Location = New System.Drawing.Point(239, 374)
         Me.LabelControl15.Name = "LabelControl15"
-        Me.LabelControl15.Size = New System.Drawing.Size(45, 13)
-        Me.LabelControl15.Text = "DC Date"
-        Me.LabelControl14.Location = New System.Drawing.Point(62, 112)
+        Me.LabelControl15.Size = New System.Drawing.Size(105, 13)
+        Me.LabelControl15.Text = "Purchase Rate :"
+        Me.LabelControl14.Location = New System.Drawing.Point(511, 419)
         Me.LabelControl14.Name = "LabelControl14"
-        Me.LabelControl14.Size = New System.Drawing.Size(38, 13)
-        Me.LabelControl14.Text = "DC Nos"
-        Me.LabelControl13.Location = New System.Drawing.Point(250, 91)
+        Me.LabelControl14.Size = New System.Drawing.Size(49, 13)
+        Me.LabelControl14.Text = "Remarks"
+        Me.LabelControl13.Location = New System.Drawing.Point(65, 94)
         Me.LabelControl13.Name = "LabelControl13"
-        Me.LabelControl13.Size = New System.Drawing.Size(45, 13)
-        Me.LabelControl13.Text = "PO Date"
-        Me.LabelControl12.Location = New System.Drawing.Point(4, 91)
+        Me.LabelControl13.Size = New System.Drawing.Size(35, 13)
+        Me.LabelControl13.Text = "DC By"
+        Me.LabelControl12.Location = New System.Drawing.Point(58, 73)
         Me.LabelControl12.Name = "LabelControl12"
-        Me.LabelControl12.Size = New System.Drawing.Size(96, 13)
-        Me.LabelControl12.Text = "Customer PO Nos"
-        Me.LabelControl11.Location = New System.Drawing.Point(209, 49)
+        Me.LabelControl12.Size = New System.Drawing.Size(42, 13)
+        Me.LabelControl12.Text = "PO Nos"
+        Me.LabelControl11.Location = New System.Drawing.Point(51, 52)
         Me.LabelControl11.Name = "LabelControl11"
-        Me.LabelControl11.Size = New System.Drawing.Size(47, 13)
-        Me.LabelControl11.Text = "Bill Type"
-        Me.LabelControl10.Location = New System.Drawing.Point(28, 28)
+        Me.LabelControl11.Size = New System.Drawing.Size(49, 13)
+        Me.LabelControl11.Text = "DC Type"
+        Me.LabelControl10.Location = New System.Drawing.Point(251, 31)
         Me.LabelControl10.Name = "LabelControl10"
-        Me.LabelControl10.Size = New System.Drawing.Size(72, 13)
-        Me.LabelControl10.Text = "Sales Ledger"
-        Me.LabelControl8.Location = New System.Drawing.Point(33, 49)
+        Me.LabelControl10.Size = New System.Drawing.Size(49, 13)
+        Me.LabelControl10.Text = "DC Date"
+        Me.LabelControl8.Location = New System.Drawing.Point(65, 31)
         Me.LabelControl8.Name = "LabelControl8"
-        Me.LabelControl8.Size = New System.Drawing.Size(67, 13)
-        Me.LabelControl8.Text = "Credit/Cash"
+        Me.LabelControl8.Size = New System.Drawing.Size(35, 13)
+        Me.LabelControl8.Text = "DC No"
         Me.TAPartyMastQuery.ClearBeforeFill = True
         Me.TAItemMaster.ClearBeforeFill = True
         Me.TASalesOrderSelDetail.ClearBeforeFill = True
@@ -949,56 +949,56 @@ Partial Class SalesDC
         Me.PurDCIDCol.Visible = False
         Me.ToolStripSeparator11.Name = "ToolStripSeparator11"
         Me.DateEdit2.Name = "DateEdit2"
-        Me.DateEdit2.Location = New System.Drawing.Point(Me.TextEdit7.Left + 110, Me.TextEdit7.Top + 0)
-        Me.DateEdit2.Size = Me.TextEdit7.Size
+        Me.DateEdit2.Location = New System.Drawing.Point(306, 28)
+        Me.DateEdit2.Size = New System.Drawing.Size(100, 20)
         Me.TextEdit25.Name = "TextEdit25"
-        Me.TextEdit25.Location = New System.Drawing.Point(Me.TextEdit8.Left + 160, Me.TextEdit8.Top + 0)
-        Me.TextEdit25.Size = Me.TextEdit8.Size
+        Me.TextEdit25.Location = New System.Drawing.Point(566, 395)
+        Me.TextEdit25.Size = New System.Drawing.Size(300, 20)
         Me.TextEdit24.Name = "TextEdit24"
-        Me.TextEdit24.Location = New System.Drawing.Point(Me.TextEdit9.Left + 270, Me.TextEdit9.Top + 0)
-        Me.TextEdit24.Size = Me.TextEdit9.Size
+        Me.TextEdit24.Location = New System.Drawing.Point(166, 437)
+        Me.TextEdit24.Size = New System.Drawing.Size(120, 20)
         Me.ComboBoxEdit5.Name = "ComboBoxEdit5"
-        Me.ComboBoxEdit5.Location = New System.Drawing.Point(Me.TextEdit9.Left + 160, Me.TextEdit9.Top + 0)
-        Me.ComboBoxEdit5.Size = Me.TextEdit9.Size
+        Me.ComboBoxEdit5.Location = New System.Drawing.Point(166, 458)
+        Me.ComboBoxEdit5.Size = New System.Drawing.Size(100, 20)
         Me.ComboBoxEdit5.Properties.Items.AddRange(New Object() {"Paid", "To Pay", "None"})
         Me.ComboBoxEdit6.Name = "ComboBoxEdit6"
-        Me.ComboBoxEdit6.Location = New System.Drawing.Point(Me.TextEdit7.Left + 220, Me.TextEdit7.Top + 0)
-        Me.ComboBoxEdit6.Size = Me.TextEdit7.Size
+        Me.ComboBoxEdit6.Location = New System.Drawing.Point(106, 49)
+        Me.ComboBoxEdit6.Size = New System.Drawing.Size(120, 20)
         Me.ComboBoxEdit6.Properties.Items.AddRange(New Object() {"Direct DC", "PO DC"})
         Me.ToolStripMenuItem2.Name = "ToolStripMenuItem2"
         Me.ToolStripMenuItem2.Text = "Print"
         Me.ToolStripLabel1.Name = "ToolStripLabel1"
         Me.ToolStripLabel1.Text = "Open Sales DC"
         Me.ToolStripSeparator2.Name = "ToolStripSeparator2"
+        Me.ToolStripSeparator2.Margin = New System.Windows.Forms.Padding(94, 0, 0, 0)
         Me.ToolStripSeparator3.Name = "ToolStripSeparator3"
-        Me.Controls.Add(Me.DateEdit2)
-        Me.Controls.Add(Me.TextEdit25)
-        Me.Controls.Add(Me.TextEdit24)
-        Me.Controls.Add(Me.ComboBoxEdit5)
-        Me.Controls.Add(Me.ComboBoxEdit6)
+        Me.GroupControl3.Controls.Add(Me.DateEdit2)
+        Me.GroupControl1.Controls.Add(Me.TextEdit25)
+        Me.GroupControl1.Controls.Add(Me.TextEdit24)
+        Me.GroupControl1.Controls.Add(Me.ComboBoxEdit5)
+        Me.GroupControl3.Controls.Add(Me.ComboBoxEdit6)
+        Me.Controls.Add(Me.ComboBoxEdit1)
         Me.Controls.Add(Me.GroupControl1)
         Me.Controls.Add(Me.ToolStrip1)
         Me.Controls.Add(Me.StatusStrip1)
         Me.Controls.Add(Me.MenuStrip1)
         Me.MainMenuStrip = Me.MenuStrip1
-        Me.Controls.Add(Me.ComboBoxEdit18)
-        Me.Controls.Add(Me.ComboBoxEdit1)
-        Me.Controls.Add(Me.LabelControl26)
-        Me.Controls.Add(Me.TextEdit15)
-        Me.Controls.Add(Me.TextEdit8)
-        Me.Controls.Add(Me.LabelControl22)
-        Me.Controls.Add(Me.LabelControl27)
-        Me.Controls.Add(Me.LabelControl21)
-        Me.Controls.Add(Me.TextEdit9)
-        Me.Controls.Add(Me.LabelControl9)
-        Me.Controls.Add(Me.TextEdit1)
-        Me.Controls.Add(Me.ComboBoxEdit7)
-        Me.Controls.Add(Me.LabelControl23)
-        Me.Controls.Add(Me.TextEdit7)
-        Me.Controls.Add(Me.SimpleButton3)
-        Me.Controls.Add(Me.TextBox1)
-        Me.Controls.Add(Me.SimpleButton5)
-        Me.Controls.Add(Me.TextEdit10)
+        Me.GroupControl10.Controls.Add(Me.ComboBoxEdit18)
+        Me.GroupControl2.Controls.Add(Me.TextEdit15)
+        Me.GroupControl1.Controls.Add(Me.TextEdit8)
+        Me.GroupControl1.Controls.Add(Me.LabelControl22)
+        Me.GroupControl1.Controls.Add(Me.LabelControl27)
+        Me.GroupControl1.Controls.Add(Me.LabelControl21)
+        Me.GroupControl1.Controls.Add(Me.TextEdit9)
+        Me.GroupControl1.Controls.Add(Me.LabelControl9)
+        Me.GroupControl3.Controls.Add(Me.TextEdit1)
+        Me.GroupControl1.Controls.Add(Me.LabelControl23)
+        Me.GroupControl3.Controls.Add(Me.TextEdit7)
+        Me.GroupControl4.Controls.Add(Me.SimpleButton3)
+        Me.GroupControl4.Controls.Add(Me.TextBox1)
+        Me.GroupControl11.Controls.Add(Me.SimpleButton5)
+        Me.GroupControl1.Controls.Add(Me.TextEdit10)
+        Me.ClientSize = New System.Drawing.Size(980, 665)
         Me.Name = "SalesDC"
         Me.Text = "Sales DC"
     End Sub

@@ -509,59 +509,54 @@ Partial Class SalesOrder
         Me.PartyMastQueryBindingSource.DataMember = "PartyMastQuery"
         Me.PartyMastQueryBindingSource.DataSource = Me.EasyaccountDataSet
         Me.EasyaccountDataSet.DataSetName = "easyaccountDataSet"
-        Me.GroupControl4.Location = New System.Drawing.Point(645, 187)
+        Me.GroupControl4.Location = New System.Drawing.Point(5, 410)
         Me.GroupControl4.Name = "GroupControl4"
-        Me.GroupControl4.Size = New System.Drawing.Size(263, 44)
-        Me.GroupControl4.Text = "Godown Name"
-        Me.GroupControl4.Visible = False
-        Me.ComboBoxEdit1.Location = New System.Drawing.Point(109, 28)
+        Me.GroupControl4.Size = New System.Drawing.Size(435, 178)
+        Me.GroupControl4.Text = "Terms && Conditions"
         Me.ComboBoxEdit1.Name = "ComboBoxEdit1"
-        Me.ComboBoxEdit1.Size = New System.Drawing.Size(215, 20)
-        Me.LabelControl26.Location = New System.Drawing.Point(22, 31)
+        Me.ComboBoxEdit1.Size = New System.Drawing.Size(90, 20)
+        Me.ComboBoxEdit1.Location = New System.Drawing.Point(797, 27)
+        Me.LabelControl26.Location = New System.Drawing.Point(9, 28)
         Me.LabelControl26.Name = "LabelControl26"
-        Me.LabelControl26.Size = New System.Drawing.Size(81, 13)
+        Me.LabelControl26.Size = New System.Drawing.Size(91, 13)
         Me.LabelControl26.Text = "Sales Ex Name"
-        Me.TextEdit16.EditValue = "0.00"
-        Me.TextEdit16.Location = New System.Drawing.Point(122, 49)
+        Me.TextEdit16.Location = New System.Drawing.Point(106, 130)
         Me.TextEdit16.Name = "TextEdit16"
-        Me.TextEdit16.Size = New System.Drawing.Size(89, 20)
-        Me.TextEdit15.EditValue = "0.00"
-        Me.TextEdit15.Location = New System.Drawing.Point(122, 28)
+        Me.TextEdit16.Size = New System.Drawing.Size(321, 20)
+        Me.TextEdit15.Location = New System.Drawing.Point(106, 109)
         Me.TextEdit15.Name = "TextEdit15"
-        Me.TextEdit15.Size = New System.Drawing.Size(90, 20)
-        Me.TextEdit8.Location = New System.Drawing.Point(147, 14)
+        Me.TextEdit15.Size = New System.Drawing.Size(321, 20)
+        Me.TextEdit8.Location = New System.Drawing.Point(106, 49)
         Me.TextEdit8.Name = "TextEdit8"
-        Me.TextEdit8.Size = New System.Drawing.Size(238, 20)
-        Me.LabelControl22.Location = New System.Drawing.Point(224, 38)
+        Me.TextEdit8.Size = New System.Drawing.Size(350, 20)
+        Me.LabelControl22.Location = New System.Drawing.Point(42, 39)
         Me.LabelControl22.Name = "LabelControl22"
-        Me.LabelControl22.Size = New System.Drawing.Size(80, 13)
-        Me.LabelControl22.Text = "LR/Receipt No"
-        Me.LabelControl21.Location = New System.Drawing.Point(264, 59)
+        Me.LabelControl22.Size = New System.Drawing.Size(56, 13)
+        Me.LabelControl22.Text = "Order No"
+        Me.LabelControl21.Location = New System.Drawing.Point(7, 13)
         Me.LabelControl21.Name = "LabelControl21"
-        Me.LabelControl21.Size = New System.Drawing.Size(40, 13)
-        Me.LabelControl21.Text = "Freight"
-        Me.TextEdit9.Location = New System.Drawing.Point(147, 35)
+        Me.LabelControl21.Size = New System.Drawing.Size(91, 13)
+        Me.LabelControl21.Text = "Customer Name"
+        Me.TextEdit9.Location = New System.Drawing.Point(106, 70)
         Me.TextEdit9.Name = "TextEdit9"
-        Me.TextEdit9.Size = New System.Drawing.Size(73, 20)
-        Me.LabelControl9.Location = New System.Drawing.Point(55, 122)
+        Me.TextEdit9.Size = New System.Drawing.Size(350, 20)
+        Me.LabelControl9.Location = New System.Drawing.Point(51, 52)
         Me.LabelControl9.Name = "LabelControl9"
-        Me.LabelControl9.Size = New System.Drawing.Size(86, 13)
-        Me.LabelControl9.Text = "Packing Details"
-        Me.ComboBoxEdit7.EditValue = "None"
-        Me.ComboBoxEdit7.Location = New System.Drawing.Point(306, 56)
+        Me.LabelControl9.Size = New System.Drawing.Size(49, 13)
+        Me.LabelControl9.Text = "Subject"
+        Me.ComboBoxEdit7.Location = New System.Drawing.Point(106, 25)
         Me.ComboBoxEdit7.Name = "ComboBoxEdit7"
-        Me.ComboBoxEdit7.Properties.Items.AddRange(New Object() {"Paid", "To Pay", "None"})
-        Me.ComboBoxEdit7.Size = New System.Drawing.Size(79, 20)
-        Me.TextEdit12.Location = New System.Drawing.Point(147, 98)
+        Me.ComboBoxEdit7.Size = New System.Drawing.Size(200, 20)
+        Me.TextEdit12.Location = New System.Drawing.Point(106, 67)
         Me.TextEdit12.Name = "TextEdit12"
-        Me.TextEdit12.Size = New System.Drawing.Size(238, 20)
-        Me.LabelControl23.Location = New System.Drawing.Point(3, 17)
+        Me.TextEdit12.Size = New System.Drawing.Size(110, 20)
+        Me.LabelControl23.Location = New System.Drawing.Point(10, 31)
         Me.LabelControl23.Name = "LabelControl23"
-        Me.LabelControl23.Size = New System.Drawing.Size(138, 13)
-        Me.LabelControl23.Text = "Transport/Courier Name"
-        Me.TextEdit7.Location = New System.Drawing.Point(306, 35)
+        Me.LabelControl23.Size = New System.Drawing.Size(56, 13)
+        Me.LabelControl23.Text = "Kit Code"
+        Me.TextEdit7.Location = New System.Drawing.Point(106, 28)
         Me.TextEdit7.Name = "TextEdit7"
-        Me.TextEdit7.Size = New System.Drawing.Size(79, 20)
+        Me.TextEdit7.Size = New System.Drawing.Size(350, 20)
         Me.GroupControl12.Controls.Add(Me.TextEdit30)
         Me.GroupControl12.Location = New System.Drawing.Point(482, 195)
         Me.GroupControl12.Name = "GroupControl12"
@@ -856,10 +851,10 @@ Partial Class SalesOrder
         Me.GroupControl2.Controls.Add(Me.LabelControl4)
         Me.GroupControl2.Controls.Add(Me.LabelControl3)
         Me.GroupControl2.Controls.Add(Me.LabelControl1)
-        Me.GroupControl2.Controls.Add(Me.LabelControl25)
-        Me.GroupControl2.Controls.Add(Me.LabelControl24)
-        Me.GroupControl2.Controls.Add(Me.LabelControl16)
-        Me.GroupControl2.Controls.Add(Me.LabelControl17)
+        Me.GroupControl6.Controls.Add(Me.LabelControl25)
+        Me.GroupControl6.Controls.Add(Me.LabelControl24)
+        Me.GroupControl4.Controls.Add(Me.LabelControl16)
+        Me.GroupControl4.Controls.Add(Me.LabelControl17)
         Me.GroupControl2.Location = New System.Drawing.Point(5, 23)
         Me.GroupControl2.Name = "GroupControl2"
         Me.GroupControl2.Size = New System.Drawing.Size(487, 142)
@@ -900,84 +895,85 @@ Partial Class SalesOrder
         Me.LabelControl2.Name = "LabelControl2"
         Me.LabelControl2.Size = New System.Drawing.Size(30, 13)
         Me.LabelControl2.Text = "Place"
-        Me.LabelControl4.Location = New System.Drawing.Point(216, 33)
+        Me.LabelControl4.Location = New System.Drawing.Point(221, 33)
         Me.LabelControl4.Name = "LabelControl4"
-        Me.LabelControl4.Size = New System.Drawing.Size(73, 13)
-        Me.LabelControl4.Text = "Sale Bill Date"
+        Me.LabelControl4.Size = New System.Drawing.Size(70, 13)
+        Me.LabelControl4.Text = "Order Date"
         Me.LabelControl3.Location = New System.Drawing.Point(24, 54)
         Me.LabelControl3.Name = "LabelControl3"
         Me.LabelControl3.Size = New System.Drawing.Size(90, 13)
         Me.LabelControl3.Text = "Customer Name"
-        Me.LabelControl1.Location = New System.Drawing.Point(48, 33)
+        Me.LabelControl1.Location = New System.Drawing.Point(58, 33)
         Me.LabelControl1.Name = "LabelControl1"
-        Me.LabelControl1.Size = New System.Drawing.Size(66, 13)
-        Me.LabelControl1.Text = "Sales Bill No"
+        Me.LabelControl1.Size = New System.Drawing.Size(56, 13)
+        Me.LabelControl1.Text = "Order No"
         Me.LabelControl25.Location = New System.Drawing.Point(352, 121)
         Me.LabelControl25.Name = "LabelControl25"
+        Me.LabelControl25.Visible = False
         Me.LabelControl25.Size = New System.Drawing.Size(24, 13)
         Me.LabelControl25.Text = "0.00"
-        Me.LabelControl24.Location = New System.Drawing.Point(124, 121)
+        Me.LabelControl24.Location = New System.Drawing.Point(225, 31)
         Me.LabelControl24.Name = "LabelControl24"
-        Me.LabelControl24.Size = New System.Drawing.Size(24, 13)
-        Me.LabelControl24.Text = "0.00"
-        Me.LabelControl16.Location = New System.Drawing.Point(10, 121)
+        Me.LabelControl24.Size = New System.Drawing.Size(56, 13)
+        Me.LabelControl24.Text = "Kit Name"
+        Me.LabelControl16.Location = New System.Drawing.Point(51, 112)
         Me.LabelControl16.Name = "LabelControl16"
-        Me.LabelControl16.Size = New System.Drawing.Size(108, 13)
-        Me.LabelControl16.Text = "Customer Balance :"
-        Me.LabelControl17.Location = New System.Drawing.Point(203, 121)
+        Me.LabelControl16.Size = New System.Drawing.Size(49, 13)
+        Me.LabelControl16.Text = "Remarks"
+        Me.LabelControl17.Location = New System.Drawing.Point(23, 133)
         Me.LabelControl17.Name = "LabelControl17"
-        Me.LabelControl17.Size = New System.Drawing.Size(143, 13)
-        Me.LabelControl17.Text = "Total Sales of the Month :"
-        Me.GroupControl3.Controls.Add(Me.TextEdit13)
-        Me.GroupControl3.Controls.Add(Me.TextEdit11)
-        Me.GroupControl3.Controls.Add(Me.LabelControl15)
-        Me.GroupControl3.Controls.Add(Me.LabelControl14)
-        Me.GroupControl3.Controls.Add(Me.LabelControl13)
-        Me.GroupControl3.Controls.Add(Me.LabelControl12)
-        Me.GroupControl3.Controls.Add(Me.LabelControl11)
+        Me.LabelControl17.Size = New System.Drawing.Size(77, 13)
+        Me.LabelControl17.Text = "Destination"
+        Me.GroupControl4.Controls.Add(Me.TextEdit13)
+        Me.GroupControl4.Controls.Add(Me.TextEdit11)
+        Me.GroupControl4.Controls.Add(Me.LabelControl15)
+        Me.GroupControl4.Controls.Add(Me.LabelControl14)
+        Me.GroupControl4.Controls.Add(Me.LabelControl13)
+        Me.GroupControl4.Controls.Add(Me.LabelControl12)
+        Me.GroupControl4.Controls.Add(Me.LabelControl11)
         Me.GroupControl3.Controls.Add(Me.LabelControl10)
         Me.GroupControl3.Controls.Add(Me.LabelControl8)
         Me.GroupControl3.Location = New System.Drawing.Point(498, 23)
         Me.GroupControl3.Name = "GroupControl3"
         Me.GroupControl3.Size = New System.Drawing.Size(476, 142)
         Me.GroupControl3.Text = "Order Details"
-        Me.TextEdit10.Location = New System.Drawing.Point(2, 1)
+        Me.TextEdit10.Location = New System.Drawing.Point(106, 46)
         Me.TextEdit10.Name = "TextEdit10"
-        Me.TextEdit10.Size = New System.Drawing.Size(134, 20)
-        Me.TextEdit13.Location = New System.Drawing.Point(297, 109)
+        Me.TextEdit10.Size = New System.Drawing.Size(110, 20)
+        Me.TextEdit13.Location = New System.Drawing.Point(282, 67)
         Me.TextEdit13.Name = "TextEdit13"
-        Me.TextEdit13.Size = New System.Drawing.Size(147, 20)
-        Me.TextEdit11.Location = New System.Drawing.Point(297, 88)
+        Me.TextEdit13.Size = New System.Drawing.Size(145, 20)
+        Me.TextEdit11.Location = New System.Drawing.Point(282, 46)
         Me.TextEdit11.Name = "TextEdit11"
-        Me.TextEdit11.Size = New System.Drawing.Size(148, 20)
-        Me.LabelControl15.Location = New System.Drawing.Point(250, 112)
+        Me.TextEdit11.Size = New System.Drawing.Size(145, 20)
+        Me.LabelControl15.Location = New System.Drawing.Point(9, 91)
         Me.LabelControl15.Name = "LabelControl15"
-        Me.LabelControl15.Size = New System.Drawing.Size(45, 13)
-        Me.LabelControl15.Text = "DC Date"
-        Me.LabelControl14.Location = New System.Drawing.Point(62, 112)
+        Me.LabelControl15.Size = New System.Drawing.Size(91, 13)
+        Me.LabelControl15.Text = "Payment Terms"
+        Me.LabelControl14.Location = New System.Drawing.Point(220, 70)
         Me.LabelControl14.Name = "LabelControl14"
-        Me.LabelControl14.Size = New System.Drawing.Size(38, 13)
-        Me.LabelControl14.Text = "DC Nos"
-        Me.LabelControl13.Location = New System.Drawing.Point(250, 91)
+        Me.LabelControl14.Size = New System.Drawing.Size(56, 13)
+        Me.LabelControl14.Text = "Delivery"
+        Me.LabelControl13.Location = New System.Drawing.Point(51, 70)
         Me.LabelControl13.Name = "LabelControl13"
-        Me.LabelControl13.Size = New System.Drawing.Size(45, 13)
-        Me.LabelControl13.Text = "PO Date"
-        Me.LabelControl12.Location = New System.Drawing.Point(4, 91)
+        Me.LabelControl13.Size = New System.Drawing.Size(49, 13)
+        Me.LabelControl13.Text = "Freight"
+        Me.LabelControl12.Location = New System.Drawing.Point(255, 49)
         Me.LabelControl12.Name = "LabelControl12"
-        Me.LabelControl12.Size = New System.Drawing.Size(96, 13)
-        Me.LabelControl12.Text = "Customer PO Nos"
-        Me.LabelControl11.Location = New System.Drawing.Point(209, 49)
+        Me.LabelControl12.Size = New System.Drawing.Size(21, 13)
+        Me.LabelControl12.Text = "Tax"
+        Me.LabelControl11.Location = New System.Drawing.Point(65, 49)
         Me.LabelControl11.Name = "LabelControl11"
-        Me.LabelControl11.Size = New System.Drawing.Size(47, 13)
-        Me.LabelControl11.Text = "Bill Type"
-        Me.LabelControl10.Location = New System.Drawing.Point(28, 28)
+        Me.LabelControl11.Size = New System.Drawing.Size(35, 13)
+        Me.LabelControl11.Text = "Price"
+        Me.LabelControl10.Location = New System.Drawing.Point(37, 73)
         Me.LabelControl10.Name = "LabelControl10"
-        Me.LabelControl10.Size = New System.Drawing.Size(72, 13)
-        Me.LabelControl10.Text = "Sales Ledger"
-        Me.LabelControl8.Location = New System.Drawing.Point(33, 49)
+        Me.LabelControl10.Size = New System.Drawing.Size(63, 13)
+        Me.LabelControl10.Text = "Reference"
+        Me.LabelControl8.Location = New System.Drawing.Point(37, 31)
         Me.LabelControl8.Name = "LabelControl8"
-        Me.LabelControl8.Size = New System.Drawing.Size(67, 13)
-        Me.LabelControl8.Text = "Credit/Cash"
+        Me.LabelControl8.Size = New System.Drawing.Size(63, 13)
+        Me.LabelControl8.Text = "Kind Attn"
         Me.LabelControl43.Location = New System.Drawing.Point(154, 391)
         Me.LabelControl43.Name = "LabelControl43"
         Me.LabelControl43.Size = New System.Drawing.Size(7, 13)
@@ -994,8 +990,8 @@ Partial Class SalesOrder
         Me.Label3.Size = New System.Drawing.Size(80, 16)
         Me.ToolStripSeparator11.Name = "ToolStripSeparator11"
         Me.CheckEdit1.Name = "CheckEdit1"
-        Me.CheckEdit1.Location = New System.Drawing.Point(Me.DataGridView1.Left + 0, Me.DataGridView1.Top + -22)
-        Me.CheckEdit1.Size = Me.DataGridView1.Size
+        Me.CheckEdit1.Location = New System.Drawing.Point(104, 96)
+        Me.CheckEdit1.Size = New System.Drawing.Size(100, 19)
         Me.CheckEdit1.Properties.Caption = "Kit Items"
         Me.GroupControl6.Name = "GroupControl6"
         Me.GroupControl6.Text = "Kit Details"
@@ -1006,10 +1002,10 @@ Partial Class SalesOrder
         Me.GroupControl6.Controls.Add(Me.TextEdit1)
         Me.GroupControl6.Controls.Add(Me.ItemMasterQueryDataGridView)
         Me.TextEdit26.Name = "TextEdit26"
-        Me.TextEdit26.Location = New System.Drawing.Point(160, 28)
+        Me.TextEdit26.Location = New System.Drawing.Point(285, 28)
         Me.TextEdit26.Size = New System.Drawing.Size(300, 20)
         Me.TextEdit1.Name = "TextEdit1"
-        Me.TextEdit1.Location = New System.Drawing.Point(10, 28)
+        Me.TextEdit1.Location = New System.Drawing.Point(70, 28)
         Me.TextEdit1.Size = New System.Drawing.Size(140, 20)
         Me.ItemMasterQueryDataGridView.Name = "ItemMasterQueryDataGridView"
         Me.ItemMasterQueryDataGridView.Location = New System.Drawing.Point(10, 54)
@@ -1033,34 +1029,36 @@ Partial Class SalesOrder
         Me.ToolStripLabel1.Name = "ToolStripLabel1"
         Me.ToolStripLabel1.Text = "Open Sales Order"
         Me.ToolStripSeparator2.Name = "ToolStripSeparator2"
+        Me.ToolStripSeparator2.Margin = New System.Windows.Forms.Padding(94, 0, 0, 0)
         Me.ToolStripSeparator3.Name = "ToolStripSeparator3"
         Me.ViewSalesOrderToolStripMenuItem.Name = "ViewSalesOrderToolStripMenuItem"
         Me.ViewSalesOrderToolStripMenuItem.Text = "Open Sales Order"
         Me.TextEdit14.Name = "TextEdit14"
-        Me.TextEdit14.Location = New System.Drawing.Point(Me.TextEdit13.Left + 0, Me.TextEdit13.Top + 22)
-        Me.TextEdit14.Size = Me.TextEdit13.Size
-        Me.GroupControl1.Controls.Add(Me.CheckEdit1)
+        Me.TextEdit14.Location = New System.Drawing.Point(106, 88)
+        Me.TextEdit14.Size = New System.Drawing.Size(321, 20)
+        Me.GroupControl3.Controls.Add(Me.CheckEdit1)
         Me.GroupControl1.Controls.Add(Me.GroupControl6)
-        Me.GroupControl3.Controls.Add(Me.TextEdit14)
+        Me.GroupControl4.Controls.Add(Me.TextEdit14)
+        Me.Controls.Add(Me.ComboBoxEdit1)
         Me.Controls.Add(Me.GroupControl1)
         Me.Controls.Add(Me.ToolStrip1)
         Me.Controls.Add(Me.StatusStrip1)
         Me.Controls.Add(Me.MenuStrip1)
         Me.MainMenuStrip = Me.MenuStrip1
-        Me.Controls.Add(Me.ComboBoxEdit1)
-        Me.Controls.Add(Me.LabelControl26)
-        Me.Controls.Add(Me.TextEdit16)
-        Me.Controls.Add(Me.TextEdit15)
-        Me.Controls.Add(Me.TextEdit8)
-        Me.Controls.Add(Me.LabelControl22)
-        Me.Controls.Add(Me.LabelControl21)
-        Me.Controls.Add(Me.TextEdit9)
-        Me.Controls.Add(Me.LabelControl9)
-        Me.Controls.Add(Me.ComboBoxEdit7)
-        Me.Controls.Add(Me.TextEdit12)
-        Me.Controls.Add(Me.LabelControl23)
-        Me.Controls.Add(Me.TextEdit7)
-        Me.Controls.Add(Me.TextEdit10)
+        Me.GroupControl4.Controls.Add(Me.LabelControl26)
+        Me.GroupControl4.Controls.Add(Me.TextEdit16)
+        Me.GroupControl4.Controls.Add(Me.TextEdit15)
+        Me.GroupControl3.Controls.Add(Me.TextEdit8)
+        Me.PopupContainerControl1.Controls.Add(Me.LabelControl22)
+        Me.PopupContainerControl1.Controls.Add(Me.LabelControl21)
+        Me.GroupControl3.Controls.Add(Me.TextEdit9)
+        Me.GroupControl3.Controls.Add(Me.LabelControl9)
+        Me.GroupControl4.Controls.Add(Me.ComboBoxEdit7)
+        Me.GroupControl4.Controls.Add(Me.TextEdit12)
+        Me.GroupControl6.Controls.Add(Me.LabelControl23)
+        Me.GroupControl3.Controls.Add(Me.TextEdit7)
+        Me.GroupControl4.Controls.Add(Me.TextEdit10)
+        Me.ClientSize = New System.Drawing.Size(980, 665)
         Me.Name = "SalesOrder"
         Me.Text = "Sales Order"
     End Sub
