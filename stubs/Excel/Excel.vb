@@ -353,10 +353,13 @@ Namespace Microsoft.Office.Interop.Excel
             If Not AxisList.ContainsKey(Type) Then AxisList(Type) = New Axis
             Return AxisList(Type)
         End Function
-        ' Drawing the chart is Excel's work: the picture written is a blank one of the chart's size.
+        ' Drawing the chart is Excel's work: the picture written is a blank one of the chart's size,
+        ' white as Excel's chart area. It is written through a managed stream, which finds the file
+        ' where the program reads it.
         Public Function Export(ByVal Filename As String, Optional ByVal FilterName As Object = Nothing, Optional ByVal Interactive As Object = Nothing) As Boolean
-            Using Picture As New Bitmap(If(Owner Is Nothing, 480, Math.Max(1, CInt(Owner.Width))), If(Owner Is Nothing, 288, Math.Max(1, CInt(Owner.Height))))
-                Picture.Save(Filename, Imaging.ImageFormat.Png)
+            Using Picture As New Bitmap(If(Owner Is Nothing, 480, Math.Max(1, CInt(Owner.Width))), If(Owner Is Nothing, 288, Math.Max(1, CInt(Owner.Height)))), Canvas As Graphics = Graphics.FromImage(Picture), Stream As New IO.FileStream(Filename, IO.FileMode.Create)
+                Canvas.Clear(Color.White)
+                Picture.Save(Stream, Imaging.ImageFormat.Png)
             End Using
             Return True
         End Function

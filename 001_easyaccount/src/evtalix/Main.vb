@@ -127,13 +127,27 @@ Partial Public Class Main
         ' shown in a message box, which is the only place they are reported.
         If e.Error IsNot Nothing Then
             MessageBox.Show(e.Error.Message)
+        ElseIf e.Result IsNot Nothing Then
+            ' The chart's picture is set here, on the UI thread, which also loads and draws it.
+            PictureBox38.ImageLocation = e.Result
         End If
+    End Sub
+
+    ' The chart's dates and size, taken on the UI thread as CompSel or the user sets a date, so
+    ' that BackgroundWorker1 reads no control.
+    Private ChartFromDate, ChartToDate As Date
+    Private ChartSize As Size
+
+    Private Sub DateEdit1_DateTimeChanged(ByVal sender As Object, ByVal e As EventArgs) Handles DateEdit1.DateTimeChanged, DateEdit2.DateTimeChanged
+        ChartFromDate = DateEdit1.DateTime
+        ChartToDate = DateEdit2.DateTime
+        ChartSize = PictureBox38.Size
     End Sub
 
     ''' <summary>
     ''' Charts the month-wise sales between DateEdit1 and DateEdit2 through Excel, as
     ''' LedgerMonthlyBrkUp charts a ledger: 1 an area chart, 2 stacked columns, 3 a stacked area.
-    ''' The chart's picture is shown in PictureBox38.
+    ''' The chart's picture is handed back in e.Result, for PictureBox38.
     ''' </summary>
     Private Sub LoadExcelAreaChart(ByVal n As Byte, ByVal worker As BackgroundWorker, ByVal e As DoWorkEventArgs)
         On Error Resume Next
@@ -146,8 +160,8 @@ Partial Public Class Main
         con.Open()
         Dim cmd As New SqlCommand("SELECT YEAR(SalesDate) AS yr, MONTH(SalesDate) AS mn, SUM(BillAmount) AS amt FROM SalesBillMain WHERE CompID=@CompID AND SalesDate BETWEEN @FromDate AND @ToDate GROUP BY YEAR(SalesDate), MONTH(SalesDate) ORDER BY YEAR(SalesDate), MONTH(SalesDate)", con)
         cmd.Parameters.AddWithValue("@CompID", MyCompanyID)
-        cmd.Parameters.AddWithValue("@FromDate", DateEdit1.DateTime)
-        cmd.Parameters.AddWithValue("@ToDate", DateEdit2.DateTime)
+        cmd.Parameters.AddWithValue("@FromDate", ChartFromDate)
+        cmd.Parameters.AddWithValue("@ToDate", ChartToDate)
         Dim dr As SqlDataReader = cmd.ExecuteReader(CommandBehavior.CloseConnection)
         If dr Is Nothing Then Exit Sub
         While dr.Read()
@@ -158,7 +172,7 @@ Partial Public Class Main
         ' Closing the reader closes the connection (CloseConnection).
         dr.Close()
         If Row = 0 Then Exit Sub
-        Dim objectChart As Microsoft.Office.Interop.Excel.ChartObject = objectWorkSheet.ChartObjects().Add(0, 0, PictureBox38.Width / 132 * 100, PictureBox38.Height / 132 * 100)
+        Dim objectChart As Microsoft.Office.Interop.Excel.ChartObject = objectWorkSheet.ChartObjects().Add(0, 0, ChartSize.Width / 132 * 100, ChartSize.Height / 132 * 100)
         Dim objectMSChart As Microsoft.Office.Interop.Excel.Chart = objectChart.Chart
         If n = 1 Then
             objectMSChart.ChartType = Microsoft.Office.Interop.Excel.XlChartType.xlArea
@@ -173,7 +187,7 @@ Partial Public Class Main
         Dim Imagepath As String = My.Application.Info.DirectoryPath & "\MainChart.png"
         objectMSChart.Export(Imagepath)
         excelapp.Quit()
-        PictureBox38.ImageLocation = Imagepath
+        e.Result = Imagepath
     End Sub
 
     ''' <summary>
