@@ -36,11 +36,14 @@ Namespace DevExpress.XtraEditors.Controls
         End Sub
     End Class
 
+    ''' <summary>An editor's buttons: the default one its editor is made with, until the designer's list replaces it.</summary>
     Public Class EditorButtonCollection
         Inherits List(Of EditorButton)
         Friend Event Changed()
+        Friend DefaultButton As EditorButton
 
         Public Overloads Sub AddRange(ByVal buttons As EditorButton())
+            Remove(DefaultButton)
             MyBase.AddRange(buttons)
             RaiseEvent Changed()
         End Sub

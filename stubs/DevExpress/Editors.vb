@@ -123,6 +123,7 @@ Namespace DevExpress.XtraEditors
         Protected Friend Sub New(ByVal properties As RepositoryItemButtonEdit)
             MyBase.New(properties)
             _buttons = properties.Buttons
+            ShowButtons()
         End Sub
 
         Public Shadows ReadOnly Property Properties As RepositoryItemButtonEdit

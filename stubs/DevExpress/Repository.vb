@@ -98,6 +98,12 @@ Namespace DevExpress.XtraEditors.Repository
 
         Public ReadOnly Property Buttons As New EditorButtonCollection
         Public Property TextEditStyle As TextEditStyles = TextEditStyles.Standard
+
+        ''' <summary>A new editor has one button, an ellipsis (a pop-up editor's opens its list), as DevExpress makes it.</summary>
+        Public Sub New()
+            Buttons.DefaultButton = New EditorButton(If(TypeOf Me Is RepositoryItemPopupBase, ButtonPredefines.Combo, ButtonPredefines.Ellipsis))
+            Buttons.Add(Buttons.DefaultButton)
+        End Sub
     End Class
 
     Public Class RepositoryItemPopupBase
