@@ -265,6 +265,7 @@ Partial Class SalaryStmnt
         '
         'StatusStrip1
         '
+        Me.StatusStrip1.AutoSize = False
         Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripStatusLabel1})
         Me.StatusStrip1.Location = New System.Drawing.Point(0, 651)
         Me.StatusStrip1.Name = "StatusStrip1"
