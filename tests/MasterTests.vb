@@ -435,5 +435,20 @@ Public Class MasterTests
                    Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM excisemast WHERE exciseduty = 'Decimal Excise Duty'")))
                End Sub)
     End Sub
+
+    ''' <summary>
+    ''' Ctrl+Home in Ledger Opening Entry's grid while it lists no ledger (a company without ledgers) moves
+    ''' nowhere; under Mono it threw, which ended the program.
+    ''' </summary>
+    <Fact>
+    Public Sub LedgerOpeningEntryWithoutLedgersTakesCtrlHome()
+        Ui.Run(Sub()
+                   Open(Function(M) M.LedgerOpeningEntryToolStripMenuItem)
+                   Dim Frm = Session.Forms.LedgerOpenChange
+                   Frm.DataGridView1.Rows.Clear()
+                   Session.Press(Frm.DataGridView1, Keys.Control Or Keys.Home)
+                   Assert.Null(Frm.DataGridView1.CurrentCell)
+               End Sub)
+    End Sub
 End Class
 

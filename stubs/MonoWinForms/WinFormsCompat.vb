@@ -7,6 +7,8 @@
 ' grid bound before its BindingSource had its list (a form's InitializeComponent run again) stays blank.
 ' A modal form disposed while in ShowDialog ends its dialog and enables the forms it disabled again, as
 ' on .NET; Mono ends the dialog but enables them only when the form is closed, so its owner stayed disabled.
+' A key that moves to a row a grid does not have (Ctrl+Home in a grid with no rows) moves nowhere, as on .NET;
+' Mono throws, and under Mono an exception that no handler takes ends the program.
 Imports System.Reflection
 Imports System.Windows.Forms
 Imports HarmonyLib
@@ -25,6 +27,7 @@ Public Module WinFormsCompat
         Patcher.Patch(GetType(DataGridViewColumn).GetProperty("Width").GetSetMethod(), Prefix("WidthAtLeastMinimum"))
         Patcher.Patch(GetType(DataGridView).GetMethod("ResetRows", BindingFlags.NonPublic Or BindingFlags.Instance), Prefix("MapBoundColumns"))
         Patcher.Patch(GetType(Form).GetMethod("Dispose", BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, New Type() {GetType(Boolean)}, Nothing), Prefix("EnableOwnersOfModal"))
+        Patcher.Patch(GetType(DataGridView).GetMethod("MoveCurrentCell", BindingFlags.NonPublic Or BindingFlags.Instance), Prefix("MoveWithinRows"))
     End Sub
 
     Private Function Prefix(ByVal Name As String) As HarmonyMethod
@@ -72,6 +75,10 @@ Public Module WinFormsCompat
         Disabled.Clear()
         CType(GetType(Form).GetField("modal_dialogs", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), ArrayList).Remove(__instance)
     End Sub
+
+    Private Function MoveWithinRows(ByVal __instance As DataGridView, ByVal y As Integer) As Boolean
+        Return y < __instance.Rows.Count
+    End Function
 
     Private Sub WidthAtLeastMinimum(ByVal __instance As DataGridViewColumn, ByRef value As Integer)
         If value < __instance.MinimumWidth Then value = __instance.MinimumWidth
