@@ -2488,8 +2488,8 @@ Partial Class Main
         Me.PictureBox52.Name = "PictureBox52"
         Me.DateEdit2.Name = "DateEdit2"
         Me.DateEdit1.Name = "DateEdit1"
-        Me.DateEdit1.Size = New System.Drawing.Size(100, 20)
-        Me.DateEdit2.Size = New System.Drawing.Size(100, 20)
+        Me.DateEdit1.Size = New System.Drawing.Size(110, 20)
+        Me.DateEdit2.Size = New System.Drawing.Size(110, 20)
         Me.SimpleButton1.Name = "SimpleButton1"
         Me.SimpleButton39.Name = "SimpleButton39"
         Me.SimpleButton40.Name = "SimpleButton40"

@@ -42,6 +42,11 @@ Namespace DevExpress.XtraEditors
             End Get
         End Property
 
+        ''' <summary>An editor keeps the width it is given where a tool strip sizes it (Mono's TextBox asks for 4 pixels).</summary>
+        Public Overrides Function GetPreferredSize(ByVal proposedSize As Size) As Size
+            Return New Size(Width, MyBase.GetPreferredSize(proposedSize).Height)
+        End Function
+
         Public Overridable Property EditValue As Object
             Get
                 Return Text

@@ -9,6 +9,8 @@
 ' on .NET; Mono ends the dialog but enables them only when the form is closed, so its owner stayed disabled.
 ' A key that moves to a row a grid does not have (Ctrl+Home in a grid with no rows) moves nowhere, as on .NET;
 ' Mono throws, and under Mono an exception that no handler takes ends the program.
+' A picture box's ImageLocation set from a worker thread (the chart workers) is loaded on the box's own thread:
+' .NET's GDI+ takes the load on any thread, Mono's libgdiplus, drawing at the same time, crashes the process.
 Imports System.Reflection
 Imports System.Windows.Forms
 Imports HarmonyLib
@@ -28,6 +30,7 @@ Public Module WinFormsCompat
         Patcher.Patch(GetType(DataGridView).GetMethod("ResetRows", BindingFlags.NonPublic Or BindingFlags.Instance), Prefix("MapBoundColumns"))
         Patcher.Patch(GetType(Form).GetMethod("Dispose", BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, New Type() {GetType(Boolean)}, Nothing), Prefix("EnableOwnersOfModal"))
         Patcher.Patch(GetType(DataGridView).GetMethod("MoveCurrentCell", BindingFlags.NonPublic Or BindingFlags.Instance), Prefix("MoveWithinRows"))
+        Patcher.Patch(GetType(PictureBox).GetProperty("ImageLocation").GetSetMethod(), Prefix("ImageLocationOnItsThread"))
     End Sub
 
     Private Function Prefix(ByVal Name As String) As HarmonyMethod
@@ -78,6 +81,12 @@ Public Module WinFormsCompat
 
     Private Function MoveWithinRows(ByVal __instance As DataGridView, ByVal y As Integer) As Boolean
         Return y < __instance.Rows.Count
+    End Function
+
+    Private Function ImageLocationOnItsThread(ByVal __instance As PictureBox, ByVal value As String) As Boolean
+        If Not __instance.IsHandleCreated OrElse Not __instance.InvokeRequired Then Return True
+        __instance.BeginInvoke(New Action(Sub() __instance.ImageLocation = value))
+        Return False
     End Function
 
     Private Sub WidthAtLeastMinimum(ByVal __instance As DataGridViewColumn, ByRef value As Integer)
