@@ -576,4 +576,14 @@ Public Class PayrollTests
                    Assert.Equal(2800D, CDec(F.DGVSalaryStatement.Item("NettCol", Line).Value))
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub TDSSalaryClosesWithItsSlabBoxesEmpty()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.ToolStripMenuItem76)
+                   Dim F = Session.Forms.TDSSalary
+                   F.Close()
+                   Assert.True(F.IsDisposed)
+               End Sub)
+    End Sub
 End Class

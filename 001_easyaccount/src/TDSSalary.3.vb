@@ -123,7 +123,7 @@ Partial Public Class TDSSalary
     End Sub
 
     Private Sub TextEdit6_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TextEdit6.Validating
-        If CDec(TextEdit6.Text) <= 0 Then
+        If Val(TextEdit6.Text) <= 0 Then
             e.Cancel = True
             TextEdit6.Focus()
         ElseIf CDec(TextEdit6.Text) <= TDSSalaryListDataGridView.Item(0, TDSSalaryListDataGridView.CurrentRow.Index).Value Then
@@ -156,7 +156,7 @@ Partial Public Class TDSSalary
     End Sub
 
     Private Sub TextEdit7_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TextEdit7.Validating
-        If CDec(TextEdit7.Text) < 0 Then
+        If Val(TextEdit7.Text) < 0 Then
             e.Cancel = True
             TextEdit7.Focus()
         End If
@@ -184,7 +184,7 @@ Partial Public Class TDSSalary
     End Sub
 
     Private Sub TextEdit8_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TextEdit8.Validating
-        If CDec(TextEdit8.Text) < 0 Then
+        If Val(TextEdit8.Text) < 0 Then
             e.Cancel = True
             TextEdit8.Focus()
         End If
@@ -215,7 +215,7 @@ Partial Public Class TDSSalary
     End Sub
 
     Private Sub TextEdit9_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TextEdit9.Validating
-        If CDec(TextEdit9.Text) < 0 Then
+        If Val(TextEdit9.Text) < 0 Then
             e.Cancel = True
             TextEdit9.Focus()
         End If

@@ -248,7 +248,7 @@ err1:
     ''' This keeps focus in the editor while the amount is negative.
     ''' </summary>
     Private Sub TextEdit10_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TextEdit10.Validating
-        If CDec(TextEdit10.Text) < 0 Then
+        If Val(TextEdit10.Text) < 0 Then
             e.Cancel = True
             TextEdit10.Focus()
         End If
