@@ -352,4 +352,22 @@ Public Class ServiceTests
                    Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM calendarmast WHERE calendar='Field Visits'")))
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub CallRegisterViewsTheCallsOfTheDatesAndRecallsThePickedOne()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.CallRegisterToolStripMenuItem,
+                                    Sub()
+                                        Dim ID = Session.Scalar("INSERT INTO callmain (callnumber, customerid, customername, street, area, place, pincode, date, complaint, callreceivedby, calltype, ismaterialrecd, compid, year, reportid, ledgerid) OUTPUT INSERTED.callid VALUES (7, 0, 'Vel Stores', '', '', 'Salem', '', '06/10/2026', 'Fan Noise', 'Mani', 'Paid', 'True', @p0, @p1, 0, 0)", GeneralSetting.MyCompanyID, CompSetModule.CurAcYear)
+                                        Session.Scalar("INSERT INTO callsub (callid, callnumber, slno, material, qty, description, compid, year) VALUES (@p0, 7, 1, 'Fan', 1, '', @p1, @p2)", ID, GeneralSetting.MyCompanyID, CompSetModule.CurAcYear)
+                                    End Sub)
+                   Dim F = Session.Forms.CallRegister
+                   F.DateEdit3.DateTime = New Date(2026, 6, 1) : F.DateEdit4.DateTime = New Date(2026, 6, 30)
+                   F.ToolStripButton4.PerformClick()
+                   Assert.Equal("Vel Stores", F.DataGridView3.Item("customernamecol", 0).Value)
+                   Session.Press(F.DataGridView3, Keys.Enter)
+                   Assert.False(F.GroupControl7.Visible)
+                   Assert.Equal("Fan Noise", F.MemoEdit1.Text)
+               End Sub)
+    End Sub
 End Class

@@ -55,6 +55,11 @@ Partial Class CallRegister
     Friend WithEvents DefaultLookAndFeel1 As DevExpress.LookAndFeel.DefaultLookAndFeel
     Friend WithEvents ComboBoxEdit1 As DevExpress.XtraEditors.ComboBoxEdit
     Friend WithEvents DateEdit1 As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents ToolStripButton4 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStrip2 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripButton11 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton12 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton8 As System.Windows.Forms.ToolStripButton
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
@@ -116,6 +121,11 @@ Partial Class CallRegister
         Me.DateEdit4 = New DevExpress.XtraEditors.DateEdit
         Me.DateEdit3 = New DevExpress.XtraEditors.DateEdit
         Me.DataGridView3 = New System.Windows.Forms.DataGridView
+        Me.ToolStripButton4 = New System.Windows.Forms.ToolStripButton
+        Me.ToolStrip2 = New System.Windows.Forms.ToolStrip
+        Me.ToolStripButton11 = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripButton12 = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripButton8 = New System.Windows.Forms.ToolStripButton
         Me.ToolStripStatusLabel1 = New System.Windows.Forms.ToolStripStatusLabel
         Me.Label1 = New System.Windows.Forms.Label
         Me.CheckEdit1 = New DevExpress.XtraEditors.CheckEdit
@@ -126,7 +136,8 @@ Partial Class CallRegister
         Me.MemoEdit1 = New DevExpress.XtraEditors.MemoEdit
         Me.ComboBoxEdit2 = New DevExpress.XtraEditors.ComboBoxEdit
         Me.SuspendLayout()
-        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButton1, Me.ToolStripSeparator1, Me.ToolStripButton2, Me.ToolStripSeparator2, Me.ToolStripButton3})
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButton1, Me.ToolStripSeparator1, Me.ToolStripButton2, Me.ToolStripSeparator2, Me.ToolStripButton3, Me.ToolStripButton4})
+        Me.ToolStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButton11, Me.ToolStripButton12, Me.ToolStripButton8})
         Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripStatusLabel1})
         Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileToolStripMenuItem})
         Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewCallToolStripMenuItem, Me.ToolStripMenuItem3, Me.ToolStripMenuItem4, Me.ToolStripMenuItem1, Me.DeleteToolStripMenuItem, Me.ToolStripMenuItem2, Me.ExitToolStripMenuItem})
@@ -155,6 +166,16 @@ Partial Class CallRegister
         Me.ToolStripSeparator2.Name = "ToolStripSeparator2"
         Me.ToolStripButton3.Name = "ToolStripButton3"
         Me.ToolStripButton3.Text = "Exit"
+        Me.ToolStripButton4.Name = "ToolStripButton4"
+        Me.ToolStripButton4.Text = "View Calls"
+        Me.ToolStrip2.Name = "ToolStrip2"
+        Me.ToolStripButton11.Name = "ToolStripButton11"
+        Me.ToolStripButton11.Text = "Refresh"
+        Me.ToolStripButton11.Margin = New System.Windows.Forms.Padding(430, 1, 0, 2)
+        Me.ToolStripButton12.Name = "ToolStripButton12"
+        Me.ToolStripButton12.Text = "Export Excel"
+        Me.ToolStripButton8.Name = "ToolStripButton8"
+        Me.ToolStripButton8.Text = "Close"
         Me.ToolStripStatusLabel1.Name = "ToolStripStatusLabel1"
         Me.PartyMastQueryDataGridView.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.TransportCol, Me.DiscountCol, Me.PriceGroupCol, Me.NameCol, Me.PlaceCol, Me.StreetCol, Me.AreaCol, Me.PincodeCol, Me.PartyIDCol, Me.LedgerIDCol, Me.DueDaysCol})
         Me.PartyMastQueryDataGridView.AllowUserToAddRows = False
@@ -215,6 +236,7 @@ Partial Class CallRegister
         Me.GroupControl1.Name = "GroupControl1"
         Me.GroupControl1.Location = New System.Drawing.Point(10, 601)
         Me.GroupControl1.Size = New System.Drawing.Size(840, 40)
+        Me.GroupControl1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.LabelControl1.Name = "LabelControl1"
         Me.LabelControl1.Location = New System.Drawing.Point(10, 58)
         Me.LabelControl1.Size = New System.Drawing.Size(200, 20)
@@ -328,34 +350,34 @@ Partial Class CallRegister
         Me.ComboBoxEdit2.Name = "ComboBoxEdit2"
         Me.ComboBoxEdit2.Location = New System.Drawing.Point(430, 55)
         Me.ComboBoxEdit2.Size = New System.Drawing.Size(200, 20)
-        Me.Controls.Add(Me.GroupControl5)
-        Me.Controls.Add(Me.PartyMastQueryDataGridView)
-        Me.Controls.Add(Me.GroupControl7)
-        Me.Controls.Add(Me.TextEdit9)
-        Me.Controls.Add(Me.TextEdit8)
-        Me.Controls.Add(Me.TextEdit7)
+        Me.GroupControl1.Controls.Add(Me.GroupControl5)
+        Me.GroupControl1.Controls.Add(Me.PartyMastQueryDataGridView)
+        Me.GroupControl1.Controls.Add(Me.GroupControl7)
+        Me.GroupControl1.Controls.Add(Me.TextEdit9)
+        Me.GroupControl1.Controls.Add(Me.TextEdit8)
+        Me.GroupControl1.Controls.Add(Me.TextEdit7)
         Me.Controls.Add(Me.GroupControl1)
-        Me.Controls.Add(Me.LabelControl1)
-        Me.Controls.Add(Me.LabelControl2)
-        Me.Controls.Add(Me.TextEdit6)
-        Me.Controls.Add(Me.LabelControl7)
-        Me.Controls.Add(Me.TextEdit5)
-        Me.Controls.Add(Me.TextEdit4)
-        Me.Controls.Add(Me.TextEdit3)
-        Me.Controls.Add(Me.LabelControl6)
-        Me.Controls.Add(Me.TextEdit2)
-        Me.Controls.Add(Me.LabelControl5)
-        Me.Controls.Add(Me.LabelControl4)
-        Me.Controls.Add(Me.LabelControl8)
-        Me.Controls.Add(Me.TextEdit1)
-        Me.Controls.Add(Me.LabelControl9)
-        Me.Controls.Add(Me.ComboBoxEdit1)
-        Me.Controls.Add(Me.DateEdit1)
-        Me.Controls.Add(Me.Label1)
-        Me.Controls.Add(Me.CheckEdit1)
-        Me.Controls.Add(Me.DataGridView1)
-        Me.Controls.Add(Me.MemoEdit1)
-        Me.Controls.Add(Me.ComboBoxEdit2)
+        Me.GroupControl1.Controls.Add(Me.LabelControl1)
+        Me.GroupControl1.Controls.Add(Me.LabelControl2)
+        Me.GroupControl1.Controls.Add(Me.TextEdit6)
+        Me.GroupControl1.Controls.Add(Me.LabelControl7)
+        Me.GroupControl1.Controls.Add(Me.TextEdit5)
+        Me.GroupControl1.Controls.Add(Me.TextEdit4)
+        Me.GroupControl1.Controls.Add(Me.TextEdit3)
+        Me.GroupControl1.Controls.Add(Me.LabelControl6)
+        Me.GroupControl1.Controls.Add(Me.TextEdit2)
+        Me.GroupControl1.Controls.Add(Me.LabelControl5)
+        Me.GroupControl1.Controls.Add(Me.LabelControl4)
+        Me.GroupControl1.Controls.Add(Me.LabelControl8)
+        Me.GroupControl1.Controls.Add(Me.TextEdit1)
+        Me.GroupControl1.Controls.Add(Me.LabelControl9)
+        Me.GroupControl1.Controls.Add(Me.ComboBoxEdit1)
+        Me.GroupControl1.Controls.Add(Me.DateEdit1)
+        Me.GroupControl1.Controls.Add(Me.Label1)
+        Me.GroupControl1.Controls.Add(Me.CheckEdit1)
+        Me.GroupControl1.Controls.Add(Me.DataGridView1)
+        Me.GroupControl1.Controls.Add(Me.MemoEdit1)
+        Me.GroupControl1.Controls.Add(Me.ComboBoxEdit2)
         Me.Controls.Add(Me.ToolStrip1)
         Me.Controls.Add(Me.StatusStrip1)
         Me.Controls.Add(Me.MenuStrip1)
@@ -364,6 +386,7 @@ Partial Class CallRegister
         Me.GroupControl7.Controls.Add(Me.DateEdit4)
         Me.GroupControl7.Controls.Add(Me.DateEdit3)
         Me.GroupControl7.Controls.Add(Me.DataGridView3)
+        Me.GroupControl7.Controls.Add(Me.ToolStrip2)
         Me.MainMenuStrip = Me.MenuStrip1
         Me.ClientSize = New System.Drawing.Size(880, 677)
         Me.Name = "CallRegister"

@@ -142,7 +142,7 @@ Partial Public Class CallRegister
     ''' Toggles the call history panel, laid over the entry group at the same size. Hiding it
     ''' returns focus to the date.
     ''' </summary>
-    Private Sub ToolStripButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton4.Click
         If GroupControl7.Visible = False Then
             GroupControl7.Visible = True
             GroupControl7.Size = GroupControl1.Size
