@@ -82,12 +82,13 @@ Public Class ServiceTests
                    Assert.Equal(1D, CDec(Session.Scalar("SELECT claimsub.qty FROM claimsub INNER JOIN claimmain ON claimmain.claimid=claimsub.claimid WHERE claimmain.customername='Claim Buyer' and claimsub.itemname='Mixer'")))
                    Session.Forms.Main.CustomerSubmissionToolStripMenuItem.PerformClick()
                    Dim D = Session.Forms.WarrentyDelivery
-                   Entry.Fill(D, D.SimpleButton1, "TextEdit2=Claim Buyer", "TextEdit19=Mixer", "TextEdit19=", "ComboBoxEdit9=Repair", "ComboBoxEdit9=Repair", "TextEdit12=0", "TextEdit12=300", "TextEdit11=CSB-3")
+                   Entry.Fill(D, D.SimpleButton1, "TextEdit2=Claim Buyer", "TextEdit9=TN01AB1234", "TextEdit7=RC-77", "TextEdit19=Mixer", "TextEdit19=", "ComboBoxEdit9=Repair", "ComboBoxEdit9=Repair", "TextEdit12=0", "TextEdit12=300", "TextEdit11=CSB-3")
                    Assert.Contains("Please Type SERVICE CHARGE..!!", Ui.Shown)
                    D.SimpleButton1.PerformClick()
                    Assert.True(CBool(Session.Scalar("SELECT isdelivery FROM claimsub WHERE itemname='Mixer'")))
                    Assert.Equal(300D, CDec(Session.Scalar("SELECT SUM(debit) FROM transdata WHERE vouchertype='Service' and ledgername='Claim Buyer'")))
                    Assert.Equal(300D, CDec(Session.Scalar("SELECT servicecharge FROM claimdelivery WHERE customername='Claim Buyer'")))
+                   Assert.Equal("TN01AB1234", Session.Scalar("SELECT vehicleno FROM claimdelivery WHERE receiptno='RC-77'"))
                    RecallAndDelete(D.ToolStripButton4, D.DataGridView3, D.ToolStripButton2, "Claim Buyer")
                    Assert.False(CBool(Session.Scalar("SELECT isdelivery FROM claimsub WHERE itemname='Mixer'")))
                    Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM transdata WHERE vouchertype='Service' and ledgername='Claim Buyer'")))
@@ -112,12 +113,13 @@ Public Class ServiceTests
                    Assert.Equal(1D, CDec(Session.Scalar("SELECT qty FROM claimsubmitsub WHERE itemname='Grinder'")))
                    Session.Forms.Main.ReplacementReceiveToolStripMenuItem.PerformClick()
                    Dim R = Session.Forms.WarrentyReceive
-                   Entry.Fill(R, R.SimpleButton1, "TextEdit2=Claim Seller", "TextEdit19=Grinder", "TextEdit19=", "ComboBoxEdit9=Repair", "ComboBoxEdit9=Repair", "TextEdit12=0", "TextEdit12=250", "TextEdit11=SSB-7")
+                   Entry.Fill(R, R.SimpleButton1, "TextEdit2=Claim Seller", "TextEdit9=KA05XY9876", "TextEdit7=RC-88", "TextEdit19=Grinder", "TextEdit19=", "ComboBoxEdit9=Repair", "ComboBoxEdit9=Repair", "TextEdit12=0", "TextEdit12=250", "TextEdit11=SSB-7")
                    Assert.Contains("Please Type SERVICE CHARGE..!!", Ui.Shown)
                    R.SimpleButton1.PerformClick()
                    Assert.True(CBool(Session.Scalar("SELECT isreturn FROM claimsubmitsub WHERE itemname='Grinder'")))
                    Assert.Equal(250D, CDec(Session.Scalar("SELECT SUM(credit) FROM transdata WHERE vouchertype='Service' and ledgername='Claim Seller'")))
                    Assert.Equal(250D, CDec(Session.Scalar("SELECT servicecharge FROM claimreceive WHERE suppliername='Claim Seller'")))
+                   Assert.Equal("KA05XY9876", Session.Scalar("SELECT vehicleno FROM claimreceive WHERE receiptno='RC-88'"))
                    RecallAndDelete(R.ToolStripButton4, R.DataGridView3, R.ToolStripButton2, "Claim Seller")
                    Assert.False(CBool(Session.Scalar("SELECT isreturn FROM claimsubmitsub WHERE itemname='Grinder'")))
                    RecallAndDelete(F.ToolStripButton4, F.DataGridView3, F.ToolStripButton2, "Claim Seller")
@@ -348,6 +350,24 @@ Public Class ServiceTests
                    Assert.Equal("Engineers on site", F.TextBox1.Text)
                    F.ToolStripButton2.PerformClick()
                    Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM calendarmast WHERE calendar='Field Visits'")))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CallRegisterViewsTheCallsOfTheDatesAndRecallsThePickedOne()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.CallRegisterToolStripMenuItem,
+                                    Sub()
+                                        Dim ID = Session.Scalar("INSERT INTO callmain (callnumber, customerid, customername, street, area, place, pincode, date, complaint, callreceivedby, calltype, ismaterialrecd, compid, year, reportid, ledgerid) OUTPUT INSERTED.callid VALUES (7, 0, 'Vel Stores', '', '', 'Salem', '', '06/10/2026', 'Fan Noise', 'Mani', 'Paid', 'True', @p0, @p1, 0, 0)", GeneralSetting.MyCompanyID, CompSetModule.CurAcYear)
+                                        Session.Scalar("INSERT INTO callsub (callid, callnumber, slno, material, qty, description, compid, year) VALUES (@p0, 7, 1, 'Fan', 1, '', @p1, @p2)", ID, GeneralSetting.MyCompanyID, CompSetModule.CurAcYear)
+                                    End Sub)
+                   Dim F = Session.Forms.CallRegister
+                   F.DateEdit3.DateTime = New Date(2026, 6, 1) : F.DateEdit4.DateTime = New Date(2026, 6, 30)
+                   F.ToolStripButton4.PerformClick()
+                   Assert.Equal("Vel Stores", F.DataGridView3.Item("customernamecol", 0).Value)
+                   Session.Press(F.DataGridView3, Keys.Enter)
+                   Assert.False(F.GroupControl7.Visible)
+                   Assert.Equal("Fan Noise", F.MemoEdit1.Text)
                End Sub)
     End Sub
 End Class
