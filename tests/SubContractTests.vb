@@ -51,7 +51,11 @@ Public Class SubContractTests
         M.SubOrderBillToolStripMenuItem.PerformClick()
         Dim F = Session.Forms.SubBill
         F.ComboBoxEdit9.SelectedIndex = 1
+        ' The mouse rests where the Cash Bill row of its list drops, as the cascaded windows can leave it: Enter keeps Credit Bill.
+        Dim Resting = Cursor.Position
+        Cursor.Position = F.ComboBoxEdit9.PointToScreen(New Drawing.Point(5, F.ComboBoxEdit9.Height + 5))
         Entry.Fill(F, F.GroupControl5, {"TextEdit2=" & Party, "TextEdit26=CB-1", "TextEdit19=Shirt"}.Concat(Values).Concat({"TextEdit20=8", "TextEdit22=12", "TextEdit19="}).ToArray())
+        Cursor.Position = Resting
         F.SimpleButton1.PerformClick()
     End Sub
 

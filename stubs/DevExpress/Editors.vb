@@ -309,6 +309,7 @@ Namespace DevExpress.XtraEditors
         Private ReadOnly _bar As New VScrollBar With {.Dock = DockStyle.Right, .TabStop = False}
         Private _items As IList = New ArrayList
         Private _top As Integer
+        Private _pointer As Point
         Friend Index As Integer = -1
         Friend Event Chosen()
 
@@ -333,6 +334,8 @@ Namespace DevExpress.XtraEditors
         Friend Sub Fill(ByVal items As IList, ByVal index As Integer, ByVal width As Integer)
             _items = items
             Me.Index = index
+            ' The pointer where the list opens picks no row: the window shown under it moves nothing.
+            _pointer = MousePosition
             Dim rows = Math.Max(1, Math.Min(items.Count, VisibleRows))
             Size = New Size(width, rows * RowHeight + 2)
             _bar.Visible = items.Count > VisibleRows
@@ -375,6 +378,7 @@ Namespace DevExpress.XtraEditors
 
         Protected Overrides Sub OnMouseMove(ByVal e As MouseEventArgs)
             MyBase.OnMouseMove(e)
+            If MousePosition = _pointer Then Return
             Dim row = RowAt(e.Y)
             If row >= 0 AndAlso row <> Index Then
                 Index = row
