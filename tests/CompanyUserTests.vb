@@ -299,9 +299,6 @@ Public Class CompanyUserTests
                    Dim Folder = Path.Combine(Path.GetTempPath(), "easyaccount-backup-test")
                    Directory.CreateDirectory(Folder)
                    Session.Scalar("UPDATE genoptions SET backuppath=@p0", Folder)
-                   ' The program copies from SQL Server's folder on drive C:; Mono reads "C:\x" as the relative
-                   ' path C:/x, so C: here is the root, where the SQL Server replacement writes the backup.
-                   If Not Directory.Exists("C:") Then Process.Start("ln", "-s / C:").WaitForExit()
                    Frm.BackUpToolStripMenuItem.PerformClick()
                    Assert.Contains("SUCCESSFULLY DATABASE BACK-UP COMPLETED..!!", Ui.Shown)
                    Assert.True(File.Exists(Path.Combine(Folder, "easy" & Format(Today, "ddMMyyyy") & ".MDF.bak")))

@@ -320,8 +320,6 @@ Public Class MasterTests
         Ui.Run(Sub()
                    Open(Function(M) M.AllLedgerPrintToolStripMenuItem, Sub() VoucherTests.Post("Journal", 503, New Date(2026, 4, 12), VoucherTests.Ledger("Printed Debtor", "Sundry Debtors"), VoucherTests.Ledger("Printed Sales", "Sales Account"), 75))
                    Dim Frm = Session.Forms.AllLedgerPrint
-                   ' The print is written to C:\AllLedger.txt; Mono reads it as the relative path C:/AllLedger.txt.
-                   If Not IO.Directory.Exists("C:") Then Process.Start("ln", "-s / C:").WaitForExit()
                    Frm.SimpleButton1.PerformClick()
                    Assert.Contains("Printed Debtor", Frm.TextBox1.Text)
                End Sub)

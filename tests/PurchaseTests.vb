@@ -248,8 +248,6 @@ Public Class PurchaseTests
                        Assert.Equal(CDec(Price), CDec(Session.Scalar("SELECT price FROM purpricegroup WHERE groupname='Dealer' and itemname='Gum'")))
                    Next
                    Entry.Fill(F, F.TextEdit1, "ComboBoxEdit1=Dealer")
-                   ' The list is printed through C:\LBText.txt: drive C: as Mono reads it, a folder here (as CompanyUserTests makes it).
-                   If Not IO.Directory.Exists("C:") Then Process.Start("ln", "-s / C:").WaitForExit()
                    F.ToolStripButton5.PerformClick()
                    Assert.Contains("Gum", F.TextBox1.Text)
                    F.ToolStripButton2.PerformClick()

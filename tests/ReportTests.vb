@@ -54,8 +54,6 @@ Public Class ReportTests
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.ToolStripMenuItem47, Sub() Sale("Paper", 606))
                    Dim Frm = Session.Forms.TrialBal
-                   ' The preview is written to C:\TBText.txt; Mono reads it as the relative path C:/TBText.txt.
-                   If Not IO.Directory.Exists("C:") Then Process.Start("ln", "-s / C:").WaitForExit()
                    Frm.ToolStripButton1.PerformClick()
                    Dim Folder = "/tmp/easyaccount-print"
                    Dim Before = If(IO.Directory.Exists(Folder), IO.Directory.GetFiles(Folder), {})

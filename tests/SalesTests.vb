@@ -146,8 +146,6 @@ Public Class SalesTests
                    Assert.Equal(True, Session.Scalar("SELECT ispaymentrecd FROM salesbillmain WHERE customername='Paying Buyer'"))
                    Dim ID = Session.Scalar("SELECT receiptid FROM custreceipt WHERE customername='Paying Buyer'")
                    Recall(F.ToolStripButton5, F.DataGridView3, "receiptidcol", ID)
-                   ' The receipt's print writes its slip on drive C:, which here is the root folder.
-                   If Not IO.Directory.Exists("C:") Then Process.Start("ln", "-s / C:").WaitForExit()
                    F.ToolStripButton2.PerformClick()
                    Assert.Contains("RECEIVED FROM : PAYING BUYER", F.TextBox2.Text)
                    F.ToolStripButton3.PerformClick()

@@ -11,8 +11,8 @@
 ' Mono throws, and under Mono an exception that no handler takes ends the program.
 ' A picture box's ImageLocation set from a worker thread (the chart workers) is loaded on the box's own thread:
 ' .NET's GDI+ takes the load on any thread, Mono's libgdiplus, drawing at the same time, crashes the process.
-' For the same reason a font that nobody disposed is not freed by the finalizer thread, where libgdiplus's
-' font cache, in use on the forms' thread, was freed twice (a crash at random); the process frees it at its end.
+' For the same reason a font or font family that nobody disposed is not freed by the finalizer thread, where
+' libgdiplus freed a font family twice while the forms' thread used it (a crash at random); the process frees it at its end.
 Imports System.Reflection
 Imports System.Windows.Forms
 Imports HarmonyLib
@@ -34,6 +34,7 @@ Public Module WinFormsCompat
         Patcher.Patch(GetType(DataGridView).GetMethod("MoveCurrentCell", BindingFlags.NonPublic Or BindingFlags.Instance), Prefix("MoveWithinRows"))
         Patcher.Patch(GetType(PictureBox).GetProperty("ImageLocation").GetSetMethod(), Prefix("ImageLocationOnItsThread"))
         Patcher.Patch(GetType(Drawing.Font).GetMethod("Finalize", BindingFlags.NonPublic Or BindingFlags.Instance), Prefix("KeepFontOnFinalizerThread"))
+        Patcher.Patch(GetType(Drawing.FontFamily).GetMethod("Finalize", BindingFlags.NonPublic Or BindingFlags.Instance), Prefix("KeepFontOnFinalizerThread"))
     End Sub
 
     Private Function Prefix(ByVal Name As String) As HarmonyMethod
