@@ -174,7 +174,7 @@ Partial Class Attendance
         Me.ProgressBarControl1 = New DevExpress.XtraEditors.ProgressBarControl
         Me.ToolStripMenuItem4 = New System.Windows.Forms.ToolStripMenuItem
         Me.SuspendLayout()
-        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButton1, Me.ToolStripSeparator1, Me.ToolStripLabel1, Me.ToolStripButton2, Me.ToolStripSeparator2, Me.ToolStripButton3, Me.ToolStripSeparator3, Me.ToolStripButton4, Me.ToolStripSeparator4, Me.ToolStripButton5, Me.ToolStripButton6, Me.ToolStripButton8, Me.ToolStripSeparator5, Me.ToolStripLabel2})
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButton1, Me.ToolStripSeparator1, Me.ToolStripLabel1, New System.Windows.Forms.ToolStripControlHost(Me.DateEdit1), Me.ToolStripButton2, Me.ToolStripSeparator2, New System.Windows.Forms.ToolStripControlHost(Me.DateEdit2), Me.ToolStripButton3, Me.ToolStripSeparator3, Me.ToolStripButton4, Me.ToolStripSeparator4, Me.ToolStripButton5, Me.ToolStripButton6, Me.ToolStripButton8, Me.ToolStripSeparator5, Me.ToolStripLabel2, New System.Windows.Forms.ToolStripControlHost(Me.ComboBoxEdit3)})
         Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripStatusLabel1})
         Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileToolStripMenuItem})
         Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.RefreshToolStripMenuItem, Me.ToolStripMenuItem1, Me.DeleteAttendanceToolStripMenuItem, Me.ToolStripMenuItem2, Me.ExitToolStripMenuItem, Me.ToolStripMenuItem3, Me.ToolStripMenuItem4})
@@ -189,6 +189,7 @@ Partial Class Attendance
         Me.RefreshToolStripMenuItem.Text = "Refresh"
         Me.ToolStripSeparator1.Name = "ToolStripSeparator1"
         Me.ToolStripLabel1.Name = "ToolStripLabel1"
+        Me.ToolStripLabel1.Text = "Month"
         Me.ToolStripButton2.Name = "ToolStripButton2"
         Me.ToolStripButton2.Text = "Monthly"
         Me.ToolStripSeparator2.Name = "ToolStripSeparator2"
@@ -213,6 +214,7 @@ Partial Class Attendance
         Me.ToolStripButton8.Text = "Tour Info"
         Me.ToolStripSeparator5.Name = "ToolStripSeparator5"
         Me.ToolStripLabel2.Name = "ToolStripLabel2"
+        Me.ToolStripLabel2.Text = "Find Employee"
         Me.ToolStripMenuItem3.Name = "ToolStripMenuItem3"
         Me.ToolStripMenuItem3.Text = "Find Employee"
         Me.ToolStripMenuItem4.Name = "ToolStripMenuItem4"
@@ -346,11 +348,9 @@ Partial Class Attendance
         Me.GroupControl3.Location = New System.Drawing.Point(10, 5)
         Me.GroupControl3.Size = New System.Drawing.Size(800, 231)
         Me.DateEdit1.Name = "DateEdit1"
-        Me.DateEdit1.Location = New System.Drawing.Point(10, 55)
-        Me.DateEdit1.Size = New System.Drawing.Size(200, 20)
+        Me.DateEdit1.Size = New System.Drawing.Size(110, 20)
         Me.DateEdit2.Name = "DateEdit2"
-        Me.DateEdit2.Location = New System.Drawing.Point(220, 55)
-        Me.DateEdit2.Size = New System.Drawing.Size(200, 20)
+        Me.DateEdit2.Size = New System.Drawing.Size(110, 20)
         Me.DGVDayAttendance.Name = "DGVDayAttendance"
         Me.DGVDayAttendance.Location = New System.Drawing.Point(10, 25)
         Me.DGVDayAttendance.Size = New System.Drawing.Size(780, 200)
@@ -433,8 +433,7 @@ Partial Class Attendance
         Me.SimpleButton3.Size = New System.Drawing.Size(200, 23)
         Me.SimpleButton3.Text = "Print"
         Me.ComboBoxEdit3.Name = "ComboBoxEdit3"
-        Me.ComboBoxEdit3.Location = New System.Drawing.Point(640, 133)
-        Me.ComboBoxEdit3.Size = New System.Drawing.Size(200, 20)
+        Me.ComboBoxEdit3.Size = New System.Drawing.Size(130, 20)
         Me.ProgressBarControl1.Name = "ProgressBarControl1"
         Me.ProgressBarControl1.Location = New System.Drawing.Point(10, 55)
         Me.ProgressBarControl1.Size = New System.Drawing.Size(200, 20)
@@ -444,8 +443,6 @@ Partial Class Attendance
         Me.Controls.Add(Me.ProgressBarControl1)
         Me.Controls.Add(Me.GroupControl1)
         Me.Controls.Add(Me.XtraTabControl1)
-        Me.Controls.Add(Me.DateEdit1)
-        Me.Controls.Add(Me.DateEdit2)
         Me.GroupControl4.Controls.Add(Me.LabelControl1)
         Me.GroupControl4.Controls.Add(Me.LabelControl3)
         Me.GroupControl4.Controls.Add(Me.LabelControl2)
@@ -459,7 +456,6 @@ Partial Class Attendance
         Me.GroupControl4.Controls.Add(Me.Label4)
         Me.GroupControl4.Controls.Add(Me.LabelControl6)
         Me.Controls.Add(Me.SimpleButton3)
-        Me.Controls.Add(Me.ComboBoxEdit3)
         Me.Controls.Add(Me.ToolStrip1)
         Me.Controls.Add(Me.StatusStrip1)
         Me.Controls.Add(Me.MenuStrip1)
@@ -476,7 +472,7 @@ Partial Class Attendance
         Me.GroupControl5.Controls.Add(Me.SimpleButton2)
         Me.GroupControl5.Controls.Add(Me.SimpleButton1)
         Me.MainMenuStrip = Me.MenuStrip1
-        Me.ClientSize = New System.Drawing.Size(880, 746)
+        Me.ClientSize = New System.Drawing.Size(1190, 746)
         Me.Name = "Attendance"
         Me.Text = "Attendance Time Sheet"
         Me.ResumeLayout(False)
