@@ -13,8 +13,8 @@
 ' .NET's GDI+ takes the load on any thread, Mono's libgdiplus, drawing at the same time, crashes the process.
 ' For the same reason a font or font family that nobody disposed is not freed by the finalizer thread, where
 ' libgdiplus freed a font family twice while the forms' thread used it (a crash at random); the process frees it at its end.
-' A tool strip's control host left to the finalizer (a form whose InitializeComponent ran again) does not dispose
-' its control there, as on .NET; Mono's did, laying out and measuring text on the finalizer thread.
+' A tool strip's control host left undisposed (a form whose InitializeComponent ran again) is not finalized: on .NET
+' its finalizer leaves the control alone; Mono's disposed it there, laying out and measuring text on the finalizer thread.
 Imports System.Reflection
 Imports System.Windows.Forms
 Imports HarmonyLib
@@ -37,7 +37,7 @@ Public Module WinFormsCompat
         Patcher.Patch(GetType(PictureBox).GetProperty("ImageLocation").GetSetMethod(), Prefix("ImageLocationOnItsThread"))
         Patcher.Patch(GetType(Drawing.Font).GetMethod("Finalize", BindingFlags.NonPublic Or BindingFlags.Instance), Prefix("KeepFontOnFinalizerThread"))
         Patcher.Patch(GetType(Drawing.FontFamily).GetMethod("Finalize", BindingFlags.NonPublic Or BindingFlags.Instance), Prefix("KeepFontOnFinalizerThread"))
-        Patcher.Patch(GetType(ToolStripControlHost).GetMethod("Dispose", BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, New Type() {GetType(Boolean)}, Nothing), Prefix("HostDisposesOnlyWhenDisposing"))
+        Patcher.Patch(GetType(ToolStripControlHost).GetConstructor(New Type() {GetType(Control)}), postfix:=Prefix("HostNotFinalized"))
     End Sub
 
     Private Function Prefix(ByVal Name As String) As HarmonyMethod
@@ -100,9 +100,9 @@ Public Module WinFormsCompat
         Return False
     End Function
 
-    Private Function HostDisposesOnlyWhenDisposing(ByVal disposing As Boolean) As Boolean
-        Return disposing
-    End Function
+    Private Sub HostNotFinalized(ByVal __instance As ToolStripControlHost)
+        GC.SuppressFinalize(__instance)
+    End Sub
 
     Private Sub WidthAtLeastMinimum(ByVal __instance As DataGridViewColumn, ByRef value As Integer)
         If value < __instance.MinimumWidth Then value = __instance.MinimumWidth
