@@ -717,7 +717,7 @@ Partial Class Main
         Me.OfficeDeskToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem117, Me.ToolStripMenuItem118, Me.ToolStripSeparator17, Me.ToolStripMenuItem98, Me.ToolStripMenuItem24})
         Me.HelpToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.HelpVideoIndexToolStripMenuItem, Me.AccountsQuickTutorialToolStripMenuItem, Me.EasyaccountQuickViewToolStripMenuItem, Me.ToolStripMenuItem32, Me.CustomerFeedbackToolStripMenuItem, Me.SendErrorReportToolStripMenuItem, Me.TechnicalSupportToolStripMenuItem, Me.OnlineHelpToolStripMenuItem, Me.ToolStripMenuItem38, Me.ToolStripMenuItem33, Me.AboutEasyaccountToolStripMenuItem})
         Me.ToolStrip1.Size = New System.Drawing.Size(1240, 25)
-        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButton1, Me.ToolStripButton2, Me.ToolStripButton3, Me.ToolStripSeparator1, Me.ToolStripButton4, Me.ToolStripButton5, Me.ToolStripDropDownButton1, Me.ToolStripSeparator2, Me.ToolStripButton6, Me.ToolStripButton7, Me.ToolStripButton8, Me.ToolStripButton9, Me.ToolStripButton10, Me.ToolStripButton11, Me.ToolStripButton12, Me.ToolStripSeparator3, Me.ToolStripButton17, Me.ToolStripButton18, Me.ToolStripSeparator4, Me.ToolStripButton19, Me.ToolStripButton20, Me.ToolStripButton21, Me.ToolStripButton22, Me.ToolStripButton23, Me.ToolStripButton24, Me.ToolStripButton25, Me.ToolStripSeparator5, Me.ToolStripButton26, Me.ToolStripButton27, Me.ToolStripSeparator6, Me.TSBtnCustFeedBack, Me.ToolStripSeparator7, Me.ToolStripButton28, Me.ToolStripButton29, Me.ToolStripSeparator8, Me.ToolStripButton15, Me.ToolStripSeparator14})
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButton1, Me.ToolStripButton2, Me.ToolStripButton3, Me.ToolStripSeparator1, Me.ToolStripDropDownButton1, Me.ToolStripSeparator2, Me.ToolStripButton10, Me.ToolStripButton11, Me.ToolStripButton12, Me.ToolStripSeparator3, Me.ToolStripButton17, Me.ToolStripButton18, Me.ToolStripSeparator4, Me.ToolStripButton19, Me.ToolStripButton20, Me.ToolStripButton21, Me.ToolStripButton22, Me.ToolStripButton23, Me.ToolStripButton24, Me.ToolStripSeparator5, Me.ToolStripSeparator6, Me.TSBtnCustFeedBack, Me.ToolStripSeparator7, Me.ToolStripSeparator8, Me.ToolStripButton15, Me.ToolStripSeparator14})
         Me.ToolStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripLabel10, New System.Windows.Forms.ToolStripControlHost(Me.DateEdit1), Me.ToolStripLabel11, New System.Windows.Forms.ToolStripControlHost(Me.DateEdit2), Me.ToolStripSeparator15, Me.ToolStripButton30, Me.ToolStripButton16, Me.ToolStripLabel1, New System.Windows.Forms.ToolStripControlHost(Me.DateEdit3)})
         Me.ToolStrip5.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripLabel3})
         Me.ToolStrip4.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripLabel4})
@@ -871,22 +871,16 @@ Partial Class Main
         Me.ToolStripButton3.Text = "Item Master"
         Me.ToolStripSeparator1.Name = "ToolStripSeparator1"
         Me.ToolStripButton4.Name = "ToolStripButton4"
-        Me.ToolStripButton4.Text = "ToolStripButton 4"
         Me.ToolStripButton5.Name = "ToolStripButton5"
-        Me.ToolStripButton5.Text = "ToolStripButton 5"
         Me.ToolStripDropDownButton1.Name = "ToolStripDropDownButton1"
         Me.ToolStripDropDownButton1.Text = "New"
         Me.NewStockItemToolStripMenuItem.Name = "NewStockItemToolStripMenuItem"
         Me.NewStockItemToolStripMenuItem.Text = "New Stock Item"
         Me.ToolStripSeparator2.Name = "ToolStripSeparator2"
         Me.ToolStripButton6.Name = "ToolStripButton6"
-        Me.ToolStripButton6.Text = "ToolStripButton 6"
         Me.ToolStripButton7.Name = "ToolStripButton7"
-        Me.ToolStripButton7.Text = "ToolStripButton 7"
         Me.ToolStripButton8.Name = "ToolStripButton8"
-        Me.ToolStripButton8.Text = "ToolStripButton 8"
         Me.ToolStripButton9.Name = "ToolStripButton9"
-        Me.ToolStripButton9.Text = "ToolStripButton 9"
         Me.ToolStripButton11.Name = "ToolStripButton11"
         Me.ToolStripButton11.Text = "Cash Purchase Bill"
         Me.ToolStripButton12.Name = "ToolStripButton12"
@@ -1140,12 +1134,9 @@ Partial Class Main
         Me.ToolStripButton24.Name = "ToolStripButton24"
         Me.ToolStripButton24.Text = "Receipt"
         Me.ToolStripButton25.Name = "ToolStripButton25"
-        Me.ToolStripButton25.Text = "ToolStripButton 25"
         Me.ToolStripSeparator5.Name = "ToolStripSeparator5"
         Me.ToolStripButton26.Name = "ToolStripButton26"
-        Me.ToolStripButton26.Text = "ToolStripButton 26"
         Me.ToolStripButton27.Name = "ToolStripButton27"
-        Me.ToolStripButton27.Text = "ToolStripButton 27"
         Me.ToolStripSeparator6.Name = "ToolStripSeparator6"
         Me.TSBtnCustFeedBack.Name = "TSBtnCustFeedBack"
         Me.TSBtnCustFeedBack.Text = "Customer Feedback"
@@ -1154,9 +1145,7 @@ Partial Class Main
         Me.ToolStripButton21.Text = "Purchase"
         Me.ToolStripSeparator8.Name = "ToolStripSeparator8"
         Me.ToolStripButton28.Name = "ToolStripButton28"
-        Me.ToolStripButton28.Text = "ToolStripButton 28"
         Me.ToolStripButton29.Name = "ToolStripButton29"
-        Me.ToolStripButton29.Text = "ToolStripButton 29"
         Me.AdminSettingsToolStripMenuItem.Name = "AdminSettingsToolStripMenuItem"
         Me.AdminSettingsToolStripMenuItem.Text = "Admin Settings"
         Me.ToolStripMenuItem30.Name = "ToolStripMenuItem30"
@@ -1434,7 +1423,7 @@ Partial Class Main
         Me.NavBarControl1.Items.AddRange(New DevExpress.XtraNavBar.NavBarItem() {Me.NavBarItem3, Me.NavBarItem2, Me.NavBarItem1, Me.NavBarItem4, Me.NavBarItem5, Me.NavBarItem6, Me.NavBarItem8, Me.NavBarItem9, Me.NavBarItem10, Me.NavBarItem11, Me.NavBarItem12, Me.NavBarItem13, Me.NavBarItem14, Me.NavBarItem15, Me.NavBarItem16, Me.NavBarItem17, Me.NavBarItem18, Me.NavBarItem19, Me.NavBarItem20, Me.NavBarItem21, Me.NavBarItem22, Me.NavBarItem23, Me.NavBarItem24, Me.NavBarItem25, Me.NavBarItem26, Me.NavBarItem27, Me.NavBarItem29, Me.NavBarItem28, Me.NavBarItem30, Me.NavBarItem31, Me.NavBarItem32, Me.NavBarItem33, Me.NavBarItem34, Me.NavBarItem35, Me.NavBarItem36, Me.NavBarItem37, Me.NavBarItem38, Me.NavBarItem39, Me.NavBarItem40, Me.NavBarItem41, Me.NavBarItem42, Me.NavBarItem43, Me.NavBarItem44, Me.NavBarItem45, Me.NavBarItem46, Me.NavBarItem57, Me.NavBarItem58, Me.NavBarItem59, Me.NavBarItem60, Me.NavBarItem61, Me.NavBarItem62, Me.NavBarItem63, Me.NavBarItem64, Me.NavBarItem65, Me.NavBarItem66, Me.NavBarItem67, Me.NavBarItem68, Me.NavBarItem69, Me.NavBarItem70, Me.NavBarItem71, Me.NavBarItem72, Me.NavBarItem73, Me.NavBarItem74, Me.NavBarItem75, Me.NavBarItem76})
         Me.NavBarGroup1.Caption = "Company"
         Me.NavBarGroup1.Name = "NavBarGroup1"
-        Me.NavBarGroup1.ItemLinks.AddRange(New DevExpress.XtraNavBar.NavBarItemLink() {New DevExpress.XtraNavBar.NavBarItemLink(Me.NavBarItem1), New DevExpress.XtraNavBar.NavBarItemLink(Me.NavBarItem2), New DevExpress.XtraNavBar.NavBarItemLink(Me.NavBarItem3), New DevExpress.XtraNavBar.NavBarItemLink(Me.NavBarItem4), New DevExpress.XtraNavBar.NavBarItemLink(Me.NavBarItem5), New DevExpress.XtraNavBar.NavBarItemLink(Me.NavBarItem6), New DevExpress.XtraNavBar.NavBarItemLink(Me.NavBarItem8), New DevExpress.XtraNavBar.NavBarItemLink(Me.NavBarItem9), New DevExpress.XtraNavBar.NavBarItemLink(Me.NavBarItem10), New DevExpress.XtraNavBar.NavBarItemLink(Me.NavBarItem64), New DevExpress.XtraNavBar.NavBarItemLink(Me.NavBarItem65), New DevExpress.XtraNavBar.NavBarItemLink(Me.NavBarItem76)})
+        Me.NavBarGroup1.ItemLinks.AddRange(New DevExpress.XtraNavBar.NavBarItemLink() {New DevExpress.XtraNavBar.NavBarItemLink(Me.NavBarItem1), New DevExpress.XtraNavBar.NavBarItemLink(Me.NavBarItem2), New DevExpress.XtraNavBar.NavBarItemLink(Me.NavBarItem6), New DevExpress.XtraNavBar.NavBarItemLink(Me.NavBarItem8), New DevExpress.XtraNavBar.NavBarItemLink(Me.NavBarItem9), New DevExpress.XtraNavBar.NavBarItemLink(Me.NavBarItem10), New DevExpress.XtraNavBar.NavBarItemLink(Me.NavBarItem64), New DevExpress.XtraNavBar.NavBarItemLink(Me.NavBarItem65), New DevExpress.XtraNavBar.NavBarItemLink(Me.NavBarItem76)})
         Me.NavBarGroup2.Caption = "Supplier"
         Me.NavBarGroup2.Name = "NavBarGroup2"
         Me.NavBarGroup2.ItemLinks.AddRange(New DevExpress.XtraNavBar.NavBarItemLink() {New DevExpress.XtraNavBar.NavBarItemLink(Me.NavBarItem19), New DevExpress.XtraNavBar.NavBarItemLink(Me.NavBarItem20), New DevExpress.XtraNavBar.NavBarItemLink(Me.NavBarItem21), New DevExpress.XtraNavBar.NavBarItemLink(Me.NavBarItem22), New DevExpress.XtraNavBar.NavBarItemLink(Me.NavBarItem23), New DevExpress.XtraNavBar.NavBarItemLink(Me.NavBarItem24), New DevExpress.XtraNavBar.NavBarItemLink(Me.NavBarItem25), New DevExpress.XtraNavBar.NavBarItemLink(Me.NavBarItem26)})
@@ -1456,15 +1445,12 @@ Partial Class Main
         Me.NavBarGroup9.Caption = "Reports"
         Me.NavBarGroup9.Name = "NavBarGroup9"
         Me.NavBarGroup9.ItemLinks.AddRange(New DevExpress.XtraNavBar.NavBarItemLink() {New DevExpress.XtraNavBar.NavBarItemLink(Me.NavBarItem71), New DevExpress.XtraNavBar.NavBarItemLink(Me.NavBarItem72), New DevExpress.XtraNavBar.NavBarItemLink(Me.NavBarItem73), New DevExpress.XtraNavBar.NavBarItemLink(Me.NavBarItem74), New DevExpress.XtraNavBar.NavBarItemLink(Me.NavBarItem75)})
-        Me.NavBarItem3.Caption = "NavBarItem 3"
         Me.NavBarItem3.Name = "NavBarItem3"
         Me.NavBarItem2.Caption = "Change Date"
         Me.NavBarItem2.Name = "NavBarItem2"
         Me.NavBarItem1.Caption = "Open Company"
         Me.NavBarItem1.Name = "NavBarItem1"
-        Me.NavBarItem4.Caption = "NavBarItem 4"
         Me.NavBarItem4.Name = "NavBarItem4"
-        Me.NavBarItem5.Caption = "NavBarItem 5"
         Me.NavBarItem5.Name = "NavBarItem5"
         Me.NavBarItem6.Caption = "Calendar Schedule"
         Me.NavBarItem6.Name = "NavBarItem6"
@@ -1642,14 +1628,11 @@ Partial Class Main
         Me.PanelComp.Controls.Add(Me.Label9)
         Me.PanelComp.Controls.Add(Me.SimpleButton43)
         Me.PanelComp.Controls.Add(Me.SimpleButton44)
-        Me.PanelComp.Controls.Add(Me.SimpleButton45)
-        Me.PanelComp.Controls.Add(Me.SimpleButton46)
         Me.PanelComp.Controls.Add(Me.PictureBox9)
         Me.PanelComp.Controls.Add(Me.LinkLabel7)
         Me.PanelComp.Controls.Add(Me.PictureBox14)
         Me.PanelComp.Controls.Add(Me.LinkLabel12)
         Me.PanelComp.Controls.Add(Me.PictureBox11)
-        Me.PanelComp.Controls.Add(Me.LinkLabel9)
         Me.PanelComp.Controls.Add(Me.PictureBox12)
         Me.PanelComp.Controls.Add(Me.LinkLabel10)
         Me.PanelComp.Controls.Add(Me.PictureBox10)
@@ -1678,12 +1661,6 @@ Partial Class Main
         Me.SimpleButton44.Location = New System.Drawing.Point(10, 130)
         Me.SimpleButton44.Size = New System.Drawing.Size(180, 24)
         Me.SimpleButton44.Text = "Open Company"
-        Me.SimpleButton45.Location = New System.Drawing.Point(10, 160)
-        Me.SimpleButton45.Size = New System.Drawing.Size(180, 24)
-        Me.SimpleButton45.Text = "SimpleButton 45"
-        Me.SimpleButton46.Location = New System.Drawing.Point(10, 190)
-        Me.SimpleButton46.Size = New System.Drawing.Size(180, 24)
-        Me.SimpleButton46.Text = "SimpleButton 46"
         Me.PictureBox9.Location = New System.Drawing.Point(10, 220)
         Me.PictureBox9.Size = New System.Drawing.Size(24, 24)
         Me.LinkLabel7.Location = New System.Drawing.Point(40, 220)
@@ -1696,9 +1673,6 @@ Partial Class Main
         Me.LinkLabel12.Text = "Open Company"
         Me.PictureBox11.Location = New System.Drawing.Point(10, 280)
         Me.PictureBox11.Size = New System.Drawing.Size(24, 24)
-        Me.LinkLabel9.Location = New System.Drawing.Point(40, 280)
-        Me.LinkLabel9.Size = New System.Drawing.Size(200, 24)
-        Me.LinkLabel9.Text = "LinkLabel 9"
         Me.PictureBox12.Location = New System.Drawing.Point(10, 310)
         Me.PictureBox12.Size = New System.Drawing.Size(24, 24)
         Me.LinkLabel10.Location = New System.Drawing.Point(40, 310)
