@@ -15,6 +15,9 @@
 ' libgdiplus freed a font family twice while the forms' thread used it (a crash at random); the process frees it at its end.
 ' A tool strip's control host left undisposed (a form whose InitializeComponent ran again) is not finalized: on .NET
 ' its finalizer leaves the control alone; Mono's disposed it there, laying out and measuring text on the finalizer thread.
+' An exception from an event handler that reaches the message loop, with nothing attached to Application.ThreadException, shows
+' the ThreadExceptionDialog, as on .NET: Continue (Ignore) goes on, Quit (Abort) ends the program. Mono shows it only when
+' Environment.UserInteractive, false off Windows, and otherwise wrote the error to the console and ended the program.
 Imports System.Reflection
 Imports System.Windows.Forms
 Imports HarmonyLib
@@ -38,6 +41,7 @@ Public Module WinFormsCompat
         Patcher.Patch(GetType(Drawing.Font).GetMethod("Finalize", BindingFlags.NonPublic Or BindingFlags.Instance), Prefix("KeepFontOnFinalizerThread"))
         Patcher.Patch(GetType(Drawing.FontFamily).GetMethod("Finalize", BindingFlags.NonPublic Or BindingFlags.Instance), Prefix("KeepFontOnFinalizerThread"))
         Patcher.Patch(GetType(ToolStripControlHost).GetConstructor(New Type() {GetType(Control)}), postfix:=Prefix("HostNotFinalized"))
+        Patcher.Patch(GetType(Application).GetMethod("OnThreadException"), Prefix("ErrorDialog"))
     End Sub
 
     Private Function Prefix(ByVal Name As String) As HarmonyMethod
@@ -103,6 +107,14 @@ Public Module WinFormsCompat
     Private Sub HostNotFinalized(ByVal __instance As ToolStripControlHost)
         GC.SuppressFinalize(__instance)
     End Sub
+
+    Private Function ErrorDialog(ByVal t As Exception) As Boolean
+        If GetType(Application).GetField("ThreadException", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing) IsNot Nothing Then Return True
+        Using Dialog As New ThreadExceptionDialog(t)
+            If Dialog.ShowDialog() = DialogResult.Abort Then Application.Exit()
+        End Using
+        Return False
+    End Function
 
     Private Sub WidthAtLeastMinimum(ByVal __instance As DataGridViewColumn, ByRef value As Integer)
         If value < __instance.MinimumWidth Then value = __instance.MinimumWidth
