@@ -310,7 +310,7 @@ Public Class VoucherTests
     End Sub
 
     <Fact>
-    Public Sub CashAdjustmentMovesAFirstDateOnASundayToTheMonday()
+    Public Sub CashAdjustmentMovesASundayToTheMondayOfItsOwnMonthOnly()
         Ui.Run(Sub()
                    Dim Expense As Integer
                    MasterTests.Open(Function(M) M.NewToolStripMenuItem5, Sub()
@@ -320,7 +320,7 @@ Public Class VoucherTests
                    Dim Frm = Session.Forms.AcAdjustment
                    Frm.DateEdit1.DateTime = New Date(2026, 7, 1)
                    Session.Press(Frm.DateEdit1, Keys.Enter)
-                   Frm.DateEdit4.DateTime = New Date(2026, 7, 31)
+                   Frm.DateEdit4.DateTime = New Date(2026, 9, 30)
                    Session.Press(Frm.DateEdit4, Keys.Enter)
                    Frm.RadioGroup1.SelectedIndex = 1
                    Session.Press(Frm.RadioGroup1, Keys.Enter)
@@ -336,7 +336,7 @@ Public Class VoucherTests
                    PickLedger(Frm.TextEdit1, "Sunday Expense")
                    Session.Press(Frm.TextEdit4, Keys.Enter)
                    Frm.SimpleButton1.PerformClick()
-                   Assert.Equal(New Date(2026, 7, 13), CDate(Session.Scalar("SELECT date FROM transdata WHERE ledgerid = @p0", Expense)))
+                   Assert.Equal(3, CInt(Session.Scalar("SELECT COUNT(*) FROM transdata WHERE ledgerid = @p0 AND date IN (@p1, @p2, @p3)", Expense, New Date(2026, 7, 13), New Date(2026, 8, 12), New Date(2026, 9, 12))))
                End Sub)
     End Sub
 End Class

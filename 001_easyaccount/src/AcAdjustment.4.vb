@@ -112,6 +112,7 @@ Partial Public Class AcAdjustment
                 If Dates < DateEdit1.DateTime Then
                     Dates = Dates.AddMonths(1)
                 End If
+                Dim FirstDate As Date = Dates
                 If CheckEdit1.Checked = False Then
                     If Dates.DayOfWeek = System.DayOfWeek.Sunday Then
                         Dates = Dates.AddDays(1)
@@ -170,7 +171,7 @@ Partial Public Class AcAdjustment
                         cmd.ExecuteNonQuery()
                     End With
                     adjamt += randomnumber
-                    Dates = Dates.AddMonths(1)
+                    Dates = FirstDate.AddMonths(P)
                     If CheckEdit1.Checked = False Then
                         If Dates.DayOfWeek = System.DayOfWeek.Sunday Then
                             Dates = Dates.AddDays(1)
