@@ -334,6 +334,7 @@ Public Class VoucherTests
                    Session.Press(Frm.SpinEdit1, Keys.Enter)
                    Session.Press(Frm.CheckEdit1, Keys.Enter)
                    PickLedger(Frm.TextEdit1, "Sunday Expense")
+                   Assert.True(Frm.TextEdit4.Visible)
                    Session.Press(Frm.TextEdit4, Keys.Enter)
                    Frm.SimpleButton1.PerformClick()
                    Assert.Equal(3, CInt(Session.Scalar("SELECT COUNT(*) FROM transdata WHERE ledgerid = @p0 AND date IN (@p1, @p2, @p3)", Expense, New Date(2026, 7, 13), New Date(2026, 8, 12), New Date(2026, 9, 12))))

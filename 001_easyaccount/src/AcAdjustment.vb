@@ -263,7 +263,6 @@ Partial Public Class AcAdjustment
         Me.GroupControl1.Location = New System.Drawing.Point(8, 340)
         Me.GroupControl1.Size = New System.Drawing.Size(500, 150)
         Me.GroupControl1.Text = "Narration"
-        Me.GroupControl1.Visible = False
         Me.TextEdit4.Name = "TextEdit4"
         Me.TextEdit4.Location = New System.Drawing.Point(8, 24)
         Me.TextEdit4.Size = New System.Drawing.Size(480, 20)
