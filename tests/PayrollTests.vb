@@ -445,6 +445,7 @@ Public Class PayrollTests
                    F.ComboBoxEdit1.Text = "Absent"
                    Session.Press(F.ComboBoxEdit1, Keys.Enter)
                    F.DGVDayAttendance.CurrentCell = F.DGVDayAttendance.Item("CommentsCol", F.DGVDayAttendance.RowCount - 1)
+                   Assert.Equal(F.DGVDayAttendance.GetCellDisplayRectangle(7, F.DGVDayAttendance.RowCount - 1, False).X + F.DGVDayAttendance.Left, F.TextEdit1.Left)
                    Session.Press(F.TextEdit1, Keys.Enter)
                    F.SimpleButton1.PerformClick()
                    Assert.Equal("9:10AM", Session.Scalar("SELECT intime FROM attendance WHERE empid=@p0 and date='09/07/2026' and slno=1", EmpID))

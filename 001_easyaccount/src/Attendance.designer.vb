@@ -333,7 +333,7 @@ Partial Class Attendance
         Me.GroupControl1.Size = New System.Drawing.Size(840, 40)
         Me.XtraTabControl1.Name = "XtraTabControl1"
         Me.XtraTabControl1.Location = New System.Drawing.Point(10, 209)
-        Me.XtraTabControl1.Size = New System.Drawing.Size(840, 501)
+        Me.XtraTabControl1.Size = New System.Drawing.Size(910, 501)
         Me.TabMultiple.Name = "TabMultiple"
         Me.TabMultiple.Location = New System.Drawing.Point(10, 253)
         Me.TabMultiple.Size = New System.Drawing.Size(820, 242)
@@ -346,14 +346,14 @@ Partial Class Attendance
         Me.DGVFullAttendance.Size = New System.Drawing.Size(780, 200)
         Me.GroupControl3.Name = "GroupControl3"
         Me.GroupControl3.Location = New System.Drawing.Point(10, 5)
-        Me.GroupControl3.Size = New System.Drawing.Size(800, 231)
+        Me.GroupControl3.Size = New System.Drawing.Size(890, 231)
         Me.DateEdit1.Name = "DateEdit1"
         Me.DateEdit1.Size = New System.Drawing.Size(110, 20)
         Me.DateEdit2.Name = "DateEdit2"
         Me.DateEdit2.Size = New System.Drawing.Size(110, 20)
         Me.DGVDayAttendance.Name = "DGVDayAttendance"
         Me.DGVDayAttendance.Location = New System.Drawing.Point(10, 25)
-        Me.DGVDayAttendance.Size = New System.Drawing.Size(780, 200)
+        Me.DGVDayAttendance.Size = New System.Drawing.Size(870, 200)
         Me.ComboBoxEdit1.Name = "ComboBoxEdit1"
         Me.ComboBoxEdit1.Location = New System.Drawing.Point(10, 25)
         Me.ComboBoxEdit1.Size = New System.Drawing.Size(200, 20)
