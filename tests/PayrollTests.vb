@@ -310,6 +310,7 @@ Public Class PayrollTests
                    F.DateEdit3.DateTime = New Date(2026, 6, 9)
                    Session.Press(F.DateEdit3, Keys.Enter)
                    Session.Press(F.TextEdit7, Keys.Enter)
+                   Assert.False(F.GroupControl5.Bounds.IntersectsWith(F.DateEdit1.Bounds), "the save panel covers the date")
                    F.SimpleButton1.PerformClick()
                    Assert.Equal("Sick Leave", Session.Scalar("SELECT leavetype FROM leaveapply WHERE empid=@p0", EmpID))
                    Assert.Equal("Fever", Session.Scalar("SELECT reason FROM leaveapplysub WHERE empid=@p0 and date='06/10/2026'", EmpID))

@@ -239,7 +239,7 @@ Partial Class LeaveAppL
         Me.DataGridView1.Location = New System.Drawing.Point(10, 267)
         Me.DataGridView1.Size = New System.Drawing.Size(840, 200)
         Me.GroupControl5.Name = "GroupControl5"
-        Me.GroupControl5.Location = New System.Drawing.Point(10, 55)
+        Me.GroupControl5.Location = New System.Drawing.Point(10, 473)
         Me.GroupControl5.Size = New System.Drawing.Size(840, 55)
         Me.GroupControl5.Visible = False
         Me.SimpleButton2.Name = "SimpleButton2"
