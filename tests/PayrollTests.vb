@@ -400,6 +400,7 @@ Public Class PayrollTests
                    Session.Press(F.TextEdit8, Keys.Enter)
                    F.TextEdit9.Text = "1"
                    Session.Press(F.TextEdit9, Keys.Enter)
+                   Assert.False(F.GroupControl3.Bounds.IntersectsWith(F.TextEdit4.Bounds), "the save panel covers the deductee category")
                    F.SimpleButton1.PerformClick()
                    Dim PayeeID = Session.Scalar("SELECT payeeid FROM tdspayeelist WHERE payeecat='Men'")
                    Assert.Equal(2D, CDec(Session.Scalar("SELECT educess FROM tdspayeelist WHERE payeeid=@p0", PayeeID)))

@@ -266,7 +266,7 @@ Partial Class TDSSalary
         Me.TextEdit4.Location = New System.Drawing.Point(640, 81)
         Me.TextEdit4.Size = New System.Drawing.Size(200, 20)
         Me.GroupControl3.Name = "GroupControl3"
-        Me.GroupControl3.Location = New System.Drawing.Point(10, 55)
+        Me.GroupControl3.Location = New System.Drawing.Point(10, 369)
         Me.GroupControl3.Size = New System.Drawing.Size(840, 55)
         Me.GroupControl3.Visible = False
         Me.SimpleButton2.Name = "SimpleButton2"
