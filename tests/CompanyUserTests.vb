@@ -227,7 +227,10 @@ Public Class CompanyUserTests
                    Main().ToolStripMenuItem64.PerformClick()
                    Dim Box = Session.Forms.ChDate.DateEdit1
                    Box.SelectAll()
-                   TypeKeys(Box, "20/09/2026")
+                   TypeKeys(Box, "21/09/2026")
+                   Assert.Equal(New Date(2026, 9, 21), Box.DateTime)
+                   Box.EditValue = Nothing
+                   TypeKeys(Box, "20092026")
                    Session.Press(Box, Keys.Enter)
                    Assert.Equal(New Date(2026, 9, 20), CompSetModule.CSLastDate)
                End Sub)

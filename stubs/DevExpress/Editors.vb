@@ -595,10 +595,12 @@ Namespace DevExpress.XtraEditors
         ''' <summary>
         ''' Typing edits the shown date in place, as a masked date box does: a digit overwrites the digit at the
         ''' caret, the caret stepping over the separators before it; a separator steps over the one at the caret.
+        ''' An empty box starts from today's date, which the keys then overwrite.
         ''' </summary>
         Protected Overrides Sub OnKeyPress(ByVal e As KeyPressEventArgs)
             MyBase.OnKeyPress(e)
-            If e.Handled OrElse [ReadOnly] OrElse Text = "" OrElse Char.IsControl(e.KeyChar) OrElse Char.IsLetter(e.KeyChar) Then Return
+            If e.Handled OrElse [ReadOnly] OrElse Char.IsControl(e.KeyChar) OrElse Char.IsLetter(e.KeyChar) Then Return
+            If Text = "" Then EditValue = Date.Today : [Select](0, 0)
             Dim At = SelectionStart
             If Char.IsDigit(e.KeyChar) Then
                 Do While At < Text.Length AndAlso Not Char.IsLetterOrDigit(Text(At))
