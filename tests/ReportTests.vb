@@ -96,6 +96,7 @@ Public Class ReportTests
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.DayBookToolStripMenuItem, Sub() Sale("DayBook", 604))
                    Dim Frm = Session.Forms.DayBookView
+                   Assert.True(Frm.GroupControl1.ClientRectangle.Contains(Frm.SimpleButton5.Bounds))
                    Frm.SimpleButton5.PerformClick()
                    Assert.True(Has(Frm.TransDataQueryDataGridView, "LedgerNameCol", "DayBook Debtor"))
                    Frm.RadioGroup1.SelectedIndex = 1

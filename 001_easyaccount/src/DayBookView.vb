@@ -145,7 +145,7 @@ Partial Public Class DayBookView
         Me.ToolStripStatusLabel1.Name = "ToolStripStatusLabel1"
         Me.GroupControl1.Name = "GroupControl1"
         Me.GroupControl1.Location = New System.Drawing.Point(8, 52)
-        Me.GroupControl1.Size = New System.Drawing.Size(420, 56)
+        Me.GroupControl1.Size = New System.Drawing.Size(500, 56)
         Me.GroupControl1.Text = "Period"
         Me.DateEdit2.Name = "DateEdit2"
         Me.DateEdit2.Location = New System.Drawing.Point(276, 24)
@@ -263,7 +263,7 @@ Partial Public Class DayBookView
         Me.ProgressBarControl1.Size = New System.Drawing.Size(200, 18)
         Me.ProgressBarControl1.Visible = False
         Me.SimpleButton5.Name = "SimpleButton5"
-        Me.SimpleButton5.Location = New System.Drawing.Point(8, 50)
+        Me.SimpleButton5.Location = New System.Drawing.Point(396, 21)
         Me.SimpleButton5.Size = New System.Drawing.Size(90, 26)
         Me.SimpleButton5.Text = "&Show"
         Me.TransDataBindingSource.DataMember = "TransData"
