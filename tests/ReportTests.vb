@@ -76,6 +76,7 @@ Public Class ReportTests
     Public Sub BalanceSheetShowsTheDebtorAmongTheAssets()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.BalanceSheetToolStripMenuItem, Sub() Sale("Sheet", 602))
+                   Assert.Same(Session.Forms.BalSheet.ToolStrip1, Session.Forms.BalSheet.DateEdit1.Parent)
                    Session.Forms.BalSheet.DateEdit1.DateTime = CompSetModule.CSToDate
                    Session.Forms.BalSheet.DetailedToolStripMenuItem.PerformClick()
                    Assert.True(Has(Session.Forms.BalSheet.DGVAssets, "AssetsCol", "Sheet Debtor"))

@@ -133,9 +133,8 @@ Partial Public Class BalSheet
         Me.DGVAssets.ReadOnly = True
         Me.DGVAssets.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.AssetsCol, Me.ALedTotCol, Me.APlusCol, Me.AAmountCol, Me.AGrpPlusCol, Me.AGroupIDCol, Me.ALedgerIDCol, Me.AIsLedgerRowCol, Me.AVisibleCol})
         Me.ToolStrip1.Name = "ToolStrip1"
-        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripLabel1, Me.ToolStripSeparator1, Me.ToolStripButton2, Me.ToolStripButton4, Me.ToolStripSeparator2, Me.ToolStripButton1, Me.ToolStripButton5, Me.ToolStripSeparator3, Me.ToolStripButton3})
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripLabel1, New System.Windows.Forms.ToolStripControlHost(Me.DateEdit1), Me.ToolStripSeparator1, Me.ToolStripButton2, Me.ToolStripButton4, Me.ToolStripSeparator2, Me.ToolStripButton1, Me.ToolStripButton5, Me.ToolStripSeparator3, Me.ToolStripButton3})
         Me.DateEdit1.Name = "DateEdit1"
-        Me.DateEdit1.Location = New System.Drawing.Point(60, 26)
         Me.DateEdit1.Size = New System.Drawing.Size(110, 20)
         Me.ToolStripLabel1.Name = "ToolStripLabel1"
         Me.ToolStripLabel1.Text = "As on"
@@ -235,7 +234,6 @@ Partial Public Class BalSheet
         Me.LVisibleCol.Name = "LVisibleCol"
         Me.LVisibleCol.Visible = False
         Me.Controls.Add(Me.GroupControl1)
-        Me.Controls.Add(Me.DateEdit1)
         Me.Controls.Add(Me.GroupControl2)
         Me.Controls.Add(Me.GroupControl3)
         Me.GroupControl2.Controls.Add(Me.DGVLiabilities)
