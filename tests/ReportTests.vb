@@ -87,6 +87,7 @@ Public Class ReportTests
     Public Sub ProfitAndLossShowsTheSalesAmongTheIncomes()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.ProfitLossAccountToolStripMenuItem, Sub() Sale("Profit", 603))
+                   Assert.Same(Session.Forms.PLAc.ToolStrip1, Session.Forms.PLAc.DateEdit1.Parent)
                    Session.Forms.PLAc.ToolStripButton2.PerformClick()
                    Assert.True(Has(Session.Forms.PLAc.DGVIncome, "InAccountCol", "By Profit Sales"))
                End Sub)

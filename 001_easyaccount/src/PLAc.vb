@@ -155,7 +155,7 @@ Partial Public Class PLAc
         Me.SuspendLayout()
         Me.StatusStrip1.Name = "StatusStrip1"
         Me.ToolStrip1.Name = "ToolStrip1"
-        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButton2, Me.ToolStripButton1, Me.ToolStripSeparator2, Me.ToolStripButton3, Me.ToolStripButton5, Me.ToolStripSeparator3, Me.ToolStripButton4, Me.ToolStripSeparator1, Me.ToolStripLabel1, Me.ToolStripLabel2})
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButton2, Me.ToolStripButton1, Me.ToolStripSeparator2, Me.ToolStripButton3, Me.ToolStripButton5, Me.ToolStripSeparator3, Me.ToolStripButton4, Me.ToolStripSeparator1, Me.ToolStripLabel1, New System.Windows.Forms.ToolStripControlHost(Me.DateEdit1), Me.ToolStripLabel2, New System.Windows.Forms.ToolStripControlHost(Me.DateEdit2)})
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileToolStripMenuItem})
         Me.DGVExpense.Name = "DGVExpense"
@@ -174,13 +174,13 @@ Partial Public Class PLAc
         Me.ToolStripButton1.Text = "Refresh"
         Me.ToolStripSeparator1.Name = "ToolStripSeparator1"
         Me.DateEdit1.Name = "DateEdit1"
-        Me.DateEdit1.Location = New System.Drawing.Point(620, 26)
-        Me.DateEdit1.Size = New System.Drawing.Size(100, 20)
+        Me.DateEdit1.Size = New System.Drawing.Size(110, 20)
         Me.ToolStripLabel1.Name = "ToolStripLabel1"
+        Me.ToolStripLabel1.Text = "From"
         Me.ToolStripLabel2.Name = "ToolStripLabel2"
+        Me.ToolStripLabel2.Text = "To"
         Me.DateEdit2.Name = "DateEdit2"
-        Me.DateEdit2.Location = New System.Drawing.Point(760, 26)
-        Me.DateEdit2.Size = New System.Drawing.Size(100, 20)
+        Me.DateEdit2.Size = New System.Drawing.Size(110, 20)
         Me.ToolStripButton2.Name = "ToolStripButton2"
         Me.ToolStripButton2.Text = "Show"
         Me.ToolStripSeparator2.Name = "ToolStripSeparator2"
@@ -264,8 +264,6 @@ Partial Public Class PLAc
         Me.InGrpTypeCol.Name = "InGrpTypeCol"
         Me.InGrpTypeCol.Visible = False
         Me.Controls.Add(Me.GroupControl2)
-        Me.Controls.Add(Me.DateEdit1)
-        Me.Controls.Add(Me.DateEdit2)
         Me.Controls.Add(Me.GroupControl3)
         Me.Controls.Add(Me.GroupControl4)
         Me.GroupControl3.Controls.Add(Me.DGVExpense)
