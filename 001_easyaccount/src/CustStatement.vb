@@ -202,10 +202,10 @@ Partial Public Class CustStatement
         Me.LabelControl11.Size = New System.Drawing.Size(70, 20)
         Me.CheckedListBoxControl1.Name = "CheckedListBoxControl1"
         Me.CheckedListBoxControl1.Location = New System.Drawing.Point(264, 52)
-        Me.CheckedListBoxControl1.Size = New System.Drawing.Size(200, 480)
+        Me.CheckedListBoxControl1.Size = New System.Drawing.Size(200, 440)
         Me.RadioGroup2.Name = "RadioGroup2"
-        Me.RadioGroup2.Location = New System.Drawing.Point(264, 536)
-        Me.RadioGroup2.Size = New System.Drawing.Size(200, 30)
+        Me.RadioGroup2.Location = New System.Drawing.Point(264, 496)
+        Me.RadioGroup2.Size = New System.Drawing.Size(200, 76)
         Me.RadioGroup2.Properties.Items.AddRange(New DevExpress.XtraEditors.Controls.RadioGroupItem() {New DevExpress.XtraEditors.Controls.RadioGroupItem(0, "Select All"), New DevExpress.XtraEditors.Controls.RadioGroupItem(1, "Select None"), New DevExpress.XtraEditors.Controls.RadioGroupItem(2, "Invert")})
         Me.ToolStripButton1.Name = "ToolStripButton1"
         Me.ToolStripButton1.Text = "Refresh"
