@@ -344,6 +344,7 @@ Public Class CompanyUserTests
         Ui.Run(Sub()
                    Main().ToolStripButton15.PerformClick()
                    Dim Frm = Application.OpenForms.OfType(Of Browser)().Single()
+                   Assert.Equal(600, Frm.ToolStripTextBox1.Width)
                    Frm.ToolStripTextBox1.Text = "about:blank"
                    Frm.ToolStripButton1.PerformClick()
                    Assert.True(Frm.Visible)

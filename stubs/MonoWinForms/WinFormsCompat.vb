@@ -18,6 +18,7 @@
 ' An exception from an event handler that reaches the message loop, with nothing attached to Application.ThreadException, shows
 ' the ThreadExceptionDialog, as on .NET: Continue (Ignore) goes on, Quit (Abort) ends the program. Mono shows it only when
 ' Environment.UserInteractive, false off Windows, and otherwise wrote the error to the console and ended the program.
+' A tool strip's text box keeps the width it is given, as on .NET (its preferred size is its own width); Mono's asked its TextBox, 4 pixels.
 Imports System.Reflection
 Imports System.Windows.Forms
 Imports HarmonyLib
@@ -42,6 +43,7 @@ Public Module WinFormsCompat
         Patcher.Patch(GetType(Drawing.FontFamily).GetMethod("Finalize", BindingFlags.NonPublic Or BindingFlags.Instance), Prefix("KeepFontOnFinalizerThread"))
         Patcher.Patch(GetType(ToolStripControlHost).GetConstructor(New Type() {GetType(Control)}), postfix:=Prefix("HostNotFinalized"))
         Patcher.Patch(GetType(Application).GetMethod("OnThreadException"), Prefix("ErrorDialog"))
+        Patcher.Patch(GetType(ToolStripTextBox).GetMethod("GetPreferredSize"), postfix:=Prefix("TextBoxKeepsWidth"))
     End Sub
 
     Private Function Prefix(ByVal Name As String) As HarmonyMethod
@@ -103,6 +105,10 @@ Public Module WinFormsCompat
     Private Function KeepFontOnFinalizerThread() As Boolean
         Return False
     End Function
+
+    Private Sub TextBoxKeepsWidth(ByVal __instance As ToolStripTextBox, ByRef __result As Drawing.Size)
+        __result = New Drawing.Size(__instance.TextBox.Width, __result.Height)
+    End Sub
 
     Private Sub HostNotFinalized(ByVal __instance As ToolStripControlHost)
         GC.SuppressFinalize(__instance)
