@@ -241,6 +241,7 @@ Partial Public Class PLAc
         Me.SimpleButton4.Size = New System.Drawing.Size(90, 26)
         Me.ExAccountCol.Name = "ExAccountCol"
         Me.ExAccountCol.HeaderText = "Expenses"
+        Me.ExAccountCol.Width = 200
         Me.ExAmountCol.Name = "ExAmountCol"
         Me.ExAmountCol.HeaderText = "Amount"
         Me.ExNetAmountCol.Name = "ExNetAmountCol"
@@ -253,6 +254,7 @@ Partial Public Class PLAc
         Me.ExGrpTypeCol.Visible = False
         Me.InAccountCol.Name = "InAccountCol"
         Me.InAccountCol.HeaderText = "Incomes"
+        Me.InAccountCol.Width = 200
         Me.InAmountCol.Name = "InAmountCol"
         Me.InAmountCol.HeaderText = "Amount"
         Me.InNetAmountCol.Name = "InNetAmountCol"

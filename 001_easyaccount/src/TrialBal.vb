@@ -259,6 +259,7 @@ Partial Public Class TrialBal
         Me.ToolStripMenuItem2.Text = "&Show"
         Me.DetailsCol.Name = "DetailsCol"
         Me.DetailsCol.HeaderText = "Particulars"
+        Me.DetailsCol.Width = 300
         Me.GrpTotCol.Name = "GrpTotCol"
         Me.GrpTotCol.Visible = False
         Me.LedTotCol.Name = "LedTotCol"
