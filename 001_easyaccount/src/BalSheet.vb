@@ -205,8 +205,10 @@ Partial Public Class BalSheet
         Me.SimpleButton1.Text = "&Print"
         Me.AssetsCol.Name = "AssetsCol"
         Me.AssetsCol.HeaderText = "Assets"
+        Me.AssetsCol.Width = 160
         Me.ALedTotCol.Name = "ALedTotCol"
         Me.APlusCol.Name = "APlusCol"
+        Me.APlusCol.Width = 40
         Me.AAmountCol.Name = "AAmountCol"
         Me.AAmountCol.HeaderText = "Amount"
         Me.AGrpPlusCol.Name = "AGrpPlusCol"
@@ -220,8 +222,10 @@ Partial Public Class BalSheet
         Me.AVisibleCol.Visible = False
         Me.LiabilitiesCol.Name = "LiabilitiesCol"
         Me.LiabilitiesCol.HeaderText = "Liabilities"
+        Me.LiabilitiesCol.Width = 160
         Me.LLedTotCol.Name = "LLedTotCol"
         Me.LPlusCol.Name = "LPlusCol"
+        Me.LPlusCol.Width = 40
         Me.LAmountCol.Name = "LAmountCol"
         Me.LAmountCol.HeaderText = "Amount"
         Me.LGrpPlusCol.Name = "LGrpPlusCol"
