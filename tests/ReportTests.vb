@@ -76,6 +76,7 @@ Public Class ReportTests
     Public Sub BalanceSheetShowsTheDebtorAmongTheAssets()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.BalanceSheetToolStripMenuItem, Sub() Sale("Sheet", 602))
+                   Assert.Same(Session.Forms.BalSheet.ToolStrip1, Session.Forms.BalSheet.DateEdit1.Parent)
                    Session.Forms.BalSheet.DateEdit1.DateTime = CompSetModule.CSToDate
                    Session.Forms.BalSheet.DetailedToolStripMenuItem.PerformClick()
                    Assert.True(Has(Session.Forms.BalSheet.DGVAssets, "AssetsCol", "Sheet Debtor"))
@@ -86,6 +87,7 @@ Public Class ReportTests
     Public Sub ProfitAndLossShowsTheSalesAmongTheIncomes()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.ProfitLossAccountToolStripMenuItem, Sub() Sale("Profit", 603))
+                   Assert.Same(Session.Forms.PLAc.ToolStrip1, Session.Forms.PLAc.DateEdit1.Parent)
                    Session.Forms.PLAc.ToolStripButton2.PerformClick()
                    Assert.True(Has(Session.Forms.PLAc.DGVIncome, "InAccountCol", "By Profit Sales"))
                End Sub)
@@ -96,6 +98,7 @@ Public Class ReportTests
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.DayBookToolStripMenuItem, Sub() Sale("DayBook", 604))
                    Dim Frm = Session.Forms.DayBookView
+                   Assert.True(Frm.GroupControl1.ClientRectangle.Contains(Frm.SimpleButton5.Bounds))
                    Frm.SimpleButton5.PerformClick()
                    Assert.True(Has(Frm.TransDataQueryDataGridView, "LedgerNameCol", "DayBook Debtor"))
                    Frm.RadioGroup1.SelectedIndex = 1
