@@ -128,6 +128,7 @@ Public Class SubContractTests
                    F.SimpleButton1.PerformClick()
                    Saw("Please Type Shirt QUANTITY..!!")
                    Saw("Saved Successfully..!!")
+                   Assert.True(F.DataGridView2.RectangleToScreen(F.DataGridView2.ClientRectangle).Contains(F.ComboBoxEdit6.PointToScreen(Drawing.Point.Empty)), "The Add/Less box sits off its grid")
                    Assert.Equal(60D, CDec(Session.Scalar("SELECT billamount FROM jobbillmain WHERE customername='Bill Buyer'")))
                    Assert.Equal(60D, CDec(Session.Scalar("SELECT SUM(credit) FROM transdata WHERE ledgername='Job Work Charges'")))
                    Assert.Equal("Cash", Session.Scalar("SELECT ledgername FROM transdata WHERE transid = (SELECT transid FROM jobbillmain WHERE customername='Bill Buyer')"))
