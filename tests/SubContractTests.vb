@@ -213,6 +213,7 @@ Public Class SubContractTests
                    Assert.Equal(96D, CDec(Session.Scalar("SELECT SUM(debit) FROM transdata WHERE ledgername='Stitching Charges' and entryrefno=(SELECT transrefno FROM subbillmain WHERE contractorname='Bill Works')")))
                    Assert.Equal(96D, CDec(Session.Scalar("SELECT SUM(credit) FROM transdata WHERE ledgername='Bill Works'")))
                    Dim F = Session.Forms.SubBill
+                   Assert.True(F.DataGridView2.RectangleToScreen(F.DataGridView2.ClientRectangle).Contains(F.ComboBoxEdit6.PointToScreen(Drawing.Point.Empty)), "The Add/Less box sits off its grid")
                    F.ToolStripButton4.PerformClick()
                    F.ToolStripButton7.PerformClick()
                    Assert.Contains("Bill Works", F.TextBox1.Text)
