@@ -154,6 +154,7 @@ Public Class SubContractTests
                    Assert.Equal(10D, CDec(Session.Scalar("SELECT qty FROM subordermain WHERE contractorname='Order Works'")))
                    Assert.Equal(5D, CDec(Session.Scalar("SELECT subordersub.qty FROM subordersub INNER JOIN subordermain ON subordermain.suborderid=subordersub.suborderid WHERE contractorname='Order Works' and subordersub.itemname='Cloth'")))
                    Dim F = Session.Forms.SubOrder
+                   Assert.True(F.Controls.GetChildIndex(F.TextEdit10) < F.Controls.GetChildIndex(F.DGVRaw), "The raw item code box sits under the raw items grid")
                    Recall(F.ComboBoxEdit1, Session.Scalar("SELECT suborderno FROM subordermain WHERE contractorname='Order Works'"))
                    Assert.Equal("Order Works", F.TextEdit2.Text)
                    Assert.Equal("Cloth", F.DGVRaw.Item("itemnamecol2", 0).Value)
