@@ -128,6 +128,7 @@ Public Class SubContractTests
                    F.SimpleButton1.PerformClick()
                    Saw("Please Type Shirt QUANTITY..!!")
                    Saw("Saved Successfully..!!")
+                   Assert.True(F.DataGridView2.RectangleToScreen(F.DataGridView2.ClientRectangle).Contains(F.ComboBoxEdit6.PointToScreen(Drawing.Point.Empty)), "The Add/Less box sits off its grid")
                    Assert.Equal(60D, CDec(Session.Scalar("SELECT billamount FROM jobbillmain WHERE customername='Bill Buyer'")))
                    Assert.Equal(60D, CDec(Session.Scalar("SELECT SUM(credit) FROM transdata WHERE ledgername='Job Work Charges'")))
                    Assert.Equal("Cash", Session.Scalar("SELECT ledgername FROM transdata WHERE transid = (SELECT transid FROM jobbillmain WHERE customername='Bill Buyer')"))
@@ -153,6 +154,7 @@ Public Class SubContractTests
                    Assert.Equal(10D, CDec(Session.Scalar("SELECT qty FROM subordermain WHERE contractorname='Order Works'")))
                    Assert.Equal(5D, CDec(Session.Scalar("SELECT subordersub.qty FROM subordersub INNER JOIN subordermain ON subordermain.suborderid=subordersub.suborderid WHERE contractorname='Order Works' and subordersub.itemname='Cloth'")))
                    Dim F = Session.Forms.SubOrder
+                   Assert.True(F.Controls.GetChildIndex(F.TextEdit10) < F.Controls.GetChildIndex(F.DGVRaw), "The raw item code box sits under the raw items grid")
                    Recall(F.ComboBoxEdit1, Session.Scalar("SELECT suborderno FROM subordermain WHERE contractorname='Order Works'"))
                    Assert.Equal("Order Works", F.TextEdit2.Text)
                    Assert.Equal("Cloth", F.DGVRaw.Item("itemnamecol2", 0).Value)
@@ -212,6 +214,7 @@ Public Class SubContractTests
                    Assert.Equal(96D, CDec(Session.Scalar("SELECT SUM(debit) FROM transdata WHERE ledgername='Stitching Charges' and entryrefno=(SELECT transrefno FROM subbillmain WHERE contractorname='Bill Works')")))
                    Assert.Equal(96D, CDec(Session.Scalar("SELECT SUM(credit) FROM transdata WHERE ledgername='Bill Works'")))
                    Dim F = Session.Forms.SubBill
+                   Assert.True(F.DataGridView2.RectangleToScreen(F.DataGridView2.ClientRectangle).Contains(F.ComboBoxEdit6.PointToScreen(Drawing.Point.Empty)), "The Add/Less box sits off its grid")
                    F.ToolStripButton4.PerformClick()
                    F.ToolStripButton7.PerformClick()
                    Assert.Contains("Bill Works", F.TextBox1.Text)
