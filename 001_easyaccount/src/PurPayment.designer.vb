@@ -461,7 +461,7 @@ Partial Class PurPayment
         Me.LabelControl25.Location = New System.Drawing.Point(8, 516)
         Me.LabelControl25.Size = New System.Drawing.Size(90, 13)
         Me.PartyMastQueryDataGridView.Name = "PartyMastQueryDataGridView"
-        Me.PartyMastQueryDataGridView.Location = New System.Drawing.Point(120, 85)
+        Me.PartyMastQueryDataGridView.Location = New System.Drawing.Point(120, 100)
         Me.PartyMastQueryDataGridView.Size = New System.Drawing.Size(600, 200)
         Me.PartyMastQueryDataGridView.Visible = False
         Me.PartyMastQueryDataGridView.AllowUserToAddRows = False
@@ -571,7 +571,7 @@ Partial Class PurPayment
         Me.ToolStripMenuItem3.Text = "View Entries"
         Me.ToolStripSeparator3.Name = "ToolStripSeparator3"
         Me.LedMastQueryDataGridView.Name = "LedMastQueryDataGridView"
-        Me.LedMastQueryDataGridView.Location = New System.Drawing.Point(120, 300)
+        Me.LedMastQueryDataGridView.Location = New System.Drawing.Point(120, 255)
         Me.LedMastQueryDataGridView.Size = New System.Drawing.Size(400, 150)
         Me.LedMastQueryDataGridView.Visible = False
         Me.LedMastQueryDataGridView.AllowUserToAddRows = False
@@ -737,7 +737,7 @@ Partial Class PurPayment
         Me.DateEdit1.Size = New System.Drawing.Size(150, 20)
         Me.TextEdit2.Name = "TextEdit2"
         Me.TextEdit2.Location = New System.Drawing.Point(103, 54)
-        Me.TextEdit2.Size = New System.Drawing.Size(250, 20)
+        Me.TextEdit2.Size = New System.Drawing.Size(160, 20)
         Me.LabelControl8.Name = "LabelControl8"
         Me.LabelControl8.Location = New System.Drawing.Point(0, 0)
         Me.LabelControl8.Size = New System.Drawing.Size(10, 10)
@@ -757,7 +757,7 @@ Partial Class PurPayment
         Me.LabelControl11.Location = New System.Drawing.Point(268, 31)
         Me.LabelControl11.Size = New System.Drawing.Size(90, 13)
         Me.ComboBoxEdit8.Name = "ComboBoxEdit8"
-        Me.ComboBoxEdit8.Location = New System.Drawing.Point(103, 28)
+        Me.ComboBoxEdit8.Location = New System.Drawing.Point(115, 28)
         Me.ComboBoxEdit8.Size = New System.Drawing.Size(150, 20)
         Me.TextEdit7.Name = "TextEdit7"
         Me.TextEdit7.Location = New System.Drawing.Point(103, 54)
