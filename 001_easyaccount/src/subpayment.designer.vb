@@ -498,7 +498,7 @@ Partial Class SubPayment
         Me.LabelControl25.Size = New System.Drawing.Size(200, 20)
         Me.LabelControl25.Text = "Chq/DD Date"
         Me.PartyMastQueryDataGridView.Name = "PartyMastQueryDataGridView"
-        Me.PartyMastQueryDataGridView.Location = New System.Drawing.Point(430, 55)
+        Me.PartyMastQueryDataGridView.Location = New System.Drawing.Point(430, 103)
         Me.PartyMastQueryDataGridView.Size = New System.Drawing.Size(410, 200)
         Me.PartyMastQueryDataGridView.Visible = False
         Me.ComboBoxEdit2.Name = "ComboBoxEdit2"
