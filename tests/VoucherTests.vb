@@ -89,6 +89,8 @@ Public Class VoucherTests
         Assert.Contains("Please Type " & If(FirstIsCredit, "CREDIT", "DEBIT") & " AMOUNT for " & First & "..!!", Ui.Shown)
         FirstAmount.Text = Amount
         Session.Press(FirstAmount, Keys.Enter)
+        Dim Balance = CType(C("DataGridView1"), DataGridView).Item("DetailsCol", 1) ' the first ledger's balance line, read whole
+        Assert.True(TextRenderer.MeasureText(CStr(Balance.Value), Balance.DataGridView.Font).Width <= Balance.Size.Width, CStr(Balance.Value))
         PickLedger(C("TextEdit1"), Second)
         Session.Press(C(If(FirstIsCredit, "TextEdit2", "TextEdit3")), Keys.Enter)
         C("TextEdit4").Text = First & " entry" ' a narration of its own: a known one is offered again on Enter

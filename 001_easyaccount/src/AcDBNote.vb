@@ -292,6 +292,7 @@ Partial Public Class AcDBNote
         Me.DrCrCol.Name = "DrCrCol"
         Me.DetailsCol.Name = "DetailsCol"
         Me.DetailsCol.HeaderText = "Particulars"
+        Me.DetailsCol.Width = 200
         Me.DebitCol.Name = "DebitCol"
         Me.DebitCol.HeaderText = "Debit"
         Me.CreditCol.Name = "CreditCol"

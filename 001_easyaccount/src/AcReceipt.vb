@@ -289,6 +289,7 @@ Partial Public Class AcReceipt
         Me.DrCrCol.Name = "DrCrCol"
         Me.DetailsCol.Name = "DetailsCol"
         Me.DetailsCol.HeaderText = "Particulars"
+        Me.DetailsCol.Width = 200
         Me.DebitCol.Name = "DebitCol"
         Me.DebitCol.HeaderText = "Debit"
         Me.CreditCol.Name = "CreditCol"
