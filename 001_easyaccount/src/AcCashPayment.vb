@@ -223,7 +223,7 @@ Partial Public Class AcCashPayment
         Me.TaxPerCol.Name = "TaxPerCol"
         Me.TaxPerCol.Visible = False
         Me.Label7.Name = "Label7"
-        Me.Label7.Location = New System.Drawing.Point(650, 56)
+        Me.Label7.Location = New System.Drawing.Point(8, 85)
         Me.Label7.Size = New System.Drawing.Size(70, 20)
         Me.Label7.Text = "Voucher :"
         Me.Label6.Name = "Label6"
@@ -238,7 +238,7 @@ Partial Public Class AcCashPayment
         Me.Label8.Size = New System.Drawing.Size(150, 20)
         Me.Label8.Text = "0.00"
         Me.ComboBoxEdit5.Name = "ComboBoxEdit5"
-        Me.ComboBoxEdit5.Location = New System.Drawing.Point(8, 82)
+        Me.ComboBoxEdit5.Location = New System.Drawing.Point(78, 82)
         Me.ComboBoxEdit5.Size = New System.Drawing.Size(140, 20)
         Me.Label10.Name = "Label10"
         Me.Label10.Location = New System.Drawing.Point(8, 505)

@@ -269,7 +269,7 @@ Partial Public Class AcCashReceipt
         Me.ToolStripButton8.Name = "ToolStripButton8"
         Me.ToolStripButton8.Text = "Close"
         Me.Label7.Name = "Label7"
-        Me.Label7.Location = New System.Drawing.Point(650, 56)
+        Me.Label7.Location = New System.Drawing.Point(8, 85)
         Me.Label7.Size = New System.Drawing.Size(70, 20)
         Me.Label7.Text = "Voucher :"
         Me.Label6.Name = "Label6"
@@ -302,7 +302,7 @@ Partial Public Class AcCashReceipt
         Me.TaxPerCol.Name = "TaxPerCol"
         Me.TaxPerCol.Visible = False
         Me.ComboBoxEdit5.Name = "ComboBoxEdit5"
-        Me.ComboBoxEdit5.Location = New System.Drawing.Point(8, 82)
+        Me.ComboBoxEdit5.Location = New System.Drawing.Point(78, 82)
         Me.ComboBoxEdit5.Size = New System.Drawing.Size(140, 20)
         Me.Label10.Name = "Label10"
         Me.Label10.Location = New System.Drawing.Point(8, 505)

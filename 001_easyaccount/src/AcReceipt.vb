@@ -280,10 +280,10 @@ Partial Public Class AcReceipt
         Me.ToolStripMenuItem5.Name = "ToolStripMenuItem5"
         Me.ToolStripMenuItem5.Text = "Ledger Master"
         Me.ComboBoxEdit7.Name = "ComboBoxEdit7"
-        Me.ComboBoxEdit7.Location = New System.Drawing.Point(8, 82)
+        Me.ComboBoxEdit7.Location = New System.Drawing.Point(78, 82)
         Me.ComboBoxEdit7.Size = New System.Drawing.Size(140, 20)
         Me.Label21.Name = "Label21"
-        Me.Label21.Location = New System.Drawing.Point(650, 56)
+        Me.Label21.Location = New System.Drawing.Point(8, 85)
         Me.Label21.Size = New System.Drawing.Size(70, 20)
         Me.Label21.Text = "Voucher :"
         Me.DrCrCol.Name = "DrCrCol"

@@ -531,7 +531,7 @@ Partial Public Class AcSales
         Me.TextEdit12.Size = New System.Drawing.Size(140, 20)
         Me.TextEdit12.Text = "0.00"
         Me.LabelControl21.Name = "LabelControl21"
-        Me.LabelControl21.Location = New System.Drawing.Point(650, 56)
+        Me.LabelControl21.Location = New System.Drawing.Point(8, 85)
         Me.LabelControl21.Size = New System.Drawing.Size(70, 20)
         Me.LabelControl21.Text = "Voucher :"
         Me.LabelControl22.Name = "LabelControl22"
@@ -709,7 +709,7 @@ Partial Public Class AcSales
         Me.ToolStripSplitButton1.Name = "ToolStripSplitButton1"
         Me.ToolStripSplitButton1.Text = "&New"
         Me.ComboBoxEdit7.Name = "ComboBoxEdit7"
-        Me.ComboBoxEdit7.Location = New System.Drawing.Point(8, 82)
+        Me.ComboBoxEdit7.Location = New System.Drawing.Point(78, 82)
         Me.ComboBoxEdit7.Size = New System.Drawing.Size(140, 20)
         Me.Label21.Name = "Label21"
         Me.Label21.Location = New System.Drawing.Point(312, 8)
