@@ -14,10 +14,16 @@ Public Class SubContractTests
         If Session.Scalar("SELECT COUNT(*) FROM itemmaster WHERE itemname='Shirt' and compid=@p0", GeneralSetting.MyCompanyID) = 0 Then SalesTests.Item("J01", "Shirt", 50) : SalesTests.Item("J02", "Cloth", 20)
     End Sub
 
-    ''' <summary>Recalls a saved entry as the user does: a click on the number box lists the numbers, then one is picked.</summary>
+    ''' <summary>Recalls a saved entry as the user does: a click on the number box's arrow lists the numbers, then one is picked in the list.</summary>
     Private Shared Sub Recall(ByVal Box As DevExpress.XtraEditors.ComboBoxEdit, ByVal Number As Object)
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Box, {EventArgs.Empty})
-        Picks.Pick(Box, CStr(Number))
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Box.Controls.OfType(Of Button)().First(), {EventArgs.Empty})
+        For i = 0 To Box.Properties.Items.Count
+            Session.Press(Box, Keys.Up)
+        Next
+        For i = 1 To Box.Properties.Items.Cast(Of Object).ToList().FindIndex(Function(n) n.ToString() = CStr(Number))
+            Session.Press(Box, Keys.Down)
+        Next
+        Session.Press(Box, Keys.Enter)
     End Sub
 
     ''' <summary>The customer's job card (party reference Ref) for 10 shirts, with lot Lot of 5 cloth, made through JobCard as a user makes it.</summary>

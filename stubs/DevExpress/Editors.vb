@@ -238,8 +238,14 @@ Namespace DevExpress.XtraEditors
             ClosePopup()
         End Sub
 
+        ''' <summary>A click on the button is a click on the editor too: its Click (where forms fill their lists) comes before the pop-up opens.</summary>
         Protected Overrides Sub OnButtonPressed(ByVal button As EditorButton)
-            If IsPopupOpen Then ClosePopup() Else ShowPopup()
+            If IsPopupOpen Then
+                ClosePopup()
+            Else
+                MyBase.OnClick(EventArgs.Empty)
+                ShowPopup()
+            End If
             If CanFocus Then Focus()
             MyBase.OnButtonPressed(button)
         End Sub
@@ -487,6 +493,11 @@ Namespace DevExpress.XtraEditors
 
         Private Sub ItemsCleared() Handles _items.Cleared
             _lastIndex = -1
+        End Sub
+
+        ''' <summary>Items filled in while the list is open (a Click that loads them after GotFocus opened it) show in it.</summary>
+        Private Sub ItemsChanged() Handles _items.Changed
+            If IsPopupOpen Then _list.Fill(Properties.Items, SelectedIndex, Width)
         End Sub
 
         Protected Overrides Function PreparePopup() As Control

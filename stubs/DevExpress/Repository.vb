@@ -119,6 +119,7 @@ Namespace DevExpress.XtraEditors.Repository
     Public Class ComboBoxItemCollection
         Inherits CollectionBase
         Friend Event Cleared()
+        Friend Event Changed()
 
         Default Public ReadOnly Property Item(ByVal index As Integer) As Object
             Get
@@ -146,6 +147,11 @@ Namespace DevExpress.XtraEditors.Repository
 
         Protected Overrides Sub OnClearComplete()
             RaiseEvent Cleared()
+            RaiseEvent Changed()
+        End Sub
+
+        Protected Overrides Sub OnInsertComplete(ByVal index As Integer, ByVal value As Object)
+            RaiseEvent Changed()
         End Sub
     End Class
 
