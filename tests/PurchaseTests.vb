@@ -129,6 +129,7 @@ Public Class PurchaseTests
                                                                              Data("Cash Seller", "P04", "Stapler") : Tax("Stapler")
                                                                          End Sub)
                    Dim F = Entry.Opened(Of PurchaseBillCash)()
+                   Assert.All(New Control() {F.DateEdit3, F.DateEdit4, F.PopupContainerEdit1}, Sub(C) Assert.IsAssignableFrom(Of ToolStrip)(C.Parent))
                    Entry.Fill(F, F.GroupControl5, "TextEdit2=Cash Seller", "TextEdit26=CB-4", "TextEdit19=Stapler", "TextEdit20=5", "TextEdit22=20", "TextEdit19=")
                    F.TextEdit10.Text = "100.00"
                    F.SimpleButton1.PerformClick()

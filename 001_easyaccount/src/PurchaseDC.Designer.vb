@@ -300,10 +300,7 @@ Partial Class PurchaseDC
         Me.GroupControl1.Name = "GroupControl1"
         Me.GroupControl1.Size = New System.Drawing.Size(941, 612)
         Me.EasyaccountDataSet1.DataSetName = "easyaccountDataSet1"
-        Me.GroupControl7.Controls.Add(Me.PopupContainerEdit2)
         Me.GroupControl7.Controls.Add(Me.GroupControl4)
-        Me.GroupControl7.Controls.Add(Me.DateEdit6)
-        Me.GroupControl7.Controls.Add(Me.DateEdit5)
         Me.GroupControl7.Controls.Add(Me.DataGridView3)
         Me.GroupControl7.Controls.Add(Me.ToolStrip2)
         Me.GroupControl7.Location = New System.Drawing.Point(917, 482)
@@ -346,11 +343,11 @@ Partial Class PurchaseDC
         Me.DateEdit6.EditValue = New Date(2008, 5, 20, 0, 0, 0, 0)
         Me.DateEdit6.Location = New System.Drawing.Point(177, 23)
         Me.DateEdit6.Name = "DateEdit6"
-        Me.DateEdit6.Size = New System.Drawing.Size(89, 20)
+        Me.DateEdit6.Size = New System.Drawing.Size(110, 20)
         Me.DateEdit5.EditValue = New Date(2008, 5, 20, 0, 0, 0, 0)
         Me.DateEdit5.Location = New System.Drawing.Point(69, 23)
         Me.DateEdit5.Name = "DateEdit5"
-        Me.DateEdit5.Size = New System.Drawing.Size(89, 20)
+        Me.DateEdit5.Size = New System.Drawing.Size(110, 20)
         Me.DataGridView3.AllowUserToDeleteRows = False
         Me.DataGridView3.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DCDateCol, Me.DCNoCol, Me.SupNameCol, Me.IsDCUsedCol, Me.PurBillNoCol, Me.PurBillDateCol, Me.PurDCIDCol})
         Me.DataGridView3.Dock = System.Windows.Forms.DockStyle.Fill
@@ -360,7 +357,7 @@ Partial Class PurchaseDC
         Me.DataGridView3.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
         Me.DataGridView3.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.DataGridView3.Size = New System.Drawing.Size(857, 105)
-        Me.ToolStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButton6, Me.ToolStripSeparator5, Me.ToolStripLabel2, Me.ToolStripLabel3, Me.ToolStripButton11, Me.ToolStripSeparator7, Me.ToolStripButton7, Me.ToolStripSeparator8, Me.ToolStripButton12, Me.ToolStripSeparator6, Me.ToolStripButton9, Me.ToolStripSeparator9, Me.ToolStripLabel4, Me.ToolStripSeparator10, Me.ToolStripButton8})
+        Me.ToolStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButton6, Me.ToolStripSeparator5, Me.ToolStripLabel2, New System.Windows.Forms.ToolStripControlHost(Me.DateEdit5), Me.ToolStripLabel3, New System.Windows.Forms.ToolStripControlHost(Me.DateEdit6), Me.ToolStripButton11, Me.ToolStripSeparator7, Me.ToolStripButton7, Me.ToolStripSeparator8, Me.ToolStripButton12, Me.ToolStripSeparator6, Me.ToolStripButton9, Me.ToolStripSeparator9, Me.ToolStripLabel4, New System.Windows.Forms.ToolStripControlHost(Me.PopupContainerEdit2), Me.ToolStripSeparator10, Me.ToolStripButton8})
         Me.ToolStrip2.Location = New System.Drawing.Point(2, 22)
         Me.ToolStrip2.Name = "ToolStrip2"
         Me.ToolStrip2.Size = New System.Drawing.Size(857, 25)

@@ -331,10 +331,7 @@ Partial Class PurchaseOrder
         Me.GroupControl1.Location = New System.Drawing.Point(0, 49)
         Me.GroupControl1.Name = "GroupControl1"
         Me.GroupControl1.Size = New System.Drawing.Size(941, 612)
-        Me.GroupControl7.Controls.Add(Me.PopupContainerEdit1)
         Me.GroupControl7.Controls.Add(Me.GroupControl6)
-        Me.GroupControl7.Controls.Add(Me.DateEdit4)
-        Me.GroupControl7.Controls.Add(Me.DateEdit3)
         Me.GroupControl7.Controls.Add(Me.DataGridView3)
         Me.GroupControl7.Controls.Add(Me.ToolStrip2)
         Me.GroupControl7.Location = New System.Drawing.Point(917, 482)
@@ -376,11 +373,11 @@ Partial Class PurchaseOrder
         Me.DateEdit4.EditValue = New Date(2008, 5, 20, 0, 0, 0, 0)
         Me.DateEdit4.Location = New System.Drawing.Point(177, 23)
         Me.DateEdit4.Name = "DateEdit4"
-        Me.DateEdit4.Size = New System.Drawing.Size(89, 20)
+        Me.DateEdit4.Size = New System.Drawing.Size(110, 20)
         Me.DateEdit3.EditValue = New Date(2008, 5, 20, 0, 0, 0, 0)
         Me.DateEdit3.Location = New System.Drawing.Point(69, 23)
         Me.DateEdit3.Name = "DateEdit3"
-        Me.DateEdit3.Size = New System.Drawing.Size(89, 20)
+        Me.DateEdit3.Size = New System.Drawing.Size(110, 20)
         Me.DataGridView3.AllowUserToAddRows = False
         Me.DataGridView3.AllowUserToDeleteRows = False
         Me.DataGridView3.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DateCol, Me.BillNoCol, Me.BillNameCol, Me.SubTotalCol, Me.BillAmountCol, Me.BillIDCol})
@@ -410,7 +407,7 @@ Partial Class PurchaseOrder
         Me.BillIDCol.Name = "BillIDCol"
         Me.BillIDCol.ReadOnly = True
         Me.BillIDCol.Visible = False
-        Me.ToolStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButton6, Me.ToolStripSeparator5, Me.ToolStripLabel2, Me.ToolStripLabel3, Me.ToolStripButton11, Me.ToolStripSeparator7, Me.ToolStripButton7, Me.ToolStripSeparator8, Me.ToolStripButton12, Me.ToolStripSeparator6, Me.ToolStripButton9, Me.ToolStripSeparator9, Me.ToolStripLabel4, Me.ToolStripSeparator10, Me.ToolStripButton8})
+        Me.ToolStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButton6, Me.ToolStripSeparator5, Me.ToolStripLabel2, New System.Windows.Forms.ToolStripControlHost(Me.DateEdit3), Me.ToolStripLabel3, New System.Windows.Forms.ToolStripControlHost(Me.DateEdit4), Me.ToolStripButton11, Me.ToolStripSeparator7, Me.ToolStripButton7, Me.ToolStripSeparator8, Me.ToolStripButton12, Me.ToolStripSeparator6, Me.ToolStripButton9, Me.ToolStripSeparator9, Me.ToolStripLabel4, New System.Windows.Forms.ToolStripControlHost(Me.PopupContainerEdit1), Me.ToolStripSeparator10, Me.ToolStripButton8})
         Me.ToolStrip2.Location = New System.Drawing.Point(2, 22)
         Me.ToolStrip2.Name = "ToolStrip2"
         Me.ToolStrip2.Size = New System.Drawing.Size(857, 25)

@@ -337,10 +337,7 @@ Partial Class SalesDC
         Me.TextBox2.Name = "TextBox2"
         Me.TextBox2.ScrollBars = System.Windows.Forms.ScrollBars.Both
         Me.TextBox2.Size = New System.Drawing.Size(614, 299)
-        Me.GroupControl7.Controls.Add(Me.PopupContainerEdit2)
         Me.GroupControl7.Controls.Add(Me.GroupControl4)
-        Me.GroupControl7.Controls.Add(Me.DateEdit5)
-        Me.GroupControl7.Controls.Add(Me.DateEdit6)
         Me.GroupControl7.Controls.Add(Me.DataGridView3)
         Me.GroupControl7.Controls.Add(Me.ToolStrip2)
         Me.GroupControl7.Location = New System.Drawing.Point(780, 525)
@@ -366,11 +363,11 @@ Partial Class SalesDC
         Me.DateEdit5.EditValue = New Date(2008, 5, 20, 0, 0, 0, 0)
         Me.DateEdit5.Location = New System.Drawing.Point(70, 22)
         Me.DateEdit5.Name = "DateEdit5"
-        Me.DateEdit5.Size = New System.Drawing.Size(89, 20)
+        Me.DateEdit5.Size = New System.Drawing.Size(110, 20)
         Me.DateEdit6.EditValue = New Date(2008, 5, 20, 0, 0, 0, 0)
         Me.DateEdit6.Location = New System.Drawing.Point(179, 22)
         Me.DateEdit6.Name = "DateEdit6"
-        Me.DateEdit6.Size = New System.Drawing.Size(89, 20)
+        Me.DateEdit6.Size = New System.Drawing.Size(110, 20)
         Me.DataGridView3.AllowUserToAddRows = False
         Me.DataGridView3.AllowUserToDeleteRows = False
         Me.DataGridView3.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DCDateCol, Me.DCNoCol, Me.SupNameCol, Me.IsDCUsedCol, Me.PurBillNoCol, Me.PurBillDateCol, Me.PurDCIDCol})
@@ -381,7 +378,7 @@ Partial Class SalesDC
         Me.DataGridView3.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
         Me.DataGridView3.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.DataGridView3.Size = New System.Drawing.Size(557, 111)
-        Me.ToolStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButton6, Me.ToolStripSeparator1, Me.ToolStripLabel2, Me.ToolStripLabel3, Me.ToolStripButton11, Me.ToolStripSeparator7, Me.ToolStripButton7, Me.ToolStripSeparator8, Me.ToolStripButton12, Me.ToolStripSeparator6, Me.ToolStripButton9, Me.ToolStripSeparator9, Me.ToolStripLabel4, Me.ToolStripSeparator10, Me.ToolStripButton8, Me.ToolStripSeparator11})
+        Me.ToolStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButton6, Me.ToolStripSeparator1, Me.ToolStripLabel2, New System.Windows.Forms.ToolStripControlHost(Me.DateEdit5), Me.ToolStripLabel3, New System.Windows.Forms.ToolStripControlHost(Me.DateEdit6), Me.ToolStripButton11, Me.ToolStripSeparator7, Me.ToolStripButton7, Me.ToolStripSeparator8, Me.ToolStripButton12, Me.ToolStripSeparator6, Me.ToolStripButton9, Me.ToolStripSeparator9, Me.ToolStripLabel4, New System.Windows.Forms.ToolStripControlHost(Me.PopupContainerEdit2), Me.ToolStripSeparator10, Me.ToolStripButton8, Me.ToolStripSeparator11})
         Me.ToolStrip2.Location = New System.Drawing.Point(2, 22)
         Me.ToolStrip2.Name = "ToolStrip2"
         Me.ToolStrip2.Size = New System.Drawing.Size(557, 25)

@@ -343,9 +343,6 @@ Partial Class SalesOrder
         Me.GroupControl1.Location = New System.Drawing.Point(0, 49)
         Me.GroupControl1.Name = "GroupControl1"
         Me.GroupControl1.Size = New System.Drawing.Size(980, 594)
-        Me.GroupControl7.Controls.Add(Me.PopupContainerEdit2)
-        Me.GroupControl7.Controls.Add(Me.DateEdit4)
-        Me.GroupControl7.Controls.Add(Me.DateEdit5)
         Me.GroupControl7.Controls.Add(Me.DataGridView3)
         Me.GroupControl7.Controls.Add(Me.ToolStrip2)
         Me.GroupControl7.Location = New System.Drawing.Point(780, 525)
@@ -371,11 +368,11 @@ Partial Class SalesOrder
         Me.DateEdit4.EditValue = New Date(2008, 5, 20, 0, 0, 0, 0)
         Me.DateEdit4.Location = New System.Drawing.Point(70, 22)
         Me.DateEdit4.Name = "DateEdit4"
-        Me.DateEdit4.Size = New System.Drawing.Size(89, 20)
+        Me.DateEdit4.Size = New System.Drawing.Size(110, 20)
         Me.DateEdit5.EditValue = New Date(2008, 5, 20, 0, 0, 0, 0)
         Me.DateEdit5.Location = New System.Drawing.Point(179, 22)
         Me.DateEdit5.Name = "DateEdit5"
-        Me.DateEdit5.Size = New System.Drawing.Size(89, 20)
+        Me.DateEdit5.Size = New System.Drawing.Size(110, 20)
         Me.DataGridView3.AllowUserToAddRows = False
         Me.DataGridView3.AllowUserToDeleteRows = False
         Me.DataGridView3.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DateCol, Me.BillNoCol, Me.BillNameCol, Me.SubTotalCol, Me.BillAmountCol, Me.BillIDCol})
@@ -405,7 +402,7 @@ Partial Class SalesOrder
         Me.BillIDCol.Name = "BillIDCol"
         Me.BillIDCol.ReadOnly = True
         Me.BillIDCol.Visible = False
-        Me.ToolStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButton6, Me.ToolStripSeparator1, Me.ToolStripLabel2, Me.ToolStripLabel3, Me.ToolStripButton11, Me.ToolStripSeparator7, Me.ToolStripButton7, Me.ToolStripSeparator8, Me.ToolStripButton12, Me.ToolStripSeparator6, Me.ToolStripButton9, Me.ToolStripSeparator9, Me.ToolStripLabel4, Me.ToolStripSeparator10, Me.ToolStripButton8, Me.ToolStripSeparator11})
+        Me.ToolStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButton6, Me.ToolStripSeparator1, Me.ToolStripLabel2, New System.Windows.Forms.ToolStripControlHost(Me.DateEdit4), Me.ToolStripLabel3, New System.Windows.Forms.ToolStripControlHost(Me.DateEdit5), Me.ToolStripButton11, Me.ToolStripSeparator7, Me.ToolStripButton7, Me.ToolStripSeparator8, Me.ToolStripButton12, Me.ToolStripSeparator6, Me.ToolStripButton9, Me.ToolStripSeparator9, Me.ToolStripLabel4, New System.Windows.Forms.ToolStripControlHost(Me.PopupContainerEdit2), Me.ToolStripSeparator10, Me.ToolStripButton8, Me.ToolStripSeparator11})
         Me.ToolStrip2.Location = New System.Drawing.Point(2, 22)
         Me.ToolStrip2.Name = "ToolStrip2"
         Me.ToolStrip2.Size = New System.Drawing.Size(557, 25)
