@@ -15,6 +15,11 @@ Public Module Entry
         Return C
     End Function
 
+    ''' <summary>Whether two controls overlap on the screen, whatever their parents (a pick list over the box being typed in).</summary>
+    Public Function Overlap(ByVal A As Control, ByVal B As Control) As Boolean
+        Return A.Parent.RectangleToScreen(A.Bounds).IntersectsWith(B.Parent.RectangleToScreen(B.Bounds))
+    End Function
+
     ''' <summary>Presses Enter field after field until Done shows (at most 60 keys).</summary>
     Public Sub Fill(ByVal Frm As Form, ByVal Done As Control, ParamArray Values() As String)
         Dim Left As New List(Of String)(Values)

@@ -211,7 +211,7 @@ Public Class PurchaseTests
                                                                                   Session.Scalar("INSERT INTO purbillmain (purbillrefno, purchasedate, supplierid, ledgerid, suppliername, purbillno, creditcash, subtotal, billamount, partamt, ispaid, compid, year) SELECT 801, @p0, partyid, ledgerid, name, 'PB-801', 'Credit Bill', 300, 300, 0, 'False', compid, @p1 FROM partymast WHERE name='Paid Seller'", CompSetModule.CSLastDate, CompSetModule.CurAcYear)
                                                                               End Sub)
                    Dim F = Session.Forms.PurPayment
-                   Assert.False(F.PartyMastQueryDataGridView.Parent.RectangleToScreen(F.PartyMastQueryDataGridView.Bounds).IntersectsWith(F.TextEdit2.Parent.RectangleToScreen(F.TextEdit2.Bounds)))
+                   Assert.False(Entry.Overlap(F.PartyMastQueryDataGridView, F.TextEdit2))
                    Entry.Fill(F, F.GroupControl5, "TextEdit2=Paid Seller", "TextEdit7=0", "TextEdit7=300", "ComboBoxEdit2=Billwise", "CheckEdit1=[x]")
                    Assert.Contains("Please Type SUPPLIER PAYMENT..!!", Ui.Shown)
                    Ui.Answer = "No"

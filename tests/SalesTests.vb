@@ -139,7 +139,7 @@ Public Class SalesTests
                                                                             Session.Scalar("INSERT INTO salesbillmain (salesbillrefno, salesdate, customerid, ledgerid, customername, creditcash, billamount, partamt, ispaymentrecd, isotherbill, iscancelled, compid, year, salesmanname, salesmanempid) SELECT 901, @p0, partyid, ledgerid, name, 'Credit Bill', 500, 0, 'False', 'False', 'False', compid, @p1, '', 0 FROM partymast WHERE name='Paying Buyer'", CompSetModule.CSLastDate, CompSetModule.CurAcYear)
                                                                         End Sub)
                    Dim F = Session.Forms.CustReceipt
-                   Assert.False(F.PartyMastQueryDataGridView.Parent.RectangleToScreen(F.PartyMastQueryDataGridView.Bounds).IntersectsWith(F.TextEdit2.Parent.RectangleToScreen(F.TextEdit2.Bounds)))
+                   Assert.False(Entry.Overlap(F.PartyMastQueryDataGridView, F.TextEdit2))
                    Entry.Fill(F, F.GroupControl5, "TextEdit2=Paying Buyer", "TextEdit7=", "TextEdit7=500", "ComboBoxEdit2=Billwise", "CheckEdit1=[x]")
                    Assert.Contains("Please Type CUSTOMER PAYMENT..!!", Ui.Shown)
                    Save(F.SimpleButton3)

@@ -240,7 +240,7 @@ Public Class SubContractTests
                    AddSubBill(M, "Pay Works")
                    M.PaymentToolStripMenuItem1.PerformClick()
                    Dim F = Session.Forms.SubPayment
-                   Assert.False(F.PartyMastQueryDataGridView.Parent.RectangleToScreen(F.PartyMastQueryDataGridView.Bounds).IntersectsWith(F.TextEdit2.Parent.RectangleToScreen(F.TextEdit2.Bounds)))
+                   Assert.False(Entry.Overlap(F.PartyMastQueryDataGridView, F.TextEdit2))
                    Entry.Fill(F, F.GroupControl5, "TextEdit2=Pay Works", "TextEdit7=96", "ComboBoxEdit2=Billwise", "CheckEdit1=", "CheckEdit1=[x]")
                    F.SimpleButton3.PerformClick()
                    Saw("NO SINGLE SUB ORDER BILL SELECTED FOR THIS PAYMENT..! PLEASE SELECT AT LEAST ONE PURCHASE BILL..!!")
