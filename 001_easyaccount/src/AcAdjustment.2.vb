@@ -45,7 +45,7 @@ Partial Public Class AcAdjustment
         If ShowBalOnEntryDate = True Then
             ' Label8 keeps only the last pair returned. An empty result leaves its previous text
             ' unchanged.
-            For Each kvp As KeyValuePair(Of Decimal, String) In CurLedBalance(CashLedgerID, CSToDate, CurAcYear)
+            For Each kvp As KeyValuePair(Of Decimal, String) In CurLedBalance(CashLedgerID, DateEdit1.DateTime, CurAcYear)
                 Label8.Text = Format(kvp.Key, CSGenDecNos) & " " & kvp.Value
             Next
         Else
