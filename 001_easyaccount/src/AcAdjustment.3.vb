@@ -72,7 +72,7 @@ Partial Public Class AcAdjustment
         CurBal = Nothing
         Dim st As String = ""
 
-        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
+        If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab) AndAlso LedMastQueryDataGridView.CurrentRow IsNot Nothing Then
             With LedMastQueryDataGridView
                 TextEdit1.Text = Trim(CStr(.Item("QLedgerName", .CurrentRow.Index).Value))
                 DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value = TextEdit1.Text
@@ -81,9 +81,9 @@ Partial Public Class AcAdjustment
                 DataGridView1.Item("taxpercol", DataGridView1.CurrentRow.Index).Value = "0.00"
                 DataGridView1.Item("LedgerIDCol", DataGridView1.CurrentRow.Index).Value = .Item("QLedgerID", .CurrentRow.Index).Value
 
-                ' Both branches read the balance as of CSToDate for the current year.
+                ' The balance is read as of the entry date when ShowBalOnEntryDate is set, else as of CSToDate.
                 If CompSetModule.ShowBalOnEntryDate = True Then
-                    Dim LedBal As Dictionary(Of Decimal, String) = CurBalance.CurLedBalance(CInt(.Item("QLedgerID", .CurrentRow.Index).Value), CompSetModule.CSToDate, CompSetModule.CurAcYear)
+                    Dim LedBal As Dictionary(Of Decimal, String) = CurBalance.CurLedBalance(CInt(.Item("QLedgerID", .CurrentRow.Index).Value), DateEdit1.DateTime, CompSetModule.CurAcYear)
                     ' Only the last pair is kept. If the dictionary is empty, CurBal stays 0 and
                     ' st stays empty.
                     For Each m As KeyValuePair(Of Decimal, String) In LedBal
@@ -151,8 +151,9 @@ Partial Public Class AcAdjustment
 
             Return retNo
         Catch ex As Exception
-            ' After the message no value is returned, so the caller receives 0.
+            ' After the message the error is passed on to the caller.
             MessageBox.Show(Err.Number & " - " & Err.Description)
+            Throw
         End Try
     End Function
 
@@ -183,6 +184,7 @@ Partial Public Class AcAdjustment
             Return retNo
         Catch ex As Exception
             MessageBox.Show(Err.Number & " - " & Err.Description)
+            Throw
         End Try
     End Function
 
@@ -213,6 +215,7 @@ Partial Public Class AcAdjustment
             Return retNo
         Catch ex As Exception
             MessageBox.Show(Err.Number & " - " & Err.Description)
+            Throw
         End Try
     End Function
 
