@@ -24,10 +24,12 @@ Partial Public Class AcAdjustment
                     ComboBoxEdit2.Properties.Items.Add(mydr.Item("entryrefno"))
                 End While
             End If
+            mydr.Close()
+            objcon.Close()
+            objcon.Dispose()
 
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            Threading.Thread.CurrentThread.Abort()
         End Try
     End Sub
 
@@ -44,12 +46,13 @@ Partial Public Class AcAdjustment
         ' statements is kept on its own.
         On Error GoTo ErrFromDelete
         Dim trn As SqlClient.SqlTransaction
+        Dim objcon As SqlClient.SqlConnection = Nothing
         Dim results As MsgBoxResult = MsgBox("Are You Sure to DELETE this Entry..??", MsgBoxStyle.YesNo, "DELETE,,?!")
         If results = MsgBoxResult.No Then
             Exit Sub
         Else
             Dim constr As String = Configuration.ConfigurationManager.AppSettings("MyConnectionString")
-            Dim objcon As New SqlClient.SqlConnection(constr)
+            objcon = New SqlClient.SqlConnection(constr)
             objcon.Open()
             Dim cmd As New SqlClient.SqlCommand()
             cmd.Connection = objcon
@@ -108,14 +111,16 @@ Partial Public Class AcAdjustment
         End If
         Exit Sub
 ErrFromDelete:
-        trn.Rollback()
+        If trn IsNot Nothing Then trn.Rollback()
+        If objcon IsNot Nothing Then objcon.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
 
     Private Sub ComboBoxEdit2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit2.SelectedIndexChanged
-        ' The combo text is passed to an Integer parameter, so it must hold a whole entry number.
-        ExDataLoad(ComboBoxEdit2.Text)
+        ' Only text that holds a whole number loads anything.
+        Dim SelRefno As Integer
+        If Integer.TryParse(ComboBoxEdit2.Text, SelRefno) Then ExDataLoad(SelRefno)
     End Sub
     ''' <summary>
     ''' Loads one saved adjustment by entry number into the form. The grid is built in pairs: each
@@ -201,9 +206,9 @@ ErrFromDelete:
                         .Rows.Add()
 
                         If ShowBalOnEntryDate = True Then
-                            ' The balance is taken as of CSToDate. If the returned collection
+                            ' The balance is taken as of the entry date. If the returned collection
                             ' holds several pairs, the last one is kept.
-                            Dim curBalRet = CurBalance.CurLedBalance(MydrTrans.Item("ledgerid"), CSToDate, CurAcYear)
+                            Dim curBalRet = CurBalance.CurLedBalance(MydrTrans.Item("ledgerid"), DateEdit1.DateTime, CurAcYear)
                             For Each kvp As KeyValuePair(Of Decimal, String) In curBalRet
                                 ExCurAmt = Format(kvp.Key, CSGenDecNos)
                                 curBal = kvp.Value
@@ -230,6 +235,9 @@ ErrFromDelete:
             MessageBox.Show("Journal Entry Not Found in this Number...!!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             ComboBoxEdit2.Text = ""
             ComboBoxEdit2.Focus()
+            mydr.Close()
+            objcon.Close()
+            objcon.Dispose()
             Exit Sub
         End If
         DateEdit1.Focus()
@@ -283,7 +291,7 @@ ErrFromDelete:
         Dim curBal As String = ""
         Dim ExCRow As Byte = 0
         If e.KeyCode = Keys.Up Or e.KeyCode = Keys.Down Then
-            If LedMastQueryDataGridView.RowCount >= 0 Then
+            If LedMastQueryDataGridView.RowCount > 0 Then
                 LedMastQueryDataGridView.Focus()
             Else
                 TextEdit1.Focus()
@@ -324,7 +332,7 @@ ErrFromDelete:
                     DataGridView1.Item("LedgerIDCol", DataGridView1.CurrentRow.Index).Value = .Item("QLedgerID", .CurrentRow.Index).Value
 
                     If ShowBalOnEntryDate = True Then
-                        Dim curBalRet = CurBalance.CurLedBalance(.Item("QLedgerID", .CurrentRow.Index).Value, CSToDate, CurAcYear)
+                        Dim curBalRet = CurBalance.CurLedBalance(.Item("QLedgerID", .CurrentRow.Index).Value, DateEdit1.DateTime, CurAcYear)
                         For Each kvp As KeyValuePair(Of Decimal, String) In curBalRet
                             ExCurAmt = Format(kvp.Key, CSGenDecNos)
                             curBal = kvp.Value
