@@ -14,6 +14,9 @@ Partial Public Class AcAdjustment
     Private Sub ToolStripSplitButton1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripSplitButton1.Click
 
         Me.components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         Me.InitializeComponent()
         LoadSettings()
@@ -53,7 +56,7 @@ Partial Public Class AcAdjustment
 
         If ShowBalOnEntryDate = True Then
 
-            myBalance = CurLedBalance(CashLedgerID, CSToDate, CurAcYear)
+            myBalance = CurLedBalance(CashLedgerID, DateEdit1.DateTime, CurAcYear)
             ' Label8 ends up showing the last pair in the dictionary, as the amount formatted with
             ' CSGenDecNos followed by its text. If the dictionary is empty, Label8 keeps its
             ' previous text.
@@ -223,7 +226,7 @@ Partial Public Class AcAdjustment
                 XtraMessageBox.Show("Please Type MAXIMUM EXPENSE AMOUNT..!!", "MAXIMUM AMOUNT..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 TextEdit6.Text = "0.00"
                 TextEdit6.Focus()
-            ElseIf Val(TextEdit6.Text) < Val(TextEdit5.Text) Then
+            ElseIf Val(Replace(TextEdit6.Text, ",", "")) < Val(Replace(TextEdit5.Text, ",", "")) Then
                 ToolStripStatusLabel1.Text = "Please Type MAXIMUM EXPENSE AMOUNT..!!"
                 Timer1.Enabled = True
                 XtraMessageBox.Show("Please Type MAXIMUM EXPENSE AMOUNT..!!", "MAXIMUM AMOUNT..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -242,7 +245,7 @@ Partial Public Class AcAdjustment
         If Val(TextEdit6.Text) <= 0 Then
             e.Cancel = True
             TextEdit6.Focus()
-        ElseIf Val(TextEdit6.Text) < Val(TextEdit5.Text) Then
+        ElseIf Val(Replace(TextEdit6.Text, ",", "")) < Val(Replace(TextEdit5.Text, ",", "")) Then
             e.Cancel = True
             TextEdit6.Focus()
         End If
@@ -331,6 +334,9 @@ Partial Public Class AcAdjustment
     ''' </summary>
     Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
         Me.components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         Me.InitializeComponent()
         LoadSettings()
