@@ -229,7 +229,7 @@ Partial Public Class AcCashPayment
     Private Sub LedMastQueryDataGridView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles LedMastQueryDataGridView.KeyDown
         Dim CurBal As Decimal = 0
         Dim DrCr As String = ""
-        If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab) Then
+        If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab) AndAlso LedMastQueryDataGridView.CurrentRow IsNot Nothing Then
             With Me.LedMastQueryDataGridView
                 TextEdit1.Text = Trim(.Item("QLedgerName", .CurrentRow.Index).Value)
                 Me.DataGridView1.Item(1, Me.DataGridView1.CurrentRow.Index).Value = TextEdit1.Text
@@ -264,14 +264,16 @@ Partial Public Class AcCashPayment
                                 End If
                             Else
                                 Me.DataGridView1.Item("taxpercol", Me.DataGridView1.CurrentRow.Index).Value = "0.00"
+                                Me.DataGridView1.Item("taxtypecol", Me.DataGridView1.CurrentRow.Index).Value = ""
                             End If
                         Else
                             Me.DataGridView1.Item("taxpercol", Me.DataGridView1.CurrentRow.Index).Value = "0.00"
+                            Me.DataGridView1.Item("taxtypecol", Me.DataGridView1.CurrentRow.Index).Value = ""
                         End If
                     End Using
                 Catch ex As Exception
                     MsgBox(Err.Description & " - " & Err.Number)
-                    Threading.Thread.CurrentThread.Abort()
+                    Exit Sub
                 End Try
 
                 ' The ledger ID from the lookup row is kept on the entry row next to the name.
