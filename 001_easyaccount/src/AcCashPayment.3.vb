@@ -20,7 +20,7 @@ Partial Public Class AcCashPayment
         On Error GoTo PROC_ERR
 
         Dim myTrpt As SqlClient.SqlTransaction
-        Dim i As Byte
+        Dim i As Integer
         Dim strDate As String
         Dim konekto As String
         Dim kone As System.Data.SqlClient.SqlConnection
@@ -128,8 +128,6 @@ Partial Public Class AcCashPayment
                     komando.ExecuteNonQuery()
                 End If
 
-                ' i is a Byte, so a grid with more than 256 rows overflows. Control then goes to
-                ' PROC_ERR, which rolls back everything written so far.
                 For i = 0 To DataGridView1.RowCount - 1
                     ' Only even-indexed grid rows are saved, and odd rows are never written. With
                     ' five rows, rows 0, 2 and 4 become journal lines with slno 0, 2 and 4.
@@ -347,5 +345,6 @@ PROC_ERR:
         ' kone.Open fails, so there is nothing to roll back then.
         If myTrpt IsNot Nothing Then myTrpt.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
+        If kone IsNot Nothing Then kone.Dispose()
     End Sub
 End Class
