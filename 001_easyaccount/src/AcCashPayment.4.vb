@@ -31,7 +31,9 @@ Partial Public Class AcCashPayment
             End If
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            Threading.Thread.CurrentThread.Abort()
+        Finally
+            If dr IsNot Nothing Then dr.Close()
+            If conn IsNot Nothing Then conn.Close()
         End Try
     End Sub
 
@@ -65,7 +67,9 @@ Partial Public Class AcCashPayment
             End If
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            Threading.Thread.CurrentThread.Abort()
+        Finally
+            If dr IsNot Nothing Then dr.Close()
+            If conn IsNot Nothing Then conn.Close()
         End Try
     End Sub
 
@@ -94,7 +98,9 @@ Partial Public Class AcCashPayment
             End If
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            Threading.Thread.CurrentThread.Abort()
+        Finally
+            If dr IsNot Nothing Then dr.Close()
+            If conn IsNot Nothing Then conn.Close()
         End Try
     End Sub
 
@@ -104,7 +110,7 @@ Partial Public Class AcCashPayment
         Dim conn As SqlConnection
         Dim dr As SqlDataReader
         Try
-            Dim k As Byte = 0
+            Dim k As Integer = 0
             Dim CurLedamt As Decimal = 0
             Dim CurLedPfix As String = ""
             connstr = ConfigurationManager.AppSettings("MyConnectionString")
@@ -178,8 +184,8 @@ Partial Public Class AcCashPayment
                 DataLoad = False
             Else
                 MessageBox.Show("Journal Entry Not Found in this Number...!!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                Me.ComboBoxEdit2.Text = ""
-                Me.ComboBoxEdit2.Focus()
+                Me.ComboBoxEdit4.Text = ""
+                Me.ComboBoxEdit4.Focus()
                 Exit Sub
             End If
             Me.DateEdit1.Focus()
@@ -193,14 +199,17 @@ Partial Public Class AcCashPayment
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
             MessageBox.Show("Journal Entry Not Found in this Number...!!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-            Threading.Thread.CurrentThread.Abort()
+        Finally
+            If dr IsNot Nothing Then dr.Close()
+            If conn IsNot Nothing Then conn.Close()
         End Try
     End Sub
 
 
     Private Sub ComboBoxEdit2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit2.SelectedIndexChanged
-        ' The text is converted to Integer on this call, so it must hold a number.
-        ExDataLoad(Me.ComboBoxEdit2.Text)
+        ' The voucher is loaded only when the text holds a whole number.
+        Dim SelRefno As Integer
+        If Integer.TryParse(Me.ComboBoxEdit2.Text, SelRefno) Then ExDataLoad(SelRefno)
     End Sub
 
     Private Sub ExDataLoad(ByVal ExEntryRefno As Integer)
@@ -209,7 +218,7 @@ Partial Public Class AcCashPayment
         Dim conn As SqlConnection
         Dim dr As SqlDataReader
         Try
-            Dim k As Byte = 0
+            Dim k As Integer = 0
             Dim CurLedamt As Decimal = 0
             Dim CurLedPfix As String = ""
             connstr = ConfigurationManager.AppSettings("MyConnectionString")
@@ -243,7 +252,7 @@ Partial Public Class AcCashPayment
                     modkey = True
 
                     ' Each entry takes two grid rows: the ledger line at k and its balance line at
-                    ' k+1. k is a Byte, so it can index at most 256 rows, which is 128 entries.
+                    ' k+1.
                     With DataGridView1
                         .Rows.Add()
                         If Trim(dr("DrCr")) = "Dr" Or Trim(dr("DrCr")) = "To" Then
@@ -302,8 +311,8 @@ Partial Public Class AcCashPayment
                 Dim TotAmt As Decimal = 0
                 ' The sum reads debitcol over every grid row. Balance rows and credit rows have no
                 ' debit value, and CDec(Nothing) is 0, so only debit amounts count. Two entries of
-                ' 1500 and 250 fill four rows and give 1750. As a Byte, i cannot pass 255.
-                For i As Byte = 0 To DataGridView1.RowCount - 1
+                ' 1500 and 250 fill four rows and give 1750.
+                For i As Integer = 0 To DataGridView1.RowCount - 1
                     TotAmt = TotAmt + CDec(DataGridView1.Item("debitcol", i).Value)
                 Next
                 Me.Label9.Text = GetLabelAlign(Label9, Label9.Left, Label9.Width, TotAmt, True)
@@ -335,7 +344,9 @@ Partial Public Class AcCashPayment
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
             MessageBox.Show("Journal Entry Not Found in this Number...!!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-            Threading.Thread.CurrentThread.Abort()
+        Finally
+            If dr IsNot Nothing Then dr.Close()
+            If conn IsNot Nothing Then conn.Close()
         End Try
     End Sub
 
