@@ -10,7 +10,7 @@ Partial Public Class AcCashPayment
         Dim PreCashTotal As Decimal = 0
         Dim PreCrDr As String = ""
         If e.KeyCode = Keys.Up Or e.KeyCode = Keys.Down Then
-            If LedMastQueryDataGridView.RowCount >= 0 Then
+            If LedMastQueryDataGridView.RowCount > 0 Then
                 LedMastQueryDataGridView.Focus()
             Else : TextEdit1.Focus()
             End If
@@ -92,15 +92,17 @@ Partial Public Class AcCashPayment
                                     ElseIf myReader("calcmethod") = "Tax Based On Item Rate" Then
                                     End If
                                 Else : DataGridView1.Item("taxpercol", DataGridView1.CurrentRow.Index).Value = "0.00"
+                                    DataGridView1.Item("taxtypecol", DataGridView1.CurrentRow.Index).Value = ""
                                 End If
                             Else : DataGridView1.Item("taxpercol", DataGridView1.CurrentRow.Index).Value = "0.00"
+                                DataGridView1.Item("taxtypecol", DataGridView1.CurrentRow.Index).Value = ""
                             End If
 
                         End Using
 
                     Catch ex As Exception
                         MsgBox(Err.Description & " - " & Err.Number)
-                        System.Threading.Thread.CurrentThread.Abort()
+                        Exit Sub
                     End Try
 
                     DataGridView1.Item("LedgerIDCol", DataGridView1.CurrentRow.Index).Value = .Item("QLedgerID", .CurrentRow.Index).Value
@@ -193,7 +195,7 @@ Partial Public Class AcCashPayment
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             ' Val gives 0 for empty or non-numeric text, so blank, zero, negative and unreadable
             ' amounts are all refused here.
-            If Val(TextEdit2.Text) <= 0 Then
+            If Not IsNumeric(TextEdit2.Text) OrElse Val(TextEdit2.Text) <= 0 Then
                 ToolStripStatusLabel1.Text = "Please Type DEBIT AMOUNT for " & Trim(TextEdit1.Text) & "..!!"
                 Timer1.Enabled = True
                 ErrorProvider1.SetError(TextEdit2, "Please Type DEBIT AMOUNT for " & Trim(TextEdit1.Text) & "..!!")
@@ -218,16 +220,16 @@ Partial Public Class AcCashPayment
                     , CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
                 ElseIf Trim(.Item("curDrCr", .CurrentRow.Index + 1).Value) = "Cr" Then
                     ' A Cr balance shrinks by the debit: 500 Cr less 200 shows 300 Cr.
-                    If .Item("curamt", .CurrentRow.Index + 1).Value > Val(TextEdit2.Text) Then
+                    If .Item("curamt", .CurrentRow.Index + 1).Value > CDec(TextEdit2.Text) Then
                         .Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " _
                         & Format(Math.Abs(.Item("Curamt", .CurrentRow.Index + 1).Value - CDec(TextEdit2.Text)) _
                         , CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
                     ' A debit above the Cr balance shows the difference: 700 against 500 Cr shows
                     ' 200.
-                    ElseIf .Item("curamt", .CurrentRow.Index + 1).Value < Val(TextEdit2.Text) Then
+                    ElseIf .Item("curamt", .CurrentRow.Index + 1).Value < CDec(TextEdit2.Text) Then
                         .Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " _
                         & Format(Math.Abs(CDec(TextEdit2.Text) - .Item("Curamt", .CurrentRow.Index + 1).Value) _
-                        , CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
+                        , CSGenDecNos) & " Dr"
                     Else
                         .Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " _
                       & Format(Math.Abs(.Item("Curamt", .CurrentRow.Index + 1).Value - CDec(TextEdit2.Text)) _
@@ -361,7 +363,10 @@ Partial Public Class AcCashPayment
     Private Sub ToolStripSplitButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripSplitButton1.Click
         ' Resets the screen by disposing the components, removing every control, rebuilding them
         ' and reloading settings.
-        components.Dispose()
+        If components IsNot Nothing Then components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         InitializeComponent()
         LoadSettings()
