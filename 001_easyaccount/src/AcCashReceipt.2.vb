@@ -196,7 +196,7 @@ Partial Public Class AcCashReceipt
 
         ' The entry row is the current row, and its balance is written to the next row. This
         ' expects the current row to be an even row with its balance row already added.
-        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
+        If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab) AndAlso LedMastQueryDataGridView.CurrentRow IsNot Nothing Then
             With LedMastQueryDataGridView
                 TextEdit1.Text = Trim(.Item("QLedgerName", .CurrentRow.Index).Value)
                 DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value = TextEdit1.Text
@@ -231,14 +231,16 @@ Partial Public Class AcCashReceipt
                                 End If
                             Else
                                 DataGridView1.Item("taxpercol", DataGridView1.CurrentRow.Index).Value = "0.00"
+                                DataGridView1.Item("taxtypecol", DataGridView1.CurrentRow.Index).Value = ""
                             End If
                         Else
                             DataGridView1.Item("taxpercol", DataGridView1.CurrentRow.Index).Value = "0.00"
+                            DataGridView1.Item("taxtypecol", DataGridView1.CurrentRow.Index).Value = ""
                         End If
                     End Using
                 Catch ex As Exception
                     MsgBox(Err.Description & " - " & Err.Number)
-                    Threading.Thread.CurrentThread.Abort()
+                    Exit Sub
                 End Try
                 DataGridView1.Item("LedgerIDCol", DataGridView1.CurrentRow.Index).Value = .Item("QLedgerID", .CurrentRow.Index).Value
                 ' The balance is taken as at the entry date when ShowBalOnEntryDate is set.
