@@ -43,7 +43,7 @@ Partial Public Class AcCashReceipt
         ' Up and Down move focus into the lookup grid, so the user can pick a row with the arrow
         ' keys and then return here.
         If e.KeyCode = Keys.Up Or e.KeyCode = Keys.Down Then
-            If LedMastQueryDataGridView.RowCount >= 0 Then
+            If LedMastQueryDataGridView.RowCount > 0 Then
                 LedMastQueryDataGridView.Focus()
             Else
                 TextEdit1.Focus()
@@ -125,17 +125,19 @@ Partial Public Class AcCashReceipt
                                         End If
                                     Else
                                         DataGridView1.Item("taxpercol", DataGridView1.CurrentRow.Index).Value = "0.00"
+                                        DataGridView1.Item("taxtypecol", DataGridView1.CurrentRow.Index).Value = ""
                                     End If
                                 Else
                                     ' A ledger with no matching row gets a tax percent of "0.00",
                                     ' as does one not flagged as duty/tax.
                                     DataGridView1.Item("taxpercol", DataGridView1.CurrentRow.Index).Value = "0.00"
+                                    DataGridView1.Item("taxtypecol", DataGridView1.CurrentRow.Index).Value = ""
 
                                 End If
                             End Using
                         Catch ex As Exception
                             MsgBox(Err.Description & " - " & Err.Number)
-                            System.Threading.Thread.CurrentThread.Abort()
+                            Exit Sub
                         End Try
 
                         'CD set end
@@ -227,9 +229,8 @@ Partial Public Class AcCashReceipt
         ' line.
         On Error Resume Next
         If e.KeyCode = 13 Or e.KeyCode = 9 Then
-            ' Val gives 0 for blank or non-numeric text, so both are rejected here. Text like
-            ' "12abc" reads as 12 and passes.
-            If Val(TextEdit2.Text) <= 0 Then
+            ' Blank or non-numeric text, and amounts of zero or less, are rejected here.
+            If Not IsNumeric(TextEdit2.Text) Or Val(TextEdit2.Text) <= 0 Then
                 ToolStripStatusLabel1.Text = "Please Type CREDIT AMOUNT for " & Trim(TextEdit1.Text) & "..!!"
                 Timer1.Enabled = True
                 ErrorProvider1.SetError(TextEdit2, "Please Type CREDIT AMOUNT for " & Trim(TextEdit1.Text) & "..!!")
@@ -249,13 +250,13 @@ Partial Public Class AcCashReceipt
                 If Trim(.Item("curDrCr", .CurrentRow.Index + 1).Value) = "Cr" Then
                     DataGridView1.Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Abs(DataGridView1.Item("Curamt", .CurrentRow.Index + 1).Value + CDec(TextEdit2.Text)), CSGenDecNos) & " " & DataGridView1.Item("curDrCr", .CurrentRow.Index + 1).Value
                 ElseIf Trim(.Item("curDrCr", .CurrentRow.Index + 1).Value) = "Dr" Then
-                    If DataGridView1.Item("curamt", .CurrentRow.Index + 1).Value > TextEdit2.Text Then
+                    If CDec(DataGridView1.Item("curamt", .CurrentRow.Index + 1).Value) > CDec(TextEdit2.Text) Then
 
                         ' A credit reduces a Dr balance: 500 Dr with 200 entered shows "300.00
                         ' Dr".
                         DataGridView1.Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Abs(DataGridView1.Item("Curamt", .CurrentRow.Index + 1).Value - CDec(TextEdit2.Text)), CSGenDecNos) & " " & DataGridView1.Item("curDrCr", .CurrentRow.Index + 1).Value
-                    ElseIf DataGridView1.Item("curamt", .CurrentRow.Index + 1).Value < TextEdit2.Text Then
-                        DataGridView1.Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Abs(CDec(TextEdit2.Text) - DataGridView1.Item("Curamt", .CurrentRow.Index + 1).Value), CSGenDecNos) & " " & DataGridView1.Item("curDrCr", .CurrentRow.Index + 1).Value
+                    ElseIf CDec(DataGridView1.Item("curamt", .CurrentRow.Index + 1).Value) < CDec(TextEdit2.Text) Then
+                        DataGridView1.Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Abs(CDec(TextEdit2.Text) - DataGridView1.Item("Curamt", .CurrentRow.Index + 1).Value), CSGenDecNos) & " Cr"
                     Else
                         DataGridView1.Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Abs(DataGridView1.Item("Curamt", .CurrentRow.Index + 1).Value - CDec(TextEdit2.Text)), CSGenDecNos) & " " & DataGridView1.Item("curDrCr", .CurrentRow.Index + 1).Value
                     End If
@@ -350,7 +351,12 @@ Partial Public Class AcCashReceipt
     ''' </summary>
     Private Sub ToolStripSplitButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripSplitButton1.Click
         components.Dispose()
+        Dim oldControls(Controls.Count - 1) As Control
+        Controls.CopyTo(oldControls, 0)
         Controls.Clear()
+        For Each oldControl As Control In oldControls
+            oldControl.Dispose()
+        Next
         InitializeComponent()
         LoadSettings()
 
