@@ -241,6 +241,7 @@ Partial Public Class AcContra
             End If
 
             With ComboBoxEdit1
+                .Properties.Items.Clear()
                 .Properties.Items.Add(DrTo)
                 .Properties.Items.Add(CrBy)
             End With
@@ -291,9 +292,8 @@ Partial Public Class AcContra
     End Sub
     Private Sub LedMastQueryDataGridView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles LedMastQueryDataGridView.KeyDown
 
-        ' row is a Byte, so CByte throws an OverflowException once the grid holds more than
-        ' 256 rows.
-        Dim row As Byte
+        ' row is an Integer, so the scan covers every row of the grid.
+        Dim row As Integer
         Dim curbal As Decimal = 0
         Dim curdc As String = ""
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
@@ -302,8 +302,8 @@ Partial Public Class AcContra
                 DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value = TextEdit1.Text()
 
                 'search duplicate
-                If DataGridView1.CurrentRow.Index > 0 Then
-                    For row = 0 To CByte(DataGridView1.RowCount - 1)
+                If DataGridView1.CurrentRow.Index >= 0 Then
+                    For row = 0 To CInt(DataGridView1.RowCount - 1)
                         If row Mod 2 = 0 Then
                             If Not DataGridView1.CurrentRow.Index = DataGridView1.Item(1, row).RowIndex Then
 
@@ -379,14 +379,16 @@ Partial Public Class AcContra
 
                             Else
                                 DataGridView1.Item("taxpercol", DataGridView1.CurrentRow.Index).Value = "0.00"
+                                DataGridView1.Item("taxtypecol", DataGridView1.CurrentRow.Index).Value = ""
                             End If
                         Else
                             DataGridView1.Item("taxpercol", DataGridView1.CurrentRow.Index).Value = "0.00"
+                            DataGridView1.Item("taxtypecol", DataGridView1.CurrentRow.Index).Value = ""
                         End If
                     End Using
                 Catch ex As Exception
                     MsgBox(Err.Description & " - " & Err.Number)
-                    Threading.Thread.CurrentThread.Abort()
+                    Exit Sub
                 End Try
 
                 DataGridView1.Item("LedgerIDCol", DataGridView1.CurrentRow.Index).Value = .Item("QLedgerID", .CurrentRow.Index).Value
