@@ -18,7 +18,7 @@ Partial Public Class AcContra
         Dim cmd As SqlCommand
         Dim trans As SqlTransaction
 
-        Dim x As Byte
+        Dim x As Integer
         Dim msg As String = ""
 
 
@@ -76,9 +76,7 @@ Partial Public Class AcContra
                     'INSERT
                     With DataGridView1
 
-                        ' x is a Byte, so the loop limit RowCount - 1 must fit in 0 to 255. An
-                        ' empty grid gives -1 and more than 256 rows gives over 255. Either raises
-                        ' an overflow error and rolls the transaction back.
+                        ' x is an Integer, so the loop writes every row of the grid.
                         For x = 0 To .RowCount - 1
 
                             ' Only even-indexed grid rows are written. @SlNo is x + 1, so rows 0,
@@ -213,7 +211,8 @@ Partial Public Class AcContra
         Exit Sub
 
 DbErrorHandler:
-        trans.Rollback()
+        If trans IsNot Nothing Then trans.Rollback()
+        If con IsNot Nothing Then con.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -247,7 +246,9 @@ DbErrorHandler:
             End If
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            System.Threading.Thread.CurrentThread.Abort()
+        Finally
+            If rdr IsNot Nothing Then rdr.Close()
+            If con IsNot Nothing Then con.Close()
         End Try
 
     End Sub
@@ -266,6 +267,7 @@ DbErrorHandler:
         On Error GoTo DbErrorHandler
 
         Dim trans As SqlTransaction
+        Dim con As SqlConnection
 
         Dim q As Integer = 0
         q = MsgBox("Are You Sure to DELETE this Entry..??", MsgBoxStyle.YesNo, "DELETE,,?!")
@@ -273,7 +275,6 @@ DbErrorHandler:
         If q = 6 Then
 
             Dim query As String
-            Dim con As SqlConnection
             Dim cmd As SqlCommand
 
             query = ConfigurationManager.AppSettings("MyConnectionString")
@@ -338,7 +339,8 @@ DbErrorHandler:
         Exit Sub
 
 DbErrorHandler:
-        trans.Rollback()
+        If trans IsNot Nothing Then trans.Rollback()
+        If con IsNot Nothing Then con.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -375,7 +377,9 @@ DbErrorHandler:
             End If
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            System.Threading.Thread.CurrentThread.Abort()
+        Finally
+            If rdr IsNot Nothing Then rdr.Close()
+            If con IsNot Nothing Then con.Close()
         End Try
     End Sub
 
@@ -412,7 +416,9 @@ DbErrorHandler:
             End If
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            System.Threading.Thread.CurrentThread.Abort()
+        Finally
+            If rdr IsNot Nothing Then rdr.Close()
+            If con IsNot Nothing Then con.Close()
         End Try
     End Sub
 
