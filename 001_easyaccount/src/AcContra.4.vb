@@ -16,9 +16,9 @@ Partial Public Class AcContra
             READCOM.Parameters.AddWithValue("@year", CurAcYear)
             READCOM.Parameters.AddWithValue("@compid", MyCompanyID)
             Dim reader As System.Data.SqlClient.SqlDataReader = READCOM.ExecuteReader
-            ' i is a Byte, so the grid index can reach 255 at most. Each voucher line takes two
+            ' i is an Integer, so it reaches every grid row. Each voucher line takes two
             ' grid rows, an entry row and a balance row.
-            Dim i As Byte = 0
+            Dim i As Integer = 0
             If reader.HasRows = True Then
                 DataGridView1.Rows.Clear()
                 While reader.Read
@@ -85,8 +85,11 @@ Partial Public Class AcContra
                 DataLoad = False
             Else
                 MessageBox.Show("CONTRA Entry Not Found in this Number...!!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                ComboBoxEdit2.Text = ""
-                ComboBoxEdit2.Focus()
+                ComboBoxEdit4.Text = ""
+                ComboBoxEdit4.Focus()
+                reader.Close()
+                MyCon.Close()
+                MyCon.Dispose()
                 Exit Sub
             End If
             ' Open voucher lines load with focus on the date. Lines loaded by ExDataLoad end with
@@ -100,14 +103,14 @@ Partial Public Class AcContra
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
             MessageBox.Show("CONTRA Entry Not Found in this Number...!!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            Threading.Thread.CurrentThread.Abort()
+            Exit Sub
         End Try
     End Sub
 
     Private Sub ComboBoxEdit2_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit2.SelectedIndexChanged
-        ' CInt raises an exception on empty or non-numeric text, unlike the Val used by
-        ' ComboBoxEdit4.
-        ExDataLoad(CInt(ComboBoxEdit2.Text))
+        ' ComboBoxEdit2.Text is parsed here; text that isn't a whole number loads nothing.
+        Dim ExEntryNumber As Integer
+        If Integer.TryParse(ComboBoxEdit2.Text, ExEntryNumber) Then ExDataLoad(ExEntryNumber)
     End Sub
 
     Private Sub ExDataLoad(ByVal ExEntryNumber As Integer)
@@ -122,9 +125,9 @@ Partial Public Class AcContra
             READCOM.Parameters.AddWithValue("@year", CurAcYear)
             READCOM.Parameters.AddWithValue("@compid", MyCompanyID)
             Dim reader As System.Data.SqlClient.SqlDataReader = READCOM.ExecuteReader
-            ' i is a Byte, so the grid index can reach 255 at most. Each voucher line takes two
+            ' i is an Integer, so it reaches every grid row. Each voucher line takes two
             ' grid rows, an entry row and a balance row.
-            Dim i As Byte = 0
+            Dim i As Integer = 0
             If reader.HasRows = True Then
                 ' DataLoad is set before Rows.Clear, so the clear also runs while the flag is
                 ' True. In the other loader the flag is set only inside the read loop.
@@ -198,6 +201,9 @@ Partial Public Class AcContra
                 MessageBox.Show("CONTRA Entry Not Found in this Number...!!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 ComboBoxEdit2.Text = ""
                 ComboBoxEdit2.Focus()
+                reader.Close()
+                MyCon.Close()
+                MyCon.Dispose()
                 Exit Sub
             End If
             TextEdit5.Focus()
@@ -209,7 +215,7 @@ Partial Public Class AcContra
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
             MessageBox.Show("CONTRA Entry Not Found in this Number...!!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            Threading.Thread.CurrentThread.Abort()
+            Exit Sub
         End Try
     End Sub
 
