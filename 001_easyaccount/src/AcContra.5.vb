@@ -7,13 +7,13 @@ Partial Public Class AcContra
     Inherits System.Windows.Forms.Form
 
     Private Sub TextEdit1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit1.KeyDown
-        ' J is a Byte, so this loop covers row indices up to 255 only.
-        Dim J As Byte
+        ' J is an Integer, so this loop covers every row index.
+        Dim J As Integer
         Dim QBalance As Decimal = 0.0
         Dim QBalanceDrCr As String = ""
 
         If ((e.KeyCode = Keys.Up) Or (e.KeyCode = Keys.Down)) Then
-            If LedMastQueryDataGridView.RowCount >= 0 Then
+            If LedMastQueryDataGridView.RowCount > 0 Then
                 LedMastQueryDataGridView.Focus()
             Else
                 TextEdit1.Focus()
@@ -26,8 +26,8 @@ Partial Public Class AcContra
                     TextEdit1.Text = Trim(.Item("QLedgerName", .CurrentRow.Index).Value)
                     DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value = TextEdit1.Text
 
-                    ' The first entry row skips the duplicate check.
-                    If DataGridView1.CurrentRow.Index > 0 Then
+                    ' The duplicate check runs for every entry row, the first included.
+                    If DataGridView1.CurrentRow.Index >= 0 Then
                         For J = 0 To DataGridView1.RowCount - 1 Step 1
                             ' Only even rows hold ledger names. The odd rows below them carry the
                             ' "Cur Bal" text, so they are left out of the duplicate check.
@@ -80,15 +80,17 @@ Partial Public Class AcContra
                                     End If
                                 Else
                                     DataGridView1.Item("taxpercol", DataGridView1.CurrentRow.Index).Value = "0.00"
+                                    DataGridView1.Item("taxtypecol", DataGridView1.CurrentRow.Index).Value = ""
                                 End If
                             Else
                                 DataGridView1.Item("taxpercol", DataGridView1.CurrentRow.Index).Value = "0.00"
+                                DataGridView1.Item("taxtypecol", DataGridView1.CurrentRow.Index).Value = ""
                             End If
                         End Using
 
                     Catch ex As Exception
                         MsgBox(Err.Description + " - " + CStr(Err.Number))
-                        Thread.CurrentThread.Abort()
+                        Exit Sub
                     End Try
 
                     DataGridView1.Item("LedgerIDCol", DataGridView1.CurrentRow.Index).Value = .Item("QLedgerID", .CurrentRow.Index).Value
@@ -179,7 +181,7 @@ Partial Public Class AcContra
 
     Private Sub TextEdit1_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TextEdit1.Validating
         ' An empty ledger name blocks leaving the box.
-        If LedMastQueryDataGridView.RowCount < 0 Or ((Trim(TextEdit1.Text)) = "") Then
+        If LedMastQueryDataGridView.RowCount <= 0 Or ((Trim(TextEdit1.Text)) = "") Then
             e.Cancel = True
             TextEdit1.Focus()
         End If
@@ -193,7 +195,7 @@ Partial Public Class AcContra
         ' Under On Error Resume Next, a blank cell that cannot convert to Decimal skips its
         ' addition, so it counts as zero.
         On Error Resume Next
-        Dim I As Byte
+        Dim I As Integer
         TotDbAmt = 0
         TotCrAmt = 0
         For I = 0 To DataGridView1.RowCount - 1
@@ -209,7 +211,7 @@ Partial Public Class AcContra
 
     Private Sub TextEdit2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit2.KeyDown
         On Error Resume Next
-        Dim I As Byte
+        Dim I As Integer
         If ((e.KeyCode = Keys.Enter) Or (e.KeyCode = Keys.Tab)) Then
             If Val(TextEdit2.Text) <= 0 Then
                 ToolStripStatusLabel1.Text = "Please Type DEBIT AMOUNT for " & Trim(TextEdit1.Text) & "..!!"
@@ -229,10 +231,10 @@ Partial Public Class AcContra
                 If Trim(DataGridView1.Item("curDrCr", .CurrentRow.Index + 1).Value) = "Dr" Then
                     DataGridView1.Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(.Item("Curamt", .CurrentRow.Index + 1).Value + CDec(TextEdit2.Text)), CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
                 ElseIf Trim(DataGridView1.Item("curDrCr", .CurrentRow.Index + 1).Value) = "Cr" Then
-                    If DataGridView1.Item("curamt", .CurrentRow.Index + 1).Value > TextEdit2.Text Then
+                    If CDec(DataGridView1.Item("curamt", .CurrentRow.Index + 1).Value) > CDec(TextEdit2.Text) Then
                         DataGridView1.Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs((.Item("Curamt", .CurrentRow.Index + 1).Value - CDec(TextEdit2.Text))), CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
-                    ElseIf DataGridView1.Item("curamt", .CurrentRow.Index + 1).Value < TextEdit2.Text Then
-                        DataGridView1.Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs((CDec(TextEdit2.Text) - .Item("Curamt", .CurrentRow.Index + 1).Value)), CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
+                    ElseIf CDec(DataGridView1.Item("curamt", .CurrentRow.Index + 1).Value) < CDec(TextEdit2.Text) Then
+                        DataGridView1.Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs((CDec(TextEdit2.Text) - .Item("Curamt", .CurrentRow.Index + 1).Value)), CSGenDecNos) & " Dr"
                     Else
                         DataGridView1.Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(.Item("Curamt", .CurrentRow.Index + 1).Value - CDec(TextEdit2.Text)), CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
                     End If
@@ -301,7 +303,7 @@ Partial Public Class AcContra
 
     Private Sub TextEdit3_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextEdit3.GotFocus
         On Error Resume Next
-        Dim I As Byte
+        Dim I As Integer
         TotDbAmt = 0
         TotCrAmt = 0
         For I = 0 To DataGridView1.RowCount - 1
