@@ -7,11 +7,11 @@ Partial Public Class AcContra
 
     Private Sub TextEdit3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit3.KeyDown
         On Error Resume Next
-        Dim i As Byte
+        Dim i As Integer
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
-            ' Nothing is written to the grid while Val(TextEdit2.Text) is zero or less. The
+            ' Nothing is written to the grid while Val(TextEdit3.Text) is zero or less. The
             ' message, status text and error mark stay until the entry completes.
-            If Val(TextEdit2.Text) <= 0 Then
+            If Val(TextEdit3.Text) <= 0 Then
                 ToolStripStatusLabel1.Text = "Please Type CREDIT AMOUNT for " & Trim(TextEdit1.Text) & "..!!"
                 Timer1.Enabled = True
                 ErrorProvider1.SetError(TextEdit3, "Please Type CREDIT AMOUNT for " & Trim(TextEdit1.Text) & "..!!")
@@ -39,10 +39,10 @@ Partial Public Class AcContra
                     ' For a Dr balance the credit is subtracted, and the difference is always
                     ' shown positive. For example, 500 Dr less a 200 credit shows 300.00, and 500
                     ' Dr less an 800 credit also shows 300.00.
-                    If DataGridView1.Item("curamt", DataGridView1.CurrentRow.Index + 1).Value > TextEdit3.Text Then
+                    If DataGridView1.Item("curamt", DataGridView1.CurrentRow.Index + 1).Value > CDec(TextEdit3.Text) Then
                         DataGridView1.Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(DataGridView1.Item("Curamt", DataGridView1.CurrentRow.Index + 1).Value - CDec(TextEdit3.Text)), CSGenDecNos) & " " & DataGridView1.Item("curDrCr", DataGridView1.CurrentRow.Index + 1).Value
-                    ElseIf DataGridView1.Item("curamt", DataGridView1.CurrentRow.Index + 1).Value < TextEdit3.Text Then
-                        DataGridView1.Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(CDec(TextEdit3.Text) - DataGridView1.Item("Curamt", DataGridView1.CurrentRow.Index + 1).Value), CSGenDecNos) & " " & DataGridView1.Item("curDrCr", DataGridView1.CurrentRow.Index + 1).Value
+                    ElseIf DataGridView1.Item("curamt", DataGridView1.CurrentRow.Index + 1).Value < CDec(TextEdit3.Text) Then
+                        DataGridView1.Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(CDec(TextEdit3.Text) - DataGridView1.Item("Curamt", DataGridView1.CurrentRow.Index + 1).Value), CSGenDecNos) & " Cr"
                     Else
                         DataGridView1.Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(DataGridView1.Item("Curamt", DataGridView1.CurrentRow.Index + 1).Value - CDec(TextEdit3.Text)), CSGenDecNos) & " " & DataGridView1.Item("curDrCr", DataGridView1.CurrentRow.Index + 1).Value
 
@@ -259,6 +259,9 @@ Partial Public Class AcContra
         ' before InitializeComponent creates new ones. LoadSettings runs last so it applies to the
         ' new controls.
         Me.components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         InitializeComponent()
         LoadSettings()
@@ -367,7 +370,7 @@ Partial Public Class AcContra
         If (DataGridView3.RowCount - 1) Mod FLCount = 0 Then
             NoOfFL = ((DataGridView3.RowCount - 1) / FLCount)
         Else
-            NoOfFL = ((DataGridView3.RowCount - 1) / FLCount) + 1
+            NoOfFL = ((DataGridView3.RowCount - 1) \ FLCount) + 1
         End If
 
         ' COUNTER runs across all pages, so each page continues from the grid row where the
@@ -379,7 +382,7 @@ Partial Public Class AcContra
             With DataGridView3
                 ' The widths passed for one line add up to 80 (11+10+29+15+15), the same width as
                 ' the rule lines in the header and footer.
-                For j = 0 To FLCount
+                For j = 0 To FLCount - 1
                     If Trim(.Item(0, COUNTER).Value) <> "" Then
                         StrBuild = StrBuild & FT(1, Trim(.Item(0, COUNTER).Value), 11)
                     Else
@@ -438,7 +441,8 @@ Partial Public Class AcContra
             GroupControl4.Visible = True
         Else
 
-            Dim MyWork1 As StreamWriter = New StreamWriter("C:\LBText.txt")
+            Dim MyPath As String = Path.Combine(Path.GetTempPath(), "LBText.txt")
+            Dim MyWork1 As StreamWriter = New StreamWriter(MyPath)
 
             MyWork1.WriteLine(TextBox1.Text)
             MyWork1.Close()
@@ -446,7 +450,7 @@ Partial Public Class AcContra
             Dim MyProc As New Process
             With MyProc.StartInfo
                 .FileName = "cmd.exe"
-                .Arguments = "/c print C:\LBText.txt"
+                .Arguments = "/c print """ & MyPath & """"
                 .UseShellExecute = False
                 .ErrorDialog = False
                 .WindowStyle = ProcessWindowStyle.Hidden
