@@ -69,11 +69,11 @@ Partial Public Class AcContra
             Next
         End With
         ' After the loop, row equals RowCount, so the border block starts at the header row and
-        ' spans RowCount + 2 rows. Its columns are fixed at A to F whatever the grid width.
-        Rng = ExcelSheet.Range("A" & CR - 1, "F" & CR - 1).Resize(RowSize:=row + 2)
+        ' spans RowCount + 1 rows. Its columns are fixed at A to F whatever the grid width.
+        Rng = ExcelSheet.Range("A" & CR - 1, "F" & CR - 1).Resize(RowSize:=row + 1)
         Rng.Borders.Weight = Microsoft.Office.Interop.Excel.XlBorderWeight.xlThin
 
-        Rng = ExcelSheet.Range("E2", "D2")
+        Rng = ExcelSheet.Range("D" & CR, "E" & (CR + row - 1))
         Rng.NumberFormat = "0.00"
         Rng = ExcelSheet.Range("A1", "A1").Resize(ColumnSize:=DataGridView3.ColumnCount - 1)
         Rng.EntireColumn.AutoFit()
@@ -129,6 +129,7 @@ Partial Public Class AcContra
             ' Marking the key handled stops the grid's own Enter and Tab handling before the
             ' current row's bill number is read.
             e.Handled = True
+            If DataGridView3.CurrentRow Is Nothing Then Exit Sub
             ExDataLoad(DataGridView3.Item("billnocol", DataGridView3.CurrentRow.Index).Value)
             Me.GroupControl7.Visible = False
         End If
