@@ -201,6 +201,7 @@ Partial Public Class AcCrNote
                 DataGridView1.Rows.Add(2)
             End If
             With ComboBoxEdit1
+                .Properties.Items.Clear()
                 .Properties.Items.Add(DrTo)
                 .Properties.Items.Add(CrBy)
                 .Text = CrBy
@@ -251,16 +252,15 @@ Partial Public Class AcCrNote
     ''' details and the current balance and moves to the amount column.
     ''' </summary>
     Private Sub LedMastQueryDataGridView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles LedMastQueryDataGridView.KeyDown
-        Dim i As Byte
+        Dim i As Integer
         Dim lid As Decimal = 0
         Dim Bal As String = ""
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             With LedMastQueryDataGridView
                 TextEdit1.Text = Trim(.Item("QLedgerName", .CurrentRow.Index).Value)
                 DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value = TextEdit1.Text
-                ' A ledger may appear only once among the entry rows. The check skips row 0
-                ' itself, but later rows are compared against it.
-                If DataGridView1.CurrentRow.Index > 0 Then
+                ' A ledger may appear only once among the entry rows, row 0 included.
+                If DataGridView1.CurrentRow.Index >= 0 Then
                     For i = 0 To DataGridView1.RowCount - 1
                         If i Mod 2 = 0 Then
                             If DataGridView1.CurrentRow.Index <> DataGridView1.Item(1, i).RowIndex Then
@@ -310,15 +310,17 @@ Partial Public Class AcCrNote
                                 End If
                             Else
                                 DataGridView1.Item("taxpercol", DataGridView1.CurrentRow.Index).Value = "0.00"
+                                DataGridView1.Item("taxtypecol", DataGridView1.CurrentRow.Index).Value = Nothing
                             End If
                         Else
                             DataGridView1.Item("taxpercol", DataGridView1.CurrentRow.Index).Value = "0.00"
+                            DataGridView1.Item("taxtypecol", DataGridView1.CurrentRow.Index).Value = Nothing
                         End If
                     End Using
 
                 Catch ex As Exception
                     MsgBox(Err.Description & " - " & Err.Number)
-                    CurrentThread.Abort()
+                    Exit Sub
                 End Try
 
                 DataGridView1.Item("LedgerIDCol", DataGridView1.CurrentRow.Index).Value = .Item("QLedgerID", .CurrentRow.Index).Value
