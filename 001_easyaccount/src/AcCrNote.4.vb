@@ -10,9 +10,8 @@ Partial Public Class AcCrNote
 
 
             ' Declared as clcast and used as Clcast; VB ignores case, so both names are one
-            ' variable. It is a Byte, and each saved line takes two grid rows. Past 128 lines the
-            ' step to 256 throws OverflowException and the Catch runs.
-            Dim clcast As Byte
+            ' variable. It is an Integer, and each saved line takes two grid rows.
+            Dim clcast As Integer
             ' Declared outside the record loop, so these values carry over from one ledger line to
             ' the next.
             Dim CurbalAmt As Decimal = Nothing
@@ -121,9 +120,12 @@ Partial Public Class AcCrNote
             Else
 
                 MessageBox.Show("CREDIT NOTE Entry Not Found in this Number...!!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                dr.Close()
+                cn.Close()
+                cn.Dispose()
 
-                ComboBoxEdit2.Text = ""
-                ComboBoxEdit2.Focus()
+                ComboBoxEdit4.Text = ""
+                ComboBoxEdit4.Focus()
                 Exit Sub
             End If
 
@@ -142,14 +144,14 @@ Partial Public Class AcCrNote
             MsgBox(Err.Description & " - " & Err.Number)
             MessageBox.Show("Credit Note Entry Not Found in this Number...!!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
-            Threading.Thread.CurrentThread.Abort()
+            DataLoad = False
         End Try
     End Sub
 
     Private Sub ComboBoxEdit2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit2.SelectedIndexChanged
-        ' ComboBoxEdit2.Text is converted to Integer here, outside ExDataLoad's Try, so text that
-        ' isn't a whole number throws in this handler.
-        ExDataLoad(ComboBoxEdit2.Text)
+        ' ComboBoxEdit2.Text is parsed here; text that isn't a whole number loads nothing.
+        Dim ExRefNo As Integer
+        If Integer.TryParse(ComboBoxEdit2.Text, ExRefNo) Then ExDataLoad(ExRefNo)
     End Sub
 
     ''' <summary>
@@ -157,17 +159,18 @@ Partial Public Class AcCrNote
     ''' chooses where focus goes.
     ''' </summary>
     Private Sub ExDataLoad(ByVal ExEntryRefno As Integer)
+        Dim dr As SqlClient.SqlDataReader = Nothing
+        Dim cn As SqlConnection = Nothing
         Try
-            Dim clcast As Byte
+            Dim clcast As Integer
             Dim CurbalAmt As Decimal = Nothing
             Dim CurDrCr As String = ""
 
 
             Dim constr As String = ConfigurationManager.AppSettings("MyConnectionString")
             Dim cmd As SqlCommand
-            Dim dr As SqlClient.SqlDataReader
 
-            Dim cn = New SqlConnection(constr)
+            cn = New SqlConnection(constr)
             cn.Open()
 
             cmd = New SqlCommand("SELECT * FROM transdata WHERE entryrefno=@entryrefno and vouchertype='Credit Note' and year=@year and compid=@compid order by slno", cn)
@@ -276,7 +279,10 @@ Partial Public Class AcCrNote
             MsgBox(Err.Description & " - " & Err.Number)
             MessageBox.Show("CREDIT NOTE Receipt Entry Not Found in this Number...!!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
-            Threading.Thread.CurrentThread.Abort()
+            DataLoad = False
+        Finally
+            If dr IsNot Nothing Then dr.Close()
+            If cn IsNot Nothing Then cn.Dispose()
         End Try
     End Sub
 
