@@ -111,13 +111,13 @@ Partial Public Class AcCrNote
 
     Private Sub TextEdit1_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles TextEdit1.KeyDown
 
-        Dim I As Byte = 0
+        Dim I As Integer = 0
         Dim dec As Decimal = 0.0
         Dim DrCr As String = ""
 
         If e.KeyCode = Keys.Up Or e.KeyCode = Keys.Down Then
 
-            If LedMastQueryDataGridView.RowCount >= 0 Then
+            If LedMastQueryDataGridView.RowCount > 0 Then
 
                 LedMastQueryDataGridView.Focus()
 
@@ -139,9 +139,8 @@ Partial Public Class AcCrNote
                     TextEdit1.Text = Trim(.Item("QLedgerName", .CurrentRow.Index).Value)
                     DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value = TextEdit1.Text
                 End With
-                ' The duplicate check runs only when the current row is not the first row of the
-                ' grid.
-                If DataGridView1.CurrentRow.Index > 0 Then
+                ' The duplicate check runs for every row of the grid, including the first.
+                If DataGridView1.CurrentRow.Index >= 0 Then
                     For I = 0 To DataGridView1.RowCount - 1
                         ' Only even rows are compared. The row below each entry gets its "Cur Bal"
                         ' detail line (written at CurrentRow.Index + 1 below), so odd rows are not
@@ -192,7 +191,7 @@ Partial Public Class AcCrNote
                             MyDataReader.Read()
 
                             ' Only ledgers flagged isdutytax copy their rate and tax type. Other
-                            ' ledgers get "0.00", and taxtypecol keeps its previous value.
+                            ' ledgers get "0.00" and an empty taxtypecol.
                             If MyDataReader("isdutytax") = True Then
                                 DataGridView1("taxpercol", DataGridView1.CurrentRow.Index).Value = MyDataReader("dttax")
                                 DataGridView1("taxtypecol", DataGridView1.CurrentRow.Index).Value = MyDataReader("dutytaxtype")
@@ -205,17 +204,19 @@ Partial Public Class AcCrNote
                                 End If
                             Else
                                 DataGridView1("taxpercol", DataGridView1.CurrentRow.Index).Value = "0.00"
+                                DataGridView1("taxtypecol", DataGridView1.CurrentRow.Index).Value = ""
 
                             End If
                         Else
                             DataGridView1("taxpercol", DataGridView1.CurrentRow.Index).Value = "0.00"
+                            DataGridView1("taxtypecol", DataGridView1.CurrentRow.Index).Value = ""
                         End If
 
                     End Using
 
                 Catch ex As Exception
                     MsgBox(Err.Description & " - " & Err.Number)
-                    System.Threading.Thread.CurrentThread.Abort()
+                    Exit Sub
 
                 End Try
                 ' LedgerIDCol is set after the tax lookup. It comes from the same suggestion row
@@ -391,7 +392,7 @@ Partial Public Class AcCrNote
 
         ' A blank ledger name cancels validation, so focus cannot leave the text box until a name
         ' is entered.
-        If LedMastQueryDataGridView.RowCount < 0 Or Trim(TextEdit1.Text) = "" Then
+        If LedMastQueryDataGridView.RowCount <= 0 Or Trim(TextEdit1.Text) = "" Then
             e.Cancel = True
             TextEdit1.Focus()
 
@@ -409,7 +410,7 @@ Partial Public Class AcCrNote
 
         TotDbAmt = 0
         TotCrAmt = 0
-        Dim i As Byte
+        Dim i As Integer
         For i = 0 To DataGridView1.RowCount - 1
             TotDbAmt += DataGridView1.Item(2, i).Value
         Next
