@@ -27,14 +27,14 @@ Partial Public Class AcCrNote
                 ' The details row under the entry holds the ledger's balance in Curamt and
                 ' curDrCr. A debit adds to a Dr balance and is netted against a Cr balance.
                 ' Math.Abs keeps the figure positive, so Cr 500 less a debit of 200 shows 300. The
-                ' Dr/Cr suffix is always copied from curDrCr.
+                ' Dr/Cr suffix is copied from curDrCr unless the debit exceeds a Cr balance, which shows Dr.
                 If Trim(DataGridView1.Item("curDrCr", .CurrentRow.Index + 1).Value) = "Dr" Then
                     DataGridView1.Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(.Item("Curamt", .CurrentRow.Index + 1).Value + CDec(TextEdit2.Text)), CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
                 ElseIf Trim(DataGridView1.Item("curDrCr", .CurrentRow.Index + 1).Value) = "Cr" Then
                     If DataGridView1.Item("curamt", .CurrentRow.Index + 1).Value > CDec(TextEdit2.Text) Then
                         DataGridView1.Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(.Item("Curamt", .CurrentRow.Index + 1).Value - CDec(TextEdit2.Text)), CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
                     ElseIf DataGridView1.Item("curamt", .CurrentRow.Index + 1).Value < CDec(TextEdit2.Text) Then
-                        DataGridView1.Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(CDec(TextEdit2.Text) - .Item("Curamt", .CurrentRow.Index + 1).Value), CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
+                        DataGridView1.Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(CDec(TextEdit2.Text) - .Item("Curamt", .CurrentRow.Index + 1).Value), CSGenDecNos) & " " & "Dr"
                     Else
                         DataGridView1.Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(.Item("Curamt", .CurrentRow.Index + 1).Value - CDec(TextEdit2.Text)), CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
                     End If
@@ -43,8 +43,8 @@ Partial Public Class AcCrNote
 
             TotDbAmt = 0
             TotCrAmt = 0
-            ' The Byte counter limits these sums to rows 0 to 255.
-            Dim I As Byte
+            ' The Integer counter covers every row in these sums.
+            Dim I As Integer
             For I = 0 To DataGridView1.RowCount - 1
                 ' The current row is summed from TextEdit2.Text, the same value just written to
                 ' its cell.
@@ -112,7 +112,7 @@ Partial Public Class AcCrNote
         On Error Resume Next
         TotDbAmt = 0
         TotCrAmt = 0
-        Dim I As Byte
+        Dim I As Integer
         For I = 0 To DataGridView1.RowCount - 1
             TotDbAmt = TotDbAmt + DataGridView1.Item(2, I).Value
         Next
@@ -146,14 +146,14 @@ Partial Public Class AcCrNote
 
             With DataGridView1
                 ' A credit adds to a Cr balance and is netted against a Dr balance. The suffix
-                ' comes from curDrCr.
+                ' comes from curDrCr unless the credit exceeds a Dr balance, which shows Cr.
                 If Trim(DataGridView1.Item("curDrCr", .CurrentRow.Index + 1).Value) = "Cr" Then
                     DataGridView1.Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(.Item("Curamt", .CurrentRow.Index + 1).Value + CDec(TextEdit3.Text)), CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
                 ElseIf Trim(DataGridView1.Item("curDrCr", .CurrentRow.Index + 1).Value) = "Dr" Then
                     If DataGridView1.Item("curamt", .CurrentRow.Index + 1).Value > CDec(TextEdit3.Text) Then
                         DataGridView1.Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(.Item("Curamt", .CurrentRow.Index + 1).Value - CDec(TextEdit3.Text)), CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
                     ElseIf DataGridView1.Item("curamt", .CurrentRow.Index + 1).Value < CDec(TextEdit3.Text) Then
-                        DataGridView1.Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(CDec(TextEdit3.Text) - .Item("Curamt", .CurrentRow.Index + 1).Value), CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
+                        DataGridView1.Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(CDec(TextEdit3.Text) - .Item("Curamt", .CurrentRow.Index + 1).Value), CSGenDecNos) & " " & "Cr"
                     Else
                         DataGridView1.Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(.Item("Curamt", .CurrentRow.Index + 1).Value - CDec(TextEdit3.Text)), CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
                     End If
@@ -161,7 +161,7 @@ Partial Public Class AcCrNote
             End With
             TotDbAmt = 0
             TotCrAmt = 0
-            Dim I As Byte
+            Dim I As Integer
             For I = 0 To DataGridView1.RowCount - 1
                 TotDbAmt = TotDbAmt + DataGridView1.Item(2, I).Value
             Next
