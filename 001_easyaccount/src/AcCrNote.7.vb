@@ -106,8 +106,8 @@ Partial Public Class AcCrNote
         For i = 1 To TotPages Step 1
             PrtStr = PrtStr & DayBookHeader(i)
             With DataGridView3
-                ' The loop includes both ends, so up to Pages + 1 lines go on one page.
-                For j = 0 To Pages
+                ' The loop stops one short of Pages, so up to Pages lines go on one page.
+                For j = 0 To Pages - 1
                     ' The widths 11, 10, 29, 15 and 15 add up to 80, the report line width used by
                     ' the header and footer.
                     If Trim(.Item(0, Rw).Value) <> "" Then
@@ -168,13 +168,13 @@ Partial Public Class AcCrNote
         End If
         ' The same fixed file is overwritten on every print and then sent to the printer through
         ' the shell print command.
-        Dim mypath As String = "C:\LBText.txt"
+        Dim mypath As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt")
         Dim File As New System.IO.StreamWriter(mypath)
         File.WriteLine(TextBox1.Text)
         File.Close()
         Dim p As New System.Diagnostics.Process
         p.StartInfo.FileName = "cmd.exe"
-        p.StartInfo.Arguments = "/c print " + mypath
+        p.StartInfo.Arguments = "/c print """ + mypath + """"
         p.StartInfo.UseShellExecute = False
         p.StartInfo.ErrorDialog = False
         p.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
@@ -269,11 +269,11 @@ Partial Public Class AcCrNote
                 Next
             Next
         End With
-        ' After the data loop, i equals RowCount, so i + 2 rows starting at the header row reach
-        ' one row below the last grid row.
-        Rng = xlWorkSheet.Range("A" & r - 1, "F" & r - 1).Resize(i + 2)
+        ' After the data loop, i equals RowCount, so i + 1 rows starting at the header row reach
+        ' the last grid row.
+        Rng = xlWorkSheet.Range("A" & r - 1, "F" & r - 1).Resize(i + 1)
         Rng.Borders.Weight = Microsoft.Office.Interop.Excel.XlBorderWeight.xlThin
-        Rng = xlWorkSheet.Range("E2", "D2")
+        Rng = xlWorkSheet.Range("D" & r, "E" & (r + i - 1))
         Rng.NumberFormat = "0.00"
         Rng = xlWorkSheet.Range("A1", "A1").Resize(, DataGridView3.ColumnCount - 1)
         Rng.EntireColumn.AutoFit()
@@ -368,7 +368,12 @@ Partial Public Class AcCrNote
         ' Resets the form to a new entry: the controls are rebuilt from scratch, and LoadSettings
         ' must run after InitializeComponent so the new controls exist.
         components.Dispose()
+        Dim OldControls(Me.Controls.Count - 1) As Control
+        Me.Controls.CopyTo(OldControls, 0)
         Me.Controls.Clear()
+        For Each OldControl As Control In OldControls
+            OldControl.Dispose()
+        Next
         InitializeComponent()
         LoadSettings()
     End Sub
