@@ -11,7 +11,7 @@ Partial Public Class AcDBNote
         Dim command As SqlCommand
         Dim i As Integer = 0
         Dim myTrans As SqlTransaction
-        Dim J As Byte
+        Dim J As Integer
 
         MyCon = System.Configuration.ConfigurationManager.AppSettings("MyConnectionString")
         sqlConnection1 = New SqlConnection(MyCon)
@@ -45,6 +45,8 @@ Partial Public Class AcDBNote
             If modkey = False Then
                 If GeneralSetting.HaveRight(Me.Name, "RSave") = False Then
                     MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                    myTrans.Rollback()
+                    sqlConnection1.Close()
                     Exit Sub
                 End If
 
@@ -110,6 +112,8 @@ Partial Public Class AcDBNote
             Else
                 If GeneralSetting.HaveRight(Me.Name, "RModify") = False Then
                     MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                    myTrans.Rollback()
+                    sqlConnection1.Close()
                     Exit Sub
                 End If
                 ' The ledgers are flagged from the old lines before those lines are deleted,
@@ -194,7 +198,8 @@ Partial Public Class AcDBNote
 ErrorHandle:
         ' Any error after BeginTransaction lands here, so partly written lines and ledger flags
         ' are discarded together.
-        myTrans.Rollback()
+        If Not myTrans Is Nothing Then myTrans.Rollback()
+        If Not sqlConnection1 Is Nothing Then sqlConnection1.Close()
         MsgBox(CStr(Err.Number) & " - " & Err.Description)
     End Sub
 
@@ -235,6 +240,8 @@ ErrorHandle:
         If DirectEntry = True Then
             If GeneralSetting.HaveRight(Me.Name, "RDelete") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                myTrans.Rollback()
+                sqlConnection1.Close()
                 Exit Sub
             End If
             command.CommandText = "Update LedgerMastYear SET IsModified = 'True' FROM LedgerMastYear " & _
@@ -267,7 +274,8 @@ ErrorHandle:
         ToolStripSplitButton1.PerformClick()
         Exit Sub
 ErrorHandle:
-        myTrans.Rollback()
+        If Not myTrans Is Nothing Then myTrans.Rollback()
+        sqlConnection1.Close()
         MsgBox(CStr(Err.Number) & " - " & Err.Description)
 
     End Sub
@@ -304,9 +312,11 @@ ErrorHandle:
                     ComboBoxEdit3.Properties.Items.Add(New LedList(SRead("ledgername"), CInt(SRead("ledgerid"))))
                 End While
             End If
+            SRead.Close()
+            SConnection.Close()
         Catch ex As Exception
             MsgBox(Err.Description & " - " & CStr(Err.Number))
-            Threading.Thread.CurrentThread.Abort()
+            Exit Sub
         End Try
 
     End Sub
@@ -345,9 +355,11 @@ ErrorHandle:
                     ComboBoxEdit4.Properties.Items.Add(SRead("entryrefno"))
                 End While
             End If
+            SRead.Close()
+            SConnection.Close()
         Catch ex As Exception
             MsgBox(Err.Description & " - " & CStr(Err.Number))
-            Threading.Thread.CurrentThread.Abort()
+            Exit Sub
         End Try
 
     End Sub
