@@ -12,9 +12,9 @@ Partial Public Class AcDBNote
     Private Sub ComboBoxEdit4_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit4.SelectedIndexChanged
         Try
             ' Each saved line fills two grid rows, its entry row and a balance row, so after n
-            ' lines ct is 2n. A Byte holds 0 to 255, which bounds how many lines one voucher can
-            ' load.
-            Dim ct As Byte = Nothing
+            ' lines ct is 2n. An Integer holds this count for as many lines as one voucher
+            ' has.
+            Dim ct As Integer = Nothing
             Dim CurBalAmt As Decimal = Nothing
             Dim CurBalDrCr As String = ""
             Dim MyConnection As SqlConnection
@@ -118,8 +118,10 @@ Partial Public Class AcDBNote
                 DataLoad = False
             Else
                 MessageBox.Show("DEBIT NOTE Entry Not Found in this Number...!!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                ComboBoxEdit1.Text = ""
-                ComboBoxEdit1.Focus()
+                ComboBoxEdit4.Text = ""
+                ComboBoxEdit4.Focus()
+                MyDatareader.Close()
+                MyConnection.Close()
                 Exit Sub
             End If
             DateEdit1.Focus()
@@ -134,7 +136,6 @@ Partial Public Class AcDBNote
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
             MessageBox.Show("DEBIT NOTE Entry Not Found in this Number...!!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-            System.Threading.Thread.CurrentThread().Abort()
         End Try
     End Sub
 
@@ -156,24 +157,27 @@ Partial Public Class AcDBNote
             MyCommand.Parameters.AddWithValue("@compid", MyCompanyID)
             MyDatareader = MyCommand.ExecuteReader()
 
-            ' When the query returns no rows the list is not cleared, so earlier items remain.
+            ' The list is cleared first, so only numbers for the current year and company remain.
+            ComboBoxEdit2.Properties.Items.Clear()
             If MyDatareader.HasRows Then
-                ComboBoxEdit2.Properties.Items.Clear()
                 Do While MyDatareader.Read
                     ComboBoxEdit2.Properties.Items.Add(MyDatareader.Item("entryrefno"))
                 Loop
             End If
+            MyDatareader.Close()
+            MyConnection.Close()
+            MyConnection.Dispose()
 
             ComboBoxEdit2.ShowPopup()
 
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            System.Threading.Thread.CurrentThread().Abort()
         End Try
     End Sub
 
     Private Sub ComboBoxEdit2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit2.SelectedIndexChanged
-        Call ExDataLoad(ComboBoxEdit2.Text)
+        Dim SelRefno As Integer
+        If Integer.TryParse(ComboBoxEdit2.Text, SelRefno) Then ExDataLoad(SelRefno)
     End Sub
     ''' <summary>
     ''' This does the same load as the ComboBoxEdit4 handler. It also sets modkey, clears the
@@ -181,7 +185,7 @@ Partial Public Class AcDBNote
     ''' </summary>
     Private Sub ExDataLoad(ByVal ExEntryRefno As Integer)
         Try
-            Dim ct As Byte = Nothing
+            Dim ct As Integer = Nothing
             Dim CurBalAmt As Decimal = Nothing
             Dim CurBalDrCr As String = ""
             Dim MyConnection As SqlConnection
@@ -267,8 +271,10 @@ Partial Public Class AcDBNote
                 DataGridView1.CurrentCell = Nothing
             Else
                 MessageBox.Show("DEBIT NOTE Entry Not Found in this Number...!!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                ComboBoxEdit1.Text = ""
-                ComboBoxEdit1.Focus()
+                ComboBoxEdit2.Text = ""
+                ComboBoxEdit2.Focus()
+                MyDatareader.Close()
+                MyConnection.Close()
                 Exit Sub
             End If
 
@@ -291,7 +297,6 @@ Partial Public Class AcDBNote
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
             MessageBox.Show("DEBIT NOTE Receipt Entry Not Found in this Number...!!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-            System.Threading.Thread.CurrentThread().Abort()
         End Try
     End Sub
 
@@ -370,6 +375,7 @@ Partial Public Class AcDBNote
     Private Sub ComboBoxEdit1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.SelectedIndexChanged
         ' This needs a current grid row. ExDataLoad clears CurrentCell, and CurrentRow is Nothing
         ' while no cell is current.
+        If DataGridView1.CurrentRow Is Nothing Then Exit Sub
         If ComboBoxEdit1.Text = DrTo Then
             If Val(DataGridView1(3, DataGridView1.CurrentRow.Index).Value) > 0 Then
                 DataGridView1(2, DataGridView1.CurrentRow.Index).Value = DataGridView1(3, DataGridView1.CurrentRow.Index).Value
