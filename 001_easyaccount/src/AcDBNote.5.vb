@@ -115,13 +115,13 @@ Partial Public Class AcDBNote
     End Sub
 
     Private Sub TextEdit1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit1.KeyDown
-        Dim ctr As Byte
+        Dim ctr As Integer
         ctr = 0
         Dim CurBalDec As Decimal = 0
         Dim CurBalDrCr As String = ""
         ' The arrow keys hand focus to the lookup grid so its rows can be stepped through.
         If e.KeyCode = Keys.Up Or e.KeyCode = Keys.Down Then
-            If LedMastQueryDataGridView.RowCount >= 0 Then
+            If LedMastQueryDataGridView.RowCount > 0 Then
                 LedMastQueryDataGridView.Focus()
             Else
                 TextEdit1.Focus()
@@ -135,9 +135,9 @@ Partial Public Class AcDBNote
                 With LedMastQueryDataGridView
                     TextEdit1.Text = Trim(.Item("QLedgerName", .CurrentRow.Index).Value)
                     DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value = TextEdit1.Text
-                    ' The check runs only when the current row is not row 0, so picking a ledger
-                    ' on the first row is never rejected.
-                    If DataGridView1.CurrentRow.Index > 0 Then
+                    ' The check runs for every row, the first row included, so a ledger already
+                    ' used in another row is rejected.
+                    If DataGridView1.CurrentRow.Index >= 0 Then
                         For ctr = 0 To DataGridView1.RowCount - 1
                             If ctr Mod 2 = 0 Then
                                 If DataGridView1.CurrentRow.Index <> DataGridView1.Item(1, ctr).RowIndex Then
@@ -207,15 +207,18 @@ Partial Public Class AcDBNote
 
                                 Else
                                     DataGridView1.Item("taxpercol", DataGridView1.CurrentRow.Index).Value = "0.00"
+                                    DataGridView1.Item("taxtypecol", DataGridView1.CurrentRow.Index).Value = ""
                                 End If
                             Else
                                 DataGridView1.Item("taxpercol", DataGridView1.CurrentRow.Index).Value = "0.00"
+                                DataGridView1.Item("taxtypecol", DataGridView1.CurrentRow.Index).Value = ""
                             End If
 
                         End Using
                     Catch ex As Exception
                         MsgBox(Err.Description & " " & "-" & " " & Err.Number)
-                        Threading.Thread.CurrentThread.Abort()
+                        TextEdit1.Focus()
+                        Exit Sub
                     End Try
 
 
@@ -413,7 +416,7 @@ Partial Public Class AcDBNote
     Private Sub TextEdit1_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TextEdit1.Validating
         ' Leaving the box is cancelled while it holds only spaces, so a ledger name must be
         ' present.
-        If LedMastQueryDataGridView.RowCount < 0 Or Trim(TextEdit1.Text) = "" Then
+        If LedMastQueryDataGridView.RowCount <= 0 Or Trim(TextEdit1.Text) = "" Then
             e.Cancel = True
             TextEdit1.Focus()
         End If
@@ -424,17 +427,18 @@ Partial Public Class AcDBNote
         TotDbAmt = 0.0
         TotCrAmt = 0.0
 
-        For ctr As Byte = 0 To DataGridView1.RowCount - 1
+        For ctr As Integer = 0 To DataGridView1.RowCount - 1
             TotDbAmt = TotDbAmt + DataGridView1.Item(2, ctr).Value
         Next
 
-        For ctr As Byte = 0 To DataGridView1.RowCount - 1
+        For ctr As Integer = 0 To DataGridView1.RowCount - 1
             TotCrAmt = TotCrAmt + DataGridView1.Item(3, ctr).Value
         Next
 
         ' A figure is suggested only when credits exceed debits, for example credits 1500 and
         ' debits 1200 give 300.00. Otherwise the box keeps whatever it held before, and the result
         ' always has two decimals regardless of CSGenDecNos.
+        TotDbAmt = TotDbAmt - DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value
         If TotCrAmt > TotDbAmt Then
             TextEdit2.Text = FormatNumber(TotCrAmt - TotDbAmt, 2)
         End If
