@@ -5,7 +5,7 @@ Partial Public Class AcDBNote
         ' Errors are ignored here, so a missing detail row or a non-numeric cell skips only the
         ' failing step and the rest still runs.
         On Error Resume Next
-        Dim I As Byte
+        Dim I As Integer
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             ' Val gives 0 for empty or non-numeric text, so blank, zero and negative entries are
             ' all rejected, and focus stays in the box.
@@ -33,7 +33,7 @@ Partial Public Class AcDBNote
                         If .Item("curamt", .CurrentRow.Index + 1).Value > CDec(Me.TextEdit2.Text) Then
                             DataGridView1.Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(.Item("Curamt", .CurrentRow.Index + 1).Value - CDec(Me.TextEdit2.Text)), CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
                         ElseIf .Item("curamt", .CurrentRow.Index + 1).Value < CDec(Me.TextEdit2.Text) Then
-                            DataGridView1.Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(CDec(Me.TextEdit2.Text) - .Item("Curamt", .CurrentRow.Index + 1).Value), CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
+                            DataGridView1.Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(CDec(Me.TextEdit2.Text) - .Item("Curamt", .CurrentRow.Index + 1).Value), CSGenDecNos) & " " & "Dr"
                         Else
                             DataGridView1.Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(.Item("Curamt", .CurrentRow.Index + 1).Value - CDec(Me.TextEdit2.Text)), CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
                         End If
@@ -43,7 +43,6 @@ Partial Public Class AcDBNote
                 ' Column 2 holds debits and column 3 credits. Both totals run over every grid row.
                 ' The edited row takes its value from the text box.
                 TotDbAmt = 0 : TotCrAmt = 0
-                ' The Byte counter limits these loops to 256 grid rows.
                 For I = 0 To Me.DataGridView1.RowCount - 1
                     If Me.DataGridView1.Item(2, I).RowIndex = Me.DataGridView1.CurrentRow.Index Then
                         TotDbAmt = TotDbAmt + Me.TextEdit2.Text
@@ -111,7 +110,7 @@ Partial Public Class AcDBNote
     ''' </summary>
     Private Sub TextEdit3_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextEdit3.GotFocus
         On Error Resume Next
-        Dim I As Byte
+        Dim I As Integer
 
         TotDbAmt = 0 : TotCrAmt = 0
         For I = 0 To Me.DataGridView1.RowCount - 1
@@ -130,7 +129,7 @@ Partial Public Class AcDBNote
 
     Private Sub TextEdit3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit3.KeyDown
         On Error Resume Next
-        Dim I As Byte
+        Dim I As Integer
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             If Val(Me.TextEdit3.Text) <= 0 Then
                 ToolStripStatusLabel1.Text = "Please Type CREDIT AMOUNT for " & Trim(TextEdit1.Text) & "..!!"
@@ -152,7 +151,7 @@ Partial Public Class AcDBNote
                         If .Item("curamt", .CurrentRow.Index + 1).Value > CDec(Me.TextEdit3.Text) Then
                             DataGridView1.Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(.Item("Curamt", .CurrentRow.Index + 1).Value - CDec(Me.TextEdit3.Text)), CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
                         ElseIf .Item("curamt", .CurrentRow.Index + 1).Value < CDec(Me.TextEdit3.Text) Then
-                            DataGridView1.Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(CDec(Me.TextEdit3.Text) - .Item("Curamt", .CurrentRow.Index + 1).Value), CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
+                            DataGridView1.Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(CDec(Me.TextEdit3.Text) - .Item("Curamt", .CurrentRow.Index + 1).Value), CSGenDecNos) & " " & "Cr"
                         Else
                             DataGridView1.Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(.Item("Curamt", .CurrentRow.Index + 1).Value - CDec(Me.TextEdit3.Text)), CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
                         End If
