@@ -105,9 +105,9 @@ Partial Public Class AcDBNote
         ' Page count comes from RowCount - 1 rows at 47 per page. For example, 94 rows give 94 Mod
         ' 47 = 0, so 2 pages.
         If ((DataGridView3.RowCount - 1) Mod Lines) = 0 Then
-            pno = (DataGridView3.RowCount - 1) / Lines
+            pno = (DataGridView3.RowCount - 1) \ Lines
         Else
-            pno = (DataGridView3.RowCount - 1) / Lines + 1
+            pno = (DataGridView3.RowCount - 1) \ Lines + 1
         End If
         oTotLines = 0
 
@@ -118,7 +118,7 @@ Partial Public Class AcDBNote
             With DataGridView3
                 ' Column widths are 11 + 10 + 29 + 15 + 15 = 80, matching the header's
                 ' 80-character rules.
-                For oLinesLoop = 0 To Lines
+                For oLinesLoop = 0 To Lines - 1
                     If Trim(.Item(0, oTotLines).Value) <> "" Then
                         ptext += FT(1, Trim(.Item(0, oTotLines).Value), 11)
                     Else
@@ -165,19 +165,24 @@ Partial Public Class AcDBNote
         If GroupControl4.Visible = False Then
             GroupControl4.Visible = True
         Else
-            Dim sw As New StreamWriter("C:\LBText.txt")
-            sw.WriteLine(TextBox1.Text)
-            sw.Close()
+            Try
+                Dim PrintFile As String = Path.Combine(Path.GetTempPath(), "LBText.txt")
+                Using sw As New StreamWriter(PrintFile)
+                    sw.WriteLine(TextBox1.Text)
+                End Using
 
-            Dim proc As New System.Diagnostics.Process()
-            proc.StartInfo.FileName = "cmd.exe"
-            ' Hands the file to the Windows print command in a hidden console. Its text, including
-            ' the printer control characters, goes to the printer as written.
-            proc.StartInfo.Arguments = "/c print C:\LBText.txt"
-            proc.StartInfo.UseShellExecute = False
-            proc.StartInfo.ErrorDialog = False
-            proc.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
-            proc.Start()
+                Dim proc As New System.Diagnostics.Process()
+                proc.StartInfo.FileName = "cmd.exe"
+                ' Hands the file to the Windows print command in a hidden console. Its text, including
+                ' the printer control characters, goes to the printer as written.
+                proc.StartInfo.Arguments = "/c print """ & PrintFile & """"
+                proc.StartInfo.UseShellExecute = False
+                proc.StartInfo.ErrorDialog = False
+                proc.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
+                proc.Start()
+            Catch Ex As Exception
+                MessageBox.Show(Ex.Message)
+            End Try
         End If
     End Sub
 
@@ -288,9 +293,9 @@ Partial Public Class AcDBNote
             Next
         End With
         'TotalList...
-        ObjRange = ObjWS.Range("A" & (rowno - 1).ToString, "F" & (rowno - 1).ToString).Resize(TRowPos + 2)
+        ObjRange = ObjWS.Range("A" & (rowno - 1).ToString, "F" & (rowno - 1).ToString).Resize(TRowPos + 1)
         ObjRange.Borders.Weight = Microsoft.Office.Interop.Excel.XlBorderWeight.xlThin
-        ObjRange = ObjWS.Range("E2", "D2")
+        ObjRange = ObjWS.Range("D" & rowno.ToString, "E" & (rowno + TRowPos - 1).ToString)
         ObjRange.NumberFormat = "0.00"
         'CellAutoFit...
         ObjRange = ObjWS.Range("A1", "A1").Resize(, DataGridView3.ColumnCount - 1)
@@ -334,7 +339,7 @@ Partial Public Class AcDBNote
         Dim TFN As String
         ' Saves the text last built by the print routine. If nothing has been printed, the file
         ' holds whatever TextBox1 contains.
-        Dim objWriter As New System.IO.StreamWriter(Me.Name)
+        Dim objWriter As System.IO.StreamWriter = Nothing
         TFN = ""
         Try
             With SaveFileDialog1
@@ -390,6 +395,9 @@ Partial Public Class AcDBNote
     ''' </summary>
     Private Sub ToolStripSplitButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripSplitButton1.Click
         components.Dispose()
+        Do While Controls.Count > 0
+            Controls(0).Dispose()
+        Loop
         Controls.Clear()
         InitializeComponent()
         LoadSettings()
