@@ -179,6 +179,7 @@ Partial Public Class AcDBNote
                 Me.DataGridView1.Rows.Add(2)
             End If
             With Me.ComboBoxEdit1
+                .Properties.Items.Clear()
                 .Properties.Items.Add(DrTo)
                 .Properties.Items.Add(CrBy)
             End With
@@ -219,8 +220,7 @@ Partial Public Class AcDBNote
         End With
     End Sub
     Private Sub LedMastQueryDataGridView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles LedMastQueryDataGridView.KeyDown
-        ' i is a Byte, so this scan covers at most 256 grid rows.
-        Dim i As Byte
+        Dim i As Integer
         Dim BalAmt As Decimal = 0
         Dim BalType As String = ""
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
@@ -230,7 +230,7 @@ Partial Public Class AcDBNote
                 ' The same ledger cannot be picked twice. Every other even row is compared by
                 ' ledger name, and on a match the pick is cleared and focus returns to the ledger
                 ' box.
-                If Me.DataGridView1.CurrentRow.Index > 0 Then
+                If Me.DataGridView1.CurrentRow.Index >= 0 Then
                     For i = 0 To Me.DataGridView1.RowCount - 1
                         If i Mod 2 = 0 Then
                             If Me.DataGridView1.CurrentRow.Index <> Me.DataGridView1.Item(1, i).RowIndex Then
@@ -281,14 +281,16 @@ Partial Public Class AcDBNote
                                 End If
                             Else
                                 Me.DataGridView1.Item("taxpercol", Me.DataGridView1.CurrentRow.Index).Value = "0.00"
+                                Me.DataGridView1.Item("taxtypecol", Me.DataGridView1.CurrentRow.Index).Value = ""
                             End If
                         Else
                             Me.DataGridView1.Item("taxpercol", Me.DataGridView1.CurrentRow.Index).Value = "0.00"
+                            Me.DataGridView1.Item("taxtypecol", Me.DataGridView1.CurrentRow.Index).Value = ""
                         End If
                     End Using
                 Catch ex As Exception
                     MsgBox(Err.Description & " - " & Err.Number)
-                    System.Threading.Thread.CurrentThread.Abort()
+                    Exit Sub
                 End Try
                 Me.DataGridView1.Item("LedgerIDCol", Me.DataGridView1.CurrentRow.Index).Value = .Item("QLedgerID", .CurrentRow.Index).Value
                 Dim cbret As Dictionary(Of Decimal, String)
