@@ -137,13 +137,17 @@ Partial Public Class AcJournal
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             ' The first Enter/Tab creates the first entry row and its balance row. Row 0 is then
             ' fixed as the debit side and focus moves to its ledger column.
-            If DataGridView1.RowCount = 0 Then DataGridView1.Rows.Add(2)
-            With ComboBoxEdit1
-                .Properties.Items.Add(DrTo)
-                .Properties.Items.Add(CrBy)
-                .Text = DrTo
-            End With
-            DataGridView1.Item(0, 0).Value = DrTo
+            If DataGridView1.RowCount = 0 Then
+                DataGridView1.Rows.Add(2)
+                With ComboBoxEdit1
+                    If .Properties.Items.Count = 0 Then
+                        .Properties.Items.Add(DrTo)
+                        .Properties.Items.Add(CrBy)
+                    End If
+                    .Text = DrTo
+                End With
+                DataGridView1.Item(0, 0).Value = DrTo
+            End If
             DataGridView1.CurrentCell = DataGridView1.Item(1, 0)
         End If
     End Sub
@@ -193,7 +197,7 @@ Partial Public Class AcJournal
         End With
     End Sub
     Private Sub LedMastQueryDataGridView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles LedMastQueryDataGridView.KeyDown
-        Dim i As Byte
+        Dim i As Integer
         Dim myConnectionString, SQLSTR As String
         Dim cAmount As Decimal = 0
         Dim DrCr As String = ""
@@ -201,9 +205,8 @@ Partial Public Class AcJournal
             With LedMastQueryDataGridView
                 TextEdit1.Text = Trim(.Item("QLedgerName", .CurrentRow.Index).Value)
                 DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value = TextEdit1.Text
-                ' Row 0 is the first pick, so there is nothing to compare against. Later rows are
-                ' checked against every other entry row.
-                If DataGridView1.CurrentRow.Index > 0 Then
+                ' Every row, the first included, is checked against every other entry row.
+                If DataGridView1.CurrentRow.Index >= 0 Then
                     ' Only even rows hold ledger picks. Ledgers are compared by the name in column
                     ' 1, not by LedgerIDCol, and the current row is skipped so it does not match
                     ' itself.
@@ -251,8 +254,7 @@ Partial Public Class AcJournal
                         If dr.HasRows Then
                             dr.Read()
                             ' Tax percent and tax type are filled only for duty/tax ledgers. Other
-                            ' ledgers get a tax percent of "0.00", and their tax type cell is left
-                            ' as it was.
+                            ' ledgers get a tax percent of "0.00" and an empty tax type.
                             If dr.Item("isdutytax") = True Then
                                 DataGridView1.Item("taxpercol", DataGridView1.CurrentRow.Index).Value = dr.Item("dttax")
                                 DataGridView1.Item("taxtypecol", DataGridView1.CurrentRow.Index).Value = dr.Item("dutytaxtype")
@@ -262,14 +264,16 @@ Partial Public Class AcJournal
                                 End If
                             Else
                                 DataGridView1.Item("taxpercol", DataGridView1.CurrentRow.Index).Value = "0.00"
+                                DataGridView1.Item("taxtypecol", DataGridView1.CurrentRow.Index).Value = ""
                             End If
                         Else
                             DataGridView1.Item("taxpercol", DataGridView1.CurrentRow.Index).Value = "0.00"
+                            DataGridView1.Item("taxtypecol", DataGridView1.CurrentRow.Index).Value = ""
                         End If
                     End Using
                 Catch ex As Exception
                     MsgBox(Err.Description & " - " & Err.Number)
-                    Threading.Thread.CurrentThread.Abort()
+                    Exit Sub
                 End Try
                 ' Column 1 shows the ledger name, while LedgerIDCol keeps the ID picked from the
                 ' lookup grid.
