@@ -11,7 +11,7 @@ Partial Public Class AcJournal
         Dim cnn As SqlConnection
         Dim sql As SqlCommand
         Dim tran As SqlTransaction
-        Dim i As Byte
+        Dim i As Integer
         Dim DupCount As Integer = 0
 
         connetionString = ConfigurationManager.AppSettings("MyConnectionString")
@@ -41,6 +41,7 @@ Partial Public Class AcJournal
                 'Check rights
                 If GeneralSetting.HaveRight(Me.Name, "RSave") = False Then
                     MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                    cnn.Dispose()
                     Exit Sub
                 End If
                 'save code
@@ -100,6 +101,7 @@ Partial Public Class AcJournal
                 'for modify
                 If GeneralSetting.HaveRight(Me.Name, "RModify") = False Then
                     MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                    cnn.Dispose()
                     Exit Sub
                 End If
                 'set ismodified as true
@@ -178,7 +180,8 @@ Partial Public Class AcJournal
 ' the entry as it was before the click.
 MyEH:
         'if error rollback
-        tran.Rollback()
+        If tran IsNot Nothing Then tran.Rollback()
+        If cnn IsNot Nothing Then cnn.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
         Exit Sub
     End Sub
@@ -207,9 +210,11 @@ MyEH:
                     ComboBoxEdit2.Properties.Items.Add(dr.Item("entryrefno"))
                 Loop
             End If
+            dr.Close()
+            cnn.Close()
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            System.Threading.Thread.CurrentThread.Abort()
+            Exit Sub
         End Try
     End Sub
 
@@ -244,6 +249,7 @@ MyEH:
             'Check rights
             If GeneralSetting.HaveRight(Me.Name, "RDelete") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                cnn.Dispose()
                 Exit Sub
             End If
             'set ismodified as true
@@ -277,7 +283,8 @@ MyEH:
         Exit Sub
 MyEH:
         'if error rollback
-        tran.Rollback()
+        If tran IsNot Nothing Then tran.Rollback()
+        cnn.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
         Exit Sub
     End Sub
@@ -306,9 +313,10 @@ MyEH:
                     ComboBoxEdit3.Properties.Items.Add(New LedList(dr.Item("ledgername"), (dr.Item("ledgerid"))))
                 Loop
             End If
+            dr.Close()
+            cnn.Close()
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            System.Threading.Thread.CurrentThread.Abort()
         End Try
     End Sub
 
@@ -338,9 +346,10 @@ MyEH:
                     ComboBoxEdit4.Properties.Items.Add(dr.Item("entryrefno"))
                 Loop
             End If
+            dr.Close()
+            cnn.Close()
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            System.Threading.Thread.CurrentThread.Abort()
         End Try
 
     End Sub
