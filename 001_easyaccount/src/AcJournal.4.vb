@@ -8,12 +8,13 @@ Partial Public Class AcJournal
     ''' number, so text with no leading number looks up entry 0.
     ''' </summary>
     Private Sub ComboBoxEdit4_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit4.SelectedIndexChanged
+        Dim Sqlcon As SqlClient.SqlConnection = Nothing
         Try
-            Dim j As Byte = 0
+            Dim j As Integer = 0
             Dim XAmt As Decimal = 0
             Dim CurDrCr As String = ""
             Dim ConstrString As String = ConfigurationManager.AppSettings("MyConnectionString")
-            Dim Sqlcon As New SqlClient.SqlConnection(ConstrString)
+            Sqlcon = New SqlClient.SqlConnection(ConstrString)
             Sqlcon.Open()
             Dim SqlRd As SqlClient.SqlDataReader
             Dim sqlcom As SqlClient.SqlCommand
@@ -107,8 +108,8 @@ Partial Public Class AcJournal
             Else
                 ' No matching rows: the grid keeps whatever it showed before.
                 MessageBox.Show("Journal Entry Not Found in this Number...!!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                ComboBoxEdit2.Text = ""
-                ComboBoxEdit2.Focus()
+                ComboBoxEdit4.Text = ""
+                ComboBoxEdit4.Focus()
                 Exit Sub
             End If
             DateEdit1.Focus()
@@ -121,15 +122,15 @@ Partial Public Class AcJournal
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
             MessageBox.Show("Journal Entry Not Found in this Number...!!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            System.Threading.Thread.CurrentThread.Abort()
+        Finally
+            If Sqlcon IsNot Nothing Then Sqlcon.Dispose()
         End Try
 
     End Sub
 
     Private Sub ComboBoxEdit2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit2.SelectedIndexChanged
-        ' The text is converted to Integer when passed, outside ExDataLoad's Try. Non-numeric text
-        ' therefore raises here, not inside the load.
-        ExDataLoad(ComboBoxEdit2.Text)
+        ' The text goes through Val when passed, so text with no leading number looks up entry 0.
+        ExDataLoad(Val(ComboBoxEdit2.Text))
     End Sub
 
     ''' <summary>
@@ -137,12 +138,13 @@ Partial Public Class AcJournal
     ''' selection and focuses TextEdit5 instead of DateEdit1.
     ''' </summary>
     Private Sub ExDataLoad(ByVal ExEntryRefno As Integer)
+        Dim Sqlcon As SqlClient.SqlConnection = Nothing
         Try
-            Dim j As Byte = 0
+            Dim j As Integer = 0
             Dim XAmt As Decimal = 0
             Dim CurDrCr As String = ""
             Dim ConstrString As String = ConfigurationManager.AppSettings("MyConnectionString")
-            Dim Sqlcon As New SqlClient.SqlConnection(ConstrString)
+            Sqlcon = New SqlClient.SqlConnection(ConstrString)
             Sqlcon.Open()
             Dim SqlRd As SqlClient.SqlDataReader
             Dim sqlcom As SqlClient.SqlCommand
@@ -228,7 +230,8 @@ Partial Public Class AcJournal
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
             MessageBox.Show("Journal Entry Not Found in this Number...!!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            System.Threading.Thread.CurrentThread.Abort()
+        Finally
+            If Sqlcon IsNot Nothing Then Sqlcon.Dispose()
         End Try
     End Sub
 
