@@ -11,7 +11,7 @@ Partial Public Class AcJournal
 
     Private Sub TextEdit2_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextEdit2.GotFocus
         On Error Resume Next
-        Dim I As Byte
+        Dim I As Integer
         TotDbAmt = 0
         TotCrAmt = 0
         For I = 0 To DataGridView1.RowCount - 1
@@ -20,6 +20,9 @@ Partial Public Class AcJournal
         For I = 0 To DataGridView1.RowCount - 1
             TotCrAmt = TotCrAmt + DataGridView1.Item(3, I).Value
         Next
+        ' This row's own debit is taken out of TotDbAmt, so the proposal is the full amount that
+        ' balances the entry.
+        TotDbAmt = TotDbAmt - DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value
         ' The credit surplus is proposed as the debit only when credits exceed debits. Otherwise
         ' the box keeps its text.
         If TotCrAmt > TotDbAmt Then
@@ -45,7 +48,7 @@ Partial Public Class AcJournal
             TextEdit2.Text = FormatNumber(TextEdit2.Text, 2)
             DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value = TextEdit2.Text
             TextEdit2.Visible = False
-            Dim I As Byte
+            Dim I As Integer
             With DataGridView1
                 ' Shows this ledger's balance with the debit applied, in its details row. A Dr
                 ' balance grows: 1,000 Dr with a 250 debit shows 1,250 Dr. A Cr balance shows the
@@ -53,10 +56,10 @@ Partial Public Class AcJournal
                 If Trim(.Item("curDrCr", .CurrentRow.Index + 1).Value) = "Dr" Then
                     .Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(.Item("Curamt", .CurrentRow.Index + 1).Value + CDec(TextEdit2.Text)), CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
                 ElseIf Trim(.Item("curDrCr", .CurrentRow.Index + 1).Value) = "Cr" Then
-                    If .Item("curamt", .CurrentRow.Index + 1).Value > TextEdit2.Text Then
+                    If .Item("curamt", .CurrentRow.Index + 1).Value > CDec(TextEdit2.Text) Then
                         .Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(.Item("Curamt", .CurrentRow.Index + 1).Value - CDec(TextEdit2.Text)), CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
-                    ElseIf .Item("curamt", .CurrentRow.Index + 1).Value < TextEdit2.Text Then
-                        .Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(CDec(TextEdit2.Text) - .Item("Curamt", .CurrentRow.Index + 1).Value), CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
+                    ElseIf .Item("curamt", .CurrentRow.Index + 1).Value < CDec(TextEdit2.Text) Then
+                        .Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(CDec(TextEdit2.Text) - .Item("Curamt", .CurrentRow.Index + 1).Value), CSGenDecNos) & " " & "Dr"
                     Else
                         .Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(.Item("Curamt", .CurrentRow.Index + 1).Value - CDec(TextEdit2.Text)), CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
                     End If
@@ -127,7 +130,7 @@ Partial Public Class AcJournal
 
     Private Sub TextEdit3_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextEdit3.GotFocus
         On Error Resume Next
-        Dim I As Byte
+        Dim I As Integer
         TotDbAmt = 0
         TotCrAmt = 0
         For I = 0 To DataGridView1.RowCount - 1
@@ -182,7 +185,7 @@ Partial Public Class AcJournal
     End Sub
 
     Private Sub TextEdit1_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TextEdit1.Validating
-        If LedMastQueryDataGridView.RowCount < 0 Or Trim(TextEdit1.Text) = "" Then
+        If LedMastQueryDataGridView.RowCount <= 0 Or Trim(TextEdit1.Text) = "" Then
             ' Focus stays in the ledger box while it is empty.
             e.Cancel = True
             TextEdit1.Focus()
@@ -190,12 +193,12 @@ Partial Public Class AcJournal
     End Sub
 
     Private Sub TextEdit1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit1.KeyDown
-        Dim I As Byte
+        Dim I As Integer
         Dim curBal As Decimal = 0
         Dim curDrCrText As String = ""
 
         If e.KeyCode = Keys.Up Or e.KeyCode = Keys.Down Then
-            If LedMastQueryDataGridView.RowCount >= 0 Then
+            If LedMastQueryDataGridView.RowCount > 0 Then
                 LedMastQueryDataGridView.Focus()
             Else
                 TextEdit1.Focus()
@@ -207,8 +210,8 @@ Partial Public Class AcJournal
                 With LedMastQueryDataGridView
                     TextEdit1.Text = Trim(.Item("QLedgerName", .CurrentRow.Index).Value)
                     DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value = TextEdit1.Text
-                    ' The duplicate check is not run when picking for the first entry row.
-                    If DataGridView1.CurrentRow.Index > 0 Then
+                    ' The duplicate check runs for every entry row, the first included.
+                    If DataGridView1.CurrentRow.Index >= 0 Then
                         For I = 0 To DataGridView1.RowCount - 1
                             ' Only even rows are entry rows. Odd rows are details rows and are
                             ' skipped. The current row is left out so a ledger does not match
@@ -265,14 +268,16 @@ Partial Public Class AcJournal
                                     End If
                                 Else
                                     DataGridView1.Item("taxpercol", DataGridView1.CurrentRow.Index).Value = "0.00"
+                                    DataGridView1.Item("taxtypecol", DataGridView1.CurrentRow.Index).Value = ""
                                 End If
                             Else
                                 DataGridView1.Item("taxpercol", DataGridView1.CurrentRow.Index).Value = "0.00"
+                                DataGridView1.Item("taxtypecol", DataGridView1.CurrentRow.Index).Value = ""
                             End If
                         End Using
                     Catch ex As System.Exception
                         MsgBox(Err.Description & " - " & Err.Number)
-                        System.Threading.Thread.CurrentThread.Abort()
+                        Exit Sub
                     End Try
                     DataGridView1.Item("LedgerIDCol", DataGridView1.CurrentRow.Index).Value = .Item("QLedgerID", .CurrentRow.Index).Value
                     ' ShowBalOnEntryDate decides whether the balance is taken as of the voucher
