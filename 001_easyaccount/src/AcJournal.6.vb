@@ -24,7 +24,7 @@ Partial Public Class AcJournal
 
             Me.DataGridView1.Item(3, Me.DataGridView1.CurrentRow.Index).Value = Me.TextEdit3.Text
             Me.TextEdit3.Visible = False
-            Dim i As Byte
+            Dim i As Integer
             With Me.DataGridView1
                 ' The balance row under the current line holds the ledger's current amount
                 ' (Curamt) and side (curDrCr). A credit adds to a Cr balance, for example 500 Cr
@@ -33,10 +33,10 @@ Partial Public Class AcJournal
                 If Microsoft.VisualBasic.Trim(Me.DataGridView1.Item("curDrCr", Me.DataGridView1.CurrentRow.Index + 1).Value) = "Cr" Then
                     Me.DataGridView1.Item("Detailscol", Me.DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format$(System.Math.Abs(Me.DataGridView1.Item("Curamt", Me.DataGridView1.CurrentRow.Index + 1).Value + CDec(Me.TextEdit3.Text)), CSGenDecNos) & " " & Me.DataGridView1.Item("curDrCr", Me.DataGridView1.CurrentRow.Index + 1).Value
                 ElseIf Microsoft.VisualBasic.Trim(Me.DataGridView1.Item("curDrCr", Me.DataGridView1.CurrentRow.Index + 1).Value) = "Dr" Then
-                    If Me.DataGridView1.Item("curamt", Me.DataGridView1.CurrentRow.Index + 1).Value > Me.TextEdit3.Text Then
+                    If Me.DataGridView1.Item("curamt", Me.DataGridView1.CurrentRow.Index + 1).Value > CDec(Me.TextEdit3.Text) Then
                         Me.DataGridView1.Item("Detailscol", Me.DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format$(System.Math.Abs(Me.DataGridView1.Item("Curamt", Me.DataGridView1.CurrentRow.Index + 1).Value - CDec(Me.TextEdit3.Text)), CSGenDecNos) & " " & Me.DataGridView1.Item("curDrCr", Me.DataGridView1.CurrentRow.Index + 1).Value
-                    ElseIf Me.DataGridView1.Item("curamt", Me.DataGridView1.CurrentRow.Index + 1).Value < Me.TextEdit3.Text Then
-                        Me.DataGridView1.Item("Detailscol", Me.DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format$(System.Math.Abs(CDec(Me.TextEdit3.Text) - Me.DataGridView1.Item("Curamt", Me.DataGridView1.CurrentRow.Index + 1).Value), CSGenDecNos) & " " & Me.DataGridView1.Item("curDrCr", Me.DataGridView1.CurrentRow.Index + 1).Value
+                    ElseIf Me.DataGridView1.Item("curamt", Me.DataGridView1.CurrentRow.Index + 1).Value < CDec(Me.TextEdit3.Text) Then
+                        Me.DataGridView1.Item("Detailscol", Me.DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format$(System.Math.Abs(CDec(Me.TextEdit3.Text) - Me.DataGridView1.Item("Curamt", Me.DataGridView1.CurrentRow.Index + 1).Value), CSGenDecNos) & " Cr"
                     Else
                         Me.DataGridView1.Item("Detailscol", Me.DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format$(System.Math.Abs(Me.DataGridView1.Item("Curamt", Me.DataGridView1.CurrentRow.Index + 1).Value - CDec(Me.TextEdit3.Text)), CSGenDecNos) & " " & Me.DataGridView1.Item("curDrCr", Me.DataGridView1.CurrentRow.Index + 1).Value
                     End If
@@ -172,6 +172,9 @@ Partial Public Class AcJournal
         ' The form is reset by throwing away every control and building them again, then
         ' reapplying the settings.
         components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         InitializeComponent()
         LoadSettings()
@@ -327,7 +330,7 @@ Partial Public Class AcJournal
         If (Me.DataGridView3.RowCount - 1) Mod RowCountPerPg = 0 Then
             TotPage = (Me.DataGridView3.RowCount - 1) / RowCountPerPg
         Else
-            TotPage = (Me.DataGridView3.RowCount - 1) / RowCountPerPg + 1
+            TotPage = (Me.DataGridView3.RowCount - 1) \ RowCountPerPg + 1
         End If
         Dim i As Integer
         Dim j As Integer
@@ -338,7 +341,7 @@ Partial Public Class AcJournal
 
                 ' The field widths 11, 10, 29, 15 and 15 add up to the 80-column width of the
                 ' header rules.
-                For PgCnt As Integer = 0 To RowCountPerPg
+                For PgCnt As Integer = 0 To RowCountPerPg - 1
                     If Trim(.Item(0, i).Value) <> "" Then : TxtStr = TxtStr & FT(1, Trim(.Item(0, i).Value), 11) : Else : TxtStr = TxtStr & FT(11) : End If
                     If Trim(.Item(1, i).Value) <> "" Then : TxtStr = TxtStr & FT(2, Trim(.Item(1, i).Value), 10) : Else : TxtStr = TxtStr & FT(10) : End If
                     If Trim(.Item(2, i).Value) <> "" Then : TxtStr = TxtStr & FT(1, Trim(.Item(2, i).Value), 29) : Else : TxtStr = TxtStr & FT(29) : End If
@@ -367,12 +370,13 @@ Partial Public Class AcJournal
         Else
             ' The same fixed file is overwritten on every print, then sent to the printer with the
             ' shell's print command.
-            Dim objWriter As New System.IO.StreamWriter("C:\LBText.txt")
+            Dim LBFile As String = Path.Combine(Path.GetTempPath(), "LBText.txt")
+            Dim objWriter As New System.IO.StreamWriter(LBFile)
             objWriter.WriteLine(Me.TextBox1.Text)
             objWriter.Close()
             Dim theProcess As New Process
             theProcess.StartInfo.FileName = "cmd.exe"
-            theProcess.StartInfo.Arguments = "/c print C:\LBText.txt"
+            theProcess.StartInfo.Arguments = "/c print """ & LBFile & """"
             theProcess.StartInfo.UseShellExecute = False
             theProcess.StartInfo.ErrorDialog = False
             theProcess.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
