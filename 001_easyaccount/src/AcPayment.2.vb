@@ -159,6 +159,7 @@ Partial Public Class AcPayment
                 DataGridView1.Rows.Add(2)
             End If
             With ComboBoxEdit1
+                .Properties.Items.Clear()
                 .Properties.Items.Add(DrTo)
                 .Properties.Items.Add(CrBy)
                 .Text = CrBy
@@ -201,17 +202,17 @@ Partial Public Class AcPayment
     End Sub
 
     Private Sub LedMastQueryDataGridView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles LedMastQueryDataGridView.KeyDown
-        Dim Rindex As Byte, Curbal As Decimal = 0, drcr As String = ""
+        Dim Rindex As Integer, Curbal As Decimal = 0, drcr As String = ""
         ' Key code 9 is Tab, so Tab confirms the choice just as Return does.
         If e.KeyCode = Keys.Return Or e.KeyCode = 9 Then
             With LedMastQueryDataGridView
                 TextEdit1.Text = Trim(.Item("QLedgerName", .CurrentRow.Index).Value)
                 DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value = TextEdit1.Text
 
-                ' Ledgers are compared only when the current row is past row 0. Against each other
+                ' Ledgers are compared for every row, row 0 included. Against each other
                 ' even row, a repeated name is cleared and the handler returns before the tax, ID
                 ' and balance columns are filled.
-                If DataGridView1.CurrentRow.Index > 0 Then
+                If DataGridView1.CurrentRow.Index >= 0 Then
                     For Rindex = 0 To DataGridView1.RowCount - 1
                         If Rindex Mod 2 = 0 Then
                             If DataGridView1.CurrentRow.Index <> DataGridView1.Item(1, Rindex).RowIndex Then
@@ -264,14 +265,16 @@ Partial Public Class AcPayment
                                 End If
                             Else
                                 DataGridView1.Item("taxpercol", DataGridView1.CurrentRow.Index).Value = "0.00"
+                                DataGridView1.Item("taxtypecol", DataGridView1.CurrentRow.Index).Value = ""
                             End If
                         Else
                             DataGridView1.Item("taxpercol", DataGridView1.CurrentRow.Index).Value = "0.00"
+                            DataGridView1.Item("taxtypecol", DataGridView1.CurrentRow.Index).Value = ""
                         End If
                     End Using
                 Catch ex As Exception
                     MsgBox(Err.Description & " - " & Err.Number)
-                    Thread.CurrentThread.Abort()
+                    Exit Sub
                 End Try
 
                 ' The ledger ID is stored only after a selection passes the duplicate check and
