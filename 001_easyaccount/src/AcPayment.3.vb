@@ -58,6 +58,8 @@ Partial Public Class AcPayment
                 ' A new entry needs RSave, a change needs RModify and a delete needs RDelete.
                 If HaveRight(Me.Name, "RSave") = False Then
                     MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "NO RIGHTS..!!")
+                    trn.Rollback()
+                    sqlCn.Dispose()
                     Exit Sub
                 End If
 
@@ -103,13 +105,14 @@ Partial Public Class AcPayment
                         End With
                     End If
                 Next
-                MsgBox("Saved Successfully..!!")
                 ' This runs before the commit.
                 CurBalance.LastDate(DateEdit1.DateTime)
 
             Else
                 If HaveRight(Me.Name, "RModify") = False Then
                     MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "NO RIGHTS..!!")
+                    trn.Rollback()
+                    sqlCn.Dispose()
                     Exit Sub
                 End If
                 cmd.Parameters.Clear()
@@ -158,7 +161,6 @@ Partial Public Class AcPayment
                         End With
                     End If
                 Next
-                MsgBox("Saved Successfully..!!")
                 CurBalance.LastDate(DateEdit1.DateTime)
 
             End If
@@ -168,6 +170,8 @@ Partial Public Class AcPayment
 
             MessageBox.Show("THIS PAYMENT ENTRY MADE BY INVENTORY SECTION..! NOT ABLE TO MODIFY DIRECTLY FROM HERE...!!", "NOT ABLE TO DELETE..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
+            trn.Rollback()
+            sqlCn.Dispose()
             Exit Sub
         End If
 
@@ -178,11 +182,13 @@ Partial Public Class AcPayment
         cmd = Nothing
         sqlCn.Close()
         sqlCn.Dispose()
+        MsgBox("Saved Successfully..!!")
         ToolStripSplitButton1.PerformClick()
 
         Exit Sub
 L0:
-        trn.Rollback()
+        If trn IsNot Nothing Then trn.Rollback()
+        If sqlCn IsNot Nothing Then sqlCn.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -191,7 +197,7 @@ L0:
 
             Dim CnString As String = ConfigurationManager.AppSettings("MyConnectionString")
 
-            Dim sqlCn As New SqlClient.SqlConnection(CnString)
+            Using sqlCn As New SqlClient.SqlConnection(CnString)
             sqlCn.Open()
 
             ' Grouping gives one number per entry even though an entry has several lines. Newest
@@ -208,9 +214,10 @@ L0:
                     ComboBoxEdit2.Properties.Items.Add(reader("entryrefno"))
                 End While
             End If
+            reader.Close()
+            End Using
         Catch oException As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            Threading.Thread.CurrentThread.Abort()
         End Try
     End Sub
 
@@ -243,6 +250,8 @@ L0:
         If DirectEntry = True Then
             If HaveRight(Me.Name, "RDelete") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "NO RIGHTS..!!")
+                trn.Rollback()
+                sqlCn.Dispose()
                 Exit Sub
             End If
             cmd.Parameters.Clear()
@@ -262,6 +271,8 @@ L0:
 
             MessageBox.Show("THIS PAYMENT ENTRY MADE BY INVENTORY SECTION..! NOT ABLE TO DELETE DIRECTLY FROM HERE...!!", "NOT ABLE TO DELETE..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
+            trn.Rollback()
+            sqlCn.Dispose()
             Exit Sub
         End If
 
@@ -273,7 +284,8 @@ L0:
         ToolStripSplitButton1.PerformClick()
         Exit Sub
 L0:
-        trn.Rollback()
+        If trn IsNot Nothing Then trn.Rollback()
+        If sqlCn IsNot Nothing Then sqlCn.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -282,7 +294,7 @@ L0:
         Try
             Dim CnString As String = ConfigurationManager.AppSettings("MyConnectionString")
 
-            Dim sqlCn As New SqlClient.SqlConnection(CnString)
+            Using sqlCn As New SqlClient.SqlConnection(CnString)
             sqlCn.Open()
 
             ' This lists each distinct ledger name and id pair used in payment lines for this
@@ -302,9 +314,10 @@ L0:
                     ComboBoxEdit3.Properties.Items.Add(New LedList(reader("ledgername"), reader("ledgerid")))
                 End While
             End If
+            reader.Close()
+            End Using
         Catch oException As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            Threading.Thread.CurrentThread.Abort()
         End Try
 
     End Sub
@@ -317,7 +330,7 @@ L0:
         Try
             Dim CnString As String = ConfigurationManager.AppSettings("MyConnectionString")
 
-            Dim sqlCn As New SqlClient.SqlConnection(CnString)
+            Using sqlCn As New SqlClient.SqlConnection(CnString)
             sqlCn.Open()
 
             ' There is no ORDER BY, so numbers appear in whatever order the server returns them.
@@ -333,9 +346,10 @@ L0:
                     ComboBoxEdit4.Properties.Items.Add(reader("entryrefno"))
                 End While
             End If
+            reader.Close()
+            End Using
         Catch oException As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            Threading.Thread.CurrentThread.Abort()
         End Try
     End Sub
 
