@@ -11,16 +11,17 @@ Partial Public Class AcPayment
     ''' </summary>
     Private Sub ComboBoxEdit4_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit4.SelectedIndexChanged
 
+        Dim MyConn As SqlConnection = Nothing
+        Dim sdr As SqlDataReader = Nothing
         Try
-            ' i is a Byte that advances by two for each saved line, so the grid indexes it can
-            ' address stop at 255. That is 128 saved lines.
-            Dim i As Byte = 0
+            ' i is an Integer that advances by two for each saved line: one index for the entry
+            ' row and one for its balance row.
+            Dim i As Integer = 0
             Dim CurBal As Decimal = 0
             Dim CurDrCr As String = ""
             Dim conStr As String = ConfigurationManager.AppSettings("MyConnectionString")
 
             'open connection
-            Dim MyConn As SqlConnection
             MyConn = New SqlConnection(conStr)
 
             MyConn.Open()
@@ -29,7 +30,6 @@ Partial Public Class AcPayment
             cmd.Parameters.AddWithValue("@entryrefno", Val(ComboBoxEdit4.Text))
             cmd.Parameters.AddWithValue("@year", If(CurAcYear, ""))
             cmd.Parameters.AddWithValue("@compid", MyCompanyID)
-            Dim sdr As SqlDataReader
 
             sdr = cmd.ExecuteReader
 
@@ -124,8 +124,8 @@ Partial Public Class AcPayment
 
             Else
                 MessageBox.Show("Payment Entry Not Found in this Number...!!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                ComboBoxEdit2.Text = ""
-                ComboBoxEdit2.Focus()
+                ComboBoxEdit4.Text = ""
+                ComboBoxEdit4.Focus()
                 Exit Sub
             End If
 
@@ -144,17 +144,20 @@ Partial Public Class AcPayment
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
             MessageBox.Show("Payment Entry Not Found in this Number...!!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-            Thread.CurrentThread.Abort()
+            Exit Try
+        Finally
+            If sdr IsNot Nothing Then sdr.Close()
+            If MyConn IsNot Nothing Then MyConn.Dispose()
         End Try
     End Sub
 
     ''' <summary>
-    ''' The combo text is converted to Integer when it is passed in, so text that is not numeric
-    ''' fails before ExDataLoad runs.
+    ''' Only combo text that holds a whole number is passed to ExDataLoad.
     ''' </summary>
     Private Sub ComboBoxEdit2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit2.SelectedIndexChanged
 
-        ExDataLoad(ComboBoxEdit2.Text)
+        Dim SelRefno As Integer
+        If Integer.TryParse(ComboBoxEdit2.Text, SelRefno) Then ExDataLoad(SelRefno)
 
     End Sub
 
@@ -164,14 +167,15 @@ Partial Public Class AcPayment
     ''' </summary>
     Private Sub ExDataLoad(ByVal ExEntryRefNo As Integer)
 
+        Dim MyConn As SqlConnection = Nothing
+        Dim sdr As SqlDataReader = Nothing
         Try
-            Dim i As Byte = 0
+            Dim i As Integer = 0
             Dim CurBal As Decimal = 0
             Dim CurDrCr As String = ""
             Dim conStr As String = ConfigurationManager.AppSettings("MyConnectionString")
 
             'open connection
-            Dim MyConn As SqlConnection
             MyConn = New SqlConnection(conStr)
 
             MyConn.Open()
@@ -179,7 +183,6 @@ Partial Public Class AcPayment
             cmd.Parameters.AddWithValue("@entryrefno", ExEntryRefNo)
             cmd.Parameters.AddWithValue("@year", If(CurAcYear, ""))
             cmd.Parameters.AddWithValue("@compid", MyCompanyID)
-            Dim sdr As SqlDataReader
             sdr = cmd.ExecuteReader
 
             If sdr.HasRows = True Then
@@ -278,7 +281,10 @@ Partial Public Class AcPayment
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
             MessageBox.Show("Payment Entry Not Found in this Number...!!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-            Thread.CurrentThread.Abort()
+            Exit Try
+        Finally
+            If sdr IsNot Nothing Then sdr.Close()
+            If MyConn IsNot Nothing Then MyConn.Dispose()
         End Try
 
     End Sub
