@@ -11,11 +11,11 @@ Partial Public Class AcPayment
     ''' amount cell.
     ''' </summary>
     Private Sub TextEdit1_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit1.KeyDown
-        Dim II As Byte
+        Dim II As Integer
         Dim CurrentBal As Decimal = 0
         Dim CurrentBalDrcr As String = ""
         If e.KeyCode = Keys.Up Or e.KeyCode = Keys.Down Then
-            If LedMastQueryDataGridView.RowCount >= 0 Then
+            If LedMastQueryDataGridView.RowCount > 0 Then
                 LedMastQueryDataGridView.Focus()
             Else
                 TextEdit1.Focus()
@@ -29,10 +29,9 @@ Partial Public Class AcPayment
                     ' check compares against this cell. On a duplicate the cell is blanked again.
                     DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value = TextEdit1.Text
                     ' Ledger names sit on even rows and the row under each one holds its balance
-                    ' line, so only even rows are compared. The check is skipped when the current
-                    ' row is the first one.
-                    If DataGridView1.CurrentRow.Index > 0 Then   ' this checking done for already selected lednames..!
-                        For II = 0 To CType(DataGridView1.RowCount() - 1, Byte)
+                    ' line, so only even rows are compared. The check runs for the first row too.
+                    If DataGridView1.CurrentRow.Index >= 0 Then   ' this checking done for already selected lednames..!
+                        For II = 0 To CType(DataGridView1.RowCount() - 1, Integer)
                             If II Mod 2 = 0 Then
                                 If DataGridView1.CurrentRow.Index <> DataGridView1.Item(1, II).RowIndex Then
                                     If DataGridView1.Item(1, II).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value Then
@@ -83,14 +82,17 @@ Partial Public Class AcPayment
                                     End If
                                 Else
                                     DataGridView1.Item("taxpercol", DataGridView1.CurrentRow.Index).Value = "0.00"
+                                    DataGridView1.Item("taxtypecol", DataGridView1.CurrentRow.Index).Value = ""
                                 End If
                             Else
                                 DataGridView1.Item("taxpercol", DataGridView1.CurrentRow.Index).Value = "0.00"
+                                DataGridView1.Item("taxtypecol", DataGridView1.CurrentRow.Index).Value = ""
                             End If
                         End Using
                     Catch ex As Exception
                         MsgBox(Err.Description & " - " & Err.Number)
-                        System.Threading.Thread.CurrentThread.Abort()
+                        TextEdit1.Focus()
+                        Exit Sub
                     End Try
 
                     ''''''---------Is IsDutyTax Checking--------------''''''
@@ -263,7 +265,7 @@ Partial Public Class AcPayment
     ''' Focus cannot leave the ledger box while it is blank.
     ''' </summary>
     Private Sub TextEdit1_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TextEdit1.Validating
-        If LedMastQueryDataGridView.RowCount < 0 Or Trim(TextEdit1.Text) = "" Then
+        If LedMastQueryDataGridView.RowCount <= 0 Or Trim(TextEdit1.Text) = "" Then
             e.Cancel = True
             TextEdit1.Focus()
         End If
@@ -276,13 +278,13 @@ Partial Public Class AcPayment
     ''' </summary>
     Private Sub TextEdit2_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextEdit2.GotFocus
         On Error Resume Next
-        Dim ii As Byte
+        Dim ii As Integer
         TotDbAmt = 0
         TotCrAmt = 0
-        For ii = 0 To CType(DataGridView1.RowCount() - 1, Byte)
+        For ii = 0 To CType(DataGridView1.RowCount() - 1, Integer)
             TotDbAmt += DataGridView1.Item(2, ii).Value
         Next
-        For ii = 0 To CType(DataGridView1.RowCount() - 1, Byte)
+        For ii = 0 To CType(DataGridView1.RowCount() - 1, Integer)
             TotCrAmt += DataGridView1.Item(3, ii).Value
         Next
         ' The difference is filled only when credits exceed debits. For example, credits of 1500
