@@ -34,13 +34,13 @@ Partial Public Class AcPayment
                     ' Dr.
                     .Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(.Item("Curamt", .CurrentRow.Index + 1).Value + CDec(TextEdit2.Text)), CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
                 ElseIf Trim(.Item("curDrCr", .CurrentRow.Index + 1).Value) = "Cr" Then
-                    If .Item("curamt", .CurrentRow.Index + 1).Value > TextEdit2.Text Then
+                    If .Item("curamt", .CurrentRow.Index + 1).Value > CDec(TextEdit2.Text) Then
                         ' A debit reduces a Cr balance; e.g. 5,000 Cr less a 1,200 debit shows
                         ' 3,800 Cr.
                         .Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(.Item("Curamt", .CurrentRow.Index + 1).Value - CDec(TextEdit2.Text)), CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
 
-                    ElseIf .Item("curamt", .CurrentRow.Index + 1).Value < TextEdit2.Text Then
-                        .Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(CDec(TextEdit2.Text) - .Item("Curamt", .CurrentRow.Index + 1).Value), CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
+                    ElseIf .Item("curamt", .CurrentRow.Index + 1).Value < CDec(TextEdit2.Text) Then
+                        .Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(CDec(TextEdit2.Text) - .Item("Curamt", .CurrentRow.Index + 1).Value), CSGenDecNos) & " Dr"
 
                     Else
                         .Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(.Item("Curamt", .CurrentRow.Index + 1).Value - CDec(TextEdit2.Text)), CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
@@ -51,8 +51,8 @@ Partial Public Class AcPayment
             ' zero on every pass.
             TotDbAmt = 0
             TotCrAmt = 0
-            ' The Byte counter limits these loops to 256 rows.
-            For i As Byte = 0 To DataGridView1.RowCount - 1
+            ' The Integer counter covers every row in these loops.
+            For i As Integer = 0 To DataGridView1.RowCount - 1
                 ' This row's debit is taken from the editor text, not read back from the cell.
                 If DataGridView1.Item(2, i).RowIndex = DataGridView1.CurrentRow.Index Then
                     TotDbAmt += CType(TextEdit2.Text, Double)
@@ -60,7 +60,7 @@ Partial Public Class AcPayment
                     TotDbAmt += DataGridView1.Item(2, i).Value
                 End If
             Next
-            For i As Byte = 0 To DataGridView1.RowCount - 1
+            For i As Integer = 0 To DataGridView1.RowCount - 1
                 TotCrAmt += DataGridView1.Item(3, i).Value
             Next
             With DataGridView1
@@ -113,10 +113,10 @@ Partial Public Class AcPayment
         On Error Resume Next
         TotDbAmt = 0
         TotCrAmt = 0
-        For i As Byte = 0 To DataGridView1.RowCount - 1
+        For i As Integer = 0 To DataGridView1.RowCount - 1
             TotDbAmt += DataGridView1.Item(2, i).Value
         Next
-        For i As Byte = 0 To DataGridView1.RowCount - 1
+        For i As Integer = 0 To DataGridView1.RowCount - 1
             TotCrAmt += DataGridView1.Item(3, i).Value
         Next
         TotCrAmt = TotCrAmt
@@ -148,10 +148,10 @@ Partial Public Class AcPayment
                 If Trim(.Item("curDrCr", .CurrentRow.Index + 1).Value) = "Cr" Then
                     .Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(.Item("Curamt", .CurrentRow.Index + 1).Value + CDec(TextEdit3.Text)), CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
                 ElseIf Trim(.Item("curDrCr", .CurrentRow.Index + 1).Value) = "Dr" Then
-                    If .Item("curamt", .CurrentRow.Index + 1).Value > TextEdit3.Text Then
+                    If .Item("curamt", .CurrentRow.Index + 1).Value > CDec(TextEdit3.Text) Then
                         .Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(.Item("Curamt", .CurrentRow.Index + 1).Value - CDec(TextEdit3.Text)), CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
-                    ElseIf .Item("curamt", .CurrentRow.Index + 1).Value < TextEdit3.Text Then
-                        .Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(CDec(TextEdit3.Text) - .Item("Curamt", .CurrentRow.Index + 1).Value), CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
+                    ElseIf .Item("curamt", .CurrentRow.Index + 1).Value < CDec(TextEdit3.Text) Then
+                        .Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(CDec(TextEdit3.Text) - .Item("Curamt", .CurrentRow.Index + 1).Value), CSGenDecNos) & " Cr"
                     Else
                         .Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(.Item("Curamt", .CurrentRow.Index + 1).Value - CDec(TextEdit3.Text)), CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
                     End If
@@ -159,10 +159,10 @@ Partial Public Class AcPayment
             End With
             TotDbAmt = 0
             TotCrAmt = 0
-            For i As Byte = 0 To DataGridView1.RowCount - 1
+            For i As Integer = 0 To DataGridView1.RowCount - 1
                 TotDbAmt += DataGridView1.Item(2, i).Value
             Next
-            For i As Byte = 0 To DataGridView1.RowCount - 1
+            For i As Integer = 0 To DataGridView1.RowCount - 1
                 If DataGridView1.Item(3, i).RowIndex = DataGridView1.CurrentRow.Index Then
                     TotCrAmt += CDbl(TextEdit3.Text)
                 Else
@@ -272,7 +272,12 @@ Partial Public Class AcPayment
         ' The form is rebuilt from scratch, discarding every entered line; InitializeComponent
         ' reassigns the WithEvents fields, which rewires the Handles clauses.
         components.Dispose()
+        Dim oldControls(Me.Controls.Count - 1) As Control
+        Me.Controls.CopyTo(oldControls, 0)
         Me.Controls.Clear()
+        For Each oldControl As Control In oldControls
+            oldControl.Dispose()
+        Next
         InitializeComponent()
         ' Voucher types are reloaded before the settings.
         FindVouchers("Payment")
