@@ -112,7 +112,7 @@ Partial Public Class AcPayment
         If (DataGridView3.RowCount - 1) Mod EachPgCount = 0 Then
             PageCount = CInt((DataGridView3.RowCount - 1) / EachPgCount)
         Else
-            PageCount = CInt((DataGridView3.RowCount - 1) / EachPgCount + 1)
+            PageCount = (DataGridView3.RowCount - 1) \ EachPgCount + 1
         End If
 
         RowCount = 0
@@ -121,7 +121,7 @@ Partial Public Class AcPayment
             ' prints the running totals in its place.
             For k As Integer = 1 To PageCount
                 DetStr = DetStr & DayBookHeader(k)
-                For i As Integer = 0 To EachPgCount
+                For i As Integer = 0 To EachPgCount - 1
                     If Trim(.Item(0, RowCount).Value) <> "" Then
                         DetStr = DetStr & FT(1, Trim(.Item(0, RowCount).Value), 11)
                     Else
@@ -173,12 +173,13 @@ Partial Public Class AcPayment
         Else
             ' The file is overwritten on every print and then sent to the print command through a
             ' hidden cmd.exe.
-            Dim SW As StreamWriter = New StreamWriter("C:\LBText.txt")
+            Dim LBFile As String = Path.Combine(Path.GetTempPath(), "LBText.txt")
+            Dim SW As StreamWriter = New StreamWriter(LBFile)
             SW.WriteLine(Me.TextBox1.Text)
             SW.Close()
             Dim processSample As New Process()
             processSample.StartInfo.FileName = "cmd.exe"
-            processSample.StartInfo.Arguments = "/c print C:\LBText.txt"
+            processSample.StartInfo.Arguments = "/c print """ & LBFile & """"
             processSample.StartInfo.UseShellExecute = False
             processSample.StartInfo.ErrorDialog = False
             processSample.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
@@ -302,10 +303,10 @@ Partial Public Class AcPayment
             Next
         End With
         ' After the row loop, i equals RowCount. The border box therefore starts at the header row
-        ' and spans RowCount + 2 rows across columns A to F.
-        XlObjRange = XlObjSheet.Range(("A" & Col - 1), ("F" & Col - 1)).Resize(i + 2)
+        ' and spans RowCount + 1 rows across columns A to F.
+        XlObjRange = XlObjSheet.Range(("A" & Col - 1), ("F" & Col - 1)).Resize(i + 1)
         XlObjRange.Borders.Weight = 2
-        XlObjRange = XlObjSheet.Range("E2", "D2")
+        XlObjRange = XlObjSheet.Range(("D" & Col), ("E" & (Col + i - 1)))
         XlObjRange.NumberFormat = "0.00"
         XlObjRange = XlObjSheet.Range("A1", "A1").Resize(, DataGridView3.ColumnCount - 1)
         XlObjRange.EntireColumn.AutoFit()
