@@ -77,13 +77,14 @@ Partial Public Class AcPurchase
         Else
             ' The report goes to the same fixed file on every print, so each print overwrites the
             ' last one.
-            Dim objWriter As New System.IO.StreamWriter("C:\LBText.txt")
+            Dim LBFile As String = Path.Combine(Path.GetTempPath(), "LBText.txt")
+            Dim objWriter As New System.IO.StreamWriter(LBFile)
             objWriter.WriteLine(TextBox1.Text)
             objWriter.Close()
             Dim myProcess As New Process()
             myProcess.StartInfo.FileName = "cmd.exe"
             ' The cmd print command spools the text file to the printer without opening a window.
-            myProcess.StartInfo.Arguments = "/c print C:\LBText.txt"
+            myProcess.StartInfo.Arguments = "/c print """ & LBFile & """"
             myProcess.StartInfo.UseShellExecute = False
             myProcess.StartInfo.ErrorDialog = False
             myProcess.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
@@ -177,9 +178,9 @@ Partial Public Class AcPurchase
             Next
         End With
         ' Columns A to F are fixed here, so the borders do not follow the grid's column count.
-        xlrange = ws.Range("A" & p - 1, "F" & p - 1).Resize(rowno + 2)
+        xlrange = ws.Range("A" & p - 1, "F" & p - 1).Resize(rowno + 1)
         xlrange.Borders.Weight = 2
-        xlrange = ws.Range("E2", "D2")
+        xlrange = ws.Range("D" & p, "E" & (p + rowno))
         xlrange.NumberFormat = "0.00"
         xlrange = ws.Range("A1", "A1").Resize(, DataGridView3.ColumnCount - 1)
         xlrange.EntireColumn.AutoFit()
