@@ -193,6 +193,7 @@ Partial Public Class AcPurchase
             End If
 
             With ComboBoxEdit1
+                .Properties.Items.Clear()
                 .Properties.Items.Add(DrTo)
                 .Properties.Items.Add(CrBy)
                 .Text = CrBy
@@ -236,7 +237,7 @@ Partial Public Class AcPurchase
     End Sub
 
     Private Sub LedMastQueryDataGridView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles LedMastQueryDataGridView.KeyDown
-        Dim I As Byte
+        Dim I As Integer
         Dim CurBal As Decimal = 0
         Dim CurBalDrCr As String = ""
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
@@ -244,10 +245,10 @@ Partial Public Class AcPurchase
             TextEdit1.Text = Trim(DGV.Item("QLedgerName", DGV.CurrentRow.Index).Value)
             DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value = TextEdit1.Text
 
-            ' Only rows after the first are checked, and only against even rows, which hold
+            ' Every row, the first included, is checked against even rows, which hold
             ' ledgers. A ledger already used on another row is rejected: the name is cleared and
             ' focus returns to the editor, with the status label blinking through Timer1.
-            If DataGridView1.CurrentRow.Index > 0 Then
+            If DataGridView1.CurrentRow.Index >= 0 Then
                 For I = 0 To DataGridView1.RowCount - 1
                     If I Mod 2 = 0 Then
                         If DataGridView1.CurrentRow.Index <> DataGridView1.Item(1, I).RowIndex Then
@@ -301,15 +302,17 @@ Partial Public Class AcPurchase
                             End If
                         Else
                             DataGridView1.Item("taxpercol", DataGridView1.CurrentRow.Index).Value = "0.00"
+                            DataGridView1.Item("taxtypecol", DataGridView1.CurrentRow.Index).Value = ""
                         End If
                     Else
                         DataGridView1.Item("taxpercol", DataGridView1.CurrentRow.Index).Value = "0.00"
+                        DataGridView1.Item("taxtypecol", DataGridView1.CurrentRow.Index).Value = ""
                     End If
 
                 End Using
             Catch ex As Exception
                 MsgBox(Err.Description & " - " & Err.Number)
-                System.Threading.Thread.CurrentThread.Abort()
+                Exit Sub
             End Try
             ' The ledger ID is stored on the grid row, so later steps can use it instead of the
             ' display name.
