@@ -49,9 +49,10 @@ Partial Public Class AcPurchase
             If modkey = False Then
                 If GeneralSetting.HaveRight(Me.Name, "RSave") = False Then
                     MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                    tran.Rollback() : conn.Close() : conn.Dispose()
                     Exit Sub
                 End If
-                Dim i As Byte
+                Dim i As Integer
                 For i = 0 To DataGridView1.RowCount - 1
                     ' Only even grid rows are written, and slno takes the grid index, so saved
                     ' lines get slno 0, 2, 4 and so on.
@@ -86,11 +87,11 @@ Partial Public Class AcPurchase
                     comm.CommandText = "INSERT INTO [dbo].[transdatasub] ([transid], [entryrefno],   [compid], [year], [abateper], [abateamt], [expense], [assessvalue], [stper], [stamt], [tottaxamt], [bed], [aed], [bedper], [aedper], [bedamt], [aedamt], [educessper], [shecessper], [educessamt], [shecessamt], [vouchertype], [vouchername]) VALUES(" & y & ", @entryrefno, " & MyCompanyID & ", '" & CurAcYear & "', '0.00', '0.00', '0.00', " & CDec(Label14.Text) & ", '0.00', '0.00', " & CDec(Label13.Text) & ", @bed, @aed, " & CDec(TextEdit13.Text) & ", " & CDec(TextEdit12.Text) & ", " & CDec(Label15.Text) & ", " & CDec(Label16.Text) & ", " & CDec(TextEdit11.Text) & ", " & CDec(TextEdit10.Text) & ", " & CDec(Label17.Text) & ", " & CDec(Label18.Text) & ", 'Purchase', @vouchername);"
                     comm.ExecuteNonQuery()
                 End If
-                MsgBox("Saved Successfully..!!")
                 LastDate(Format(DateEdit1.DateTime, CSDateFormat))
             Else
                 If GeneralSetting.HaveRight(Me.Name, "RModify") = False Then
                     MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                    tran.Rollback() : conn.Close() : conn.Dispose()
                     Exit Sub
                 End If
                 ' This runs before the deletes below because it finds the old lines' ledgers
@@ -106,7 +107,7 @@ Partial Public Class AcPurchase
                 ' this entry number are kept.
                 comm.CommandText = "DELETE from transdata WHERE entrydirectly='True' and entryrefno=@entryrefno and vouchertype='Purchase' and compid=" & MyCompanyID & " and year='" & CurAcYear & "'"
                 comm.ExecuteNonQuery()
-                Dim i As Byte
+                Dim i As Integer
                 For i = 0 To DataGridView1.RowCount - 1
                     If i Mod 2 = 0 Then
                         With DataGridView1
@@ -130,7 +131,6 @@ Partial Public Class AcPurchase
                     comm.CommandText = "INSERT INTO [dbo].[transdatasub] ([transid], [entryrefno],   [compid], [year], [abateper], [abateamt], [expense], [assessvalue], [stper], [stamt], [tottaxamt], [bed], [aed], [bedper], [aedper], [bedamt], [aedamt], [educessper], [shecessper], [educessamt], [shecessamt], [vouchertype], [vouchername]) VALUES(" & y & ", @entryrefno, " & MyCompanyID & ", '" & CurAcYear & "', '0.00', '0.00', '0.00', " & CDec(Label14.Text) & ", '0.00', '0.00', " & CDec(Label13.Text) & ", @bed, @aed, " & CDec(TextEdit13.Text) & ", " & CDec(TextEdit12.Text) & ", " & CDec(Label15.Text) & ", " & CDec(Label16.Text) & ", " & CDec(TextEdit11.Text) & ", " & CDec(TextEdit10.Text) & ", " & CDec(Label17.Text) & ", " & CDec(Label18.Text) & ", 'Purchase', @vouchername);"
                     comm.ExecuteNonQuery()
                 End If
-                MsgBox("Saved Successfully..!!")
                 LastDate(Format(DateEdit1.DateTime, CSDateFormat))
             End If
         Else
@@ -144,11 +144,14 @@ Partial Public Class AcPurchase
         comm = Nothing
         conn.Close()
         conn.Dispose()
+        If DirectEntry Then MsgBox("Saved Successfully..!!")
         ToolStripSplitButton1.PerformClick()
 
         Exit Sub
 10:
         ' The error number and text are shown after the rollback.
-        tran.Rollback() : MsgBox(Err.Number & " - " & Err.Description)
+        If tran IsNot Nothing Then tran.Rollback()
+        MsgBox(Err.Number & " - " & Err.Description)
+        If conn IsNot Nothing Then conn.Close() : conn.Dispose()
     End Sub
 End Class
