@@ -11,13 +11,13 @@ Partial Public Class AcPurchase
     ''' loaded, the amount is moved to its side, and the next cell or a tax panel is chosen.
     ''' </summary>
     Private Sub TextEdit1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit1.KeyDown
-        Dim I As Byte
+        Dim I As Integer
         Dim curbalamtKey1 As Decimal
         curbalamtKey1 = 0
         Dim curbaldescKey1 As String = ""
 
         If e.KeyCode = Keys.Up Or e.KeyCode = Keys.Down Then
-            If LedMastQueryDataGridView.RowCount >= 0 Then
+            If LedMastQueryDataGridView.RowCount > 0 Then
                 LedMastQueryDataGridView.Focus()
             Else
                 TextEdit1.Focus()
@@ -29,9 +29,9 @@ Partial Public Class AcPurchase
                 With LedMastQueryDataGridView
                     TextEdit1.Text = Trim(.Item("QLedgerName", .CurrentRow.Index).Value)
                     DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value = TextEdit1.Text
-                    ' Row 0 is never checked, so the first pick is always accepted. Later picks
+                    ' Every pick, row 0 included, is checked. Picks
                     ' are compared against every other ledger row, including rows further down.
-                    If DataGridView1.CurrentRow.Index > 0 Then
+                    If DataGridView1.CurrentRow.Index >= 0 Then
                         For I = 0 To (DataGridView1.RowCount - 1)
                             ' Only even rows hold ledger names. The odd row under each one gets
                             ' the "Cur Bal" text, so comparing odd rows would match balance text,
@@ -101,10 +101,12 @@ Partial Public Class AcPurchase
                                     ' so a value left by an earlier pick in this row is
                                     ' overwritten.
                                     DataGridView1.Item("taxpercol", DataGridView1.CurrentRow.Index).Value = "0.00"
+                                    DataGridView1.Item("taxtypecol", DataGridView1.CurrentRow.Index).Value = ""
                                 End If
 
                             Else
                                 DataGridView1.Item("taxpercol", DataGridView1.CurrentRow.Index).Value = "0.00"
+                                DataGridView1.Item("taxtypecol", DataGridView1.CurrentRow.Index).Value = ""
                             End If
 
 
@@ -112,7 +114,7 @@ Partial Public Class AcPurchase
 
                     Catch ex As Exception
                         MsgBox(Err.Description & " - " & Err.Number)
-                        System.Threading.Thread.CurrentThread.Abort()
+                        Exit Sub
                     End Try
 
                     ' The id is stored so the row keeps the ledger even if its displayed name is
@@ -148,12 +150,12 @@ Partial Public Class AcPurchase
                     ' totals in TextEdit2_GotFocus. A Dr/To row holding 500 in column 3 gets 500
                     ' moved to column 2, and column 3 is blanked.
                     If DataGridView1.Item(0, DataGridView1.CurrentRow.Index).Value = DrTo Then
-                        If CDec(DataGridView1.Item(3, DataGridView1.CurrentRow.Index).Value) > 0 Then
+                        If (DataGridView1.Item(3, DataGridView1.CurrentRow.Index).Value & "") <> "" AndAlso CDec(DataGridView1.Item(3, DataGridView1.CurrentRow.Index).Value) > 0 Then
                             DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value = DataGridView1.Item(3, DataGridView1.CurrentRow.Index).Value
                             DataGridView1.Item(3, DataGridView1.CurrentRow.Index).Value = ""
                         End If
                     ElseIf DataGridView1.Item(0, DataGridView1.CurrentRow.Index).Value = CrBy Then
-                        If CDec(DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value) > 0 Then
+                        If (DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value & "") <> "" AndAlso CDec(DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value) > 0 Then
                             DataGridView1.Item(3, DataGridView1.CurrentRow.Index).Value = DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value
                             DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value = ""
                         End If
@@ -333,7 +335,7 @@ Partial Public Class AcPurchase
     ''' Focus cannot leave the ledger editor while it is blank.
     ''' </summary>
     Private Sub TextEdit1_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TextEdit1.Validating
-        If LedMastQueryDataGridView.RowCount < 0 Or Trim(TextEdit1.Text) = "" Then
+        If LedMastQueryDataGridView.RowCount <= 0 Or Trim(TextEdit1.Text) = "" Then
             e.Cancel = True
             TextEdit1.Focus()
         End If
@@ -348,7 +350,7 @@ Partial Public Class AcPurchase
         On Error Resume Next
         TotDbAmt = 0
         TotCrAmt = 0
-        Dim i As Byte
+        Dim i As Integer
         For i = 0 To (DataGridView1.RowCount - 1)
             TotDbAmt = TotDbAmt + DataGridView1.Item(2, i).Value
         Next
