@@ -37,12 +37,12 @@ Partial Public Class AcPurchase
                     .Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(.Item("Curamt", .CurrentRow.Index + 1).Value + CDec(TextEdit2.Text)), CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
                 ElseIf Trim(.Item("curDrCr", .CurrentRow.Index + 1).Value) = "Cr" Then
                     ' On a Cr balance each branch shows the absolute gap between balance and
-                    ' debit, so 500 Cr with a debit of 200 shows 300.00. The suffix is always the
-                    ' stored curDrCr.
-                    If .Item("curamt", .CurrentRow.Index + 1).Value > TextEdit2.Text Then
+                    ' debit, so 500 Cr with a debit of 200 shows 300.00. The suffix is the stored
+                    ' curDrCr, except that a debit larger than the balance shows Dr.
+                    If .Item("curamt", .CurrentRow.Index + 1).Value > CDec(TextEdit2.Text) Then
                         .Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(.Item("Curamt", .CurrentRow.Index + 1).Value - CDec(TextEdit2.Text)), CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
-                    ElseIf .Item("curamt", .CurrentRow.Index + 1).Value < TextEdit2.Text Then
-                        .Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(CDec(TextEdit2.Text) - .Item("Curamt", .CurrentRow.Index + 1).Value), CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
+                    ElseIf .Item("curamt", .CurrentRow.Index + 1).Value < CDec(TextEdit2.Text) Then
+                        .Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(CDec(TextEdit2.Text) - .Item("Curamt", .CurrentRow.Index + 1).Value), CSGenDecNos) & " " & "Dr"
                     Else
                         .Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(.Item("Curamt", .CurrentRow.Index + 1).Value - CDec(TextEdit2.Text)), CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
                     End If
@@ -50,7 +50,7 @@ Partial Public Class AcPurchase
             End With
             ' Totals are rebuilt from every row on each entry rather than kept running.
             TotDbAmt = 0 : TotCrAmt = 0
-            For R As Byte = 0 To DataGridView1.RowCount - 1
+            For R As Integer = 0 To DataGridView1.RowCount - 1
                 ' The current row's debit is taken from the editor text instead of the cell.
                 If DataGridView1.Item(2, R).RowIndex = DataGridView1.CurrentRow.Index Then
                     TotDbAmt += CDbl(TextEdit2.Text)
@@ -59,7 +59,7 @@ Partial Public Class AcPurchase
                 End If
 
             Next
-            For R As Byte = 0 To DataGridView1.RowCount - 1
+            For R As Integer = 0 To DataGridView1.RowCount - 1
                 TotCrAmt = TotCrAmt + DataGridView1.Item(3, R).Value()
             Next
             With DataGridView1
@@ -108,10 +108,10 @@ Partial Public Class AcPurchase
     Private Sub TextEdit3_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextEdit3.GotFocus
         On Error Resume Next
         TotDbAmt = 0 : TotCrAmt = 0
-        For R As Byte = 0 To DataGridView1.RowCount - 1
+        For R As Integer = 0 To DataGridView1.RowCount - 1
             TotDbAmt = TotDbAmt + DataGridView1.Item(2, R).Value()
         Next
-        For R As Byte = 0 To DataGridView1.RowCount - 1
+        For R As Integer = 0 To DataGridView1.RowCount - 1
             TotCrAmt = TotCrAmt + DataGridView1.Item(3, R).Value()
         Next
         TotCrAmt = (TotCrAmt)
@@ -149,10 +149,10 @@ Partial Public Class AcPurchase
                 If Trim(.Item("curDrCr", .CurrentRow.Index + 1).Value) = "Cr" Then
                     .Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(.Item("Curamt", .CurrentRow.Index + 1).Value + CDec(TextEdit3.Text)), CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
                 ElseIf Trim(.Item("curDrCr", .CurrentRow.Index + 1).Value) = "Dr" Then
-                    If .Item("curamt", .CurrentRow.Index + 1).Value > TextEdit3.Text Then
+                    If .Item("curamt", .CurrentRow.Index + 1).Value > CDec(TextEdit3.Text) Then
                         .Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(.Item("Curamt", .CurrentRow.Index + 1).Value - CDec(TextEdit3.Text)), CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
-                    ElseIf .Item("curamt", .CurrentRow.Index + 1).Value < TextEdit3.Text Then
-                        .Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(CDec(TextEdit3.Text) - .Item("Curamt", .CurrentRow.Index + 1).Value), CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
+                    ElseIf .Item("curamt", .CurrentRow.Index + 1).Value < CDec(TextEdit3.Text) Then
+                        .Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(CDec(TextEdit3.Text) - .Item("Curamt", .CurrentRow.Index + 1).Value), CSGenDecNos) & " " & "Cr"
                     Else
                         .Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(.Item("Curamt", .CurrentRow.Index + 1).Value - CDec(TextEdit3.Text)), CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
                     End If
@@ -160,10 +160,10 @@ Partial Public Class AcPurchase
             End With
 
             TotDbAmt = 0 : TotCrAmt = 0
-            For R As Byte = 0 To DataGridView1.RowCount - 1
+            For R As Integer = 0 To DataGridView1.RowCount - 1
                 TotDbAmt = TotDbAmt + DataGridView1.Item(2, R).Value()
             Next
-            For R As Byte = 0 To DataGridView1.RowCount - 1
+            For R As Integer = 0 To DataGridView1.RowCount - 1
                 ' The current row's credit is taken from the editor text instead of the cell.
                 If DataGridView1.Item(3, R).RowIndex = DataGridView1.CurrentRow.Index Then
                     TotCrAmt += CDbl(TextEdit3.Text)
