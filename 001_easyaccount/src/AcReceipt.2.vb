@@ -206,6 +206,7 @@ Partial Public Class AcReceipt
             ' Rows are added only when the grid is empty: one entry row and its details row.
             If DataGridView1.RowCount = 0 Then DataGridView1.Rows.Add(2)
             With ComboBoxEdit1
+                .Properties.Items.Clear()
                 .Properties.Items.Add(DrTo)
                 .Properties.Items.Add(CrBy)
             End With
@@ -247,16 +248,16 @@ Partial Public Class AcReceipt
     End Sub
 
     Private Sub LedMastQueryDataGridView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles LedMastQueryDataGridView.KeyDown
-        Dim i As Byte
+        Dim i As Integer
         Dim curbal As Decimal = 0
         Dim ldrcr As String = ""
-        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
+        If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab) AndAlso LedMastQueryDataGridView.CurrentRow IsNot Nothing Then
             With LedMastQueryDataGridView
                 TextEdit1.Text = Trim(.Item("QLedgerName", .CurrentRow.Index).Value)
                 DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value = TextEdit1.Text
-                ' The first ledger chosen has nothing to compare against. Later picks are compared
-                ' by name with every other entry row, including row 0.
-                If DataGridView1.CurrentRow.Index > 0 Then
+                ' Every pick, the first row's included, is compared by name with every other entry
+                ' row.
+                If DataGridView1.CurrentRow.Index >= 0 Then
                     For i = 0 To DataGridView1.RowCount - 1
                         If i Mod 2 = 0 AndAlso DataGridView1.CurrentRow.Index <> DataGridView1.Item(1, i).RowIndex AndAlso DataGridView1.Item(1, i).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value Then
                             ToolStripStatusLabel1.Text = "Already Selected this LEDGER NAME..! Not able to Select Same Again..!!"
@@ -305,14 +306,16 @@ Partial Public Class AcReceipt
                                 End If
                             Else
                                 DataGridView1.Item("taxpercol", DataGridView1.CurrentRow.Index).Value = "0.00"
+                                DataGridView1.Item("taxtypecol", DataGridView1.CurrentRow.Index).Value = ""
                             End If
                         Else
                             DataGridView1.Item("taxpercol", DataGridView1.CurrentRow.Index).Value = "0.00"
+                            DataGridView1.Item("taxtypecol", DataGridView1.CurrentRow.Index).Value = ""
                         End If
                     End Using
                 Catch myerror As Exception
                     MsgBox(Err.Description & " - " & Err.Number)
-                    Thread.CurrentThread.Abort()
+                    Exit Sub
                 End Try
                 ' The ledger id is stored on the entry row after the tax lookup, whether or not a
                 ' tax row was found.
