@@ -17,7 +17,7 @@ Partial Public Class AcReceipt
         Dim connectionString As String
         Dim ConString As SqlConnection
         Dim i As Integer = 0
-        Dim MyRowNo As Byte
+        Dim MyRowNo As Integer
 
         connectionString = ConfigurationManager.AppSettings("MyConnectionString")
         ConString = New SqlConnection(connectionString)
@@ -47,6 +47,8 @@ Partial Public Class AcReceipt
             If modkey = False Then  '' for new entry
                 If HaveRight(Me.Name, "RSave") = False Then
                     MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Critical, "NO RIGHTS..!!")
+                    SqlTrans.Rollback()
+                    ConString.Dispose()
                     Exit Sub
                 End If
                 ' Only rows at even grid indexes are written; odd-index rows never reach
@@ -89,6 +91,8 @@ Partial Public Class AcReceipt
             Else
                 If HaveRight(Me.Name, "RModify") = False Then
                     MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Critical, "NO RIGHTS..!!")
+                    SqlTrans.Rollback()
+                    ConString.Dispose()
                     Exit Sub
                 End If
 
@@ -148,6 +152,8 @@ Partial Public Class AcReceipt
             ToolStripStatusLabel1.Text = "THIS RECEIPT ENTRY MADE BY INVENTORY SECTION..! NOT ABLE TO MODIFY DIRECTLY FROM HERE...!!"
             Timer1.Enabled = True
             MessageBox.Show("THIS RECEIPT ENTRY MADE BY INVENTORY SECTION..! NOT ABLE TO MODIFY DIRECTLY FROM HERE...!!", "NOT ABLE TO DELETE..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            SqlTrans.Rollback()
+            ConString.Dispose()
             Exit Sub
         End If
 
@@ -166,7 +172,8 @@ Partial Public Class AcReceipt
 ' Any runtime error after On Error lands here and rolls back every statement of this voucher. No
 ' partial voucher is kept.
 L0:
-        SqlTrans.Rollback()
+        If SqlTrans IsNot Nothing Then SqlTrans.Rollback()
+        If ConString IsNot Nothing Then ConString.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
 
     End Sub
@@ -193,7 +200,9 @@ L0:
             End If
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            Threading.Thread.CurrentThread.Abort()
+        Finally
+            If myReader IsNot Nothing Then myReader.Close()
+            If ConString IsNot Nothing Then ConString.Dispose()
         End Try
     End Sub
 
@@ -231,6 +240,8 @@ L0:
         If DirectEntry = True Then
             If HaveRight(Me.Name, "RDelete") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Critical, "NO RIGHTS..!!")
+                SqlTrans.Rollback()
+                ConString.Dispose()
                 Exit Sub
             End If
 
@@ -252,6 +263,8 @@ L0:
             ToolStripStatusLabel1.Text = "THIS RECEIPT ENTRY MADE BY INVENTORY SECTION..! NOT ABLE TO DELETE DIRECTLY FROM HERE...!!"
             Timer1.Enabled = True
             MessageBox.Show("THIS RECEIPT ENTRY MADE BY INVENTORY SECTION..! NOT ABLE TO DELETE DIRECTLY FROM HERE...!!", "NOT ABLE TO DELETE..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            SqlTrans.Rollback()
+            ConString.Dispose()
             Exit Sub
         End If
 
@@ -265,7 +278,8 @@ L0:
         Exit Sub
 
 L0:
-        SqlTrans.Rollback()
+        If SqlTrans IsNot Nothing Then SqlTrans.Rollback()
+        If ConString IsNot Nothing Then ConString.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -282,7 +296,7 @@ L0:
             ' Grouping gives one item per ledger name, and LedList pairs the name with its
             ' ledgerid. The voucher-number list is cleared as well, so numbers from the previously
             ' chosen ledger do not remain.
-            myCommand = New SqlCommand("SELECT ledgername, ledgerid FROM transdata WHERE vouchertype='Receipt' and year='" & CurAcYear & "' and compid=" & GeneralSetting.MyCompanyID & " group by ledgername", ConString)
+            myCommand = New SqlCommand("SELECT ledgername, ledgerid FROM transdata WHERE vouchertype='Receipt' and year='" & CurAcYear & "' and compid=" & GeneralSetting.MyCompanyID & " group by ledgername, ledgerid", ConString)
             myReader = myCommand.ExecuteReader()
             If (myReader.HasRows) Then
                 ComboBoxEdit3.Properties.Items.Clear()
@@ -293,7 +307,9 @@ L0:
             End If
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            Threading.Thread.CurrentThread.Abort()
+        Finally
+            If myReader IsNot Nothing Then myReader.Close()
+            If ConString IsNot Nothing Then ConString.Dispose()
         End Try
 
 
@@ -325,7 +341,9 @@ L0:
             End If
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            Threading.Thread.CurrentThread.Abort()
+        Finally
+            If myReader IsNot Nothing Then myReader.Close()
+            If ConString IsNot Nothing Then ConString.Dispose()
         End Try
     End Sub
 
