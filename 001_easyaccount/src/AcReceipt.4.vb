@@ -15,14 +15,16 @@ Partial Public Class AcReceipt
     ''' ExDataLoad, but it does not set modkey and it focuses the date afterwards.
     ''' </summary>
     Private Sub ComboBoxEdit4_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles ComboBoxEdit4.SelectedIndexChanged
+        Dim MyConn As SqlConnection = Nothing
+        Dim MyRead As SqlDataReader = Nothing
         Try
 
-            Dim TotAmount As Byte
+            Dim TotAmount As Integer
             Dim CurBal As Decimal = 0
             Dim CurDrCr As String = ""
 
             Dim ConStr As String = System.Configuration.ConfigurationManager.AppSettings.Item("MyConnectionString")
-            Dim MyConn As New SqlConnection(ConStr)
+            MyConn = New SqlConnection(ConStr)
             MyConn.Open()
 
             Dim MyCmd As SqlCommand = New SqlCommand("SELECT * FROM transdata WHERE entryrefno=@entryrefno and vouchertype='Receipt' and year=@year and compid=@compid order by slno", MyConn)
@@ -31,7 +33,7 @@ Partial Public Class AcReceipt
             MyCmd.Parameters.AddWithValue("@entryrefno", Val(ComboBoxEdit4.Text))
             MyCmd.Parameters.AddWithValue("@year", If(CurAcYear, ""))
             MyCmd.Parameters.AddWithValue("@compid", MyCompanyID)
-            Dim MyRead As SqlDataReader = MyCmd.ExecuteReader
+            MyRead = MyCmd.ExecuteReader
             If MyRead.HasRows = True Then
                 DataGridView1.Rows.Clear()
 
@@ -93,8 +95,8 @@ Partial Public Class AcReceipt
             Else
                 ' Returns before GroupControl1 is shown.
                 MessageBox.Show("Receipt Entry Not Found in this Number...!!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                ComboBoxEdit2.Text = ""
-                ComboBoxEdit2.Focus()
+                ComboBoxEdit4.SelectAll()
+                ComboBoxEdit4.Focus()
                 Exit Sub
 
             End If
@@ -109,28 +111,36 @@ Partial Public Class AcReceipt
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
             MessageBox.Show("Receipt Entry Not Found in this Number...!!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            System.Threading.Thread.CurrentThread.Abort()
+            Me.DataLoad = False
 
+        Finally
+            If MyRead IsNot Nothing Then MyRead.Close()
+            If MyConn IsNot Nothing Then MyConn.Dispose()
         End Try
     End Sub
 
     Private Sub ComboBoxEdit2_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxEdit2.SelectedIndexChanged
-        ExDataLoad(ComboBoxEdit2.Text)
+        Dim EntryRefNo As Integer
+        If Integer.TryParse(ComboBoxEdit2.Text, EntryRefNo) Then
+            ExDataLoad(EntryRefNo)
+        End If
     End Sub
 
     ''' <summary>
-    ''' The text is converted to Integer here, outside ExDataLoad's Try, so text that is not a whole
-    ''' number throws at this call rather than reaching the not-found message.
+    ''' The caller loads only text that parses as a whole number; other text, including an empty
+    ''' picker, loads nothing.
     ''' </summary>
     Private Sub ExDataLoad(ByVal ExEntryRefNo As Integer)
+        Dim MyConn As SqlConnection = Nothing
+        Dim MyRead As SqlDataReader = Nothing
         Try
 
-            Dim TotAmount As Byte
+            Dim TotAmount As Integer
             Dim CurBal As Decimal = 0
             Dim CurDrCr As String = ""
 
             Dim ConStr As String = System.Configuration.ConfigurationManager.AppSettings.Item("MyConnectionString")
-            Dim MyConn As New SqlConnection(ConStr)
+            MyConn = New SqlConnection(ConStr)
             MyConn.Open()
 
             ' Lines come back in slno order, so the grid shows them in the order they were saved.
@@ -140,7 +150,7 @@ Partial Public Class AcReceipt
             ' value is Nothing as not supplied and the query would fail.
             MyCmd.Parameters.AddWithValue("@year", If(CurAcYear, ""))
             MyCmd.Parameters.AddWithValue("@compid", MyCompanyID)
-            Dim MyRead As SqlDataReader = MyCmd.ExecuteReader
+            MyRead = MyCmd.ExecuteReader
             If MyRead.HasRows = True Then
                 DataGridView1.Rows.Clear()
 
@@ -242,8 +252,11 @@ Partial Public Class AcReceipt
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
             MessageBox.Show("Receipt Entry Not Found in this Number...!!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            System.Threading.Thread.CurrentThread.Abort()
+            Me.DataLoad = False
 
+        Finally
+            If MyRead IsNot Nothing Then MyRead.Close()
+            If MyConn IsNot Nothing Then MyConn.Dispose()
         End Try
     End Sub
 
