@@ -122,13 +122,13 @@ Partial Public Class AcReceipt
 
     Private Sub TextEdit1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit1.KeyDown
 
-        Dim dgvICounter As Byte = 0
+        Dim dgvICounter As Integer = 0
         Dim LedBalance As Decimal = 0
         Dim drcr As String = ""
 
         If e.KeyCode = Keys.Up Or e.KeyCode = Keys.Down Then
-            ' RowCount is never negative, so Up or Down always moves focus to the lookup grid.
-            If LedMastQueryDataGridView.RowCount >= 0 Then
+            ' Up or Down moves focus to the lookup grid only when it has rows.
+            If LedMastQueryDataGridView.RowCount > 0 Then
                 LedMastQueryDataGridView.Focus()
             Else
                 TextEdit1.Focus()
@@ -146,10 +146,10 @@ Partial Public Class AcReceipt
                     DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value = TextEdit1.Text
                     ' Only ledger rows are checked for a repeated name. They sit at even grid
                     ' indices (0, 2, 4, …), and the odd row under each one holds that ledger's
-                    ' balance details. The check runs only when the current row is not the first
-                    ' row.
-                    If DataGridView1.CurrentRow.Index > 0 Then
-                        ' dgvICounter is a Byte, so this loop can count only up to 255 rows.
+                    ' balance details. The check runs for every current row, the first row
+                    ' included.
+                    If DataGridView1.CurrentRow.Index >= 0 Then
+                        ' dgvICounter is an Integer, so this loop covers every row.
                         For dgvICounter = 0 To DataGridView1.RowCount - 1 Step 1
                             If dgvICounter Mod 2 = 0 Then
                                 If DataGridView1.CurrentRow.Index <> DataGridView1.Item(1, dgvICounter).RowIndex Then
@@ -216,17 +216,19 @@ Partial Public Class AcReceipt
                                     End If
                                 Else
                                     DataGridView1.Item("taxpercol", DataGridView1.CurrentRow.Index).Value = "0.00"
+                                    DataGridView1.Item("taxtypecol", DataGridView1.CurrentRow.Index).Value = ""
                                 End If
                             Else
                                 DataGridView1.Item("taxpercol", DataGridView1.CurrentRow.Index).Value = "0.00"
+                                DataGridView1.Item("taxtypecol", DataGridView1.CurrentRow.Index).Value = ""
                             End If
 
                         End Using
                     Catch exp As Exception
-                        ' Any error in the tax lookup shows a message and then aborts the current
-                        ' thread. None of the steps after this one run for the row.
+                        ' Any error in the tax lookup shows a message and then leaves the
+                        ' handler. None of the steps after this one run for the row.
                         MsgBox(Err.Description + " - " + CStr(Err.Number))
-                        Thread.CurrentThread.Abort()
+                        Exit Sub
                     End Try
                     ' The ledger id is stored on the row even when the tax lookup found no
                     ' matching row.
@@ -266,13 +268,13 @@ Partial Public Class AcReceipt
                     ' credit amount. An amount typed in the wrong column is moved to the column
                     ' that matches the side, and the other column is blanked.
                     If DataGridView1.Item(0, DataGridView1.CurrentRow.Index).Value = CompSetModule.DrTo Then
-                        If CDec(DataGridView1.Item(3, DataGridView1.CurrentRow.Index).Value) > 0 Then
+                        If Trim(CStr(DataGridView1.Item(3, DataGridView1.CurrentRow.Index).Value)) <> "" AndAlso CDec(DataGridView1.Item(3, DataGridView1.CurrentRow.Index).Value) > 0 Then
                             DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value = DataGridView1.Item(3, DataGridView1.CurrentRow.Index).Value
                             DataGridView1.Item(3, DataGridView1.CurrentRow.Index).Value = ""
 
                         End If
                     ElseIf DataGridView1.Item(0, DataGridView1.CurrentRow.Index).Value = CompSetModule.CrBy Then
-                        If CDec(DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value) > 0 Then
+                        If Trim(CStr(DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value)) <> "" AndAlso CDec(DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value) > 0 Then
                             DataGridView1.Item(3, DataGridView1.CurrentRow.Index).Value = DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value
                             DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value = ""
 
@@ -428,8 +430,8 @@ Partial Public Class AcReceipt
     End Sub
 
     Private Sub TextEdit1_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TextEdit1.Validating
-        ' Since RowCount is never negative, only a blank ledger box cancels leaving the field.
-        If LedMastQueryDataGridView.RowCount < 0 Or Trim(TextEdit1.Text) = "" Then
+        ' A blank ledger box, or a name that matches no ledger, cancels leaving the field.
+        If LedMastQueryDataGridView.RowCount <= 0 Or Trim(TextEdit1.Text) = "" Then
             e.Cancel = True
             TextEdit1.Focus()
         End If
@@ -443,7 +445,7 @@ Partial Public Class AcReceipt
         ' With On Error Resume Next, a cell that cannot be added leaves the total unchanged for
         ' that row and the loop goes on.
         On Error Resume Next
-        Dim dgvICounter As Byte = 0
+        Dim dgvICounter As Integer = 0
         TotDbAmt = 0
         TotCrAmt = 0
         For dgvICounter = 0 To DataGridView1.RowCount - 1
