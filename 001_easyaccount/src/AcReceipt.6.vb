@@ -34,10 +34,10 @@ Partial Public Class AcReceipt
                     If Trim(.Item("curDrCr", .CurrentRow.Index + 1).Value) = "Dr" Then
                         DataGridView1.Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(.Item("Curamt", .CurrentRow.Index + 1).Value + CDec(TextEdit2.Text)), CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
                     ElseIf Trim(.Item("curDrCr", .CurrentRow.Index + 1).Value) = "Cr" Then
-                        If .Item("curamt", .CurrentRow.Index + 1).Value > (TextEdit2.Text) Then
+                        If .Item("curamt", .CurrentRow.Index + 1).Value > CDec(TextEdit2.Text) Then
                             DataGridView1.Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(.Item("Curamt", .CurrentRow.Index + 1).Value - CDec(TextEdit2.Text)), CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
-                        ElseIf .Item("curamt", .CurrentRow.Index + 1).Value < (TextEdit2.Text) Then
-                            DataGridView1.Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(CDec(TextEdit2.Text) - .Item("Curamt", .CurrentRow.Index + 1).Value), CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
+                        ElseIf .Item("curamt", .CurrentRow.Index + 1).Value < CDec(TextEdit2.Text) Then
+                            DataGridView1.Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(CDec(TextEdit2.Text) - .Item("Curamt", .CurrentRow.Index + 1).Value), CSGenDecNos) & " Dr"
                         Else
                             DataGridView1.Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(.Item("Curamt", .CurrentRow.Index + 1).Value - CDec(TextEdit2.Text)), CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
                         End If
@@ -47,7 +47,7 @@ Partial Public Class AcReceipt
                 ' counted.
                 TotDbAmt = 0
                 TotCrAmt = 0
-                For i As Byte = 0 To DataGridView1.RowCount - 1
+                For i As Integer = 0 To DataGridView1.RowCount - 1
                     ' For the current row, the debit comes from the editor text rather than from
                     ' the cell.
                     If DataGridView1.Item(2, i).RowIndex = DataGridView1.CurrentRow.Index Then
@@ -57,7 +57,7 @@ Partial Public Class AcReceipt
                     End If
                 Next
 
-                For i As Byte = 0 To DataGridView1.RowCount - 1
+                For i As Integer = 0 To DataGridView1.RowCount - 1
                     TotCrAmt += DataGridView1.Item(3, i).Value
                 Next
 
@@ -113,11 +113,11 @@ Partial Public Class AcReceipt
         On Error Resume Next
         TotDbAmt = 0
         TotCrAmt = 0
-        For i As Byte = 0 To DataGridView1.RowCount - 1
+        For i As Integer = 0 To DataGridView1.RowCount - 1
             TotDbAmt += DataGridView1.Item(2, i).Value
         Next
 
-        For i As Byte = 0 To DataGridView1.RowCount - 1
+        For i As Integer = 0 To DataGridView1.RowCount - 1
             TotCrAmt += DataGridView1.Item(3, i).Value
         Next
 
@@ -158,10 +158,10 @@ Partial Public Class AcReceipt
                     If Trim(.Item("curDrCr", .CurrentRow.Index + 1).Value) = "Cr" Then
                         DataGridView1.Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(.Item("Curamt", .CurrentRow.Index + 1).Value + CDec(TextEdit3.Text)), CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
                     ElseIf Trim(.Item("curDrCr", .CurrentRow.Index + 1).Value) = "Dr" Then
-                        If .Item("curamt", .CurrentRow.Index + 1).Value > (TextEdit3.Text) Then
+                        If .Item("curamt", .CurrentRow.Index + 1).Value > CDec(TextEdit3.Text) Then
                             DataGridView1.Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(.Item("Curamt", .CurrentRow.Index + 1).Value - CDec(TextEdit3.Text)), CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
-                        ElseIf .Item("curamt", .CurrentRow.Index + 1).Value < (TextEdit3.Text) Then
-                            DataGridView1.Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(CDec(TextEdit3.Text) - .Item("Curamt", .CurrentRow.Index + 1).Value), CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
+                        ElseIf .Item("curamt", .CurrentRow.Index + 1).Value < CDec(TextEdit3.Text) Then
+                            DataGridView1.Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(CDec(TextEdit3.Text) - .Item("Curamt", .CurrentRow.Index + 1).Value), CSGenDecNos) & " Cr"
                         Else
                             DataGridView1.Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = "Cur Bal : " & Format(Math.Abs(.Item("Curamt", .CurrentRow.Index + 1).Value - CDec(TextEdit3.Text)), CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
                         End If
@@ -169,10 +169,10 @@ Partial Public Class AcReceipt
                 End With
                 TotDbAmt = 0
                 TotCrAmt = 0
-                For i As Byte = 0 To DataGridView1.RowCount - 1
+                For i As Integer = 0 To DataGridView1.RowCount - 1
                     TotDbAmt += DataGridView1.Item(2, i).Value
                 Next
-                For i As Byte = 0 To DataGridView1.RowCount - 1
+                For i As Integer = 0 To DataGridView1.RowCount - 1
                     ' For the current row, the credit comes from the editor text rather than from
                     ' the cell.
                     If DataGridView1.Item(3, i).RowIndex = DataGridView1.CurrentRow.Index Then
@@ -289,7 +289,12 @@ Partial Public Class AcReceipt
         components.Dispose()
         ' InitializeComponent adds a fresh set of controls. Clearing the old ones first keeps two
         ' copies from sitting on the form, and LoadSettings then resets the screen.
+        Dim oldControls(Me.Controls.Count - 1) As Control
+        Me.Controls.CopyTo(oldControls, 0)
         Me.Controls.Clear()
+        For Each oldControl As Control In oldControls
+            oldControl.Dispose()
+        Next
         InitializeComponent()
         LoadSettings()
     End Sub
