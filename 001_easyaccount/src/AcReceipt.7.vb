@@ -91,9 +91,9 @@ Partial Public Class AcReceipt
             ' DESC applies only to entryrefno. Dates run oldest first, and entries on the same
             ' date run from the highest reference down.
             sqlcom = New SqlClient.SqlCommand("SELECT date, entryrefno, ledgername, debit, credit, transid, narration, refno FROM transdata WHERE date>=@FromDate and date<=@ToDate and vouchertype = @Vtype and year=@Year and compid=@CompId ORDER BY date, entryrefno DESC", Procon)
-            ' Both dates are sent as MM/dd/yyyy text rather than as DateTime values.
-            sqlcom.Parameters.AddWithValue("@FromDate", Format(DateEdit2.DateTime, "MM/dd/yyyy"))
-            sqlcom.Parameters.AddWithValue("@ToDate", Format(DateEdit3.DateTime, "MM/dd/yyyy"))
+            ' Both dates are sent as DateTime values holding the date part only.
+            sqlcom.Parameters.AddWithValue("@FromDate", DateEdit2.DateTime.Date)
+            sqlcom.Parameters.AddWithValue("@ToDate", DateEdit3.DateTime.Date)
             sqlcom.Parameters.AddWithValue("@Vtype", Vtype)
             sqlcom.Parameters.AddWithValue("@Year", CurAcYear)
             sqlcom.Parameters.AddWithValue("@CompId", MyCompanyID)
@@ -216,7 +216,8 @@ Partial Public Class AcReceipt
         End If
 
         ' The same fixed file is overwritten on every print.
-        Dim writer As StreamWriter = New StreamWriter("C:\LBText.txt")
+        Dim LBPath As String = Path.Combine(Path.GetTempPath(), "LBText.txt")
+        Dim writer As StreamWriter = New StreamWriter(LBPath)
         writer.WriteLine(TextBox1.Text)
         writer.Close()
 
@@ -224,7 +225,7 @@ Partial Public Class AcReceipt
         ' Hands the file to the command shell's print command in a hidden window, and does not
         ' wait for it to finish.
         process.StartInfo.FileName = "cmd.exe"               'specifying to the system to open cmd.exe and use cmd commands
-        process.StartInfo.Arguments = "/c print C:\LBText.txt"    'Printing the .datgridview text document 
+        process.StartInfo.Arguments = "/c print """ & LBPath & """"    'Printing the .datgridview text document 
         process.StartInfo.UseShellExecute = False
         process.StartInfo.ErrorDialog = False
         process.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
@@ -326,9 +327,9 @@ Partial Public Class AcReceipt
             End With
             ' The height comes from that leftover rowIndex, so the border follows the number of
             ' grid rows. The columns stay fixed at A to F.
-            oRange = .Range("A" & cr - 1, "F" & cr - 1).Resize(rowIndex + 2)
+            oRange = .Range("A" & cr - 1, "F" & cr - 1).Resize(rowIndex + 1)
             oRange.Borders.Weight = Microsoft.Office.Interop.Excel.XlBorderWeight.xlThin
-            oRange = .Range("E2", "D2")
+            oRange = .Range("D" & cr, "E" & cr).Resize(rowIndex)
             oRange.NumberFormat = "0.00"
             ''''will resize used cell in column
             oRange = .Range("A1", "A1").Resize(, DataGridView3.ColumnCount - 1)
