@@ -72,12 +72,12 @@ Partial Public Class AcSales
             End With
 
             ' After the loop i equals the grid's row count, so with 10 rows the bordered block
-            ' starts at the column-title row and is 12 rows tall, always columns A to F.
-            rg = .Range("A" & RowCount - 1, "F" & RowCount - 1).Resize(i + 2)
+            ' starts at the column-title row and is 11 rows tall, always columns A to F.
+            rg = .Range("A" & RowCount - 1, "F" & RowCount - 1).Resize(i + 1)
             rg.Borders.Weight = Excel.XlBorderWeight.xlThin
 
             'SET NUMBER FORMAT
-            rg = .Range("E2", "D2")
+            rg = .Range("D" & RowCount, "E" & RowCount + i - 1)
             rg.NumberFormat = "0.00"
             rg = .Range("A1", "A1").Resize(, DataGridView3.ColumnCount - 1)
             rg.EntireColumn.AutoFit()
