@@ -179,6 +179,7 @@ Partial Public Class AcSales
             ' The first pair of rows is row 0, the entry row, and row 1, its detail row.
             If DataGridView1.RowCount = 0 Then DataGridView1.Rows.Add(2)
             With ComboBoxEdit1
+                .Properties.Items.Clear()
                 .Properties.Items.Add(DrTo)
                 .Properties.Items.Add(CrBy)
             End With
@@ -221,19 +222,19 @@ Partial Public Class AcSales
 
     Private Sub LedMastQueryDataGridView_KeyDown(ByVal sender As Object, _
     ByVal e As System.Windows.Forms.KeyEventArgs) Handles LedMastQueryDataGridView.KeyDown
-        Dim j As Byte
-        ' The counter is a Byte, so this scan only reaches rows 0 to 255.
+        Dim j As Integer
+        ' The counter is an Integer, so this scan reaches every row of the grid.
         Dim xStockValue As Decimal = 0
         Dim DrCr As String = ""
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             With LedMastQueryDataGridView
                 TextEdit1.Text = Trim(.Item("QLedgerName", .CurrentRow.Index).Value)
                 DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value = TextEdit1.Text
-                If DataGridView1.CurrentRow.Index > 0 Then
+                If DataGridView1.CurrentRow.Index >= 0 Then
                     For j = 0 To DataGridView1.RowCount - 1
                         ' A ledger may appear only once among the even entry rows. The current row
-                        ' is excluded so that it does not match itself. The check only runs when
-                        ' the current row is past row 0.
+                        ' is excluded so that it does not match itself. The check runs for every
+                        ' row, row 0 included.
                         If j Mod 2 = 0 AndAlso DataGridView1.CurrentRow.Index <> DataGridView1.Item(1, j).RowIndex AndAlso DataGridView1.Item(1, j).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value Then
                             ToolStripStatusLabel1.Text = "Already Selected this LEDGER NAME..! Not able to Select Same Again..!!"
                             Timer1.Enabled = True
@@ -286,14 +287,16 @@ Partial Public Class AcSales
                                 End If
                             Else
                                 DataGridView1.Item("taxpercol", DataGridView1.CurrentRow.Index).Value = "0.00"
+                                DataGridView1.Item("taxtypecol", DataGridView1.CurrentRow.Index).Value = ""
                             End If
                         Else
                             DataGridView1.Item("taxpercol", DataGridView1.CurrentRow.Index).Value = "0.00"
+                            DataGridView1.Item("taxtypecol", DataGridView1.CurrentRow.Index).Value = ""
                         End If
                     End Using
                 Catch ex As Exception
                     MsgBox(Err.Description & " - " & Err.Number)
-                    System.Threading.Thread.CurrentThread.Abort()
+                    Exit Sub
                 End Try
                 DataGridView1.Item("LedgerIDCol", DataGridView1.CurrentRow.Index).Value = .Item("QLedgerID", .CurrentRow.Index).Value
                 If ShowBalOnEntryDate = True Then
