@@ -42,10 +42,13 @@ Partial Public Class AcSales
             If Not (Modkey) Then
                 If GeneralSetting.HaveRight(Me.Name, "RSave") = False Then
                     MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                    objTrans.Rollback()
+                    objcon.Close()
+                    objcon.Dispose()
                     Exit Sub
                 End If
 
-                Dim i1 As Byte
+                Dim i1 As Integer
                 ' Only even-indexed grid rows are written. With 6 rows, rows 0, 2 and 4 are saved,
                 ' and slno stores 0, 2 and 4.
                 For i1 = 0 To DataGridView1.RowCount - 1
@@ -64,7 +67,7 @@ Partial Public Class AcSales
                             objcmd.Parameters.AddWithValue("@ledgerid", .Item("ledgeridcol", i1).Value)
                             ' The date goes in as a MM/dd/yyyy literal. OUTPUT INSERTED.TransID
                             ' makes ExecuteScalar return the new row's id.
-                            objcmd.CommandText = ("INSERT INTO [dbo].[transdata] ([entryrefno], [date], [DrCr], [ledgername], [debit], [credit], [ledgerid],   [compid], [entrydirectly], [year], [slno], [narration], [taxtype], [taxper], [vouchertype], [vouchername], [refno], [isselected], [selid], [selvtype], [partamt]) OUTPUT INSERTED.TransID VALUES(@entryrefno, '" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "', @drcr, @ledgername, " & CDec(.Item("debitcol", i1).Value) & ", " & CDec(.Item("creditcol", i1).Value) & ", @ledgerid, " & GeneralSetting.MyCompanyID & ", 'True', '" & CompSetModule.CurAcYear & "', " & i1 & ", @narration, @taxtype, " & CDec(.Item("taxpercol", i1).Value) & ", 'Sales', @vouchername, @refno, 'False', '0', '', '0');")
+                            objcmd.CommandText = ("INSERT INTO [dbo].[transdata] ([entryrefno], [date], [DrCr], [ledgername], [debit], [credit], [ledgerid],   [compid], [entrydirectly], [year], [slno], [narration], [taxtype], [taxper], [vouchertype], [vouchername], [refno], [isselected], [selid], [selvtype], [partamt]) OUTPUT INSERTED.TransID VALUES(@entryrefno, '" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "', @drcr, @ledgername, " & CDec(.Item("debitcol", i1).Value).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & CDec(.Item("creditcol", i1).Value).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", @ledgerid, " & GeneralSetting.MyCompanyID & ", 'True', '" & CompSetModule.CurAcYear & "', " & i1 & ", @narration, @taxtype, " & CDec(.Item("taxpercol", i1).Value).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", 'Sales', @vouchername, @refno, 'False', '0', '', '0');")
                             ' vslno is overwritten on every saved row, so after the loop it holds
                             ' the TransID of the last saved row. With rows 0, 2 and 4 saved, it is
                             ' row 4's id.
@@ -89,7 +92,7 @@ Partial Public Class AcSales
                     ' Service tax fills the abatement, expense, assessable value and service tax
                     ' columns. bed and aed are left empty and their percents and amounts are set
                     ' to zero.
-                    objcmd.CommandText = ("INSERT INTO [dbo].[transdatasub] ([transid], [entryrefno],  [compid], [year], [abateper], [abateamt], [expense], [assessvalue], [stper], [stamt], [tottaxamt], [bed], [aed], [bedper], [aedper], [bedamt], [aedamt], [educessper], [shecessper], [educessamt], [shecessamt], [vouchertype], [vouchername]) VALUES(" & vslno & ", @entryrefno, " & GeneralSetting.MyCompanyID & ", '" & CompSetModule.CurAcYear & "', " & CDec(TextEdit5.Text) & ", " & CDec(Label5.Text) & ", " & CDec(TextEdit6.Text) & ", " & CDec(Label6.Text) & ", " & CDec(TextEdit7.Text) & ", " & CDec(Label7.Text) & ", " & CDec(Label10.Text) & ", '', '', '0.00', '0.00', '0.00', '0.00', " & CDec(TextEdit8.Text) & ", " & CDec(TextEdit9.Text) & ", " & CDec(Label8.Text) & ", " & CDec(Label9.Text) & ", 'Sales', @vouchername);")
+                    objcmd.CommandText = ("INSERT INTO [dbo].[transdatasub] ([transid], [entryrefno],  [compid], [year], [abateper], [abateamt], [expense], [assessvalue], [stper], [stamt], [tottaxamt], [bed], [aed], [bedper], [aedper], [bedamt], [aedamt], [educessper], [shecessper], [educessamt], [shecessamt], [vouchertype], [vouchername]) VALUES(" & vslno & ", @entryrefno, " & GeneralSetting.MyCompanyID & ", '" & CompSetModule.CurAcYear & "', " & CDec(TextEdit5.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & CDec(Label5.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & CDec(TextEdit6.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & CDec(Label6.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & CDec(TextEdit7.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & CDec(Label7.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & CDec(Label10.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", '', '', '0.00', '0.00', '0.00', '0.00', " & CDec(TextEdit8.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & CDec(TextEdit9.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & CDec(Label8.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & CDec(Label9.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", 'Sales', @vouchername);")
                     objcmd.ExecuteNonQuery()
                 ElseIf SalesTax = "Excise" Then
 
@@ -100,7 +103,7 @@ Partial Public Class AcSales
                     objcmd.Parameters.AddWithValue("@entryrefno", Label3.Text)
                     ' Excise zeroes the abatement, expense and service tax columns and fills the
                     ' bed, aed and cess columns.
-                    objcmd.CommandText = ("INSERT INTO [dbo].[transdatasub] ([transid], [entryrefno],  [compid], [year], [abateper], [abateamt], [expense], [assessvalue], [stper], [stamt], [tottaxamt], [bed], [aed], [bedper], [aedper], [bedamt], [aedamt], [educessper], [shecessper], [educessamt], [shecessamt], [vouchertype], [vouchername]) VALUES(" & vslno & ", @entryrefno, " & GeneralSetting.MyCompanyID & ", '" & CompSetModule.CurAcYear & "', '0.00', '0.00', '0.00', " & CDec(Label14.Text) & ", '0.00', '0.00', " & CDec(Label13.Text) & ", @bed, @aed, " & CDec(TextEdit13.Text) & ", " & CDec(TextEdit12.Text) & ", " & CDec(Label15.Text) & ", " & CDec(Label16.Text) & ", " & CDec(TextEdit11.Text) & ", " & CDec(TextEdit10.Text) & ", " & CDec(Label17.Text) & ", " & CDec(Label18.Text) & ", 'Sales', @vouchername);")
+                    objcmd.CommandText = ("INSERT INTO [dbo].[transdatasub] ([transid], [entryrefno],  [compid], [year], [abateper], [abateamt], [expense], [assessvalue], [stper], [stamt], [tottaxamt], [bed], [aed], [bedper], [aedper], [bedamt], [aedamt], [educessper], [shecessper], [educessamt], [shecessamt], [vouchertype], [vouchername]) VALUES(" & vslno & ", @entryrefno, " & GeneralSetting.MyCompanyID & ", '" & CompSetModule.CurAcYear & "', '0.00', '0.00', '0.00', " & CDec(Label14.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", '0.00', '0.00', " & CDec(Label13.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", @bed, @aed, " & CDec(TextEdit13.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & CDec(TextEdit12.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & CDec(Label15.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & CDec(Label16.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & CDec(TextEdit11.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & CDec(TextEdit10.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & CDec(Label17.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & CDec(Label18.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", 'Sales', @vouchername);")
                     objcmd.ExecuteNonQuery()
 
                 End If
@@ -113,6 +116,9 @@ Partial Public Class AcSales
                 ' RSave.
                 If GeneralSetting.HaveRight(Me.Name, "RModify") = False Then
                     MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                    objTrans.Rollback()
+                    objcon.Close()
+                    objcon.Dispose()
                     Exit Sub
                 End If
 
@@ -140,7 +146,7 @@ Partial Public Class AcSales
                 objcmd.CommandText = ("DELETE from transdata WHERE vouchername=@vouchername and entrydirectly='True' and entryrefno=@entryrefno and vouchertype='Sales' and compid=" & GeneralSetting.MyCompanyID & " and year='" & CompSetModule.CurAcYear & "'")
                 objcmd.ExecuteNonQuery()
 
-                Dim i1 As Byte
+                Dim i1 As Integer
                 ' From here the entry is rewritten exactly as a new one is, with the same even-row
                 ' rule and the same link from vslno to the last saved row.
                 For i1 = 0 To DataGridView1.RowCount - 1
@@ -157,7 +163,7 @@ Partial Public Class AcSales
                             objcmd.Parameters.AddWithValue("@refno", Trim(TextEdit14.Text))
                             objcmd.Parameters.AddWithValue("@entryrefno", Label3.Text)
                             objcmd.Parameters.AddWithValue("@ledgerid", .Item("ledgeridcol", i1).Value)
-                            objcmd.CommandText = ("INSERT INTO [dbo].[transdata] ([entryrefno], [date], [DrCr], [ledgername], [debit], [credit], [ledgerid],   [compid], [entrydirectly], [year], [slno], [narration], [taxtype], [taxper], [vouchertype], [vouchername], [refno], [isselected], [selid], [selvtype], [partamt]) OUTPUT INSERTED.TransID VALUES(@entryrefno, '" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "', @drcr, @ledgername, " & CDec(.Item("debitcol", i1).Value) & ", " & CDec(.Item("creditcol", i1).Value) & ", @ledgerid, " & GeneralSetting.MyCompanyID & ", 'True', '" & CompSetModule.CurAcYear & "', " & i1 & ", @narration, @taxtype, " & CDec(.Item("taxpercol", i1).Value) & ", 'Sales', @vouchername, @refno, 'False', '0', '', '0');")
+                            objcmd.CommandText = ("INSERT INTO [dbo].[transdata] ([entryrefno], [date], [DrCr], [ledgername], [debit], [credit], [ledgerid],   [compid], [entrydirectly], [year], [slno], [narration], [taxtype], [taxper], [vouchertype], [vouchername], [refno], [isselected], [selid], [selvtype], [partamt]) OUTPUT INSERTED.TransID VALUES(@entryrefno, '" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "', @drcr, @ledgername, " & CDec(.Item("debitcol", i1).Value).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & CDec(.Item("creditcol", i1).Value).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", @ledgerid, " & GeneralSetting.MyCompanyID & ", 'True', '" & CompSetModule.CurAcYear & "', " & i1 & ", @narration, @taxtype, " & CDec(.Item("taxpercol", i1).Value).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", 'Sales', @vouchername, @refno, 'False', '0', '', '0');")
                             vslno = objcmd.ExecuteScalar
 
                             objcmd.Parameters.Clear()
@@ -173,7 +179,7 @@ Partial Public Class AcSales
                     objcmd.Parameters.Clear()
                     objcmd.Parameters.AddWithValue("@vouchername", ComboBoxEdit7.Text)
                     objcmd.Parameters.AddWithValue("@entryrefno", Label3.Text)
-                    objcmd.CommandText = ("INSERT INTO [dbo].[transdatasub] ([transid], [entryrefno],  [compid], [year], [abateper], [abateamt], [expense], [assessvalue], [stper], [stamt], [tottaxamt], [bed], [aed], [bedper], [aedper], [bedamt], [aedamt], [educessper], [shecessper], [educessamt], [shecessamt], [vouchertype], [vouchername]) VALUES(" & vslno & ", @entryrefno, " & GeneralSetting.MyCompanyID & ", '" & CompSetModule.CurAcYear & "', " & CDec(TextEdit5.Text) & ", " & CDec(Label5.Text) & ", " & CDec(TextEdit6.Text) & ", " & CDec(Label6.Text) & ", " & CDec(TextEdit7.Text) & ", " & CDec(Label7.Text) & ", " & CDec(Label10.Text) & ", '', '', '0.00', '0.00', '0.00', '0.00', " & CDec(TextEdit8.Text) & ", " & CDec(TextEdit9.Text) & ", " & CDec(Label8.Text) & ", " & CDec(Label9.Text) & ", 'Sales', @vouchername);")
+                    objcmd.CommandText = ("INSERT INTO [dbo].[transdatasub] ([transid], [entryrefno],  [compid], [year], [abateper], [abateamt], [expense], [assessvalue], [stper], [stamt], [tottaxamt], [bed], [aed], [bedper], [aedper], [bedamt], [aedamt], [educessper], [shecessper], [educessamt], [shecessamt], [vouchertype], [vouchername]) VALUES(" & vslno & ", @entryrefno, " & GeneralSetting.MyCompanyID & ", '" & CompSetModule.CurAcYear & "', " & CDec(TextEdit5.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & CDec(Label5.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & CDec(TextEdit6.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & CDec(Label6.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & CDec(TextEdit7.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & CDec(Label7.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & CDec(Label10.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", '', '', '0.00', '0.00', '0.00', '0.00', " & CDec(TextEdit8.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & CDec(TextEdit9.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & CDec(Label8.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & CDec(Label9.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", 'Sales', @vouchername);")
                     objcmd.ExecuteNonQuery()
                 ElseIf SalesTax = "Excise" Then
 
@@ -182,7 +188,7 @@ Partial Public Class AcSales
                     objcmd.Parameters.AddWithValue("@aed", ComboBoxEdit3.Text)
                     objcmd.Parameters.AddWithValue("@vouchername", ComboBoxEdit7.Text)
                     objcmd.Parameters.AddWithValue("@entryrefno", Label3.Text)
-                    objcmd.CommandText = ("INSERT INTO [dbo].[transdatasub] ([transid], [entryrefno],  [compid], [year], [abateper], [abateamt], [expense], [assessvalue], [stper], [stamt], [tottaxamt], [bed], [aed], [bedper], [aedper], [bedamt], [aedamt], [educessper], [shecessper], [educessamt], [shecessamt], [vouchertype], [vouchername]) VALUES(" & vslno & ", @entryrefno, " & GeneralSetting.MyCompanyID & ", '" & CompSetModule.CurAcYear & "', '0.00', '0.00', '0.00', " & CDec(Label14.Text) & ", '0.00', '0.00', " & CDec(Label13.Text) & ", @bed, @aed, " & CDec(TextEdit13.Text) & ", " & CDec(TextEdit12.Text) & ", " & CDec(Label15.Text) & ", " & CDec(Label16.Text) & ", " & CDec(TextEdit11.Text) & ", " & CDec(TextEdit10.Text) & ", " & CDec(Label17.Text) & ", " & CDec(Label18.Text) & ", 'Sales', @vouchername);")
+                    objcmd.CommandText = ("INSERT INTO [dbo].[transdatasub] ([transid], [entryrefno],  [compid], [year], [abateper], [abateamt], [expense], [assessvalue], [stper], [stamt], [tottaxamt], [bed], [aed], [bedper], [aedper], [bedamt], [aedamt], [educessper], [shecessper], [educessamt], [shecessamt], [vouchertype], [vouchername]) VALUES(" & vslno & ", @entryrefno, " & GeneralSetting.MyCompanyID & ", '" & CompSetModule.CurAcYear & "', '0.00', '0.00', '0.00', " & CDec(Label14.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", '0.00', '0.00', " & CDec(Label13.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", @bed, @aed, " & CDec(TextEdit13.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & CDec(TextEdit12.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & CDec(Label15.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & CDec(Label16.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & CDec(TextEdit11.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & CDec(TextEdit10.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & CDec(Label17.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & CDec(Label18.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", 'Sales', @vouchername);")
                     objcmd.ExecuteNonQuery()
 
                 End If
@@ -209,7 +215,8 @@ Partial Public Class AcSales
         objcon.Dispose()
         ToolStripSplitButton1.PerformClick()
         Exit Sub
-10:     objTrans.Rollback()
+10:     If objTrans IsNot Nothing Then objTrans.Rollback()
+        If objcon IsNot Nothing Then objcon.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 End Class
