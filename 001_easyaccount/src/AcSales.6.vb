@@ -18,7 +18,7 @@ Partial Public Class AcSales
         Dim ObjDataReader As SqlDataReader
         Dim ObjDbCmd As SqlCommand
 
-        Dim SqlCn As New SqlConnection(MyConn)
+        Using SqlCn As New SqlConnection(MyConn)
         SqlCn.Open()
         Dim SqlS As String = "SELECT * FROM transdatasub WHERE transid =@TransID and entryrefno=@EntryNo and year=@Year and compid=@CompID"
         ObjDbCmd = New SqlCommand(SqlS, SqlCn)
@@ -47,6 +47,7 @@ Partial Public Class AcSales
                 End If
             End While
         End If
+        End Using
         Return Nothing
     End Function
 
@@ -237,11 +238,11 @@ Partial Public Class AcSales
         ' Any runtime error in this handler shows its number and description and abandons the
         ' remaining steps.
         On Error GoTo ErrGoTo
-        Dim J As Byte = 0
+        Dim J As Integer = 0
         Dim CurBal As Decimal = 0
         Dim CurDrCr As String = ""
         If e.KeyCode = Keys.Up Or e.KeyCode = Keys.Down Then
-            If LedMastQueryDataGridView.RowCount >= 0 Then
+            If LedMastQueryDataGridView.RowCount > 0 Then
                 LedMastQueryDataGridView.Focus()
             Else
                 TextEdit1.Focus()
@@ -254,9 +255,8 @@ Partial Public Class AcSales
                     DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value = TextEdit1.Text
                     ' Only even-indexed rows are compared, because each pick writes its balance
                     ' line into the row below (CurrentRow.Index + 1), so ledger names sit on rows
-                    ' 0, 2, 4 and balance lines on rows 1, 3, 5. Row 0 skips the check because it
-                    ' is the first pick.
-                    If DataGridView1.CurrentRow.Index > 0 Then
+                    ' 0, 2, 4 and balance lines on rows 1, 3, 5. Row 0 is checked too.
+                    If DataGridView1.CurrentRow.Index >= 0 Then
                         For J = 0 To DataGridView1.RowCount - 1
                             If J Mod 2 = 0 Then
                                 If DataGridView1.CurrentRow.Index <> DataGridView1.Item(1, J).RowIndex Then
@@ -309,9 +309,11 @@ Partial Public Class AcSales
                                 End If
                             Else
                                 DataGridView1.Item("taxpercol", DataGridView1.CurrentRow.Index).Value = "0.00"
+                                DataGridView1.Item("taxtypecol", DataGridView1.CurrentRow.Index).Value = ""
                             End If
                         Else
                             DataGridView1.Item("taxpercol", DataGridView1.CurrentRow.Index).Value = "0.00"
+                            DataGridView1.Item("taxtypecol", DataGridView1.CurrentRow.Index).Value = ""
                         End If
                     End Using
 
