@@ -94,7 +94,7 @@ Partial Public Class AcSales
     End Sub
     Private Sub TextEdit1_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TextEdit1.Validating
         ' A blank ledger name cancels leaving the field and keeps focus in it.
-        If LedMastQueryDataGridView.RowCount < 0 Or Trim(TextEdit1.Text) = "" Then
+        If LedMastQueryDataGridView.RowCount < 1 Or Trim(TextEdit1.Text) = "" Then
             e.Cancel = True
             TextEdit1.Focus()
         End If
@@ -107,10 +107,10 @@ Partial Public Class AcSales
         On Error Resume Next
         TotDbAmt = 0
         TotCrAmt = 0
-        For I As Byte = 0 To DataGridView1.RowCount - 1
+        For I As Integer = 0 To DataGridView1.RowCount - 1
             TotDbAmt = TotDbAmt + DataGridView1(2, I).Value
         Next I
-        For I As Byte = 0 To DataGridView1.RowCount - 1
+        For I As Integer = 0 To DataGridView1.RowCount - 1
             TotCrAmt = TotCrAmt + DataGridView1(3, I).Value
         Next I
         ' Proposes the amount still needed to balance. For example, credits of 1,500 against
@@ -152,10 +152,10 @@ Partial Public Class AcSales
                 If Trim(.Item("curDrCr", .CurrentRow.Index + 1).Value) = "Dr" Then
                     .Item("Detailscol", .CurrentRow.Index + 1).Value = "Cur Bal : " & Format(System.Math.Abs(.Item("Curamt", .CurrentRow.Index + 1).Value + CDec(TextEdit2.Text)), CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
                 ElseIf Trim(.Item("curDrCr", .CurrentRow.Index + 1).Value) = "Cr" Then
-                    If .Item("curamt", .CurrentRow.Index + 1).Value > TextEdit2.Text Then
+                    If .Item("curamt", .CurrentRow.Index + 1).Value > CDec(TextEdit2.Text) Then
                         .Item("Detailscol", .CurrentRow.Index + 1).Value = "Cur Bal : " & Format(System.Math.Abs(.Item("Curamt", .CurrentRow.Index + 1).Value - CDec(TextEdit2.Text)), CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
-                    ElseIf .Item("curamt", .CurrentRow.Index + 1).Value < TextEdit2.Text Then
-                        .Item("Detailscol", .CurrentRow.Index + 1).Value = "Cur Bal : " & Format(System.Math.Abs(CDec(TextEdit2.Text) - .Item("Curamt", .CurrentRow.Index + 1).Value), CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
+                    ElseIf .Item("curamt", .CurrentRow.Index + 1).Value < CDec(TextEdit2.Text) Then
+                        .Item("Detailscol", .CurrentRow.Index + 1).Value = "Cur Bal : " & Format(System.Math.Abs(CDec(TextEdit2.Text) - .Item("Curamt", .CurrentRow.Index + 1).Value), CSGenDecNos) & " Dr"
                     Else
                         .Item("Detailscol", .CurrentRow.Index + 1).Value = "Cur Bal : " & Format(System.Math.Abs(.Item("Curamt", .CurrentRow.Index + 1).Value - CDec(TextEdit2.Text)), CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
                     End If
@@ -166,14 +166,14 @@ Partial Public Class AcSales
             ' The current row's debit is taken from TextEdit2 and every other row's from the grid.
             TotDbAmt = 0
             TotCrAmt = 0
-            For I As Byte = 0 To DataGridView1.RowCount - 1
+            For I As Integer = 0 To DataGridView1.RowCount - 1
                 If DataGridView1(2, I).RowIndex = DataGridView1.CurrentRow.Index Then
                     TotDbAmt = TotDbAmt + TextEdit2.Text
                 Else
                     TotDbAmt = TotDbAmt + DataGridView1(2, I).Value
                 End If
             Next I
-            For I As Byte = 0 To DataGridView1.RowCount - 1
+            For I As Integer = 0 To DataGridView1.RowCount - 1
                 TotCrAmt = TotCrAmt + DataGridView1(3, I).Value
             Next I
 
@@ -225,10 +225,10 @@ Partial Public Class AcSales
         On Error Resume Next
         TotDbAmt = 0
         TotCrAmt = 0
-        For I As Byte = 0 To DataGridView1.RowCount - 1
+        For I As Integer = 0 To DataGridView1.RowCount - 1
             TotDbAmt = TotDbAmt + DataGridView1(2, I).Value
         Next I
-        For I As Byte = 0 To DataGridView1.RowCount - 1
+        For I As Integer = 0 To DataGridView1.RowCount - 1
             TotCrAmt = TotCrAmt + DataGridView1(3, I).Value
         Next I
         TotCrAmt = TotCrAmt
@@ -239,9 +239,9 @@ Partial Public Class AcSales
             TextEdit3.Text = Format(TotDbAmt - TotCrAmt + DataGridView1(3, DataGridView1.CurrentRow.Index).Value, CSGenDecNos)
         End If
         If DataGridView1("taxtypecol", DataGridView1.CurrentRow.Index).Value = "Service Tax" Then
-            TextEdit2.Text = Format(CDec(Label10.Text), CSGenDecNos)
+            TextEdit3.Text = Format(CDec(Label10.Text), CSGenDecNos)
         ElseIf DataGridView1("taxtypecol", DataGridView1.CurrentRow.Index).Value = "Excise" Then
-            TextEdit2.Text = Format(CDec(Label13.Text), CSGenDecNos)
+            TextEdit3.Text = Format(CDec(Label13.Text), CSGenDecNos)
         End If
     End Sub
 
