@@ -2,9 +2,9 @@ Partial Public Class AcSales
     Inherits System.Windows.Forms.Form
 
     Private Sub TextEdit3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit3.KeyDown
-        ' On Error Resume Next swallows every failure in this handler. A missing row below the
-        ' current one, or an empty amount cell, skips that step silently and the rest still runs.
-        On Error Resume Next
+        ' On Error GoTo CreditError ends this handler at the first failure and shows the error. A
+        ' missing row below the current one, or an amount that cannot be read, stops the rest.
+        On Error GoTo CreditError
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             ' Val reads only the leading number, so "12abc" passes here as 12.
             ' TextEdit3_Validating rejects the same text because it uses IsNumeric.
@@ -22,8 +22,8 @@ Partial Public Class AcSales
                     TextEdit3.Visible = False
                     With DataGridView1
                         ' The balance text goes on the row under the amount row, read from that
-                        ' row's Curamt and curDrCr. The Dr/Cr suffix is copied from curDrCr as it
-                        ' stands.
+                        ' row's Curamt and curDrCr. The Dr/Cr suffix is copied from curDrCr, except
+                        ' that a credit larger than a Dr balance leaves a Cr balance.
                         If Trim(CStr(.Item("curDrCr", .CurrentRow.Index + 1).Value)) = "Cr" Then
                             .Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = _
                                             "Cur Bal : " & Format(Math.Abs(.Item("Curamt", .CurrentRow.Index + 1).Value + CDec(TextEdit3.Text)), CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
@@ -33,7 +33,7 @@ Partial Public Class AcSales
                                                          "Cur Bal : " & Format(Math.Abs(.Item("Curamt", .CurrentRow.Index + 1).Value - CDec(TextEdit3.Text)), CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
                             ElseIf .Item("curamt", .CurrentRow.Index + 1).Value < CDec(TextEdit3.Text) Then
                                 .Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = _
-                                                         "Cur Bal : " & Format(Math.Abs(CDec(TextEdit3.Text) - .Item("Curamt", .CurrentRow.Index + 1).Value), CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
+                                                         "Cur Bal : " & Format(Math.Abs(CDec(TextEdit3.Text) - .Item("Curamt", .CurrentRow.Index + 1).Value), CSGenDecNos) & " " & "Cr"
                             Else
                                 .Item("Detailscol", DataGridView1.CurrentRow.Index + 1).Value = _
                                                          "Cur Bal : " & Format(Math.Abs(.Item("Curamt", .CurrentRow.Index + 1).Value - CDec(TextEdit3.Text)), CSGenDecNos) & " " & .Item("curDrCr", .CurrentRow.Index + 1).Value
@@ -42,17 +42,18 @@ Partial Public Class AcSales
                     End With
                     TotDbAmt = CDec("0")
                     TotCrAmt = CDec("0")
-                    Dim I As Byte
-                    For I = 0 To CByte(DataGridView1.RowCount - 1)
-                        TotDbAmt = TotDbAmt + DataGridView1.Item(2, I).Value
+                    Dim I As Integer
+                    ' An amount cell blanked when its row changed side counts as nothing.
+                    For I = 0 To CInt(DataGridView1.RowCount - 1)
+                        If Trim(CStr(DataGridView1.Item(2, I).Value)) <> "" Then TotDbAmt = TotDbAmt + DataGridView1.Item(2, I).Value
                     Next I
                     ' The current row's credit is taken from the editor text rather than the cell,
                     ' so the total uses the amount just typed.
-                    For I = 0 To CByte(DataGridView1.RowCount - 1)
+                    For I = 0 To CInt(DataGridView1.RowCount - 1)
                         If DataGridView1.Item(3, I).RowIndex = DataGridView1.CurrentRow.Index Then
                             TotCrAmt = TotCrAmt + TextEdit3.Text
                         Else
-                            TotCrAmt = TotCrAmt + DataGridView1.Item(3, I).Value
+                            If Trim(CStr(DataGridView1.Item(3, I).Value)) <> "" Then TotCrAmt = TotCrAmt + DataGridView1.Item(3, I).Value
                         End If
                     Next I
                     With DataGridView1
@@ -95,6 +96,9 @@ Partial Public Class AcSales
                 End With
             End If
         End If
+        Exit Sub
+CreditError:
+        MessageBox.Show(Err.Description, "CREDIT AMOUNT..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
 
     Private Sub TextEdit3_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TextEdit3.Validating
