@@ -64,7 +64,7 @@ Partial Public Class AcSales
             GetExciseCalculation()
             ' Row 4 of DataGridView1 must exist; the calculated duty from Label13 is written into
             ' its credit cell.
-            DataGridView1.Item("creditcol", 4).Value = Format(Label13.Text, CStr(2))
+            DataGridView1.Item("creditcol", 4).Value = FormatNumber(Label13.Text, 2, , , TriState.False)
             DataGridView1.CurrentCell = DataGridView1.Item("creditcol", 4)
             GroupControl4.Visible = False
             Timer1.Enabled = True
@@ -185,6 +185,9 @@ Partial Public Class AcSales
         ' The form is rebuilt by disposing its components and re-running InitializeComponent.
         ' LoadSettings must run afterwards to reapply values to the new controls.
         Me.components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         InitializeComponent()
         LoadSettings()
@@ -371,8 +374,8 @@ Partial Public Class AcSales
 
         For Pagecount = 1 To TotalPageCount
             val = val & DayBookHeader(Pagecount)
-            ' CurLine runs from 0 to LineCount inclusive, so a page takes up to 48 passes.
-            For CurLine = 0 To LineCount
+            ' CurLine runs from 0 to LineCount - 1, so a page takes up to 47 passes.
+            For CurLine = 0 To LineCount - 1
                 With DataGridView3
                     ' Both branches use the same width, so blank cells keep the columns aligned:
                     ' 11 + 10 + 29 + 15 + 15 = 80 characters, matching the 80-wide rules in the
@@ -429,12 +432,13 @@ Partial Public Class AcSales
         If Not GroupControl6.Visible Then
             GroupControl6.Visible = True
         Else
-            Prn = New StreamWriter("C:\LBText.txt")
+            Dim PrnPath As String = Path.Combine(Path.GetTempPath(), "LBText.txt")
+            Prn = New StreamWriter(PrnPath)
             Prn.WriteLine(TextBox1.Text)
             Prn.Close()
             Dim myProcess As New Process()
             myProcess.StartInfo.FileName = "cmd.exe"
-            myProcess.StartInfo.Arguments = "/c print C:\LBText.txt"
+            myProcess.StartInfo.Arguments = "/c print """ & PrnPath & """"
             'Instructs the program not start in a new window
             myProcess.StartInfo.UseShellExecute = False
             'Makes sure there are no error dialog boxes
