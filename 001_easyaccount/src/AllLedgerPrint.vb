@@ -138,6 +138,9 @@ Public Class AllLedgerPrint
     ''' </summary>
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         Me.components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         InitializeComponent()
         LoadSettings()
@@ -201,6 +204,7 @@ Public Class AllLedgerPrint
         ' Every run starts from empty text and an empty page list. ComboBoxEdit1 stays hidden; it
         ' holds one LedList per ledger with the page that ledger starts on, for the index page.
         PStr = "" : IndexStr = ""
+        TempPageNo = 0
         ComboBoxEdit1.Properties.Items.Clear()
         ComboBoxEdit1.Text = ""
         ' PageNo counts from 1. LineCnt starts at 0, so the first entry opens the page with a
@@ -317,13 +321,13 @@ Public Class AllLedgerPrint
                                     ' per ledger shows the opening balance; later ones show
                                     ' brought-forward totals.
                                     If LineCnt = 0 Or IsNewLedger Then
-                                        PStr += DayBookHeader(IsNewLedger, CheckedListBoxControl1.Items.Item(i).Description, _
-                                                 CType(CheckedListBoxControl1.Items.Item(i).Value, Integer), PageNo, TotDr, TotCr)
                                         If PageNo <> TempPageNo Then
                                             LineCnt += 10
                                         Else
                                             LineCnt += 7
                                         End If
+                                        PStr += DayBookHeader(IsNewLedger, CheckedListBoxControl1.Items.Item(i).Description, _
+                                                 CType(CheckedListBoxControl1.Items.Item(i).Value, Integer), PageNo, TotDr, TotCr)
                                         IsNewLedger = False
                                     End If
                                     ' Each entry prints the date, then one line per contra ledger
@@ -483,13 +487,13 @@ Public Class AllLedgerPrint
                             With DayBDataReader
                                 While DayBDataReader.Read()
                                     If LineCnt = 0 Or IsNewLedger Then
-                                        PStr += DayBookHeader(IsNewLedger, CheckedListBoxControl1.Items.Item(i).Description, _
-                                                 CType(CheckedListBoxControl1.Items.Item(i).Value, Integer), PageNo, TotDr, TotCr)
                                         If PageNo <> TempPageNo Then
                                             LineCnt += 10
                                         Else
                                             LineCnt += 7
                                         End If
+                                        PStr += DayBookHeader(IsNewLedger, CheckedListBoxControl1.Items.Item(i).Description, _
+                                                 CType(CheckedListBoxControl1.Items.Item(i).Value, Integer), PageNo, TotDr, TotCr)
                                         IsNewLedger = False
                                     End If
                                     PStr += FT(1, Format(DayBDataReader("date"), CSDateFormat), 12)
@@ -632,13 +636,13 @@ Public Class AllLedgerPrint
                                 With DayBDataReader
                                     While DayBDataReader.Read()
                                         If LineCnt = 0 Or IsNewLedger Then
-                                            PStr += DayBookHeader(IsNewLedger, CheckedListBoxControl1.Items.Item(i).Description, _
-                                                     CType(CheckedListBoxControl1.Items.Item(i).Value, Integer), PageNo, TotDr, TotCr)
                                             If PageNo <> TempPageNo Then
                                                 LineCnt += 10
                                             Else
                                                 LineCnt += 7
                                             End If
+                                            PStr += DayBookHeader(IsNewLedger, CheckedListBoxControl1.Items.Item(i).Description, _
+                                                     CType(CheckedListBoxControl1.Items.Item(i).Value, Integer), PageNo, TotDr, TotCr)
                                             IsNewLedger = False
                                         End If
                                         PStr += FT(1, Format(DayBDataReader("date"), CSDateFormat), 12)
@@ -768,13 +772,13 @@ Public Class AllLedgerPrint
                                 With DayBDataReader
                                     While DayBDataReader.Read()
                                         If LineCnt = 0 Or IsNewLedger Then
-                                            PStr += DayBookHeader(IsNewLedger, CheckedListBoxControl1.Items.Item(i).Description, _
-                                                     CType(CheckedListBoxControl1.Items.Item(i).Value, Integer), PageNo, TotDr, TotCr)
                                             If PageNo <> TempPageNo Then
                                                 LineCnt += 10
                                             Else
                                                 LineCnt += 7
                                             End If
+                                            PStr += DayBookHeader(IsNewLedger, CheckedListBoxControl1.Items.Item(i).Description, _
+                                                     CType(CheckedListBoxControl1.Items.Item(i).Value, Integer), PageNo, TotDr, TotCr)
                                             IsNewLedger = False
                                         End If
                                         PStr += FT(1, Format(DayBDataReader("date"), CSDateFormat), 12)
@@ -871,7 +875,7 @@ Public Class AllLedgerPrint
 
         ' The file holds the text as built. Later edits in the preview box go into Save but not
         ' into the preview Print, which prints this file.
-        Dim MyWriter As New StreamWriter("C:\AllLedger.txt")
+        Dim MyWriter As New StreamWriter(Path.Combine(Path.GetTempPath(), "AllLedger.txt"))
         MyWriter.WriteLine(TextBox1.Text)
         MyWriter.Close()
     End Sub
@@ -1112,7 +1116,7 @@ Public Class AllLedgerPrint
     End Sub
 
     ''' <summary>
-    ''' Sends C:\AllLedger.txt, written by the last report build, to the Windows print command in a
+    ''' Sends AllLedger.txt in the temp folder, written by the last report build, to the Windows print command in a
     ''' hidden window without waiting for it. Failures are not reported here.
     ''' </summary>
     Private Sub SimpleButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton4.Click
@@ -1122,7 +1126,7 @@ Public Class AllLedgerPrint
         End If
         Dim MyProcess As New Process
         MyProcess.StartInfo.FileName = "cmd.exe"
-        MyProcess.StartInfo.Arguments = "/c print C:\AllLedger.txt"
+        MyProcess.StartInfo.Arguments = "/c print """ & Path.Combine(Path.GetTempPath(), "AllLedger.txt") & """"
         MyProcess.StartInfo.UseShellExecute = False
         MyProcess.StartInfo.ErrorDialog = False
         MyProcess.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
