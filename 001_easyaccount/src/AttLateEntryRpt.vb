@@ -64,6 +64,9 @@ Public Class AttLateEntryRpt
     ''' </summary>
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         InitializeComponent()
         MemoryManagement.FlushMemory()
@@ -170,17 +173,17 @@ Public Class AttLateEntryRpt
                         .Item("empidcol", rowIndex).Value = myReader("empid")
                         rowIndex = rowIndex + 1
                     Loop
-                    ' In Both mode the second-half rows are appended before sorting and totalling,
-                    ' so both halves are grouped and counted together. This call sits inside the
-                    ' HasRows block, so second-half rows are loaded only when the first-half query
-                    ' returned rows.
-                    If RadioGroup1.SelectedIndex = 2 Then LoadSecondHalfData()
-                    ' CalcTotLate groups consecutive rows with the same EmpID. Sorting by name
-                    ' brings each employee's rows together first.
-                    DataGridView1.Sort(Me.EmpNameCol, System.ComponentModel.ListSortDirection.Ascending)
-                    CalcTotLate()
                 End With
             End If
+            ' In Both mode the second-half rows are appended before sorting and totalling,
+            ' so both halves are grouped and counted together. This call sits after the
+            ' HasRows block, so second-half rows are loaded even when the first-half query
+            ' returned no rows.
+            If RadioGroup1.SelectedIndex = 2 Then LoadSecondHalfData()
+            ' CalcTotLate groups consecutive rows with the same EmpID. Sorting by name, then by
+            ' EmpID, brings each employee's rows together first.
+            DataGridView1.Sort(New NameThenIDComparer)
+            CalcTotLate()
         End Using
     End Sub
     Private Sub LoadSecondHalfData()
@@ -246,6 +249,13 @@ Public Class AttLateEntryRpt
             End If
         End Using
     End Sub
+    Private Class NameThenIDComparer
+        Implements Collections.IComparer
+        Public Function Compare(ByVal x As Object, ByVal y As Object) As Integer Implements Collections.IComparer.Compare
+            Compare = String.Compare(x.Cells("EmpNameCol").Value & "", y.Cells("EmpNameCol").Value & "")
+            If Compare = 0 Then Compare = CInt(x.Cells("EmpIDCol").Value).CompareTo(CInt(y.Cells("EmpIDCol").Value))
+        End Function
+    End Class
     ''' <summary>
     ''' Walks the sorted rows and sums latecol over each run of equal EmpID. The total goes as
     ''' "h:mm" into the last row of that run; other rows keep an empty Tot.Late. For example, 25 and
@@ -303,11 +313,11 @@ Public Class AttLateEntryRpt
         Dim Tran As SqlTransaction = Obj.BeginTransaction
         MyStr.Transaction = Tran
         With DataGridView1
+            ' The whole table is cleared and refilled inside one transaction. A failure before
+            ' Commit jumps to L0, which rolls back and leaves the earlier contents in place.
+            MyStr.CommandText = "DELETE FROM prlateentry"
+            MyStr.ExecuteNonQuery()
             If .RowCount > 0 Then
-                ' The whole table is cleared and refilled inside one transaction. A failure before
-                ' Commit jumps to L0, which rolls back and leaves the earlier contents in place.
-                MyStr.CommandText = "DELETE FROM prlateentry"
-                MyStr.ExecuteNonQuery()
                 For Rowid = 0 To .RowCount - 1
                     MyStr.CommandText = "INSERT INTO [dbo].[prlateentry] ([date], [empid], [empname], " _
                             & "[designation], [firstin], [secondin], [late], [reason], [totlate])" _
@@ -363,6 +373,9 @@ Public Class AttLateEntryRpt
         End With
         '' Report Section Created....! 
         Exit Sub
-L0:     Tran.Rollback() : MsgBox(Err.Number & " - " & Err.Description)
+L0:     If Tran IsNot Nothing AndAlso Tran.Connection IsNot Nothing Then Tran.Rollback()
+        If MyStr IsNot Nothing Then MyStr.Dispose()
+        If Obj IsNot Nothing Then Obj.Dispose()
+        MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 End Class
