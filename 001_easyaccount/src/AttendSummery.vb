@@ -66,6 +66,8 @@ Public Class AttendSummery
         Dim dr As SqlDataReader
         Dim StrSql As String
 
+        SimpleButton3.Enabled = False
+        Try
         Using cn As New SqlConnection(StrConnection)
             cn.Open()
             Dim Inc2, Inc3, Inc4 As Integer
@@ -82,11 +84,11 @@ Public Class AttendSummery
             ' is counted as a paid Sunday.
             For Inc2 = 1 To DateTime.DaysInMonth(Year(DateEdit1.DateTime), Month(DateEdit1.DateTime))
                 Dim CurrentDatePresent As Decimal = 0
-                ' CDate reads the day/month/year string under the current culture. The value is
+                Dim CurrentDate As New Date(Year(DateEdit1.DateTime), Month(DateEdit1.DateTime), Inc2)
+                ' The date is built from its year, month and day parts. The value is
                 ' then sent to SQL Server as MM/dd/yyyy.
                 StrSql = "SELECT DISTINCT SlNo, Date FROM Attendance WHERE date='" & _
-                    Format(CDate(CStr(Inc2) & "/" & Month(DateEdit1.DateTime) & _
-                    "/" & Year(DateEdit1.DateTime)), "MM/dd/yyyy") & "' ORDER BY SlNo"
+                    Format(CurrentDate, "MM/dd/yyyy") & "' ORDER BY SlNo"
                 cmd = New SqlCommand(StrSql, cn)
                 dr = cmd.ExecuteReader(CommandBehavior.CloseConnection)
                 If dr.HasRows Then
@@ -98,10 +100,8 @@ Public Class AttendSummery
                     End While
                     With DGVWorkDays
                         .Rows.Add()
-                        .Item("datecol1", Inc).Value = Format(CDate(CStr(Inc2) & "/" & Month(DateEdit1.DateTime) _
-                            & "/" & Year(DateEdit1.DateTime)), CSDateFormat)
-                        .Item("daycol1", Inc).Value = CDate(CStr(Inc2) & "/" & Month(DateEdit1.DateTime) & _
-                                                "/" & Year(DateEdit1.DateTime)).DayOfWeek
+                        .Item("datecol1", Inc).Value = Format(CurrentDate, CSDateFormat)
+                        .Item("daycol1", Inc).Value = CurrentDate.DayOfWeek
                         ' Only exact values of 0.5 and 1 are labelled.
                         If CurrentDatePresent = 0.5 Then
                             .Item("fulldaycol", Inc).Value = "Half Day"
@@ -120,8 +120,7 @@ Public Class AttendSummery
                     End With
                 Else 'Check for Holidays.
                     StrSql = "SELECT * FROM holimaster WHERE date='" & _
-                      Format(CDate(CStr(Inc2) & "/" & Month(DateEdit1.DateTime) & _
-                             "/" & Year(DateEdit1.DateTime)), "MM/dd/yyyy") & "'"
+                      Format(CurrentDate, "MM/dd/yyyy") & "'"
                     cmd = New SqlCommand(StrSql, cn)
                     dr = cmd.ExecuteReader(CommandBehavior.CloseConnection)
                     If dr.HasRows Then
@@ -148,14 +147,12 @@ Public Class AttendSummery
                     Else
                         ' Sundays are left out of the missing-entry grid, which matches that
                         ' group's caption.
-                        If CDate(CStr(Inc2) & "/" & Month(DateEdit1.DateTime) & "/" & Year(DateEdit1.DateTime)).DayOfWeek _
+                        If CurrentDate.DayOfWeek _
                             <> DayOfWeek.Sunday Then
                             With DGVNonAttendace
                                 .Rows.Add()
-                                .Item("datecol2", Inc4).Value = Format(CDate(CStr(Inc2) & "/" & Month(DateEdit1.DateTime) & _
-                                                                "/" & Year(DateEdit1.DateTime)), CSDateFormat)
-                                .Item("daycol2", Inc4).Value = CDate(CStr(Inc2) & "/" & Month(DateEdit1.DateTime) & _
-                                                            "/" & Year(DateEdit1.DateTime)).DayOfWeek
+                                .Item("datecol2", Inc4).Value = Format(CurrentDate, CSDateFormat)
+                                .Item("daycol2", Inc4).Value = CurrentDate.DayOfWeek
                                 NonWorkingDays += 1
                                 Inc4 += 1
                             End With
@@ -319,6 +316,9 @@ Public Class AttendSummery
             DGVWorkDays.CurrentCell = Nothing
             ProgressBarControl1.Visible = False
         End Using
+        Finally
+            SimpleButton3.Enabled = True
+        End Try
     End Sub
 
     Private Sub FindProgressBarMax()
@@ -419,6 +419,9 @@ Public Class AttendSummery
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         ' The old components container is disposed before new controls are created in its place.
         Me.components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         Me.InitializeComponent()
         FlushMemory()
@@ -435,32 +438,35 @@ Public Class AttendSummery
     ''' DGVDayAttendance.
     ''' </summary>
     Private Sub DGVWorkDays_RowPostPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs) Handles DGVWorkDays.RowPostPaint
-        Dim rowNumberFont As New Font(DGVWorkDays.Font, FontStyle.Bold)
+        Using rowNumberFont As New Font(DGVWorkDays.Font, FontStyle.Bold)
         Dim RowNumberX As Single = (DGVWorkDays.RowHeadersWidth - Len(CStr(e.RowIndex + 1))) / 2
         Using RowNumberBrush As New SolidBrush( _
          DGVWorkDays.RowHeadersDefaultCellStyle.ForeColor)
             e.Graphics.DrawString((e.RowIndex + 1.ToString(System.Globalization.CultureInfo.CurrentUICulture)), _
             rowNumberFont, RowNumberBrush, RowNumberX, e.RowBounds.Location.Y + 4)
         End Using
+        End Using
     End Sub
 
     Private Sub DGVNonAttendace_RowPostPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs) Handles DGVNonAttendace.RowPostPaint
-        Dim rowNumberFont As New Font(DGVNonAttendace.Font, FontStyle.Bold)
+        Using rowNumberFont As New Font(DGVNonAttendace.Font, FontStyle.Bold)
         Dim RowNumberX As Single = (DGVNonAttendace.RowHeadersWidth - Len(CStr(e.RowIndex + 1))) / 2
         Using RowNumberBrush As New SolidBrush( _
          DGVNonAttendace.RowHeadersDefaultCellStyle.ForeColor)
             e.Graphics.DrawString((e.RowIndex + 1.ToString(System.Globalization.CultureInfo.CurrentUICulture)), _
             rowNumberFont, RowNumberBrush, RowNumberX, e.RowBounds.Location.Y + 4)
         End Using
+        End Using
     End Sub
 
     Private Sub DGVNonWorkDays_RowPostPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs) Handles DGVNonWorkDays.RowPostPaint
-        Dim rowNumberFont As New Font(DGVNonWorkDays.Font, FontStyle.Bold)
+        Using rowNumberFont As New Font(DGVNonWorkDays.Font, FontStyle.Bold)
         Dim RowNumberX As Single = (DGVNonWorkDays.RowHeadersWidth - Len(CStr(e.RowIndex + 1))) / 2
         Using RowNumberBrush As New SolidBrush( _
          DGVNonWorkDays.RowHeadersDefaultCellStyle.ForeColor)
             e.Graphics.DrawString((e.RowIndex + 1.ToString(System.Globalization.CultureInfo.CurrentUICulture)), _
             rowNumberFont, RowNumberBrush, RowNumberX, e.RowBounds.Location.Y + 4)
+        End Using
         End Using
     End Sub
 
@@ -475,8 +481,7 @@ Public Class AttendSummery
             Using cn As New SqlConnection(StrConnection)
                 cn.Open()
                 Dim StrSql As String = "SELECT date FROM Attendance WHERE date='" & _
-                    Format(CDate(CStr(inc) & "/" & Month(DateEdit1.DateTime) & _
-                                  "/" & Year(DateEdit1.DateTime)), "MM/dd/yyyy") & "'"
+                    Format(New Date(Year(DateEdit1.DateTime), Month(DateEdit1.DateTime), inc), "MM/dd/yyyy") & "'"
 
                 Dim cmd As New SqlCommand(StrSql, cn)
                 Dim dr As SqlDataReader = cmd.ExecuteReader(CommandBehavior.CloseConnection)
@@ -485,8 +490,7 @@ Public Class AttendSummery
                 If dr.HasRows Then 'In this block, InActive Employee Rest Watch
                     Dim str As String = "SELECT date FROM Attendance WHERE " & _
                     "empid=" & EmpID & " and date='" & _
-                    Format(CDate(CStr(inc) & "/" & Month(DateEdit1.DateTime) & _
-                                  "/" & Year(DateEdit1.DateTime)), "MM/dd/yyyy") & "'"
+                    Format(New Date(Year(DateEdit1.DateTime), Month(DateEdit1.DateTime), inc), "MM/dd/yyyy") & "'"
                     Dim cmd1 As New SqlCommand(str, cn)
                     Dim dr1 As SqlDataReader = cmd1.ExecuteReader(CommandBehavior.CloseConnection)
                     With dr1
