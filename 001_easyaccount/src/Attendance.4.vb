@@ -89,6 +89,7 @@ Partial Public Class Attendance
                 Me.ProgressBarControl1.Properties.Step = 1
                 Me.ProgressBarControl1.Properties.PercentView = True
                 Me.ProgressBarControl1.Visible = True
+                Me.ToolStripButton3.Enabled = False
 
                 FindProBarMax1()
 
@@ -425,13 +426,13 @@ Partial Public Class Attendance
                                 Dim rdr1 As SqlDataReader
                                 Dim cmd1 As SqlCommand
 
-                                SQLstring = "SELECT * FROM attendance WHERE date=@date" & " and empid=@empid" & " ORDER BY slno"
+                                SQLstring = "SELECT * FROM attendance WHERE date=@date" & " and empid=@empid" & " ORDER BY slno" & If(atthagk = 2, " DESC", "")
                                 cmd1 = New SqlCommand(SQLstring, myconnection)
                                 cmd1.Parameters.AddWithValue("@date", Format(Me.DateEdit2.DateTime, "MM/dd/yyyy"))
                                 cmd1.Parameters.AddWithValue("@empid", myreader.Item("empid"))
                                 rdr1 = cmd1.ExecuteReader(CommandBehavior.CloseConnection)
                                 If rdr1.HasRows = True Then
-                                    While rdr1.Read()
+                                    While secondpart = firstpart AndAlso rdr1.Read()
                                         .Item("empidcol", secondpart).Value = myreader.Item("empid")
                                         .Item("compidcol", secondpart).Value = myreader.Item("compid")
 
@@ -496,11 +497,10 @@ Partial Public Class Attendance
                                     Dim mycommand1 As SqlCommand
                                     Dim myreader1 As SqlDataReader
 
-                                    ' With no stored attendance, a First Half or Full Day leave is
-                                    ' checked first, then a Second Half leave. This happens
-                                    ' whichever half is the holiday, and the first match fills the
-                                    ' single row.
-                                    strsql1 = "SELECT LeaveApply.IsApproved, LeaveApply.LeaveAppLID, LeaveApply.LeaveType, LeaveApplySub.Reason FROM LeaveApply INNER JOIN LeaveApplySub ON LeaveApply.LeaveAppLID = LeaveApplySub.LeaveAppLID" & " WHERE LeaveApply.EmpID =@empid AND LeaveApplySub.Date = @date AND (LeaveApplySub.Assign = 'First Half' OR LeaveApplySub.Assign = 'Full Day')"
+                                    ' With no stored attendance, a leave for the worked half or a
+                                    ' Full Day leave fills the single row. Both lookups below ask
+                                    ' for the worked half only; the holiday half is not worked.
+                                    strsql1 = "SELECT LeaveApply.IsApproved, LeaveApply.LeaveAppLID, LeaveApply.LeaveType, LeaveApplySub.Reason FROM LeaveApply INNER JOIN LeaveApplySub ON LeaveApply.LeaveAppLID = LeaveApplySub.LeaveAppLID" & " WHERE LeaveApply.EmpID =@empid AND LeaveApplySub.Date = @date AND (LeaveApplySub.Assign = '" & If(atthagk = 2, "Second Half", "First Half") & "' OR LeaveApplySub.Assign = 'Full Day')"
                                     mycommand1 = New SqlCommand(strsql1, myconnection)
                                     mycommand1.Parameters.AddWithValue("@empid", myreader.Item("empid"))
                                     mycommand1.Parameters.AddWithValue("@date", Format(Me.DateEdit2.DateTime, "MM/dd/yyyy"))
@@ -534,7 +534,7 @@ Partial Public Class Attendance
                                         Dim mycommand2 As SqlCommand
                                         Dim myreader2 As SqlDataReader
 
-                                        strsql2 = "SELECT LeaveApply.IsApproved, LeaveApply.LeaveAppLID, LeaveApply.LeaveType, LeaveApplySub.Reason FROM LeaveApply INNER JOIN LeaveApplySub ON LeaveApply.LeaveAppLID = LeaveApplySub.LeaveAppLID" & " WHERE LeaveApply.EmpID =@empid AND LeaveApplySub.Date = @date AND (LeaveApplySub.Assign = 'Second Half' OR LeaveApplySub.Assign = 'Full Day')"
+                                        strsql2 = "SELECT LeaveApply.IsApproved, LeaveApply.LeaveAppLID, LeaveApply.LeaveType, LeaveApplySub.Reason FROM LeaveApply INNER JOIN LeaveApplySub ON LeaveApply.LeaveAppLID = LeaveApplySub.LeaveAppLID" & " WHERE LeaveApply.EmpID =@empid AND LeaveApplySub.Date = @date AND (LeaveApplySub.Assign = '" & If(atthagk = 2, "Second Half", "First Half") & "' OR LeaveApplySub.Assign = 'Full Day')"
                                         mycommand2 = New SqlCommand(strsql2, myconnection)
                                         mycommand2.Parameters.AddWithValue("@empid", myreader.Item("empid"))
                                         mycommand2.Parameters.AddWithValue("@date", Format(Me.DateEdit2.DateTime, "MM/dd/yyyy"))
@@ -638,6 +638,8 @@ Partial Public Class Attendance
                     End If
 
                 End If
+                Me.ProgressBarControl1.Visible = False
+                Me.ToolStripButton3.Enabled = True
 
             End If
         End Using
