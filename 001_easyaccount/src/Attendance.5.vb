@@ -40,7 +40,7 @@ Partial Public Class Attendance
                                           " and (YEAR(Attendance.Date) = YEAR(@date))" + _
                                           " GROUP BY attendance.Empid"
             Dim sqlcmd As New SqlCommand(reccountcmd, conn)
-            sqlcmd.Parameters.AddWithValue("@date", Format(DateEdit1.DateTime, "MM/dd/yyyy"))
+            sqlcmd.Parameters.AddWithValue("@date", DateEdit1.DateTime.Date)
             Dim reccountdr As SqlDataReader = sqlcmd.ExecuteReader(CommandBehavior.CloseConnection)
             With reccountdr
                 If reccountdr.HasRows Then
@@ -247,7 +247,12 @@ Partial Public Class Attendance
         ' designer does not add a second copy of every control. LoadSetting then refills the new
         ' controls.
         components.Dispose()
+        Dim oldControls(Controls.Count - 1) As Control
+        Controls.CopyTo(oldControls, 0)
         Controls.Clear() ' Remove the existing controls
+        For Each oldControl As Control In oldControls
+            oldControl.Dispose()
+        Next
         InitializeComponent()
         MemoryManagement.FlushMemory()
         LoadSetting()
@@ -326,9 +331,11 @@ Partial Public Class Attendance
             Dim myreader As SqlDataReader = sqlcmd.ExecuteReader(CommandBehavior.CloseConnection)
             With myreader
                 ' If no LeaveApplySub row matches this date and one of the three Assign values,
-                ' Read returns False and the first .Item call throws. The hover handler swallows
-                ' that, so the labels keep the previous application's details.
-                .Read()
+                ' Read returns False and the panel is hidden.
+                If Not .Read() Then
+                    GroupControl4.Visible = False
+                    Exit Function
+                End If
                 Label1.Text = .Item("empname")    '' EmployeeName
                 Label2.Text = .Item("leaveappno")
                 Label3.Text = .Item("leavetype")
