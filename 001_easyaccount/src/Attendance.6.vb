@@ -24,6 +24,11 @@ Partial Public Class Attendance
         If modkey = False Then
             If HaveRight(Me.Name, "RSave") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                sqlTran.Rollback()
+                sqlTran.Dispose()
+                SqlCmd.Dispose()
+                Con.Close()
+                Con.Dispose()
                 Exit Sub
             End If
             With DGVDayAttendance
@@ -65,6 +70,11 @@ Partial Public Class Attendance
         Else
             If HaveRight(Me.Name, "RModify") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                sqlTran.Rollback()
+                sqlTran.Dispose()
+                SqlCmd.Dispose()
+                Con.Close()
+                Con.Dispose()
                 Exit Sub
             End If
             With DGVDayAttendance
@@ -110,7 +120,9 @@ Partial Public Class Attendance
         Exit Sub
 ErrMessage:
         ' Any runtime error in the rows lands here, and nothing from this click is committed.
-        sqlTran.Rollback()
+        If sqlTran IsNot Nothing Then sqlTran.Rollback()
+        If SqlCmd IsNot Nothing Then SqlCmd.Dispose()
+        If Con IsNot Nothing Then Con.Dispose()
         MsgBox(CType(Err.Number, String) & " - " & Err.Description)
     End Sub
 
@@ -157,7 +169,7 @@ ErrMessage:
         ' This reset must run before the delete below, because it finds the leave rows by joining
         ' through the attendance rows of this date. Only unpaid rows are matched, so leave linked
         ' to paid attendance stays marked.
-        SqlCmd.CommandText = "Update LeaveApplySub SET IsAttendance = 'False' FROM LeaveApplySub INNER JOIN LeaveApply ON LeaveApplySub.LeaveAppLID = LeaveApply.LeaveAppLID INNER JOIN Attendance ON LeaveApplySub.LeaveAppLID = Attendance.LeaveAppID WHERE Attendance.Date ='" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "' AND Attendance.IsPaid ='False'"
+        SqlCmd.CommandText = "Update LeaveApplySub SET IsAttendance = 'False' FROM LeaveApplySub INNER JOIN LeaveApply ON LeaveApplySub.LeaveAppLID = LeaveApply.LeaveAppLID INNER JOIN Attendance ON LeaveApplySub.LeaveAppLID = Attendance.LeaveAppID WHERE Attendance.Date ='" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "' AND LeaveApplySub.Date ='" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "' AND Attendance.IsPaid ='False'"
         SqlCmd.ExecuteNonQuery()
         ' Paid rows for the date are kept; only rows with ispaid 'False' are removed.
         SqlCmd.CommandText = "DELETE FROM attendance WHERE date='" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "' and ispaid='False'"
@@ -171,7 +183,10 @@ ErrMessage:
         ToolStripButton1.PerformClick()
         Exit Sub
 ErrMessage:
-        sqlTran.Rollback()
+        If sqlTran IsNot Nothing Then sqlTran.Rollback()
+        If SqlCmd IsNot Nothing Then SqlCmd.Dispose()
+        Con.Close()
+        Con.Dispose()
         MsgBox(CType(Err.Number, String) & " - " & Err.Description)
     End Sub
 End Class
