@@ -56,9 +56,14 @@ Partial Public Class BalSheet
 
     Private Sub ToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton2.Click
         ' Refresh rebuilds the whole form: the designer components are disposed, the controls
-        ' cleared and InitializeComponent run again, so no state survives from before.
+        ' cleared and disposed and InitializeComponent run again, so no state survives from before.
         components.Dispose()
+        Dim oldControls(Me.Controls.Count - 1) As Control
+        Me.Controls.CopyTo(oldControls, 0)
         Me.Controls.Clear()
+        For Each oldControl As Control In oldControls
+            oldControl.Dispose()
+        Next
         InitializeComponent()
         Me.Text = FText("Balance Sheet")
         MemoryManagement.FlushMemory()
