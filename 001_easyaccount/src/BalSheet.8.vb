@@ -342,7 +342,7 @@ Partial Public Class BalSheet
         TextBox1.Text = pagecontent
         ' The file path is fixed, and each run overwrites the previous file. WriteLine adds one
         ' line break after the text.
-        OStream = New StreamWriter("C:\BLSheet.txt")
+        OStream = New StreamWriter(Path.Combine(Path.GetTempPath(), "BLSheet.txt"))
         OStream.WriteLine(TextBox1.Text)
         OStream.Close()
 
