@@ -70,9 +70,9 @@ Partial Public Class BalSheet
     Private Sub SimpleButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton1.Click
         Dim p As New System.Diagnostics.Process()
         p.StartInfo.FileName = "cmd.exe"
-        ' Prints C:\BLSheet.txt, which must already exist; this handler does not write it. Start
+        ' Prints BLSheet.txt in the temp folder, which must already exist; this handler does not write it. Start
         ' returns without waiting for printing to finish.
-        p.StartInfo.Arguments = "/c print C:\BLSheet.txt"
+        p.StartInfo.Arguments = "/c print """ & Path.Combine(Path.GetTempPath(), "BLSheet.txt") & """"
         p.StartInfo.UseShellExecute = False
         p.StartInfo.ErrorDialog = False
         p.StartInfo.WindowStyle = ProcessWindowStyle.Minimized
@@ -228,8 +228,8 @@ Partial Public Class BalSheet
         End With
 
         ' After the DGV2 loop, i equals DGV2.RowCount, so the block starts at the caption row and
-        ' spans i + 2 rows. With 10 rows that is rows 6 to 17.
-        myrange = xlsheet.Range("A" & srow - 1, "H" & srow - 1).Resize(i + 2)
+        ' spans i + 1 rows. With 10 rows that is rows 6 to 16.
+        myrange = xlsheet.Range("A" & srow - 1, "H" & srow - 1).Resize(i + 1)
         myrange.Borders.Weight = Excel.XlBorderWeight.xlThin
         myrange = xlsheet.Range("B" & srow - 1, "D" & srow - 1).Resize(i + 2)
         myrange.NumberFormat = "0.00"
