@@ -183,7 +183,6 @@ Partial Public Class SaleBill
 
         Catch myerror As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            System.Threading.Thread.CurrentThread.Abort()
         End Try
 
     End Sub
@@ -224,7 +223,6 @@ Partial Public Class SaleBill
 
         Catch myerror As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            System.Threading.Thread.CurrentThread.Abort()
         End Try
 
     End Sub
@@ -496,7 +494,8 @@ Partial Public Class SaleBill
             GroupControl11.Size = GroupControl1.Size
             GroupControl11.Location = New Point(0, 0)
             ' The file is overwritten on every print.
-            Dim sw As New StreamWriter("C:\SalesBill.txt")
+            Dim PrintFile As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "SalesBill.txt")
+            Dim sw As New StreamWriter(PrintFile)
 
             sw.WriteLine(PStr)
             sw.Close()
@@ -511,7 +510,7 @@ Partial Public Class SaleBill
                 Dim procToRun As New Process
 
                 procToRun.StartInfo.FileName = "cmd.exe"
-                procToRun.StartInfo.Arguments = "/c type C:\SalesBill.txt > prn"
+                procToRun.StartInfo.Arguments = "/c type """ & PrintFile & """ > prn"
                 procToRun.StartInfo.UseShellExecute = False
                 procToRun.StartInfo.ErrorDialog = False
                 procToRun.StartInfo.WindowStyle = ProcessWindowStyle.Minimized
