@@ -344,7 +344,7 @@ Partial Public Class SaleBill
                             GroupControl11.Size = New Size(915, 602)
                             GroupControl11.Location = New Point(0, 0)
 
-                            SWriter = New StreamWriter("C:\SalesBill.txt")
+                            SWriter = New StreamWriter(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "SalesBill.txt"))
                             SWriter.WriteLine(PStr)
                             SWriter.Close()
                         Else
