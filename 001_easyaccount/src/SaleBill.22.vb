@@ -91,14 +91,15 @@ Partial Public Class SaleBill
         If GroupControl8.Visible = False Then
             GroupControl8.Visible = True
         Else
-            Dim objWriter As New System.IO.StreamWriter("C:\LBText.txt")
+            Dim PrintFile As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt")
+            Dim objWriter As New System.IO.StreamWriter(PrintFile)
 
             objWriter.WriteLine(TextBox1.Text)
 
             objWriter.Close()
             Dim P As New Process
             P.StartInfo.FileName = "cmd.exe"
-            P.StartInfo.Arguments = "/c print C:\LBText.txt"
+            P.StartInfo.Arguments = "/c print """ & PrintFile & """"
             P.StartInfo.UseShellExecute = False
             P.StartInfo.ErrorDialog = False
             P.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
@@ -191,10 +192,10 @@ Partial Public Class SaleBill
         End With
         ' Borders are fixed to columns A through E, the five printed columns, starting from the
         ' header row.
-        rng = xlSheet.Range("A" & rowno - 1, "E" & rowno - 1).Resize(i + 2)
+        rng = xlSheet.Range("A" & rowno - 1, "E" & rowno - 1).Resize(i + 1)
         rng.Borders.Weight = 2
 
-        rng = xlSheet.Range("E2", "D2")
+        rng = xlSheet.Range("D" & rowno, "E" & rowno + i - 1)
         rng.NumberFormat = "0.00"
 
         rng = xlSheet.Range("A1", "A1").Resize(, DataGridView3.ColumnCount - 1)
@@ -270,9 +271,8 @@ Partial Public Class SaleBill
         ReleaseSalesDC()
 
         If CheckedComboBoxEdit2.Properties.Items.Count > 0 Then
-            ' The counter is a Byte. An item index above 255 raises an error, and the handler then
-            ' rolls back every mark made in this call.
-            For i As Byte = 0 To (CheckedComboBoxEdit2.Properties.Items.Count - 1)
+            ' The counter is an Integer, so it covers every item.
+            For i As Integer = 0 To (CheckedComboBoxEdit2.Properties.Items.Count - 1)
                 If CheckedComboBoxEdit2.Properties.Items(i).CheckState = CheckState.Checked Then
                     'mark only the checked items of the checkedcombobox as selected
                     Dim myListData As LedList = Nothing
@@ -358,9 +358,8 @@ RollbackTrans:
         ReleaseSalesPOs()
 
         If CheckedComboBoxEdit1.Properties.Items.Count > 0 Then
-            ' Same Byte limit as the challan loop: an index above 255 raises an error and rolls
-            ' back all marks.
-            For i As Byte = 0 To (CheckedComboBoxEdit1.Properties.Items.Count - 1)
+            ' An Integer counter, as in the challan loop.
+            For i As Integer = 0 To (CheckedComboBoxEdit1.Properties.Items.Count - 1)
                 If CheckedComboBoxEdit1.Properties.Items(i).CheckState = CheckState.Checked Then
                     'mark only the checked items of the checkedcombobox as selected
                     Dim myListData As LedList = Nothing
