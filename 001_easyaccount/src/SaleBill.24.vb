@@ -235,7 +235,7 @@ ToolStripMenuItem4ClickErr:
         P.StartInfo.FileName = "cmd.exe"
         ' Sends the text file straight to the printer device through the command shell. The
         ' file must already be written, and Start returns without waiting for printing to end.
-        P.StartInfo.Arguments = "/c type C:\SalesBill.txt > prn"
+        P.StartInfo.Arguments = "/c type """ & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "SalesBill.txt") & """ > prn"
         P.StartInfo.UseShellExecute = False
         P.StartInfo.ErrorDialog = False
         P.StartInfo.WindowStyle = ProcessWindowStyle.Minimized
