@@ -177,7 +177,8 @@ Partial Public Class SaleBill
 
             ' If PrintNumber is outside 1 to 10, no generator runs and PStr keeps its earlier
             ' content. That content is still written to the file.
-            Dim vStrmReader As New System.IO.StreamWriter("C:\SalesBill.txt")
+            Dim PrintFile As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "SalesBill.txt")
+            Dim vStrmReader As New System.IO.StreamWriter(PrintFile)
             vStrmReader.WriteLine(PStr)
             vStrmReader.Close()
 
@@ -194,7 +195,7 @@ Partial Public Class SaleBill
                 myProcess.StartInfo.FileName = "cmd.exe" ' Call Win Command Prompt
                 ' Copies the file as raw bytes to the PRN device, so the ESC/P control codes reach
                 ' the printer unchanged.
-                myProcess.StartInfo.Arguments = "/c type C:\SalesBill.txt > prn" 'Pass Arguments to Command
+                myProcess.StartInfo.Arguments = "/c type """ & PrintFile & """ > prn" 'Pass Arguments to Command
                 myProcess.StartInfo.UseShellExecute = False ' Do Not Use Shell
                 myProcess.StartInfo.ErrorDialog = False ' Dont Display Dialog
                 myProcess.StartInfo.WindowStyle = ProcessWindowStyle.Minimized
