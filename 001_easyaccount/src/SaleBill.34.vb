@@ -49,7 +49,8 @@ Partial Public Class SaleBill
                 Dim WriteingObject As System.IO.StreamWriter
                 ' Each print overwrites this file, and the cmd line below reads the same fixed
                 ' path, so both must change together.
-                WriteingObject = New System.IO.StreamWriter("C:\SalesBill.txt")
+                Dim PrintFile As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "SalesBill.txt")
+                WriteingObject = New System.IO.StreamWriter(PrintFile)
                 WriteingObject.WriteLine(PStr)
                 WriteingObject.Close()
                 ' Without CSInvPrintCashBill the file is written but never sent to the printer.
@@ -62,7 +63,7 @@ Partial Public Class SaleBill
                     printspool.StartInfo.FileName = "cmd.exe"
                     ' Copies the raw text to the PRN device, so the layout built in PStr reaches
                     ' the printer without Windows page formatting.
-                    printspool.StartInfo.Arguments = "/c type C:\SalesBill.txt > prn"
+                    printspool.StartInfo.Arguments = "/c type """ & PrintFile & """ > prn"
                     printspool.StartInfo.UseShellExecute = False
                     printspool.StartInfo.ErrorDialog = False
                     printspool.StartInfo.WindowStyle = ProcessWindowStyle.Minimized
