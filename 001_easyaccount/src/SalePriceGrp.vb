@@ -18,6 +18,9 @@ Public Class SalePriceGrp
         ' Disposing the components, clearing the controls and re-running InitializeComponent
         ' rebuilds the form blank. Save and Delete click this button to reset after committing.
         components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         InitializeComponent()
         LoadData()
@@ -274,7 +277,7 @@ Public Class SalePriceGrp
 
         Dim str As String
         Dim result As MsgBoxResult
-        Dim i As Byte
+        Dim i As Integer
 
         result = MsgBox("Are You Sure to DELETE this Entry..??", MsgBoxStyle.YesNo, "DELETE,,?!")
         If result = MsgBoxResult.No Then
@@ -311,7 +314,7 @@ Public Class SalePriceGrp
         ToolStripButton1.PerformClick()
         Exit Sub
 RBck:
-        Trn.Rollback()
+        If Trn IsNot Nothing Then Trn.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -401,7 +404,7 @@ RBck:
         Me.ToolStripButton1.PerformClick()
         Exit Sub
 TrnBck:
-        MySqlTrans.Rollback()
+        If MySqlTrans IsNot Nothing Then MySqlTrans.Rollback()
         'just to show err msg acc to Err number
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
@@ -475,8 +478,8 @@ TrnBck:
             End With
 
             ' After the loop, Row equals RowCount. Example: 10 grid rows give a bordered block of
-            ' 12 rows, starting at the header row.
-            RngToFormat = ExcelWkSht.Range("A" & CurRow - 1, "D" & CurRow - 1).Resize(Row + 2)
+            ' 11 rows, starting at the header row.
+            RngToFormat = ExcelWkSht.Range("A" & CurRow - 1, "D" & CurRow - 1).Resize(Row + 1)
 
             RngToFormat.Borders.Weight = Excel.XlBorderWeight.xlThin
 
@@ -586,9 +589,9 @@ TrnBck:
         Next k
 
         TextBox1.Text = gtotal
-        ' The printout is also written to C:\LBText.txt, and the Print button sends that file to
+        ' The printout is also written to LBText.txt in the temp folder, and the Print button sends that file to
         ' the printer. Printing therefore reflects the most recent report built here.
-        FileW = New StreamWriter("C:\LBText.txt")
+        FileW = New StreamWriter(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt"))
         FileW.WriteLine(TextBox1.Text)
         FileW.Close()
     End Sub
@@ -635,7 +638,7 @@ TrnBck:
         proc.StartInfo.FileName = "cmd.exe"
         ' cmd's print command sends the file written by PrintLedgerBook. It runs with no window
         ' and no error dialog.
-        proc.StartInfo.Arguments = "/c print C:\LBText.txt"
+        proc.StartInfo.Arguments = "/c print """ & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt") & """"
         proc.StartInfo.UseShellExecute = False
         proc.StartInfo.ErrorDialog = False
         proc.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
