@@ -155,10 +155,10 @@ Partial Public Class SalesDC
         For I = 1 To TP
             PF = PF & DayBookHeader(I)
             With DataGridView3
-                ' K runs from 0 to PgSize inclusive. J carries across pages and is not reset, so
+                ' K runs from 0 to PgSize - 1. J carries across pages and is not reset, so
                 ' each page continues from the row where the last one stopped. The Exit For on the
                 ' final row ends the last page early.
-                For K = 0 To PgSize
+                For K = 0 To PgSize - 1
                     ' The field widths 11 + 8 + 30 + 8 + 10 + 12 add up to 79 characters, which
                     ' keeps each row inside the 80-column line used by the header.
                     If Trim(.Item(0, J).Value) <> "" Then PF = PF & FT(1, Trim(.Item(0, J).Value), 11) Else PF = PF & FT(11)
@@ -179,12 +179,13 @@ Partial Public Class SalesDC
         If GroupControl4.Visible = False Then
             GroupControl4.Visible = True
         Else
-            Dim writer As New StreamWriter("C:\LBText.txt")
+            Dim PrintFile As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt")
+            Dim writer As New StreamWriter(PrintFile)
             writer.WriteLine((TextBox1.Text))
             writer.Close()
             Dim newprocess As New Process()
             newprocess.StartInfo.FileName = "cmd.exe"
-            newprocess.StartInfo.Arguments = "/c print C:\LBText.txt"
+            newprocess.StartInfo.Arguments = "/c print """ & PrintFile & """"
             newprocess.StartInfo.UseShellExecute = False
             newprocess.StartInfo.ErrorDialog = False
             newprocess.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
@@ -264,7 +265,7 @@ Partial Public Class SalesDC
                 Next
             Next
         End With
-        ExlR = ws.Range("A" & CStr(Row - 1), "F" & CStr(Row - 1)).Resize(I + 2)
+        ExlR = ws.Range("A" & CStr(Row - 1), "F" & CStr(Row - 1)).Resize(I + 1)
         ExlR.Borders.Weight = 2
         ExlR = ws.Range("E2", "D2")
         ExlR.NumberFormat = "0.00"
@@ -405,7 +406,7 @@ Partial Public Class SalesDC
         ' up with Isselected set by this pass.
         GeneralSetting.ReleaseSalesPOs()
 
-        For i As Byte = 0 To CheckedComboBoxEdit1.Properties.Items.Count - 1
+        For i As Integer = 0 To CheckedComboBoxEdit1.Properties.Items.Count - 1
             If CheckedComboBoxEdit1.Properties.Items.Item(i).CheckState = CheckState.Checked Then
                 leditem = CType(CheckedComboBoxEdit1.Properties.Items(i), DevExpress.XtraEditors.Controls.ListBoxItem).Value
                 POid = leditem.ItemData
