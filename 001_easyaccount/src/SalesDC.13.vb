@@ -312,8 +312,8 @@ L0:
             End If
             GroupControl11.Size = New System.Drawing.Size(915, 602)
             GroupControl11.Location = New Point(0, 0)
-            ' Overwrites C:\SalesDC.txt on every print.
-            Dim file As New System.IO.StreamWriter("C:\SalesDC.txt")
+            ' Overwrites SalesDC.txt in the temp folder on every print.
+            Dim file As New System.IO.StreamWriter(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "SalesDC.txt"))
             file.WriteLine(PStr)
             file.Close()
             If CompSetModule.CSInvPrintCashBill Then
@@ -324,7 +324,7 @@ L0:
                 Dim myProcess As New Process()
                 myProcess.StartInfo.FileName = "cmd.exe"
                 ' type ... > prn copies the text file to the PRN device without any print dialog.
-                myProcess.StartInfo.Arguments = "/c type C:\SalesBill.txt > prn"
+                myProcess.StartInfo.Arguments = "/c type """ & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "SalesBill.txt") & """ > prn"
                 myProcess.StartInfo.UseShellExecute = False
                 myProcess.StartInfo.ErrorDialog = False
                 myProcess.StartInfo.WindowStyle = ProcessWindowStyle.Minimized
