@@ -149,7 +149,7 @@ Partial Public Class SalesDC
         Dim TextPrint As New Process()
         TextPrint.StartInfo.FileName = "cmd.exe"
         ' cmd.exe copies the bill text file to the PRN device as raw text.
-        TextPrint.StartInfo.Arguments = "/c type C:\SalesBill.txt > prn"
+        TextPrint.StartInfo.Arguments = "/c type """ & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "SalesBill.txt") & """ > prn"
         TextPrint.StartInfo.UseShellExecute = False
         TextPrint.StartInfo.ErrorDialog = False
         TextPrint.StartInfo.WindowStyle = ProcessWindowStyle.Minimized
