@@ -130,7 +130,6 @@ Partial Public Class SalesDC
 
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            Thread.CurrentThread.Abort()
         End Try
 
     End Sub
@@ -171,7 +170,6 @@ Partial Public Class SalesDC
 
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            Thread.CurrentThread.Abort()
         End Try
     End Sub
 
