@@ -28,7 +28,6 @@ Partial Public Class SalesDC
             SqlConnectionOBJ.Close()
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            System.Threading.Thread.CurrentThread.Abort()
         End Try
     End Sub
 
@@ -40,9 +39,9 @@ Partial Public Class SalesDC
     End Sub
 
     Private Sub ComboBoxEdit1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.SelectedIndexChanged
-        ' The combo text is converted to the Integer parameter, so an empty or non-numeric entry
-        ' throws here. Passing 0 makes DataReload match it against dcrefno.
-        DataReload(ComboBoxEdit1.Text, 0)
+        ' Passing 0 makes DataReload match it against dcrefno.
+        Dim SelRefno As Integer
+        If Integer.TryParse(ComboBoxEdit1.Text, SelRefno) Then DataReload(SelRefno, 0)
     End Sub
 
     Private Function DataReload(ByVal SalesNo As Integer, ByVal CallFrom As Byte)
