@@ -51,6 +51,9 @@ Public Class SalesLedger
         ' in InitializeComponent moves every Handles clause to the new controls before
         ' LoadSettings reloads the data.
         components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         InitializeComponent()
         LoadSettings()
@@ -404,7 +407,7 @@ Public Class SalesLedger
                 Next
             End With
 
-            Xlexp1 = .Range("A" & CStr(l - 1), "I" & CStr(l - 1)).Resize(c + 4)
+            Xlexp1 = .Range("A" & CStr(l - 1), "I" & CStr(l - 1)).Resize(c + 1)
             Xlexp1.Borders.Weight = Excel.XlBorderWeight.xlMedium
 
             Xlexp1 = .Range("D" & CStr(l - 1), "I" & CStr(l - 1)).Resize(c + 2)
@@ -421,7 +424,7 @@ Public Class SalesLedger
     End Sub
 
     ''' <summary>
-    ''' Builds the paged text report in the preview box and writes it to C:\LBText.txt for printing.
+    ''' Builds the paged text report in the preview box and writes it to LBText.txt in the temp folder for printing.
     ''' </summary>
     Private Sub PrintLedgerBook()
         Dim TotDebit As Decimal = 0
@@ -442,7 +445,7 @@ Public Class SalesLedger
         If (DataGridView1.RowCount - 1) Mod LineSpace = 0 Then
             NoOfPages = (DataGridView1.RowCount - 1) / LineSpace
         Else
-            NoOfPages = (DataGridView1.RowCount - 1) / LineSpace + 1
+            NoOfPages = (DataGridView1.RowCount - 1) \ LineSpace + 1
         End If
 
         ' This guarantees at least one page, so a header and the final footer are always written.
@@ -505,7 +508,7 @@ Public Class SalesLedger
         TextBox1.Text = PrnStr
         ' The report is always written to this fixed path, and the Print button prints whatever
         ' that file last held.
-        SKMStr = New System.IO.StreamWriter("C:\LBText.txt")
+        SKMStr = New System.IO.StreamWriter(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt"))
         SKMStr.WriteLine(TextBox1.Text)
         SKMStr.Close()
     End Sub
@@ -597,7 +600,7 @@ Public Class SalesLedger
 
         proc.StartInfo.FileName = "cmd.exe"
         ' This path must match the file PrintLedgerBook writes.
-        proc.StartInfo.Arguments = "/c print C:\LBText.txt"
+        proc.StartInfo.Arguments = "/c print """ & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt") & """"
 
 
         proc.StartInfo.UseShellExecute = False
@@ -635,7 +638,7 @@ Public Class SalesLedger
     End Sub
 
     Private Sub SimpleButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton2.Click
-        ' Close only hides the preview; the text and the C:\LBText.txt file stay.
+        ' Close only hides the preview; the text and the LBText.txt file stay.
         GroupControl2.Visible = False
         ComboBoxEdit1.Focus()
     End Sub
