@@ -53,7 +53,7 @@ Partial Public Class SalesOrder
 ErrHand:
         ' Reached for any error raised after BeginTransaction, undoing whichever deletes had
         ' already run.
-        trn.Rollback()
+        If trn IsNot Nothing Then trn.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
     Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click 'Back
@@ -230,14 +230,13 @@ ErrHand:
         Dim TotalPages As Integer = 0
         Dim CurrentPgNo As Integer
         retStr = ""
-        ' Each page takes up to 48 grid rows, because k runs from 0 to PgRows inclusive.
+        ' Each page takes up to 47 grid rows, because k runs from 0 to PgRows - 1.
         PgRows = 47
         If (DataGridView3.RowCount - 1) Mod PgRows = 0 Then
-            ' "/" gives a Double, which is rounded when assigned to Integer. With 100 rows, 99 /
-            ' 47 is about 2.11, plus 1 is about 3.11, stored as 3.
+            ' "/" divides evenly here. With 100 rows the Else branch gives 99 \ 47 + 1 = 3.
             TotalPages = (DataGridView3.RowCount - 1) / PgRows
         Else
-            TotalPages = (DataGridView3.RowCount - 1) / PgRows + 1
+            TotalPages = (DataGridView3.RowCount - 1) \ PgRows + 1
         End If
         ro = 0
         ' A single grid row gives 0 pages here, so at least one page is always produced.
@@ -245,7 +244,7 @@ ErrHand:
         For CurrentPgNo = 1 To TotalPages
             retStr = retStr & DayBookHeader(CurrentPgNo)
             With DataGridView3
-                For k = 0 To PgRows
+                For k = 0 To PgRows - 1
                     ' Field widths 11, 10, 29, 15 and 15 add up to the 80-column line used by the
                     ' header and footer.
                     If Trim(.Item(0, ro).Value) <> "" Then retStr = retStr & FT(1, Trim(.Item(0, ro).Value), 11) Else retStr = retStr & FT(11)
@@ -284,13 +283,14 @@ ErrHand:
             GroupControl8.Visible = True
         Else
             ' The same file is overwritten on every print.
-            Dim SW As New StreamWriter("C:\LBText.txt")
+            Dim PrintFile As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt")
+            Dim SW As New StreamWriter(PrintFile)
             SW.WriteLine(TextBox1.Text)
             SW.Close()
             Dim p As New Process
             p.StartInfo.FileName = "cmd.exe"
             ' Passes the file to the Windows print command in a hidden console.
-            p.StartInfo.Arguments = "/c print C:\LBText.txt"
+            p.StartInfo.Arguments = "/c print """ & PrintFile & """"
             p.StartInfo.UseShellExecute = False
             p.StartInfo.ErrorDialog = False
             p.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
@@ -384,10 +384,10 @@ ErrHand:
             Next
         End With
         ' After the loop j equals RowCount. The border therefore covers the header row, every data
-        ' row and one row more, across columns A to E only.
-        oRng = oSheet.Range("A" & i - 1, "E" & i - 1).Resize(j + 2)
+        ' row, across columns A to E only.
+        oRng = oSheet.Range("A" & i - 1, "E" & i - 1).Resize(j + 1)
         oRng.Borders.Weight = Excel.XlBorderWeight.xlThin
-        oRng = oSheet.Range("E2", "D2")
+        oRng = oSheet.Range("D" & i, "E" & i + j - 1)
         oRng.NumberFormat = "0.00"
         oRng = oSheet.Range("A1", "A1").Resize(, DataGridView3.ColumnCount - 1)
         oRng.EntireColumn.AutoFit()
