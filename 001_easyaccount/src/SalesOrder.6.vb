@@ -57,7 +57,7 @@ Partial Public Class SalesOrder
     ''' </summary>
     Private Function TotalCalc()
         If LoadingExData = False Then
-            Dim I As Byte = 0
+            Dim I As Integer = 0
             Dim TGrsAmt As Decimal = 0.0
             Dim TExAmt As Decimal = 0.0
             With DataGridView1
@@ -242,7 +242,6 @@ Partial Public Class SalesOrder
             End If
         Catch ex As Exception
             MsgBox(Err.Description + " - " + CStr(Err.Number))
-            System.Threading.Thread.CurrentThread.Abort()
         End Try
     End Sub
 
@@ -255,7 +254,8 @@ Partial Public Class SalesOrder
     ''' number.
     ''' </summary>
     Private Sub ComboBoxEdit1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.SelectedIndexChanged
-        DataReload(ComboBoxEdit1.Text, 0)
+        Dim SelRefno As Integer
+        If Integer.TryParse(ComboBoxEdit1.Text, SelRefno) Then DataReload(SelRefno, 0)
     End Sub
 
     ''' <summary>
