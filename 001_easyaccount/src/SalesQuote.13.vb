@@ -33,7 +33,6 @@ Partial Public Class SalesQuote
             End If
         Catch ex As Exception
             MsgBox(Err.Description + " - " + CStr(Err.Number))
-            Thread.CurrentThread.Abort()
         End Try
     End Sub
 
@@ -62,7 +61,6 @@ Partial Public Class SalesQuote
             End If
         Catch ex As Exception
             MsgBox(Err.Description + " - " + CStr(Err.Number))
-            Thread.CurrentThread.Abort()
         End Try
     End Sub
 
@@ -397,11 +395,10 @@ Partial Public Class SalesQuote
     End Sub
 
     ''' <summary>
-    ''' Returns the SalesProSub row count for the form's SalesBillID, or 0 when no row is read. The
-    ''' count goes into a Byte, so a count above 255 cannot be stored and raises an error.
+    ''' Returns the SalesProSub row count for the form's SalesBillID, or 0 when no row is read.
     ''' </summary>
-    Private Function GetSalesSubBillLine() As Byte
-        Dim SSBL As Byte
+    Private Function GetSalesSubBillLine() As Integer
+        Dim SSBL As Integer
         Dim connectionString As String = ConfigurationManager.AppSettings("MyConnectionString")
         Using conn As New SqlConnection(connectionString)
             conn.Open()
