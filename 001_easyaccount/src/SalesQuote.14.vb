@@ -317,14 +317,14 @@ Partial Public Class SalesQuote
                     ' Nothing is printed when CSInvUseDealerOpt is True.
                     If CSInvUseDealerOpt = False Then
                         ' If SalesBill.exe sits beside the application, the text bill is built and
-                        ' written to C:\SalesBill.txt. Otherwise the Crystal report is shown.
+                        ' written to SalesBill.txt in the temp folder. Otherwise the Crystal report is shown.
                         If Dir(My.Application.Info.DirectoryPath & "\" & "SalesBill.exe") <> "" Then
                             GroupControl11.Visible = True
                             GroupControl11.BringToFront()
                             GenerateSalesBill(DataGridView3.Item("billidcol", .CurrentRow.Index).Value)
                             GroupControl11.Size = New Size(915, 602)
                             GroupControl11.Location = New Point(0, 0)
-                            Dim sw As New System.IO.StreamWriter("C:\SalesBill.txt")
+                            Dim sw As New System.IO.StreamWriter(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "SalesBill.txt"))
                             sw.WriteLine(PStr)
                             sw.Close()
                         Else
@@ -425,7 +425,7 @@ Partial Public Class SalesQuote
         For Gl = 1 To TotalPages
             TChar = TChar & DayBookHeader(Gl)
             With DataGridView3
-                For Rl = 0 To Ch
+                For Rl = 0 To Ch - 1
                     If Trim(.Item(0, I).Value) <> "" Then
                         ' The column widths 11 + 10 + 29 + 15 + 15 add up to 80, the page width
                         ' used in DayBookHeader.
@@ -471,16 +471,17 @@ Partial Public Class SalesQuote
         Next
         TextBox1.Text = TChar
         ' The first call only shows the text. A call made while the panel is visible writes
-        ' C:\LBText.txt and sends it to the printer with the shell print command.
+        ' LBText.txt in the temp folder and sends it to the printer with the shell print command.
         If GroupControl8.Visible = False Then
             GroupControl8.Visible = True
         Else
-            Dim sw As New System.IO.StreamWriter("C:\LBText.txt")
+            Dim PrintFile As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt")
+            Dim sw As New System.IO.StreamWriter(PrintFile)
             sw.WriteLine(TextBox1.Text)
             sw.Close()
             Dim p As System.Diagnostics.Process = New System.Diagnostics.Process()
             p.StartInfo.FileName = "cmd.exe"
-            p.StartInfo.Arguments = "/c print C:\LBText.txt"
+            p.StartInfo.Arguments = "/c print """ & PrintFile & """"
             p.StartInfo.UseShellExecute = False
             p.StartInfo.ErrorDialog = False
             p.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
