@@ -75,9 +75,9 @@ Partial Public Class SalesQuote
         End With
         ' After the row loop, i equals RowCount. With 10 rows, the range starts at the header row
         ' 5 and spans 12 rows, ending at row 16.
-        oRng = oSheet.Range("A" & cellRowIndex - 1, "E" & cellRowIndex - 1).Resize(i + 2)
+        oRng = oSheet.Range("A" & cellRowIndex - 1, "E" & cellRowIndex - 1).Resize(i + 1)
         oRng.Borders.Weight = 2
-        oRng = oSheet.Range("E2", "D2") : oRng.NumberFormat = "0.00"
+        oRng = oSheet.Range("D" & cellRowIndex, "E" & cellRowIndex + i - 1) : oRng.NumberFormat = "0.00"
         oRng = oSheet.Range("A1", "A1").Resize(, DataGridView3.ColumnCount - 1) : oRng.EntireColumn.AutoFit()
         ' Excel is left open and handed to the user, so clearing the references below does not
         ' close the workbook.
@@ -320,12 +320,12 @@ L0:
     End Sub
 
     Private Sub SimpleButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton4.Click
-        ' Sends whatever C:\SalesBill.txt holds at that moment to the printer. The process is
+        ' Sends whatever SalesBill.txt in the temp folder holds at that moment to the printer. The process is
         ' started and never waited on.
         Dim PrintProc As New Process
         With PrintProc
             .StartInfo.FileName = "cmd.exe"
-            .StartInfo.Arguments = "/c print C:\SalesBill.txt"
+            .StartInfo.Arguments = "/c print """ & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "SalesBill.txt") & """"
             .StartInfo.UseShellExecute = False
             .StartInfo.ErrorDialog = False
             .StartInfo.WindowStyle = ProcessWindowStyle.Minimized
