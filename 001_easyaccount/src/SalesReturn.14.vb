@@ -168,8 +168,8 @@ Partial Public Class SalesReturn
         Exit Sub
 PROC_ERR:
         ' Rolls back whatever both transactions have done so far.
-        trans.Rollback()
-        Strans.Rollback()
+        If trans IsNot Nothing Then trans.Rollback()
+        If Strans IsNot Nothing Then Strans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
 
 
@@ -313,7 +313,6 @@ PROC_ERR:
             End If
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            Threading.Thread.CurrentThread.Abort()
         End Try
 
 
@@ -349,7 +348,6 @@ PROC_ERR:
             End If
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            Threading.Thread.CurrentThread.Abort()
         End Try
 
 
@@ -357,7 +355,8 @@ PROC_ERR:
 
     Private Sub ComboBoxEdit3_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit3.SelectedIndexChanged
 
-        DataReload(ComboBoxEdit3.Text, 0)
+        Dim SelRefno As Integer
+        If Integer.TryParse(ComboBoxEdit3.Text, SelRefno) Then DataReload(SelRefno, 0)
         DateEdit1.Focus()
 
     End Sub
