@@ -272,7 +272,7 @@ Partial Public Class SalesReturn
             PrintText += DayBookHeader(curpage)
             Dim cnt As Integer
             With DataGridView3
-                For cnt = 0 To RowPerPg
+                For cnt = 0 To RowPerPg - 1
                     ' Columns are read by position 0 to 4, so the grid's column order must follow
                     ' the captions DATE, BILL NO, DETAILS, SUB TOTAL, BILL AMOUNT printed in the
                     ' header.
@@ -318,18 +318,19 @@ Partial Public Class SalesReturn
         Next
         TextBox1.Text = PrintText
         ' The first call only shows the preview panel. Calling again while it is visible writes
-        ' the text to C:\LBText.txt, overwriting any earlier file, and hands it to the Windows
+        ' the text to LBText.txt in the temp folder, overwriting any earlier file, and hands it to the Windows
         ' print command through a hidden cmd.exe window.
         If GroupControl8.Visible = False Then
             GroupControl8.Visible = True
         Else
-            Dim sw As New System.IO.StreamWriter("C:\LBText.txt")
+            Dim PrintFile As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt")
+            Dim sw As New System.IO.StreamWriter(PrintFile)
             sw.WriteLine(TextBox1.Text)
             sw.Close()
 
             Dim process As New System.Diagnostics.Process
             process.StartInfo.FileName = "cmd.exe"
-            process.StartInfo.Arguments = "/c print C:\LBText.txt"
+            process.StartInfo.Arguments = "/c print """ & PrintFile & """"
             process.StartInfo.UseShellExecute = False
             process.StartInfo.ErrorDialog = False
             process.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
@@ -434,9 +435,9 @@ Partial Public Class SalesReturn
                 Next
             End With
             ' The border range is fixed to columns A to E, which matches five exported columns.
-            RejRange = m_objXLSheet.Range("A" & comadd - 1, "E" & comadd - 1).Resize(i + 2)
+            RejRange = m_objXLSheet.Range("A" & comadd - 1, "E" & comadd - 1).Resize(i + 1)
             RejRange.Borders.Weight = 2
-            RejRange = m_objXLSheet.Range("E2", "D2")
+            RejRange = m_objXLSheet.Range("D" & comadd, "E" & comadd + i - 1)
             RejRange.NumberFormat = "0.00"
             RejRange = m_objXLSheet.Range("A1", "A1").Resize(Type.Missing, DataGridView3.ColumnCount - 1)
             RejRange.EntireColumn.AutoFit()
