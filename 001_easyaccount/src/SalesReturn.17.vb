@@ -213,8 +213,6 @@ Partial Public Class SalesReturn
             End If
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            ' After the message the current thread is aborted.
-            System.Threading.Thread.CurrentThread.Abort()
         End Try
     End Sub
 
@@ -227,7 +225,8 @@ Partial Public Class SalesReturn
     ''' mode 1.
     ''' </summary>
     Private Sub ComboBoxEdit1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.SelectedIndexChanged
-        DataReload(ComboBoxEdit1.Text, 0)
+        Dim SelRefno As Integer
+        If Integer.TryParse(ComboBoxEdit1.Text, SelRefno) Then DataReload(SelRefno, 0)
         DateEdit1.Focus()
     End Sub
 
