@@ -80,7 +80,8 @@ Partial Public Class SalesReturn
             GroupControl11.Location = New Point(0, 0)
             Dim OutFile As StreamWriter
             'SalesReturn
-            OutFile = New StreamWriter("C:\SalesReturn.txt")
+            Dim PrintFile As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "SalesReturn.txt")
+            OutFile = New StreamWriter(PrintFile)
             OutFile.WriteLine(PStr)
             OutFile.Close()
 
@@ -90,7 +91,7 @@ Partial Public Class SalesReturn
                 myProcess.StartInfo.FileName = "cmd.exe"
                 ' Redirecting to prn sends the file's bytes, escape codes included, straight to
                 ' the printer device. The process is not waited on.
-                myProcess.StartInfo.Arguments = "/c type C:\SalesReturn.txt > prn"
+                myProcess.StartInfo.Arguments = "/c type """ & PrintFile & """ > prn"
                 myProcess.StartInfo.UseShellExecute = False
                 myProcess.StartInfo.ErrorDialog = False
                 myProcess.StartInfo.WindowStyle = ProcessWindowStyle.Minimized
