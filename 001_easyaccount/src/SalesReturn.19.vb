@@ -191,9 +191,9 @@ Partial Public Class SalesReturn
         With MyProcess
             .StartInfo.FileName = "cmd.exe"
             ' type copies the file byte for byte to the PRN device, so the escape codes reach the
-            ' printer unchanged. This handler does not write the file, so C:\SalesReturn.txt must
+            ' printer unchanged. This handler does not write the file, so SalesReturn.txt in the temp folder must
             ' already hold the slip.
-            .StartInfo.Arguments = "/c type C:\SalesReturn.txt > prn"
+            .StartInfo.Arguments = "/c type """ & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "SalesReturn.txt") & """ > prn"
             .StartInfo.UseShellExecute = False
             .StartInfo.ErrorDialog = False
             .StartInfo.WindowStyle = ProcessWindowStyle.Minimized
