@@ -103,7 +103,6 @@ Partial Public Class ServiceContract
             End If
         Catch ex As Exception
             MsgBox((Err.Description & " - " & Err.Number))
-            System.Threading.Thread.CurrentThread.Abort()
         End Try
     End Sub
 
@@ -127,7 +126,6 @@ Partial Public Class ServiceContract
             End If
         Catch ex As Exception
             MsgBox((Err.Description & " - " & Err.Number))
-            System.Threading.Thread.CurrentThread.Abort()
         End Try
     End Sub
 
@@ -221,7 +219,7 @@ Partial Public Class ServiceContract
                 GroupControl11.Location = New System.Drawing.Point(0, 0)
 
                 ' Overwrites the same file on every print.
-                Dim OUT As StreamWriter = New StreamWriter("C:\SalesBill.txt")
+                Dim OUT As StreamWriter = New StreamWriter(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "SalesBill.txt"))
                 OUT.WriteLine(PStr)
                 OUT.Close()
             ElseIf SalesPrintFormat = "Plain A4" Or SalesPrintFormat = "Report" Then
