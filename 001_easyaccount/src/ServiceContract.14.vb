@@ -7,10 +7,9 @@ Partial Public Class ServiceContract
 
     ''' <summary>
     ''' Counts the SerContractSub rows for the bill in the ServiceBillID field, so that field must
-    ''' be set first. COUNT always returns one row. The value is returned as a Byte, and CByte
-    ''' raises an OverflowException above 255.
+    ''' be set first. COUNT always returns one row.
     ''' </summary>
-    Private Function GetSalesSubBillLine() As Byte 'FIND EXISTING INVOICE Line Count
+    Private Function GetSalesSubBillLine() As Integer 'FIND EXISTING INVOICE Line Count
         Dim ConString As String = System.Configuration.ConfigurationManager.AppSettings("MyConnectionString") 'MAKE SURE OF ConnectionString NAME Exists in  config file (inside bin\Debug)
         GetSalesSubBillLine = 0
         Using ConInv As New SqlConnection(ConString)
@@ -23,7 +22,7 @@ Partial Public Class ServiceContract
             With LSDR
                 If .HasRows Then
                     .Read()
-                    GetSalesSubBillLine = CByte(LSDR("rcount"))
+                    GetSalesSubBillLine = CInt(LSDR("rcount"))
                 End If
             End With
         End Using
@@ -430,7 +429,7 @@ Partial Public Class ServiceContract
                         GenerateSalesBill(CInt(.Item("billidcol", .CurrentRow.Index).Value))
                         GroupControl11.Size = New System.Drawing.Size(915, 602)
                         GroupControl11.Location = New System.Drawing.Point(0, 0)
-                        Dim SW As New StreamWriter("C:\SalesBill.txt")
+                        Dim SW As New StreamWriter(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "SalesBill.txt"))
                         SW.WriteLine(PStr)
                         SW.Close()
                     ElseIf SalesPrintFormat = "Plain A4" Or SalesPrintFormat = "Report" Then
