@@ -21,7 +21,7 @@ Partial Public Class ServiceContract
         If (DataGridView3.RowCount - 1) Mod MaxRecords = 0 Then
             TotNoPg = (DataGridView3.RowCount - 1) \ MaxRecords
         Else
-            TotNoPg = CInt((DataGridView3.RowCount - 1) / MaxRecords + 1)
+            TotNoPg = (DataGridView3.RowCount - 1) \ MaxRecords + 1
         End If
 
         RwCt = 0
@@ -31,7 +31,7 @@ Partial Public Class ServiceContract
         For I As Integer = 1 To TotNoPg
             ST = ST + DayBookHeader(I)
             With DataGridView3
-                For J As Integer = 0 To MaxRecords
+                For J As Integer = 0 To MaxRecords - 1
                     ' Empty cells are padded to the same width as filled ones. Every line stays 11
                     ' + 10 + 29 + 15 + 15 = 80 characters, matching the 80-character rules in the
                     ' header.
@@ -88,16 +88,17 @@ Partial Public Class ServiceContract
         Next
         TextBox1.Text = ST
         ' The first call only shows the preview panel. A call while it is already visible writes
-        ' the text to C:\LBText.txt, replacing any earlier file, and hands it to the print
+        ' the text to LBText.txt in the temp folder, replacing any earlier file, and hands it to the print
         ' command.
         If GroupControl8.Visible = False Then
             GroupControl8.Visible = True
         Else
-            Dim sw As New StreamWriter("C:\LBText.txt")
+            Dim PrintFile As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt")
+            Dim sw As New StreamWriter(PrintFile)
             sw.WriteLine(TextBox1.Text)
             sw.Close()
 
-            Dim psi As New System.Diagnostics.ProcessStartInfo("cmd.exe", "/c print C:\LBText.txt")
+            Dim psi As New System.Diagnostics.ProcessStartInfo("cmd.exe", "/c print """ & PrintFile & """")
             psi.UseShellExecute = False
             psi.ErrorDialog = False
             psi.WindowStyle = ProcessWindowStyle.Hidden
@@ -163,9 +164,9 @@ Partial Public Class ServiceContract
         End With
 
         ' After the row loop RowCt equals the grid's row count, so this range starts on the header
-        ' row and spans RowCt + 2 rows. Borders and the number format use the fixed columns A to J
+        ' row and spans RowCt + 1 rows (the number format RowCt + 2). Borders and the number format use the fixed columns A to J
         ' and G to J whatever the grid width.
-        Rng = oWS.Range("A" & RowCount - 1, "J" & RowCount - 1).Resize(RowCt + 2)
+        Rng = oWS.Range("A" & RowCount - 1, "J" & RowCount - 1).Resize(RowCt + 1)
         Rng.Borders.Weight = 2
 
         Rng = oWS.Range("G" & RowCount - 1, "J" & RowCount - 1).Resize(RowCt + 2)
@@ -297,8 +298,8 @@ AfterShow:
         ToolStripButton1.PerformClick()
     End Sub
     Private Sub SimpleButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton4.Click
-        ' Prints whatever C:\SalesBill.txt currently holds. Nothing is written to the file here.
-        Dim psi As New System.Diagnostics.ProcessStartInfo("cmd.exe", "/c print C:\SalesBill.txt")
+        ' Prints whatever SalesBill.txt in the temp folder currently holds. Nothing is written to the file here.
+        Dim psi As New System.Diagnostics.ProcessStartInfo("cmd.exe", "/c print """ & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "SalesBill.txt") & """")
         psi.UseShellExecute = False
         psi.ErrorDialog = False
         psi.WindowStyle = ProcessWindowStyle.Minimized
@@ -462,8 +463,8 @@ AfterShow:
         End If
 
 AfterCheck:
-        SqlTra.Rollback()
-        SqlStockTrans.Rollback()
+        If SqlTra IsNot Nothing Then SqlTra.Rollback()
+        If SqlStockTrans IsNot Nothing Then SqlStockTrans.Rollback()
         If Err.Number <> 0 Then MsgBox(CStr(Err.Number) & " - " & Err.Description)
     End Sub
 
