@@ -80,7 +80,6 @@ Partial Public Class SubBill
             End If
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            System.Threading.Thread.CurrentThread.Abort()
         End Try
     End Sub
 
@@ -111,7 +110,6 @@ Partial Public Class SubBill
             End If
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            System.Threading.Thread.CurrentThread.Abort()
         End Try
     End Sub
 
@@ -293,7 +291,7 @@ Partial Public Class SubBill
         ' and a rollback below does not undo it.
         ReleaseSubInwardDC()
         If CheckedComboBoxEdit2.Properties.Items.Count > 0 Then
-            Dim i As Byte
+            Dim i As Integer
             Dim c As LedList
             For i = 0 To CheckedComboBoxEdit2.Properties.Items.Count - 1
                 If CheckedComboBoxEdit2.Properties.Items(i).CheckState = CheckState.Checked Then
@@ -320,7 +318,7 @@ Partial Public Class SubBill
         Cnone.Dispose()
         Exit Sub
 XP:
-        Trxct.Rollback()
+        If Trxct IsNot Nothing Then Trxct.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
