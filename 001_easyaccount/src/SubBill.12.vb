@@ -91,7 +91,7 @@ Partial Public Class SubBill
         MyTro.Commit() : MyTro = Nothing : cmd = Nothing : con.Close() : con.Dispose() : Return Nothing
 ' On any error the update is rolled back and the error number and text are shown.
 ErrLoop:
-        MyTro.Rollback()
+        If MyTro IsNot Nothing Then MyTro.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Function
 
@@ -225,13 +225,12 @@ ErrLoop:
         Dim PageNo As Integer = 0
         Dim FormatStr As String = ""
         RowPerPage = 47
-        ' The last grid row is the total row, so only RowCount - 1 rows are paged. "/" yields a
-        ' Double that is rounded on assignment to Integer; 50 data rows give 50/47 + 1, which
-        ' becomes 2 pages.
+        ' The last grid row is the total row, so only RowCount - 1 rows are paged. Whole pages
+        ' are counted with \ and one added; 50 data rows give 50 \ 47 + 1 = 2 pages.
         If (DataGridView3.RowCount - 1) Mod RowPerPage = 0 Then
             PageNo = (DataGridView3.RowCount - 1) / RowPerPage
         Else
-            PageNo = ((DataGridView3.RowCount - 1) / RowPerPage) + 1
+            PageNo = ((DataGridView3.RowCount - 1) \ RowPerPage) + 1
         End If
         Dim RowNo As Integer = 0
         ' An empty list still prints one page, holding the total row.
@@ -244,7 +243,7 @@ ErrLoop:
             With DataGridView3
                 ' Each page holds up to RowPerPage + 1 lines and stops early at the grid's last
                 ' row.
-                For j As Integer = 0 To RowPerPage
+                For j As Integer = 0 To RowPerPage - 1
                     ' The field widths 11 + 10 + 29 + 15 + 15 make the 80-column line used by the
                     ' header rules.
                     If Trim(.Item(0, RowNo).Value) <> "" Then FormatStr = FormatStr & FT(1, Trim(.Item(0, RowNo).Value), 11) Else FormatStr = FormatStr & FT(11)
@@ -271,12 +270,13 @@ ErrLoop:
         If GroupControl6.Visible = False Then
             GroupControl6.Visible = True
         Else
-            Dim objWriter As New System.IO.StreamWriter("C:\LBText.txt")
+            Dim PrintFile As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt")
+            Dim objWriter As New System.IO.StreamWriter(PrintFile)
             objWriter.WriteLine(TextBox1.Text)
             objWriter.Close()
             Dim proc As New Process
             proc.StartInfo.FileName = "cmd.exe"
-            proc.StartInfo.Arguments = "/c print C:\LBText.txt"
+            proc.StartInfo.Arguments = "/c print """ & PrintFile & """"
             proc.StartInfo.UseShellExecute = False
             proc.StartInfo.ErrorDialog = False
             proc.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
@@ -377,10 +377,10 @@ ErrLoop:
                 Next
             End With
             ' After the loop RowCount holds the grid's row count, so the bordered block starts at
-            ' the header row and runs past the data.
-            Range = .Range("A" & (Row - 1), "E" & Row - 1).Resize(RowCount + 2)
+            ' the header row and ends with the data.
+            Range = .Range("A" & (Row - 1), "E" & Row - 1).Resize(RowCount + 1)
             Range.Borders.Weight = Microsoft.Office.Interop.Excel.XlBorderWeight.xlMedium
-            Range = .Range("E2", "D2")
+            Range = .Range("D" & Row, "E" & Row + RowCount - 1)
             Range.NumberFormat = "0.00"
             Range = .Range("A1", "A1").Resize(, DataGridView3.ColumnCount - 1)
             Range.EntireColumn.AutoFit()
