@@ -213,7 +213,7 @@ Partial Public Class SubBill
     ''' </summary>
     Private Function TotalCalc()
         If DataLoad = False Then
-            Dim i As Byte = 0
+            Dim i As Integer = 0
             Dim TotalAmt As Decimal = 0.0
             Dim PMAmt As Decimal = 0.0
             'Amount
@@ -370,7 +370,6 @@ Partial Public Class SubBill
             End If
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            Threading.Thread.CurrentThread.Abort()
         End Try
     End Sub
 
@@ -380,6 +379,7 @@ Partial Public Class SubBill
 
     Private Sub ComboBoxEdit1_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ComboBoxEdit1.SelectedIndexChanged
         ' The chosen bill number, as listed in descending order on click.
-        DataReload(Me.ComboBoxEdit1.Text)
+        Dim SelRefno As Integer
+        If Integer.TryParse(Me.ComboBoxEdit1.Text, SelRefno) Then DataReload(SelRefno)
     End Sub
 End Class
