@@ -208,7 +208,7 @@ Public Class SubBillDueList
 
         ' Relies on i still holding RowCount after the row loop. Column G and column D below
         ' assume the seven grid columns in designer order, with Bill Amount fourth.
-        xlRng = xlSheet.Range("A" & r - 1, "G" & r - 1).Resize(i + 2, )
+        xlRng = xlSheet.Range("A" & r - 1, "G" & r - 1).Resize(i + 1, )
         xlRng.Borders.Weight = Excel.XlBorderWeight.xlThin
 
         xlRng = xlSheet.Range("D" & r - 1, "D" & r - 1).Resize(i + 2, )
@@ -248,7 +248,7 @@ Public Class SubBillDueList
         If (DGV.RowCount - 1) Mod PgSiz = 0 Then
             NumPg = (DGV.RowCount - 1) / PgSiz
         Else
-            NumPg = CInt(((DGV.RowCount - 1) / PgSiz) + 1)
+            NumPg = CInt(((DGV.RowCount - 1) \ PgSiz) + 1)
         End If
 
         i = 0
@@ -260,7 +260,7 @@ Public Class SubBillDueList
             With DGV
                 ' i is not reset per page; it carries on from the previous page and the Exit For
                 ' below ends the page at the last grid row.
-                For p = 0 To PgSiz
+                For p = 0 To PgSiz - 1
                     If Trim(.Item(0, i).Value) <> "" Then
                         CurRow = CurRow & FT(2, Trim(.Item(0, i).Value), 11)
                     Else
@@ -361,13 +361,14 @@ Public Class SubBillDueList
     Private Sub ToolStripButton6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton6.Click
         ' Always writes the same fixed path, overwriting the previous report, then sends it with
         ' the shell print command in a hidden window without waiting for it.
-        Dim myWriter As New System.IO.StreamWriter("C:\LBText.txt")
+        Dim PrintFile As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt")
+        Dim myWriter As New System.IO.StreamWriter(PrintFile)
         myWriter.WriteLine(Me.TextBox1.Text)
         myWriter.Close()
 
         Dim myProcess As New Process()
         myProcess.StartInfo.FileName = "cmd.exe"
-        myProcess.StartInfo.Arguments = "/c print C:\LBText.txt"
+        myProcess.StartInfo.Arguments = "/c print """ & PrintFile & """"
         myProcess.StartInfo.UseShellExecute = False
         myProcess.StartInfo.ErrorDialog = False
         myProcess.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
