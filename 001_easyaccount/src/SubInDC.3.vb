@@ -39,7 +39,7 @@ Partial Public Class SubInDC
         End If
     End Sub
     Private Sub ItemMasterDataGridView_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DGVItemMaster.KeyDown
-        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
+        If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab) AndAlso DGVItemMaster.CurrentRow IsNot Nothing Then
             ' Index 2 fills the order number and id from the lookup; index 3 fills the item and
             ' unit details.
             If ItemMasterGridIDX = 2 Then
@@ -269,7 +269,6 @@ Partial Public Class SubInDC
             End If
         Catch ex As Exception
             MsgBox(Err.Description + " - " + CStr(Err.Number))
-            Threading.Thread.CurrentThread.Abort()
         End Try
     End Sub
     Private Sub ComboBoxEdit1_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.GotFocus
