@@ -23,7 +23,7 @@ Partial Public Class SubInDC
         If (DataGridView3.RowCount - 1) Mod TotRowNo = 0 Then
             i = (DataGridView3.RowCount - 1) / TotRowNo
         Else
-            i = ((DataGridView3.RowCount - 1) / TotRowNo) + 1
+            i = ((DataGridView3.RowCount - 1) \ TotRowNo) + 1
         End If
         j = 0
 
@@ -33,9 +33,9 @@ Partial Public Class SubInDC
         For PgNumber = 1 To i
             DayBook = DayBook & DayBookHeader(PgNumber)
             With DataGridView3
-                ' Each page takes up to 48 lines (0 to 47). j is not reset, so each page continues
+                ' Each page takes up to 47 lines (0 to 46). j is not reset, so each page continues
                 ' from the row where the previous page stopped.
-                For RowIdx = 0 To TotRowNo
+                For RowIdx = 0 To TotRowNo - 1
                     If Trim(.Item(0, j).Value) <> "" Then
                         ' The column widths are 11, 8, 30, 8, 10 and 12, which total 79 and fit
                         ' inside the 80-column rule lines.
@@ -92,14 +92,15 @@ Partial Public Class SubInDC
             GroupControl4.Visible = True
         Else
             ' The file is written to a fixed path and overwritten on every print.
-            Dim sw As New StreamWriter("C:\LBText.txt")
+            Dim PrintFile As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt")
+            Dim sw As New StreamWriter(PrintFile)
             sw.WriteLine(TextBox1.Text)
             sw.Close()
             Dim prc As New Process()
             prc.StartInfo.FileName = "cmd.exe"
             ' The DOS print command sends the file to the print device. Start returns without
             ' waiting for it to finish.
-            prc.StartInfo.Arguments = "/c print C:\LBText.txt"
+            prc.StartInfo.Arguments = "/c print """ & PrintFile & """"
             prc.StartInfo.UseShellExecute = False
             prc.StartInfo.ErrorDialog = False
             prc.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
@@ -193,11 +194,11 @@ Partial Public Class SubInDC
                     Next ColIDX
                 Next RowIDX
             End With
-            ' After the loop RowIDX equals RowCount, so the border covers the header row, every
-            ' data row and one extra row. For example, 10 grid rows put the header on row 5 and
-            ' data on rows 6–15, and the border spans rows 5–16. The border always spans columns A
+            ' After the loop RowIDX equals RowCount, so the border covers the header row and every
+            ' data row. For example, 10 grid rows put the header on row 5 and
+            ' data on rows 6–15, and the border spans rows 5–15. The border always spans columns A
             ' to F, whatever the column count.
-            Xlrange = .Range("A" & i - 1, "F" & i - 1).Resize(RowIDX + 2)
+            Xlrange = .Range("A" & i - 1, "F" & i - 1).Resize(RowIDX + 1)
             Xlrange.Borders.Weight = 2 'xlThin
             Xlrange = .Range("E2", "D2")
             Xlrange.NumberFormat = "0.00"
