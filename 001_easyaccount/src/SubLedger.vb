@@ -40,6 +40,9 @@ Public Class SubLedger
         ' InitializeComponent reattaches the Handles clauses, and LoadSettings then resets dates,
         ' party list and grid.
         Me.components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         Me.InitializeComponent()
         LoadSettings()
@@ -408,7 +411,7 @@ Public Class SubLedger
     Private Sub SimpleButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton1.Click
         Dim myProcess As New Process
         myProcess.StartInfo.FileName = "cmd.exe"
-        myProcess.StartInfo.Arguments = "/c print C:\LBText.txt"
+        myProcess.StartInfo.Arguments = "/c print """ & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt") & """"
         myProcess.StartInfo.UseShellExecute = False
         myProcess.StartInfo.ErrorDialog = False
         myProcess.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
@@ -518,7 +521,7 @@ Public Class SubLedger
 
         ' Overwrites the same fixed file every time. SimpleButton1 prints this file, so Print in
         ' the panel only sends the text from the last PrintLedgerBook call.
-        Dim file As New StreamWriter("C:\LBText.txt")
+        Dim file As New StreamWriter(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt"))
         file.WriteLine(Me.TextBox1.Text)
         file.Close()
 
