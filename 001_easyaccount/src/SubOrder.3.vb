@@ -219,7 +219,6 @@ Partial Public Class SubOrder
             End If
         Catch ex As Exception
             MsgBox(Err.Description + " - " + CStr(Err.Number))
-            Threading.Thread.CurrentThread.Abort()
         End Try
     End Sub
     Private Sub ComboBoxEdit1_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.GotFocus
@@ -227,9 +226,9 @@ Partial Public Class SubOrder
     End Sub
 
     Private Sub ComboBoxEdit1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.SelectedIndexChanged
-        ' The combo text is converted to Int32 for the call. CallFrom 0 looks the order up by its
-        ' number.
-        DataReload(ComboBoxEdit1.Text, 0)
+        ' CallFrom 0 looks the order up by its number.
+        Dim SelRefno As Integer
+        If Integer.TryParse(ComboBoxEdit1.Text, SelRefno) Then DataReload(SelRefno, 0)
     End Sub
     ''' <summary>
     ''' CallFrom 0 finds the order by suborderno and 1 finds it by SubOrderID, both limited to the
