@@ -46,7 +46,7 @@ Partial Public Class SubOrder
 
             PrintDataStr = PrintDataStr & DayBookHeader(k)
             With DataGridView3
-                For i As Integer = 0 To PgLnCnt
+                For i As Integer = 0 To PgLnCnt - 1
 
                     ' The field widths 11, 8, 30, 8, 10 and 12 add to 79, inside the 80-column
                     ' rule lines.
@@ -115,13 +115,14 @@ Partial Public Class SubOrder
 
             ' The same file is overwritten on every print and handed to the shell's print command;
             ' the process is started and not waited on.
-            Dim sw As New StreamWriter("C:\LBText.txt")
+            Dim PrintFile As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt")
+            Dim sw As New StreamWriter(PrintFile)
             sw.WriteLine(TextBox1.Text)
             sw.Close()
             Dim pro As New Process
             With pro
                 .StartInfo.FileName = "cmd.exe"
-                .StartInfo.Arguments = "/c print C:\LBText.txt"
+                .StartInfo.Arguments = "/c print """ & PrintFile & """"
                 .StartInfo.UseShellExecute = False
                 .StartInfo.ErrorDialog = False
                 .StartInfo.WindowStyle = ProcessWindowStyle.Hidden
@@ -231,8 +232,8 @@ Partial Public Class SubOrder
             Next
         End With
         ' After the loop rowno equals RowCount, so the bordered block starts at the header row and
-        ' is RowCount + 2 rows tall, columns A to E.
-        With xlWs.Range("A" & RowNumber - 1, "E" & RowNumber - 1).Resize(rowno + 2)
+        ' is RowCount + 1 rows tall, columns A to E.
+        With xlWs.Range("A" & RowNumber - 1, "E" & RowNumber - 1).Resize(rowno + 1)
             .Borders.Weight = 2
         End With
         With xlWs.Range("E2", "D2")
