@@ -71,7 +71,7 @@ Partial Public Class SubOutDC
     End Sub
     Private Sub ItemMasterDataGridView_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DGVItemMaster.KeyDown
 
-        If (e.KeyCode = Keys.Enter) Or (e.KeyCode = Keys.Tab) Then
+        If ((e.KeyCode = Keys.Enter) Or (e.KeyCode = Keys.Tab)) AndAlso DGVItemMaster.CurrentRow IsNot Nothing Then
             ' 1 means the grid was opened from the item code box, and only the code is copied. 2
             ' runs the full item selection with the duplicate check, stock and unit lookup.
             If ItemMasterGridIDX = 1 Then
@@ -86,7 +86,7 @@ Partial Public Class SubOutDC
                 DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = Me.DGVItemMaster.Item("ItemCodeCol1", DGVItemMaster.CurrentRow.Index).Value
                 DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = Me.DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
                 If DataGridView1.CurrentRow.Index > 0 Then
-                    For J As Byte = 0 To DataGridView1.RowCount - 1
+                    For J As Integer = 0 To DataGridView1.RowCount - 1
                         ' Rows are compared by position on columns 0 and 1. Index J is the row
                         ' itself, so the current row is skipped. The check runs only when the
                         ' current row is not the first one.
@@ -302,7 +302,6 @@ Partial Public Class SubOutDC
             End If
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            Threading.Thread.CurrentThread.Abort()
         End Try
     End Sub
 
