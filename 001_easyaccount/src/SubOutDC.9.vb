@@ -112,7 +112,8 @@ Partial Public Class SubOutDC
 10:
         ' Both transactions are rolled back here, so a failure in either database leaves both
         ' unchanged up to the commit.
-        MyTrans.Rollback() : MyStkTrans.Rollback()
+        If MyTrans IsNot Nothing Then MyTrans.Rollback()
+        If MyStkTrans IsNot Nothing Then MyStkTrans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
 
     End Sub
@@ -347,7 +348,7 @@ Partial Public Class SubOutDC
 
             With DataGridView3
 
-                For j As Integer = 0 To RecordsPerPage
+                For j As Integer = 0 To RecordsPerPage - 1
                     'Column - 1
                     If Trim(.Item(0, r).Value) <> "" Then
                         ' The column widths 11, 8, 30, 8, 10 and 12 add up to 79, which fits
@@ -418,13 +419,13 @@ Partial Public Class SubOutDC
         Dim strText As String = TextBox1.Text
         ' The text is written to a fixed file and handed to the shell print command in a hidden
         ' window.
-        Dim strfile As String = "C:\LBText.txt"
+        Dim strfile As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt")
         Dim writer As New StreamWriter(strfile)
         writer.WriteLine(strText)
         writer.Close()
         Dim proc As New Process
         proc.StartInfo.FileName = "cmd.exe"
-        proc.StartInfo.Arguments = "/c print C:\LBText.txt"
+        proc.StartInfo.Arguments = "/c print """ & strfile & """"
         proc.StartInfo.UseShellExecute = False
         proc.StartInfo.ErrorDialog = False
         proc.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
