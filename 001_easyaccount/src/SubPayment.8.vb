@@ -27,7 +27,7 @@ Partial Public Class SubPayment
         If (Me.DataGridView3.RowCount - 1) Mod cntRowsInGroup = 0 Then
             PageNo = (Me.DataGridView3.RowCount - 1) / cntRowsInGroup
         Else
-            PageNo = (Me.DataGridView3.RowCount - 1) / cntRowsInGroup + 1
+            PageNo = (Me.DataGridView3.RowCount - 1) \ cntRowsInGroup + 1
         End If
 
         ' Despite its name, this is the grid row index. It is not reset per page, so each page
@@ -38,7 +38,7 @@ Partial Public Class SubPayment
             PgPrint = PgPrint & DayBookHeader(cntPg)
 
             With DataGridView3
-                For cntRow = 0 To cntRowsInGroup
+                For cntRow = 0 To cntRowsInGroup - 1
                     ' A blank cell still emits its full width, which keeps later columns aligned.
                     ' The last arguments 11, 10, 29, 15 and 15 add up to 80, the width of the rule
                     ' lines.
@@ -99,12 +99,13 @@ Partial Public Class SubPayment
         Else
             ' Overwrites the same fixed file each time, then hands it to the shell "print" command
             ' in a hidden window.
-            Dim writer As New System.IO.StreamWriter("C:\LBText.txt")
+            Dim PrintFile As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt")
+            Dim writer As New System.IO.StreamWriter(PrintFile)
             writer.WriteLine(TextBox1.Text)
             writer.Close()
             Dim Prc As New Process()
             Prc.StartInfo.FileName = "cmd.exe"
-            Prc.StartInfo.Arguments = "/c print C:\LBText.txt"
+            Prc.StartInfo.Arguments = "/c print """ & PrintFile & """"
             Prc.StartInfo.UseShellExecute = False
             Prc.StartInfo.ErrorDialog = False
             Prc.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
@@ -224,11 +225,11 @@ Partial Public Class SubPayment
         End With
 
         ' After the loop, j equals the grid row count. The bordered block starts on the header row
-        ' and is j + 2 rows tall. Its width is fixed at columns A to F, not taken from the grid.
-        xlrange = wSheet.Range("A" & RowCount - 1, "F" & RowCount - 1).Resize(j + 2)
+        ' and is j + 1 rows tall. Its width is fixed at columns A to F, not taken from the grid.
+        xlrange = wSheet.Range("A" & RowCount - 1, "F" & RowCount - 1).Resize(j + 1)
         xlrange.Borders.Weight = 2
 
-        xlrange = wSheet.Range("C2", "C2")
+        xlrange = wSheet.Range("C" & RowCount, "C" & RowCount + j - 1)
         xlrange.NumberFormat = "0.00"
 
         xlrange = wSheet.Range("A1", "A1").Resize(, DataGridView3.ColumnCount - 1)
