@@ -170,7 +170,6 @@ Public Class TCSCategory
 
                 Catch ex As Exception
                     MsgBox(Err.Description & " - " & Err.Number, MsgBoxStyle.OkOnly)
-                    Threading.Thread.CurrentThread.Abort()
                 End Try
             End If
         End If
@@ -196,6 +195,9 @@ Public Class TCSCategory
         ' The form is rebuilt from scratch. Components and controls are dropped and
         ' InitializeComponent creates new ones, including new table adapters and a new dataset.
         components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         InitializeComponent()
         ' The adapters are new objects after InitializeComponent, so their connection strings must
@@ -417,7 +419,7 @@ Public Class TCSCategory
         ToolStripButton1.PerformClick()
         Exit Sub
 L0:
-        trans.Rollback()
+        If trans IsNot Nothing Then trans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -462,7 +464,7 @@ L0:
         ToolStripButton1.PerformClick()
         Exit Sub
 L0:
-        trans.Rollback()
+        If trans IsNot Nothing Then trans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -533,7 +535,6 @@ L0:
 
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number, MsgBoxStyle.OkOnly)
-            Threading.Thread.CurrentThread.Abort()
         End Try
     End Sub
 
