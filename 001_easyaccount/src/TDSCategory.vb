@@ -180,7 +180,6 @@ Public Class TDSCategory
                     End If
                 Catch ex As Exception
                     MsgBox(Err.Description & " - " & Err.Number)
-                    System.Threading.Thread.CurrentThread.Abort()
                 End Try
             End If
 
@@ -214,6 +213,9 @@ Public Class TDSCategory
     ''' </summary>
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         Me.InitializeComponent()
         Me.TATDSCatQuery.Connection.ConnectionString = System.Configuration.ConfigurationManager.AppSettings("MyConnectionString")
@@ -458,7 +460,7 @@ Public Class TDSCategory
         Me.ToolStripButton1.PerformClick()
         Exit Sub
 L0:
-        CMDTRANS.Rollback()
+        If CMDTRANS IsNot Nothing Then CMDTRANS.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -510,7 +512,7 @@ L0:
         ToolStripButton1.PerformClick()
         Exit Sub
 L0:
-        CMDTRANS.Rollback()
+        If CMDTRANS IsNot Nothing Then CMDTRANS.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
