@@ -357,7 +357,6 @@ err1:
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
             MessageBox.Show("CONTRA Entry Not Found in this Number...!!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            Threading.Thread.CurrentThread.Abort()
         End Try
         Return Nothing
     End Function
