@@ -45,7 +45,6 @@ Public Class UnitMaster
             End With
         Catch ex As SqlException
             MessageBox.Show("UNIT NAME NOT FOUND...!!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-            Thread.CurrentThread.Abort()
 
         End Try
 
@@ -74,6 +73,9 @@ Public Class UnitMaster
         ' Resets the whole screen by rebuilding it from the designer code. All fields return to
         ' their design values: type "Single", unit count "0", decimal places "0".
         Me.components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         InitializeComponent()
         ' InitializeComponent creates a new table adapter, so the connection string has to be set
@@ -432,7 +434,7 @@ Public Class UnitMaster
     End Sub
 
     Private Sub TextEdit1_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TextEdit1.Validating
-        If DataGridView2.RowCount < 0 Or Trim(TextEdit1.Text) = "" Then
+        If DataGridView2.RowCount <= 0 Or Trim(TextEdit1.Text) = "" Then
             e.Cancel = True
             TextEdit1.Focus()
         End If
@@ -591,7 +593,7 @@ Public Class UnitMaster
 
 ' Any runtime error after the transaction starts jumps here. The update and the insert are then
 ' undone together.
-L0:     trans.Rollback()
+L0:     If trans IsNot Nothing Then trans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -638,7 +640,7 @@ L0:     trans.Rollback()
         ToolStripButton1.PerformClick()
         Exit Sub
 
-L0:     trans.Rollback()
+L0:     If trans IsNot Nothing Then trans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
 
     End Sub
