@@ -91,7 +91,7 @@ Partial Public Class WarrentyDelivery
         ToolStripButton1.PerformClick()
         Exit Sub
 Box:
-        SQLTrans.Rollback()
+        If SQLTrans IsNot Nothing Then SQLTrans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -128,7 +128,6 @@ Box:
             End If
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            Threading.Thread.CurrentThread.Abort()
         End Try
     End Sub
 
@@ -159,7 +158,6 @@ Box:
             End If
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            Threading.Thread.CurrentThread.Abort()
         End Try
     End Sub
 
@@ -170,8 +168,9 @@ Box:
     End Sub
 
     Private Sub ComboBoxEdit3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit3.SelectedIndexChanged
-        ' The chosen reference text is converted with CInt, so it must be a whole number.
-        DataReload(CInt(ComboBoxEdit3.Text), 0)
+        ' Only text that holds a whole number loads anything.
+        Dim SelRefno As Integer
+        If Integer.TryParse(ComboBoxEdit3.Text, SelRefno) Then DataReload(SelRefno, 0)
         DateEdit1.Focus()
     End Sub
 
@@ -381,7 +380,7 @@ Box:
             LedgerBook = LedgerBook & DayBookHeader(r)
             With DataGridView3
 
-                For i = 0 To PgLen
+                For i = 0 To PgLen - 1
                     ' PageNos is the running row index across all pages, not a page count. It is
                     ' never reset between pages.
                     If Trim(.Item(0, PageNos).Value) <> "" Then
@@ -433,12 +432,13 @@ Box:
         TextBox1.Text = LedgerBook
 
         ' The first call only shows the preview panel. A call while the panel is visible writes
-        ' the text to C:\LBText.txt, overwriting it, and sends that file to the print command. The
+        ' the text to LBText.txt in the temp folder, overwriting it, and sends that file to the print command. The
         ' process is started but not waited on.
         If GroupControl8.Visible = False Then
             GroupControl8.Visible = True
         Else
-            Dim tw As New StreamWriter("C:\LBText.txt")
+            Dim PrintFile As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt")
+            Dim tw As New StreamWriter(PrintFile)
 
 
             tw.WriteLine(TextBox1.Text)
@@ -446,7 +446,7 @@ Box:
 
             Dim p As Process = New Process
             p.StartInfo.FileName = "cmd.exe"
-            p.StartInfo.Arguments = "/c print C:\LBText.txt"
+            p.StartInfo.Arguments = "/c print """ & PrintFile & """"
             p.StartInfo.UseShellExecute = False
             p.StartInfo.ErrorDialog = False
             p.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
