@@ -71,9 +71,9 @@ Partial Public Class WarrentyDelivery
         End With
 
         ' After the loop, i equals RowCount, so the border block starts at the header row and
-        ' spans RowCount + 2 rows in columns A to E. With 10 rows and headers on row 5, that is
-        ' A5:E16.
-        oXlRange = oXlSheet.Range("A" & rCnt - 1, "E" & rCnt - 1).Resize(i + 2)
+        ' spans RowCount + 1 rows in columns A to E. With 10 rows and headers on row 5, that is
+        ' A5:E15.
+        oXlRange = oXlSheet.Range("A" & rCnt - 1, "E" & rCnt - 1).Resize(i + 1)
         oXlRange.Borders.Weight = Excel.XlBorderWeight.xlThin
         oXlRange = oXlSheet.Range("E2", "D2")
         oXlRange.NumberFormat = "0.00"
@@ -148,7 +148,6 @@ Partial Public Class WarrentyDelivery
 
         Catch ex As Exception
             MsgBox(Err.Description + " - " + CStr(Err.Number))
-            Threading.Thread.CurrentThread.Abort()
         End Try
     End Sub
 
@@ -158,7 +157,8 @@ Partial Public Class WarrentyDelivery
 
     Private Sub ComboBoxEdit1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.SelectedIndexChanged
         ' Picking a reference number reloads that delivery and returns focus to the date.
-        DataReload(ComboBoxEdit1.Text, 0)
+        Dim SelRefno As Integer
+        If Integer.TryParse(ComboBoxEdit1.Text, SelRefno) Then DataReload(SelRefno, 0)
         DateEdit1.Focus()
     End Sub
 
