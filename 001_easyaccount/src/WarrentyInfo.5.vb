@@ -227,7 +227,7 @@ Partial Public Class WarrentyInfo
         ToolStripButton1.PerformClick()
         Exit Sub
 A1:
-        mytrans.Rollback()
+        If mytrans IsNot Nothing Then mytrans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -275,7 +275,7 @@ A1:
         ToolStripButton1.PerformClick()
         Exit Sub
 A1:
-        mytrans.Rollback()
+        If mytrans IsNot Nothing Then mytrans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -309,7 +309,6 @@ A1:
             End If
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            Threading.Thread.CurrentThread.Abort()
         End Try
 
     End Sub
