@@ -33,11 +33,11 @@ Partial Public Class WarrentyInfo
             End If
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            Threading.Thread.CurrentThread.Abort()
         End Try
     End Sub
     Private Sub ComboBoxEdit3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit3.SelectedIndexChanged
-        DataReload(ComboBoxEdit3.Text, 0)
+        Dim SelRefno As Integer
+        If Integer.TryParse(ComboBoxEdit3.Text, SelRefno) Then DataReload(SelRefno, 0)
         DateEdit1.Focus()
     End Sub
     Private Sub TextEdit1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit1.KeyDown
@@ -213,7 +213,7 @@ Partial Public Class WarrentyInfo
         If (DataGridView3.RowCount - 1) Mod j = 0 Then
             PageCount = (DataGridView3.RowCount - 1) / j
         Else
-            PageCount = ((DataGridView3.RowCount - 1) / j) + 1
+            PageCount = ((DataGridView3.RowCount - 1) \ j) + 1
         End If
         Dim CurRowCount As Integer = 0
         ' Guarantees at least one header and one footer in the output.
@@ -221,7 +221,7 @@ Partial Public Class WarrentyInfo
         For i = 1 To PageCount
             sn = sn & DayBookHeader(i) 'fetch header and add in sn
             With DataGridView3
-                For j = 0 To 47
+                For j = 0 To 46
                     ' Trim turns a Nothing cell into "", so an empty cell still gets blank padding
                     ' of the same width and the columns stay aligned. The widths 11 + 10 + 28 + 15
                     ' + 15 make a 79-character line inside the 80-column page.
@@ -275,12 +275,13 @@ Partial Public Class WarrentyInfo
         If GroupControl8.Visible = False Then
             GroupControl8.Visible = True
         Else
-            Dim s As New StreamWriter("C:\LBText.txt")
+            Dim PrintFile As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt")
+            Dim s As New StreamWriter(PrintFile)
             s.WriteLine(TextBox1.Text)
             s.Close()
             Dim newProc As New Process()
             newProc.StartInfo.FileName = "cmd.exe"
-            newProc.StartInfo.Arguments = "/c print C:\LBText.txt"
+            newProc.StartInfo.Arguments = "/c print """ & PrintFile & """"
             newProc.StartInfo.UseShellExecute = False
             newProc.StartInfo.ErrorDialog = False
             newProc.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
@@ -380,7 +381,7 @@ Partial Public Class WarrentyInfo
             Next
         Next
         'set outer boarder
-        rng = xl.Range("A" & currow - 1, "E" & currow - 1).Resize(i + 2)
+        rng = xl.Range("A" & currow - 1, "E" & currow - 1).Resize(i + 1)
         rng.Borders.Weight = Microsoft.Office.Interop.Excel.XlBorderWeight.xlThin
         'set NumberFormat
         rng = xl.Range("E2", "D2")
