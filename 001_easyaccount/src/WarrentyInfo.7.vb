@@ -159,7 +159,7 @@ Partial Public Class WarrentyInfo
 PRIVERR:
         ' A failure during the update loop rolls back every update made so far, so no partial set
         ' of bills stays marked.
-        msqltrans.Rollback()
+        If msqltrans IsNot Nothing Then msqltrans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -353,7 +353,6 @@ PRIVERR:
             End If
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            System.Threading.Thread.CurrentThread.Abort()
         End Try
     End Sub
 
@@ -363,7 +362,8 @@ PRIVERR:
 
     Private Sub ComboBoxEdit1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.SelectedIndexChanged
         ' DataReload gets the claim text with 0 here, and a bill id with 1 from DataGridView3.
-        Call DataReload(ComboBoxEdit1.Text, 0)
+        Dim SelRefno As Integer
+        If Integer.TryParse(ComboBoxEdit1.Text, SelRefno) Then Call DataReload(SelRefno, 0)
         DateEdit1.Focus()
     End Sub
 
