@@ -110,7 +110,6 @@ line:
             End If
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            Thread.CurrentThread.Abort()
         End Try
     End Sub
 
@@ -138,7 +137,6 @@ line:
             End If
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            Thread.CurrentThread.Abort()
         End Try
     End Sub
 
@@ -151,9 +149,9 @@ line:
     End Sub
 
     Private Sub ComboBoxEdit3_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit3.SelectedIndexChanged
-        ' The selected receipt number goes through CInt, so the list must hold numeric
-        ' ReceiveRefNo values.
-        Call Me.DataReload(CInt(Me.ComboBoxEdit3.Text), 0)
+        ' Only a numeric ReceiveRefNo from the list loads a receipt.
+        Dim SelRefno As Integer
+        If Integer.TryParse(Me.ComboBoxEdit3.Text, SelRefno) Then Call Me.DataReload(SelRefno, 0)
         DateEdit1.Focus()
     End Sub
 
@@ -342,7 +340,7 @@ line:
         For page As Integer = 1 To PgLimit
             SalesReport = SalesReport & DayBookHeader(page)
             With DataGridView3
-                For counter As Integer = 0 To K
+                For counter As Integer = 0 To K - 1
                     If Trim(CStr(.Item(0, ll).Value)) <> "" Then
                         SalesReport = SalesReport & FT(1, Trim(CStr(.Item(0, ll).Value)), 11)
                     Else
@@ -387,18 +385,19 @@ line:
         Next
         Me.TextBox1.Text = SalesReport
         ' The first call only opens the preview panel. A call made while the preview is visible
-        ' writes the same text to C:\LBText.txt and passes that file to the cmd print command.
+        ' writes the same text to LBText.txt in the temp folder and passes that file to the cmd print command.
         If GroupControl8.Visible = False Then
             GroupControl8.Visible = True
         Else
             Dim File As StreamWriter
-            File = New StreamWriter("C:\LBText.txt")
+            Dim PrintFile As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt")
+            File = New StreamWriter(PrintFile)
             File.WriteLine(Me.TextBox1.Text)
             File.Close()
 
             Dim P As New Process()
             P.StartInfo.FileName = "cmd.exe"
-            P.StartInfo.Arguments = "/c print C:\LBText.txt"
+            P.StartInfo.Arguments = "/c print """ & PrintFile & """"
             P.StartInfo.UseShellExecute = False
             P.StartInfo.ErrorDialog = False
             P.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
