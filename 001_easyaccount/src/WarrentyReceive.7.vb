@@ -70,9 +70,9 @@ Partial Public Class WarrentyReceive
         End With
 
         ' After the For loop r equals RowCount, so the border block starts at the header row and
-        ' spans RowCount + 2 rows, always in columns A to E. With headers on row 5 and 3 data rows
-        ' that is A5:E9.
-        cell = ExlWkSht.Range("A" & RowIncrement - 1, "E" & RowIncrement - 1).Resize(r + 2)
+        ' spans RowCount + 1 rows, always in columns A to E. With headers on row 5 and 3 data rows
+        ' that is A5:E8.
+        cell = ExlWkSht.Range("A" & RowIncrement - 1, "E" & RowIncrement - 1).Resize(r + 1)
         cell.Borders.Weight = 2
 
         cell = ExlWkSht.Range("E2", "D2")
@@ -155,7 +155,6 @@ Partial Public Class WarrentyReceive
             End If
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            System.Threading.Thread.CurrentThread.Abort()
         End Try
     End Sub
 
@@ -165,8 +164,9 @@ Partial Public Class WarrentyReceive
 
     Private Sub ComboBoxEdit1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.SelectedIndexChanged
 
-        ' The text must convert to Integer, and CInt throws on blank or non-numeric text.
-        DataReload(CInt(ComboBoxEdit1.Text), 0)
+        ' Only text that holds a whole number loads anything.
+        Dim SelRefno As Integer
+        If Integer.TryParse(ComboBoxEdit1.Text, SelRefno) Then DataReload(SelRefno, 0)
 
         DateEdit1.Focus()
 
