@@ -31,14 +31,14 @@ Partial Public Class WarrentySubmit
             End If
         Catch ex As Exception
             MsgBox(Err.Description & " - " & CStr(Err.Number))
-            System.Threading.Thread.CurrentThread.Abort()
         End Try
 
     End Sub
 
     Private Sub ComboBoxEdit3_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit3.SelectedIndexChanged
-        ' Claim references must parse as integers here, or CInt throws.
-        DataReload(CInt(ComboBoxEdit3.Text), 0)
+        ' Only a claim reference that parses as an integer loads.
+        Dim SelRefno As Integer
+        If Integer.TryParse(ComboBoxEdit3.Text, SelRefno) Then DataReload(SelRefno, 0)
         DateEdit1.Focus()
     End Sub
 
@@ -211,18 +211,18 @@ Partial Public Class WarrentySubmit
         Dim TotPages As Integer = 0
         StrToPrint = ""
         RowNum = 47
-        ' The page count leaves out the grid's last row. It rounds with CInt rather than
-        ' truncating: 100 rows gives 100/47+1 = 3.13, so 3 pages; 94 rows divides evenly, so 2
+        ' The page count leaves out the grid's last row. Whole pages are
+        ' counted with \ and one added: 100 rows gives 99 \ 47 + 1 = 3 pages; 94 rows divides evenly, so 2
         ' pages.
-        If (DataGridView3.RowCount - 1) Mod RowNum = 0 Then TotPages = CInt((DataGridView3.RowCount - 1) / RowNum) Else TotPages = CInt((DataGridView3.RowCount - 1) / RowNum + 1)
+        If (DataGridView3.RowCount - 1) Mod RowNum = 0 Then TotPages = CInt((DataGridView3.RowCount - 1) / RowNum) Else TotPages = (DataGridView3.RowCount - 1) \ RowNum + 1
         PrintRow = 0
         If TotPages = 0 Then TotPages = 1
         For Pg = 1 To TotPages
             StrToPrint = StrToPrint & DayBookHeader(Pg)
             With DataGridView3
-                ' LineNo runs from 0 to RowNum, so a page holds up to 48 rows while the page count
+                ' LineNo runs from 0 to RowNum - 1, so a page holds up to 47 rows, as the page count
                 ' above divides by 47.
-                For LineNo = 0 To RowNum
+                For LineNo = 0 To RowNum - 1
                     ' The field widths 11 + 10 + 28 + 15 + 15 = 79 fit inside the 80-character
                     ' rule lines. The footers depend on these same widths.
                     If Trim(.Item(0, PrintRow).Value) <> "" Then StrToPrint = StrToPrint & FT(1, Trim(.Item(0, PrintRow).Value), 11) Else StrToPrint = StrToPrint & FT(11)
@@ -268,12 +268,13 @@ Partial Public Class WarrentySubmit
 
         ' Each print overwrites the same fixed file, and the shell print command is started
         ' without waiting for it to finish.
-        Dim fs As New StreamWriter("C:\LBText.txt")
+        Dim PrintFile As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt")
+        Dim fs As New StreamWriter(PrintFile)
         fs.WriteLine(TextBox1.Text)
         fs.Close()
         Dim sh As New Process
         sh.StartInfo.FileName = "cmd.exe"
-        sh.StartInfo.Arguments = "/c print C:\LBText.txt"
+        sh.StartInfo.Arguments = "/c print """ & PrintFile & """"
         sh.StartInfo.UseShellExecute = False
         sh.StartInfo.ErrorDialog = False
         sh.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
@@ -382,8 +383,8 @@ Partial Public Class WarrentySubmit
         End With
 
         ' The range starts at the header row. With 10 rows and data from row 6, A5:E5 resized to
-        ' 12 rows covers A5:E16.
-        CoRange = E2Ch.Range("A" & i - 1, "E" & i - 1).Resize(rownum + 2)
+        ' 11 rows covers A5:E15.
+        CoRange = E2Ch.Range("A" & i - 1, "E" & i - 1).Resize(rownum + 1)
         CoRange.Borders.Weight = Excel.XlBorderWeight.xlThin
         CoRange = E2Ch.Range("E2", "D2")
         CoRange.NumberFormat = "0.00"
