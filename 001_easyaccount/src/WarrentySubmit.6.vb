@@ -146,7 +146,7 @@ Partial Public Class WarrentySubmit
         con.Dispose()
         Exit Sub
 Errorhandler:
-        TrstmtGotApp.Rollback()
+        If TrstmtGotApp IsNot Nothing Then TrstmtGotApp.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
         Exit Sub
     End Sub
@@ -325,7 +325,6 @@ Errorhandler:
             End If
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            Threading.Thread.CurrentThread.Abort()
         End Try
     End Sub
 
