@@ -75,7 +75,7 @@ Partial Public Class comp
                     End If
                 Catch ex As Exception
                     MsgBox(Err.Description & " - " & Err.Number)
-                    MessageBox.Show("NO COMPANY INFORMATION FOUND...!!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Warning) : System.Threading.Thread.CurrentThread.Abort()
+                    MessageBox.Show("NO COMPANY INFORMATION FOUND...!!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 End Try
             End If
         End If
