@@ -84,7 +84,6 @@ Partial Public Class PurchaseDC
             End If
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            Thread.CurrentThread.Abort()
         End Try
     End Sub
 
