@@ -85,7 +85,6 @@ Partial Public Class CashBill
             End If
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            Thread.CurrentThread.Abort()
         End Try
     End Sub
 
@@ -114,7 +113,6 @@ Partial Public Class CashBill
             End If
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            Thread.CurrentThread.Abort()
         End Try
     End Sub
 
@@ -247,7 +245,7 @@ Partial Public Class CashBill
             Dim file As System.IO.StreamWriter
             ' The file is overwritten on every print. The path must match the one in the cmd
             ' arguments below.
-            file = New System.IO.StreamWriter("C:\SalesBill.txt")
+            file = New System.IO.StreamWriter(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "SalesBill.txt"))
             file.WriteLine(PStr)
             file.Close()
 
@@ -264,7 +262,7 @@ Partial Public Class CashBill
                 myProcess.StartInfo.FileName = "cmd.exe"
                 ' Copies the text file straight to the PRN device through cmd. The process is
                 ' started and not waited on.
-                myProcess.StartInfo.Arguments = "/c type C:\SalesBill.txt > prn"
+                myProcess.StartInfo.Arguments = "/c type """ & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "SalesBill.txt") & """ > prn"
                 myProcess.StartInfo.UseShellExecute = False
                 myProcess.StartInfo.ErrorDialog = False
                 myProcess.StartInfo.WindowStyle = ProcessWindowStyle.Minimized
