@@ -342,7 +342,7 @@ Partial Public Class CashBill
         If GroupControl4.Visible = False Then GroupControl4.Visible = True : Exit Sub
 
         'save the text in file
-        Dim objWriter As New System.IO.StreamWriter("C:\LBText.txt")
+        Dim objWriter As New System.IO.StreamWriter(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt"))
         ' The same file is overwritten on every print. Process.Start does not wait for the print
         ' command, so printing carries on after this method returns.
         objWriter.WriteLine(TextBox1.Text)
@@ -351,7 +351,7 @@ Partial Public Class CashBill
         'print the text from file
         Dim oProcess As New System.Diagnostics.Process()
         oProcess.StartInfo.FileName = "cmd.exe"
-        oProcess.StartInfo.Arguments = "/c print C:\LBText.txt"
+        oProcess.StartInfo.Arguments = "/c print """ & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt") & """"
         oProcess.StartInfo.UseShellExecute = False
         oProcess.StartInfo.ErrorDialog = False
         oProcess.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
