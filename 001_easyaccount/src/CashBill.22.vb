@@ -66,7 +66,7 @@ Partial Public Class CashBill
         ' process is started and not waited on, so focus moves on before printing ends.
         Dim pro1 As New Process()
         pro1.StartInfo.FileName = "cmd.exe"
-        pro1.StartInfo.Arguments = "/c type C:\SalesBill.txt > prn"
+        pro1.StartInfo.Arguments = "/c type """ & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "SalesBill.txt") & """ > prn"
         pro1.StartInfo.UseShellExecute = False
         pro1.StartInfo.ErrorDialog = False
         pro1.StartInfo.WindowStyle = ProcessWindowStyle.Minimized
@@ -269,8 +269,8 @@ Partial Public Class CashBill
         Exit Sub
 
 L0:
-        MyTrans.Rollback()
-        MyTrans1.Rollback()
+        If MyTrans IsNot Nothing Then MyTrans.Rollback()
+        If MyTrans1 IsNot Nothing Then MyTrans1.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
 
     End Sub
