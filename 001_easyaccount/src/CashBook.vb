@@ -437,7 +437,7 @@ Public Class CashBook
         PrintCashBook()
     End Sub
     ''' <summary>
-    ''' Builds the 80-column text report from the grid into TextBox1 and C:\CBText.txt. Row 0 seeds
+    ''' Builds the 80-column text report from the grid into TextBox1 and CBText.txt in the temp folder. Row 0 seeds
     ''' the running totals, and entries start at row 1, each taking two lines: amounts, then
     ''' narration. A header counts as 10 lines and a day total as 5. At 55 or more, a Carried down
     ''' footer and a form feed end the page.
@@ -549,7 +549,7 @@ Public Class CashBook
         TextBox1.Text = PrintStr
         ' SimpleButton1 prints this same fixed path, so the two must stay in step. The file is
         ' overwritten on each print.
-        Dim sw As New System.IO.StreamWriter("C:\CBText.txt")
+        Dim sw As New System.IO.StreamWriter(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "CBText.txt"))
         sw.WriteLine(TextBox1.Text)
         sw.Close()
         Exit Sub
@@ -682,7 +682,7 @@ SB:     MsgBox(Err.Number & Err.Description)
     Private Sub SimpleButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton1.Click
         Dim oproc As New Process
         oproc.StartInfo.FileName = "cmd.exe"
-        oproc.StartInfo.Arguments = "/c print C:\CBText.txt"
+        oproc.StartInfo.Arguments = "/c print """ & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "CBText.txt") & """"
         oproc.StartInfo.UseShellExecute = False
         oproc.StartInfo.ErrorDialog = False
         oproc.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
@@ -778,8 +778,8 @@ SB:     MsgBox(Err.Number & Err.Description)
                 Next
             End With
             ' After the loop, rownumber equals RowCount, so these ranges start at the header row
-            ' and span RowCount + 2 rows. D–F hold Debit, Credit and Balance.
-            DataRange = .Range("A" & SheetRow - 1, "G" & SheetRow - 1).Resize(rownumber + 2)
+            ' and span RowCount + 1 and RowCount + 2 rows. D–F hold Debit, Credit and Balance.
+            DataRange = .Range("A" & SheetRow - 1, "G" & SheetRow - 1).Resize(rownumber + 1)
             DataRange.Borders.Weight = 2
             DataRange = .Range("D" & SheetRow - 1, "F" & SheetRow - 1).Resize(rownumber + 2)
             DataRange.NumberFormat = "0.00"
