@@ -55,6 +55,9 @@ Public Class CashSalesLedger
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         'REFRESH
         components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         InitializeComponent()
         LoadSettings()
@@ -203,7 +206,7 @@ Public Class CashSalesLedger
             Next
         End With
 
-        objRange = workSheet.Range("A" & CurRow - 1, "I" & CurRow - 1).Resize(row + 4)
+        objRange = workSheet.Range("A" & CurRow - 1, "I" & CurRow - 1).Resize(row + 1)
         objRange.Borders.Weight = Microsoft.Office.Interop.Excel.XlBorderWeight.xlThin
 
         objRange = workSheet.Range("D" & CurRow - 1, "I" & CurRow - 1).Resize(row + 2)
@@ -664,7 +667,7 @@ Public Class CashSalesLedger
         ToolStripButton1.PerformClick()
         Return
 L0:
-        sqlTran.Rollback()
+        If sqlTran IsNot Nothing Then sqlTran.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 #End Region
@@ -828,7 +831,7 @@ L0:
             TextBox2.Text = FullPrint
             ' Each build overwrites this file, and SimpleButton5 prints this file rather than the
             ' text box. WriteLine adds one more line break after the last blank lines.
-            Dim objWriter As New System.IO.StreamWriter("C:\LBText.txt")
+            Dim objWriter As New System.IO.StreamWriter(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt"))
             objWriter.WriteLine(TextBox2.Text)
             objWriter.Close()
         End With
@@ -866,7 +869,7 @@ L0:
         ' control characters in the text reach the printer unchanged. Print only sends what the
         ' last Balance Statement build wrote; if none has run since the file was last removed,
         ' nothing is printed.
-        proc1.StartInfo.Arguments = "/c type C:\LBText.txt > prn"
+        proc1.StartInfo.Arguments = "/c type """ & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt") & """ > prn"
         proc1.StartInfo.UseShellExecute = False
         proc1.StartInfo.ErrorDialog = False
         proc1.StartInfo.WindowStyle = ProcessWindowStyle.Minimized
