@@ -187,8 +187,8 @@ L0:
         End With
 
         ' After the row loop, i equals RowCount. The range starts at the heading row and spans
-        ' RowCount + 2 rows. With rowno 6 and 10 rows, it covers rows 5 to 16.
-        R1 = oSheet.Range("A" & rowno - 1, "F" & rowno - 1).Resize(i + 2, )
+        ' RowCount + 1 rows. With rowno 6 and 10 rows, it covers rows 5 to 15.
+        R1 = oSheet.Range("A" & rowno - 1, "F" & rowno - 1).Resize(i + 1, )
         R1.Borders.Weight = 2
 
         ' Columns D to F get two decimals.
@@ -253,9 +253,9 @@ L0:
         For a As Integer = 1 To k
             str = str & DayBookHeader(a)
             With DGVItemMaster
-                ' b runs from 0 to 47, so a page holds up to 48 rows. j carries on across pages
+                ' b runs from 0 to 46, so a page holds up to 47 rows. j carries on across pages
                 ' and is never reset.
-                For b As Integer = 0 To i
+                For b As Integer = 0 To i - 1
                     If Trim(.Item(0, j).Value) <> "" Then
                         ' Field widths are 15 + 25 + 10 + (1 + 9) + 10 + (1 + 9) = 80, matching
                         ' the 80-character rules in the header.
@@ -379,7 +379,7 @@ L0:
 
     Private Sub ToolStripButton6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton6.Click
         ' Write the report to a temporary text file.
-        Dim objWriter As New System.IO.StreamWriter("C:\LBText.txt")
+        Dim objWriter As New System.IO.StreamWriter(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt"))
         objWriter.WriteLine(TextBox1.Text)
         ' The file is closed before printing, so its contents are flushed before print reads them.
         objWriter.Close()
@@ -389,7 +389,7 @@ L0:
 
         myProcess.StartInfo.FileName = "cmd.exe"
         ' The same fixed file is overwritten on every print.
-        myProcess.StartInfo.Arguments = "/c print C:\LBText.txt"
+        myProcess.StartInfo.Arguments = "/c print """ & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt") & """"
         myProcess.StartInfo.UseShellExecute = False
         myProcess.StartInfo.ErrorDialog = False
         myProcess.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
