@@ -50,12 +50,12 @@ Public Class ChqPrint
     End Sub
 
     Private Sub SimpleButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton2.Click
-        Dim objWriter As New System.IO.StreamWriter("C:\ChqText.txt")
+        Dim objWriter As New System.IO.StreamWriter(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "ChqText.txt"))
         objWriter.WriteLine(TextBox1.Text)
         objWriter.Close()
         Dim p As New System.Diagnostics.Process()
         p.StartInfo.FileName = "cmd.exe"
-        p.StartInfo.Arguments = "/c print C:\ChqText.txt"
+        p.StartInfo.Arguments = "/c print """ & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "ChqText.txt") & """"
         p.StartInfo.UseShellExecute = False
         p.StartInfo.ErrorDialog = False
         p.StartInfo.WindowStyle = ProcessWindowStyle.Minimized
