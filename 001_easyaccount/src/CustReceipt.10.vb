@@ -15,7 +15,8 @@ Partial Public Class CustReceipt
     End Function
 
     Private Sub SimpleButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton1.Click
-        LoadExData(ComboBoxEdit4.Text, 0)
+        Dim SelRefno As Integer
+        If Integer.TryParse(ComboBoxEdit4.Text, SelRefno) Then LoadExData(SelRefno, 0)
     End Sub
 
     Private Sub ToolStripButton5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton5.Click
@@ -98,18 +99,18 @@ Partial Public Class CustReceipt
         Dim RowsInPage As Integer = 47
 
         ' RowCount - 1 leaves out the last grid row, which LoadGroupData fills as the Total row.
-        ' With 100 receipt rows, 100 Mod 47 = 6, so 100 / 47 + 1 = 3.13 and CInt gives 3 pages.
+        ' With 100 receipt rows, 100 Mod 47 = 6, so 99 \ 47 + 1 gives 3 pages.
         ' With no receipts the count is 0 and no page is built.
         If (DataGridView3.RowCount - 1) Mod RowsInPage = 0 Then
             PgTRCnt = (DataGridView3.RowCount - 1) / RowsInPage
         Else
-            PgTRCnt = CInt((DataGridView3.RowCount - 1) / RowsInPage + 1)
+            PgTRCnt = (DataGridView3.RowCount - 1) \ RowsInPage + 1
         End If
         i = 0
         For j As Integer = 1 To PgTRCnt
             DBRecStr = DBRecStr + DayBookHeader(j)
             With DataGridView3
-                For k As Integer = 0 To RowsInPage
+                For k As Integer = 0 To RowsInPage - 1
                     ' Cells are read by position, so the grid's column order decides which field
                     ' lands in each printed column and which two columns feed the totals. The
                     ' widths 11 + 10 + 29 + 15 + 15 add up to 80, the same as the rule lines.
@@ -158,17 +159,17 @@ Partial Public Class CustReceipt
         Next
         TextBox1.Text = DBRecStr
         ' The first call only shows the report in the preview panel. Calling again while the panel
-        ' is showing writes the report to C:\LBText.txt and sends that file to the print command,
+        ' is showing writes the report to LBText.txt in the temp folder and sends that file to the print command,
         ' so printing takes two presses.
         If GroupControl6.Visible = False Then
             GroupControl6.Visible = True
         Else
-            Dim sw As New IO.StreamWriter("C:\LBText.txt")
+            Dim sw As New IO.StreamWriter(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt"))
             sw.WriteLine(TextBox1.Text)
             sw.Close()
             Dim Proc As New Process
             Proc.StartInfo.FileName = "cmd.exe"
-            Proc.StartInfo.Arguments = "/c print C:\LBText.txt"
+            Proc.StartInfo.Arguments = "/c print """ & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt") & """"
             Proc.StartInfo.UseShellExecute = False
             Proc.StartInfo.ErrorDialog = False
             Proc.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
@@ -269,8 +270,8 @@ Partial Public Class CustReceipt
                 Next
             End With
             ' Formatting 
-            objRange = .Range("A" & cRowIndex - 1, "F" & cRowIndex - 1).Resize(i + 2)
-            ' The range set just before starts at the heading row and spans i + 2 rows, where i
+            objRange = .Range("A" & cRowIndex - 1, "F" & cRowIndex - 1).Resize(i + 1)
+            ' The range set just before starts at the heading row and spans i + 1 rows, where i
             ' equals RowCount after the loop.
             objRange.Borders.Weight = 2
             ' Change number format of cell C2  
