@@ -303,7 +303,7 @@ Partial Public Class CustReceipt
         ToolStripButton1.PerformClick()
         Exit Sub
 PROC_ERR:
-        tran.Rollback()
+        If tran IsNot Nothing Then tran.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -327,7 +327,7 @@ PROC_ERR:
         p.StartInfo.FileName = "cmd.exe"
         ' The text file is printed by copying it raw to the PRN device through cmd. The process is
         ' started and not waited on.
-        p.StartInfo.Arguments = "/c type C:\CustReceipt.txt > prn"
+        p.StartInfo.Arguments = "/c type """ & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "CustReceipt.txt") & """ > prn"
         p.StartInfo.UseShellExecute = False
         p.StartInfo.ErrorDialog = False
         p.StartInfo.WindowStyle = ProcessWindowStyle.Minimized
@@ -336,7 +336,7 @@ PROC_ERR:
 
     ''' <summary>
     ''' Builds the receipt slip of ReceiptID into PStr, shows it in the Receipt Print panel and
-    ''' writes it to C:\CustReceipt.txt, which SimpleButton9 sends to the printer.
+    ''' writes it to CustReceipt.txt in the temp folder, which SimpleButton9 sends to the printer.
     ''' </summary>
     Private Sub ToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton2.Click
         If HaveRight(Me.Name, "RPrint") = False Then
@@ -361,7 +361,7 @@ PROC_ERR:
         TextBox2.Text = PStr
         GroupControl11.Visible = True
         GroupControl11.BringToFront()
-        Dim OutFile As New System.IO.StreamWriter("C:\CustReceipt.txt")
+        Dim OutFile As New System.IO.StreamWriter(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "CustReceipt.txt"))
         OutFile.WriteLine(PStr)
         OutFile.Close()
     End Sub
