@@ -225,7 +225,7 @@ Partial Public Class CustStatement
             ' Letters are written only to this file and the text box; no print process is started
             ' for them. The file is overwritten on each run and shares its path with the
             ' pending-bills report.
-            Dim FileStr As New StreamWriter("C:\LBText.txt")
+            Dim FileStr As New StreamWriter(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt"))
             FileStr.WriteLine(TextBox2.Text)
             FileStr.Close()
         Else
@@ -270,9 +270,9 @@ Partial Public Class CustStatement
             ' from page to page and are zeroed only on a total row.
             MyStrData &= DayBookHeader(PgCnt, Total1, Total2, Total3)
             With DGVPendBills
-                ' 0 To LineCnt runs 48 times, so a page can hold up to 48 lines, counting any
+                ' 0 To LineCnt - 1 runs 47 times, so a page can hold up to 47 lines, counting any
                 ' total rows met on it.
-                For Cntr As Integer = 0 To LineCnt
+                For Cntr As Integer = 0 To LineCnt - 1
                     ' A total row prints a "Carried down" footer and zeroes the totals. It then
                     ' starts a new header with the same page number, so the next block shows zero
                     ' brought forward. The total row still uses one of the page's loop passes.
@@ -353,7 +353,7 @@ Partial Public Class CustStatement
 
         TextBox2.Text = MyStrData
 
-        Dim FileStr As New StreamWriter("C:\LBText.txt")        'Directory "PATH" must exists!!
+        Dim FileStr As New StreamWriter(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt"))        'Directory "PATH" must exists!!
         FileStr.WriteLine(TextBox2.Text)
         FileStr.Close()
 
@@ -361,7 +361,7 @@ Partial Public Class CustStatement
         ' codes to the printer as it stands. Start returns without waiting for printing to end.
         Dim myProcess As New Process
         myProcess.StartInfo.FileName = "cmd.exe"        'DOS Print
-        myProcess.StartInfo.Arguments = "/c print C:\LBText.txt"
+        myProcess.StartInfo.Arguments = "/c print """ & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt") & """"
         myProcess.StartInfo.UseShellExecute = False
         myProcess.StartInfo.ErrorDialog = False
         myProcess.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
