@@ -64,12 +64,12 @@ Partial Public Class CustStatement
             MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
         Else
 
-            ' Prints the fixed file C:\LBText.txt through the shell print command, not the text
+            ' Prints the fixed file LBText.txt in the temp folder through the shell print command, not the text
             ' shown in TextBox2. The window is hidden, no error is shown and the call does not
             ' wait.
             Dim oCmd As New Process 'Declare New Process  
             oCmd.StartInfo.FileName = "cmd.exe"
-            oCmd.StartInfo.Arguments = "/c print C:\LBText.txt"
+            oCmd.StartInfo.Arguments = "/c print """ & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt") & """"
             oCmd.StartInfo.UseShellExecute = False
             oCmd.StartInfo.ErrorDialog = False 'ignore any error
             oCmd.StartInfo.WindowStyle = ProcessWindowStyle.Hidden 'so we don't see anything 
@@ -250,7 +250,7 @@ Partial Public Class CustStatement
                 Next
             End With
 
-            Rng = .Range("A" & Ro - 1, "I" & Ro - 1).Resize(RowIndex + 2, )
+            Rng = .Range("A" & Ro - 1, "I" & Ro - 1).Resize(RowIndex + 1, )
             Rng.Borders.Weight = 2
 
             ' -4152 is xlRight. Columns D to F get the company's decimal format over the same
