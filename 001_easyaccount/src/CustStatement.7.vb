@@ -251,7 +251,7 @@ Partial Public Class CustStatement
             TextBox2.Text = AccLines
             ' The file is overwritten on every run, and WriteLine adds one more line break after
             ' the last form feed.
-            Dim objWriter As New System.IO.StreamWriter("C:\LBText.txt")
+            Dim objWriter As New System.IO.StreamWriter(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt"))
             objWriter.WriteLine(TextBox2.Text)
             objWriter.Close()
 
