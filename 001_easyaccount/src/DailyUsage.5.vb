@@ -123,7 +123,7 @@ Partial Public Class DailyUsage
         ToolStripButton1.PerformClick()
         Exit Sub
 ErrHand:
-        MyTrans.Rollback()
+        If MyTrans IsNot Nothing Then MyTrans.Rollback()
         ' Connection becomes Nothing once a transaction is committed or rolled back. This test
         ' therefore skips a second rollback, and it also covers a failure before MyTrans1 was
         ' begun.
@@ -189,7 +189,7 @@ ErrHand:
         ToolStripButton1.PerformClick()
         Exit Sub
 ErrHand:
-        MyTrans.Rollback()
+        If MyTrans IsNot Nothing Then MyTrans.Rollback()
         If Not MyTrans1 Is Nothing AndAlso Not MyTrans1.Connection Is Nothing Then MyTrans1.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
@@ -215,21 +215,21 @@ ErrHand:
         TotDrAmt = 0
         TotCrAmt = 0
         LineCnt = 47
-        ' RowCount - 1 leaves out the last grid row. Assigning the Double from "/" to an Integer
-        ' rounds instead of truncating. Example: 95 rows give 94, a multiple of 47, so there are 2
+        ' RowCount - 1 leaves out the last grid row. Whole pages are counted, and
+        ' a part page adds one. Example: 95 rows give 94, a multiple of 47, so there are 2
         ' pages.
         If (DataGridView1.RowCount - 1) Mod LineCnt = 0 Then
             TotalPages = (DataGridView1.RowCount - 1) / LineCnt
         Else
-            TotalPages = (DataGridView1.RowCount - 1) / LineCnt + 1
+            TotalPages = (DataGridView1.RowCount - 1) \ LineCnt + 1
         End If
         j = 0
         For PageNo = 1 To TotalPages
             PrnStr += DayBookHeader(PageNo)
             With DataGridView1
-                ' This runs LineCnt + 1 = 48 times per page. j carries over between pages, and the
+                ' This runs LineCnt = 47 times per page. j carries over between pages, and the
                 ' loop leaves early at the last grid row.
-                For i = 0 To LineCnt
+                For i = 0 To LineCnt - 1
                     If Trim(.Item(0, j).Value) <> "" Then
                         PrnStr += GeneralSetting.FT(1, Trim(.Item(0, j).Value), 6)
                     Else
@@ -308,8 +308,8 @@ ErrHand:
     Private Sub SimpleButton6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton6.Click
         Dim myProcess As New System.Diagnostics.Process()
         myProcess.StartInfo.FileName = "cmd.exe"
-        ' This sends C:\DBText.txt as it currently is on disk, not TextBox1's text.
-        myProcess.StartInfo.Arguments = "/c print C:\DBText.txt"
+        ' This sends DBText.txt in the temp folder as it currently is on disk, not TextBox1's text.
+        myProcess.StartInfo.Arguments = "/c print """ & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "DBText.txt") & """"
         myProcess.StartInfo.UseShellExecute = False
         myProcess.StartInfo.ErrorDialog = False
         myProcess.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
@@ -402,9 +402,9 @@ ErrHand:
             Next
         End With
         'Borders
-        xlCellRange = xlWorkSheet.Range("A" & RowCnt - 1, "F" & RowCnt - 1).Resize(i + 2)
+        xlCellRange = xlWorkSheet.Range("A" & RowCnt - 1, "F" & RowCnt - 1).Resize(i + 1)
         ' The border range was sized from i, which equals RowCount after the row loop. It covers
-        ' the header row, the data rows and one row more.
+        ' the header row and the data rows.
         xlCellRange.Borders.Weight = 2
         xlCellRange = xlWorkSheet.Range("A1", "A1").Resize(, DGV.ColumnCount - 1)
         xlCellRange.EntireColumn.AutoFit()
