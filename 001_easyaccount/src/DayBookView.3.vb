@@ -228,7 +228,7 @@ Partial Public Class DayBookView
         TextBox1.Text = mLine
         ' Writes to a fixed path and replaces any existing file. WriteLine adds a trailing line
         ' break after the text.
-        Dim MyFile As New System.IO.StreamWriter("C:\DBText.txt")
+        Dim MyFile As New System.IO.StreamWriter(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "DBText.txt"))
         MyFile.WriteLine(TextBox1.Text)
         MyFile.Close()
     End Sub
