@@ -180,7 +180,7 @@ Partial Public Class DayBookView
         TextBox1.Text = tmpstr
 
         ' SimpleButton1 prints this file, so it must be written before printing.
-        Dim objWriter As New System.IO.StreamWriter("C:\DBText.txt")
+        Dim objWriter As New System.IO.StreamWriter(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "DBText.txt"))
         objWriter.WriteLine(TextBox1.Text)
         objWriter.Close()
 
@@ -194,7 +194,7 @@ Partial Public Class DayBookView
     Private Sub SimpleButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton1.Click
         Dim objProcess As New Process()
         objProcess.StartInfo.FileName = "cmd.exe"
-        objProcess.StartInfo.Arguments = "/c print C:\DBText.txt"
+        objProcess.StartInfo.Arguments = "/c print """ & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "DBText.txt") & """"
         objProcess.StartInfo.UseShellExecute = False
         objProcess.StartInfo.ErrorDialog = False
         objProcess.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
