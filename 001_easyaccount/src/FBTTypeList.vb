@@ -160,7 +160,6 @@ Public Class FBTTypeList
 
             Catch ex As Exception
                 MsgBox(Err.Description & " - " & Err.Number)
-                System.Threading.Thread.CurrentThread.Abort()
             End Try
         End If
     End Sub
@@ -189,6 +188,9 @@ Public Class FBTTypeList
         ' second set of designer controls from stacking over the first. Assigning the WithEvents
         ' fields again re-attaches the Handles handlers to the new controls.
         Me.components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         InitializeComponent()
 
@@ -383,7 +385,7 @@ Public Class FBTTypeList
 L0:
         ' Every failing line after On Error jumps here, so the insert or update is undone as a
         ' whole.
-        xtrans.Rollback()
+        If xtrans IsNot Nothing Then xtrans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -423,7 +425,7 @@ L0:
         Exit Sub
 
 L0:
-        xtrans.Rollback()
+        If xtrans IsNot Nothing Then xtrans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
