@@ -27,7 +27,7 @@ Partial Public Class GodownTransfer
         If (DataGridView3.RowCount - 1) Mod lpp = 0 Then
             totPage = CInt((DataGridView3.RowCount - 1) / lpp)
         Else
-            totPage = CInt((DataGridView3.RowCount - 1) / lpp + 1)
+            totPage = (DataGridView3.RowCount - 1) \ lpp + 1
         End If
 
 
@@ -39,7 +39,7 @@ Partial Public Class GodownTransfer
             LbPath = LbPath & DayBookHeader(j)
 
             With DataGridView3
-                For i = 0 To lpp
+                For i = 0 To lpp - 1
 
                     ' Empty cells are padded to full width so the columns stay aligned. The widths
                     ' 11+10+29+15+15 add up to the 80-column page width.
@@ -97,7 +97,7 @@ Partial Public Class GodownTransfer
             Exit Sub
         End If
         ' This overwrites the same fixed file on every print.
-        Dim beverageWriter As StreamWriter = New StreamWriter("C:\LBText.txt")
+        Dim beverageWriter As StreamWriter = New StreamWriter(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt"))
         beverageWriter.WriteLine(TextBox1.Text)
         beverageWriter.Close()
 
@@ -106,7 +106,7 @@ Partial Public Class GodownTransfer
         myProc.StartInfo.FileName = "cmd.exe"
         ' The Windows print command sends the file to the printer. The process is started without
         ' waiting for it to finish.
-        myProc.StartInfo.Arguments = "/c print C:\LBText.txt"
+        myProc.StartInfo.Arguments = "/c print """ & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt") & """"
         myProc.StartInfo.UseShellExecute = False
         myProc.StartInfo.ErrorDialog = False
         myProc.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
