@@ -38,7 +38,6 @@ Partial Public Class JobBill
 
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            Threading.Thread.CurrentThread.Abort()
         End Try
     End Sub
 
@@ -215,8 +214,8 @@ Partial Public Class JobBill
         ' This call gets no connection or transaction from here, so a rollback below does not undo
         ' it.
         Call GeneralSetting.ReleaseJobOutDC()
-        ' A Byte index limits this loop to 256 items. A longer list overflows.
-        Dim i As Byte
+        ' An Integer index covers every item of the list.
+        Dim i As Integer
         Dim objlist As LedList
         If CheckedComboBoxEdit2.Properties.Items.Count > 0 Then
             For i = 0 To CheckedComboBoxEdit2.Properties.Items.Count - 1
@@ -245,7 +244,7 @@ Partial Public Class JobBill
         myConnection.Dispose()
         Exit Sub
 err1:
-        mytrans.Rollback()
+        If mytrans IsNot Nothing Then mytrans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
