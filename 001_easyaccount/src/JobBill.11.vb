@@ -293,16 +293,16 @@ PROC_ERR:
         Next 'Page loop
         TextBox1.Text = strTextString
         ' The first press only shows the preview. Pressing Print again while the preview is open
-        ' writes the text to C:\LBText.txt and hands it to the Windows print command.
+        ' writes the text to LBText.txt in the temp folder and hands it to the Windows print command.
         If GroupControl6.Visible = False Then
             GroupControl6.Visible = True
         Else
-            Dim wrtr As New System.IO.StreamWriter("C:\LBText.txt")
+            Dim wrtr As New System.IO.StreamWriter(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt"))
             wrtr.WriteLine(TextBox1.Text)
             wrtr.Close()
             Dim oProcess As New Process()
             oProcess.StartInfo.FileName = "cmd.exe"
-            oProcess.StartInfo.Arguments = "/c print C:\LBText.txt"
+            oProcess.StartInfo.Arguments = "/c print """ & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt") & """"
             oProcess.StartInfo.UseShellExecute = False
             oProcess.StartInfo.ErrorDialog = False
             oProcess.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
@@ -415,9 +415,9 @@ PROC_ERR:
             ' Borders cover columns A to E from the header row down. R equals RowCount here,
             ' because a For variable keeps its value after the loop ends.
             ExRange = .Range("A" & R1 - 1, "E" & R1 - 1)
-            ExRange = ExRange.Resize(R + 2)
+            ExRange = ExRange.Resize(R + 1)
             ExRange.Borders.Weight = 2
-            ExRange = .Range("E2", "D2")
+            ExRange = .Range("D" & R1, "E" & R1 + R - 1)
             ExRange.NumberFormat = "0.00"
             ExRange = .Range("A1", "A1")
             ExRange = ExRange.Resize(, DataGridView3.ColumnCount - 1)
