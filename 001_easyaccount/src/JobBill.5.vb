@@ -248,7 +248,7 @@ Partial Public Class JobBill
         If DataLoad = True Then
             Exit Function
         End If
-        Dim ARow As Byte = 0
+        Dim ARow As Integer = 0
         Dim SlidAmt As Decimal = 0
         Dim LessAmt As Decimal = 0
 
@@ -429,7 +429,6 @@ Partial Public Class JobBill
 
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            System.Threading.Thread.CurrentThread.Abort()
         End Try
     End Sub
 
@@ -439,7 +438,8 @@ Partial Public Class JobBill
 
     Private Sub ComboBoxEdit1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxEdit1.SelectedIndexChanged
         ' The chosen reference number, as listed in ComboBoxEdit1_Click.
-        DataReload(ComboBoxEdit1.Text)
+        Dim SelRefno As Integer
+        If Integer.TryParse(ComboBoxEdit1.Text, SelRefno) Then DataReload(SelRefno)
     End Sub
 
 
