@@ -91,7 +91,7 @@ Partial Public Class JobBill
 ' Any failure after BeginTransaction lands here, and the rollback undoes every delete already run
 ' in this batch.
 Err1:
-        Trans.Rollback()
+        If Trans IsNot Nothing Then Trans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -193,8 +193,8 @@ Err1:
                         End With
                         'NOW LOAD DETAILS
                         DataGridView1.Rows.Clear()
-                        ' i is a Byte, so the increment after the 256th item line overflows.
-                        Dim i As Byte = 0
+                        ' i is an Integer, so it counts every item line.
+                        Dim i As Integer = 0
                         Dim SqlSelect2 As String = "SELECT * FROM JobBillDetail WHERE JobBillID=" & JobBillID & " and JobBillRefNo=@RefNo and CompID =" & MyCompanyID & " and year=@Year order by slno"
                         Dim Cmd2 As New SqlCommand(SqlSelect2, Con)
                         Cmd2.Parameters.AddWithValue("@RefNo", TextEdit26.Text)
@@ -428,7 +428,6 @@ Err1:
             End If
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            Threading.Thread.CurrentThread.Abort()
         End Try
     End Sub
 
