@@ -78,7 +78,7 @@ Partial Public Class JobCard
         Exit Sub
 
 L0:
-        MyTrans.Rollback()
+        If MyTrans IsNot Nothing Then MyTrans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
     Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
@@ -251,7 +251,7 @@ L0:
         If (DataGridView3.RowCount - 1) Mod (row) = 0 Then
             pgCount = CInt((DataGridView3.RowCount - 1) / (row))
         Else
-            pgCount = CInt((DataGridView3.RowCount - 1) / (row) + 1)
+            pgCount = CInt((DataGridView3.RowCount - 1) \ (row) + 1)
         End If
 
         K = 0
@@ -262,8 +262,8 @@ L0:
         For f = 1 To pgCount
             ledgerText = ledgerText & DayBookHeader(f)
             With DataGridView3
-                ' lineNo runs 0 to row inclusive, so one page holds up to 48 body lines.
-                For lineNo = 0 To row
+                ' lineNo runs 0 to row - 1, so one page holds up to 47 body lines.
+                For lineNo = 0 To row - 1
                     If Trim(.Item(0, K).Value) <> "" Then
                         ' Body widths are 11, 8, 30, 8, 10 and 12, which add up to 79 and fit
                         ' inside the 80-character rules of the header and footer.
@@ -317,18 +317,18 @@ L0:
         TextBox1.Text = ledgerText
 
         ' The first call only fills TextBox1 and shows GroupControl4 as a preview. A call while
-        ' the preview is visible writes the text to C:\LBText.txt and sends it to cmd's print
+        ' the preview is visible writes the text to LBText.txt in the temp folder and sends it to cmd's print
         ' command. ToolStripButton6 hides the preview, so the next print previews again.
         If GroupControl4.Visible = False Then
             GroupControl4.Visible = True
         Else
             'PRINT LEDGER BOOK
-            Dim objWriter As New System.IO.StreamWriter("C:\LBText.txt")
+            Dim objWriter As New System.IO.StreamWriter(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt"))
             objWriter.WriteLine(TextBox1.Text)
             objWriter.Close()
             Dim myProcess As New Process()
             myProcess.StartInfo.FileName = "cmd.exe"
-            myProcess.StartInfo.Arguments = "/c print C:\LBText.txt"
+            myProcess.StartInfo.Arguments = "/c print """ & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt") & """"
             ' // Remove the window and use hidden instead
             myProcess.StartInfo.UseShellExecute = False
             myProcess.StartInfo.ErrorDialog = False
@@ -429,12 +429,12 @@ L0:
             End With
 
             ' After the loop, iRowCount equals RowCount, so the border covers the header row,
-            ' every data row and one row more. Example: 10 rows gives 12 rows from the header row
+            ' every data row. Example: 10 rows gives 11 rows from the header row
             ' down. The fixed "G" matches the export only while the grid has 8 columns.
-            xlRange = .Range("A" & xrow - 1, "G" & xrow - 1).Resize(iRowCount + 2)
+            xlRange = .Range("A" & xrow - 1, "G" & xrow - 1).Resize(iRowCount + 1)
             xlRange.Borders.Weight = 2
 
-            xlRange = xlWS.Range("F2", "F2")
+            xlRange = xlWS.Range("F" & xrow, "F" & xrow + iRowCount - 1)
             xlRange.NumberFormat = "0.00"
 
             xlRange = .Range("A" & 1, "A" & 1).Resize(, DataGridView3.ColumnCount - 1)
