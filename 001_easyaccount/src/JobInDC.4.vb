@@ -266,7 +266,6 @@ Partial Public Class JobInDC
 
         Catch ex As Exception
             MsgBox(Err.Description + " - " + CStr(Err.Number))
-            System.Threading.Thread.CurrentThread.Abort()
         End Try
     End Sub
 #End Region
@@ -276,9 +275,9 @@ Partial Public Class JobInDC
     End Sub
 
     Private Sub ComboBoxEdit1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.SelectedIndexChanged
-        ' The combo text is converted to Integer on the call, so text that is not numeric throws
-        ' here.
-        DataReload(ComboBoxEdit1.Text)
+        ' Only text that holds a whole number loads anything.
+        Dim SelRefno As Integer
+        If Integer.TryParse(ComboBoxEdit1.Text, SelRefno) Then DataReload(SelRefno)
     End Sub
 
     ''' <summary>
