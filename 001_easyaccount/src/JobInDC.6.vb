@@ -86,8 +86,8 @@ Partial Public Class JobInDC
         ToolStripButton1.PerformClick()
         Exit Sub
 ProcError:
-        tnAcc.Rollback()
-        tnStk.Rollback()
+        If tnAcc IsNot Nothing Then tnAcc.Rollback()
+        If tnStk IsNot Nothing Then tnStk.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -188,9 +188,8 @@ ProcError:
                     Dim readerSub As SqlDataReader
                     readerSub = cmdSub.ExecuteReader()
                     If readerSub.HasRows = True Then
-                        ' cc is a Byte, so it can count only 0 to 255. Incrementing past 255 after
-                        ' the 256th line overflows.
-                        Dim cc As Byte = 0
+                        ' cc is an Integer, so it counts every line.
+                        Dim cc As Integer = 0
                         While (readerSub.Read())
                             DataGridView1.Rows.Add()
                             ' The serial shown is the row's 1-based position after Add, not the
@@ -422,9 +421,9 @@ ProcError:
         For p As Integer = 1 To CPage
             TextString = TextString + DayBookHeader(p)
             With DataGridView3
-                ' The loop runs i from 0 to 47, so a page takes up to 48 rows. Columns 0 to 5 are
+                ' The loop runs i from 0 to 46, so a page takes up to 47 rows. Columns 0 to 5 are
                 ' padded to widths 11, 8, 30, 8, 10 and 12.
-                For i As Integer = 0 To LineTo
+                For i As Integer = 0 To LineTo - 1
                     If Trim(.Item(0, cnt).Value) <> "" Then TextString += FT(1, Trim(.Item(0, cnt).Value), 11) Else TextString += FT(11)
                     If Trim(.Item(1, cnt).Value) <> "" Then TextString += FT(1, Trim(.Item(1, cnt).Value), 8) Else TextString += FT(8)
                     If Trim(.Item(2, cnt).Value) <> "" Then TextString += FT(1, Trim(.Item(2, cnt).Value), 30) Else TextString += FT(30)
@@ -450,18 +449,18 @@ ProcError:
         Next p
         TextBox1.Text = TextString
         ' The first call only shows the text in the preview panel. A call while the panel is
-        ' visible writes C:\LBText.txt, replacing any earlier file, and sends it to the printer
+        ' visible writes LBText.txt in the temp folder, replacing any earlier file, and sends it to the printer
         ' with the cmd "print" command in a hidden window.
         If GroupControl4.Visible = False Then
             GroupControl4.Visible = True
         Else
             Dim file As StreamWriter
-            file = New StreamWriter("C:\LBText.txt")
+            file = New StreamWriter(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt"))
             file.WriteLine(TextBox1.Text)
             file.Close()
             Dim proc = New System.Diagnostics.Process()
             proc.StartInfo.FileName = "cmd.exe"
-            proc.StartInfo.Arguments = "/c print C:\LBText.txt"
+            proc.StartInfo.Arguments = "/c print """ & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt") & """"
             proc.StartInfo.UseShellExecute = False
             proc.StartInfo.ErrorDialog = False
             proc.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
