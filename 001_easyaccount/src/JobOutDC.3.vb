@@ -353,7 +353,6 @@ Partial Public Class JobOutDC
             End If
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            Thread.CurrentThread.Abort()
             Exit Sub
         End Try
     End Sub
@@ -363,9 +362,9 @@ Partial Public Class JobOutDC
     End Sub
 
     Private Sub ComboBoxEdit1_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ComboBoxEdit1.SelectedIndexChanged
-        ' Selecting a challan reference reloads that challan. CInt throws if the text is not
-        ' numeric.
-        DataReload(CInt(ComboBoxEdit1.Text), 0)
+        ' Selecting a challan reference reloads that challan; other text loads nothing.
+        Dim SelRefno As Integer
+        If Integer.TryParse(ComboBoxEdit1.Text, SelRefno) Then DataReload(SelRefno, 0)
     End Sub
 
 End Class
