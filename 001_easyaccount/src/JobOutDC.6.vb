@@ -87,8 +87,8 @@ Partial Public Class JobOutDC
         Exit Sub
 ' Any error after both transactions have begun lands here, and both are rolled back.
 DelErr:
-        DelTrans.Rollback()
-        StockTrans.Rollback()
+        If DelTrans IsNot Nothing Then DelTrans.Rollback()
+        If StockTrans IsNot Nothing Then StockTrans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 #End Region
@@ -382,16 +382,16 @@ DelErr:
         Dim PgCount As Integer = 0
         StrForPrint = ""
         RowNos = 47
-        ' Pages needed for RowCount - 1 rows at 47 per page. CInt rounds rather than truncates: 94
-        ' rows give 2 pages, and 50 rows give CInt(2.06) = 2. An empty grid still yields one page.
-        If (DataGridView3.RowCount - 1) Mod RowNos = 0 Then PgCount = CInt((DataGridView3.RowCount - 1) / RowNos) Else PgCount = CInt((DataGridView3.RowCount - 1) / RowNos + 1)
+        ' Pages needed for RowCount - 1 rows at 47 per page. 94 rows give 2
+        ' pages, and 50 rows give 50 \ 47 + 1 = 2. An empty grid still yields one page.
+        If (DataGridView3.RowCount - 1) Mod RowNos = 0 Then PgCount = CInt((DataGridView3.RowCount - 1) / RowNos) Else PgCount = (DataGridView3.RowCount - 1) \ RowNos + 1
         j = 0
         If PgCount = 0 Then PgCount = 1
         For i = 1 To PgCount
             StrForPrint = StrForPrint & DayBookHeader(i)
             With DataGridView3
-                ' 0 To RowNos prints up to 48 rows per page.
-                For L As Integer = 0 To RowNos
+                ' 0 To RowNos - 1 prints up to 47 rows per page.
+                For L As Integer = 0 To RowNos - 1
                     ' Columns 0 to 5 use widths 11, 8, 30, 8, 10 and 12, 79 characters in all. The
                     ' empty branch passes only the width, so the column position holds.
                     If Trim(.Item(0, j).Value) <> "" Then
@@ -435,8 +435,8 @@ DelErr:
         Next
         TextBox1.Text = StrForPrint
         ' The first call only shows the preview panel. A call while it is visible writes the text
-        ' to C:\LBText.txt and sends it to the print command in a hidden cmd window.
-        If GroupControl4.Visible = False Then GroupControl4.Visible = True Else Dim pth As New StreamWriter("C:\LBText.txt") : pth.WriteLine(TextBox1.Text) : pth.Close() : Dim proc As New Process : proc.StartInfo.FileName = "cmd.exe" : proc.StartInfo.Arguments = "/c print C:\LBText.txt" : proc.StartInfo.UseShellExecute = False : proc.StartInfo.ErrorDialog = False : proc.StartInfo.WindowStyle = ProcessWindowStyle.Hidden : proc.Start()
+        ' to LBText.txt in the temp folder and sends it to the print command in a hidden cmd window.
+        If GroupControl4.Visible = False Then GroupControl4.Visible = True Else Dim pth As New StreamWriter(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt")) : pth.WriteLine(TextBox1.Text) : pth.Close() : Dim proc As New Process : proc.StartInfo.FileName = "cmd.exe" : proc.StartInfo.Arguments = "/c print """ & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt") & """" : proc.StartInfo.UseShellExecute = False : proc.StartInfo.ErrorDialog = False : proc.StartInfo.WindowStyle = ProcessWindowStyle.Hidden : proc.Start()
     End Sub
 
     Private Function DayBookHeader(ByVal PgNumber As Integer) As String
