@@ -63,9 +63,9 @@ Partial Public Class Kit
 
         Dim rngCrsr As Excel.Range
         ' After the row loop, i equals RowCount. The border box therefore runs from the header row
-        ' (5) through row RowCount + 6, and it always spans columns A to H whatever the column
+        ' (5) through row RowCount + 5, and it always spans columns A to H whatever the column
         ' count.
-        rngCrsr = xlSheet.Range("A" & CStr(RowNumber - 1), "H" & CStr(RowNumber - 1)).Resize(i + 2)
+        rngCrsr = xlSheet.Range("A" & CStr(RowNumber - 1), "H" & CStr(RowNumber - 1)).Resize(i + 1)
         rngCrsr.Borders.Weight = Excel.XlBorderWeight.xlThin
 
         rngCrsr = xlSheet.Range("F" & CStr(RowNumber - 1), "H" & CStr(RowNumber - 1)).Resize(i + 2)
@@ -169,9 +169,9 @@ Partial Public Class Kit
         For i = 1 To TlCnt
             StrToSend = StrToSend & DayBookHeader(i)
             With DataGridView4
-                ' k runs from 0 to BtmCnt inclusive, and j carries on from page to page. The loop
+                ' k runs from 0 to BtmCnt - 1, and j carries on from page to page. The loop
                 ' stops early once j reaches the last grid row.
-                For k As Integer = 0 To BtmCnt
+                For k As Integer = 0 To BtmCnt - 1
                     '*
                     If Trim(.Item(0, j).Value) <> "" Then StrToSend = StrToSend & FT(1, Trim(.Item(0, j).Value), 15) Else StrToSend = StrToSend & FT(15)
                     '*
@@ -201,19 +201,19 @@ Partial Public Class Kit
         TextBox1.Text = StrToSend
 
         ' The first print click only builds the report and shows it in the preview panel. A second
-        ' click while the preview is open writes the text to C:\LBText.txt and sends it to the DOS
+        ' click while the preview is open writes the text to LBText.txt in the temp folder and sends it to the DOS
         ' print command, so printing always goes through the preview.
         If GroupControl8.Visible = False Then
             GroupControl8.Visible = True
         Else
-            Dim IO As StreamWriter = New StreamWriter("C:\LBText.txt")
+            Dim IO As StreamWriter = New StreamWriter(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt"))
             IO.WriteLine(TextBox1.Text)
             IO.Close()
 
             Dim MyProc As New Process
             With MyProc
                 .StartInfo.FileName = "cmd.exe"
-                .StartInfo.Arguments = "/c print C:\LBText.txt"
+                .StartInfo.Arguments = "/c print """ & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt") & """"
                 .StartInfo.UseShellExecute = False
                 .StartInfo.ErrorDialog = False
                 .StartInfo.WindowStyle = ProcessWindowStyle.Hidden
@@ -315,7 +315,7 @@ Partial Public Class Kit
         End With
 
         Dim rngCrsr As Excel.Range
-        rngCrsr = xlSheet.Range("A" & CStr(RowNumber - 1), "F" & CStr(RowNumber - 1)).Resize(i + 2)
+        rngCrsr = xlSheet.Range("A" & CStr(RowNumber - 1), "F" & CStr(RowNumber - 1)).Resize(i + 1)
         rngCrsr.Borders.Weight = Excel.XlBorderWeight.xlThin
 
         ' Column E gets two decimals from row 2 through row RowCount + 5. Data starts at row 6, so
@@ -417,7 +417,7 @@ Partial Public Class Kit
         End With
 
         Dim rngCrsr As Excel.Range
-        rngCrsr = xlSheet.Range("A" & CStr(RowNumber - 1), "F" & CStr(RowNumber - 1)).Resize(i + 2)
+        rngCrsr = xlSheet.Range("A" & CStr(RowNumber - 1), "F" & CStr(RowNumber - 1)).Resize(i + 1)
         rngCrsr.Borders.Weight = Excel.XlBorderWeight.xlThin
 
         rngCrsr = xlSheet.Range("E2", "E2").Resize(i + 4)
