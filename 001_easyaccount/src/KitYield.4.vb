@@ -124,7 +124,7 @@ Partial Public Class KitYield
         Exit Sub
 err1:
         ' Undoes every insert, update and delete made since BeginTransaction.
-        trans.Rollback()
+        If trans IsNot Nothing Then trans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -184,7 +184,7 @@ err1:
         Me.ToolStripButton5.PerformClick()
         Exit Sub
 err1:
-        trans.Rollback()
+        If trans IsNot Nothing Then trans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -287,9 +287,9 @@ err1:
         End With
 
         ' After the row loop rcnt equals RowCount, so the range covers the header row plus
-        ' RowCount + 1 rows. With the header on row 5 and 10 grid rows, the borders cover A5:F16.
-        ' With no rows rcnt stays 0 and two rows get borders.
-        ExcelRange = ExcelWS.Range("A" & TiRow - 1, "F" & TiRow - 1).Resize(rcnt + 2)
+        ' RowCount rows. With the header on row 5 and 10 grid rows, the borders cover A5:F15.
+        ' With no rows rcnt stays 0 and one row gets borders.
+        ExcelRange = ExcelWS.Range("A" & TiRow - 1, "F" & TiRow - 1).Resize(rcnt + 1)
         ExcelRange.Borders.Weight = 2
 
         ExcelRange = ExcelWS.Range("F" & TiRow - 1, "H" & TiRow - 1).Resize(rcnt + 2)
@@ -348,9 +348,9 @@ err1:
         End If
         Dim proc As New Process()
         proc.StartInfo.FileName = "cmd.exe"
-        ' This prints the fixed file C:\DBText.txt, not the file saved by SimpleButton3, and does
+        ' This prints the fixed file DBText.txt in the temp folder, not the file saved by SimpleButton3, and does
         ' not wait for printing to finish.
-        proc.StartInfo.Arguments = "/c print C:\DBText.txt"
+        proc.StartInfo.Arguments = "/c print """ & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "DBText.txt") & """"
         proc.StartInfo.UseShellExecute = False
         proc.StartInfo.ErrorDialog = False
         proc.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
