@@ -201,7 +201,7 @@ PageFinished:
 
         TextBox1.Text = S
         ' SimpleButton1 prints this same fixed path, so the two paths must stay identical.
-        Dim MyStreamWriter As New System.IO.StreamWriter("C:\LBText.txt")
+        Dim MyStreamWriter As New System.IO.StreamWriter(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt"))
         MyStreamWriter.WriteLine(TextBox1.Text)
         MyStreamWriter.Close()
     End Sub
@@ -334,7 +334,7 @@ PageFinished:
         Dim myProcess As New Process()
         With myProcess
             .StartInfo.FileName = "cmd.exe"
-            .StartInfo.Arguments = "/c print C:\LBText.txt"
+            .StartInfo.Arguments = "/c print """ & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt") & """"
             .StartInfo.UseShellExecute = False
             .StartInfo.ErrorDialog = False
             .StartInfo.WindowStyle = ProcessWindowStyle.Hidden
