@@ -243,7 +243,7 @@ Partial Public Class LedgerView
 
         TextBox1.Text = StrPrint
         ' The file at this fixed path is overwritten on every print.
-        Dim d As New System.IO.StreamWriter("C:\LBText.txt")
+        Dim d As New System.IO.StreamWriter(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt"))
         d.WriteLine(TextBox1.Text)
         d.Close()
 
