@@ -144,6 +144,9 @@ Public Class LedgersList
         ' Rebuilds every control from scratch. This empties the group filter and hides the print
         ' panel before the groups and data are loaded again.
         components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         InitializeComponent()
         GroupID = 0
@@ -243,7 +246,7 @@ Public Class LedgersList
             End With
 
             ' Border around the Header Row
-            irg = .Range("A" & rCnt - 1, "H" & rCnt - 1).Resize(iRow + 2)
+            irg = .Range("A" & rCnt - 1, "H" & rCnt - 1).Resize(iRow + 1)
             irg.Borders.Weight = Excel.XlBorderWeight.xlThin
 
             ' Cells Formatting 
@@ -277,10 +280,10 @@ Public Class LedgersList
         Dim rw As Integer
         Emp = ""
         PRlen = 47
-        If (DGVLedgersList.RowCount Mod PRlen = 0) Then
+        If ((DGVLedgersList.RowCount - 1) Mod PRlen = 0) Then
             NumPg = (DGVLedgersList.RowCount - 1) / PRlen
         Else
-            NumPg = (DGVLedgersList.RowCount - 1) / PRlen + 1
+            NumPg = (DGVLedgersList.RowCount - 1) \ PRlen + 1
         End If
         Dim T As Integer
         rw = 0
@@ -288,7 +291,7 @@ Public Class LedgersList
             Emp = Emp & DayBookHeader(T)
             With Me.DGVLedgersList
                 Dim J As Int32
-                For J = 0 To PRlen
+                For J = 0 To PRlen - 1
                     ' Columns 4 to 7 are LedgerName, OpBalance, ClosingBalance and Active, in the
                     ' designer's AddRange order. Reordering the columns shifts what gets printed.
                     If Trim(.Item(4, rw).Value) <> "" Then
@@ -398,7 +401,7 @@ Public Class LedgersList
     Private Sub SimpleButton6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton6.Click
         Dim myProcess As New Process
         myProcess.StartInfo.FileName = "cmd.exe"
-        myProcess.StartInfo.Arguments = "/c print C:\DBText.txt"
+        myProcess.StartInfo.Arguments = "/c print """ & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "DBText.txt") & """"
         myProcess.StartInfo.UseShellExecute = False
         myProcess.StartInfo.ErrorDialog = False
         myProcess.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
