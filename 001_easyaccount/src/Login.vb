@@ -56,7 +56,6 @@ Partial Public Class Login
                 Catch ep As Exception
                     MsgBox(Err.Description & " - " & Err.Number)
                     MessageBox.Show("NO USER NAME FOUND...!!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                    System.Threading.Thread.CurrentThread.Abort()
 
                 End Try
             End If
@@ -117,7 +116,6 @@ Partial Public Class Login
                     TextEdit2.Focus()
                     MsgBox(Err.Description & " - " & Err.Number)
                     MessageBox.Show("NO USER NAME FOUND...!!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                    System.Threading.Thread.CurrentThread.Abort()
 
                 End Try
             End If
