@@ -239,7 +239,7 @@ Public Class MastGroup
 
 L0:
 
-        abc.Rollback()
+        If abc IsNot Nothing Then abc.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -254,6 +254,9 @@ L0:
     ''' </summary>
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         Me.components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         InitializeComponent()
         LoadSettings()
@@ -364,8 +367,7 @@ L0:
 
 L0:
         MsgBox(Err.Number & " - " & Err.Description)     'display error
-        abc.Rollback()
-        System.Threading.Thread.CurrentThread.Abort()
+        If abc IsNot Nothing Then abc.Rollback()
     End Sub
 
     Private Sub ComboBoxEdit2_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit2.GotFocus
