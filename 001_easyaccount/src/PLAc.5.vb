@@ -227,7 +227,7 @@ Partial Public Class PLAc
 
         ' StreamWriter with a path and no append flag replaces any earlier file, so the file
         ' always holds only the latest statement.
-        Dim SW As New StreamWriter("C:\PLText.txt")
+        Dim SW As New StreamWriter(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "PLText.txt"))
         SW.WriteLine(TextBox1.Text)
         SW.Close()
     End Sub
