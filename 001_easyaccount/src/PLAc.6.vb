@@ -8,7 +8,7 @@ Partial Public Class PLAc
 
     ''' <summary>
     ''' Builds the statement as fixed-width text, shows it in TextBox1 and writes it to
-    ''' C:\PLText.txt. The print button sends that file, so this must run first.
+    ''' PLText.txt in the temp folder. The print button sends that file, so this must run first.
     ''' </summary>
     Private Sub PrintDosMode()
         Dim i, j As Integer
@@ -230,7 +230,7 @@ Partial Public Class PLAc
 
         ' StreamWriter replaces any existing file at this fixed path. WriteLine adds a trailing
         ' line break.
-        sb = New StreamWriter("C:\PLText.txt")
+        sb = New StreamWriter(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "PLText.txt"))
         sb.WriteLine(TextBox1.Text)
         sb.Close()
     End Sub
@@ -241,7 +241,7 @@ Partial Public Class PLAc
         myProcess.StartInfo.FileName = "cmd.exe"
         ' The Windows print command sends the text file, control codes included, to the default
         ' printer. The file is whatever PrintDosMode last wrote.
-        myProcess.StartInfo.Arguments = "/c " & "print C:\PLText.txt"
+        myProcess.StartInfo.Arguments = "/c print """ & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "PLText.txt") & """"
         ' The process is started and not waited on. This handler does not report whether printing
         ' succeeded.
         myProcess.StartInfo.UseShellExecute = False
@@ -251,7 +251,7 @@ Partial Public Class PLAc
     End Sub
 
     Private Sub SimpleButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton2.Click
-        ' This only hides the preview. TextBox1 and C:\PLText.txt keep the last statement.
+        ' This only hides the preview. TextBox1 and PLText.txt in the temp folder keep the last statement.
         GroupControl2.Visible = False
     End Sub
 
