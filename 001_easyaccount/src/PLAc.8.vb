@@ -170,7 +170,7 @@ Partial Public Class PLAc
         TextBox1.Text = STR
 
         ' Overwrites the file on each run.
-        Dim sw As New IO.StreamWriter("C:\PLText.txt")
+        Dim sw As New IO.StreamWriter(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "PLText.txt"))
         sw.WriteLine(TextBox1.Text)
         sw.Close()
     End Sub
