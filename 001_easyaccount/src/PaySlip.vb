@@ -186,6 +186,9 @@ Public Class PaySlip
         ' Handles clauses to the new controls, and LoadSettings then reloads the employees and
         ' dates.
         components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         InitializeComponent()
         Call LoadSettings()
@@ -216,7 +219,7 @@ Public Class PaySlip
         Call GeneratePaySlipStr()
         ' The file is overwritten on every print, and cmd's print command then sends it to the
         ' printer.
-        Dim OPrint As New IO.StreamWriter("C:\payslip.txt")
+        Dim OPrint As New IO.StreamWriter(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "payslip.txt"))
         OPrint.WriteLine(PStr)
         OPrint.Close()
         'Set process to run under command prompt
@@ -224,7 +227,7 @@ Public Class PaySlip
         'this to make sure we run under command prompt
         UserProcess.StartInfo.FileName = "cmd.exe"
         'this is the real commands to execute under cmd prompt
-        UserProcess.StartInfo.Arguments = "/c print C:\payslip.txt"
+        UserProcess.StartInfo.Arguments = "/c print """ & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "payslip.txt") & """"
         'this is b/c command execute only
         UserProcess.StartInfo.UseShellExecute = False
         'don't display error dialog
