@@ -41,6 +41,9 @@ Public Class PurLedger
         ' re-runs the designer setup. Reassigning the WithEvents fields reattaches the handlers
         ' before LoadSettings reloads the data.
         components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         InitializeComponent()
 
@@ -314,7 +317,7 @@ Public Class PurLedger
         End With
         ' After the loops, i equals DGV.RowCount. The bordered block starts at the header row and
         ' covers columns A to I, the nine exported columns.
-        objRange = objsheet.Range("A" & rcnt - 1 & "", "I" & rcnt - 1 & "").Resize(i + 4)
+        objRange = objsheet.Range("A" & rcnt - 1 & "", "I" & rcnt - 1 & "").Resize(i + 1)
         objRange.Borders.Weight = 2
         ' Columns D to F are the bill, paid and balance amounts.
         objRange = objsheet.Range("D" & rcnt - 1 & "", "F" & rcnt - 1 & "").Resize(i + 2)
@@ -351,7 +354,7 @@ Public Class PurLedger
         If (DataGridView1.RowCount - 1) Mod LinesPerPage = 0 Then
             totpgs = (DataGridView1.RowCount - 1) / LinesPerPage
         Else
-            totpgs = ((DataGridView1.RowCount - 1) / LinesPerPage) + 1
+            totpgs = ((DataGridView1.RowCount - 1) \ LinesPerPage) + 1
         End If
 
         If totpgs = 0 Then totpgs = 1
@@ -405,7 +408,7 @@ Public Class PurLedger
         TextBox1.Text = pgleng
         ' The text is also written to a fixed file, the one the Print button in the print window
         ' sends with the print command.
-        Dim sw As New System.IO.StreamWriter("C:\LBText.txt")
+        Dim sw As New System.IO.StreamWriter(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt"))
         sw.WriteLine(TextBox1.Text)
         sw.Close()
     End Sub
@@ -476,7 +479,7 @@ Public Class PurLedger
         pro.StartInfo.FileName = "cmd.exe"
         ' This prints whatever PrintLedgerBook last wrote to that file, so it needs that step to
         ' have run first.
-        pro.StartInfo.Arguments = "/c print C:\LBText.txt"
+        pro.StartInfo.Arguments = "/c print """ & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt") & """"
         pro.StartInfo.UseShellExecute = False
         pro.StartInfo.ErrorDialog = False
         pro.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
