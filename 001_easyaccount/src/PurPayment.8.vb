@@ -80,7 +80,7 @@ Partial Public Class PurPayment
         If (DataGridView3.RowCount - 1) Mod LastLedid = 0 Then
             PgNumber = (DataGridView3.RowCount - 1) / LastLedid
         Else
-            PgNumber = (DataGridView3.RowCount - 1) / LastLedid + 1
+            PgNumber = (DataGridView3.RowCount - 1) \ LastLedid + 1
         End If
 
         CurLedID = 0
@@ -88,7 +88,7 @@ Partial Public Class PurPayment
         For i As Integer = 1 To PgNumber
             PrintStr = PrintStr & DayBookHeader(i) 'Print Header
             With DataGridView3
-                For lop As Integer = 0 To LastLedid
+                For lop As Integer = 0 To LastLedid - 1
                     If Trim(.Item(0, CurLedID).Value) <> "" Then
                         ' Each row is built from the first five grid columns at widths 11 + 10 +
                         ' 29 + 15 + 15, which adds up to the 80-column page width used by the
@@ -142,17 +142,17 @@ Partial Public Class PurPayment
 
         TextBox1.Text = PrintStr
         ' The first call only shows the text in the preview panel. A call made while the preview
-        ' is already showing writes the text to C:\LBText.txt and sends that file to the print
+        ' is already showing writes the text to LBText.txt in the temp folder and sends that file to the print
         ' command in a hidden window.
         If GroupControl6.Visible = False Then
             GroupControl6.Visible = True
         Else
-            Dim objWriter As New System.IO.StreamWriter("C:\LBText.txt")
+            Dim objWriter As New System.IO.StreamWriter(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt"))
             objWriter.WriteLine(TextBox1.Text)
             objWriter.Close()
             Dim p As New Process
             p.StartInfo.FileName = "cmd.exe"
-            p.StartInfo.Arguments = "/c print C:\LBText.txt"
+            p.StartInfo.Arguments = "/c print """ & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt") & """"
             p.StartInfo.UseShellExecute = False
             p.StartInfo.ErrorDialog = False
             p.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
@@ -269,10 +269,10 @@ Partial Public Class PurPayment
         End With
 
         'outline
-        oRange1 = oSheet.Range("A" & startRow - 1, "F" & startRow - 1).Resize(i + 2)
+        oRange1 = oSheet.Range("A" & startRow - 1, "F" & startRow - 1).Resize(i + 1)
         oRange1.Borders.Weight = 2
 
-        oRange1 = oSheet.Range("C2", "C2")
+        oRange1 = oSheet.Range("C" & startRow, "C" & startRow + i - 1)
         oRange1.NumberFormat = "0.00"
 
         oRange1 = oSheet.Range("A1", "A1").Resize(, DataGridView3.ColumnCount - 1)
