@@ -234,7 +234,7 @@ Public Class PurPriceGrp
         mycon.Dispose()
         ToolStripButton1.PerformClick()
         Exit Sub
-tran:   Mytran.Rollback()
+tran:   If Mytran IsNot Nothing Then Mytran.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -298,7 +298,7 @@ tran:   Mytran.Rollback()
         ToolStripButton1.PerformClick()
         Exit Sub
 
-tran:   Mytran.Rollback()
+tran:   If Mytran IsNot Nothing Then Mytran.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -346,7 +346,7 @@ tran:   Mytran.Rollback()
                 Next
             Next
         End With
-        xlrange = xlsheet.Range("A" & rno - 1, "D" & rno - 1).Resize(rowno + 2)
+        xlrange = xlsheet.Range("A" & rno - 1, "D" & rno - 1).Resize(rowno + 1)
         xlrange.Borders.Weight = Excel.XlBorderWeight.xlThin
         xlrange = xlsheet.Range("C" & rno - 1, "C" & rno - 1).Resize(rowno + 2)
         xlrange.NumberFormat = "0.00"
@@ -440,7 +440,7 @@ tran:   Mytran.Rollback()
         Next
         TextBox1.Text = FooterText
 
-        strmwrt = New StreamWriter("C:\LBText.txt")
+        strmwrt = New StreamWriter(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt"))
         strmwrt.WriteLine(TextBox1.Text)
         strmwrt.Close()
     End Sub
@@ -477,7 +477,7 @@ tran:   Mytran.Rollback()
     Private Sub SimpleButton6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton6.Click
         Dim PrintProcess As System.Diagnostics.Process = New System.Diagnostics.Process
         PrintProcess.StartInfo.FileName = "cmd.exe"
-        PrintProcess.StartInfo.Arguments = "/c print C:\LBText.txt"
+        PrintProcess.StartInfo.Arguments = "/c print """ & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt") & """"
         PrintProcess.StartInfo.UseShellExecute = False
         PrintProcess.StartInfo.ErrorDialog = False
         PrintProcess.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
