@@ -78,16 +78,15 @@ Partial Public Class PurchaseBill
             End If
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            Threading.Thread.CurrentThread.Abort()
         End Try
     End Sub
     Private Sub ComboBoxEdit1_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.GotFocus
         ComboBoxEdit1.ShowPopup()
     End Sub
     Private Sub ComboBoxEdit1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.SelectedIndexChanged
-        ' The text is converted to Integer for the call; the list holds only purbillrefno values,
-        ' so a selection matches CallFrom 0.
-        DataReload(ComboBoxEdit1.Text, 0)
+        ' The list holds only purbillrefno values, so a selection matches CallFrom 0.
+        Dim SelRefno As Integer
+        If Integer.TryParse(ComboBoxEdit1.Text, SelRefno) Then DataReload(SelRefno, 0)
     End Sub
     ''' <summary>
     ''' CallFrom chooses the column PurchaseNo is matched against: 0 purbillrefno, 1 purbillid, 2
