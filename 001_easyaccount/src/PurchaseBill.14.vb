@@ -112,8 +112,8 @@ Partial Public Class PurchaseBill
 L0:
         ' Both transactions are rolled back here, so neither database keeps part of the delete
         ' when a statement fails before the commits.
-        Tran2.Rollback()
-        Tran.Rollback()
+        If Tran2 IsNot Nothing Then Tran2.Rollback()
+        If Tran IsNot Nothing Then Tran.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -380,7 +380,6 @@ L0:
 
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            System.Threading.Thread.CurrentThread.Abort()
         End Try
     End Sub
 
@@ -419,7 +418,6 @@ L0:
 
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            System.Threading.Thread.CurrentThread.Abort()
         End Try
     End Sub
 
