@@ -31,13 +31,13 @@ Partial Public Class PurchaseBill
         If ((DataGridView3.RowCount - 1) Mod N) = 0 Then
             pgcnt = CInt((DataGridView3.RowCount - 1) / N)
         Else
-            pgcnt = CInt((DataGridView3.RowCount - 1) / N + 1)
+            pgcnt = (DataGridView3.RowCount - 1) \ N + 1
         End If
         cntr = 0
         For K As Integer = 1 To pgcnt
             LBlines = LBlines & DayBookHeader(K)
             With DataGridView3
-                For J As Integer = 0 To N
+                For J As Integer = 0 To N - 1
                     If Trim(.Item(0, cntr).Value) <> "" Then
                         ' The last arguments passed to FT on a row sum to 80 (11 + 10 + 29 + 15 +
                         ' 15), the same as the 80-character rules in the header.
@@ -88,12 +88,12 @@ Partial Public Class PurchaseBill
         Else
             ' Every print overwrites this one fixed file before the cmd print command is started
             ' on it. The call does not wait for printing to finish.
-            Dim sw As New StreamWriter("C:\LBText.txt")
+            Dim sw As New StreamWriter(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt"))
             sw.WriteLine(TextBox1.Text)
             sw.Close()
             Dim foo As New Process
             foo.StartInfo.FileName = "cmd.exe"
-            foo.StartInfo.Arguments = "/c print C:\LBText.txt"
+            foo.StartInfo.Arguments = "/c print """ & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt") & """"
             foo.StartInfo.UseShellExecute = False
             foo.StartInfo.ErrorDialog = False
             foo.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
@@ -213,10 +213,10 @@ Partial Public Class PurchaseBill
         End With
 
         ' After the loop x equals RowCount, so this range starts at the header row, spans RowCount
-        ' + 2 rows and always covers columns A to E. With 10 grid rows it is A5:E16.
-        ExLRange = ExSheet.Range("A" & RwCnt - 1, "E" & RwCnt - 1).Resize(x + 2)
+        ' + 1 rows and always covers columns A to E. With 10 grid rows it is A5:E15.
+        ExLRange = ExSheet.Range("A" & RwCnt - 1, "E" & RwCnt - 1).Resize(x + 1)
         ExLRange.Borders.Weight = 2 'xlThin
-        ExLRange = ExSheet.Range("E2", "D2")
+        ExLRange = ExSheet.Range("D" & RwCnt, "E" & RwCnt + x - 1)
         ExLRange.NumberFormat = "0.00"
 
         ExLRange = ExSheet.Range("A1", "A1").Resize(, DataGridView3.ColumnCount - 1)
@@ -325,7 +325,7 @@ Partial Public Class PurchaseBill
         cmd3.Transaction = cmdtrans
         ReleasePurPOs()
         If CheckedComboBoxEdit1.Properties.Items.Count > 0 Then
-            For i As Byte = 0 To CheckedComboBoxEdit1.Properties.Items.Count - 1
+            For i As Integer = 0 To CheckedComboBoxEdit1.Properties.Items.Count - 1
                 If CheckedComboBoxEdit1.Properties.Items.Item(i).CheckState = CheckState.Checked Then
                     lititem1 = CheckedComboBoxEdit1.Properties.Items.Item(i).Value
                     PoID = lititem1.ItemData : PoName = lititem1.Name
@@ -348,7 +348,7 @@ Partial Public Class PurchaseBill
         Exit Sub
 Err:
 
-        cmdtrans.Rollback()
+        If cmdtrans IsNot Nothing Then cmdtrans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -390,7 +390,7 @@ Err:
         cmd3.Transaction = cmdtrans
         ReleasePurDC()
         If CheckedComboBoxEdit2.Properties.Items.Count > 0 Then
-            For i As Byte = 0 To CheckedComboBoxEdit2.Properties.Items.Count - 1
+            For i As Integer = 0 To CheckedComboBoxEdit2.Properties.Items.Count - 1
                 If CheckedComboBoxEdit2.Properties.Items.Item(i).CheckState = CheckState.Checked Then
                     lititem1 = CheckedComboBoxEdit2.Properties.Items.Item(i).Value
                     DcID = lititem1.ItemData : DcName = lititem1.Name
@@ -412,7 +412,7 @@ Err:
         Exit Sub
 Err:
 
-        cmdtrans.Rollback()
+        If cmdtrans IsNot Nothing Then cmdtrans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
