@@ -107,8 +107,8 @@ Partial Public Class PurchaseBillCash
         Exit Sub
 ERR1:
         ' Any failure above rolls back both transactions, then shows the error number and text.
-        sqlTrans.Rollback()
-        SSqlTrans.Rollback()
+        If sqlTrans IsNot Nothing Then sqlTrans.Rollback()
+        If SSqlTrans IsNot Nothing Then SSqlTrans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 #End Region
@@ -281,7 +281,6 @@ ERR1:
             End If
         Catch oErr As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            System.Threading.Thread.CurrentThread.Abort()
         End Try
     End Sub
     Private Sub ComboBoxEdit3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit3.Click
@@ -315,7 +314,6 @@ ERR1:
             End If
         Catch oErr As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            System.Threading.Thread.CurrentThread.Abort()
         End Try
     End Sub
     Private Sub ComboBoxEdit3_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit3.GotFocus
