@@ -35,7 +35,7 @@ Partial Public Class PurchaseBillCash
             ' The five field widths 11 + 10 + 29 + 15 + 15 add up to 80, the same width as the
             ' header and footer rules. Blank cells are still padded so later columns stay aligned.
             With DataGridView3
-                For i = 0 To PgLnCnt
+                For i = 0 To PgLnCnt - 1
                     'Print DayBook
                     If Trim(.Item(0, sl).Value) <> "" Then
                         BookReport = BookReport & FT(1, Trim(.Item(0, sl).Value), 11)
@@ -96,14 +96,14 @@ Partial Public Class PurchaseBillCash
         If GroupControl6.Visible = False Then
             GroupControl6.Visible = True
         Else
-            Dim writer As New System.IO.StreamWriter("C:\LBText.txt")
+            Dim writer As New System.IO.StreamWriter(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt"))
             writer.WriteLine(TextBox1.Text)
             ' The writer must be closed before cmd runs, because the print command reads this same
             ' fixed path. Each print overwrites the previous file.
             writer.Close()
             Dim MyProcess As New Process
             MyProcess.StartInfo.FileName = "cmd.exe"
-            MyProcess.StartInfo.Arguments = "/c print C:\LBText.txt"
+            MyProcess.StartInfo.Arguments = "/c print """ & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt") & """"
 
             MyProcess.StartInfo.UseShellExecute = False
             MyProcess.StartInfo.ErrorDialog = False
@@ -227,10 +227,10 @@ Partial Public Class PurchaseBillCash
                 Next
             End With
             ' After the loop, i equals RowCount. With RowCount 10 the borders cover A5:E16.
-            xlRange = .Range("A" & RowExcel - 1, "E" & RowExcel - 1).Resize(RowSize:=i + 2)
+            xlRange = .Range("A" & RowExcel - 1, "E" & RowExcel - 1).Resize(RowSize:=i + 1)
             xlRange.Borders.Weight = 2
 
-            xlRange = .Range("E2", "D2")
+            xlRange = .Range("D" & RowExcel, "E" & RowExcel + i - 1)
             xlRange.NumberFormat = "0.00"
 
             xlRange = .Range("A1", "A1").Resize(ColumnSize:=(DataGridView3.ColumnCount - 1))
