@@ -280,7 +280,6 @@ Partial Public Class PurchaseBillCash
             Cn.Close()
         Catch ex As Exception
             MsgBox(Err.Description & " - " & CStr(Err.Number))
-            Threading.Thread.CurrentThread.Abort()
         End Try
     End Sub
 
@@ -290,6 +289,7 @@ Partial Public Class PurchaseBillCash
 
     Private Sub ComboBoxEdit1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.SelectedIndexChanged
         ' The chosen bill number is read as an integer and the bill is reloaded from it.
-        DataReload(CInt(ComboBoxEdit1.Text), 0)
+        Dim SelRefno As Integer
+        If Integer.TryParse(ComboBoxEdit1.Text, SelRefno) Then DataReload(SelRefno, 0)
     End Sub
 End Class
