@@ -25,7 +25,7 @@ Partial Public Class PurchaseDC
         If (DataGridView3.RowCount - 1) Mod I = 0 Then
             lastPage = CInt((DataGridView3.RowCount - 1) / I)
         Else
-            lastPage = CInt((DataGridView3.RowCount - 1) / I + 1)
+            lastPage = (DataGridView3.RowCount - 1) \ I + 1
         End If
         ' J runs across all pages and is never reset per page, so each page continues from the row
         ' where the previous page stopped.
@@ -33,7 +33,7 @@ Partial Public Class PurchaseDC
         For k As Integer = 1 To lastPage
             PrintText = PrintText & DayBookHeader(k)
             With DataGridView3
-                For RowNo As Integer = 0 To I
+                For RowNo As Integer = 0 To I - 1
 
                     'DC NO
                     If Trim(.Item(0, J).Value) <> "" Then
@@ -87,16 +87,16 @@ Partial Public Class PurchaseDC
         Next
         TextBox1.Text = PrintText
         ' The first call only shows the preview. A call made while the preview is visible writes
-        ' the text to C:\LBText.txt and sends it to the printer through the DOS print command.
+        ' the text to LBText.txt in the temp folder and sends it to the printer through the DOS print command.
         If GroupControl4.Visible = False Then
             GroupControl4.Visible = True
         Else
-            Dim LBWriter As New StreamWriter("C:\LBText.txt")
+            Dim LBWriter As New StreamWriter(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt"))
             LBWriter.WriteLine(TextBox1.Text)
             LBWriter.Close()
             Dim Lspt As New Process()
             Lspt.StartInfo.FileName = "cmd.exe"
-            Lspt.StartInfo.Arguments = "/c print C:\LBText.txt"
+            Lspt.StartInfo.Arguments = "/c print """ & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt") & """"
             Lspt.StartInfo.UseShellExecute = False
             Lspt.StartInfo.ErrorDialog = False
             Lspt.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
@@ -199,8 +199,8 @@ Partial Public Class PurchaseDC
             Next
         End With
         ' After the loop, i equals RowCount, so the bordered block starts at the header row and
-        ' spans RowCount + 2 rows.
-        oRange = oSheet.Range("A" & (c1 - 1), "F" & (c1 - 1)).Resize(i + 2)
+        ' spans RowCount + 1 rows.
+        oRange = oSheet.Range("A" & (c1 - 1), "F" & (c1 - 1)).Resize(i + 1)
         oRange.Borders.Weight = Microsoft.Office.Interop.Excel.XlBorderWeight.xlThin
 
         oRange = oSheet.Range("E2", "D2")
@@ -341,9 +341,8 @@ Partial Public Class PurchaseDC
         'Set those items whose checked state is true to selected state as true.
         If CheckedComboBoxEdit1.Properties.Items.Count > 0 Then
             Dim mSI As LedList
-            ' The Byte counter allows at most 256 items. With more, the overflow raises an error
-            ' that goes to L0 and rolls back.
-            For I As Byte = 0 To CheckedComboBoxEdit1.Properties.Items.Count - 1
+            ' The Integer counter covers every item.
+            For I As Integer = 0 To CheckedComboBoxEdit1.Properties.Items.Count - 1
                 If CheckedComboBoxEdit1.Properties.Items(I).CheckState = _
                     System.Windows.Forms.CheckState.Checked Then
                     mSI = CheckedComboBoxEdit1.Properties.Items(I).Value
