@@ -37,7 +37,7 @@ Partial Public Class PurchaseOrder
         ToolStripButton1.PerformClick()
         Exit Sub
 L0:
-        Tr2.Rollback()
+        If Tr2 IsNot Nothing Then Tr2.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -238,7 +238,7 @@ L0:
         For LoopCount = 1 To PagesCount
             i1 = i1 & DayBookHeader(LoopCount)
             With Me.DataGridView3
-                For I = 0 To MastRowCount
+                For I = 0 To MastRowCount - 1
                     ' Cells are read by position and printed under the DATE, BILL NO, DETAILS, SUB
                     ' TOTAL and BILL AMOUNT headings, so reordering the grid columns changes the
                     ' report. The widths 11, 10, 29, 15 and 15 add up to the 80 columns of the
@@ -287,13 +287,13 @@ L0:
         If GroupControl6.Visible = False Then
             GroupControl6.Visible = True
         Else
-            Dim swOut As New StreamWriter("C:\LBText.txt")
+            Dim swOut As New StreamWriter(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt"))
             ' The writer is closed before the print command starts so the whole text is on disk
             ' when it is read.
             swOut.WriteLine(TextBox1.Text) : swOut.Close()
             Dim MyProcess As New Process()
             MyProcess.StartInfo.FileName = "cmd.exe"
-            MyProcess.StartInfo.Arguments = "/c print C:\LBText.txt"
+            MyProcess.StartInfo.Arguments = "/c print """ & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt") & """"
             MyProcess.StartInfo.UseShellExecute = False
             MyProcess.StartInfo.ErrorDialog = False
             MyProcess.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
