@@ -52,12 +52,11 @@ Partial Public Class PurchaseOrder
         End If
     End Sub
     ''' <summary>
-    ''' Recomputes the gross and net labels from the grids. The loop counter is a Byte, and VB
-    ''' converts the loop bounds to the counter's type. Each loop therefore needs between 1 and 256
-    ''' rows. The RowCount check covers the empty case for the add/less grid only.
+    ''' Recomputes the gross and net labels from the grids. The loop counter is an Integer, so each
+    ''' loop covers every row.
     ''' </summary>
     Private Function TotalCalc()
-        Dim i As Byte = 0
+        Dim i As Integer = 0
         Dim GrossTotal As Decimal = 0
         Dim NetTotal As Decimal = 0
         ' Skipped while DataReload is filling the grids, so the saved subtotal and order amount
@@ -237,7 +236,6 @@ Partial Public Class PurchaseOrder
             End If
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            System.Threading.Thread.CurrentThread.Abort()
         End Try
     End Sub
 
@@ -247,7 +245,8 @@ Partial Public Class PurchaseOrder
 
     Private Sub ComboBoxEdit1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.SelectedIndexChanged
         ' CallFrom 0 means the value is an order number, not an order id.
-        Call DataReload(CInt(ComboBoxEdit1.Text), 0)
+        Dim SelRefno As Integer
+        If Integer.TryParse(ComboBoxEdit1.Text, SelRefno) Then Call DataReload(SelRefno, 0)
     End Sub
 
     ''' <summary>
