@@ -318,7 +318,6 @@ err:    If tran IsNot Nothing Then tran.Rollback()
             End With
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            Threading.Thread.CurrentThread.Abort()
         End Try
     End Sub
 
@@ -347,7 +346,6 @@ err:    If tran IsNot Nothing Then tran.Rollback()
             End With
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            Threading.Thread.CurrentThread.Abort()
         End Try
     End Sub
 
@@ -356,8 +354,9 @@ err:    If tran IsNot Nothing Then tran.Rollback()
     End Sub
 
     Private Sub ComboBoxEdit3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit3.SelectedIndexChanged
-        ' Return reference numbers are integers, and CInt throws on any other text.
-        DataReload(CInt(ComboBoxEdit3.Text), 0)
+        ' Return reference numbers are integers; other text loads nothing.
+        Dim SelRefno As Integer
+        If Integer.TryParse(ComboBoxEdit3.Text, SelRefno) Then DataReload(SelRefno, 0)
     End Sub
 
     ''' <summary>
