@@ -342,12 +342,12 @@ Partial Public Class PurchaseReturn
             Exit Sub
         End If
 
-        Dim writer As New StreamWriter("C:\LBText.txt")
+        Dim writer As New StreamWriter(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt"))
         writer.WriteLine(TextBox1.Text)
         writer.Close()
         Dim MyProcess As New Process()
         MyProcess.StartInfo.FileName = "cmd.exe"
-        MyProcess.StartInfo.Arguments = "/c print C:\LBText.txt"
+        MyProcess.StartInfo.Arguments = "/c print """ & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt") & """"
         MyProcess.StartInfo.UseShellExecute = False
         MyProcess.StartInfo.ErrorDialog = False
         MyProcess.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
@@ -449,10 +449,10 @@ Partial Public Class PurchaseReturn
 
             ' After the row loop Rindex equals RowCount. With 10 grid rows the bordered block runs
             ' 12 rows down from the header row, across columns A to E.
-            xlWkRange = .Range("A" & CRow - 1, "E" & CRow - 1).Resize(Rindex + 2)
+            xlWkRange = .Range("A" & CRow - 1, "E" & CRow - 1).Resize(Rindex + 1)
             xlWkRange.Borders.Weight = 2
 
-            xlWkRange = .Range("E2", "D2")
+            xlWkRange = .Range("D" & CRow, "E" & CRow + Rindex - 1)
             xlWkRange.NumberFormat = "0.00"
 
             xlWkRange = .Range("A1", "A1").Resize(, DataGridView3.ColumnCount - 1)
