@@ -221,7 +221,7 @@ Partial Public Class PurchaseReturn
     ''' </summary>
     Private Function TotalCalc()
         If DGVLoad = False Then
-            Dim i As Byte = 0
+            Dim i As Integer = 0
             Dim AmtTot As Decimal = 0
             Dim TotAddLess As Decimal = 0
 
@@ -413,7 +413,6 @@ Partial Public Class PurchaseReturn
             End If
         Catch exp As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            System.Threading.Thread.CurrentThread.Abort()
         End Try
 
     End Sub
