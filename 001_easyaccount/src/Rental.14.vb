@@ -73,7 +73,6 @@ Partial Public Class Rental
             End If
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            System.Threading.Thread.CurrentThread.Abort()
         End Try
     End Sub
 
@@ -101,7 +100,6 @@ Partial Public Class Rental
             End If
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            System.Threading.Thread.CurrentThread.Abort()
         End Try
     End Sub
 
@@ -245,7 +243,7 @@ Partial Public Class Rental
 
 
             ' Overwrites the same file on every print.
-            objWriter = New System.IO.StreamWriter("C:\SalesBill.txt")
+            objWriter = New System.IO.StreamWriter(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "SalesBill.txt"))
             objWriter.WriteLine(PStr)
             objWriter.Close()
 
