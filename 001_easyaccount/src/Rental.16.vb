@@ -253,7 +253,7 @@ Partial Public Class Rental
                 GroupControl11.Location = New Point(0, 0)
                 ' Writes whatever PStr holds after GenerateSalesBill, overwriting the file each
                 ' time.
-                Dim FILE_NAME As String = "C:\SalesBill.txt"
+                Dim FILE_NAME As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "SalesBill.txt")
                 Dim objWriter As New System.IO.StreamWriter(FILE_NAME)
                 objWriter.WriteLine(PStr)
                 objWriter.Close()
@@ -352,13 +352,13 @@ Partial Public Class Rental
         If (DataGridView3.RowCount - 1) Mod LineSkip = 0 Then
             PageCount = (DataGridView3.RowCount - 1) / LineSkip
         Else
-            PageCount = ((DataGridView3.RowCount - 1) / LineSkip) + 1
+            PageCount = ((DataGridView3.RowCount - 1) \ LineSkip) + 1
         End If
         K = 0
         For J As Integer = 1 To PageCount
             TTL = TTL & DayBookHeader(J)
             With DataGridView3
-                For I = 0 To LineSkip
+                For I = 0 To LineSkip - 1
                     If Trim(CStr(.Item(0, K).Value)) <> "" Then
                         TTL = TTL & FT(1, Trim(CStr(.Item(0, K).Value)), 11)
                     Else
@@ -405,12 +405,12 @@ Partial Public Class Rental
 
         TextBox1.Text = TTL
         ' The first call only shows the preview panel. A call while it is visible writes
-        ' C:\LBText.txt, overwriting it, and sends it to the printer through the cmd "print"
+        ' LBText.txt in the temp folder, overwriting it, and sends it to the printer through the cmd "print"
         ' command.
         If GroupControl8.Visible = False Then
             GroupControl8.Visible = True
         Else
-            Dim FILE_NAME As String = "C:\LBText.txt"
+            Dim FILE_NAME As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt")
             Dim objWriter As New System.IO.StreamWriter(FILE_NAME)
             objWriter.WriteLine(TextBox1.Text)
             objWriter.Close()
@@ -419,7 +419,7 @@ Partial Public Class Rental
             objProcess = New System.Diagnostics.Process()
             objProcess.StartInfo.FileName = "cmd.exe"
 
-            objProcess.StartInfo.Arguments = "/c print C:\LBText.txt"
+            objProcess.StartInfo.Arguments = "/c print """ & FILE_NAME & """"
             objProcess.StartInfo.UseShellExecute = False
             objProcess.StartInfo.ErrorDialog = False
             objProcess.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
