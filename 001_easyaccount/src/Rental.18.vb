@@ -230,7 +230,7 @@ DskErr:
     Private Sub SimpleButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton4.Click
         Dim psi As New System.Diagnostics.ProcessStartInfo
         psi.FileName = "cmd.exe"
-        psi.Arguments = "/c print C:\SalesBill.txt"
+        psi.Arguments = "/c print """ & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "SalesBill.txt") & """"
         psi.UseShellExecute = False
         psi.ErrorDialog = False
         psi.WindowStyle = ProcessWindowStyle.Minimized
@@ -462,8 +462,8 @@ DskErr:
         StkCon.Dispose()
         Exit Sub
 DskErr:
-        MyTrans.Rollback()
-        StkTrans.Rollback()
+        If MyTrans IsNot Nothing Then MyTrans.Rollback()
+        If StkTrans IsNot Nothing Then StkTrans.Rollback()
 
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
