@@ -414,6 +414,9 @@ Public Class StockLedger
     ''' </summary>
     Private Sub ToolStripButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton4.Click
         Me.components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         Me.InitializeComponent()
 
@@ -511,7 +514,7 @@ Public Class StockLedger
             End With
 
             'This will draw border around the data
-            xlRange = .Range("A" & xlRowCount - 1, "K" & xlRowCount - 1).Resize(RowCount + 2)
+            xlRange = .Range("A" & xlRowCount - 1, "K" & xlRowCount - 1).Resize(RowCount + 1)
             ' The border starts at the header row and is fixed to columns A to K, matching the 11
             ' exported columns.
             xlRange.Borders.Weight = Excel.XlBorderWeight.xlThick
@@ -584,9 +587,9 @@ Public Class StockLedger
             End With
 
             'This will draw border around the data
-            xlRange = .Range("A" & xlRowCount - 1, "D" & xlRowCount - 1).Resize(i + 2)
-            ' After the For loop ends, i equals the grid's row count, so the border and the column
-            ' D format span every grid row.
+            xlRange = .Range("A" & xlRowCount - 1, "D" & xlRowCount - 1).Resize(RowCount + 1)
+            ' After the For loop ends, i equals the grid's row count, so the column D format spans
+            ' every grid row; the border spans the written rows.
             xlRange.Borders.Weight = Excel.XlBorderWeight.xlThick
             xlRange = .Range("D" & xlRowCount - 1, "D" & xlRowCount - 1).Resize(i + 2)
             ' Column D holds the quantities, shown with three decimals as in the grid.
@@ -635,14 +638,14 @@ Public Class StockLedger
         If (Me.DataGridView1.RowCount - 1) Mod PageLength = 0 Then
             PgNumber = (Me.DataGridView1.RowCount - 1) / PageLength
         Else
-            PgNumber = ((Me.DataGridView1.RowCount - 1) / PageLength) + 1
+            PgNumber = ((Me.DataGridView1.RowCount - 1) \ PageLength) + 1
         End If
         k = 0
         If PgNumber = 0 Then PgNumber = 1
         For i = 1 To PgNumber
             WholeCopy = WholeCopy & DayBookHeader(i)
             With Me.DataGridView1
-                For j As Integer = 0 To PageLength
+                For j As Integer = 0 To PageLength - 1
                     If Trim(.Item(0, k).Value) <> "" Then
                         WholeCopy = WholeCopy & FT(1, Trim(.Item(0, k).Value), 15)
                     Else
@@ -801,7 +804,7 @@ Public Class StockLedger
     Private Sub SimpleButton6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton6.Click
         Dim p As New System.Diagnostics.Process
         p.StartInfo.FileName = "cmd.exe"
-        p.StartInfo.Arguments = "/c print C:\DBText.txt"
+        p.StartInfo.Arguments = "/c print """ & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "DBText.txt") & """"
         p.StartInfo.UseShellExecute = False
         p.StartInfo.ErrorDialog = False
         p.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
