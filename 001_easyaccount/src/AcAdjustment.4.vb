@@ -387,8 +387,9 @@ Partial Public Class AcAdjustment
         ToolStripSplitButton1.PerformClick()
         Exit Sub
 tran:
-        trans.Rollback()
+        If trans IsNot Nothing Then trans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
+        If c IsNot Nothing Then c.Dispose()
     End Sub
 
 End Class
