@@ -15,9 +15,7 @@ Partial Public Class AcCashReceipt
         Dim trans As SqlTransaction
         Dim frm As Form
         Dim rowno As Integer = 0
-        ' A Byte counter overflows past 255, so a grid with more than 256 rows raises an error and
-        ' the whole save is rolled back.
-        Dim i As Byte
+        Dim i As Integer
 
         a = ConfigurationManager.AppSettings("MyConnectionString")
         con = New SqlConnection(a)
@@ -187,8 +185,9 @@ Partial Public Class AcCashReceipt
 myerror:
         ' This rolls back the flagging, the delete and any inserts already made, so a modify that
         ' fails partway leaves the old entry in place.
-        trans.Rollback()
+        If trans IsNot Nothing Then trans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
+        If con IsNot Nothing Then con.Dispose()
         Exit Sub
     End Sub
 
