@@ -42,10 +42,11 @@ Partial Public Class AcCashReceipt
     End Sub
 
     Private Sub ComboBoxEdit2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit2.Click
+        Dim conn As SqlConnection = Nothing
         Try
             Dim constr As String
             constr = ConfigurationManager.AppSettings("MyConnectionString")
-            Dim conn As New SqlConnection(constr)
+            conn = New SqlConnection(constr)
             conn.Open()
             Dim dtr As SqlDataReader 'variable for data recording
             Dim cmd As SqlCommand 'variable for sql command
@@ -67,7 +68,8 @@ Partial Public Class AcCashReceipt
             End With
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            Threading.Thread.CurrentThread.Abort()
+        Finally
+            If conn IsNot Nothing Then conn.Close()
         End Try
     End Sub
 
@@ -154,15 +156,17 @@ Partial Public Class AcCashReceipt
 
         Exit Sub
 PROC_Err:
-        sqltran.Rollback()
+        If sqltran IsNot Nothing Then sqltran.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
+        If conn IsNot Nothing Then conn.Dispose()
     End Sub
 
     Private Sub ComboBoxEdit3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit3.Click
+        Dim conn As SqlConnection = Nothing
         Try
             Dim constr As String
             constr = ConfigurationManager.AppSettings("MyConnectionString")
-            Dim conn As New SqlConnection(constr)
+            conn = New SqlConnection(constr)
             conn.Open()
             Dim dtr As SqlDataReader 'variable for data recording
             Dim cmd As SqlCommand 'variable for sql command
@@ -185,7 +189,8 @@ PROC_Err:
             End With
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            Threading.Thread.CurrentThread.Abort()
+        Finally
+            If conn IsNot Nothing Then conn.Close()
         End Try
     End Sub
 
@@ -194,10 +199,11 @@ PROC_Err:
         If ComboBoxEdit3.Text = "" Then
             Exit Sub
         End If
+        Dim conn As SqlConnection = Nothing
         Try
             Dim constr As String
             constr = ConfigurationManager.AppSettings("MyConnectionString")
-            Dim conn As New SqlConnection(constr)
+            conn = New SqlConnection(constr)
             conn.Open()
             Dim dtr As SqlDataReader 'variable for data recording
             Dim cmd As SqlCommand 'variable for sql command
@@ -217,21 +223,22 @@ PROC_Err:
             End With
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            Threading.Thread.CurrentThread.Abort()
+        Finally
+            If conn IsNot Nothing Then conn.Close()
         End Try
     End Sub
 
     Private Sub ComboBoxEdit4_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit4.SelectedIndexChanged
-        ' colno is a Byte (0 to 255) and grows by 2 per record. On the 128th record, the step from
-        ' 255 throws OverflowException and the Catch block runs.
+        ' colno grows by 2 per record.
+        Dim conn As SqlConnection = Nothing
         Try
-            Dim colno As Byte = 0
+            Dim colno As Integer = 0
             Dim ledBal As Decimal = 0
             Dim ledDrCr As String = ""
 
             Dim constr As String
             constr = ConfigurationManager.AppSettings("MyConnectionString")
-            Dim conn As New SqlConnection(constr)
+            conn = New SqlConnection(constr)
             conn.Open()
             Dim dtr As SqlDataReader 'variable for data recording
             Dim cmd As SqlCommand 'variable for sql command
@@ -312,8 +319,8 @@ PROC_Err:
                 DataLoad = False
             Else
                 MessageBox.Show("Cash Receipt Entry Not Found in this Number...!!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                ComboBoxEdit2.Text = ""
-                ComboBoxEdit2.Focus()
+                ComboBoxEdit4.Text = ""
+                ComboBoxEdit4.Focus()
                 Exit Sub
             End If
             DateEdit1.Focus()
@@ -326,27 +333,29 @@ PROC_Err:
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
             MessageBox.Show("Cash Receipt Entry Not Found in this Number...!!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            Threading.Thread.CurrentThread.Abort()
+        Finally
+            If conn IsNot Nothing Then conn.Close()
         End Try
     End Sub
 
     Private Sub ComboBoxEdit2_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit2.SelectedIndexChanged
 
-        ' The text is converted to Integer for ExDataLoad, so only a numeric entry number loads a
-        ' receipt.
-        ExDataLoad(ComboBoxEdit2.Text)
+        ' Only a whole entry number loads a receipt.
+        Dim SelRefno As Integer
+        If Integer.TryParse(ComboBoxEdit2.Text, SelRefno) Then ExDataLoad(SelRefno)
 
     End Sub
 
     Private Sub ExDataLoad(ByVal ExEntryRefno As Integer)
+        Dim conn As SqlConnection = Nothing
         Try
-            Dim colno As Byte = 0
+            Dim colno As Integer = 0
             Dim ledBal As Decimal = 0
             Dim ledDrCr As String = ""
 
             Dim constr As String
             constr = ConfigurationManager.AppSettings("MyConnectionString")
-            Dim conn As New SqlConnection(constr)
+            conn = New SqlConnection(constr)
             conn.Open()
             Dim dtr As SqlDataReader 'variable for data recording
             Dim cmd As SqlCommand 'variable for sql command
@@ -458,7 +467,8 @@ PROC_Err:
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
             MessageBox.Show("Cash Receipt Entry Not Found in this Number...!!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            Threading.Thread.CurrentThread.Abort()
+        Finally
+            If conn IsNot Nothing Then conn.Close()
         End Try
     End Sub
 
