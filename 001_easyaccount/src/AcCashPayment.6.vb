@@ -143,7 +143,7 @@ Partial Public Class AcCashPayment
         If (DataGridView3.RowCount - 1) Mod (Rowcount) = 0 Then
             NoOfPages = CInt((DataGridView3.RowCount - 1) / (Rowcount))
         Else
-            NoOfPages = CInt((DataGridView3.RowCount - 1) / (Rowcount) + 1)
+            NoOfPages = CInt((DataGridView3.RowCount - 1) \ (Rowcount) + 1)
         End If
         Dim I, J As Integer
 
@@ -152,7 +152,7 @@ Partial Public Class AcCashPayment
             'add header here
             OutStr = OutStr & DayBookHeader(Pg)
             With DataGridView3
-                For J = 0 To Rowcount
+                For J = 0 To Rowcount - 1
                     ' A cell holding Nothing trims to "", so narration and total rows print blanks
                     ' in the columns they leave empty.
                     If Trim(.Item(0, I).Value) <> "" Then
@@ -202,16 +202,17 @@ Partial Public Class AcCashPayment
         Next Pg
         TextBox1.Text = OutStr
         ' The first call only shows the text in TextBox1. A call while that panel is open writes
-        ' the text to C:\LBText.txt and sends it to cmd's print command.
+        ' the text to LBText.txt in the temp folder and sends it to cmd's print command.
         If GroupControl4.Visible = False Then
             GroupControl4.Visible = True
         Else
-            Dim objWriter As New System.IO.StreamWriter("C:\LBText.txt")
+            Dim LBPath As String = Path.Combine(Path.GetTempPath(), "LBText.txt")
+            Dim objWriter As New System.IO.StreamWriter(LBPath)
             objWriter.WriteLine(TextBox1.Text)
             objWriter.Close()
             Dim myprocess As New Process
             myprocess.StartInfo.FileName = "cmd.exe"
-            myprocess.StartInfo.Arguments = "/c print C:\LBText.txt"
+            myprocess.StartInfo.Arguments = "/c print """ & LBPath & """"
             myprocess.StartInfo.UseShellExecute = False
             myprocess.StartInfo.ErrorDialog = False
             myprocess.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
@@ -318,9 +319,9 @@ Partial Public Class AcCashPayment
                 Next
             Next
         End With
-        myCells = mySheet.Range("A" & CStr(rowno - 1), "F" & CStr(rowno - 1)).Resize(I + 2)
+        myCells = mySheet.Range("A" & CStr(rowno - 1), "F" & CStr(rowno - 1)).Resize(I + 1)
         myCells.Borders.Weight = 2
-        myCells = mySheet.Range("E2", "D2")
+        myCells = mySheet.Range("D" & CStr(rowno), "E" & CStr(rowno + I - 1))
         myCells.NumberFormat = "0.00"
         myCells = mySheet.Range("A1", "A1").Resize(, DataGridView3.ColumnCount - 1)
         myCells.EntireColumn.AutoFit()
@@ -483,8 +484,9 @@ Partial Public Class AcCashPayment
         ToolStripSplitButton1.PerformClick()
         Exit Sub
 errhandler:
-        MyTran.Rollback()
+        If MyTran IsNot Nothing Then MyTran.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
+        If MyCn IsNot Nothing Then MyCn.Dispose()
     End Sub
 
     Private Sub ToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton2.Click
