@@ -133,15 +133,15 @@ Partial Public Class AcCashReceipt
         If (DataGridView3.RowCount - 1) Mod RecCount = 0 Then
             PgCnt = (DataGridView3.RowCount - 1) / RecCount
         Else
-            PgCnt = (DataGridView3.RowCount - 1) / RecCount + 1
+            PgCnt = (DataGridView3.RowCount - 1) \ RecCount + 1
         End If
         LnCnt = 0
         For K As Integer = 1 To PgCnt
             PRN &= (DayBookHeader(K))
             With DataGridView3
-                ' Bounds are inclusive, so a page takes up to 48 lines. LnCnt is not reset per
+                ' The loop stops one short of RecCount, so a page takes up to 47 lines. LnCnt is not reset per
                 ' page, so each page continues from the row where the previous one stopped.
-                For I As Integer = 0 To RecCount
+                For I As Integer = 0 To RecCount - 1
                     ' Trim turns an empty cell (Nothing) into an empty string, which prints as
                     ' blank padding of the same width.
                     If Trim(.Item(0, LnCnt).Value) <> "" Then
@@ -199,12 +199,13 @@ Partial Public Class AcCashReceipt
         If GroupControl4.Visible = False Then
             GroupControl4.Visible = True
         Else
-            Dim ts As New System.IO.StreamWriter("C:\LBText.txt")
+            Dim LBPath As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt")
+            Dim ts As New System.IO.StreamWriter(LBPath)
             ts.WriteLine(TextBox1.Text)
             ts.Close()
             Dim prc As New Process()
             prc.StartInfo.FileName = "cmd.exe"
-            prc.StartInfo.Arguments = "/c print " & "C:\LBText.txt"
+            prc.StartInfo.Arguments = "/c print """ & LBPath & """"
             prc.StartInfo.UseShellExecute = False
             prc.StartInfo.ErrorDialog = False
             prc.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
@@ -315,11 +316,11 @@ Partial Public Class AcCashReceipt
             Next
         End With
         ' After the loop RwIndex equals RowCount, so the bordered block starts at the header row
-        ' and runs RowCount + 2 rows down columns A to F.
-        ExlRange = ExlWkSht.Range("A" & i - 1, "F" & i - 1).Resize(RwIndex + 2)
+        ' and runs RowCount + 1 rows down columns A to F.
+        ExlRange = ExlWkSht.Range("A" & i - 1, "F" & i - 1).Resize(RwIndex + 1)
         ExlRange.Borders.Weight = Microsoft.Office.Interop.Excel.XlBorderWeight.xlThin
 
-        ExlRange = ExlWkSht.Range("E2", "D2")
+        ExlRange = ExlWkSht.Range("D" & i, "E" & i + RwIndex - 1)
         ExlRange.NumberFormat = "0.00"
         ExlRange = ExlWkSht.Range("A1", "A1").Resize(, DataGridView3.ColumnCount - 1)
         ExlRange.EntireColumn.AutoFit()
