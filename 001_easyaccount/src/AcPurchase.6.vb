@@ -10,7 +10,7 @@ Partial Public Class AcPurchase
     Private Sub ComboBoxEdit4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit4.Click
         Try
             Dim smycon As String = ConfigurationManager.AppSettings("MyConnectionString")
-            Dim MyCon As New SqlConnection(smycon)
+            Using MyCon As New SqlConnection(smycon)
             MyCon.Open()
             ' Entry numbers are listed highest first.
             Dim mySqlCmd As New SqlCommand("SELECT entryrefno FROM transdata WHERE vouchertype='Purchase' and year=@year and compid=@compid group by entryrefno ORDER BY entryrefno DESC", MyCon)
@@ -26,9 +26,9 @@ Partial Public Class AcPurchase
                     ComboBoxEdit4.Properties.Items.Add(dr("entryrefno"))
                 End While
             End If
+            End Using
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            Threading.Thread.CurrentThread.Abort()
         End Try
     End Sub
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton2.Click
@@ -60,6 +60,7 @@ Partial Public Class AcPurchase
         If DirectEntry = True Then
             If HaveRight(Me.Name, "RDelete") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                myTrans.Rollback() : cn.Close() : cn.Dispose()
                 Exit Sub
             End If
 
@@ -98,14 +99,15 @@ Partial Public Class AcPurchase
         Exit Sub
 ' Any runtime error after BeginTransaction lands here and undoes all three statements together.
 tran_Err:
-        myTrans.Rollback()
+        If myTrans IsNot Nothing Then myTrans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
+        If cn IsNot Nothing Then cn.Close() : cn.Dispose()
     End Sub
 
     Private Sub ComboBoxEdit5_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit5.Click
         Try
             Dim smycon As String = ConfigurationManager.AppSettings("MyConnectionString")
-            Dim MyCon As New SqlConnection(smycon)
+            Using MyCon As New SqlConnection(smycon)
             MyCon.Open()
             ' Grouping on name and id together lists a ledger once per distinct name stored with
             ' its id.
@@ -122,9 +124,9 @@ tran_Err:
                     ComboBoxEdit5.Properties.Items.Add(New LedList(dr("ledgername"), dr("ledgerid")))
                 End While
             End If
+            End Using
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            Threading.Thread.CurrentThread.Abort()
         End Try
     End Sub
 
@@ -132,7 +134,7 @@ tran_Err:
         If ComboBoxEdit5.Text = "" Then Exit Sub
         Try
             Dim smycon As String = ConfigurationManager.AppSettings("MyConnectionString")
-            Dim MyCon As New SqlConnection(smycon)
+            Using MyCon As New SqlConnection(smycon)
             MyCon.Open()
             ' The filter uses SelLedID, not the text shown in ComboBoxEdit5.
             Dim mySqlCmd As New SqlCommand("SELECT entryrefno FROM transdata WHERE ledgerid=@ledgerid and vouchertype='Purchase' and year=@year and compid=@compid group by entryrefno", MyCon)
@@ -146,9 +148,9 @@ tran_Err:
                     ComboBoxEdit6.Properties.Items.Add(dr("entryrefno"))
                 End While
             End If
+            End Using
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            Threading.Thread.CurrentThread.Abort()
         End Try
     End Sub
 
@@ -158,13 +160,12 @@ tran_Err:
     ''' </summary>
     Private Sub ComboBoxEdit6_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit6.SelectedIndexChanged
         Try
-            ' Each entry line fills two grid rows, so i ends at twice the line count; as a Byte it
-            ' overflows past 255, on the 128th line.
-            Dim i As Byte = 0
+            ' Each entry line fills two grid rows, so i ends at twice the line count.
+            Dim i As Integer = 0
             Dim CurLedBal As Decimal = 0
             Dim CurLedBalDrCr As String = ""
             Dim smycon As String = ConfigurationManager.AppSettings("MyConnectionString")
-            Dim MyCon As New SqlConnection(smycon)
+            Using MyCon As New SqlConnection(smycon)
             MyCon.Open()
             Dim mySqlCmd As New SqlCommand("SELECT * FROM transdata WHERE entryrefno=@entryrefno and vouchertype='Purchase' and year=@year and compid=@compid order by slno", MyCon)
             ' Val reads leading digits only: "12abc" gives 12, and text with no leading digits
@@ -253,10 +254,8 @@ tran_Err:
                 DataLoad = False
             Else
                 MessageBox.Show("PURCHASE Entry Not Found in this Number...!!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                ' The not-found branch resets ComboBoxEdit4 even when the search came from the
-                ' ledger list.
-                ComboBoxEdit4.Text = ""
-                ComboBoxEdit4.Focus()
+                ComboBoxEdit6.Text = ""
+                ComboBoxEdit6.Focus()
                 Exit Sub
             End If
             DateEdit1.Focus()
@@ -265,17 +264,17 @@ tran_Err:
             MyCon.Dispose()
             dr.Close()
             Me.GroupControl1.Visible = True
+            End Using
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
             MessageBox.Show("PURCHASE Entry Not Found in this Number...!!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            Threading.Thread.CurrentThread.Abort()
         End Try
     End Sub
 
     Private Sub ComboBoxEdit4_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit4.SelectedIndexChanged
-        ' The text converts to Integer at this call, so non-numeric text throws here, outside
-        ' ExDataLoad's Try.
-        ExDataLoad(ComboBoxEdit4.Text)
+        ' Only text that holds a whole number loads anything.
+        Dim SelRefno As Integer
+        If Integer.TryParse(ComboBoxEdit4.Text, SelRefno) Then ExDataLoad(SelRefno)
     End Sub
 
     ''' <summary>
@@ -284,11 +283,11 @@ tran_Err:
     ''' </summary>
     Private Sub ExDataLoad(ByVal ExEntryRefNo As Integer)
         Try
-            Dim i As Byte = 0
+            Dim i As Integer = 0
             Dim CurLedBal As Decimal = 0
             Dim CurLedBalDrCr As String = ""
             Dim smycon As String = ConfigurationManager.AppSettings("MyConnectionString")
-            Dim MyCon As New SqlConnection(smycon)
+            Using MyCon As New SqlConnection(smycon)
             MyCon.Open()
             Dim mySqlCmd As New SqlCommand("SELECT * FROM transdata WHERE entryrefno=@entryrefno and vouchertype='Purchase' and year=@year and compid=@compid order by slno", MyCon)
             mySqlCmd.Parameters.AddWithValue("@entryrefno", ExEntryRefNo)
@@ -372,10 +371,10 @@ tran_Err:
             MyCon.Dispose()
             dr.Close()
             Me.GroupControl1.Visible = True
+            End Using
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
             MessageBox.Show("PURCHASE Entry Not Found in this Number...!!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            Threading.Thread.CurrentThread.Abort()
         End Try
     End Sub
 
