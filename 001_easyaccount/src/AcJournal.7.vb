@@ -63,12 +63,12 @@ Partial Public Class AcJournal
         End With
 
         '@--- BORDER THE DATA 
-        XlSheetRange = Sh.Range("A" & TRow - 1, "F" & TRow - 1).Resize(row + 2)
+        XlSheetRange = Sh.Range("A" & TRow - 1, "F" & TRow - 1).Resize(row + 1)
         ' row equals RowCount here because the For loop leaves its counter one past its last
-        ' value. With 3 grid rows the border covers A5:F9, starting at the header row; the columns
+        ' value. With 3 grid rows the border covers A5:F8, starting at the header row; the columns
         ' are fixed at A to F whatever the grid's column count.
         XlSheetRange.Borders.Weight = Microsoft.Office.Interop.Excel.XlBorderWeight.xlThin
-        XlSheetRange = Sh.Range("E2", "F2")
+        XlSheetRange = Sh.Range("D" & TRow, "E" & (TRow + row - 1))
         XlSheetRange.NumberFormat = "0.00"
 
         XlSheetRange = Sh.Range("A1", "A1").Resize(, DataGridView3.ColumnCount - 1)
