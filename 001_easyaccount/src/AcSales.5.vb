@@ -33,7 +33,6 @@ Partial Public Class AcSales
 
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            Threading.Thread.CurrentThread.Abort()
         End Try
 
     End Sub
@@ -76,6 +75,8 @@ Partial Public Class AcSales
             ' the user's rights.
             If HaveRight(Me.Name, rights) = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                acTrans.Rollback()
+                acConnection.Dispose()
                 Exit Sub
             End If
 
@@ -105,6 +106,8 @@ Partial Public Class AcSales
             ToolStripStatusLabel1.Text = "THIS SALES ENTRY MADE BY INVENTORY SECTION..! NOT ABLE TO DELETE DIRECTLY FROM HERE...!!"
             Timer1.Enabled = True
             MessageBox.Show("THIS SALES ENTRY MADE BY INVENTORY SECTION..! NOT ABLE TO DELETE DIRECTLY FROM HERE...!!", "NOT ABLE TO DELETE..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            acTrans.Rollback()
+            acConnection.Dispose()
             Exit Sub
         End If
 
@@ -118,7 +121,8 @@ Partial Public Class AcSales
 
         Exit Sub
 lineerr:
-        acTrans.Rollback()
+        If acTrans IsNot Nothing Then acTrans.Rollback()
+        If acConnection IsNot Nothing Then acConnection.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
 
     End Sub
@@ -149,7 +153,6 @@ lineerr:
 
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            Threading.Thread.CurrentThread.Abort()
         End Try
 
     End Sub
@@ -184,7 +187,6 @@ lineerr:
 
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            Threading.Thread.CurrentThread.Abort()
         End Try
 
     End Sub
@@ -193,9 +195,8 @@ lineerr:
     Private Sub ComboBoxEdit6_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit6.SelectedIndexChanged
 
         Try
-            ' Each entry line takes two grid rows, so rowin grows by 2 per line. As a Byte (0 to
-            ' 255) it overflows on the 128th line, and that exception lands in the Catch below.
-            Dim rowin As Byte = 0
+            ' Each entry line takes two grid rows, so rowin grows by 2 per line.
+            Dim rowin As Integer = 0
             Dim CurAm As Decimal = Nothing
             Dim curDrCr As String = ""
 
@@ -298,8 +299,8 @@ lineerr:
 
             Else
                 MessageBox.Show("Sales Entry Not Found in this Number...!!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                ComboBoxEdit4.Text = ""
-                ComboBoxEdit4.Focus()
+                ComboBoxEdit6.Text = ""
+                ComboBoxEdit6.Focus()
                 Exit Sub
             End If
             DateEdit1.Focus()
@@ -312,16 +313,17 @@ lineerr:
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
             MessageBox.Show("Sales Entry Not Found in this Number...!!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            Threading.Thread.CurrentThread.Abort()
+            DataLoad = False
         End Try
 
     End Sub
 
     ''' <summary>
-    ''' Text converts to Integer at this call, so it must hold a whole number.
+    ''' Only text that holds a whole number loads an entry.
     ''' </summary>
     Private Sub ComboBoxEdit4_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit4.SelectedIndexChanged
-        ExDataLoad(ComboBoxEdit4.Text, ComboBoxEdit7.Text)
+        Dim SelRefno As Integer
+        If Integer.TryParse(ComboBoxEdit4.Text, SelRefno) Then ExDataLoad(SelRefno, ComboBoxEdit7.Text)
     End Sub
 
     ''' <summary>
@@ -331,9 +333,8 @@ lineerr:
     Private Sub ExDataLoad(ByVal ExEntryRefno As Integer, ByVal VName As String)
 
         Try
-            ' Each entry line takes two grid rows, so rowin grows by 2 per line. As a Byte (0 to
-            ' 255) it overflows on the 128th line, and that exception lands in the Catch below.
-            Dim rowin As Byte = 0
+            ' Each entry line takes two grid rows, so rowin grows by 2 per line.
+            Dim rowin As Integer = 0
             Dim CurAm As Decimal = Nothing
             Dim curDrCr As String = ""
 
@@ -456,7 +457,7 @@ lineerr:
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
             MessageBox.Show("Sales Entry Not Found in this Number...!!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            Threading.Thread.CurrentThread.Abort()
+            DataLoad = False
         End Try
 
     End Sub
