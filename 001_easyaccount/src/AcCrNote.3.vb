@@ -8,7 +8,7 @@ Partial Public Class AcCrNote
 
     Private Sub ButtonSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton1.Click
         On Error GoTo L0
-        Dim ICount As Byte
+        Dim ICount As Integer
 
         Dim MyConString As String = ConfigurationManager.AppSettings("MyConnectionString")
         Dim MyConnect As New SqlConnection(MyConString)
@@ -171,6 +171,7 @@ L0:
         ' Any runtime error after BeginTransaction lands here and undoes all lines of this note.
         ' If the connection never opened, tran is Nothing and only the message is shown.
         If tran IsNot Nothing Then tran.Rollback()
+        If MyConnect IsNot Nothing Then MyConnect.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -202,7 +203,9 @@ L0:
 
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            Threading.Thread.CurrentThread.Abort()
+        Finally
+            If dr IsNot Nothing Then dr.Close()
+            If MyConnect IsNot Nothing Then MyConnect.Close()
         End Try
     End Sub
 
@@ -276,6 +279,7 @@ L0:
         Exit Sub
 L0:
         If tran IsNot Nothing Then tran.Rollback()
+        If MyConnect IsNot Nothing Then MyConnect.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -312,7 +316,9 @@ L0:
 
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            Threading.Thread.CurrentThread.Abort()
+        Finally
+            If dr IsNot Nothing Then dr.Close()
+            If MyConnect IsNot Nothing Then MyConnect.Close()
         End Try
     End Sub
 
@@ -347,7 +353,9 @@ L0:
 
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            Threading.Thread.CurrentThread.Abort()
+        Finally
+            If dr IsNot Nothing Then dr.Close()
+            If MyConnect IsNot Nothing Then MyConnect.Close()
         End Try
     End Sub
 
