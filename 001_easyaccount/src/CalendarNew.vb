@@ -12,6 +12,9 @@ Public Class CalendarNew
         ' InitializeComponent. This gives fresh editors, an empty dataset and a new table adapter,
         ' so no earlier selection survives.
         components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
 
         InitializeComponent()
@@ -74,7 +77,7 @@ Public Class CalendarNew
         ToolStripButton1.PerformClick()
         Exit Sub
 Merr:
-        sqltran.Rollback()
+        If sqltran IsNot Nothing Then sqltran.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
     Protected Overrides Function ProcessDialogKey(ByVal keyData As System.Windows.Forms.Keys) As Boolean
@@ -170,7 +173,7 @@ Merr:
 Merr:
         ' Rolls back whatever the insert or update did before the error, then shows the error
         ' number and text.
-        sqltran.Rollback()
+        If sqltran IsNot Nothing Then sqltran.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
