@@ -166,7 +166,7 @@ Partial Public Class CallRegister
         Exit Sub
 ' Rolls back everything run through cmd since BeginTransaction.
 L0:
-        trans.Rollback()
+        If trans IsNot Nothing Then trans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -230,7 +230,7 @@ L0:
         ToolStripButton1.PerformClick()
         Exit Sub
 L0:
-        trans.Rollback()
+        If trans IsNot Nothing Then trans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -303,9 +303,9 @@ L0:
             Next
         End With
         ' After the loop, i equals RowCount. With 3 data rows the bordered block starts at header
-        ' row 5 and is Resize(5), rows 5 to 9, always columns A to J. With no rows, i stays 0 and
-        ' rows 5 to 6 are bordered.
-        xlRange = wksheet.Range("A" & rw - 1, "J" & rw - 1).Resize(i + 2)
+        ' row 5 and is Resize(4), rows 5 to 8, always columns A to J. With no rows, i stays 0 and
+        ' row 5 is bordered.
+        xlRange = wksheet.Range("A" & rw - 1, "J" & rw - 1).Resize(i + 1)
         xlRange.Borders.Weight = 2
         xlRange = wksheet.Range("A1", "A1").Resize(, DataGridView3.ColumnCount)
         xlRange.EntireColumn.AutoFit()
@@ -329,7 +329,7 @@ L0:
     ''' LedgerID, which both save paths store.
     ''' </summary>
     Private Sub PartyMastQueryDataGridView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles PartyMastQueryDataGridView.KeyDown
-        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
+        If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab) AndAlso PartyMastQueryDataGridView.CurrentRow IsNot Nothing Then
             With PartyMastQueryDataGridView
                 TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
                 TextEdit3.Text = .Item("streetcol", .CurrentRow.Index).Value
