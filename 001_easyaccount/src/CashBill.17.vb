@@ -626,8 +626,8 @@ CashLedgerID & ", @CustomerName, @Street, " & _
         Exit Sub
 ErrHand:
         ' Both transactions are undone, so neither database keeps part of the save.
-        myTrans.Rollback()
-        StockTrans.Rollback()
+        If myTrans IsNot Nothing Then myTrans.Rollback()
+        If StockTrans IsNot Nothing Then StockTrans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
 
     End Sub
