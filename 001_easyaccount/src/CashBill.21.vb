@@ -84,10 +84,10 @@ Partial Public Class CashBill
         End With
         'Adding a border Around
         oRng = CType(oSheet.Range("A" & CType(ExlRow - 1, String), "E" & CType(ExlRow - 1, String)). _
-            Resize(irow + 2), Excel.Range)
+            Resize(irow + 1), Excel.Range)
         oRng.Borders.Weight = Excel.XlBorderWeight.xlThin
-        ' Range accepts the two corners in either order, so this formats D2:E2.
-        oRng = CType(oSheet.Range("E2", "D2"), Excel.Range)
+        ' The amount columns D and E of the exported rows take two decimals.
+        oRng = CType(oSheet.Range("D" & ExlRow, "E" & ExlRow + irow - 1), Excel.Range)
         oRng.NumberFormat = "0.00"
         'Fit the columns to the data
         oRng = CType(oSheet.Range("A1", "A1").Resize(Type.Missing, DataGridView3.ColumnCount - 1), Excel.Range)
