@@ -51,6 +51,9 @@ Public Class CashPurLedger
     ''' </summary>
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         InitializeComponent()
         LoadSettings()
@@ -204,7 +207,7 @@ Public Class CashPurLedger
 
             ' After the loop, i equals DGV.RowCount, so the bordered and formatted heights grow
             ' with the number of grid rows.
-            cell = wsh.Range("A" & row - 1, "I" & row - 1).Resize(i + 4)
+            cell = wsh.Range("A" & row - 1, "I" & row - 1).Resize(i + 1)
             cell.Borders.Weight = Microsoft.Office.Interop.Excel.XlBorderWeight.xlThin
             cell = wsh.Range("D" & row - 1, "I" & row - 1).Resize(i + 2)
             cell.NumberFormat = "0.00"
@@ -702,7 +705,7 @@ Public Class CashPurLedger
 ' Reached from any failing statement above. The rollback undoes all row updates made so far in
 ' this save.
 Tran_Error:
-        myTrans.Rollback()
+        If myTrans IsNot Nothing Then myTrans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
