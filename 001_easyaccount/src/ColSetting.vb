@@ -98,7 +98,7 @@ Partial Public Class ColSetting
         Me.Dispose()
         Exit Sub
 L0:
-        tx.Rollback()
+        If tx IsNot Nothing Then tx.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
