@@ -76,7 +76,7 @@ Module CurBalance
         con.Dispose()
         Exit Sub
 ErrHand:
-        trn.Rollback()
+        If trn IsNot Nothing Then trn.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -109,7 +109,7 @@ ErrHand:
         con.Dispose()
         Exit Sub
 ErrHand:
-        trn.Rollback()
+        If trn IsNot Nothing Then trn.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
 
     End Sub
@@ -742,7 +742,7 @@ ErrHand:
         con.Dispose()
         Exit Sub
 ErrHand:
-        trn.Rollback()
+        If trn IsNot Nothing Then trn.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -1114,7 +1114,7 @@ ErrHand:
         con.Dispose()
         Exit Function
 ErrHand:
-        trn.Rollback()
+        If trn IsNot Nothing Then trn.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
 
     End Function
@@ -1241,7 +1241,7 @@ ErrHand:
         con.Dispose()
         Exit Sub
 ErrHand:
-        trn.Rollback()
+        If trn IsNot Nothing Then trn.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -1301,7 +1301,7 @@ ErrHand:
         con.Dispose()
         Exit Sub
 ErrHand:
-        trn.Rollback()
+        If trn IsNot Nothing Then trn.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
