@@ -377,7 +377,7 @@ Partial Module CurStockFunctions
         myConn.Dispose()
         Exit Sub
 Err:
-        myTran.Rollback()
+        If myTran IsNot Nothing Then myTran.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -410,7 +410,7 @@ Err:
         myConn.Dispose()
         Exit Sub
 Err:
-        myTran.Rollback()
+        If myTran IsNot Nothing Then myTran.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 End Module
