@@ -37,7 +37,7 @@ Partial Module CurStockFunctions
 
 ' Any failure rolls back the update and is shown to the user rather than raised to the caller.
 terror:
-        tran.Rollback()
+        If tran IsNot Nothing Then tran.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
 
     End Sub
@@ -190,7 +190,7 @@ terror:
 
         Return Nothing
 terror:
-        tran.Rollback()
+        If tran IsNot Nothing Then tran.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
 
     End Function
