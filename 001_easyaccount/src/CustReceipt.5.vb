@@ -253,7 +253,7 @@ Partial Public Class CustReceipt
         vcn.Dispose()
         Exit Sub
 SaveErr:
-        trns.Rollback()
+        If trns IsNot Nothing Then trns.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
