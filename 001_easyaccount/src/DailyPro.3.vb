@@ -325,7 +325,7 @@ Partial Public Class DailyPro
         ToolStripButton5.PerformClick()
         Exit Sub
 err_handler:
-        Trans.Rollback()
+        If Trans IsNot Nothing Then Trans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -361,7 +361,7 @@ err_handler:
         ToolStripButton5.PerformClick()
         Exit Sub
 err_handler:
-        Trans.Rollback()
+        If Trans IsNot Nothing Then Trans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
