@@ -166,7 +166,7 @@ Partial Public Class DataImport
         SimpleButton1.Enabled = False
         Exit Sub
 AddError:
-        myTransaction.Rollback()
+        If myTransaction IsNot Nothing Then myTransaction.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
     ''' <summary>
@@ -298,7 +298,7 @@ AddError:
 
         Exit Sub
 AddError:
-        myTransaction.Rollback()
+        If myTransaction IsNot Nothing Then myTransaction.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
     ''' <summary>
@@ -569,7 +569,7 @@ AddError:
 
         Exit Sub
 AddError:
-        myTransaction.Rollback()
+        If myTransaction IsNot Nothing Then myTransaction.Rollback()
         ' The index of the failing invoice row is shown before the error text. The whole import
         ' has been rolled back, so none of the invoices before it remain either.
         MsgBox(i)
@@ -683,7 +683,7 @@ AddError:
 
         Exit Sub
 AddError:
-        myTransaction.Rollback()
+        If myTransaction IsNot Nothing Then myTransaction.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
     ''' <summary>
@@ -810,7 +810,7 @@ AddError:
         SimpleButton6.Enabled = False
         Exit Sub
 AddError:
-        myTransaction.Rollback()
+        If myTransaction IsNot Nothing Then myTransaction.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
     ''' <summary>
@@ -982,7 +982,7 @@ AddError:
         myConnection.Dispose()
         Exit Sub
 AddError:
-        myTransaction.Rollback()
+        If myTransaction IsNot Nothing Then myTransaction.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
 
     End Sub
@@ -1100,7 +1100,7 @@ AddError:
         myConnection.Dispose()
         Exit Sub
 AddError:
-        myTransaction.Rollback()
+        If myTransaction IsNot Nothing Then myTransaction.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 End Class
