@@ -40,6 +40,9 @@ Partial Public Class DelComp
 
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         Me.components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         InitializeComponent()
         IsVisible = False
@@ -828,7 +831,7 @@ Partial Public Class DelComp
         Exit Sub
 L0:
         ' roll back the pending local transaction
-        sqlTran.Rollback()
+        If sqlTran IsNot Nothing Then sqlTran.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
