@@ -307,6 +307,9 @@ Public Class EmpAttLedger
         ' disposed, all controls are removed and InitializeComponent runs again. Then the fields
         ' that the designer does not set are restored.
         components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         InitializeComponent()
         DataLoad = False
@@ -630,7 +633,7 @@ Public Class EmpAttLedger
         ToolStripButton1.PerformClick()
         Exit Sub
 
-10:     Trans.Rollback()
+10:     If Trans IsNot Nothing Then Trans.Rollback()
         MsgBox(CStr(Err.Number) & " - " & Err.Description)
     End Sub
 
