@@ -206,8 +206,9 @@ Public Class EmpPermit
 
     Private Sub ComboBoxEdit2_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit2.SelectedIndexChanged
 
-        ' The combo text is converted to Integer at this call.
-        Call LoadExData(Me.ComboBoxEdit2.Text)
+        ' Only text that holds a whole number loads anything.
+        Dim SelRefno As Integer
+        If Integer.TryParse(Me.ComboBoxEdit2.Text, SelRefno) Then Call LoadExData(SelRefno)
 
     End Sub
 
@@ -539,6 +540,9 @@ Public Class EmpPermit
         ' binding source and look-and-feel are disposed, then the controls are removed and
         ' recreated, and LoadSettings resets the state.
         Me.components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         Me.InitializeComponent()
         Call LoadSettings()
@@ -630,7 +634,7 @@ Public Class EmpPermit
 ' update is kept.
 err_Renamed:
 
-        MySqlTransaction.Rollback()
+        If MySqlTransaction IsNot Nothing Then MySqlTransaction.Rollback()
 
         MsgBox(Err.Number() & " - " & Err.Description())
 
@@ -679,7 +683,7 @@ err_Renamed:
         Exit Sub
 err_Renamed:
 
-        MySqlTransaction.Rollback()
+        If MySqlTransaction IsNot Nothing Then MySqlTransaction.Rollback()
 
         MsgBox(Err.Number() & " - " & Err.Description())
 
@@ -802,7 +806,8 @@ err_Renamed:
 
         ' The permit chosen in the popup is opened through the same LoadExData used by the number
         ' combo.
-        Call LoadExData(Me.ComboBoxEdit5.Text)
+        Dim SelRefno As Integer
+        If Integer.TryParse(Me.ComboBoxEdit5.Text, SelRefno) Then Call LoadExData(SelRefno)
 
     End Sub
 
