@@ -81,6 +81,9 @@ Partial Public Class FinYearMng
     ''' </summary>
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         InitializeComponent()
         LoadSettings()
@@ -250,7 +253,7 @@ Partial Public Class FinYearMng
 
         Exit Sub
 err_gg:     'if error then rollback and save nothing
-        LedTrans.Rollback()
+        If LedTrans IsNot Nothing Then LedTrans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -332,7 +335,7 @@ err_gg:     'if error then rollback and save nothing
 
         Exit Sub
 err_gg: 'if error then rollback and save nothing
-        LedTrans.Rollback()
+        If LedTrans IsNot Nothing Then LedTrans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -417,8 +420,8 @@ err_gg: 'if error then rollback and save nothing
 
         Exit Sub
 err_gg: 'if error then rollback and save nothing
-        ItmTrans.Rollback()
-        ItmStkTrans.Rollback()
+        If ItmTrans IsNot Nothing Then ItmTrans.Rollback()
+        If ItmStkTrans IsNot Nothing Then ItmStkTrans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -710,7 +713,7 @@ err_gg: 'if error then rollback and save nothing
 
         Exit Sub
 err_gg:     'if error then rollback and save nothing
-        LedTrans.Rollback()
+        If LedTrans IsNot Nothing Then LedTrans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -835,7 +838,7 @@ err_gg:     'if error then rollback and save nothing
 
         Exit Sub
 err_gg:     'if error then rollback and save nothing
-        LedTrans.Rollback()
+        If LedTrans IsNot Nothing Then LedTrans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 End Class
