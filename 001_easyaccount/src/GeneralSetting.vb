@@ -705,7 +705,7 @@ Module GeneralSetting
         myCon.Close() : myCon.Dispose()
         Exit Sub
 ErrHand:
-        myTrans.Rollback()
+        If myTrans IsNot Nothing Then myTrans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
     Public Sub ReleaseSalesPOs()
@@ -726,7 +726,7 @@ ErrHand:
         myCon.Close() : myCon.Dispose()
         Exit Sub
 ErrHand:
-        myTrans.Rollback()
+        If myTrans IsNot Nothing Then myTrans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
     Public Sub ReleasePurDC()
@@ -747,7 +747,7 @@ ErrHand:
         myCon.Close() : myCon.Dispose()
         Exit Sub
 ErrHand:
-        myTrans.Rollback()
+        If myTrans IsNot Nothing Then myTrans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
     Public Sub ReleaseSalesDC()
@@ -768,7 +768,7 @@ ErrHand:
         myCon.Close() : myCon.Dispose()
         Exit Sub
 ErrHand:
-        myTrans.Rollback()
+        If myTrans IsNot Nothing Then myTrans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
     Public Sub ReleaseSubInwardDC()
@@ -789,7 +789,7 @@ ErrHand:
         myCon.Close() : myCon.Dispose()
         Exit Sub
 ErrHand:
-        myTrans.Rollback()
+        If myTrans IsNot Nothing Then myTrans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
     Public Sub ReleaseJobOutDC()
@@ -810,7 +810,7 @@ ErrHand:
         myCon.Close() : myCon.Dispose()
         Exit Sub
 ErrHand:
-        myTrans.Rollback()
+        If myTrans IsNot Nothing Then myTrans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
     Public Sub ReleasePurBills()
@@ -831,7 +831,7 @@ ErrHand:
         myCon.Close() : myCon.Dispose()
         Exit Sub
 ErrHand:
-        myTrans.Rollback()
+        If myTrans IsNot Nothing Then myTrans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
     Public Sub ReleaseSubOrders()
@@ -852,7 +852,7 @@ ErrHand:
         myCon.Close() : myCon.Dispose()
         Exit Sub
 ErrHand:
-        myTrans.Rollback()
+        If myTrans IsNot Nothing Then myTrans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
     Public Sub ReleaseSalesBills()
@@ -873,7 +873,7 @@ ErrHand:
         myCon.Close() : myCon.Dispose()
         Exit Sub
 ErrHand:
-        myTrans.Rollback()
+        If myTrans IsNot Nothing Then myTrans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 #End Region
