@@ -193,7 +193,7 @@ Partial Public Class GodownTransfer
 ListError:
         ' The rollback undoes the header and detail statements together, so a failed save or
         ' delete leaves no partial record.
-        MyTrans.Rollback()
+        If MyTrans IsNot Nothing Then MyTrans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -240,7 +240,7 @@ ListError:
         ToolStripButton1.PerformClick()
         Exit Sub
 ListError:
-        MyTrans.Rollback()
+        If MyTrans IsNot Nothing Then MyTrans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -317,7 +317,7 @@ ListError:
             Next
         End With
 
-        oRange = xlSheet.Range("A" & rowscount - 1, "I" & rowscount - 1).Resize(i + 2)
+        oRange = xlSheet.Range("A" & rowscount - 1, "I" & rowscount - 1).Resize(i + 1)
         oRange.Borders.Weight = Excel.XlBorderWeight.xlThin
         oRange = xlSheet.Range("A1", "A1").Resize(, DataGridView3.ColumnCount - 1)
         oRange.EntireColumn.AutoFit()
