@@ -362,7 +362,7 @@ Partial Public Class JobCard
 ' Undoes the whole save and shows the error number and text. The form is left as it was, so the
 ' user can correct it and retry.
 L0:
-        MyTrans.Rollback()
+        If MyTrans IsNot Nothing Then MyTrans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
 
     End Sub
