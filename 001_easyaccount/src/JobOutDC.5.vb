@@ -216,8 +216,8 @@ Partial Public Class JobOutDC
 
         Exit Sub
 AddError1:
-        mytran.Rollback()
-        mytran1.Rollback()
+        If mytran IsNot Nothing Then mytran.Rollback()
+        If mytran1 IsNot Nothing Then mytran1.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
