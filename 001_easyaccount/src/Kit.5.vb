@@ -179,9 +179,8 @@ Partial Public Class Kit
         cmd.Parameters.AddWithValue("@kitname", Trim(TextEdit1.Text))
         cmd.Parameters.AddWithValue("@compid", MyCompanyID)
         cmd.ExecuteNonQuery()
-        Dim mcst As Byte = 0
-        ' The counter is a Byte, so a grid with more than 256 rows overflows. The handler then
-        ' rolls back the whole save.
+        Dim mcst As Integer = 0
+        ' The counter is an Integer, so it covers every row of the grid.
         For mcst = 0 To DataGridView1.RowCount - 1
             With DataGridView1
                 cmd.CommandText = "INSERT INTO [dbo].[KitMaster] ([KitID], [KitName], [KitCode], [date], [costqty], [costunit], [slno], [itemname], [itemcode], [qty], [qtyunit], " & _
@@ -236,7 +235,7 @@ Partial Public Class Kit
         Me.ToolStripButton1.PerformClick()
         Exit Sub
 err_Renamed:
-        sqltran.Rollback()
+        If sqltran IsNot Nothing Then sqltran.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
     ''' <summary>
@@ -284,7 +283,7 @@ err_Renamed:
         Me.ToolStripButton1.PerformClick()
         Exit Sub
 err_Renamed:
-        sqltran.Rollback()
+        If sqltran IsNot Nothing Then sqltran.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
     ''' <summary>
@@ -292,7 +291,7 @@ err_Renamed:
     ''' </summary>
     Private Function CalcTotal()
         Dim txt As Decimal = 0
-        Dim mcst As Byte = 0
+        Dim mcst As Integer = 0
         For mcst = 0 To DataGridView1.RowCount - 1
             txt = txt + DataGridView1.Item("amountcol", mcst).Value
         Next
@@ -351,7 +350,7 @@ err_Renamed:
     End Sub
     Private Sub TextEdit2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit2.KeyDown
         If e.KeyCode = Keys.Down Or e.KeyCode = Keys.Up Then
-            If DataGridView2.RowCount >= 0 Then
+            If DataGridView2.RowCount > 0 Then
                 DataGridView2.Focus()
                 ItemGrid = 1
             Else
