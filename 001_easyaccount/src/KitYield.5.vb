@@ -38,7 +38,7 @@ Partial Public Class KitYield
         For PgLoop = 1 To pages
             ps = ps & DayBookHeader(PgLoop)
             With DataGridView1
-                For rwNo = 0 To NoOfRow
+                For rwNo = 0 To NoOfRow - 1
                     ' A cell holding Nothing trims to "", so empty cells take the blank branch.
                     ' Each blank width must equal the filled width so later columns stay aligned.
                     If (Trim(.Rows(ptr).Cells(0).Value)) <> "" Then
