@@ -193,7 +193,7 @@ Partial Public Class LeaveAppL
         Exit Sub
 
 err1:
-        mytrans.Rollback()
+        If mytrans IsNot Nothing Then mytrans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
 
     End Sub
@@ -260,7 +260,7 @@ err1:
         ToolStripButton1.PerformClick()
         Exit Sub
 err1:
-        mytrans.Rollback()
+        If mytrans IsNot Nothing Then mytrans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
 
     End Sub
