@@ -460,7 +460,7 @@ Module LedgerModule
 errLabel:
         ErrForm.LoadSettings("LedgerModule", Err.Source, Err.Erl, Err.Description)
         ErrForm.Show()
-        trans.Rollback()
+        If trans IsNot Nothing Then trans.Rollback()
     End Sub
     ''' <summary>
     ''' Same renumbering as ArrangeCashReceiptNumbers, for Cash Payment vouchers. Keep the two in
@@ -528,6 +528,6 @@ errLabel:
 errLabel:
         ErrForm.LoadSettings("LedgerModule", Err.Source, Err.Erl, Err.Description)
         ErrForm.Show()
-        trans.Rollback()
+        If trans IsNot Nothing Then trans.Rollback()
     End Sub
 End Module
