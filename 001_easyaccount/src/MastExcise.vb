@@ -22,6 +22,9 @@ Public Class MastExcise
         ' also how save and delete clear the form afterwards. The grid stays empty until the name
         ' box gets focus again.
         components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         InitializeComponent()
         ' InitializeComponent creates a new table adapter, so the connection string has to be set
@@ -79,7 +82,7 @@ Public Class MastExcise
         Me.ToolStripButton1.PerformClick()
         Exit Sub
 MyENd:
-        SqlTn.Rollback()
+        If SqlTn IsNot Nothing Then SqlTn.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
 
     End Sub
@@ -280,7 +283,7 @@ MyENd:
         Me.ToolStripButton1.PerformClick()
         Exit Sub
 MyEnd:
-        SqlTn.Rollback()
+        If SqlTn IsNot Nothing Then SqlTn.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
