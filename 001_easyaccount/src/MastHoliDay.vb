@@ -42,6 +42,9 @@ Public Class MastHoliDay
         ' Every grid row and editor value is lost, and LoadSettings restores the defaults. Save
         ' and Delete both end by calling this.
         Me.components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         Me.InitializeComponent()
         MemoryManagement.FlushMemory()
@@ -495,7 +498,7 @@ Public Class MastHoliDay
         Exit Sub
 L0:
         MsgBox(Err.Number & " - " & Err.Description)
-        trans.Rollback()
+        If trans IsNot Nothing Then trans.Rollback()
     End Sub
     ''' <summary>
     ''' Deletes the holimaster entry of every row in the grid for the current year, in one
@@ -537,7 +540,7 @@ L0:
         Exit Sub
 L0:
         MsgBox(Err.Number & " - " & Err.Description)
-        trans.Rollback()
+        If trans IsNot Nothing Then trans.Rollback()
     End Sub
     Private Sub RefreshToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RefreshToolStripMenuItem.Click
         ToolStripButton3.PerformClick()
