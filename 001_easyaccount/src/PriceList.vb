@@ -240,7 +240,7 @@ Public Class PriceList
     End Function
 
     Private Sub DataGridView1_RowPostPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs) Handles DataGridView1.RowPostPaint
-        Dim BoldFont As New Font(DataGridView1.Font, FontStyle.Bold)
+        Using BoldFont As New Font(DataGridView1.Font, FontStyle.Bold)
         ' The digit count is subtracted, not the text's pixel width, so the number starts near the
         ' middle of the header. With the 60-pixel header and row 12, the offset is (60 - 2) / 2 =
         ' 29.
@@ -249,6 +249,7 @@ Public Class PriceList
             ' 1.ToString binds before the +, and VB adds a number and a numeric string as numbers.
             ' Row index 4 therefore draws as 5.
             e.Graphics.DrawString(e.RowIndex + 1.ToString(System.Globalization.CultureInfo.CurrentUICulture), BoldFont, TextBrush, fLength, e.RowBounds.Location.Y + 4)
+        End Using
         End Using
     End Sub
 
@@ -852,7 +853,7 @@ Public Class PriceList
         ToolStripButton1.PerformClick()
         Exit Sub
 L0:
-        SqlTa.Rollback()
+        If SqlTa IsNot Nothing Then SqlTa.Rollback()
         MsgBox("" & Err.Number & " - " & Err.Description, , Nothing)
     End Sub
 
@@ -894,6 +895,9 @@ L0:
     ''' </summary>
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         Me.components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         Me.InitializeComponent()
         TAItemMaster.Connection.ConnectionString = ConfigurationManager.AppSettings("MyConnectionString")
@@ -976,8 +980,8 @@ L0:
         End With
 
         ' The For loops leave i equal to RowCount. With 10 rows and data starting on row 6, this
-        ' range is A5:D16.
-        XlRange = xlWorkSheet.Range("A" & h - 1, "D" & h - 1).Resize(i + 2)
+        ' range is A5:D15.
+        XlRange = xlWorkSheet.Range("A" & h - 1, "D" & h - 1).Resize(i + 1)
         XlRange.Borders.Weight = Microsoft.Office.Interop.Excel.XlBorderWeight.xlThin
 
         XlRange = xlWorkSheet.Range("D" & h - 1, "D" & h - 1).Resize(i + 2)
@@ -1242,7 +1246,7 @@ L0:
         ToolStripButton1.PerformClick()
         Exit Sub
 L0:
-        SqlTa.Rollback()
+        If SqlTa IsNot Nothing Then SqlTa.Rollback()
         MsgBox("" & Err.Number & " - " & Err.Description, , Nothing)
     End Sub
 End Class
