@@ -357,7 +357,7 @@ Partial Public Class PurPayment
         ToolStripButton1.PerformClick()
         Exit Sub
 L0:
-        tmpTrans.Rollback()
+        If tmpTrans IsNot Nothing Then tmpTrans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
