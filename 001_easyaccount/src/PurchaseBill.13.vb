@@ -396,8 +396,8 @@ Partial Public Class PurchaseBill
         ToolStripButton1.PerformClick()
         Exit Sub
 Err_:
-        Mytransaction.Rollback()
-        StockMyTransaction.Rollback()
+        If Mytransaction IsNot Nothing Then Mytransaction.Rollback()
+        If StockMyTransaction IsNot Nothing Then StockMyTransaction.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
