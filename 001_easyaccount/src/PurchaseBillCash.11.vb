@@ -766,8 +766,8 @@ Partial Public Class PurchaseBillCash
 InsertError:
         ' Both transactions are rolled back together, so the bill, its ledger postings and its
         ' stock changes are undone as one.
-        InsertBillTrans.Rollback()
-        StockTrans.Rollback()
+        If InsertBillTrans IsNot Nothing Then InsertBillTrans.Rollback()
+        If StockTrans IsNot Nothing Then StockTrans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
