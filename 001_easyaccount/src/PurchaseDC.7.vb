@@ -279,8 +279,8 @@ Partial Public Class PurchaseDC
         Exit Sub
 ooo:
         ' Both transactions are rolled back, and the error number and text are shown.
-        transaction.Rollback()
-        Stocktransaction.Rollback()
+        If transaction IsNot Nothing Then transaction.Rollback()
+        If Stocktransaction IsNot Nothing Then Stocktransaction.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
