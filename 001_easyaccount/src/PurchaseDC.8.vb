@@ -95,8 +95,8 @@ Partial Public Class PurchaseDC
 ' Any runtime error after On Error jumps here. Both transactions are rolled back and the error
 ' number and text are shown.
 eTrap:
-        Trans.Rollback()
-        Trans2.Rollback()
+        If Trans IsNot Nothing Then Trans.Rollback()
+        If Trans2 IsNot Nothing Then Trans2.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
         Exit Sub
     End Sub
@@ -191,9 +191,8 @@ eTrap:
                         DR2 = CmdAs2.ExecuteReader
                         If DR2.HasRows Then
 
-                            ' colNo is a Byte, so it holds row indexes 0 to 255. Going past 255
-                            ' raises an overflow.
-                            Dim colNo As Byte
+                            ' colNo is an Integer, so it holds every row index.
+                            Dim colNo As Integer
                             colNo = 0
                             With DR2
                                 Do While .Read
