@@ -61,10 +61,10 @@ Partial Public Class PurchaseOrder
 
 
         'FOOTER TOT
-        rng = wSheet.Range("A" & i - 1, "E" & i - 1).Resize(j + 2)
+        rng = wSheet.Range("A" & i - 1, "E" & i - 1).Resize(j + 1)
         rng.Borders.Weight = 2
 
-        rng = wSheet.Range("E2", "D2")
+        rng = wSheet.Range("D" & i, "E" & i + j - 1)
         rng.NumberFormat = "0.00"
         rng = wSheet.Range("A1", "A1").Resize(, DataGridView3.ColumnCount - 1)
         rng.EntireColumn.AutoFit()
