@@ -416,7 +416,9 @@ Partial Public Class PurchaseReturn
 
 ' Rolls back the ledger transaction and the stock transaction, then shows the error number and
 ' description.
-L0:     tran.Rollback() : sqltran.Rollback() : MsgBox(Err.Number & " - " & Err.Description)
+L0:     If tran IsNot Nothing Then tran.Rollback()
+        If sqltran IsNot Nothing Then sqltran.Rollback()
+        MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
 End Class
