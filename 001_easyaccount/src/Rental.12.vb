@@ -28,9 +28,8 @@ Partial Public Class Rental
         ' Read before any transaction opens. It becomes the entry reference of a commission
         ' journal on a new bill, and of an edited bill that had no journal.
         Dim journalno As Integer = LoadJournalNo()
-        ' j is a Byte and drives the grid-row loops below. Row indexes beyond the Byte range of 0
-        ' to 255 overflow it, which jumps to ex and rolls everything back.
-        Dim j As Byte = 0
+        ' j is an Integer and drives the grid-row loops below, so they cover every row.
+        Dim j As Integer = 0
 
         Dim i As Integer = 0
         ' A new bill uses i as the entry reference for its transdata rows and as
@@ -786,8 +785,8 @@ Partial Public Class Rental
 ' number and description are shown.
 ex:
         'rollback and exit..
-        tran.Rollback()
-        tran2.Rollback()
+        If tran IsNot Nothing Then tran.Rollback()
+        If tran2 IsNot Nothing Then tran2.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
 
     End Sub
