@@ -50,9 +50,9 @@ Partial Public Class Rental
             Next
         End With
         ' After the loop curRowIDX1 holds RowCount, so the bordered block starts at the header row
-        ' and spans RowCount + 2 rows. For example, 5 data rows with the header on row 5 give rows
-        ' 5 to 11. The block is always columns A to H.
-        rng = xlWorkSheet1.Range("A" & CurRowIdxExcel - 1 & ":" & "H" & CurRowIdxExcel - 1).Resize(curRowIDX1 + 2) : rng.Borders.Weight = Microsoft.Office.Interop.Excel.XlBorderWeight.xlThin
+        ' and spans RowCount + 1 rows. For example, 5 data rows with the header on row 5 give rows
+        ' 5 to 10. The block is always columns A to H.
+        rng = xlWorkSheet1.Range("A" & CurRowIdxExcel - 1 & ":" & "H" & CurRowIdxExcel - 1).Resize(curRowIDX1 + 1) : rng.Borders.Weight = Microsoft.Office.Interop.Excel.XlBorderWeight.xlThin
         ' Columns G and H get two decimal places.
         rng = xlWorkSheet1.Range("G" & CurRowIdxExcel - 1 & ":" & "H" & CurRowIdxExcel - 1).Resize(curRowIDX1 + 2) : rng.NumberFormat = "0.00"
         ' Autofit covers ColumnCount - 1 columns from column A.
@@ -129,7 +129,7 @@ Partial Public Class Rental
         ReleaseSalesPOs()
         '############################################################################################
         '#############Now WE CAN SET Seleted true value to selected Purchase orders#################
-        Dim i As Byte
+        Dim i As Integer
         Dim ListedObj As LedList
         If Me.CheckedComboBoxEdit1.Properties.Items.Count > 0 Then
             For i = 0 To Me.CheckedComboBoxEdit1.Properties.Items.Count - 1
@@ -163,7 +163,7 @@ Partial Public Class Rental
         conInsert.Close() : conInsert.Dispose()
         Exit Sub
 TrapErr:
-        objTrans2.Rollback()
+        If objTrans2 IsNot Nothing Then objTrans2.Rollback()
         MsgBox((Err.Number & " - " & Err.Description))
     End Sub
     '###########################################################
