@@ -169,7 +169,7 @@ Partial Public Class SalaryStmnt
         ToolStripButton1.PerformClick()
         Exit Sub
 L0:
-        dbTrans.Rollback()
+        If dbTrans IsNot Nothing Then dbTrans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -251,7 +251,7 @@ L0:
         Con.Dispose()
         Exit Sub
 L0:
-        dbTrans.Rollback()
+        If dbTrans IsNot Nothing Then dbTrans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
