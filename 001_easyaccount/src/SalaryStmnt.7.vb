@@ -126,7 +126,7 @@ Partial Public Class SalaryStmnt
         Exit Sub
 Err:
         ' This undoes every statement of this transaction that ran before the error.
-        SQLT.Rollback()
+        If SQLT IsNot Nothing Then SQLT.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
