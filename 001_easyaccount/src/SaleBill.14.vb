@@ -166,8 +166,8 @@ Partial Public Class SaleBill
         Exit Sub
 ' Both transactions are rolled back together, so neither database keeps part of the delete.
 L0:
-        transTrans.Rollback()
-        stkTrans.Rollback()
+        If transTrans IsNot Nothing Then transTrans.Rollback()
+        If stkTrans IsNot Nothing Then stkTrans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
