@@ -284,7 +284,7 @@ ErrHand:
 
         ' Any error in the marking loop lands here; the updates made so far are rolled back and
         ' the error is shown.
-        tr.Rollback()
+        If tr IsNot Nothing Then tr.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
         Exit Function
     End Function
