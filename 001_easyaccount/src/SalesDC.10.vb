@@ -408,8 +408,8 @@ Partial Public Class SalesDC
 
         Exit Sub
 ErrGrp:
-        trans.Rollback()
-        trans1.Rollback()
+        If trans IsNot Nothing Then trans.Rollback()
+        If trans1 IsNot Nothing Then trans1.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
