@@ -160,8 +160,8 @@ Partial Public Class SalesDC
 ' Any error in the delete lands here, and both the main and the stock transactions are rolled
 ' back.
 ErrHand:
-        tran.Rollback()
-        stocktran.Rollback()
+        If tran IsNot Nothing Then tran.Rollback()
+        If stocktran IsNot Nothing Then stocktran.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
 
     End Sub
@@ -295,7 +295,7 @@ ErrHand:
                         cmd1.Parameters.AddWithValue("@year", CurAcYear)
                         Dim dr1 As SqlDataReader = cmd1.ExecuteReader
 
-                        Dim i As Byte
+                        Dim i As Integer
 
                         If dr1.HasRows Then
 
