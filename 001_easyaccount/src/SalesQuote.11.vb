@@ -22,9 +22,8 @@ Partial Public Class SalesQuote
             Exit Sub
         End If
 
-        ' The row loops use i as a Byte, so they handle at most 256 rows. A grid with more rows
-        ' raises an overflow when the loop starts, and the save rolls back through L0.
-        Dim i As Byte = 0
+        ' The row loops use i as an Integer, so they handle every row.
+        Dim i As Integer = 0
 
         Dim constr As String
         constr = ConfigurationManager.AppSettings("MyConnectionString")
@@ -413,8 +412,8 @@ Partial Public Class SalesQuote
         Exit Sub
 L0:
         ' Both transactions are rolled back together so neither keeps part of a save.
-        dbTrans.Rollback()
-        dbTranst.Rollback()
+        If dbTrans IsNot Nothing Then dbTrans.Rollback()
+        If dbTranst IsNot Nothing Then dbTranst.Rollback()
         ' Err still holds the error that caused the jump, so the message shows its number and
         ' description.
         MsgBox(Err.Number & " - " & Err.Description)
