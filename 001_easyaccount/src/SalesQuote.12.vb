@@ -75,8 +75,8 @@ Partial Public Class SalesQuote
 L0:
         ' This handler is reached from any failing line after On Error GoTo L0. It rolls back both
         ' transactions and then reports Err.Number and Err.Description.
-        ACTrans.Rollback()
-        StockTrans.Rollback()
+        If ACTrans IsNot Nothing Then ACTrans.Rollback()
+        If StockTrans IsNot Nothing Then StockTrans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
     Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
@@ -109,7 +109,7 @@ L0:
                 Dim sSql, isSQL As String
                 Dim sCmd, iCmd As SqlCommand
                 Dim sReader, iReader As SqlDataReader
-                Dim I As Byte
+                Dim I As Integer
                 ' An invoice is found by voucher name, number, company and year together. The same
                 ' number under another voucher type in ComboBoxEdit11 is a different invoice.
                 sSql = "SELECT * FROM SalesProMain WHERE salesvname=@vname and Salesbillrefno=@refno and CompID =@compid and year=@year"
