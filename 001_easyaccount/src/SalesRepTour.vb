@@ -275,6 +275,9 @@ Public Class SalesRepTour
     ''' </summary>
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         Me.components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         Me.InitializeComponent()
 
@@ -652,7 +655,7 @@ Public Class SalesRepTour
         Me.ToolStripButton1.PerformClick()
         Exit Sub
 ErrorHandler:
-        sqltran.Rollback()
+        If sqltran IsNot Nothing Then sqltran.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
     Private Sub ToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton2.Click
@@ -702,7 +705,7 @@ ErrorHandler:
         Me.ToolStripButton1.PerformClick()
         Exit Sub
 ErrorHandler:
-        sqltran.Rollback()
+        If sqltran IsNot Nothing Then sqltran.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
     ''' <summary>
@@ -781,11 +784,13 @@ ErrorHandler:
     ''' ComboBoxEdit6's text is converted to a tour number, so one must be selected first.
     ''' </summary>
     Private Sub SimpleButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton4.Click
-        LoadExData(Me.ComboBoxEdit6.Text)
+        Dim SelRefno As Integer
+        If Integer.TryParse(Me.ComboBoxEdit6.Text, SelRefno) Then LoadExData(SelRefno)
         ComboBoxEdit1.Focus()
     End Sub
     Private Sub ComboBoxEdit3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit3.SelectedIndexChanged
-        LoadExData(Me.ComboBoxEdit3.Text)
+        Dim SelRefno As Integer
+        If Integer.TryParse(Me.ComboBoxEdit3.Text, SelRefno) Then LoadExData(SelRefno)
         ComboBoxEdit1.Focus()
     End Sub
     Private Sub ComboBoxEdit7_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ComboBoxEdit7.KeyDown
