@@ -273,7 +273,7 @@ Partial Public Class SalesReturn
 
         Exit Sub
 ErrGoto:
-        ExTransaction.Rollback()
+        If ExTransaction IsNot Nothing Then ExTransaction.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
