@@ -90,7 +90,7 @@ Partial Public Class ServiceContract
 ' Any error after On Error lands here, and the rollback undoes every delete and ledger flag made
 ' so far in this transaction.
 L0:
-        sqlTrans.Rollback()
+        If sqlTrans IsNot Nothing Then sqlTrans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
     ''' <summary>
@@ -244,9 +244,8 @@ L0:
                     End With
                     DataGridView1.Rows.Clear()
                     LoadSalesGridColsType()
-                    ' k is a Byte, so it holds row indexes 0 to 255; adding to it past 255 raises
-                    ' an overflow error.
-                    Dim k As Byte = 0
+                    ' k is an Integer, so it holds every row index.
+                    Dim k As Integer = 0
 
                     Dim sqlComm2 As SqlCommand
                     Dim sqlRd2 As SqlDataReader
