@@ -119,7 +119,7 @@ Partial Public Class SubBill
 
 ErrorHandler:
         ' Rollback undoes every statement run on CommandMain, including the description releases.
-        TransactionMain.Rollback()
+        If TransactionMain IsNot Nothing Then TransactionMain.Rollback()
         MsgBox((Err.Number & " - " & Err.Description))
     End Sub
 
