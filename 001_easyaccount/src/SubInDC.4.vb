@@ -339,8 +339,8 @@ Partial Public Class SubInDC
 
 ' Both transactions are rolled back before the error number and description are shown.
 ErrHand:
-        sqlTrans.Rollback()
-        conTrans.Rollback()
+        If sqlTrans IsNot Nothing Then sqlTrans.Rollback()
+        If conTrans IsNot Nothing Then conTrans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
