@@ -81,8 +81,8 @@ Partial Public Class SubInDC
         Exit Sub
 ErrHand1:
         ' Any error rolls back both transactions, so neither database keeps a partial delete.
-        sqltrans.Rollback()
-        StkSqlTrans.Rollback()
+        If sqltrans IsNot Nothing Then sqltrans.Rollback()
+        If StkSqlTrans IsNot Nothing Then StkSqlTrans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
         Exit Sub
 
@@ -183,7 +183,7 @@ ErrHand1:
                     SubCmd.Parameters.AddWithValue("@year", CurAcYear)
                     SubReader = SubCmd.ExecuteReader
                     If SubReader.HasRows = True Then
-                        Dim i As Byte
+                        Dim i As Integer
                         While SubReader.Read
                             With DataGridView1
                                 .Rows.Add()
