@@ -64,8 +64,8 @@ Partial Public Class SubOutDC
         End With
 
         ' After the loop, i equals RowCount. With 10 data rows the border range starts at header
-        ' row 5 and covers 12 rows, fixed to columns A to F.
-        rng = newWorksheet.Range("A" & CurRow - 1, "F" & CurRow - 1).Resize(i + 2)
+        ' row 5 and covers 11 rows, fixed to columns A to F.
+        rng = newWorksheet.Range("A" & CurRow - 1, "F" & CurRow - 1).Resize(i + 1)
         rng.Borders.Weight = 2
 
         rng = newWorksheet.Range("E2", "D2")
@@ -199,7 +199,7 @@ Partial Public Class SubOutDC
         MyConnection.Dispose()
         Exit Sub
 err1:
-        MyTrans.Rollback()
+        If MyTrans IsNot Nothing Then MyTrans.Rollback()
 
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
