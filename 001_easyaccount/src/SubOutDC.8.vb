@@ -382,8 +382,8 @@ Partial Public Class SubOutDC
 ErrHandler:
         ' Both transactions are rolled back, so neither database keeps part of this save, and the
         ' error number and text are shown.
-        trans.Rollback()
-        stktrans.Rollback()
+        If trans IsNot Nothing Then trans.Rollback()
+        If stktrans IsNot Nothing Then stktrans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
