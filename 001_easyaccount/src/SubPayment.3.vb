@@ -48,6 +48,9 @@ Partial Public Class SubPayment
         ' The form is rebuilt to a blank state; LoadSettings must run after InitializeComponent
         ' because it works on the newly created controls.
         Me.components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         Me.InitializeComponent()
         LoadSettings()
@@ -397,7 +400,7 @@ Partial Public Class SubPayment
         MyConnection.Dispose()
         Exit Sub
 err_gen:
-        trans.Rollback()
+        If trans IsNot Nothing Then trans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description, MsgBoxStyle.OkOnly)
     End Sub
     Private Sub DataGridView1_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellClick
