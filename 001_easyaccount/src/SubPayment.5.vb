@@ -339,7 +339,7 @@ Partial Public Class SubPayment
         Exit Sub
 
 L0:
-        SQLtransaction.Rollback()
+        If SQLtransaction IsNot Nothing Then SQLtransaction.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
