@@ -306,7 +306,7 @@ Partial Public Class TDSSalary
         Exit Sub
 
 ErrHandler:
-        trans.Rollback()
+        If trans IsNot Nothing Then trans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
