@@ -275,7 +275,7 @@ Public Class TDSTCSMast
         Me.ToolStripButton1.PerformClick()
         Exit Sub
 L0:
-        cmdt.Rollback()
+        If cmdt IsNot Nothing Then cmdt.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -386,7 +386,7 @@ L0:
         Me.ToolStripButton1.PerformClick()
         Exit Sub
 L0:
-        cmdt.Rollback()
+        If cmdt IsNot Nothing Then cmdt.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -394,6 +394,9 @@ L0:
         ' Clears the screen by rebuilding every control. Load does not run again, so the steps
         ' after InitializeComponent repeat its work.
         components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         InitializeComponent()
         ' InitializeComponent creates new table adapters with the designer connection. These lines
