@@ -67,7 +67,7 @@ Partial Public Class UserRights
         ToolStripButton5.PerformClick()
         Exit Sub
 Err:
-        tn.Rollback()
+        If tn IsNot Nothing Then tn.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
     ''' <summary>
@@ -222,6 +222,9 @@ Err:
     ''' </summary>
     Private Sub ToolStripButton5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton5.Click
         Me.components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         InitializeComponent()
         Text = GeneralSetting.FText("User Group Rights Settings")
@@ -609,7 +612,7 @@ Err:
         ToolStripButton5.PerformClick()
         Exit Sub
 Err:
-        tn.Rollback()
+        If tn IsNot Nothing Then tn.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
     ''' <summary>
@@ -669,8 +672,8 @@ Err:
 
 
         ' After the loop, rw equals RowCount, so the bordered block runs from the header row
-        ' through RowCount + 1 rows below it. With 10 grid rows, that is A5:H16.
-        oRng = xlsheet.Range("A" & r - 1, "H" & r - 1).Resize(rw + 2)
+        ' through RowCount rows below it. With 10 grid rows, that is A5:H15.
+        oRng = xlsheet.Range("A" & r - 1, "H" & r - 1).Resize(rw + 1)
         oRng.Borders.Weight = Excel.XlBorderWeight.xlThin
         ' Columns F and G hold the Print and Excel rights.
         oRng = xlsheet.Range("F" & r - 1, "G" & r - 1).Resize(rw + 2)
