@@ -29,6 +29,9 @@ Public Class VATMast
         ' Rebuilds every control and the table adapter from scratch, which blanks all fields.
         ' VATID and modkey are fields, so they keep their old values.
         components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         InitializeComponent()
 
@@ -107,7 +110,7 @@ Public Class VATMast
         ' Resets the form once the delete has committed.
         ToolStripButton1.PerformClick()
         Exit Sub
-L0:     Transaction.Rollback()
+L0:     If Transaction IsNot Nothing Then Transaction.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -337,7 +340,7 @@ L0:     Transaction.Rollback()
         ToolStripButton1.PerformClick()
         Exit Sub
 ' Any runtime error after the transaction has begun lands here and undoes the work.
-L0:     Transaction.Rollback()
+L0:     If Transaction IsNot Nothing Then Transaction.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
