@@ -138,6 +138,9 @@ Public Class VoucherType
         ' editor and the timer to their designer state. LoadSettings then reloads the voucher
         ' names.
         Me.components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         InitializeComponent()
         MemoryManagement.FlushMemory()
@@ -488,7 +491,7 @@ Public Class VoucherType
     ''' </summary>
     Private Sub TextEdit1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit1.KeyDown
         If (e.KeyCode = Keys.Up Or e.KeyCode = Keys.Down) Then
-            If DGVGenGrp.RowCount >= 0 Then
+            If DGVGenGrp.RowCount > 0 Then
                 DGVGenGrp.Focus()
                 FocusGrid = 1
             Else
@@ -558,7 +561,7 @@ Public Class VoucherType
                     Exit Sub
                 End If
             Else
-                If DGVGenGrp.RowCount >= 0 Then
+                If DGVGenGrp.RowCount > 0 Then
                     With Me.DGVGenGrp
                         TextEdit1.Text = .Item("groupnamecol", .CurrentRow.Index).Value
                         ' The hidden sub-group flag and sub-primary value travel with the chosen
@@ -717,7 +720,7 @@ Public Class VoucherType
 
     Private Sub TextEdit2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit2.KeyDown
         If (e.KeyCode = Keys.Up Or e.KeyCode = Keys.Down) Then
-            If DGVGenGrp.RowCount >= 0 Then
+            If DGVGenGrp.RowCount > 0 Then
                 DGVGenGrp.Focus()
                 FocusGrid = 2
             Else
@@ -758,7 +761,7 @@ Public Class VoucherType
                     Exit Sub
                 End If
             Else
-                If DGVGenGrp.RowCount >= 0 Then
+                If DGVGenGrp.RowCount > 0 Then
                     With Me.DGVGenGrp
                         TextEdit2.Text = .Item("groupnamecol", .CurrentRow.Index).Value
                         DGVExGrp.Item("issubgroupexcol", DGVExGrp.CurrentRow.Index).Value = .Item("issubgroupcol", .CurrentRow.Index).Value
@@ -888,7 +891,7 @@ Public Class VoucherType
             Exit Sub
         End If
 L0:
-        tran.Rollback()
+        If tran IsNot Nothing Then tran.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -1042,7 +1045,7 @@ L0:
 
     Private Sub TextEdit3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit3.KeyDown
         If (e.KeyCode = Keys.Up Or e.KeyCode = Keys.Down) Then
-            If DGVGenGrp.RowCount >= 0 Then
+            If DGVGenGrp.RowCount > 0 Then
                 DGVGenGrp.Focus()
                 FocusGrid = 3
             Else
@@ -1081,7 +1084,7 @@ L0:
                     Exit Sub
                 End If
             Else
-                If DGVGenGrp.RowCount >= 0 Then
+                If DGVGenGrp.RowCount > 0 Then
                     With Me.DGVGenGrp
                         TextEdit3.Text = .Item("groupnamecol", .CurrentRow.Index).Value
                         DGVTaxGrp.Item("issubgrouptaxcol", DGVTaxGrp.CurrentRow.Index).Value = .Item("issubgroupcol", .CurrentRow.Index).Value
