@@ -172,7 +172,7 @@ Partial Public Class WarrentyDelivery
 10:
         ' This undoes every statement since BeginTransaction, including the delivery insert and
         ' the claim item links.
-        Trans.Rollback()
+        If Trans IsNot Nothing Then Trans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 End Class
