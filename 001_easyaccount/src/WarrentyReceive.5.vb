@@ -217,7 +217,7 @@ Partial Public Class WarrentyReceive
 Err:
         ' Undoes the receipt, the item marks and all ledger lines written since the transaction
         ' began.
-        trans.Rollback()
+        If trans IsNot Nothing Then trans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
