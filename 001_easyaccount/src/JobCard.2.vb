@@ -96,6 +96,9 @@ Partial Public Class JobCard
     Private Sub ToolStripButton1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
 
         components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         InitializeComponent()
         LoadSettings()
@@ -282,7 +285,7 @@ err_Renamed:
 
     Private Sub TextEdit2_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TextEdit2.Validating
 
-        If DGVPartyMastQuery.RowCount < 0 Then
+        If DGVPartyMastQuery.RowCount <= 0 Then
             e.Cancel = True
             TextEdit2.Focus()
 
