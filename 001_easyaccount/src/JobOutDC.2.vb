@@ -103,6 +103,9 @@ Partial Public Class JobOutDC
     ''' </summary>
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         Me.components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         InitializeComponent()
         LoadSettings()
@@ -250,7 +253,7 @@ es:
     End Sub
 
     Private Sub TextEdit2_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TextEdit2.Validating
-        If PartyMastQueryDataGridView.RowCount < 0 Then
+        If PartyMastQueryDataGridView.RowCount <= 0 Then
             e.Cancel = True
             TextEdit2.Focus()
         End If
