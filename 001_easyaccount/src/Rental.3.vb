@@ -168,7 +168,7 @@ err1:
     Private Sub TextEdit2_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TextEdit2.Validating
         ' A blank or space-only name cancels leaving the box, so focus stays until a name is
         ' entered.
-        If PartyMastQueryDataGridView.RowCount < 0 Or Trim(TextEdit2.Text) = "" Then
+        If PartyMastQueryDataGridView.RowCount <= 0 Or Trim(TextEdit2.Text) = "" Then
             e.Cancel = True
             TextEdit2.Focus()
         End If
