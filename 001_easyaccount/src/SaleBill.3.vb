@@ -192,6 +192,9 @@ Partial Public Class SaleBill
         ' This rebuilds the form for a fresh entry. InitializeComponent must come before
         ' LoadSettings, which writes to the recreated controls.
         Me.components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         Me.InitializeComponent()
         Me.LoadSettings()
@@ -438,7 +441,7 @@ PROC_ERR:
 
     Private Sub TextEdit2_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TextEdit2.Validating
         ' A blank name cancels validation, so focus cannot leave until a customer is entered.
-        If PartyMastQueryDataGridView.RowCount < 0 Or Trim(TextEdit2.Text) = "" Then
+        If PartyMastQueryDataGridView.RowCount <= 0 Or Trim(TextEdit2.Text) = "" Then
             e.Cancel = True
 
             Me.TextEdit2.Focus()
