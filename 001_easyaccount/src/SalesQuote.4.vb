@@ -114,6 +114,9 @@ Partial Public Class SalesQuote
         ' The old components are disposed before InitializeComponent builds new ones, so the
         ' previous timer and adapters are released. LoadSettings then refills the new controls.
         Me.components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         Me.InitializeComponent()
         LoadSettings()
@@ -353,7 +356,7 @@ TextEdit2KeyDownErrorTrap:
     Private Sub TextEdit2_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TextEdit2.Validating
         ' An empty name cancels validation, so focus stays in the customer field until a name is
         ' entered.
-        If PartyMastQueryDataGridView.RowCount < 0 Or Trim(TextEdit2.Text) = "" Then
+        If PartyMastQueryDataGridView.RowCount <= 0 Or Trim(TextEdit2.Text) = "" Then
             e.Cancel = True
             TextEdit2.Focus()
         End If
