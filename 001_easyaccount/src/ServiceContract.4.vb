@@ -165,7 +165,7 @@ ErrHand:
 
     Private Sub TextEdit2_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TextEdit2.Validating
         ' A blank name cancels validation and keeps focus in the name box.
-        If PartyMastQueryDataGridView.RowCount < 0 Or Trim(TextEdit2.Text) = "" Then
+        If PartyMastQueryDataGridView.RowCount <= 0 Or Trim(TextEdit2.Text) = "" Then
             e.Cancel = True
             TextEdit2.Focus()
         End If
