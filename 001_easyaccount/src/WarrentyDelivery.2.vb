@@ -177,6 +177,9 @@ Partial Public Class WarrentyDelivery
         Me.components.Dispose()
         ' This throws away every control and rebuilds the designer layout, which resets the whole
         ' form. LoadSettings must follow, or the lists, the number and the date limits stay empty.
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         InitializeComponent()
         LoadSettings()
@@ -336,7 +339,7 @@ MyErrorHandler:
 
     Private Sub TextEdit2_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TextEdit2.Validating
         ' A blank name keeps focus in the field.
-        If PartyMastQueryDataGridView.RowCount < 0 Or Trim(TextEdit2.Text) = "" Then
+        If PartyMastQueryDataGridView.RowCount <= 0 Or Trim(TextEdit2.Text) = "" Then
             e.Cancel = True
             TextEdit2.Focus()
         End If
