@@ -52,7 +52,7 @@ Partial Public Class PurPayment
 
     Private Sub TextEdit2_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TextEdit2.Validating
         ' Focus cannot leave the supplier box while it is blank.
-        If PartyMastQueryDataGridView.RowCount < 0 Or Trim(TextEdit2.Text) = "" Then
+        If PartyMastQueryDataGridView.RowCount <= 0 Or Trim(TextEdit2.Text) = "" Then
             e.Cancel = True
             TextEdit2.Focus()
         End If
@@ -109,6 +109,9 @@ Partial Public Class PurPayment
         ' Rebuilding the controls resets the screen, but SupplierID, LedgerID, PaymentID and the
         ' other form fields keep their values.
         components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         InitializeComponent()
         LoadSettings()
