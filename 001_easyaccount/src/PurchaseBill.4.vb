@@ -437,7 +437,7 @@ ErrHand:
 
     Private Sub TextEdit2_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TextEdit2.Validating
         ' A blank supplier name keeps focus in this box.
-        If PartyMastQueryDataGridView.RowCount < 0 Or Trim(TextEdit2.Text) = "" Then
+        If PartyMastQueryDataGridView.RowCount <= 0 Or Trim(TextEdit2.Text) = "" Then
             e.Cancel = True
             TextEdit2.Focus()
         End If
