@@ -123,6 +123,9 @@ Partial Public Class PurchaseDC
     ''' </summary>
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         InitializeComponent()
         LoadSettings()
@@ -305,7 +308,7 @@ ErrHandler:
     End Sub
 
     Private Sub TextEdit2_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TextEdit2.Validating
-        If DGVPartyMast.RowCount < 0 Then
+        If DGVPartyMast.RowCount <= 0 Then
             e.Cancel = True
             TextEdit2.Focus()
         End If
