@@ -171,6 +171,9 @@ Partial Public Class WarrentyReceive
 
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         Me.components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         InitializeComponent()
         LoadSettings()
@@ -318,7 +321,7 @@ ProcError:
     End Sub
 
     Private Sub TextEdit2_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TextEdit2.Validating
-        If PartyMastQueryDataGridView.RowCount < 0 Or _
+        If PartyMastQueryDataGridView.RowCount <= 0 Or _
                 Trim(TextEdit2.Text) = "" Then
             ' A blank supplier name keeps focus in the box until a name is entered.
             e.Cancel = True
