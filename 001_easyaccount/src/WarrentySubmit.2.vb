@@ -132,6 +132,9 @@ Partial Public Class WarrentySubmit
     ''' </summary>
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         InitializeComponent()
         LoadSettings()
@@ -328,7 +331,7 @@ ErrHand:
     ''' entered.
     ''' </summary>
     Private Sub TextEdit2_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TextEdit2.Validating
-        If Me.PartyMastQueryDataGridView.RowCount < 0 _
+        If Me.PartyMastQueryDataGridView.RowCount <= 0 _
             Or Trim(Me.TextEdit2.Text) = "" Then
             e.Cancel = True
             Me.TextEdit2.Focus()
