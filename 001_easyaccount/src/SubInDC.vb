@@ -109,6 +109,9 @@ Partial Public Class SubInDC
     ''' </summary>
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         Me.components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         Me.InitializeComponent()
         LoadSettings()
@@ -254,7 +257,7 @@ LINE1:
     End Sub
 
     Private Sub TextEdit2_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TextEdit2.Validating
-        If PartyMastQueryDataGridView.RowCount < 0 Then
+        If PartyMastQueryDataGridView.RowCount <= 0 Then
             e.Cancel = True
             TextEdit2.Focus()
         End If
