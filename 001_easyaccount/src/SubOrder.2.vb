@@ -236,7 +236,7 @@ PROC_ERR:
     End Sub
 
     Private Sub TextEdit2_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TextEdit2.Validating
-        If DGVPartyMastQuery.RowCount < 0 Then
+        If DGVPartyMastQuery.RowCount <= 0 Then
             e.Cancel = True
             TextEdit2.Focus()
         End If
