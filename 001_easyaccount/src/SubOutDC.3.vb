@@ -255,7 +255,7 @@ ErrEp:
     End Sub
 
     Private Sub TextEdit2_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TextEdit2.Validating
-        If PartyMastQueryDataGridView.RowCount < 0 Then
+        If PartyMastQueryDataGridView.RowCount <= 0 Then
             e.Cancel = True : TextEdit2.Focus()
         End If
     End Sub
