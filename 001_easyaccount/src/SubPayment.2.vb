@@ -215,7 +215,7 @@ L0:
 
     Private Sub TextEdit2_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TextEdit2.Validating
         ' Leaving the box with a blank name is cancelled and focus stays in it.
-        If PartyMastQueryDataGridView.RowCount < 0 Or Trim(TextEdit2.Text) = "" Then
+        If PartyMastQueryDataGridView.RowCount <= 0 Or Trim(TextEdit2.Text) = "" Then
             e.Cancel = True
             TextEdit2.Focus()
         End If
