@@ -370,7 +370,7 @@ Partial Public Class LedgerMast
     Private Sub TextEdit9_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TextEdit9.Validating
         ' Blank text cancels validation and keeps focus in the box, so the user cannot leave
         ' without a description.
-        If STMastQueryDataGridView.RowCount < 0 Or Trim(TextEdit9.Text) = "" Then
+        If STMastQueryDataGridView.RowCount <= 0 Or Trim(TextEdit9.Text) = "" Then
             e.Cancel = True
             TextEdit9.Focus()
         End If
@@ -459,7 +459,7 @@ Partial Public Class LedgerMast
     End Sub
 
     Private Sub TextEdit6_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TextEdit6.Validating
-        If VATMastQueryDataGridView.RowCount < 0 Or Trim(TextEdit6.Text) = "" Then
+        If VATMastQueryDataGridView.RowCount <= 0 Or Trim(TextEdit6.Text) = "" Then
             e.Cancel = True
             TextEdit6.Focus()
         End If
@@ -576,7 +576,7 @@ Partial Public Class LedgerMast
     End Sub
 
     Private Sub TextEdit19_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TextEdit19.Validating
-        If FBTCatQueryDataGridView.RowCount < 0 Or Trim(TextEdit19.Text) = "" Then
+        If FBTCatQueryDataGridView.RowCount <= 0 Or Trim(TextEdit19.Text) = "" Then
             e.Cancel = True
             TextEdit19.Focus()
         End If
