@@ -26,6 +26,9 @@ Partial Public Class Kit
         ' InitializeComponent run again, so the fresh adapter needs the connection string again
         ' and every field goes back to 0.
         Me.components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         InitializeComponent()
         Me.TAItemMaster.Connection.ConnectionString = ConfigurationManager.AppSettings("MyConnectionString")
@@ -144,7 +147,7 @@ Partial Public Class Kit
     Private Sub TextEdit6_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit6.KeyDown
         Dim MsgBoxResult As MsgBoxResult
         If e.KeyCode = Keys.Up Or e.KeyCode = Keys.Down Then
-            If ItemMasterDataGridView.RowCount >= 0 Then
+            If ItemMasterDataGridView.RowCount > 0 Then
                 ItemMasterDataGridView.Focus()
                 GridPos = 2
             Else
@@ -280,7 +283,7 @@ Partial Public Class Kit
 
     Private Sub TextEdit1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit1.KeyDown
         If e.KeyCode = Keys.Down Or e.KeyCode = Keys.Up Then
-            If DataGridView2.RowCount >= 0 Then
+            If DataGridView2.RowCount > 0 Then
                 DataGridView2.Focus()
                 ItemGrid = 2
             Else
@@ -324,7 +327,7 @@ Partial Public Class Kit
     Private Function DataLoad(ByVal KitName As String, ByVal ExKitID As Integer) As Object
         Try
             Dim AMount As Decimal = 0
-            Dim GRowCtr As Byte = 0
+            Dim GRowCtr As Integer = 0
             Dim QStr As String
             Dim dr As SqlClient.SqlDataReader
             Dim MyCmd As SqlClient.SqlCommand
@@ -354,9 +357,7 @@ Partial Public Class Kit
                     KitID = ExKitID
                     With Me.DataGridView1
                         .Rows.Add()
-                        ' GRowCtr is a Byte, so a kit of 256 or more rows overflows on the
-                        ' increment below and the Catch shows the error instead of loading the
-                        ' rest.
+                        ' GRowCtr is an Integer, so every row of the kit is loaded.
                         .Item("slnocol", GRowCtr).Value = GRowCtr + 1
                         .Item("itemcodecol", GRowCtr).Value = dr.Item("itemcode")
                         .Item("itemnamecol", GRowCtr).Value = dr.Item("itemname")
