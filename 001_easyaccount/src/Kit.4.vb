@@ -288,7 +288,7 @@ Partial Public Class Kit
         ' Up or Down hands focus to the item list so a match can be chosen with the arrow keys.
         ' GridPos 1 makes the list's Enter return only the code.
         If e.KeyCode = Keys.Up Or e.KeyCode = Keys.Down Then
-            If ItemMasterDataGridView.RowCount >= 0 Then
+            If ItemMasterDataGridView.RowCount > 0 Then
                 ItemMasterDataGridView.Focus()
                 GridPos = 1
             Else
@@ -334,7 +334,7 @@ Partial Public Class Kit
     End Sub
 
     Private Sub ItemMasterDataGridView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ItemMasterDataGridView.KeyDown
-        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
+        If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab) AndAlso ItemMasterDataGridView.CurrentRow IsNot Nothing Then
             ' Gives the same result as Enter in the code editor. The chosen code goes to TextEdit5
             ' and is committed by the CellLeave that the move to the name cell raises.
             If GridPos = 1 Then
