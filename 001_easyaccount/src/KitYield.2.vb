@@ -82,6 +82,9 @@ Partial Public Class KitYield
         ' Refresh throws away every control and rebuilds them with InitializeComponent, then
         ' reapplies LoadSettings. Any unsaved grid rows are lost.
         components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         InitializeComponent()
         LoadSettings()
@@ -381,7 +384,7 @@ Partial Public Class KitYield
         ' Up or Down hands focus to the lookup list. GridPos 1 records that the list was opened
         ' from the item-code editor.
         If e.KeyCode = Keys.Up Or e.KeyCode = Keys.Down Then
-            If ItemMasterQueryDataGridView.RowCount >= 0 Then
+            If ItemMasterQueryDataGridView.RowCount > 0 Then
                 ItemMasterQueryDataGridView.Focus()
                 GridPos = 1
             Else
