@@ -77,7 +77,7 @@ Public Class VTypeItems
                     TextEdit18.Focus()
                 End If
             Else
-                If DGVItemMaster.RowCount >= 0 Then
+                If DGVItemMaster.RowCount > 0 Then
                     With DataGridView1
                         ' The code comes from the lookup grid's current row, not from the typed
                         ' text. The typed text only narrows the list.
@@ -167,12 +167,13 @@ Public Class VTypeItems
     ''' Draws a 1-based row number in each row header. Row index 8 is shown as 9.
     ''' </summary>
     Private Sub DataGridView1_RowPostPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs) Handles DataGridView1.RowPostPaint
-        Dim fon As New Font(DGVItemMaster.Font, FontStyle.Bold)
+        Using fon As New Font(DGVItemMaster.Font, FontStyle.Bold)
         ' The header width less the digit count, halved. A width of 41 and a one-digit number give
         ' x = 20.
         Dim xpos As Single = CSng((DGVItemMaster.RowHeadersWidth - Len(CStr(e.RowIndex + 1))) / 2)
         Using b As New SolidBrush(DGVItemMaster.RowHeadersDefaultCellStyle.ForeColor)
             e.Graphics.DrawString(e.RowIndex + 1.ToString(CultureInfo.CurrentUICulture), fon, b, xpos, e.RowBounds.Location.Y + 4)
+        End Using
         End Using
     End Sub
     Private Sub VTypeItems_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
@@ -355,7 +356,7 @@ Public Class VTypeItems
     ''' the next row as TextEdit18_KeyDown.
     ''' </summary>
     Private Sub DGVItemMaster_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DGVItemMaster.KeyDown
-        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
+        If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab) AndAlso DGVItemMaster.CurrentRow IsNot Nothing Then
             With DataGridView1
                 TextEdit18.Text = DGVItemMaster.Item("itemcodecol1", DGVItemMaster.CurrentRow.Index).Value
                 .Item("itemcodecol", .CurrentRow.Index).Value = TextEdit18.Text
