@@ -102,6 +102,9 @@ Public Class CallAllot
         ' InitializeComponent run again. The grid, date editors and engineer combo all start
         ' empty.
         Call components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         Call InitializeComponent()
         LoadSettings()
@@ -434,8 +437,8 @@ err_Save:
             End With
 
             ' After the loop i equals RowCount, so the bordered block starts at the header row and
-            ' spans RowCount + 2 rows. With 3 calls that is 5 rows, A to G.
-            CellRange = .Range("A" & CStr(iRow - 1), "G" & CStr(iRow - 1)).Resize(i + 2)
+            ' spans RowCount + 1 rows. With 3 calls that is 4 rows, A to G.
+            CellRange = .Range("A" & CStr(iRow - 1), "G" & CStr(iRow - 1)).Resize(i + 1)
             With CellRange
                 .Borders.Weight = Microsoft.Office.Interop.Excel.XlBorderWeight.xlThin
             End With
