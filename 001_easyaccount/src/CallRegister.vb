@@ -266,6 +266,9 @@ Partial Public Class CallRegister
         ' Starting a new call rebuilds every control from scratch. CallID, CustomerID, LedgerID
         ' and ReportID are fields, not controls, so they keep whatever the last load or pick set.
         components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         InitializeComponent()
 
