@@ -138,6 +138,9 @@ Partial Public Class CallReport
     ' Rebuilds every control from scratch. LoadSettings must come after InitializeComponent
     ' because it works on the new controls.
     Me.components.Dispose()
+    Do While Me.Controls.Count > 0
+      Me.Controls(0).Dispose()
+    Loop
     Me.Controls.Clear()
     Me.InitializeComponent()
     LoadSettings()
