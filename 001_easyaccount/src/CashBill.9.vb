@@ -173,13 +173,13 @@ Partial Public Class CashBill
         TextBox2.Text = PStr
     End Sub
 
-    Private Function GetSalesSubBillLine() As Byte
+    Private Function GetSalesSubBillLine() As Integer
         Dim ConStr As String
         ConStr = System.Configuration.ConfigurationManager.AppSettings("MyConnectionString")
         Using MyTempConnection1 As New SqlClient.SqlConnection(ConStr)
             MyTempConnection1.Open()
 
-            Dim SalesSubBillLine As Byte
+            Dim SalesSubBillLine As Integer
             Dim sqlcmd2 As SqlClient.SqlCommand
             Dim MyReader42 As SqlClient.SqlDataReader
             sqlcmd2 = New SqlClient.SqlCommand("SELECT count(*)as RCount FROM salesbillsub WHERE salesbillid=@SalesBillID", MyTempConnection1)
@@ -190,8 +190,7 @@ Partial Public Class CashBill
             With MyReader42
                 If .HasRows = True Then
                     .Read()
-                    ' COUNT(*) always returns one row. A count above 255 does not fit the Byte
-                    ' return type and throws on conversion.
+                    ' COUNT(*) always returns one row.
                     SalesSubBillLine = MyReader42.Item("rcount")
                 End If
             End With
@@ -239,6 +238,9 @@ Partial Public Class CashBill
         ' before InitializeComponent adds fresh ones; otherwise the old controls would remain on
         ' the form beside the new set.
         components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         InitializeComponent()
         LoadSettings()
