@@ -72,6 +72,9 @@ Partial Public Class DailyPro
         ' Refresh rebuilds the whole form from the designer, so every control's state is lost. The
         ' grid stays empty until a date is entered again.
         components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         InitializeComponent()
         LoadSettings()
