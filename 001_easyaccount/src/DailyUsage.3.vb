@@ -213,6 +213,9 @@ Partial Public Class DailyUsage
         ' Refresh rebuilds the whole form. Every control, typed row and lookup result is
         ' discarded, not just reloaded.
         Me.components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         ' InitializeComponent assigns new controls to the WithEvents fields, so the Handles
         ' clauses attach to the rebuilt controls without manual wiring.
