@@ -59,6 +59,9 @@ Partial Public Class DayBookView
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         'refresh the view doesnot reload dataset since it will consume more memory
         components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         InitializeComponent()
         Me.Text = FText("Daybook View")
