@@ -136,6 +136,9 @@ Public Class ItemPrice
         ' percent resets to 0.00 and both popup grids start hidden. Load runs this too, so all
         ' start-up setup lives here.
         Me.components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         Me.InitializeComponent()
         Me.Text = GeneralSetting.FText("View % based Item Price")
@@ -234,9 +237,9 @@ Public Class ItemPrice
             End With
 
             'Make the Boaders of Cells
-            oRng = .Range("A" & RowsCount - 1, "G" & RowsCount - 1).Resize(i + 4)
+            oRng = .Range("A" & RowsCount - 1, "G" & RowsCount - 1).Resize(i + 1)
             ' After the loop i holds the grid's row count, 0 for an empty grid. With 10 rows the
-            ' bordered block starts at row 5 and spans 14 rows.
+            ' bordered block starts at row 5 and spans 11 rows.
             oRng.Borders.Weight = Excel.XlBorderWeight.xlThin
             RowsCount = RowsCount + 1
             oRng = .Range("C" & RowsCount - 1, "H" & RowsCount - 1).Resize(i + 2)
@@ -387,7 +390,7 @@ Public Class ItemPrice
     End Sub
 
     Private Sub ItemMasterDataGridView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ItemMasterDataGridView.KeyDown
-        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
+        If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab) AndAlso ItemMasterDataGridView.CurrentRow IsNot Nothing Then
             With Me.ItemMasterDataGridView
                 Me.TextEdit2.Text = .Item("itemcodecol1", .CurrentRow.Index).Value
                 LoadItems()
