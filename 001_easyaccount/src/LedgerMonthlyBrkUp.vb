@@ -19,6 +19,9 @@ Public Class LedgerMonthlyBrkUp
         ' (Timer1 and DefaultLookAndFeel1). InitializeComponent assigns the WithEvents fields
         ' again, so the Handles clauses attach to the new controls without extra code.
         Me.components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         Me.InitializeComponent()
         ' InitializeComponent restores the designer caption, so the year caption has to be set
@@ -506,8 +509,8 @@ Public Class LedgerMonthlyBrkUp
             Next
         End With
         ' After the loop, rowcount equals DGV.RowCount. With 10 grid rows the border block is
-        ' A5:E18.
-        obj1 = objectWorkSheet.Range("A" & rowInt - 1, "E" & rowInt - 1).Resize(rowcount + 4) 'table border outline
+        ' A5:E15.
+        obj1 = objectWorkSheet.Range("A" & rowInt - 1, "E" & rowInt - 1).Resize(rowcount + 1) 'table border outline
         obj1.Borders.Weight = Microsoft.Office.Interop.Excel.XlBorderWeight.xlThin
         obj1 = objectWorkSheet.Range("e" & rowInt - 1, "e" & rowInt - 1).Resize(rowcount + 2)
         obj1.NumberFormat = "0.00"
@@ -567,7 +570,7 @@ Public Class LedgerMonthlyBrkUp
                 Next
             Next
         End With
-        obj1 = objectWorkSheet.Range("A" & rowInt - 1, "D" & rowInt - 1).Resize(rowcount + 4) 'table border outline
+        obj1 = objectWorkSheet.Range("A" & rowInt - 1, "D" & rowInt - 1).Resize(rowcount + 1) 'table border outline
         obj1.Borders.Weight = Microsoft.Office.Interop.Excel.XlBorderWeight.xlThin
         ' Columns C and D hold Amount and Closing Amount. With 12 month rows this formats C5:D18.
         obj1 = objectWorkSheet.Range("C" & rowInt - 1, "D" & rowInt - 1).Resize(rowcount + 2)
