@@ -27,6 +27,9 @@ Public Class MastTourPlace
     End Sub
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         Me.components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         ' InitializeComponent builds a new table adapter, data set and controls, so every earlier
         ' setting, including the connection string, is lost here.
