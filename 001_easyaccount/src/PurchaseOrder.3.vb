@@ -94,6 +94,9 @@ Partial Public Class PurchaseOrder
         ' then the designer layout is recreated. LoadSettings must run afterwards because it
         ' writes to the new controls.
         Me.components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         InitializeComponent()
         LoadSettings()
