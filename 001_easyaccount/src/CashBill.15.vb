@@ -37,8 +37,8 @@ Partial Public Class CashBill
                 With LedMastQueryDataGridView
                     TextEdit24.Text = Trim(.Item("LedgerNamecol", .CurrentRow.Index).Value)
                     DataGridView2.Item(1, DataGridView2.CurrentRow.Index).Value = TextEdit24.Text
-                    ' The duplicate check runs only when the current row is not the first.
-                    If DataGridView2.CurrentRow.Index > 0 Then
+                    ' The duplicate check runs for every row, the first included.
+                    If DataGridView2.CurrentRow.Index >= 0 Then
                         For RowCount = 0 To DataGridView2.RowCount - 1
                             ' Compares against every other row, skipping the current row itself.
                             If DataGridView2.CurrentRow.Index <> DataGridView2.Item(1, RowCount).RowIndex Then
@@ -159,7 +159,7 @@ Partial Public Class CashBill
     End Function
 
     Private Sub LedMastQueryDataGridView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles LedMastQueryDataGridView.KeyDown
-        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
+        If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab) AndAlso LedMastQueryDataGridView.CurrentRow IsNot Nothing Then
             ' Marks the key as handled so the grid does not act on Enter or Tab as well. The
             ' selection steps below match the TextEdit24 handler, minus the empty-name finish
             ' prompt.
@@ -168,7 +168,7 @@ Partial Public Class CashBill
             With LedMastQueryDataGridView
                 TextEdit24.Text = Trim(.Item("LedgerNamecol", .CurrentRow.Index).Value)
                 DataGridView2.Item(1, DataGridView2.CurrentRow.Index).Value = TextEdit24.Text
-                If DataGridView2.CurrentRow.Index > 0 Then
+                If DataGridView2.CurrentRow.Index >= 0 Then
                     For RowCount = 0 To DataGridView2.RowCount - 1
                         If DataGridView2.CurrentRow.Index <> DataGridView2.Item(1, RowCount).RowIndex Then
                             If DataGridView2.Item(1, RowCount).Value = DataGridView2.Item(1, DataGridView2.CurrentRow.Index).Value Then
