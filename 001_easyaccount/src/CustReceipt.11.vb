@@ -184,7 +184,7 @@ Partial Public Class CustReceipt
                     ' The chosen name is written into the row first, so the duplicate scan below
                     ' compares against the new value.
                     DataGridView2.Item(1, DataGridView2.CurrentRow.Index).Value = TextEdit24.Text
-                    If (DataGridView2.CurrentRow.Index > 0) Then
+                    If (DataGridView2.CurrentRow.Index >= 0) Then
                         Dim I As Integer
                         For I = 0 To DataGridView2.RowCount - 1
                             ' Only rows at even indexes are compared against the current row. A
@@ -341,13 +341,13 @@ Partial Public Class CustReceipt
     ''' </summary>
     Private Sub LedMastQueryDataGridView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles LedMastQueryDataGridView.KeyDown
 
-        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
+        If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab) AndAlso LedMastQueryDataGridView.CurrentRow IsNot Nothing Then
 
             With LedMastQueryDataGridView
                 TextEdit24.Text = Trim(.Item("LedgerNameCol2", .CurrentRow.Index).Value)
 
                 DataGridView2.Item(1, DataGridView2.CurrentRow.Index).Value = TextEdit24.Text
-                If (DataGridView2.CurrentRow.Index > 0) Then
+                If (DataGridView2.CurrentRow.Index >= 0) Then
                     Dim I As Integer
                     For I = 0 To DataGridView2.RowCount - 1
                         If I Mod 2 = 0 Then
