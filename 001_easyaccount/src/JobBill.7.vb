@@ -7,7 +7,7 @@ Partial Public Class JobBill
 #Region "Cell Click Events"
 
     Private Sub TextEdit24_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit24.KeyDown
-        Dim i As Byte = 0
+        Dim i As Integer = 0
         Dim msg As MsgBoxResult
         If e.KeyCode = Keys.Up Or e.KeyCode = Keys.Down Then
             ' Up or Down moves into the lookup list only when it has matches. Otherwise focus
@@ -41,9 +41,9 @@ Partial Public Class JobBill
                     ' compares other rows against this value.
                     DataGridView2.Item(1, DataGridView2.CurrentRow.Index).Value = TextEdit24.Text
 
-                    ' Row 0 skips the duplicate scan. For any other row, every row except the
+                    ' For every row, row 0 included, every row except the
                     ' current one is compared by the name in column 1.
-                    If DataGridView2.CurrentRow.Index > 0 Then
+                    If DataGridView2.CurrentRow.Index >= 0 Then
                         For i = 0 To DataGridView2.RowCount - 1
                             If DataGridView2.CurrentRow.Index <> DataGridView2(1, i).RowIndex Then
                                 If DataGridView2(1, i).Value = DataGridView2(1, DataGridView2.CurrentRow.Index).Value Then
@@ -133,12 +133,15 @@ Partial Public Class JobBill
                                 ' Non-tax ledgers always show a tax percent of "0.00", even when
                                 ' an indirect amount was calculated.
                                 DataGridView2.Item("taxpercol", DataGridView2.CurrentRow.Index).Value = "0.00"
+                                DataGridView2.Item("taxtypecol", DataGridView2.CurrentRow.Index).Value = ""
                             Else
                                 DataGridView2.Item("taxpercol", DataGridView2.CurrentRow.Index).Value = "0.00"
+                                DataGridView2.Item("taxtypecol", DataGridView2.CurrentRow.Index).Value = ""
                             End If
                         Else
                             'Is Duty/Tax - False =
                             DataGridView2.Item("taxpercol", DataGridView2.CurrentRow.Index).Value = "0.00"
+                            DataGridView2.Item("taxtypecol", DataGridView2.CurrentRow.Index).Value = ""
                         End If
                     End Using
                     'FOR ADDITIONAL DUTY ENTRY - END
@@ -169,16 +172,16 @@ Partial Public Class JobBill
 
 
     Private Sub LedMastQueryDataGridView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles LedMastQueryDataGridView.KeyDown
-        If e.KeyCode = Keys.Return Or e.KeyCode = Keys.Tab Then
+        If (e.KeyCode = Keys.Return Or e.KeyCode = Keys.Tab) AndAlso LedMastQueryDataGridView.CurrentRow IsNot Nothing Then
             ' Marking Enter as handled stops the grid from moving to its next row, so CurrentRow
             ' is still the ledger the user picked.
             e.Handled = True
-            Dim i As Byte = 0
+            Dim i As Integer = 0
             With LedMastQueryDataGridView
                 TextEdit24.Text = Trim(.Item("LedgerNamecol", .CurrentRow.Index).Value)
                 DataGridView2.Item(1, DataGridView2.CurrentRow.Index).Value = TextEdit24.Text
 
-                If DataGridView2.CurrentRow.Index > 0 Then
+                If DataGridView2.CurrentRow.Index >= 0 Then
                     For i = 0 To DataGridView2.RowCount - 1
                         If DataGridView2.CurrentRow.Index <> DataGridView2(1, i).RowIndex Then
                             If DataGridView2(1, i).Value = DataGridView2(1, DataGridView2.CurrentRow.Index).Value Then
@@ -246,12 +249,15 @@ Partial Public Class JobBill
                                 DataGridView2.Item("amountcol1", DataGridView2.CurrentRow.Index).Value = (GetPreRowAmtTotal(DataGridView2.CurrentRow.Index) / 100) * dr("indirectaffper")
                             End If
                             DataGridView2.Item("taxpercol", DataGridView2.CurrentRow.Index).Value = "0.00"
+                            DataGridView2.Item("taxtypecol", DataGridView2.CurrentRow.Index).Value = ""
                         Else
                             DataGridView2.Item("taxpercol", DataGridView2.CurrentRow.Index).Value = "0.00"
+                            DataGridView2.Item("taxtypecol", DataGridView2.CurrentRow.Index).Value = ""
                         End If
                     Else
                         'Is Duty/Tax - False =
                         DataGridView2.Item("taxpercol", DataGridView2.CurrentRow.Index).Value = "0.00"
+                        DataGridView2.Item("taxtypecol", DataGridView2.CurrentRow.Index).Value = ""
                     End If
                 End Using
                 'FOR ADDITIONAL DUTY ENTRY - END
