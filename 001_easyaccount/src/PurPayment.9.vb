@@ -148,9 +148,8 @@ Partial Public Class PurPayment
                     With LedMastQueryDataGridView
                         TextEdit24.Text = Trim(.Item("LedgerNameCol2", .CurrentRow.Index).Value)
                         DataGridView2.Item(1, DataGridView2.CurrentRow.Index).Value = TextEdit24.Text
-                        ' The duplicate check runs only when the row being edited is not the first
-                        ' row, so a ledger chosen on row 0 is never compared here.
-                        If DataGridView2.CurrentRow.Index > 0 Then
+                        ' The duplicate check runs for every row being edited, row 0 included.
+                        If DataGridView2.CurrentRow.Index >= 0 Then
                             Dim j As Integer
                             For j = 0 To DataGridView2.RowCount - 1
                                 ' Only even-indexed rows of DataGridView2 are compared, and the
@@ -314,11 +313,11 @@ Partial Public Class PurPayment
     ''' TextEdit24 with text typed, including the duplicate check and the indirect charge lookup.
     ''' </summary>
     Private Sub LedMastQueryDataGridView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles LedMastQueryDataGridView.KeyDown
-        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
+        If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab) AndAlso LedMastQueryDataGridView.CurrentRow IsNot Nothing Then
             With LedMastQueryDataGridView
                 TextEdit24.Text = Trim(.Item("LedgerNameCol2", .CurrentRow.Index).Value)
                 DataGridView2.Item(1, DataGridView2.CurrentRow.Index).Value = TextEdit24.Text
-                If DataGridView2.CurrentRow.Index > 0 Then
+                If DataGridView2.CurrentRow.Index >= 0 Then
                     Dim j As Integer
                     For j = 0 To DataGridView2.RowCount - 1
                         If j Mod 2 = 0 Then
