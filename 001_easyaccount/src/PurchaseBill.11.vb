@@ -196,9 +196,8 @@ Partial Public Class PurchaseBill
                         ' The name is written into column 1 before the check, so the loop compares
                         ' the other rows against it. On a match it is reset to "".
                         DataGridView2.Item(1, DataGridView2.CurrentRow.Index).Value = TextEdit24.Text
-                        ' The duplicate check runs only when the current row is not the first, so
-                        ' row 0 is accepted without any comparison.
-                        If DataGridView2.CurrentRow.Index > 0 Then
+                        ' The duplicate check runs for every row, row 0 included.
+                        If DataGridView2.CurrentRow.Index >= 0 Then
                             For i = 0 To DataGridView2.RowCount - 1
                                 ' Compares row indices so that the current row is not counted as a
                                 ' duplicate of itself.
