@@ -6,14 +6,14 @@ Partial Public Class PurchaseBill
 
 #Region " Grid's Events "
     Private Sub LedMastQueryDataGridView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles LedMastQueryDataGridView.KeyDown
-        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
+        If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab) AndAlso LedMastQueryDataGridView.CurrentRow IsNot Nothing Then
             e.Handled = True
             Dim intCount As Integer = 0
             With LedMastQueryDataGridView
                 TextEdit24.Text = Trim(.Item("LedgerNamecol", .CurrentRow.Index).Value)
                 DataGridView2.Item(1, DataGridView2.CurrentRow.Index).Value = TextEdit24.Text
-                ' The duplicate scan runs only when the current row is not the first row.
-                If DataGridView2.CurrentRow.Index > 0 Then
+                ' The duplicate scan runs for every row, the first included.
+                If DataGridView2.CurrentRow.Index >= 0 Then
                     For intCount = 0 To DataGridView2.RowCount - 1
                         ' The current row is skipped, so a ledger is not flagged as a duplicate of
                         ' itself.
