@@ -50,11 +50,11 @@ Partial Public Class PurchaseBillCash
                         DataGridView2.Item(1, DataGridView2.CurrentRow.Index).Value = TextEdit24.Text
 
 
-                        ' The duplicate check only runs from the second row onward. The name has
+                        ' The duplicate check runs for every row, the first included. The name has
                         ' already been written to column 1, so it is compared against every other
                         ' row's column 1. A match clears the name and exits before the ledger ID
                         ' and tax lookups run.
-                        If DataGridView2.CurrentRow.Index > 0 Then
+                        If DataGridView2.CurrentRow.Index >= 0 Then
                             For i = 0 To DataGridView2.RowCount - 1
                                 If DataGridView2.CurrentRow.Index <> DataGridView2.Item(1, i).RowIndex Then
                                     If DataGridView2.Item(1, i).Value = DataGridView2.Item(1, DataGridView2.CurrentRow.Index).Value Then
@@ -171,11 +171,10 @@ Partial Public Class PurchaseBillCash
     End Sub
 
     ''' <summary>
-    ''' This mirrors TextEdit24_KeyDown for a pick made inside the lookup grid. Unlike that handler,
-    ''' the non-duty branches here leave taxtypecol as it was.
+    ''' This mirrors TextEdit24_KeyDown for a pick made inside the lookup grid.
     ''' </summary>
     Private Sub LedMastQueryDataGridView_KeyDown(sender As Object, e As KeyEventArgs) Handles LedMastQueryDataGridView.KeyDown
-        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
+        If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab) AndAlso LedMastQueryDataGridView.CurrentRow IsNot Nothing Then
             ' Marking the key handled stops the grid's own Enter from moving to the next row, so
             ' CurrentRow is still the chosen ledger.
             e.Handled = True
@@ -186,7 +185,7 @@ Partial Public Class PurchaseBillCash
                 DataGridView2.Item(1, DataGridView2.CurrentRow.Index).Value = TextEdit24.Text
 
 
-                If DataGridView2.CurrentRow.Index > 0 Then
+                If DataGridView2.CurrentRow.Index >= 0 Then
                     For i = 0 To DataGridView2.RowCount - 1
                         If DataGridView2.CurrentRow.Index <> DataGridView2.Item(1, i).RowIndex Then
                             If DataGridView2.Item(1, i).Value = DataGridView2.Item(1, DataGridView2.CurrentRow.Index).Value Then
@@ -251,13 +250,16 @@ Partial Public Class PurchaseBillCash
                                 DataGridView2.Item("amountcol1", DataGridView2.CurrentRow.Index).Value = GetPreRowAmtTotal(DataGridView2.CurrentRow.Index) / 100 * objreader.Item("indirectaffper")
                             End If
                             DataGridView2.Item("taxpercol", DataGridView2.CurrentRow.Index).Value = "0.00"
+                            DataGridView2.Item("taxtypecol", DataGridView2.CurrentRow.Index).Value = ""
 
                         Else
                             DataGridView2.Item("taxpercol", DataGridView2.CurrentRow.Index).Value = "0.00"
+                            DataGridView2.Item("taxtypecol", DataGridView2.CurrentRow.Index).Value = ""
 
                         End If
                     Else
                         DataGridView2.Item("taxpercol", DataGridView2.CurrentRow.Index).Value = "0.00"
+                        DataGridView2.Item("taxtypecol", DataGridView2.CurrentRow.Index).Value = ""
 
                     End If
                 End Using
