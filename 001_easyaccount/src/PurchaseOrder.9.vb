@@ -145,7 +145,7 @@ Partial Public Class PurchaseOrder
         End If
     End Sub
     Private Sub TextEdit24_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit24.KeyDown
-        Dim i As Byte = 0
+        Dim i As Integer = 0
         ' Up or Down moves focus into the list so the arrow keys move through the ledgers. If the
         ' list is empty, focus stays in the box.
         If e.KeyCode = Keys.Up Or e.KeyCode = Keys.Down Then
@@ -191,9 +191,9 @@ Partial Public Class PurchaseOrder
                         ' again and the handler exits before the ledger id or amount is set.
                         Me.DataGridView2(1, Me.DataGridView2.CurrentRow.Index).Value = Me.TextEdit24.Text
 
-                        ' The duplicate scan runs only when the current row is not the first row.
+                        ' The duplicate scan runs for every row, the first included.
                         ' It compares ledger names in column 1, not ledger ids.
-                        If Me.DataGridView2.CurrentRow.Index > 0 Then
+                        If Me.DataGridView2.CurrentRow.Index >= 0 Then
                             For i = 0 To Me.DataGridView2.RowCount - 1
                                 ' Skips the current row so it is not matched against itself.
                                 If Me.DataGridView2.CurrentRow.Index <> Me.DataGridView2(1, i).RowIndex Then
@@ -283,12 +283,15 @@ Partial Public Class PurchaseOrder
                                     ' For indirect-affect ledgers the percentage is not kept in
                                     ' the grid, so taxpercol is shown as zero.
                                     Me.DataGridView2("taxpercol", Me.DataGridView2.CurrentRow.Index).Value = "0.00"
+                                    Me.DataGridView2("taxtypecol", Me.DataGridView2.CurrentRow.Index).Value = ""
 
                                 Else
                                     Me.DataGridView2("taxpercol", Me.DataGridView2.CurrentRow.Index).Value = "0.00"
+                                    Me.DataGridView2("taxtypecol", Me.DataGridView2.CurrentRow.Index).Value = ""
                                 End If
                             Else
                                 Me.DataGridView2("taxpercol", Me.DataGridView2.CurrentRow.Index).Value = "0.00"
+                                Me.DataGridView2("taxtypecol", Me.DataGridView2.CurrentRow.Index).Value = ""
                             End If
                         End Using
 
@@ -342,14 +345,14 @@ Partial Public Class PurchaseOrder
     ''' be made in both places.
     ''' </summary>
     Private Sub LedMastQueryDataGridView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles LedMastQueryDataGridView.KeyDown
-        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
+        If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab) AndAlso LedMastQueryDataGridView.CurrentRow IsNot Nothing Then
             e.Handled = True
-            Dim i As Byte = 0
+            Dim i As Integer = 0
             With Me.LedMastQueryDataGridView
                 Me.TextEdit24.Text = Trim(.Item("LedgerNamecol", .CurrentRow.Index).Value)
                 Me.DataGridView2(1, Me.DataGridView2.CurrentRow.Index).Value = Me.TextEdit24.Text
 
-                If Me.DataGridView2.CurrentRow.Index > 0 Then
+                If Me.DataGridView2.CurrentRow.Index >= 0 Then
                     For i = 0 To Me.DataGridView2.RowCount - 1
                         If Me.DataGridView2.CurrentRow.Index <> Me.DataGridView2(1, i).RowIndex Then
                             If Me.DataGridView2(1, i).Value = Me.DataGridView2(1, Me.DataGridView2.CurrentRow.Index).Value Then
@@ -408,12 +411,15 @@ Partial Public Class PurchaseOrder
                                 Me.DataGridView2("amountcol1", Me.DataGridView2.CurrentRow.Index).Value = CDec(GetPreRowAmtTotal(Me.DataGridView2.CurrentRow.Index) / 100) * myReader("indirectaffper")
                             End If
                             Me.DataGridView2("taxpercol", Me.DataGridView2.CurrentRow.Index).Value = "0.00"
+                            Me.DataGridView2("taxtypecol", Me.DataGridView2.CurrentRow.Index).Value = ""
 
                         Else
                             Me.DataGridView2("taxpercol", Me.DataGridView2.CurrentRow.Index).Value = "0.00"
+                            Me.DataGridView2("taxtypecol", Me.DataGridView2.CurrentRow.Index).Value = ""
                         End If
                     Else
                         Me.DataGridView2("taxpercol", Me.DataGridView2.CurrentRow.Index).Value = "0.00"
+                        Me.DataGridView2("taxtypecol", Me.DataGridView2.CurrentRow.Index).Value = ""
                     End If
                 End Using
 
