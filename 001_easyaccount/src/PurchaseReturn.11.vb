@@ -4,7 +4,7 @@ Partial Public Class PurchaseReturn
 
 
     Private Sub TextEdit24_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit24.KeyDown
-        Dim i As Byte = 0
+        Dim i As Integer = 0
         If e.KeyCode = Keys.Up Or e.KeyCode = Keys.Down Then
 
 
@@ -40,8 +40,8 @@ Partial Public Class PurchaseReturn
                     TextEdit24.Text = Trim(.Item("LedgerNamecol", .CurrentRow.Index).Value) 'to set Selected val from DGV to Ledger name field
                     DataGridView2.Item(1, DataGridView2.CurrentRow.Index).Value = TextEdit24.Text
                     ' The name just chosen is compared against every other row's ledger name. The
-                    ' check runs only when the current row is not the first one.
-                    If DataGridView2.CurrentRow.Index > 0 Then
+                    ' check runs for every row, the first included.
+                    If DataGridView2.CurrentRow.Index >= 0 Then
                         For i = 0 To DataGridView2.RowCount - 1
                             If DataGridView2.CurrentRow.Index <> DataGridView2.Item(1, i).RowIndex Then
                                 If DataGridView2.Item(1, i).Value = DataGridView2.Item(1, DataGridView2.CurrentRow.Index).Value Then
@@ -112,13 +112,16 @@ Partial Public Class PurchaseReturn
                                 ' Indirect and plain ledgers carry no duty rate, so their rate
                                 ' column shows zero.
                                 DataGridView2.Item("taxpercol", DataGridView2.CurrentRow.Index).Value = "0.00"
+                                DataGridView2.Item("taxtypecol", DataGridView2.CurrentRow.Index).Value = ""
                             Else
                                 DataGridView2.Item("taxpercol", DataGridView2.CurrentRow.Index).Value = "0.00"
+                                DataGridView2.Item("taxtypecol", DataGridView2.CurrentRow.Index).Value = ""
                             End If
                         Else
                             ' If no ledger row matches this year, ledger, name and company, only
                             ' the rate is zeroed and the amount stays as it was.
                             DataGridView2.Item("taxpercol", DataGridView2.CurrentRow.Index).Value = "0.00"
+                            DataGridView2.Item("taxtypecol", DataGridView2.CurrentRow.Index).Value = ""
                         End If
                     Finally
                         ' Disposing the connection also ends the open reader. This runs even when
@@ -147,15 +150,15 @@ Partial Public Class PurchaseReturn
     End Sub
 
     Private Sub LedMastQueryDataGridView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles LedMastQueryDataGridView.KeyDown
-        If e.KeyCode = Keys.Return Or e.KeyCode = Keys.Tab Then
+        If (e.KeyCode = Keys.Return Or e.KeyCode = Keys.Tab) AndAlso LedMastQueryDataGridView.CurrentRow IsNot Nothing Then
             ' Marking the key handled keeps the grid from running its own Enter or Tab handling,
             ' so CurrentRow below is still the row the user picked.
             e.Handled = True
-            Dim i As Byte = 0
+            Dim i As Integer = 0
             With LedMastQueryDataGridView
                 TextEdit24.Text = Trim(.Item("LedgerNamecol", .CurrentRow.Index).Value)
                 DataGridView2.Item(1, DataGridView2.CurrentRow.Index).Value = TextEdit24.Text
-                If DataGridView2.CurrentRow.Index > 0 Then
+                If DataGridView2.CurrentRow.Index >= 0 Then
                     For i = 0 To DataGridView2.RowCount - 1
                         If DataGridView2.CurrentRow.Index <> DataGridView2.Item(1, i).RowIndex Then
                             If DataGridView2.Item(1, i).Value = DataGridView2.Item(1, DataGridView2.CurrentRow.Index).Value Then
@@ -212,11 +215,14 @@ Partial Public Class PurchaseReturn
                                 DataGridView2.Item("amountcol1", DataGridView2.CurrentRow.Index).Value = (GetPreRowAmtTotal(DataGridView2.CurrentRow.Index) / 100) * dr("indirectaffper")
                             End If
                             DataGridView2.Item("taxpercol", DataGridView2.CurrentRow.Index).Value = "0.00"
+                            DataGridView2.Item("taxtypecol", DataGridView2.CurrentRow.Index).Value = ""
                         Else
                             DataGridView2.Item("taxpercol", DataGridView2.CurrentRow.Index).Value = "0.00"
+                            DataGridView2.Item("taxtypecol", DataGridView2.CurrentRow.Index).Value = ""
                         End If
                     Else
                         DataGridView2.Item("taxpercol", DataGridView2.CurrentRow.Index).Value = "0.00"
+                        DataGridView2.Item("taxtypecol", DataGridView2.CurrentRow.Index).Value = ""
                     End If
                 Finally
                     If conn IsNot Nothing Then conn.Dispose()
