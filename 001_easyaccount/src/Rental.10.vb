@@ -86,7 +86,7 @@ Partial Class Rental
     End Sub
 
     Private Sub TextEdit24_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit24.KeyDown
-        Dim i As Byte = 0
+        Dim i As Integer = 0
 
         ' The arrow keys move focus into the list only when it has rows to pick from.
         If e.KeyCode = Keys.Up Or e.KeyCode = Keys.Down Then
@@ -122,9 +122,9 @@ Partial Class Rental
                         TextEdit24.Text = Trim(.Item("LedgerNamecol", .CurrentRow.Index).Value)
                         Me.DataGridView2.Item(1, Me.DataGridView2.CurrentRow.Index).Value = TextEdit24.Text
 
-                        ' The duplicate check runs only when the current row is not the first one.
+                        ' The duplicate check runs for every row, the first included.
                         ' It compares ledger names and skips the row being edited.
-                        If Me.DataGridView2.CurrentRow.Index > 0 Then
+                        If Me.DataGridView2.CurrentRow.Index >= 0 Then
                             For i = 0 To Me.DataGridView2.RowCount - 1
                                 If Me.DataGridView2.CurrentRow.Index <> Me.DataGridView2.Item(1, i).RowIndex Then
                                     If Me.DataGridView2.Item(1, i).Value = Me.DataGridView2.Item(1, Me.DataGridView2.CurrentRow.Index).Value Then
@@ -206,12 +206,15 @@ Partial Class Rental
                                         Me.DataGridView2.Item("amountcol1", Me.DataGridView2.CurrentRow.Index).Value = ((GetPreRowAmtTotal(Me.DataGridView2.CurrentRow.Index) / 100) * reader.Item("indirectaffper"))
                                     End If
                                     Me.DataGridView2.Item("taxpercol", Me.DataGridView2.CurrentRow.Index).Value = "0.00"
+                                    Me.DataGridView2.Item("taxtypecol", Me.DataGridView2.CurrentRow.Index).Value = ""
 
                                 Else
                                     Me.DataGridView2.Item("taxpercol", Me.DataGridView2.CurrentRow.Index).Value = "0.00"
+                                    Me.DataGridView2.Item("taxtypecol", Me.DataGridView2.CurrentRow.Index).Value = ""
                                 End If
                             Else
                                 Me.DataGridView2.Item("taxpercol", Me.DataGridView2.CurrentRow.Index).Value = "0.00"
+                                Me.DataGridView2.Item("taxtypecol", Me.DataGridView2.CurrentRow.Index).Value = ""
                             End If
                         End Using
 
@@ -245,19 +248,19 @@ Partial Class Rental
     ''' </summary>
     Private Sub LedMastQueryDataGridView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles LedMastQueryDataGridView.KeyDown
 
-        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
+        If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab) AndAlso LedMastQueryDataGridView.CurrentRow IsNot Nothing Then
 
             ' Marking the key handled stops the grid's own Enter and Tab handling, so its
             ' highlighted row is still the one read below.
             e.Handled = True
-            Dim i As Byte = 0
+            Dim i As Integer = 0
 
             With Me.LedMastQueryDataGridView
 
                 TextEdit24.Text = Trim(.Item("LedgerNamecol", .CurrentRow.Index).Value)
                 Me.DataGridView2.Item(1, Me.DataGridView2.CurrentRow.Index).Value = TextEdit24.Text
 
-                If Me.DataGridView2.CurrentRow.Index > 0 Then
+                If Me.DataGridView2.CurrentRow.Index >= 0 Then
                     For i = 0 To Me.DataGridView2.RowCount - 1
                         If Me.DataGridView2.CurrentRow.Index <> Me.DataGridView2.Item(1, i).RowIndex Then
                             If Me.DataGridView2.Item(1, i).Value = Me.DataGridView2.Item(1, Me.DataGridView2.CurrentRow.Index).Value Then
@@ -325,12 +328,15 @@ Partial Class Rental
                                 Me.DataGridView2.Item("amountcol1", Me.DataGridView2.CurrentRow.Index).Value = ((GetPreRowAmtTotal(Me.DataGridView2.CurrentRow.Index) / 100) * reader.Item("indirectaffper"))
                             End If
                             Me.DataGridView2.Item("taxpercol", Me.DataGridView2.CurrentRow.Index).Value = "0.00"
+                            Me.DataGridView2.Item("taxtypecol", Me.DataGridView2.CurrentRow.Index).Value = ""
 
                         Else
                             Me.DataGridView2.Item("taxpercol", Me.DataGridView2.CurrentRow.Index).Value = "0.00"
+                            Me.DataGridView2.Item("taxtypecol", Me.DataGridView2.CurrentRow.Index).Value = ""
                         End If
                     Else
                         Me.DataGridView2.Item("taxpercol", Me.DataGridView2.CurrentRow.Index).Value = "0.00"
+                        Me.DataGridView2.Item("taxtypecol", Me.DataGridView2.CurrentRow.Index).Value = ""
                     End If
                 End Using
 
