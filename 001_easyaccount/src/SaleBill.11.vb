@@ -48,7 +48,7 @@ Partial Public Class SaleBill
                         Me.DataGridView2.Item(1, DataGridView2.CurrentRow.Index).Value = TextEdit24.Text
 
                         'Check the duplicate value entered in the Datagrid....
-                        If DataGridView2.CurrentRow.Index > 0 Then
+                        If DataGridView2.CurrentRow.Index >= 0 Then
                             For RowT = 0 To DataGridView2.RowCount - 1
                                 If DataGridView2.CurrentRow.Index <> DataGridView2.Item(1, RowT).RowIndex Then
                                     If (DataGridView2.Item(1, RowT).Value = DataGridView2.Item(1, DataGridView2.CurrentRow.Index).Value) Then
@@ -165,7 +165,7 @@ Partial Public Class SaleBill
     ''' handler: duplicate check, ledger ID copy and tax lookup. There is no blank-text prompt here.
     ''' </summary>
     Private Sub LedMastQueryDataGridView_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles LedMastQueryDataGridView.KeyDown
-        If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab) Then
+        If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab) AndAlso LedMastQueryDataGridView.CurrentRow IsNot Nothing Then
             ' The key is marked handled so the list does not also apply its own handling of Enter
             ' or Tab.
             e.Handled = True
@@ -175,7 +175,7 @@ Partial Public Class SaleBill
                 Me.DataGridView2.Item(1, DataGridView2.CurrentRow.Index).Value = TextEdit24.Text
 
                 'Check the duplicate value entered in the Datagrid....
-                If DataGridView2.CurrentRow.Index > 0 Then
+                If DataGridView2.CurrentRow.Index >= 0 Then
                     For RowT = 0 To DataGridView2.RowCount - 1
                         If DataGridView2.CurrentRow.Index <> DataGridView2.Item(1, RowT).RowIndex Then
                             If (DataGridView2.Item(1, RowT).Value = DataGridView2.Item(1, DataGridView2.CurrentRow.Index).Value) Then
