@@ -164,7 +164,7 @@ Partial Public Class SalesOrder
     ''' editor.
     ''' </summary>
     Private Sub TextEdit24_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit24.KeyDown
-        Dim i As Byte = 0
+        Dim i As Integer = 0
         If e.KeyCode = Keys.Up Or e.KeyCode = Keys.Down Then
             If Me.LedMastQueryDataGridView.RowCount > 0 Then
                 Me.LedMastQueryDataGridView.Focus()
@@ -199,10 +199,10 @@ Partial Public Class SalesOrder
                 ' compares against the new pick.
                 Me.TextEdit24.Text = Trim(dgv.Item("LedgerNamecol", dgv.CurrentRow.Index).Value)
                 Me.DataGridView2.Item(1, Me.DataGridView2.CurrentRow.Index).Value = Me.TextEdit24.Text
-                ' The duplicate scan runs only when the current row is not the first one. It
+                ' The duplicate scan runs for every row, the first included. It
                 ' compares ledger names in column 1, not ledger IDs, and skips the current row
                 ' itself.
-                If Me.DataGridView2.CurrentRow.Index > 0 Then
+                If Me.DataGridView2.CurrentRow.Index >= 0 Then
                     For i = 0 To Me.DataGridView2.RowCount - 1
                         If Me.DataGridView2.CurrentRow.Index = Me.DataGridView2.Item(1, i).RowIndex Then
                             Continue For
@@ -278,12 +278,15 @@ Partial Public Class SalesOrder
                                 ' In this branch the row's tax percent is always "0.00", because
                                 ' the percentage used is not stored on the row.
                                 Me.DataGridView2.Item("taxpercol", Me.DataGridView2.CurrentRow.Index).Value = "0.00"
+                                Me.DataGridView2.Item("taxtypecol", Me.DataGridView2.CurrentRow.Index).Value = ""
                             Else
                                 Me.DataGridView2.Item("taxpercol", Me.DataGridView2.CurrentRow.Index).Value = "0.00"
+                                Me.DataGridView2.Item("taxtypecol", Me.DataGridView2.CurrentRow.Index).Value = ""
                             End If
                         End If
                     Else
                         Me.DataGridView2.Item("taxpercol", Me.DataGridView2.CurrentRow.Index).Value = "0.00"
+                        Me.DataGridView2.Item("taxtypecol", Me.DataGridView2.CurrentRow.Index).Value = ""
                     End If
 
 
@@ -313,15 +316,15 @@ Partial Public Class SalesOrder
     ''' that handler, so change both together.
     ''' </summary>
     Private Sub LedMastQueryDataGridView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles LedMastQueryDataGridView.KeyDown
-        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
+        If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab) AndAlso LedMastQueryDataGridView.CurrentRow IsNot Nothing Then
             e.Handled = True
 
-            Dim i As Byte = 0
+            Dim i As Integer = 0
 
             Dim dgv As DataGridView = Me.LedMastQueryDataGridView
             Me.TextEdit24.Text = Trim(dgv.Item("LedgerNamecol", dgv.CurrentRow.Index).Value)
             Me.DataGridView2.Item(1, Me.DataGridView2.CurrentRow.Index).Value = Me.TextEdit24.Text
-            If Me.DataGridView2.CurrentRow.Index > 0 Then
+            If Me.DataGridView2.CurrentRow.Index >= 0 Then
                 For i = 0 To Me.DataGridView2.RowCount - 1
                     If Me.DataGridView2.CurrentRow.Index = Me.DataGridView2.Item(1, i).RowIndex Then
                         Continue For
@@ -378,12 +381,15 @@ Partial Public Class SalesOrder
                                 Me.DataGridView2.Item("amountcol1", Me.DataGridView2.CurrentRow.Index).Value = (GetPreRowAmtTotal(Me.DataGridView2.CurrentRow.Index) / 100) * txnreader.Item("indirectaffper")
                             End If
                             Me.DataGridView2.Item("taxpercol", Me.DataGridView2.CurrentRow.Index).Value = "0.00"
+                            Me.DataGridView2.Item("taxtypecol", Me.DataGridView2.CurrentRow.Index).Value = ""
                         Else
                             Me.DataGridView2.Item("taxpercol", Me.DataGridView2.CurrentRow.Index).Value = "0.00"
+                            Me.DataGridView2.Item("taxtypecol", Me.DataGridView2.CurrentRow.Index).Value = ""
                         End If
                     End If
                 Else
                     Me.DataGridView2.Item("taxpercol", Me.DataGridView2.CurrentRow.Index).Value = "0.00"
+                    Me.DataGridView2.Item("taxtypecol", Me.DataGridView2.CurrentRow.Index).Value = ""
                 End If
 
             End Using
