@@ -9,7 +9,7 @@ Partial Public Class SalesQuote
     ''' settings.
     ''' </summary>
     Private Sub TextEdit24_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit24.KeyDown
-        Dim rowcnt As Byte = 0
+        Dim rowcnt As Integer = 0
         If e.KeyCode = Keys.Up Or e.KeyCode = Keys.Down Then
             If LedMastQueryDataGridView.RowCount > 0 Then
                 LedMastQueryDataGridView.Focus()
@@ -36,10 +36,10 @@ Partial Public Class SalesQuote
                     With LedMastQueryDataGridView
                         TextEdit24.Text = Trim(.Item("LedgerNamecol", .CurrentRow.Index).Value)
                         DataGridView2.Item(1, DataGridView2.CurrentRow.Index).Value = TextEdit24.Text
-                        ' The duplicate check runs only when the current row is not the first. The
+                        ' The duplicate check runs for every row, the first included. The
                         ' current row is skipped by index so it never matches itself. Keep this
                         ' logic in step with LedMastQueryDataGridView_KeyDown.
-                        If DataGridView2.CurrentRow.Index > 0 Then
+                        If DataGridView2.CurrentRow.Index >= 0 Then
                             For rowcnt = 0 To DataGridView2.RowCount - 1
                                 If DataGridView2.CurrentRow.Index <> CInt(DataGridView2.Item(1, rowcnt).RowIndex) Then
                                     If DataGridView2.Item(1, rowcnt).Value = DataGridView2.Item(1, DataGridView2.CurrentRow.Index).Value Then
@@ -119,11 +119,14 @@ Partial Public Class SalesQuote
                                         DataGridView2.Item("amountcol1", DataGridView2.CurrentRow.Index).Value = GetPreRowAmtTotal(DataGridView2.CurrentRow.Index) / 100 * drOLEDB("indirectaffper")
                                     End If
                                     DataGridView2.Item("taxpercol", DataGridView2.CurrentRow.Index).Value = "0.00"
+                                    DataGridView2.Item("taxtypecol", DataGridView2.CurrentRow.Index).Value = ""
                                 Else
                                     DataGridView2.Item("taxpercol", DataGridView2.CurrentRow.Index).Value = "0.00"
+                                    DataGridView2.Item("taxtypecol", DataGridView2.CurrentRow.Index).Value = ""
                                 End If
                             Else
                                 DataGridView2.Item("taxpercol", DataGridView2.CurrentRow.Index).Value = "0.00"
+                                DataGridView2.Item("taxtypecol", DataGridView2.CurrentRow.Index).Value = ""
                             End If
                         Finally
                             If Not cnnOLEDB Is Nothing Then
@@ -158,15 +161,15 @@ Partial Public Class SalesQuote
     ''' Picking a ledger straight from the lookup grid takes the same steps as TextEdit24_KeyDown.
     ''' </summary>
     Private Sub LedMastQueryDataGridView_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles LedMastQueryDataGridView.KeyDown
-        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
+        If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab) AndAlso LedMastQueryDataGridView.CurrentRow IsNot Nothing Then
             ' Marking the key handled stops the grid's own Enter or Tab from moving to the next
             ' row, so CurrentRow stays on the chosen ledger.
             e.Handled = True
-            Dim rowcnt As Byte = 0
+            Dim rowcnt As Integer = 0
             With LedMastQueryDataGridView
                 TextEdit24.Text = Trim(.Item("LedgerNamecol", .CurrentRow.Index).Value)
                 DataGridView2.Item(1, DataGridView2.CurrentRow.Index).Value = TextEdit24.Text
-                If DataGridView2.CurrentRow.Index > 0 Then
+                If DataGridView2.CurrentRow.Index >= 0 Then
                     For rowcnt = 0 To DataGridView2.RowCount - 1
                         If DataGridView2.CurrentRow.Index <> CInt(DataGridView2.Item(1, rowcnt).RowIndex) Then
                             If DataGridView2.Item(1, rowcnt).Value = DataGridView2.Item(1, DataGridView2.CurrentRow.Index).Value Then
@@ -231,11 +234,14 @@ Partial Public Class SalesQuote
                                 DataGridView2.Item("amountcol1", DataGridView2.CurrentRow.Index).Value = GetPreRowAmtTotal(DataGridView2.CurrentRow.Index) / 100 * drOLEDB("indirectaffper")
                             End If
                             DataGridView2.Item("taxpercol", DataGridView2.CurrentRow.Index).Value = "0.00"
+                            DataGridView2.Item("taxtypecol", DataGridView2.CurrentRow.Index).Value = ""
                         Else
                             DataGridView2.Item("taxpercol", DataGridView2.CurrentRow.Index).Value = "0.00"
+                            DataGridView2.Item("taxtypecol", DataGridView2.CurrentRow.Index).Value = ""
                         End If
                     Else
                         DataGridView2.Item("taxpercol", DataGridView2.CurrentRow.Index).Value = "0.00"
+                        DataGridView2.Item("taxtypecol", DataGridView2.CurrentRow.Index).Value = ""
                     End If
                 Finally
                     If Not cnnOLEDB Is Nothing Then
