@@ -11,9 +11,8 @@ Partial Public Class SalesReturn
 
 
     Private Sub TextEdit24_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit24.KeyDown
-        ' i is a Byte, so the duplicate loop only holds for grids of up to 256 rows. Going past
-        ' 255 raises an overflow.
-        Dim i As Byte = 0
+        ' i is an Integer, so the duplicate loop covers every row.
+        Dim i As Integer = 0
         ' Up/Down hands focus to the lookup list only when it has entries to pick from.
         If e.KeyCode = Keys.Up Or e.KeyCode = Keys.Down Then
             If LedMastQueryDataGridView.RowCount > 0 Then
@@ -45,7 +44,7 @@ Partial Public Class SalesReturn
                     DataGridView2.Item(1, DataGridView2.CurrentRow.Index).Value = TextEdit24.Text
                     ' When it runs, the scan compares every other row of the grid, both above and
                     ' below the current one.
-                    If DataGridView2.CurrentRow.Index > 0 Then
+                    If DataGridView2.CurrentRow.Index >= 0 Then
                         For i = 0 To DataGridView2.RowCount - 1
                             If DataGridView2.CurrentRow.Index <> DataGridView2.Item(1, i).RowIndex Then
                                 If DataGridView2.Item(1, i).Value = DataGridView2.Item(1, DataGridView2.CurrentRow.Index).Value Then
@@ -118,11 +117,14 @@ Partial Public Class SalesReturn
                                     End If
                                 End If
                                 DataGridView2.Item("taxpercol", DataGridView2.CurrentRow.Index).Value = "0.00"
+                                DataGridView2.Item("taxtypecol", DataGridView2.CurrentRow.Index).Value = ""
                             Else
                                 DataGridView2.Item("taxpercol", DataGridView2.CurrentRow.Index).Value = "0.00"
+                                DataGridView2.Item("taxtypecol", DataGridView2.CurrentRow.Index).Value = ""
                             End If
                         Else
                             DataGridView2.Item("taxpercol", DataGridView2.CurrentRow.Index).Value = "0.00"
+                            DataGridView2.Item("taxtypecol", DataGridView2.CurrentRow.Index).Value = ""
                         End If
                     End Using
                     With DataGridView2
@@ -153,13 +155,13 @@ Partial Public Class SalesReturn
     ''' CurrentRow on the chosen ledger.
     ''' </summary>
     Private Sub LedMastQueryDataGridView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles LedMastQueryDataGridView.KeyDown
-        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
+        If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab) AndAlso LedMastQueryDataGridView.CurrentRow IsNot Nothing Then
             e.Handled = True
-            Dim i As Byte = 0
+            Dim i As Integer = 0
             With LedMastQueryDataGridView
                 TextEdit24.Text = Trim(.Item("LedgerNamecol", .CurrentRow.Index).Value)
                 DataGridView2.Item(1, DataGridView2.CurrentRow.Index).Value = TextEdit24.Text
-                If DataGridView2.CurrentRow.Index > 0 Then
+                If DataGridView2.CurrentRow.Index >= 0 Then
                     For i = 0 To DataGridView2.RowCount - 1
                         If DataGridView2.CurrentRow.Index <> DataGridView2.Item(1, i).RowIndex Then
                             If DataGridView2.Item(1, i).Value = DataGridView2.Item(1, DataGridView2.CurrentRow.Index).Value Then
@@ -217,11 +219,14 @@ Partial Public Class SalesReturn
                                 End If
                             End If
                             DataGridView2.Item("taxpercol", DataGridView2.CurrentRow.Index).Value = "0.00"
+                            DataGridView2.Item("taxtypecol", DataGridView2.CurrentRow.Index).Value = ""
                         Else
                             DataGridView2.Item("taxpercol", DataGridView2.CurrentRow.Index).Value = "0.00"
+                            DataGridView2.Item("taxtypecol", DataGridView2.CurrentRow.Index).Value = ""
                         End If
                     Else
                         DataGridView2.Item("taxpercol", DataGridView2.CurrentRow.Index).Value = "0.00"
+                        DataGridView2.Item("taxtypecol", DataGridView2.CurrentRow.Index).Value = ""
                     End If
                 End Using
 
