@@ -4,7 +4,7 @@ Partial Public Class ServiceContract
     Inherits System.Windows.Forms.Form
 
     Private Sub TextEdit24_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit24.KeyDown
-        Dim Z As Byte = 0
+        Dim Z As Integer = 0
         ' Up/Down hands focus to the lookup list only when it has entries.
         If e.KeyCode = Keys.Up Or e.KeyCode = Keys.Down Then
             If LedMastQueryDataGridView.RowCount > 0 Then
@@ -36,10 +36,10 @@ Partial Public Class ServiceContract
                         ' The name goes into column 1 before the duplicate check, because the
                         ' check reads it back from the grid.
                         Me.DataGridView2.Item(1, DataGridView2.CurrentRow.Index).Value = TextEdit24.Text
-                        ' The check is skipped when the current row is the first. Otherwise the
+                        ' The check runs for every row, the first included: the
                         ' newly written name is compared with every other row, and on a match the
                         ' name is cleared. LedgerIDCol1 is written only after the check passes.
-                        If Me.DataGridView2.CurrentRow.Index > 0 Then
+                        If Me.DataGridView2.CurrentRow.Index >= 0 Then
                             For Z = 0 To Me.DataGridView2.RowCount - 1       'To Checking already added same party.....
                                 If Me.DataGridView2.CurrentRow.Index <> Me.DataGridView2.Item(1, Z).RowIndex Then
                                     If Me.DataGridView2.Item(1, Z).Value = Me.DataGridView2.Item(1, Me.DataGridView2.CurrentRow.Index).Value Then
@@ -121,13 +121,16 @@ Partial Public Class ServiceContract
                                     ' The indirect percentage is used only for the amount, and the
                                     ' row's rate shows 0.00.
                                     Me.DataGridView2.Item("taxpercol", DataGridView2.CurrentRow.Index).Value = "0.00"
+                                    Me.DataGridView2.Item("taxtypecol", DataGridView2.CurrentRow.Index).Value = ""
                                 Else
                                     Me.DataGridView2.Item("taxpercol", DataGridView2.CurrentRow.Index).Value = "0.00"
+                                    Me.DataGridView2.Item("taxtypecol", DataGridView2.CurrentRow.Index).Value = ""
                                 End If
                             Else
                                 ' No ledger matched for this year and company, so the rate is 0.00
                                 ' and the amount is left for the user.
                                 Me.DataGridView2.Item("taxpercol", DataGridView2.CurrentRow.Index).Value = "0.00"
+                                Me.DataGridView2.Item("taxtypecol", DataGridView2.CurrentRow.Index).Value = ""
                             End If
                         End Using
                     End With
@@ -177,14 +180,14 @@ Partial Public Class ServiceContract
     ''' is made in the list itself. Keep both in step.
     ''' </summary>
     Private Sub LedMastQueryDataGridView_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles LedMastQueryDataGridView.KeyDown
-        If e.KeyCode = Keys.Return Or e.KeyCode = Keys.Tab Then
+        If (e.KeyCode = Keys.Return Or e.KeyCode = Keys.Tab) AndAlso LedMastQueryDataGridView.CurrentRow IsNot Nothing Then
             ' Marks the key handled so the grid does not also act on Enter or Tab.
             e.Handled = True
-            Dim Z As Byte = 0
+            Dim Z As Integer = 0
             With LedMastQueryDataGridView
                 TextEdit24.Text = Trim(.Item("LedgerNamecol", LedMastQueryDataGridView.CurrentRow.Index).Value)
                 Me.DataGridView2.Item(1, DataGridView2.CurrentRow.Index).Value = TextEdit24.Text
-                If Me.DataGridView2.CurrentRow.Index > 0 Then
+                If Me.DataGridView2.CurrentRow.Index >= 0 Then
                     For Z = 0 To Me.DataGridView2.RowCount - 1       'To Checking already added same party.....
                         If Me.DataGridView2.CurrentRow.Index <> Me.DataGridView2.Item(1, Z).RowIndex Then
                             If Me.DataGridView2.Item(1, Z).Value = Me.DataGridView2.Item(1, Me.DataGridView2.CurrentRow.Index).Value Then
@@ -251,11 +254,14 @@ Partial Public Class ServiceContract
 
                             End If
                             Me.DataGridView2.Item("taxpercol", DataGridView2.CurrentRow.Index).Value = "0.00"
+                            Me.DataGridView2.Item("taxtypecol", DataGridView2.CurrentRow.Index).Value = ""
                         Else
                             Me.DataGridView2.Item("taxpercol", DataGridView2.CurrentRow.Index).Value = "0.00"
+                            Me.DataGridView2.Item("taxtypecol", DataGridView2.CurrentRow.Index).Value = ""
                         End If
                     Else
                         Me.DataGridView2.Item("taxpercol", DataGridView2.CurrentRow.Index).Value = "0.00"
+                        Me.DataGridView2.Item("taxtypecol", DataGridView2.CurrentRow.Index).Value = ""
                     End If
                 End Using
             End With
