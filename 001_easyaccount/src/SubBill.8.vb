@@ -10,7 +10,7 @@ Partial Public Class SubBill
 
 
     Private Sub TextEdit24_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit24.KeyDown
-        Dim I As Byte
+        Dim I As Integer
 
         If e.KeyCode = Keys.Up Or e.KeyCode = Keys.Down Then
             ' Arrow keys go to the lookup list only when it has matches, otherwise focus stays on
@@ -45,8 +45,8 @@ Partial Public Class SubBill
                     DataGridView2.Item(1, DataGridView2.CurrentRow.Index).Value = TextEdit24.Text
 
                     ' The duplicate check compares the chosen name against every other row, above
-                    ' and below. It is skipped while the current row is row 0.
-                    If DataGridView2.CurrentRow.Index > 0 Then
+                    ' and below, also when the current row is row 0.
+                    If DataGridView2.CurrentRow.Index >= 0 Then
                         For I = 0 To DataGridView2.RowCount - 1
                             If DataGridView2.CurrentRow.Index = DataGridView2.Item(1, I).RowIndex Then
                             Else
@@ -122,13 +122,16 @@ Partial Public Class SubBill
                                 ' Non-tax rows always show a tax percent of 0.00, even when an
                                 ' amount was filled.
                                 DataGridView2.Item("taxpercol", DataGridView2.CurrentRow.Index).Value = "0.00"
+                                DataGridView2.Item("taxtypecol", DataGridView2.CurrentRow.Index).Value = ""
                             Else
                                 DataGridView2.Item("taxpercol", DataGridView2.CurrentRow.Index).Value = "0.00"
+                                DataGridView2.Item("taxtypecol", DataGridView2.CurrentRow.Index).Value = ""
                             End If
                         Else
                             ' A ledger with no row for this year and company gets a zero tax
                             ' percent and no amount.
                             DataGridView2.Item("taxpercol", DataGridView2.CurrentRow.Index).Value = "0.00"
+                            DataGridView2.Item("taxtypecol", DataGridView2.CurrentRow.Index).Value = ""
 
                         End If
                     End Using
@@ -159,16 +162,16 @@ Partial Public Class SubBill
     ''' Same ledger selection as the text box handler, but started from the lookup list.
     ''' </summary>
     Private Sub LedMastQueryDataGridView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles LedMastQueryDataGridView.KeyDown
-        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
+        If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab) AndAlso LedMastQueryDataGridView.CurrentRow IsNot Nothing Then
             ' Marks Enter and Tab as handled so the grid does not also act on them.
             e.Handled = True
-            Dim I As Byte
+            Dim I As Integer
 
             With LedMastQueryDataGridView
                 TextEdit24.Text = Trim(.Item("LedgerNamecol", .CurrentRow.Index).Value)
                 DataGridView2.Item(1, DataGridView2.CurrentRow.Index).Value = TextEdit24.Text
 
-                If DataGridView2.CurrentRow.Index > 0 Then
+                If DataGridView2.CurrentRow.Index >= 0 Then
                     For I = 0 To DataGridView2.RowCount - 1
                         If DataGridView2.CurrentRow.Index = DataGridView2.Item(1, I).RowIndex Then
                         Else
@@ -231,11 +234,14 @@ Partial Public Class SubBill
                                 DataGridView2.Item("amountcol1", DataGridView2.CurrentRow.Index).Value = (GetPreRowAmtTotal(DataGridView2.CurrentRow.Index) / 100) * MyReader.Item("indirectaffper")
                             End If
                             DataGridView2.Item("taxpercol", DataGridView2.CurrentRow.Index).Value = "0.00"
+                            DataGridView2.Item("taxtypecol", DataGridView2.CurrentRow.Index).Value = ""
                         Else
                             DataGridView2.Item("taxpercol", DataGridView2.CurrentRow.Index).Value = "0.00"
+                            DataGridView2.Item("taxtypecol", DataGridView2.CurrentRow.Index).Value = ""
                         End If
                     Else
                         DataGridView2.Item("taxpercol", DataGridView2.CurrentRow.Index).Value = "0.00"
+                        DataGridView2.Item("taxtypecol", DataGridView2.CurrentRow.Index).Value = ""
 
                     End If
                 End Using
