@@ -161,11 +161,10 @@ Partial Public Class SubPayment
                 With LedMastQueryDataGridView
                     TextEdit24.Text = Trim(.Item("LedgerNameCol2", LedMastQueryDataGridView.CurrentRow.Index).Value)
                     DataGridView2.Item(1, DataGridView2.CurrentRow.Index).Value = TextEdit24.Text
-                    If DataGridView2.CurrentRow.Index > 0 Then
+                    If DataGridView2.CurrentRow.Index >= 0 Then
                         For i2 As Integer = 0 To DataGridView2.RowCount - 1
                             ' A repeated ledger name is checked only against rows at an even
-                            ' index. The check is skipped entirely when the current row is the
-                            ' first.
+                            ' index. The check runs for the first row too.
                             If i2 Mod 2 = 0 Then
                                 If DataGridView2.CurrentRow.Index <> DataGridView2.Item(1, i2).RowIndex Then
                                     If DataGridView2.Item(1, i2).Value = DataGridView2.Item(1, DataGridView2.CurrentRow.Index).Value Then
@@ -312,14 +311,14 @@ Partial Public Class SubPayment
     End Sub
 
     Private Sub LedMastQueryDataGridView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles LedMastQueryDataGridView.KeyDown
-        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
+        If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab) AndAlso LedMastQueryDataGridView.CurrentRow IsNot Nothing Then
             With LedMastQueryDataGridView
                 TextEdit24.Text = Trim(.Item("LedgerNameCol2", LedMastQueryDataGridView.CurrentRow.Index).Value)
                 DataGridView2.Item(1, DataGridView2.CurrentRow.Index).Value = TextEdit24.Text
-                If DataGridView2.CurrentRow.Index > 0 Then
+                If DataGridView2.CurrentRow.Index >= 0 Then
                     For i3 As Integer = 0 To DataGridView2.RowCount - 1
                         ' Same duplicate rule as in TextEdit24_KeyDown: only even-indexed rows are
-                        ' compared, and never on the first row.
+                        ' compared, the first row included.
                         If i3 Mod 2 = 0 Then
                             If DataGridView2.CurrentRow.Index <> DataGridView2.Item(1, i3).RowIndex Then
                                 If DataGridView2.Item(1, i3).Value = DataGridView2.Item(1, DataGridView2.CurrentRow.Index).Value Then
