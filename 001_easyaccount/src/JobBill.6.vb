@@ -110,9 +110,8 @@ Partial Public Class JobBill
                 End With
 
                 DataGridView1.Rows.Clear()
-                ' The row index is a Byte, so it counts up to 255, and incrementing past that
-                ' raises an overflow.
-                Dim j As Byte = 0
+                ' The row index is an Integer, so it counts every row.
+                Dim j As Integer = 0
                 Dim salesubquery = "SELECT * FROM JobBillDetail WHERE JobBillID=@JobBillID and JobBillRefNo=@JobBillRefNo and CompID =@CompID and year=@Year order by slno"
                 Dim salesubcommand As New SqlCommand(salesubquery, mainConnection)
                 salesubcommand.Parameters.AddWithValue("@JobBillID", JobBillID)
