@@ -38,7 +38,7 @@ Partial Public Class JobBill
 
         Dim narr, addedstring As String
         Dim catdebit, catcredit As Decimal
-        Dim slnum As Byte = 0
+        Dim slnum As Integer = 0
 
 
         Dim EntNo As Integer
@@ -152,8 +152,7 @@ Partial Public Class JobBill
             mySqlCommand.ExecuteNonQuery()
 
             With DataGridView1
-                ' slnum is a Byte, so this loop needs at least one item row. With an empty grid
-                ' the end value -1 cannot convert, and the handler rolls the whole save back.
+                ' slnum is an Integer, so this loop writes every item row.
                 For slnum = 0 To DataGridView1.RowCount - 1 Step 1
 
                     mySqlCommand.Parameters.Clear()
@@ -180,8 +179,7 @@ Partial Public Class JobBill
                 Next
             End With
 
-            ' slnum is a Byte, so with zero rows the loop end of -1 cannot convert and would raise
-            ' an overflow. This guard skips the loop instead.
+            ' With zero rows this guard skips the loop.
             If DataGridView2.RowCount > 0 Then
                 With DataGridView2
                     For slnum = 0 To DataGridView2.RowCount - 1 Step 1
