@@ -123,12 +123,11 @@ Partial Public Class JobCard
                     DGVRaw.Item("itemcodecol2", DGVRaw.CurrentRow.Index).Value = DGVItemMaster.Item("ItemCodeCol1", DGVItemMaster.CurrentRow.Index).Value
 
                     'DUPLICATE CHECKING
-                    Dim duprow As Byte
+                    Dim duprow As Integer
                     ' The check runs only while the current row is not the first row. A selection
                     ' made on row 0 is never compared with the other rows.
                     If DGVRaw.CurrentRow.Index > 0 Then
-                        ' duprow is a Byte, so the loop only works while RowCount is 256 or less.
-                        ' A larger limit throws OverflowException when it is converted to Byte.
+                        ' duprow is an Integer, so the loop covers every row.
                         For duprow = 0 To DGVRaw.RowCount - 1
                             ' Each cell's RowIndex equals duprow, so this skips comparing the
                             ' current row with itself.
