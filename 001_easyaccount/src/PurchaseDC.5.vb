@@ -9,9 +9,8 @@ Partial Public Class PurchaseDC
     ''' text it takes the highlighted lookup row into the current line of DataGridView1.
     ''' </summary>
     Private Sub TextEdit19_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit19.KeyDown
-        ' Ctr is a Byte, so the duplicate scan below relies on the grid holding at most 256 rows
-        ' (0 to 255).
-        Dim Ctr As Byte = 0
+        ' Ctr is an Integer, so the duplicate scan below covers every row of the grid.
+        Dim Ctr As Integer = 0
 
         ' The mode chosen in ComboBoxEdit6 decides which lookup grid gets focus. An empty grid
         ' leaves focus in the text box.
