@@ -18,9 +18,8 @@ Partial Public Class PurchaseOrder
         Dim TRAN As SqlClient.SqlTransaction
         Dim cn As SqlClient.SqlConnection
         Dim cmANY As SqlClient.SqlCommand
-        ' n is a Byte, so a grid row index can only run from 0 to 255. A grid with more rows
-        ' overflows the counter, and the error goes to ERR1, which rolls back the save.
-        Dim n As Byte
+        ' n is an Integer, so the grid row index covers every row.
+        Dim n As Integer
         Dim insertedpurorderid As Integer
         Dim rowaffected As Integer
 
