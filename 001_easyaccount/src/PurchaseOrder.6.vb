@@ -9,7 +9,7 @@ Partial Public Class PurchaseOrder
     ''' shows stock and last price, then fills units, price, discount and tax from the item master.
     ''' </summary>
     Private Sub TextEdit19_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit19.KeyDown
-        Dim i As Byte = 0
+        Dim i As Integer = 0
         If e.KeyCode = 38 Or e.KeyCode = 40 Then
             If ItemMasterDataGridView.RowCount > 0 Then
                 ' Marks the name box as the editor that sent focus to the lookup list; the code
