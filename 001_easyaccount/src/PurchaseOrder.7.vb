@@ -9,7 +9,7 @@ Partial Public Class PurchaseOrder
     ''' the name cell. ItemMasterGridIDX 2 fills the whole order line from the item master.
     ''' </summary>
     Private Sub ItemMasterDataGridView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ItemMasterDataGridView.KeyDown
-        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
+        If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab) AndAlso ItemMasterDataGridView.CurrentRow IsNot Nothing Then
             If ItemMasterGridIDX = 1 Then
                 TextEdit18.Text = ItemMasterDataGridView.Item("ItemCodeCol1", ItemMasterDataGridView.CurrentRow.Index).Value
                 Me.DataGridView1.CurrentCell = Me.DataGridView1.Item("ItemNameCol", Me.DataGridView1.CurrentRow.Index)
@@ -19,7 +19,7 @@ Partial Public Class PurchaseOrder
                 TextEdit19.Text = ItemMasterDataGridView.Item("ItemnameCol1", ItemMasterDataGridView.CurrentRow.Index).Value
                 DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = ItemMasterDataGridView.Item("ItemCodeCol1", ItemMasterDataGridView.CurrentRow.Index).Value
                 DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = ItemMasterDataGridView.Item("ItemnameCol1", ItemMasterDataGridView.CurrentRow.Index).Value
-                Dim i As Byte
+                Dim i As Integer
                 ' The first row is never checked for duplicates. Later rows are compared by
                 ' position on cells 0 and 1 of every other row. The current row already holds the
                 ' new pick, so a match means the same item appears twice.
