@@ -6,9 +6,9 @@ Partial Public Class PurchaseReturn
     Inherits System.Windows.Forms.Form
 
     Private Sub ComboBoxEdit1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.SelectedIndexChanged
-        ' The combo text is converted to an Integer for PurchaseNo. Passing 0 looks the return up
-        ' by its reference number.
-        DataReload(ComboBoxEdit1.Text, 0)
+        ' Passing 0 looks the return up by its reference number.
+        Dim SelRefno As Integer
+        If Integer.TryParse(ComboBoxEdit1.Text, SelRefno) Then DataReload(SelRefno, 0)
     End Sub
     ''' <summary>
     ''' CallFrom picks the column PurchaseNo is matched against: 0 is the return reference number, 1
@@ -126,7 +126,7 @@ Partial Public Class PurchaseReturn
                 ' The grid is cleared before filling because rows are addressed by k from 0.
                 ' Leftover rows would make k point at the wrong row.
                 DataGridView1.Rows.Clear() : LoadPurGridColsType()
-                Dim k As Byte = 0
+                Dim k As Integer = 0
 
                 ' Detail rows must match both the return ID and the reference number shown in
                 ' Label3, in slno order. Label3 has to be set before this point.
