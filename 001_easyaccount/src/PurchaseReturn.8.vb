@@ -12,7 +12,7 @@ Partial Public Class PurchaseReturn
     ''' DataGridView1.
     ''' </summary>
     Private Sub ItemMasterDataGridView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DGVItemMaster.KeyDown
-        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
+        If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab) AndAlso DGVItemMaster.CurrentRow IsNot Nothing Then
             If ItemMasterGridIDX = 1 Then
                 TextEdit18.Text = DGVItemMaster("ItemCodeCol1", DGVItemMaster.CurrentRow.Index).Value
                 DataGridView1.CurrentCell = DataGridView1("ItemNameCol", DataGridView1.CurrentRow.Index)
@@ -31,7 +31,7 @@ Partial Public Class PurchaseReturn
                     ' The first row has no earlier rows to clash with, so the check runs only from
                     ' the second row on. Columns 0 and 1 are compared by position, so reordering
                     ' the grid columns changes what counts as the same item.
-                    For CX As Byte = 0 To DataGridView1.RowCount - 1
+                    For CX As Integer = 0 To DataGridView1.RowCount - 1
 
                         ' Skips the row being edited so it is not matched against itself.
                         If Not DataGridView1.CurrentRow.Index = DataGridView1(1, CX).RowIndex Then
