@@ -192,9 +192,8 @@ Partial Public Class Rental
                     DataGridView1.Rows.Clear()
                     LoadSalesGridColsType()
 
-                    ' n is a Byte, so it holds 0 to 255; after the 256th detail row, n += 1 raises
-                    ' an OverflowException and the rest of the load stops.
-                    Dim n As Byte = 0
+                    ' n is an Integer, so it counts every detail row.
+                    Dim n As Integer = 0
                     Dim Query As String
 
                     Query = "SELECT * FROM RentalDetail WHERE RentalBillID=@RentalBillID and RentalBillRefNo=@RentalBillRefNo and CompID =@CompID and year=@Year order by slno"
