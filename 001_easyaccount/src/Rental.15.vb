@@ -117,12 +117,11 @@ Partial Public Class Rental
     End Sub
 
     ''' <summary>
-    ''' Counts RentalSub rows for the form's RentalBillID field. COUNT(*) always returns one row; a
-    ''' count above 255 does not fit the Byte result and raises OverflowException.
+    ''' Counts RentalSub rows for the form's RentalBillID field. COUNT(*) always returns one row.
     ''' </summary>
-    Private Function GetSalesSubBillLine() As Byte
+    Private Function GetSalesSubBillLine() As Integer
         Dim CnStr As String : Dim dr As SqlDataReader : Dim cmd As SqlCommand
-        Dim strsql As String : Dim lnecnt As Byte
+        Dim strsql As String : Dim lnecnt As Integer
         CnStr = System.Configuration.ConfigurationManager.AppSettings("MyConnectionString")
         Using cn As New SqlConnection(CnStr)
             cn.Open()
