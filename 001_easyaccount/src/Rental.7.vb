@@ -212,7 +212,7 @@ Partial Public Class Rental
         End If
     End Sub
     Private Sub ItemMasterDataGridView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DGVItemMaster.KeyDown
-        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
+        If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab) AndAlso DGVItemMaster.CurrentRow IsNot Nothing Then
             ' A value of 1 means the grid was entered from the code box, so Enter only copies the
             ' code back and moves to the name column. Only 2 runs the full line fill with price,
             ' units and tax.
@@ -230,7 +230,7 @@ Partial Public Class Rental
                     ' duplicate clears the name and exits before the item id, price or units are
                     ' written.
                     If .CurrentRow.Index > 0 Then
-                        Dim i As Byte
+                        Dim i As Integer
                         For i = 0 To .RowCount - 1
                             ' .Item(1, i).RowIndex equals i, so this skips comparing the current
                             ' row with itself.
