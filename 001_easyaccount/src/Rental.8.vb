@@ -232,7 +232,7 @@ Partial Public Class Rental
     ''' </summary>
     Private Function TotalCalc()
         If Not DGVLoad Then
-            Dim i As Byte = 0
+            Dim i As Integer = 0
             Dim GTotal As Decimal = 0
             Dim OtherCharges As Decimal = 0
             For i = 0 To DataGridView1.RowCount - 1
