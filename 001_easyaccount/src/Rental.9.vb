@@ -178,8 +178,8 @@ Partial Public Class Rental
                 DataGridView1.Rows.Clear()
                 LoadSalesGridColsType()
 
-                ' DgvRow is a Byte, so a 256th line makes the increment overflow.
-                Dim DgvRow As Byte = 0
+                ' DgvRow is an Integer, so it counts every line.
+                Dim DgvRow As Integer = 0
 
                 Dim QueryString2 As String = ""
                 ' Detail lines must match both the bill id and the ref no, which is read back from
