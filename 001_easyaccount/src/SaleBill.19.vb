@@ -239,9 +239,8 @@ Partial Public Class SaleBill
     End Sub
     ''' <summary>
     ''' Counts the extra charge rows for the form's current SalesBillID field, not for a parameter.
-    ''' A count above 255 cannot be converted to Byte and raises an overflow.
     ''' </summary>
-    Private Function GetSalesSubBillLine() As Byte
+    Private Function GetSalesSubBillLine() As Integer
         Dim g As String
         g = System.Configuration.ConfigurationManager.AppSettings("MyConnectionString")
         Using cnn As New SqlClient.SqlConnection(g)
