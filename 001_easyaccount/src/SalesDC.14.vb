@@ -82,7 +82,7 @@ Partial Public Class SalesDC
                     NoofDetailLines = NoofDetailLines + 3
 
                     Dim TotCrtn As Integer = 0
-                    Dim TotItems As Byte = 0
+                    Dim TotItems As Integer = 0
                     Dim TotAmt As Decimal = 0
                     Dim I As Integer
 
