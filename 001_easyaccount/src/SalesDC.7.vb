@@ -13,7 +13,7 @@ Partial Public Class SalesDC
 
 
     Private Sub TextEdit19_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit19.KeyDown
-        Dim i As Byte = 0
+        Dim i As Integer = 0
 
         ' Up or Down moves focus into the pick list of the current mode, but only when that list
         ' has rows. Otherwise focus stays in the item field.
