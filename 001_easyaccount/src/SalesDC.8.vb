@@ -191,7 +191,7 @@ Partial Public Class SalesDC
     End Sub
 
     Private Sub ItemMasterDataGridView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DGVItemMaster.KeyDown
-        If e.KeyCode = Keys.Return Or e.KeyCode = Keys.Tab Then
+        If (e.KeyCode = Keys.Return Or e.KeyCode = Keys.Tab) AndAlso DGVItemMaster.CurrentRow IsNot Nothing Then
             ' ItemMasterGridIDX says which box opened the grid. With 1, only the code goes back to
             ' TextEdit18. With 2, the whole line is filled from the chosen item.
             If ItemMasterGridIDX = 1 Then
@@ -207,7 +207,7 @@ Partial Public Class SalesDC
                 ' runs, it compares against every other row, above and below. A row counts as a
                 ' duplicate only if both column 0 and column 1 match.
                 If DataGridView1.CurrentRow.Index > 0 Then
-                    Dim y As Byte
+                    Dim y As Integer
                     For y = 0 To DataGridView1.RowCount - 1
                         If DataGridView1.CurrentRow.Index <> DataGridView1.Item(1, y).RowIndex Then
                             If DataGridView1.Item(0, y).Value = DataGridView1.Item(0, DataGridView1.CurrentRow.Index).Value Then
