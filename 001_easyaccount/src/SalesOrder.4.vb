@@ -76,7 +76,7 @@ Partial Public Class SalesOrder
     End Sub
 
     Private Sub TextEdit19_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit19.KeyDown
-        Dim nosel As Byte = 0
+        Dim nosel As Integer = 0
         If e.KeyCode = Keys.Up Or e.KeyCode = Keys.Down Then
             If ItemMasterDataGridView.RowCount > 0 Then
                 ' Records that the list was entered from the name editor; the code editor sets 1.
