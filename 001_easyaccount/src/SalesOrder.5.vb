@@ -11,7 +11,7 @@ Partial Public Class SalesOrder
 
 #Region "Item Master Grid_KeyDown_20-09-2008"
     Private Sub ItemMasterDataGridView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ItemMasterDataGridView.KeyDown
-        If (e.KeyCode = Keys.Enter) Or (e.KeyCode = Keys.Tab) Then
+        If ((e.KeyCode = Keys.Enter) Or (e.KeyCode = Keys.Tab)) AndAlso ItemMasterDataGridView.CurrentRow IsNot Nothing Then
             ' ItemMasterGridIDX 1 copies only the code and returns to the name cell. 2 fills the
             ' whole line. Any other value does nothing.
             If ItemMasterGridIDX = 1 Then
@@ -24,7 +24,7 @@ Partial Public Class SalesOrder
                 DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = (ItemMasterDataGridView.Item("ItemCodeCol1", ItemMasterDataGridView.CurrentRow.Index).Value)
                 DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = (ItemMasterDataGridView.Item("ItemnameCol1", ItemMasterDataGridView.CurrentRow.Index).Value)
 
-                Dim dgcounter As Byte
+                Dim dgcounter As Integer
                 ' The duplicate scan runs only when the current row index is above 0, so a pick on
                 ' the first row is never checked here.
                 If DataGridView1.CurrentRow.Index > 0 Then
