@@ -48,7 +48,7 @@ Partial Public Class SalesQuote
     End Sub
 
     Private Sub ItemMasterDataGridView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DGVItemMaster.KeyDown
-        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
+        If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab) AndAlso DGVItemMaster.CurrentRow IsNot Nothing Then
             If ItemMasterGridIDX = 1 Then
                 TextEdit18.Text = DGVItemMaster("ItemCodeCol1", DGVItemMaster.CurrentRow.Index).Value
                 DataGridView1.CurrentCell = DataGridView1("ItemNameCol", DataGridView1.CurrentRow.Index)
@@ -60,7 +60,7 @@ Partial Public Class SalesQuote
                 DataGridView1("itemnamecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
                 ' The duplicate scan runs only when the current row index is above 0.
                 If DataGridView1.CurrentRow.Index > 0 Then
-                    For I As Byte = 0 To DataGridView1.RowCount - 1
+                    For I As Integer = 0 To DataGridView1.RowCount - 1
                         If DataGridView1.CurrentRow.Index <> DataGridView1.Item(1, I).RowIndex Then
                             ' A row counts as a duplicate only when both column 0 and column 1
                             ' equal the current row's values.
