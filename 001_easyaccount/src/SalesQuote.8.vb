@@ -106,7 +106,7 @@ Partial Public Class SalesQuote
     ''' </summary>
     Private Function TotalCalc()
         If DGVLoad = False Then
-            Dim I As Byte
+            Dim I As Integer
             Dim NetTotal, TotalSum As Decimal
             NetTotal = 0.0 : TotalSum = 0.0
 
