@@ -148,7 +148,7 @@ Partial Public Class SalesQuote
                     ' The column types must be set up after Rows.Clear and before any row is
                     ' added.
                     Call LoadSalesGridColsType()
-                    Dim I As Byte = 0
+                    Dim I As Integer = 0
                     Dim MySQLQuery As String
                     ' Lines are matched on the bill id and reference number just read from the
                     ' header, so the header must be loaded first. Ordering by slno keeps the saved
@@ -209,7 +209,7 @@ Partial Public Class SalesQuote
                     End If
                 End With
                 'Load
-                Dim I1 As Byte = 0
+                Dim I1 As Integer = 0
                 DataGridView2.Rows.Clear()
                 ' DataLoadDGV2 is True only while the add/less rows are being filled.
                 DataLoadDGV2 = True
