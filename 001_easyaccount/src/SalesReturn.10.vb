@@ -56,7 +56,7 @@ Partial Public Class SalesReturn
     ''' </summary>
     Private Function TotalCalc()
         If DataLoad = False Then
-            Dim RowIdx As Byte = 0
+            Dim RowIdx As Integer = 0
             Dim VatTotal, FlTotal As Decimal
             VatTotal = 0 : FlTotal = 0
             For RowIdx = 0 To DataGridView1.RowCount - 1
