@@ -117,9 +117,8 @@ Partial Public Class SalesReturn
                 ' Rows are cleared before the column types are reloaded, and new rows are added
                 ' only after that.
                 LoadSalesGridColsType()
-                ' incr is a Byte. With 256 or more lines, incrementing past 255 throws an
-                ' OverflowException partway through the grid.
-                Dim incr As Byte = 0
+                ' incr is an Integer, so it counts every line.
+                Dim incr As Integer = 0
                 Sql = "SELECT * FROM Salesreturndetail WHERE SalesReturnID=@SalesReturnID and CompID =@CompID and  year=@Year order by slno"
                 Dim cmd1 As New SqlCommand(Sql, Con)
                 cmd1.Parameters.AddWithValue("@SalesReturnID", SalesReturnID)
