@@ -39,7 +39,7 @@ Partial Public Class ServiceContract
 
         Dim att1, att2 As String
 
-        Dim j As Byte = 0
+        Dim j As Integer = 0
         A = 0
 
         ' A is the entry ref number for a new bill. It goes into transdata entryrefno and the main
@@ -192,9 +192,8 @@ Partial Public Class ServiceContract
             'Details
             Dim DR1 As DataGridViewRow
             ' ServiceBillID now holds the id returned by the main insert. Detail, charge and month
-            ' rows all key on it, so they must follow that insert. j is a Byte, so a grid whose
-            ' row count goes past the Byte range raises an overflow, which jumps to L0 and rolls
-            ' the whole save back.
+            ' rows all key on it, so they must follow that insert. j is an Integer, so every row
+            ' of the grids is saved.
             For j = 0 To DataGridView1.RowCount - 1
                 DR1 = DataGridView1.Rows(j)
 
