@@ -15,7 +15,7 @@ Partial Public Class ServiceContract
     ''' <remarks></remarks>
     Private Sub ItemMasterDataGridView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DGVItemMaster.KeyDown
         ' Enter or Tab takes the highlighted item grid row.
-        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
+        If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab) AndAlso DGVItemMaster.CurrentRow IsNot Nothing Then
             If ItemMasterGridIDX = 1 Then
                 ' A code pick only fills the code editor and moves to the name cell. Units, tax
                 ' and price are loaded once a name is picked.
@@ -29,7 +29,7 @@ Partial Public Class ServiceContract
                 DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
                 ' When the current row is the first row, no duplicate check runs.
                 If DataGridView1.CurrentRow.Index > 0 Then
-                    Dim rowIndex As Byte
+                    Dim rowIndex As Integer
                     For rowIndex = 0 To DataGridView1.RowCount - 1
                         ' Skips the current row so it is not compared with itself.
                         If DataGridView1.CurrentRow.Index <> DataGridView1.Item(1, rowIndex).RowIndex Then
