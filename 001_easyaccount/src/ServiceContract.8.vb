@@ -50,7 +50,7 @@ Partial Public Class ServiceContract
     Private Function TotalCalc()
         ' Totals are skipped while DGVLoad is set.
         If DGVLoad = False Then
-            Dim i As Byte = 0
+            Dim i As Integer = 0
             Dim TotlAmt As Decimal = 0
             Dim OtherAmt As Decimal = 0
             For i = 0 To Me.DataGridView1.RowCount - 1
