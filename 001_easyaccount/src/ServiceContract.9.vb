@@ -146,9 +146,8 @@ Partial Public Class ServiceContract
 
                 LoadSalesGridColsType()
 
-                ' rowCou is a Byte. Incrementing it past 255 raises an OverflowException, so a
-                ' bill can load at most 255 lines.
-                Dim rowCou As Byte = 0
+                ' rowCou is an Integer, so a bill loads every line.
+                Dim rowCou As Integer = 0
                 Dim dr As SqlClient.SqlDataReader
                 ' Lines are matched on ServiceBillID plus the ref number read back from
                 ' TextEdit26. Both must be set above before this query runs. Rows come back in
