@@ -125,9 +125,8 @@ Partial Public Class SubBill
                 '----------datareader for detail-------------
 
                 DataGridView1.Rows.Clear()
-                ' i is a Byte. With VB's default overflow checking, the increment after the 256th
-                ' detail line throws OverflowException and stops the load part way through.
-                Dim i As Byte = 0
+                ' i is an Integer, so it counts every detail line.
+                Dim i As Integer = 0
 
                 ' Detail lines are matched on both the subbillid from the main row and the
                 ' reference number now in Label3. They come back in slno order, and the grid's
