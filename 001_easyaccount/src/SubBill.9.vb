@@ -45,7 +45,7 @@ Partial Public Class SubBill
         Dim cramt As Decimal
         Dim dbamt As Decimal
         l = 0
-        Dim k As Byte = 0
+        Dim k As Integer = 0
         ' Every transdata row of a new bill shares this journal number as entryrefno. Editing
         ' reuses TransRefNumber instead, so the replaced rows keep the bill's original
         ' reference, and f is unused there.
@@ -107,9 +107,7 @@ Partial Public Class SubBill
             Command.ExecuteNonQuery()
 
 
-            ' k is a Byte, so a grid whose row count goes past its 0-255 range raises an
-            ' overflow. That jumps to L0 and rolls the whole save back. Detail slno numbers
-            ' from 1.
+            ' k is an Integer, so every grid row is saved. Detail slno numbers from 1.
             For k = 0 To DataGridView1.RowCount - 1
                 With DataGridView1
                     Command.CommandText = "INSERT INTO [dbo].[subbilldetail] ([subbillid], [subbillrefno], [year], [compid], [contractorid], [ledgerid], [slno], [itemcode], [itemname], [qty], [qtyunit], [price], [priceunit], [amount], [itemid], [mainunit], [innerunit], [unittype], [decplace], [unitnos], [purper], [dutytype], [vatper], [subbillno], [description], [isdescselected], [godid], [godname]) VALUES(" & SubBillID & ", " & CLng(Label3.Text) & ", '" & CurAcYear & "', " & MyCompanyID & ", " & ContractorID & ", " & LedgerID & ", " & k + 1 & " , '" & SqlText(Trim(.Item("itemcodecol", k).Value)) & "', '" & SqlText(Trim(.Item("itemnamecol", k).Value)) & "', " & CDec(.Item("qtycol", k).Value) & ", '" & SqlText(Trim(.Item("qtyunitcol", k).Value)) & "', " & CDec(.Item("pricecol", k).Value) _
