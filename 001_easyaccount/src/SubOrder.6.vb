@@ -237,7 +237,7 @@ Partial Public Class SubOrder
     End Sub
 
     Private Sub TextEdit22_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit22.KeyDown
-        Dim I As Byte
+        Dim I As Integer
         If e.KeyCode = Keys.Up Or e.KeyCode = Keys.Down Then
             If DGVItemMaster.RowCount > 0 Then
                 ' Value 4 marks the name editor as the source of the jump into the lookup grid.
