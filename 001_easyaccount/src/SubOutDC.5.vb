@@ -4,10 +4,8 @@ Partial Class SubOutDC
     Inherits DevExpress.XtraEditors.XtraForm
 
     Private Sub TextEdit19_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit19.KeyDown
-        ' i is a Byte, so the duplicate scans below work only while the grid has at most 256 rows.
-        ' At RowCount 257 the loop bound of 256 does not fit in a Byte and the loop throws an
-        ' overflow before it starts.
-        Dim i As Byte = 0
+        ' i is an Integer, so the duplicate scans below cover every row of the grid.
+        Dim i As Integer = 0
         If e.KeyCode = Keys.Up Or e.KeyCode = Keys.Down Then
             ' Up and Down hand focus to DGVItemMaster whenever it has rows, in either mode. With
             ' no rows, focus stays in the search box.
