@@ -416,9 +416,8 @@ Partial Public Class WarrentyDelivery
 
                 ' Cleared first so reloading never appends to lines already in the grid.
                 DataGridView1.Rows.Clear()
-                ' i is a Byte, so incrementing it after the 256th line throws an
-                ' OverflowException.
-                Dim i As Byte
+                ' i is an Integer, so it counts every line.
+                Dim i As Integer
                 i = 0
                 str = "SELECT * FROM claimsub WHERE DeliveryID=@DeliveryID and CompID =@CompID and  year=@Year order by slno"
                 sqlcmd1 = New SqlClient.SqlCommand(str, myConnection)
