@@ -92,9 +92,8 @@ Partial Public Class WarrentyInfo
             Dim sqldatareader As SqlDataReader
             Dim sqlquery As String = ""
             Dim sqlcommand As SqlCommand
-            ' rowcount is a Byte, so incrementing past 255 raises an OverflowException. That caps
-            ' a grid at 256 rows.
-            Dim rowcount As Byte
+            ' rowcount is an Integer, so it counts every row of the grid.
+            Dim rowcount As Integer
             Dim detailreader As SqlDataReader
             Dim detailquery As String
             Dim billquery As String
