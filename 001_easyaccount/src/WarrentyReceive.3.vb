@@ -375,9 +375,8 @@ Partial Public Class WarrentyReceive
                 End With
                 'Subtable
                 DataGridView1.Rows.Clear()
-                ' RowIDX is a Byte, so it addresses rows 0 to 255. Adding 1 past 255 raises an
-                ' OverflowException.
-                Dim RowIDX As Byte = 0
+                ' RowIDX is an Integer, so it addresses every row.
+                Dim RowIDX As Integer = 0
                 ' Lines are matched on ReturnID = ReceiveID and ordered by slno, so the grid keeps
                 ' the saved line order.
                 Sq = "SELECT * FROM claimsubmitsub WHERE ReturnID=@ReturnID and CompID =@CompID and  year=@Year order by slno"
