@@ -136,7 +136,7 @@ Partial Public Class WarrentySubmit
                 End With
                 ' The grid is cleared first so a reload replaces rows instead of appending them.
                 Me.DataGridView1.Rows.Clear()
-                Dim I As Byte = 0
+                Dim I As Integer = 0
                 Dim PMCmd As SqlCommand
                 Dim SqlText1 = "SELECT * FROM claimsubmitsub WHERE ClaimID=@ClaimID and CompID =@CompID" & _
                 " and  year=@Year order by slno"
