@@ -139,6 +139,9 @@ Partial Public Class PurchaseReturn
     ''' </summary>
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         Me.components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         ' InitializeComponent must run before LoadSettings, because LoadSettings writes to the
         ' recreated controls and table adapters.
