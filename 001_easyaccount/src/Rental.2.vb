@@ -175,6 +175,9 @@ Partial Public Class Rental
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         'New BT
         Me.components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         Me.InitializeComponent()
         LoadSettings()
