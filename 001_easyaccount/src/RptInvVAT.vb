@@ -38,6 +38,9 @@ Public Class RptInvVAT
         ' runs InitializeComponent again, which resets every control to its designer defaults. The
         ' title and date limits are then reapplied because InitializeComponent overwrote them.
         components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         Call InitializeComponent()
         Me.Text = FText("Purchase && Sales VAT Report")
