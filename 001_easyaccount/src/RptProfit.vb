@@ -28,6 +28,9 @@ Public Class RptProfit
         ' then rebuilds them, so all radio, combo and date choices return to their designer state.
         ' ItemID and PartyID are not reset.
         components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
 
         InitializeComponent()
