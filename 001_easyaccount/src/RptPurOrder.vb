@@ -29,6 +29,9 @@ Public Class RptPurOrder
         ' clauses rewire. LoadDefault then reapplies the date limits. The combo lists come back
         ' empty, while ItemID and PartyID keep their last values.
         components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         InitializeComponent()
         LoadDefault()
