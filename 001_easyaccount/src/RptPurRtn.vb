@@ -25,6 +25,9 @@ Public Class RptPurRtn
         ' period limits and dates, because the designer dates are fixed. ItemID and PartyID are
         ' not reset.
         components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         InitializeComponent()
         LoadDefault()
