@@ -38,6 +38,9 @@ Public Class RptPurchase
         ' recreated, so every pick list, radio choice and date returns to its designer state.
         ' LoadDefault has to follow, because the designer sets fixed dates and no range limits.
         components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         Call InitializeComponent()
 
