@@ -34,6 +34,9 @@ Public Class RptSalesDC
         ' WithEvents fields, their handlers are hooked again. InitializeComponent resets the dates
         ' to the designer value, so LoadDefault has to run again afterwards.
         components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         InitializeComponent()
         LoadDefault()
