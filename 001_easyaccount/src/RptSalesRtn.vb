@@ -28,6 +28,9 @@ Public Class RptSalesRtn
         ' and InitializeComponent creates the controls again from their designer values.
         ' LoadDefault must run after this to put back the date limits and caption.
         components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         InitializeComponent()
         Call LoadDefault()
