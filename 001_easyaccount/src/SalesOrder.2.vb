@@ -136,6 +136,9 @@ Partial Public Class SalesOrder
         components.Dispose()
         ' Removes the old controls before InitializeComponent builds new ones, so the screen holds
         ' only one set.
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         InitializeComponent()
         ' Runs again against the new controls, which also picks up a fresh order number.
