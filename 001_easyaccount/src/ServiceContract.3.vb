@@ -195,6 +195,9 @@ Partial Public Class ServiceContract
         ' Rebuilds every control from scratch before LoadSettings resets the state, giving a blank
         ' entry.
         Me.components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         Me.InitializeComponent()
         LoadSettings()
