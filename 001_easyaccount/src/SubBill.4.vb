@@ -144,6 +144,9 @@ Partial Public Class SubBill
         ' Disposing the components and clearing the controls before InitializeComponent gives a
         ' blank form. LoadSettings then resets every field and takes a fresh bill number.
         components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         InitializeComponent()
         LoadSettings()
