@@ -225,6 +225,9 @@ Partial Public Class TDSSalary
         ' table adapters, so the connection strings below must be set after it, and every fill
         ' must come after those.
         Me.components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         InitializeComponent()
         ' Each adapter gets the same configured connection string. If this is skipped for any
