@@ -223,6 +223,9 @@ InitErrorHandler:
         ' Old components are disposed and controls cleared before InitializeComponent recreates
         ' them. LoadSettings must run after that, because it applies to the new controls.
         components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         InitializeComponent()
         LoadSettings()
@@ -302,6 +305,9 @@ InitErrorHandler:
 
     Private Sub ToolStripButton4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton4.Click
         components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         InitializeComponent()
         ' Column order must be set after InitializeComponent, because that call recreates the grid
