@@ -224,6 +224,9 @@ Partial Public Class CompSel
         ' and InitializeComponent runs again, so the WithEvents fields point to the new controls
         ' and the Handles clauses follow them.
         components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         InitializeComponent()
         IsVisible = False
@@ -311,6 +314,9 @@ Partial Public Class CompSel
 
     Private Sub RefreshToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RefreshToolStripMenuItem.Click
         components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         InitializeComponent()
         If Not IsDemo Then
