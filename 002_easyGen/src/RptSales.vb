@@ -38,6 +38,9 @@ Public Class RptSales
         ' InitializeComponent assigns new controls to the WithEvents fields, VB moves the Handles
         ' wiring onto the new controls, so the event handlers keep working after a reload.
         components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         InitializeComponent()
         LoadDefault()
