@@ -31,8 +31,9 @@ Partial Public Class CallRegister
     End Sub
 
     Private Sub ComboBoxEdit2_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit2.SelectedIndexChanged
-        ' The text must convert to a whole call number; CInt throws on anything else.
-        LoadExData(CInt(ComboBoxEdit2.Text))
+        ' Only text that holds a whole number loads anything.
+        Dim SelRefno As Integer
+        If Integer.TryParse(ComboBoxEdit2.Text, SelRefno) Then LoadExData(SelRefno)
     End Sub
 
     Private Sub DataGridView3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridView3.KeyDown
