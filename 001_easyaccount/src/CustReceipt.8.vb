@@ -160,6 +160,7 @@ errhandle:
     End Sub
 
     Private Sub ComboBoxEdit1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.SelectedIndexChanged
-        LoadExData(Me.ComboBoxEdit1.Text, 0)
+        Dim SelRefno As Integer
+        If Integer.TryParse(Me.ComboBoxEdit1.Text, SelRefno) Then LoadExData(SelRefno, 0)
     End Sub
 End Class
