@@ -141,6 +141,7 @@ Err1:
 
     Private Sub ComboBoxEdit1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.SelectedIndexChanged
 
-        LoadExData(ComboBoxEdit1.Text, 0)
+        Dim SelRefno As Integer
+        If Integer.TryParse(ComboBoxEdit1.Text, SelRefno) Then LoadExData(SelRefno, 0)
     End Sub
 End Class
