@@ -86,8 +86,9 @@ Partial Public Class SalesOrder
     End Sub
 
     Private Sub ComboBoxEdit3_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit3.SelectedIndexChanged
-        ' The combo text must be a whole number, because CInt throws on any other text.
-        DataReload(CInt(ComboBoxEdit3.Text), 0)
+        ' Only text that holds a whole number loads anything.
+        Dim SelRefno As Integer
+        If Integer.TryParse(ComboBoxEdit3.Text, SelRefno) Then DataReload(SelRefno, 0)
     End Sub
 
     Private Sub ToolStripButton5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton5.Click
@@ -401,7 +402,7 @@ L0:
     End Sub
 
     Private Sub ItemMasterQueryDataGridView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ItemMasterQueryDataGridView.KeyDown
-        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
+        If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab) AndAlso ItemMasterQueryDataGridView.CurrentRow IsNot Nothing Then
             ' KitIDX records which box sent focus to the lookup grid. A value of 1 fills the kit
             ' code and moves on to the name box; 2 fills the kit name and loads the kit. Any other
             ' value, including the starting 0, makes Enter here do nothing.
