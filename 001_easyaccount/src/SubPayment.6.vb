@@ -151,6 +151,7 @@ ERR1:
     End Sub
 
     Private Sub ComboBoxEdit1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.SelectedIndexChanged
-        LoadExData(CInt(ComboBoxEdit1.Text), 0)
+        Dim SelRefno As Integer
+        If Integer.TryParse(ComboBoxEdit1.Text, SelRefno) Then LoadExData(SelRefno, 0)
     End Sub
 End Class
