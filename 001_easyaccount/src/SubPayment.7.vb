@@ -257,9 +257,9 @@ Partial Public Class SubPayment
     End Function
 
     Private Sub SimpleButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton1.Click
-        ' The combo text is converted to Integer implicitly. Text that is not numeric raises
-        ' InvalidCastException.
-        LoadExData(ComboBoxEdit4.Text, 0)
+        ' Only text that holds a whole number loads anything.
+        Dim SelRefno As Integer
+        If Integer.TryParse(ComboBoxEdit4.Text, SelRefno) Then LoadExData(SelRefno, 0)
     End Sub
 
     Private Sub ToolStripButton5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton5.Click
