@@ -46,7 +46,7 @@ Partial Public Class SalaryStmnt
     End Sub
 
     Private Sub DGVWorkDays_RowPostPaint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs) Handles DGVWorkDays.RowPostPaint
-        Dim f As New Font(DGVWorkDays.Font, FontStyle.Bold)
+        Using f As New Font(DGVWorkDays.Font, FontStyle.Bold)
         ' The number is centred by its character count rather than its drawn width. For example, a
         ' header width of 41 and row 9 gives X = 20.
         Dim X As Single = ((DGVWorkDays.RowHeadersWidth - Len(CStr(e.RowIndex + 1)))) / 2
@@ -56,22 +56,25 @@ Partial Public Class SalaryStmnt
             e.Graphics.DrawString(e.RowIndex + 1.ToString(System.Globalization.CultureInfo.CurrentUICulture), f, b, X, _
             e.RowBounds.Location.Y + 4)
         End Using
+        End Using
     End Sub
 
     Private Sub DGVNonAttendace_RowPostPaint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs) Handles DGVNonAttendace.RowPostPaint
-        Dim f As New Font(DGVNonAttendace.Font, FontStyle.Bold)
+        Using f As New Font(DGVNonAttendace.Font, FontStyle.Bold)
         Dim X As Single = ((DGVNonAttendace.RowHeadersWidth - Len(CStr(e.RowIndex + 1)))) / 2
         Using b As New SolidBrush(DGVNonAttendace.RowHeadersDefaultCellStyle.ForeColor)
             e.Graphics.DrawString(e.RowIndex + 1.ToString(System.Globalization.CultureInfo.CurrentUICulture), f, b, X, _
             e.RowBounds.Location.Y + 4)
         End Using
+        End Using
     End Sub
     Private Sub DGVNonWorkDays_RowPostPaint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs) Handles DGVNonWorkDays.RowPostPaint
-        Dim f As New Font(DGVNonWorkDays.Font, FontStyle.Bold)
+        Using f As New Font(DGVNonWorkDays.Font, FontStyle.Bold)
         Dim X As Single = ((DGVNonWorkDays.RowHeadersWidth - Len(CStr(e.RowIndex + 1)))) / 2
         Using b As New SolidBrush(DGVNonWorkDays.RowHeadersDefaultCellStyle.ForeColor)
             e.Graphics.DrawString(e.RowIndex + 1.ToString(System.Globalization.CultureInfo.CurrentUICulture), f, b, X, _
             e.RowBounds.Location.Y + 4)
+        End Using
         End Using
     End Sub
 
