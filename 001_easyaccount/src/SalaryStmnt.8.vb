@@ -139,10 +139,11 @@ Partial Public Class SalaryStmnt
     End Sub
 
     Private Sub DGVSalaryStatement_RowPostPaint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs) Handles DGVSalaryStatement.RowPostPaint
-        Dim myFont As New Font(DGVWorkDays.Font, FontStyle.Bold)
+        Using myFont As New Font(DGVWorkDays.Font, FontStyle.Bold)
         Using strBrsh As New SolidBrush(DGVWorkDays.RowHeadersDefaultCellStyle.ForeColor)
             ' Draws a 1-based row number in the row header, so row index 0 shows as 1.
             e.Graphics.DrawString(e.RowIndex + 1.ToString(Globalization.CultureInfo.CurrentUICulture), myFont, strBrsh, 12, e.RowBounds.Location.Y + 4)
+        End Using
         End Using
     End Sub
 
