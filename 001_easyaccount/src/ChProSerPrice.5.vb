@@ -126,7 +126,7 @@ Partial Public Class ChProSerPrice
         End If
     End Sub
     Private Sub ItemMasterDataGridView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ItemMasterDataGridView.KeyDown
-        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
+        If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab) AndAlso ItemMasterDataGridView.CurrentRow IsNot Nothing Then
             With ItemMasterDataGridView
                 TextEdit4.Text = .Item("itemcodecol1", .CurrentRow.Index).Value
                 DataLoad()
