@@ -172,7 +172,7 @@ Partial Public Class DailyUsage
     End Sub
 
     Private Sub DGVItemMaster_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DGVItemMaster.KeyDown
-        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
+        If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab) AndAlso DGVItemMaster.CurrentRow IsNot Nothing Then
             If DGVIndex = 1 Then
                 With DataGridView1
                     TextEdit1.Text = DGVItemMaster.Item("itemcodecol1", DGVItemMaster.CurrentRow.Index).Value
