@@ -180,7 +180,7 @@ Partial Public Class JobBill
     End Sub
 
     Private Sub DGVItemMaster_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DGVItemMaster.KeyDown
-        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
+        If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab) AndAlso DGVItemMaster.CurrentRow IsNot Nothing Then
             ' Index 1 means the lookup was opened for an item code and fills TextEdit18. Index 2
             ' means it was opened from the item name box and runs the same fill as the Enter
             ' branch of TextEdit19_KeyDown, so the two copies must be kept in step.
