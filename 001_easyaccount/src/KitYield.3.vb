@@ -143,7 +143,7 @@ Partial Public Class KitYield
     End Sub
 
     Private Sub ItemMasterQueryDataGridView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ItemMasterQueryDataGridView.KeyDown
-        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
+        If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab) AndAlso ItemMasterQueryDataGridView.CurrentRow IsNot Nothing Then
 
             ' Code-only pick: the code goes to TextEdit1 and the name cell becomes current, and
             ' the row's item is not changed.
