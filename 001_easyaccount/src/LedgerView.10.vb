@@ -23,7 +23,7 @@ Partial Public Class LedgerView
     End Sub
 
     Private Sub LedMastQueryDataGridView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles LedMastQueryDataGridView.KeyDown
-        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
+        If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab) AndAlso LedMastQueryDataGridView.CurrentRow IsNot Nothing Then
             With LedMastQueryDataGridView
                 ' This needs a current row. The name is shown in the search box and the ID drives
                 ' every later lookup.
