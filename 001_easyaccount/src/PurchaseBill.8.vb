@@ -201,7 +201,7 @@ Partial Public Class PurchaseBill
     ''' keys are left to the grid.
     ''' </summary>
     Private Sub ItemMasterDataGridView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DGVItemMaster.KeyDown
-        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
+        If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab) AndAlso DGVItemMaster.CurrentRow IsNot Nothing Then
             ' Value 1 means the list was entered from TextEdit18, so only the code is copied back.
             ' Value 2 fills the whole bill line from the item master.
             If ItemMasterGridIDX = 1 Then
