@@ -3,7 +3,7 @@ Partial Public Class PurchaseBillCash
     Inherits System.Windows.Forms.Form
 
     Private Sub ItemMasterDataGridView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DGVItemMaster.KeyDown
-        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
+        If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab) AndAlso DGVItemMaster.CurrentRow IsNot Nothing Then
             ' 1 is the code lookup and 2 is the name lookup. Any other value ignores the key.
             If ItemMasterGridIDX = 1 Then
                 ' Code lookup only fills the code and moves to the name column. Item details load
