@@ -185,7 +185,7 @@ Partial Public Class PurchaseDC
     ''' units, tax and price. Any other value ignores Enter.
     ''' </summary>
     Private Sub ItemMasterDataGridView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DGVItemMaster.KeyDown
-        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
+        If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab) AndAlso DGVItemMaster.CurrentRow IsNot Nothing Then
             If ItemMasterGridIDX = 1 Then
                 TextEdit18.Text = Me.DGVItemMaster.Item("ItemCodeCol1", Me.DGVItemMaster.CurrentRow.Index).Value
                 DataGridView1.CurrentCell = Me.DataGridView1.Item("ItemNameCol", Me.DataGridView1.CurrentRow.Index)
