@@ -37,7 +37,7 @@ Partial Public Class SaleBill
     ''' decides whether the pick fills just the code or the whole invoice line.
     ''' </summary>
     Private Sub ItemMasterDataGridView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DGVItemMaster.KeyDown
-        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
+        If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab) AndAlso DGVItemMaster.CurrentRow IsNot Nothing Then
 
             ' With index 1, only the item code goes into TextEdit18 and focus moves to the item
             ' name cell. No ids, prices or units are set on the line in this branch.
