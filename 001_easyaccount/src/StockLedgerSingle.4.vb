@@ -193,7 +193,7 @@ Partial Public Class StockLedgerSingle
     ''' runs, then the picker is hidden and Timer1 is stopped.
     ''' </summary>
     Private Sub DGVItemMaster_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DGVItemMaster.KeyDown
-        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
+        If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab) AndAlso DGVItemMaster.CurrentRow IsNot Nothing Then
             With DGVItemMaster
                 TextEdit1.Text = .Item("itemnamecol", .CurrentRow.Index).Value
                 TextEdit2.Text = .Item("itemcodecol", .CurrentRow.Index).Value
