@@ -207,8 +207,8 @@ Public Class CustomerList
 
         End With 'OTHER DATA...
         ' After the loop, i equals RowCount. With 10 rows, r is 6 and the bordered range covers
-        ' rows 5 to 16.
-        With mysheet.Range("A" & r - 1, "E" & r - 1).Resize(i + 2)
+        ' rows 5 to 15.
+        With mysheet.Range("A" & r - 1, "E" & r - 1).Resize(i + 1)
             .Borders.Weight = 2
         End With
         ' D and E are Total Sales and Cur.Balance only while the grid column order stays as it is.
