@@ -62,7 +62,7 @@ Partial Public Class DailyPro
         End With
 
         Dim UpRange As Microsoft.Office.Interop.Excel.Range = _
-        oSheet.Range("A" & RowNo - 1, "F" & RowNo - 1).Resize(R + 2)
+        oSheet.Range("A" & RowNo - 1, "F" & RowNo - 1).Resize(R + 1)
         UpRange.Borders.Weight = 2 'Constants.xlThin
         ' Columns F to H of the same rows are shown with two decimals.
         UpRange = oSheet.Range("F" & RowNo - 1, "H" & RowNo - 1).Resize(R + 2)
