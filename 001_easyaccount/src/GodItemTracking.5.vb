@@ -59,7 +59,7 @@ Partial Public Class GodItemTracking
             Next
         End With
 
-        RNG1 = wSheet.Range("A" & R - 1, "K" & R - 1).Resize(I + 2)
+        RNG1 = wSheet.Range("A" & R - 1, "K" & R - 1).Resize(INTCOUNT + 1)
         RNG1.Borders.Weight = 2
 
         RNG1 = wSheet.Range("A1", "A1").Resize(, DGV.ColumnCount - 1)
