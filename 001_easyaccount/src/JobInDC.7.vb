@@ -119,8 +119,8 @@ Partial Public Class JobInDC
         End With
 
         ' After the loop i equals RowCount. With 5 data rows, the bordered block runs from the
-        ' heading row through the next 6 rows, in columns A to F only.
-        setcel = oSheet.Range("A" & (row - 1), "F" & (row - 1)).Resize(i + 2)
+        ' heading row through the next 5 rows, in columns A to F only.
+        setcel = oSheet.Range("A" & (row - 1), "F" & (row - 1)).Resize(i + 1)
         setcel.Borders.Weight = 2
         setcel = oSheet.Range("E2", "D2")
         setcel.NumberFormat = "0.00"
