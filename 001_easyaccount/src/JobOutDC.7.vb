@@ -69,7 +69,7 @@ Partial Public Class JobOutDC
             Next
         End With
         ''------Create Double Line Box-------
-        R = xlWorkSheet.Range("A" & I - 1, "F" & I - 1).Resize(J + 2)
+        R = xlWorkSheet.Range("A" & I - 1, "F" & I - 1).Resize(J + 1)
         R.Borders.Weight = 2
         ''------------SET number FORMAT as CELL----------------------------------------------------------------------
         R = xlWorkSheet.Range("E2", "D2") : R.NumberFormat = "0.00"
