@@ -105,9 +105,9 @@ Partial Public Class PLAc
         '-------------------------------------------
 
         intI = Math.Max(DGV1.RowCount, DGV2.RowCount)
-        ' The range starts at the header row and spans the longer list plus two rows. For 10 and 7
-        ' rows, that is rows 6-17.
-        rng = myWs.Range("A" & Line - 1, "F" & Line - 1).Resize(intI + 2)
+        ' The range starts at the header row and spans the longer list plus one row. For 10 and 7
+        ' rows, that is rows 6-16.
+        rng = myWs.Range("A" & Line - 1, "F" & Line - 1).Resize(intI + 1)
         rng.Borders.Weight = 2
         ' Only the second and third exported column of each side get the two-decimal number
         ' format.
