@@ -384,8 +384,8 @@ L0:
         lcolpos = DateDiff(DateInterval.Month, DateEdit1.DateTime, DateEdit2.DateTime) + 69
 
         ' The For loop above leaves i at DGV.RowCount, so this range starts at the header row and
-        ' is RowCount + 2 rows tall.
-        oRange = oSheet.Range("A" & RowPos - 1, Chr(lcolpos) & RowPos - 1).Resize(i + 2)
+        ' is RowCount + 1 rows tall.
+        oRange = oSheet.Range("A" & RowPos - 1, Chr(lcolpos) & RowPos - 1).Resize(i + 1)
         oRange.Borders.Weight = Microsoft.Office.Interop.Excel.XlBorderWeight.xlThin
 
         oRange = oSheet.Range("A1", "A1").Resize(, DGV.ColumnCount)
