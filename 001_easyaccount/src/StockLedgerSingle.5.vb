@@ -55,9 +55,9 @@ Partial Public Class StockLedgerSingle
                 End If
             Next
         End With
-        ' After the loop RwIndx equals RowCount. With 10 grid rows the border covers the header
-        ' row and the 11 rows below it, whether or not any rows were hidden.
-        oRange = oSheet.Range("A" & (HdrRowIndx - 1), "K" & (HdrRowIndx - 1)).Resize(RwIndx + 2)
+        ' ColIndx counts the written rows, so the border covers the header row and the rows below
+        ' it that hold data.
+        oRange = oSheet.Range("A" & (HdrRowIndx - 1), "K" & (HdrRowIndx - 1)).Resize(ColIndx + 1)
         oRange.Borders.Weight = Microsoft.Office.Interop.Excel.XlBorderWeight.xlThin
         oRange = oSheet.Range("A1", "A1").Resize(, DGV.ColumnCount - 1)
         oRange.EntireColumn.AutoFit()
@@ -119,9 +119,9 @@ Partial Public Class StockLedgerSingle
                 End If
             Next
         End With
-        ' The border is fixed at columns A to I, with the same RwIndx + 2 row count as the
+        ' The border is fixed at columns A to I, with the same ColIndx + 1 row count as the
         ' single-item export.
-        oRange = oSheet.Range("A" & (HdrRowIndx - 1), "I" & (HdrRowIndx - 1)).Resize(RwIndx + 2)
+        oRange = oSheet.Range("A" & (HdrRowIndx - 1), "I" & (HdrRowIndx - 1)).Resize(ColIndx + 1)
         oRange.Borders.Weight = Microsoft.Office.Interop.Excel.XlBorderWeight.xlThin
         oRange = oSheet.Range("A1", "A1").Resize(, DGV.ColumnCount)
         oRange.EntireColumn.AutoFit()
