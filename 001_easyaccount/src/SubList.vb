@@ -196,9 +196,9 @@ Public Class SubList
             Next
         End With
 
-        ' The For loop leaves xi at DGV.RowCount, so with 10 rows this range is 12 rows tall,
+        ' The For loop leaves xi at DGV.RowCount, so with 10 rows this range is 11 rows tall,
         ' starting at the header row.
-        oRng = oSheet.Range("A" & RowNo - 1, "E" & RowNo - 1).Resize(xi + 2, )
+        oRng = oSheet.Range("A" & RowNo - 1, "E" & RowNo - 1).Resize(xi + 1, )
         oRng.Borders.Weight = 2
         ' Columns D and E hold Total Sub-Order and Cur.Balance.
         oRng = oSheet.Range("D" & RowNo - 1, "E" & RowNo - 1).Resize(xi + 2, )
