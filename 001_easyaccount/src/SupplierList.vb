@@ -215,8 +215,8 @@ Public Class SupplierList
             Next
         End With
         ' The letters A to E and D to E assume the current column order. After the loop, row
-        ' equals RowCount, so with 10 suppliers the border covers 12 rows starting at the header.
-        With xls.Range("A" & RowIndx - 1, "E" & RowIndx - 1).Resize(row + 2)
+        ' equals RowCount, so with 10 suppliers the border covers 11 rows starting at the header.
+        With xls.Range("A" & RowIndx - 1, "E" & RowIndx - 1).Resize(row + 1)
             .Borders.Weight = 2
         End With
         ' Columns D and E hold Total Purchase and Cur.Balance.
