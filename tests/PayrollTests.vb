@@ -366,6 +366,30 @@ Public Class PayrollTests
     End Sub
 
     <Fact>
+    Public Sub LateEntryReportForBothHalvesListsSecondHalfLatesTotalsNamesakesApartAndPrintsAnEmptySearchEmpty()
+        Ui.Run(Sub()
+                   Session.SignIn()
+                   Dim First = AddEmployee("Murugan", 42), Second = AddEmployee("Murugan", 43)
+                   For Each Late In {({"12/21/2026", First, "2:05 PM"}), ({"12/22/2026", Second, "2:10 PM"}), ({"12/23/2026", First, "2:20 PM"})}
+                       Session.Scalar("INSERT INTO attendance (date, compid, empid, present, intime, outtime, comments, ispaid, paidid, leaveappid, days, slno, year, tourno) VALUES (@p0, @p1, @p2, 'Present', @p3, '6:00 PM', '', 'False', 0, 0, 0.5, 2, @p4, 0)", Late(0), GeneralSetting.MyCompanyID, Late(1), Late(2), CompSetModule.CurAcYear)
+                   Next
+                   Dim F = Session.Forms.AttLateEntryRpt
+                   F.Show()
+                   F.RadioGroup1.SelectedIndex = 2
+                   F.TextEdit1.Text = "9:00 AM" : F.TextEdit2.Text = "2:00 PM"
+                   F.DateEdit1.DateTime = New Date(2026, 12, 21) : F.DateEdit2.DateTime = New Date(2026, 12, 23)
+                   F.SimpleButton3.PerformClick()
+                   Dim Totals = Function(EmpID As Integer) F.DataGridView1.Rows.Cast(Of DataGridViewRow)().Where(Function(R) CInt(R.Cells("EmpIDCol").Value) = EmpID AndAlso R.Cells("TotLateCol").Value & "" <> "").Select(Function(R) R.Cells("TotLateCol").Value & "").ToArray()
+                   Assert.Equal({"0:25"}, Totals(First))
+                   Assert.Equal({"0:10"}, Totals(Second))
+                   F.DateEdit1.DateTime = New Date(2026, 12, 24) : F.DateEdit2.DateTime = New Date(2026, 12, 25)
+                   F.SimpleButton3.PerformClick()
+                   F.ToolStripButton2.PerformClick()
+                   Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM prlateentry")))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub TDSSalarySavesANewPayeeWithItsSlabsIsRecalledModifiedAndDeletedAndRefusesAnEndBelowTheStart()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.ToolStripMenuItem76, Sub() Session.Scalar("INSERT INTO tdscat (tdscat, sectioncode, paymentcode) VALUES ('Salary', '192', '92B')"))
@@ -455,6 +479,48 @@ Public Class PayrollTests
                    F.DateEdit2.DateTime = New Date(2026, 9, 7)
                    F.ToolStripButton4.PerformClick()
                    Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM attendance WHERE empid=@p0 and date='09/07/2026'", EmpID)))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DayAttendanceOnAHalfHolidayMarksTheWorkedHalfWhenTheLeaveFallsOnTheHolidayHalf()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.AttendanceTimeSheetToolStripMenuItem,
+                                    Sub()
+                                        Dim EmpID = AddEmployee("Devi", 91)
+                                        For Each Day In {({"12/14/2026", "First Half"}), ({"12/15/2026", "Second Half"})}
+                                            Session.Scalar("INSERT INTO holimaster (date, holiname, holitype, year) VALUES (@p0, 'Half Holiday', @p1, @p2)", Day(0), Day(1), CompSetModule.CurAcYear)
+                                            Session.Scalar("INSERT INTO leaveapplysub (leaveapplid, leaveappno, empid, date, days, assign, reason, slno, isattendance) VALUES (@p0, 0, @p1, @p2, @p3, @p4, 'Errand', 1, @p5)", CInt(Session.Scalar("INSERT INTO leaveapply (leaveappno, leavedate, empid, empname, isapproved, leavetype, isattendance, year) OUTPUT INSERTED.LeaveAppLID VALUES (0, @p0, @p1, @p2, 'True', 'Casual Leave', 'False', @p3)", Day(0), EmpID, "Devi", CompSetModule.CurAcYear)), EmpID, Day(0), 0.5, Day(1), False)
+                                        Next
+                                    End Sub)
+                   Dim F = Session.Forms.Attendance
+                   For Each Day In {New Date(2026, 12, 14), New Date(2026, 12, 15)}
+                       F.DateEdit2.DateTime = Day
+                       F.ToolStripButton3.PerformClick()
+                       Dim Row = RowOf(F.DGVDayAttendance, "EmpCol", "Devi")
+                       Assert.Equal(If(Day.Day = 14, "Second Half", "First Half"), F.DGVDayAttendance.Item("AttendanceCol", Row).Value)
+                       Assert.Equal(0.5D, CDec(F.DGVDayAttendance.Item("DaysCol", Row).Value))
+                   Next
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DayAttendanceDeletedOnOneDayOfALeaveKeepsItsOtherDaysMarked()
+        Ui.Run(Sub()
+                   Dim EmpID As Integer
+                   MasterTests.Open(Function(M) M.AttendanceTimeSheetToolStripMenuItem,
+                                    Sub()
+                                        EmpID = AddEmployee("Kavi", 92)
+                                        Dim LeaveID = CInt(Session.Scalar("INSERT INTO leaveapply (leaveappno, leavedate, empid, empname, isapproved, leavetype, isattendance, year) OUTPUT INSERTED.LeaveAppLID VALUES (0, @p0, @p1, @p2, 'True', 'Casual Leave', 'False', @p3)", "12/07/2026", EmpID, "Kavi", CompSetModule.CurAcYear))
+                                        For Each Day In {"12/07/2026", "12/08/2026"}
+                                            Session.Scalar("INSERT INTO leaveapplysub (leaveapplid, leaveappno, empid, date, days, assign, reason, slno, isattendance) VALUES (@p0, 0, @p1, @p2, @p3, @p4, 'Errand', 1, @p5)", LeaveID, EmpID, Day, 1, "Full Day", True)
+                                            Session.Scalar("INSERT INTO attendance (date, compid, empid, present, intime, outtime, comments, ispaid, paidid, leaveappid, days, slno, year, tourno) VALUES (@p0, @p1, @p2, 'Leave', '00:00 AM', '00:00 AM', '', 'False', 0, @p3, 0, 1, @p4, 0)", Day, GeneralSetting.MyCompanyID, EmpID, LeaveID, CompSetModule.CurAcYear)
+                                        Next
+                                    End Sub)
+                   Session.Forms.Attendance.DateEdit2.DateTime = New Date(2026, 12, 7)
+                   Session.Forms.Attendance.ToolStripButton4.PerformClick()
+                   Assert.False(CBool(Session.Scalar("SELECT isattendance FROM leaveapplysub WHERE empid=@p0 and date='12/07/2026'", EmpID)))
+                   Assert.True(CBool(Session.Scalar("SELECT isattendance FROM leaveapplysub WHERE empid=@p0 and date='12/08/2026'", EmpID)))
                End Sub)
     End Sub
 
