@@ -247,6 +247,8 @@ Public Class VoucherTests
                    Dim Sign = If(Side = "DEBIT", 1D, -1D)
                    Assert.Equal(300D * Sign, Posted(VoucherType, Party))
                    Assert.Equal(-300D * Sign, Posted(VoucherType, Cash) - Before)
+                   ' The balance line under the entry is shown only: the voucher is its cash line and the entry.
+                   Assert.Equal(2, CInt(Session.Scalar("SELECT COUNT(*) FROM transdata WHERE vouchertype = @p0 AND entryrefno = (SELECT entryrefno FROM transdata WHERE vouchertype = @p0 AND ledgerid = @p1)", VoucherType, Party)))
                    ' The list of the entries (List) keeps the entry when read again with its Show button.
                    CType(C("ToolStrip1"), ToolStrip).Items("ToolStripButton3").PerformClick()
                    CType(C("ToolStrip2"), ToolStrip).Items("ToolStripButton11").PerformClick()
@@ -265,6 +267,28 @@ Public Class VoucherTests
     <Fact>
     Public Sub CashReceiptIsSaved()
         CashVoucher(Function(M) M.ToolStripMenuItem94, Function() Session.Forms.AcCashReceipt, "Cash Receipt", "Indirect Incomes", "CREDIT")
+    End Sub
+
+    ''' <summary>An amount past the ledger's balance on the other side turns the balance shown under the line to the amount's side.</summary>
+    <Fact>
+    Public Sub CashVouchersShowABalanceTurnedToTheOtherSide()
+        For Each Kind In {New With {.Item = CType(Function(M As Main) M.ToolStripMenuItem93, Func(Of Main, ToolStripItem)), .Form = CType(Function() Session.Forms.AcCashPayment, Func(Of Form)), .Group = "Indirect Expenses", .Was = "Cr", .Turned = "Dr"},
+                          New With {.Item = CType(Function(M As Main) M.ToolStripMenuItem94, Func(Of Main, ToolStripItem)), .Form = CType(Function() Session.Forms.AcCashReceipt, Func(Of Form)), .Group = "Indirect Incomes", .Was = "Dr", .Turned = "Cr"}}
+            Ui.Run(Sub()
+                       MasterTests.Open(Kind.Item, Sub()
+                                                       CashLedger()
+                                                       Dim ID = Ledger("Turned " & Kind.Group, Kind.Group, 500)
+                                                       Session.Scalar("UPDATE ledgermastyear SET drcr = @p0 WHERE ledgerid = @p1", Kind.Was, ID)
+                                                   End Sub)
+                       Dim Frm = Kind.Form.Invoke()
+                       Dim C = Function(Name As String) Frm.Controls.Find(Name, True)(0)
+                       Session.Press(C("DateEdit1"), Keys.Enter)
+                       PickLedger(C("TextEdit1"), "Turned " & Kind.Group)
+                       C("TextEdit2").Text = "1500"
+                       Session.Press(C("TextEdit2"), Keys.Enter)
+                       Assert.Equal("Cur Bal : 1,000.00 " & Kind.Turned, CType(C("DataGridView1"), DataGridView).Item("DetailsCol", 1).Value)
+                   End Sub)
+        Next
     End Sub
 
     <Fact>
