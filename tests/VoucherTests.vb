@@ -153,6 +153,24 @@ Public Class VoucherTests
         Voucher(Function(M) M.ToolStripMenuItem55, Function() Session.Forms.AcPayment, "Payment", "Cash on Hand", "Sundry Creditors", True)
     End Sub
 
+    ''' <summary>A credit of 400 on a ledger of 100 Dr: the balance line shows 300 on the Cr side.</summary>
+    Private Shared Sub CreditBeyondADebitBalance(ByVal Item As Func(Of Main, ToolStripItem), ByVal Form As Func(Of Form), ByVal Name As String, ByVal Group As String)
+        Ui.Run(Sub()
+                   MasterTests.Open(Item, Sub() Ledger(Name, Group, 100))
+                   Dim C = Function(Ctl As String) Form().Controls.Find(Ctl, True)(0)
+                   Session.Press(C("DateEdit1"), Keys.Enter)
+                   PickLedger(C("TextEdit1"), Name)
+                   C("TextEdit3").Text = "400"
+                   Session.Press(C("TextEdit3"), Keys.Enter)
+                   Assert.Equal("Cur Bal : 300.00 Cr", CType(C("DataGridView1"), DataGridView).Item("DetailsCol", 1).Value)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PaymentShowsACreditBeyondADebitBalanceAsCr()
+        CreditBeyondADebitBalance(Function(M) M.ToolStripMenuItem55, Function() Session.Forms.AcPayment, "Payment Overdrawn", "Bank Accounts")
+    End Sub
+
     <Fact>
     Public Sub ReceiptIsSaved()
         Voucher(Function(M) M.ToolStripMenuItem50, Function() Session.Forms.AcReceipt, "Receipt", "Cash on Hand", "Sundry Debtors", False)
@@ -181,6 +199,11 @@ Public Class VoucherTests
     <Fact>
     Public Sub PurchaseVoucherIsSaved()
         Voucher(Function(M) M.ToolStripMenuItem56, Function() Session.Forms.AcPurchase, "Purchase", "Sundry Creditors", "Purchase Account", True, False)
+    End Sub
+
+    <Fact>
+    Public Sub PurchaseShowsACreditBeyondADebitBalanceAsCr()
+        CreditBeyondADebitBalance(Function(M) M.ToolStripMenuItem56, Function() Session.Forms.AcPurchase, "Purchase Overdrawn", "Sundry Creditors")
     End Sub
 
     ''' <summary>
