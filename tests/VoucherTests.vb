@@ -171,6 +171,23 @@ Public Class VoucherTests
         CreditBeyondADebitBalance(Function(M) M.ToolStripMenuItem55, Function() Session.Forms.AcPayment, "Payment Overdrawn", "Bank Accounts")
     End Sub
 
+    ''' <summary>A payment of 128 lines (256 grid rows with their balance rows) is recalled whole.</summary>
+    <Fact>
+    Public Sub PaymentOf128LinesIsRecalled()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.ToolStripMenuItem55, Sub()
+                                                                         Dim A = Ledger("Long Bank", "Bank Accounts"), B = Ledger("Long Creditor", "Sundry Creditors")
+                                                                         For n = 1 To 64
+                                                                             Post("Payment", 910, New Date(2026, 4, 3), B, A, 5)
+                                                                         Next
+                                                                     End Sub)
+                   Dim Frm = Session.Forms.AcPayment
+                   GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Frm.ComboBoxEdit2, {EventArgs.Empty})
+                   Picks.Pick(Frm.ComboBoxEdit2, "910")
+                   Assert.Equal(256, Frm.DataGridView1.RowCount)
+               End Sub)
+    End Sub
+
     <Fact>
     Public Sub ReceiptIsSaved()
         Voucher(Function(M) M.ToolStripMenuItem50, Function() Session.Forms.AcReceipt, "Receipt", "Cash on Hand", "Sundry Debtors", False)
