@@ -36,6 +36,34 @@ Public Class VoucherTests
     End Sub
 
     <Fact>
+    Public Sub JournalShowsABalanceOnTheSideALineTurnsItTo()
+        BalanceTurns(Function(M) M.ToolStripMenuItem52, Function() Session.Forms.AcJournal, "Journal")
+    End Sub
+
+    ''' <summary>
+    ''' A line larger than its ledger's balance turns the balance to the line's side: 300 Cr debited
+    ''' 1,200 shows 900.00 Dr, and 500 Dr credited 1,200 shows 700.00 Cr.
+    ''' </summary>
+    Private Shared Sub BalanceTurns(ByVal Item As Func(Of Main, ToolStripItem), ByVal Form As Func(Of Form), ByVal Prefix As String)
+        Ui.Run(Sub()
+                   MasterTests.Open(Item, Sub()
+                                              Session.Scalar("UPDATE LedgerMastYear SET DrCr = 'Cr' WHERE LedgerID = @p0", Ledger(Prefix & " Owed", "Sundry Creditors", 300))
+                                              Ledger(Prefix & " Returns", "Purchase Return", 500)
+                                          End Sub)
+                   Dim C = Function(Name As String) Form().Controls.Find(Name, True)(0)
+                   Dim Grid = CType(C("DataGridView1"), DataGridView)
+                   Session.Press(C("DateEdit1"), Keys.Enter)
+                   PickLedger(C("TextEdit1"), Prefix & " Owed")
+                   C("TextEdit2").Text = "1200"
+                   Session.Press(C("TextEdit2"), Keys.Enter)
+                   Assert.Equal("Cur Bal : 900.00 Dr", Grid.Item("DetailsCol", 1).Value)
+                   PickLedger(C("TextEdit1"), Prefix & " Returns")
+                   Session.Press(C("TextEdit3"), Keys.Enter)
+                   Assert.Equal("Cur Bal : 700.00 Cr", Grid.Item("DetailsCol", 3).Value)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub NarrationListShowsTheNarrationsOfTheEntries()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.NarrationListToolStripMenuItem, Sub() Session.Scalar("INSERT INTO transdata (entryrefno, date, drcr, ledgername, debit, credit, ledgerid, compid, entrydirectly, year, slno, narration, vouchertype, vouchername) VALUES (900, '04/02/2026', 'Dr', 'X', 1, 0, 0, @p0, 'True', @p1, 0, 'Paid rent for April', 'Journal', 'Journal')", GeneralSetting.MyCompanyID, CompSetModule.CurAcYear))
@@ -206,6 +234,11 @@ Public Class VoucherTests
     <Fact>
     Public Sub DebitNoteIsSaved()
         Voucher(Function(M) M.ToolStripMenuItem58, Function() Session.Forms.AcDBNote, "Debit Note", "Sundry Creditors", "Purchase Return", False)
+    End Sub
+
+    <Fact>
+    Public Sub DebitNoteShowsABalanceOnTheSideALineTurnsItTo()
+        BalanceTurns(Function(M) M.ToolStripMenuItem58, Function() Session.Forms.AcDBNote, "Debit Note")
     End Sub
 
     <Fact>
