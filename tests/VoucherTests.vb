@@ -221,6 +221,30 @@ Public Class VoucherTests
         Voucher(Function(M) M.ToolStripMenuItem50, Function() Session.Forms.AcReceipt, "Receipt", "Cash on Hand", "Sundry Debtors", False)
     End Sub
 
+    ''' <summary>
+    ''' A debit larger than the cash ledger's credit balance (its opening, as the balance reads a
+    ''' cash ledger) leaves a debit balance on the receipt's balance line; the ledger list for
+    ''' recalling receipts (filled on click) offers their ledgers.
+    ''' </summary>
+    <Fact>
+    Public Sub ReceiptShowsTheBalanceTurnedToDebitAndListsTheLedgersOfReceipts()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.ToolStripMenuItem50, Sub()
+                                                                         Ledger("Turned Cash", "Cash on Hand", 500)
+                                                                         Post("Receipt", 801, New Date(2026, 4, 6), Ledger("Listed Cash", "Cash on Hand"), Ledger("Listed Debtor", "Sundry Debtors"), 100)
+                                                                     End Sub)
+                   Dim Frm = Session.Forms.AcReceipt
+                   Session.Press(Frm.DateEdit1, Keys.Enter)
+                   PickLedger(Frm.TextEdit1, "Turned Cash")
+                   Assert.Equal("Cur Bal : 500.00 Cr", Frm.DataGridView1.Item("DetailsCol", 1).Value)
+                   Frm.TextEdit2.Text = "1000"
+                   Session.Press(Frm.TextEdit2, Keys.Enter)
+                   Assert.Equal("Cur Bal : 500.00 Dr", Frm.DataGridView1.Item("DetailsCol", 1).Value)
+                   GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Frm.ComboBoxEdit3, {EventArgs.Empty})
+                   Assert.Contains("Listed Debtor", Frm.ComboBoxEdit3.Properties.Items.Cast(Of Object)().Select(Function(Item) Item.ToString()))
+               End Sub)
+    End Sub
+
     <Fact>
     Public Sub ContraIsSaved()
         Voucher(Function(M) M.ToolStripMenuItem51, Function() Session.Forms.AcContra, "Contra", "Bank Accounts", "Cash on Hand", False)
@@ -244,6 +268,68 @@ Public Class VoucherTests
     <Fact>
     Public Sub SalesVoucherIsSaved()
         Voucher(Function(M) M.ToolStripMenuItem53, Function() Session.Forms.AcSales, "Sales", "Sundry Debtors", "Sales Account", False, False)
+    End Sub
+
+    ''' <summary>Under regional settings with a decimal comma the sales voucher saves its amounts.</summary>
+    <Fact>
+    Public Sub SalesVoucherIsSavedUnderADecimalComma()
+        Ui.Run(Sub()
+                   Dim Comma = CType(Globalization.CultureInfo.GetCultureInfo("en-GB").Clone(), Globalization.CultureInfo)
+                   Comma.NumberFormat.NumberDecimalSeparator = ","
+                   Comma.NumberFormat.NumberGroupSeparator = "."
+                   Threading.Thread.CurrentThread.CurrentCulture = Comma
+                   Dim A As Integer
+                   MasterTests.Open(Function(M) M.ToolStripMenuItem53, Sub()
+                                                                         A = Ledger("Comma Buyer", "Sundry Debtors")
+                                                                         Ledger("Comma Sales", "Sales Account")
+                                                                     End Sub)
+                   TwoLines(Session.Forms.AcSales, "Comma Buyer", "Comma Sales", "400,50", False)
+                   Assert.Equal(400.5D, Posted("Sales", A))
+               End Sub)
+    End Sub
+
+    ''' <summary>A credit larger than the ledger's debit balance leaves a credit balance on the sales voucher's balance line.</summary>
+    <Fact>
+    Public Sub SalesVoucherShowsTheBalanceTurnedToCredit()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.ToolStripMenuItem53, Sub()
+                                                                         Ledger("Turned Buyer", "Sundry Debtors")
+                                                                         Ledger("Turned Sales", "Sales Account", 100)
+                                                                     End Sub)
+                   Dim Frm = Session.Forms.AcSales
+                   Session.Press(Frm.DateEdit1, Keys.Enter)
+                   PickLedger(Frm.TextEdit1, "Turned Buyer")
+                   Frm.TextEdit2.Text = "400"
+                   Session.Press(Frm.TextEdit2, Keys.Enter)
+                   PickLedger(Frm.TextEdit1, "Turned Sales")
+                   Session.Press(Frm.TextEdit3, Keys.Enter)
+                   Assert.Equal("Cur Bal : 300.00 Cr", Frm.DataGridView1.Item("DetailsCol", 3).Value)
+               End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' The sales list of 48 entries (96 lines, beyond two pages of 47) prints each line once and
+    ''' the total of all the entries.
+    ''' </summary>
+    <Fact>
+    Public Sub SalesListPrintsEachLineOnceOverThreePages()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.ToolStripMenuItem53, Sub()
+                                                                         Dim Buyer = Ledger("Listed Buyer", "Sundry Debtors"), Sales = Ledger("Listed Sales", "Sales Account")
+                                                                         For No = 901 To 948
+                                                                             Post("Sales", No, New Date(2026, 5, 4), Buyer, Sales, 10)
+                                                                         Next
+                                                                         Session.Scalar("UPDATE transdata SET narration = 'Last of the list' WHERE vouchertype = 'Sales' AND entryrefno = 901")
+                                                                     End Sub)
+                   Dim Frm = Session.Forms.AcSales
+                   Frm.ToolStripButton3.PerformClick()
+                   Frm.DateEdit2.DateTime = New Date(2026, 5, 1)
+                   Frm.DateEdit3.DateTime = New Date(2026, 5, 31)
+                   Frm.ToolStripButton11.PerformClick()
+                   Frm.ToolStripButton7.PerformClick()
+                   Assert.Equal(1, Split(Frm.TextBox1.Text, "Last of the list").Length - 1)
+                   Assert.Matches("Total\.\.\. +480\.00", Frm.TextBox1.Text)
+               End Sub)
     End Sub
 
     <Fact>
