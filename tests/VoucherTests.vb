@@ -250,9 +250,69 @@ Public Class VoucherTests
         Voucher(Function(M) M.ToolStripMenuItem51, Function() Session.Forms.AcContra, "Contra", "Bank Accounts", "Cash on Hand", False)
     End Sub
 
+    ''' <summary>
+    ''' An amount past a ledger's balance turns its side (Cr 500 less a debit of 1,200 is 700 Dr, Dr 500
+    ''' less a credit of 1,200 is 700 Cr), and a recalled entry takes its credit with no debit typed first.
+    ''' </summary>
+    <Fact>
+    Public Sub ContraShowsTheTurnedBalanceSideAndTakesACreditOnARecalledEntry()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.ToolStripMenuItem51, Sub()
+                                                                         Session.Scalar("UPDATE ledgermastyear SET drcr = 'Cr' WHERE ledgerid = @p0", Ledger("Turned Bank", "Bank Accounts", 500))
+                                                                         Ledger("Turned Deposit", "Bank Accounts", 500)
+                                                                     End Sub)
+                   Dim Frm = Session.Forms.AcContra
+                   Session.Press(Frm.DateEdit1, Keys.Enter)
+                   PickLedger(Frm.TextEdit1, "Turned Bank")
+                   Frm.TextEdit2.Text = "1200"
+                   Session.Press(Frm.TextEdit2, Keys.Enter)
+                   Assert.Equal("Cur Bal : 700.00 Dr", Frm.DataGridView1.Item("DetailsCol", 1).Value)
+                   PickLedger(Frm.TextEdit1, "Turned Deposit")
+                   Session.Press(Frm.TextEdit3, Keys.Enter)
+                   Assert.Equal("Cur Bal : 700.00 Cr", Frm.DataGridView1.Item("DetailsCol", 3).Value)
+                   Session.Press(Frm.TextEdit4, Keys.Enter)
+                   Frm.SimpleButton1.PerformClick()
+                   GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Frm.ComboBoxEdit2, {EventArgs.Empty})
+                   Picks.Pick(Frm.ComboBoxEdit2, CStr(Session.Scalar("SELECT entryrefno FROM transdata WHERE ledgername = 'Turned Bank'")))
+                   Frm.DataGridView1.CurrentCell = Frm.DataGridView1.Item(3, 2)
+                   Session.Press(Frm.TextEdit3, Keys.Enter)
+                   Assert.DoesNotContain(Ui.Shown, Function(m) m.StartsWith("Please Type CREDIT AMOUNT"))
+                   Assert.True(Frm.GroupControl1.Visible)
+               End Sub)
+    End Sub
+
     <Fact>
     Public Sub CreditNoteIsSaved()
         Voucher(Function(M) M.ToolStripMenuItem54, Function() Session.Forms.AcCrNote, "Credit Note", "Sundry Debtors", "Sales Return", True)
+    End Sub
+
+    ''' <summary>
+    ''' A credit past a Dr balance shows the balance turned Cr, a debit past a Cr balance turned Dr; a tax
+    ''' ledger replaced on its line by another leaves no tax type behind.
+    ''' </summary>
+    <Fact>
+    Public Sub CreditNoteShowsTheTurnedBalanceSideAndDropsAReplacedTaxType()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.ToolStripMenuItem54, Sub()
+                                                                         Ledger("Turned Debtor", "Sundry Debtors", 500)
+                                                                         Session.Scalar("UPDATE ledgermast SET isdutytax = 'True', dttax = 5, dutytaxtype = 'VAT', calcmethod = 'VAT Rate' WHERE ledgerid = @p0", Ledger("Turned Tax", "Sundry Debtors"))
+                                                                         Session.Scalar("UPDATE ledgermastyear SET drcr = 'Cr' WHERE ledgerid = @p0", Ledger("Turned Return", "Sales Return", 500))
+                                                                     End Sub)
+                   Dim Frm = Session.Forms.AcCrNote
+                   Session.Press(Frm.DateEdit1, Keys.Enter)
+                   PickLedger(Frm.TextEdit1, "Turned Tax")
+                   Frm.DataGridView1.CurrentCell = Frm.DataGridView1.Item(1, 0)
+                   PickLedger(Frm.TextEdit1, "Turned Debtor")
+                   Frm.TextEdit3.Text = "1200"
+                   Session.Press(Frm.TextEdit3, Keys.Enter)
+                   Assert.Equal("Cur Bal : 700.00 Cr", Frm.DataGridView1.Item("DetailsCol", 1).Value)
+                   PickLedger(Frm.TextEdit1, "Turned Return")
+                   Session.Press(Frm.TextEdit2, Keys.Enter)
+                   Assert.Equal("Cur Bal : 700.00 Dr", Frm.DataGridView1.Item("DetailsCol", 3).Value)
+                   Session.Press(Frm.TextEdit4, Keys.Enter)
+                   Frm.SimpleButton1.PerformClick()
+                   Assert.Equal("", Session.Scalar("SELECT taxtype FROM transdata WHERE ledgername = 'Turned Debtor'"))
+               End Sub)
     End Sub
 
     <Fact>
