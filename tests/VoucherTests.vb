@@ -181,16 +181,16 @@ Public Class VoucherTests
         Voucher(Function(M) M.ToolStripMenuItem55, Function() Session.Forms.AcPayment, "Payment", "Cash on Hand", "Sundry Creditors", True)
     End Sub
 
-    ''' <summary>A credit of 400 on a ledger of 100 Dr: the balance line shows 300 on the Cr side.</summary>
+    ''' <summary>A credit of 1,200 on a ledger of 500 Dr: the balance line shows 700 on the Cr side (amounts compared as numbers, not as text).</summary>
     Private Shared Sub CreditBeyondADebitBalance(ByVal Item As Func(Of Main, ToolStripItem), ByVal Form As Func(Of Form), ByVal Name As String, ByVal Group As String)
         Ui.Run(Sub()
-                   MasterTests.Open(Item, Sub() Ledger(Name, Group, 100))
+                   MasterTests.Open(Item, Sub() Ledger(Name, Group, 500))
                    Dim C = Function(Ctl As String) Form().Controls.Find(Ctl, True)(0)
                    Session.Press(C("DateEdit1"), Keys.Enter)
                    PickLedger(C("TextEdit1"), Name)
-                   C("TextEdit3").Text = "400"
+                   C("TextEdit3").Text = "1200"
                    Session.Press(C("TextEdit3"), Keys.Enter)
-                   Assert.Equal("Cur Bal : 300.00 Cr", CType(C("DataGridView1"), DataGridView).Item("DetailsCol", 1).Value)
+                   Assert.Equal("Cur Bal : 700.00 Cr", CType(C("DataGridView1"), DataGridView).Item("DetailsCol", 1).Value)
                End Sub)
     End Sub
 
