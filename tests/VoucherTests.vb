@@ -231,7 +231,7 @@ Public Class VoucherTests
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.ToolStripMenuItem50, Sub()
                                                                          Ledger("Turned Cash", "Cash on Hand", 500)
-                                                                         Post("Receipt", 801, New Date(2026, 4, 6), Ledger("Listed Cash", "Cash on Hand"), Ledger("Listed Debtor", "Sundry Debtors"), 100)
+                                                                         Post("Receipt", 801, New Date(2026, 4, 6), Ledger("Receipts Cash", "Cash on Hand"), Ledger("Receipts Debtor", "Sundry Debtors"), 100)
                                                                      End Sub)
                    Dim Frm = Session.Forms.AcReceipt
                    Session.Press(Frm.DateEdit1, Keys.Enter)
@@ -241,7 +241,7 @@ Public Class VoucherTests
                    Session.Press(Frm.TextEdit2, Keys.Enter)
                    Assert.Equal("Cur Bal : 500.00 Dr", Frm.DataGridView1.Item("DetailsCol", 1).Value)
                    GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Frm.ComboBoxEdit3, {EventArgs.Empty})
-                   Assert.Contains("Listed Debtor", Frm.ComboBoxEdit3.Properties.Items.Cast(Of Object)().Select(Function(Item) Item.ToString()))
+                   Assert.Contains("Receipts Debtor", Frm.ComboBoxEdit3.Properties.Items.Cast(Of Object)().Select(Function(Item) Item.ToString()))
                End Sub)
     End Sub
 
@@ -375,7 +375,7 @@ Public Class VoucherTests
     Public Sub SalesListPrintsEachLineOnceOverThreePages()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.ToolStripMenuItem53, Sub()
-                                                                         Dim Buyer = Ledger("Listed Buyer", "Sundry Debtors"), Sales = Ledger("Listed Sales", "Sales Account")
+                                                                         Dim Buyer = Ledger("Paged Buyer", "Sundry Debtors"), Sales = Ledger("Paged Sales", "Sales Account")
                                                                          For No = 901 To 948
                                                                              Post("Sales", No, New Date(2026, 5, 4), Buyer, Sales, 10)
                                                                          Next
