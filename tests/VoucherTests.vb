@@ -158,7 +158,9 @@ Public Class VoucherTests
         Dim Recall = Sub()
                          Dim EntryNo = C("ComboBoxEdit2")
                          GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(EntryNo, {EventArgs.Empty})
+                         CType(EntryNo, DevExpress.XtraEditors.ComboBoxEdit).ShowPopup() ' the list the user opens, which the reset after a save disposes with the form's controls
                          Picks.Pick(CType(EntryNo, DevExpress.XtraEditors.ComboBoxEdit), No)
+                         CType(EntryNo, DevExpress.XtraEditors.ComboBoxEdit).ClosePopup()
                      End Sub
         Dim Rows = Function(Narration As String) CInt(Session.Scalar("SELECT COUNT(*) FROM transdata WHERE vouchertype = @p0 AND entryrefno = @p1 AND narration LIKE @p2", VoucherType, No, Narration))
         Recall()
@@ -168,7 +170,7 @@ Public Class VoucherTests
         C("TextEdit4").Text &= " again"
         Session.Press(C("TextEdit4"), Keys.Enter)
         CType(C("SimpleButton1"), Button).PerformClick()
-        Assert.Contains("Saved Successfully..!!", Ui.Shown)
+        Assert.Equal({"Saved Successfully..!!"}, Ui.Shown)
         Assert.Equal(Saved, Rows("%again"))
         Recall()
         CType(Frm.Controls.Find("ToolStrip1", True)(0), ToolStrip).Items("ToolStripButton1").PerformClick()
