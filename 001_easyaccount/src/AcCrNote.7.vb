@@ -368,12 +368,10 @@ Partial Public Class AcCrNote
         ' Resets the form to a new entry: the controls are rebuilt from scratch, and LoadSettings
         ' must run after InitializeComponent so the new controls exist.
         components.Dispose()
-        Dim OldControls(Me.Controls.Count - 1) As Control
-        Me.Controls.CopyTo(OldControls, 0)
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
-        For Each OldControl As Control In OldControls
-            OldControl.Dispose()
-        Next
         InitializeComponent()
         LoadSettings()
     End Sub

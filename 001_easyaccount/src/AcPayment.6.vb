@@ -272,12 +272,10 @@ Partial Public Class AcPayment
         ' The form is rebuilt from scratch, discarding every entered line; InitializeComponent
         ' reassigns the WithEvents fields, which rewires the Handles clauses.
         components.Dispose()
-        Dim oldControls(Me.Controls.Count - 1) As Control
-        Me.Controls.CopyTo(oldControls, 0)
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
-        For Each oldControl As Control In oldControls
-            oldControl.Dispose()
-        Next
         InitializeComponent()
         ' Voucher types are reloaded before the settings.
         FindVouchers("Payment")

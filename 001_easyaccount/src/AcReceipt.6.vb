@@ -289,12 +289,10 @@ Partial Public Class AcReceipt
         components.Dispose()
         ' InitializeComponent adds a fresh set of controls. Clearing the old ones first keeps two
         ' copies from sitting on the form, and LoadSettings then resets the screen.
-        Dim oldControls(Me.Controls.Count - 1) As Control
-        Me.Controls.CopyTo(oldControls, 0)
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
-        For Each oldControl As Control In oldControls
-            oldControl.Dispose()
-        Next
         InitializeComponent()
         LoadSettings()
     End Sub

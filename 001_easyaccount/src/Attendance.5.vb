@@ -247,12 +247,10 @@ Partial Public Class Attendance
         ' designer does not add a second copy of every control. LoadSetting then refills the new
         ' controls.
         components.Dispose()
-        Dim oldControls(Controls.Count - 1) As Control
-        Controls.CopyTo(oldControls, 0)
+        Do While Controls.Count > 0
+            Controls(0).Dispose()
+        Loop
         Controls.Clear() ' Remove the existing controls
-        For Each oldControl As Control In oldControls
-            oldControl.Dispose()
-        Next
         InitializeComponent()
         MemoryManagement.FlushMemory()
         LoadSetting()

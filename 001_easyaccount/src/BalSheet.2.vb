@@ -58,12 +58,10 @@ Partial Public Class BalSheet
         ' Refresh rebuilds the whole form: the designer components are disposed, the controls
         ' cleared and disposed and InitializeComponent run again, so no state survives from before.
         components.Dispose()
-        Dim oldControls(Me.Controls.Count - 1) As Control
-        Me.Controls.CopyTo(oldControls, 0)
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
-        For Each oldControl As Control In oldControls
-            oldControl.Dispose()
-        Next
         InitializeComponent()
         Me.Text = FText("Balance Sheet")
         MemoryManagement.FlushMemory()
