@@ -303,7 +303,7 @@ Partial Public Class AcContra
 
                 'search duplicate
                 If DataGridView1.CurrentRow.Index >= 0 Then
-                    For row = 0 To CInt(DataGridView1.RowCount - 1)
+                    For row = 0 To DataGridView1.RowCount - 1
                         If row Mod 2 = 0 Then
                             If Not DataGridView1.CurrentRow.Index = DataGridView1.Item(1, row).RowIndex Then
 

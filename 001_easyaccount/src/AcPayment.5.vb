@@ -31,7 +31,7 @@ Partial Public Class AcPayment
                     ' Ledger names sit on even rows and the row under each one holds its balance
                     ' line, so only even rows are compared. The check runs for the first row too.
                     If DataGridView1.CurrentRow.Index >= 0 Then   ' this checking done for already selected lednames..!
-                        For II = 0 To CType(DataGridView1.RowCount() - 1, Integer)
+                        For II = 0 To DataGridView1.RowCount() - 1
                             If II Mod 2 = 0 Then
                                 If DataGridView1.CurrentRow.Index <> DataGridView1.Item(1, II).RowIndex Then
                                     If DataGridView1.Item(1, II).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value Then
@@ -281,10 +281,10 @@ Partial Public Class AcPayment
         Dim ii As Integer
         TotDbAmt = 0
         TotCrAmt = 0
-        For ii = 0 To CType(DataGridView1.RowCount() - 1, Integer)
+        For ii = 0 To DataGridView1.RowCount() - 1
             TotDbAmt += DataGridView1.Item(2, ii).Value
         Next
-        For ii = 0 To CType(DataGridView1.RowCount() - 1, Integer)
+        For ii = 0 To DataGridView1.RowCount() - 1
             TotCrAmt += DataGridView1.Item(3, ii).Value
         Next
         ' The difference is filled only when credits exceed debits. For example, credits of 1500

@@ -44,12 +44,12 @@ Partial Public Class AcSales
                     TotCrAmt = CDec("0")
                     Dim I As Integer
                     ' An amount cell blanked when its row changed side counts as nothing.
-                    For I = 0 To CInt(DataGridView1.RowCount - 1)
+                    For I = 0 To DataGridView1.RowCount - 1
                         If Trim(CStr(DataGridView1.Item(2, I).Value)) <> "" Then TotDbAmt = TotDbAmt + DataGridView1.Item(2, I).Value
                     Next I
                     ' The current row's credit is taken from the editor text rather than the cell,
                     ' so the total uses the amount just typed.
-                    For I = 0 To CInt(DataGridView1.RowCount - 1)
+                    For I = 0 To DataGridView1.RowCount - 1
                         If DataGridView1.Item(3, I).RowIndex = DataGridView1.CurrentRow.Index Then
                             TotCrAmt = TotCrAmt + TextEdit3.Text
                         Else
