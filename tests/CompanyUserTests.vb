@@ -10,7 +10,7 @@ Public Class CompanyUserTests
     End Sub
 
     ''' <summary>A mouse click on a control that has no PerformClick (a label).</summary>
-    Private Shared Sub ClickOn(ByVal Target As Control)
+    Friend Shared Sub ClickOn(ByVal Target As Control)
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Target, New Object() {EventArgs.Empty})
     End Sub
 

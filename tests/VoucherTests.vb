@@ -212,7 +212,7 @@ Public Class VoucherTests
                                                                          Next
                                                                      End Sub)
                    Dim Frm = Session.Forms.AcPayment
-                   GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Frm.ComboBoxEdit2, {EventArgs.Empty})
+                   CompanyUserTests.ClickOn(Frm.ComboBoxEdit2)
                    Picks.Pick(Frm.ComboBoxEdit2, "910")
                    Assert.Equal(256, Frm.DataGridView1.RowCount)
                End Sub)
@@ -242,7 +242,7 @@ Public Class VoucherTests
                    Frm.TextEdit2.Text = "1000"
                    Session.Press(Frm.TextEdit2, Keys.Enter)
                    Assert.Equal("Cur Bal : 500.00 Dr", Frm.DataGridView1.Item("DetailsCol", 1).Value)
-                   GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Frm.ComboBoxEdit3, {EventArgs.Empty})
+                   CompanyUserTests.ClickOn(Frm.ComboBoxEdit3)
                    Assert.Contains("Receipts Debtor", Frm.ComboBoxEdit3.Properties.Items.Cast(Of Object)().Select(Function(Item) Item.ToString()))
                End Sub)
     End Sub
@@ -274,7 +274,7 @@ Public Class VoucherTests
                    Assert.Equal("Cur Bal : 700.00 Cr", Frm.DataGridView1.Item("DetailsCol", 3).Value)
                    Session.Press(Frm.TextEdit4, Keys.Enter)
                    Frm.SimpleButton1.PerformClick()
-                   GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Frm.ComboBoxEdit2, {EventArgs.Empty})
+                   CompanyUserTests.ClickOn(Frm.ComboBoxEdit2)
                    Picks.Pick(Frm.ComboBoxEdit2, CStr(Session.Scalar("SELECT entryrefno FROM transdata WHERE ledgername = 'Turned Bank'")))
                    Frm.DataGridView1.CurrentCell = Frm.DataGridView1.Item(3, 2)
                    Session.Press(Frm.TextEdit3, Keys.Enter)
