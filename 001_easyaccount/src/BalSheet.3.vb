@@ -70,7 +70,7 @@ Partial Public Class BalSheet
             SRUGroupDrOpBal.Parameters.AddWithValue("@Year", If(CurAcYear, ""))
             SRUGroupDrOpBal.Parameters.AddWithValue("@CompID", MyCompanyID)
             SRUGroupDrOpBal.Parameters.AddWithValue("@GroupID", SRUGroup("GroupID"))
-            Dim SRUDrLoadVar As SqlDataReader = SRUGroupDrOpBal.ExecuteReader(CommandBehavior.CloseConnection)
+            Dim SRUDrLoadVar As SqlDataReader = SRUGroupDrOpBal.ExecuteReader()
 
             With SRUDrLoadVar
               If .HasRows = True Then
@@ -83,6 +83,7 @@ Partial Public Class BalSheet
                   GrpDrOpBal = 0D
                 End If
               End If
+              .Close()
             End With
 
             ' Same sum for the credit side. The Dr and Cr sides stay separate so the net can be
@@ -95,7 +96,7 @@ Partial Public Class BalSheet
             SRUGroupDrOpBal.Parameters.AddWithValue("@Year", If(CurAcYear, ""))
             SRUGroupDrOpBal.Parameters.AddWithValue("@CompID", MyCompanyID)
             SRUGroupDrOpBal.Parameters.AddWithValue("@GroupID", SRUGroup("GroupID"))
-            SRUDrLoadVar = SRUGroupDrOpBal.ExecuteReader(CommandBehavior.CloseConnection)
+            SRUDrLoadVar = SRUGroupDrOpBal.ExecuteReader()
 
             With SRUDrLoadVar
               If .HasRows = True Then
@@ -108,6 +109,7 @@ Partial Public Class BalSheet
                   GrpCrOpBal = 0D
                 End If
               End If
+              .Close()
             End With
 
             ' Credit minus debit, so a positive BALAMT is a net credit movement. With GROUP BY, a
@@ -123,13 +125,14 @@ Partial Public Class BalSheet
             SRUGroupDrOpBal.Parameters.AddWithValue("@Year", If(CurAcYear, ""))
             SRUGroupDrOpBal.Parameters.AddWithValue("@CompID", MyCompanyID)
 
-            SRUDrLoadVar = SRUGroupDrOpBal.ExecuteReader(CommandBehavior.CloseConnection)
+            SRUDrLoadVar = SRUGroupDrOpBal.ExecuteReader()
 
             With SRUDrLoadVar
               If .HasRows = True Then
                 .Read()
                 GrpBalAmt = SRUDrLoadVar("balamt")
               End If
+              .Close()
             End With
 
             ' Net = CrOpBal + BalAmt - DrOpBal. A positive net is shown as Cr and a negative one
@@ -229,7 +232,7 @@ Partial Public Class BalSheet
                       SRUGroupNameDrOpBal.Parameters.AddWithValue("@Year", If(CurAcYear, ""))
                       SRUGroupNameDrOpBal.Parameters.AddWithValue("@CompID", MyCompanyID)
                       SRUGroupNameDrOpBal.Parameters.AddWithValue("@GroupID", SRUGroupLedg("GroupID"))
-                      Dim SRUGroupNameDrLoadVar As SqlDataReader = SRUGroupNameDrOpBal.ExecuteReader(CommandBehavior.CloseConnection)
+                      Dim SRUGroupNameDrLoadVar As SqlDataReader = SRUGroupNameDrOpBal.ExecuteReader()
 
                       With SRUGroupNameDrLoadVar
                         If .HasRows = True Then
@@ -242,6 +245,7 @@ Partial Public Class BalSheet
                             GrpLDrOpBal = 0D
                           End If
                         End If
+                        .Close()
                       End With
 
                       SRUGroupNameDrOpBal = New SqlCommand( _
@@ -254,7 +258,7 @@ Partial Public Class BalSheet
                       SRUGroupNameDrOpBal.Parameters.AddWithValue("@Year", If(CurAcYear, ""))
                       SRUGroupNameDrOpBal.Parameters.AddWithValue("@CompID", MyCompanyID)
                       SRUGroupNameDrOpBal.Parameters.AddWithValue("@GroupID", SRUGroupLedg("GroupID"))
-                      SRUGroupNameDrLoadVar = SRUGroupNameDrOpBal.ExecuteReader(CommandBehavior.CloseConnection)
+                      SRUGroupNameDrLoadVar = SRUGroupNameDrOpBal.ExecuteReader()
 
                       With SRUGroupNameDrLoadVar
                         If .HasRows = True Then
@@ -267,6 +271,7 @@ Partial Public Class BalSheet
                             GrpLCrOpBal = 0D
                           End If
                         End If
+                        .Close()
                       End With
 
                       '*******'dim here get Group Sum
@@ -281,7 +286,7 @@ Partial Public Class BalSheet
                       SRUGroupNameDrOpBal.Parameters.AddWithValue("@Year", If(CurAcYear, ""))
                       SRUGroupNameDrOpBal.Parameters.AddWithValue("@CompID", MyCompanyID)
 
-                      SRUGroupNameDrLoadVar = SRUGroupNameDrOpBal.ExecuteReader(CommandBehavior.CloseConnection)
+                      SRUGroupNameDrLoadVar = SRUGroupNameDrOpBal.ExecuteReader()
 
                       With SRUGroupNameDrLoadVar
                         If .HasRows = True Then
@@ -293,6 +298,7 @@ Partial Public Class BalSheet
                             GrpLBalAmt = 0D
                           End If
                         End If
+                        .Close()
                       End With
 
                       '****Here Find Coution for Groups main heading
@@ -313,7 +319,7 @@ Partial Public Class BalSheet
                         If (Math.Abs(GrpLBalAmt) + GrpLDrOpBal) > GrpLCrOpBal Then
                           .Item("lledtotcol", RowC).Value = FormatNumber((Math.Abs(GrpLBalAmt) + GrpLDrOpBal) - GrpLCrOpBal, 2)
                           .Item("lpluscol", RowC).Value = "Dr"
-                          .Item("lledtotcol", RowC).Style.ForeColor = Drawing.Color.DarkGoldenrod
+                          .Item("lledtotcol", RowC).Style.ForeColor = Drawing.Color.Blue
 
                         ElseIf GrpLCrOpBal > (GrpLDrOpBal + Math.Abs(GrpLBalAmt)) Then
                           .Item("lledtotcol", RowC).Value = FormatNumber(GrpLCrOpBal - (Math.Abs(GrpLBalAmt) + GrpLDrOpBal), 2)
@@ -385,7 +391,7 @@ Partial Public Class BalSheet
                             SRUGroupDrOpBal.Parameters.AddWithValue("@Year", If(CurAcYear, ""))
                             SRUGroupDrOpBal.Parameters.AddWithValue("@CompID", MyCompanyID)
 
-                            SRUDrLoadVar = SRUGroupDrOpBal.ExecuteReader(CommandBehavior.CloseConnection)
+                            SRUDrLoadVar = SRUGroupDrOpBal.ExecuteReader()
 
                             With SRUDrLoadVar
                               If .HasRows = True Then
@@ -397,6 +403,7 @@ Partial Public Class BalSheet
                                   BalAmt = 0D
                                 End If
                               End If
+                              .Close()
                             End With
 
                             ' BalAmt > 0 is a net credit movement. A credit opening simply adds to
@@ -455,6 +462,7 @@ Partial Public Class BalSheet
 
                           End While
                         End If
+                        SRUSubGroupLedg.Close()
                       End If
 
                     End With
@@ -500,7 +508,7 @@ Partial Public Class BalSheet
                         SRUGroupDrOpBal.Parameters.AddWithValue("@Year", If(CurAcYear, ""))
                         SRUGroupDrOpBal.Parameters.AddWithValue("@CompID", MyCompanyID)
 
-                        SRUDrLoadVar = SRUGroupDrOpBal.ExecuteReader(CommandBehavior.CloseConnection)
+                        SRUDrLoadVar = SRUGroupDrOpBal.ExecuteReader()
 
                         With SRUDrLoadVar
                           If .HasRows = True Then
@@ -512,6 +520,7 @@ Partial Public Class BalSheet
                               BalAmt = 0D
                             End If
                           End If
+                          .Close()
                         End With
 
                         If BalAmt > 0 Then
@@ -566,10 +575,12 @@ Partial Public Class BalSheet
 
                       End While
                     End If
+                    SRUSubGroupLedg.Close()
                   End If
 
                 End While  ' Here Second Group end
               End If
+              SRUGroupLedg.Close()
             End If
 
             ' Moves RowC past the last row of this group (group, sub-group and ledger rows), so
@@ -580,6 +591,7 @@ Partial Public Class BalSheet
           End With
         End While  ' Here Second Group end
       End If
+      SRUGroup.Close()
 
       ' DGVLRows ends up holding the number of visible rows in the grid.
       DGVLRows = 0
