@@ -97,7 +97,7 @@ Partial Public Class BalSheet
                         Sqlcmd.Parameters.AddWithValue("@Year", If(CurAcYear, ""))
                         Sqlcmd.Parameters.AddWithValue("@CompID", MyCompanyID)
                         Sqlcmd.Parameters.AddWithValue("@GroupID", cldr2("GroupID"))
-                        drstatus = Sqlcmd.ExecuteReader(CommandBehavior.CloseConnection)
+                        drstatus = Sqlcmd.ExecuteReader()
                         drstatusdr = drstatus
                         If drstatusdr.HasRows Then
                             drstatusdr.Read()
@@ -107,6 +107,7 @@ Partial Public Class BalSheet
                                 cldamt = 0
                             End If
                         End If
+                        drstatusdr.Close()
                         drstatusdr = Nothing
 
                         SqlSelStatus = "SELECT SUM(LedgerMastYear.CurBalance) AS CrOpBal FROM GrpMast INNER JOIN LedgerMast ON GrpMast.GroupID = LedgerMast.GroupID INNER JOIN LedgerMastYear ON LedgerMast.LedgerID = LedgerMastYear.LedgerID WHERE (LedgerMastYear.Year = @Year) AND (LedgerMast.CompID = @CompID) AND (GrpMast.GroupID = @GroupID) AND (LedgerMastYear.CurDrCr = 'Cr')"
@@ -114,7 +115,7 @@ Partial Public Class BalSheet
                         Sqlcmd.Parameters.AddWithValue("@Year", If(CurAcYear, ""))
                         Sqlcmd.Parameters.AddWithValue("@CompID", MyCompanyID)
                         Sqlcmd.Parameters.AddWithValue("@GroupID", cldr2("GroupID"))
-                        drstatus = Sqlcmd.ExecuteReader(CommandBehavior.CloseConnection)
+                        drstatus = Sqlcmd.ExecuteReader()
                         drstatuscr = drstatus
                         If drstatuscr.HasRows Then
                             drstatuscr.Read()
@@ -124,6 +125,7 @@ Partial Public Class BalSheet
                                 clcramt = 0
                             End If
                         End If
+                        drstatuscr.Close()
                         drstatuscr = Nothing
 
                         ' Shows the net on the larger side. For example, Cr 5,000.00 and Dr
@@ -212,7 +214,7 @@ Partial Public Class BalSheet
                                             drcrcmdledger.Parameters.AddWithValue("@Year", If(CurAcYear, ""))
                                             drcrcmdledger.Parameters.AddWithValue("@CompID", MyCompanyID)
                                             drcrcmdledger.Parameters.AddWithValue("@GroupID", cldrgrp("GroupID"))
-                                            drstatusledger = drcrcmdledger.ExecuteReader(CommandBehavior.CloseConnection)
+                                            drstatusledger = drcrcmdledger.ExecuteReader()
                                             drstatusdrl = drstatusledger
                                             If drstatusdrl.HasRows Then
                                                 drstatusdrl.Read()
@@ -222,6 +224,7 @@ Partial Public Class BalSheet
                                                     cldamtledger = 0
                                                 End If
                                             End If
+                                            drstatusdrl.Close()
                                             drstatusdrl = Nothing
 
                                             SqlSelStatusledger = "SELECT SUM(LedgerMastYear.CurBalance) AS CrOpBal FROM GrpMast INNER JOIN LedgerMast ON GrpMast.GroupID = LedgerMast.GroupID INNER JOIN LedgerMastYear ON LedgerMast.LedgerID = LedgerMastYear.LedgerID WHERE (LedgerMastYear.Year = @Year) AND (LedgerMast.CompID = @CompID) AND (GrpMast.GroupID = @GroupID) AND (LedgerMastYear.CurDrCr = 'Cr')"
@@ -229,7 +232,7 @@ Partial Public Class BalSheet
                                             Sqlcmd.Parameters.AddWithValue("@Year", If(CurAcYear, ""))
                                             Sqlcmd.Parameters.AddWithValue("@CompID", MyCompanyID)
                                             Sqlcmd.Parameters.AddWithValue("@GroupID", cldrgrp("GroupID"))
-                                            drstatus = Sqlcmd.ExecuteReader(CommandBehavior.CloseConnection)
+                                            drstatus = Sqlcmd.ExecuteReader()
                                             drstatuscrl = drstatus
                                             If drstatuscrl.HasRows Then
                                                 drstatuscrl.Read()
@@ -239,6 +242,7 @@ Partial Public Class BalSheet
                                                     clcramtledger = 0
                                                 End If
                                             End If
+                                            drstatuscrl.Close()
                                             drstatuscrl = Nothing
 
 
@@ -310,6 +314,7 @@ Partial Public Class BalSheet
                                                         My.Application.DoEvents()
                                                     End While
                                                 End If
+                                                drLedger.Close()
 
                                             End If
                                         End With
@@ -352,9 +357,11 @@ Partial Public Class BalSheet
                                                 My.Application.DoEvents()
                                             End While
                                         End If
+                                        drLedger.Close()
                                     End If
                                 End While
                             End If
+                            cldrgrp.Close()
                         End If
                         ' Moves past the last row written for this sub-group, so lrowint equals
                         ' RowCount when the next sub-group's Rows.Add runs.
@@ -362,6 +369,7 @@ Partial Public Class BalSheet
                     End With
                 End While
             End If
+            cldr2.Close()
 
             ' Counting starts again from zero so the total reflects only this load.
             DGVLRows = 0
