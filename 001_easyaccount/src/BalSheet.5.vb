@@ -131,10 +131,9 @@ Partial Public Class BalSheet
                             DrCr = "SELECT * FROM TransData INNER JOIN LedgerMast ON LedgerMast.LedgerID=Transdata.LedgerID INNER JOIN GrpMast ON GrpMast.GroupID = LedgerMast.GroupID WHERE grpmast.groupid=@GroupID and transdata.date <= @ToDate and transdata.Year =@Year AND LedgerMast.CompID =@CompID"
                             Dim cmdGrpMast As New SqlCommand(DrCr, MyConn)
                             cmdGrpMast.Parameters.AddWithValue("@GroupID", drastgrp.Item("groupid"))
-                            ' The cutoff is sent as a "MM/dd/yyyy" string, not a Date. SQL Server
-                            ' converts it when comparing with transdata.date, so the session's
-                            ' date format decides which part is read as the month.
-                            cmdGrpMast.Parameters.AddWithValue("@ToDate", Format(ToDate, "MM/dd/yyyy"))
+                            ' The cutoff is sent as a Date, so SQL Server compares it with
+                            ' transdata.date without reading it as text.
+                            cmdGrpMast.Parameters.AddWithValue("@ToDate", ToDate.Date)
                             cmdGrpMast.Parameters.AddWithValue("@Year", CurAcYear)
                             cmdGrpMast.Parameters.AddWithValue("@CompID", MyCompanyID)
                             Dim drGrpMast As SqlDataReader = cmdGrpMast.ExecuteReader
@@ -174,6 +173,7 @@ Partial Public Class BalSheet
                                             End If
                                         End While
                                     End If
+                                    drAstDrCr.Close()
                                 End While
                                 ' Only reached when the group has transactions. Without any,
                                 ' balamt keeps the zero set above and only the openings are shown.
@@ -181,12 +181,13 @@ Partial Public Class BalSheet
                                 ' row with debit 500 gives MyDrBal 500 and balamt -500.
                                 balamt = MyCrBal - MyDrBal
                             End If
+                            drGrpMast.Close()
                         Else
                             ' The GROUP BY makes this return no row when the group has no
                             ' transactions up to ToDate, so balamt stays at the zero set above.
                             cmdOproped = New SqlCommand("SELECT SUM(transdata.credit-transdata.debit)BALAMT FROM TransData INNER JOIN LedgerMast ON LedgerMast.LedgerID=Transdata.LedgerID INNER JOIN GrpMast ON GrpMast.GroupID = LedgerMast.GroupID WHERE grpmast.groupid=@GroupID and transdata.date <= @ToDate and transdata.Year =@Year AND LedgerMast.CompID =@CompID GROUP BY GrpMast.SubGroup", MyConn)
                             cmdOproped.Parameters.AddWithValue("@GroupID", drastgrp.Item("groupid"))
-                            cmdOproped.Parameters.AddWithValue("@ToDate", Format(ToDate, "MM/dd/yyyy"))
+                            cmdOproped.Parameters.AddWithValue("@ToDate", ToDate.Date)
                             cmdOproped.Parameters.AddWithValue("@Year", CurAcYear)
                             cmdOproped.Parameters.AddWithValue("@CompID", MyCompanyID)
                             drOproped = cmdOproped.ExecuteReader(CommandBehavior.CloseConnection)
@@ -203,11 +204,12 @@ Partial Public Class BalSheet
                         ' difference is shown. For example, a non-cash group with Dr openings of
                         ' 5000 and a net credit minus debit of -1200 shows 6200 Dr; with +300 it
                         ' shows 4700 Dr. Equal sides write nothing.
+                        DrBal = (drastgrp.Item("subgroup") = "Cash on Hand")
                         If balamt > 0 Then
                             If balamt + DrOpBal > OpBal Then
                                 .Item("aamountcol", SrNo).Value = FormatNumber((DrOpBal + balamt) - OpBal, 2)
                                 If drastgrp.Item("subgroup") = "Cash on Hand" Then
-                                    ' DrBal changes only when an amount is written: it becomes
+                                    ' DrBal is set for every group before this: it is
                                     ' True for "Cash on Hand" and False for any other group. It
                                     ' then chooses the query path and the Dr/Cr labels for this
                                     ' group's ledger rows.
@@ -366,7 +368,7 @@ Partial Public Class BalSheet
                                                 DrCr = "SELECT * FROM TransData INNER JOIN LedgerMast ON TransData.LedgerID = LedgerMast.LedgerID INNER JOIN GrpMast ON GrpMast.GroupID = LedgerMast.GroupID WHERE grpmast.groupid=@GroupID and transdata.date <= @ToDate and transdata.Year =@Year AND LedgerMast.CompID =@CompID"
                                                 Dim cmdGrpMast As New SqlCommand(DrCr, MyConn)
                                                 cmdGrpMast.Parameters.AddWithValue("@GroupID", drastgrpwise.Item("groupid"))
-                                                cmdGrpMast.Parameters.AddWithValue("@ToDate", Format(ToDate, "MM/dd/yyyy"))
+                                                cmdGrpMast.Parameters.AddWithValue("@ToDate", ToDate.Date)
                                                 cmdGrpMast.Parameters.AddWithValue("@Year", CurAcYear)
                                                 cmdGrpMast.Parameters.AddWithValue("@CompID", MyCompanyID)
                                                 Dim drGrpMast As SqlDataReader = cmdGrpMast.ExecuteReader
@@ -395,16 +397,18 @@ Partial Public Class BalSheet
                                                                 End If
                                                             End While
                                                         End If
+                                                        drAstDrCr.Close()
                                                     End While
                                                     ' MyDrBal and MyCrBal are filled the other way round
                                                     ' here compared with the group row. balamt still
                                                     ' comes out as counter credits minus counter debits.
                                                     balamt = MyDrBal - MyCrBal
                                                 End If
+                                                drGrpMast.Close()
                                             Else
                                                 cmdOprodes = New SqlCommand("SELECT SUM(TransData.Credit - TransData.Debit) AS BALAMT FROM TransData INNER JOIN LedgerMast ON TransData.LedgerID = LedgerMast.LedgerID INNER JOIN GrpMast ON GrpMast.GroupID = LedgerMast.GroupID WHERE grpmast.groupid=@GroupID and transdata.date <= @ToDate and transdata.Year =@Year AND LedgerMast.CompID =@CompID GROUP BY GrpMast.SubGroup", MyConn)
                                                 cmdOprodes.Parameters.AddWithValue("@GroupID", drastgrpwise.Item("groupid"))
-                                                cmdOprodes.Parameters.AddWithValue("@ToDate", Format(ToDate, "MM/dd/yyyy"))
+                                                cmdOprodes.Parameters.AddWithValue("@ToDate", ToDate.Date)
                                                 cmdOprodes.Parameters.AddWithValue("@Year", CurAcYear)
                                                 cmdOprodes.Parameters.AddWithValue("@CompID", MyCompanyID)
                                                 droprodes = cmdOprodes.ExecuteReader(CommandBehavior.CloseConnection)
@@ -446,7 +450,7 @@ Partial Public Class BalSheet
                                                     Else
                                                         .Item("apluscol", SrNo).Value = "Dr"
                                                     End If
-                                                    .Item("aledtotcol", SrNo).Style.ForeColor = Color.DarkGoldenrod
+                                                    .Item("aledtotcol", SrNo).Style.ForeColor = Color.Blue
                                                 ElseIf DrOpBal > Math.Abs(balamt) + OpBal Then
                                                     .Item("aledtotcol", SrNo).Value = FormatNumber(DrOpBal - (Math.Abs(balamt) + OpBal), 2)
                                                     If drastgrp.Item("subgroup") = "Cash on Hand" Then
@@ -528,7 +532,7 @@ Partial Public Class BalSheet
                                                             DrCr = "SELECT * FROM TransData WHERE LedgerID=@LedgerID and transdata.date <= @ToDate and transdata.Year =@Year AND TransData.CompID =@CompID"
                                                             Dim cmdGrpMast As New SqlCommand(DrCr, MyConn)
                                                             cmdGrpMast.Parameters.AddWithValue("@LedgerID", drastgrsdes.Item("ledgerid"))
-                                                            cmdGrpMast.Parameters.AddWithValue("@ToDate", Format(ToDate, "MM/dd/yyyy"))
+                                                            cmdGrpMast.Parameters.AddWithValue("@ToDate", ToDate.Date)
                                                             cmdGrpMast.Parameters.AddWithValue("@Year", CurAcYear)
                                                             cmdGrpMast.Parameters.AddWithValue("@CompID", MyCompanyID)
                                                             Dim drGrpMast As SqlDataReader = cmdGrpMast.ExecuteReader
@@ -557,11 +561,13 @@ Partial Public Class BalSheet
                                                                             End If
                                                                         End While
                                                                     End If
+                                                                    drAstDrCr.Close()
                                                                 End While
                                                                 ' LedOpBal is counter credits minus counter debits,
                                                                 ' the same measure as balamt on the cash group row.
                                                                 LedOpBal = MyDrBal - MyCrBal
                                                             End If
+                                                            drGrpMast.Close()
                                                         Else
                                                             ' Without a GROUP BY, SUM always returns one row,
                                                             ' holding NULL when the ledger has no transactions
@@ -569,7 +575,7 @@ Partial Public Class BalSheet
                                                             ' into 0.
                                                             cmdOprodes = New SqlCommand("SELECT SUM(transdata.credit-transdata.debit)BALAMT FROM TransData WHERE LedgerID=@LedgerID and transdata.date <= @ToDate and transdata.Year =@Year AND TransData.CompID =@CompID", MyConn)
                                                             cmdOprodes.Parameters.AddWithValue("@LedgerID", drastgrsdes.Item("ledgerid"))
-                                                            cmdOprodes.Parameters.AddWithValue("@ToDate", Format(ToDate, "MM/dd/yyyy"))
+                                                            cmdOprodes.Parameters.AddWithValue("@ToDate", ToDate.Date)
                                                             cmdOprodes.Parameters.AddWithValue("@Year", CurAcYear)
                                                             cmdOprodes.Parameters.AddWithValue("@CompID", MyCompanyID)
                                                             droprodes = cmdOprodes.ExecuteReader(CommandBehavior.CloseConnection)
@@ -724,7 +730,7 @@ Partial Public Class BalSheet
                                                     DrCr = "SELECT * FROM TransData WHERE LedgerID=@LedgerID and transdata.date <= @ToDate and transdata.Year =@Year AND TransData.CompID =@CompID"
                                                     Dim cmdGrpMast As New SqlCommand(DrCr, MyConn)
                                                     cmdGrpMast.Parameters.AddWithValue("@LedgerID", drastgrsdes.Item("ledgerid"))
-                                                    cmdGrpMast.Parameters.AddWithValue("@ToDate", Format(ToDate, "MM/dd/yyyy"))
+                                                    cmdGrpMast.Parameters.AddWithValue("@ToDate", ToDate.Date)
                                                     cmdGrpMast.Parameters.AddWithValue("@Year", CurAcYear)
                                                     cmdGrpMast.Parameters.AddWithValue("@CompID", MyCompanyID)
                                                     Dim drGrpMast As SqlDataReader = cmdGrpMast.ExecuteReader
@@ -753,15 +759,17 @@ Partial Public Class BalSheet
                                                                     End If
                                                                 End While
                                                             End If
+                                                            drAstDrCr.Close()
                                                         End While
                                                         ' balamt is counter credits minus counter debits, as
                                                         ' in the other cash paths.
                                                         balamt = OpBal - DrOpBal
                                                     End If
+                                                    drGrpMast.Close()
                                                 Else
                                                     cmdOproped = New SqlCommand("SELECT SUM(transdata.credit-transdata.debit)BALAMT FROM TransData WHERE LedgerID=@LedgerID and transdata.date <= @ToDate and transdata.Year =@Year AND TransData.CompID =@CompID", MyConn)
                                                     cmdOproped.Parameters.AddWithValue("@LedgerID", drastgrsdes.Item("ledgerid"))
-                                                    cmdOproped.Parameters.AddWithValue("@ToDate", Format(ToDate, "MM/dd/yyyy"))
+                                                    cmdOproped.Parameters.AddWithValue("@ToDate", ToDate.Date)
                                                     cmdOproped.Parameters.AddWithValue("@Year", CurAcYear)
                                                     cmdOproped.Parameters.AddWithValue("@CompID", MyCompanyID)
                                                     drOproped = cmdOproped.ExecuteReader(CommandBehavior.CloseConnection)
