@@ -86,7 +86,7 @@ Partial Public Class BalSheet
                                 pagecontent += CurBalance.Replicate(" ", 17) & "|" & CurBalance.Replicate(" ", 17 - Trim(.Item("LLedTotcol", i).Value).ToString.Length) & .Item("LLedTotcol", i).Value & "|"
                                 ltotsumdr = ltotsumdr + CDec(.Item("LLedTotcol", i).Value)
                             Else
-                                pagecontent = pagecontent & CurBalance.Replicate(" ", 17) & "|"
+                                pagecontent = pagecontent & CurBalance.Replicate(" ", 17) & "|" & CurBalance.Replicate(" ", 17) & "|"
                             End If
                         Else
                             ' Group rows use the group amount and group marker when the ledger
@@ -102,7 +102,7 @@ Partial Public Class BalSheet
                                     pagecontent += CurBalance.Replicate(" ", 17) & "|" & CurBalance.Replicate(" ", 17 - Trim(.Item("LAmountcol", i).Value).ToString.Length) & .Item("LAmountcol", i).Value & "|"
                                     Lamount = Lamount + CDec(.Item("LAmountcol", i).Value)
                                 Else
-                                    pagecontent = pagecontent & CurBalance.Replicate(" ", 17) & "|"
+                                    pagecontent = pagecontent & CurBalance.Replicate(" ", 17) & "|" & CurBalance.Replicate(" ", 17) & "|"
                                 End If
                             Else
                                 ' A row with no positive ledger total and no positive group amount
@@ -160,7 +160,7 @@ Partial Public Class BalSheet
                                 pagecontent += CurBalance.Replicate(" ", 17) & "|" & CurBalance.Replicate(" ", 17 - Trim(.Item("ALedTotcol", i).Value).ToString.Length) & .Item("ALedTotcol", i).Value & "|"
                                 ltotsumdr = ltotsumdr + CDec(.Item("ALedTotcol", i).Value)
                             Else
-                                pagecontent = pagecontent & CurBalance.Replicate(" ", 17) & "|"
+                                pagecontent = pagecontent & CurBalance.Replicate(" ", 17) & "|" & CurBalance.Replicate(" ", 17) & "|"
                             End If
                         Else
                             ' For assets, a group Cr amount adds to aamount and a group Dr amount
@@ -175,7 +175,7 @@ Partial Public Class BalSheet
                                     pagecontent += CurBalance.Replicate(" ", 17) & "|" & CurBalance.Replicate(" ", 17 - Trim(.Item("AAmountcol", i).Value).ToString.Length) & .Item("AAmountcol", i).Value & "|"
                                     agramount = agramount + CDec(.Item("AAmountcol", i).Value)
                                 Else
-                                    pagecontent = pagecontent & CurBalance.Replicate(" ", 17) & "|"
+                                    pagecontent = pagecontent & CurBalance.Replicate(" ", 17) & "|" & CurBalance.Replicate(" ", 17) & "|"
                                 End If
                             Else
                                 pagecontent = pagecontent & CurBalance.Replicate(" ", 17) & "|" & CurBalance.Replicate(" ", 17) & "|"
@@ -227,26 +227,26 @@ Partial Public Class BalSheet
 
                         If CDec(.Item("ALedTotcol", i).Value) > 0 Then
                             If CStr(.Item("apluscol", i).Value) = "Cr" Then
-                                pagecontent += CurBalance.Replicate(" ", 17 - Trim(.Item("ALedTotcol", i).Value).ToString.Length) & .Item("ALedTotcol", i).Value & "|" & CurBalance.Replicate(" ", 17) & "|"
+                                pagecontent += CurBalance.Replicate(" ", 17) & "|" & CurBalance.Replicate(" ", 17 - Trim(.Item("ALedTotcol", i).Value).ToString.Length) & .Item("ALedTotcol", i).Value & "|"
                                 ltotsumcr = ltotsumcr + CDec(.Item("ALedTotcol", i).Value)
 
                             ElseIf CStr(.Item("apluscol", i).Value) = "Dr" Then
-                                pagecontent += CurBalance.Replicate(" ", 17) & "|" & CurBalance.Replicate(" ", 17 - Trim(.Item("ALedTotcol", i).Value).ToString.Length) & .Item("ALedTotcol", i).Value & "|"
+                                pagecontent += CurBalance.Replicate(" ", 17 - Trim(.Item("ALedTotcol", i).Value).ToString.Length) & .Item("ALedTotcol", i).Value & "|" & CurBalance.Replicate(" ", 17) & "|"
                                 ltotsumdr = ltotsumdr + CDec(.Item("ALedTotcol", i).Value)
                             Else
-                                pagecontent = pagecontent & CurBalance.Replicate(" ", 17) & "|"
+                                pagecontent = pagecontent & CurBalance.Replicate(" ", 17) & "|" & CurBalance.Replicate(" ", 17) & "|"
                             End If
                         Else
                             If CDec(.Item("AAmountcol", i).Value) > 0 Then
                                 If CStr(.Item("agrppluscol", i).Value) = "Cr" Then
-                                    pagecontent += CurBalance.Replicate(" ", 17 - Trim(.Item("AAmountcol", i).Value).ToString.Length) & .Item("AAmountcol", i).Value & "|" & CurBalance.Replicate(" ", 17) & "|"
+                                    pagecontent += CurBalance.Replicate(" ", 17) & "|" & CurBalance.Replicate(" ", 17 - Trim(.Item("AAmountcol", i).Value).ToString.Length) & .Item("AAmountcol", i).Value & "|"
                                     aamount = aamount + CDec(.Item("AAmountcol", i).Value)
 
                                 ElseIf CStr(.Item("agrppluscol", i).Value) = "Dr" Then
-                                    pagecontent += CurBalance.Replicate(" ", 17) & "|" & CurBalance.Replicate(" ", 17 - Trim(.Item("AAmountcol", i).Value).ToString.Length) & .Item("AAmountcol", i).Value & "|"
+                                    pagecontent += CurBalance.Replicate(" ", 17 - Trim(.Item("AAmountcol", i).Value).ToString.Length) & .Item("AAmountcol", i).Value & "|" & CurBalance.Replicate(" ", 17) & "|"
                                     agramount = agramount + CDec(.Item("AAmountcol", i).Value)
                                 Else
-                                    pagecontent = pagecontent & CurBalance.Replicate(" ", 17) & "|"
+                                    pagecontent = pagecontent & CurBalance.Replicate(" ", 17) & "|" & CurBalance.Replicate(" ", 17) & "|"
                                 End If
                             Else
                                 pagecontent = pagecontent & CurBalance.Replicate(" ", 17) & "|" & CurBalance.Replicate(" ", 17) & "|"
@@ -291,26 +291,26 @@ Partial Public Class BalSheet
 
                         If CDec(.Item("LLedTotcol", i).Value) > 0 Then
                             If CStr(.Item("lpluscol", i).Value) = "Cr" Then
-                                pagecontent += CurBalance.Replicate(" ", 17 - Trim(.Item("LLedTotcol", i).Value).ToString.Length) & .Item("LLedTotcol", i).Value & "|" & CurBalance.Replicate(" ", 17) & "|"
+                                pagecontent += CurBalance.Replicate(" ", 17) & "|" & CurBalance.Replicate(" ", 17 - Trim(.Item("LLedTotcol", i).Value).ToString.Length) & .Item("LLedTotcol", i).Value & "|"
                                 ltotsumcr = ltotsumcr + CDec(.Item("LLedTotcol", i).Value)
 
                             ElseIf CStr(.Item("lpluscol", i).Value) = "Dr" Then
-                                pagecontent += CurBalance.Replicate(" ", 17) & "|" & CurBalance.Replicate(" ", 17 - Trim(.Item("LLedTotcol", i).Value).ToString.Length) & .Item("LLedTotcol", i).Value & "|"
+                                pagecontent += CurBalance.Replicate(" ", 17 - Trim(.Item("LLedTotcol", i).Value).ToString.Length) & .Item("LLedTotcol", i).Value & "|" & CurBalance.Replicate(" ", 17) & "|"
                                 ltotsumdr = ltotsumdr + CDec(.Item("LLedTotcol", i).Value)
                             Else
-                                pagecontent = pagecontent & CurBalance.Replicate(" ", 17) & "|"
+                                pagecontent = pagecontent & CurBalance.Replicate(" ", 17) & "|" & CurBalance.Replicate(" ", 17) & "|"
                             End If
                         Else
                             If CDec(.Item("LAmountcol", i).Value) > 0 Then
                                 If CStr(.Item("lgrppluscol", i).Value) = "Cr" Then
-                                    pagecontent += CurBalance.Replicate(" ", 17 - Trim(.Item("LAmountcol", i).Value).ToString.Length) & .Item("LAmountcol", i).Value & "|" & CurBalance.Replicate(" ", 17) & "|"
+                                    pagecontent += CurBalance.Replicate(" ", 17) & "|" & CurBalance.Replicate(" ", 17 - Trim(.Item("LAmountcol", i).Value).ToString.Length) & .Item("LAmountcol", i).Value & "|"
                                     lgramount = lgramount + CDec(.Item("LAmountcol", i).Value)
 
                                 ElseIf CStr(.Item("lgrppluscol", i).Value) = "Dr" Then
-                                    pagecontent += CurBalance.Replicate(" ", 17) & "|" & CurBalance.Replicate(" ", 17 - Trim(.Item("LAmountcol", i).Value).ToString.Length) & .Item("LAmountcol", i).Value & "|"
+                                    pagecontent += CurBalance.Replicate(" ", 17 - Trim(.Item("LAmountcol", i).Value).ToString.Length) & .Item("LAmountcol", i).Value & "|" & CurBalance.Replicate(" ", 17) & "|"
                                     Lamount = Lamount + CDec(.Item("LAmountcol", i).Value)
                                 Else
-                                    pagecontent = pagecontent & CurBalance.Replicate(" ", 17) & "|"
+                                    pagecontent = pagecontent & CurBalance.Replicate(" ", 17) & "|" & CurBalance.Replicate(" ", 17) & "|"
                                 End If
                             Else
                                 pagecontent = pagecontent & CurBalance.Replicate(" ", 17) & "|" & CurBalance.Replicate(" ", 17) & "|"
