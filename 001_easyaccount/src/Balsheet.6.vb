@@ -57,6 +57,7 @@ Partial Public Class BalSheet
                         OpBalGrpDr = 0
                         OpBalGrpCr = 0
                         TotBalGrp = 0
+                        SubGroupisDr = (sdr.Item("subgroup") = "Cash on Hand")
 
                         ' SUM without GROUP BY always returns one row. It is NULL when no ledger
                         ' of the group has a Dr opening for the year, and the DBNull tests below
@@ -135,11 +136,11 @@ Partial Public Class BalSheet
                             Dim sdr3 As SqlDataReader
 
                             ' Only transactions of the current accounting year dated on or before
-                            ' ToDate count. The date is written into the SQL text in
-                            ' month/day/year order.
-                            strSqlLed = "SELECT * FROM TransData INNER JOIN LedgerMast ON LedgerMast.LedgerID=Transdata.LedgerID INNER JOIN GrpMast ON GrpMast.GroupID = LedgerMast.GroupID WHERE grpmast.groupid=@GroupID and transdata.date <= '" & Format(ToDate, "MM/dd/yyyy") & "' and transdata.Year =@Year AND LedgerMast.CompID =@CompID"
+                            ' ToDate count. The date is sent as a Date parameter.
+                            strSqlLed = "SELECT * FROM TransData INNER JOIN LedgerMast ON LedgerMast.LedgerID=Transdata.LedgerID INNER JOIN GrpMast ON GrpMast.GroupID = LedgerMast.GroupID WHERE grpmast.groupid=@GroupID and transdata.date <= @ToDate and transdata.Year =@Year AND LedgerMast.CompID =@CompID"
                             TblCmd2 = New SqlCommand(strSqlLed, con)
                             TblCmd2.Parameters.AddWithValue("@GroupID", sdr.Item("groupid"))
+                            TblCmd2.Parameters.AddWithValue("@ToDate", ToDate.Date)
                             TblCmd2.Parameters.AddWithValue("@Year", If(easyaccount.CompSetModule.CurAcYear, ""))
                             TblCmd2.Parameters.AddWithValue("@CompID", GeneralSetting.MyCompanyID)
                             sdr2 = TblCmd2.ExecuteReader
@@ -176,18 +177,21 @@ Partial Public Class BalSheet
                                             End If
                                         Loop
                                     End If
+                                    sdr3.Close()
 
                                 Loop
                                 ' Set only when the group has cash lines up to ToDate. Otherwise
                                 ' TotBalGrp keeps 0 and only opening balances are shown.
                                 TotBalGrp = AmtCr - AmtDr
                             End If
+                            sdr2.Close()
                         Else
                             ' Because of GROUP BY, a group with no transactions up to ToDate
                             ' returns no row at all. HasRows is then False and TotBalGrp keeps the
                             ' 0 set above. Only the first row returned is read.
-                            sqlcmd = New SqlCommand("SELECT SUM(transdata.credit-transdata.debit)BALAMT FROM TransData INNER JOIN LedgerMast ON LedgerMast.LedgerID=Transdata.LedgerID INNER JOIN GrpMast ON GrpMast.GroupID = LedgerMast.GroupID WHERE grpmast.groupid=@GroupID and transdata.date <= '" & Format(ToDate, "MM/dd/yyyy") & "' and transdata.Year =@Year AND LedgerMast.CompID =@CompID GROUP BY GrpMast.SubGroup", con)
+                            sqlcmd = New SqlCommand("SELECT SUM(transdata.credit-transdata.debit)BALAMT FROM TransData INNER JOIN LedgerMast ON LedgerMast.LedgerID=Transdata.LedgerID INNER JOIN GrpMast ON GrpMast.GroupID = LedgerMast.GroupID WHERE grpmast.groupid=@GroupID and transdata.date <= @ToDate and transdata.Year =@Year AND LedgerMast.CompID =@CompID GROUP BY GrpMast.SubGroup", con)
                             sqlcmd.Parameters.AddWithValue("@GroupID", sdr.Item("groupid"))
+                            sqlcmd.Parameters.AddWithValue("@ToDate", ToDate.Date)
                             sqlcmd.Parameters.AddWithValue("@Year", If(easyaccount.CompSetModule.CurAcYear, ""))
                             sqlcmd.Parameters.AddWithValue("@CompID", GeneralSetting.MyCompanyID)
                             SDataR = sqlcmd.ExecuteReader(CommandBehavior.CloseConnection)
@@ -213,9 +217,8 @@ Partial Public Class BalSheet
                                 If sdr.Item("subgroup") = "Cash on Hand" Then
                                     .Item("agrpPlusCol", AddToRow).Value = "Dr"
                                     ' SubGroupisDr is True in every branch for "Cash on Hand" and
-                                    ' False for other groups. It is set only when an amount is
-                                    ' written, so a group whose net is zero leaves the previous
-                                    ' group's value in place for its own ledger rows.
+                                    ' False for other groups. It is also set at the start of each
+                                    ' group, so a group whose net is zero still uses its own value.
                                     SubGroupisDr = True
                                 Else
                                     .Item("agrpPlusCol", AddToRow).Value = "Cr"
@@ -383,9 +386,10 @@ Partial Public Class BalSheet
                                                 Dim LedTrAmtCr As Decimal
                                                 LedTrAmtCr = 0
                                                 LedTrAmount = 0
-                                                SqlLedStr = "SELECT * FROM TransData INNER JOIN LedgerMast ON TransData.LedgerID = LedgerMast.LedgerID INNER JOIN GrpMast ON GrpMast.GroupID = LedgerMast.GroupID WHERE grpmast.groupid=@GroupID and transdata.date <= '" & Format(ToDate, "MM/dd/yyyy") & "' and transdata.Year =@Year AND LedgerMast.CompID =@CompID"
+                                                SqlLedStr = "SELECT * FROM TransData INNER JOIN LedgerMast ON TransData.LedgerID = LedgerMast.LedgerID INNER JOIN GrpMast ON GrpMast.GroupID = LedgerMast.GroupID WHERE grpmast.groupid=@GroupID and transdata.date <= @ToDate and transdata.Year =@Year AND LedgerMast.CompID =@CompID"
                                                 LedTblCmd = New SqlCommand(SqlLedStr, con)
                                                 LedTblCmd.Parameters.AddWithValue("@GroupID", sdrSubGrps.Item("groupid"))
+                                                LedTblCmd.Parameters.AddWithValue("@ToDate", ToDate.Date)
                                                 LedTblCmd.Parameters.AddWithValue("@Year", If(easyaccount.CompSetModule.CurAcYear, ""))
                                                 LedTblCmd.Parameters.AddWithValue("@CompID", GeneralSetting.MyCompanyID)
                                                 LedSDR = LedTblCmd.ExecuteReader
@@ -416,14 +420,17 @@ Partial Public Class BalSheet
                                                                 End If
                                                             Loop
                                                         End If
+                                                        TransGrpsDr2.Close()
                                                     Loop
                                                     ' Set only when the subgroup has lines up to ToDate;
                                                     ' otherwise TotBal2 stays 0.
                                                     TotBal2 = LedTrAmtCr - LedTrAmount
                                                 End If
+                                                LedSDR.Close()
                                             Else
-                                                sqlcmd = New SqlCommand("SELECT SUM(TransData.Credit - TransData.Debit) AS BALAMT FROM TransData INNER JOIN LedgerMast ON TransData.LedgerID = LedgerMast.LedgerID INNER JOIN GrpMast ON GrpMast.GroupID = LedgerMast.GroupID WHERE grpmast.groupid=@GroupID and transdata.date <= '" & Format(ToDate, "MM/dd/yyyy") & "' and transdata.Year =@Year AND LedgerMast.CompID =@CompID GROUP BY GrpMast.SubGroup", con)
+                                                sqlcmd = New SqlCommand("SELECT SUM(TransData.Credit - TransData.Debit) AS BALAMT FROM TransData INNER JOIN LedgerMast ON TransData.LedgerID = LedgerMast.LedgerID INNER JOIN GrpMast ON GrpMast.GroupID = LedgerMast.GroupID WHERE grpmast.groupid=@GroupID and transdata.date <= @ToDate and transdata.Year =@Year AND LedgerMast.CompID =@CompID GROUP BY GrpMast.SubGroup", con)
                                                 sqlcmd.Parameters.AddWithValue("@GroupID", sdrSubGrps.Item("groupid"))
+                                                sqlcmd.Parameters.AddWithValue("@ToDate", ToDate.Date)
                                                 sqlcmd.Parameters.AddWithValue("@Year", If(easyaccount.CompSetModule.CurAcYear, ""))
                                                 sqlcmd.Parameters.AddWithValue("@CompID", GeneralSetting.MyCompanyID)
                                                 SDataR = sqlcmd.ExecuteReader(CommandBehavior.CloseConnection)
@@ -469,7 +476,7 @@ Partial Public Class BalSheet
                                                         .Item("apluscol", AddToRow).Value = "Dr"
                                                     End If
 
-                                                    .Item("aledtotcol", AddToRow).Style.ForeColor = Color.DarkGoldenrod
+                                                    .Item("aledtotcol", AddToRow).Style.ForeColor = Color.Blue
                                                 ElseIf OpBalDr2 > (OpBalCr2 + Math.Abs(TotBal2)) Then
 
                                                     .Item("aledtotcol", AddToRow).Value = FormatNumber(OpBalDr2 - (Math.Abs(TotBal2) + OpBalCr2), 2)
@@ -563,10 +570,11 @@ Partial Public Class BalSheet
                                                             AmtCr2 = 0
                                                             AmtDr2 = 0
 
-                                                            strSqlLed2 = "SELECT * FROM TransData WHERE LedgerID=@LedgerID and transdata.date <= '" & Format(ToDate, "MM/dd/yyyy") & "' and transdata.Year =@Year AND TransData.CompID =@CompID"
+                                                            strSqlLed2 = "SELECT * FROM TransData WHERE LedgerID=@LedgerID and transdata.date <= @ToDate and transdata.Year =@Year AND TransData.CompID =@CompID"
 
                                                             TblCmd = New SqlCommand(strSqlLed2, con)
                                                             TblCmd.Parameters.AddWithValue("@LedgerID", sdrLed2.Item("ledgerid"))
+                                                            TblCmd.Parameters.AddWithValue("@ToDate", ToDate.Date)
                                                             TblCmd.Parameters.AddWithValue("@Year", If(easyaccount.CompSetModule.CurAcYear, ""))
                                                             TblCmd.Parameters.AddWithValue("@CompID", GeneralSetting.MyCompanyID)
                                                             sdrCalc2 = TblCmd.ExecuteReader
@@ -597,16 +605,19 @@ Partial Public Class BalSheet
                                                                             End If
                                                                         Loop
                                                                     End If
+                                                                    sdr3.Close()
 
                                                                 Loop
                                                                 LedTotAmt = AmtCr2 - AmtDr2
                                                             End If
+                                                            sdrCalc2.Close()
                                                         Else
                                                             ' Without GROUP BY this SUM always returns one row,
                                                             ' which is NULL when the ledger has no transactions
                                                             ' up to ToDate; the DBNull test turns that into 0.
-                                                            sqlcmd = New SqlCommand("SELECT SUM(transdata.credit-transdata.debit)BALAMT FROM TransData WHERE LedgerID=@LedgerID and transdata.date <= '" & Format(ToDate, "MM/dd/yyyy") & "' and transdata.Year =@Year AND TransData.CompID =@CompID", con)
+                                                            sqlcmd = New SqlCommand("SELECT SUM(transdata.credit-transdata.debit)BALAMT FROM TransData WHERE LedgerID=@LedgerID and transdata.date <= @ToDate and transdata.Year =@Year AND TransData.CompID =@CompID", con)
                                                             sqlcmd.Parameters.AddWithValue("@LedgerID", sdrLed2.Item("ledgerid"))
+                                                            sqlcmd.Parameters.AddWithValue("@ToDate", ToDate.Date)
                                                             sqlcmd.Parameters.AddWithValue("@Year", If(easyaccount.CompSetModule.CurAcYear, ""))
                                                             sqlcmd.Parameters.AddWithValue("@CompID", GeneralSetting.MyCompanyID)
                                                             sdrCalc2 = sqlcmd.ExecuteReader(CommandBehavior.CloseConnection)
@@ -762,10 +773,11 @@ Partial Public Class BalSheet
                                                     Dim TblCmd As SqlCommand
                                                     AmtCr = 0
                                                     AmtDr = 0
-                                                    strSqlLed2 = "SELECT * FROM TransData WHERE LedgerID=@LedgerID and transdata.date <= '" & Format(ToDate, "MM/dd/yyyy") & "' and transdata.Year =@Year AND TransData.CompID =@CompID"
+                                                    strSqlLed2 = "SELECT * FROM TransData WHERE LedgerID=@LedgerID and transdata.date <= @ToDate and transdata.Year =@Year AND TransData.CompID =@CompID"
 
                                                     TblCmd = New SqlCommand(strSqlLed2, con)
                                                     TblCmd.Parameters.AddWithValue("@LedgerID", sdrLed3.Item("ledgerid"))
+                                                    TblCmd.Parameters.AddWithValue("@ToDate", ToDate.Date)
                                                     TblCmd.Parameters.AddWithValue("@Year", If(easyaccount.CompSetModule.CurAcYear, ""))
                                                     TblCmd.Parameters.AddWithValue("@CompID", GeneralSetting.MyCompanyID)
                                                     sdrCalc = TblCmd.ExecuteReader
@@ -796,13 +808,16 @@ Partial Public Class BalSheet
                                                                     End If
                                                                 Loop
                                                             End If
+                                                            SDR1.Close()
 
                                                         Loop
                                                         LedTotAmt = AmtCr - AmtDr
                                                     End If
+                                                    sdrCalc.Close()
                                                 Else
-                                                    sqlcmd = New SqlCommand("SELECT SUM(transdata.credit-transdata.debit)BALAMT FROM TransData WHERE LedgerID=@LedgerID and transdata.date <= '" & Format(ToDate, "MM/dd/yyyy") & "' and transdata.Year =@Year AND TransData.CompID =@CompID", con)
+                                                    sqlcmd = New SqlCommand("SELECT SUM(transdata.credit-transdata.debit)BALAMT FROM TransData WHERE LedgerID=@LedgerID and transdata.date <= @ToDate and transdata.Year =@Year AND TransData.CompID =@CompID", con)
                                                     sqlcmd.Parameters.AddWithValue("@LedgerID", sdrLed3.Item("ledgerid"))
+                                                    sqlcmd.Parameters.AddWithValue("@ToDate", ToDate.Date)
                                                     sqlcmd.Parameters.AddWithValue("@Year", If(easyaccount.CompSetModule.CurAcYear, ""))
                                                     sqlcmd.Parameters.AddWithValue("@CompID", GeneralSetting.MyCompanyID)
                                                     sdrCalc = sqlcmd.ExecuteReader(CommandBehavior.CloseConnection)
