@@ -19,8 +19,10 @@ Partial Public Class BudgetMast
     End Sub
 
     Private Sub BudgetMast_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' The form is disposed while closing is still being handled, and memory is flushed right
-        ' after.
+        ' The form is disposed once closing has finished, and memory is flushed right after.
+    End Sub
+
+    Private Sub BudgetMast_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Dispose()
         MemoryManagement.FlushMemory()
     End Sub
