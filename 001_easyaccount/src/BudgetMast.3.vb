@@ -27,10 +27,9 @@ Partial Public Class BudgetMast
                 ' a value. The same substitution is repeated for each detail query.
                 cmnd.Parameters.AddWithValue("@year", If(CurAcYear, ""))
                 Dim dr As SqlDataReader
-                ' CloseConnection ties the connection's lifetime to this reader, and the Using
-                ' block also closes it at End Using. Nothing here closes dr before the next
-                ' queries run on con.
-                dr = cmnd.ExecuteReader(CommandBehavior.CloseConnection)
+                ' The Using block closes the connection at End Using. Each reader is closed
+                ' before the next query runs on con.
+                dr = cmnd.ExecuteReader()
 
                 If dr.HasRows Then
                     Dim j As Integer = 0
@@ -55,6 +54,7 @@ Partial Public Class BudgetMast
                             .Item("costcentrescol", j).Value = dr.Item("costcentres")
                             j += 1
                         End While
+                        dr.Close()
                         ' Each grid is cleared before it is filled, so the row index restarts at 0
                         ' to match the rows added with Rows.Add.
                         j = 0
@@ -67,7 +67,7 @@ Partial Public Class BudgetMast
                         cmnd2.Parameters.AddWithValue("@year", If(CurAcYear, ""))
                         cmnd2.Parameters.AddWithValue("@budgetid", BudgetID)
                         Dim dr2 As SqlDataReader
-                        dr2 = cmnd2.ExecuteReader(CommandBehavior.CloseConnection)
+                        dr2 = cmnd2.ExecuteReader()
                         If dr2.HasRows Then
                             While dr2.Read()
                                 With DataGridView2
@@ -85,6 +85,7 @@ Partial Public Class BudgetMast
                                 j += 1
                             End While
                         End If
+                        dr2.Close()
                         j = 0
                         DataGridView1.Rows.Clear()
                         Dim cmnd3 As SqlCommand = New SqlCommand("SELECT * FROM budgetsub WHERE compid=@compid and year=@year and budgetid=@budgetid and type='Groups' ORDER BY slno", con)
@@ -92,7 +93,7 @@ Partial Public Class BudgetMast
                         cmnd3.Parameters.AddWithValue("@year", If(CurAcYear, ""))
                         cmnd3.Parameters.AddWithValue("@budgetid", BudgetID)
                         Dim dr3 As SqlDataReader
-                        dr3 = cmnd3.ExecuteReader(CommandBehavior.CloseConnection)
+                        dr3 = cmnd3.ExecuteReader()
                         If dr3.HasRows Then
                             While dr3.Read()
                                 With DataGridView1
@@ -107,6 +108,7 @@ Partial Public Class BudgetMast
                                 j += 1
                             End While
                         End If
+                        dr3.Close()
                         j = 0
                         DataGridView3.Rows.Clear()
                         Dim cmnd4 As SqlCommand = New SqlCommand("SELECT * FROM budgetsub WHERE compid=@compid and year=@year and budgetid=@budgetid and type='CostCentres' ORDER BY slno", con)
@@ -130,9 +132,9 @@ Partial Public Class BudgetMast
                                 j += 1
                             End While
                         End If
-                        ' DataLoad is left True after loading, so the overlay handlers keep
-                        ' exiting early until something else resets it.
-                        DataLoad = True
+                        ' DataLoad is reset to False after loading, so the overlay handlers
+                        ' respond again.
+                        DataLoad = False
                     End With
                 Else
                     ' When no budget matches, the existing period rows are kept. A row is added
