@@ -234,12 +234,13 @@ Partial Public Class BudgetMast
 
     ''' <summary>
     ''' Accepts the to date only when it is not earlier than the row's from date, so equal dates
-    ''' pass. An empty or non-date value in either makes CDate throw.
+    ''' pass. An empty or non-date to date is refused the same way, while a non-date from date
+    ''' makes CDate throw.
     ''' </summary>
     Private Sub TextEdit12_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit12.KeyDown
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             With DataGridView4
-                If CDate(.Item("fromdatecol", .CurrentRow.Index).Value) > CDate(TextEdit12.Text) Then
+                If Not IsDate(TextEdit12.Text) OrElse CDate(.Item("fromdatecol", .CurrentRow.Index).Value) > CDate(TextEdit12.Text) Then
                     ToolStripStatusLabel1.Text = "Please Type TO DATE..!!"
                     Timer1.Enabled = True
                     XtraMessageBox.Show("Please Type TO DATE..!!", "TO DATE..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -294,6 +295,9 @@ Partial Public Class BudgetMast
     ''' </summary>
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         components.Dispose()
+        Do While Controls.Count > 0
+            Controls(0).Dispose()
+        Loop
         Controls.Clear()
         InitializeComponent()
         ComboBoxEdit1.Focus()
@@ -334,6 +338,11 @@ Partial Public Class BudgetMast
             End If
         End With
         If Exist = False Then
+            With DataGridView1
+                For LineNumber = 0 To .RowCount - 1
+                    .Rows(LineNumber).Visible = False
+                Next
+            End With
             Dim MyConnectionString As String
             MyConnectionString = ConfigurationManager.AppSettings("MyConnectionString")
             Dim MyConnection As SqlConnection
@@ -367,7 +376,7 @@ Partial Public Class BudgetMast
                             ' example, 1234.5 becomes "1,234.50" under en-US settings, so anything
                             ' reading it back has to parse text.
                             .Item("gamountcol", LineNumber).Value = FormatNumber(DR("amount"), 2)
-                            .Item("glinenocol", LineNumber).Value = LineNo
+                            .Item("glinecol", LineNumber).Value = LineNo
                             LineNumber += 1
                         End With
                     Loop
