@@ -41,7 +41,7 @@ Partial Public Class CallRegister
             ' Stops the grid's own Enter/Tab move, so CurrentRow is still the row the user picked.
             e.Handled = True
             With DataGridView3
-                LoadExData(CInt(.Item("callnocol", .CurrentRow.Index).Value))
+                If .CurrentRow IsNot Nothing Then LoadExData(CInt(.Item("callnocol", .CurrentRow.Index).Value))
             End With
             GroupControl7.Visible = False
         End If
