@@ -300,8 +300,9 @@ Partial Public Class CallReport
 
     Private Sub TextEdit3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit3.KeyDown
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
-            ' CDec needs the charge text to parse as a decimal.
-            If CDec(TextEdit3.Text) <= 0 Then
+            ' Charge text that does not parse as a decimal is treated like a zero charge.
+            Dim charge As Decimal
+            If Not Decimal.TryParse(TextEdit3.Text, charge) OrElse charge <= 0 Then
                 ' A zero or negative charge is accepted only when the call type text equals
                 ' "Warrenty Without Charge" exactly, with that spelling. Any other call type
                 ' resets the charge to 0.00 and keeps focus here.
@@ -331,7 +332,8 @@ Partial Public Class CallReport
     ''' </summary>
     Private Sub TextEdit3_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TextEdit3.Validating
         If ComboBoxEdit1.Text <> "Warrenty Without Charge" Then
-            If CDec(TextEdit3.Text) <= 0 Then
+            Dim charge As Decimal
+            If Not Decimal.TryParse(TextEdit3.Text, charge) OrElse charge <= 0 Then
                 e.Cancel = True
                 TextEdit3.Focus()
             End If
