@@ -47,18 +47,18 @@ Partial Public Class CallReport
             If dr.HasRows = True Then
                 Do While dr.Read
                     With DataGridView3
-                        .Rows.Add()
-                        .Item("callnocol", .CurrentRow.Index).Value = dr("callnumber")
+                        Dim rowIdx As Integer = .Rows.Add()
+                        .Item("callnocol", rowIdx).Value = dr("callnumber")
                         ' The grid shows day first, unlike the month-first strings sent to the
                         ' server.
-                        .Item("datecol", .CurrentRow.Index).Value = Format(dr("attendeddate"), "dd/MM/yyyy")
-                        .Item("customernamecol", .CurrentRow.Index).Value = dr("customername")
-                        .Item("complaintcol", .CurrentRow.Index).Value = dr("complaint")
-                        .Item("reportdetailcol", .CurrentRow.Index).Value = dr("reportdetail")
-                        .Item("paymentbycol", .CurrentRow.Index).Value = dr("paymentby")
-                        .Item("callrecdbycol", .CurrentRow.Index).Value = dr("CallReceivedBy")
-                        .Item("calltypecol", .CurrentRow.Index).Value = dr("calltype")
-                        .Item("callidcol", .CurrentRow.Index).Value = dr("callid")
+                        .Item("datecol", rowIdx).Value = Format(dr("attendeddate"), "dd/MM/yyyy")
+                        .Item("customernamecol", rowIdx).Value = dr("customername")
+                        .Item("complaintcol", rowIdx).Value = dr("complaint")
+                        .Item("reportdetailcol", rowIdx).Value = dr("reportdetail")
+                        .Item("paymentbycol", rowIdx).Value = dr("paymentby")
+                        .Item("callrecdbycol", rowIdx).Value = dr("CallReceivedBy")
+                        .Item("calltypecol", rowIdx).Value = dr("calltype")
+                        .Item("callidcol", rowIdx).Value = dr("callid")
                     End With
                     srno = srno + 1
                 Loop
@@ -137,6 +137,7 @@ Err1:
         ' Nothing and there is nothing to roll back. Otherwise all deletes and flags are undone
         ' together.
         If objTrans IsNot Nothing Then objTrans.Rollback()
+        If MyConnection1 IsNot Nothing Then MyConnection1.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
 
     End Sub
@@ -206,16 +207,18 @@ Err1:
                 ' all hold values, or this handler fails with no message.
                 Dim strlns As Integer = CStr(dr("complaint")).Length
                 CallReportStr = CallReportStr & "COMPLAINT DETAILS : " & FT(1, CStr(dr("complaint")), 50) & vbNewLine
-                ' A second complaint line is added only when the complaint is longer than 50
-                ' characters.
+                ' A further complaint line is added for each 50 characters beyond the first 50.
                 If strlns > 50 Then
-                    CallReportStr = CallReportStr & "                   " & FT(1, CStr(dr("complaint")), 50) & vbNewLine
-                ElseIf strlns > 100 Then
-                    CallReportStr = CallReportStr & "                   " & FT(1, CStr(dr("complaint")), 50) & vbNewLine
-                ElseIf strlns > 150 Then
-                    CallReportStr = CallReportStr & "                   " & FT(1, CStr(dr("complaint")), 50) & vbNewLine
-                ElseIf strlns > 200 Then
-                    CallReportStr = CallReportStr & "                   " & FT(1, CStr(dr("complaint")), 50) & vbNewLine
+                    CallReportStr = CallReportStr & "                   " & FT(1, Mid(CStr(dr("complaint")), 51, 50), 50) & vbNewLine
+                End If
+                If strlns > 100 Then
+                    CallReportStr = CallReportStr & "                   " & FT(1, Mid(CStr(dr("complaint")), 101, 50), 50) & vbNewLine
+                End If
+                If strlns > 150 Then
+                    CallReportStr = CallReportStr & "                   " & FT(1, Mid(CStr(dr("complaint")), 151, 50), 50) & vbNewLine
+                End If
+                If strlns > 200 Then
+                    CallReportStr = CallReportStr & "                   " & FT(1, Mid(CStr(dr("complaint")), 201, 50), 50) & vbNewLine
                 End If
                 CallReportStr = CallReportStr & vbNewLine
                 CallReportStr = CallReportStr & vbNewLine
