@@ -141,10 +141,10 @@ Partial Public Class CashBill
                 TextEdit19.Text = CStr(ItemMasterDataGridView.Item("ItemnameCol1", ItemMasterDataGridView.CurrentRow.Index).Value)
                 DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = ItemMasterDataGridView.Item("ItemCodeCol1", ItemMasterDataGridView.CurrentRow.Index).Value
                 DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = ItemMasterDataGridView.Item("ItemnameCol1", ItemMasterDataGridView.CurrentRow.Index).Value
-                ' The first bill row is never checked for duplicates. The check compares columns 0
+                ' Every bill row, the first included, is checked for duplicates. The check compares columns 0
                 ' and 1 by position, so reordering the grid's columns changes what counts as the
                 ' same item.
-                If DataGridView1.CurrentRow.Index > 0 Then
+                If DataGridView1.CurrentRow.Index >= 0 Then
                     For i = 0 To DataGridView1.RowCount - 1
                         If DataGridView1.CurrentRow.Index <> DataGridView1.Item(1, i).RowIndex AndAlso _
                                         DataGridView1.Item(0, i).Value = DataGridView1.Item(0, DataGridView1.CurrentRow.Index).Value AndAlso _
