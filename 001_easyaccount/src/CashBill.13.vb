@@ -406,7 +406,7 @@ Partial Public Class CashBill
             '--if current colmn is AMOUNT--
             If e.ColumnIndex = 2 Then
                 If TextEdit25.Visible = False Then Exit Sub
-                .Item(e.ColumnIndex, e.RowIndex).Value = TextEdit25.Text
+                .Item(e.ColumnIndex, e.RowIndex).Value = IIf(TextEdit25.Text.Trim() = "", "0", TextEdit25.Text)
                 TextEdit25.Visible = False
             End If
         End With
