@@ -45,6 +45,8 @@ Partial Public Class CashBill
             ' The delete right is checked only for unpaid bills.
             If Not GeneralSetting.HaveRight(Me.Name, "RDelete") Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                SaleConnection.Dispose()
+                conto.Dispose()
                 Exit Sub
             End If
 
@@ -109,6 +111,7 @@ Partial Public Class CashBill
         ' Sales data and stock data live on separate connections with separate transactions. The
         ' sales commit runs first, then the stock commit, and the two are not one unit.
         SaleTransaction.Commit()
+        SaleTransaction = Nothing
         StockTransaction.Commit()
         ' Both transactions are set to Nothing right after commit, so an error during cleanup or
         ' the later click does not reach Rollback on a committed transaction.
@@ -129,6 +132,8 @@ Result:
         ' leaves it Nothing.
         If SaleTransaction IsNot Nothing Then SaleTransaction.Rollback()
         If StockTransaction IsNot Nothing Then StockTransaction.Rollback()
+        If SaleConnection IsNot Nothing Then SaleConnection.Dispose()
+        If conto IsNot Nothing Then conto.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
