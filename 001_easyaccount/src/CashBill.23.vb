@@ -89,6 +89,7 @@ Partial Public Class CashBill
     Private Sub ComboBoxEdit12_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit12.SelectedIndexChanged
         Dim objledlist1 As LedList
         ' The items are LedList objects whose ItemData is the ledger id.
+        If ComboBoxEdit12.SelectedIndex < 0 Then Exit Sub
         objledlist1 = ComboBoxEdit12.Properties.Items.Item(ComboBoxEdit12.SelectedIndex)
         AgentLedgerID = objledlist1.ItemData
     End Sub
@@ -108,6 +109,7 @@ Partial Public Class CashBill
     Private Sub ComboBoxEdit17_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit17.SelectedIndexChanged
         Dim objledlist1 As LedList
         ' Same pattern as the agent list, but this fills the commission ledger id.
+        If ComboBoxEdit17.SelectedIndex < 0 Then Exit Sub
         objledlist1 = ComboBoxEdit17.Properties.Items.Item(ComboBoxEdit17.SelectedIndex)
         AgentComLedgerID = objledlist1.ItemData
     End Sub
@@ -151,7 +153,7 @@ Partial Public Class CashBill
             If AgentLedgerID > 0 Then
                 ' A zero or negative amount is turned away. The field is then refilled with
                 ' percentage times Label1 over 100.
-                If TextEdit16.Text <= 0.0 Then
+                If Val(TextEdit16.Text) <= 0.0 Then
                     ToolStripStatusLabel1.Text = "Please Type AGENT COMMISSION AMOUNT..!!"
                     Timer1.Enabled = True
                     XtraMessageBox.Show("Please Type AGENT COMMISSION AMOUNT..!!", "AGENT COMMISSION AMOUNT..?!", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
@@ -172,7 +174,7 @@ Partial Public Class CashBill
             ' Moves the current row down one place. The last row is never moved, and neither is a
             ' grid with one row. Example: row 2 of 5 is removed, then inserted at 3, below the row
             ' that was under it.
-            If .CurrentRow.Index >= 0 And .CurrentRow.Index < .RowCount - 1 And .RowCount > 1 Then
+            If .CurrentRow IsNot Nothing AndAlso (.CurrentRow.Index >= 0 And .CurrentRow.Index < .RowCount - 1 And .RowCount > 1) Then
                 Dim i As Integer = DataGridView2.CurrentCell.RowIndex
                 Dim mRow As DataGridViewRow = Me.DataGridView2.CurrentRow
                 DataGridView2.Rows.Remove(mRow)
@@ -203,7 +205,7 @@ Partial Public Class CashBill
         With DataGridView2
             ' Moves the current row up one place, so row 0 is never moved. Removing first and then
             ' inserting at i - 1 puts the row above its old neighbour.
-            If .CurrentRow.Index >= 1 And .RowCount > 1 Then
+            If .CurrentRow IsNot Nothing AndAlso (.CurrentRow.Index >= 1 And .RowCount > 1) Then
                 Dim i As Integer = DataGridView2.CurrentCell.RowIndex
                 Dim mRow As DataGridViewRow = Me.DataGridView2.CurrentRow
                 DataGridView2.Rows.Remove(mRow)
