@@ -149,7 +149,8 @@ Partial Public Class CashBill
                 Dim dr1, dr2 As SqlDataReader
                 Dim j As Integer
                 Dim cmd1, cmd2 As SqlCommand
-                Dim i, MyStrLen, k As Integer
+                Dim MyStrLen, k As Integer
+                Dim i As Decimal
                 With dr
                     .Read()
                     PStr = PStr & FT(2, "ESTIMATE", 50) & vbCrLf
