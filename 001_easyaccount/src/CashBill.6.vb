@@ -69,7 +69,7 @@ Partial Public Class CashBill
                     PStr &= "SNo.  ITEM NAME                                                    PACKING         MRP CFC   QTY       FREE     RATE  TAX%       AMOUNT" & vbCrLf
                     PStr &= "----------------------------------------------------------------------------------------------------------------------------------------" & vbCrLf
                     ii += 3
-                    Dim TotQty As Integer = 0
+                    Dim TotQty As Decimal = 0
                     Dim ItemCount As Integer = 0
                     Dim dr As SqlDataReader
                     Dim tmpCmd As New SqlCommand("SELECT salesbillDetail.vatper, salesbillDetail.free, salesbillDetail.subunit, salesbillDetail.itemname, itemmaster.itemno, itemmaster.mrp, salesbillDetail.qty, salesbillDetail.qtyunit, salesbillDetail.price, salesbillDetail.amount, itemmaster.manufacturer, itemmaster.localname, salesbilldetail.itemcode, salesbilldetail.description, salesbilldetail.unittype, salesbilldetail.decplace FROM salesbillDetail INNER JOIN itemmaster ON salesbilldetail.itemid=itemmaster.itemid WHERE salesbilldetail.salesbillid=" & ExSalesBillID & " ORDER BY salesbilldetail.slno", cn)
@@ -93,8 +93,8 @@ Partial Public Class CashBill
                                                                             & FT(3, dr("free"), 5) & FT(3, FormatNumber(dr("price"), 2), 9) _
                                             & FT(3, dr("vatper"), 5) & FT(3, FormatNumber(dr("amount"), 2), 12) & vbCrLf
                                 End If
-                                ' TotQty is an Integer, so each fractional quantity is rounded as
-                                ' it is added.
+                                ' TotQty is a Decimal, so each fractional quantity is added
+                                ' exactly.
                                 TotQty += dr.Item("qty")
                                 tmpSLNo += 1
                                 ii += 1
@@ -123,7 +123,7 @@ Partial Public Class CashBill
                         End If
                     End With
                     ' The round-off line is printed only when roff is not zero.
-                    If CDec(.Item("roff")) <> 0 Then PStr &= FT(3, "ROUND OFF", 66) & FT(3, " ", 65) & FT(3, FormatNumber(.Item("roff"), 2), 12) & vbCrLf
+                    If CDec(.Item("roff")) <> 0 Then PStr &= FT(3, "ROUND OFF", 66) & FT(3, " ", 55) & FT(3, FormatNumber(.Item("roff"), 2), 12) & vbCrLf
                     PStr &= "----------------------------------------------------------------------------------------------------------------------------------------" & vbCrLf
                     PStr &= FT(3, " TOTAL AMOUNT", 66) & FT(1, " ", 23) & FT(3, TotQty, 7) & FT(1, " ", 25) & FT(3, FormatNumber(.Item("billamount"), 2), 12) & vbCrLf
                     PStr &= "No of Items : " & ItemCount & vbCrLf
