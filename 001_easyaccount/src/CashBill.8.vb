@@ -67,7 +67,7 @@ Partial Public Class CashBill
                     PStr = PStr & "SNo.  Particulars                                   Qty/Unit     Rate     Amount" & vbCrLf
                     PStr = PStr & "--------------------------------------------------------------------------------" & vbCrLf
                     LineCount = LineCount + 3
-                    Dim tq As Integer = 0
+                    Dim tq As Decimal = 0
                     Dim SalesLine As Integer = 0
                     Dim Cmd2 As New SqlCommand("SELECT salesbillDetail.vatper, salesbillDetail.itemname, salesbillDetail.qty, salesbillDetail.qtyunit, salesbillDetail.price, salesbillDetail.amount, itemmaster.manufacturer, salesbilldetail.itemcode, salesbilldetail.description, salesbilldetail.unittype, salesbilldetail.decplace FROM salesbillDetail INNER JOIN itemmaster ON salesbilldetail.itemid=itemmaster.itemid WHERE salesbilldetail.salesbillid=" & ExSalesBillID & " ORDER BY salesbilldetail.slno", Con1)
                     Dim DR2 As SqlDataReader
