@@ -63,9 +63,8 @@ Partial Public Class CashBill
                 If PartyMastQueryDataGridView.RowCount > 0 Then
                     With PartyMastQueryDataGridView
                         ' Assigning the name raises TextChanged, which refills PartyMastQuery from
-                        ' the new text before the remaining columns of the current row are read
-                        ' here.
-                        TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
+                        ' the new text, so the name is assigned only after the remaining columns
+                        ' of the current row are read here.
                         TextEdit3.Text = .Item("streetcol", .CurrentRow.Index).Value
                         TextEdit4.Text = .Item("areacol", .CurrentRow.Index).Value
                         TextEdit5.Text = .Item("placecol", .CurrentRow.Index).Value
@@ -75,6 +74,7 @@ Partial Public Class CashBill
                         PriceGrp = .Item("pricegroupcol", .CurrentRow.Index).Value
                         CustDisPer = .Item("discountcol", .CurrentRow.Index).Value
                         DisType = .Item("distypecol", .CurrentRow.Index).Value
+                        TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
                         If ComboBoxEdit11.Properties.Items.Count > 1 Then
                             ComboBoxEdit11.Enabled = True
                             ComboBoxEdit11.Focus()
@@ -195,9 +195,8 @@ ERR1:   If Err.Number = 13 Then Resume Next
         On Error GoTo ERR1
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             With PartyMastQueryDataGridView
-                ' Assigning the name raises TextChanged, which refills PartyMastQuery before the
-                ' other columns of this row are read.
-                TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
+                ' Assigning the name raises TextChanged, which refills PartyMastQuery, so the name
+                ' is assigned only after the other columns of this row are read.
                 TextEdit3.Text = .Item("streetcol", .CurrentRow.Index).Value
                 TextEdit4.Text = .Item("areacol", .CurrentRow.Index).Value
                 TextEdit5.Text = .Item("placecol", .CurrentRow.Index).Value
@@ -207,7 +206,13 @@ ERR1:   If Err.Number = 13 Then Resume Next
                 FindCashLedgerID()
                 CustDisPer = .Item("discountcol", .CurrentRow.Index).Value
                 DisType = .Item("distypecol", .CurrentRow.Index).Value
-                ComboBoxEdit11.Focus()
+                TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
+                If ComboBoxEdit11.Properties.Items.Count > 1 Then
+                    ComboBoxEdit11.Enabled = True
+                    ComboBoxEdit11.Focus()
+                Else
+                    ComboBoxEdit8.Focus()
+                End If
                 If CompSetModule.ShowBalOnEntryDate = True Then
                     Dim dic As New Generic.Dictionary(Of Decimal, String)
                     dic = CurBalance.CurLedBalance(CashLedgerID, DateEdit1.DateTime, CompSetModule.CurAcYear)
