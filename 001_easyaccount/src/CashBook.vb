@@ -12,6 +12,11 @@ Public Class CashBook
     Dim LedgerID As Integer = 0
     Dim LedgerName As String = ""
     Dim RowNumber As Integer = 0
+    ' True while LoadDBContent yields to queued UI events; a reload then would rebuild the grid
+    ' underneath it. ChartPending: a load ended while the chart worker was still busy, so the
+    ' chart is drawn again once it is done.
+    Dim IsLoading As Boolean = False
+    Dim ChartPending As Boolean = False
     ''' <summary>
     ''' Returns the Type of the party linked to the ledger, or "" when the ledger has no PartyMast
     ''' row. Only the first row is read, and the Using block closes the connection on return.
@@ -35,14 +40,15 @@ Public Class CashBook
         End Using
     End Function
     ''' <summary>
-    ''' After Enter or Tab on any grid row past row 0, the next activation reloads the grid and
-    ''' reselects that row. Row 0 is the opening row, so choosing it stores 0 and skips the reload.
+    ''' After Enter or Tab on any grid row past row 0, the next activation with no load in
+    ''' progress reloads the grid and reselects that row. Row 0 is the opening row, so choosing it
+    ''' stores 0 and skips the reload.
     ''' Resetting to 0 stops every later activation from reloading again.
     ''' </summary>
     Private Sub CashBook_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Activated
-        If RowNumber > 0 Then
+        If RowNumber > 0 AndAlso Not IsLoading Then
+            ToolStripButton1.PerformClick()
             With TransDataDataGridView
-                ToolStripButton1.PerformClick()
                 .CurrentCell = .Item("datecol", RowNumber)
                 RowNumber = 0
             End With
@@ -121,7 +127,11 @@ Public Class CashBook
     ''' FindLedger keeps them if no cash ledger is found.
     ''' </summary>
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
+        If IsLoading Then Exit Sub
         components.Dispose()
+        Do While Me.Controls.Count > 0
+            Me.Controls(0).Dispose()
+        Loop
         Me.Controls.Clear()
         InitializeComponent()
         Me.Text = GeneralSetting.FText("Cash Book")
@@ -245,11 +255,14 @@ Public Class CashBook
                             End While
                         End If
                     End With
-                    ' DoEvents lets queued UI events run mid-load. That includes handlers that
-                    ' clear or rebuild this grid while the loop is still adding rows.
+                    ' DoEvents lets queued UI events run mid-load. IsLoading makes the reload
+                    ' handlers skip meanwhile, as they would clear or rebuild this grid while
+                    ' the loop is still adding rows.
                     ProgressBarControl1.PerformStep()
                     ProgressBarControl1.Update()
+                    IsLoading = True
                     My.Application.DoEvents()
+                    IsLoading = False
                 End While
             End If
         End Using
@@ -291,9 +304,9 @@ Public Class CashBook
                 End If
             End If
             ' RunWorkerAsync throws InvalidOperationException while the worker is still busy.
-            ' Reloading, or pressing a chart button before the previous chart finishes, raises it.
+            ' A load that ends while it is still busy has its chart drawn once the worker is done.
             ' Argument 1 draws an area chart.
-            BackgroundWorker1.RunWorkerAsync(1)
+            If BackgroundWorker1.IsBusy Then ChartPending = True Else BackgroundWorker1.RunWorkerAsync(1)
         End With
         Return Nothing
     End Function
@@ -384,6 +397,7 @@ Public Class CashBook
             DateEdit1.SelectionLength = 0
         End If
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
+            If IsLoading Then Exit Sub
             If DateEdit1.DateTime > DateEdit2.DateTime Then
                 ToolStripStatusLabel1.Text = "Select Proper FROM - TO Date..!!"
                 Timer1.Enabled = True
@@ -407,6 +421,7 @@ Public Class CashBook
             DateEdit2.SelectionLength = 0
         End If
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
+            If IsLoading Then Exit Sub
             If DateEdit1.DateTime > DateEdit2.DateTime Then
                 ToolStripStatusLabel1.Text = "Select Proper FROM - TO Date..!!"
                 Timer1.Enabled = True
@@ -464,8 +479,8 @@ Public Class CashBook
             For i = 1 To TransDataDataGridView.RowCount - 1
                 If Count = 0 Then Pg += 1 : PrintStr += DayBookHeader(Pg, openrange, TotalCredit) : Count += 10
                 ' todate holds the previous row's date, set at the end of each pass. On the first
-                ' row both are the From date, so no day total comes before it.
-                If i = 1 Then fromdate = DateEdit1.DateTime : todate = DateEdit1.DateTime Else fromdate = .Item(0, i).Value
+                ' row both are that row's date, so no day total comes before it.
+                If i = 1 Then fromdate = .Item(0, i).Value : todate = fromdate Else fromdate = .Item(0, i).Value
                 If fromdate <> todate Then
                     ' At each date change the day total is printed and the two sides are netted,
                     ' so the next day starts from a single balance: 1,000.00 debit and 300.00
@@ -665,9 +680,9 @@ SB:     MsgBox(Err.Number & Err.Description)
         PrData += CurBalance.Replicate(" ", 46) & CurBalance.Replicate("-", 34) & vbCrLf
 
         If DrTot > CrTot Then
-            PrData += CurBalance.Replicate(" ", 28) & "Closing Balance..." & CurBalance.Replicate(" ", 17) & GeneralSetting.FT(3, FormatNumber(DrTot - CrTot, 2), 17) & vbCrLf
+            PrData += CurBalance.Replicate(" ", 28) & "Closing Balance..." & Space(IIf(CompSetModule.UseCrDrInEntries = True, 17, 0)) & GeneralSetting.FT(3, FormatNumber(DrTot - CrTot, 2), 17) & vbCrLf
         ElseIf CrTot > DrTot Then
-            PrData += CurBalance.Replicate(" ", 28) & "Closing Balance..." & GeneralSetting.FT(3, FormatNumber(CrTot - DrTot, 2), 17) & vbCrLf
+            PrData += CurBalance.Replicate(" ", 28) & "Closing Balance..." & Space(IIf(CompSetModule.UseCrDrInEntries = True, 0, 17)) & GeneralSetting.FT(3, FormatNumber(CrTot - DrTot, 2), 17) & vbCrLf
         Else
             PrData += CurBalance.Replicate(" ", 28) & "Closing Balance..." & CurBalance.Replicate(" ", 17) & GeneralSetting.FT(3, FormatNumber(CrTot - DrTot, 2), 17) & vbCrLf
         End If
@@ -927,9 +942,9 @@ SB:     MsgBox(Err.Number & Err.Description)
         ToolStripButton4.PerformClick()
     End Sub
     ''' <summary>
-    ''' Samples 25 points into A1:B25 of a hidden workbook, charts them, and exports a PNG that
-    ''' PictureBox1 then loads. On Error Resume Next skips every failing statement, so errors here
-    ''' never reach RunWorkerCompleted.
+    ''' Samples 25 points into A1:B25 of a hidden workbook, charts them, and exports a PNG whose
+    ''' name goes back in e.Result for PictureBox1. On Error Resume Next skips every failing
+    ''' statement, so errors here never reach RunWorkerCompleted.
     ''' </summary>
     Private Sub LoadExcelChart(ByVal n As Byte, ByVal worker As System.ComponentModel.BackgroundWorker, ByVal e As System.ComponentModel.DoWorkEventArgs)
         On Error Resume Next
@@ -1018,11 +1033,11 @@ SB:     MsgBox(Err.Number & Err.Description)
             newSheet.Cells(22, 2) = FormatNumber(.Item("balancecol", StepValue * 21).Value, 2)
             newSheet.Cells(23, 2) = FormatNumber(.Item("balancecol", StepValue * 22).Value, 2)
             newSheet.Cells(24, 2) = FormatNumber(.Item("balancecol", StepValue * 23).Value, 2)
-            ' The last point is the closing balance from whichever closing label is positive,
-            ' without sign. If neither is positive, B25 stays empty.
-            If CDec(Label3.Text) > 0 Then
+            ' The last point is the closing balance from whichever visible closing label is
+            ' positive, without sign. If neither is, B25 stays empty.
+            If Label3.Visible AndAlso CDec(Label3.Text) > 0 Then
                 newSheet.Cells(25, 2) = FormatNumber(CDec(Label3.Text), 2)
-            ElseIf CDec(Label4.Text) > 0 Then
+            ElseIf Label4.Visible AndAlso CDec(Label4.Text) > 0 Then
                 newSheet.Cells(25, 2) = FormatNumber(CDec(Label4.Text), 2)
             End If
 
@@ -1070,8 +1085,7 @@ SB:     MsgBox(Err.Number & Err.Description)
         XLT.Export(FileToSave)
         XLApp.UserControl = False
         XLApp.Quit()
-        PictureBox1.ImageLocation = FileToSave
-        PictureBox1.SizeMode = PictureBoxSizeMode.Normal
+        e.Result = FileToSave
     End Sub
 
     ''' <summary>
@@ -1105,12 +1119,12 @@ SB:     MsgBox(Err.Number & Err.Description)
 
     Private Sub SimpleButton5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton5.Click
         ' Argument 2 draws a stacked column chart.
-        BackgroundWorker1.RunWorkerAsync(2)
+        If Not BackgroundWorker1.IsBusy Then BackgroundWorker1.RunWorkerAsync(2)
     End Sub
 
     Private Sub SimpleButton6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton6.Click
         ' Argument 3 draws a stacked area chart.
-        BackgroundWorker1.RunWorkerAsync(3)
+        If Not BackgroundWorker1.IsBusy Then BackgroundWorker1.RunWorkerAsync(3)
     End Sub
 
     Private Sub ToolStripMenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem3.Click
@@ -1128,13 +1142,17 @@ SB:     MsgBox(Err.Number & Err.Description)
     End Sub
 
     ''' <summary>
-    ''' Only reports errors. LoadExcelChart swallows its own, so this shows only failures outside
-    ''' it.
+    ''' Reports errors, else shows the chart on the UI thread. LoadExcelChart swallows its own
+    ''' errors, so this shows only failures outside it.
     ''' </summary>
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
         If e.Error IsNot Nothing Then
             MessageBox.Show(e.Error.Message)
+        Else
+            PictureBox1.ImageLocation = CStr(e.Result)
+            PictureBox1.SizeMode = PictureBoxSizeMode.Normal
         End If
+        If ChartPending Then ChartPending = False : BackgroundWorker1.RunWorkerAsync(1)
     End Sub
 
     Private Sub DateEdit2_EditValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DateEdit2.EditValueChanged
