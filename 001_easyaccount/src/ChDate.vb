@@ -24,8 +24,8 @@ Partial Public Class ChDate
 
     Private Sub ChDate_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Limits the picker to CSFromDate through CSToDate.
-        DateEdit1.Properties.MinValue = Format(CSFromDate, CSDateFormat)
-        DateEdit1.Properties.MaxValue = Format(CSToDate, CSDateFormat)
+        DateEdit1.Properties.MinValue = CDate(CSFromDate).Date
+        DateEdit1.Properties.MaxValue = CDate(CSToDate).Date
         DateEdit1.DateTime = CSLastDate
     End Sub
 
