@@ -29,8 +29,8 @@ Partial Public Class ChProSerPrice
                 ToolStripStatusLabel1.Text = "Please Type/Select ITEM CODE..!!"
                 Timer1.Enabled = True
                 XtraMessageBox.Show("Please Type/Select ITEM CODE..!!", "ITEM CODE..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                TextEdit2.Text = ""
-                TextEdit2.Focus()
+                TextEdit4.Text = ""
+                TextEdit4.Focus()
             End If
         End If
     End Sub
@@ -71,7 +71,7 @@ Partial Public Class ChProSerPrice
                 TextEdit2.Visible = False
                 ComboBoxEdit1.Visible = False
                 ComboBoxEdit2.Visible = False
-                ComboBoxEdit2.Visible = False
+                ComboBoxEdit3.Visible = False
                 TextEdit7.Visible = False
                 If RadioGroup1.SelectedIndex = 0 Then
                     For i = 0 To .RowCount - 1
@@ -164,7 +164,7 @@ Partial Public Class ChProSerPrice
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             ' A negative discount resets the editor to 0.00 without writing the cell or moving to
             ' the next row, so the user must confirm again.
-            If Val(TextEdit5.Text) < 0 Then
+            If Val(TextEdit5.Text) < 0 OrElse Not IsNumeric(TextEdit5.Text) Then
                 TextEdit5.Text = "0.00"
             Else
                 TextEdit5.Text = FormatNumber(TextEdit5.Text, 2)
@@ -193,7 +193,7 @@ Partial Public Class ChProSerPrice
                 TextEdit2.Visible = False
                 ComboBoxEdit1.Visible = False
                 ComboBoxEdit2.Visible = False
-                ComboBoxEdit2.Visible = False
+                ComboBoxEdit3.Visible = False
                 TextEdit7.Visible = False
                 If RadioGroup1.SelectedIndex = 3 Then
                     For i = 0 To .RowCount - 1
@@ -210,6 +210,7 @@ Partial Public Class ChProSerPrice
     End Sub
     Private Sub TextEdit20_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit20.KeyDown
         If e.KeyCode = Keys.Enter Then
+            Try
             If FormulaCalcFrom = 1 Then
                 ' The script engine's result is assigned straight to the editor's text. The editor
                 ' is then focused so the user can confirm it with Enter.
@@ -225,6 +226,10 @@ Partial Public Class ChProSerPrice
                 TextEdit1.Text = ScriptControl1.Eval(TextEdit20.Text)
                 TextEdit1.Focus()
             End If
+            Catch ex As Exception
+                MsgBox(ex.Message)
+                Exit Sub
+            End Try
             GroupControl4.Visible = False
             TextEdit20.Visible = False
             TextEdit20.Text = ""
@@ -239,11 +244,11 @@ Partial Public Class ChProSerPrice
         If e.Control = True AndAlso e.KeyCode = Keys.Q Then
             GroupControl4.Visible = True
             TextEdit20.Focus()
-            FormulaCalcFrom = 2
+            FormulaCalcFrom = 3
         ElseIf e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             ' A negative MRP resets the editor to 0.00 and leaves the cell and the current cell
             ' unchanged.
-            If Val(TextEdit7.Text) < 0 Then
+            If Val(TextEdit7.Text) < 0 OrElse Not IsNumeric(TextEdit7.Text) Then
                 TextEdit7.Text = "0.00"
             Else
                 TextEdit7.Text = FormatNumber(TextEdit7.Text, 2)
