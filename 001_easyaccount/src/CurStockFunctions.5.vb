@@ -185,7 +185,7 @@ Partial Module CurStockFunctions
                         If ItemSqlDataReader("unittype") = "Multiple" Then
                             If purkitissuereader("prounit") = ItemSqlDataReader("mainunit") Then
                                 PurDCOutQty = PurDCOutQty + Int(purkitissuereader("proqty"))
-                                PurBillKitReturnQty = PurBillKitReturnQty + DecExtract(purkitissuereader("proqty"), ItemSqlDataReader("decplace"))
+                                PurBillKitReturnQty = PurBillKitReturnQty + DecExtract(purkitissuereader("proqty"), ItemSqlDataReader("decimal"))
                             ElseIf purkitissuereader("prounit") = ItemSqlDataReader("innerunit") Then
                                 PurBillKitReturnQty = PurBillKitReturnQty + Int(purkitissuereader("proqty"))
                             End If
@@ -369,10 +369,10 @@ Partial Module CurStockFunctions
                         MainStock = MainStock - 1
                         Stock = Stock + ItemSqlDataReader("unitnos")
                     End If
-                    ' The result is MainStock plus Stock, rounded to the item's "decimal" places
+                    ' The result is MainStock with Stock in its decimal digits, rounded to the item's "decimal" places
                     ' by FormatNumber. The string FormatNumber returns is converted back to
                     ' Decimal on assignment.
-                    PurChaseFromToStock = FormatNumber(MainStock + Stock, ItemSqlDataReader("decimal"))
+                    PurChaseFromToStock = FormatNumber(MainStock + Stock / 10 ^ ItemSqlDataReader("decimal"), ItemSqlDataReader("decimal"))
                 Else
                     ' Single-unit items return only the whole part of the total, so any fractional
                     ' quantity summed above is dropped.
