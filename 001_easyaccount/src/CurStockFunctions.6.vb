@@ -174,7 +174,7 @@ Partial Module CurStockFunctions
                 If MingleCompStock Then
                     ' Stock used by kit assembly is the item's quantity per kit (KitMaster.Qty)
                     ' times the number of kits produced (ProQty), dated by the production header.
-                    myKitAss1 = "SELECT sum(KitMaster.Qty) as qty, KitMaster.QtyUnit, sum(KitProsub.ProQty) as proqty, KitProsub.ProUnit FROM KitProsub INNER JOIN KitMaster ON KitProsub.itemID = KitMaster.KitID INNER JOIN kitpromain ON kitpromain.proid=kitprosub.proid WHERE kitpromain.date >=@FromDate and kitpromain.date <=@ToDate and KitMaster.itemcode=@ItemCode and KitMaster.itemname=@ItemName AND KitProsub.Year =@Year GROUP BY KitMaster.QtyUnit, KitProsub.ProUnit"
+                    myKitAss1 = "SELECT KitMaster.Qty as qty, KitMaster.QtyUnit, sum(KitProsub.ProQty) as proqty, KitProsub.ProUnit FROM KitProsub INNER JOIN KitMaster ON KitProsub.itemID = KitMaster.KitID INNER JOIN kitpromain ON kitpromain.proid=kitprosub.proid WHERE kitpromain.date >=@FromDate and kitpromain.date <=@ToDate and KitMaster.itemcode=@ItemCode and KitMaster.itemname=@ItemName AND KitProsub.Year =@Year GROUP BY KitMaster.Qty, KitMaster.QtyUnit, KitProsub.ProUnit"
                 Else
                     myKitAss1 = "SELECT KitMaster.Qty, KitMaster.QtyUnit, KitProsub.ProQty, KitProsub.ProUnit FROM KitProsub INNER JOIN KitMaster ON KitProsub.itemID = KitMaster.KitID INNER JOIN kitpromain ON kitpromain.proid=kitprosub.proid WHERE kitpromain.date >=@FromDate and kitpromain.date <=@ToDate and KitMaster.ItemID = " & IID & " AND KitMaster.compid = " & MyCompanyID & " AND KitProsub.Year =@Year"
                 End If
@@ -193,15 +193,15 @@ Partial Module CurStockFunctions
                                 ' Main-unit branch: the whole part times ProQty gives main units,
                                 ' and the DecExtract part times ProQty gives inner units, which
                                 ' are then split into whole main units and a remainder.
-                                KitAssFig = Int(kitAssQtyrd.Item("qty")) * kitAssQtyrd.Item("proQty")
-                                KitAssUnits = DecExtract(kitAssQtyrd.Item("qty"), rd.Item("decimal")) * kitAssQtyrd.Item("proQty")
+                                KitAssFig += Int(kitAssQtyrd.Item("qty")) * kitAssQtyrd.Item("proQty")
+                                KitAssUnits += DecExtract(kitAssQtyrd.Item("qty"), rd.Item("decimal")) * kitAssQtyrd.Item("proQty")
                                 KitAssFig += Int(KitAssUnits / rd.Item("unitnos"))
                                 KitAssUnits = KitAssUnits Mod rd.Item("unitnos")
                             ElseIf kitAssQtyrd.Item("qtyunit") = rd.Item("innerunit") Then
                                 ' Inner-unit branch, for example: 3 inner units per kit with 10
                                 ' kits produced gives 30. With unitnos 12, this adds Int(30/12) =
                                 ' 2 to KitAssFig and leaves KitAssUnits = 30 Mod 12 = 6.
-                                KitAssUnits = kitAssQtyrd.Item("qty") * kitAssQtyrd.Item("proQty")
+                                KitAssUnits += kitAssQtyrd.Item("qty") * kitAssQtyrd.Item("proQty")
                                 KitAssFig += Int(KitAssUnits / rd.Item("unitnos"))
                                 KitAssUnits = KitAssUnits Mod rd.Item("unitnos")
                             End If
@@ -533,7 +533,7 @@ Partial Module CurStockFunctions
                 ' CarryOut 30, CArryIn gains Int(30/12) = 2 and CarryOut becomes 6.
                 If rd.Item("unittype") = "Multiple" Then
                     '_______________________________________START TOTAL figure
-                    CArryIn += Int(CarryOut / rd.Item("unitnos"))
+                    CArryIn += Fix(CarryOut / rd.Item("unitnos"))
 
                     ' In VB, Mod takes the sign of the dividend, so a negative inner total leaves
                     ' a negative remainder here.
@@ -549,7 +549,7 @@ Partial Module CurStockFunctions
 
                     ' FormatNumber returns text rounded to the item's decimal places, and the
                     ' assignment converts it back to Decimal.
-                    result = FormatNumber(CArryIn + CarryOut, rd.Item("decimal"))
+                    result = FormatNumber(CArryIn + CarryOut / 10 ^ rd.Item("decimal"), rd.Item("decimal"))
                 Else
                     ' For a non-"Multiple" item, Int drops any fractional part, rounding down, so
                     ' the result is always a whole number.
