@@ -357,13 +357,13 @@ Partial Module CurStockFunctions
                 ' subtracts 10. The unit check uses KitMaster.QtyUnit, not the production unit.
                 Dim PrvKitQuery As String = ""
                 If MingleCompStock = True Then
-                    PrvKitQuery = "SELECT sum(KitMaster.Qty) as qty, KitMaster.QtyUnit, sum(KitProsub.ProQty) as proqty, KitProsub.ProUnit" _
+                    PrvKitQuery = "SELECT KitMaster.Qty as qty, KitMaster.QtyUnit, sum(KitProsub.ProQty) as proqty, KitProsub.ProUnit" _
                                   & " FROM KitProsub" _
                                   & " INNER JOIN KitMaster ON KitProsub.itemid = KitMaster.KitID" _
                                   & " INNER JOIN kitpromain ON kitprosub.proid=kitpromain.proid" _
                                   & " WHERE kitpromain.date <'" & Format(CurDate, "MM/dd/yyyy") & "' and KitMaster.itemcode=@ItemCode" _
                                   & " AND KitMaster.ItemName = @IName AND KitProsub.Year =@AcYear" _
-                                  & " GROUP BY KitMaster.QtyUnit, KitProsub.ProUnit"
+                                  & " GROUP BY KitMaster.Qty, KitMaster.QtyUnit, KitProsub.ProUnit"
                 Else
                     ' The company branch filters on IID directly. The item row above matched
                     ' itemmaster.itemid = IID, so this is the same item that ProRd!itemid names in
@@ -751,13 +751,13 @@ Partial Module CurStockFunctions
                     ' main 10, inner 30 and unitnos 12 give main 12 and inner 6. unitnos must be
                     ' non-zero, because Decimal division by zero raises an exception here and in
                     ' the kit section.
-                    PrvStock = PrvStock + Int(PrvStockQ / ProRd.Item("unitnos"))
+                    PrvStock = PrvStock + Fix(PrvStockQ / ProRd.Item("unitnos"))
                     PrvStockQ = PrvStockQ Mod ProRd.Item("unitnos")
                     If PrvStockQ < 0 Then
                         PrvStock = PrvStock - 1
                         PrvStockQ = PrvStockQ + ProRd.Item("unitnos")
                     End If
-                    GetStock = FormatNumber(PrvStock + PrvStockQ, ProRd("decimal"))
+                    GetStock = FormatNumber(PrvStock + PrvStockQ / 10 ^ ProRd("decimal"), ProRd("decimal"))
                 Else
                     ' A non-Multiple result keeps only its integer part. Int rounds down, so 4.7
                     ' gives 4 and -2.5 gives -3.
