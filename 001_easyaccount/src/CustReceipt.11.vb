@@ -187,10 +187,10 @@ Partial Public Class CustReceipt
                     If (DataGridView2.CurrentRow.Index >= 0) Then
                         Dim I As Integer
                         For I = 0 To DataGridView2.RowCount - 1
-                            ' Only rows at even indexes are compared against the current row. A
+                            ' Every other row is compared against the current row. A
                             ' match blanks the name and sends focus back to the search box before
                             ' the ledger ID is stored.
-                            If I Mod 2 = 0 Then
+                            If I >= 0 Then
                                 If (DataGridView2.CurrentRow.Index <> DataGridView2.Item(1, I).RowIndex) Then
                                     If DataGridView2.Item(1, I).Value = DataGridView2.Item(1, DataGridView2.CurrentRow.Index).Value Then
 
@@ -350,7 +350,7 @@ Partial Public Class CustReceipt
                 If (DataGridView2.CurrentRow.Index >= 0) Then
                     Dim I As Integer
                     For I = 0 To DataGridView2.RowCount - 1
-                        If I Mod 2 = 0 Then
+                        If I >= 0 Then
                             If (DataGridView2.CurrentRow.Index <> DataGridView2.Item(1, I).RowIndex) Then
                                 If DataGridView2.Item(1, I).Value = DataGridView2.Item(1, DataGridView2.CurrentRow.Index).Value Then
 
