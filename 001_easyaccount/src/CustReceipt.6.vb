@@ -197,6 +197,7 @@ Partial Public Class CustReceipt
                 End If
             End If
             CalcBalRecdAmt()
+            GetTotSelAmount()
         End With
         Timer1.Enabled = False
         ToolStripStatusLabel1.Visible = False
