@@ -23,6 +23,7 @@ Partial Public Class CustReceipt
         End If
 
         Dim Result As MsgBoxResult
+        Dim IsNewReceipt As Boolean = (ReceiptID = 0)
         ' ReceiptRefNo becomes entryrefno on the ledger rows of a new receipt. The receipt number
         ' shown in Label1 is what goes into refno and receiptrefno.
         Dim ReceiptRefNo As Integer = LoadReceiptNo()
@@ -72,6 +73,8 @@ Partial Public Class CustReceipt
             ' New receipts need the RSave right; edits need RModify.
             If HaveRight(Me.Name, "RSave") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                Tr.Rollback()
+                cn.Close()
                 Exit Sub
             End If
 
@@ -165,10 +168,11 @@ Partial Public Class CustReceipt
             If CSLastDate < CDate(Format(DateEdit1.DateTime, CSDateFormat)) Then
                 CSLastDate = CDate(Format(DateEdit1.DateTime, CSDateFormat))
             End If
-            MsgBox("Saved Successfully..!!")
         Else
             If HaveRight(Me.Name, "RModify") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                Tr.Rollback()
+                cn.Close()
                 Exit Sub
             End If
 
@@ -281,13 +285,13 @@ Partial Public Class CustReceipt
             If CSLastDate < CDate(Format(DateEdit1.DateTime, CSDateFormat)) Then
                 CSLastDate = CDate(Format(DateEdit1.DateTime, CSDateFormat))
             End If
-            MsgBox("Saved Successfully..!!")
         End If
 
         ' Nothing is committed until every insert, update and delete above has succeeded. Any
         ' earlier error jumps to Err1 and rolls the whole receipt back.
         Tr.Commit()
         Tr = Nothing
+        MsgBox("Saved Successfully..!!")
         cmd = Nothing
         cn.Close()
         cn.Dispose()
@@ -307,6 +311,8 @@ Err1:
         ' the failure comes before BeginTransaction, Tr is still Nothing and the rollback is
         ' skipped as well.
         If Tr IsNot Nothing Then Tr.Rollback()
+        If Tr IsNot Nothing AndAlso IsNewReceipt Then ReceiptID = 0
+        If cn IsNot Nothing Then cn.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 End Class
