@@ -111,10 +111,10 @@ Partial Public Class CustReceipt
         cmd.CommandText = "DELETE from transdata WHERE entrydirectly='False' and entryrefno=@TransRefNo and vouchertype='Receipt" + "' and compid=@CompID and year=@Year"
         cmd.ExecuteNonQuery()
 
-        MsgBox("DELETED Successfully..!!", MsgBoxStyle.OkOnly)
-
         sqltrans.Commit()
         sqltrans = Nothing
+
+        MsgBox("DELETED Successfully..!!", MsgBoxStyle.OkOnly)
         cmd = Nothing
         conn.Close()
         conn.Dispose()
@@ -126,6 +126,7 @@ errhandle:
         ' The transaction is Nothing when the failure happens before BeginTransaction, so there is
         ' nothing to roll back.
         If sqltrans IsNot Nothing Then sqltrans.Rollback()
+        If conn IsNot Nothing Then conn.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
