@@ -323,6 +323,7 @@ Partial Public Class CustReceipt
 
                     ''''Get Less''''
                     J = 0
+                    DataGridView2.Rows.Clear()
 
                     ' Deductions are the receipt voucher lines not entered directly, from slno 2
                     ' upward in slno order. Lines below slno 2 are not listed.
