@@ -65,16 +65,21 @@ Partial Public Class CustStatement
     Private Sub CheckedListBoxControl1_SelectedValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckedListBoxControl1.SelectedValueChanged
         On Error Resume Next
         ' On Error Resume Next skips any statement that fails, so a failed address, bill or
-        ' balance lookup leaves that display as it was while the later steps still run.
+        ' balance lookup leaves that display blank while the later steps still run.
+        TextBox1.Text = ""
+        LabelControl5.Text = ""
+        If CheckedListBoxControl1.SelectedIndex < 0 Then Exit Sub
         TextBox1.Text = GetCustomerAddress(CheckedListBoxControl1.Items(CheckedListBoxControl1.SelectedIndex).Description, CInt(CheckedListBoxControl1.Items(CheckedListBoxControl1.SelectedIndex).Value))
         Call LoadSinglePartyBills(CInt(CheckedListBoxControl1.Items(CheckedListBoxControl1.SelectedIndex).Value))
         Dim ResultDic As Dictionary(Of Decimal, String) = CurLedBalance(CInt(CheckedListBoxControl1.Items(CheckedListBoxControl1.SelectedIndex).Value), CSToDate, CurAcYear)
         Dim kvp As KeyValuePair(Of Decimal, String)
         ' The label is overwritten on each pass, so only the last entry shows; an empty result
-        ' leaves the previous customer's balance text in place.
-        For Each kvp In ResultDic
-            LabelControl5.Text = Format(kvp.Key, CSGenDecNos) & " " & kvp.Value
-        Next
+        ' leaves the balance text blank.
+        If ResultDic IsNot Nothing Then
+            For Each kvp In ResultDic
+                LabelControl5.Text = Format(kvp.Key, CSGenDecNos) & " " & kvp.Value
+            Next
+        End If
     End Sub
     Private Sub LoadSinglePartyBills(ByVal ExLedgerID As Integer)
         ' Any error shows its number and description; rows filled before the error stay in the
@@ -267,11 +272,11 @@ L0:     MsgBox(Err.Number & " - " & Err.Description)
                     LoadCustomers()
                 End If
             ElseIf RadioGroup1.SelectedIndex = 2 Then
-                If ComboBoxEdit2.Text <> "" Then
+                If ComboBoxEdit1.Text <> "" Then
                     LoadCustomers()
                 End If
             ElseIf RadioGroup1.SelectedIndex = 3 Then
-                If ComboBoxEdit3.Text <> "" Then
+                If ComboBoxEdit2.Text <> "" Then
                     LoadCustomers()
                 End If
             End If
