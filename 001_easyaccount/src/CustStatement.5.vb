@@ -283,7 +283,11 @@ Partial Public Class CustStatement
                         Total3 = 0
                         MyStrData &= DayBookHeader(PgCnt, Total1, Total2, Total3)
                         MyStrData &= vbCrLf
-                        Counter1 += 1
+                        If Counter1 = .RowCount - 2 Then
+                            Exit For
+                        Else
+                            Counter1 += 1
+                        End If
                     Else
                         If Trim(.Item(0, Counter1).Value) <> "" Then        'Bill No
                             MyStrData &= FT(1, Trim(.Item(0, Counter1).Value), 5)
@@ -293,7 +297,7 @@ Partial Public Class CustStatement
                         If Trim(.Item(1, Counter1).Value) <> "" Then            'Bill Date
                             MyStrData &= FT(1, Trim(.Item(1, Counter1).Value), 11)
                         Else
-                            MyStrData &= FT(10)
+                            MyStrData &= FT(11)
                         End If
                         If Trim(.Item(2, Counter1).Value) <> "" Then            'CustomerName
                             MyStrData &= FT(1, Trim(.Item(2, Counter1).Value), 25)
