@@ -78,6 +78,7 @@ Err1:
         If Err.Number = 5 Then Resume Next
         MsgBox(Err.Number & " - " & Err.Description)
         If tran IsNot Nothing Then tran.Rollback()
+        If con IsNot Nothing Then con.Dispose()
         Return Nothing
     End Function
     ''' <summary>
