@@ -82,13 +82,13 @@ Partial Public Class DailyPro
 
     Private Sub LoadData()
         Dim i As Integer
+        Dim con As SqlClient.SqlConnection = Nothing
         Try
             Dim DecPlaces As Decimal
             DecPlaces = 0
             i = 0
             DataGridView1.Rows.Clear()
             DGVLoad = True
-            Dim con As SqlClient.SqlConnection
             Dim cmd As SqlClient.SqlCommand
             Dim dr As SqlClient.SqlDataReader
             Dim constr As String
@@ -145,6 +145,8 @@ Partial Public Class DailyPro
         Catch ex As Exception
             ' Rows read before a failure stay in the grid.
             MsgBox(Err.Number & "- " & Err.Description)
+        Finally
+            If con IsNot Nothing Then con.Dispose()
         End Try
         ' This is reset outside the Try block, so clicks work again even after a load error.
         DGVLoad = False
@@ -189,6 +191,7 @@ Partial Public Class DailyPro
                     ComboBoxEdit1.Properties.Items.Clear()
                     ComboBoxEdit1.Properties.Items.Add(DataGridView1.Item("mainunitcol", DataGridView1.CurrentRow.Index).Value)
                     ComboBoxEdit1.Properties.Items.Add(DataGridView1.Item("innerunitcol", DataGridView1.CurrentRow.Index).Value)
+                    ComboBoxEdit1.Text = .Item(e.ColumnIndex, e.RowIndex).Value
                     ' If the row's item id no longer matches the id it was loaded with, the item
                     ' was changed on this row and the main unit is picked as the default.
                     If CInt(.Item("itemidcol", e.RowIndex).Value) <> CInt(.Item("olditemidcol", e.RowIndex).Value) Then
@@ -196,7 +199,6 @@ Partial Public Class DailyPro
                     Else
                         ComboBoxEdit1.Text = DataGridView1.Item("qtyunitcol", DataGridView1.CurrentRow.Index).Value
                     End If
-                    ComboBoxEdit1.Text = .Item(e.ColumnIndex, e.RowIndex).Value
                     ComboBoxEdit1.SetBounds(.GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False).X + .Left, .GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False).Y + .Top, .CurrentCell.Size.Width, .CurrentCell.Size.Height)
                     ComboBoxEdit1.Visible = True
                     ComboBoxEdit1.Focus()
