@@ -53,7 +53,7 @@ Partial Public Class DailyPro
         RowNo += 1
         With DGV
             For R = 0 To .RowCount - 1
-                For C = 0 To .ColumnCount - 7
+                For C = 0 To .ColumnCount - 8
                     ' Data row R lands on sheet row R + 6, because RowNo is 6 here. Company name
                     ' is on row 1, the heading on row 3 and the column headers on row 5.
                     oSheet.Cells(R + RowNo, C + 1).value = Trim(CStr(DGV.Item(C, R).Value()))
