@@ -68,7 +68,7 @@ Partial Public Class DailyUsage
         Try
             Dim Total As Decimal = 0
             Dim constring As String = ConfigurationManager.AppSettings("MyConnectionString")
-            Dim con As New SqlConnection(constring)
+            Using con As New SqlConnection(constring)
             con.Open()
             Dim sql As String = "SELECT * FROM dailyusage WHERE date=@date and year=@year and compid=@compid order by slno"
             Dim da As New SqlCommand(sql, con)
@@ -127,6 +127,7 @@ Partial Public Class DailyUsage
                 modkey = 1
                 Exit Sub
             End If
+            End Using
         Catch ex As Exception
             MsgBox(Err.Number & "- " & Err.Description)
         End Try
@@ -201,7 +202,7 @@ Partial Public Class DailyUsage
                     If IsSingleStkSystem = False Then
                         LabelControl29.Text = GetCurStock(CInt(DGVItemMaster.Item("itemidcol1", DGVItemMaster.CurrentRow.Index).Value), TextEdit2.Text, CSToDate, False)
                     Else
-                        LabelControl29.Text = SingleStock.GetSingleItemStock(DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value, DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value, False)
+                        LabelControl29.Text = SingleStock.GetSingleItemStock(TextEdit2.Text, DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value, False)
                     End If
 
                     Dim constring As String = ConfigurationManager.AppSettings("MyConnectionString")
