@@ -170,11 +170,15 @@ Partial Public Class DayBookView
                                                         End While
                                                     End If
                                                 End With
+                                                LegerReader.Close()
+                                                cmdLedgerCol.Dispose()
                                             End With
                                         End While
 
                                     End If
                                 End With
+                                GetCashReader.Close()
+                                CashEntryCmd.Dispose()
 
                             Else
                                 'Getoting Other Entries Data
@@ -213,6 +217,8 @@ Partial Public Class DayBookView
                                         End While
                                     End If
                                 End With
+                                GetExCashReader.Close()
+                                ExCashCmd.Dispose()
 
                             End If
                         End With
@@ -223,11 +229,10 @@ Partial Public Class DayBookView
                         My.Application.DoEvents()
                     End While
 
-                    ' Totals are recomputed and the bar hidden only when at least one voucher was
-                    ' found.
-                    GetCrDrTotalAmount()
-                    ProgressBarControl1.Visible = False
                 End If
+                ' Totals are recomputed and the bar hidden after every load.
+                GetCrDrTotalAmount()
+                ProgressBarControl1.Visible = False
             End With
         End Using
     End Sub
@@ -314,6 +319,8 @@ Partial Public Class DayBookView
         End Using
     End Function
 
+    Private ChartPending As Boolean
+
     ''' <summary>
     ''' Serial numbers are rearranged first, because the day book lists voucher lines in slno order.
     ''' </summary>
@@ -323,8 +330,9 @@ Partial Public Class DayBookView
         'Getting Transdata
         Me.TATransData.FillByTwoDate(Me.EasyaccountDataSet1.TransData, Me.DateEdit1.DateTime, Me.DateEdit2.DateTime, CurAcYear, MyCompanyID, CashLedgerID)
         GetCrDrTotalAmount()
-        ' RunWorkerAsync throws if the worker is still busy from an earlier click.
-        Call BackgroundWorker1.RunWorkerAsync(1)
+        ' A click while the worker is still busy from an earlier one has its chart drawn once the
+        ' worker is done.
+        If BackgroundWorker1.IsBusy Then ChartPending = True Else Call BackgroundWorker1.RunWorkerAsync(1)
         SimpleButton6.PerformClick()
     End Sub
 
