@@ -9,14 +9,13 @@ Partial Public Class DayBookView
 
     ''' <summary>
     ''' Builds a 24-bucket debit/credit chart in a hidden Excel workbook, exports it as a PNG and
-    ''' points PictureBox1 at the file. n picks the chart type: 1 stacked area, 2 area, 3 stacked
+    ''' passes the file name back in e.Result for PictureBox1. n picks the chart type: 1 stacked area, 2 area, 3 stacked
     ''' column, any other value area.
     ''' </summary>
     Private Sub LoadExcelChart(ByVal n As Byte, ByVal worker As System.ComponentModel.BackgroundWorker, ByVal e As System.ComponentModel.DoWorkEventArgs)
 
-        ' A failing statement is skipped and the next one runs, so errors here never reach
-        ' RunWorkerCompleted. If Excel or the database fails, the image may be old or missing.
-        On Error Resume Next
+        ' A failure quits Excel and is passed on to RunWorkerCompleted through e.Error.
+        On Error GoTo ChartFailed
         Dim MyExcel As New Excel.Application
         Dim ks As Excel.Workbook
         Dim ts As Excel.Worksheet
@@ -38,15 +37,13 @@ Partial Public Class DayBookView
         ' Covers the header row plus the 24 rows written by the loop, across Date, Dr and Cr. Keep
         ' it in step with the loop bounds.
         r1 = ts.Range("A1", "C25")
-        ' Splits the date span into 24 buckets and rounds the Double result to Int32. For example,
-        ' 30 days gives 1.25 → 1 and 36 days gives 1.5 → 2. Under 12 days it rounds to 0, and
-        ' after the first bucket FromDate then lies past ToDate.
-        Dim davg As Int32 = DateDiff(DateInterval.Day, DateEdit1.DateTime, DateEdit2.DateTime) / 24
+        ' Counts the days in the range, both ends included, so it can be split into 24 buckets.
+        Dim davg As Int32 = DateDiff(DateInterval.Day, DateEdit1.DateTime.Date, DateEdit2.DateTime.Date) + 1
         Dim adt, tdt As Date
         adt = DateEdit1.DateTime
-        ' The first bucket spans davg + 1 days inclusive. Each later bucket starts the day after
-        ' the previous end and spans davg days, e.g. with davg 2: days 0–2, then 3–4.
-        tdt = DateAdd(DateInterval.Day, davg, DateEdit1.DateTime)
+        ' Bucket k ends on day davg * k \ 24 - 1 and each bucket starts the day after the previous
+        ' end, so the last one ends on DateEdit2. A range under 24 days leaves some buckets empty.
+        tdt = DateAdd(DateInterval.Day, davg \ 24 - 1, DateEdit1.DateTime)
         ts.Cells(1, 1) = "Date"
         ts.Cells(1, 2) = "Dr"
         ts.Cells(1, 3) = "Cr"
@@ -78,7 +75,7 @@ Partial Public Class DayBookView
                     End With
                 End With
                 adt = DateAdd(DateInterval.Day, 1, tdt)
-                tdt = DateAdd(DateInterval.Day, davg, tdt)
+                tdt = DateAdd(DateInterval.Day, davg * i \ 24 - 1, DateEdit1.DateTime)
             Next
         End Using
         Dim rnd As New Random
@@ -104,6 +101,8 @@ Partial Public Class DayBookView
         ch.SetSourceData(r1)
         Dim xa As Excel.Axis = ch.Axes(Excel.XlAxisType.xlCategory, Excel.XlAxisGroup.xlPrimary)
         xa.HasMajorGridlines = True
+        ' Title properties raise an error while HasTitle is False; those errors are skipped.
+        On Error Resume Next
         xa.HasTitle = False
         xa.AxisTitle.Text = "Date"
         Dim ya As Excel.Axis = ch.Axes(Excel.XlAxisType.xlValue, Excel.XlAxisGroup.xlPrimary)
@@ -113,6 +112,7 @@ Partial Public Class DayBookView
         ya.AxisTitle.Text = "Cr/Dr Amount"
         ch.HasTitle = False
         ch.ChartTitle.Text = "Cash Flow Chart"
+        On Error GoTo ChartFailed
         ch.HasLegend = True
         ch.Legend.Position = Excel.XlLegendPosition.xlLegendPositionBottom
         ch.Legend.Shadow = True
@@ -124,14 +124,23 @@ Partial Public Class DayBookView
         ch.Export(FName)
         MyExcel.UserControl = False
         MyExcel.Quit()
-        PictureBox1.ImageLocation = FName
-        PictureBox1.SizeMode = PictureBoxSizeMode.Normal
+        e.Result = FName
+        Exit Sub
+ChartFailed:
+        Dim failure As Exception = Err.GetException()
+        If MyExcel IsNot Nothing Then
+            MyExcel.DisplayAlerts = False
+            MyExcel.Quit()
+        End If
+        Throw failure
     End Sub
 
     Private Sub SimpleButton7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton7.Click
-        ' Starting the worker while a previous chart is still being built throws, because a
-        ' BackgroundWorker runs one job at a time.
-        BackgroundWorker1.RunWorkerAsync(3)
+        ' A BackgroundWorker runs one job at a time, so a click while a previous chart is still
+        ' being built is ignored.
+        If Not BackgroundWorker1.IsBusy Then
+            BackgroundWorker1.RunWorkerAsync(3)
+        End If
     End Sub
 
     Private Sub BackgroundWorker1_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
@@ -141,11 +150,14 @@ Partial Public Class DayBookView
 
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
 
-        ' Only exceptions that escape DoWork arrive here; errors inside LoadExcelChart are
-        ' swallowed.
+        ' Errors raised inside LoadExcelChart arrive here through e.Error.
         If e.Error IsNot Nothing Then
             MessageBox.Show(e.Error.Message)
+        Else
+            PictureBox1.ImageLocation = CStr(e.Result)
+            PictureBox1.SizeMode = PictureBoxSizeMode.Normal
         End If
+        If ChartPending Then ChartPending = False : BackgroundWorker1.RunWorkerAsync(1)
     End Sub
 
     Private Sub SimpleButton6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton6.Click
@@ -177,7 +189,9 @@ Partial Public Class DayBookView
     End Sub
 
     Private Sub SimpleButton8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton8.Click
-        BackgroundWorker1.RunWorkerAsync(2)
+        If Not BackgroundWorker1.IsBusy Then
+            BackgroundWorker1.RunWorkerAsync(2)
+        End If
     End Sub
 
     Private Sub ToolStripMenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem4.Click

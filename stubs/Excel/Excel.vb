@@ -165,7 +165,7 @@ Namespace Microsoft.Office.Interop.Excel
             End Get
         End Property
         Public Function ChartObjects(Optional ByVal Index As Object = Nothing) As Object
-            If Index Is Nothing Then Return Charts
+            If Index Is Nothing OrElse TypeOf Index Is System.Reflection.Missing Then Return Charts
             Return Charts.Item(CInt(Index))
         End Function
         ' "B12" gives column 2 (X) and row 12 (Y).
