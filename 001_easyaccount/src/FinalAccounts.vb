@@ -200,6 +200,7 @@ Public Class FinalAccounts
         ' The journal number is read on its own connection before the transaction starts. It is 0
         ' if that read failed.
         Dim JourNo As Integer = LoadJournalNo()
+        If JourNo <= 0 Then Exit Sub
 
         ' Any error from here on jumps to L0, which rolls back whatever this transaction has
         ' written.
@@ -238,6 +239,9 @@ Public Class FinalAccounts
         ' Nothing has been written yet when this check exits.
         If HaveRight(Me.Name, "RSave") = False Then
             MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+            MyTran.Rollback()
+            MyCon.Close()
+            MyCon.Dispose()
             Exit Sub
         End If
 
@@ -315,8 +319,8 @@ Public Class FinalAccounts
             Next
         End With
 
-        MsgBox("SAVED Successfully..!!", MsgBoxStyle.OkOnly, "SAVED..!!")
         MyTran.Commit()
+        MsgBox("SAVED Successfully..!!", MsgBoxStyle.OkOnly, "SAVED..!!")
         MyTran = Nothing
         MyCmd = Nothing
         MyCon.Close()
@@ -327,6 +331,7 @@ Public Class FinalAccounts
 L0:
         ' Rolls back only if a transaction was started before the error.
         If MyTran IsNot Nothing Then MyTran.Rollback()
+        If MyCon IsNot Nothing Then MyCon.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
