@@ -93,6 +93,7 @@ Partial Public Class BalSheet
                 ' On Cancel nothing is written to the chosen path.
                 If SaveFileDialog1.ShowDialog() = DialogResult.OK Then
                     strFilePath = SaveFileDialog1.FileName
+                    File1.Close()
                     File1 = New System.IO.StreamWriter(SaveFileDialog1.FileName)
                     File1.Write(TextBox1.Text)
                 End If
@@ -227,8 +228,9 @@ Partial Public Class BalSheet
             Next
         End With
 
-        ' After the DGV2 loop, i equals DGV2.RowCount, so the block starts at the caption row and
+        ' i is set to the larger grid row count, so the block starts at the caption row and
         ' spans i + 1 rows. With 10 rows that is rows 6 to 16.
+        i = Math.Max(DGV1.RowCount, DGV2.RowCount)
         myrange = xlsheet.Range("A" & srow - 1, "H" & srow - 1).Resize(i + 1)
         myrange.Borders.Weight = Excel.XlBorderWeight.xlThin
         myrange = xlsheet.Range("B" & srow - 1, "D" & srow - 1).Resize(i + 2)
@@ -257,6 +259,7 @@ Partial Public Class BalSheet
                 ' Ledger rows open the ledger and other rows with a group id open the group, both
                 ' from CSFromDate to the chosen date. e.Handled is set only on those paths, so
                 ' Enter and Tab keep their normal grid behaviour elsewhere.
+                If .CurrentRow Is Nothing Then Exit Sub
                 If CBool(.Item("lisledgerrowcol", .CurrentRow.Index).Value) = True Then
                     e.Handled = True
                     ' A ledger row with id 0 still swallows the key but opens nothing.
@@ -282,6 +285,7 @@ Partial Public Class BalSheet
                 Dim lvLedger As easyaccount.LedgerView
                 Dim lvGroup As easyaccount.GroupView
                 ' Same rules as the liabilities grid, using the a-prefixed columns.
+                If .CurrentRow Is Nothing Then Exit Sub
                 If CBool(.Item("aisledgerrowcol", .CurrentRow.Index).Value) = True Then
                     e.Handled = True
                     If CInt(.Item("aledgeridcol", .CurrentRow.Index).Value) > 0 Then
