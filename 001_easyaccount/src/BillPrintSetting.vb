@@ -46,6 +46,7 @@ Partial Public Class BillPrintSetting
                     MyDR2 = MyCommand2.ExecuteReader(CommandBehavior.CloseConnection)
                     If MyDR2.HasRows = True Then
                         GridDataLoad = True
+                        DataGridView1.Rows.Clear()
                         Do While MyDR2.Read()
                             With MyDR2
                                 ' noofline and colwidth repeat on every stored row, because the
@@ -353,7 +354,7 @@ Partial Public Class BillPrintSetting
                     ' The name is written into the cell first, because the duplicate check below
                     ' compares cell values.
                     .Item("colnamecol", .CurrentRow.Index).Value = ComboBoxEdit1.Text
-                    If DataGridView1.CurrentRow.Index > 0 Then
+                    If DataGridView1.CurrentRow.Index >= 0 Then
                         ' Compares against every other row. A match blanks this row's name and
                         ' keeps focus here, so a field name cannot appear twice.
                         For I As Integer = 0 To DataGridView1.RowCount - 1 Step 1
@@ -462,7 +463,7 @@ Partial Public Class BillPrintSetting
         MyCommand2.Transaction = MyTrans
 
         MyCommand2.CommandText = "DELETE FROM salesbillstru WHERE billstruname=@billstruname"
-        MyCommand2.Parameters.AddWithValue("@billstruname", TextEdit1.Text)
+        MyCommand2.Parameters.AddWithValue("@billstruname", Trim(TextEdit1.Text))
         MyCommand2.ExecuteNonQuery()
 
         With DataGridView1
@@ -492,6 +493,7 @@ L0:
         ' MyTrans is Nothing if the failure happened before BeginTransaction, for example while
         ' opening the connection.
         If MyTrans IsNot Nothing Then MyTrans.Rollback()
+        If MyConnection3 IsNot Nothing Then MyConnection3.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
