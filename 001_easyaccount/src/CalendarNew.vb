@@ -78,6 +78,7 @@ Public Class CalendarNew
         Exit Sub
 Merr:
         If sqltran IsNot Nothing Then sqltran.Rollback()
+        If Sqlconn IsNot Nothing Then Sqlconn.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
     Protected Overrides Function ProcessDialogKey(ByVal keyData As System.Windows.Forms.Keys) As Boolean
@@ -174,6 +175,7 @@ Merr:
         ' Rolls back whatever the insert or update did before the error, then shows the error
         ' number and text.
         If sqltran IsNot Nothing Then sqltran.Rollback()
+        If Sqlconn IsNot Nothing Then Sqlconn.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -239,6 +241,8 @@ Merr:
                         End If
                         CheckEdit1.Checked = .Item("activecol", .CurrentRow.Index).Value
                         CalendarID = .Item("calendaridcol", .CurrentRow.Index).Value
+                    Else
+                        CalendarID = 0
                     End If
                 End With
                 Timer1.Enabled = False
