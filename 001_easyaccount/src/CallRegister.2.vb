@@ -32,6 +32,8 @@ Partial Public Class CallRegister
         If CallID = 0 Then
             If HaveRight(Me.Name, "RSave") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                trans.Dispose()
+                sqlConnection1.Dispose()
                 Exit Sub
             End If
             ' OUTPUT INSERTED.CallID returns the generated key as a one-row result, which
@@ -93,6 +95,8 @@ Partial Public Class CallRegister
         Else
             If HaveRight(Me.Name, "RModify") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                trans.Dispose()
+                sqlConnection1.Dispose()
                 Exit Sub
             End If
             ' A call whose report has been submitted cannot be changed.
@@ -100,6 +104,8 @@ Partial Public Class CallRegister
                 ToolStripStatusLabel1.Text = "THIS SERVICE CALL REPORT ALREADY SUBMITTED..! NOT ABLE TO MODIFY/DELETE..!!"
                 Timer1.Enabled = True
                 XtraMessageBox.Show("THIS SERVICE CALL REPORT ALREADY SUBMITTED..! NOT ABLE TO MODIFY/DELETE..!!", "NOT ABLE TO MODIFY/DELETE..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                trans.Dispose()
+                sqlConnection1.Dispose()
                 Exit Sub
             End If
 
@@ -167,6 +173,7 @@ Partial Public Class CallRegister
 ' Rolls back everything run through cmd since BeginTransaction.
 L0:
         If trans IsNot Nothing Then trans.Rollback()
+        If sqlConnection1 IsNot Nothing Then sqlConnection1.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -197,12 +204,16 @@ L0:
         If CallID > 0 Then
             If HaveRight(Me.Name, "RDelete") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                trans.Dispose()
+                sqlConnection1.Dispose()
                 Exit Sub
             End If
             If ReportID > 0 Then
                 ToolStripStatusLabel1.Text = "THIS SERVICE CALL REPORT ALREADY SUBMITTED..! NOT ABLE TO MODIFY/DELETE..!!"
                 Timer1.Enabled = True
                 XtraMessageBox.Show("This SERVICE CALL REPORT ALREADY SUBMITTED..! NOT ABLE TO MODIFY/DELETE..!!", "NOT ABLE TO MODIFY/DELETE..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                trans.Dispose()
+                sqlConnection1.Dispose()
                 Exit Sub
             End If
 
@@ -231,6 +242,7 @@ L0:
         Exit Sub
 L0:
         If trans IsNot Nothing Then trans.Rollback()
+        If sqlConnection1 IsNot Nothing Then sqlConnection1.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -332,10 +344,10 @@ L0:
         If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab) AndAlso PartyMastQueryDataGridView.CurrentRow IsNot Nothing Then
             With PartyMastQueryDataGridView
                 TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
-                TextEdit3.Text = .Item("streetcol", .CurrentRow.Index).Value
-                TextEdit4.Text = .Item("areacol", .CurrentRow.Index).Value
+                TextEdit3.Text = .Item("streetcol", .CurrentRow.Index).Value & ""
+                TextEdit4.Text = .Item("areacol", .CurrentRow.Index).Value & ""
                 TextEdit5.Text = .Item("placecol", .CurrentRow.Index).Value
-                TextEdit6.Text = .Item("pincodecol", .CurrentRow.Index).Value
+                TextEdit6.Text = .Item("pincodecol", .CurrentRow.Index).Value & ""
                 CustomerID = .Item("partyidcol", .CurrentRow.Index).Value
                 LedgerID = .Item("ledgeridcol", .CurrentRow.Index).Value
             End With
