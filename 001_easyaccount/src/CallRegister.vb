@@ -334,13 +334,16 @@ Partial Public Class CallRegister
                     ' While this is True, CellClick and CellEnter exit at once, so adding rows
                     ' does not pop the overlay editors up over the grid.
                     LoadData = True
+                    DataGridView1.Rows.Clear()
                     Dim rowno As Integer = 0
                     Dim dr2 As SqlDataReader
+                    dr.Close()
+                    con.Open()
                     Dim cur2 As New SqlCommand("SELECT * FROM callsub WHERE callid=@callid and compid=@compid and year=@year ORDER BY slno", con)
-                    cur2.Parameters.AddWithValue("@callid", dr("Callid"))
+                    cur2.Parameters.AddWithValue("@callid", CallID)
                     cur2.Parameters.AddWithValue("@compid", MyCompanyID)
                     cur2.Parameters.AddWithValue("@year", If(CurAcYear, String.Empty))
-                    ' The callsub rows are read while dr on the same connection is still open.
+                    ' The callsub rows are read after dr is closed and the connection reopened.
                     dr2 = cur2.ExecuteReader(CommandBehavior.CloseConnection)
                     With dr2
                         If .HasRows Then
@@ -501,10 +504,10 @@ Partial Public Class CallRegister
                     ' Takes the party from the list's current row, including its ledger. This
                     ' replaces any LedgerID loaded from an existing call.
                     TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
-                    TextEdit3.Text = .Item("streetcol", .CurrentRow.Index).Value
-                    TextEdit4.Text = .Item("areacol", .CurrentRow.Index).Value
+                    TextEdit3.Text = .Item("streetcol", .CurrentRow.Index).Value & ""
+                    TextEdit4.Text = .Item("areacol", .CurrentRow.Index).Value & ""
                     TextEdit5.Text = .Item("placecol", .CurrentRow.Index).Value
-                    TextEdit6.Text = .Item("pincodecol", .CurrentRow.Index).Value
+                    TextEdit6.Text = .Item("pincodecol", .CurrentRow.Index).Value & ""
                     CustomerID = .Item("partyidcol", .CurrentRow.Index).Value
                     LedgerID = .Item("ledgeridcol", .CurrentRow.Index).Value
                 End With
