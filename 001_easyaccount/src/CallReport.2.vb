@@ -224,7 +224,6 @@ Partial Public Class CallReport
     If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
       If CallMainDataGridView.RowCount > 0 Then
         With CallMainDataGridView
-          TextEdit7.Text = .Item("callnumbercol1", .CurrentRow.Index).Value
           DateEdit1.DateTime = .Item("datecol1", .CurrentRow.Index).Value
           TextEdit2.Text = .Item("customernamecol1", .CurrentRow.Index).Value
           TextEdit5.Text = .Item("placecol1", .CurrentRow.Index).Value
@@ -237,6 +236,7 @@ Partial Public Class CallReport
           CustomerID = .Item("customeridcol1", .CurrentRow.Index).Value
           CustLedgerID = .Item("ledgeridcol1", .CurrentRow.Index).Value
           EmpID = .Item("empidcol1", .CurrentRow.Index).Value
+          TextEdit7.Text = .Item("callnumbercol1", .CurrentRow.Index).Value
           ' The header fields come from the grid row. The visit details come from CallReport. If
           ' no report row matches, those controls keep their previous values.
           LoadCallReport(ReportID)
