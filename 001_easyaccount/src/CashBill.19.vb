@@ -64,7 +64,7 @@ Partial Public Class CashBill
     Private Sub ComboBoxEdit2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit2.Click
         Try
             Dim MyConnectionString As String = ConfigurationManager.AppSettings("MyConnectionString")
-            Dim MyConnection2 As New SqlConnection(MyConnectionString)
+            Using MyConnection2 As New SqlConnection(MyConnectionString)
             Dim myReader As SqlDataReader
             MyConnection2.Open()
             Dim MySQLQuery As String = "SELECT customername FROM Salesbillmain WHERE year=@year and compid=@compid group by customername"
@@ -83,6 +83,7 @@ Partial Public Class CashBill
                     ComboBoxEdit2.Properties.Items.Add(myReader.Item("customername"))
                 Loop
             End If
+            End Using
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
         End Try
@@ -93,7 +94,7 @@ Partial Public Class CashBill
         If ComboBoxEdit2.Text = "" Then Exit Sub
         Try
             Dim MyConnectionString As String = ConfigurationManager.AppSettings("MyConnectionString")
-            Dim MyConnection2 As New SqlConnection(MyConnectionString)
+            Using MyConnection2 As New SqlConnection(MyConnectionString)
             Dim myReader As SqlDataReader
             MyConnection2.Open()
             Dim MySQLQuery As String = "SELECT Salesbillrefno FROM Salesbillmain WHERE isotherbill=@isotherbill and customername=@customername and year=@year and compid=@compid group by Salesbillrefno"
@@ -111,6 +112,7 @@ Partial Public Class CashBill
                     ComboBoxEdit3.Properties.Items.Add(myReader.Item("Salesbillrefno"))
                 Loop
             End If
+            End Using
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
         End Try
