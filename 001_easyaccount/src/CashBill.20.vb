@@ -37,10 +37,10 @@ Partial Public Class CashBill
             End If
             Dim cmd As New SqlCommand(mySql, myConn)
             cmd.Parameters.AddWithValue("@IsOtherBill", CStr(IsDummyBill))
-            ' Dates go as month/day/year text without the time of day, so both ends of the range
+            ' Dates go as date values without the time of day, so both ends of the range
             ' compare against the start of the chosen days.
-            cmd.Parameters.AddWithValue("@FromDate", Format(DateEdit2.DateTime, "MM/dd/yyyy"))
-            cmd.Parameters.AddWithValue("@ToDate", Format(DateEdit3.DateTime, "MM/dd/yyyy"))
+            cmd.Parameters.AddWithValue("@FromDate", DateEdit2.DateTime.Date)
+            cmd.Parameters.AddWithValue("@ToDate", DateEdit3.DateTime.Date)
             cmd.Parameters.AddWithValue("@Year", CurAcYear)
             cmd.Parameters.AddWithValue("@CompID", MyCompanyID)
             Dim dr As SqlDataReader = cmd.ExecuteReader(CommandBehavior.CloseConnection)
