@@ -9,10 +9,10 @@ Partial Public Class CashBill
                 With DGVPurBillDetailDesc
                     ComboBoxEdit18.Text = .Item("purdesccol", .CurrentRow.Index).Value
                     DataGridView1.Item("descriptioncol", DataGridView1.CurrentRow.Index).Value = ComboBoxEdit18.Text
-                    ' The duplicate check runs only when the current row is not the first row. It
+                    ' The duplicate check runs for every row, the first row included. It
                     ' compares column index 20 of every other bill row with the current row's
                     ' value.
-                    If DataGridView1.CurrentRow.Index > 0 Then
+                    If DataGridView1.CurrentRow.Index >= 0 Then
                         For I As Integer = 0 To DataGridView1.RowCount - 1
                             If DataGridView1.CurrentRow.Index <> DataGridView1(1, I).RowIndex Then
                                 If DataGridView1.Item(20, I).Value = DataGridView1.Item(20, DataGridView1.CurrentRow.Index).Value Then
@@ -239,9 +239,8 @@ Partial Public Class CashBill
             If GeneralSetting.IsSingleStkSystem = True Then
                 MyComm1.Parameters.Clear()
                 MyComm1.Parameters.AddWithValue("@CompName", GeneralSetting.MyCompanyName)
-                MyComm1.Parameters.AddWithValue("@RefNo", ExRefNo)
                 MyComm1.Parameters.AddWithValue("@Year", CurAcYear)
-                MyComm1.CommandText = "DELETE FROM itemtrans WHERE compname=@CompName AND (TransData.Refno = @RefNo) and compid=" & GeneralSetting.MyCompanyID & " and year=@Year and transtype='Sales Bill' and transid=" & SalesBillID
+                MyComm1.CommandText = "DELETE FROM itemtrans WHERE compname=@CompName and compid=" & GeneralSetting.MyCompanyID & " and year=@Year and transtype='Sales Bill' and transid=" & SalesBillID
                 MyComm1.ExecuteNonQuery()
             End If
 
@@ -257,6 +256,7 @@ Partial Public Class CashBill
         ' The main transaction commits before the stock one. Each is committed on its own
         ' connection.
         MyTrans.Commit()
+        MyTrans = Nothing
         MyTrans1.Commit()
         MyTrans = Nothing
         MyComm = Nothing
@@ -271,6 +271,8 @@ Partial Public Class CashBill
 L0:
         If MyTrans IsNot Nothing Then MyTrans.Rollback()
         If MyTrans1 IsNot Nothing Then MyTrans1.Rollback()
+        If MyCon IsNot Nothing Then MyCon.Dispose()
+        If MyCon1 IsNot Nothing Then MyCon1.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
 
     End Sub
