@@ -85,7 +85,7 @@ Partial Public Class CashBill
                     PStr = PStr & StrDup(80, "-") & vbCrLf
                     SalesSubBillLine += 3
 
-                    Dim UnitWiseTotalQty As Int32
+                    Dim UnitWiseTotalQty As Decimal
                     UnitWiseTotalQty = 0
                     Dim NOItems As Int32
                     NOItems = 0
@@ -112,9 +112,9 @@ Partial Public Class CashBill
                                 Else
                                     PStr = PStr & FT(3, (SlNo), 4) & "  " & FT(1, (.Item("itemname") & " " & .Item("description")), 42) & FT(3, FormatNumber(.Item("qty"), 0, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault), 7) & " " & FT(1, .Item("qtyunit"), 4) & FT(3, FormatNumber(.Item("price"), 2, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault), 9) & FT(3, FormatNumber(.Item("amount"), 2, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault), 11) & vbCrLf
                                 End If
-                                ' The sum goes back into an Int32 after each row, so fractional
-                                ' quantities are rounded at every step. For example, 1.5 and then
-                                ' 2.5 give 2 and then 4, rounding half to even.
+                                ' The sum is kept as a Decimal, so fractional quantities add up
+                                ' without rounding. For example, 1.5 and then 2.5 give 1.5 and
+                                ' then 4.
                                 UnitWiseTotalQty = UnitWiseTotalQty + .Item("qty")
                                 SlNo = SlNo + 1
                                 SalesSubBillLine += 1
