@@ -651,7 +651,7 @@ Public Class CashPurLedger
         Dim c As Integer
         With DataGridView1
             If .RowCount > 0 Then
-                For c = 0 To .RowCount - 1
+                For c = 0 To .RowCount - 2
                     ' A negative stored amount counts as 0 here, so a row loaded with a negative
                     ' amount and left at 0 is not rewritten.
                     If .Item("recdamtcol", c).Value <> IIf(.Item("oldrecdamtcol", c).Value < 0, 0, .Item("oldrecdamtcol", c).Value) Then
@@ -706,6 +706,7 @@ Public Class CashPurLedger
 ' this save.
 Tran_Error:
         If myTrans IsNot Nothing Then myTrans.Rollback()
+        If conn IsNot Nothing Then conn.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
