@@ -634,7 +634,7 @@ Public Class CashSalesLedger
         With DataGridView1
             If .RowCount > 0 Then
                 Dim r As Integer
-                For r = 0 To .RowCount - 1
+                For r = 0 To .RowCount - 2
                     If CDec(.Item("recdamtcol", r).Value) <> CDec(.Item("oldrecdamtcol", r).Value) Then
                         ' A positive amount marks the bill received and stores the date and
                         ' remarks. An amount of 0 marks the bill pending again and clears the
@@ -668,6 +668,7 @@ Public Class CashSalesLedger
         Return
 L0:
         If sqlTran IsNot Nothing Then sqlTran.Rollback()
+        If sqlCon IsNot Nothing Then sqlCon.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 #End Region
@@ -781,8 +782,10 @@ L0:
                                 'print bill item details also
                                 If CheckEdit1.Checked = True Then
                                     Dim totalamt As Decimal = 0
-                                    Dim cm As New SqlCommand("SELECT * FROM SalesBillDetail WHERE salesbillid=" & myData.Item("salesbillid") & " ORDER BY slno", conDB)
-                                    Dim myData2 As SqlDataReader = cm.ExecuteReader(CommandBehavior.CloseConnection)
+                                    Using conDtl As New SqlConnection(conStr)
+                                    conDtl.Open()
+                                    Dim cm As New SqlCommand("SELECT * FROM SalesBillDetail WHERE salesbillid=" & myData.Item("salesbillid") & " ORDER BY slno", conDtl)
+                                    Dim myData2 As SqlDataReader = cm.ExecuteReader()
                                     If myData2.HasRows Then
                                         ' On common dot-matrix printers Chr(15) selects condensed
                                         ' print, so the item lines are narrower. The closing star
@@ -798,7 +801,8 @@ L0:
                                             FullPrint = FullPrint + FT(3, FormatNumber((myData2.Item("amount")), 2), 12)
                                             FullPrint = FullPrint + vbCrLf
                                         End While
-                                        Dim cmLed As New SqlCommand("SELECT ledgername, amount FROM salesbillsub WHERE salesbillid=" & myData.Item("salesbillid") & " ORDER BY slno", conDB)
+                                        myData2.Close()
+                                        Dim cmLed As New SqlCommand("SELECT ledgername, amount FROM salesbillsub WHERE salesbillid=" & myData.Item("salesbillid") & " ORDER BY slno", conDtl)
                                         Dim myLed As SqlDataReader = cmLed.ExecuteReader(CommandBehavior.CloseConnection)
                                         If myLed.HasRows Then
                                             While myLed.Read
@@ -809,6 +813,7 @@ L0:
                                         End If
                                         FullPrint = FullPrint + "****************************************************" + Chr(18) + vbCrLf
                                     End If
+                                    End Using
                                 End If
                             End While
                             FullPrint = FullPrint + Replicate(" ", 5) + Replicate("-", 75) + vbCrLf + vbCrLf
