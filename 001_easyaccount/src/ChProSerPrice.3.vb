@@ -357,7 +357,7 @@ Partial Public Class ChProSerPrice
             Exit Sub
         End If
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
-            If Val(TextEdit2.Text) < 0 Then
+            If Val(TextEdit2.Text) < 0 OrElse Not IsNumeric(TextEdit2.Text) Then
                 TextEdit2.Text = "0.00"
                 Exit Sub
             End If
@@ -405,7 +405,7 @@ Partial Public Class ChProSerPrice
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             ' A negative entry is reset to 0.00 and the handler returns without moving. The bad
             ' value is never committed by this key.
-            If Val(TextEdit1.Text) < 0 Then
+            If Val(TextEdit1.Text) < 0 OrElse Not IsNumeric(TextEdit1.Text) Then
                 TextEdit1.Text = "0.00"
                 Exit Sub
             End If
