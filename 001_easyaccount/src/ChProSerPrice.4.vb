@@ -85,6 +85,7 @@ L0:
         ' Trans is still Nothing if the error came before BeginTransaction, for example from
         ' Conn.Open.
         If Trans IsNot Nothing Then Trans.Rollback()
+        If Conn IsNot Nothing Then Conn.Close() : Conn.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
 
     End Sub
@@ -191,8 +192,10 @@ L0:
         R1 = oSheet.Range("A" & rowno - 1, "F" & rowno - 1).Resize(i + 1, )
         R1.Borders.Weight = 2
 
-        ' Columns D to F get two decimals.
-        R1 = oSheet.Range("D" & rowno - 1, "F" & rowno - 1).Resize(i + 2, )
+        ' Columns C and E get two decimals.
+        R1 = oSheet.Range("C" & rowno - 1, "C" & rowno - 1).Resize(i + 2, )
+        R1.NumberFormat = "0.00"
+        R1 = oSheet.Range("E" & rowno - 1, "E" & rowno - 1).Resize(i + 2, )
         R1.NumberFormat = "0.00"
 
         R1 = oSheet.Range("A1", "A1").Resize(, DGV.ColumnCount - 1)
@@ -468,6 +471,7 @@ L0:
         Exit Sub
 L0:
         If Trans IsNot Nothing Then Trans.Rollback()
+        If Conn IsNot Nothing Then Conn.Close() : Conn.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
 
     End Sub
