@@ -99,6 +99,7 @@ Partial Public Class ColSetting
         Exit Sub
 L0:
         If tx IsNot Nothing Then tx.Rollback()
+        If conn IsNot Nothing Then conn.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -123,7 +124,7 @@ L0:
         With CheckedListBoxControl1
             Dim Inx As Integer = .SelectedIndex
             Dim ssl As Object = .SelectedItem
-            If Inx < .Items.Count - 1 Then
+            If Inx >= 0 AndAlso Inx < .Items.Count - 1 Then
                 .Items.RemoveAt(Inx)
                 .Items.Insert(Inx + 1, ssl)
                 .SelectedIndex = Inx + 1
