@@ -62,7 +62,7 @@ Partial Module CurStockFunctions
                                     InnerResult = Rdr("unitnos") - MainVal
                                     Result = Result & "." & InnerResult
                                 Else
-                                    Result = Int(FirstVal) - Int(SecondVal)
+                                    Result = "0." & MainVal
                                 End If
                             ElseIf MainValS > MainValF Then
                                 Dim MainVal As Decimal
@@ -80,7 +80,7 @@ Partial Module CurStockFunctions
                                     InnerResult = Rdr("unitnos") - MainVal
                                     Result = Result & "." & InnerResult
                                 Else
-                                    Result = Int(FirstVal) - Int(SecondVal)
+                                    Result = "-0." & MainVal
                                 End If
                             Else
                                 ' Equal inner parts cancel, so only the main units differ.
@@ -159,10 +159,10 @@ Partial Module CurStockFunctions
                             MainValue = SecondVal
                         End If
                         MainValue = Right(MainValue, CStr(MainValue).Length - InStr(MainValue, "."))
-                        ' Converts the main-unit second quantity to inner units; the first
-                        ' quantity, already in inner units, is taken from it.
+                        ' Converts the main-unit second quantity to inner units and takes it from
+                        ' the first quantity, already in inner units.
                         MainValue = (Int(SecondVal) * Rdr("unitnos")) + MainValue
-                        InnerValue = MainValue - FirstVal
+                        InnerValue = FirstVal - MainValue
 
                         If InnerValue >= Rdr("unitnos") Then
                             Result = Int(InnerValue / Rdr("unitnos"))
@@ -171,6 +171,10 @@ Partial Module CurStockFunctions
                             '--------------------------------
                             InnerResult = InnerValue - (Result * Rdr("unitnos"))
                             Result = Result & "." & InnerResult
+                        ElseIf InnerValue < 0 Then
+                            ' A negative difference keeps its sign in front of "main.inner".
+                            InnerResult = -InnerValue - (Int(-InnerValue / Rdr("unitnos")) * Rdr("unitnos"))
+                            Result = "-" & Int(-InnerValue / Rdr("unitnos")) & "." & InnerResult
                         Else
                             Result = "0." & InnerValue
                         End If
@@ -379,6 +383,7 @@ Partial Module CurStockFunctions
 Err:
         If myTran IsNot Nothing Then myTran.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
+        If myConn IsNot Nothing Then myConn.Dispose()
     End Sub
 
     ''' <summary>
@@ -412,5 +417,6 @@ Err:
 Err:
         If myTran IsNot Nothing Then myTran.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
+        If myConn IsNot Nothing Then myConn.Dispose()
     End Sub
 End Module
