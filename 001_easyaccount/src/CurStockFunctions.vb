@@ -38,6 +38,7 @@ Partial Module CurStockFunctions
 ' Any failure rolls back the update and is shown to the user rather than raised to the caller.
 terror:
         If tran IsNot Nothing Then tran.Rollback()
+        If conn IsNot Nothing Then conn.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
 
     End Sub
@@ -128,6 +129,7 @@ terror:
 
                         Loop
                     End If
+                    sqlDa2.Close()
 
 
                     If sqlDa.Item("unittype") = "Multiple" Then
@@ -136,7 +138,7 @@ terror:
                         ' pieces. For example, opening 5.8 with unitnos 12 and a main-unit return
                         ' of 1.2 gives 4 and 6 pieces, which is written as 4.6.
                         decStockQty = decStockQty + Int(decDamageStock / sqlDa.Item("unitnos"))
-                        decDamageStock = decDamageStock Mod sqlDa.Item("unitnos")
+                        decDamageStock = decDamageStock - Int(decDamageStock / sqlDa.Item("unitnos")) * sqlDa.Item("unitnos")
 
                         ' Builds the "main.pieces" form as a string, which is converted to Decimal
                         ' for the Qty parameter.
@@ -191,6 +193,7 @@ terror:
         Return Nothing
 terror:
         If tran IsNot Nothing Then tran.Rollback()
+        If conn IsNot Nothing Then conn.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
 
     End Function
@@ -228,22 +231,21 @@ terror:
                             Dim decMainSUVal As Decimal = 0
                             Dim decMainPcsVal As Decimal = 0
 
-                            ' Values up to 1 skip Mod, because Int of a value below 1 is 0 and Mod
+                            ' Values below 1 skip Mod, because Int of a value below 1 is 0 and Mod
                             ' 0 would divide by zero.
-                            If FirstVal > 1 Then
+                            If FirstVal >= 1 Then
                                 decMainFUVal = FirstVal Mod Int(FirstVal)
                             Else
                                 decMainFUVal = FirstVal
                             End If
 
-                            If SecondVal > 1 Then
+                            If SecondVal >= 1 Then
                                 decMainSUVal = SecondVal Mod Int(SecondVal)
                             Else
                                 decMainSUVal = SecondVal
                             End If
 
-                            decMainPcsVal = decMainFUVal + decMainSUVal
-                            decMainPcsVal = Right(decMainPcsVal, decMainPcsVal.ToString.Length - InStr(decMainPcsVal, "."))
+                            decMainPcsVal = DecExtract(decMainFUVal, sqlDa.Item("decimal")) + DecExtract(decMainSUVal, sqlDa.Item("decimal"))
 
                             ' The pieces from both values carry into one main unit once they reach
                             ' unitnos. For example, 2.08 + 1.06 with unitnos 10 gives 14 pieces,
@@ -278,7 +280,7 @@ terror:
                         Dim decValAP As Decimal = 0
                         Dim decLowerMainUnit As Decimal = 0
 
-                        If FirstVal > 1 Then
+                        If FirstVal >= 1 Then
                             decValBP = FirstVal Mod Int(FirstVal)
                         Else
                             decValBP = FirstVal
@@ -309,7 +311,7 @@ terror:
                         Dim decValAP As Decimal = 0
                         Dim decLowerMainUnit As Decimal = 0
 
-                        If SecondVal > 1 Then
+                        If SecondVal >= 1 Then
                             decValBP = SecondVal Mod Int(SecondVal)
                         Else
                             decValBP = SecondVal
