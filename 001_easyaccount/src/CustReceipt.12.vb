@@ -107,8 +107,8 @@ Partial Public Class CustReceipt
                         .Item("customernamecol4", i).Value = cmdrowo("customername")
                         .Item("bankcashledgernamecol4", i).Value = cmdrowo("bankcashledgername")
                         .Item("chqddnocol4", i).Value = cmdrowo("chqddno")
-                        ' The cheque date is kept as dd/MM/yyyy text. It is read back through
-                        ' CDate both when editing and when saving.
+                        ' The cheque date is kept as dd/MM/yyyy text. It is read back with that
+                        ' same pattern both when editing and when saving.
                         .Item("chqdddatecol4", i).Value = Format(cmdrowo("chqdddate"), "dd/MM/yyyy")
                         .Item("holdchqcol4", i).Value = cmdrowo("holdchq")
                         ' This hidden copy of the loaded hold flag lets the save step find which
@@ -143,9 +143,9 @@ Partial Public Class CustReceipt
         With DataGridView4
             ' Only column 3 (the cheque date) and column 4 (the hold flag) get an overlay editor.
             ' Clicks on other data cells do nothing.
-            If e.RowIndex >= 0 AndAlso (e.ColumnIndex < 3 Or e.ColumnIndex > 4) Then Exit Sub
+            If e.RowIndex < 0 OrElse (e.ColumnIndex < 3 Or e.ColumnIndex > 4) Then Exit Sub
             If e.ColumnIndex = 3 Then
-                DateEdit7.DateTime = CDate(.Item(e.ColumnIndex, e.RowIndex).Value)
+                DateEdit7.DateTime = DateTime.ParseExact(CStr(.Item(e.ColumnIndex, e.RowIndex).Value), "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture)
                 ' The cell rectangle is relative to the grid. Adding the grid's Left and Top
                 ' places the editor over the cell in the parent container.
                 DateEdit7.SetBounds(.GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False).X + .Left, .GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False).Y + .Top, .CurrentCell.Size.Width, .CurrentCell.Size.Height)
@@ -166,7 +166,7 @@ Partial Public Class CustReceipt
         With DataGridView4
             If e.RowIndex >= 0 AndAlso (e.ColumnIndex < 3 Or e.ColumnIndex > 4) Then Exit Sub
             If e.ColumnIndex = 3 Then
-                DateEdit7.DateTime = CDate(.Item(e.ColumnIndex, e.RowIndex).Value)
+                DateEdit7.DateTime = DateTime.ParseExact(CStr(.Item(e.ColumnIndex, e.RowIndex).Value), "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture)
                 DateEdit7.SetBounds(.GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False).X + .Left, .GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False).Y + .Top, .CurrentCell.Size.Width, .CurrentCell.Size.Height)
                 DateEdit7.Visible = True
                 DateEdit7.Focus()
@@ -265,11 +265,11 @@ Partial Public Class CustReceipt
                             cmd.ExecuteNonQuery()
                         ElseIf CBool(.Item("holdchqcol4", i).Value) = False Then
                             ' The debit uses the grid's amount and edited cheque date. The
-                            ' dd/MM/yyyy text goes through CDate and is sent as MM/dd/yyyy. The
+                            ' dd/MM/yyyy text is parsed with that pattern and sent as MM/dd/yyyy. The
                             ' entry is inserted as not entered directly, with slno 1.
                             cmd.CommandText = "INSERT INTO [dbo].[transdata] ([entryrefno], [date], [DrCr], [ledgername], [debit], " & _
                                 "[credit], [ledgerid],  [compid], [entrydirectly], [year], [slno], [narration], [taxtype], [taxper], " & _
-                                "[vouchertype], [vouchername], [refno], [isselected], [selid], [selvtype], [partamt]) VALUES(" & CInt(.Item("entryrefnocol4", i).Value) & ", '" & Format(CDate(.Item("chqdddatecol4", i).Value), "MM/dd/yyyy") & "', 'Dr', " & _
+                                "[vouchertype], [vouchername], [refno], [isselected], [selid], [selvtype], [partamt]) VALUES(" & CInt(.Item("entryrefnocol4", i).Value) & ", '" & Format(DateTime.ParseExact(CStr(.Item("chqdddatecol4", i).Value), "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture), "MM/dd/yyyy") & "', 'Dr', " & _
                                 "@ledgername, " & CDec(.Item("amountcol4", i).Value) & ", '0', " & _
                                 CInt(.Item("bankcashledgeridcol4", i).Value) & ", " & GeneralSetting.MyCompanyID & ", 'False', '" & CompSetModule.CurAcYear & "', '1', " & _
                                 "@narration, '', '0', 'Receipt', 'Receipt', " & CInt(.Item("receiptrefnocol4", i).Value) & ", 'False', '0', '', '0');"
@@ -291,11 +291,11 @@ Partial Public Class CustReceipt
                         End If
                     End If
                 Next
-                MsgBox("Saved Successfully..!!")
             End If
         End With
 
         tran.Commit()
+        If DataGridView4.RowCount > 0 Then MsgBox("Saved Successfully..!!")
         tran = Nothing
         cmd = Nothing
         con.Close()
@@ -304,6 +304,7 @@ Partial Public Class CustReceipt
         Exit Sub
 PROC_ERR:
         If tran IsNot Nothing Then tran.Rollback()
+        If con IsNot Nothing Then con.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
