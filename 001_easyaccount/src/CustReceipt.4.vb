@@ -88,7 +88,6 @@ Partial Public Class CustReceipt
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             If Me.PartyMastQueryDataGridView.RowCount > 0 Then
                 With PartyMastQueryDataGridView
-                    TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
                     TextEdit3.Text = .Item("streetcol", .CurrentRow.Index).Value
                     TextEdit4.Text = .Item("areacol", .CurrentRow.Index).Value
                     TextEdit5.Text = .Item("placecol", .CurrentRow.Index).Value
@@ -96,6 +95,7 @@ Partial Public Class CustReceipt
                     CustomerID = .Item("partyidcol", .CurrentRow.Index).Value
                     ' LedgerID has to be set here because the balance lookup below reads it.
                     LedgerID = .Item("ledgeridcol", .CurrentRow.Index).Value
+                    TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
                     LoadingBills()
                     ComboBoxEdit5.Focus()
                     ' The balance is shown either as of the receipt date or as of the company's
@@ -188,13 +188,13 @@ ErrHandler:
     Private Sub PartyMastQueryDataGridView_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles PartyMastQueryDataGridView.KeyDown
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             With PartyMastQueryDataGridView
-                TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
                 TextEdit3.Text = .Item("streetcol", .CurrentRow.Index).Value
                 TextEdit4.Text = .Item("areacol", .CurrentRow.Index).Value
                 TextEdit5.Text = .Item("placecol", .CurrentRow.Index).Value
                 TextEdit6.Text = .Item("pincodecol", .CurrentRow.Index).Value
                 CustomerID = .Item("partyidcol", .CurrentRow.Index).Value
                 LedgerID = .Item("ledgeridcol", .CurrentRow.Index).Value
+                TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
                 LoadingBills()
                 ComboBoxEdit5.Focus()
                 If CompSetModule.ShowBalOnEntryDate = True Then
@@ -288,8 +288,17 @@ ErrHandler:
 
     Private Sub ComboBoxEdit8_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit8.GotFocus
         ' The ledger list is cleared and reloaded every time the box gets focus, so the selection
-        ' always falls back to the first ledger by name.
+        ' falls back to the first ledger by name, except that an existing receipt keeps its ledger.
+        Dim savedLedgerID = BankCashLedgerID
         FindCashBankLedgers()
+        If ReceiptID > 0 Then
+            For i As Integer = 0 To ComboBoxEdit8.Properties.Items.Count - 1
+                If CType(ComboBoxEdit8.Properties.Items.Item(i), LedList).ItemData() = savedLedgerID Then
+                    ComboBoxEdit8.SelectedIndex = i
+                    Exit For
+                End If
+            Next
+        End If
         ComboBoxEdit8.ShowPopup()
     End Sub
 
@@ -371,7 +380,7 @@ ErrHandler:
                 ' The amount is formatted to two decimals using the regional grouping settings,
                 ' for example "1500" becomes "1,500.00". This happens before CalcBalRecdAmt reads
                 ' it.
-                TextEdit7.Text = FormatNumber(TextEdit7.Text, 2, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
+                TextEdit7.Text = FormatNumber(If(IsNumeric(TextEdit7.Text), TextEdit7.Text, CStr(Val(TextEdit7.Text))), 2, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
                 CalcBalRecdAmt()
                 ComboBoxEdit2.Focus()
                 Timer1.Enabled = False
