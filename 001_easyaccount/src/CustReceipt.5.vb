@@ -84,7 +84,7 @@ Partial Public Class CustReceipt
                         .Item("salesdatecol", I).Value = Format(drd.Item("salesdate"), CSDateFormat)
                         .Item("billamountcol", I).Value = Format(drd.Item("billamount"), CSGenDecNos)
                         'Get Already Entered Sales Return Amount
-                        .Item("partamtcol", I).Value = Format(GetSalesReturnAmount(drd.Item("salesbillid")) + GetReceivedPartAmt(drd.Item("salesbillid")), CSGenDecNos)
+                        .Item("partamtcol", I).Value = Format(If(CStr(drd.Item("vtype")) = "Sales", GetSalesReturnAmount(drd.Item("salesbillid")), 0D) + GetReceivedPartAmt(drd.Item("salesbillid"), CStr(drd.Item("vtype"))), CSGenDecNos)
                         .Item("balamtcol", I).Value = Format(CDec(.Item("billamountcol", I).Value) - CDec(.Item("partamtcol", I).Value), CSGenDecNos)
                         BillBalAmt += CDec(.Item("balamtcol", I).Value)
                         .Item("salesmannamecol", I).Value = drd.Item("salesmanname")
@@ -128,15 +128,16 @@ Partial Public Class CustReceipt
         End Using
         Return RAmt
     End Function
-    Private Function GetReceivedPartAmt(ByVal ExSalesBillID As Integer) As Decimal
+    Private Function GetReceivedPartAmt(ByVal ExSalesBillID As Integer, ByVal ExVType As String) As Decimal
         Dim ConstrString As String = ConfigurationManager.AppSettings("MyConnectionString")
         Dim RAmt As Decimal
         Using vcn As New SqlConnection(constrstring)
             vcn.Open()
-            ' Adds up receipts for this bill id across all receipts. The result is 0 when there
-            ' are none.
-            Dim cmd As New SqlCommand("SELECT sum(recdamt) as RAmt FROM CustReceiptSub WHERE salesbillid=@salesbillid", vcn)
+            ' Adds up receipts for this bill id and bill type across all receipts. The result is 0
+            ' when there are none.
+            Dim cmd As New SqlCommand("SELECT sum(recdamt) as RAmt FROM CustReceiptSub WHERE salesbillid=@salesbillid and vtype=@vtype", vcn)
             cmd.Parameters.AddWithValue("@salesbillid", ExSalesBillID)
+            cmd.Parameters.AddWithValue("@vtype", ExVType)
             Dim drd As SqlDataReader = cmd.ExecuteReader(CommandBehavior.CloseConnection)
             With drd
                 If .HasRows Then
@@ -197,15 +198,16 @@ Partial Public Class CustReceipt
         End Using
         Return RAmt
     End Function
-    Private Function GetReceivedCurrentPartAmt(ByVal ExSalesBillID As Integer, ByVal ExReceiptID As Integer) As Decimal
+    Private Function GetReceivedCurrentPartAmt(ByVal ExSalesBillID As Integer, ByVal ExReceiptID As Integer, ByVal ExVType As String) As Decimal
         Dim ConstrString As String = ConfigurationManager.AppSettings("MyConnectionString")
         Dim RAmt As Decimal
         Using vcn As New SqlConnection(constrstring)
             vcn.Open()
-            ' Amount received against one bill within one receipt only.
-            Dim cmd As New SqlCommand("SELECT sum(recdamt) as RAmt FROM CustReceiptSub WHERE receiptid=@receiptid and salesbillid=@salesbillid", vcn)
+            ' Amount received against one bill of this type within one receipt only.
+            Dim cmd As New SqlCommand("SELECT sum(recdamt) as RAmt FROM CustReceiptSub WHERE receiptid=@receiptid and salesbillid=@salesbillid and vtype=@vtype", vcn)
             cmd.Parameters.AddWithValue("@receiptid", ExReceiptID)
             cmd.Parameters.AddWithValue("@salesbillid", ExSalesBillID)
+            cmd.Parameters.AddWithValue("@vtype", ExVType)
             Dim drd As SqlDataReader = cmd.ExecuteReader(CommandBehavior.CloseConnection)
             With drd
                 If .HasRows Then
@@ -254,6 +256,7 @@ Partial Public Class CustReceipt
         Exit Sub
 SaveErr:
         If trns IsNot Nothing Then trns.Rollback()
+        If vcn IsNot Nothing Then vcn.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 

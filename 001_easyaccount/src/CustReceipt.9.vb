@@ -241,12 +241,12 @@ Partial Public Class CustReceipt
                                     .Item("ispaymentrecdcol", J).Value = RS1!ispaymentrecd
                                     .Item("salesbillidcol", J).Value = RS1!salesbillid
                                     .Item("salesmanidcol", J).Value = RS1!salesmanempid
-                                    .Item("curamountcol", J).Value = GetReceivedCurrentPartAmt(RS1!salesbillid, ReceiptID)
+                                    .Item("curamountcol", J).Value = GetReceivedCurrentPartAmt(RS1!salesbillid, ReceiptID, CStr(RS1!vtype))
                                     ' Example: bill 5000, returns 500, 3000 received in total with
                                     ' 1000 of it by this receipt. curamount is 1000, part is 500 +
                                     ' 3000 - 1000 = 2500, and balance is 5000 - 2500 - 1000 =
                                     ' 1500.
-                                    .Item("partamtcol", J).Value = Format(GetSalesReturnAmount(RS1!salesbillid) + GetReceivedPartAmt(RS1!salesbillid) - CDec(.Item("curamountcol", J).Value), CSGenDecNos)
+                                    .Item("partamtcol", J).Value = Format(If(CStr(RS1!vtype) = "Sales", GetSalesReturnAmount(RS1!salesbillid), 0D) + GetReceivedPartAmt(RS1!salesbillid, CStr(RS1!vtype)) - CDec(.Item("curamountcol", J).Value), CSGenDecNos)
                                     .Item("balamtcol", J).Value = Format(CDec(.Item("billamountcol", J).Value) - CDec(.Item("partamtcol", J).Value) - CDec(.Item("curamountcol", J).Value), CSGenDecNos)
                                     .Item("isdirectcol", J).Value = RS1!entrydirectly
                                     .Item("vtypecol", J).Value = RS1!vtype
@@ -306,8 +306,8 @@ Partial Public Class CustReceipt
                                     .Item("salesmanidcol", J).Value = RS2!salesmanempid
                                     ' An open bill can still show an amount from this receipt when
                                     ' it was part-paid by it.
-                                    .Item("curamountcol", J).Value = GetReceivedCurrentPartAmt(RS2!salesbillid, ReceiptID)
-                                    .Item("partamtcol", J).Value = Format(GetSalesReturnAmount(RS2!salesbillid) + GetReceivedPartAmt(RS2!salesbillid) - CDec(.Item("curamountcol", J).Value), CSGenDecNos)
+                                    .Item("curamountcol", J).Value = GetReceivedCurrentPartAmt(RS2!salesbillid, ReceiptID, CStr(RS2!vtype))
+                                    .Item("partamtcol", J).Value = Format(If(CStr(RS2!vtype) = "Sales", GetSalesReturnAmount(RS2!salesbillid), 0D) + GetReceivedPartAmt(RS2!salesbillid, CStr(RS2!vtype)) - CDec(.Item("curamountcol", J).Value), CSGenDecNos)
                                     .Item("balamtcol", J).Value = Format(CDec(.Item("billamountcol", J).Value) - CDec(.Item("partamtcol", J).Value) - CDec(.Item("curamountcol", J).Value), CSGenDecNos)
                                     .Item("isdirectcol", J).Value = RS2!entrydirectly
                                     SubTotal = SubTotal + CDec(.Item("balamtcol", J).Value)
