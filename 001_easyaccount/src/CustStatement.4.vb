@@ -27,9 +27,15 @@ Partial Public Class CustStatement
                     thisConnection.Open()
 
                     ' Only unpaid credit bills of this company and ledger are listed, ordered by
-                    ' date and bill number. Subtotal breaks follow that order, so they are not
-                    ' grouped by line or agent first.
-                    Dim CmdString As String = "SELECT SalesBillMain.SalesBillRefNo, SalesBillMain.CustomerName, SalesBillMain.SalesDate, SalesBillMain.BillAmount, SalesBillMain.SalesBillID, SalesBillMain.AgentID, SalesBillMain.Agent, partymast.line FROM SalesBillMain INNER JOIN partymast ON SalesBillMain.CustomerID = PartyMast.PartyID WHERE SalesBillMain.creditcash='Credit Bill' and SalesBillMain.isotherbill='False' and SalesBillMain.CompID = @CompID  AND SalesBillMain.IsPaymentRecd = 'False' AND SalesBillMain.LedgerID = @LedgerID ORDER BY SalesBillMain.SalesDate, SalesBillMain.SalesBillrefno"
+                    ' date and bill number. In line-wise or agent-wise mode they are grouped by
+                    ' line or agent first, so subtotal breaks follow the groups.
+                    Dim GroupOrder As String = ""
+                    If RadioGroup1.SelectedIndex = 1 Or RadioGroup1.SelectedIndex = 2 Then
+                        GroupOrder = "partymast.line, "
+                    ElseIf RadioGroup1.SelectedIndex = 4 Or RadioGroup1.SelectedIndex = 5 Then
+                        GroupOrder = "SalesBillMain.Agent, "
+                    End If
+                    Dim CmdString As String = "SELECT SalesBillMain.SalesBillRefNo, SalesBillMain.CustomerName, SalesBillMain.SalesDate, SalesBillMain.BillAmount, SalesBillMain.SalesBillID, SalesBillMain.AgentID, SalesBillMain.Agent, partymast.line FROM SalesBillMain INNER JOIN partymast ON SalesBillMain.CustomerID = PartyMast.PartyID WHERE SalesBillMain.creditcash='Credit Bill' and SalesBillMain.isotherbill='False' and SalesBillMain.CompID = @CompID  AND SalesBillMain.IsPaymentRecd = 'False' AND SalesBillMain.LedgerID = @LedgerID ORDER BY " & GroupOrder & "SalesBillMain.SalesDate, SalesBillMain.SalesBillrefno"
                     Dim CmdSales As New SqlCommand(CmdString, thisConnection)
                     CmdSales.Parameters.AddWithValue("@CompID", MyCompanyID)
                     CmdSales.Parameters.AddWithValue("@LedgerID", CInt(CheckedListBoxControl1.Items.Item(i).Value))
@@ -233,7 +239,7 @@ L0:
         Using thisConnection As New SqlConnection(connectionString)
             thisConnection.Open()
             Dim CmdString As String = "SELECT sum(recdamt) as RAmt FROM CustReceiptSub " & _
-                                      "WHERE salesbillid=@SalesBillID"
+                                      "WHERE salesbillid=@SalesBillID and vtype='Sales'"
 
             Dim CmdRcdSum As New SqlCommand(CmdString, thisConnection)
             CmdRcdSum.Parameters.AddWithValue("@SalesBillID", ExSalesBillID)
