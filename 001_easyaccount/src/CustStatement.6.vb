@@ -255,7 +255,7 @@ Partial Public Class CustStatement
 
             ' -4152 is xlRight. Columns D to F get the company's decimal format over the same
             ' rows.
-            Rng = .Range("D" & Ro - 1, "F" & Ro - 1).Resize(RowIndex + 2, )
+            Rng = .Range("D" & Ro - 1, "F" & Ro - 1).Resize(RowIndex + 1, )
             Rng.HorizontalAlignment = -4152
             Rng.NumberFormat = CSGenDecNos
 
