@@ -51,12 +51,12 @@ Partial Public Class DailyPro
                     ComboBoxEdit1.Properties.Items.Clear()
                     ComboBoxEdit1.Properties.Items.Add(DataGridView1.Item("mainunitcol", DataGridView1.CurrentRow.Index).Value)
                     ComboBoxEdit1.Properties.Items.Add(DataGridView1.Item("innerunitcol", DataGridView1.CurrentRow.Index).Value)
+                    ComboBoxEdit1.Text = .Item(e.ColumnIndex, e.RowIndex).Value
                     If CInt(.Item("itemidcol", e.RowIndex).Value) <> CInt(.Item("olditemidcol", e.RowIndex).Value) Then
                         ComboBoxEdit1.Text = DataGridView1.Item("mainunitcol", DataGridView1.CurrentRow.Index).Value
                     Else
                         ComboBoxEdit1.Text = DataGridView1.Item("qtyunitcol", DataGridView1.CurrentRow.Index).Value
                     End If
-                    ComboBoxEdit1.Text = .Item(e.ColumnIndex, e.RowIndex).Value
                     ComboBoxEdit1.SetBounds(.GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False).X + .Left, .GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False).Y + .Top, .CurrentCell.Size.Width, .CurrentCell.Size.Height)
                     ComboBoxEdit1.Visible = True
                     ComboBoxEdit1.Focus()
@@ -314,18 +314,19 @@ Partial Public Class DailyPro
                 cmd.ExecuteNonQuery()
             Next
         End With
-        MsgBox("Saved Successfully..!!")
         Trans.Commit()
         Trans = Nothing
         cmd = Nothing
         cn.Close()
         cn.Dispose()
+        MsgBox("Saved Successfully..!!")
         ' ToolStripButton5 is triggered only after the commit and the connection close, so it runs
         ' after the new rows are stored.
         ToolStripButton5.PerformClick()
         Exit Sub
 err_handler:
         If Trans IsNot Nothing Then Trans.Rollback()
+        If cn IsNot Nothing Then cn.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -362,6 +363,7 @@ err_handler:
         Exit Sub
 err_handler:
         If Trans IsNot Nothing Then Trans.Rollback()
+        If cn IsNot Nothing Then cn.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
