@@ -145,7 +145,7 @@ Partial Public Class DailyUsage
                         ' in DateEdit1.
                         LabelControl29.Text = GetCurStock(DGVItemMaster.Item("itemidcol1", DGVItemMaster.CurrentRow.Index).Value, TextEdit2.Text, CSToDate, False)
                     Else
-                        LabelControl29.Text = GetSingleItemStock(DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value, DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value, False)
+                        LabelControl29.Text = GetSingleItemStock(TextEdit2.Text, DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value, False)
                     End If
                     '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
                     Dim conStr As String = ConfigurationManager.AppSettings("MyConnectionString")
