@@ -29,6 +29,10 @@ Partial Public Class DailyUsage
         MyTrans1 = MyCon1.BeginTransaction
         MyCmd1.Transaction = MyTrans1
         If GeneralSetting.HaveRight(Me.Name, "RSave") = False Then
+            MyTrans1.Rollback()
+            MyTrans.Rollback()
+            MyCon1.Close()
+            MyCon.Close()
             MsgBox("You Have No Rights for this Command..!!", vbInformation, "NO RIGHTS..!!")
             Exit Sub
         End If
@@ -128,6 +132,8 @@ ErrHand:
         ' therefore skips a second rollback, and it also covers a failure before MyTrans1 was
         ' begun.
         If Not MyTrans1 Is Nothing AndAlso Not MyTrans1.Connection Is Nothing Then MyTrans1.Rollback()
+        If Not MyCon Is Nothing Then MyCon.Close()
+        If Not MyCon1 Is Nothing Then MyCon1.Close()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -191,6 +197,8 @@ ErrHand:
 ErrHand:
         If MyTrans IsNot Nothing Then MyTrans.Rollback()
         If Not MyTrans1 Is Nothing AndAlso Not MyTrans1.Connection Is Nothing Then MyTrans1.Rollback()
+        If Not MyCon Is Nothing Then MyCon.Close()
+        If Not MyCon1 Is Nothing Then MyCon1.Close()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -325,6 +333,7 @@ ErrHand:
                 .Filter = "Text files (*.txt)|*.txt"
                 If .ShowDialog() = Windows.Forms.DialogResult.OK Then
                     FileName = .FileName
+                    filewrt.Close()
                     filewrt = New StreamWriter(.FileName)
                     filewrt.Write(TextBox1.Text)
                 End If
