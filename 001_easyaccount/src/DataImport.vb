@@ -167,6 +167,7 @@ Partial Public Class DataImport
         Exit Sub
 AddError:
         If myTransaction IsNot Nothing Then myTransaction.Rollback()
+        If myConnection IsNot Nothing Then myConnection.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
     ''' <summary>
@@ -299,6 +300,7 @@ AddError:
         Exit Sub
 AddError:
         If myTransaction IsNot Nothing Then myTransaction.Rollback()
+        If myConnection IsNot Nothing Then myConnection.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
     ''' <summary>
@@ -535,7 +537,7 @@ AddError:
             "'" & "2009-2010" & "', " & _
             "" & ledgerid & ", " & _
             "" & CInt(.Rows(i).Item(3)) & ", " & _
-            "" & CInt(.Rows(i).Item(6)) & ", " & _
+            "" & CInt(.Rows(i).Item(3)) & ", " & _
             "" & K + 1 & " , @ItemCode, " & _
             "@ItemName, " & _
             "" & SQLdr!qty & ", '" & "Pcs" & "', '" & "0" & "', " & _
@@ -570,6 +572,7 @@ AddError:
         Exit Sub
 AddError:
         If myTransaction IsNot Nothing Then myTransaction.Rollback()
+        If myConnection IsNot Nothing Then myConnection.Dispose()
         ' The index of the failing invoice row is shown before the error text. The whole import
         ' has been rolled back, so none of the invoices before it remain either.
         MsgBox(i)
@@ -684,6 +687,7 @@ AddError:
         Exit Sub
 AddError:
         If myTransaction IsNot Nothing Then myTransaction.Rollback()
+        If myConnection IsNot Nothing Then myConnection.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
     ''' <summary>
@@ -811,6 +815,7 @@ AddError:
         Exit Sub
 AddError:
         If myTransaction IsNot Nothing Then myTransaction.Rollback()
+        If myConnection IsNot Nothing Then myConnection.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
     ''' <summary>
@@ -834,7 +839,7 @@ AddError:
             ' rows are deleted first, so a rerun replaces the copies instead of adding duplicates.
             ' Companies not listed in compmast keep their old rows.
             Dim Comm4 As New SqlCommand("SELECT * FROM compmast ORDER BY compid", connection)
-            Dim Reader4 As SqlDataReader = Comm4.ExecuteReader(CommandBehavior.CloseConnection)
+            Dim Reader4 As SqlDataReader = Comm4.ExecuteReader()
             With Reader4
                 If Reader4.HasRows Then
                     While Reader4.Read
@@ -847,8 +852,9 @@ AddError:
                     End While
                 End If
             End With
+            Reader4.Close()
             Dim Comm As New SqlCommand("SELECT * FROM itemmaster", connection)
-            Dim Reader As SqlDataReader = Comm.ExecuteReader(CommandBehavior.CloseConnection)
+            Dim Reader As SqlDataReader = Comm.ExecuteReader()
             With Reader
                 If Reader.HasRows Then
                     While Reader.Read
@@ -894,10 +900,11 @@ AddError:
                     End While
                 End If
             End With
+            Reader.Close()
             ' The join to itemmaster supplies the compid, itemcode and itemname that each year row
             ' is stored under.
             Dim Comm2 As New SqlCommand("SELECT * FROM itemmasteryear INNER JOIN itemmaster ON itemmasteryear.itemid=itemmaster.itemid", connection)
-            Dim Reader2 As SqlDataReader = Comm2.ExecuteReader(CommandBehavior.CloseConnection)
+            Dim Reader2 As SqlDataReader = Comm2.ExecuteReader()
             With Reader2
                 If Reader2.HasRows Then
                     While Reader2.Read
@@ -912,6 +919,7 @@ AddError:
                     End While
                 End If
             End With
+            Reader2.Close()
             ' Only sales bills are copied into itemtrans. They are marked 'Sales Bill' with
             ' isinput False, and the Salesbillid becomes transid, which Update ItemTrans later
             ' matches on.
@@ -983,6 +991,7 @@ AddError:
         Exit Sub
 AddError:
         If myTransaction IsNot Nothing Then myTransaction.Rollback()
+        If myConnection IsNot Nothing Then myConnection.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
 
     End Sub
@@ -1101,6 +1110,7 @@ AddError:
         Exit Sub
 AddError:
         If myTransaction IsNot Nothing Then myTransaction.Rollback()
+        If myConnection IsNot Nothing Then myConnection.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 End Class
