@@ -14,21 +14,28 @@ Partial Public Class DayBookView
         End If
     End Sub
 
+    Private RowPending As Boolean
+
     Private Sub DayBookView_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         'if daybookasync event occured during threeinout, update cursor position
-        On Error Resume Next
-        ' RowNumber holds the grid row saved when a row was opened with Enter or Tab. Zero means
-        ' nothing is pending, so a saved row 0 is never restored and the grid is not refilled on
-        ' that return.
-        If RowNumber > 0 Then
+        ' RowNumber holds the grid row saved when a row was opened with Enter or Tab. RowPending
+        ' marks that a row was saved, so a saved row 0 is also restored and the grid refilled.
+        If RowNumber > 0 Or RowPending Then
             With Me.TransDataQueryDataGridView
-                ' The refill uses the dates on screen and the same year, company and cash ledger
-                ' filters, so rows saved or changed in the opened screen show up on return.
-                Me.TATransData.FillByTwoDate(Me.EasyaccountDataSet1.TransData, Me.DateEdit1.DateTime, Me.DateEdit2.DateTime, CurAcYear, MyCompanyID, CashLedgerID)
-                GetCrDrTotalAmount()
-                .CurrentCell = .Item("datecol", RowNumber)
-                ' Reset so the next activation does not refill the grid again.
-                RowNumber = 0
+                Try
+                    ' The refill uses the dates on screen and the same year, company and cash ledger
+                    ' filters, so rows saved or changed in the opened screen show up on return.
+                    Me.TATransData.FillByTwoDate(Me.EasyaccountDataSet1.TransData, Me.DateEdit1.DateTime, Me.DateEdit2.DateTime, CurAcYear, MyCompanyID, CashLedgerID)
+                    GetCrDrTotalAmount()
+                    If RowNumber < .Rows.Count Then .CurrentCell = .Item("datecol", RowNumber)
+                    ' Reset so the next activation does not refill the grid again.
+                    RowNumber = 0
+                    RowPending = False
+                Catch ex As Exception
+                    RowNumber = 0
+                    RowPending = False
+                    MessageBox.Show(ex.Message)
+                End Try
             End With
         End If
     End Sub
@@ -106,9 +113,11 @@ Partial Public Class DayBookView
             e.Handled = True
             Dim sql As String
             With Me.TransDataQueryDataGridView
+                If .CurrentRow Is Nothing Then Exit Sub
                 ' Remember the picked row so the Activated handler can refill the grid and put the
                 ' cursor back on it when this form regains focus.
                 RowNumber = .CurrentRow.Index
+                RowPending = True
                 If .Item("vouchertypecol", .CurrentRow.Index).Value = "Journal" Then
                     ' The entry flag is compared as the text "True" or "False". Any other value
                     ' opens nothing for this voucher type.
