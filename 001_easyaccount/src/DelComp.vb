@@ -52,6 +52,7 @@ Partial Public Class DelComp
     End Sub
 
     Private Sub LoadCompanies()
+        ComboBoxEdit1.Properties.Items.Clear()
         Dim MyConnStr As String = ConfigurationManager.AppSettings.Item("MyConnectionString")
 
         Using sqlConn As SqlConnection = New SqlConnection(MyConnStr)
@@ -175,7 +176,7 @@ Partial Public Class DelComp
             Exit Sub
         End If
 
-        sqlComm.Parameters.AddWithValue("@year", ComboBoxEdit2.Text)
+        sqlComm.Parameters.AddWithValue("@year", If(RadioGroup1.SelectedIndex = 1, ComboBoxEdit3.Text, ComboBoxEdit2.Text))
 
         If RadioGroup1.SelectedIndex = 0 Then
 
@@ -379,9 +380,9 @@ Partial Public Class DelComp
             sqlComm.ExecuteNonQuery()
             sqlComm.CommandText = "DELETE FROM emppermission WHERE compid=" & SelectedCompID & " and year=@year"
             sqlComm.ExecuteNonQuery()
-            sqlComm.CommandText = "DELETE FROM LeaveApplySub FROM LeaveApplySub INNER JOIN LeaveApply ON LeaveApplySub.LeaveAppLID = LeaveApply.LeaveAppLID WHERE LeaveApply.Year =@year"
+            sqlComm.CommandText = "DELETE FROM LeaveApplySub FROM LeaveApplySub INNER JOIN LeaveApply ON LeaveApplySub.LeaveAppLID = LeaveApply.LeaveAppLID INNER JOIN EmpMaster ON LeaveApply.EmpID = EmpMaster.EmpID WHERE EmpMaster.CompID = " & SelectedCompID & " and LeaveApply.Year =@year"
             sqlComm.ExecuteNonQuery()
-            sqlComm.CommandText = "DELETE FROM leaveapply WHERE year=@year"
+            sqlComm.CommandText = "DELETE FROM leaveapply FROM leaveapply INNER JOIN EmpMaster ON leaveapply.EmpID = EmpMaster.EmpID WHERE EmpMaster.CompID = " & SelectedCompID & " and leaveapply.year=@year"
             sqlComm.ExecuteNonQuery()
             MsgBox(ComboBoxEdit1.Text & " - " & ComboBoxEdit2.Text & " DELETED SUCCESSFULLY..!!", , "DELETED..!!")
 
@@ -575,11 +576,11 @@ Partial Public Class DelComp
             sqlComm.ExecuteNonQuery()
             sqlComm.CommandText = "DELETE FROM emppermission WHERE compid=" & SelectedCompID & " and year=@year"
             sqlComm.ExecuteNonQuery()
-            sqlComm.CommandText = "DELETE FROM LeaveApplySub FROM LeaveApplySub INNER JOIN LeaveApply ON LeaveApplySub.LeaveAppLID = LeaveApply.LeaveAppLID WHERE LeaveApply.Year =@year"
+            sqlComm.CommandText = "DELETE FROM LeaveApplySub FROM LeaveApplySub INNER JOIN LeaveApply ON LeaveApplySub.LeaveAppLID = LeaveApply.LeaveAppLID INNER JOIN EmpMaster ON LeaveApply.EmpID = EmpMaster.EmpID WHERE EmpMaster.CompID = " & SelectedCompID & " and LeaveApply.Year =@year"
             sqlComm.ExecuteNonQuery()
-            sqlComm.CommandText = "DELETE FROM leaveapply WHERE year=@year"
+            sqlComm.CommandText = "DELETE FROM leaveapply FROM leaveapply INNER JOIN EmpMaster ON leaveapply.EmpID = EmpMaster.EmpID WHERE EmpMaster.CompID = " & SelectedCompID & " and leaveapply.year=@year"
             sqlComm.ExecuteNonQuery()
-            MsgBox(ComboBoxEdit1.Text & " - " & ComboBoxEdit2.Text & " DELETED SUCCESSFULLY..!!", , "DELETED..!!")
+            MsgBox(ComboBoxEdit1.Text & " - " & ComboBoxEdit3.Text & " DELETED SUCCESSFULLY..!!", , "DELETED..!!")
 
         ElseIf RadioGroup1.SelectedIndex = 2 Then
 
@@ -832,6 +833,7 @@ Partial Public Class DelComp
 L0:
         ' roll back the pending local transaction
         If sqlTran IsNot Nothing Then sqlTran.Rollback()
+        If sqlConn IsNot Nothing Then sqlConn.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -861,9 +863,13 @@ L0:
             sqlDR = sqlComm.ExecuteReader()
             If sqlDR.HasRows Then
                 sqlDR.Read()
+                sqlDR.Close()
+                sqlConn.Close()
                 SimpleButton1.Enabled = True
                 SimpleButton1.Focus()
             Else
+                sqlDR.Close()
+                sqlConn.Close()
                 SimpleButton1.Enabled = False
                 CurBalance.msg("YOU DIDN'T PROVIDE A VALID PASSWORD..!!", "WRONG PASSWORD..!!")
                 Exit Sub
@@ -887,8 +893,10 @@ L0:
 
     Private Sub ComboBoxEdit3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit3.SelectedIndexChanged
         Dim LedList As LedList = CType(ComboBoxEdit1.Properties.Items(ComboBoxEdit1.SelectedIndex), LedList)
-        SelectedCompID = LedList.ItemData
-        SelectCompYears()
+        If SelectedCompID <> LedList.ItemData Then
+            SelectedCompID = LedList.ItemData
+            SelectCompYears()
+        End If
     End Sub
 
     Private Sub PanelControl1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PanelControl1.Click
