@@ -60,6 +60,7 @@ Public Class EmpAttLedger
     Private Sub ComboBoxEdit2_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit2.SelectedIndexChanged
         Dim DD As LedList
         ' The ItemData of the chosen LedList is used as the employee id for every later query.
+        If ComboBoxEdit2.SelectedIndex < 0 Then Exit Sub
         DD = CType(ComboBoxEdit2.Properties.Items(ComboBoxEdit2.SelectedIndex), LedList)
         EmpID = DD.ItemData
         FindDesignation(EmpID)
@@ -123,7 +124,7 @@ Public Class EmpAttLedger
                 Dim SqlStr As String
                 ' The day, month and year are put back together and formatted as MM/dd/yyyy for
                 ' the date literal in the query.
-                SqlStr = "SELECT * FROM attendance WHERE empid=" & EmpID & " and date='" & Format(CDate(K & "/" & Month(DateEdit1.DateTime) & "/" & Year(DateEdit1.DateTime)), "MM/dd/yyyy") & "' ORDER BY slno"
+                SqlStr = "SELECT * FROM attendance WHERE empid=" & EmpID & " and date='" & Format(New Date(Year(DateEdit1.DateTime), Month(DateEdit1.DateTime), K), "MM/dd/yyyy") & "' ORDER BY slno"
                 Dim Com1 As New SqlCommand(SqlStr, Con)
                 Dim AttendanceReader As SqlDataReader = Com1.ExecuteReader(CommandBehavior.CloseConnection)
                 If AttendanceReader.HasRows Then
@@ -262,11 +263,12 @@ Public Class EmpAttLedger
             If e.RowIndex >= 0 Then
                 If e.ColumnIndex = 4 Then
                     ' Hovering over Comments shows the leave panel only for rows with a leave
-                    ' application number. Errors from the lookup are skipped by On Error Resume
-                    ' Next.
+                    ' application number. If the lookup fails or finds no row, the panel is
+                    ' hidden.
                     If .Item("leaveappidcol", e.RowIndex).Value > 0 Then
-                        GroupControl4.Visible = True
+                        Err.Clear()
                         LoadLeaveDetails(.Item("leaveappidcol", e.RowIndex).Value, EmpID, e.RowIndex)
+                        GroupControl4.Visible = (Err.Number = 0)
                     Else
                         GroupControl4.Visible = False
                     End If
@@ -592,6 +594,8 @@ Public Class EmpAttLedger
         Com.Transaction = Trans
         If HaveRight(Me.Name, "RModify") = False Then
             MsgBox("You Have No Rights for this Command..!!", vbInformation, "NO RIGHTS..!!")
+            Trans.Rollback()
+            Con.Close()
             Exit Sub
         End If
         With DGVDayAttendance
@@ -621,9 +625,9 @@ Public Class EmpAttLedger
                 Com.ExecuteNonQuery()
             Next
         End With
-        ' The success message is shown before Commit, while the transaction is still open.
-        msg(ComboBoxEdit2.Text & " ATTENDANCE MODIFIED FOR " & DateEdit1.Text & " SUCCESSFULLY..!!", "MODIFIED..!!")
+        ' The success message is shown once Commit has succeeded.
         Trans.Commit()
+        msg(ComboBoxEdit2.Text & " ATTENDANCE MODIFIED FOR " & DateEdit1.Text & " SUCCESSFULLY..!!", "MODIFIED..!!")
         Trans.Dispose()
         Com.Dispose()
         Con.Close()
@@ -634,6 +638,7 @@ Public Class EmpAttLedger
         Exit Sub
 
 10:     If Trans IsNot Nothing Then Trans.Rollback()
+        If Con IsNot Nothing Then Con.Close()
         MsgBox(CStr(Err.Number) & " - " & Err.Description)
     End Sub
 
