@@ -574,6 +574,9 @@ Public Class EmpPermit
 
             If HaveRight(Me.Name, "RSave") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                MySqlTransaction.Dispose()
+                MySqlCommand.Dispose()
+                MyConnection.Dispose()
                 Exit Sub
             End If
 
@@ -598,6 +601,9 @@ Public Class EmpPermit
         ElseIf modkey = 2 Then
             If HaveRight(Me.Name, "RModify") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                MySqlTransaction.Dispose()
+                MySqlCommand.Dispose()
+                MyConnection.Dispose()
                 Exit Sub
             End If
             ' Only the times and reason can change. The date, employee and company of a saved
@@ -637,6 +643,9 @@ err_Renamed:
         If MySqlTransaction IsNot Nothing Then MySqlTransaction.Rollback()
 
         MsgBox(Err.Number() & " - " & Err.Description())
+
+        If MySqlCommand IsNot Nothing Then MySqlCommand.Dispose()
+        If MyConnection IsNot Nothing Then MyConnection.Dispose()
 
     End Sub
 
@@ -686,6 +695,9 @@ err_Renamed:
         If MySqlTransaction IsNot Nothing Then MySqlTransaction.Rollback()
 
         MsgBox(Err.Number() & " - " & Err.Description())
+
+        If MySqlCommand IsNot Nothing Then MySqlCommand.Dispose()
+        If MyConnection IsNot Nothing Then MyConnection.Dispose()
 
     End Sub
 
