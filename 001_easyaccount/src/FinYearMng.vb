@@ -7,6 +7,10 @@ Partial Public Class FinYearMng
     ''' the posting loops lets menu, toolbar and key events run mid-run.
     ''' </summary>
     Private UnderTransfer As Boolean = False
+    ''' <summary>
+    ''' Set by CreateNewAcYear and SaveNewLedgers when a save fails during a run.
+    ''' </summary>
+    Private PostingFailed As Boolean = False
     Private Sub LoadSettings()
         ' Points the adapter at the same app setting every query here uses, before Fill runs.
         TAFinYear.Connection.ConnectionString = ConfigurationManager.AppSettings("MyConnectionString")
@@ -28,6 +32,7 @@ Partial Public Class FinYearMng
             Me.Dispose()
             MemoryManagement.FlushMemory()
         Else
+            e.Cancel = True
             msg("New Financial Year Under Creation..! Unable to EXIT..!!", "UNABLE TO EXIT..!!")
             Exit Sub
         End If
@@ -80,6 +85,9 @@ Partial Public Class FinYearMng
     ''' successful run.
     ''' </summary>
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
+        If UnderTransfer = True Then
+            Exit Sub
+        End If
         components.Dispose()
         Do While Me.Controls.Count > 0
             Me.Controls(0).Dispose()
@@ -100,12 +108,20 @@ Partial Public Class FinYearMng
             Exit Sub
         End If
 
+        If UnderTransfer = True Then
+            Exit Sub
+        End If
         ' Set before any database work so that exit is refused until the run finishes.
         UnderTransfer = True
+        PostingFailed = False
+        Try
         ' Creates the finyear row for LabelControl8's year, or renames it if present, before
         ' ledgers and items are posted into that year. Errors inside are reported by its own
         ' handler and are not raised here.
         CreateNewAcYear()
+        If PostingFailed = True Then
+            Exit Sub
+        End If
         Me.Label1.Visible = True
         Dim MyCon As String
         MyCon = ConfigurationManager.AppSettings("MyConnectionString")
@@ -161,6 +177,8 @@ Partial Public Class FinYearMng
 
             Dim ItmQry As String = ""
             ItmQry = "SELECT itemmaster.itemname, ItemMasterYear.ItemID, ItemMasterYear.Year, ItemMasterYear.OpStock, ItemMasterYear.OpDamageStock, ItemMasterYear.CompID, ItemMaster.CurDamageStock, itemmaster.itemcode FROM ItemMasterYear INNER JOIN ItemMaster ON ItemMasterYear.ItemID = ItemMaster.ItemID WHERE ItemMasterYear.CompID =@CompID AND ItemMasterYear.Year =@Year"
+            LedRdr.Close()
+            LedCon.Open()
             Dim ItmCmd As New SqlCommand(ItmQry, LedCon)
             ItmCmd.Parameters.AddWithValue("@CompID", MyCompanyID)
             ItmCmd.Parameters.AddWithValue("@Year", If(CurAcYear, ""))
@@ -192,6 +210,11 @@ Partial Public Class FinYearMng
             'update opening stock amt
             Call UpdateOpeningStockAmt(LabelControl8.Text, FindOpStockLedgerID, FindBSClStockLedgerID, FindBSClStockLedgerAmount(FindBSClStockLedgerID, LabelControl8.Text))
 
+            If PostingFailed = True Then
+                Me.Label1.Text = "POSTING NOT COMPLETED...!!"
+                msg("NEW ACCOUNTING YEAR NOT FULLY CREATED..!!", "ERROR..!!")
+                Exit Sub
+            End If
             Me.Label1.Text = "POSTING SUCCESSFULLY COMPLETED...!!"
 
             msg("NEW ACCOUNTING YEAR SUCCESSFULLY CREATED..!!", "SUCCESS..!!")
@@ -199,14 +222,16 @@ Partial Public Class FinYearMng
             ' twice from one screen.
             Me.SimpleButton1.Enabled = False
         End Using
-        UnderTransfer = False
+        Finally
+            UnderTransfer = False
+        End Try
 
     End Sub
 
     'it will create new acyear and retained old
     Private Sub CreateNewAcYear()
-        ' On any error the transaction is rolled back and the message shown, and the caller
-        ' carries on.
+        ' On any error the transaction is rolled back, the message shown and PostingFailed set, so
+        ' the caller stops.
         On Error GoTo err_gg
 
         Dim MyCon As String
@@ -238,8 +263,8 @@ Partial Public Class FinYearMng
             LedCom.CommandText = "INSERT INTO [dbo].[finyear] ([compname], [compid], [yearstartfrom], [yearendto], [year], [lastentrydate], [ledgerflag], [itemflag], [modifiedflag])VALUES (@CompName, @CompID, @YearStart, @YearEnd, @Year, @YearStart, @LedgerFlag, @ItemFlag, 'False');"
             ' The labels hold day/month/year text built in FindLastAcYearOfCompany. The parameter
             ' is sent as a month/day/year string, not as a Date.
-            LedCom.Parameters.AddWithValue("@YearStart", Format(CDate(LabelControl19.Text), "MM/dd/yyyy"))
-            LedCom.Parameters.AddWithValue("@YearEnd", Format(CDate(LabelControl20.Text), "MM/dd/yyyy"))
+            LedCom.Parameters.AddWithValue("@YearStart", Format(Date.ParseExact(LabelControl19.Text, "dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture), "MM/dd/yyyy"))
+            LedCom.Parameters.AddWithValue("@YearEnd", Format(Date.ParseExact(LabelControl20.Text, "dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture), "MM/dd/yyyy"))
             LedCom.Parameters.AddWithValue("@LedgerFlag", Me.RadioGroup1.SelectedIndex)
             LedCom.Parameters.AddWithValue("@ItemFlag", Me.RadioGroup2.SelectedIndex)
             LedCom.ExecuteNonQuery()
@@ -255,6 +280,8 @@ Partial Public Class FinYearMng
 err_gg:     'if error then rollback and save nothing
         If LedTrans IsNot Nothing Then LedTrans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
+        If LedConn IsNot Nothing Then LedConn.Dispose()
+        PostingFailed = True
     End Sub
 
     ''' <summary>
@@ -337,6 +364,8 @@ err_gg:     'if error then rollback and save nothing
 err_gg: 'if error then rollback and save nothing
         If LedTrans IsNot Nothing Then LedTrans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
+        If LedConn IsNot Nothing Then LedConn.Dispose()
+        PostingFailed = True
     End Sub
 
     ''' <summary>
@@ -423,6 +452,8 @@ err_gg: 'if error then rollback and save nothing
         If ItmTrans IsNot Nothing Then ItmTrans.Rollback()
         If ItmStkTrans IsNot Nothing Then ItmStkTrans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
+        If ItmConn IsNot Nothing Then ItmConn.Dispose()
+        If ItmStkCon IsNot Nothing Then ItmStkCon.Dispose()
     End Sub
 
     Private Sub FindLastAcYearOfCompany()
@@ -505,6 +536,8 @@ err_gg: 'if error then rollback and save nothing
                 End If
             End With
 
+            acRdr.Close()
+            acCon.Open()
             acCmd = New SqlCommand("SELECT * FROM finyear WHERE compid=@CompID and year=@Year", acCon)
             acCmd.Parameters.AddWithValue("@CompID", MyCompanyID)
             acCmd.Parameters.AddWithValue("@Year", ComboBoxEdit1.Text)
@@ -536,7 +569,12 @@ err_gg: 'if error then rollback and save nothing
             Exit Sub
         End If
 
+        If UnderTransfer = True Then
+            Exit Sub
+        End If
         UnderTransfer = True
+        PostingFailed = False
+        Try
         Me.Label2.Visible = True
         Dim MyCon As String
         MyCon = ConfigurationManager.AppSettings("MyConnectionString")
@@ -585,6 +623,8 @@ err_gg: 'if error then rollback and save nothing
 
             Dim ItmQry As String = ""
             ItmQry = "SELECT itemmaster.itemname, ItemMasterYear.ItemID, ItemMasterYear.Year, ItemMasterYear.OpStock, ItemMasterYear.OpDamageStock, ItemMasterYear.CompID, ItemMaster.CurDamageStock, itemmaster.itemcode FROM ItemMasterYear INNER JOIN ItemMaster ON ItemMasterYear.ItemID = ItemMaster.ItemID WHERE ItemMasterYear.CompID =@CompID AND ItemMasterYear.Year =@Year"
+            LedRdr.Close()
+            LedCon.Open()
             Dim ItmCmd As New SqlCommand(ItmQry, LedCon)
             ItmCmd.Parameters.AddWithValue("@CompID", MyCompanyID)
             ItmCmd.Parameters.AddWithValue("@Year", ComboBoxEdit1.Text)
@@ -612,12 +652,19 @@ err_gg: 'if error then rollback and save nothing
             'update opening stock amt
             Call UpdateOpeningStockAmt(LabelControl15.Text, FindOpStockLedgerID, FindBSClStockLedgerID, FindBSClStockLedgerAmount(FindBSClStockLedgerID, LabelControl15.Text))
 
-            Me.Label2.Text = "POSTING SUCCESSFULLY COMPLETED...!!"
+            If PostingFailed = True Then
+                Me.Label2.Text = "POSTING NOT COMPLETED...!!"
+                msg("EXISTING ACCOUNTING YEAR NOT FULLY UPDATED..!!", "ERROR..!!")
+            Else
+                Me.Label2.Text = "POSTING SUCCESSFULLY COMPLETED...!!"
 
-            msg("EXISTING ACCOUNTING YEAR SUCCESSFULLY UPDATED..!!", "SUCCESS..!!")
-            Me.SimpleButton2.Enabled = False
+                msg("EXISTING ACCOUNTING YEAR SUCCESSFULLY UPDATED..!!", "SUCCESS..!!")
+                Me.SimpleButton2.Enabled = False
+            End If
         End Using
-        UnderTransfer = False
+        Finally
+            UnderTransfer = False
+        End Try
     End Sub
 
     ''' <summary>
@@ -715,6 +762,8 @@ err_gg: 'if error then rollback and save nothing
 err_gg:     'if error then rollback and save nothing
         If LedTrans IsNot Nothing Then LedTrans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
+        If LedConn IsNot Nothing Then LedConn.Dispose()
+        PostingFailed = True
     End Sub
 
     ''' <summary>
@@ -840,5 +889,7 @@ err_gg:     'if error then rollback and save nothing
 err_gg:     'if error then rollback and save nothing
         If LedTrans IsNot Nothing Then LedTrans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
+        If LedConn IsNot Nothing Then LedConn.Dispose()
+        PostingFailed = True
     End Sub
 End Class
