@@ -353,4 +353,23 @@ Public Class CompanyUserTests
                    Assert.True(Frm.Visible)
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub DeleteCompanyListsEachCompanyOnceWhenTheHiddenOnesAreShown()
+        Ui.Run(Sub()
+                   Dim Frm = Main()
+                   Dim Delete = Session.Forms.DelComp
+                   Dim Listed = 0
+                   WhenShown(Delete, Sub()
+                                         Try
+                                             ClickOn(Delete.PanelControl1)
+                                             Listed = Delete.ComboBoxEdit1.Properties.Items.Count
+                                         Finally
+                                             Delete.ToolStripButton2.PerformClick()
+                                         End Try
+                                     End Sub)
+                   Frm.ToolStripMenuItem31.PerformClick()
+                   Assert.Equal(CInt(Session.Scalar("SELECT COUNT(*) FROM compmast")), Listed)
+               End Sub)
+    End Sub
 End Class
