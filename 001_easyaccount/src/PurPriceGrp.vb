@@ -152,7 +152,7 @@ Public Class PurPriceGrp
 
     Private Sub TextEdit1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit1.KeyDown
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
-            If Val(TextEdit1.Text) < 0 Then
+            If Val(TextEdit1.Text) < 0 OrElse Not IsNumeric(TextEdit1.Text) Then
                 TextEdit1.Text = "0.00"
             Else
                 TextEdit1.Text = FormatNumber(TextEdit1.Text, 2)
