@@ -115,16 +115,16 @@ Partial Public Class KitYield
             End If
         End If
 
-        ' The message box is modal, so the commit runs only after the user dismisses it.
-        MsgBox("Saved Successfully..!!")
         trans.Commit() : trans = Nothing
         cmd = Nothing
         con.Close() : con.Dispose()
+        MsgBox("Saved Successfully..!!")
         Me.ToolStripButton5.PerformClick()
         Exit Sub
 err1:
         ' Undoes every insert, update and delete made since BeginTransaction.
         If trans IsNot Nothing Then trans.Rollback()
+        If con IsNot Nothing Then con.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -185,6 +185,7 @@ err1:
         Exit Sub
 err1:
         If trans IsNot Nothing Then trans.Rollback()
+        If con IsNot Nothing Then con.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -280,7 +281,7 @@ err1:
 
         With DGV
             For rcnt = 0 To .RowCount - 1
-                For ccnt = 0 To .ColumnCount - 7
+                For ccnt = 0 To .ColumnCount - 8
                     ExcelWS.Cells(rcnt + TiRow, ccnt + 1).value = Trim(.Item(ccnt, rcnt).Value)
                 Next
             Next
