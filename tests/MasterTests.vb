@@ -448,5 +448,33 @@ Public Class MasterTests
                    Assert.Null(Frm.DataGridView1.CurrentCell)
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub BudgetRefusesAnEmptyToDateAndLoadsASavedBudgetBackByItsName()
+        Ui.Run(Sub()
+                   Open(Function(M) M.CreateABudgetToolStripMenuItem)
+                   Dim Frm = Session.Forms.BudgetMast
+                   Frm.ComboBoxEdit1.Text = "Budget Second Quarter"
+                   Session.Press(Frm.ComboBoxEdit1, Keys.Enter)
+                   Frm.TextEdit11.Text = "01/07/2026"
+                   Session.Press(Frm.TextEdit11, Keys.Enter)
+                   Frm.TextEdit12.Text = ""
+                   Session.Press(Frm.TextEdit12, Keys.Enter)
+                   SubContractTests.Saw("Please Type TO DATE..!!")
+                   Frm.TextEdit12.Text = "30/09/2026"
+                   Session.Press(Frm.TextEdit12, Keys.Enter)
+                   Frm.CheckEdit1.Checked = True
+                   For Each Edit As Control In {Frm.CheckEdit1, Frm.CheckEdit2, Frm.CheckEdit3, Frm.TextEdit11}
+                       Session.Press(Edit, Keys.Enter)
+                   Next
+                   Frm.SimpleButton1.PerformClick()
+                   Frm.DataGridView4.Rows.Clear()
+                   Frm.ComboBoxEdit1.Text = "Budget Second Quarter"
+                   Session.Press(Frm.ComboBoxEdit1, Keys.Enter)
+                   Assert.Equal(New Date(2026, 9, 30), CDate(Frm.DataGridView4.Item("todatecol", 0).Value))
+                   Frm.DataGridView4.CurrentCell = Frm.DataGridView4.Item("todatecol", 0)
+                   Assert.True(Frm.TextEdit12.Visible)
+               End Sub)
+    End Sub
 End Class
 
