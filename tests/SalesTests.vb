@@ -362,4 +362,31 @@ Public Class SalesTests
                    Assert.Equal(250D, CDec(Session.Scalar("SELECT SUM(debit) FROM transdata WHERE vouchertype='Receipt' AND entryrefno=(SELECT entryrefno FROM custreceipt WHERE customername='Advance Buyer')")))
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub ChangeProductPriceTakesTheMrpFromAFormulaAndResetsAnEmptyPriceToNought()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.ChangeProductPriceToolStripMenuItem, Sub() Item("CPS7", "ChPrice Kettle", 40))
+                   Dim F = Session.Forms.ChProSerPrice
+                   F.TextEdit4.Text = "CPS7"
+                   Session.Press(F.TextEdit4, Keys.Enter)
+                   F.DGVItemMaster.CurrentCell = F.DGVItemMaster.Item("salespricecol", 0)
+                   F.TextEdit2.Text = ""
+                   Session.Press(F.TextEdit2, Keys.Enter)
+                   Assert.Equal("0.00", F.TextEdit2.Text)
+                   F.TextEdit2.Text = "45"
+                   Session.Press(F.TextEdit2, Keys.Enter)
+                   Session.Press(F.TextEdit7, Keys.Control Or Keys.Q)
+                   F.TextEdit20.Text = "25*"
+                   Session.Press(F.TextEdit20, Keys.Enter)
+                   Assert.True(F.GroupControl4.Visible)
+                   F.TextEdit20.Text = "25*2"
+                   Session.Press(F.TextEdit20, Keys.Enter)
+                   Assert.Equal("50", F.TextEdit7.Text)
+                   Session.Press(F.TextEdit7, Keys.Enter)
+                   F.ToolStripButton8.PerformClick()
+                   Assert.Equal(50D, CDec(Session.Scalar("SELECT mrp FROM itemmaster WHERE itemcode='CPS7'")))
+                   Assert.Equal(45D, CDec(Session.Scalar("SELECT salesrate FROM itemmaster WHERE itemcode='CPS7'")))
+               End Sub)
+    End Sub
 End Class
