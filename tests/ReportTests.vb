@@ -208,4 +208,29 @@ Public Class ReportTests
                    Assert.Contains(Reports(Frm.SimpleButton2), Function(F) F.Contains("{salesbillmain.customername}='Profit Customer'"))
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub BalanceSheetShowsALedgerOfANilGroupAfterTheCashGroupFromItsOwnLines()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.BalanceSheetToolStripMenuItem,
+                                    Sub()
+                                        ' An asset group after Cash on Hand whose ledgers net to nil: 300 and 200 Dr
+                                        ' against a Cr opening of 500, the two debits posted in one journal.
+                                        Session.Scalar("INSERT INTO grpmast (primarygrp, subprimary, subgroup, compid, reserved, active, slno, sortno) VALUES ('Balance Sheet', 'Assets', 'Sheet Deposits', @p0, 'False', 'True', 29, 12)", GeneralSetting.MyCompanyID)
+                                        VoucherTests.Ledger("Sheet Cash", "Cash on Hand", 1000)
+                                        Dim Held = VoucherTests.Ledger("Sheet Deposit Held", "Sheet Deposits", 500)
+                                        Session.Scalar("UPDATE ledgermastyear SET drcr = 'Cr' WHERE ledgerid = @p0", Held)
+                                        Dim Income = VoucherTests.Ledger("Sheet Deposit Income", "Indirect Incomes")
+                                        VoucherTests.Post("Journal", 607, New Date(2026, 4, 20), VoucherTests.Ledger("Sheet Deposit One", "Sheet Deposits"), Income, 300)
+                                        VoucherTests.Post("Journal", 607, New Date(2026, 4, 20), VoucherTests.Ledger("Sheet Deposit Two", "Sheet Deposits"), Income, 200)
+                                    End Sub)
+                   Dim Frm = Session.Forms.BalSheet
+                   Frm.DateEdit1.DateTime = CompSetModule.CSToDate
+                   Frm.DetailedToolStripMenuItem.PerformClick()
+                   ' The ledger's own debit of 300, not the journal's whole credit side of 500.
+                   Dim Row = Frm.DGVAssets.Rows.Cast(Of DataGridViewRow).First(Function(R) Trim(CStr(R.Cells("AssetsCol").Value)) = "Sheet Deposit One")
+                   Assert.Equal("300.00", Row.Cells("aledtotcol").Value)
+                   Assert.Equal("Dr", Row.Cells("apluscol").Value)
+               End Sub)
+    End Sub
 End Class
