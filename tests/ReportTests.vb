@@ -233,4 +233,19 @@ Public Class ReportTests
                    Assert.Equal("Dr", Row.Cells("apluscol").Value)
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub BalanceSheetPrintedWithTheAssetsFirstPutsADebitUnderTheAssetsDrCaption()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.BalanceSheetToolStripMenuItem, Sub() Sale("Swapped", 608))
+                   Dim Frm = Session.Forms.BalSheet
+                   Frm.DateEdit1.DateTime = CompSetModule.CSToDate
+                   Frm.DetailedToolStripMenuItem.PerformClick()
+                   Frm.ToolStripMenuItem4.PerformClick()
+                   Frm.ToolStripButton1.PerformClick()
+                   Dim Lines = Frm.TextBox1.Text.Split(vbLf(0))
+                   Assert.Equal("ASSETS         Dr", Trim(Lines.First(Function(L) L.Contains("LEDGER NAME")).Split("|"c)(2)))
+                   Assert.Equal("500.00", Trim(Lines.First(Function(L) L.Contains("Swapped Debtor")).Split("|"c)(2)))
+               End Sub)
+    End Sub
 End Class
