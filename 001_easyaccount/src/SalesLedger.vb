@@ -252,7 +252,7 @@ Public Class SalesLedger
             Dim mycommand As SqlClient.SqlCommand
             Dim mysql As String
 
-            mysql = "SELECT sum(recdamt) as RAmt FROM CustReceiptSub WHERE salesbillid=@salesbillid"
+            mysql = "SELECT sum(recdamt) as RAmt FROM CustReceiptSub WHERE salesbillid=@salesbillid and vtype='Sales'"
             mycommand = New SqlClient.SqlCommand(mysql, MyConnection)
             mycommand.Parameters.AddWithValue("@salesbillid", ExSalesBillID)
             MyReader = mycommand.ExecuteReader(CommandBehavior.CloseConnection)
