@@ -389,4 +389,64 @@ Public Class SalesTests
                    Assert.Equal(45D, CDec(Session.Scalar("SELECT salesrate FROM itemmaster WHERE itemcode='CPS7'")))
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub CustomerReceiptTakesThePartyPickedInTheListWhenTwoShareItsName()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.ReToolStripMenuItem, Sub()
+                                                                            Accounts()
+                                                                            For Each Name In {"Twin Buyer One", "Twin Buyer Two"}
+                                                                                Session.Scalar("UPDATE partymast SET name='Twin Buyer' WHERE partyid=@p0", Picks.AddParty(Name, "Customer"))
+                                                                            Next
+                                                                        End Sub)
+                   Dim F = Session.Forms.CustReceipt
+                   Dim G = F.PartyMastQueryDataGridView
+                   F.TextEdit2.Focus()
+                   F.TextEdit2.Text = "Twin"
+                   G.CurrentCell = G.Item("namecol", 1)
+                   Dim Picked = G.Item("ledgeridcol", 1).Value
+                   Session.Press(G, Keys.Enter)
+                   Entry.Fill(F, F.GroupControl5, "TextEdit7=100", "ComboBoxEdit2=By Total")
+                   Save(F.SimpleButton3)
+                   Assert.Equal(Picked, Session.Scalar("SELECT custledgerid FROM custreceipt WHERE customername='Twin Buyer'"))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CustomerReceiptRecalledAndSavedAgainKeepsItsCashOrBankLedger()
+        Dim Bank As Integer
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.ReToolStripMenuItem, Sub()
+                                                                            Accounts() : Picks.AddParty("Banking Buyer", "Customer")
+                                                                            Bank = VoucherTests.Ledger("Zone Receipt Bank", "Bank Accounts")
+                                                                        End Sub)
+                   Dim F = Session.Forms.CustReceipt
+                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Banking Buyer", "ComboBoxEdit8=Zone Receipt Bank", "TextEdit7=300", "ComboBoxEdit2=By Total")
+                   Save(F.SimpleButton3)
+                   Dim ID = Session.Scalar("SELECT receiptid FROM custreceipt WHERE customername='Banking Buyer'")
+                   Assert.Equal(Bank, Session.Scalar("SELECT bankcashledgerid FROM custreceipt WHERE receiptid=@p0", ID))
+                   Recall(F.ToolStripButton5, F.DataGridView3, "receiptidcol", ID)
+                   Entry.Fill(F, F.GroupControl5)
+                   Save(F.SimpleButton3)
+                   Assert.Equal(Bank, Session.Scalar("SELECT bankcashledgerid FROM custreceipt WHERE receiptid=@p0", ID))
+                   Assert.Equal(300D, CDec(Session.Scalar("SELECT SUM(debit) FROM transdata WHERE ledgerid=@p0", Bank)))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CustomerReceiptShowsASalesBillsBalanceLessOnlyTheReceiptsOfThatBill()
+        Dim Bill As Object = Nothing
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.ReToolStripMenuItem, Sub()
+                                                                            Accounts() : Picks.AddParty("Typed Buyer", "Customer")
+                                                                            Bill = Session.Scalar("INSERT INTO salesbillmain (salesbillrefno, salesdate, customerid, ledgerid, customername, creditcash, billamount, partamt, ispaymentrecd, isotherbill, iscancelled, compid, year, salesmanname, salesmanempid) OUTPUT INSERTED.salesbillid SELECT 906, @p0, partyid, ledgerid, name, 'Credit Bill', 400, 0, 'False', 'False', 'False', compid, @p1, '', 0 FROM partymast WHERE name='Typed Buyer'", CompSetModule.CSLastDate, CompSetModule.CurAcYear)
+                                                                            Session.Scalar("INSERT INTO custreceiptsub (receiptid, receiptrefno, salesbillid, compid, recdamt, salesbillrefno, vtype) VALUES (0, 0, @p0, @p1, 150, 0, 'Service')", Bill, GeneralSetting.MyCompanyID)
+                                                                        End Sub)
+                   Dim F = Session.Forms.CustReceipt
+                   F.TextEdit2.Focus()
+                   F.TextEdit2.Text = "Typed Buyer"
+                   Session.Press(F.TextEdit2, Keys.Enter)
+                   Assert.Equal(Format(400D, CompSetModule.CSGenDecNos), F.DataGridView1.Item("balamtcol", Picks.RowOf(F.DataGridView1, "salesbillidcol", Bill)).Value)
+               End Sub)
+    End Sub
 End Class
