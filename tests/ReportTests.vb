@@ -248,4 +248,20 @@ Public Class ReportTests
                    Assert.Equal("500.00", Trim(Lines.First(Function(L) L.Contains("Swapped Debtor")).Split("|"c)(2)))
                End Sub)
     End Sub
+    <Fact>
+    Public Sub CustomerStatementPrintsTheLinewisePendingBillsToItsLastTotal()
+        Ui.Run(Sub()
+                   Dim LedgerID As Integer
+                   MasterTests.Open(Function(M) M.CreateStatementToolStripMenuItem, Sub() LedgerID = CreditBill("Linewise Buyer"))
+                   Dim Frm = Session.Forms.CustStatement
+                   Frm.RadioGroup1.SelectedIndex = 1
+                   For i = 0 To Frm.CheckedListBoxControl1.Items.Count - 1
+                       If CInt(Frm.CheckedListBoxControl1.Items(i).Value) = LedgerID Then Frm.CheckedListBoxControl1.Items(i).CheckState = CheckState.Checked
+                   Next
+                   Frm.RadioGroup4.SelectedIndex = 1
+                   Frm.SimpleButton1.PerformClick()
+                   Frm.ToolStripButton4.PerformClick()
+                   Assert.Contains("Linewise Buyer", Frm.TextBox2.Text)
+               End Sub)
+    End Sub
 End Class
