@@ -140,7 +140,6 @@ Partial Public Class PurPayment
             ' rejected.
             If Me.PartyMastQueryDataGridView.RowCount > 0 Then
                 With Me.PartyMastQueryDataGridView
-                    Me.TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
                     Me.TextEdit3.Text = .Item("streetcol", .CurrentRow.Index).Value
                     Me.TextEdit4.Text = .Item("areacol", .CurrentRow.Index).Value
                     Me.TextEdit5.Text = .Item("placecol", .CurrentRow.Index).Value
@@ -149,6 +148,7 @@ Partial Public Class PurPayment
                     ' which reads LedgerID.
                     Me.SupplierID = .Item("partyidcol", .CurrentRow.Index).Value
                     Me.LedgerID = .Item("ledgeridcol", .CurrentRow.Index).Value
+                    Me.TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
                     LoadingBills()
                     Me.ComboBoxEdit8.Focus()
                     Dim kvp2 As KeyValuePair(Of Decimal, String)
