@@ -62,7 +62,6 @@ Partial Public Class PurPayment
         ' Enter or Tab takes the highlighted party into the form and loads its bills.
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             With PartyMastQueryDataGridView
-                TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
                 TextEdit3.Text = .Item("streetcol", .CurrentRow.Index).Value
                 TextEdit4.Text = .Item("areacol", .CurrentRow.Index).Value
                 TextEdit5.Text = .Item("placecol", .CurrentRow.Index).Value
@@ -72,6 +71,7 @@ Partial Public Class PurPayment
                 ' direct entries and the ledger balance, so both must be set before LoadingBills
                 ' runs.
                 LedgerID = .Item("ledgeridcol", .CurrentRow.Index).Value
+                TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
                 LoadingBills()
                 ComboBoxEdit8.Focus()
                 ' The balance is taken as at the entry date when ShowBalOnEntryDate is set,
@@ -186,8 +186,17 @@ Partial Public Class PurPayment
 
     Private Sub ComboBoxEdit8_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit8.GotFocus
         ' The list is rebuilt on every focus, so the selection returns to the first ledger each
-        ' time.
+        ' time, except that an existing payment keeps its ledger.
+        Dim savedLedgerID = BankCashLedgerID
         FindCashBankLedgers()
+        If PaymentID > 0 Then
+            For i As Integer = 0 To ComboBoxEdit8.Properties.Items.Count - 1
+                If CType(ComboBoxEdit8.Properties.Items.Item(i), LedList).ItemData() = savedLedgerID Then
+                    ComboBoxEdit8.SelectedIndex = i
+                    Exit For
+                End If
+            Next
+        End If
         ComboBoxEdit8.ShowPopup()
     End Sub
 
@@ -383,9 +392,10 @@ Partial Public Class PurPayment
                         .Item("salesdatecol", i).Value = Format(CashRefNoReader("purchasedate"), CSDateFormat)
                         .Item("billamountcol", i).Value = Format(CashRefNoReader("billamount"), CSGenDecNos)
                         ' The id passed here is purbillid for purchase rows and transid for
-                        ' accounts rows, and both lookups filter on that id alone. Purchase and
+                        ' accounts rows; returns count for purchase rows only, and payments are
+                        ' matched by that id and the row's type. Purchase and
                         ' accounts rows never set curamountcol, so it stays empty.
-                        .Item("partamtcol", i).Value = Format(GetSalesReturnAmount(CashRefNoReader("purbillid")) + GetReceivedPartAmt(CashRefNoReader("purbillid")), CSGenDecNos)
+                        .Item("partamtcol", i).Value = Format(If(CStr(CashRefNoReader("vtype")) = "Purchase", GetSalesReturnAmount(CashRefNoReader("purbillid")), 0D) + GetReceivedPartAmt(CashRefNoReader("purbillid"), CStr(CashRefNoReader("vtype"))), CSGenDecNos)
                         ' For example, a bill of 10,000 with 1,500 returned and 3,000 paid shows
                         ' part 4,500 and balance 5,500.
                         .Item("balamtcol", i).Value = Format(CDec(.Item("billamountcol", i).Value) - CDec(.Item("partamtcol", i).Value), CSGenDecNos)
@@ -508,7 +518,7 @@ Partial Public Class PurPayment
         Return RAmt
     End Function
 
-    Private Function GetReceivedPartAmt(ByVal ExSalesBillID As Integer) As Decimal
+    Private Function GetReceivedPartAmt(ByVal ExSalesBillID As Integer, ByVal ExVType As String) As Decimal
         Dim RcptCommand As SqlCommand
         Dim RcptReader As SqlDataReader
         Dim MyString As String
@@ -520,9 +530,11 @@ Partial Public Class PurPayment
         Using MyConnection As New SqlConnection(MyString)
             MyConnection.Open()
 
-            ' Totals payments against this id across all payments, with no year or company filter.
-            RcptCommand = New SqlCommand("SELECT sum(paidamt) as RAmt FROM supplierpaymentSub WHERE purchasebillid=@PurBillID", MyConnection)
+            ' Totals payments against this id and type across all payments, with no year or company
+            ' filter.
+            RcptCommand = New SqlCommand("SELECT sum(paidamt) as RAmt FROM supplierpaymentSub WHERE purchasebillid=@PurBillID and vtype=@VType", MyConnection)
             RcptCommand.Parameters.AddWithValue("@PurBillID", ExSalesBillID)
+            RcptCommand.Parameters.AddWithValue("@VType", ExVType)
             RcptReader = RcptCommand.ExecuteReader(CommandBehavior.CloseConnection)
 
             With RcptReader
@@ -539,7 +551,7 @@ Partial Public Class PurPayment
         Return RAmt
     End Function
 
-    Private Function GetReceivedCurrentPartAmt(ByVal ExSalesBillID As Integer, ByVal ExReceiptID As Integer) As Decimal
+    Private Function GetReceivedCurrentPartAmt(ByVal ExSalesBillID As Integer, ByVal ExReceiptID As Integer, ByVal ExVType As String) As Decimal
         Dim RcptCommand As SqlCommand
         Dim RcptReader As SqlDataReader
         Dim MyString As String
@@ -552,9 +564,10 @@ Partial Public Class PurPayment
             MyConnection.Open()
 
             ' Limited to one payment, so it gives that payment's share of a bill.
-            RcptCommand = New SqlCommand("SELECT sum(paidamt) as RAmt FROM supplierpaymentsub WHERE paymentid=@PaymentID and purchasebillid=@PurBillID", MyConnection)
+            RcptCommand = New SqlCommand("SELECT sum(paidamt) as RAmt FROM supplierpaymentsub WHERE paymentid=@PaymentID and purchasebillid=@PurBillID and vtype=@VType", MyConnection)
             RcptCommand.Parameters.AddWithValue("@PaymentID", ExReceiptID)
             RcptCommand.Parameters.AddWithValue("@PurBillID", ExSalesBillID)
+            RcptCommand.Parameters.AddWithValue("@VType", ExVType)
             RcptReader = RcptCommand.ExecuteReader(CommandBehavior.CloseConnection)
 
             With RcptReader
