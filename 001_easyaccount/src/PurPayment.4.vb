@@ -371,6 +371,7 @@ ErrPart:
                 End If
             End If
             CalcBalPaidAmt()
+            GetTotSelAmount()
         End With
         ' Clears the "no bill selected" warning that the Enter/Tab handler shows.
         Timer1.Enabled = False
