@@ -21,6 +21,7 @@ Partial Public Class PurPayment
         End If
 
         Dim entryrefno As Integer
+        Dim IsNewPayment As Boolean = (Me.PaymentID = 0)
         ' Only the new-payment path uses this number. An edit reuses TransRefNumber, so its ledger
         ' rows keep their original entry reference.
         entryrefno = LoadReceiptNo()
@@ -75,6 +76,8 @@ Partial Public Class PurPayment
 
             If GeneralSetting.HaveRight(Me.Name, "RSave") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                myTrans.Rollback()
+                myConnection.Close()
                 Exit Sub
             End If
 
@@ -179,13 +182,14 @@ Partial Public Class PurPayment
                 CSLastDate = CDate(Format(DateEdit1.DateTime, CSDateFormat))
             End If
 
-            MsgBox("Saved Successfully..!!")
 
 
         Else
             ' Changing a saved payment requires the RModify right.
             If GeneralSetting.HaveRight(Me.Name, "RModify") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                myTrans.Rollback()
+                myConnection.Close()
                 Exit Sub
             End If
 
@@ -301,12 +305,12 @@ Partial Public Class PurPayment
                 CSLastDate = CDate(Format(DateEdit1.DateTime, CSDateFormat))
             End If
 
-            MsgBox("Saved Successfully..!!")
         End If
 
         ' Nothing is permanent until this Commit, which covers both paths.
         myTrans.Commit()
         myTrans = Nothing
+        MsgBox("Saved Successfully..!!")
         myCMD = Nothing
         myConnection.Close()
         myConnection.Dispose()
@@ -330,6 +334,8 @@ ThrowError:
         ' myTrans is still Nothing when the error happens before the transaction starts, so it is
         ' only rolled back when it exists.
         If myTrans IsNot Nothing Then myTrans.Rollback()
+        If myTrans IsNot Nothing AndAlso IsNewPayment Then Me.PaymentID = 0
+        If myConnection IsNot Nothing Then myConnection.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
         Exit Sub
 
