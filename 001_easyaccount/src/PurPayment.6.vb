@@ -87,9 +87,9 @@ Partial Public Class PurPayment
         cmd.CommandText = "DELETE from transdata WHERE entrydirectly='False' and entryrefno=" & TransRefNumber & " and vouchertype='Payment' and compid=" & MyCompanyID & " and year=@Year"
         cmd.ExecuteNonQuery()
 
-        MsgBox("DELETED Successfully..!!")
         SqlTran.Commit()
         SqlTran = Nothing
+        MsgBox("DELETED Successfully..!!")
         cmd = Nothing
         con.Close()
         con.Dispose()
@@ -100,6 +100,7 @@ Err1:
         ' SqlTran is still Nothing if the failure came before BeginTransaction, and it is set back
         ' to Nothing after Commit, so no rollback is tried in either case.
         If SqlTran IsNot Nothing Then SqlTran.Rollback()
+        If con IsNot Nothing Then con.Dispose()
 
         MsgBox(Err.Number & " - " & Err.Description)
 
