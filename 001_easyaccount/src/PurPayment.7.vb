@@ -180,11 +180,11 @@ Partial Public Class PurPayment
                                     .Item("billamountcol", RowIndex).Value = Format(MyReader4.Item("billamount"), CSGenDecNos)
                                     .Item("ispaymentrecdcol", RowIndex).Value = MyReader4.Item("ispaid")
                                     .Item("salesbillidcol", RowIndex).Value = MyReader4.Item("purbillid")
-                                    .Item("curamountcol", RowIndex).Value = GetReceivedCurrentPartAmt(MyReader4.Item("purbillid"), PaymentID)
+                                    .Item("curamountcol", RowIndex).Value = GetReceivedCurrentPartAmt(MyReader4.Item("purbillid"), PaymentID, CStr(MyReader4.Item("vtype")))
                                     ' For a bill, the earlier settled part is returns plus part
                                     ' payments, less this payment's own share. The balance column
                                     ' then subtracts both amounts from the bill amount.
-                                    .Item("partamtcol", RowIndex).Value = Format(GetSalesReturnAmount(MyReader4.Item("purbillid")) + GetReceivedPartAmt(MyReader4.Item("purbillid")) - CDec(.Item("curamountcol", RowIndex).Value), CSGenDecNos)
+                                    .Item("partamtcol", RowIndex).Value = Format(If(CStr(MyReader4.Item("vtype")) = "Purchase", GetSalesReturnAmount(MyReader4.Item("purbillid")), 0D) + GetReceivedPartAmt(MyReader4.Item("purbillid"), CStr(MyReader4.Item("vtype"))) - CDec(.Item("curamountcol", RowIndex).Value), CSGenDecNos)
                                     .Item("balamtcol", RowIndex).Value = Format(CDec(.Item("billamountcol", RowIndex).Value) - CDec(.Item("partamtcol", RowIndex).Value) - CDec(.Item("curamountcol", RowIndex).Value), CSGenDecNos)
                                     .Item("isdirectcol", RowIndex).Value = MyReader4.Item("entrydirectly")
                                     .Item("vtypecol", RowIndex).Value = MyReader4.Item("vtype")
@@ -217,8 +217,8 @@ Partial Public Class PurPayment
                                     .Item("billamountcol", RowIndex).Value = Format(MyReader2_1.Item("billamount"), CSGenDecNos)
                                     .Item("ispaymentrecdcol", RowIndex).Value = MyReader2_1.Item("ispaid")
                                     .Item("salesbillidcol", RowIndex).Value = MyReader2_1.Item("purbillid")
-                                    .Item("curamountcol", RowIndex).Value = GetReceivedCurrentPartAmt(MyReader2_1.Item("purbillid"), PaymentID)
-                                    .Item("partamtcol", RowIndex).Value = Format(GetSalesReturnAmount(MyReader2_1.Item("purbillid")) + GetReceivedPartAmt(MyReader2_1.Item("purbillid")) - CDec(.Item("curamountcol", RowIndex).Value), CSGenDecNos)
+                                    .Item("curamountcol", RowIndex).Value = GetReceivedCurrentPartAmt(MyReader2_1.Item("purbillid"), PaymentID, CStr(MyReader2_1.Item("vtype")))
+                                    .Item("partamtcol", RowIndex).Value = Format(If(CStr(MyReader2_1.Item("vtype")) = "Purchase", GetSalesReturnAmount(MyReader2_1.Item("purbillid")), 0D) + GetReceivedPartAmt(MyReader2_1.Item("purbillid"), CStr(MyReader2_1.Item("vtype"))) - CDec(.Item("curamountcol", RowIndex).Value), CSGenDecNos)
                                     .Item("balamtcol", RowIndex).Value = Format(CDec(.Item("billamountcol", RowIndex).Value) - CDec(.Item("partamtcol", RowIndex).Value) - CDec(.Item("curamountcol", RowIndex).Value), CSGenDecNos)
                                     .Item("isdirectcol", RowIndex).Value = MyReader2_1.Item("entrydirectly")
                                     .Item("vtypecol", RowIndex).Value = MyReader2_1.Item("vtype")
@@ -233,6 +233,7 @@ Partial Public Class PurPayment
                     End Using
                     ' Index restarts for the deduction grid.
                     RowIndex = 0
+                    DataGridView2.Rows.Clear()
                     Dim MyReader5 As SqlDataReader
                     ' Only voucher lines with slno 2 and above are listed as deductions, in slno
                     ' order.
