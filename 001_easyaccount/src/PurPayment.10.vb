@@ -346,10 +346,10 @@ Partial Public Class PurPayment
                         End If
                     End If
                 Next
-                MsgBox("Saved Successfully..!!")
             End If
         End With
         tmpTrans.Commit()
+        If DataGridView4.RowCount > 0 Then MsgBox("Saved Successfully..!!")
         tmpTrans = Nothing
         tmpCommand = Nothing
         sqlConn.Close()
@@ -358,6 +358,7 @@ Partial Public Class PurPayment
         Exit Sub
 L0:
         If tmpTrans IsNot Nothing Then tmpTrans.Rollback()
+        If sqlConn IsNot Nothing Then sqlConn.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
