@@ -268,4 +268,27 @@ Public Class PurchaseTests
                    Assert.Equal(Format(45D, CompSetModule.CSGenDecNos) & " Cr", G.Item("CurBalanceCol", Picks.RowOf(G, "SupplierNameCol", "Listed Seller")).Value)
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub SupplierPaymentRecalledAndSavedAgainKeepsItsCashOrBankLedger()
+        Dim Bank As Integer
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.PaymentToolStripMenuItem, Sub()
+                                                                                  SalesTests.Accounts() : Picks.AddParty("Banking Seller", "Supplier")
+                                                                                  Bank = VoucherTests.Ledger("Zone Payment Bank", "Bank Accounts")
+                                                                              End Sub)
+                   Dim F = Session.Forms.PurPayment
+                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Banking Seller", "ComboBoxEdit8=Zone Payment Bank", "TextEdit7=200", "ComboBoxEdit2=By Total")
+                   Ui.Answer = "No"
+                   F.SimpleButton3.PerformClick()
+                   Ui.Answer = "Yes"
+                   Assert.Equal(Bank, Session.Scalar("SELECT bankcashledgerid FROM supplierpayment WHERE suppliername='Banking Seller'"))
+                   Recall(F, F.ToolStripButton5, "customernamecol", "Banking Seller", Format(200D, CompSetModule.CSGenDecNos))
+                   Entry.Fill(F, F.GroupControl5)
+                   Ui.Answer = "No"
+                   F.SimpleButton3.PerformClick()
+                   Ui.Answer = "Yes"
+                   Assert.Equal(Bank, Session.Scalar("SELECT bankcashledgerid FROM supplierpayment WHERE suppliername='Banking Seller'"))
+               End Sub)
+    End Sub
 End Class

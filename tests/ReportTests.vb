@@ -248,6 +248,7 @@ Public Class ReportTests
                    Assert.Equal("500.00", Trim(Lines.First(Function(L) L.Contains("Swapped Debtor")).Split("|"c)(2)))
                End Sub)
     End Sub
+
     <Fact>
     Public Sub CustomerStatementPrintsTheLinewisePendingBillsToItsLastTotal()
         Ui.Run(Sub()
