@@ -233,6 +233,29 @@ Public Class ReportTests
                    Assert.Equal("Dr", Row.Cells("apluscol").Value)
                End Sub)
     End Sub
+    ''' <summary>The Cash Book narrowed to the day before and the day of two cash receipts.</summary>
+    Private Shared Function CashBookOf(ByVal Party As String, ByVal No As Integer, ByVal OnDate As Date) As CashBook
+        MasterTests.Open(Function(M) M.ToolStripMenuItem60, Sub()
+                                                                Dim PartyID = VoucherTests.Ledger(Party, "Sundry Debtors")
+                                                                VoucherTests.Post("Cash Receipt", No, OnDate, VoucherTests.CashLedger(), PartyID, 300)
+                                                                VoucherTests.Post("Cash Receipt", No + 1, OnDate, VoucherTests.CashLedger(), PartyID, 200)
+                                                            End Sub)
+        Dim Frm = Session.Forms.CashBook
+        Frm.DateEdit1.DateTime = OnDate.AddDays(-1)
+        Frm.DateEdit2.DateTime = OnDate
+        Session.Press(Frm.DateEdit2, Keys.Enter)
+        Return Frm
+    End Function
+
+    <Fact>
+    Public Sub CashBookPrintsTheEntriesOfOneDayUnderOneDayTotal()
+        Ui.Run(Sub()
+                   Dim Frm = CashBookOf("Cash Book Print Party", 611, New Date(2027, 2, 17))
+                   Frm.ToolStripButton2.PerformClick()
+                   ' Both receipts fall on the day after the From date: one closing balance, the book's own.
+                   Assert.Equal(1, Frm.TextBox1.Text.Split(vbLf(0)).Count(Function(Line) Line.Contains("Closing Balance...")))
+               End Sub)
+    End Sub
 
     <Fact>
     Public Sub BalanceSheetPrintedWithTheAssetsFirstPutsADebitUnderTheAssetsDrCaption()
@@ -250,6 +273,21 @@ Public Class ReportTests
     End Sub
 
     <Fact>
+    Public Sub CashBookReloadsOnReturnFromAVoucherAtTheRowItWasOpenedFrom()
+        Ui.Run(Sub()
+                   Dim Frm = CashBookOf("Cash Book Return Party", 613, New Date(2027, 2, 18))
+                   Dim Grid = Frm.TransDataDataGridView
+                   Grid.CurrentCell = Grid.Item("DateCol", 2)
+                   Session.Press(Grid, Keys.Enter)
+                   Application.OpenForms.OfType(Of AcCashReceipt)().Last().Dispose()
+                   ' Back on the book, as the user's return activates it.
+                   GetType(Form).GetMethod("OnActivated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Frm, {EventArgs.Empty})
+                   Assert.True(Grid.IsDisposed)
+                   Assert.Equal(2, Frm.TransDataDataGridView.CurrentCell.RowIndex)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub CustomerStatementPrintsTheLinewisePendingBillsToItsLastTotal()
         Ui.Run(Sub()
                    Dim LedgerID As Integer
@@ -263,6 +301,24 @@ Public Class ReportTests
                    Frm.SimpleButton1.PerformClick()
                    Frm.ToolStripButton4.PerformClick()
                    Assert.Contains("Linewise Buyer", Frm.TextBox2.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DayBookRefillsOnReturnFromTheVoucherOfItsFirstRow()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.DayBookToolStripMenuItem, Sub() VoucherTests.Post("Journal", 615, New Date(2027, 2, 19), VoucherTests.Ledger("DayBook First Debtor", "Sundry Debtors"), VoucherTests.Ledger("DayBook First Sales", "Sales Account"), 500))
+                   Dim Frm = Session.Forms.DayBookView
+                   Frm.DateEdit1.DateTime = New Date(2027, 2, 19)
+                   Frm.DateEdit2.DateTime = New Date(2027, 2, 19)
+                   Frm.SimpleButton5.PerformClick()
+                   Dim Grid = Frm.TransDataQueryDataGridView
+                   Grid.CurrentCell = Grid.Item("DateCol", 0)
+                   Session.Press(Grid, Keys.Enter)
+                   Application.OpenForms.OfType(Of AcJournal)().Last().Dispose()
+                   Session.Scalar("UPDATE transdata SET narration = 'Edited in the voucher' WHERE entryrefno = 615 AND vouchertype = 'Journal'")
+                   GetType(Form).GetMethod("OnActivated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Frm, {EventArgs.Empty})
+                   Assert.Equal("Edited in the voucher", Grid.Item("NarrationCol", 0).Value)
                End Sub)
     End Sub
 End Class
