@@ -10,6 +10,8 @@ Imports System.Configuration
 ''' mapping is repeated in SimpleButton1_Click, DataGridView1_KeyDown and DataGridView2_KeyDown.
 ''' </summary>
 Public Class LedgerMonthlyBrkUp
+    ' A View while the chart worker is still busy has its chart drawn once the worker is done.
+    Dim ChartPending As Boolean = False
 
 #Region "ToolStrip..."
     'Refresh Form On Refresh Button Click Down Code..
@@ -129,8 +131,8 @@ Public Class LedgerMonthlyBrkUp
         Next
         ' The chart starts only after all twelve rows exist, and argument 1 selects the area chart
         ' in LoadExcelChart. RunWorkerAsync throws InvalidOperationException if the worker is
-        ' still busy from an earlier View.
-        BackgroundWorker1.RunWorkerAsync(Convert.ToInt32(1)) 'this is for load excel chart
+        ' still busy from an earlier View, so the chart then waits for it.
+        If BackgroundWorker1.IsBusy Then ChartPending = True Else BackgroundWorker1.RunWorkerAsync(Convert.ToInt32(1)) 'this is for load excel chart
     End Sub
 
 
@@ -366,15 +368,18 @@ Public Class LedgerMonthlyBrkUp
 
         excelapp.UserControl = True
         excelapp.Quit()
-        ' Set only after Export has written the file, so the PictureBox loads the new image.
-        PictureBox1.ImageLocation = Imagepath
-        PictureBox1.SizeMode = PictureBoxSizeMode.Normal
+        ' Handed back only after Export has written the file, so the PictureBox loads the new image.
+        e.Result = Imagepath
     End Sub
 
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
         If Not (e.Error Is Nothing) Then
             MessageBox.Show(e.Error.Message)
+        Else
+            PictureBox1.ImageLocation = CStr(e.Result)
+            PictureBox1.SizeMode = PictureBoxSizeMode.Normal
         End If
+        If ChartPending Then ChartPending = False : BackgroundWorker1.RunWorkerAsync(Convert.ToInt32(1))
     End Sub
 
     Private Sub DataGridView2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridView2.KeyDown
