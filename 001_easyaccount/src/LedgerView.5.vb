@@ -286,9 +286,9 @@ Partial Public Class LedgerView
             .Item("mdebitcol", .RowCount - 1).Style.BackColor = Color.Yellow
             .Item("mcreditcol", .RowCount - 1).Style.BackColor = Color.Yellow
         End With
-        ' RunWorkerAsync throws if the worker is still busy, so this must not run again before the
-        ' earlier chart work completes.
-        BackgroundWorker1.RunWorkerAsync(1)
+        ' RunWorkerAsync throws if the worker is still busy, so the chart then waits for the
+        ' earlier chart work to complete.
+        If BackgroundWorker1.IsBusy Then ChartPending = True Else BackgroundWorker1.RunWorkerAsync(1)
 
     End Sub
     ''' <summary>
