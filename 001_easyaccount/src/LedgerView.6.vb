@@ -9,8 +9,8 @@ Partial Public Class LedgerView
 
 
     ''' <summary>
-    ''' Draws the 13 values in DataGridView1 as an Excel chart, saves it as a PNG and shows it in
-    ''' PictureBox1. On Error Resume Next swallows every failure, so this never raises and a failed
+    ''' Draws the 13 values in DataGridView1 as an Excel chart, saves it as a PNG and hands its name
+    ''' back in e.Result for PictureBox1. On Error Resume Next swallows every failure, so this never raises and a failed
     ''' step leaves the previous picture in place.
     ''' </summary>
     Private Sub LoadExcelChart(ByVal n As Byte, ByVal worker As System.ComponentModel.BackgroundWorker, ByVal e As System.ComponentModel.DoWorkEventArgs)
@@ -124,16 +124,22 @@ Partial Public Class LedgerView
             .Export(filepatch, Type.Missing, Type.Missing)
             xlApp.UserControl = True
             xlApp.Quit()
-            Me.PictureBox1.ImageLocation = filepatch
-            Me.PictureBox1.SizeMode = PictureBoxSizeMode.Normal
+            e.Result = filepatch
         End With
     End Sub
+
+    ' A load while the chart worker is still busy has its chart drawn once the worker is done.
+    Private ChartPending As Boolean
 
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
         ' Errors inside LoadExcelChart are swallowed there, so they never reach this handler.
         If Not (e.Error Is Nothing) Then
             MessageBox.Show(e.Error.Message)
+        Else
+            Me.PictureBox1.ImageLocation = CStr(e.Result)
+            Me.PictureBox1.SizeMode = PictureBoxSizeMode.Normal
         End If
+        If ChartPending Then ChartPending = False : BackgroundWorker1.RunWorkerAsync(1)
     End Sub
 
 
