@@ -263,8 +263,9 @@ Partial Public Class LedgerView
             .Item("mcreditcol", .RowCount - 1).Style.BackColor = Color.Yellow
         End With
 
-        ' RunWorkerAsync throws if BackgroundWorker1 is still busy from an earlier call.
-        BackgroundWorker1.RunWorkerAsync(1)
+        ' RunWorkerAsync throws if BackgroundWorker1 is still busy from an earlier call, so the
+        ' chart then waits for it.
+        If BackgroundWorker1.IsBusy Then ChartPending = True Else BackgroundWorker1.RunWorkerAsync(1)
     End Sub
 
     ''' <summary>
