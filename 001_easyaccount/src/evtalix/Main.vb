@@ -94,15 +94,15 @@ Partial Public Class Main
     End Sub
 
     Private Sub ToolStripButton16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton16.Click
-        ' RunWorkerAsync throws InvalidOperationException if BackgroundWorker1 is still busy. A
-        ' second click before the earlier run completes therefore fails.
-        Me.BackgroundWorker1.RunWorkerAsync(3)
+        ' RunWorkerAsync throws InvalidOperationException if BackgroundWorker1 is still busy, so a
+        ' second click before the earlier run completes is ignored.
+        If Not Me.BackgroundWorker1.IsBusy Then Me.BackgroundWorker1.RunWorkerAsync(3)
     End Sub
 
     Private Sub ToolStripButton30_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton30.Click
         ' This shares BackgroundWorker1 with ToolStripButton16 and differs only in the argument,
         ' so only one of the two can run at a time.
-        Me.BackgroundWorker1.RunWorkerAsync(2)
+        If Not Me.BackgroundWorker1.IsBusy Then Me.BackgroundWorker1.RunWorkerAsync(2)
     End Sub
 
     Private Sub ToolStripMenuItem24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem24.Click
@@ -131,7 +131,11 @@ Partial Public Class Main
             ' The chart's picture is set here, on the UI thread, which also loads and draws it.
             PictureBox38.ImageLocation = e.Result
         End If
+        If ChartPending Then ChartPending = False : Me.BackgroundWorker1.RunWorkerAsync(1)
     End Sub
+
+    ' A company opened while the chart worker is still busy has its chart drawn once the worker is done.
+    Friend ChartPending As Boolean
 
     ' The chart's dates and size, taken on the UI thread as CompSel or the user sets a date, so
     ' that BackgroundWorker1 reads no control.
