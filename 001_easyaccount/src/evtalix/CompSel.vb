@@ -213,8 +213,8 @@ Partial Public Class CompSel
             Main.DateEdit2.Properties.MaxValue = Format(CSToDate, CSDateFormat)
             Main.DateEdit2.DateTime = CSToDate
             ' RunWorkerAsync throws if BackgroundWorker1 is still busy from an earlier company
-            ' load.
-            Main.BackgroundWorker1.RunWorkerAsync(1)
+            ' load, so the chart then waits for it.
+            If Main.BackgroundWorker1.IsBusy Then Main.ChartPending = True Else Main.BackgroundWorker1.RunWorkerAsync(1)
         End If
 
     End Sub
