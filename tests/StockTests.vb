@@ -455,4 +455,23 @@ Public Class StockTests
                    Assert.Equal("4", F.DataGridView1.Item("balqtycol", 2).Value)
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub StockLedgerTakesTheLooseBottlesOfACrateItemUsedInTheDayOffItsCrates()
+        Ui.Run(Sub()
+                   Dim M = Main(Sub()
+                                    Session.Scalar("INSERT INTO unitmast (unit, decimal, mainunit, innerunit, unitnos, unittype, active) VALUES ('Soda Crate', 3, 'Soda Crate', 'Soda Btl', 12, 'Multiple', 'True')")
+                                    AddItem("SC1", "Ledger Soda", "Soda Crate", 5.006D)
+                                End Sub)
+                   AddUsage(M, "Ledger Soda", "TextEdit3=30", "ComboBoxEdit1=Soda Btl")
+                   M.ToolStripMenuItem87.PerformClick()
+                   Dim F = Session.Forms.StockLedger
+                   F.RadioGroup1.SelectedIndex = 0
+                   F.RadioGroup2.SelectedIndex = 0
+                   F.SimpleButton2.PerformClick()
+                   Dim Row = RowOf(F.DataGridView1, "ItemNameCol", "Ledger Soda")
+                   Assert.Equal(5.006D, CDec(F.DataGridView1.Item("OpStockCol", Row).Value))
+                   Assert.Equal(2.006D, CDec(F.DataGridView1.Item("SalesQtyCol", Row).Value))
+               End Sub)
+    End Sub
 End Class
