@@ -368,7 +368,7 @@ Partial Module CurStockFunctions
                     ' kit whose KitMaster list contains this item consumes the component quantity
                     ' times the produced quantity. Unlike the other sections, it matches KitMaster
                     ' by its ItemID rather than the document's own item column.
-                    sql = "SELECT sum(KitMaster.Qty) as qty, KitMaster.QtyUnit, sum(KitProsub.ProQty) as proqty, KitProsub.ProUnit FROM KitProsub INNER JOIN KitMaster ON KitProsub.ItemID = KitMaster.KitID INNER JOIN kitpromain ON kitpromain.proid=kitprosub.proid WHERE kitpromain.date <='" & Format(CurDate, "MM/dd/yyyy") & "' and KitMaster.itemcode=@ItemCode and KitMaster.itemname=@IName AND KitMaster.ItemName = @IName AND KitProsub.Year ='" & CurAcYear & "' GROUP BY KitMaster.QtyUnit, KitProsub.ProUnit"
+                    sql = "SELECT KitMaster.Qty as qty, KitMaster.QtyUnit, sum(KitProsub.ProQty) as proqty, KitProsub.ProUnit FROM KitProsub INNER JOIN KitMaster ON KitProsub.ItemID = KitMaster.KitID INNER JOIN kitpromain ON kitpromain.proid=kitprosub.proid WHERE kitpromain.date <='" & Format(CurDate, "MM/dd/yyyy") & "' and KitMaster.itemcode=@ItemCode and KitMaster.itemname=@IName AND KitMaster.ItemName = @IName AND KitProsub.Year ='" & CurAcYear & "' GROUP BY KitMaster.Qty, KitMaster.QtyUnit, KitProsub.ProUnit"
                 Else
                     sql = "SELECT KitMaster.Qty, KitMaster.QtyUnit, KitProsub.ProQty, KitProsub.ProUnit FROM KitProsub INNER JOIN KitMaster ON KitProsub.ItemID = KitMaster.KitID INNER JOIN kitpromain ON kitpromain.proid=kitprosub.proid WHERE kitpromain.date <='" & Format(CurDate, "MM/dd/yyyy") & "' and KitMaster.ItemID = " & IID & " AND KitMaster.ItemName = @IName AND KitMaster.compid = " & MyCompanyID & " AND KitProsub.Year ='" & CurAcYear & "'"
                 End If
@@ -387,7 +387,7 @@ Partial Module CurStockFunctions
                                 ' and 12 inner. The next two lines turn that into 9 main and 2
                                 ' inner.
                                 decStockKitMQty2 = decStockKitMQty2 + Int(myReader12.Item("qty")) * myReader12.Item("proQty")
-                                decStockKitMQty = DecExtract(myReader12.Item("qty"), myReader.Item("decimal")) * myReader12.Item("proQty")
+                                decStockKitMQty += DecExtract(myReader12.Item("qty"), myReader.Item("decimal")) * myReader12.Item("proQty")
                                 ' unitnos must be non-zero for Multiple items; a zero divisor
                                 ' throws here and again when the final balance is brought into
                                 ' range.
@@ -396,7 +396,7 @@ Partial Module CurStockFunctions
                             ElseIf myReader12.Item("qtyunit") = myReader.Item("innerunit") Then
                                 ' A component listed in inner units is multiplied out in inner
                                 ' units, then carried into main units the same way.
-                                decStockKitMQty = myReader12.Item("qty") * myReader12.Item("proQty")
+                                decStockKitMQty += myReader12.Item("qty") * myReader12.Item("proQty")
                                 decStockKitMQty2 = decStockKitMQty2 + Int(decStockKitMQty / myReader("unitnos"))
                                 decStockKitMQty = decStockKitMQty Mod (myReader("unitnos"))
                             End If
