@@ -284,13 +284,13 @@ Module GodStkCalc
                 If reader("unittype") = "Multiple" Then
                     ' Fold the accumulated inner units into outer units. For example, with unitnos
                     ' 12 and SC 29, 2 is added to OQty and SC becomes 5.
-                    OQty = OQty + Int(SC / reader("unitnos"))
+                    OQty = OQty + Fix(SC / reader("unitnos"))
                     SC = SC Mod reader("unitnos")
                     If SC < 0 Then
                         OQty = OQty - 1
                         SC = SC + reader("unitnos")
                     End If
-                    GetGodownFromDateStock = FormatNumber(OQty + SC, reader("decimal"), , , )
+                    GetGodownFromDateStock = FormatNumber(OQty + SC / 10 ^ reader("decimal"), reader("decimal"), , , )
                 Else
                     ' Items that are not "Multiple" are returned as a whole number.
                     GetGodownFromDateStock = FormatNumber(Int(OQty), 0, , , )
