@@ -476,14 +476,14 @@ Public Class StockTests
     End Sub
 
     <Fact>
-    Public Sub EveryKitProductionTakesItsLooseBottlesOutOfTheCratesAnEntryScreenShows()
+    Public Sub EveryKitProductionTakesItsLooseBottlesOutOfThePacksAnEntryScreenShows()
         Ui.Run(Sub()
                    Dim M = Main(Sub()
                                     AddUnit("Kit Lot")
-                                    Session.Scalar("INSERT INTO unitmast (unit, decimal, mainunit, innerunit, unitnos, unittype, active) VALUES ('Kit Crate', 3, 'Kit Crate', 'Kit Btl', 12, 'Multiple', 'True')")
+                                    Session.Scalar("INSERT INTO unitmast (unit, decimal, mainunit, innerunit, unitnos, unittype, active) VALUES ('Kit Pack', 1, 'Kit Pack', 'Kit Btl', 6, 'Multiple', 'True')")
                                     AddItem("K9", "Juice Kit", "Kit Lot", 0)
-                                    AddItem("J9", "Juice Bottle", "Kit Crate", 10)
-                                    Session.Scalar("INSERT INTO kitmaster (kitid, kitname, kitcode, itemname, itemcode, qty, qtyunit, unittype, compid, itemid) SELECT k.itemid, k.itemname, k.itemcode, b.itemname, b.itemcode, 5, 'Kit Btl', 'Multiple', b.compid, b.itemid FROM itemmaster k, itemmaster b WHERE k.itemname='Juice Kit' AND b.itemname='Juice Bottle'")
+                                    AddItem("J9", "Juice Bottle", "Kit Pack", 10)
+                                    Session.Scalar("INSERT INTO kitmaster (kitid, kitname, kitcode, itemname, itemcode, qty, qtyunit, unittype, compid, itemid) SELECT k.itemid, k.itemname, k.itemcode, b.itemname, b.itemcode, 2, 'Kit Btl', 'Multiple', b.compid, b.itemid FROM itemmaster k, itemmaster b WHERE k.itemname='Juice Kit' AND b.itemname='Juice Bottle'")
                                     For Each Made In {2, 3}
                                         Dim ProID = Session.Scalar("INSERT INTO kitpromain (date, protype, compid, year) OUTPUT INSERTED.proid VALUES (@p0, 'Direct', @p1, @p2)", CompSetModule.CSFromDate, GeneralSetting.MyCompanyID, CompSetModule.CurAcYear)
                                         Session.Scalar("INSERT INTO kitprosub (proid, itemname, itemid, proqty, compid, year) SELECT @p0, itemname, itemid, @p1, compid, @p2 FROM itemmaster WHERE itemname='Juice Kit'", ProID, Made, CompSetModule.CurAcYear)
@@ -492,7 +492,7 @@ Public Class StockTests
                    M.ToolStripMenuItem112.PerformClick()
                    Dim F = Session.Forms.DailyUsage
                    Entry.Fill(F, F.TextEdit3, "TextEdit2=Juice Bottle")
-                   Assert.Contains("Juice Bottle : 7.110 Kit Crate", F.LabelControl29.Text)
+                   Assert.Contains("Juice Bottle : 8.2 Kit Pack", F.LabelControl29.Text)
                End Sub)
     End Sub
 End Class
