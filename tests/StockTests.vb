@@ -463,6 +463,8 @@ Public Class StockTests
                                     Session.Scalar("INSERT INTO unitmast (unit, decimal, mainunit, innerunit, unitnos, unittype, active) VALUES ('Soda Crate', 3, 'Soda Crate', 'Soda Btl', 12, 'Multiple', 'True')")
                                     AddItem("SC1", "Ledger Soda", "Soda Crate", 5.006D)
                                 End Sub)
+                   M.ToolStripMenuItem112.PerformClick()
+                   Session.Forms.DailyUsage.DateEdit1.DateTime = CompSetModule.CSFromDate.AddDays(2)
                    AddUsage(M, "Ledger Soda", "TextEdit3=30", "ComboBoxEdit1=Soda Btl")
                    M.ToolStripMenuItem87.PerformClick()
                    Dim F = Session.Forms.StockLedger
@@ -491,6 +493,7 @@ Public Class StockTests
                                 End Sub)
                    M.ToolStripMenuItem112.PerformClick()
                    Dim F = Session.Forms.DailyUsage
+                   F.DateEdit1.DateTime = CompSetModule.CSFromDate.AddDays(3)
                    Entry.Fill(F, F.TextEdit3, "TextEdit2=Juice Bottle")
                    Assert.Contains("Juice Bottle : 8.2 Kit Pack", F.LabelControl29.Text)
                End Sub)
