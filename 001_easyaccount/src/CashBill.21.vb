@@ -381,8 +381,8 @@ L0:     MsgBox(Err.Number & " - " & Err.Description)
                 With DGVPurBillDetailDesc
                     ComboBoxEdit18.Text = .Item("purdesccol", .CurrentRow.Index).Value
                     Me.DataGridView1.Item("descriptioncol", DataGridView1.CurrentRow.Index).Value = ComboBoxEdit18.Text
-                    ' The duplicate check runs only when the current row is not the first row.
-                    If DataGridView1.CurrentRow.Index > 0 Then
+                    ' The duplicate check runs for every row, the first row included.
+                    If DataGridView1.CurrentRow.Index >= 0 Then
                         Dim i As Integer
                         For i = 0 To DataGridView1.RowCount - 1
                             If DataGridView1.CurrentRow.Index <> DataGridView1.Item(1, i).RowIndex Then
