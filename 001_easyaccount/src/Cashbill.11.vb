@@ -60,9 +60,8 @@ Partial Public Class CashBill
                     DataGridView1("itemcodecol", DataGridView1.CurrentRow.Index).Value = ItemMasterDataGridView("ItemCodeCol1", ItemMasterDataGridView.CurrentRow.Index).Value
                     DataGridView1("itemnamecol", DataGridView1.CurrentRow.Index).Value = ItemMasterDataGridView("ItemnameCol1", ItemMasterDataGridView.CurrentRow.Index).Value
 
-                    ' The duplicate check runs only when the current line is not the first row.
-                    ' Row 0 is never compared.
-                    If DataGridView1.CurrentRow.Index > 0 Then
+                    ' The duplicate check runs for every line, the first row included.
+                    If DataGridView1.CurrentRow.Index >= 0 Then
                         For curcon = 0 To DataGridView1.RowCount - 1
                             ' This skips the current row, so a line never matches itself.
                             If DataGridView1.CurrentRow.Index <> DataGridView1(1, curcon).RowIndex Then
