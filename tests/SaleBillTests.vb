@@ -198,4 +198,27 @@ Public Class SaleBillTests
                    Assert.StartsWith("Retail POS (Point Of Sale)", Entry.Opened(Of POS)().Text)
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub RetailBillIsCancelledWithItsStockUnderTheSingleStockSystem()
+        Ui.Run(Sub()
+                   ' The single stock option of genoptions, as the start loads it for the session.
+                   MasterTests.Open(Function(M) M.RetailSaleBillToolStripMenuItem, Sub()
+                                                                                          TaxedItem("O13", "Cashbill Salt Bag", 40)
+                                                                                          GeneralSetting.IsSingleStkSystem = True
+                                                                                      End Sub)
+                   Dim F = Entry.Opened(Of CashBill)()
+                   Dim No = F.TextEdit26.Text
+                   Entry.Fill(F, F.GroupControl5, "TextEdit19=Cashbill Salt Bag", "TextEdit20=2", "TextEdit19=")
+                   Save(F.SimpleButton1)
+                   Dim Bill = BillOf("Cashbill Salt Bag")
+                   Assert.Equal(1, CInt(Session.Scalar("SELECT COUNT(*) FROM itemtrans WHERE transtype='Sales Bill' and transid=@p0", Bill)))
+                   F.TextEdit26.Text = No
+                   Session.Press(F.TextEdit26, Keys.Enter)
+                   F.ToolStripButton4.PerformClick()
+                   Assert.Contains("SALES BILL CANCELLED SUCCESSFULLY..!!", Ui.Shown)
+                   Assert.True(CBool(Header(Bill, "iscancelled")))
+                   Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM itemtrans WHERE transtype='Sales Bill' and transid=@p0", Bill)))
+               End Sub)
+    End Sub
 End Class
