@@ -248,6 +248,7 @@ errsave:
         ' trans stays Nothing if the error happens before BeginTransaction, so Rollback is skipped
         ' in that case.
         If trans IsNot Nothing Then trans.Rollback()
+        If connection IsNot Nothing Then connection.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
 
 
