@@ -372,4 +372,21 @@ Public Class CompanyUserTests
                    Assert.Equal(CInt(Session.Scalar("SELECT COUNT(*) FROM compmast")), Listed)
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub BillPrintSettingLoadsALayoutAgainWithOneRowForEachField()
+        Ui.Run(Sub()
+                   Dim M = Main()
+                   For Each Field In {"ItemName", "Qty"}
+                       Session.Scalar("INSERT INTO salesbillstru (billstruname, colname, colleft, coltop, visible, noofline, colwidth, slno, bold) VALUES ('Reload Layout', @p0, 4, 2, 'True', 30, 80, @p1, 'False')", Field, If(Field = "Qty", 1, 0))
+                   Next
+                   ClickOn(M.Label4)
+                   Dim Frm = Session.Forms.BillPrintSetting
+                   Frm.TextEdit1.Text = "Reload Layout"
+                   Session.Press(Frm.TextEdit1, Keys.Enter)
+                   Session.Press(Frm.TextEdit1, Keys.Enter)
+                   Assert.Equal(2, Frm.DataGridView1.RowCount)
+                   Assert.Equal("Qty", Frm.DataGridView1.Item("colnamecol", 1).Value)
+               End Sub)
+    End Sub
 End Class

@@ -370,4 +370,92 @@ Public Class ServiceTests
                    Assert.Equal("Fan Noise", F.MemoEdit1.Text)
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub CallRegisterRecallsEachCallWithItsOwnMaterialRows()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.CallRegisterToolStripMenuItem,
+                                    Sub()
+                                        For Each CallNo In {71, 72}
+                                            Dim ID = Session.Scalar("INSERT INTO callmain (callnumber, customerid, customername, street, area, place, pincode, date, complaint, callreceivedby, calltype, ismaterialrecd, compid, year, reportid, ledgerid) OUTPUT INSERTED.callid VALUES (@p0, 0, 'Register Stores', '', '', 'Salem', '', '06/12/2026', 'No Cooling', 'Mani', 'Paid', 'True', @p1, @p2, 0, 0)", CallNo, GeneralSetting.MyCompanyID, CompSetModule.CurAcYear)
+                                            For Each Material In If(CallNo = 71, {"Compressor", "Relay"}, {"Gas Pipe"})
+                                                Session.Scalar("INSERT INTO callsub (callid, callnumber, slno, material, qty, description, compid, year) VALUES (@p0, @p1, 1, @p2, 1, '', @p3, @p4)", ID, CallNo, Material, GeneralSetting.MyCompanyID, CompSetModule.CurAcYear)
+                                            Next
+                                        Next
+                                    End Sub)
+                   Dim F = Session.Forms.CallRegister
+                   Pick(F.ComboBoxEdit2, "71")
+                   Assert.Equal(2, F.DataGridView1.RowCount)
+                   Pick(F.ComboBoxEdit2, "72")
+                   Assert.Equal(1, F.DataGridView1.RowCount)
+                   Assert.Equal("Gas Pipe", F.DataGridView1.Item("materialnamecol1", 0).Value)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CallReportListsEachReportOfTheDatesOnItsOwnRowPrintsTheWholeComplaintAndAsksForABlankCharge()
+        Const Complaint As String = "Display Flickers On Start And Goes Blank After Ten Minutes Of Use"
+        Ui.Run(Sub()
+                   Session.SignIn()
+                   For Each CallNo In {83, 84}
+                       Dim ID = Session.Scalar("INSERT INTO callmain (callnumber, customerid, customername, street, area, place, pincode, date, complaint, callreceivedby, calltype, ismaterialrecd, compid, year, reportid, serviceengineer, empid, callnumberstr, ledgerid) OUTPUT INSERTED.callid VALUES (@p0, 0, @p1, '', '', 'Salem', '', '11/02/2026', @p2, 'Mani', 'Paid', 'False', @p3, @p4, 0, 'Suresh', 0, @p5, 0)", CallNo, "Report Client " & CallNo, Complaint, GeneralSetting.MyCompanyID, CompSetModule.CurAcYear, CStr(CallNo))
+                       Session.Scalar("INSERT INTO callreport (attendeddate, reportdetail, paymentby, compid, year, callid) VALUES (@p0, 'Checked', 'Cash', @p1, @p2, @p3)", If(CallNo = 83, "11/03/2026", "11/04/2026"), GeneralSetting.MyCompanyID, CompSetModule.CurAcYear, ID)
+                   Next
+                   Session.Forms.Main.Show()
+                   Session.Forms.Main.CallReportToolStripMenuItem.PerformClick()
+                   Dim F = Session.Forms.CallReport
+                   F.DateEdit6.DateTime = New Date(2026, 11, 3) : F.DateEdit5.DateTime = New Date(2026, 11, 4)
+                   F.ToolStripButton4.PerformClick()
+                   Assert.Equal(2, F.DataGridView3.RowCount)
+                   Assert.Equal("Report Client 84", F.DataGridView3.Item("customernamecol", RowOf(F.DataGridView3, "callnocol", 84)).Value)
+                   F.TextEdit7.Text = "83"
+                   Session.Press(F.TextEdit7, Keys.Enter)
+                   F.TextEdit3.Text = ""
+                   Session.Press(F.TextEdit3, Keys.Enter)
+                   Assert.Contains("Please Type SERVICE CHARGE..!!", Ui.Shown)
+                   F.ToolStripButton5.PerformClick()
+                   Assert.Contains(Complaint.Substring(50), F.TextBox2.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub NewCalendarNameTypedAfterRecallingAnotherIsSavedAsANewCalendar()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.ToolStripMenuItem117, Sub() Session.Scalar("INSERT INTO calendarmast (calendar, description, shared, active, username, userid, year) VALUES ('Audit Visits', 'Yearly audit', 'False', 'True', 'admin', 1, @p0)", CompSetModule.CurAcYear))
+                   Dim F = Session.Forms.CalendarNew
+                   F.ComboBoxEdit1.Text = "Audit"
+                   F.DataGridView1.CurrentCell = F.DataGridView1.Item("CalendarCol", RowOf(F.DataGridView1, "CalendarCol", "Audit Visits"))
+                   Session.Press(F.DataGridView1, Keys.Enter)
+                   F.ComboBoxEdit1.Text = "Board Meetings"
+                   Session.Press(F.ComboBoxEdit1, Keys.Enter)
+                   F.TextBox1.Text = "Quarterly board"
+                   Session.Press(F.CheckEdit1, Keys.Enter)
+                   F.SimpleButton1.PerformClick()
+                   Assert.Equal("Quarterly board", Session.Scalar("SELECT description FROM calendarmast WHERE calendar='Board Meetings'"))
+                   Assert.Equal("Yearly audit", Session.Scalar("SELECT description FROM calendarmast WHERE calendar='Audit Visits'"))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ServiceCallTakesTheBlankAddressOfTheCustomerPickedAfterAnother()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.CallRegisterToolStripMenuItem,
+                                    Sub()
+                                        Picks.AddParty("Register Full Address", "Customer")
+                                        Session.Scalar("UPDATE partymast SET street=NULL, area=NULL, pincode=NULL WHERE partyid=@p0", Picks.AddParty("Register No Address", "Customer"))
+                                    End Sub)
+                   Dim F = Session.Forms.CallRegister
+                   Try
+                       F.TextEdit2.Text = "Register Full"
+                       Session.Press(F.TextEdit2, Keys.Enter)
+                       Assert.Equal("Anna Nagar", F.TextEdit4.Text)
+                       F.TextEdit2.Text = "Register No"
+                       Session.Press(F.TextEdit2, Keys.Enter)
+                       Assert.Equal("", F.TextEdit4.Text)
+                   Finally
+                       ' The customer list of other tests reads every party's address as text.
+                       Session.Scalar("UPDATE partymast SET street='', area='', pincode='' WHERE name='Register No Address'")
+                   End Try
+               End Sub)
+    End Sub
 End Class
