@@ -8,6 +8,13 @@ Imports System.Runtime.InteropServices
 
 Namespace Microsoft.Office.Interop.Excel
 
+    ' An optional argument left out, as Nothing or as Type.Missing (which callers pass to skip one).
+    Friend Module Arguments
+        Friend Function Omitted(ByVal Value As Object) As Boolean
+            Return Value Is Nothing OrElse TypeOf Value Is System.Reflection.Missing
+        End Function
+    End Module
+
     Public Enum XlWindowState
         xlMaximized = -4137
         xlMinimized = -4140
@@ -165,7 +172,7 @@ Namespace Microsoft.Office.Interop.Excel
             End Get
         End Property
         Public Function ChartObjects(Optional ByVal Index As Object = Nothing) As Object
-            If Index Is Nothing OrElse TypeOf Index Is System.Reflection.Missing Then Return Charts
+            If Omitted(Index) Then Return Charts
             Return Charts.Item(CInt(Index))
         End Function
         ' "B12" gives column 2 (X) and row 12 (Y).
@@ -233,7 +240,7 @@ Namespace Microsoft.Office.Interop.Excel
         End Property
         Public ReadOnly Property Resize(Optional ByVal RowSize As Object = Nothing, Optional ByVal ColumnSize As Object = Nothing) As Range
             Get
-                Return New Range(Sheet, Row, Col, If(RowSize Is Nothing, Rows, CInt(RowSize)), If(ColumnSize Is Nothing, Cols, CInt(ColumnSize)))
+                Return New Range(Sheet, Row, Col, If(Omitted(RowSize), Rows, CInt(RowSize)), If(Omitted(ColumnSize), Cols, CInt(ColumnSize)))
             End Get
         End Property
         Public ReadOnly Property EntireColumn As Range
