@@ -439,7 +439,7 @@ Public Class SalesTests
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.ReToolStripMenuItem, Sub()
                                                                             Accounts() : Picks.AddParty("Typed Buyer", "Customer")
-                                                                            Bill = Session.Scalar("INSERT INTO salesbillmain (salesbillrefno, salesdate, customerid, ledgerid, customername, creditcash, billamount, partamt, ispaymentrecd, isotherbill, iscancelled, compid, year, salesmanname, salesmanempid) OUTPUT INSERTED.salesbillid SELECT 906, @p0, partyid, ledgerid, name, 'Credit Bill', 400, 0, 'False', 'False', 'False', compid, @p1, '', 0 FROM partymast WHERE name='Typed Buyer'", CompSetModule.CSLastDate, CompSetModule.CurAcYear)
+                                                                            Bill = Session.Scalar("INSERT INTO salesbillmain (salesbillrefno, salesdate, customerid, ledgerid, customername, creditcash, billamount, partamt, ispaymentrecd, isotherbill, iscancelled, compid, year, salesmanname, salesmanempid) OUTPUT INSERTED.salesbillid SELECT 909, @p0, partyid, ledgerid, name, 'Credit Bill', 400, 0, 'False', 'False', 'False', compid, @p1, '', 0 FROM partymast WHERE name='Typed Buyer'", CompSetModule.CSLastDate, CompSetModule.CurAcYear)
                                                                             Session.Scalar("INSERT INTO custreceiptsub (receiptid, receiptrefno, salesbillid, compid, recdamt, salesbillrefno, vtype) VALUES (0, 0, @p0, @p1, 150, 0, 'Service')", Bill, GeneralSetting.MyCompanyID)
                                                                         End Sub)
                    Dim F = Session.Forms.CustReceipt
