@@ -103,7 +103,6 @@ Partial Public Class AcContra
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
             MessageBox.Show("CONTRA Entry Not Found in this Number...!!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            Exit Sub
         End Try
     End Sub
 
@@ -215,7 +214,6 @@ Partial Public Class AcContra
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
             MessageBox.Show("CONTRA Entry Not Found in this Number...!!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            Exit Sub
         End Try
     End Sub
 

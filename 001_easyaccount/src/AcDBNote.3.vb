@@ -316,7 +316,6 @@ ErrorHandle:
             SConnection.Close()
         Catch ex As Exception
             MsgBox(Err.Description & " - " & CStr(Err.Number))
-            Exit Sub
         End Try
 
     End Sub
@@ -359,7 +358,6 @@ ErrorHandle:
             SConnection.Close()
         Catch ex As Exception
             MsgBox(Err.Description & " - " & CStr(Err.Number))
-            Exit Sub
         End Try
 
     End Sub

@@ -214,7 +214,6 @@ MyEH:
             cnn.Close()
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
-            Exit Sub
         End Try
     End Sub
 
