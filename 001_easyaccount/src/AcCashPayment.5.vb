@@ -363,7 +363,7 @@ Partial Public Class AcCashPayment
     Private Sub ToolStripSplitButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripSplitButton1.Click
         ' Resets the screen by disposing the components, removing every control, rebuilding them
         ' and reloading settings.
-        If components IsNot Nothing Then components.Dispose()
+        components.Dispose()
         Do While Me.Controls.Count > 0
             Me.Controls(0).Dispose()
         Loop
