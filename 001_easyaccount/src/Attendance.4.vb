@@ -498,7 +498,7 @@ Partial Public Class Attendance
                                     Dim myreader1 As SqlDataReader
 
                                     ' With no stored attendance, a leave for the worked half or a
-                                    ' Full Day leave fills the single row. Both lookups below ask
+                                    ' Full Day leave fills the single row. The lookup below asks
                                     ' for the worked half only; the holiday half is not worked.
                                     strsql1 = "SELECT LeaveApply.IsApproved, LeaveApply.LeaveAppLID, LeaveApply.LeaveType, LeaveApplySub.Reason FROM LeaveApply INNER JOIN LeaveApplySub ON LeaveApply.LeaveAppLID = LeaveApplySub.LeaveAppLID" & " WHERE LeaveApply.EmpID =@empid AND LeaveApplySub.Date = @date AND (LeaveApplySub.Assign = '" & If(atthagk = 2, "Second Half", "First Half") & "' OR LeaveApplySub.Assign = 'Full Day')"
                                     mycommand1 = New SqlCommand(strsql1, myconnection)
@@ -530,40 +530,6 @@ Partial Public Class Attendance
                                         .Item("tournocol", thirdpart).Value = 0
 
                                     Else
-                                        Dim strsql2 As String
-                                        Dim mycommand2 As SqlCommand
-                                        Dim myreader2 As SqlDataReader
-
-                                        strsql2 = "SELECT LeaveApply.IsApproved, LeaveApply.LeaveAppLID, LeaveApply.LeaveType, LeaveApplySub.Reason FROM LeaveApply INNER JOIN LeaveApplySub ON LeaveApply.LeaveAppLID = LeaveApplySub.LeaveAppLID" & " WHERE LeaveApply.EmpID =@empid AND LeaveApplySub.Date = @date AND (LeaveApplySub.Assign = '" & If(atthagk = 2, "Second Half", "First Half") & "' OR LeaveApplySub.Assign = 'Full Day')"
-                                        mycommand2 = New SqlCommand(strsql2, myconnection)
-                                        mycommand2.Parameters.AddWithValue("@empid", myreader.Item("empid"))
-                                        mycommand2.Parameters.AddWithValue("@date", Format(Me.DateEdit2.DateTime, "MM/dd/yyyy"))
-                                        myreader2 = mycommand2.ExecuteReader(CommandBehavior.CloseConnection)
-                                        If myreader2.HasRows = True Then
-                                            myreader2.Read()
-                                            .Item("empidcol", thirdpart).Value = myreader.Item("empid")
-                                            .Item("compidcol", thirdpart).Value = myreader.Item("compid")
-
-                                            .Item("attendancecol", thirdpart).Value = "Leave"
-                                            .Item("incol", thirdpart).Value = "00:00 AM"
-                                            .Item("outcol", thirdpart).Value = "00:00 AM"
-                                            If myreader2.Item("isapproved") = "True" Then
-                                                .Item("commentscol", thirdpart).Value = "Approved " & myreader2.Item("leavetype") & " For " & myreader2.Item("reason")
-                                                .Item("commentscol", thirdpart).Style.ForeColor = Color.Green
-                                                .Item("attendancecol", thirdpart).Value = "Leave"
-                                            ElseIf myreader2.Item("isapproved") = "False" Then
-                                                .Item("commentscol", thirdpart).Value = "NOT Approved " & myreader2.Item("leavetype") & " For " & myreader2.Item("reason")
-                                                .Item("commentscol", thirdpart).Style.ForeColor = Color.Red
-                                                .Item("attendancecol", thirdpart).Value = "Absent"
-                                            End If
-                                            .Item("leaveappidcol", thirdpart).Value = myreader2.Item("leaveapplid")
-                                            .Item("ispaidcol", thirdpart).Value = "False"
-                                            .Item("paididcol", thirdpart).Value = 0
-                                            .Item("slnocol", thirdpart).Value = atthagk
-                                            .Item("dayscol", thirdpart).Value = 0
-                                            .Item("tournocol", thirdpart).Value = 0
-
-                                        Else
 
                                             Dim strsql3 As String
                                             Dim mycommand3 As SqlCommand
@@ -618,7 +584,6 @@ Partial Public Class Attendance
                                                 .Item("tournocol", thirdpart).Value = 0
 
                                             End If
-                                        End If
                                     End If
 
                                 End If
