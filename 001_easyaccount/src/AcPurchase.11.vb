@@ -180,7 +180,7 @@ Partial Public Class AcPurchase
         ' Columns A to F are fixed here, so the borders do not follow the grid's column count.
         xlrange = ws.Range("A" & p - 1, "F" & p - 1).Resize(rowno + 1)
         xlrange.Borders.Weight = 2
-        xlrange = ws.Range("D" & p, "E" & (p + rowno))
+        xlrange = ws.Range("D" & p, "E" & (p + rowno - 1))
         xlrange.NumberFormat = "0.00"
         xlrange = ws.Range("A1", "A1").Resize(, DataGridView3.ColumnCount - 1)
         xlrange.EntireColumn.AutoFit()
