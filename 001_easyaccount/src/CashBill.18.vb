@@ -115,7 +115,6 @@ Partial Public Class CashBill
         StockTransaction.Commit()
         ' Both transactions are set to Nothing right after commit, so an error during cleanup or
         ' the later click does not reach Rollback on a committed transaction.
-        SaleTransaction = Nothing
         SaleCommand = Nothing
         SaleConnection.Close()
         SaleConnection.Dispose()
