@@ -258,7 +258,6 @@ Partial Public Class CashBill
         MyTrans.Commit()
         MyTrans = Nothing
         MyTrans1.Commit()
-        MyTrans = Nothing
         MyComm = Nothing
         MyCon.Close()
         MyCon.Dispose()
