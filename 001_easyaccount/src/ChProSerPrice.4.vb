@@ -85,7 +85,7 @@ L0:
         ' Trans is still Nothing if the error came before BeginTransaction, for example from
         ' Conn.Open.
         If Trans IsNot Nothing Then Trans.Rollback()
-        If Conn IsNot Nothing Then Conn.Close() : Conn.Dispose()
+        If Conn IsNot Nothing Then Conn.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
 
     End Sub
@@ -471,7 +471,7 @@ L0:
         Exit Sub
 L0:
         If Trans IsNot Nothing Then Trans.Rollback()
-        If Conn IsNot Nothing Then Conn.Close() : Conn.Dispose()
+        If Conn IsNot Nothing Then Conn.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
 
     End Sub
