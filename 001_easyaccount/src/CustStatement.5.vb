@@ -283,11 +283,6 @@ Partial Public Class CustStatement
                         Total3 = 0
                         MyStrData &= DayBookHeader(PgCnt, Total1, Total2, Total3)
                         MyStrData &= vbCrLf
-                        If Counter1 = .RowCount - 2 Then
-                            Exit For
-                        Else
-                            Counter1 += 1
-                        End If
                     Else
                         If Trim(.Item(0, Counter1).Value) <> "" Then        'Bill No
                             MyStrData &= FT(1, Trim(.Item(0, Counter1).Value), 5)
@@ -336,13 +331,13 @@ Partial Public Class CustStatement
                             MyStrData &= FT(15)
                         End If
                         MyStrData &= vbCrLf
-                        ' Exit For here ends the page early at the last printed row. The page
-                        ' footer below still runs, so the final page always closes with a footer.
-                        If Counter1 = .RowCount - 2 Then
-                            Exit For
-                        Else
-                            Counter1 += 1
-                        End If
+                    End If
+                    ' Exit For here ends the page early at the last printed row. The page
+                    ' footer below still runs, so the final page always closes with a footer.
+                    If Counter1 = .RowCount - 2 Then
+                        Exit For
+                    Else
+                        Counter1 += 1
                     End If
                 Next
             End With
