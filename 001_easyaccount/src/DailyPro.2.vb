@@ -191,7 +191,6 @@ Partial Public Class DailyPro
                     ComboBoxEdit1.Properties.Items.Clear()
                     ComboBoxEdit1.Properties.Items.Add(DataGridView1.Item("mainunitcol", DataGridView1.CurrentRow.Index).Value)
                     ComboBoxEdit1.Properties.Items.Add(DataGridView1.Item("innerunitcol", DataGridView1.CurrentRow.Index).Value)
-                    ComboBoxEdit1.Text = .Item(e.ColumnIndex, e.RowIndex).Value
                     ' If the row's item id no longer matches the id it was loaded with, the item
                     ' was changed on this row and the main unit is picked as the default.
                     If CInt(.Item("itemidcol", e.RowIndex).Value) <> CInt(.Item("olditemidcol", e.RowIndex).Value) Then

@@ -51,7 +51,6 @@ Partial Public Class DailyPro
                     ComboBoxEdit1.Properties.Items.Clear()
                     ComboBoxEdit1.Properties.Items.Add(DataGridView1.Item("mainunitcol", DataGridView1.CurrentRow.Index).Value)
                     ComboBoxEdit1.Properties.Items.Add(DataGridView1.Item("innerunitcol", DataGridView1.CurrentRow.Index).Value)
-                    ComboBoxEdit1.Text = .Item(e.ColumnIndex, e.RowIndex).Value
                     If CInt(.Item("itemidcol", e.RowIndex).Value) <> CInt(.Item("olditemidcol", e.RowIndex).Value) Then
                         ComboBoxEdit1.Text = DataGridView1.Item("mainunitcol", DataGridView1.CurrentRow.Index).Value
                     Else
