@@ -20,7 +20,7 @@ Partial Public Class DayBookView
         'if daybookasync event occured during threeinout, update cursor position
         ' RowNumber holds the grid row saved when a row was opened with Enter or Tab. RowPending
         ' marks that a row was saved, so a saved row 0 is also restored and the grid refilled.
-        If RowNumber > 0 Or RowPending Then
+        If RowPending Then
             With Me.TransDataQueryDataGridView
                 Try
                     ' The refill uses the dates on screen and the same year, company and cash ledger
