@@ -347,7 +347,6 @@ ErrPart:
 
     Private Sub CheckEdit1_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckEdit1.CheckedChanged
 
-        GetTotSelAmount()
         With DataGridView1
             If CheckEdit1.Checked = True Then
                 ' Ticking fills the row with the bill's outstanding amount (billamountcol -
