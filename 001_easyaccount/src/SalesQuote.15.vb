@@ -74,7 +74,7 @@ Partial Public Class SalesQuote
             Next
         End With
         ' After the row loop, i equals RowCount. With 10 rows, the range starts at the header row
-        ' 5 and spans 12 rows, ending at row 16.
+        ' 5 and spans 11 rows, ending at row 15.
         oRng = oSheet.Range("A" & cellRowIndex - 1, "E" & cellRowIndex - 1).Resize(i + 1)
         oRng.Borders.Weight = 2
         oRng = oSheet.Range("D" & cellRowIndex, "E" & cellRowIndex + i - 1) : oRng.NumberFormat = "0.00"
