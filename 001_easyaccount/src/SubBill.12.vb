@@ -241,7 +241,7 @@ ErrLoop:
             ' Forward".
             FormatStr = FormatStr & DayBookHeader(i, DrTot, CrTot)
             With DataGridView3
-                ' Each page holds up to RowPerPage + 1 lines and stops early at the grid's last
+                ' Each page holds up to RowPerPage lines and stops early at the grid's last
                 ' row.
                 For j As Integer = 0 To RowPerPage - 1
                     ' The field widths 11 + 10 + 29 + 15 + 15 make the 80-column line used by the
