@@ -173,6 +173,9 @@ Partial Public Class GodItemTracking
     ''' </summary>
     Private Sub ToolStripButton1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         components.Dispose()
+        Do While Controls.Count > 0
+            Controls(0).Dispose()
+        Loop
         Controls.Clear()
         InitializeComponent()
         LoadSettings()
