@@ -342,13 +342,13 @@ Partial Public Class GodownTransfer
                 ' check compares the new selection against the other rows.
                 DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster.Item("ItemCodeCol1", DGVItemMaster.CurrentRow.Index).Value()
                 DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value()
-                ' Runs only when the current row is not the first. It flags another row whose
-                ' columns 0 and 1 both equal this row's.
-                If DataGridView1.CurrentRow.Index > 0 Then
+                ' Runs for every row, the first included. It flags another row whose
+                ' item code and name both equal this row's.
+                If DataGridView1.CurrentRow.Index >= 0 Then
                     For R As Integer = 0 To DataGridView1.RowCount - 1
                         If DataGridView1.CurrentRow.Index <> DataGridView1.Item(1, R).RowIndex Then
-                            If DataGridView1.Item(0, R).Value = DataGridView1.Item(0, DataGridView1.CurrentRow.Index).Value Then
-                                If DataGridView1.Item(1, R).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value Then
+                            If DataGridView1.Item("itemcodecol", R).Value = DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value Then
+                                If DataGridView1.Item("itemnamecol", R).Value = DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value Then
                                     ToolStripStatusLabel1.Text = "Already Selected this ITEM NAME..! Not able to Select Same Again..!!"
                                     Timer1.Enabled = True
                                     ErrorProvider1.SetError(TextEdit12, "Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
