@@ -3,6 +3,10 @@ Imports System.Configuration
 
 Public Class GroupView
 
+    ' Date range the summary was opened with.
+    Private mFrDate As Date
+    Private mToDate As Date
+
     Protected Overrides Function ProcessDialogKey(ByVal keyData As System.Windows.Forms.Keys) As Boolean
         ' Tab is swallowed here so it does not move focus out of the grid; the grid's KeyDown
         ' treats Tab like Enter.
@@ -40,6 +44,8 @@ Public Class GroupView
     End Sub
 
     Friend Sub LoadFromBLPL(ByVal ExGroupID As Integer, ByVal FrDate As Date, ByVal ToDate As Date)
+        mFrDate = FrDate
+        mToDate = ToDate
         Me.Text = FText("Group Summary")
         With DataGridView1
             ' Columns 1 and 2 are DebitCol and CreditCol in designer order; this swap changes only
@@ -80,9 +86,9 @@ Public Class GroupView
                 With DataGridView1
                     Do While (drtm.Read())
                         ' Each returned entry is a balance paired with "Cr" or another side,
-                        ' computed up to CSToDate for the current year; anything not "Cr" goes in
+                        ' computed up to the summary's to-date for the current year; anything not "Cr" goes in
                         ' the Debit column.
-                        LBAr = CurLedBalance(CInt(drtm.Item("ledgerid")), CSToDate, CurAcYear)
+                        LBAr = CurLedBalance(CInt(drtm.Item("ledgerid")), mToDate, CurAcYear)
                         For Each kvp As KeyValuePair(Of Decimal, String) In LBAr
                             Dim CurBl As Decimal = kvp.Key
                             ' Only positive balances get a row, so ledgers at zero (or below) are
@@ -119,7 +125,7 @@ Public Class GroupView
                 If CDbl(ctrid) > 0 Then
                     e.Handled = True
                     Dim ltt As New LedgerView
-                    ltt.LoadFromBLPL(CInt(.Item("ledgeridcol", .CurrentRow.Index).Value), CSFromDate, CSToDate)
+                    ltt.LoadFromBLPL(CInt(.Item("ledgeridcol", .CurrentRow.Index).Value), mFrDate, mToDate)
                     ltt.Show()
                 End If
             End With
