@@ -39,7 +39,7 @@ Partial Public Class JobBill
 
             ' Only rows above the last one can move down. Example: with 5 rows and row 2 current,
             ' the remove leaves 4 rows, and inserting at 3 puts the row one place lower.
-            If (.CurrentRow.Index >= 0) And (.CurrentRow.Index < .RowCount - 1) And .RowCount > 1 Then
+            If .CurrentRow IsNot Nothing AndAlso (.CurrentRow.Index >= 0) AndAlso (.CurrentRow.Index < .RowCount - 1) AndAlso .RowCount > 1 Then
                 index = DataGridView2.CurrentCell.RowIndex
                 row = DataGridView2.CurrentRow
                 DataGridView2.Rows.Remove(row)
@@ -71,7 +71,7 @@ Partial Public Class JobBill
             Dim row As DataGridViewRow
 
             ' The first row cannot move up. Example: row 3 is removed and reinserted at 2.
-            If (.CurrentRow.Index >= 1) And .RowCount > 1 Then
+            If .CurrentRow IsNot Nothing AndAlso (.CurrentRow.Index >= 1) AndAlso .RowCount > 1 Then
                 index = DataGridView2.CurrentCell.RowIndex
                 row = DataGridView2.CurrentRow
                 DataGridView2.Rows.Remove(row)
