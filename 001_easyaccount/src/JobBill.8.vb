@@ -73,6 +73,9 @@ Partial Public Class JobBill
 
         If modkey = 1 Then
             If GeneralSetting.HaveRight(Me.Name, "RSave") = False Then
+                mySqlTransaction.Rollback()
+                mySqlConnection.Close()
+                mySqlConnection.Dispose()
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
                 Exit Sub
             End If
@@ -250,9 +253,11 @@ Partial Public Class JobBill
 
             Call CurBalance.LastDate(Format(DateEdit1.DateTime, CSDateFormat))
 
-            MsgBox("Saved Successfully..!!")
         ElseIf modkey = 2 Then
             If GeneralSetting.HaveRight(Me.Name, "RModify") = False Then
+                mySqlTransaction.Rollback()
+                mySqlConnection.Close()
+                mySqlConnection.Dispose()
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
                 Exit Sub
             End If
@@ -260,7 +265,7 @@ Partial Public Class JobBill
             mySqlCommand.Parameters.Clear()
             ' Item and charge lines are deleted here and reinserted in full below, so their slno
             ' values are renumbered from the grids on every edit.
-            mySqlCommand.CommandText = "DELETE from JobBillDetail WHERE JobBillID=" & JobBillID & " and JobBillRefNo=@jobbillrefno and CustomerID=" & CustomerID & " and compid=" & GeneralSetting.MyCompanyID & " and year='" & CurAcYear & "'"
+            mySqlCommand.CommandText = "DELETE from JobBillDetail WHERE JobBillID=" & JobBillID & " and JobBillRefNo=@jobbillrefno and compid=" & GeneralSetting.MyCompanyID & " and year='" & CurAcYear & "'"
             mySqlCommand.Parameters.AddWithValue("@jobbillrefno", TextEdit26.Text)
             mySqlCommand.ExecuteNonQuery()
 
@@ -421,7 +426,6 @@ Partial Public Class JobBill
 
             Call CurBalance.LastDate(Format(DateEdit1.DateTime, CSDateFormat))
 
-            MsgBox("Saved Successfully..!!")
         End If
         ' The commit runs only after the chosen branch has finished every statement. Any earlier
         ' error skips it through ErrHandler.
@@ -430,6 +434,7 @@ Partial Public Class JobBill
         mySqlCommand = Nothing
         mySqlConnection.Close()
         mySqlConnection.Dispose()
+        If modkey = 1 OrElse modkey = 2 Then MsgBox("Saved Successfully..!!")
         ToolStripButton1.PerformClick()
         Exit Sub
 ErrHandler:
@@ -437,6 +442,10 @@ ErrHandler:
         ' including challan marking. Before BeginTransaction there is nothing to undo, so only the
         ' message shows.
         If mySqlTransaction IsNot Nothing Then mySqlTransaction.Rollback()
+        If mySqlConnection IsNot Nothing Then
+            mySqlConnection.Close()
+            mySqlConnection.Dispose()
+        End If
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
