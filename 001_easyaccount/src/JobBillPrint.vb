@@ -17,10 +17,10 @@ Partial Public Class JobBill
                     If e.ColumnIndex = 1 Or e.ColumnIndex = 2 Then Exit Sub
                 End If
 
-                ' Single-unit rows have only one unit, so the unit column (4) and column 7 open no
+                ' Single-unit rows have only one unit, so the unit columns (4 and 6) open no
                 ' editor.
                 If (.Item("unittypecol", e.RowIndex).Value = "Single") Then
-                    If (e.ColumnIndex = 4 Or e.ColumnIndex = 7) Then Exit Sub
+                    If (e.ColumnIndex = 4 Or e.ColumnIndex = 6) Then Exit Sub
                 End If
                 If e.ColumnIndex = 1 Then
                     TextEdit18.Text = .Item(e.ColumnIndex, e.RowIndex).Value
@@ -113,7 +113,7 @@ Partial Public Class JobBill
                     If e.ColumnIndex = 1 Or e.ColumnIndex = 2 Then Exit Sub
                 End If
                 If (.Item("unittypecol", e.RowIndex).Value = "Single") Then
-                    If (e.ColumnIndex = 4 Or e.ColumnIndex = 7) Then Exit Sub
+                    If (e.ColumnIndex = 4 Or e.ColumnIndex = 6) Then Exit Sub
                 End If
                 If e.ColumnIndex = 1 Then
                     TextEdit18.Text = .Item(e.ColumnIndex, e.RowIndex).Value
@@ -254,18 +254,18 @@ Partial Public Class JobBill
                     If (.Item("unittypecol", .CurrentRow.Index).Value = "Multiple") Then
                         Dim sum As Decimal = 0
                         ' This runs only when the quantity is in the main unit. The value taken
-                        ' from TextEdit13 must stay below unitnoscol. Otherwise TextEdit13 is
+                        ' from TextEdit20 must stay below unitnoscol. Otherwise TextEdit20 is
                         ' reset to 0 and focused, and the amount, taxes and totals are not
                         ' recalculated.
                         If .Item("mainunitcol", .CurrentRow.Index).Value = .Item("qtyunitcol", .CurrentRow.Index).Value Then
-                            ' CDec raises an exception if TextEdit13 is empty or not numeric.
-                            sum = DecExtract(CDec(TextEdit13.Text), 0)
+                            ' CDec raises an exception if TextEdit20 is empty or not numeric.
+                            sum = DecExtract(CDec(TextEdit20.Text), 0)
                             If sum >= CInt(.Item("unitnoscol", .CurrentRow.Index).Value) Then
-                                TextEdit13.Text = "0"
+                                TextEdit20.Text = "0"
                                 ToolStripStatusLabel1.Text = "Please Type EXACT QUANTITY..!!"
                                 Timer1.Enabled = True
                                 MsgBox("Please Type EXACT QUANTITY..!!", MsgBoxStyle.Information, "WRONG QUANTITY..!?")
-                                TextEdit13.Focus()
+                                TextEdit20.Focus()
                                 Exit Sub
                             End If
                         End If
