@@ -61,8 +61,8 @@ Partial Public Class JobCard
                             .Text = DGVRaw.Item("qtyunitcol2", DGVRaw.CurrentRow.Index).Value
                         End With
                     End If
-                    ' The editor finally shows the cell's own value.
-                    ComboBoxEdit6.Text = .Item(e.ColumnIndex, e.RowIndex).Value
+                    ' The editor finally shows the cell's own value when it has one.
+                    If Trim(.Item(e.ColumnIndex, e.RowIndex).Value & "") <> "" Then ComboBoxEdit6.Text = .Item(e.ColumnIndex, e.RowIndex).Value
                     ComboBoxEdit6.SetBounds(.GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False).X + .Left, .GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False).Y + .Top, .CurrentCell.Size.Width, .CurrentCell.Size.Height)
                     ComboBoxEdit6.Visible = True
                     ComboBoxEdit6.Focus()
@@ -116,7 +116,7 @@ Partial Public Class JobCard
                         End With
                     End If
                     ' This must stay in step with DGVRaw_CellClick.
-                    ComboBoxEdit6.Text = .Item(e.ColumnIndex, e.RowIndex).Value
+                    If Trim(.Item(e.ColumnIndex, e.RowIndex).Value & "") <> "" Then ComboBoxEdit6.Text = .Item(e.ColumnIndex, e.RowIndex).Value
                     ComboBoxEdit6.SetBounds(.GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False).X + .Left, .GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False).Y + .Top, .CurrentCell.Size.Width, .CurrentCell.Size.Height)
                     ComboBoxEdit6.Visible = True
                     ComboBoxEdit6.Focus()
