@@ -179,13 +179,12 @@ Partial Public Class JobInDC
                     DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster.Item("ItemCodeCol1", DGVItemMaster.CurrentRow.Index).Value
                     DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
 
-                    If DataGridView1.CurrentRow.Index > 0 Then
+                    If DataGridView1.RowCount > 1 Then
                         For i As Integer = 0 To DataGridView1.RowCount - 1
                             ' Walks every other row, skipping the current one. A row counts as a
-                            ' duplicate only when its first three cells all equal the current
-                            ' row's.
+                            ' duplicate when its item code and name (cells 1 and 2) equal the
+                            ' current row's.
                             If DataGridView1.CurrentRow.Index <> DataGridView1.Item(1, i).RowIndex Then
-                                If DataGridView1.Item(0, i).Value = DataGridView1.Item(0, DataGridView1.CurrentRow.Index).Value Then
                                     If DataGridView1.Item(1, i).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value Then
                                         If DataGridView1.Item(2, i).Value = DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value Then
                                             ToolStripStatusLabel1.Text = "Already Selected this ITEM NAME..! Not able to Select Same Again..!!"
@@ -205,7 +204,6 @@ Partial Public Class JobInDC
                                             Exit Sub
                                         End If
                                     End If
-                                End If
                             End If
                         Next
                     End If
