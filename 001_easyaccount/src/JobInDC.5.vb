@@ -39,6 +39,10 @@ Partial Public Class JobInDC
         If Me.JobInDCID = 0 Then
             If HaveRight(Me.Name, "RSave") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                tran.Rollback()
+                stocktran.Rollback()
+                con.Dispose()
+                stockcon.Dispose()
                 Exit Sub
             End If
             'Save
@@ -147,6 +151,10 @@ Partial Public Class JobInDC
         Else
             If HaveRight(Me.Name, "RModify") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                tran.Rollback()
+                stocktran.Rollback()
+                con.Dispose()
+                stockcon.Dispose()
                 Exit Sub
             End If
             'Update
@@ -255,10 +263,10 @@ Partial Public Class JobInDC
         ' Both commits run only after every statement on both connections has succeeded. The main
         ' database is committed first, then the stock database.
         tran.Commit()
+        tran = Nothing
         stocktran.Commit()
         ' Clearing the transaction variables after commit makes ErrHand skip the rollback if a
         ' later step fails. This includes the click handler run below.
-        tran = Nothing
         cmd = Nothing
         con.Close()
         con.Dispose()
@@ -274,6 +282,8 @@ ErrHand:
         ' The Nothing checks also cover an error raised before a transaction was started.
         If tran IsNot Nothing Then tran.Rollback()
         If stocktran IsNot Nothing Then stocktran.Rollback()
+        If con IsNot Nothing Then con.Dispose()
+        If stockcon IsNot Nothing Then stockcon.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
