@@ -72,7 +72,7 @@ Partial Public Class JobOutDC
         R = xlWorkSheet.Range("A" & I - 1, "F" & I - 1).Resize(J + 1)
         R.Borders.Weight = 2
         ''------------SET number FORMAT as CELL----------------------------------------------------------------------
-        R = xlWorkSheet.Range("E2", "D2") : R.NumberFormat = "0.00"
+        R = xlWorkSheet.Range("F" & I, "F" & I + J - 1) : R.NumberFormat = "0.00"
         '---------AUTO FIT-----------------------------
         R = xlWorkSheet.Range("A1", "A1").Resize(, DataGridView3.ColumnCount - 1) : R.EntireColumn.AutoFit()
 
@@ -114,9 +114,9 @@ L1:     R = Nothing
             cmd.Parameters.AddWithValue("@compid", GeneralSetting.MyCompanyID)
             ' When CurAcYear is Nothing, an empty string is passed instead of a missing value.
             cmd.Parameters.AddWithValue("@year", If(CurAcYear, ""))
-            ' The dates are sent as MM/dd/yyyy text, not as date values.
-            cmd.Parameters.AddWithValue("@fromdate", Format(DateEdit5.DateTime, "MM/dd/yyyy"))
-            cmd.Parameters.AddWithValue("@todate", Format(DateEdit6.DateTime, "MM/dd/yyyy"))
+            ' The dates are sent as date values without a time part.
+            cmd.Parameters.AddWithValue("@fromdate", DateEdit5.DateTime.Date)
+            cmd.Parameters.AddWithValue("@todate", DateEdit6.DateTime.Date)
             ' CloseConnection ties the connection to the reader. The Using block still disposes
             ' the connection either way.
             dr = (cmd.ExecuteReader(CommandBehavior.CloseConnection))
@@ -233,9 +233,9 @@ L0:     MsgBox(Err.Number & " - " & Err.Description)
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             With DataGridView1
                 If GodownMastDataGridView.RowCount > 0 Then
-                    ComboBoxEdit21.Text = GodownMastDataGridView.Item("godownnamecol", GodownMastDataGridView.CurrentRow.Index).Value
                     .Item("godidcol", .CurrentRow.Index).Value = GodownMastDataGridView.Item("godownidcol", GodownMastDataGridView.CurrentRow.Index).Value
                     .Item("godnamecol", .CurrentRow.Index).Value = GodownMastDataGridView.Item("godownnamecol", GodownMastDataGridView.CurrentRow.Index).Value
+                    ComboBoxEdit21.Text = .Item("godnamecol", .CurrentRow.Index).Value
                     ' A Multiple unit type goes on to the quantity-unit cell. A Single unit type
                     ' skips it and moves to the next row.
                     If .Item("unittypecol", .CurrentRow.Index).Value = "Multiple" Then
@@ -388,9 +388,9 @@ L0:     MsgBox(Err.Number & " - " & Err.Description)
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             With DataGridView1
                 If GodownMastDataGridView.RowCount > 0 Then
-                    ComboBoxEdit21.Text = GodownMastDataGridView.Item("godownnamecol", GodownMastDataGridView.CurrentRow.Index).Value
                     .Item("godidcol", .CurrentRow.Index).Value = GodownMastDataGridView.Item("godownidcol", GodownMastDataGridView.CurrentRow.Index).Value
                     .Item("godnamecol", .CurrentRow.Index).Value = GodownMastDataGridView.Item("godownnamecol", GodownMastDataGridView.CurrentRow.Index).Value
+                    ComboBoxEdit21.Text = .Item("godnamecol", .CurrentRow.Index).Value
                     If .Item("unittypecol", .CurrentRow.Index).Value = "Multiple" Then
                         .CurrentCell = .Item("qtyunitcol", .CurrentRow.Index)
                     ElseIf .Item("unittypecol", .CurrentRow.Index).Value = "Single" Then
