@@ -9,7 +9,9 @@ Partial Public Class Kit
             With DataGridView4
                 ' Needs a current row whose name and id cells hold values, because CStr and CInt
                 ' throw on DBNull.
-                Call DataLoad(CStr(.Item("incol", .CurrentRow.Index).Value), CInt(.Item("iidcol", .CurrentRow.Index).Value))
+                If .CurrentRow IsNot Nothing Then
+                    Call DataLoad(CStr(.Item("incol", .CurrentRow.Index).Value), CInt(.Item("iidcol", .CurrentRow.Index).Value))
+                End If
             End With
             GroupControl7.Visible = False
         End If
