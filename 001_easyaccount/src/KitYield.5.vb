@@ -411,9 +411,12 @@ Partial Public Class KitYield
                 LabelControl9.Text = .Item("itemcodecol2", .CurrentRow.Index).Value
                 LabelControl10.Text = .Item("itemnamecol2", .CurrentRow.Index).Value
                 LabelControl11.Text = .Item("qtycol2", .CurrentRow.Index).Value & " " & .Item("qtyunitcol2", .CurrentRow.Index).Value
+                LoadData()
                 With DataGridView1
                     If .RowCount <= 0 Then
                         .Rows.Add()
+                        .Item("godnamecol", 0).Value = ""
+                        .Item("godidcol", 0).Value = 0
                         .Item("olditemidcol", 0).Value = 0
                     End If
                     .CurrentCell = .Item("namecol", 0)
