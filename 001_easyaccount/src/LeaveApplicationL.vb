@@ -136,6 +136,7 @@ Partial Public Class LeaveAppL
             ' DataLoad is True only while the grid is being refilled from the database, and goes
             ' back to False once every saved day has been added.
             DataLoad = True
+            IsAccountClosed = False
             DataGridView1.Rows.Clear()
             ' The grid was cleared just above, so DataGridViewRowLoc always equals the index of
             ' the row that was just added.
@@ -152,7 +153,7 @@ Partial Public Class LeaveAppL
                     With Me.DataGridView1
                         .Rows.Add()
                         .Item("datecol", DataGridViewRowLoc).Value = Format(myReader.Item("date"), CSDateFormat)
-                        .Item("dayscol", DataGridViewRowLoc).Value = Format(myReader.Item("days"), "1")
+                        .Item("dayscol", DataGridViewRowLoc).Value = Format(myReader.Item("days"), "0.#")
                         .Item("assigncol", DataGridViewRowLoc).Value = myReader.Item("assign")
                         .Item("reasoncol", DataGridViewRowLoc).Value = myReader.Item("reason")
                         'check paid for account closed
@@ -398,6 +399,7 @@ Partial Public Class LeaveAppL
 
     Private Sub ComboBoxEdit6_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit6.Click
         ComboBoxEdit6.Properties.Items.Clear()
+        If Not IsDate(Me.ComboBoxEdit4.Text) Then Exit Sub
         Dim ConString As String = ConfigurationManager.AppSettings("MyConnectionString")
         Using sqlConn As New SqlConnection(ConString)
             sqlConn.Open()
@@ -464,7 +466,7 @@ Partial Public Class LeaveAppL
     End Sub
 
     Private Sub DateEdit3_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles DateEdit3.GotFocus
-        If Not IsDate(DateEdit3.DateTime) Then
+        If Not IsDate(DateEdit3.EditValue) Then
             DateEdit3.DateTime = DateEdit1.DateTime
         End If
 
