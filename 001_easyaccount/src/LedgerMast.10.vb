@@ -99,7 +99,7 @@ Partial Public Class LedgerMast
             ' CInt rounds before the check, so "0.4" becomes 0 and is rejected while "0.6" becomes
             ' 1 and is accepted. Zero or a negative age resets the field to "0" and keeps focus
             ' here.
-            If CInt(TextEdit48.Text) <= 0 Then
+            If Not IsNumeric(TextEdit48.Text) OrElse CInt(TextEdit48.Text) <= 0 Then
                 TextEdit48.Text = "0"
                 ToolStripStatusLabel1.Text = "Please Type EMPLOYEE AGE..!!"
                 Timer1.Enabled = True
@@ -131,7 +131,7 @@ Partial Public Class LedgerMast
     Private Sub TextEdit44_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit44.KeyDown
         If e.KeyCode = Keys.Enter Then
             ' Only a negative salary is rejected; zero passes, unlike the age check above.
-            If CDec(TextEdit44.Text) < 0 Then
+            If Not IsNumeric(TextEdit44.Text) OrElse CDec(TextEdit44.Text) < 0 Then
                 TextEdit44.Text = "0.00"
                 ToolStripStatusLabel1.Text = "Please Type EMPLOYEE SALARY..!!"
                 Timer1.Enabled = True
@@ -253,7 +253,9 @@ Partial Public Class LedgerMast
         If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
             ' Image.FromFile keeps the chosen file open for as long as the image is in use and
             ' throws if the file is not a readable image.
+            Dim oldImage As Image = PictureBox1.Image
             PictureBox1.Image = Image.FromFile(OpenFileDialog1.FileName)
+            If oldImage IsNot Nothing Then oldImage.Dispose()
         End If
     End Sub
 
