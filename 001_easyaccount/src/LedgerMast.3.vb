@@ -124,7 +124,14 @@ Partial Public Class LedgerMast
         ' Only rows with reserved='False' whose name matches TextEdit30 are removed. The linked
         ' rows deleted above are not filtered on reserved.
         cmd.CommandText = "DELETE ledgermast WHERE ledgerid=@ledgerid and reserved='False' and ledgername=@name and compid=@compid"
-        cmd.ExecuteNonQuery()
+        If cmd.ExecuteNonQuery() = 0 Then
+            trns.Rollback()
+            trns = Nothing
+            SqlConnection1.Close()
+            SqlConnection1.Dispose()
+            MsgBox("This Entry cannot be Deleted..!!", MsgBoxStyle.Information, "DELETE..!!")
+            Exit Sub
+        End If
 
         ' Commit only after every delete has run. Any error before this jumps to ErrHandel and
         ' rolls all of them back.
@@ -145,6 +152,7 @@ ErrHandel:
         ' the commit, because it is cleared there, so a later error never rolls back committed
         ' work.
         If Not trns Is Nothing Then trns.Rollback()
+        If Not SqlConnection1 Is Nothing Then SqlConnection1.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
 
     End Sub
@@ -172,10 +180,10 @@ ErrHandel:
             If reader.HasRows = True Then
                 With reader
                     .Read()
-                    DateEdit1.DateTime = Format(.Item("doj"), "dd/MM/yyyy")
+                    DateEdit1.DateTime = CDate(.Item("doj"))
 
-                    DateEdit2.DateTime = Format(.Item("dob"), "dd/MM/yyyy")
-                    DateEdit3.DateTime = Format(.Item("dor"), "dd/MM/yyyy")
+                    DateEdit2.DateTime = CDate(.Item("dob"))
+                    DateEdit3.DateTime = CDate(.Item("dor"))
                     ComboBoxEdit18.Text = .Item("emptype")
                     ' Only photo is checked for DBNull. The other columns are assigned directly,
                     ' so they are expected to hold values.
@@ -323,6 +331,9 @@ ErrHandel:
                                     IsSVat = False
                                 End If
                                 VATSetting(True)
+                            Else
+                                IsSVat = False
+                                VATSetting(False)
                             End If
                         End If
 
@@ -362,6 +373,7 @@ ErrHandel:
                             Me.PanelIndirect.Visible = False
                             Me.GroupControl2.Visible = False
                             Me.GroupControl7.Visible = False
+                            Me.GroupControl6.Visible = False
 
                             Me.EmpPanel.Visible = True
                             Me.EmpPanel.Location = New Point(17, 179)
@@ -372,6 +384,7 @@ ErrHandel:
                             Me.PanelIndirect.Visible = False
                             Me.GroupControl2.Visible = False
                             Me.GroupControl7.Visible = False
+                            Me.EmpPanel.Visible = False
                             Me.GroupControl6.Visible = True
                             Me.GroupControl6.Location = New Point(17, 179)
                             Me.TextEdit28.Focus()
@@ -381,6 +394,7 @@ ErrHandel:
                             Me.PanelIndirect.Visible = False
                             Me.GroupControl2.Visible = False
                             Me.GroupControl6.Visible = False
+                            Me.EmpPanel.Visible = False
                             Me.GroupControl7.Visible = True
                             Me.GroupControl7.Location = New Point(139, 179)
                             Me.TextEdit34.Focus()
