@@ -186,10 +186,10 @@ Partial Public Class LedgerMast
                 Label39.Text = "TCS Lower Rate %"
                 PanelTDSTCS.Visible = True
                 PanelTDSTCS.BringToFront()
-                PanelTDSTCS.Top = CheckEdit8.Top + 25
+                PanelTDSTCS.Top = CheckEdit9.Top + 25
                 PanelTDSTCS.Left = (GroupControl2.Width - PanelTDSTCS.Width) / 2
                 ComboBoxEdit11.Focus()
-            ElseIf Not CheckEdit8.Checked Then
+            ElseIf Not CheckEdit9.Checked Then
                 If CSTaxEnableTDS Then
                     If TDSTax Then
                         CheckEdit8.Visible = True
@@ -221,7 +221,7 @@ Partial Public Class LedgerMast
 
             If CheckEdit11.Checked = True Then
                 PanelFBT.Visible = True
-                PanelFBT.Top = CheckEdit3.Top + 25
+                PanelFBT.Top = CheckEdit11.Top + 25
                 PanelFBT.Left = (GroupControl2.Width - PanelFBT.Width) / 2
                 TextEdit19.Focus()
             Else
@@ -238,7 +238,7 @@ Partial Public Class LedgerMast
 
             If CheckEdit13.Checked = True Then
                 PanelDepri.Visible = True
-                PanelDepri.Top = CheckEdit3.Top + 25
+                PanelDepri.Top = CheckEdit13.Top + 25
                 PanelDepri.Left = (GroupControl2.Width - PanelDepri.Width) / 2
                 TextEdit1.Focus()
             Else
