@@ -208,9 +208,8 @@ Partial Public Class LedgerMast
                 ' come after this line.
                 TextEdit10.Text = .Item("tcscatCol", .CurrentRow.Index).Value
                 TextEdit11.Text = "0.00"
-                ' This clears the tax type itself, so a later TextChanged on TextEdit10 matches no
-                ' branch and runs no query.
-                ComboBoxEdit6.Text = ""
+                ' TCS carries no calculation method, so the method is cleared.
+                ComboBoxEdit7.Text = ""
                 DutyTaxID.Text = .Item("tcsidcol", .CurrentRow.Index).Value
                 TextEdit2.Focus()
                 TCSCatQueryDataGridView.Visible = False
