@@ -63,7 +63,7 @@ Partial Public Class LedgerMast
             Else
                 ' This rewrites the entry with two decimals using the regional number format. For
                 ' example, 1500 becomes 1,500.00 where a comma is the group separator.
-                TextEdit15.Text = FormatNumber(TextEdit15.Text, 2)
+                TextEdit15.Text = FormatNumber(If(IsNumeric(TextEdit15.Text), CDbl(TextEdit15.Text), Val(TextEdit15.Text)), 2)
                 TextEdit31.Focus()
                 Me.Timer1.Enabled = False
                 Me.DxErrorProvider1.ClearErrors()
