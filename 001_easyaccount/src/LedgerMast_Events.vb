@@ -187,7 +187,7 @@ Partial Public Class LedgerMast
                         ' finds a row.
                         sqlQuery = "SELECT * FROM LedgerMast WHERE LedgerMast.LedgerName = @ledgername AND (LedgerMast.GroupID = " & GrpID & ") AND (LedgerMast.CompID = " & GeneralSetting.MyCompanyID & ")"
                         mycommand = New SqlCommand(sqlQuery, myconnection)
-                        mycommand.Parameters.AddWithValue("@ledgername", TextEdit30.Text)
+                        mycommand.Parameters.AddWithValue("@ledgername", Trim(TextEdit30.Text))
                         DRLedMast = mycommand.ExecuteReader
                         With DRLedMast
                             If .HasRows Then
