@@ -367,7 +367,7 @@ Partial Public Class LedgerMast
             Else
                 CheckEdit17.Focus()
                 ' Rounds to two places with grouping, e.g. 1234.5 becomes 1,234.50.
-                TextEdit12.Text = FormatNumber(TextEdit12.Text, 2)
+                TextEdit12.Text = FormatNumber(If(IsNumeric(TextEdit12.Text), TextEdit12.Text, "0"), 2)
             End If
         End If
 
@@ -446,9 +446,8 @@ Partial Public Class LedgerMast
                     If OpDataReader.HasRows = True Then
                         OpDataReader.Read()
                         ' SUM always returns one row, so HasRows is true even when no ledger
-                        ' matches. The sum is then NULL, CStr on it fails, and Label9 keeps its
-                        ' old text under Resume Next.
-                        Label9.Text = FormatNumber(GeneralSetting.GetLabelAlign(Label9, Label9.Left, Label9.Width, CStr(OpDataReader("openbalance"))), 2)
+                        ' matches. The sum is then NULL, which is shown as 0.00.
+                        Label9.Text = FormatNumber(GeneralSetting.GetLabelAlign(Label9, Label9.Left, Label9.Width, CStr(If(IsDBNull(OpDataReader("openbalance")), 0, OpDataReader("openbalance")))), 2)
                     End If
                 End Using
                 ' This second query runs on the same connection only after the first reader has
@@ -459,7 +458,7 @@ Partial Public Class LedgerMast
                     Using OpDataReader1 As SqlDataReader = dbCommand1.ExecuteReader()
                         If OpDataReader1.HasRows = True Then
                             OpDataReader1.Read()
-                            Label8.Text = FormatNumber(GeneralSetting.GetLabelAlign(Label8, Label8.Left, Label8.Width, CStr(OpDataReader1("openbalance"))), 2)
+                            Label8.Text = FormatNumber(GeneralSetting.GetLabelAlign(Label8, Label8.Left, Label8.Width, CStr(If(IsDBNull(OpDataReader1("openbalance")), 0, OpDataReader1("openbalance")))), 2)
                         End If
                     End Using
                 End Using
