@@ -27,8 +27,8 @@ Partial Public Class LedgerView
             With LedMastQueryDataGridView
                 ' This needs a current row. The name is shown in the search box and the ID drives
                 ' every later lookup.
-                TextEdit1.Text = .Item("qledgername", .CurrentRow.Index).Value
                 LedgerID = .Item("qledgerid", .CurrentRow.Index).Value
+                TextEdit1.Text = .Item("qledgername", .CurrentRow.Index).Value
             End With
             LedMastQueryDataGridView.Visible = False
 
@@ -195,6 +195,7 @@ PROC_ERR:
         ' trans is set to Nothing right after Commit, so a failure while building the report does
         ' not try to roll back a committed transaction.
         If trans IsNot Nothing Then trans.Rollback()
+        If conn IsNot Nothing Then conn.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
