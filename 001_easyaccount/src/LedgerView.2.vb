@@ -44,8 +44,8 @@ Partial Public Class LedgerView
 
         ' Round-tripping through CSDateFormat keeps only the parts of the date that the format
         ' shows.
-        DateEdit1.DateTime = CDate(Format(FrDate, CSDateFormat))
-        DateEdit2.DateTime = CDate(Format(ToDate, CSDateFormat))
+        DateEdit1.DateTime = Date.ParseExact(Format(FrDate, CSDateFormat), CSDateFormat, System.Globalization.CultureInfo.CurrentCulture)
+        DateEdit2.DateTime = Date.ParseExact(Format(ToDate, CSDateFormat), CSDateFormat, System.Globalization.CultureInfo.CurrentCulture)
 
         TextEdit1.Text = GetLedgerName(ExLedgerID)
 
