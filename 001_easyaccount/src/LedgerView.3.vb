@@ -20,6 +20,8 @@ Partial Public Class LedgerView
 
             With TransDataDataGridView
 
+                If .CurrentRow Is Nothing Then Exit Sub
+
                 ' Kept on the form before any voucher form opens.
                 Me.RowNumber = .CurrentRow.Index
                 Me.ReLedgerID = .Item("ledgeridcol", .CurrentRow.Index).Value
@@ -400,7 +402,14 @@ Partial Public Class LedgerView
 
         components.Dispose()
 
+        Dim OldControls(Controls.Count - 1) As System.Windows.Forms.Control
+        Controls.CopyTo(OldControls, 0)
+
         Controls.Clear()
+
+        For Each OldControl As System.Windows.Forms.Control In OldControls
+            OldControl.Dispose()
+        Next
 
         InitializeComponent()
 
