@@ -247,7 +247,7 @@ Partial Public Class LedgerView
                     SqlsTr1 = "SELECT sum(credit) as CrTot, Sum(Debit) as DrTot FROM TransData WHERE CompID =" & MyCompanyID & " and year='" & CurAcYear & "' and year(date) = '" & MDataRdr("ydate") & "' and month(date) = '" & MDataRdr("mdate") & "' and ledgerid=" & LedgerID & " and ledgername=@LedgerName"
                     Dim MSqlCmd1 As New SqlCommand(SqlsTr1, MyConnection)
                     MSqlCmd1.Parameters.AddWithValue("@LedgerName", TextEdit1.Text)
-                    Dim MDataRdr1 As SqlDataReader = MSqlCmd1.ExecuteReader()
+                    Using MDataRdr1 As SqlDataReader = MSqlCmd1.ExecuteReader()
                     If MDataRdr1.HasRows Then
                         While MDataRdr1.Read
                             With DataGridView1
@@ -269,6 +269,7 @@ Partial Public Class LedgerView
                             End With
                         End While
                     End If
+                    End Using
                 End While
             End If
         End Using
