@@ -94,7 +94,7 @@ Partial Public Class LedgerView
         End If
         With xlchart
 
-            .SetSourceData(frm, 1)
+            .SetSourceData(frm, Microsoft.Office.Interop.Excel.XlRowCol.xlColumns)
             xaxis = .Axes(Microsoft.Office.Interop.Excel.XlAxisType.xlCategory, Microsoft.Office.Interop.Excel.XlAxisGroup.xlPrimary)
             xaxis.HasMajorGridlines = True
             xaxis.HasTitle = False
@@ -123,7 +123,19 @@ Partial Public Class LedgerView
             filepatch = patch + "\" + "LedMonthView.png"
             .Export(filepatch, Type.Missing, Type.Missing)
             xlApp.UserControl = True
+            workbook.Close(False)
             xlApp.Quit()
+            System.Runtime.InteropServices.Marshal.ReleaseComObject(yAxis)
+            System.Runtime.InteropServices.Marshal.ReleaseComObject(xaxis)
+            System.Runtime.InteropServices.Marshal.ReleaseComObject(frm)
+            System.Runtime.InteropServices.Marshal.ReleaseComObject(xlchart)
+            System.Runtime.InteropServices.Marshal.ReleaseComObject(chartobj)
+            System.Runtime.InteropServices.Marshal.ReleaseComObject(charts)
+            System.Runtime.InteropServices.Marshal.ReleaseComObject(worksheet)
+            System.Runtime.InteropServices.Marshal.ReleaseComObject(workbook)
+            System.Runtime.InteropServices.Marshal.ReleaseComObject(xlApp)
+            GC.Collect()
+            GC.WaitForPendingFinalizers()
             e.Result = filepatch
         End With
     End Sub
@@ -244,6 +256,8 @@ Partial Public Class LedgerView
                                 My.Application.DoEvents()
                             Loop
                         End If
+                        OtherDBREADER.Close()
+                        OtherDbcmd.Dispose()
 
                         ' If a voucher has no counter-entries, this leaves a row holding only the
                         ' date.
