@@ -118,6 +118,7 @@ Partial Public Class LedgerView
                                 My.Application.DoEvents()
                             Loop
                         End If
+                        tDataReader1.Close()
                         ' Steps past the narration row, so the next entry's Rows.Add lands at
                         ' iRow.
                         iRow = iRow + 1
@@ -227,21 +228,22 @@ Partial Public Class LedgerView
                         Do While mdr.Read() = True
                             With DataGridView1
                                 .Rows.Add()
-                                ' The string is built day first, so CDate reads it by the current
-                                ' culture's date order. "MMMM" gives the full month name in that
-                                ' culture.
-                                .Item("monthcol", iRow).Value = Format(CDate("01/" & TDataReader("mdate") & "/" & TDataReader("ydate")), "MMMM")
+                                ' The date is built from the year and month numbers, so it does not
+                                ' depend on the culture's date order. "MMMM" gives the full month
+                                ' name in the current culture.
+                                .Item("monthcol", iRow).Value = Format(New Date(CInt(TDataReader("ydate")), CInt(TDataReader("mdate")), 1), "MMMM")
                                 .Item("mcreditcol", iRow).Value = FormatNumber(mdr("drtot"), 2)
                                 .Item("mdebitcol", iRow).Value = FormatNumber(mdr("crtot"), 2)
                                 .Item("mbalancecol", iRow).Value = FormatNumber(FindBalanceMView(iRow), 2)
-                                .Item("fromdatecol", iRow).Value = Format(CDate("01/" & TDataReader("mdate") & "/" & TDataReader("ydate")), CSDateFormat)
+                                .Item("fromdatecol", iRow).Value = Format(New Date(CInt(TDataReader("ydate")), CInt(TDataReader("mdate")), 1), CSDateFormat)
                                 ' The last day of the month comes from DateTime.DaysInMonth. For
                                 ' month 2 of a leap year that is 29, so todatecol holds the 29th.
-                                .Item("todatecol", iRow).Value = Format(CDate(DateTime.DaysInMonth(Year(CDate("01/" & TDataReader("mdate") & "/" & TDataReader("ydate"))), Month(CDate("01/" & TDataReader("mdate") & "/" & TDataReader("ydate")))) & "/" & TDataReader("mdate") & "/" & TDataReader("ydate")), CSDateFormat)
+                                .Item("todatecol", iRow).Value = Format(New Date(CInt(TDataReader("ydate")), CInt(TDataReader("mdate")), DateTime.DaysInMonth(CInt(TDataReader("ydate")), CInt(TDataReader("mdate")))), CSDateFormat)
                                 iRow = iRow + 1
                             End With
                         Loop
                     End If
+                    mdr.Close()
 
                 Loop
             End If
