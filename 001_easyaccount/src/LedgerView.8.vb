@@ -86,7 +86,7 @@ Partial Public Class LedgerView
     End Sub
 
     Private Sub PrintLedgerBook()
-        On Error Resume Next
+        On Error GoTo PrintFailed
 
         ' The preview panel is moved to the top-left corner and shown. SimpleButton2 hides it
         ' again.
@@ -204,6 +204,10 @@ PageFinished:
         Dim MyStreamWriter As New System.IO.StreamWriter(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt"))
         MyStreamWriter.WriteLine(TextBox1.Text)
         MyStreamWriter.Close()
+        Exit Sub
+PrintFailed:
+        GroupControl2.Visible = False
+        MsgBox("Unable to prepare the Ledger print..!!" & vbNewLine & Err.Description, MsgBoxStyle.Information, "PRINT ERROR..!!")
     End Sub
 
     Private Function DayBookHeader(ByVal PgNumber As Integer, ByVal DrTot As Decimal, ByVal CrTot As Decimal) As String
