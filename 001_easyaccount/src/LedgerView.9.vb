@@ -128,7 +128,7 @@ Partial Public Class LedgerView
         End If
 
         ' The two-decimal format on C and D ends at the closing-balance row.
-        colrng = xlWorkSheet.Range("C" & rowIndex - 1, "D" & rowIndex - 1).Resize(i + 2)
+        colrng = xlWorkSheet.Range("C" & rowIndex - 2, "D" & rowIndex - 2).Resize(i + 3)
         colrng.NumberFormat = "0.00"
 
         colrng = xlWorkSheet.Range("A1", "A1").Resize(, DGV.ColumnCount - 1)
@@ -200,6 +200,8 @@ Partial Public Class LedgerView
                         ' and the colon is at 3, so Right returns "123". With no colon, InStr
                         ' gives 0 and the whole value is kept.
                         StrPrint = StrPrint & FT(1, Microsoft.VisualBasic.Right(Trim(.Item("detailscol1", i).Value), CStr(.Item("detailscol1", i).Value).Length - InStr(.Item("detailscol1", i).Value, ":", CompareMethod.Text)), 7)
+                    Else
+                        StrPrint = StrPrint & FT(7)  'B.NO
                     End If
                     If Trim(.Item(1, i).Value) <> "" Then
                         StrPrint = StrPrint & FT(1, Trim(.Item(1, i).Value), 35)  'NAME
@@ -224,8 +226,7 @@ Partial Public Class LedgerView
                     StrPrint = StrPrint & Chr(13) & Chr(10)
                     RowCnt = RowCnt + 1
                     ' The loop stops on the second-to-last grid row and writes the Total footer
-                    ' there, so the last grid row is never printed. The Total footer appears only
-                    ' if that row has a date.
+                    ' there, so the last grid row is never printed.
                     If i = (.RowCount - 2) Then
                         StrPrint = StrPrint & SalesTaxFooter(True, CrTot)
                         Exit For
@@ -237,6 +238,9 @@ Partial Public Class LedgerView
                         RowCnt = 0
                         StrPrint = StrPrint & Chr(12)
                     End If
+                ElseIf i = (.RowCount - 2) Then
+                    StrPrint = StrPrint & SalesTaxFooter(True, CrTot)
+                    Exit For
                 End If
             Next
         End With
