@@ -219,10 +219,10 @@ Partial Public Class Main
 
     ''' <summary>
     ''' A click anywhere on the tab control lands here. The browser is refreshed only while
-    ''' XtraTabPage2 itself has focus, and clicks on other pages do nothing.
+    ''' XtraTabPage2 is the selected page, and clicks on other pages do nothing.
     ''' </summary>
     Private Sub XtraTabControl1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles XtraTabControl1.Click
-        If (XtraTabPage2.Focused = True) Then
+        If (XtraTabControl1.SelectedTabPage Is XtraTabPage2) Then
             WebBrowser1.Refresh()
         End If
     End Sub
