@@ -178,6 +178,8 @@ Partial Public Class Main
         End If
     End Sub
 
+    Private ReOrderReport As ReportDocument
+
     ''' <summary>
     ''' Builds the reorder report at run time and hands it to the shared report viewer.
     ''' </summary>
@@ -223,6 +225,12 @@ Partial Public Class Main
             .CrystalReportViewer1.ReportSource = myReport
             .Show()
         End With
+
+        If ReOrderReport IsNot Nothing Then
+            ReOrderReport.Close()
+            ReOrderReport.Dispose()
+        End If
+        ReOrderReport = myReport
 
 
     End Sub
