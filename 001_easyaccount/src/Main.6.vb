@@ -104,6 +104,7 @@ Partial Public Class Main
         Exit Sub
 ErrorHandler:
         MsgBox(Err.Number & " - " & Err.Description)
+        If MyConnection IsNot Nothing Then MyConnection.Dispose()
     End Sub
 
     Private Sub OrderwiseSalesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OrderwiseSalesToolStripMenuItem.Click
