@@ -45,6 +45,9 @@ Partial Public Class Main
                         MyCompName = dtr("tempcompname")
                     End If
                 End With
+            Catch ex As Exception
+                ' The caption is left empty when the name cannot be read.
+                MyCompName = ""
             Finally
 
                 ' Disposing the connection here closes it whether or not the read succeeded, so a
