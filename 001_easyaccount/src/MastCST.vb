@@ -26,7 +26,12 @@ Public Class MastCST
         ' Rebuilding the form from InitializeComponent creates a new dataset and table adapter, so
         ' every setting made after construction is lost and must be applied again below.
         components.Dispose()
+        Dim OldControls(Controls.Count - 1) As Control
+        Controls.CopyTo(OldControls, 0)
         Controls.Clear()
+        For Each OldControl As Control In OldControls
+            OldControl.Dispose()
+        Next
         InitializeComponent()
         ' The fresh adapter only has its designer connection string, so the configured one is set
         ' again before the focus below triggers a fill.
@@ -109,6 +114,7 @@ Err:
         ' MyTrans is still Nothing when the failure happens before BeginTransaction, so there is
         ' nothing to roll back.
         If MyTrans IsNot Nothing Then MyTrans.Rollback()
+        If MyConnection IsNot Nothing Then MyConnection.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -211,9 +217,8 @@ Err:
 
     Private Sub TextEdit2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit2.KeyDown
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
-            ' Only negative values are refused. Val reads the leading number and returns 0 for
-            ' text with none, so "abc" passes as 0 and "12.5x" as 12.5.
-            If Val(TextEdit2.Text) < 0 Then
+            ' Non-numeric text and negative values are refused.
+            If Not IsNumeric(TextEdit2.Text) OrElse Val(TextEdit2.Text) < 0 Then
                 ToolStripStatusLabel1.Text = "Please Type CST Percentage..!!"
                 Timer1.Enabled = True
                 ErrorProvider1.SetError(TextEdit2, "Please Type CST Percentage..!!")
@@ -280,6 +285,8 @@ Err:
         If CSTID = 0 Then
             If GeneralSetting.HaveRight(Me.Name, "RSave") = False Then
                 MsgBox("You Have No Rights for this Command..!!", vbInformation, "NO RIGHTS..!!")
+                MyTrans.Rollback()
+                MyConnection.Dispose()
                 Exit Sub
             End If
             MySqlCommand.CommandText = "INSERT INTO [dbo].[cstmast] ([cstDesc], [cstper], [freight], [Active]) VALUES (@cstdesc, @cstper, @freight, @active);"
@@ -294,6 +301,8 @@ Err:
         Else
             If GeneralSetting.HaveRight(Me.Name, "RModify") = False Then
                 MsgBox("You Have No Rights for this Command..!!", vbInformation, "NO RIGHTS..!!")
+                MyTrans.Rollback()
+                MyConnection.Dispose()
                 Exit Sub
             End If
             MySqlCommand.CommandText = "UPDATE cstmast " + _
@@ -320,6 +329,7 @@ Err:
         Exit Sub
 Err:
         If MyTrans IsNot Nothing Then MyTrans.Rollback()
+        If MyConnection IsNot Nothing Then MyConnection.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
