@@ -121,6 +121,8 @@ Public Class MastFBT
         If FBTID = 0 Then
             If GeneralSetting.HaveRight(Me.Name, "RSave") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                trans.Rollback()
+                con.Dispose()
                 Exit Sub
             End If
             cmd.CommandText = "INSERT INTO [dbo].[fbtcat] ([fbtcat], [sectioncode], [percentage]) VALUES (@fbtcat, @sectioncode, @percentage);"
@@ -133,6 +135,8 @@ Public Class MastFBT
         Else
             If GeneralSetting.HaveRight(Me.Name, "RModify") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                trans.Rollback()
+                con.Dispose()
                 Exit Sub
             End If
             ' The WHERE clause also matches on the category name. This holds because TextEdit1 is
@@ -162,6 +166,7 @@ L0:
         ' trans is Nothing when the failure happens before BeginTransaction, for example when the
         ' connection cannot be opened.
         If trans IsNot Nothing Then trans.Rollback()
+        If con IsNot Nothing Then con.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
     Private Sub TextEdit2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit2.KeyDown
@@ -194,7 +199,7 @@ L0:
             If Trim(TextEdit3.Text) = "" Then
                 ToolStripStatusLabel1.Text = "Please Type FBT PERCENTAGE..!!"
                 Timer1.Enabled = True
-                DxErrorProvider1.SetError(TextEdit2, "Please Type FBT PERCENTAGE..!!", DevExpress.XtraEditors.DXErrorProvider.ErrorType.Information)
+                DxErrorProvider1.SetError(TextEdit3, "Please Type FBT PERCENTAGE..!!", DevExpress.XtraEditors.DXErrorProvider.ErrorType.Information)
                 MessageBox.Show("Please Type FBT PERCENTAGE..!!", "FBT PERCENTAGE..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 TextEdit3.Focus()
             Else
@@ -269,6 +274,7 @@ L0:
 
 L0:
         If trans IsNot Nothing Then trans.Rollback()
+        If con IsNot Nothing Then con.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
     ''' <summary>
