@@ -181,6 +181,8 @@ Public Class MastTourPlace
         Exit Sub
 L0:
         If trans IsNot Nothing Then trans.Rollback()
+        If cmd IsNot Nothing Then cmd.Dispose()
+        If conn IsNot Nothing Then conn.Close() : conn.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
 
     End Sub
@@ -220,6 +222,8 @@ L0:
         Exit Sub
 L0:
         If trans IsNot Nothing Then trans.Rollback()
+        If cmd IsNot Nothing Then cmd.Dispose()
+        If conn IsNot Nothing Then conn.Close() : conn.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
 
     End Sub
