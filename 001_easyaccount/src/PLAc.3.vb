@@ -220,6 +220,9 @@ Partial Public Class PLAc
         ' The form is rebuilt from the designer layout, which discards every control and value
         ' shown before.
         components.Dispose()
+        While Controls.Count > 0
+            Controls(0).Dispose()
+        End While
         Controls.Clear()
         InitializeComponent()
         ' Clearing Flag means closing will not offer posting until the account is worked out
@@ -260,10 +263,10 @@ Partial Public Class PLAc
             Dim cmd As New SqlCommand(cmdStr, Con)
             cmd.Parameters.AddWithValue("@CompID", MyCompanyID)
             cmd.Parameters.AddWithValue("@SubPrimary", If(SubPrimary, ""))
-            ' Both dates are sent as MM/dd/yyyy strings and both bounds are inclusive. SQL Server
-            ' converts the strings, so the result depends on how the server reads that format.
-            cmd.Parameters.AddWithValue("@FromDate", Format(DateEdit1.DateTime, "MM/dd/yyyy"))
-            cmd.Parameters.AddWithValue("@ToDate", Format(DateEdit2.DateTime, "MM/dd/yyyy"))
+            ' Both dates are sent as date values with no time part and both bounds are
+            ' inclusive.
+            cmd.Parameters.AddWithValue("@FromDate", DateEdit1.DateTime.Date)
+            cmd.Parameters.AddWithValue("@ToDate", DateEdit2.DateTime.Date)
             cmd.Parameters.AddWithValue("@SubGroup", If(SubGroupName, ""))
             rdr = cmd.ExecuteReader(CommandBehavior.CloseConnection)
             Dim iAmt As Decimal
@@ -296,7 +299,7 @@ Partial Public Class PLAc
         End Using
     End Function
     ''' <summary>
-    ''' Same as GetSubGroupAmount, but the opening stock added is limited to the named group.
+    ''' Same as GetSubGroupAmount, but the totals are limited to the named group.
     ''' </summary>
     Private Function GetGroupAmount(ByVal SubPrimary As String, ByVal SubGroupName As String, ByVal GroupName As String, ByVal IsExpense As Boolean) As Decimal
         Dim conStr As String = ConfigurationManager.AppSettings("MyConnectionString")
@@ -305,17 +308,16 @@ Partial Public Class PLAc
             Dim rdr As SqlDataReader
             Dim cmdStr As String = ""
             If IsExpense = True Then
-                ' GroupName is matched against GrpMast.SubGroup in this query, not against
-                ' GrpMast.GroupName.
-                cmdStr = "SELECT SUM(TransData.Debit - TransData.Credit) AS DAmt FROM TransData INNER JOIN LedgerMast ON TransData.LedgerID = LedgerMast.LedgerID INNER JOIN GrpMast ON LedgerMast.GroupID = GrpMast.GroupID WHERE TransData.CompID=@CompID and GrpMast.SubPrimary=@SubPrimary and (TransData.Date >= @FromDate) AND (TransData.Date <=@ToDate) AND (GrpMast.SubGroup = @GroupName) GROUP BY GrpMast.SubGroup"
+                ' GroupName is matched against GrpMast.GroupName in this query.
+                cmdStr = "SELECT SUM(TransData.Debit - TransData.Credit) AS DAmt FROM TransData INNER JOIN LedgerMast ON TransData.LedgerID = LedgerMast.LedgerID INNER JOIN GrpMast ON LedgerMast.GroupID = GrpMast.GroupID WHERE TransData.CompID=@CompID and GrpMast.SubPrimary=@SubPrimary and (TransData.Date >= @FromDate) AND (TransData.Date <=@ToDate) AND (GrpMast.GroupName = @GroupName) GROUP BY GrpMast.GroupName"
             Else
-                cmdStr = "SELECT SUM(TransData.Credit - TransData.Debit) AS DAmt FROM TransData INNER JOIN LedgerMast ON TransData.LedgerID = LedgerMast.LedgerID INNER JOIN GrpMast ON LedgerMast.GroupID = GrpMast.GroupID WHERE TransData.CompID=@CompID and GrpMast.SubPrimary=@SubPrimary and (TransData.Date >= @FromDate) AND (TransData.Date <=@ToDate) AND (GrpMast.SubGroup = @GroupName) GROUP BY GrpMast.SubGroup"
+                cmdStr = "SELECT SUM(TransData.Credit - TransData.Debit) AS DAmt FROM TransData INNER JOIN LedgerMast ON TransData.LedgerID = LedgerMast.LedgerID INNER JOIN GrpMast ON LedgerMast.GroupID = GrpMast.GroupID WHERE TransData.CompID=@CompID and GrpMast.SubPrimary=@SubPrimary and (TransData.Date >= @FromDate) AND (TransData.Date <=@ToDate) AND (GrpMast.GroupName = @GroupName) GROUP BY GrpMast.GroupName"
             End If
             Dim cmd As New SqlCommand(cmdStr, Con)
             cmd.Parameters.AddWithValue("@CompID", MyCompanyID)
             cmd.Parameters.AddWithValue("@SubPrimary", If(SubPrimary, ""))
-            cmd.Parameters.AddWithValue("@FromDate", Format(DateEdit1.DateTime, "MM/dd/yyyy"))
-            cmd.Parameters.AddWithValue("@ToDate", Format(DateEdit2.DateTime, "MM/dd/yyyy"))
+            cmd.Parameters.AddWithValue("@FromDate", DateEdit1.DateTime.Date)
+            cmd.Parameters.AddWithValue("@ToDate", DateEdit2.DateTime.Date)
             cmd.Parameters.AddWithValue("@GroupName", If(GroupName, ""))
             rdr = cmd.ExecuteReader(CommandBehavior.CloseConnection)
             Dim iAmt As Decimal
