@@ -66,15 +66,15 @@ Public Class Form3ADos
             ' The four queries differ only in the extra EmpID and CompID filters.
             If RadioGroup1.SelectedIndex = 0 Then
                 If RadioGroup2.SelectedIndex = 0 Then
-                    MySql = "Select DISTINCT salstatement1.EmpID, salstatement1.Date, salstatement1.GrossSalary, salstatement1.EPF, EmpMaster.ApplyPF, EmpMaster.PFNo, EmpMaster.EmpName, CompMaster.CompName, CompMaster.Street, CompMaster.Area, CompMaster.Place, CompMaster.Pincode, CompMaster.State, CompMaster.PF, EmpMaster.FatherName FROM salstatement1 INNER JOIN EmpMaster ON salstatement1.EmpID = EmpMaster.EmpID INNER JOIN CompMaster ON salstatement1.CompID = CompMaster.CompID WHERE empmaster.applypf='True' and salstatement1.Date BETWEEN @FromDate AND @ToDate"
+                    MySql = "Select DISTINCT salstatement1.EmpID, EmpMaster.ApplyPF, EmpMaster.PFNo, EmpMaster.EmpName, CompMaster.CompName, CompMaster.Street, CompMaster.Area, CompMaster.Place, CompMaster.Pincode, CompMaster.State, CompMaster.PF, EmpMaster.FatherName FROM salstatement1 INNER JOIN EmpMaster ON salstatement1.EmpID = EmpMaster.EmpID INNER JOIN CompMaster ON salstatement1.CompID = CompMaster.CompID WHERE empmaster.applypf='True' and salstatement1.Date BETWEEN @FromDate AND @ToDate"
                 ElseIf RadioGroup2.SelectedIndex = 1 Then
-                    MySql = "Select DISTINCT salstatement1.EmpID, salstatement1.Date, salstatement1.GrossSalary, salstatement1.EPF, EmpMaster.ApplyPF, EmpMaster.PFNo, EmpMaster.EmpName, CompMaster.CompName, CompMaster.Street, CompMaster.Area, CompMaster.Place, CompMaster.Pincode, CompMaster.State, CompMaster.PF, EmpMaster.FatherName FROM salstatement1 INNER JOIN EmpMaster ON salstatement1.EmpID = EmpMaster.EmpID INNER JOIN CompMaster ON salstatement1.CompID = CompMaster.CompID WHERE empmaster.applypf='True' and salstatement1.empid=@EmpID and salstatement1.Date BETWEEN @FromDate AND @ToDate"
+                    MySql = "Select DISTINCT salstatement1.EmpID, EmpMaster.ApplyPF, EmpMaster.PFNo, EmpMaster.EmpName, CompMaster.CompName, CompMaster.Street, CompMaster.Area, CompMaster.Place, CompMaster.Pincode, CompMaster.State, CompMaster.PF, EmpMaster.FatherName FROM salstatement1 INNER JOIN EmpMaster ON salstatement1.EmpID = EmpMaster.EmpID INNER JOIN CompMaster ON salstatement1.CompID = CompMaster.CompID WHERE empmaster.applypf='True' and salstatement1.empid=@EmpID and salstatement1.Date BETWEEN @FromDate AND @ToDate"
                 End If
             ElseIf RadioGroup1.SelectedIndex = 1 Then
                 If RadioGroup2.SelectedIndex = 0 Then
-                    MySql = "Select DISTINCT salstatement1.EmpID, salstatement1.Date, salstatement1.GrossSalary, salstatement1.EPF, EmpMaster.ApplyPF, EmpMaster.PFNo, EmpMaster.EmpName, CompMaster.CompName, CompMaster.Street, CompMaster.Area, CompMaster.Place, CompMaster.Pincode, CompMaster.State, CompMaster.PF, EmpMaster.FatherName FROM salstatement1 INNER JOIN EmpMaster ON salstatement1.EmpID = EmpMaster.EmpID INNER JOIN CompMaster ON salstatement1.CompID = CompMaster.CompID WHERE empmaster.applypf='True' and salstatement1.compid=@CompID and salstatement1.Date BETWEEN @FromDate AND @ToDate"
+                    MySql = "Select DISTINCT salstatement1.EmpID, EmpMaster.ApplyPF, EmpMaster.PFNo, EmpMaster.EmpName, CompMaster.CompName, CompMaster.Street, CompMaster.Area, CompMaster.Place, CompMaster.Pincode, CompMaster.State, CompMaster.PF, EmpMaster.FatherName FROM salstatement1 INNER JOIN EmpMaster ON salstatement1.EmpID = EmpMaster.EmpID INNER JOIN CompMaster ON salstatement1.CompID = CompMaster.CompID WHERE empmaster.applypf='True' and salstatement1.compid=@CompID and salstatement1.Date BETWEEN @FromDate AND @ToDate"
                 ElseIf RadioGroup2.SelectedIndex = 1 Then
-                    MySql = "Select DISTINCT salstatement1.EmpID, salstatement1.Date, salstatement1.GrossSalary, salstatement1.EPF, EmpMaster.ApplyPF, EmpMaster.PFNo, EmpMaster.EmpName, CompMaster.CompName, CompMaster.Street, CompMaster.Area, CompMaster.Place, CompMaster.Pincode, CompMaster.State, CompMaster.PF, EmpMaster.FatherName FROM salstatement1 INNER JOIN EmpMaster ON salstatement1.EmpID = EmpMaster.EmpID INNER JOIN CompMaster ON salstatement1.CompID = CompMaster.CompID WHERE empmaster.applypf='True' and salstatement1.empid=@EmpID and salstatement1.compid=@CompID and salstatement1.Date BETWEEN @FromDate AND @ToDate"
+                    MySql = "Select DISTINCT salstatement1.EmpID, EmpMaster.ApplyPF, EmpMaster.PFNo, EmpMaster.EmpName, CompMaster.CompName, CompMaster.Street, CompMaster.Area, CompMaster.Place, CompMaster.Pincode, CompMaster.State, CompMaster.PF, EmpMaster.FatherName FROM salstatement1 INNER JOIN EmpMaster ON salstatement1.EmpID = EmpMaster.EmpID INNER JOIN CompMaster ON salstatement1.CompID = CompMaster.CompID WHERE empmaster.applypf='True' and salstatement1.empid=@EmpID and salstatement1.compid=@CompID and salstatement1.Date BETWEEN @FromDate AND @ToDate"
                 End If
             End If
 
@@ -95,9 +95,9 @@ Public Class Form3ADos
                         TextGen &= "(For Unexempted establishments only)" & vbCrLf & vbCrLf
                         TextGen &= "The Employees' Provident Funds Scheme 1952 (Paras 35 & 42) and the Employees' Pension Scheme" & vbCrLf & vbCrLf
                         ' The suffix "st" fits because DateEdit1 is always snapped to day 1.
-                        ' DateEdit2 is snapped to the month's last day, so it prints as 30st, 31st
-                        ' and so on.
-                        TextGen &= "CONTRIBUTION CARD FPR CURRENCY PERIOD FROM " & DateEdit1.DateTime.Day & "st " & UCase(DateEdit1.Text) & " TO " & DateEdit2.DateTime.Day & "st " & UCase(DateEdit2.Text) & vbCrLf & vbCrLf
+                        ' DateEdit2 is snapped to the month's last day: the 31st takes "st", the 28th
+                        ' to the 30th take "th".
+                        TextGen &= "CONTRIBUTION CARD FPR CURRENCY PERIOD FROM " & DateEdit1.DateTime.Day & "st " & UCase(DateEdit1.Text) & " TO " & DateEdit2.DateTime.Day & If(DateEdit2.DateTime.Day = 31, "st ", "th ") & UCase(DateEdit2.Text) & vbCrLf & vbCrLf
 
                         ' The account number is the company PF code and the employee PF number
                         ' joined by "/". The Replicate counts set the column where the right-hand
@@ -130,11 +130,13 @@ Public Class Form3ADos
                         ' This query filters on employee and dates only, not on company or
                         ' ApplyPF. The card therefore lists every salary row of that employee in
                         ' the period, from any company.
-                        Dim relCmd As New SqlCommand("SELECT salstatement1.Date, salstatement1.GrossSalary, salstatement1.EPF, EmpMaster.ApplyPF, EmpMaster.PFNo, EmpMaster.EmpName, CompMaster.CompName, CompMaster.Street, CompMaster.Area, CompMaster.Place, CompMaster.Pincode, CompMaster.State, CompMaster.PF, EmpMaster.FatherName FROM salstatement1 INNER JOIN EmpMaster ON salstatement1.EmpID = EmpMaster.EmpID INNER JOIN CompMaster ON salstatement1.CompID = CompMaster.CompID WHERE (salstatement1.Date BETWEEN @FromDate AND @ToDate) AND salstatement1.EmpID = @EmpID", myConnection)
+                        Using relConnection As New SqlConnection(MyConnString)
+                        relConnection.Open()
+                        Dim relCmd As New SqlCommand("SELECT salstatement1.Date, salstatement1.GrossSalary, salstatement1.EPF, EmpMaster.ApplyPF, EmpMaster.PFNo, EmpMaster.EmpName, CompMaster.CompName, CompMaster.Street, CompMaster.Area, CompMaster.Place, CompMaster.Pincode, CompMaster.State, CompMaster.PF, EmpMaster.FatherName FROM salstatement1 INNER JOIN EmpMaster ON salstatement1.EmpID = EmpMaster.EmpID INNER JOIN CompMaster ON salstatement1.CompID = CompMaster.CompID WHERE (salstatement1.Date BETWEEN @FromDate AND @ToDate) AND salstatement1.EmpID = @EmpID", relConnection)
                         relCmd.Parameters.AddWithValue("@FromDate", DateEdit1.DateTime.Date)
                         relCmd.Parameters.AddWithValue("@ToDate", DateEdit2.DateTime.Date)
                         relCmd.Parameters.AddWithValue("@EmpID", myReader1("empid"))
-                        Dim relReader As SqlDataReader = relCmd.ExecuteReader(CommandBehavior.CloseConnection)
+                        Using relReader As SqlDataReader = relCmd.ExecuteReader(CommandBehavior.CloseConnection)
                         If relReader.HasRows Then
                             While relReader.Read
                                 ' Each detail row starts with the month, for example "   Nov 2008
@@ -160,6 +162,8 @@ Public Class Form3ADos
                                 i += 1
                             End While
                         End If
+                        End Using
+                        End Using
                         ' Blank rows pad every card to 12 month lines so each card has the same
                         ' height. With 12 or more rows, no padding is added.
                         If i < 12 Then
@@ -397,16 +401,16 @@ Public Class Form3ADos
     End Sub
 
     Private Sub DateEdit1_EditValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DateEdit1.EditValueChanged
-        ' Snaps to the 1st of the chosen month. The string is built day/month/year, and CDate
-        ' reads it using the current culture's date order. Reassigning re-raises this event, but
+        ' Snaps to the 1st of the chosen month. The date is built from its year, month and day
+        ' directly. Reassigning re-raises this event, but
         ' the second pass gives the same date, so it settles.
-        Me.DateEdit1.DateTime = CDate("01/" & Month(DateEdit1.DateTime) & "/" & Year(DateEdit1.DateTime))
+        Me.DateEdit1.DateTime = New DateTime(Year(DateEdit1.DateTime), Month(DateEdit1.DateTime), 1)
     End Sub
 
     Private Sub DateEdit2_EditValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DateEdit2.EditValueChanged
         ' Snaps to the month's last day. For February 2008, DaysInMonth gives 29, so the date
         ' becomes 29/2/2008.
-        Me.DateEdit2.DateTime = CDate(DateTime.DaysInMonth(Year(DateEdit2.DateTime), Month(DateEdit2.DateTime)) & "/" & Month(DateEdit2.DateTime) & "/" & Year(DateEdit2.DateTime))
+        Me.DateEdit2.DateTime = New DateTime(Year(DateEdit2.DateTime), Month(DateEdit2.DateTime), DateTime.DaysInMonth(Year(DateEdit2.DateTime), Month(DateEdit2.DateTime)))
     End Sub
 
     Private Sub SimpleButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton2.Click
@@ -451,17 +455,17 @@ Public Class Form3ADos
             .CrystalReportViewer1.ReportSource = ReportDoc
             If RadioGroup1.SelectedIndex = 0 Then
                 If RadioGroup2.SelectedIndex = 0 Then
-                    ' This formula tests month and year as separate bounds. The text print instead
+                    ' This formula tests year and month together as one number. The text print instead
                     ' compares whole dates with BETWEEN.
-                    .CrystalReportViewer1.SelectionFormula = " MONTH({salstatement1.date}) >=" & Month(DateEdit1.DateTime) & " and YEAR({salstatement1.date}) >=" & Year(DateEdit1.DateTime) & " and MONTH({salstatement1.date}) <=" & Month(DateEdit2.DateTime) & " and YEAR({salstatement1.date}) <=" & Year(DateEdit2.DateTime)
+                    .CrystalReportViewer1.SelectionFormula = " YEAR({salstatement1.date}) * 100 + MONTH({salstatement1.date}) >=" & (Year(DateEdit1.DateTime) * 100 + Month(DateEdit1.DateTime)) & " and YEAR({salstatement1.date}) * 100 + MONTH({salstatement1.date}) <=" & (Year(DateEdit2.DateTime) * 100 + Month(DateEdit2.DateTime))
                 ElseIf RadioGroup2.SelectedIndex = 1 Then
-                    .CrystalReportViewer1.SelectionFormula = " {salstatement1.empid}=" & EmpID & " and MONTH({salstatement1.date}) >=" & Month(DateEdit1.DateTime) & " and YEAR({salstatement1.date}) >=" & Year(DateEdit1.DateTime) & " and MONTH({salstatement1.date}) <=" & Month(DateEdit2.DateTime) & " and YEAR({salstatement1.date}) <=" & Year(DateEdit2.DateTime)
+                    .CrystalReportViewer1.SelectionFormula = " {salstatement1.empid}=" & EmpID & " and YEAR({salstatement1.date}) * 100 + MONTH({salstatement1.date}) >=" & (Year(DateEdit1.DateTime) * 100 + Month(DateEdit1.DateTime)) & " and YEAR({salstatement1.date}) * 100 + MONTH({salstatement1.date}) <=" & (Year(DateEdit2.DateTime) * 100 + Month(DateEdit2.DateTime))
                 End If
             ElseIf RadioGroup1.SelectedIndex = 1 Then
                 If RadioGroup2.SelectedIndex = 0 Then
-                    .CrystalReportViewer1.SelectionFormula = " {salstatement1.compid}=" & CompID & " and MONTH({salstatement1.date}) >=" & Month(DateEdit1.DateTime) & " and YEAR({salstatement1.date}) >=" & Year(DateEdit1.DateTime) & " and MONTH({salstatement1.date}) <=" & Month(DateEdit2.DateTime) & " and YEAR({salstatement1.date}) <=" & Year(DateEdit2.DateTime)
+                    .CrystalReportViewer1.SelectionFormula = " {salstatement1.compid}=" & CompID & " and YEAR({salstatement1.date}) * 100 + MONTH({salstatement1.date}) >=" & (Year(DateEdit1.DateTime) * 100 + Month(DateEdit1.DateTime)) & " and YEAR({salstatement1.date}) * 100 + MONTH({salstatement1.date}) <=" & (Year(DateEdit2.DateTime) * 100 + Month(DateEdit2.DateTime))
                 ElseIf RadioGroup2.SelectedIndex = 1 Then
-                    .CrystalReportViewer1.SelectionFormula = " {salstatement1.empid}=" & EmpID & " and {salstatement1.compid}=" & CompID & " and MONTH({salstatement1.date}) >=" & Month(DateEdit1.DateTime) & " and YEAR({salstatement1.date}) >=" & Year(DateEdit1.DateTime) & " and MONTH({salstatement1.date}) <=" & Month(DateEdit2.DateTime) & " and YEAR({salstatement1.date}) <=" & Year(DateEdit2.DateTime)
+                    .CrystalReportViewer1.SelectionFormula = " {salstatement1.empid}=" & EmpID & " and {salstatement1.compid}=" & CompID & " and YEAR({salstatement1.date}) * 100 + MONTH({salstatement1.date}) >=" & (Year(DateEdit1.DateTime) * 100 + Month(DateEdit1.DateTime)) & " and YEAR({salstatement1.date}) * 100 + MONTH({salstatement1.date}) <=" & (Year(DateEdit2.DateTime) * 100 + Month(DateEdit2.DateTime))
                 End If
             End If
             .Show()
