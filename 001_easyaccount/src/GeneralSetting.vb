@@ -97,7 +97,7 @@ Module GeneralSetting
         ElseIf Align = 2 Then
             ' Align 2 splits the spare width over both sides: "AB" at width 6 gets 2 spaces before
             ' and 2 after.
-            FT = CurBalance.Replicate(" ", (DataFormatWidth - Left(Data, DataFormatWidth).ToString.Length) / 2) & Left(Data, DataFormatWidth) & CurBalance.Replicate(" ", (DataFormatWidth - Data.ToString.Length) / 2)
+            FT = CurBalance.Replicate(" ", (DataFormatWidth - Left(Data, DataFormatWidth).ToString.Length) \ 2) & Left(Data, DataFormatWidth) & CurBalance.Replicate(" ", DataFormatWidth - Left(Data, DataFormatWidth).ToString.Length - (DataFormatWidth - Left(Data, DataFormatWidth).ToString.Length) \ 2)
             'formatleft
         ElseIf Align = 3 Then
             ' Align 3 pads on the left, so the text ends at the right edge: "AB" at width 6 gives
@@ -706,6 +706,7 @@ Module GeneralSetting
         Exit Sub
 ErrHand:
         If myTrans IsNot Nothing Then myTrans.Rollback()
+        myCon.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
     Public Sub ReleaseSalesPOs()
@@ -727,6 +728,7 @@ ErrHand:
         Exit Sub
 ErrHand:
         If myTrans IsNot Nothing Then myTrans.Rollback()
+        myCon.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
     Public Sub ReleasePurDC()
@@ -748,6 +750,7 @@ ErrHand:
         Exit Sub
 ErrHand:
         If myTrans IsNot Nothing Then myTrans.Rollback()
+        myCon.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
     Public Sub ReleaseSalesDC()
@@ -769,6 +772,7 @@ ErrHand:
         Exit Sub
 ErrHand:
         If myTrans IsNot Nothing Then myTrans.Rollback()
+        myCon.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
     Public Sub ReleaseSubInwardDC()
@@ -790,6 +794,7 @@ ErrHand:
         Exit Sub
 ErrHand:
         If myTrans IsNot Nothing Then myTrans.Rollback()
+        myCon.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
     Public Sub ReleaseJobOutDC()
@@ -811,6 +816,7 @@ ErrHand:
         Exit Sub
 ErrHand:
         If myTrans IsNot Nothing Then myTrans.Rollback()
+        myCon.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
     Public Sub ReleasePurBills()
@@ -832,6 +838,7 @@ ErrHand:
         Exit Sub
 ErrHand:
         If myTrans IsNot Nothing Then myTrans.Rollback()
+        myCon.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
     Public Sub ReleaseSubOrders()
@@ -853,6 +860,7 @@ ErrHand:
         Exit Sub
 ErrHand:
         If myTrans IsNot Nothing Then myTrans.Rollback()
+        myCon.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
     Public Sub ReleaseSalesBills()
@@ -874,6 +882,7 @@ ErrHand:
         Exit Sub
 ErrHand:
         If myTrans IsNot Nothing Then myTrans.Rollback()
+        myCon.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 #End Region
