@@ -96,6 +96,7 @@ Partial Public Class GodItemTracking
 
     Private Sub ComboBoxEdit1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.SelectedIndexChanged
         ' The cast assumes every combo item is a LedList, and GodownID takes its ItemData.
+        If ComboBoxEdit1.SelectedIndex < 0 Then Exit Sub
         Dim L As LedList = DirectCast(ComboBoxEdit1.Properties.Items(ComboBoxEdit1.SelectedIndex), LedList)
         GodownID = L.ItemData
     End Sub
