@@ -88,6 +88,8 @@ Partial Public Class GodownTransfer
         If TransID = 0 Then
             If Not HaveRight(Me.Name, "RSave") Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                MyTrans.Rollback()
+                cn.Dispose()
                 Exit Sub
             End If
             ' OUTPUT INSERTED.TransID makes ExecuteScalar return the new key, which links every
@@ -107,6 +109,7 @@ Partial Public Class GodownTransfer
             PRID = cmd.ExecuteScalar()
             With DataGridView1
                 For i = 0 To .RowCount - 1
+                    If Trim(.Item("itemcodecol", i).Value & "") = "" Then Continue For
                     cmd.CommandText = "INSERT INTO [dbo].[gtranssub] ([transid], [transno], [itemcode], [itemname], [qty], [qtyunit], [itemid], [mainunit], [innerunit], [unitnos], [unittype], [decplace], [slno], [compid], [year])VALUES (@transid, @transno, @itemcode, @itemname, @qty, @qtyunit, @itemid, @mainunit, @innerunit, @unitnos, @unittype, @decplace, @slno, @compid, @year);"
                     cmd.Parameters.Clear()
                     cmd.Parameters.AddWithValue("@transid", PRID)
@@ -129,10 +132,11 @@ Partial Public Class GodownTransfer
                     cmd.ExecuteNonQuery()
                 Next
             End With
-            MsgBox("Saved Successfully..!!")
         ElseIf TransID > 0 Then
             If Not HaveRight(Me.Name, "RModify") Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                MyTrans.Rollback()
+                cn.Dispose()
                 Exit Sub
             End If
             ' Modify replaces every detail row: the old ones are deleted and the grid is inserted
@@ -158,6 +162,7 @@ Partial Public Class GodownTransfer
             cmd.ExecuteNonQuery()
             With DataGridView1
                 For i = 0 To .RowCount - 1
+                    If Trim(.Item("itemcodecol", i).Value & "") = "" Then Continue For
                     cmd.CommandText = "INSERT INTO [dbo].[gtranssub] ([transid], [transno], [itemcode], [itemname], [qty], [qtyunit], [itemid], [mainunit], [innerunit], [unitnos], [unittype], [decplace], [slno], [compid], [year])VALUES (@transid, @transno, @itemcode, @itemname, @qty, @qtyunit, @itemid, @mainunit, @innerunit, @unitnos, @unittype, @decplace, @slno, @compid, @year);"
                     cmd.Parameters.Clear()
                     cmd.Parameters.AddWithValue("@transid", TransID)
@@ -178,11 +183,11 @@ Partial Public Class GodownTransfer
                     cmd.ExecuteNonQuery()
                 Next
             End With
-            MsgBox("Saved Successfully..!!")
         End If
         ' Commit runs only after every statement has succeeded. Any error before it jumps to
         ' ListError.
         MyTrans.Commit()
+        MsgBox("Saved Successfully..!!")
         MyTrans = Nothing
         cmd = Nothing
         cn.Close()
@@ -194,6 +199,7 @@ ListError:
         ' The rollback undoes the header and detail statements together, so a failed save or
         ' delete leaves no partial record.
         If MyTrans IsNot Nothing Then MyTrans.Rollback()
+        If cn IsNot Nothing Then cn.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -215,6 +221,8 @@ ListError:
         If TransID > 0 Then
             If Not HaveRight(Me.Name, "RDelete") Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                MyTrans.Rollback()
+                cn.Dispose()
                 Exit Sub
             End If
             ' Detail rows are removed before their header, inside one transaction.
@@ -241,6 +249,7 @@ ListError:
         Exit Sub
 ListError:
         If MyTrans IsNot Nothing Then MyTrans.Rollback()
+        If cn IsNot Nothing Then cn.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
