@@ -118,7 +118,7 @@ Public Class ItemPrice
 
     Private Sub CalcDisPurPrice()
         ' A negative percentage leaves every sales price as it was.
-        If CDec(Me.TextEdit1.Text) >= 0 Then
+        If Val(Me.TextEdit1.Text) >= 0 Then
             With DataGridView1
                 Dim i As Integer
                 For i = 0 To .RowCount - 1
