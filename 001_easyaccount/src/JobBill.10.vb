@@ -10,9 +10,9 @@ Partial Public Class JobBill
         If ComboBoxEdit2.Text = "" Then Exit Sub
 
         Dim a As String
-        Dim myReader As SqlDataReader
+        Dim myReader As SqlDataReader = Nothing
         Dim mycommand As SqlCommand
-        Dim myConnection As SqlConnection
+        Dim myConnection As SqlConnection = Nothing
 
         Try
             a = ConfigurationManager.AppSettings("MyConnectionString")
@@ -27,10 +27,10 @@ Partial Public Class JobBill
             mycommand.Parameters.AddWithValue("@year", If(CurAcYear, ""))
             mycommand.Parameters.AddWithValue("@compid", GeneralSetting.MyCompanyID)
             myReader = mycommand.ExecuteReader
+            ' The list is cleared before reading. When the customer has no bills, it stays
+            ' empty.
+            ComboBoxEdit3.Properties.Items.Clear()
             If myReader.HasRows = True Then
-                ' The list is cleared only when the query returns rows. When the customer has no
-                ' bills, the old entries stay.
-                ComboBoxEdit3.Properties.Items.Clear()
                 Do While myReader.Read
                     ComboBoxEdit3.Properties.Items.Add(myReader("JobBillRefNo"))
                 Loop
@@ -38,6 +38,9 @@ Partial Public Class JobBill
 
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
+        Finally
+            If myReader IsNot Nothing Then myReader.Close()
+            If myConnection IsNot Nothing Then myConnection.Dispose()
         End Try
     End Sub
 
@@ -245,6 +248,7 @@ Partial Public Class JobBill
         Exit Sub
 err1:
         If mytrans IsNot Nothing Then mytrans.Rollback()
+        If myConnection IsNot Nothing Then myConnection.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -339,7 +343,7 @@ err1:
             myConnection.Open()
             Dim myreader As SqlDataReader
             Dim myCommand As SqlCommand
-            myCommand = New SqlCommand("SELECT jobDCID, DCNo FROM joboutDCMain WHERE isdbilled='False' and CustomerID=@CustomerID and year=@year and compid=@compid order by dcno", myConnection)
+            myCommand = New SqlCommand("SELECT jobDCID, DCNo FROM joboutDCMain WHERE isbilled='False' and CustomerID=@CustomerID and year=@year and compid=@compid order by dcno", myConnection)
             myCommand.Parameters.AddWithValue("@CustomerID", CustomerID)
             myCommand.Parameters.AddWithValue("@year", If(CurAcYear, ""))
             myCommand.Parameters.AddWithValue("@compid", GeneralSetting.MyCompanyID)
@@ -378,10 +382,9 @@ err1:
             myCommand.Parameters.AddWithValue("@year", If(CurAcYear, ""))
             myCommand.Parameters.AddWithValue("@compid", GeneralSetting.MyCompanyID)
             myreader = myCommand.ExecuteReader
+            ' The grid is cleared before reading, so an empty result leaves the grid empty.
+            DataGridView1.Rows.Clear()
             If myreader.HasRows = True Then
-                ' The grid is cleared only when there are rows to show, so an empty result leaves
-                ' the grid as it was.
-                DataGridView1.Rows.Clear()
                 Do While myreader.Read
                     With DataGridView1
                         .Rows.Add()
@@ -454,6 +457,8 @@ err1:
                             ' source. Rows added by hand carry 0 here.
                             .Item("olditemidcol", I).Value = myreader("itemid")
                             I = I + 1
+                        Else
+                            .Rows.RemoveAt(I)
                         End If
                     End With
                 Loop
