@@ -60,9 +60,9 @@ Partial Public Class JobBill
                         IQty = IQty + PrmtrNos
                     End If
                     ' The result is not a true decimal fraction. The digits after the point hold
-                    ' the inner-unit count, so 4 main and 7 inner give 4.7, shown to StockDecimal
-                    ' places.
-                    BillQty = FormatNumber(CDec(Int(MQty) & "." & Int(IQty)), StockDecimal)
+                    ' the inner-unit count padded to StockDecimal digits, so 4 main and 7 inner give
+                    ' 4.07 at two places.
+                    BillQty = FormatNumber(CDec(Int(MQty) & "." & Int(IQty).ToString().PadLeft(StockDecimal, "0"c)), StockDecimal)
                 Else
                     BillQty = FormatNumber(Int(MQty), 0)
                 End If
@@ -100,6 +100,9 @@ Partial Public Class JobBill
 PROC_ERR:
         If Not Trans Is Nothing Then
             Trans.Rollback()
+        End If
+        If Not con Is Nothing Then
+            con.Dispose()
         End If
         MsgBox(Err.Number & " - " & Err.Description)
     End Function
@@ -243,7 +246,11 @@ PROC_ERR:
         For PageNumber = 1 To FinalPage
             'headers
             strTextString = strTextString & DayBookHeader(PageNumber, TotDrAmt, TotCrAmt)
-            For Y = 0 To ColumnCount
+            For Y = 0 To ColumnCount - 1
+                ' The last grid row is the totals row, already summed in the running totals.
+                If RowCount >= DataGridView3.RowCount - 1 Then
+                    Exit For
+                End If
                 ' Each line is five fixed fields of 11, 10, 29, 15 and 15 characters, which
                 ' together fill the 80-column width of the header rules.
                 If Not Trim(DataGridView3.Item(0, RowCount).Value) = "" Then
