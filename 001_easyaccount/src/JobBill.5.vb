@@ -409,7 +409,7 @@ Partial Public Class JobBill
     Private Sub ComboBoxEdit1_Click(sender As Object, e As EventArgs) Handles ComboBoxEdit1.Click
         Try
             Dim connstring As String = System.Configuration.ConfigurationManager.AppSettings("MyConnectionString")
-            Dim conn As New SqlClient.SqlConnection(connstring)
+            Using conn As New SqlClient.SqlConnection(connstring)
             conn.Open()
 
             ' Newest reference numbers come first.
@@ -426,6 +426,7 @@ Partial Public Class JobBill
                     ComboBoxEdit1.Properties.Items.Add(reader4.Item("jobbillrefno"))
                 Loop
             End If
+            End Using
 
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
