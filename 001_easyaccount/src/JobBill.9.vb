@@ -59,7 +59,7 @@ Partial Public Class JobBill
             ' ledger that has a matching posting for this entry as modified.
             cmd.CommandText = "Update LedgerMastYear SET IsModified = 'True'" & _
             " FROM LedgerMastYear INNER JOIN TransData ON LedgerMastYear.LedgerID = TransData.LedgerID" & _
-            " WHERE transdata.ledgerid=ledgermastyear.ledgerid and (TransData.VoucherType = 'Job Work') AND (TransData.EntryRefno = " & TransRefNumber & _
+            " WHERE transdata.ledgerid=ledgermastyear.ledgerid and (TransData.VoucherType = 'Job Work Inward') AND (TransData.EntryRefno = " & TransRefNumber & _
             ") AND (TransData.EntryDirectly = 'False') and TransData.CompID =" & MyCompanyID & " AND (TransData.Year =@Year)"
             cmd.ExecuteNonQuery()
 
@@ -92,6 +92,7 @@ Partial Public Class JobBill
 ' in this batch.
 Err1:
         If Trans IsNot Nothing Then Trans.Rollback()
+        If cn IsNot Nothing Then cn.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -293,12 +294,19 @@ Err1:
 
     ''' <summary>
     ''' The list is rebuilt on every focus so it follows the voucher name in ComboBoxEdit11. For a
-    ''' loaded bill the first ledger is selected, and when that changes the index,
-    ''' SelectedIndexChanged sets WagesLedgerID to that ledger.
+    ''' loaded bill the ledger matching WagesLedgerID is selected, so SelectedIndexChanged keeps
+    ''' that ledger's id.
     ''' </summary>
     Private Sub ComboBoxEdit8_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit8.GotFocus
         LoadLedgers()
-        If JobBillID > 0 Then ComboBoxEdit8.SelectedIndex = 0
+        If JobBillID > 0 Then
+            For idx As Integer = 0 To ComboBoxEdit8.Properties.Items.Count - 1
+                If CType(ComboBoxEdit8.Properties.Items(idx), LedList).ItemData() = WagesLedgerID Then
+                    ComboBoxEdit8.SelectedIndex = idx
+                    Exit For
+                End If
+            Next
+        End If
         ComboBoxEdit8.ShowPopup()
     End Sub
 
@@ -412,7 +420,7 @@ Err1:
         Try
             Dim ConnectionString As String
             ConnectionString = ConfigurationManager.AppSettings("MyConnectionString")
-            Dim Con As New SqlConnection(ConnectionString)
+            Using Con As New SqlConnection(ConnectionString)
             Con.Open()
             Dim SqlSelect As String = "SELECT CustomerName FROM JobBillMain WHERE year=@Year and compid=" & MyCompanyID & " group by CustomerName"
             Dim Cmd As New SqlCommand(SqlSelect, Con)
@@ -426,6 +434,8 @@ Err1:
                     ComboBoxEdit2.Properties.Items.Add(Reader.Item("CustomerName"))
                 Loop
             End If
+            Reader.Close()
+            End Using
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
         End Try
