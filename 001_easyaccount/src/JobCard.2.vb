@@ -507,9 +507,9 @@ err_Renamed:
 
         If e.KeyCode = 13 Or e.KeyCode = 9 Then
             If DGVItemMaster.RowCount > 0 Then
-                ' Name and ID come from the grid row. The query below also requires the code in
-                ' TextEdit18 to match, so if the code and the row disagree, no units are loaded
-                ' and the previous unit values stay.
+                ' Name and ID come from the grid row. When a code is typed in TextEdit18, the query
+                ' below also requires it to match, so if the code and the row disagree, no units are
+                ' loaded and the previous unit values stay.
                 TextEdit19.Text = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
                 RawItemID = DGVItemMaster.Item("itemidcol1", DGVItemMaster.CurrentRow.Index).Value
                 TextEdit20.Focus()
@@ -519,7 +519,7 @@ err_Renamed:
                     MySQLConnection.Open()
                     Dim SQLstring As String
                     Dim results As SqlDataReader
-                    SQLstring = "SELECT * FROM Itemmaster WHERE itemid=@ItemID and itemcode=@ItemCode and itemname=@ItemName and  CompID =@CompID"
+                    SQLstring = "SELECT * FROM Itemmaster WHERE itemid=@ItemID and (@ItemCode = '' or itemcode=@ItemCode) and itemname=@ItemName and  CompID =@CompID"
                     Dim cmd As New SqlCommand(SQLstring, MySQLConnection)
                     cmd.Parameters.AddWithValue("@ItemID", RawItemID)
                     cmd.Parameters.AddWithValue("@ItemCode", Trim(TextEdit18.Text))
@@ -529,8 +529,9 @@ err_Renamed:
                     If results.HasRows Then
                         results.Read()
                         ' A "Single" unit type offers only its unit; any other type offers the
-                        ' main and inner units. Items are appended without clearing, so picking
-                        ' another item adds to the list.
+                        ' main and inner units. The list is cleared first, so it holds only the
+                        ' units of the item just picked.
+                        ComboBoxEdit4.Properties.Items.Clear()
                         If results("unittype") = "Single" Then
                             ComboBoxEdit4.Properties.Items.Add(results("unit"))
                         Else
