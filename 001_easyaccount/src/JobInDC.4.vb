@@ -32,12 +32,11 @@ Partial Public Class JobInDC
                 DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
 
                 ' The row's code and name were written above, so the current row already holds the
-                ' new pick when it is compared. A match on columns 0, 1 and 2 of any other row
-                ' rejects it. This check is skipped while the first row is current.
-                If DataGridView1.CurrentRow.Index > 0 Then
+                ' new pick when it is compared. A match on columns 1 and 2 (code and name) of any
+                ' other row rejects it. This check is skipped while the grid has a single row.
+                If DataGridView1.RowCount > 1 Then
                     For Z As Integer = 0 To DataGridView1.RowCount - 1
                         If DataGridView1.CurrentRow.Index <> DataGridView1(1, Z).RowIndex Then
-                            If DataGridView1.Item(0, Z).Value = DataGridView1.Item(0, DataGridView1.CurrentRow.Index).Value Then
                                 If DataGridView1.Item(1, Z).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value Then
                                     If DataGridView1.Item(2, Z).Value = DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value Then
                                         ToolStripStatusLabel1.Text = "Already Selected this ITEM NAME..! Not able to Select Same Again..!!"
@@ -50,7 +49,6 @@ Partial Public Class JobInDC
                                         Exit Sub
                                     End If
                                 End If
-                            End If
                         End If
                     Next
                 End If
@@ -250,6 +248,7 @@ Partial Public Class JobInDC
             Dim MyDataReader As SqlDataReader
             Dim MyConnectionString As String = ConfigurationManager.AppSettings("MyConnectionString")
             MySqlConnection = New SqlConnection(MyConnectionString)
+            Using MySqlConnection
             MySqlConnection.Open()
             ' The newest reference numbers are listed first. The list is cleared only when rows
             ' come back, so a year with no challans keeps the earlier entries.
@@ -263,6 +262,8 @@ Partial Public Class JobInDC
                     ComboBoxEdit1.Properties.Items.Add(MyDataReader("dcrefno"))
                 Loop
             End If
+            MyDataReader.Close()
+            End Using
 
         Catch ex As Exception
             MsgBox(Err.Description + " - " + CStr(Err.Number))
