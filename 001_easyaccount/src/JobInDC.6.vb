@@ -65,12 +65,12 @@ Partial Public Class JobInDC
             cmdStk.ExecuteNonQuery()
         End If
 
-        MsgBox("Deleted Successfully..!!")
-
         ' The two databases commit separately, accounts first and then stock, and only after every
         ' delete has run. An error before this point rolls back both.
         tnAcc.Commit()
         tnStk.Commit()
+
+        MsgBox("Deleted Successfully..!!")
 
         tnAcc = Nothing
         cmdAcc = Nothing
@@ -86,9 +86,17 @@ Partial Public Class JobInDC
         ToolStripButton1.PerformClick()
         Exit Sub
 ProcError:
-        If tnAcc IsNot Nothing Then tnAcc.Rollback()
-        If tnStk IsNot Nothing Then tnStk.Rollback()
+        RollbackAndClose(tnAcc, conAcc)
+        RollbackAndClose(tnStk, conStk)
         MsgBox(Err.Number & " - " & Err.Description)
+    End Sub
+
+    Private Sub RollbackAndClose(ByVal tn As SqlTransaction, ByVal con As SqlConnection)
+        Try
+            If tn IsNot Nothing AndAlso tn.Connection IsNot Nothing Then tn.Rollback()
+        Catch ex As Exception
+        End Try
+        If con IsNot Nothing Then con.Dispose()
     End Sub
 
     Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
@@ -454,10 +462,15 @@ ProcError:
         If GroupControl4.Visible = False Then
             GroupControl4.Visible = True
         Else
+            Err.Clear()
             Dim file As StreamWriter
             file = New StreamWriter(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt"))
             file.WriteLine(TextBox1.Text)
             file.Close()
+            If Err.Number <> 0 Then
+                MsgBox(Err.Number & " - " & Err.Description)
+                Exit Sub
+            End If
             Dim proc = New System.Diagnostics.Process()
             proc.StartInfo.FileName = "cmd.exe"
             proc.StartInfo.Arguments = "/c print """ & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt") & """"
