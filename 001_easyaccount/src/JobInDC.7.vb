@@ -243,7 +243,9 @@ L0:
         If e.KeyCode = Keys.Return Or e.KeyCode = Keys.Tab Then
             e.Handled = True
             ' Reloads the note whose dcrefnocol is in the selected row, then hides the list.
-            DataReload(DataGridView3.Item("dcrefnocol", DataGridView3.CurrentRow.Index).Value)
+            If DataGridView3.CurrentRow IsNot Nothing Then
+                DataReload(DataGridView3.Item("dcrefnocol", DataGridView3.CurrentRow.Index).Value)
+            End If
             GroupControl7.Visible = False
         End If
     End Sub
