@@ -343,7 +343,7 @@ es:
                             .Text = DataGridView1.Item("qtyunitcol", DataGridView1.CurrentRow.Index).Value
                         End With
                     End If
-                    ComboBoxEdit4.Text = .Item(e.ColumnIndex, e.RowIndex).Value
+                    If Convert.ToString(.Item(e.ColumnIndex, e.RowIndex).Value) <> "" Then ComboBoxEdit4.Text = .Item(e.ColumnIndex, e.RowIndex).Value
                     ComboBoxEdit4.SetBounds(.GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False).X + .Left, .GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False).Y + .Top, .CurrentCell.Size.Width, .CurrentCell.Size.Height)
                     ComboBoxEdit4.Visible = True
                     ComboBoxEdit4.Focus()
@@ -395,7 +395,7 @@ es:
                             .Text = DataGridView1.Item("qtyunitcol", DataGridView1.CurrentRow.Index).Value
                         End With
                     End If
-                    ComboBoxEdit4.Text = .Item(e.ColumnIndex, e.RowIndex).Value
+                    If Convert.ToString(.Item(e.ColumnIndex, e.RowIndex).Value) <> "" Then ComboBoxEdit4.Text = .Item(e.ColumnIndex, e.RowIndex).Value
                     ComboBoxEdit4.SetBounds(.GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False).X + .Left, .GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False).Y + .Top, .CurrentCell.Size.Width, .CurrentCell.Size.Height)
                     ComboBoxEdit4.Visible = True
                     ComboBoxEdit4.Focus()
