@@ -41,7 +41,7 @@ Partial Public Class JobOutDC
         With DataGridView1
             ' Both lot fills use the party reference already stored on the current row, so that
             ' column must be filled before the lot list can be narrowed.
-            If Trim(TextEdit2.Text) = "" Then
+            If Trim(TextEdit19.Text) = "" Then
                 Try
                     Me.TAJobCardInfo.FillByCustPartyLot(Me.EasyaccountDataSet1.JobCardInfo, MyCompanyID, CurAcYear, .Item("partyrefnocol", .CurrentRow.Index).Value, CustomerID)
                 Catch ex As Exception
@@ -174,7 +174,7 @@ Partial Public Class JobOutDC
         JobCardInfoDataGridView.Visible = True
         With DataGridView1
             ' Retyping the lot refills the list the same way as entering the field does.
-            If Trim(TextEdit2.Text) = "" Then
+            If Trim(TextEdit19.Text) = "" Then
                 Try
                     Me.TAJobCardInfo.FillByCustPartyLot(Me.EasyaccountDataSet1.JobCardInfo, MyCompanyID, CurAcYear, .Item("partyrefnocol", .CurrentRow.Index).Value, CustomerID)
                 Catch ex As Exception
@@ -332,7 +332,7 @@ Partial Public Class JobOutDC
     Private Sub ComboBoxEdit1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ComboBoxEdit1.Click
         Try
             Dim objConnetionString As String = ConfigurationManager.AppSettings("MyConnectionString")
-            Dim objConnection As New SqlConnection(objConnetionString)
+            Using objConnection As New SqlConnection(objConnetionString)
             objConnection.Open()
             ' Only this company's challans for the current year are listed, newest reference
             ' first.
@@ -341,7 +341,7 @@ Partial Public Class JobOutDC
             ' treated as not supplied.
             objCmd.Parameters.AddWithValue("@year", If(CurAcYear, ""))
             objCmd.Parameters.AddWithValue("@compid", MyCompanyID)
-            Dim objDR As SqlDataReader = objCmd.ExecuteReader()
+            Using objDR As SqlDataReader = objCmd.ExecuteReader()
             ' The list is cleared only when challans are found, so when the query returns nothing
             ' the earlier entries stay.
             If objDR.HasRows Then
@@ -351,6 +351,8 @@ Partial Public Class JobOutDC
                 Loop
 
             End If
+            End Using
+            End Using
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
             Exit Sub
