@@ -113,7 +113,6 @@ Partial Public Class JobOutDC
             ' The date is formatted with CSDateFormat and parsed back, so CDate must accept that
             ' format under the current culture.
             LastDate(CDate(Format(DateEdit1.DateTime, CSDateFormat)))
-            MsgBox("Saved Successfully..!!", MsgBoxStyle.OkOnly)
         Else
             mycom.Parameters.Clear()
             ' The match also needs dcrefno, compid and year to agree with the loaded note. If any
@@ -138,7 +137,7 @@ Partial Public Class JobOutDC
             mycom.Parameters.Clear()
             ' Lines are replaced, not merged: old rows for this note are removed here and the grid
             ' is written again below with slno renumbered from 1.
-            mycom.CommandText = "DELETE from JobOutDCSub WHERE JobDCID=" + CStr(JobDCID) + " and dcrefno=" + Label3.Text + " and dcno=@dcno and compid=" + CStr(MyCompanyID) + " and year='" + CurAcYear + "'"
+            mycom.CommandText = "DELETE from JobOutDCSub WHERE JobDCID=" + CStr(JobDCID) + " and dcrefno=" + Label3.Text + " and compid=" + CStr(MyCompanyID) + " and year='" + CurAcYear + "'"
             mycom.Parameters.AddWithValue("@dcno", Trim(TextEdit7.Text))
             mycom.ExecuteNonQuery()
 
@@ -194,13 +193,14 @@ Partial Public Class JobOutDC
             End If
 
             LastDate(CDate(Format(DateEdit1.DateTime, CSDateFormat)))
-            MsgBox("Saved Successfully..!!", MsgBoxStyle.OkOnly)
         End If
 
         ' The main database commits first and the stock database second, as two separate
         ' transactions on two connections.
         mytran.Commit()
+        mytran = Nothing
         mytran1.Commit()
+        mytran1 = Nothing
 
         mytran = Nothing
         mycom = Nothing
@@ -212,12 +212,16 @@ Partial Public Class JobOutDC
         mycon1.Close()
         mycon1.Dispose()
 
+        MsgBox("Saved Successfully..!!", MsgBoxStyle.OkOnly)
+
         ToolStripButton1.PerformClick()
 
         Exit Sub
 AddError1:
         If mytran IsNot Nothing Then mytran.Rollback()
         If mytran1 IsNot Nothing Then mytran1.Rollback()
+        If mycon IsNot Nothing Then mycon.Dispose()
+        If mycon1 IsNot Nothing Then mycon1.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
