@@ -72,23 +72,25 @@ Partial Public Class JobOutDC
             StockCmd.ExecuteNonQuery()
         End If
 
-        MsgBox("Deleted Successfully..!!")
-
         ' The two transactions are on different connections, so the commits are independent; the
-        ' challan commit goes first.
-        DelTrans.Commit()
+        ' stock commit goes first.
         StockTrans.Commit()
+        DelTrans.Commit()
 
         DelTrans = Nothing : DelCmd = Nothing : DelConn.Close() : DelConn.Dispose()
         StockTrans = Nothing : StockCmd = Nothing : StockConn.Close() : StockConn.Dispose()
 
+        MsgBox("Deleted Successfully..!!")
+
         ' Runs the same handler as the New Sales DC menu item.
         ToolStripButton1.PerformClick()
         Exit Sub
-' Any error after both transactions have begun lands here, and both are rolled back.
+' Any error lands here; a transaction still open is rolled back and both connections are released.
 DelErr:
-        If DelTrans IsNot Nothing Then DelTrans.Rollback()
-        If StockTrans IsNot Nothing Then StockTrans.Rollback()
+        If DelTrans IsNot Nothing AndAlso DelTrans.Connection IsNot Nothing Then DelTrans.Rollback()
+        If StockTrans IsNot Nothing AndAlso StockTrans.Connection IsNot Nothing Then StockTrans.Rollback()
+        If DelConn IsNot Nothing Then DelConn.Dispose()
+        If StockConn IsNot Nothing Then StockConn.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 #End Region
@@ -162,6 +164,7 @@ DelErr:
                         TextEdit15.Text = !remarks
                         TextEdit11.Text = !dcby
                     End With
+                    Dr.Close()
 
                     'Loading dataload
                     Dim j As Integer
