@@ -332,7 +332,7 @@ Partial Public Class Kit
             Dim dr As SqlClient.SqlDataReader
             Dim MyCmd As SqlClient.SqlCommand
             Dim ConString As String = ConfigurationManager.AppSettings("MyConnectionString")
-            Dim MyCon As New SqlClient.SqlConnection(ConString)
+            Using MyCon As New SqlClient.SqlConnection(ConString)
             MyCon.Open()
             ' Rows come back in slno order, but the grid numbers them again from 1.
             QStr = "SELECT * FROM kitmaster WHERE kitname=@kitname and kitid =@kitid and compid=@compid order by slno"
@@ -403,6 +403,7 @@ Partial Public Class Kit
                 ' the form.
                 Me.TextEdit1.Enabled = False
             End If
+            End Using
         Catch ex As Exception
             ' Err.Number and Err.Description describe the exception caught here, so any failure
             ' while loading shows as a message box.
