@@ -257,7 +257,7 @@ Partial Public Class Kit
     Private Sub DataGridView1_CellMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DataGridView1.CellMouseClick
         If e.ColumnIndex = 0 Then
             If e.Button = Windows.Forms.MouseButtons.Right Then
-                Me.ContextMenu.Show(DataGridView1, New Point(e.X, e.Y))
+                Me.ContextMenuStrip1.Show(DataGridView1, New Point(DataGridView1.GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False).X + e.X, DataGridView1.GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False).Y + e.Y))
             End If
         End If
     End Sub
