@@ -154,7 +154,7 @@ Partial Public Class Kit
     End Sub
     ''' <summary>
     ''' The save replaces the kit's whole composition in one transaction. The old component rows are
-    ''' deleted, then every grid row is inserted again. Any error jumps to the rollback, so no
+    ''' deleted, then every grid row that holds an item is inserted again. Any error jumps to the rollback, so no
     ''' partial composition is kept.
     ''' </summary>
     Private Sub SimpleButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton1.Click
@@ -169,11 +169,12 @@ Partial Public Class Kit
         cmd.Transaction = sqltran
         If HaveRight(Me.Name, "RSave") = False Then
             MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+            con.Dispose()
             Exit Sub
         End If
-        ' The delete matches on id, name and company. If TextEdit1 no longer holds the saved kit
-        ' name, the old rows stay and the new rows are added beside them.
-        cmd.CommandText = "DELETE from kitmaster WHERE kitid=@kitid and kitname=@kitname and compid=@compid"
+        ' The delete matches on id and company, so the old rows go even if the kit name in
+        ' TextEdit1 was edited.
+        cmd.CommandText = "DELETE from kitmaster WHERE kitid=@kitid and compid=@compid"
         cmd.Parameters.Clear()
         cmd.Parameters.AddWithValue("@kitid", KitID)
         cmd.Parameters.AddWithValue("@kitname", Trim(TextEdit1.Text))
@@ -183,6 +184,7 @@ Partial Public Class Kit
         ' The counter is an Integer, so it covers every row of the grid.
         For mcst = 0 To DataGridView1.RowCount - 1
             With DataGridView1
+                If .Item("itemidcol", mcst).Value Is Nothing Then Continue For
                 cmd.CommandText = "INSERT INTO [dbo].[KitMaster] ([KitID], [KitName], [KitCode], [date], [costqty], [costunit], [slno], [itemname], [itemcode], [qty], [qtyunit], " & _
                 "[price], [priceunit], [amount], [mainunit], [innerunit], [unitnos], [decimal], [unittype], [purper], [compid], [itemid]) " & _
                 "VALUES(@KitID, @KitName, @KitCode, @date, @costqty, @costunit, @slno, @itemname, @itemcode, @qty, @qtyunit, " & _
@@ -236,6 +238,7 @@ Partial Public Class Kit
         Exit Sub
 err_Renamed:
         If sqltran IsNot Nothing Then sqltran.Rollback()
+        If con IsNot Nothing Then con.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
     ''' <summary>
@@ -284,6 +287,7 @@ err_Renamed:
         Exit Sub
 err_Renamed:
         If sqltran IsNot Nothing Then sqltran.Rollback()
+        If con IsNot Nothing Then con.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
     ''' <summary>
