@@ -96,6 +96,7 @@ Partial Public Class KitYield
     ''' into the grid.
     ''' </summary>
     Private Sub LoadData()
+        Dim MySqlConnection As SqlConnection = Nothing
         Try
             Dim sqlCmd As SqlCommand
             Dim sqlCmd1 As SqlCommand
@@ -105,7 +106,7 @@ Partial Public Class KitYield
             Dim MyConnectionString As String = ConfigurationManager.AppSettings("MyConnectionString")
             Dim totalamt As Decimal = 0
 
-            Dim MySqlConnection As SqlConnection = New SqlConnection(MyConnectionString)
+            MySqlConnection = New SqlConnection(MyConnectionString)
             MySqlConnection.Open()
             sqlCmd = New SqlCommand("SELECT * FROM kitpromain WHERE date=@date and protype=@protype and dcrefno=@dcrefno and year=@year and compid=@compid", MySqlConnection)
             ' The date is sent as an "MM/dd/yyyy" string rather than a DateTime value.
@@ -122,6 +123,7 @@ Partial Public Class KitYield
                 Me.CheckEdit1.Checked = sqlSdr("isdccomplete")
                 KitProID = sqlSdr("proid")
                 InputDCID = sqlSdr("dcid")
+                sqlSdr.Close()
                 ' The detail rows are read in slno order. The grid serial number is renumbered
                 ' from 1, so gaps in the stored slno values do not show.
                 sqlCmd1 = New SqlCommand("SELECT * FROM kitprosub WHERE compid=@compid and year=@year and proid=@proid ORDER BY slno", MySqlConnection)
@@ -130,9 +132,9 @@ Partial Public Class KitYield
                 sqlCmd1.Parameters.AddWithValue("@proid", KitProID)
                 ' CloseConnection makes closing this detail reader also close MySqlConnection.
                 sqlSdr1 = sqlCmd1.ExecuteReader(CommandBehavior.CloseConnection)
+                ' The grid is cleared before the header's detail rows, if any, are added.
+                DataGridView1.Rows.Clear()
                 If sqlSdr1.HasRows = True Then
-                    ' The grid is cleared only when the header has at least one detail row.
-                    DataGridView1.Rows.Clear()
                     ' DGVLoad stays True while rows are added, so the CellClick and CellEnter
                     ' handlers exit and no overlay editor opens during the load.
                     DGVLoad = True
@@ -168,12 +170,21 @@ Partial Public Class KitYield
                         End With
                     End While
                 End If
+                sqlSdr1.Close()
                 DGVLoad = False
+            ElseIf KitProID > 0 Then
+                DataGridView1.Rows.Clear()
+                KitProID = 0
             End If
         Catch ex As Exception
             ' Any failure while loading is only reported in a message box. The grid and ids keep
             ' whatever was set before the error.
+            DGVLoad = False
             MsgBox(Err.Number & "- " & Err.Description)
+        Finally
+            If MySqlConnection IsNot Nothing Then
+                MySqlConnection.Dispose()
+            End If
         End Try
     End Sub
 
