@@ -39,6 +39,7 @@ Partial Public Class KitYield
 
             If HaveRight(Me.Name, "RSave") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                trans.Rollback() : con.Close() : con.Dispose()
                 Exit Sub
             End If
 
@@ -78,6 +79,7 @@ Partial Public Class KitYield
 
             If HaveRight(Me.Name, "RModify") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                trans.Rollback() : con.Close() : con.Dispose()
                 Exit Sub
             End If
 
