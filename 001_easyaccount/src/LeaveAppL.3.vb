@@ -22,7 +22,7 @@ Partial Public Class LeaveAppL
                 ' A newly added row's cell holds Nothing, which VB compares equal to an empty
                 ' string. Only blank next-row dates are filled, so a date the user already typed
                 ' is kept.
-                If .Item("datecol", .CurrentRow.Index + 1).Value = "" Then
+                If Convert.ToString(.Item("datecol", .CurrentRow.Index + 1).Value) = "" Then
                     Dim DateCell As Date = .Item("datecol", .CurrentRow.Index).Value
                     Try
                         ' Builds the next day as text and lets CDate parse it. When the day
@@ -311,14 +311,14 @@ Partial Public Class LeaveAppL
                 If .RowCount > 0 Then
                     Me.TextEdit1.Text = .Item("empcodecol", .CurrentRow.Index).Value
                     Me.TextEdit2.Text = .Item("emptitlecol", .CurrentRow.Index).Value
-                    ' Setting the name raises TextChanged, which refills the search list filtered
-                    ' by the full name.
-                    Me.TextEdit3.Text = .Item("empnamecol", .CurrentRow.Index).Value
                     Me.TextEdit4.Text = .Item("departmentcol", .CurrentRow.Index).Value
                     Me.TextEdit5.Text = .Item("designationcol", .CurrentRow.Index).Value
                     Me.TextEdit6.Text = .Item("gradecol", .CurrentRow.Index).Value
                     ' EmpID drives the clash check in FindLeaveFoundOnThisDate.
                     EmpID = .Item("empidcol", .CurrentRow.Index).Value
+                    ' Setting the name raises TextChanged, which refills the search list filtered
+                    ' by the full name.
+                    Me.TextEdit3.Text = .Item("empnamecol", .CurrentRow.Index).Value
 
                     '--- ITEM DETAILS ENTRY
                     ComboBoxEdit2.Focus()
@@ -343,12 +343,12 @@ Partial Public Class LeaveAppL
             With EmpMasterDataGridView
                 Me.TextEdit1.Text = .Item("empcodecol", .CurrentRow.Index).Value
                 Me.TextEdit2.Text = .Item("emptitlecol", .CurrentRow.Index).Value
-                ' Setting the name raises TextChanged and refills the search list.
-                Me.TextEdit3.Text = .Item("empnamecol", .CurrentRow.Index).Value
                 Me.TextEdit4.Text = .Item("departmentcol", .CurrentRow.Index).Value
                 Me.TextEdit5.Text = .Item("designationcol", .CurrentRow.Index).Value
                 Me.TextEdit6.Text = .Item("gradecol", .CurrentRow.Index).Value
                 EmpID = .Item("empidcol", .CurrentRow.Index).Value
+                ' Setting the name raises TextChanged and refills the search list.
+                Me.TextEdit3.Text = .Item("empnamecol", .CurrentRow.Index).Value
             End With
 
             With DataGridView1
