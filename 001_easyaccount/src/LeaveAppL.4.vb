@@ -48,6 +48,9 @@ Partial Public Class LeaveAppL
         If modkey = 1 Then
             If GeneralSetting.HaveRight(Me.Name, "RSave") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                mytrans.Dispose()
+                mycmd.Dispose()
+                myConnetion.Dispose()
                 Exit Sub
             End If
 
@@ -114,6 +117,9 @@ Partial Public Class LeaveAppL
         ElseIf modkey = 2 Then
             If GeneralSetting.HaveRight(Me.Name, "RModify") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                mytrans.Dispose()
+                mycmd.Dispose()
+                myConnetion.Dispose()
                 Exit Sub
             End If
 
@@ -123,6 +129,11 @@ Partial Public Class LeaveAppL
 
                 ' A modify replaces all sub rows of this application with the grid contents. slno
                 ' is renumbered from 1 in grid order.
+                ' Attendance of the old sub rows is reset first; the grid rows set it again below.
+                mycmd.CommandText = "Update Attendance SET Present = 'First Half', Intime = '9:00 AM', OutTime = '1:30 PM', Comments = '', Days = '0.5', leaveappid = '0' FROM Attendance INNER JOIN LeaveApplySub ON Attendance.EmpID = LeaveApplySub.EmpID AND Attendance.Date = LeaveApplySub.Date WHERE attendance.slno=1 and LeaveApplySub.Assign IN ('First Half', 'Full Day') AND Attendance.EmpID =" & EmpID & " AND Attendance.leaveappid =" & LeaveApplicationID
+                mycmd.ExecuteNonQuery()
+                mycmd.CommandText = "Update Attendance SET Present = 'Second Half', Intime = '2:30 PM', OutTime = '8:00 PM', Comments = '', Days = '0.5', leaveappid = '0' FROM Attendance INNER JOIN LeaveApplySub ON Attendance.EmpID = LeaveApplySub.EmpID AND Attendance.Date = LeaveApplySub.Date WHERE attendance.slno=2 and LeaveApplySub.Assign IN ('Second Half', 'Full Day') AND Attendance.EmpID =" & EmpID & " AND Attendance.leaveappid =" & LeaveApplicationID
+                mycmd.ExecuteNonQuery()
                 mycmd.CommandText = "DELETE FROM leaveapplysub WHERE leaveapplid=" & LeaveApplicationID & " and empid=" & EmpID
                 mycmd.ExecuteNonQuery()
 
@@ -194,6 +205,8 @@ Partial Public Class LeaveAppL
 
 err1:
         If mytrans IsNot Nothing Then mytrans.Rollback()
+        If mycmd IsNot Nothing Then mycmd.Dispose()
+        If myConnetion IsNot Nothing Then myConnetion.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
 
     End Sub
@@ -230,9 +243,9 @@ err1:
                 mycmd.ExecuteNonQuery()
                 mycmd.CommandText = "Update Attendance SET Present = 'First Half', Intime = '9:00 AM', OutTime = '1:30 PM', Comments = '', Days = '0.5' FROM Attendance INNER JOIN LeaveApplySub ON Attendance.EmpID = LeaveApplySub.EmpID AND Attendance.Date = LeaveApplySub.Date WHERE attendance.slno=1 and LeaveApplySub.Assign = 'Full Day' AND Attendance.EmpID =" & EmpID & " AND Attendance.leaveappid =" & LeaveApplicationID
                 ' The Full Day second slot (slno 2) is reset only when the first-slot update
-                ' touched exactly one row.
+                ' touched at least one row.
                 Dim result As Integer = mycmd.ExecuteNonQuery()
-                If result = 1 Then
+                If result > 0 Then
                     mycmd.CommandText = "Update Attendance SET Present = 'Second Half', Intime = '2:30 PM', OutTime = '8:00 PM', Comments = '', Days = '0.5' FROM Attendance INNER JOIN LeaveApplySub ON Attendance.EmpID = LeaveApplySub.EmpID AND Attendance.Date = LeaveApplySub.Date WHERE attendance.slno=2 and LeaveApplySub.Assign = 'Full Day' AND Attendance.EmpID =" & EmpID & " AND Attendance.leaveappid =" & LeaveApplicationID
                     mycmd.ExecuteNonQuery()
                 End If
@@ -261,6 +274,8 @@ err1:
         Exit Sub
 err1:
         If mytrans IsNot Nothing Then mytrans.Rollback()
+        If mycmd IsNot Nothing Then mycmd.Dispose()
+        If myConnetion IsNot Nothing Then myConnetion.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
 
     End Sub
