@@ -438,9 +438,9 @@ Module LedgerModule
                                      "CompID = @CompID AND Year =@Year"
                 sqlCmd.Parameters.Clear()
                 sqlCmd.Parameters.AddWithValue("@tallyguid", sqlRdr1("tallyguid"))
-                ' The date is sent as month/day/year text, so the match depends on the server
-                ' reading that text in month/day/year form.
-                sqlCmd.Parameters.AddWithValue("@date", Format(sqlRdr1("date"), "MM/dd/yyyy"))
+                ' The date is sent as the value read, so the match does not depend on the
+                ' server's date order.
+                sqlCmd.Parameters.AddWithValue("@date", sqlRdr1("date"))
                 sqlCmd.Parameters.AddWithValue("@entryrefno", sqlRdr1("entryrefno"))
                 sqlCmd.Parameters.AddWithValue("@CompID", MyCompanyID)
                 sqlCmd.Parameters.AddWithValue("@Year", If(CurAcYear, ""))
@@ -449,6 +449,7 @@ Module LedgerModule
             End While
         End If
 
+        sqlRdr1.Close()
         ' Commit runs only after every voucher has been renumbered. Any error jumps to errLabel,
         ' where Rollback discards every number written so far.
         trans.Commit()
@@ -460,7 +461,9 @@ Module LedgerModule
 errLabel:
         ErrForm.LoadSettings("LedgerModule", Err.Source, Err.Erl, Err.Description)
         ErrForm.Show()
+        If oCon1 IsNot Nothing Then oCon1.Dispose()
         If trans IsNot Nothing Then trans.Rollback()
+        If oCon IsNot Nothing Then oCon.Dispose()
     End Sub
     ''' <summary>
     ''' Same renumbering as ArrangeCashReceiptNumbers, for Cash Payment vouchers. Keep the two in
@@ -510,7 +513,7 @@ errLabel:
                                      "CompID = @CompID AND Year =@Year"
                 sqlCmd.Parameters.Clear()
                 sqlCmd.Parameters.AddWithValue("@tallyguid", sqlRdr1("tallyguid"))
-                sqlCmd.Parameters.AddWithValue("@date", Format(sqlRdr1("date"), "MM/dd/yyyy"))
+                sqlCmd.Parameters.AddWithValue("@date", sqlRdr1("date"))
                 sqlCmd.Parameters.AddWithValue("@entryrefno", sqlRdr1("entryrefno"))
                 sqlCmd.Parameters.AddWithValue("@CompID", MyCompanyID)
                 sqlCmd.Parameters.AddWithValue("@Year", If(CurAcYear, ""))
@@ -519,6 +522,7 @@ errLabel:
             End While
         End If
 
+        sqlRdr1.Close()
         trans.Commit()
         trans = Nothing
         sqlCmd = Nothing
@@ -528,6 +532,8 @@ errLabel:
 errLabel:
         ErrForm.LoadSettings("LedgerModule", Err.Source, Err.Erl, Err.Description)
         ErrForm.Show()
+        If oCon1 IsNot Nothing Then oCon1.Dispose()
         If trans IsNot Nothing Then trans.Rollback()
+        If oCon IsNot Nothing Then oCon.Dispose()
     End Sub
 End Module
