@@ -108,9 +108,9 @@ Public Class LedgerMonthlyBrkUp
                     dt1Reader.Read()
                     With DataGridView1
                         .Rows.Add()                                 'Add New row Into Grid
-                        ' The date text is built day/month/year and read by CDate with the current
-                        ' culture. Only the month name is kept.
-                        .Item("monthcol", i).Value = Format(CDate("01/" & mn & "/" & yr), "MMMM")
+                        ' The date is built from the month and year numbers. Only the month name
+                        ' is kept.
+                        .Item("monthcol", i).Value = Format(New Date(yr, mn, 1), "MMMM")
                         If Not IsDBNull(dt1Reader("monthamount")) Then
                             .Item("amountcol", i).Value = FormatNumber(dt1Reader("monthamount"), 2)
                         Else
@@ -151,6 +151,7 @@ Public Class LedgerMonthlyBrkUp
 
     Private Sub DataGridView1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridView1.KeyDown
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
+            If DataGridView1.CurrentRow Is Nothing Then Exit Sub
 
             DataGridView2.Visible = True
             DataGridView1.Visible = False
@@ -264,10 +265,12 @@ Public Class LedgerMonthlyBrkUp
         Return MyBase.ProcessDialogKey(keyData)
     End Function
 
+    Private Delegate Sub ChartLoader(ByVal n As Byte, ByVal worker As System.ComponentModel.BackgroundWorker, ByVal e As System.ComponentModel.DoWorkEventArgs)
+
     Private Sub BackgroundWorker1_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
         Dim worker As System.ComponentModel.BackgroundWorker
         worker = sender
-        LoadExcelChart(Convert.ToByte(e.Argument), worker, e)
+        Me.Invoke(New ChartLoader(AddressOf LoadExcelChart), Convert.ToByte(e.Argument), worker, e)
     End Sub
 
     Private Sub LoadExcelChart(ByVal n As Byte, ByVal worker As System.ComponentModel.BackgroundWorker, ByVal e As System.ComponentModel.DoWorkEventArgs)
@@ -387,6 +390,7 @@ Public Class LedgerMonthlyBrkUp
         ' description. The receipt and payment forms take two arguments, the others three.
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             e.Handled = True
+            If DataGridView2.CurrentRow Is Nothing Then Exit Sub
             With DataGridView2
                 If Me.RadioGroup2.SelectedIndex = 0 Then
                     MsgBox(.Item("entryrefnocol", .CurrentRow.Index).Value)
