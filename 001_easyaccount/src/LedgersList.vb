@@ -250,7 +250,7 @@ Public Class LedgersList
             irg.Borders.Weight = Excel.XlBorderWeight.xlThin
 
             ' Cells Formatting 
-            irg = .Range("F" & rCnt - 1, "G" & rCnt - 1).Resize(iRow + 2)
+            irg = .Range("F" & rCnt - 1, "G" & rCnt - 1).Resize(iRow + 1)
             irg.HorizontalAlignment = Excel.XlHAlign.xlHAlignRight
 
             ' *** Columns Autofit - This Should be the last of All the Formatin Code 
@@ -280,10 +280,10 @@ Public Class LedgersList
         Dim rw As Integer
         Emp = ""
         PRlen = 47
-        If ((DGVLedgersList.RowCount - 1) Mod PRlen = 0) Then
-            NumPg = (DGVLedgersList.RowCount - 1) / PRlen
+        If (DGVLedgersList.RowCount Mod PRlen = 0) Then
+            NumPg = DGVLedgersList.RowCount \ PRlen
         Else
-            NumPg = (DGVLedgersList.RowCount - 1) \ PRlen + 1
+            NumPg = DGVLedgersList.RowCount \ PRlen + 1
         End If
         Dim T As Integer
         rw = 0
@@ -374,7 +374,7 @@ Public Class LedgersList
     End Sub
 
     Private Sub SimpleButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton3.Click
-        Dim MyF As StreamWriter = New StreamWriter("DayBookPrint")
+        Dim MyF As StreamWriter = Nothing
         Dim fname As String = ""
         Try
             With Me.SaveFileDialog1
@@ -384,7 +384,6 @@ Public Class LedgersList
                 ' form name followed by today's date as ddMMyyyy.
                 If (.ShowDialog() = DialogResult.OK) Then
                     fname = .FileName
-                    MyF.Close()
                     MyF = New StreamWriter(.FileName)
                     MyF.Write(TextBox1.Text)
                 End If
@@ -400,6 +399,7 @@ Public Class LedgersList
 
     Private Sub SimpleButton6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton6.Click
         Dim myProcess As New Process
+        System.IO.File.WriteAllText(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "DBText.txt"), TextBox1.Text)
         myProcess.StartInfo.FileName = "cmd.exe"
         myProcess.StartInfo.Arguments = "/c print """ & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "DBText.txt") & """"
         myProcess.StartInfo.UseShellExecute = False
