@@ -35,10 +35,10 @@ Partial Public Class Login
                 Try
                     Dim ConnectionString As String = ConfigurationManager.AppSettings("MyConnectionString")
 
-                    Dim sqlConnection As New SqlConnection(ConnectionString)
+                    Using sqlConnection As New SqlConnection(ConnectionString)
                     sqlConnection.Open()
 
-                    Dim sqlCommand As New SqlCommand("SELECT * FROM usermast WHERE username=@username", sqlConnection)
+                    Using sqlCommand As New SqlCommand("SELECT * FROM usermast WHERE username=@username", sqlConnection)
                     sqlCommand.Parameters.AddWithValue("@username", Trim(TextEdit1.Text))
                     Dim sqlReader As SqlDataReader
 
@@ -53,6 +53,8 @@ Partial Public Class Login
                         TextEdit1.Focus()
 
                     End If
+                    End Using
+                    End Using
                 Catch ep As Exception
                     MsgBox(Err.Description & " - " & Err.Number)
                     MessageBox.Show("NO USER NAME FOUND...!!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -82,10 +84,10 @@ Partial Public Class Login
 
                     Dim ConnectionString As String = ConfigurationManager.AppSettings("MyConnectionString")
 
-                    Dim sqlConnection As New SqlConnection(ConnectionString)
+                    Using sqlConnection As New SqlConnection(ConnectionString)
                     sqlConnection.Open()
 
-                    Dim sqlCommand As New SqlCommand("SELECT * FROM usermast WHERE username=@username and pass=@pass", sqlConnection)
+                    Using sqlCommand As New SqlCommand("SELECT * FROM usermast WHERE username=@username and pass=@pass", sqlConnection)
                     sqlCommand.Parameters.AddWithValue("@username", Trim(TextEdit1.Text))
                     sqlCommand.Parameters.AddWithValue("@pass", newset)
                     Dim sqlReader As SqlDataReader
@@ -112,6 +114,8 @@ Partial Public Class Login
                         MessageBox.Show("NO USER NAME FOUND...!!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
                     End If
+                    End Using
+                    End Using
                 Catch ep As Exception
                     TextEdit2.Focus()
                     MsgBox(Err.Description & " - " & Err.Number)
