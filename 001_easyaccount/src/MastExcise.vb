@@ -70,7 +70,12 @@ Public Class MastExcise
         SqlCm.CommandText = "DELETE excisemast WHERE  exciseid=@exciseid and exciseduty=@exciseduty"
         SqlCm.Parameters.AddWithValue("@exciseid", ExID)
         SqlCm.Parameters.AddWithValue("@exciseduty", Trim(Me.TextEdit1.Text))
-        SqlCm.ExecuteNonQuery()
+        If SqlCm.ExecuteNonQuery() = 0 Then
+            SqlTn.Rollback()
+            SqlCn.Close()
+            MsgBox("Please Select an Entry to DELETE..!!", MsgBoxStyle.Information, "DELETE..?!")
+            Exit Sub
+        End If
 
         SqlTn.Commit()
         MsgBox("Deleted Successfully..!!")
@@ -83,6 +88,7 @@ Public Class MastExcise
         Exit Sub
 MyENd:
         If SqlTn IsNot Nothing Then SqlTn.Rollback()
+        If SqlCn IsNot Nothing Then SqlCn.Close()
         MsgBox(Err.Number & " - " & Err.Description)
 
     End Sub
@@ -248,6 +254,8 @@ MyENd:
         ' New entries need the RSave right, and changes to an existing entry need RModify.
         If ExID = 0 Then
             If GeneralSetting.HaveRight(Me.Name, "RSave") = False Then
+                SqlTn.Rollback()
+                SqlCn.Close()
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
                 Exit Sub
             End If
@@ -259,6 +267,8 @@ MyENd:
             SqlCm.ExecuteNonQuery()
         Else
             If GeneralSetting.HaveRight(Me.Name, "RModify") = False Then
+                SqlTn.Rollback()
+                SqlCn.Close()
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
                 Exit Sub
             End If
@@ -284,6 +294,7 @@ MyENd:
         Exit Sub
 MyEnd:
         If SqlTn IsNot Nothing Then SqlTn.Rollback()
+        If SqlCn IsNot Nothing Then SqlCn.Close()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
