@@ -240,6 +240,7 @@ Public Class MastGroup
 L0:
 
         If abc IsNot Nothing Then abc.Rollback()
+        If ConnectionToSQLServer IsNot Nothing Then ConnectionToSQLServer.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -322,11 +323,13 @@ L0:
         'If User Have No Right Then Exit Sub
         If GeneralSetting.HaveRight(Me.Name, "RSave") = False And GeneralSetting.HaveRight(Me.Name, "RModify") = False Then
             MsgBox("You Have No Rights for this Command..!!", vbInformation, "NO RIGHTS..!!")
+            abc.Rollback()
+            ConnectionToSQLServer.Dispose()
             Exit Sub
         End If
 
         ' Try the update first. A count of zero means no non-reserved row matches, and in that
-        ' case the group is inserted instead.
+        ' case the group is inserted unless a row with that name already exists.
         ComandToAddData.CommandText = "UPDATE grpmast SET active=@active WHERE primarygrp=@primarygrp and subprimary=@subprimary and subgroup=@subgroup and groupname=@groupname and compid=@compid and reserved='False'"
         ComandToAddData.Parameters.AddWithValue("@active", Me.CheckEdit1.Checked)
         ComandToAddData.Parameters.AddWithValue("@primarygrp", PG)
@@ -336,10 +339,16 @@ L0:
         ComandToAddData.Parameters.AddWithValue("@compid", GeneralSetting.MyCompanyID)
         j = ComandToAddData.ExecuteNonQuery()
         If j = 0 Then
+            If GeneralSetting.HaveRight(Me.Name, "RSave") = False Then
+                MsgBox("You Have No Rights for this Command..!!", vbInformation, "NO RIGHTS..!!")
+                abc.Rollback()
+                ConnectionToSQLServer.Dispose()
+                Exit Sub
+            End If
             With ComandToAddData
                 ' The INSERT reuses the five parameters already added for the UPDATE and adds only
                 ' the tax flags. New rows are always unreserved, with sortno 0.
-                .CommandText = "INSERT INTO [dbo].[grpmast] ([primarygrp], [subprimary], [subgroup], [groupname], [compid], [reserved], [active], [VATReturn], [SVAT], [PVAT], [CST], [ST], [TDS], [TCS], [Excise], [FBT], [Depriciation], [sortno]) VALUES (@primarygrp, @subprimary, @subgroup, @groupname, @compid, 'False', @active, @VATReturn, @SVAT, @PVAT, @CST, @ST, @TDS, @TCS, @Excise, @FBT, @Depriciation, '0');"
+                .CommandText = "INSERT INTO [dbo].[grpmast] ([primarygrp], [subprimary], [subgroup], [groupname], [compid], [reserved], [active], [VATReturn], [SVAT], [PVAT], [CST], [ST], [TDS], [TCS], [Excise], [FBT], [Depriciation], [sortno]) SELECT @primarygrp, @subprimary, @subgroup, @groupname, @compid, 'False', @active, @VATReturn, @SVAT, @PVAT, @CST, @ST, @TDS, @TCS, @Excise, @FBT, @Depriciation, '0' WHERE NOT EXISTS (SELECT 1 FROM grpmast WHERE primarygrp=@primarygrp and subprimary=@subprimary and subgroup=@subgroup and groupname=@groupname and compid=@compid);"
                 .Parameters.AddWithValue("@VATReturn", Me.VATReturnBool)
                 .Parameters.AddWithValue("@SVAT", Me.SVATBool)
                 .Parameters.AddWithValue("@PVAT", Me.PVATBool)
@@ -368,6 +377,7 @@ L0:
 L0:
         MsgBox(Err.Number & " - " & Err.Description)     'display error
         If abc IsNot Nothing Then abc.Rollback()
+        If ConnectionToSQLServer IsNot Nothing Then ConnectionToSQLServer.Dispose()
     End Sub
 
     Private Sub ComboBoxEdit2_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit2.GotFocus
@@ -530,8 +540,6 @@ L0:
                 Me.RadioGroup1.SelectedIndex = 1
             End If
         ElseIf Me.TreeView1.SelectedNode.Level = 2 Then
-            Me.ComboBoxEdit1.Properties.Items.Add(Me.TreeView1.SelectedNode.Text)
-            Me.ComboBoxEdit1.Text = Me.TreeView1.SelectedNode.Text
             ' When the radio index changes, RadioGroup1_SelectedIndexChanged fires and refills
             ' ComboBoxEdit1 with the two fixed primary groups, selecting the first one.
             If Me.TreeView1.SelectedNode.Parent.Text = "Balance Sheet" Then
@@ -539,27 +547,29 @@ L0:
             ElseIf Me.TreeView1.SelectedNode.Parent.Text = "Profit & Loss Account" Then
                 Me.RadioGroup1.SelectedIndex = 1
             End If
+            Me.ComboBoxEdit1.Properties.Items.Add(Me.TreeView1.SelectedNode.Text)
+            Me.ComboBoxEdit1.Text = Me.TreeView1.SelectedNode.Text
         ElseIf Me.TreeView1.SelectedNode.Level = 3 Then
-            Me.ComboBoxEdit2.Properties.Items.Add(Me.TreeView1.SelectedNode.Text)
-            Me.ComboBoxEdit1.Properties.Items.Add(Me.TreeView1.SelectedNode.Parent.Text)
-            Me.ComboBoxEdit2.Text = Me.TreeView1.SelectedNode.Text
-            Me.ComboBoxEdit1.Text = Me.TreeView1.SelectedNode.Parent.Text
             If Me.TreeView1.SelectedNode.Parent.Parent.Text = "Balance Sheet" Then
                 Me.RadioGroup1.SelectedIndex = 0
             ElseIf Me.TreeView1.SelectedNode.Parent.Parent.Text = "Profit & Loss Account" Then
                 Me.RadioGroup1.SelectedIndex = 1
             End If
+            Me.ComboBoxEdit2.Properties.Items.Add(Me.TreeView1.SelectedNode.Text)
+            Me.ComboBoxEdit1.Properties.Items.Add(Me.TreeView1.SelectedNode.Parent.Text)
+            Me.ComboBoxEdit1.Text = Me.TreeView1.SelectedNode.Parent.Text
+            Me.ComboBoxEdit2.Text = Me.TreeView1.SelectedNode.Text
         ElseIf Me.TreeView1.SelectedNode.Level = 4 Then
-            Me.ComboBoxEdit3.Text = Me.TreeView1.SelectedNode.Text
-            Me.ComboBoxEdit2.Properties.Items.Add(Me.TreeView1.SelectedNode.Parent.Text)
-            Me.ComboBoxEdit1.Properties.Items.Add(Me.TreeView1.SelectedNode.Parent.Parent.Text)
-            Me.ComboBoxEdit2.Text = Me.TreeView1.SelectedNode.Parent.Text
-            Me.ComboBoxEdit1.Text = Me.TreeView1.SelectedNode.Parent.Parent.Text
             If Me.TreeView1.SelectedNode.Parent.Parent.Parent.Text = "Balance Sheet" Then
                 Me.RadioGroup1.SelectedIndex = 0
             ElseIf Me.TreeView1.SelectedNode.Parent.Parent.Parent.Text = "Profit & Loss Account" Then
                 Me.RadioGroup1.SelectedIndex = 1
             End If
+            Me.ComboBoxEdit2.Properties.Items.Add(Me.TreeView1.SelectedNode.Parent.Text)
+            Me.ComboBoxEdit1.Properties.Items.Add(Me.TreeView1.SelectedNode.Parent.Parent.Text)
+            Me.ComboBoxEdit1.Text = Me.TreeView1.SelectedNode.Parent.Parent.Text
+            Me.ComboBoxEdit2.Text = Me.TreeView1.SelectedNode.Parent.Text
+            Me.ComboBoxEdit3.Text = Me.TreeView1.SelectedNode.Text
         End If
     End Sub
 
@@ -660,6 +670,7 @@ L0:
             End If
         End If
 
+        sqlConnection1.Close()
         Return Nothing
     End Function
 
