@@ -60,9 +60,9 @@ Public Class MastHoliDay
                 If DataGridView1.RowCount > 1 Then
                     Dim bResult As MsgBoxResult = MsgBox("Are You Finish HOLIDAY ENTRY..??", MsgBoxStyle.YesNo, "FINISH..?!")
                     If bResult = MsgBoxResult.Yes Then
+                        GroupControl5.Visible = True
                         DataGridView1.Rows.RemoveAt(DataGridView1.CurrentRow.Index)
                         DataGridView1.CurrentCell = Nothing
-                        GroupControl5.Visible = True
                         SimpleButton1.Focus()
                         TextEdit1.Visible = False
                     Else
@@ -104,10 +104,9 @@ Public Class MastHoliDay
                     .Rows.Add()
                     Dim l_Date As Date = .Item(DateCol.Index, .CurrentRow.Index).Value
                     Try
-                        ' Builds the next row's date as a day/month/year string. Under a day-first
-                        ' short date format, a day past the month end makes CDate throw
-                        ' InvalidCastException. The handler below turns that into a roll-over.
-                        .Item(DateCol.Index, .CurrentRow.Index + 1).Value = CDate(l_Date.Day + 1 & "/" & l_Date.Month & "/" & l_Date.Year)
+                        ' Builds the next row's date by adding one day, which rolls over month
+                        ' and year ends under any short date format.
+                        .Item(DateCol.Index, .CurrentRow.Index + 1).Value = l_Date.AddDays(1)
                     Catch ae As InvalidCastException
                         ' Roll-over examples: 31/12/2024 gives 01/01/2025 and 30/11/2024 gives
                         ' 01/12/2024. In December every cast failure goes to 1 January of the next
@@ -360,8 +359,8 @@ Public Class MastHoliDay
         End Using
     End Function
     Private Sub TextEdit1_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TextEdit1.Validating
-        ' A blank name cancels validation, so focus cannot leave the name editor.
-        If Trim(TextEdit1.Text) = "" Then
+        ' While the save panel is hidden, a blank name cancels validation, so focus cannot leave the name editor.
+        If Trim(TextEdit1.Text) = "" And GroupControl5.Visible = False Then
             e.Cancel = True
             TextEdit1.Focus()
         End If
@@ -459,6 +458,8 @@ Public Class MastHoliDay
         l_Cmd.Transaction = trans
         If HaveRight(Me.Name, "RSave") = False And HaveRight(Me.Name, "RModify") = False Then
             MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+            trans.Rollback()
+            l_cn.Dispose()
             Exit Sub
         End If
         With DataGridView1
@@ -499,6 +500,7 @@ Public Class MastHoliDay
 L0:
         MsgBox(Err.Number & " - " & Err.Description)
         If trans IsNot Nothing Then trans.Rollback()
+        If l_cn IsNot Nothing Then l_cn.Dispose()
     End Sub
     ''' <summary>
     ''' Deletes the holimaster entry of every row in the grid for the current year, in one
@@ -528,10 +530,10 @@ L0:
                 l_Cmd.Parameters.AddWithValue("@date", Format(CDate(.Item(DateCol.Index, l_E).Value), "MM/dd/yyyy"))
                 l_Cmd.Parameters.AddWithValue("@year", If(CurAcYear, ""))
                 l_Cmd.ExecuteNonQuery()
-                msg("HOLIDAY Details DELETED Successfully..!!", "DELETED..!!")
             Next
         End With
         trans.Commit()
+        msg("HOLIDAY Details DELETED Successfully..!!", "DELETED..!!")
         trans.Dispose()
         l_Cmd.Dispose()
         l_cn.Close()
@@ -541,6 +543,7 @@ L0:
 L0:
         MsgBox(Err.Number & " - " & Err.Description)
         If trans IsNot Nothing Then trans.Rollback()
+        If l_cn IsNot Nothing Then l_cn.Dispose()
     End Sub
     Private Sub RefreshToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RefreshToolStripMenuItem.Click
         ToolStripButton3.PerformClick()
