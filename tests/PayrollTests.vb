@@ -70,12 +70,15 @@ Public Class PayrollTests
         Ui.Run(Sub()
                    Session.SignIn()
                    Dim EmpID = AddEmployee("Mohan", 62)
-                   Session.Scalar("INSERT INTO salstatement1 (date, year, compid, empname, empid, salarydays, grosssalary, lessdebit, lessdeposit, epf, esi, otherded, netsalary) VALUES ('05/31/2026', @p0, @p1, 'Mohan', @p2, 31, 6500, 0, 0, 780, 0, 0, 5720)", CompSetModule.CurAcYear, GeneralSetting.MyCompanyID, EmpID)
+                   For Each Paid In {"05/31/2026", "06/30/2026"}
+                       Session.Scalar("INSERT INTO salstatement1 (date, year, compid, empname, empid, salarydays, grosssalary, lessdebit, lessdeposit, epf, esi, otherded, netsalary) VALUES (@p3, @p0, @p1, 'Mohan', @p2, 31, 6500, 0, 0, 780, 0, 0, 5720)", CompSetModule.CurAcYear, GeneralSetting.MyCompanyID, EmpID, Paid)
+                   Next
                    Dim F = Session.Forms.Form3ADos
                    F.Show()
                    F.DateEdit1.DateTime = New Date(2026, 4, 1) : F.DateEdit2.DateTime = New Date(2026, 6, 30)
                    F.SimpleButton1.PerformClick()
-                   Assert.Contains("2. Nama/Surname :Mohan", F.TextBox1.Text)
+                   ' One card for the employee, however many months were paid.
+                   Assert.Equal(1, Split(F.TextBox1.Text, "2. Nama/Surname :Mohan").Length - 1)
                    Assert.Contains("   May 2026  |    6,500.00|  780.00|      173.55|       541.45|", F.TextBox1.Text)
                    F.SimpleButton2.PerformClick()
                    Assert.Contains(Application.OpenForms.Cast(Of Form)(), Function(Shown) Shown.Name = "RptForm")
