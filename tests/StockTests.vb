@@ -252,8 +252,8 @@ Public Class StockTests
                End Sub)
     End Sub
 
-    ''' <summary>6 valves moved from East Store to West Store through GodownTransfer as a user moves them (first naming East Store twice).</summary>
-    Private Shared Sub AddTransfer(ByVal M As Main, ByVal Remarks As String)
+    ''' <summary>6 valves moved from East Store to West Store through GodownTransfer as a user moves them (first naming East Store twice); with Finish False the user goes to the remarks without closing the item list.</summary>
+    Private Shared Sub AddTransfer(ByVal M As Main, ByVal Remarks As String, Optional ByVal Finish As Boolean = True)
         M.GodownStockTransferToolStripMenuItem.PerformClick()
         Dim F = Session.Forms.GodownTransfer
         F.TextEdit1.Text = "East"
@@ -267,9 +267,11 @@ Public Class StockTests
         Session.Press(F.TextEdit12, Keys.Enter)
         F.TextEdit13.Text = "6"
         Session.Press(F.TextEdit13, Keys.Enter)
-        Session.Press(F.TextEdit11, Keys.Enter)
-        F.TextEdit12.Text = ""
-        Session.Press(F.TextEdit12, Keys.Enter)
+        If Finish Then
+            Session.Press(F.TextEdit11, Keys.Enter)
+            F.TextEdit12.Text = ""
+            Session.Press(F.TextEdit12, Keys.Enter)
+        End If
         F.TextEdit9.Text = Remarks
         Session.Press(F.TextEdit9, Keys.Enter)
         F.SimpleButton1.PerformClick()
@@ -299,6 +301,9 @@ Public Class StockTests
                    F.ToolStripButton2.PerformClick()
                    SubContractTests.Saw("DELETED Successfully..!!")
                    Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM gtransmain WHERE remarks='For site'")))
+                   ' The blank row the grid keeps for the next item is not saved.
+                   AddTransfer(Session.Forms.Main, "Left open", False)
+                   Assert.Equal(1, CInt(Session.Scalar("SELECT COUNT(*) FROM gtranssub INNER JOIN gtransmain ON gtransmain.transid=gtranssub.transid WHERE gtransmain.remarks='Left open'")))
                End Sub)
     End Sub
 
