@@ -389,12 +389,14 @@ Public Class Form3ADos
     ''' ItemData of the chosen LedList becomes the id used in every query and selection formula.
     ''' </summary>
     Private Sub ComboBoxEdit2_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit2.SelectedIndexChanged
+        If Me.ComboBoxEdit2.SelectedIndex < 0 Then Exit Sub
         Dim itm As LedList
         itm = Me.ComboBoxEdit2.Properties.Items(Me.ComboBoxEdit2.SelectedIndex)
         EmpID = itm.ItemData
     End Sub
 
     Private Sub ComboBoxEdit1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.SelectedIndexChanged
+        If Me.ComboBoxEdit1.SelectedIndex < 0 Then Exit Sub
         Dim itm As LedList
         itm = Me.ComboBoxEdit1.Properties.Items(Me.ComboBoxEdit1.SelectedIndex)
         CompID = itm.ItemData
