@@ -32,6 +32,7 @@ Partial Public Class AcCashPayment
         Dim pp As LedList
         ' Every item in this list is expected to be a LedList; its ItemData becomes the selected
         ' ledger id.
+        If ComboBoxEdit3.SelectedIndex < 0 Then Exit Sub
         pp = ComboBoxEdit3.Properties.Items(ComboBoxEdit3.SelectedIndex)
         SelLedID = pp.ItemData
     End Sub
