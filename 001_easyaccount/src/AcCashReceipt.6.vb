@@ -25,6 +25,7 @@ Partial Public Class AcCashReceipt
 
     Private Sub ComboBoxEdit3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit3.SelectedIndexChanged
         Dim mycombo As LedList
+        If ComboBoxEdit3.SelectedIndex < 0 Then Exit Sub
         mycombo = ComboBoxEdit3.Properties.Items(ComboBoxEdit3.SelectedIndex)
         ' Items are LedList objects. ItemData is kept as the selected ledger id.
         SelLedID = mycombo.ItemData
