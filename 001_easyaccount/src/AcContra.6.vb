@@ -240,6 +240,7 @@ Partial Public Class AcContra
     Private Sub ComboBoxEdit3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit3.SelectedIndexChanged
         Dim obj As LedList
         ' Each combo item is a LedList, and its ItemData becomes the ledger id used for searching.
+        If Me.ComboBoxEdit3.SelectedIndex < 0 Then Exit Sub
         obj = Me.ComboBoxEdit3.Properties.Items(Me.ComboBoxEdit3.SelectedIndex)
         SearchLedID = obj.ItemData
 
