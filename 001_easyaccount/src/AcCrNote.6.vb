@@ -323,6 +323,7 @@ Partial Public Class AcCrNote
 
     Private Sub ComboBoxEdit3_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit3.SelectedIndexChanged
         Dim ll As LedList
+        If ComboBoxEdit3.SelectedIndex < 0 Then Exit Sub
         ll = ComboBoxEdit3.Properties.Items(ComboBoxEdit3.SelectedIndex)
         ' Each item is a LedList, and its ItemData is kept as the selected ledger ID.
         SelLedID = ll.ItemData
