@@ -319,6 +319,7 @@ Partial Public Class AcDBNote
 
     Private Sub ComboBoxEdit3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit3.SelectedIndexChanged
         ' Ledger items are LedList objects, and ItemData carries the ledger ID kept in SelLedID.
+        If Me.ComboBoxEdit3.SelectedIndex < 0 Then Exit Sub
         Dim LList As LedList = Me.ComboBoxEdit3.Properties.Items(Me.ComboBoxEdit3.SelectedIndex)
         SelLedID = LList.ItemData
     End Sub
