@@ -232,6 +232,7 @@ Partial Public Class AcJournal
     Private Sub ComboBoxEdit3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit3.SelectedIndexChanged
         Dim SelLed As LedList
         ' Each item in the list is a LedList, and its ItemData is kept as the chosen ledger's ID.
+        If Me.ComboBoxEdit3.SelectedIndex < 0 Then Exit Sub
         SelLed = CType(Me.ComboBoxEdit3.Properties.Items(Me.ComboBoxEdit3.SelectedIndex), LedList)
         SelLedID = SelLed.ItemData
     End Sub
