@@ -333,6 +333,7 @@ Partial Public Class AcPayment
 
     Private Sub ComboBoxEdit3_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit3.SelectedIndexChanged
         ' ItemData of the chosen LedList holds the ledger ID kept in SelLedID.
+        If ComboBoxEdit3.SelectedIndex < 0 Then Exit Sub
         Dim li As LedList = ComboBoxEdit3.Properties.Items(ComboBoxEdit3.SelectedIndex)
         SelLedID = li.ItemData
     End Sub
