@@ -347,6 +347,7 @@ Partial Public Class AcReceipt
 
     Private Sub ComboBoxEdit3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit3.SelectedIndexChanged
         ' Every item in ComboBoxEdit3 must be a LedList, or this cast fails.
+        If ComboBoxEdit3.SelectedIndex < 0 Then Exit Sub
         Dim Selected As LedList = CType(ComboBoxEdit3.Properties.Items(ComboBoxEdit3.SelectedIndex), LedList)
         SelLedID = Selected.ItemData
     End Sub
