@@ -273,6 +273,7 @@ Partial Public Class AcPurchase
     Private Sub ComboBoxEdit5_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit5.SelectedIndexChanged
         ' Every item in this box is expected to be a LedList. Its ItemData becomes the selected
         ' ledger id.
+        If ComboBoxEdit5.SelectedIndex < 0 Then Exit Sub
         Dim selectedCust As LedList = ComboBoxEdit5.Properties.Items(ComboBoxEdit5.SelectedIndex)
         SelLedID = selectedCust.ItemData
     End Sub
