@@ -245,6 +245,7 @@ Partial Public Class Attendance
 
     Private Sub ComboBoxEdit3_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit3.SelectedIndexChanged
         ' ItemData of the selected item is compared with the employee ID column of the grid.
+        If ComboBoxEdit3.SelectedIndex < 0 Then Exit Sub
         Dim myBinding As LedList = CType(ComboBoxEdit3.Properties.Items(ComboBoxEdit3.SelectedIndex), LedList)
         Dim searchID As Integer = myBinding.ItemData
 
