@@ -110,6 +110,7 @@ Partial Public Class CallReport
         If DataLoading = False Then
             ' Items(SelectedIndex) needs a valid index, so this runs only once the combo holds at
             ' least one ledger.
+            If ComboBoxEdit5.SelectedIndex < 0 Then Exit Sub
             Dim ledgerlst As LedList = DirectCast(ComboBoxEdit5.Properties.Items(ComboBoxEdit5.SelectedIndex), LedList)
             ServiceLedgerID = ledgerlst.ItemData
         End If
@@ -132,6 +133,7 @@ Partial Public Class CallReport
     ''' </summary>
     Private Sub ComboBoxEdit7_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit7.SelectedIndexChanged
         If DataLoading = False Then
+            If ComboBoxEdit7.SelectedIndex < 0 Then Exit Sub
             Dim ledgerlst As LedList = DirectCast(ComboBoxEdit7.Properties.Items(ComboBoxEdit7.SelectedIndex), LedList)
             BankCashLedgerID = ledgerlst.ItemData
         End If
