@@ -105,6 +105,7 @@ Public Class CashPurLedger
 
     Private Sub ComboBoxEdit1_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ComboBoxEdit1.SelectedIndexChanged
         Dim ll As LedList
+        If ComboBoxEdit1.SelectedIndex < 0 Then Exit Sub
         ll = CType(ComboBoxEdit1.Properties.Items(ComboBoxEdit1.SelectedIndex), LedList)
         ' ItemData of the LedList item is the partyid read in LoadCustomers.
         CustomerID = ll.ItemData
