@@ -105,6 +105,7 @@ Public Class CashSalesLedger
 
     Private Sub ComboBoxEdit1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.SelectedIndexChanged
         ' CustomerID is taken from the selected item's ItemData.
+        If ComboBoxEdit1.SelectedIndex < 0 Then Exit Sub
         Dim CustItem As LedList = CType(ComboBoxEdit1.Properties.Items(ComboBoxEdit1.SelectedIndex), LedList)
         CustomerID = CustItem.ItemData
     End Sub
