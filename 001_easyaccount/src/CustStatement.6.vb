@@ -276,6 +276,7 @@ Partial Public Class CustStatement
 
     Private Sub ComboBoxEdit3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit3.SelectedIndexChanged
         ' Combo items are LedList objects. ItemData carries the agent's ID.
+        If ComboBoxEdit3.SelectedIndex < 0 Then Exit Sub
         Dim oitem As LedList = ComboBoxEdit3.Properties.Items(ComboBoxEdit3.SelectedIndex)
         AgentID = oitem.ItemData
 
