@@ -85,6 +85,7 @@ Partial Public Class DelComp
     End Sub
 
     Private Sub ComboBoxEdit1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.SelectedIndexChanged
+        If ComboBoxEdit1.SelectedIndex < 0 Then Exit Sub
         Dim LedList As LedList = CType(ComboBoxEdit1.Properties.Items(ComboBoxEdit1.SelectedIndex), LedList)
         SelectedCompID = LedList.ItemData
         SelectCompYears()
@@ -892,6 +893,7 @@ L0:
     End Sub
 
     Private Sub ComboBoxEdit3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit3.SelectedIndexChanged
+        If ComboBoxEdit1.SelectedIndex < 0 Then Exit Sub
         Dim LedList As LedList = CType(ComboBoxEdit1.Properties.Items(ComboBoxEdit1.SelectedIndex), LedList)
         If SelectedCompID <> LedList.ItemData Then
             SelectedCompID = LedList.ItemData
