@@ -156,6 +156,7 @@ Public Class FinalAccounts
     End Sub
 
     Private Sub ComboBoxEdit1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.SelectedIndexChanged
+        If ComboBoxEdit1.SelectedIndex < 0 Then Exit Sub
         Dim rwObj As LedList = ComboBoxEdit1.Properties.Items(ComboBoxEdit1.SelectedIndex)
         ' ItemData is the ledger ID that is written as the P&L side of the voucher.
         PLLedgerID = rwObj.ItemData
