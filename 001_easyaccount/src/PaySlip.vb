@@ -89,6 +89,7 @@ Public Class PaySlip
 
     Private Sub ComboBoxEdit1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.SelectedIndexChanged
         ' ItemData holds the empid stored when the list was loaded.
+        If ComboBoxEdit1.SelectedIndex < 0 Then Exit Sub
         Dim LE As LedList = ComboBoxEdit1.Properties.Items(ComboBoxEdit1.SelectedIndex)
         EmpID = LE.ItemData
         Call FindDesignation(EmpID)
