@@ -92,6 +92,7 @@ Public Class PurLedger
 
     Private Sub ComboBoxEdit1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.SelectedIndexChanged
         ' Items are LedList entries whose ItemData is the partyid loaded in LoadSuppliers.
+        If ComboBoxEdit1.SelectedIndex < 0 Then Exit Sub
         Dim lst As LedList = ComboBoxEdit1.Properties.Items(ComboBoxEdit1.SelectedIndex)
         SupplierID = lst.ItemData
         LoadSingleData()
