@@ -210,6 +210,7 @@ Partial Public Class PurPayment
         ' Skipped while loading so a saved account is not replaced by list events.
         If IsDataLoading = False Then
             ' ItemData holds the ledger ID given to LedList when the list was filled.
+            If ComboBoxEdit8.SelectedIndex < 0 Then Exit Sub
             Dim selectedCurrency As LedList = ComboBoxEdit8.Properties.Items(ComboBoxEdit8.SelectedIndex)
             Dim ItemData As Integer = selectedCurrency.ItemData
             BankCashLedgerID = ItemData
