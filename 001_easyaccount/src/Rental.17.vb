@@ -353,8 +353,8 @@ TrapErr:
     End Sub
     '##################################################
     Private Sub ComboBoxEdit12_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit12.SelectedIndexChanged
-        ' This assumes SelectedIndex is 0 or more. A cleared selection (-1) makes the Items lookup
-        ' throw.
+        ' A cleared selection (-1) has no entry to read, so AgentLedgerID is left as it is.
+        If Me.ComboBoxEdit12.SelectedIndex < 0 Then Exit Sub
         Dim ListedObj As LedList = Me.ComboBoxEdit12.Properties.Items(Me.ComboBoxEdit12.SelectedIndex)
         AgentLedgerID = ListedObj.ItemData
     End Sub
