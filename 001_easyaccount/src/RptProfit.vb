@@ -80,6 +80,7 @@ Public Class RptProfit
     Private Sub ComboBoxEdit1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.SelectedIndexChanged
         ' Items in this list are LedList entries, so ItemData holds the itemID that LoadItemNames
         ' stored.
+        If ComboBoxEdit1.SelectedIndex < 0 Then Exit Sub
         Dim selectedItem As LedList = ComboBoxEdit1.Properties.Items(ComboBoxEdit1.SelectedIndex)
         ItemID = selectedItem.ItemData
     End Sub
@@ -95,6 +96,7 @@ Public Class RptProfit
     End Sub
 
     Private Sub ComboBoxEdit2_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit2.SelectedIndexChanged
+        If ComboBoxEdit2.SelectedIndex < 0 Then Exit Sub
         Dim selectedItem As LedList = ComboBoxEdit2.Properties.Items(ComboBoxEdit2.SelectedIndex)
         PartyID = selectedItem.ItemData
     End Sub
