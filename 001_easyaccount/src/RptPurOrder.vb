@@ -75,6 +75,7 @@ Public Class RptPurOrder
 
     Private Sub ComboBoxEdit1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.SelectedIndexChanged
         ' Each entry is a LedList, so the chosen index maps back to the ID it was loaded with.
+        If ComboBoxEdit1.SelectedIndex < 0 Then Exit Sub
         Dim _row As LedList = CType(ComboBoxEdit1.Properties.Items(ComboBoxEdit1.SelectedIndex), LedList)
         ItemID = _row.ItemData
     End Sub
@@ -90,6 +91,7 @@ Public Class RptPurOrder
     End Sub
 
     Private Sub ComboBoxEdit2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit2.SelectedIndexChanged
+        If ComboBoxEdit2.SelectedIndex < 0 Then Exit Sub
         Dim _row As LedList = CType(ComboBoxEdit2.Properties.Items(ComboBoxEdit2.SelectedIndex), LedList)
         PartyID = _row.ItemData
     End Sub
