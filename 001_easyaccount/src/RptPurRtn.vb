@@ -73,6 +73,7 @@ Public Class RptPurRtn
 
     Private Sub ComboBoxEdit1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.SelectedIndexChanged
         'display the item id of the selected item
+        If ComboBoxEdit1.SelectedIndex < 0 Then Exit Sub
         Dim item As LedList = DirectCast(ComboBoxEdit1.Properties.Items(ComboBoxEdit1.SelectedIndex), LedList)
         ItemID = item.ItemData
     End Sub
@@ -85,6 +86,7 @@ Public Class RptPurRtn
     End Sub
     Private Sub ComboBoxEdit2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit2.SelectedIndexChanged
         'dispaly the party id of the sellectedd party
+        If ComboBoxEdit2.SelectedIndex < 0 Then Exit Sub
         Dim item As LedList = DirectCast(ComboBoxEdit2.Properties.Items(ComboBoxEdit2.SelectedIndex), LedList)
         PartyID = item.ItemData
     End Sub
