@@ -83,6 +83,7 @@ Public Class RptSalesDC
 
     Private Sub ComboBoxEdit1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.SelectedIndexChanged
         ' ItemData of the chosen entry holds the itemID loaded in LoadItemNames.
+        If ComboBoxEdit1.SelectedIndex < 0 Then Exit Sub
         Dim SelItem As LedList = ComboBoxEdit1.Properties.Items(ComboBoxEdit1.SelectedIndex)
         ItemID = SelItem.ItemData
     End Sub
@@ -98,6 +99,7 @@ Public Class RptSalesDC
     End Sub
 
     Private Sub ComboBoxEdit2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit2.SelectedIndexChanged
+        If ComboBoxEdit2.SelectedIndex < 0 Then Exit Sub
         Dim SelItem As LedList = ComboBoxEdit2.Properties.Items(ComboBoxEdit2.SelectedIndex)
         PartyID = SelItem.ItemData
     End Sub
