@@ -96,6 +96,7 @@ Public Class RptSalesOrder
 
     Private Sub ComboBoxEdit1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.SelectedIndexChanged
         ' ItemData here is the itemID read by LoadItemNames.
+        If ComboBoxEdit1.SelectedIndex < 0 Then Exit Sub
         Dim ItemClass As LedList = CType(ComboBoxEdit1.Properties.Items(ComboBoxEdit1.SelectedIndex), LedList)
         ItemID = ItemClass.ItemData
     End Sub
@@ -112,6 +113,7 @@ Public Class RptSalesOrder
     End Sub
 
     Private Sub ComboBoxEdit2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit2.SelectedIndexChanged
+        If ComboBoxEdit2.SelectedIndex < 0 Then Exit Sub
         Dim PartiClass As LedList = CType(ComboBoxEdit2.Properties.Items(ComboBoxEdit2.SelectedIndex), LedList)
         PartyID = PartiClass.ItemData
     End Sub
