@@ -80,6 +80,7 @@ Public Class RptSalesRtn
     Private Sub ComboBoxEdit1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.SelectedIndexChanged
         ' Each entry is a LedList, so its ItemData carries the item id that goes with the shown
         ' name.
+        If ComboBoxEdit1.SelectedIndex < 0 Then Exit Sub
         Dim obj As LedList = ComboBoxEdit1.Properties.Items(ComboBoxEdit1.SelectedIndex)
         ItemID = obj.ItemData
     End Sub
@@ -95,6 +96,7 @@ Public Class RptSalesRtn
     End Sub
 
     Private Sub ComboBoxEdit2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit2.SelectedIndexChanged
+        If ComboBoxEdit2.SelectedIndex < 0 Then Exit Sub
         Dim obj As LedList = ComboBoxEdit2.Properties.Items(ComboBoxEdit2.SelectedIndex)
         PartyID = obj.ItemData
     End Sub
