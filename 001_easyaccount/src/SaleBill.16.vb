@@ -71,6 +71,7 @@ Partial Public Class SaleBill
     Private Sub ComboBoxEdit8_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit8.SelectedIndexChanged
 
         Dim tmpEnt As LedList
+        If ComboBoxEdit8.SelectedIndex < 0 Then Exit Sub
         tmpEnt = ComboBoxEdit8.Properties.Items(ComboBoxEdit8.SelectedIndex)
         SalesLedgerID = tmpEnt.ItemData
 
