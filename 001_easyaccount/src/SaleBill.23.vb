@@ -294,6 +294,7 @@ Partial Public Class SaleBill
         Dim LL As LedList
         ' Items in this list are LedList entries added by LoadAgents; ItemData holds the ledger
         ' id.
+        If ComboBoxEdit12.SelectedIndex < 0 Then Exit Sub
         LL = ComboBoxEdit12.Properties.Items(ComboBoxEdit12.SelectedIndex)
         AgentLedgerID = LL.ItemData
 
