@@ -47,6 +47,7 @@ Partial Public Class SaleBill
     ''' </summary>
     Private Sub ComboBoxEdit17_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit17.SelectedIndexChanged
         Dim B As LedList
+        If ComboBoxEdit17.SelectedIndex < 0 Then Exit Sub
         B = ComboBoxEdit17.Properties.Items(ComboBoxEdit17.SelectedIndex)
         AgentComLedgerID = B.ItemData
     End Sub
