@@ -120,6 +120,7 @@ e1:
 
     Private Sub ComboBoxEdit18_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit18.SelectedIndexChanged
         Dim BankListOne As LedList
+        If ComboBoxEdit18.SelectedIndex < 0 Then Exit Sub
         BankListOne = CType(ComboBoxEdit18.Properties.Items(ComboBoxEdit18.SelectedIndex), LedList)
         BankID = BankListOne.ItemData
     End Sub
