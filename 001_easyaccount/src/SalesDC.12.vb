@@ -355,6 +355,7 @@ Partial Public Class SalesDC
         Call LoadCustomerNames()
     End Sub
     Private Sub ComboBoxEdit3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit3.SelectedIndexChanged
+        If ComboBoxEdit3.SelectedIndex < 0 Then Exit Sub
         Dim leditem As LedList = CType(ComboBoxEdit3.Properties.Items(ComboBoxEdit3.SelectedIndex), LedList)
         DataReload(leditem.ItemData, 1)
     End Sub
