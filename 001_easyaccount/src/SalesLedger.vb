@@ -107,6 +107,7 @@ Public Class SalesLedger
     End Sub
 
     Private Sub ComboBoxEdit1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.SelectedIndexChanged
+        If ComboBoxEdit1.SelectedIndex < 0 Then Exit Sub
         Dim MyLItem As LedList = CType(ComboBoxEdit1.Properties.Items(ComboBoxEdit1.SelectedIndex), LedList)
         CustomerID = MyLItem.ItemData
         LoadSingleCustomer()
