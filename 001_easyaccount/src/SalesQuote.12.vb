@@ -384,6 +384,7 @@ L0:
         End If
     End Sub
     Private Sub ComboBoxEdit8_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit8.SelectedIndexChanged
+        If Me.ComboBoxEdit8.SelectedIndex < 0 Then Exit Sub
         Dim myLed As LedList = Me.ComboBoxEdit8.Properties.Items(Me.ComboBoxEdit8.SelectedIndex)
         ' SalesLedgerID follows the selected LedList, whose ItemData carries the ledger id.
         SalesLedgerID = myLed.ItemData
