@@ -171,6 +171,7 @@ Partial Public Class SalesQuote
     ''' </summary>
     Private Sub ComboBoxEdit18_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit18.SelectedIndexChanged
         Dim LE18 As LedList
+        If ComboBoxEdit18.SelectedIndex < 0 Then Exit Sub
         LE18 = CType(ComboBoxEdit18.Properties.Items(ComboBoxEdit18.SelectedIndex), LedList)
         BankID = LE18.ItemData
     End Sub
