@@ -299,6 +299,7 @@ Public Class SalesRepTour
         End If
     End Sub
     Private Sub ComboBoxEdit2_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit2.SelectedIndexChanged
+        If Me.ComboBoxEdit2.SelectedIndex < 0 Then Exit Sub
         Dim ledgerlist As LedList = CType(Me.ComboBoxEdit2.Properties.Items(Me.ComboBoxEdit2.SelectedIndex), LedList)
         EmpID = ledgerlist.ItemData
         ' Only in add mode. An opened tour keeps its own dates.
@@ -350,6 +351,7 @@ Public Class SalesRepTour
         End If
     End Sub
     Private Sub ComboBoxEdit1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.SelectedIndexChanged
+        If Me.ComboBoxEdit1.SelectedIndex < 0 Then Exit Sub
         Dim ledgerlist As LedList = CType(Me.ComboBoxEdit1.Properties.Items(Me.ComboBoxEdit1.SelectedIndex), LedList)
         CompID = ledgerlist.ItemData
     End Sub
@@ -769,6 +771,7 @@ ErrorHandler:
         ComboBoxEdit4.ShowPopup()
     End Sub
     Private Sub ComboBoxEdit4_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit4.SelectedIndexChanged
+        If Me.ComboBoxEdit4.SelectedIndex < 0 Then Exit Sub
         Dim ledgerlist As LedList = CType(Me.ComboBoxEdit4.Properties.Items(Me.ComboBoxEdit4.SelectedIndex), LedList)
         TempCompID = ledgerlist.ItemData
     End Sub
@@ -777,6 +780,7 @@ ErrorHandler:
         ComboBoxEdit5.ShowPopup()
     End Sub
     Private Sub ComboBoxEdit5_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit5.SelectedIndexChanged
+        If Me.ComboBoxEdit5.SelectedIndex < 0 Then Exit Sub
         Dim ledgerlist As LedList = CType(Me.ComboBoxEdit5.Properties.Items(Me.ComboBoxEdit5.SelectedIndex), LedList)
         TempEmpID = ledgerlist.ItemData
     End Sub
