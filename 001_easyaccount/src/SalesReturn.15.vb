@@ -142,6 +142,7 @@ Partial Public Class SalesReturn
     End Function
 
     Private Sub ComboBoxEdit8_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit8.SelectedIndexChanged
+        If ComboBoxEdit8.SelectedIndex < 0 Then Exit Sub
         Dim li As LedList = ComboBoxEdit8.Properties.Items(ComboBoxEdit8.SelectedIndex)
         SalesREturnLedgerID = li.ItemData
     End Sub
