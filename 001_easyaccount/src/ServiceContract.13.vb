@@ -18,6 +18,7 @@ Partial Public Class ServiceContract
 
     Private Sub ComboBoxEdit8_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit8.SelectedIndexChanged
         ' Each item is a LedList, and its ItemData holds the ledger id used for the bill.
+        If ComboBoxEdit8.SelectedIndex < 0 Then Exit Sub
         Dim Led As LedList = ComboBoxEdit8.Properties.Items(ComboBoxEdit8.SelectedIndex)
         ServiceLedgerID = Led.ItemData
     End Sub
