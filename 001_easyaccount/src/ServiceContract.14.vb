@@ -63,6 +63,7 @@ Partial Public Class ServiceContract
         End If
     End Sub
     Private Sub ComboBoxEdit1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.SelectedIndexChanged
+        If ComboBoxEdit1.SelectedIndex < 0 Then Exit Sub
         Dim CurItem As LedList = ComboBoxEdit1.Properties.Items(ComboBoxEdit1.SelectedIndex)
         ' SalesExID takes the employee ID held in the item's ItemData, not the displayed name.
         SalesExID = CurItem.ItemData
