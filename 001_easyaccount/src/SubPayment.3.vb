@@ -115,6 +115,7 @@ Partial Public Class SubPayment
     Private Sub ComboBoxEdit8_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit8.SelectedIndexChanged
         ' While data is loading, selection changes must not overwrite BankCashLedgerID.
         If IsDataLoading = True Then Exit Sub
+        If ComboBoxEdit8.SelectedIndex < 0 Then Exit Sub
         Dim l As LedList = CType(ComboBoxEdit8.Properties.Items(ComboBoxEdit8.SelectedIndex), LedList)
         BankCashLedgerID = l.ItemData
     End Sub
