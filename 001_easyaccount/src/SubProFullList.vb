@@ -75,6 +75,7 @@ Public Class SubProFullList
     Private Sub ComboBoxEdit1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.SelectedIndexChanged
         ' Copies the chosen party's id into ContractorID, which every query in LoadData filters
         ' on.
+        If ComboBoxEdit1.SelectedIndex < 0 Then Exit Sub
         Dim ID As LedList = CType(ComboBoxEdit1.Properties.Items(ComboBoxEdit1.SelectedIndex), LedList)
         ContractorID = ID.ItemData
     End Sub
