@@ -69,6 +69,7 @@ Partial Public Class WarrentyDelivery
         If DataLoad = False Then
             Dim list As LedList
             ' Every item in the list must be a LedList, whose ItemData is the ledger ID.
+            If ComboBoxEdit8.SelectedIndex < 0 Then Exit Sub
             list = ComboBoxEdit8.Properties.Items(ComboBoxEdit8.SelectedIndex)
             ServiceLedgerID = list.ItemData
         End If
@@ -87,6 +88,7 @@ Partial Public Class WarrentyDelivery
     Private Sub ComboBoxEdit5_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit5.SelectedIndexChanged
         If DataLoad = False Then
             Dim list As LedList
+            If ComboBoxEdit5.SelectedIndex < 0 Then Exit Sub
             list = ComboBoxEdit5.Properties.Items(ComboBoxEdit5.SelectedIndex)
             BankCashLedgerID = list.ItemData
         End If
