@@ -53,6 +53,7 @@ Partial Public Class WarrentyReceive
         If DataLoad = False Then
             ' Every item in the list must be a LedList, or the cast throws; its ItemData is kept
             ' as the service ledger ID.
+            If ComboBoxEdit8.SelectedIndex < 0 Then Exit Sub
             Dim selectedItem As LedList = CType(ComboBoxEdit8.Properties.Items(ComboBoxEdit8.SelectedIndex), LedList)
             ServiceLedgerID = selectedItem.ItemData
         End If
@@ -77,6 +78,7 @@ Partial Public Class WarrentyReceive
     Private Sub ComboBoxEdit5_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit5.SelectedIndexChanged
         If DataLoad = False Then
             ' Every item must be a LedList; its ItemData is kept as the bank or cash ledger ID.
+            If ComboBoxEdit5.SelectedIndex < 0 Then Exit Sub
             Dim selectedItem As LedList = CType(ComboBoxEdit5.Properties.Items(ComboBoxEdit5.SelectedIndex), LedList)
             BankCashLedgerID = selectedItem.ItemData
         End If
