@@ -367,6 +367,7 @@ Partial Public Class Rental
     End Sub
 
     Private Sub ComboBoxEdit8_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit8.SelectedIndexChanged
+        If ComboBoxEdit8.SelectedIndex < 0 Then Exit Sub
         Dim LList As LedList = ComboBoxEdit8.Properties.Items(ComboBoxEdit8.SelectedIndex)
         RentalLedgerID = LList.ItemData
     End Sub
