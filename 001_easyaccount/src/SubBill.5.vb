@@ -14,9 +14,9 @@ Partial Public Class SubBill
                 ' On a DC Bill, columns 1 and 2 stay read-only because no editor is opened over
                 ' them.
                 If ComboBoxEdit10.Text = "DC Bill" AndAlso (e.ColumnIndex = 1 Or e.ColumnIndex = 2) Then Exit Sub
-                ' An item with a Single unit type has no unit to choose, so columns 4 and 7 get no
+                ' An item with a Single unit type has no unit to choose, so columns 4 and 6 get no
                 ' editor.
-                If .Item("unittypecol", e.RowIndex).Value = "Single" AndAlso (e.ColumnIndex = 4 Or e.ColumnIndex = 7) Then Exit Sub
+                If .Item("unittypecol", e.RowIndex).Value = "Single" AndAlso (e.ColumnIndex = 4 Or e.ColumnIndex = 6) Then Exit Sub
                 If e.ColumnIndex = 1 Then
                     TextEdit18.Text = .Item(e.ColumnIndex, e.RowIndex).Value
                     ' GetCellDisplayRectangle is relative to the grid, so the grid's Left and Top
@@ -135,7 +135,7 @@ Partial Public Class SubBill
         With DataGridView1
             If e.RowIndex >= 0 Then
                 If ComboBoxEdit10.Text = "DC Bill" AndAlso (e.ColumnIndex = 1 Or e.ColumnIndex = 2) Then Exit Sub
-                If .Item("unittypecol", e.RowIndex).Value = "Single" AndAlso (e.ColumnIndex = 4 Or e.ColumnIndex = 7) Then Exit Sub
+                If .Item("unittypecol", e.RowIndex).Value = "Single" AndAlso (e.ColumnIndex = 4 Or e.ColumnIndex = 6) Then Exit Sub
                 If e.ColumnIndex = 1 Then
                     TextEdit18.Text = .Item(e.ColumnIndex, e.RowIndex).Value
                     TextEdit18.SetBounds(DataGridView1.GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False).X + _
