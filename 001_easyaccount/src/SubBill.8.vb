@@ -106,12 +106,7 @@ Partial Public Class SubBill
                                     DataGridView2.Item("amountcol1", DataGridView2.CurrentRow.Index).Value = (GetPreRowAmtTotal(DataGridView2.CurrentRow.Index) / 100) * DataGridView2.Item("taxpercol", DataGridView2.CurrentRow.Index).Value
                                 ElseIf MyReader.Item("calcmethod") = "Tax Based On Item Rate" Then
                                 Else
-                                    ' Here the fallback rate is applied only while SubBillID is 0.
-                                    ' The lookup-grid handler applies the same fallback without
-                                    ' this check, so the two handlers differ on this branch.
-                                    If SubBillID = 0 Then
-                                        DataGridView2.Item("amountcol1", DataGridView2.CurrentRow.Index).Value = (CDec(Label2.Text) / 100) * DataGridView2.Item("taxpercol", DataGridView2.CurrentRow.Index).Value
-                                    End If
+                                    DataGridView2.Item("amountcol1", DataGridView2.CurrentRow.Index).Value = (CDec(Label2.Text) / 100) * DataGridView2.Item("taxpercol", DataGridView2.CurrentRow.Index).Value
                                 End If
                                 DataGridView2.Item("amountcol1", DataGridView2.CurrentRow.Index).Style.Format = CurBalance.GridMask(2)
 
