@@ -74,6 +74,9 @@ Partial Public Class SubBill
 
         If modkey = 1 Then
             If Not HaveRight(Me.Name, "RSave") Then
+                SQLTransaction.Rollback()
+                Connection.Close()
+                Connection.Dispose()
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
                 Exit Sub
             End If
@@ -184,9 +187,11 @@ Partial Public Class SubBill
             End If
             CurBalance.LastDate(CDate(Format(DateEdit1.DateTime, CSDateFormat)))
 
-            MsgBox("Saved Successfully..!!", MsgBoxStyle.OkOnly, Nothing)
         ElseIf modkey = 2 Then
             If Not HaveRight(Me.Name, "RModify") Then
+                SQLTransaction.Rollback()
+                Connection.Close()
+                Connection.Dispose()
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
                 Exit Sub
             End If
@@ -226,7 +231,7 @@ Partial Public Class SubBill
                 End Using
             End If
             'Start:-----------------------Delete Details-----------------------
-            Command.CommandText = "DELETE from subbilldetail WHERE subbillid=" & SubBillID & " and subbillrefno=" & CLng(Label3.Text) & " and contractorid=" & ContractorID & " and compid=" & MyCompanyID & " and year='" & CurAcYear & "'"
+            Command.CommandText = "DELETE from subbilldetail WHERE subbillid=" & SubBillID & " and subbillrefno=" & CLng(Label3.Text) & " and compid=" & MyCompanyID & " and year='" & CurAcYear & "'"
             Command.ExecuteNonQuery()
             Command.CommandText = "DELETE from subbillsub WHERE subbillid=" & SubBillID & " and subbillrefno=" & CLng(Label3.Text) & " and compid=" & MyCompanyID & " and year='" & CurAcYear & "'"
             Command.ExecuteNonQuery()
@@ -317,21 +322,25 @@ Partial Public Class SubBill
             CurBalance.LastDate(CDate(Format(DateEdit1.DateTime, CSDateFormat)))
 
 
-            MsgBox("Saved Successfully..!!", MsgBoxStyle.OkOnly, Nothing)
         End If
         ' Nothing above is kept until this commit. Both the insert and the edit path end here,
-        ' after their success message has been shown.
+        ' and their success message is shown once it is done.
         SQLTransaction.Commit()
         SQLTransaction = Nothing
         Command = Nothing
         Connection.Close()
         Connection.Dispose()
+        If modkey = 1 OrElse modkey = 2 Then MsgBox("Saved Successfully..!!", MsgBoxStyle.OkOnly, Nothing)
         ToolStripButton1.PerformClick()
         Exit Sub
 L0:
         ' An error before the transaction began leaves SQLTransaction as Nothing, so only the
         ' message is shown.
         If SQLTransaction IsNot Nothing Then SQLTransaction.Rollback()
+        If Connection IsNot Nothing Then
+            Connection.Close()
+            Connection.Dispose()
+        End If
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
