@@ -120,6 +120,7 @@ Partial Public Class SubBill
 ErrorHandler:
         ' Rollback undoes every statement run on CommandMain, including the description releases.
         If TransactionMain IsNot Nothing Then TransactionMain.Rollback()
+        If ConnectionMain IsNot Nothing Then ConnectionMain.Dispose()
         MsgBox((Err.Number & " - " & Err.Description))
     End Sub
 
@@ -209,9 +210,8 @@ ErrorHandler:
 
                     'DG1 LOAD
                     DataGridView1.Rows.Clear()
-                    ' rowIndexCount is a Byte, so going past 255 detail or charge rows raises an
-                    ' overflow.
-                    Dim rowIndexCount As Byte = 0
+                    ' rowIndexCount is an Integer, so it counts every detail or charge row.
+                    Dim rowIndexCount As Integer = 0
                     Dim CheckPOitemcmdstring As String = "SELECT * FROM subbilldetail WHERE subbillid=" & SubBillID & " and subbillrefno=" & Label3.Text & " and subbillno=@subbillno and CompID =" & GeneralSetting.MyCompanyID & " and year='" & CompSetModule.CurAcYear & "' order by slno"
                     Dim SelectCheckPOitemCommand As New SqlCommand(CheckPOitemcmdstring, SelectConnection)
                     SelectCheckPOitemCommand.Parameters.AddWithValue("@subbillno", Trim(TextEdit26.Text))
@@ -320,10 +320,17 @@ ErrorHandler:
 
     Private Sub ComboBoxEdit8_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit8.GotFocus
         ' Ledgers are reloaded on every focus because the list depends on the voucher chosen in
-        ' ComboBoxEdit11. For a saved bill the first entry is selected, which sets WagesLedgerID
-        ' through SelectedIndexChanged.
+        ' ComboBoxEdit11. For a saved bill its own ledger is selected, so SelectedIndexChanged
+        ' keeps WagesLedgerID.
         LoadLedgers()
-        If SubBillID > 0 Then ComboBoxEdit8.SelectedIndex = 0
+        If SubBillID > 0 Then
+            For idx As Integer = 0 To ComboBoxEdit8.Properties.Items.Count - 1
+                If CType(ComboBoxEdit8.Properties.Items(idx), LedList).ItemData() = WagesLedgerID Then
+                    ComboBoxEdit8.SelectedIndex = idx
+                    Exit For
+                End If
+            Next
+        End If
         ComboBoxEdit8.ShowPopup()
     End Sub
     Private Function LoadLedgers()
@@ -359,6 +366,7 @@ ErrorHandler:
     End Sub
     Private Sub ComboBoxEdit8_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit8.SelectedIndexChanged
         ' Items are LedList entries, and ItemData carries the ledger id.
+        If ComboBoxEdit8.SelectedIndex < 0 Then Exit Sub
         Dim vcpobjLed As LedList = CType(ComboBoxEdit8.Properties.Items(ComboBoxEdit8.SelectedIndex), LedList)
         WagesLedgerID = vcpobjLed.ItemData
     End Sub
