@@ -59,7 +59,7 @@ Partial Public Class SubBill
                     If InnerQty < 0 Then TotalQty = TotalQty - 1 : InnerQty = InnerQty + UnitNos
                     ' Builds the result as "main.inner" text before converting it. For example, 5
                     ' main and 10 inner with DecimalSpace 2 give "5.10", shown as 5.10.
-                    RetStr = FormatNumber(CDec(Int(TotalQty) & "." & Int(InnerQty)), DecimalSpace)
+                    RetStr = FormatNumber(CDec(Int(TotalQty) & "." & Int(InnerQty).ToString().PadLeft(DecimalSpace, "0"c)), DecimalSpace)
                 Else
                     ' Int floors the total, so a fractional single-unit quantity is dropped.
                     RetStr = FormatNumber(Int(TotalQty), 0)
@@ -244,6 +244,8 @@ ErrLoop:
                 ' Each page holds up to RowPerPage lines and stops early at the grid's last
                 ' row.
                 For j As Integer = 0 To RowPerPage - 1
+                    ' The last grid row is the total row, already summed in the running totals.
+                    If RowNo >= .RowCount - 1 Then Exit For
                     ' The field widths 11 + 10 + 29 + 15 + 15 make the 80-column line used by the
                     ' header rules.
                     If Trim(.Item(0, RowNo).Value) <> "" Then FormatStr = FormatStr & FT(1, Trim(.Item(0, RowNo).Value), 11) Else FormatStr = FormatStr & FT(11)
