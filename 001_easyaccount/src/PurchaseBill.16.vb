@@ -163,8 +163,8 @@ Partial Public Class PurchaseBill
                 ' The total is rebuilt as "main.inner", so the whole part counts main units and
                 ' the digits after the point count inner units. With unitnos 12, TSQty 3 and
                 ' TSInnerQty 27, this gives 3 + 2 = 5 main units and 27 Mod 12 = 3 inner, so the
-                ' result is 5.3. unitnos must be nonzero for Multiple items, because it is a
-                ' divisor here.
+                ' result is 5.03 at two places. unitnos must be nonzero for Multiple items,
+                ' because it is a divisor here.
                 If AltUnitType = "Multiple" Then
                     TSQty += Math.Truncate(TSInnerQty / unitnos)
                     TSInnerQty = TSInnerQty Mod unitnos
@@ -175,7 +175,7 @@ Partial Public Class PurchaseBill
                         TSQty -= 1
                         TSInnerQty += unitnos
                     End If
-                    GetQty = FormatNumber(CDec(Int(TSQty) & "." & Int(TSInnerQty)), decimalplaces)
+                    GetQty = FormatNumber(CDec(Int(TSQty) & "." & Int(TSInnerQty).ToString().PadLeft(decimalplaces, "0"c)), decimalplaces)
                 Else
                     GetQty = FormatNumber(Int(TSQty), 0)
                 End If
