@@ -71,9 +71,9 @@ Partial Public Class SaleBill
                         MainQty = MainQty - 1
                         MainUnit = MainUnit + UnitNos
                     End If
-                    ' Joins packs and loose units as text around a decimal point, so 4 packs and 3
-                    ' units give 4.3 before formatting to UnitPrecision places.
-                    GetQty = FormatNumber(CDec(Int(MainQty) & "." & Int(MainUnit)), UnitPrecision)
+                    ' Joins packs and loose units as text around a decimal point, the units padded to
+                    ' UnitPrecision digits, so 4 packs and 3 units give 4.03 at two places.
+                    GetQty = FormatNumber(CDec(Int(MainQty) & "." & Int(MainUnit).ToString().PadLeft(UnitPrecision, "0"c)), UnitPrecision)
                 Else
                     ' Single-unit items drop any fraction and show no decimals.
                     GetQty = FormatNumber(Int(MainQty), 0)
