@@ -376,14 +376,14 @@ Partial Public Class Rental
                 End While
                 If unittype = "Multiple" Then
                     ' Inner units carry into main units: with UnitNo 12, TempQty 5 and TempQty1 27
-                    ' give 7 main and 3 inner, joined below as "7.3". UnitNo must not be zero for
+                    ' give 7 main and 3 inner, joined below as "7.03". UnitNo must not be zero for
                     ' Multiple items, since Decimal division by zero throws.
                     TempQty = TempQty + Math.Truncate(TempQty1 / UnitNo)
                     ' In a single-line If every statement after Then belongs to it, so the borrow
                     ' of one main unit and the add of UnitNo both run only when the remainder is
                     ' negative; -5 Mod 12 gives -5, which becomes one main unit less and 7 inner.
                     TempQty1 = TempQty1 Mod UnitNo : If TempQty1 < 0 Then TempQty = TempQty - 1 : TempQty1 = TempQty1 + UnitNo
-                    ReturnQty = FormatNumber(CDec(Int(TempQty) & "." & Int(TempQty1)), numdec)
+                    ReturnQty = FormatNumber(CDec(Int(TempQty) & "." & Int(TempQty1).ToString().PadLeft(numdec, "0"c)), numdec)
                 Else
                     ' Non-Multiple items return whole units only; any fraction in the sum is
                     ' dropped.
