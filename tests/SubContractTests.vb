@@ -141,6 +141,7 @@ Public Class SubContractTests
                    F.ToolStripButton4.PerformClick()
                    F.ToolStripButton7.PerformClick()
                    Assert.Contains("Bill Buyer", F.TextBox1.Text)
+                   Assert.Matches("Total\.\.\.\s+60\.00\s+60\.00\s+=+\s*$", F.TextBox1.Text)
                    F.ToolStripButton4.PerformClick()
                    Recall(F.ComboBoxEdit1, Session.Scalar("SELECT jobbillrefno FROM jobbillmain WHERE customername='Bill Buyer'"))
                    Assert.Equal("Shirt", F.DataGridView1.Item("itemnamecol", 0).Value)
