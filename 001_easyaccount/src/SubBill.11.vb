@@ -55,9 +55,9 @@ Partial Public Class SubBill
     Private Sub ComboBoxEdit2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit2.Click
         Dim conString As String
         Dim cmd As SqlCommand
-        Dim myconn As SqlConnection
+        Dim myconn As SqlConnection = Nothing
         Dim SqlString As String
-        Dim RecReader As SqlDataReader
+        Dim RecReader As SqlDataReader = Nothing
         Try
             conString = ConfigurationManager.AppSettings("MyConnectionString")
             myconn = New SqlConnection(conString)
@@ -80,6 +80,9 @@ Partial Public Class SubBill
             End If
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
+        Finally
+            If RecReader IsNot Nothing Then RecReader.Close()
+            If myconn IsNot Nothing Then myconn.Dispose()
         End Try
     End Sub
 
@@ -88,9 +91,9 @@ Partial Public Class SubBill
         If ComboBoxEdit2.Text = "" Then Exit Sub
         Dim conString As String
         Dim cmd As SqlCommand
-        Dim myconn As SqlConnection
+        Dim myconn As SqlConnection = Nothing
         Dim SqlString As String
-        Dim RecReader As SqlDataReader
+        Dim RecReader As SqlDataReader = Nothing
         Try
             conString = ConfigurationManager.AppSettings("MyConnectionString")
             myconn = New SqlConnection(conString)
@@ -102,14 +105,17 @@ Partial Public Class SubBill
             cmd.Parameters.AddWithValue("@year", CurAcYear)
             cmd.Parameters.AddWithValue("@compid", MyCompanyID)
             RecReader = cmd.ExecuteReader
+            ComboBoxEdit3.Properties.Items.Clear()
             If RecReader.HasRows = True Then
-                ComboBoxEdit3.Properties.Items.Clear()
                 While RecReader.Read
                     ComboBoxEdit3.Properties.Items.Add(RecReader("subbillrefno"))
                 End While
             End If
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
+        Finally
+            If RecReader IsNot Nothing Then RecReader.Close()
+            If myconn IsNot Nothing Then myconn.Dispose()
         End Try
     End Sub
 
@@ -319,6 +325,7 @@ Partial Public Class SubBill
         Exit Sub
 XP:
         If Trxct IsNot Nothing Then Trxct.Rollback()
+        If Cnone IsNot Nothing Then Cnone.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -451,11 +458,9 @@ XP:
             Dim MyReader As SqlDataReader = MyCommand.ExecuteReader
 
             With MyReader
+                ' The grid is cleared before reading, so with no selected DCs it is left empty.
+                DataGridView1.Rows.Clear()
                 If .HasRows = True Then
-
-                    ' The grid is cleared only when at least one item comes back. With no selected
-                    ' DCs the existing rows stay.
-                    DataGridView1.Rows.Clear()
 
                     Dim cmdstring2 As String
                     While .Read
@@ -551,6 +556,8 @@ XP:
 
                                 rowcount = rowcount + 1
 
+                            Else
+                                .Rows.RemoveAt(rowcount)
                             End If
 
                         End With
