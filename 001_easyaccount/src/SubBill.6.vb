@@ -352,7 +352,7 @@ Partial Public Class SubBill
         Try
             Dim mySelectQuery As String
             Dim myConnectionString As String = ConfigurationManager.AppSettings("MyConnectionString")
-            Dim myEntryConnection As New SqlConnection(myConnectionString)
+            Using myEntryConnection As New SqlConnection(myConnectionString)
             myEntryConnection.Open()
             ' Bill numbers are listed highest first for the current year and company.
             mySelectQuery = "SELECT subbillrefno FROM subbillmain WHERE year=@Year and compid=@CompID order by subbillrefno DESC"
@@ -368,6 +368,7 @@ Partial Public Class SubBill
                     Me.ComboBoxEdit1.Properties.Items.Add(aReader("subbillrefno"))
                 End While
             End If
+            End Using
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
         End Try
