@@ -79,6 +79,7 @@ Partial Public Class JobCard
 
 L0:
         If MyTrans IsNot Nothing Then MyTrans.Rollback()
+        If MyConnection IsNot Nothing Then MyConnection.Close()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
     Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
