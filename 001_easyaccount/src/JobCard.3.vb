@@ -137,9 +137,9 @@ Partial Public Class JobCard
                 Dim connectionString As String = ConfigurationManager.AppSettings("MyConnectionString")
                 Using sqlConn As New SqlConnection(connectionString)
                     sqlConn.Open()
-                    ' The item row is read again by id, code, name and company, so the unit
+                    ' The item row is read again by id, code (when one is typed), name and company, so the unit
                     ' details come from the stored item and not from the grid.
-                    Dim stSQL As String = "SELECT * FROM Itemmaster WHERE itemid=@itemid and itemcode=@itemcode and itemname=@itemname and  CompID =@compid"
+                    Dim stSQL As String = "SELECT * FROM Itemmaster WHERE itemid=@itemid and (@itemcode = '' or itemcode=@itemcode) and itemname=@itemname and  CompID =@compid"
                     Dim selectCmd As New SqlCommand(stSQL, sqlConn)
                     selectCmd.Parameters.AddWithValue("@itemid", RawItemID)
                     selectCmd.Parameters.AddWithValue("@itemcode", Trim(TextEdit18.Text))
