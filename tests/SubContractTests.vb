@@ -99,6 +99,9 @@ Public Class SubContractTests
                    F.ToolStripButton2.PerformClick()
                    Saw("Deleted Successfully..!!")
                    Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM jobindcmain WHERE dcno='IN-1'")))
+                   ' Enter on the find list, which no challan fills now, only closes it.
+                   F.ToolStripButton4.PerformClick() : Session.Press(F.DataGridView3, Keys.Enter)
+                   Assert.False(F.GroupControl7.Visible)
                End Sub)
     End Sub
 
