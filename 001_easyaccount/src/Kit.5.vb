@@ -228,12 +228,12 @@ Partial Public Class Kit
         cmd.Parameters.AddWithValue("@itemname", Trim(TextEdit1.Text))
         cmd.Parameters.AddWithValue("@compid", MyCompanyID)
         cmd.ExecuteNonQuery()
-        MsgBox("Saved Successfully..!!")
         sqltran.Commit()
         sqltran = Nothing
         cmd = Nothing
         con.Close()
         con.Dispose()
+        MsgBox("Saved Successfully..!!")
         Me.ToolStripButton1.PerformClick()
         Exit Sub
 err_Renamed:
@@ -276,13 +276,13 @@ err_Renamed:
             cmd.Parameters.AddWithValue("@itemname", Trim(TextEdit1.Text))
             cmd.Parameters.AddWithValue("@compid", MyCompanyID)
             cmd.ExecuteNonQuery()
-            MsgBox("DELETED Successfully..!!")
         End If
         sqltran.Commit()
         sqltran = Nothing
         cmd = Nothing
         con.Close()
         con.Dispose()
+        If KitID > 0 Then MsgBox("DELETED Successfully..!!")
         Me.ToolStripButton1.PerformClick()
         Exit Sub
 err_Renamed:
