@@ -365,6 +365,10 @@ Public Class StockTests
                              Session.Press(F.TextEdit7, Keys.Enter)
                              F.TextEdit8.Text = "10"
                              Session.Press(F.TextEdit8, Keys.Enter)
+                             ' A right click on a row's number opens the row menu there.
+                             GetType(DataGridView).GetMethod("OnCellMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F.DataGridView1, {New DataGridViewCellMouseEventArgs(0, 0, 5, 5, New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))})
+                             Assert.True(F.ContextMenuStrip1.Visible)
+                             F.ContextMenuStrip1.Close()
                              F.DataGridView1.CurrentCell = F.DataGridView1.Item("itemnamecol", 1)
                              F.TextEdit6.Text = ""
                              Session.Press(F.TextEdit6, Keys.Enter)
