@@ -419,6 +419,28 @@ Public Class StockTests
                    Assert.Contains("Saved Successfully..!!", Ui.Shown)
                    Assert.Equal(3D, CDec(Session.Scalar("SELECT proqty FROM kitprosub WHERE itemname='Sweet Box' and empname='Murugan'")))
                    Assert.Equal("Direct", Session.Scalar("SELECT kitpromain.protype FROM kitpromain INNER JOIN kitprosub ON kitprosub.proid=kitpromain.proid WHERE kitprosub.itemname='Sweet Box'"))
+                   ' The saved production shown again, then a day with none: that day's kits are stored apart.
+                   For Each Day In {2, 3}
+                       F.DateEdit1.DateTime = New Date(2026, 11, Day)
+                       Session.Press(F.DateEdit1, Keys.Enter)
+                       Session.Press(F.ComboBoxEdit4, Keys.Enter)
+                       Session.Press(F.ComboBoxEdit4, Keys.Enter)
+                       Session.Press(F.TextEdit6, Keys.Enter)
+                   Next
+                   F.TextEdit4.Text = "Muru"
+                   Session.Press(F.TextEdit4, Keys.Enter)
+                   Session.Press(F.TextEdit1, Keys.Enter)
+                   F.TextEdit2.Text = "Sweet"
+                   Session.Press(F.TextEdit2, Keys.Enter)
+                   F.TextEdit3.Text = "2"
+                   Session.Press(F.TextEdit3, Keys.Enter)
+                   F.TextEdit4.Text = ""
+                   Session.Press(F.TextEdit4, Keys.Enter)
+                   Session.Press(F.CheckEdit1, Keys.Enter)
+                   F.SimpleButton1.PerformClick()
+                   For Each Made In {({"11/02/2026", 3D}), ({"11/03/2026", 2D})}
+                       Assert.Equal(CDec(Made(1)), CDec(Session.Scalar("SELECT SUM(proqty) FROM kitprosub INNER JOIN kitpromain ON kitprosub.proid=kitpromain.proid WHERE kitpromain.date=@p0", Made(0))))
+                   Next
                End Sub)
     End Sub
 
