@@ -328,6 +328,42 @@ Public Class PayrollTests
     End Sub
 
     <Fact>
+    Public Sub LeaveDaysTakenOutOfAnApplicationOrDeletedWithItGetTheirAttendanceBack()
+        Ui.Run(Sub()
+                   Dim EmpID As Integer
+                   MasterTests.Open(Function(M) M.ToolStripMenuItem44,
+                                    Sub()
+                                        EmpID = AddEmployee("Lakshmi", 22)
+                                        Dim LeaveID = CInt(Session.Scalar("INSERT INTO leaveapply (leaveappno, leavedate, empid, empcode, empname, designation, remarks, emptitle, isapproved, approveby, approveid, approveon, comments, leavetype, isattendance, year) OUTPUT INSERTED.LeaveAppLID VALUES (900, '06/15/2026', @p0, 'E22', 'Lakshmi', 'Clerk', '', 'Ms', 'True', 'admin', 0, '06/14/2026', '', 'Sick Leave', 'False', @p1)", EmpID, CompSetModule.CurAcYear))
+                                        For Each Day In {"06/15/2026", "06/16/2026", "06/17/2026", "06/18/2026"}
+                                            Dim FirstHalf = Day = "06/15/2026"
+                                            Session.Scalar("INSERT INTO leaveapplysub (leaveapplid, leaveappno, empid, date, days, assign, reason, slno, isattendance) VALUES (@p0, 900, @p1, @p2, @p3, @p4, 'Fever', 1, 'False')", LeaveID, EmpID, Day, If(FirstHalf, 0.5, 1), If(FirstHalf, "First Half", "Full Day"))
+                                            For Each Half In {1, 2}
+                                                Session.Scalar("INSERT INTO attendance (date, compid, empid, present, intime, outtime, comments, ispaid, paidid, leaveappid, days, slno, year, tourno) VALUES (@p0, @p1, @p2, @p3, '00:00 AM', '00:00 AM', '', 'False', 0, @p4, 0, @p5, @p6, 0)", Day, GeneralSetting.MyCompanyID, EmpID, If(FirstHalf And Half = 2, "Second Half", "Leave"), If(FirstHalf And Half = 2, 0, LeaveID), Half, CompSetModule.CurAcYear)
+                                            Next
+                                        Next
+                                    End Sub)
+                   Dim F = Session.Forms.LeaveAppL
+                   For Each Round In {"Modify", "Delete"}
+                       GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F.ComboBoxEdit5, {EventArgs.Empty})
+                       Pick(F.ComboBoxEdit5, "900")
+                       If Round = "Delete" Then F.ToolStripButton2.PerformClick() : Exit For
+                       F.DataGridView1.CurrentCell = F.DataGridView1.Item("assigncol", 3)
+                       F.ComboBoxEdit1.Text = ""
+                       Session.Press(F.ComboBoxEdit1, Keys.Enter)
+                       For Each Box In New Control() {F.CheckEdit1, F.ComboBoxEdit7, F.DateEdit3, F.TextEdit7}
+                           Session.Press(Box, Keys.Enter)
+                       Next
+                       F.SimpleButton1.PerformClick()
+                       Assert.Equal("Second Half", Session.Scalar("SELECT present FROM attendance WHERE empid=@p0 and date='06/18/2026' and slno=2", EmpID))
+                       Assert.Equal(5, CInt(Session.Scalar("SELECT COUNT(*) FROM attendance WHERE empid=@p0 and present='Leave'", EmpID)))
+                       Assert.Equal(2.5D, CDec(Session.Scalar("SELECT SUM(days) FROM leaveapplysub WHERE empid=@p0", EmpID)))
+                   Next
+                   Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM attendance WHERE empid=@p0 and present='Leave'", EmpID)))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub PaySlipListsTheSlipsOfTheMonthForTheChosenEmployeeAndPrintsThem()
         Ui.Run(Sub()
                    Session.SignIn()
