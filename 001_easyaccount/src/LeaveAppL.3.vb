@@ -25,10 +25,9 @@ Partial Public Class LeaveAppL
                 If Convert.ToString(.Item("datecol", .CurrentRow.Index + 1).Value) = "" Then
                     Dim DateCell As Date = .Item("datecol", .CurrentRow.Index).Value
                     Try
-                        ' Builds the next day as text and lets CDate parse it. When the day
-                        ' overflows the month the cast fails and the Catch below rolls over, e.g.
-                        ' 30/4/2024 becomes "31/4/2024", which fails and gives 01/5/2024.
-                        .Item("datecol", .CurrentRow.Index + 1).Value = CDate(DateCell.Day + 1 & "/" & DateCell.Month & "/" & DateCell.Year)
+                        ' Builds the next day by adding one day, which rolls over month and year
+                        ' ends under any short date format.
+                        .Item("datecol", .CurrentRow.Index + 1).Value = DateCell.AddDays(1)
                     Catch ex1 As InvalidCastException
                         ' Any failed cast in December goes to 1 January of the next year, e.g.
                         ' 31/12/2024 gives 01/01/2025. This check runs before the day check, so
