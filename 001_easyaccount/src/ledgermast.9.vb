@@ -135,6 +135,9 @@ Partial Public Class LedgerMast
                                                     IsSVat = False
                                                 End If
                                                 VATSetting(True)
+                                            Else
+                                                IsSVat = False
+                                                VATSetting(False)
                                             End If
                                         End If
                                         If CSTaxEnableST = True Then
