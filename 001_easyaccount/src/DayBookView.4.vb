@@ -203,9 +203,9 @@ Partial Public Class DayBookView
 
     Private Sub SimpleButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton3.Click
 
-        ' This writer is replaced only after the user confirms. Finally closes whichever writer is
-        ' current, including on cancel.
-        Dim fs As New System.IO.StreamWriter("DayBookPrint")
+        ' The writer is opened only after the user confirms. Finally closes it when one was
+        ' opened.
+        Dim fs As System.IO.StreamWriter = Nothing
         Dim FileNamePath As String = ""
         Try
             With SaveFileDialog1
@@ -214,7 +214,6 @@ Partial Public Class DayBookView
                 .Filter = "Text files (*.txt)|*.txt"
                 If .ShowDialog() = Windows.Forms.DialogResult.OK Then
                     FileNamePath = .FileName
-                    fs.Close()
                     fs = New System.IO.StreamWriter(.FileName)
                     fs.Write(TextBox1.Text)
                 End If
