@@ -81,9 +81,7 @@ Partial Public Class BalSheet
 
     Private Sub SimpleButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton3.Click
 
-        ' Opening this writer creates or truncates a file named BalSheetPrint in the current
-        ' directory, even if the dialog is then cancelled.
-        Dim File1 As New System.IO.StreamWriter("BalSheetPrint")
+        Dim File1 As System.IO.StreamWriter = Nothing
         Dim strFilePath As String = ""
         Try
             With SaveFileDialog1
@@ -93,7 +91,6 @@ Partial Public Class BalSheet
                 ' On Cancel nothing is written to the chosen path.
                 If SaveFileDialog1.ShowDialog() = DialogResult.OK Then
                     strFilePath = SaveFileDialog1.FileName
-                    File1.Close()
                     File1 = New System.IO.StreamWriter(SaveFileDialog1.FileName)
                     File1.Write(TextBox1.Text)
                 End If
