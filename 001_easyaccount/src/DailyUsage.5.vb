@@ -316,7 +316,8 @@ ErrHand:
     Private Sub SimpleButton6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton6.Click
         Dim myProcess As New System.Diagnostics.Process()
         myProcess.StartInfo.FileName = "cmd.exe"
-        ' This sends DBText.txt in the temp folder as it currently is on disk, not TextBox1's text.
+        ' The report in TextBox1 is written to DBText.txt in the temp folder, which is then printed.
+        System.IO.File.WriteAllText(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "DBText.txt"), TextBox1.Text)
         myProcess.StartInfo.Arguments = "/c print """ & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "DBText.txt") & """"
         myProcess.StartInfo.UseShellExecute = False
         myProcess.StartInfo.ErrorDialog = False
@@ -324,7 +325,7 @@ ErrHand:
         myProcess.Start()
     End Sub
     Private Sub SimpleButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton3.Click
-        Dim filewrt As New StreamWriter("DayBookPrint")
+        Dim filewrt As StreamWriter = Nothing
         Dim FileName As String = ""
         Try
             With SaveFileDialog1
@@ -333,7 +334,6 @@ ErrHand:
                 .Filter = "Text files (*.txt)|*.txt"
                 If .ShowDialog() = Windows.Forms.DialogResult.OK Then
                     FileName = .FileName
-                    filewrt.Close()
                     filewrt = New StreamWriter(.FileName)
                     filewrt.Write(TextBox1.Text)
                 End If
