@@ -803,6 +803,7 @@ Public Class StockLedger
 
     Private Sub SimpleButton6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton6.Click
         Dim p As New System.Diagnostics.Process
+        System.IO.File.WriteAllText(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "DBText.txt"), TextBox1.Text)
         p.StartInfo.FileName = "cmd.exe"
         p.StartInfo.Arguments = "/c print """ & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "DBText.txt") & """"
         p.StartInfo.UseShellExecute = False
