@@ -210,6 +210,16 @@ Public Class MasterTests
                    Session.Press(Frm.CheckEdit1, Keys.Enter)
                    Frm.SimpleButton1.PerformClick()
                    Assert.Equal("Sundry Debtors", Session.Scalar("SELECT subgroup FROM grpmast WHERE groupname = 'North Debtors' AND compid = @p0", GeneralSetting.MyCompanyID))
+                   ' A reserved group of the other head, picked in the tree and saved again, stays one row.
+                   Dim Node = Frm.TreeView1.Nodes(0)
+                   For Each Part In {"Profit & Loss Account", "Profit & Loss Expense Account", "Indirect Expenses", "Agent Commission"}
+                       Node = Node.Nodes.Cast(Of TreeNode)().First(Function(N) N.Text = Part)
+                   Next
+                   Frm.TreeView1.SelectedNode = Node
+                   Assert.Equal("Profit & Loss Expense Account", Frm.ComboBoxEdit1.Text)
+                   Session.Press(Frm.CheckEdit1, Keys.Enter)
+                   Frm.SimpleButton1.PerformClick()
+                   Assert.Equal(1, CInt(Session.Scalar("SELECT COUNT(*) FROM grpmast WHERE groupname = 'Agent Commission' AND compid = @p0", GeneralSetting.MyCompanyID)))
                End Sub)
     End Sub
 
