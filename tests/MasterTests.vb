@@ -358,7 +358,7 @@ Public Class MasterTests
 
     ''' <summary>
     ''' Ledger master: a new ledger under Sundry Debtors with its opening (a negative one refused), then
-    ''' recalled by name and its opening changed, then recalled and deleted (the dialog opened again from
+    ''' recalled by name and its opening changed, then recalled and deleted, refused first under an edited name (the dialog opened again from
     ''' Main each time: after a save the rebuilt form's name list shows empty rows under Mono).
     ''' </summary>
     <Fact>
@@ -401,6 +401,10 @@ Public Class MasterTests
                    Assert.Equal(300D, CDec(Stored("SELECT opbalance")))
                    OnDialog(Of LedgerMast)(Sub() Session.Forms.Main.jouToolStripMenuItem.PerformClick(),
                                            Sub(Frm)
+                                               Recall(Frm)
+                                               Frm.TextEdit30.Text = "Master Debtors"
+                                               Frm.ToolStripButton2.PerformClick()
+                                               Assert.Contains("This Entry cannot be Deleted..!!", Ui.Shown)
                                                Recall(Frm)
                                                Frm.ToolStripButton2.PerformClick()
                                                Assert.Contains("Successfully Deleted..!!", Ui.Shown)
