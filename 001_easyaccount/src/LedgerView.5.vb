@@ -252,7 +252,7 @@ Partial Public Class LedgerView
                         While MDataRdr1.Read
                             With DataGridView1
                                 .Rows.Add()
-                                .Item("monthcol", i).Value = Format(CDate("01/" & MDataRdr("mdate") & "/" & MDataRdr("ydate")), "MMMM")
+                                .Item("monthcol", i).Value = Format(New Date(CInt(MDataRdr("ydate")), CInt(MDataRdr("mdate")), 1), "MMMM")
                                 .Item("mcreditcol", i).Value = FormatNumber((MDataRdr1("crtot")), 2)
 
                                 .Item("mdebitcol", i).Value = FormatNumber((MDataRdr1("drtot")), 2)
@@ -261,10 +261,10 @@ Partial Public Class LedgerView
                                 ' debit cells are set, because FindBalanceMView is handed this
                                 ' row's index.
                                 .Item("mbalancecol", i).Value = FormatNumber(FindBalanceMView(i), 2)
-                                .Item("fromdatecol", i).Value = Format(CDate("01/" & MDataRdr("mdate") & "/" & MDataRdr("ydate")), CSDateFormat)
+                                .Item("fromdatecol", i).Value = Format(New Date(CInt(MDataRdr("ydate")), CInt(MDataRdr("mdate")), 1), CSDateFormat)
                                 ' The last day comes from DaysInMonth. For example, month 2 of a
                                 ' leap year gives 29, so the row runs from the 1st to the 29th.
-                                .Item("todatecol", i).Value = Format(CDate(DateTime.DaysInMonth(Year(CDate("01/" & MDataRdr("mdate") & "/" & MDataRdr("ydate"))), Month(CDate("01/" & MDataRdr("mdate") & "/" & MDataRdr("ydate")))) & "/" & MDataRdr("mdate") & "/" & MDataRdr("ydate")), CSDateFormat)
+                                .Item("todatecol", i).Value = Format(New Date(CInt(MDataRdr("ydate")), CInt(MDataRdr("mdate")), DateTime.DaysInMonth(CInt(MDataRdr("ydate")), CInt(MDataRdr("mdate")))), CSDateFormat)
                                 i = i + 1
                             End With
                         End While
