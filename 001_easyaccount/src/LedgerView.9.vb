@@ -348,8 +348,8 @@ Partial Public Class LedgerView
             If LedMastQueryDataGridView.RowCount > 0 Then
                 With LedMastQueryDataGridView
                     ' LedgerID is set before the calls below because they take it as input.
-                    TextEdit1.Text = .Item("qledgername", .CurrentRow.Index).Value
                     LedgerID = .Item("qledgerid", .CurrentRow.Index).Value
+                    TextEdit1.Text = .Item("qledgername", .CurrentRow.Index).Value
                 End With
                 LedMastQueryDataGridView.Visible = False
                 IsCashGroup = CurBalance.IsCashGrp(LedgerID)
