@@ -319,6 +319,7 @@ Public Class MasterTests
         Ui.Run(Sub()
                    Open(Function(M) M.LedgerMonthlyBreakUpToolStripMenuItem, Sub() Session.Scalar("INSERT INTO salesbillmain (salesbillrefno, salesdate, customername, creditcash, billamount, compid, year) VALUES (1, '05/15/2026', 'Monthly Customer', 'Credit Bill', 1200, @p0, @p1)", GeneralSetting.MyCompanyID, CompSetModule.CurAcYear))
                    Dim Frm = Session.Forms.LedgerMonthlyBrkUp
+                   Session.Press(Frm.DataGridView1, Keys.Enter)
                    Frm.RadioGroup2.SelectedIndex = 0
                    Frm.SimpleButton1.PerformClick()
                    Assert.Equal("1,200.00", Frm.DataGridView1.Item("AmountCol", Picks.RowOf(Frm.DataGridView1, "MonthCol", "May")).Value)
