@@ -1139,6 +1139,9 @@ SB:     MsgBox(Err.Number & Err.Description)
         Dim worker As System.ComponentModel.BackgroundWorker = CType(sender, System.ComponentModel.BackgroundWorker)
         ' e.Argument converts implicitly to the Byte parameter.
         LoadExcelChart(e.Argument, worker, e)
+        ' Releases the chart's Excel objects once LoadExcelChart has returned, so the hidden Excel ends.
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
     End Sub
 
     ''' <summary>
