@@ -86,10 +86,22 @@ Public Class ReportTests
     <Fact>
     Public Sub ProfitAndLossShowsTheSalesAmongTheIncomes()
         Ui.Run(Sub()
-                   MasterTests.Open(Function(M) M.ProfitLossAccountToolStripMenuItem, Sub() Sale("Profit", 603))
+                   MasterTests.Open(Function(M) M.ProfitLossAccountToolStripMenuItem, Sub()
+                                                                                         Sale("Profit", 603)
+                                                                                         VoucherTests.Post("Journal", 609, New Date(2026, 4, 21), Picks.GroupLedger("Tailoring Profit", "Job Work Expense"), VoucherTests.Ledger("Profit Worker", "Sundry Creditors"), 120)
+                                                                                         VoucherTests.Post("Journal", 610, New Date(2026, 4, 21), VoucherTests.Ledger("Profit Client", "Sundry Debtors"), Picks.GroupLedger("Upkeep Profit", "Service Income"), 120)
+                                                                                     End Sub)
                    Assert.Same(Session.Forms.PLAc.ToolStrip1, Session.Forms.PLAc.DateEdit1.Parent)
                    Session.Forms.PLAc.ToolStripButton2.PerformClick()
                    Assert.True(Has(Session.Forms.PLAc.DGVIncome, "InAccountCol", "By Profit Sales"))
+                   ' A named group's row holds the total of the ledgers listed under it, on either side.
+                   For Each Side In {New With {.Grid = Session.Forms.PLAc.DGVExpense, .Col = "Ex", .Group = "Job Work Expense"}, New With {.Grid = Session.Forms.PLAc.DGVIncome, .Col = "In", .Group = "Service Income"}}
+                       Dim Rows = Side.Grid.Rows.Cast(Of DataGridViewRow).ToList()
+                       Dim At = Rows.FindIndex(Function(R) Trim(CStr(R.Cells(Side.Col & "AccountCol").Value)) = Side.Group)
+                       Dim Ledgers = Rows.Skip(At + 1).TakeWhile(Function(R) CStr(R.Cells(Side.Col & "GrpTypeCol").Value) = "Ledger").Sum(Function(R) CDec(R.Cells(Side.Col & "AmountCol").Value))
+                       Assert.True(Ledgers >= 120D)
+                       Assert.Equal(Ledgers, CDec(Rows(At).Cells(Side.Col & "AmountCol").Value))
+                   Next
                End Sub)
     End Sub
 
