@@ -458,8 +458,8 @@ Public Class PriceList
     '' NEW RATE - KEY DOWN
     Private Sub TextEdit4_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit4.KeyDown
         If e.KeyCode = 13 Or e.KeyCode = Keys.Tab Then
-            ' A negative price is reset to 0.00 and the cursor stays in this editor.
-            If Val(TextEdit4.Text) < 0 Then
+            ' A negative or non-numeric price is reset to 0.00 and the cursor stays in this editor.
+            If Val(TextEdit4.Text) < 0 OrElse Not IsNumeric(TextEdit4.Text) Then
                 TextEdit4.Text = "0.00"
                 Exit Sub
             Else
@@ -1107,8 +1107,8 @@ L0:
     '' MRP - EDIT
     Private Sub TextEdit5_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit5.KeyDown
         If e.KeyCode = 13 Or e.KeyCode = Keys.Tab Then
-            ' Same rule as the price editor: a negative MRP becomes 0.00 and the cursor stays.
-            If Val(TextEdit5.Text) < 0 Then
+            ' Same rule as the price editor: a negative or non-numeric MRP becomes 0.00 and the cursor stays.
+            If Val(TextEdit5.Text) < 0 OrElse Not IsNumeric(TextEdit5.Text) Then
                 TextEdit5.Text = "0.00"
                 Exit Sub
             Else
