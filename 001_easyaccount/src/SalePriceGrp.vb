@@ -207,9 +207,9 @@ Public Class SalePriceGrp
 
     Private Sub TextEdit1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit1.KeyDown
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
-            ' A negative entry is reset to "0.00" and the cursor stays on the row. Validating
-            ' below also refuses to let focus leave on a negative value.
-            If Val(TextEdit1.Text) < 0.0 Then
+            ' A negative or non-numeric entry is reset to "0.00" and the cursor stays on the row.
+            ' Validating below also refuses to let focus leave on a negative value.
+            If Val(TextEdit1.Text) < 0.0 OrElse Not IsNumeric(TextEdit1.Text) Then
                 TextEdit1.Text = "0.00"
             Else
                 TextEdit1.Text = FormatNumber(TextEdit1.Text, 2)
