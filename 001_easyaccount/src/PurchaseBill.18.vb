@@ -230,8 +230,8 @@ Partial Public Class PurchaseBill
     Private Sub TextEdit15_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit15.KeyDown
         If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab) Then
             If AgentLedgerID > 0 Then
-                ' A negative percentage is reset to 0.00, and focus stays for re-entry.
-                If Val(TextEdit15.Text) < 0 Then
+                ' A negative or non-numeric percentage is reset to 0.00, and focus stays for re-entry.
+                If Val(TextEdit15.Text) < 0 OrElse Not IsNumeric(TextEdit15.Text) Then
                     TextEdit15.Text = "0.00"
                     TextEdit15.Focus()
                 Else
