@@ -254,7 +254,7 @@ ErrorHandler:
     End Sub
     Private Sub TextEdit22_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit22.KeyDown
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
-            If Val(TextEdit22.Text) < 0 Then
+            If Val(TextEdit22.Text) < 0 OrElse Not IsNumeric(TextEdit22.Text) Then
                 ToolStripStatusLabel1.Text = "Please Type " & DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value & " PRICE..!!"
                 Timer1.Enabled = True
                 MsgBox("Please Type " & DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value & " PRICE..!!", MsgBoxStyle.Information, "PRICE..?!")
