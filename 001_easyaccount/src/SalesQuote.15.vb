@@ -111,9 +111,9 @@ Partial Public Class SalesQuote
         ' ComboBoxEdit18.
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             If AgentLedgerID > 0 Then
-                ' Only a negative percentage is rejected. Zero passes and is formatted like any
+                ' A negative or non-numeric percentage is rejected. Zero passes and is formatted like any
                 ' other value.
-                If Val(TextEdit15.Text) < 0 Then
+                If Val(TextEdit15.Text) < 0 OrElse Not IsNumeric(TextEdit15.Text) Then
                     ToolStripStatusLabel1.Text = "Please Type AGENT COMMISSION PERCENTAGE..!!"
                     Timer1.Enabled = True
                     XtraMessageBox.Show("Please Type AGENT COMMISSION PERCENTAGE..!!", "AGENT COMMISSION..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -200,7 +200,7 @@ Partial Public Class SalesQuote
     End Sub
 
     ''' <summary>
-    ''' Runs the same check as the Enter key, so leaving the field by mouse cannot keep a negative
+    ''' Runs the Enter key's negative check, so leaving the field by mouse cannot keep a negative
     ''' percentage either.
     ''' </summary>
     Private Sub TextEdit15_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TextEdit15.Validating
