@@ -285,7 +285,7 @@ Partial Public Class PLAc
                                 .Rows.Add()
                                 .Item("inaccountcol", IGrpRowIndex).Value = " " & dr1("GroupName")
                                 .Item("inaccountcol", IGrpRowIndex).Style.ForeColor = Color.BlueViolet
-                                .Item("inamountcol", IGrpRowIndex).Value = Format(GetGroupAmount("Profit & Loss Expense Account", dr("subgroup"), dr1("groupname"), False), CSGenDecNos)
+                                .Item("inamountcol", IGrpRowIndex).Value = Format(GetGroupAmount("Profit & Loss Income Account", dr("subgroup"), dr1("groupname"), False), CSGenDecNos)
                                 .Item("inledgeridcol", IGrpRowIndex).Value = dr1("groupid")
                                 .Item("ingrptypecol", IGrpRowIndex).Value = "Group"
                                 My.Application.DoEvents()
@@ -372,7 +372,7 @@ Partial Public Class PLAc
                                 .Rows.Add()
                                 .Item("inaccountcol", IGrpRowIndex).Value = " " & dr1("GroupName")
                                 .Item("inaccountcol", IGrpRowIndex).Style.ForeColor = Color.BlueViolet
-                                .Item("inamountcol", IGrpRowIndex).Value = Format(GetGroupAmount("Profit & Loss Expense Account", dr("subgroup"), dr1("groupname"), False), CSGenDecNos)
+                                .Item("inamountcol", IGrpRowIndex).Value = Format(GetGroupAmount("Profit & Loss Income Account", dr("subgroup"), dr1("groupname"), False), CSGenDecNos)
                                 .Item("inledgeridcol", IGrpRowIndex).Value = dr1("groupid")
                                 .Item("ingrptypecol", IGrpRowIndex).Value = "Group"
                                 My.Application.DoEvents()
