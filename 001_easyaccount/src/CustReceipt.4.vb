@@ -291,14 +291,7 @@ ErrHandler:
         ' falls back to the first ledger by name, except that an existing receipt keeps its ledger.
         Dim savedLedgerID = BankCashLedgerID
         FindCashBankLedgers()
-        If ReceiptID > 0 Then
-            For i As Integer = 0 To ComboBoxEdit8.Properties.Items.Count - 1
-                If CType(ComboBoxEdit8.Properties.Items.Item(i), LedList).ItemData() = savedLedgerID Then
-                    ComboBoxEdit8.SelectedIndex = i
-                    Exit For
-                End If
-            Next
-        End If
+        If ReceiptID > 0 Then SelectLedger(ComboBoxEdit8, savedLedgerID)
         ComboBoxEdit8.ShowPopup()
     End Sub
 

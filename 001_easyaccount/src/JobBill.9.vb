@@ -299,14 +299,7 @@ Err1:
     ''' </summary>
     Private Sub ComboBoxEdit8_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit8.GotFocus
         LoadLedgers()
-        If JobBillID > 0 Then
-            For idx As Integer = 0 To ComboBoxEdit8.Properties.Items.Count - 1
-                If CType(ComboBoxEdit8.Properties.Items(idx), LedList).ItemData() = WagesLedgerID Then
-                    ComboBoxEdit8.SelectedIndex = idx
-                    Exit For
-                End If
-            Next
-        End If
+        If JobBillID > 0 Then SelectLedger(ComboBoxEdit8, WagesLedgerID)
         ComboBoxEdit8.ShowPopup()
     End Sub
 

@@ -4,6 +4,19 @@ Imports System.Configuration
 
 Module LedgerModule
     ''' <summary>
+    ''' Selects the entry of a ledger list whose ItemData is LedgerID, as a saved entry's ledger is
+    ''' shown again after its list is reloaded. The selection stays as it is when the list does
+    ''' not hold that ledger.
+    ''' </summary>
+    Public Sub SelectLedger(ByVal Box As DevExpress.XtraEditors.ComboBoxEdit, ByVal LedgerID As Integer)
+        For i As Integer = 0 To Box.Properties.Items.Count - 1
+            If CType(Box.Properties.Items(i), LedList).ItemData() = LedgerID Then
+                Box.SelectedIndex = i
+                Exit For
+            End If
+        Next
+    End Sub
+    ''' <summary>
     ''' True when the current company has at least one active ledger whose SubGroup is Sales
     ''' Account. Only HasRows is used, so the selected columns and ORDER BY do not change the
     ''' result.

@@ -189,14 +189,7 @@ Partial Public Class PurPayment
         ' time, except that an existing payment keeps its ledger.
         Dim savedLedgerID = BankCashLedgerID
         FindCashBankLedgers()
-        If PaymentID > 0 Then
-            For i As Integer = 0 To ComboBoxEdit8.Properties.Items.Count - 1
-                If CType(ComboBoxEdit8.Properties.Items.Item(i), LedList).ItemData() = savedLedgerID Then
-                    ComboBoxEdit8.SelectedIndex = i
-                    Exit For
-                End If
-            Next
-        End If
+        If PaymentID > 0 Then SelectLedger(ComboBoxEdit8, savedLedgerID)
         ComboBoxEdit8.ShowPopup()
     End Sub
 

@@ -323,14 +323,7 @@ ErrorHandler:
         ' ComboBoxEdit11. For a saved bill its own ledger is selected, so SelectedIndexChanged
         ' keeps WagesLedgerID.
         LoadLedgers()
-        If SubBillID > 0 Then
-            For idx As Integer = 0 To ComboBoxEdit8.Properties.Items.Count - 1
-                If CType(ComboBoxEdit8.Properties.Items(idx), LedList).ItemData() = WagesLedgerID Then
-                    ComboBoxEdit8.SelectedIndex = idx
-                    Exit For
-                End If
-            Next
-        End If
+        If SubBillID > 0 Then SelectLedger(ComboBoxEdit8, WagesLedgerID)
         ComboBoxEdit8.ShowPopup()
     End Sub
     Private Function LoadLedgers()
