@@ -144,12 +144,10 @@ Partial Public Class JobBill
     ''' </summary>
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         components.Dispose()
-        Dim oldControls(Controls.Count - 1) As Control
-        Controls.CopyTo(oldControls, 0)
+        Do While Controls.Count > 0
+            Controls(0).Dispose()
+        Loop
         Controls.Clear()
-        For Each oldControl As Control In oldControls
-            oldControl.Dispose()
-        Next
         InitializeComponent()
         LoadSettings()
     End Sub

@@ -402,14 +402,10 @@ Partial Public Class LedgerView
 
         components.Dispose()
 
-        Dim OldControls(Controls.Count - 1) As System.Windows.Forms.Control
-        Controls.CopyTo(OldControls, 0)
-
+        Do While Controls.Count > 0
+            Controls(0).Dispose()
+        Loop
         Controls.Clear()
-
-        For Each OldControl As System.Windows.Forms.Control In OldControls
-            OldControl.Dispose()
-        Next
 
         InitializeComponent()
 

@@ -26,12 +26,10 @@ Public Class MastCST
         ' Rebuilding the form from InitializeComponent creates a new dataset and table adapter, so
         ' every setting made after construction is lost and must be applied again below.
         components.Dispose()
-        Dim OldControls(Controls.Count - 1) As Control
-        Controls.CopyTo(OldControls, 0)
+        Do While Controls.Count > 0
+            Controls(0).Dispose()
+        Loop
         Controls.Clear()
-        For Each OldControl As Control In OldControls
-            OldControl.Dispose()
-        Next
         InitializeComponent()
         ' The fresh adapter only has its designer connection string, so the configured one is set
         ' again before the focus below triggers a fill.

@@ -220,9 +220,9 @@ Partial Public Class PLAc
         ' The form is rebuilt from the designer layout, which discards every control and value
         ' shown before.
         components.Dispose()
-        While Controls.Count > 0
+        Do While Controls.Count > 0
             Controls(0).Dispose()
-        End While
+        Loop
         Controls.Clear()
         InitializeComponent()
         ' Clearing Flag means closing will not offer posting until the account is worked out
