@@ -345,7 +345,7 @@ Public Class PayrollTests
                                     End Sub)
                    Dim F = Session.Forms.LeaveAppL
                    For Each Round In {"Modify", "Delete"}
-                       GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F.ComboBoxEdit5, {EventArgs.Empty})
+                       CompanyUserTests.ClickOn(F.ComboBoxEdit5)
                        Pick(F.ComboBoxEdit5, "900")
                        If Round = "Delete" Then F.ToolStripButton2.PerformClick() : Exit For
                        F.DataGridView1.CurrentCell = F.DataGridView1.Item("assigncol", 3)
