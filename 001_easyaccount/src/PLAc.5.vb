@@ -143,7 +143,7 @@ Partial Public Class PLAc
                 Next
             End With
         ElseIf GroupControl3.Left = 472 Then
-            str &= "|" & Replicate(" ", (38 - "INCOME".Length) / 2) & Chr(27) & "E" & "INCOME" & Chr(27) & "F" & Replicate(" ", (38 - "INCOME".Length) / 2) & "|" & Replicate(" ", (38 - "EXPENDITURE".Length) / 2) & Chr(27) & "E" & "EXPENDITURE" & Chr(27) & "F" & Replicate(" ", (38 - "EXPENDITURE".Length) / 2) & "|" & vbCrLf
+            str &= "|" & Replicate(" ", (38 - "INCOME".Length) / 2) & Chr(27) & "E" & "INCOME" & Chr(27) & "F" & Replicate(" ", (38 - "INCOME".Length) / 2) & "|" & Replicate(" ", (38 - "EXPENDITURE".Length) / 2) & Chr(27) & "E" & "EXPENDITURE" & Chr(27) & "F" & Replicate(" ", (38 - "EXPENDITURE".Length) / 2) & " |" & vbCrLf
             str &= Replicate("=", 81) + vbCrLf
             With DGVIncome
                 For yCount = 0 To .RowCount - 1
