@@ -137,14 +137,14 @@ Partial Public Class PLAc
         ElseIf GroupControl3.Left = 472 Then
             ' GroupControl3.Left = 472 puts income on the left and expenditure on the right.
             prntText = prntText & "||" & CurBalance.Replicate(" ", (49 - "INCOME".Length) / 2) & Chr(27) & "EINCOME" & Chr(27) & "F" & CurBalance.Replicate(" ", (48 - "INCOME".Length) / 2) & "||" & CurBalance.Replicate(" ", (48 - "EXPENDITURE".Length) / 2) & Chr(27) & "EEXPENDITURE" & Chr(27) & "F" & CurBalance.Replicate(" ", (48 - "EXPENDITURE".Length) / 2) & "||" & vbCrLf
-            prntText = prntText & CurBalance.Replicate("=", 102 + 2) & vbCrLf
+            prntText = prntText & CurBalance.Replicate("=", 102) & vbCrLf
             With DGVIncome
                 ' The expense grid is read at the same row index. It must have at least as many
                 ' rows as the income grid.
                 For j = 0 To .RowCount - 1
 
                     If j = .RowCount - 1 Then
-                        prntText = prntText & CurBalance.Replicate("=", 102 + 2) & vbCrLf
+                        prntText = prntText & CurBalance.Replicate("=", 102) & vbCrLf
                     End If
                     If Trim(.Item(0, j).Value) <> "" Then
 
@@ -175,7 +175,7 @@ Partial Public Class PLAc
                         End If
                     End If
                     If Trim(DGVExpense.Item(0, j).Value) <> "" Then
-                        If DGVExpense.Item("InGrpTypecol", j).Value = "SubGroup" Then
+                        If DGVExpense.Item("ExGrpTypecol", j).Value = "SubGroup" Then
                             prntText = prntText & Chr(27) & "E" & Microsoft.VisualBasic.Left(Trim(DGVExpense.Item(0, j).Value), 30) & Chr(27) & "F"
                         Else
                             prntText = prntText + Microsoft.VisualBasic.Left(Trim(DGVExpense.Item(0, j).Value), 30)
@@ -196,7 +196,7 @@ Partial Public Class PLAc
                     Else
                         If Trim(DGVExpense.Item(1, j).Value) <> "" Then
 
-                            prntText = prntText & CurBalance.Replicate(" ", 17 - Trim(DGVExpense.Item(1, j).Value).ToString.Length) & Chr(4) & DGVExpense.Item(1, j).Value & Chr(5) & seperator
+                            prntText = prntText & CurBalance.Replicate(" ", 17 - Trim(DGVExpense.Item(1, j).Value).ToString.Length) & Chr(4) & DGVExpense.Item(1, j).Value & Chr(5) & "||"
                         Else
                             prntText = prntText + CurBalance.Replicate(" ", 17) + "||"
                         End If
@@ -208,11 +208,11 @@ Partial Public Class PLAc
 
                         If j > 2 Then
                             If Trim(.Item("ingroupidcol", j + 1).Value) = "2" Then
-                                prntText = prntText + "||" & CurBalance.Replicate(" ", 30) & seperator & CurBalance.Replicate("-", 17) & "||" & CurBalance.Replicate(" ", 30) & CurBalance.Replicate("-", 17) + "||" + vbCrLf
+                                prntText = prntText + "||" & CurBalance.Replicate(" ", 30) & seperator & CurBalance.Replicate("-", 17) & "||" & CurBalance.Replicate(" ", 30) & seperator & CurBalance.Replicate("-", 17) + "||" + vbCrLf
                             Else
                                 If Trim(.Item("ingroupidcol", j).Value) = "2" Then
 
-                                    prntText = prntText + "||" & CurBalance.Replicate(" ", 30) & seperator & CurBalance.Replicate("-", 17) & "||" & CurBalance.Replicate(" ", 30) & CurBalance.Replicate("-", 17) + "||" + vbCrLf
+                                    prntText = prntText + "||" & CurBalance.Replicate(" ", 30) & seperator & CurBalance.Replicate("-", 17) & "||" & CurBalance.Replicate(" ", 30) & seperator & CurBalance.Replicate("-", 17) + "||" + vbCrLf
 
                                 End If
 
