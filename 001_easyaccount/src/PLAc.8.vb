@@ -99,7 +99,7 @@ Partial Public Class PLAc
         ElseIf GroupControl3.Left = 472 Then
             ' Same layout as the branch above, with income on the left and expenditure on the
             ' right.
-            STR += "||" & CurBalance.Replicate(" ", (66 - "INCOME".Length) / 2) & "INCOME" & CurBalance.Replicate(" ", (65 - "INCOME".Length) / 2) & "||" & CurBalance.Replicate(" ", (66 - "EXPENDITURE".Length) / 2) & "EXPENDITURE" & CurBalance.Replicate(" ", (66 - "EXPENDITURE".Length) / 2) & "||" & vbCrLf
+            STR += "||" & CurBalance.Replicate(" ", (66 - "INCOME".Length) / 2) & "INCOME" & CurBalance.Replicate(" ", (65 - "INCOME".Length) / 2) & "||" & CurBalance.Replicate(" ", (66 - "EXPENDITURE".Length) / 2) & "EXPENDITURE" & CurBalance.Replicate(" ", (65 - "EXPENDITURE".Length) / 2) & "||" & vbCrLf
             STR += CurBalance.Replicate("=", 138) & vbCrLf
             With DGVIncome
                 For I As Integer = 0 To .RowCount - 1
