@@ -8,7 +8,7 @@ Partial Public Class PurPayment
             ' Only columns 3 and 4 get an overlay editor.
             If e.RowIndex >= 0 AndAlso (e.ColumnIndex < 3 Or e.ColumnIndex > 4) Then Exit Sub
             If e.ColumnIndex = 3 Then
-                Me.DateEdit7.DateTime = Me.DataGridView4.Item(e.ColumnIndex, e.RowIndex).Value
+                Me.DateEdit7.DateTime = DateTime.ParseExact(CStr(Me.DataGridView4.Item(e.ColumnIndex, e.RowIndex).Value), "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture)
                 ' The cell rectangle is relative to the grid, so adding the grid's Left and Top
                 ' places the editor over the cell in the parent's coordinates. For example, a cell
                 ' at X 120 in a grid at Left 10 puts the editor at X 130.
