@@ -37,6 +37,7 @@ ErrPart:
         ' SqlTran is still Nothing if the failure came before BeginTransaction, so there is
         ' nothing to roll back.
         If SqlTran IsNot Nothing Then SqlTran.Rollback()
+        If SelectConnection IsNot Nothing Then SelectConnection.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
     ''' <summary>
