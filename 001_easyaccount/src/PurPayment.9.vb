@@ -146,16 +146,16 @@ Partial Public Class PurPayment
             Else
                 If LedMastQueryDataGridView.RowCount > 0 Then
                     With LedMastQueryDataGridView
+                        Dim mLedgerID As Object = .Item("LedgerIDCol2", .CurrentRow.Index).Value
                         TextEdit24.Text = Trim(.Item("LedgerNameCol2", .CurrentRow.Index).Value)
                         DataGridView2.Item(1, DataGridView2.CurrentRow.Index).Value = TextEdit24.Text
                         ' The duplicate check runs for every row being edited, row 0 included.
                         If DataGridView2.CurrentRow.Index >= 0 Then
                             Dim j As Integer
                             For j = 0 To DataGridView2.RowCount - 1
-                                ' Only even-indexed rows of DataGridView2 are compared, and the
-                                ' row being edited is skipped. A ledger counts as a duplicate only
+                                ' Every row of DataGridView2 is compared except the row being
+                                ' edited. A ledger counts as a duplicate only
                                 ' when it matches the name in one of those rows.
-                                If j Mod 2 = 0 Then
                                     If DataGridView2.CurrentRow.Index <> DataGridView2.Item(1, j).RowIndex Then
                                         If DataGridView2.Item(1, j).Value = DataGridView2.Item(1, DataGridView2.CurrentRow.Index).Value Then
                                             ToolStripStatusLabel1.Text = "Already Selected this LEDGER NAME..! Not able to Select Same Again..!!"
@@ -168,13 +168,12 @@ Partial Public Class PurPayment
                                             Exit Sub
                                         End If
                                     End If
-                                End If
                             Next j
                         End If
 
                         ' The ledger ID is stored only after the duplicate check passes. A
                         ' rejected pick clears the name and returns before this point.
-                        DataGridView2.Item("LedgerIDCol1", DataGridView2.CurrentRow.Index).Value = .Item("LedgerIDCol2", .CurrentRow.Index).Value
+                        DataGridView2.Item("LedgerIDCol1", DataGridView2.CurrentRow.Index).Value = mLedgerID
 
                         Dim MyConnectionString As String
                         Dim queryString As String
@@ -190,7 +189,7 @@ Partial Public Class PurPayment
 
                             Dim myCommand As SqlCommand = New SqlCommand(queryString, MyConnection)
                             myCommand.Parameters.AddWithValue("@Year", CurAcYear)
-                            myCommand.Parameters.AddWithValue("@LedgerID", .Item("LedgerIDCol2", .CurrentRow.Index).Value)
+                            myCommand.Parameters.AddWithValue("@LedgerID", mLedgerID)
                             myCommand.Parameters.AddWithValue("@LedgerName", Trim(TextEdit24.Text))
                             myCommand.Parameters.AddWithValue("@CompID", GeneralSetting.MyCompanyID)
                             Dim myDataReader As SqlDataReader = myCommand.ExecuteReader()
@@ -315,12 +314,12 @@ Partial Public Class PurPayment
     Private Sub LedMastQueryDataGridView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles LedMastQueryDataGridView.KeyDown
         If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab) AndAlso LedMastQueryDataGridView.CurrentRow IsNot Nothing Then
             With LedMastQueryDataGridView
+                Dim mLedgerID As Object = .Item("LedgerIDCol2", .CurrentRow.Index).Value
                 TextEdit24.Text = Trim(.Item("LedgerNameCol2", .CurrentRow.Index).Value)
                 DataGridView2.Item(1, DataGridView2.CurrentRow.Index).Value = TextEdit24.Text
                 If DataGridView2.CurrentRow.Index >= 0 Then
                     Dim j As Integer
                     For j = 0 To DataGridView2.RowCount - 1
-                        If j Mod 2 = 0 Then
                             If DataGridView2.CurrentRow.Index <> DataGridView2.Item(1, j).RowIndex Then
                                 If DataGridView2.Item(1, j).Value = DataGridView2.Item(1, DataGridView2.CurrentRow.Index).Value Then
                                     ToolStripStatusLabel1.Text = "Already Selected this LEDGER NAME..! Not able to Select Same Again..!!"
@@ -333,11 +332,10 @@ Partial Public Class PurPayment
                                     Exit Sub
                                 End If
                             End If
-                        End If
                     Next j
                 End If
 
-                DataGridView2.Item("LedgerIDCol1", DataGridView2.CurrentRow.Index).Value = .Item("LedgerIDCol2", .CurrentRow.Index).Value
+                DataGridView2.Item("LedgerIDCol1", DataGridView2.CurrentRow.Index).Value = mLedgerID
 
                 Dim MyConnectionString As String
                 Dim queryString As String
@@ -353,7 +351,7 @@ Partial Public Class PurPayment
 
                     Dim myCommand As SqlCommand = New SqlCommand(queryString, MyConnection)
                     myCommand.Parameters.AddWithValue("@Year", CurAcYear)
-                    myCommand.Parameters.AddWithValue("@LedgerID", .Item("LedgerIDCol2", .CurrentRow.Index).Value)
+                    myCommand.Parameters.AddWithValue("@LedgerID", mLedgerID)
                     myCommand.Parameters.AddWithValue("@LedgerName", Trim(TextEdit24.Text))
                     myCommand.Parameters.AddWithValue("@CompID", GeneralSetting.MyCompanyID)
                     Dim myDataReader As SqlDataReader = myCommand.ExecuteReader()
