@@ -61,8 +61,8 @@ Partial Public Class PurchaseBill
                 For I As Integer = 0 To CheckedComboBoxEdit1.Properties.Items.Count - 1
                     If CheckedComboBoxEdit1.Properties.Items(I).CheckState = CheckState.Checked Then
                         Dim data As LedList = CheckedComboBoxEdit1.Properties.Items(I).Value
-                        ReDim Preserve s(I)
-                        s(I) = data.ItemData
+                        ReDim Preserve s(s.Length)
+                        s(s.Length - 1) = data.ItemData
                     End If
                 Next
                 ' Tag holds the checked ItemData values joined with commas. For example, if the
@@ -90,8 +90,8 @@ Partial Public Class PurchaseBill
                 For I As Integer = 0 To CheckedComboBoxEdit2.Properties.Items.Count - 1
                     If CheckedComboBoxEdit2.Properties.Items(I).CheckState = CheckState.Checked Then
                         Dim data As LedList = CheckedComboBoxEdit2.Properties.Items(I).Value
-                        ReDim Preserve s(I)
-                        s(I) = data.ItemData
+                        ReDim Preserve s(s.Length)
+                        s(s.Length - 1) = data.ItemData
                     End If
                 Next
                 ' Tag holds the checked challan ItemData values joined with commas, in the same
