@@ -10,7 +10,7 @@ Partial Public Class PurchaseBill
     Private Sub DGVPOItems_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DGVPOItems.KeyDown
         If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab) Then
             If (ItemMasterGridIDX = 1) Then  'select by item code
-                TextEdit18.Text = Me.DGVPOItems("ItemCodeCol2", DGVPOItems.CurrentRow.Index).Value
+                If DGVPOItems.RowCount > 0 Then TextEdit18.Text = Me.DGVPOItems("ItemCodeCol2", DGVPOItems.CurrentRow.Index).Value
                 DataGridView1.CurrentCell = DataGridView1.Item("ItemNameCol", DataGridView1.CurrentRow.Index)
                 Timer1.Enabled = False
                 ToolStripStatusLabel1.Visible = False
@@ -22,14 +22,14 @@ Partial Public Class PurchaseBill
                     DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = Me.DGVPOItems("ItemnameCol2", DGVPOItems.CurrentRow.Index).Value
 
                     'duplicate avoiding
-                    If DataGridView1.CurrentRow.Index > 0 Then
-                        ' Only runs when the current row is not the first row. It then compares
-                        ' against every other row, above and below, matching on the first two grid
-                        ' columns by position. Reordering those columns changes what counts as a
+                    If DataGridView1.CurrentRow.Index >= 0 Then
+                        ' Runs for every row, the first included. It compares
+                        ' against every other row, above and below, matching on the code and name
+                        ' columns (1 and 2) by position. Reordering those columns changes what counts as a
                         ' duplicate.
                         For i = 0 To DataGridView1.RowCount - 1
                             If DataGridView1.CurrentRow.Index <> DataGridView1.Item(1, i).RowIndex Then
-                                If (DataGridView1.Item(0, i).Value = DataGridView1.Item(0, DataGridView1.CurrentRow.Index).Value) AndAlso (DataGridView1.Item(1, i).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value) Then
+                                If (DataGridView1.Item(1, i).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value) AndAlso (DataGridView1.Item(2, i).Value = DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value) Then
                                     ToolStripStatusLabel1.Text = "Already Selected this ITEM NAME..! Not able to Select Same Again..!!"
                                     Timer1.Enabled = True
                                     ErrorProvider1.SetError(TextEdit19, "Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
@@ -37,7 +37,7 @@ Partial Public Class PurchaseBill
                                     ' On a duplicate, the handler exits before item id, PO id,
                                     ' stock and price are copied. The line is left with a blank
                                     ' name, and focus goes back to TextEdit19.
-                                    DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value = ""
+                                    DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value = ""
                                     TextEdit19.Text = ""
                                     TextEdit19.Focus()
                                     Exit Sub
@@ -256,7 +256,7 @@ Partial Public Class PurchaseBill
             If AgentLedgerID > 0 Then
                 ' With an agent chosen, the amount must be above zero. A zero or negative entry is
                 ' refilled from the percentage, and focus stays here.
-                If TextEdit10.Text <= 0 Then 'amount
+                If Val(TextEdit10.Text) <= 0 Then 'amount
                     ToolStripStatusLabel1.Text = "Please Type AGENT COMMISSION AMOUNT..!!"
                     Timer1.Enabled = True
                     DevExpress.XtraEditors.XtraMessageBox.Show("Please Type AGENT COMMISSION AMOUNT..!!", "AGENT COMMISSION AMOUNT..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -279,7 +279,7 @@ Partial Public Class PurchaseBill
         If AgentLedgerID > 0 Then
             ' Cancelling keeps focus here until a positive amount is entered, however focus tries
             ' to leave.
-            If TextEdit10.Text <= 0 Then 'amount
+            If Val(TextEdit10.Text) <= 0 Then 'amount
                 e.Cancel = True
                 TextEdit10.Focus()
             End If
