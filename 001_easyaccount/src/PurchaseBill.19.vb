@@ -7,7 +7,7 @@ Partial Public Class PurchaseBill
         With DataGridView2
             ' Moves the current add/less row down one place. It is removed and then put back in,
             ' because a row cannot sit in the grid twice.
-            If .CurrentRow.Index >= 0 And .RowCount > 1 Then
+            If .CurrentRow IsNot Nothing AndAlso .CurrentRow.Index >= 0 AndAlso .CurrentRow.Index < .RowCount - 1 AndAlso .RowCount > 1 Then
                 Dim i As Integer = DataGridView2.CurrentCell.RowIndex
                 Dim dr As DataGridViewRow = DataGridView2.CurrentRow
                 DataGridView2.Rows.Remove(dr)
@@ -20,7 +20,7 @@ Partial Public Class PurchaseBill
     Private Sub SimpleButton9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton9.Click
         With DataGridView2
             ' Index >= 1 keeps the first row from moving up, since there is no row above it.
-            If .CurrentRow.Index >= 1 And .RowCount > 1 Then
+            If .CurrentRow IsNot Nothing AndAlso .CurrentRow.Index >= 1 AndAlso .RowCount > 1 Then
                 Dim i As Integer = DataGridView2.CurrentCell.RowIndex
                 Dim dr As DataGridViewRow = DataGridView2.CurrentRow
                 DataGridView2.Rows.Remove(dr)
@@ -53,8 +53,8 @@ Partial Public Class PurchaseBill
 #Region "first key down events"
     Private Sub TextEdit14_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit14.KeyDown
         If e.KeyCode = Keys.Enter Then
-            ' Zero or a negative amount is reset to "0.00" and focus stays here.
-            If CDec(TextEdit14.Text) <= 0 Then
+            ' An empty, non-numeric, zero or negative amount is reset to "0.00" and focus stays here.
+            If Not IsNumeric(TextEdit14.Text) OrElse CDec(TextEdit14.Text) <= 0 Then
                 TextEdit14.Text = "0.00"
                 ToolStripStatusLabel1.Text = "Please Type PURCHASE BILL AMOUNT..!!"
                 Timer1.Enabled = True
