@@ -74,24 +74,24 @@ Partial Public Class PurchaseBill
                         DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
 
                         'CHECK SAME ITEM IS SELECTED IN 2ND COLUMN
-                        If DataGridView1.CurrentRow.Index > 0 Then
-                            ' Reached only when the current row is not the first one. Cells are
-                            ' read by position 0 and 1, not by column name, so reordering the
+                        If DataGridView1.CurrentRow.Index >= 0 Then
+                            ' Reached for every current row, the first one included. Cells are
+                            ' read by position 1 and 2, not by column name, so reordering the
                             ' grid's columns changes what counts as a duplicate.
                             For h As Integer = 0 To DataGridView1.RowCount - 1
                                 ' RowIndex of Item(1, h) is h, so this only skips the current row
                                 ' itself.
                                 If DataGridView1.CurrentRow.Index <> DataGridView1.Item(1, h).RowIndex Then
-                                    If DataGridView1.Item(0, h).Value = DataGridView1.Item(0, DataGridView1.CurrentRow.Index).Value Then
-                                        If DataGridView1.Item(1, h).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value Then
+                                    If DataGridView1.Item(1, h).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value Then
+                                        If DataGridView1.Item(2, h).Value = DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value Then
                                             ToolStripStatusLabel1.Text = "Already Selected this ITEM NAME..! Not able to Select Same Again..!!"
                                             Timer1.Enabled = True
                                             ErrorProvider1.SetError(TextEdit19, "Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
                                             MessageBox.Show("Already Selected this ITEM NAME..! Not able to Select Same Again..!!", "WRONG  SELECTION..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                                            ' Only the position-1 cell and the text box are
+                                            ' Only the position-2 cell and the text box are
                                             ' cleared here. The other cells written above keep
                                             ' their values.
-                                            DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value = ""
+                                            DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value = ""
                                             TextEdit19.Text = ""
                                             TextEdit19.Focus()
                                             Exit Sub
@@ -291,16 +291,16 @@ Partial Public Class PurchaseBill
                         DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = DGVPOItems.Item("ItemnameCol2", DGVPOItems.CurrentRow.Index).Value
 
                         'CHECK SAME ITEM IS SELECTED IN 2ND COLUMN
-                        If DataGridView1.CurrentRow.Index > 0 Then
+                        If DataGridView1.CurrentRow.Index >= 0 Then
                             For h As Integer = 0 To DataGridView1.RowCount - 1
                                 If DataGridView1.CurrentRow.Index <> DataGridView1.Item(1, h).RowIndex Then
-                                    If DataGridView1.Item(0, h).Value = DataGridView1.Item(0, DataGridView1.CurrentRow.Index).Value Then
-                                        If DataGridView1.Item(1, h).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value Then
+                                    If DataGridView1.Item(1, h).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value Then
+                                        If DataGridView1.Item(2, h).Value = DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value Then
                                             ToolStripStatusLabel1.Text = "Already Selected this ITEM NAME..! Not able to Select Same Again..!!"
                                             Timer1.Enabled = True
                                             ErrorProvider1.SetError(TextEdit19, "Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
                                             MessageBox.Show("Already Selected this ITEM NAME..! Not able to Select Same Again..!!", "WRONG  SELECTION..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                                            DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value = ""
+                                            DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value = ""
                                             TextEdit19.Text = ""
                                             TextEdit19.Focus()
                                             Exit Sub
