@@ -216,20 +216,20 @@ Partial Public Class PurchaseBill
                 DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster.Item("ItemCodeCol1", DGVItemMaster.CurrentRow.Index).Value
                 DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
                 '************************************** checking repeat item name and code in rows starts
-                If DataGridView1.CurrentRow.Index > 0 Then
+                If DataGridView1.CurrentRow.Index >= 0 Then
                     For intI As Integer = 0 To DataGridView1.RowCount - 1
                         ' Comparing each row's index with the current row's index leaves the
                         ' current row out of the check, so a row never matches itself.
                         If Not DataGridView1.CurrentRow.Index = DataGridView1.Item(1, intI).RowIndex Then
-                            ' A line counts as a duplicate only when both column 0 and column 1
+                            ' A line counts as a duplicate only when both column 1 and column 2
                             ' match another row. The same name under a different code is accepted.
-                            If DataGridView1.Item(0, intI).Value = DataGridView1.Item(0, DataGridView1.CurrentRow.Index).Value Then
-                                If DataGridView1.Item(1, intI).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value Then
+                            If DataGridView1.Item(1, intI).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value Then
+                                If DataGridView1.Item(2, intI).Value = DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value Then
                                     ToolStripStatusLabel1.Text = "Already Selected this ITEM NAME..! Not able to Select Same Again..!!"
                                     Timer1.Enabled = True
                                     ErrorProvider1.SetError(TextEdit19, "Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
                                     MessageBox.Show("Already Selected this ITEM NAME..! Not able to Select Same Again..!!", "WRONG  SELECTION..?!", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
-                                    DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value = ""
+                                    DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value = ""
                                     TextEdit19.Text = ""
                                     TextEdit19.Focus()
                                     Exit Sub
