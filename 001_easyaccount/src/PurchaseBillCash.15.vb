@@ -53,9 +53,9 @@ Partial Public Class PurchaseBillCash
                 ' free quantity or price depending on CSInvUseDealerOpt. Any other unit type
                 ' leaves the current cell where it is.
                 If GodownMastDataGridView.RowCount > 0 Then
-                    ComboBoxEdit21.Text = GodownMastDataGridView.Item("godownnamecol", GodownMastDataGridView.CurrentRow.Index).Value
                     .Item("godidcol", .CurrentRow.Index).Value = GodownMastDataGridView.Item("godownidcol", GodownMastDataGridView.CurrentRow.Index).Value
                     .Item("godnamecol", .CurrentRow.Index).Value = GodownMastDataGridView.Item("godownnamecol", GodownMastDataGridView.CurrentRow.Index).Value
+                    ComboBoxEdit21.Text = .Item("godnamecol", .CurrentRow.Index).Value
                     If .Item("unittypecol", .CurrentRow.Index).Value = "Multiple" Then
                         .CurrentCell = .Item("qtyunitcol", .CurrentRow.Index)
                     ElseIf .Item("unittypecol", .CurrentRow.Index).Value = "Single" Then
@@ -77,7 +77,7 @@ Partial Public Class PurchaseBillCash
 
     Private Sub SimpleButton10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton10.Click
         With DataGridView2
-            If .CurrentRow.Index >= 0 And .RowCount > 1 Then
+            If .CurrentRow.Index >= 0 And .CurrentRow.Index < .RowCount - 1 And .RowCount > 1 Then
                 Dim i As Integer
                 Dim row As DataGridViewRow
                 ' The index is read before Remove, because after Remove the current row is a
