@@ -128,7 +128,7 @@ la:
             Dim cmd As New SqlCommand("SELECT isTds, TDSID, tdsdedcoltype FROM LedgerMast WHERE ledgerid=@ledgerid", con)
             cmd.Parameters.AddWithValue("@ledgerid", LedgerID)
 
-            Dim reader1 As SqlDataReader = cmd.ExecuteReader(CommandBehavior.CloseConnection)
+            Dim reader1 As SqlDataReader = cmd.ExecuteReader()
             With reader1
                 ' With no matching ledger row, PartyTDSID and TDSLedgerType keep their previous
                 ' values. The next query then searches with those values.
@@ -138,6 +138,7 @@ la:
                     TDSLedgerType = reader1!tdsdedcoltype
                 End If
             End With
+            reader1.Close()
 
             ' Looks up the deduction ledger by the party's TDS id and deduction type. Only the
             ' first matching row is read.
@@ -146,7 +147,7 @@ la:
             ' A Nothing deduction type is sent as an empty string.
             cmd1.Parameters.AddWithValue("@dtname", If(TDSLedgerType, ""))
 
-            Dim reader As SqlDataReader = cmd1.ExecuteReader(CommandBehavior.CloseConnection)
+            Dim reader As SqlDataReader = cmd1.ExecuteReader()
             With reader
                 If .HasRows Then
                     .Read()
@@ -160,6 +161,7 @@ la:
                     XtraMessageBox.Show("Please Create TDS LEDGER FOR " + TDSLedgerType + "..!!", "TAX LEDGER NOT FOUND..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
             End With
+            reader.Close()
             '' get pre amounts
             Dim cmd3 As New SqlCommand("SELECT SUM(billamount) as BAMt, SUM(TDSAmt) as PTDSAmt FROM PurBillMain WHERE purbillid<>@purbillid and compid=@compid" _
                                        & " and ledgerid=@ledgerid and year=@year", con)
