@@ -17,17 +17,16 @@ Partial Public Class PurchaseBillCash
                 'chkitem code is exist or not?
                 DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster.Item("ItemCodeCol1", DGVItemMaster.CurrentRow.Index).Value
                 DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
-                ' The duplicate check is skipped when the current row is the first grid row.
-                If DataGridView1.CurrentRow.Index > 0 Then
+                ' The duplicate check runs only when the grid holds more than one row.
+                If DataGridView1.RowCount > 1 Then
                     Dim i As Integer
                     For i = 0 To DataGridView1.RowCount - 1
                         ' The current row is skipped by comparing its index with the row index of
                         ' cell (1, i), which is i.
                         If DataGridView1.CurrentRow.Index <> DataGridView1.Item(1, i).RowIndex Then
-                            ' Duplicates are found by column position 0 and 1, not by column name.
-                            ' Reordering the grid's columns changes what counts as the same item.
-                            If DataGridView1.Item(0, i).Value = DataGridView1.Item(0, DataGridView1.CurrentRow.Index).Value Then
-                                If DataGridView1.Item(1, i).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value Then
+                            ' Lines match when both the item code and the item name agree.
+                            If DataGridView1.Item("itemcodecol", i).Value = DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value Then
+                                If DataGridView1.Item("itemnamecol", i).Value = DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value Then
                                     ToolStripStatusLabel1.Text = "Already Selected this ITEM NAME..! Not able to Select Same Again..!!"
                                     Timer1.Enabled = True
                                     ErrorProvider1.SetError(TextEdit19, "Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
