@@ -22,12 +22,12 @@ Partial Public Class PurchaseDC
                 TextEdit19.Text = DGVPOItems.Item("ItemnameCol2", DGVPOItems.CurrentRow.Index).Value
                 DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = DGVPOItems.Item("ItemCodeCol2", DGVPOItems.CurrentRow.Index).Value
                 DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = DGVPOItems.Item("ItemnameCol2", DGVPOItems.CurrentRow.Index).Value
-                If DataGridView1.CurrentRow.Index > 0 Then
+                If DataGridView1.CurrentRow.Index >= 0 Then
                     Dim i As Integer
                     For i = 0 To DataGridView1.RowCount - 1
                         If DataGridView1.CurrentRow.Index <> DataGridView1.Item(1, i).RowIndex Then
-                            If DataGridView1(0, i).Value = DataGridView1(0, DataGridView1.CurrentRow.Index).Value Then
-                                If DataGridView1(1, i).Value = DataGridView1(1, DataGridView1.CurrentRow.Index).Value Then
+                            If DataGridView1("itemcodecol", i).Value = DataGridView1("itemcodecol", DataGridView1.CurrentRow.Index).Value Then
+                                If DataGridView1("itemnamecol", i).Value = DataGridView1("itemnamecol", DataGridView1.CurrentRow.Index).Value Then
                                     ToolStripStatusLabel1.Text = "Already Selected this ITEM NAME..! Not able to Select Same Again..!!"
                                     Timer1.Enabled = True
                                     ErrorProvider1.SetError(TextEdit19, "Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
@@ -269,8 +269,8 @@ ErrorHandler:
                             .Rows.Add()
                             .Item("olditemidcol", .CurrentRow.Index + 1).Value = 0
                             .Item("slnocol", .CurrentRow.Index).Value = .CurrentRow.Index + 1
-                            .Item("godidcol", .CurrentRow.Index).Value = 0
-                            .Item("godnamecol", .CurrentRow.Index).Value = ""
+                            .Item("godidcol", .CurrentRow.Index + 1).Value = 0
+                            .Item("godnamecol", .CurrentRow.Index + 1).Value = ""
                         End If
                         .CurrentCell = .Item("itemcodecol", .CurrentRow.Index + 1)
                     End If
