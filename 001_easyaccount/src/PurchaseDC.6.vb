@@ -198,17 +198,15 @@ Partial Public Class PurchaseDC
                 Me.DataGridView1.Item("itemcodecol", Me.DataGridView1.CurrentRow.Index).Value = Me.DGVItemMaster.Item("ItemCodeCol1", Me.DGVItemMaster.CurrentRow.Index).Value
                 Me.DataGridView1.Item("itemnamecol", Me.DataGridView1.CurrentRow.Index).Value = Me.DGVItemMaster.Item("ItemnameCol1", Me.DGVItemMaster.CurrentRow.Index).Value
 
-                ' The duplicate scan runs only when the current row is not the first one.
-                If Me.DataGridView1.CurrentRow.Index > 0 Then
+                ' The duplicate scan runs for every row, the first one included.
+                If Me.DataGridView1.CurrentRow.Index >= 0 Then
                     For i As Integer = 0 To Me.DataGridView1.RowCount - 1
-                        ' Columns 0 and 1 are read by position here, while the rest of this method
-                        ' reads columns by name, so reordering the grid's columns changes what
-                        ' counts as a duplicate. A line is a duplicate only when both columns
+                        ' A line is a duplicate only when both its item code and item name
                         ' match another row. Comparing against Item(1, i).RowIndex, which equals
                         ' i, skips the current row.
                         If Me.DataGridView1.CurrentRow.Index <> DataGridView1.Item(1, i).RowIndex Then
-                            If Me.DataGridView1.Item(0, i).Value = Me.DataGridView1.Item(0, Me.DataGridView1.CurrentRow.Index).Value Then
-                                If Me.DataGridView1.Item(1, i).Value = Me.DataGridView1.Item(1, Me.DataGridView1.CurrentRow.Index).Value Then
+                            If Me.DataGridView1.Item("itemcodecol", i).Value = Me.DataGridView1.Item("itemcodecol", Me.DataGridView1.CurrentRow.Index).Value Then
+                                If Me.DataGridView1.Item("itemnamecol", i).Value = Me.DataGridView1.Item("itemnamecol", Me.DataGridView1.CurrentRow.Index).Value Then
                                     ToolStripStatusLabel1.Text = "Already Selected this ITEM NAME..! Not able to Select Same Again..!!"
                                     Timer1.Enabled = True
                                     ErrorProvider1.SetError(TextEdit19, "Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
