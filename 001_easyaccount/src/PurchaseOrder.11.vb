@@ -47,6 +47,8 @@ Partial Public Class PurchaseOrder
             ' A new order needs the RSave right. An edit needs RModify, which is checked below.
             If HaveRight(Me.Name, "RSave") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                TRAN.Rollback()
+                cn.Dispose()
                 Exit Sub
             End If
 
@@ -55,9 +57,9 @@ Partial Public Class PurchaseOrder
                        & "VALUES(@purorderno, @orderdate, @suppliername, @street, @area, @place, @pincode, @ledgerid, @supplierid, @kindattn, @subject, @refer, @subtotal, @roff, @purorderamount, @tcprice, @tctax, @tcfreight, @tcdelivery, @tcpayterms, @tcremarks, @tcdestination, @year, @compid, 'False', 'False', 'False', @currency, @orderby);"
             cmANY.Parameters.Clear()
             cmANY.Parameters.AddWithValue("@purorderno", TextEdit1.Text)
-            ' The date is sent as text with the month first, so the column gets its value through
-            ' SQL Server's string-to-date conversion, not as a DateTime parameter.
-            cmANY.Parameters.AddWithValue("@orderdate", Format(DateEdit1.DateTime, "MM/dd/yyyy"))
+            ' The date is sent as a DateTime parameter holding only the date part, so no
+            ' string-to-date conversion on the server is involved.
+            cmANY.Parameters.AddWithValue("@orderdate", DateEdit1.DateTime.Date)
             cmANY.Parameters.AddWithValue("@suppliername", Trim(TextEdit2.Text))
             cmANY.Parameters.AddWithValue("@street", Trim(TextEdit3.Text))
             cmANY.Parameters.AddWithValue("@area", Trim(TextEdit4.Text))
@@ -175,12 +177,12 @@ Partial Public Class PurchaseOrder
             End If
 
 
-            MsgBox("Saved Successfully..!!")
-
         Else
 
             If HaveRight(Me.Name, "RModify") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                TRAN.Rollback()
+                cn.Dispose()
                 Exit Sub
             End If
 
@@ -191,7 +193,7 @@ Partial Public Class PurchaseOrder
             cmANY.Parameters.Clear()
             cmANY.Parameters.AddWithValue("@orderby", Trim(TextEdit26.Text))
             cmANY.Parameters.AddWithValue("@currency", ComboBoxEdit7.Text)
-            cmANY.Parameters.AddWithValue("@orderdate", Format(DateEdit1.DateTime, "MM/dd/yyyy"))
+            cmANY.Parameters.AddWithValue("@orderdate", DateEdit1.DateTime.Date)
             cmANY.Parameters.AddWithValue("@suppliername", Trim(TextEdit2.Text))
             cmANY.Parameters.AddWithValue("@street", Trim(TextEdit3.Text))
             cmANY.Parameters.AddWithValue("@area", Trim(TextEdit4.Text))
@@ -222,8 +224,8 @@ Partial Public Class PurchaseOrder
             ' Editing rebuilds the lines instead of updating them. Every detail row stored for
             ' this order, number, company and year is deleted, then the grid is inserted again.
             ' Because this runs inside TRAN, an error during the re-insert rolls the delete back
-            ' and the old lines come back. The delete also filters on the current SupplierID.
-            cmANY.CommandText = "DELETE from purorderdetail WHERE purordid=@purordid and purorderno=@purorderno and supplierid=@supplierid and compid=@compid and year=@year"
+            ' and the old lines come back. The delete does not filter on the supplier.
+            cmANY.CommandText = "DELETE from purorderdetail WHERE purordid=@purordid and purorderno=@purorderno and compid=@compid and year=@year"
             cmANY.Parameters.Clear()
             cmANY.Parameters.AddWithValue("@purordid", PurchaseOrderID)
             cmANY.Parameters.AddWithValue("@purorderno", TextEdit1.Text)
@@ -315,13 +317,12 @@ Partial Public Class PurchaseOrder
 
             End If
 
-            MsgBox("Saved Successfully..!!")
-
         End If
 
         ' The commit comes after both paths have finished all their inserts. The connection is
         ' closed before ToolStripButton1's click runs.
         TRAN.Commit()
+        MsgBox("Saved Successfully..!!")
         TRAN = Nothing
         cmANY = Nothing
         cn.Close()
@@ -333,6 +334,7 @@ Partial Public Class PurchaseOrder
 ' then there is nothing to roll back. It is also set to Nothing after Commit, so an error after
 ' that point does not try to roll back committed work.
 ERR1:   If Not TRAN Is Nothing Then TRAN.Rollback()
+        If Not cn Is Nothing Then cn.Dispose()
         ' The error number and text are shown after the rollback, and the form keeps the values
         ' that were entered.
         MsgBox(Err.Number & " - " & Err.Description)
