@@ -53,9 +53,10 @@ Partial Public Class PurchaseOrder
             If PartyMastQueryDataGridView.RowCount > 0 Then
                 With PartyMastQueryDataGridView
                     ' Assigning TextEdit2.Text raises TextChanged, which re-runs the fill with the
-                    ' chosen name before the lines below read CurrentRow. Keep the name assignment
-                    ' first, or the later fields are read from a different fill.
-                    TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
+                    ' chosen name and moves CurrentRow. Keep the name assignment last, or the
+                    ' later fields are read from a different fill.
+                    TextEdit3.Text = "" : TextEdit4.Text = "" : TextEdit5.Text = "" : TextEdit6.Text = ""
+                    SupplierID = 0 : LedgerID = 0 : PriceGrp = "" : SupDisPer = 0 : DisType = "LESS"
                     TextEdit3.Text = .Item("streetcol", .CurrentRow.Index).Value
                     TextEdit4.Text = .Item("areacol", .CurrentRow.Index).Value
                     TextEdit5.Text = .Item("placecol", .CurrentRow.Index).Value
@@ -65,6 +66,7 @@ Partial Public Class PurchaseOrder
                     PriceGrp = .Item("pricegroupcol", .CurrentRow.Index).Value
                     SupDisPer = .Item("discountcol", .CurrentRow.Index).Value
                     DisType = .Item("distypecol", .CurrentRow.Index).Value
+                    TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
                     TextEdit7.Focus()
                     ' The list is hidden after focus leaves for TextEdit7, and the status warning
                     ' is turned off once a supplier is taken.
@@ -86,7 +88,7 @@ Partial Public Class PurchaseOrder
 ErrorHandler:
         ' Error 13 is the VB type mismatch, raised here when a list cell holds a value the target
         ' cannot take, such as DBNull into a String or Decimal. Resume Next skips only that
-        ' assignment, so the field keeps its earlier value and the rest still run.
+        ' assignment, so the field stays cleared and the rest still run.
         If Err.Number = 13 Then Resume Next
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
@@ -144,9 +146,10 @@ ErrorHandler:
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             With PartyMastQueryDataGridView
                 ' Same selection steps as the Enter/Tab branch of TextEdit2_KeyDown; keep the two
-                ' in step. Setting the name first re-runs the fill before the other columns are
-                ' read.
-                TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
+                ' in step. The name is set last, since setting it re-runs the fill and moves the
+                ' current row.
+                TextEdit3.Text = "" : TextEdit4.Text = "" : TextEdit5.Text = "" : TextEdit6.Text = ""
+                SupplierID = 0 : LedgerID = 0 : PriceGrp = "" : SupDisPer = 0 : DisType = "LESS"
                 TextEdit3.Text = .Item("streetcol", .CurrentRow.Index).Value
                 TextEdit4.Text = .Item("areacol", .CurrentRow.Index).Value
                 TextEdit5.Text = .Item("placecol", .CurrentRow.Index).Value
@@ -156,6 +159,7 @@ ErrorHandler:
                 PriceGrp = .Item("pricegroupcol", .CurrentRow.Index).Value
                 SupDisPer = .Item("discountcol", .CurrentRow.Index).Value
                 DisType = .Item("distypecol", .CurrentRow.Index).Value
+                TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
                 TextEdit7.Focus()
                 PartyMastQueryDataGridView.Visible = False
                 Timer1.Enabled = False
@@ -165,7 +169,7 @@ ErrorHandler:
         Exit Sub
 ErrorHandler:
         ' Error 13 (type mismatch, e.g. DBNull) skips just the failing assignment, which leaves
-        ' that field holding its previous value. Any other error, including no current row, ends
+        ' that field cleared. Any other error, including no current row, ends
         ' the selection after a message.
         If Err.Number = 13 Then Resume Next
         MsgBox(Err.Number & " - " & Err.Description)
