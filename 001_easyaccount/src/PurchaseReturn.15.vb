@@ -250,13 +250,13 @@ Partial Public Class PurchaseReturn
             Else
                 If DGVPurBillMain.RowCount > 0 Then
                     With DGVBills
-                        TextEdit10.Text = DGVPurBillMain.Item("billnocol2", DGVPurBillMain.CurrentRow.Index).Value
                         .Item("billnocol1", .CurrentRow.Index).Value = DGVPurBillMain.Item("billnocol2", DGVPurBillMain.CurrentRow.Index).Value
                         ' The date and amount are stored in the grid as formatted strings, not as
                         ' the raw values from the lookup.
                         .Item("Billdatecol1", .CurrentRow.Index).Value = Format(DGVPurBillMain.Item("Billdatecol2", DGVPurBillMain.CurrentRow.Index).Value, CSDateFormat)
                         .Item("Billamtcol1", .CurrentRow.Index).Value = Format(DGVPurBillMain.Item("Billamtcol2", DGVPurBillMain.CurrentRow.Index).Value, CSGenDecNos)
                         .Item("billidcol1", .CurrentRow.Index).Value = DGVPurBillMain.Item("billidcol2", DGVPurBillMain.CurrentRow.Index).Value
+                        TextEdit10.Text = .Item("billnocol1", .CurrentRow.Index).Value
                         ' Setting the current cell to the return amount column fires CellEnter,
                         ' which shows the amount editor over that cell.
                         .CurrentCell = .Item("returnamtcol1", .CurrentRow.Index)
@@ -326,6 +326,11 @@ Partial Public Class PurchaseReturn
         If e.KeyCode = 13 Or e.KeyCode = 9 Then
             ' An empty entry becomes a zero amount, so CDec below does not fail on a blank string.
             If Trim(TextEdit11.Text) = "" Then TextEdit11.Text = "0.00"
+            If Not IsNumeric(TextEdit11.Text) Then
+                XtraMessageBox.Show("Please Enter a Valid AMOUNT..!!", "AMOUNT..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                TextEdit11.Focus()
+                Exit Sub
+            End If
 
             With DGVBills
                 ' The bill amount cell holds text formatted with CSGenDecNos, and CDec parses it
@@ -360,11 +365,11 @@ Partial Public Class PurchaseReturn
                 With DGVBills
                     ' This copies the same fields as the Enter/Tab path in TextEdit10_KeyDown.
                     ' Keep the two in step.
-                    TextEdit10.Text = DGVPurBillMain.Item("billnocol2", DGVPurBillMain.CurrentRow.Index).Value
                     .Item("billnocol1", .CurrentRow.Index).Value = DGVPurBillMain.Item("billnocol2", DGVPurBillMain.CurrentRow.Index).Value
                     .Item("Billdatecol1", .CurrentRow.Index).Value = Format(DGVPurBillMain.Item("Billdatecol2", DGVPurBillMain.CurrentRow.Index).Value, CSDateFormat)
                     .Item("Billamtcol1", .CurrentRow.Index).Value = Format(DGVPurBillMain.Item("Billamtcol2", DGVPurBillMain.CurrentRow.Index).Value, CSGenDecNos)
                     .Item("billidcol1", .CurrentRow.Index).Value = DGVPurBillMain.Item("billidcol2", DGVPurBillMain.CurrentRow.Index).Value
+                    TextEdit10.Text = .Item("billnocol1", .CurrentRow.Index).Value
                     .CurrentCell = .Item("returnamtcol1", .CurrentRow.Index)
                     Timer1.Enabled = False
                     ToolStripStatusLabel1.Visible = False
@@ -423,6 +428,7 @@ Partial Public Class PurchaseReturn
 myerror:
         ' Rollback undoes only the updates sent through this command's transaction.
         If sqlTran IsNot Nothing Then sqlTran.Rollback()
+        If connection IsNot Nothing Then connection.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
