@@ -27,21 +27,21 @@ Partial Public Class PurchaseReturn
                     TextEdit19.Text = DGVPurBillDetail.Item("ItemnameCol2", DGVPurBillDetail.CurrentRow.Index).Value
                     Me.DataGridView1.Item("itemcodecol", Me.DataGridView1.CurrentRow.Index).Value = DGVPurBillDetail.Item("ItemCodeCol2", DGVPurBillDetail.CurrentRow.Index).Value
                     Me.DataGridView1.Item("itemnamecol", Me.DataGridView1.CurrentRow.Index).Value = DGVPurBillDetail.Item("ItemnameCol2", DGVPurBillDetail.CurrentRow.Index).Value
-                    ' The duplicate check is skipped when the current row is row 0. It compares
-                    ' columns 0 and 1 by position, not by name.
-                    If Me.DataGridView1.CurrentRow.Index > 0 Then
+                    ' The duplicate check runs for every row, row 0 included. It compares
+                    ' columns 1 and 2 by position, not by name.
+                    If Me.DataGridView1.CurrentRow.Index >= 0 Then
                         For i As Integer = 0 To Me.DataGridView1.RowCount - 1
-                            ' A duplicate is any other row whose columns 0 and 1 both equal the
+                            ' A duplicate is any other row whose columns 1 and 2 both equal the
                             ' current row's.
-                            If Me.DataGridView1.CurrentRow.Index <> Me.DataGridView1.Item(1, i).RowIndex AndAlso DataGridView1.Item(0, i).Value = Me.DataGridView1.Item(0, Me.DataGridView1.CurrentRow.Index).Value AndAlso DataGridView1.Item(1, i).Value = Me.DataGridView1.Item(1, Me.DataGridView1.CurrentRow.Index).Value Then
+                            If Me.DataGridView1.CurrentRow.Index <> Me.DataGridView1.Item(1, i).RowIndex AndAlso DataGridView1.Item(1, i).Value = Me.DataGridView1.Item(1, Me.DataGridView1.CurrentRow.Index).Value AndAlso DataGridView1.Item(2, i).Value = Me.DataGridView1.Item(2, Me.DataGridView1.CurrentRow.Index).Value Then
                                 Me.ToolStripStatusLabel1.Text = "Already Selected this ITEM NAME..! Not able to Select Same Again..!!"
                                 Me.Timer1.Enabled = True
                                 Me.ErrorProvider1.SetError(Me.TextEdit19, "Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
                                 MessageBox.Show("Already Selected this ITEM NAME..! Not able to Select Same Again..!!", "WRONG  SELECTION..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                                ' Only column 1 is cleared on a duplicate. Code and name were
-                                ' already written above, but item id and price are copied only
-                                ' after this check passes.
+                                ' Code and name are cleared on a duplicate. Item id and price
+                                ' are copied only after this check passes.
                                 Me.DataGridView1.Item(1, Me.DataGridView1.CurrentRow.Index).Value = ""
+                                Me.DataGridView1.Item(2, Me.DataGridView1.CurrentRow.Index).Value = ""
                                 TextEdit19.Text = ""
                                 TextEdit19.Focus()
                                 Exit Sub
@@ -113,6 +113,8 @@ Partial Public Class PurchaseReturn
                                     ' wins, else purchaserate. With no group, the supplier's
                                     ' pricetype in partymast chooses purchaserate, salesrate or
                                     ' mrp. A supplier with no row falls back to purchaserate.
+                                    ' The bill line's price and price unit are put back after
+                                    ' this block, so the return keeps the rate of the bill.
                                     If PriceGrp <> "" Then
                                         Dim sqlcmstr As String = "SELECT price FROM purpricegroup WHERE groupname=@groupname and itemid=@itemid and itemcode=@itemcode and itemname=@itemname and  CompID =@compid"
                                         Dim sqlcmdtemp As New SqlCommand(sqlcmstr, cn)
@@ -164,6 +166,8 @@ Partial Public Class PurchaseReturn
                                     Else
                                         Me.DataGridView1.Item("discol", Me.DataGridView1.CurrentRow.Index).Value = rdr("disper")
                                     End If
+                                    Me.DataGridView1.Item("pricecol", Me.DataGridView1.CurrentRow.Index).Value = DGVPurBillDetail.Item("pricecol2", DGVPurBillDetail.CurrentRow.Index).Value
+                                    Me.DataGridView1.Item("priceunitcol", Me.DataGridView1.CurrentRow.Index).Value = DGVPurBillDetail.Item("priceunitcol2", DGVPurBillDetail.CurrentRow.Index).Value
 
                                 End If
 
@@ -214,6 +218,7 @@ Partial Public Class PurchaseReturn
     End Sub
 
     Private Sub ComboBoxEdit8_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit8.SelectedIndexChanged
+        If ComboBoxEdit8.SelectedIndex < 0 Then Exit Sub
         Dim ledgerselected As LedList = ComboBoxEdit8.Properties.Items.Item(ComboBoxEdit8.SelectedIndex)
         ' The purchase ledger id comes from the ItemData of the LedList chosen in the list.
         PurChaseLedgerID = ledgerselected.ItemData
@@ -294,10 +299,10 @@ l0:
                     With Me.DGVPurBillDetailDesc
                         Me.TextEdit29.Text = .Item("purdesccol", .CurrentRow.Index).Value
                         Me.DataGridView1.Item("descriptioncol", Me.DataGridView1.CurrentRow.Index).Value = Me.TextEdit29.Text
-                        If Me.DataGridView1.CurrentRow.Index > 0 Then
+                        If Me.DataGridView1.CurrentRow.Index >= 0 Then
                             For i As Integer = 0 To Me.DataGridView1.RowCount - 1
-                                ' Duplicate descriptions are found by position in column 19, and
-                                ' only when the current row is not row 0.
+                                ' Duplicate descriptions are found by position in column 19, for
+                                ' every current row, row 0 included.
                                 If Me.DataGridView1.CurrentRow.Index <> i AndAlso Me.DataGridView1.Item(19, i).Value = Me.DataGridView1.Item(19, Me.DataGridView1.CurrentRow.Index).Value Then
                                     Me.ToolStripStatusLabel1.Text = "Already Selected this DESCRIPTION..! Not able to Select Same Again..!!"
                                     Me.Timer1.Enabled = True
@@ -367,7 +372,7 @@ l0:
                     With Me.DGVPurBillDetailDesc
                         Me.TextEdit29.Text = .Item("purdesccol", .CurrentRow.Index).Value
                         Me.DataGridView1.Item("descriptioncol", Me.DataGridView1.CurrentRow.Index).Value = Me.TextEdit29.Text
-                        If Me.DataGridView1.CurrentRow.Index > 0 Then
+                        If Me.DataGridView1.CurrentRow.Index >= 0 Then
                             For i As Integer = 0 To Me.DataGridView1.RowCount - 1
                                 If Me.DataGridView1.CurrentRow.Index <> i AndAlso DataGridView1.Item(19, i).Value = Me.DataGridView1.Item(19, Me.DataGridView1.CurrentRow.Index).Value Then
                                     Me.ToolStripStatusLabel1.Text = "Already Selected this DESCRIPTION..! Not able to Select Same Again..!!"
