@@ -13,11 +13,11 @@ Partial Public Class PurchaseReturn
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             With Me.DataGridView1
                 If Me.GodownMastDataGridView.RowCount > 0 Then
-                    ' Copy the picked godown's name into the box and its id and name into the
-                    ' current item line.
-                    Me.ComboBoxEdit21.Text = Me.GodownMastDataGridView.Item("godownnamecol", Me.GodownMastDataGridView.CurrentRow.Index).Value
+                    ' Copy the picked godown's id and name into the current item line, then its
+                    ' name into the box; setting the box refills the list and moves its current row.
                     .Item("godidcol", .CurrentRow.Index).Value = Me.GodownMastDataGridView.Item("godownidcol", Me.GodownMastDataGridView.CurrentRow.Index).Value
                     .Item("godnamecol", .CurrentRow.Index).Value = Me.GodownMastDataGridView.Item("godownnamecol", Me.GodownMastDataGridView.CurrentRow.Index).Value
+                    Me.ComboBoxEdit21.Text = .Item("godnamecol", .CurrentRow.Index).Value
                     ' Unit types other than Multiple or Single leave the current cell where it is,
                     ' but the list is still hidden.
                     If .Item("unittypecol", .CurrentRow.Index).Value = "Multiple" Then
@@ -90,9 +90,9 @@ Partial Public Class PurchaseReturn
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             With Me.DataGridView1
                 If Me.GodownMastDataGridView.RowCount > 0 Then
-                    Me.ComboBoxEdit21.Text = Me.GodownMastDataGridView.Item("godownnamecol", Me.GodownMastDataGridView.CurrentRow.Index).Value
                     .Item("godidcol", .CurrentRow.Index).Value = Me.GodownMastDataGridView.Item("godownidcol", Me.GodownMastDataGridView.CurrentRow.Index).Value
                     .Item("godnamecol", .CurrentRow.Index).Value = Me.GodownMastDataGridView.Item("godownnamecol", Me.GodownMastDataGridView.CurrentRow.Index).Value
+                    Me.ComboBoxEdit21.Text = .Item("godnamecol", .CurrentRow.Index).Value
                     If .Item("unittypecol", .CurrentRow.Index).Value = "Multiple" Then
                         .CurrentCell = .Item("qtyunitcol", .CurrentRow.Index)
                     ElseIf .Item("unittypecol", .CurrentRow.Index).Value = "Single" Then
@@ -112,7 +112,7 @@ Partial Public Class PurchaseReturn
 
     Private Sub SimpleButton10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton10.Click
         With Me.DataGridView2
-            If .CurrentRow.Index >= 0 And .RowCount > 1 Then
+            If .CurrentRow IsNot Nothing AndAlso .CurrentRow.Index >= 0 AndAlso .CurrentRow.Index < .RowCount - 1 AndAlso .RowCount > 1 Then
                 ' Take the index before Remove, since removing the row changes the current row.
                 Dim sI As Int32 = Me.DataGridView2.CurrentCell.RowIndex
                 Dim rw As DataGridViewRow = Me.DataGridView2.CurrentRow
@@ -129,7 +129,7 @@ Partial Public Class PurchaseReturn
         With Me.DataGridView2
             If .RowCount = 0 Then
                 .Rows.Add()
-            Else
+            ElseIf .CurrentRow IsNot Nothing Then
                 If .CurrentRow.Index = 0 Then
                     .Rows.Insert(0, 1)
                     .CurrentCell = .Item("addlesscol", 0)
@@ -146,7 +146,7 @@ Partial Public Class PurchaseReturn
     Private Sub SimpleButton9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton9.Click
         With Me.DataGridView2
             ' The first row cannot move up, so this needs index 1 or more.
-            If .CurrentRow.Index >= 1 And .RowCount > 1 Then
+            If .CurrentRow IsNot Nothing AndAlso .CurrentRow.Index >= 1 AndAlso .RowCount > 1 Then
                 Dim sI As Int32 = Me.DataGridView2.CurrentCell.RowIndex
                 Dim rw As DataGridViewRow = Me.DataGridView2.CurrentRow
                 Me.DataGridView2.Rows.Remove(rw)
