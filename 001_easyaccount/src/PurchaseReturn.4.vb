@@ -63,9 +63,11 @@ Partial Public Class PurchaseReturn
                 Me.ToolStripStatusLabel1.Visible = False
             ElseIf DGVPartyMast.RowCount > 0 Then
                 With Me.DGVPartyMast
-                    ' Setting TextEdit2 raises TextChanged and refills PartyMastQuery before the
-                    ' remaining columns are read from CurrentRow.
-                    TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
+                    ' Setting TextEdit2 raises TextChanged and refills PartyMastQuery, so the name
+                    ' is set only after the remaining columns are read from CurrentRow.
+                    SupplierID = 0
+                    LedgerID = 0
+                    SupDisPer = 0
                     TextEdit3.Text = .Item("streetcol", .CurrentRow.Index).Value
                     TextEdit4.Text = .Item("areacol", .CurrentRow.Index).Value
                     TextEdit5.Text = .Item("placecol", .CurrentRow.Index).Value
@@ -77,6 +79,7 @@ Partial Public Class PurchaseReturn
                     PriceGrp = .Item("pricegroupcol", .CurrentRow.Index).Value
                     SupDisPer = .Item("discountcol", .CurrentRow.Index).Value
                     DisType = .Item("distypecol", .CurrentRow.Index).Value
+                    TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
 
                     If CompSetModule.ShowBalOnEntryDate Then
                         Dim LedBalLDic As Dictionary(Of Decimal, String) = CurBalance.CurLedBalance(LedgerID, Me.DateEdit1.DateTime, CompSetModule.CurAcYear)
@@ -171,7 +174,9 @@ ErrHand:
         On Error GoTo ErrHand
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             With Me.DGVPartyMast
-                TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
+                SupplierID = 0
+                LedgerID = 0
+                SupDisPer = 0
                 TextEdit3.Text = .Item("streetcol", .CurrentRow.Index).Value
                 TextEdit4.Text = .Item("areacol", .CurrentRow.Index).Value
                 TextEdit5.Text = .Item("placecol", .CurrentRow.Index).Value
@@ -181,6 +186,7 @@ ErrHand:
                 PriceGrp = .Item("pricegroupcol", .CurrentRow.Index).Value
                 SupDisPer = .Item("discountcol", .CurrentRow.Index).Value
                 DisType = .Item("distypecol", .CurrentRow.Index).Value
+                TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
 
                 ' The balance rule is the same as in TextEdit2_KeyDown: the entry date or
                 ' CSToDate, with the last dictionary pair shown.
