@@ -12,7 +12,7 @@ Partial Public Class PurchaseReturn
         ' the matches. The bill detail list takes precedence over the item master list.
         If e.KeyCode = Keys.Up Or e.KeyCode = Keys.Down Then
             If DGVBills.RowCount > 0 Then
-                If DGVBills.RowCount > 0 Then
+                If DGVPurBillDetail.RowCount > 0 Then
                     ItemMasterGridIDX = 2
                     DGVPurBillDetail.Focus()
                 Else
@@ -63,22 +63,22 @@ Partial Public Class PurchaseReturn
                         ' because the scan compares grid cells, not the picked row.
                         DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster.Item("ItemCodeCol1", DGVItemMaster.CurrentRow.Index).Value
                         DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
-                        ' The duplicate scan matches code in column 0 and name in column 1 against
-                        ' every other line. It runs only when the current line is not the first.
-                        If DataGridView1.CurrentRow.Index > 0 Then
+                        ' The duplicate scan matches code in column 1 and name in column 2 against
+                        ' every other line. It runs for every line, the first one included.
+                        If DataGridView1.CurrentRow.Index >= 0 Then
                             For RW As Integer = 0 To DataGridView1.RowCount - 1
                                 If DataGridView1.CurrentRow.Index <> DataGridView1(1, RW).RowIndex Then
-                                    If DataGridView1(0, RW).Value = DataGridView1(0, DataGridView1.CurrentRow.Index).Value Then
-                                        If DataGridView1(1, RW).Value = DataGridView1(1, DataGridView1.CurrentRow.Index).Value Then
+                                    If DataGridView1(1, RW).Value = DataGridView1(1, DataGridView1.CurrentRow.Index).Value Then
+                                        If DataGridView1(2, RW).Value = DataGridView1(2, DataGridView1.CurrentRow.Index).Value Then
                                             ToolStripStatusLabel1.Text = "Already Selected this ITEM NAME..! Not able to Select Same Again..!!"
                                             Timer1.Enabled = True
                                             ErrorProvider1.SetError(TextEdit19, "Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
                                             MessageBox.Show("Already Selected this ITEM NAME..! Not able to Select Same Again..!!", "WRONG  SELECTION..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                                            ' On a duplicate, only the name cell is blanked; the
-                                            ' code written above stays in column 0. The item id is
-                                            ' not yet written, so itemidcol keeps its earlier
-                                            ' value.
+                                            ' On a duplicate, the code and name cells are blanked.
+                                            ' The item id is not yet written, so itemidcol keeps
+                                            ' its earlier value.
                                             DataGridView1(1, DataGridView1.CurrentRow.Index).Value = ""
+                                            DataGridView1(2, DataGridView1.CurrentRow.Index).Value = ""
                                             TextEdit19.Text = ""
                                             TextEdit19.Focus()
                                             Exit Sub
@@ -250,16 +250,17 @@ Partial Public Class PurchaseReturn
                         DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = DGVPurBillDetail.Item("ItemnameCol2", DGVPurBillDetail.CurrentRow.Index).Value
                         ' Same duplicate scan as the item master branch, run after code and name
                         ' are copied in.
-                        If DataGridView1.CurrentRow.Index > 0 Then
+                        If DataGridView1.CurrentRow.Index >= 0 Then
                             For RW As Integer = 0 To DataGridView1.RowCount - 1
                                 If DataGridView1.CurrentRow.Index <> DataGridView1(1, RW).RowIndex Then
-                                    If DataGridView1(0, RW).Value = DataGridView1(0, DataGridView1.CurrentRow.Index).Value Then
-                                        If DataGridView1(1, RW).Value = DataGridView1(1, DataGridView1.CurrentRow.Index).Value Then
+                                    If DataGridView1(1, RW).Value = DataGridView1(1, DataGridView1.CurrentRow.Index).Value Then
+                                        If DataGridView1(2, RW).Value = DataGridView1(2, DataGridView1.CurrentRow.Index).Value Then
                                             ToolStripStatusLabel1.Text = "Already Selected this ITEM NAME..! Not able to Select Same Again..!!"
                                             Timer1.Enabled = True
                                             ErrorProvider1.SetError(TextEdit19, "Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
                                             MessageBox.Show("Already Selected this ITEM NAME..! Not able to Select Same Again..!!", "WRONG  SELECTION..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
                                             DataGridView1(1, DataGridView1.CurrentRow.Index).Value = ""
+                                            DataGridView1(2, DataGridView1.CurrentRow.Index).Value = ""
                                             TextEdit19.Text = ""
                                             TextEdit19.Focus()
                                             Exit Sub
@@ -269,9 +270,8 @@ Partial Public Class PurchaseReturn
                             Next
                         End If
 
-                        ' This bill price survives only when olditemidcol already equals the
-                        ' picked item id. Otherwise the price block below runs again and replaces
-                        ' it with the price group, supplier price type or master rate.
+                        ' This bill price is copied here and put back after the default block
+                        ' below, so the return keeps the rate and price unit of the bill line.
                         DataGridView1.Item("pricecol", DataGridView1.CurrentRow.Index).Value = DGVPurBillDetail.Item("pricecol2", DGVPurBillDetail.CurrentRow.Index).Value
                         DataGridView1.Item("priceunitcol", DataGridView1.CurrentRow.Index).Value = DGVPurBillDetail.Item("priceunitcol2", DGVPurBillDetail.CurrentRow.Index).Value
                         ' The item id is taken from the bill line only after the duplicate scan
@@ -317,8 +317,8 @@ Partial Public Class PurchaseReturn
                                             .Item("godidcol", .CurrentRow.Index).Value = 0
                                             .Item("godnamecol", .CurrentRow.Index).Value = ""
                                         End If
-                                        ' Same price order as the item master branch, and it
-                                        ' replaces the bill price copied above.
+                                        ' Same price order as the item master branch; the bill
+                                        ' price is put back after this block.
                                         If PriceGrp <> "" Then
                                             Dim CmdStr As String = "SELECT price FROM purpricegroup WHERE groupname=@groupname and itemid=@itemid and itemcode=@itemcode and itemname=@itemname and  CompID =@compid"
                                             Dim cmd As New SqlCommand(CmdStr, myConnection)
@@ -357,6 +357,8 @@ Partial Public Class PurchaseReturn
                                         Else
                                             .Item("discol", .CurrentRow.Index).Value = myReader("disper")
                                         End If
+                                        .Item("pricecol", .CurrentRow.Index).Value = DGVPurBillDetail.Item("pricecol2", DGVPurBillDetail.CurrentRow.Index).Value
+                                        .Item("priceunitcol", .CurrentRow.Index).Value = DGVPurBillDetail.Item("priceunitcol2", DGVPurBillDetail.CurrentRow.Index).Value
                                     End If
                                     .Item("mainunitcol", .CurrentRow.Index).Value = myReader("mainunit")
                                     .Item("innerunitcol", .CurrentRow.Index).Value = myReader("innerunit")
