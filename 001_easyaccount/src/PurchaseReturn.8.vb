@@ -27,26 +27,27 @@ Partial Public Class PurchaseReturn
 
                 'CODE FOR DON,T SELECT SAME ITEM AGAIN AND AGAIN
 
-                If DataGridView1.CurrentRow.Index > 0 Then
-                    ' The first row has no earlier rows to clash with, so the check runs only from
-                    ' the second row on. Columns 0 and 1 are compared by position, so reordering
+                If DataGridView1.CurrentRow.Index >= 0 Then
+                    ' The check runs for every row, the first included, against all other rows.
+                    ' Columns 1 and 2 are compared by position, so reordering
                     ' the grid columns changes what counts as the same item.
                     For CX As Integer = 0 To DataGridView1.RowCount - 1
 
                         ' Skips the row being edited so it is not matched against itself.
                         If Not DataGridView1.CurrentRow.Index = DataGridView1(1, CX).RowIndex Then
 
-                            If DataGridView1(0, CX).Value = DataGridView1(0, DataGridView1.CurrentRow.Index).Value Then
-                                If DataGridView1(1, CX).Value = DataGridView1(1, DataGridView1.CurrentRow.Index).Value Then
+                            If DataGridView1(1, CX).Value = DataGridView1(1, DataGridView1.CurrentRow.Index).Value Then
+                                If DataGridView1(2, CX).Value = DataGridView1(2, DataGridView1.CurrentRow.Index).Value Then
                                     ToolStripStatusLabel1.Text = "Already Selected this ITEM NAME..! Not able to Select Same Again..!!"
                                     Timer1.Enabled = True
                                     ErrorProvider1.SetError(TextEdit19, "Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
                                     MessageBox.Show("Already Selected this ITEM NAME..! Not able to Select Same Again..!!", "WRONG  SELECTION..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
                                     ' The item ID is not yet written at this point, so clearing
-                                    ' the name and leaving the sub keeps a duplicate from getting
-                                    ' an ID, price or stock.
+                                    ' the code and name and leaving the sub keeps a duplicate from
+                                    ' getting an ID, price or stock.
                                     DataGridView1(1, DataGridView1.CurrentRow.Index).Value = ""
+                                    DataGridView1(2, DataGridView1.CurrentRow.Index).Value = ""
                                     TextEdit19.Text = ""
                                     TextEdit19.Focus()
                                     Exit Sub
@@ -371,7 +372,7 @@ Partial Public Class PurchaseReturn
     Private Sub TextEdit18_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit18.KeyDown
         If e.KeyCode = Keys.Up Or e.KeyCode = Keys.Down Then
             If DGVBills.RowCount > 0 Then
-                If DGVBills.RowCount > 0 Then
+                If DGVPurBillDetail.RowCount > 0 Then
                     ItemMasterGridIDX = 1
                     DGVPurBillDetail.Focus()
                 Else
