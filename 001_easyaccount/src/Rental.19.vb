@@ -40,11 +40,11 @@ Partial Public Class Rental
             With DataGridView1
                 If GodownMastDataGridView.RowCount > 0 Then
                     ' Assigning Text raises TextChanged, which refills GodownMast filtered by this
-                    ' name before the next two lines read the lookup's current row, so keep that
+                    ' name, so the lookup's current row is read before the text is set; keep that
                     ' refill in mind when reordering these steps.
-                    ComboBoxEdit21.Text = GodownMastDataGridView.Item("godownnamecol", GodownMastDataGridView.CurrentRow.Index).Value
                     .Item("godidcol", .CurrentRow.Index).Value = GodownMastDataGridView.Item("godownidcol", GodownMastDataGridView.CurrentRow.Index).Value
                     .Item("godnamecol", .CurrentRow.Index).Value = GodownMastDataGridView.Item("godownnamecol", GodownMastDataGridView.CurrentRow.Index).Value
+                    ComboBoxEdit21.Text = .Item("godnamecol", .CurrentRow.Index).Value
 
                     ' The next cell depends on the item's unit type: "Multiple" goes to the unit
                     ' quantity and "Single" to free or price. Any other value leaves the current
@@ -139,7 +139,7 @@ Partial Public Class Rental
     Private Sub SimpleButton10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton10.Click
 
         With DataGridView2
-            If .CurrentRow.Index >= 0 And .RowCount > 1 Then
+            If .CurrentRow.Index >= 0 And .CurrentRow.Index < .RowCount - 1 And .RowCount > 1 Then
                 Dim a As Integer = DataGridView2.CurrentCell.RowIndex
                 Dim r As DataGridViewRow = DataGridView2.CurrentRow
                 DataGridView2.Rows.Remove(r)
