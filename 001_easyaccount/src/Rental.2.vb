@@ -115,7 +115,7 @@ Partial Public Class Rental
         DateEdit7.DateTime = Today
         DateEdit8.DateTime = Today
 
-        LabelControl25.Text = Format(CurBalance.TotalSalesOfMonth(DateEdit1.DateTime), CSGenDecNos)
+        LabelControl25.Text = Format(CurBalance.TotalRentalOfMonth(DateEdit1.DateTime), CSGenDecNos)
 
         ' This only warns; loading carries on with RentalLedgerID left at 0.
         If IsRentalLedgerFound() = False Then
