@@ -64,6 +64,13 @@ Partial Public Class Rental
                 ' itself leaves it as it was.
                 Me.ComboBoxEdit9.Text = "Credit Bill"
 
+                Me.TextEdit3.Text = ""
+                Me.TextEdit4.Text = ""
+                Me.TextEdit5.Text = ""
+                Me.TextEdit6.Text = ""
+                PriceGrp = ""
+                DisPer = 0
+                DisType = "LESS"
                 With Me.PartyMastQueryDataGridView
                     TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
                     Me.TextEdit3.Text = .Item("streetcol", .CurrentRow.Index).Value
@@ -184,6 +191,13 @@ err1:
 
         On Error GoTo err1
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
+            Me.TextEdit3.Text = ""
+            Me.TextEdit4.Text = ""
+            Me.TextEdit5.Text = ""
+            Me.TextEdit6.Text = ""
+            PriceGrp = ""
+            DisPer = 0
+            DisType = "LESS"
             With Me.PartyMastQueryDataGridView
 
 
@@ -295,8 +309,10 @@ err1:
                                 End With
                             End If
 
-                            ' The clicked cell's own value is what the editor finally shows.
-                            Me.ComboBoxEdit4.Text = .Item(e.ColumnIndex, e.RowIndex).Value
+                            ' The clicked cell's own value, when it has one, is what the editor finally shows.
+                            If Not String.IsNullOrEmpty(Convert.ToString(.Item(e.ColumnIndex, e.RowIndex).Value)) Then
+                                Me.ComboBoxEdit4.Text = .Item(e.ColumnIndex, e.RowIndex).Value
+                            End If
                             Me.ComboBoxEdit4.SetBounds(.GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False).X + .Left, .GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False).Y + .Top, .CurrentCell.Size.Width, .CurrentCell.Size.Height)
                             Me.ComboBoxEdit4.Visible = True
                             Me.ComboBoxEdit4.Focus()
