@@ -21,8 +21,14 @@ Public Class RptForm
             ' The report must be assigned as a ReportDocument before printing.
             Dim doc As ReportDocument = CType(CrystalReportViewer1.ReportSource, ReportDocument)
             doc.PrintOptions.PrinterName = mainprinter.PrinterSettings.PrinterName
-            ' Start and end page 0 print the whole report, one uncollated copy.
-            doc.PrintToPrinter(1, False, 0, 0)
+            ' Start and end page 0 print the whole report; otherwise the chosen range is printed.
+            Dim startPage As Integer = 0
+            Dim endPage As Integer = 0
+            If mainprinter.PrinterSettings.PrintRange = System.Drawing.Printing.PrintRange.SomePages Then
+                startPage = mainprinter.PrinterSettings.FromPage
+                endPage = mainprinter.PrinterSettings.ToPage
+            End If
+            doc.PrintToPrinter(mainprinter.PrinterSettings.Copies, mainprinter.PrinterSettings.Collate, startPage, endPage)
         Else
             MessageBox.Show("print cancel")
         End If
