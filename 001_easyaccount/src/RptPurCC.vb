@@ -149,15 +149,15 @@ Public Class RptPurCC
     Private Sub LoadSettings()
         Me.Text = GeneralSetting.FText("Purchase & Sales Credit/Cash Bills List")
 
-        ' Formatting through CSDateFormat and parsing back with CDate keeps only what that format
-        ' shows. The picker is then limited to the current financial year.
-        DateEdit1.Properties.MinValue = CDate(Format(CSFromDate, CSDateFormat))
-        DateEdit1.Properties.MaxValue = CDate(Format(CSToDate, CSDateFormat))
+        ' Formatting through CSDateFormat and parsing back with that same format keeps only what
+        ' that format shows. The picker is then limited to the current financial year.
+        DateEdit1.Properties.MinValue = DateTime.ParseExact(Format(CSFromDate, CSDateFormat), CSDateFormat, Globalization.CultureInfo.CurrentCulture)
+        DateEdit1.Properties.MaxValue = DateTime.ParseExact(Format(CSToDate, CSDateFormat), CSDateFormat, Globalization.CultureInfo.CurrentCulture)
         ' By default the range covers the whole financial year.
         DateEdit1.DateTime = CSFromDate
 
-        DateEdit2.Properties.MinValue = CDate(Format(CSFromDate, CSDateFormat))
-        DateEdit2.Properties.MaxValue = CDate(Format(CSToDate, CSDateFormat))
+        DateEdit2.Properties.MinValue = DateTime.ParseExact(Format(CSFromDate, CSDateFormat), CSDateFormat, Globalization.CultureInfo.CurrentCulture)
+        DateEdit2.Properties.MaxValue = DateTime.ParseExact(Format(CSToDate, CSDateFormat), CSDateFormat, Globalization.CultureInfo.CurrentCulture)
         DateEdit2.DateTime = CSToDate
 
     End Sub
@@ -166,6 +166,9 @@ Public Class RptPurCC
         ' creates new ones, and assigning the WithEvents fields again re-hooks every Handles
         ' clause to the new controls.
         components.Dispose()
+        Do While Controls.Count > 0
+            Controls(0).Dispose()
+        Loop
         Controls.Clear()
         InitializeComponent()
         ' The new date editors come up with their designer values, so the range and defaults must
