@@ -92,6 +92,7 @@ Public Class RptPurDC
     End Sub
     Private Sub ComboBoxEdit1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.SelectedIndexChanged
         ' Entries are LedList objects added by LoadItemNames, and ItemData holds the itemID.
+        If ComboBoxEdit1.SelectedIndex < 0 Then Exit Sub
         Dim selname As LedList = ComboBoxEdit1.Properties.Items.Item(ComboBoxEdit1.SelectedIndex)
         ItemID = selname.ItemData
     End Sub
@@ -108,6 +109,7 @@ Public Class RptPurDC
     End Sub
     Private Sub ComboBoxEdit2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit2.SelectedIndexChanged
         ' Entries are LedList objects added by LoadParty, and ItemData holds the partyID.
+        If ComboBoxEdit2.SelectedIndex < 0 Then Exit Sub
         Dim selname As LedList = ComboBoxEdit2.Properties.Items.Item(ComboBoxEdit2.SelectedIndex)
         PartyID = selname.ItemData
     End Sub
