@@ -12,6 +12,8 @@ Partial Public Class PLAc
     ''' </summary>
     Private Sub ToolStripButton2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton2.Click
         GroupControl2.Visible = False
+        ToolStripButton2.Enabled = False
+        Try
         'EXPENSE**************************************************************************************
         Dim TotAmount, TotIAmount As Decimal
         ' Counts the rows written to DGVExpense so far. Every write is Rows.Add() followed by
@@ -33,7 +35,7 @@ Partial Public Class PLAc
                 Dim cmd As New SqlClient.SqlCommand("SELECT SubGroup FROM GrpMast WHERE GrpMast.CompID=@CompID and (SubPrimary = 'Profit & Loss Expense Account') GROUP BY SubGroup HAVING (SubGroup = 'Opening Stock') OR " & _
                                                     " (SubGroup = 'Purchase Account') ORDER BY SubGroup", cn)
                 cmd.Parameters.AddWithValue("@CompID", MyCompanyID)
-                ' With CloseConnection, closing any of these readers also closes cn, which every
+                ' With CloseConnection, closing any reader opened that way also closes cn, which every
                 ' later command in this block still uses.
                 Dim dr As SqlClient.SqlDataReader = cmd.ExecuteReader(CommandBehavior.CloseConnection)
                 If dr.HasRows Then
@@ -56,11 +58,11 @@ Partial Public Class PLAc
                                                              "@FromDate) AND (TransData.Date <= @ToDate) GROUP BY LedgerMast.LedgerName, LedgerMAst.LEdgerID", cn)
                         cmd1.Parameters.AddWithValue("@CompID", MyCompanyID)
                         cmd1.Parameters.AddWithValue("@SubGroup", dr("subgroup"))
-                        ' The dates go as month/day/year text, so SQL Server has to read them
-                        ' month first. Both ends of the range are included, and the format drops
-                        ' the time of day from the editors.
-                        cmd1.Parameters.AddWithValue("@FromDate", Format(DateEdit1.DateTime, "MM/dd/yyyy"))
-                        cmd1.Parameters.AddWithValue("@ToDate", Format(DateEdit2.DateTime, "MM/dd/yyyy"))
+                        ' The dates go as date values, so the server's date format setting does
+                        ' not apply. Both ends of the range are included, and .Date drops the
+                        ' time of day from the editors.
+                        cmd1.Parameters.AddWithValue("@FromDate", DateEdit1.DateTime.Date)
+                        cmd1.Parameters.AddWithValue("@ToDate", DateEdit2.DateTime.Date)
                         Dim dr1 As SqlClient.SqlDataReader = cmd1.ExecuteReader(CommandBehavior.CloseConnection)
                         If dr1.HasRows Then
 
@@ -110,10 +112,10 @@ Partial Public Class PLAc
                                 cmd2.Parameters.AddWithValue("@CompID", MyCompanyID)
                                 cmd2.Parameters.AddWithValue("@GroupName", dr1("Groupname"))
                                 cmd2.Parameters.AddWithValue("@SubGroup", dr("subgroup"))
-                                cmd2.Parameters.AddWithValue("@FromDate", Format(DateEdit1.DateTime, "MM/dd/yyyy"))
-                                cmd2.Parameters.AddWithValue("@ToDate", Format(DateEdit2.DateTime, "MM/dd/yyyy"))
+                                cmd2.Parameters.AddWithValue("@FromDate", DateEdit1.DateTime.Date)
+                                cmd2.Parameters.AddWithValue("@ToDate", DateEdit2.DateTime.Date)
 
-                                Dim dr2 As SqlClient.SqlDataReader = cmd2.ExecuteReader(CommandBehavior.CloseConnection)
+                                Dim dr2 As SqlClient.SqlDataReader = cmd2.ExecuteReader()
                                 If dr2.HasRows Then
 
                                     While dr2.Read
@@ -129,6 +131,7 @@ Partial Public Class PLAc
                                     End While
 
                                 End If
+                                dr2.Close()
                             End While
                         End If
                         ' A blank separator row after each subgroup. It has no net amount, so it
@@ -155,8 +158,8 @@ Partial Public Class PLAc
                                                              "@FromDate) AND (TransData.Date <= @ToDate) GROUP BY LedgerMast.LedgerName, LedgerMAst.LEdgerID", cn)
                         cmd1.Parameters.AddWithValue("@CompID", MyCompanyID)
                         cmd1.Parameters.AddWithValue("@SubGroup", dr("subgroup"))
-                        cmd1.Parameters.AddWithValue("@FromDate", Format(DateEdit1.DateTime, "MM/dd/yyyy"))
-                        cmd1.Parameters.AddWithValue("@ToDate", Format(DateEdit2.DateTime, "MM/dd/yyyy"))
+                        cmd1.Parameters.AddWithValue("@FromDate", DateEdit1.DateTime.Date)
+                        cmd1.Parameters.AddWithValue("@ToDate", DateEdit2.DateTime.Date)
                         Dim dr1 As SqlClient.SqlDataReader = cmd1.ExecuteReader(CommandBehavior.CloseConnection)
                         If dr1.HasRows Then
 
@@ -194,10 +197,10 @@ Partial Public Class PLAc
                                 cmd2.Parameters.AddWithValue("@CompID", MyCompanyID)
                                 cmd2.Parameters.AddWithValue("@GroupName", dr1("Groupname"))
                                 cmd2.Parameters.AddWithValue("@SubGroup", dr("subgroup"))
-                                cmd2.Parameters.AddWithValue("@FromDate", Format(DateEdit1.DateTime, "MM/dd/yyyy"))
-                                cmd2.Parameters.AddWithValue("@ToDate", Format(DateEdit2.DateTime, "MM/dd/yyyy"))
+                                cmd2.Parameters.AddWithValue("@FromDate", DateEdit1.DateTime.Date)
+                                cmd2.Parameters.AddWithValue("@ToDate", DateEdit2.DateTime.Date)
 
-                                Dim dr2 As SqlClient.SqlDataReader = cmd2.ExecuteReader(CommandBehavior.CloseConnection)
+                                Dim dr2 As SqlClient.SqlDataReader = cmd2.ExecuteReader()
                                 If dr2.HasRows Then
 
                                     While dr2.Read
@@ -213,6 +216,7 @@ Partial Public Class PLAc
                                     End While
 
                                 End If
+                                dr2.Close()
                             End While
                         End If
                         ' The separator row closes the Direct Expenses block, as it does after
@@ -256,8 +260,8 @@ Partial Public Class PLAc
                                                              ") GROUP BY LedgerMast.LedgerName, LedgerMast.LedgerID", cn)
                         cmd1.Parameters.AddWithValue("@CompID", MyCompanyID)
                         cmd1.Parameters.AddWithValue("@SubGroup", dr("subgroup"))
-                        cmd1.Parameters.AddWithValue("@FromDate", Format(DateEdit1.DateTime, "MM/dd/yyyy"))
-                        cmd1.Parameters.AddWithValue("@ToDate", Format(DateEdit2.DateTime, "MM/dd/yyyy"))
+                        cmd1.Parameters.AddWithValue("@FromDate", DateEdit1.DateTime.Date)
+                        cmd1.Parameters.AddWithValue("@ToDate", DateEdit2.DateTime.Date)
                         Dim dr1 As SqlClient.SqlDataReader = cmd1.ExecuteReader(CommandBehavior.CloseConnection)
                         If dr1.HasRows Then
 
@@ -297,10 +301,10 @@ Partial Public Class PLAc
                                 cmd2.Parameters.AddWithValue("@CompID", MyCompanyID)
                                 cmd2.Parameters.AddWithValue("@GroupName", dr1("Groupname"))
                                 cmd2.Parameters.AddWithValue("@SubGroup", dr("subgroup"))
-                                cmd2.Parameters.AddWithValue("@FromDate", Format(DateEdit1.DateTime, "MM/dd/yyyy"))
-                                cmd2.Parameters.AddWithValue("@ToDate", Format(DateEdit2.DateTime, "MM/dd/yyyy"))
+                                cmd2.Parameters.AddWithValue("@FromDate", DateEdit1.DateTime.Date)
+                                cmd2.Parameters.AddWithValue("@ToDate", DateEdit2.DateTime.Date)
 
-                                Dim dr2 As SqlClient.SqlDataReader = cmd2.ExecuteReader(CommandBehavior.CloseConnection)
+                                Dim dr2 As SqlClient.SqlDataReader = cmd2.ExecuteReader()
                                 If dr2.HasRows Then
 
                                     While dr2.Read
@@ -317,6 +321,7 @@ Partial Public Class PLAc
                                     End While
 
                                 End If
+                                dr2.Close()
                             End While
                         End If
                         .Rows.Add()
@@ -343,8 +348,8 @@ Partial Public Class PLAc
                                                              ") GROUP BY LedgerMast.LedgerName, LedgerMast.LedgerID", cn)
                         cmd1.Parameters.AddWithValue("@CompID", MyCompanyID)
                         cmd1.Parameters.AddWithValue("@SubGroup", dr("subgroup"))
-                        cmd1.Parameters.AddWithValue("@FromDate", Format(DateEdit1.DateTime, "MM/dd/yyyy"))
-                        cmd1.Parameters.AddWithValue("@ToDate", Format(DateEdit2.DateTime, "MM/dd/yyyy"))
+                        cmd1.Parameters.AddWithValue("@FromDate", DateEdit1.DateTime.Date)
+                        cmd1.Parameters.AddWithValue("@ToDate", DateEdit2.DateTime.Date)
                         Dim dr1 As SqlClient.SqlDataReader = cmd1.ExecuteReader(CommandBehavior.CloseConnection)
                         If dr1.HasRows Then
 
@@ -384,10 +389,10 @@ Partial Public Class PLAc
                                 cmd2.Parameters.AddWithValue("@CompID", MyCompanyID)
                                 cmd2.Parameters.AddWithValue("@GroupName", dr1("Groupname"))
                                 cmd2.Parameters.AddWithValue("@SubGroup", dr("subgroup"))
-                                cmd2.Parameters.AddWithValue("@FromDate", Format(DateEdit1.DateTime, "MM/dd/yyyy"))
-                                cmd2.Parameters.AddWithValue("@ToDate", Format(DateEdit2.DateTime, "MM/dd/yyyy"))
+                                cmd2.Parameters.AddWithValue("@FromDate", DateEdit1.DateTime.Date)
+                                cmd2.Parameters.AddWithValue("@ToDate", DateEdit2.DateTime.Date)
 
-                                Dim dr2 As SqlClient.SqlDataReader = cmd2.ExecuteReader(CommandBehavior.CloseConnection)
+                                Dim dr2 As SqlClient.SqlDataReader = cmd2.ExecuteReader()
                                 If dr2.HasRows Then
 
                                     While dr2.Read
@@ -404,6 +409,7 @@ Partial Public Class PLAc
                                     End While
 
                                 End If
+                                dr2.Close()
                             End While
                         End If
                         .Rows.Add()
@@ -584,8 +590,8 @@ Partial Public Class PLAc
                                                              "@FromDate) AND (TransData.Date <= @ToDate) GROUP BY LedgerMast.LedgerName, LedgerMast.LedgerID", cn)
                         cmd1.Parameters.AddWithValue("@CompID", MyCompanyID)
                         cmd1.Parameters.AddWithValue("@SubGroup", dr("subgroup"))
-                        cmd1.Parameters.AddWithValue("@FromDate", Format(DateEdit1.DateTime, "MM/dd/yyyy"))
-                        cmd1.Parameters.AddWithValue("@ToDate", Format(DateEdit2.DateTime, "MM/dd/yyyy"))
+                        cmd1.Parameters.AddWithValue("@FromDate", DateEdit1.DateTime.Date)
+                        cmd1.Parameters.AddWithValue("@ToDate", DateEdit2.DateTime.Date)
                         Dim dr1 As SqlClient.SqlDataReader = cmd1.ExecuteReader(CommandBehavior.CloseConnection)
                         If dr1.HasRows Then
 
@@ -613,6 +619,7 @@ Partial Public Class PLAc
                                 .Rows.Add()
                                 .Item("exaccountcol", EGrpRowIndex).Value = " " & dr1("GroupName")
                                 .Item("exaccountcol", EGrpRowIndex).Style.ForeColor = Color.BlueViolet
+                                .Item("examountcol", EGrpRowIndex).Value = Format(GetGroupAmount("Profit & Loss Expense Account", dr("subgroup"), dr1("groupname"), True), CSGenDecNos)
                                 .Item("exgroupidcol", EGrpRowIndex).Value = 1
                                 .Item("exledgeridcol", EGrpRowIndex).Value = dr1("groupid")
                                 .Item("exgrptypecol", EGrpRowIndex).Value = "Group"
@@ -623,10 +630,10 @@ Partial Public Class PLAc
                                 cmd2.Parameters.AddWithValue("@CompID", MyCompanyID)
                                 cmd2.Parameters.AddWithValue("@GroupName", dr1("Groupname"))
                                 cmd2.Parameters.AddWithValue("@SubGroup", dr("subgroup"))
-                                cmd2.Parameters.AddWithValue("@FromDate", Format(DateEdit1.DateTime, "MM/dd/yyyy"))
-                                cmd2.Parameters.AddWithValue("@ToDate", Format(DateEdit2.DateTime, "MM/dd/yyyy"))
+                                cmd2.Parameters.AddWithValue("@FromDate", DateEdit1.DateTime.Date)
+                                cmd2.Parameters.AddWithValue("@ToDate", DateEdit2.DateTime.Date)
 
-                                Dim dr2 As SqlClient.SqlDataReader = cmd2.ExecuteReader(CommandBehavior.CloseConnection)
+                                Dim dr2 As SqlClient.SqlDataReader = cmd2.ExecuteReader()
                                 If dr2.HasRows Then
 
                                     While dr2.Read
@@ -643,6 +650,7 @@ Partial Public Class PLAc
                                     End While
 
                                 End If
+                                dr2.Close()
                             End While
                         End If
 
@@ -683,8 +691,8 @@ Partial Public Class PLAc
                                                              ") GROUP BY LedgerMast.LedgerName, LEdgerMAst.LEdgerID", cn)
                         cmd1.Parameters.AddWithValue("@CompID", MyCompanyID)
                         cmd1.Parameters.AddWithValue("@SubGroup", dr("subgroup"))
-                        cmd1.Parameters.AddWithValue("@FromDate", Format(DateEdit1.DateTime, "MM/dd/yyyy"))
-                        cmd1.Parameters.AddWithValue("@ToDate", Format(DateEdit2.DateTime, "MM/dd/yyyy"))
+                        cmd1.Parameters.AddWithValue("@FromDate", DateEdit1.DateTime.Date)
+                        cmd1.Parameters.AddWithValue("@ToDate", DateEdit2.DateTime.Date)
                         Dim dr1 As SqlClient.SqlDataReader = cmd1.ExecuteReader(CommandBehavior.CloseConnection)
                         If dr1.HasRows Then
 
@@ -714,6 +722,7 @@ Partial Public Class PLAc
                                 .Rows.Add()
                                 .Item("inaccountcol", IGrpRowIndex).Value = " " & dr1("GroupName")
                                 .Item("inaccountcol", IGrpRowIndex).Style.ForeColor = Color.BlueViolet
+                                .Item("inamountcol", IGrpRowIndex).Value = Format(GetGroupAmount("Profit & Loss Income Account", dr("subgroup"), dr1("groupname"), False), CSGenDecNos)
                                 .Item("ingroupidcol", IGrpRowIndex).Value = 1
                                 .Item("inledgeridcol", IGrpRowIndex).Value = dr1("groupid")
                                 .Item("ingrptypecol", IGrpRowIndex).Value = "Group"
@@ -725,10 +734,10 @@ Partial Public Class PLAc
                                 cmd2.Parameters.AddWithValue("@CompID", MyCompanyID)
                                 cmd2.Parameters.AddWithValue("@GroupName", dr1("Groupname"))
                                 cmd2.Parameters.AddWithValue("@SubGroup", dr("subgroup"))
-                                cmd2.Parameters.AddWithValue("@FromDate", Format(DateEdit1.DateTime, "MM/dd/yyyy"))
-                                cmd2.Parameters.AddWithValue("@ToDate", Format(DateEdit2.DateTime, "MM/dd/yyyy"))
+                                cmd2.Parameters.AddWithValue("@FromDate", DateEdit1.DateTime.Date)
+                                cmd2.Parameters.AddWithValue("@ToDate", DateEdit2.DateTime.Date)
 
-                                Dim dr2 As SqlClient.SqlDataReader = cmd2.ExecuteReader(CommandBehavior.CloseConnection)
+                                Dim dr2 As SqlClient.SqlDataReader = cmd2.ExecuteReader()
                                 If dr2.HasRows Then
 
                                     While dr2.Read
@@ -747,6 +756,7 @@ Partial Public Class PLAc
                                     End While
 
                                 End If
+                                dr2.Close()
                             End While
                         End If
                         .Rows.Add()
@@ -799,7 +809,9 @@ Partial Public Class PLAc
         ' Same balancing rule as the gross step. A carried gross profit of 300 plus indirect
         ' incomes of 100, against indirect expenses of 250, puts "To Net Profit" of 150 on the
         ' expense side. IsProfit and PLAmount record the result. When both totals are equal,
-        ' neither branch runs and both keep the values they held before.
+        ' neither branch runs and they stay at no profit and an amount of 0.
+        IsProfit = False
+        PLAmount = 0
         If TotAmount > TotIAmount Then
             With DGVIncome
                 .Rows.Add()
@@ -870,6 +882,9 @@ Partial Public Class PLAc
         ' unchanged.
         Flag = True
 
+        Finally
+            ToolStripButton2.Enabled = True
+        End Try
     End Sub
 
 End Class
