@@ -281,6 +281,7 @@ Public Class PaySlip
                         " INNER JOIN CompMaster AS CompMaster ON PaySlip.CompID = CompMaster.CompID" & _
                         " AND EmpMaster.CompID = CompMaster.CompID" & _
                         " ON SalStatement.EmpID = EmpMaster.EmpID And SalStatement.CompID = CompMaster.CompID" & _
+                        " AND PaySlip.PayID = SalStatement.PayID" & _
                         " WHERE SalStatement.PayID =@payid"
 
                         Dim ComCAdd As New SqlCommand(SqlStr1, Con)
@@ -288,10 +289,10 @@ Public Class PaySlip
                         Dim RdCAdd As SqlDataReader
                         ' The outer payid reader is still open on Con while this runs, so the
                         ' connection string must allow multiple active result sets.
-                        RdCAdd = ComCAdd.ExecuteReader(CommandBehavior.CloseConnection)
+                        RdCAdd = ComCAdd.ExecuteReader()
 
                         With RdCAdd
-                            RdCAdd.Read()
+                            If RdCAdd.Read() Then
                             'for company address
                             'first----company
                             PStr = PStr + CurBalance.Replicate(" ", CLng((72 - UCase(RdCAdd("compname")).ToString.Length) / 2)) & _
@@ -351,7 +352,9 @@ Public Class PaySlip
                             ' A form feed ends each slip, so every employee starts on a new
                             ' printed page.
                             PStr = PStr + vbFormFeed 'page break
+                            End If
                         End With
+                        RdCAdd.Close()
                     End While
                 End If
             End With
