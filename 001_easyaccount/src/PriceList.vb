@@ -555,13 +555,14 @@ Public Class PriceList
                         MyConn.Open()
                         ' The typed text is converted to Integer for this call. A result of 0
                         ' means the company has no earlier list.
-                        If FindPreviousPriceListNo(TextEdit1.Text) > 0 Then
+                        Dim PrevListNo As Integer = FindPreviousPriceListNo(TextEdit1.Text)
+                        If PrevListNo > 0 Then
                             Dim a As MsgBoxResult
                             a = MsgBox("Would You Like to Load PREVIOUS PRICE LIST AS CURRENT..!!", MsgBoxStyle.YesNo, "PREVIOUS PRICE LIST..?!")
                             If a = MsgBoxResult.Yes Then
-                                ' The copy reads the list whose number is one below the typed
-                                ' number, for the same company.
-                                SqlCom = New SqlCommand("SELECT * from pricelist where pricelistno=" & CInt(TextEdit1.Text) - 1 & " and compid=" & MyCompanyID & " ORDER BY slno", MyConn)
+                                ' The copy reads the nearest earlier list found above, for the
+                                ' same company.
+                                SqlCom = New SqlCommand("SELECT * from pricelist where pricelistno=" & PrevListNo & " and compid=" & MyCompanyID & " ORDER BY slno", MyConn)
                                 SqlRead = SqlCom.ExecuteReader(CommandBehavior.CloseConnection)
                                 If SqlRead.HasRows Then
                                     Countrows = 0
@@ -713,7 +714,7 @@ Public Class PriceList
                     ' An item already on another row with the same code (column 0) and name
                     ' (column 1) is refused. This row's name is blanked and focus returns to the
                     ' name editor.
-                    If DataGridView1.CurrentRow.Index > 0 Then
+                    If DataGridView1.CurrentRow.Index >= 0 Then
                         Dim i As Integer
                         For i = 0 To DataGridView1.RowCount - 1
                             If DataGridView1.CurrentRow.Index <> DataGridView1.Item(1, i).RowIndex Then
@@ -854,6 +855,7 @@ Public Class PriceList
         Exit Sub
 L0:
         If SqlTa IsNot Nothing Then SqlTa.Rollback()
+        If MyConn IsNot Nothing Then MyConn.Close()
         MsgBox("" & Err.Number & " - " & Err.Description, , Nothing)
     End Sub
 
@@ -984,7 +986,7 @@ L0:
         XlRange = xlWorkSheet.Range("A" & h - 1, "D" & h - 1).Resize(i + 1)
         XlRange.Borders.Weight = Microsoft.Office.Interop.Excel.XlBorderWeight.xlThin
 
-        XlRange = xlWorkSheet.Range("D" & h - 1, "D" & h - 1).Resize(i + 2)
+        XlRange = xlWorkSheet.Range("C" & h - 1, "C" & h - 1).Resize(i + 2)
         XlRange.NumberFormat = "0.00"
 
         XlRange = xlWorkSheet.Range("A1", "A1").Resize(, DGV.ColumnCount - 1)
@@ -1036,7 +1038,7 @@ L0:
             DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster.Item("ItemCodeCol1", DGVItemMaster.CurrentRow.Index).Value
             DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
             Dim Conn As String
-            If DataGridView1.CurrentRow.Index > 0 Then
+            If DataGridView1.CurrentRow.Index >= 0 Then
                 Dim i As Integer
                 For i = 0 To DataGridView1.RowCount - 1
                     If DataGridView1.CurrentRow.Index <> DataGridView1.Item(1, i).RowIndex Then
@@ -1168,6 +1170,8 @@ L0:
 
         If HaveRight(Me.Name, "RSave") = False Then
             MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+            SqlTa.Rollback()
+            MyConn.Close()
             Exit Sub
         End If
 
@@ -1247,6 +1251,7 @@ L0:
         Exit Sub
 L0:
         If SqlTa IsNot Nothing Then SqlTa.Rollback()
+        If MyConn IsNot Nothing Then MyConn.Close()
         MsgBox("" & Err.Number & " - " & Err.Description, , Nothing)
     End Sub
 End Class
