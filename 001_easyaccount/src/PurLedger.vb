@@ -37,7 +37,7 @@ Public Class PurLedger
     End Sub
 
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
-        ' Refresh rebuilds the whole form. It disposes the components, drops every control and
+        ' Refresh rebuilds the whole form. It disposes the components and every control and
         ' re-runs the designer setup. Reassigning the WithEvents fields reattaches the handlers
         ' before LoadSettings reloads the data.
         components.Dispose()
@@ -365,10 +365,10 @@ Public Class PurLedger
             pgleng = pgleng & DayBookHeader(pagectr, TotDr, TotCr)
             With DataGridView1
                 ' j carries on across pages, so each page starts at the next unprinted row. The
-                ' loop leaves early at the last row, so the final page can be short. The four
+                ' loop leaves early at the last bill row, so the final page can be short. The four
                 ' fields are padded to 12, 32, 19 and 17 characters, which fills the 80-column
                 ' line.
-                For i = 1 To LinesPerPage
+                For i = 1 To Math.Min(LinesPerPage, .RowCount - 1)
                     If Trim(.Item(0, j).Value) <> "" Then
                         pgleng = pgleng & FT(2, Trim(.Item(0, j).Value), 12)
                     Else
@@ -380,9 +380,9 @@ Public Class PurLedger
                     Else
                         pgleng = pgleng & FT(32)
                     End If
-                    If Trim(.Item(2, j).Value) <> "" Then
-                        pgleng = pgleng & FT(3, Format(.Item(2, j).Value, CSGenDecNos), 19)
-                        TotDr = TotDr + CDec(.Item(2, j).Value)
+                    If Trim(.Item(4, j).Value) <> "" Then
+                        pgleng = pgleng & FT(3, Format(.Item(4, j).Value, CSGenDecNos), 19)
+                        TotDr = TotDr + CDec(.Item(4, j).Value)
                     Else
                         pgleng = pgleng & FT(19)
                     End If
@@ -393,7 +393,7 @@ Public Class PurLedger
                         pgleng = pgleng & FT(17)
                     End If
                     pgleng = pgleng & vbCrLf
-                    If (j = .RowCount - 1) Then
+                    If (j = .RowCount - 2) Then
                         Exit For
                     Else
                         j = j + 1
@@ -425,7 +425,9 @@ Public Class PurLedger
         HeadStr = HeadStr & FT(2, GetCompanyAddress, 80) & vbCrLf
 
         HeadStr = HeadStr & vbCrLf
-        If (GetLedgerPlaceName(SupplierID) = "") Then
+        If (RadioGroup1.SelectedIndex = 0) Then
+            HeadStr = HeadStr & Chr(27) & "E" & "Ledger Name : ALL SUPPLIERS" & Chr(27) & "F" & vbCrLf
+        ElseIf (GetLedgerPlaceName(SupplierID) = "") Then
             HeadStr = HeadStr & Chr(27) & "E" & "Ledger Name : " & Me.ComboBoxEdit1.Text & Chr(27) & "F" & vbCrLf
         Else
             HeadStr = HeadStr & Chr(27) & "E" & "Ledger Name : " & Me.ComboBoxEdit1.Text & " - " & _
@@ -493,7 +495,7 @@ Public Class PurLedger
     End Sub
 
     Private Sub SimpleButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton3.Click
-        Dim sw As New System.IO.StreamWriter(Me.Name)
+        Dim sw As System.IO.StreamWriter = Nothing
         Dim strFileName As String = ""
         Try
             With SaveFileDialog1
