@@ -99,7 +99,7 @@ Exit Sub
 Err1:
         ' SqlTran is still Nothing if the failure came before BeginTransaction, and it is set back
         ' to Nothing after Commit, so no rollback is tried in either case.
-        If SqlTran IsNot Nothing Then SqlTran.Rollback()
+        If SqlTran IsNot Nothing AndAlso SqlTran.Connection IsNot Nothing Then SqlTran.Rollback()
         If con IsNot Nothing Then con.Dispose()
 
         MsgBox(Err.Number & " - " & Err.Description)
