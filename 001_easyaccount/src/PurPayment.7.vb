@@ -149,10 +149,10 @@ Partial Public Class PurPayment
                         End Using
                     End If
                     Dim MySql1 As String = ""
-                    ' With CSShowPreYearEntries False, the settled-bill query has no year filter.
-                    ' With it True, the query filters by the current year. The open-bill query
-                    ' below applies the filters the other way round.
-                    If CSShowPreYearEntries = False Then
+                    ' With CSShowPreYearEntries False, the settled-bill query filters by the current
+                    ' year. With it True, the query has no year filter. The open-bill query below
+                    ' applies the filters the same way.
+                    If CSShowPreYearEntries = True Then
                         ' The two halves of each UNION must return the same columns in the same
                         ' order. The aliases map the TransData fields onto the purbillmain names
                         ' read below. UNION also drops rows that are identical in every column.
