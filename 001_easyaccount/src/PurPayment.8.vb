@@ -173,7 +173,7 @@ Partial Public Class PurPayment
         Dim strPgNo As String
         Dim RptHead As String
         Dim strTit As String
-        strTit = "SUPPLIER RECEIPT Details From" & " " & Format(DateEdit3.DateTime, CSDateFormat) & " " & "To" & " " & Format(DateEdit4.DateTime, CSDateFormat) & "..."
+        strTit = "SUPPLIER PAYMENT Details From" & " " & Format(DateEdit3.DateTime, CSDateFormat) & " " & "To" & " " & Format(DateEdit4.DateTime, CSDateFormat) & "..."
         RptHead = strTit
         strPgNo = "Page No : " & PgNumber
         ' The padding counts only the visible title and page label, not the Chr(27) codes, so the
