@@ -235,6 +235,7 @@ Public Class PurPriceGrp
         ToolStripButton1.PerformClick()
         Exit Sub
 tran:   If Mytran IsNot Nothing Then Mytran.Rollback()
+        If mycon IsNot Nothing Then mycon.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -267,6 +268,8 @@ tran:   If Mytran IsNot Nothing Then Mytran.Rollback()
         cmd.Transaction = Mytran
         If HaveRight(Me.Name, "RSave") = False And HaveRight(Me.Name, "RModify") = False Then
             MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+            Mytran.Dispose()
+            mycon.Dispose()
             Exit Sub
         End If
 
@@ -299,6 +302,7 @@ tran:   If Mytran IsNot Nothing Then Mytran.Rollback()
         Exit Sub
 
 tran:   If Mytran IsNot Nothing Then Mytran.Rollback()
+        If mycon IsNot Nothing Then mycon.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -394,7 +398,9 @@ tran:   If Mytran IsNot Nothing Then Mytran.Rollback()
             MaxPgNo = PDGV.RowCount \ MaxRpP + 1
         End If
         With PDGV
-            If Trim(.Item(2, 0).Value) <> "" Then
+            If .RowCount = 0 Then
+                dramt = 0
+            ElseIf Trim(.Item(2, 0).Value) <> "" Then
                 dramt = .Item(2, 0).Value
                 cramt = 0
             ElseIf Trim(.Item(3, 0).Value) <> "" Then
