@@ -192,6 +192,7 @@ Partial Public Class PurchaseBill
                     With LedMastQueryDataGridView
                         ' The name is taken from the highlighted row of the list, not from what
                         ' was typed.
+                        Dim SelLedgerID As Object = .Item("LedgerIDCol2", .CurrentRow.Index).Value
                         TextEdit24.Text = Trim(.Item("LedgerNamecol", .CurrentRow.Index).Value)
                         ' The name is written into column 1 before the check, so the loop compares
                         ' the other rows against it. On a match it is reset to "".
@@ -219,7 +220,7 @@ Partial Public Class PurchaseBill
 
                         ' The ledger ID is copied only after the duplicate check passes. A
                         ' rejected pick never gets an ID.
-                        DataGridView2.Item("LedgerIDCol1", DataGridView2.CurrentRow.Index).Value = .Item("LedgerIDCol2", .CurrentRow.Index).Value
+                        DataGridView2.Item("LedgerIDCol1", DataGridView2.CurrentRow.Index).Value = SelLedgerID
 
                         ''For Duty/Expenses
                         Dim _connectionString As String = ConfigurationManager.AppSettings("MyConnectionString")
@@ -242,7 +243,7 @@ Partial Public Class PurchaseBill
                             Dim cmdFormulaType As New SqlCommand(strSQLFormulaType, Con)
                             ' The year is sent as a string.
                             cmdFormulaType.Parameters.AddWithValue("@Year", CStr(CurAcYear))
-                            cmdFormulaType.Parameters.AddWithValue("@LedgerID", .Item("LedgerIDCol2", .CurrentRow.Index).Value)
+                            cmdFormulaType.Parameters.AddWithValue("@LedgerID", SelLedgerID)
                             cmdFormulaType.Parameters.AddWithValue("@LedgerName", Trim(TextEdit24.Text))
                             cmdFormulaType.Parameters.AddWithValue("@CompID", GeneralSetting.MyCompanyID)
                             Dim drFormulaType As SqlDataReader
