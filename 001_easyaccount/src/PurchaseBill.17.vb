@@ -349,6 +349,7 @@ Partial Public Class PurchaseBill
 Err:
 
         If cmdtrans IsNot Nothing Then cmdtrans.Rollback()
+        If cnn1 IsNot Nothing Then cnn1.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -413,6 +414,7 @@ Err:
 Err:
 
         If cmdtrans IsNot Nothing Then cmdtrans.Rollback()
+        If cnn1 IsNot Nothing Then cnn1.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
