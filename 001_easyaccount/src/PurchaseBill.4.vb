@@ -171,9 +171,12 @@ Partial Public Class PurchaseBill
     End Sub
 
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
-        ' Resets the screen for a fresh bill. Old components are disposed and the controls removed
-        ' before InitializeComponent rebuilds them. LoadSettings then proposes a new bill number.
+        ' Resets the screen for a fresh bill. Old components and controls are disposed before
+        ' InitializeComponent rebuilds them. LoadSettings then proposes a new bill number.
         components.Dispose()
+        Do While Controls.Count > 0
+            Controls(0).Dispose()
+        Loop
         Controls.Clear()
 
         InitializeComponent()
@@ -327,6 +330,9 @@ Partial Public Class PurchaseBill
                 With Me.PartyMastQueryDataGridView
                     ' Values are read from the grid's current row, not the first row, so the row
                     ' highlighted by the arrow keys is the one applied.
+                    LedgerID = 0
+                    PriceGrp = ""
+                    SupDisPer = 0
                     TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
                     TextEdit3.Text = .Item("streetcol", .CurrentRow.Index).Value
                     TextEdit4.Text = .Item("areacol", .CurrentRow.Index).Value
@@ -386,7 +392,8 @@ Partial Public Class PurchaseBill
         Exit Sub
 ErrHand:
         ' Error 13 is a type mismatch, for example a DBNull cell assigned to a String or numeric
-        ' field. Resume Next skips just that assignment, so the field keeps its previous value.
+        ' field. Resume Next skips just that assignment, so the field keeps the value it had
+        ' before; for the ledger, price group and discount that is the default set before the reads.
         ' Any other error shows a message and leaves the sub, so the remaining fields and the
         ' focus change are not applied.
         If Err.Number = 13 Then
@@ -449,7 +456,8 @@ ErrHand:
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             ' Same field mapping as TextEdit2_KeyDown. Keep the two in step when columns change.
             With Me.PartyMastQueryDataGridView
-                TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
+                SupDisPer = 0
+                DisType = "LESS"
                 TextEdit3.Text = .Item("streetcol", .CurrentRow.Index).Value
                 TextEdit4.Text = .Item("areacol", .CurrentRow.Index).Value
                 TextEdit5.Text = .Item("placecol", .CurrentRow.Index).Value
@@ -463,6 +471,9 @@ ErrHand:
                 DisType = .Item("distypecol", .CurrentRow.Index).Value
 
                 Label4.Text = "TIN : " & .Item("tincol", .CurrentRow.Index).Value
+
+                ' The name is set last, because TextChanged refills the grid and moves the current row.
+                TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
 
                 If ShowBalOnEntryDate = True Then
                     Dim myBalanceDic As Dictionary(Of Decimal, String) = CurLedBalance(LedgerID, DateEdit1.DateTime, CurAcYear)
@@ -492,7 +503,8 @@ ErrHand:
 
         Exit Sub
 ErrHand:
-        ' Same rule as in TextEdit2_KeyDown. A mismatched cell is skipped and keeps the old value.
+        ' Same rule as in TextEdit2_KeyDown. A mismatched cell is skipped; discount and type keep the
+        ' default set before the reads, other fields keep the old value.
         ' Other errors abort the rest of the selection.
         If Err.Number = 13 Then
             Resume Next
