@@ -92,8 +92,8 @@ Partial Public Class PurchaseBillCash
             MsgBox("Deleted Successfully..!!")
         End If
         sqlTrans.Commit()
-        SSqlTrans.Commit()
         sqlTrans = Nothing
+        SSqlTrans.Commit()
         cmd1 = Nothing
         mycon.Close()
         mycon.Dispose()
@@ -106,9 +106,12 @@ Partial Public Class PurchaseBillCash
         ToolStripButton1.PerformClick()
         Exit Sub
 ERR1:
-        ' Any failure above rolls back both transactions, then shows the error number and text.
+        ' Any failure above rolls back both transactions and closes both connections, then shows the
+        ' error number and text.
         If sqlTrans IsNot Nothing Then sqlTrans.Rollback()
         If SSqlTrans IsNot Nothing Then SSqlTrans.Rollback()
+        If mycon IsNot Nothing Then mycon.Dispose()
+        If StkCon IsNot Nothing Then StkCon.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 #End Region
@@ -261,7 +264,7 @@ ERR1:
     Private Sub ComboBoxEdit2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit2.Click
         Try
             Dim MyConnectionString As String = ConfigurationManager.AppSettings("MyConnectionString")
-            Dim mycon As New SqlClient.SqlConnection(MyConnectionString)
+            Using mycon As New SqlClient.SqlConnection(MyConnectionString)
             mycon.Open()
             Dim sql As String = "SELECT suppliername FROM purbillmain WHERE year=@year and compid=@compid group by suppliername"
             Dim cmd As New SqlClient.SqlCommand(sql, mycon)
@@ -279,6 +282,7 @@ ERR1:
                     ComboBoxEdit2.Properties.Items.Add(dr("suppliername"))
                 Loop
             End If
+            End Using
         Catch oErr As Exception
             MsgBox(Err.Description & " - " & Err.Number)
         End Try
@@ -288,7 +292,7 @@ ERR1:
         If ComboBoxEdit2.Text = "" Then Exit Sub
         Try
             Dim MyConnectionString As String = ConfigurationManager.AppSettings("MyConnectionString")
-            Dim mycon As New SqlClient.SqlConnection(MyConnectionString)
+            Using mycon As New SqlClient.SqlConnection(MyConnectionString)
             mycon.Open()
             Dim sql As String = ""
             ' With separate cash numbering, only bills marked 'Cash Bill' are listed.
@@ -312,6 +316,7 @@ ERR1:
                     ComboBoxEdit3.Properties.Items.Add(dr("purbillrefno"))
                 Loop
             End If
+            End Using
         Catch oErr As Exception
             MsgBox(Err.Description & " - " & Err.Number)
         End Try
