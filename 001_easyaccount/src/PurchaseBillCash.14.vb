@@ -96,11 +96,11 @@ Partial Public Class PurchaseBillCash
         If GroupControl6.Visible = False Then
             GroupControl6.Visible = True
         Else
-            Dim writer As New System.IO.StreamWriter(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt"))
-            writer.WriteLine(TextBox1.Text)
+            Using writer As New System.IO.StreamWriter(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt"))
+                writer.WriteLine(TextBox1.Text)
+            End Using
             ' The writer must be closed before cmd runs, because the print command reads this same
             ' fixed path. Each print overwrites the previous file.
-            writer.Close()
             Dim MyProcess As New Process
             MyProcess.StartInfo.FileName = "cmd.exe"
             MyProcess.StartInfo.Arguments = "/c print """ & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt") & """"
