@@ -249,7 +249,7 @@ Partial Public Class PurchaseBillCash
     Private Sub ComboBoxEdit1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.Click
         Try
             Dim strCon As String = ConfigurationManager.AppSettings("MyConnectionString")
-            Dim Cn As SqlConnection = New SqlConnection(strCon)
+            Using Cn As SqlConnection = New SqlConnection(strCon)
             Cn.Open()
 
             Dim sql As String = ""
@@ -278,6 +278,7 @@ Partial Public Class PurchaseBillCash
                 Loop
             End If
             Cn.Close()
+            End Using
         Catch ex As Exception
             MsgBox(Err.Description & " - " & CStr(Err.Number))
         End Try
