@@ -65,16 +65,14 @@ Partial Public Class PurchaseDC
                         DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster.Item("ItemCodeCol1", DGVItemMaster.CurrentRow.Index).Value
                         DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
 
-                        ' Row 0 skips the duplicate scan entirely.
-                        If Me.DataGridView1.CurrentRow.Index > 0 Then
+                        ' Every row, row 0 included, goes through the duplicate scan.
+                        If Me.DataGridView1.CurrentRow.Index >= 0 Then
                             For Ctr = 0 To Me.DataGridView1.RowCount - 1
                                 ' The current row is excluded so it does not match itself.
                                 If Me.DataGridView1.CurrentRow.Index <> Me.DataGridView1(1, Ctr).RowIndex Then
-                                    ' A duplicate means equal values in columns 0 and 1, by
-                                    ' position; reordering the grid columns changes what counts as
-                                    ' a duplicate.
-                                    If Me.DataGridView1(0, Ctr).Value = Me.DataGridView1(0, Me.DataGridView1.CurrentRow.Index).Value Then
-                                        If Me.DataGridView1(1, Ctr).Value = Me.DataGridView1(1, Me.DataGridView1.CurrentRow.Index).Value Then
+                                    ' A duplicate means equal item code and item name.
+                                    If Me.DataGridView1("itemcodecol", Ctr).Value = Me.DataGridView1("itemcodecol", Me.DataGridView1.CurrentRow.Index).Value Then
+                                        If Me.DataGridView1("itemnamecol", Ctr).Value = Me.DataGridView1("itemnamecol", Me.DataGridView1.CurrentRow.Index).Value Then
                                             ToolStripStatusLabel1.Text = "Already Selected this ITEM NAME..! Not able to Select Same Again..!!"
                                             Timer1.Enabled = True
                                             Me.ErrorProvider1.SetError(TextEdit19, "Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
@@ -236,11 +234,11 @@ Partial Public Class PurchaseDC
                         DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = DGVPOItems.Item("ItemCodeCol2", DGVPOItems.CurrentRow.Index).Value
                         DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = DGVPOItems.Item("ItemnameCol2", DGVPOItems.CurrentRow.Index).Value
 
-                        If Me.DataGridView1.CurrentRow.Index > 0 Then
+                        If Me.DataGridView1.CurrentRow.Index >= 0 Then
                             For Ctr = 0 To Me.DataGridView1.RowCount - 1
                                 If Me.DataGridView1.CurrentRow.Index <> Me.DataGridView1(1, Ctr).RowIndex Then
-                                    If Me.DataGridView1(0, Ctr).Value = Me.DataGridView1(0, Me.DataGridView1.CurrentRow.Index).Value Then
-                                        If Me.DataGridView1(1, Ctr).Value = Me.DataGridView1(1, Me.DataGridView1.CurrentRow.Index).Value Then
+                                    If Me.DataGridView1("itemcodecol", Ctr).Value = Me.DataGridView1("itemcodecol", Me.DataGridView1.CurrentRow.Index).Value Then
+                                        If Me.DataGridView1("itemnamecol", Ctr).Value = Me.DataGridView1("itemnamecol", Me.DataGridView1.CurrentRow.Index).Value Then
                                             ToolStripStatusLabel1.Text = "Already Selected this ITEM NAME..! Not able to Select Same Again..!!"
                                             Timer1.Enabled = True
                                             Me.ErrorProvider1.SetError(TextEdit19, "Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
