@@ -87,6 +87,10 @@ Partial Public Class PurchaseDC
         If PurDCID = 0 Then
             If HaveRight(Me.Name, "RSave") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                transaction.Rollback()
+                Stocktransaction.Rollback()
+                connection.Dispose()
+                StockConnection.Dispose()
                 Exit Sub
             End If
             ' OUTPUT INSERTED.purdcid makes ExecuteScalar return the new key. IsDCUsed and
@@ -169,6 +173,10 @@ Partial Public Class PurchaseDC
         Else
             If HaveRight(Me.Name, "RModify") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                transaction.Rollback()
+                Stocktransaction.Rollback()
+                connection.Dispose()
+                StockConnection.Dispose()
                 Exit Sub
             End If
 
@@ -186,7 +194,7 @@ Partial Public Class PurchaseDC
                 Dim cnt As Integer = command.ExecuteNonQuery
                 ' The note's old lines are deleted and then rebuilt from the grid. Removed rows
                 ' disappear and slno is renumbered from 1.
-                command.CommandText = "DELETE from purdcsub WHERE purdcid=" & PurDCID & " and dcrefno=" & Label3.Text & " and dcno=@dcno and compid=" & MyCompanyID & " and year='" & CurAcYear & "'"
+                command.CommandText = "DELETE from purdcsub WHERE purdcid=" & PurDCID & " and dcrefno=" & Label3.Text & " and compid=" & MyCompanyID & " and year='" & CurAcYear & "'"
                 command.ExecuteNonQuery()
                 If IsSingleStkSystem = True Then
                     ' The old stock rows for this note (transid = PurDCID, transtype 'Purchase
@@ -265,8 +273,8 @@ Partial Public Class PurchaseDC
         ' The two commits are separate and not atomic together. The main data commits first, then
         ' the stock data.
         transaction.Commit()
-        Stocktransaction.Commit()
         transaction = Nothing
+        Stocktransaction.Commit()
         command = Nothing
         connection.Close()
         connection.Dispose()
@@ -282,6 +290,8 @@ ooo:
         If transaction IsNot Nothing Then transaction.Rollback()
         If Stocktransaction IsNot Nothing Then Stocktransaction.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
+        If connection IsNot Nothing Then connection.Dispose()
+        If StockConnection IsNot Nothing Then StockConnection.Dispose()
     End Sub
 
 End Class
