@@ -78,8 +78,8 @@ Partial Public Class PurchaseDC
         ' Both transactions are committed on every path that gets here. When the challan is
         ' already used, no statement has run on either, so the commits change nothing.
         Trans.Commit()
-        Trans2.Commit()
         Trans = Nothing
+        Trans2.Commit()
         CmdMain = Nothing
         Con.Close()
         Con.Dispose()
@@ -98,6 +98,8 @@ eTrap:
         If Trans IsNot Nothing Then Trans.Rollback()
         If Trans2 IsNot Nothing Then Trans2.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
+        If Con IsNot Nothing Then Con.Dispose()
+        If Con2 IsNot Nothing Then Con2.Dispose()
         Exit Sub
     End Sub
 
@@ -216,7 +218,6 @@ eTrap:
                                         Else
                                             .Item("freecol", colNo).Value = FormatNumber(DR2!free, 0)
                                         End If
-                                        .Item("freecol", colNo).Value = DR2!free
                                         .Item("itemidcol", colNo).Value = DR2!itemid
                                         .Item("mainunitcol", colNo).Value = DR2!mainunit
                                         .Item("innerunitcol", colNo).Value = DR2!innerunit
@@ -373,8 +374,8 @@ eTrap:
                         'get actual valuemember of item 
                         Ledg = CType(Me.CheckedComboBoxEdit1.Properties.Items.Item(i).Value, LedList)
                         'add to collection
-                        ReDim Preserve val(i)
-                        val(i) = Ledg.ItemData
+                        ReDim Preserve val(val.Length)
+                        val(val.Length - 1) = Ledg.ItemData
                     End If
                 Next
                 'save as commma separated value string for later use
