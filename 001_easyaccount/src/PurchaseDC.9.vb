@@ -102,6 +102,7 @@ Partial Public Class PurchaseDC
             Lspt.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
             Lspt.Start()
         End If
+        If Err.Number <> 0 Then MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
     Private Function DayBookHeader(ByVal PgNumber As Integer) As String
@@ -369,6 +370,7 @@ Partial Public Class PurchaseDC
         Exit Sub
 L0:
         If trans IsNot Nothing Then trans.Rollback()
+        If Tcon IsNot Nothing Then Tcon.Close() : Tcon.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
