@@ -55,14 +55,13 @@ Partial Public Class PurchaseOrder
                 DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = ItemMasterDataGridView.Item("ItemCodeCol1", ItemMasterDataGridView.CurrentRow.Index).Value
                 DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = ItemMasterDataGridView.Item("ItemnameCol1", ItemMasterDataGridView.CurrentRow.Index).Value
 
-                ' Cells are compared by position: column 0 and column 1 must stay the code and
-                ' name columns, or the duplicate test compares other fields. The test only runs
-                ' when the current line is not the first row.
-                If DataGridView1.CurrentRow.Index > 0 Then
+                ' Lines are compared by their code and name columns. The test runs for every
+                ' line, the first row included.
+                If DataGridView1.CurrentRow.Index >= 0 Then
                     For i = 0 To DataGridView1.RowCount - 1
                         If DataGridView1.CurrentRow.Index <> DataGridView1.Item(1, i).RowIndex Then
-                            If DataGridView1.Item(0, i).Value = DataGridView1.Item(0, DataGridView1.CurrentRow.Index).Value Then
-                                If DataGridView1.Item(1, i).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value Then
+                            If DataGridView1.Item("itemcodecol", i).Value = DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value Then
+                                If DataGridView1.Item("itemnamecol", i).Value = DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value Then
                                     ToolStripStatusLabel1.Text = "Already Selected this ITEM NAME..! Not able to Select Same Again..!!"
                                     Timer1.Enabled = True
                                     ErrorProvider1.SetError(TextEdit19, "Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
@@ -70,7 +69,7 @@ Partial Public Class PurchaseOrder
                                     ' Only the name cell is cleared. The code copied in above
                                     ' stays, and no item id has been set yet, because that happens
                                     ' only after this check passes.
-                                    DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value = ""
+                                    DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value = ""
                                     TextEdit19.Text = ""
                                     TextEdit19.Focus()
                                     Exit Sub
