@@ -20,22 +20,22 @@ Partial Public Class PurchaseOrder
                 DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = ItemMasterDataGridView.Item("ItemCodeCol1", ItemMasterDataGridView.CurrentRow.Index).Value
                 DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = ItemMasterDataGridView.Item("ItemnameCol1", ItemMasterDataGridView.CurrentRow.Index).Value
                 Dim i As Integer
-                ' The first row is never checked for duplicates. Later rows are compared by
-                ' position on cells 0 and 1 of every other row. The current row already holds the
+                ' Every row is checked for duplicates. Rows are compared by
+                ' their code and name cells. The current row already holds the
                 ' new pick, so a match means the same item appears twice.
-                If Me.DataGridView1.CurrentRow.Index > 0 Then
+                If Me.DataGridView1.CurrentRow.Index >= 0 Then
                     For i = 0 To Me.DataGridView1.RowCount - 1
                         ' Skips the current row so it is not compared with itself.
                         If Me.DataGridView1.CurrentRow.Index <> DataGridView1.Item(1, i).RowIndex Then
-                            If DataGridView1.Item(0, i).Value = DataGridView1.Item(0, Me.DataGridView1.CurrentRow.Index).Value Then
-                                If DataGridView1.Item(1, i).Value = DataGridView1.Item(1, Me.DataGridView1.CurrentRow.Index).Value Then
+                            If DataGridView1.Item("itemcodecol", i).Value = DataGridView1.Item("itemcodecol", Me.DataGridView1.CurrentRow.Index).Value Then
+                                If DataGridView1.Item("itemnamecol", i).Value = DataGridView1.Item("itemnamecol", Me.DataGridView1.CurrentRow.Index).Value Then
                                     ToolStripStatusLabel1.Text = "Already Selected this ITEM NAME..! Not able to Select Same Again..!!"
                                     Timer1.Enabled = True
                                     ErrorProvider1.SetError(TextEdit19, "Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
                                     MessageBox.Show("Already Selected this ITEM NAME..! Not able to Select Same Again..!!", "WRONG  SELECTION..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                                    ' Only cell 1 is cleared. The item code set above stays in the
+                                    ' Only cell 2, the name, is cleared. The item code set above stays in the
                                     ' row.
-                                    DataGridView1.Item(1, Me.DataGridView1.CurrentRow.Index).Value = ""
+                                    DataGridView1.Item(2, Me.DataGridView1.CurrentRow.Index).Value = ""
                                     TextEdit19.Text = ""
                                     TextEdit19.Focus()
                                     Exit Sub
