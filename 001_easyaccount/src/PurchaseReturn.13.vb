@@ -187,6 +187,8 @@ Partial Public Class PurchaseReturn
 ' ToolStripButton1's handler, therefore skips the rollback of work that is already committed.
 err:    If tran IsNot Nothing Then tran.Rollback()
         If StkTrns IsNot Nothing Then StkTrns.Rollback()
+        If myConnection IsNot Nothing Then myConnection.Dispose()
+        If myStkConnection IsNot Nothing Then myStkConnection.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
 
     End Sub
@@ -297,7 +299,7 @@ err:    If tran IsNot Nothing Then tran.Rollback()
         Try
             Dim ssmMsg As String
             ssmMsg = System.Configuration.ConfigurationManager.AppSettings("MyConnectionString")
-            Dim ssmConnection As New SqlConnection(ssmMsg)
+            Using ssmConnection As New SqlConnection(ssmMsg)
             ssmConnection.Open()
             Dim ssmqry As String
             ' GROUP BY gives each supplier name once. The return-number list is cleared as well,
@@ -316,6 +318,7 @@ err:    If tran IsNot Nothing Then tran.Rollback()
                     End While
                 End If
             End With
+            End Using
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
         End Try
@@ -328,7 +331,7 @@ err:    If tran IsNot Nothing Then tran.Rollback()
         Try
             Dim ssmMsg As String
             ssmMsg = System.Configuration.ConfigurationManager.AppSettings("MyConnectionString")
-            Dim ssmConnection As New SqlConnection(ssmMsg)
+            Using ssmConnection As New SqlConnection(ssmMsg)
             ssmConnection.Open()
             Dim ssmqry As String
             ssmqry = "SELECT purreturnrefno FROM purreturnmain WHERE suppliername=@supplier and year=@year and compid=" & GeneralSetting.MyCompanyID & " group by purreturnrefno"
@@ -344,6 +347,7 @@ err:    If tran IsNot Nothing Then tran.Rollback()
                     End While
                 End If
             End With
+            End Using
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
         End Try
