@@ -342,9 +342,15 @@ Partial Public Class PurchaseReturn
             Exit Sub
         End If
 
+        ' Only an error in writing the file below stops the print.
+        Err.Clear()
         Dim writer As New StreamWriter(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt"))
         writer.WriteLine(TextBox1.Text)
         writer.Close()
+        If Err.Number <> 0 Then
+            MsgBox("Unable to prepare the print file..! " & Err.Description, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "PRINT FAILED..!!")
+            Exit Sub
+        End If
         Dim MyProcess As New Process()
         MyProcess.StartInfo.FileName = "cmd.exe"
         MyProcess.StartInfo.Arguments = "/c print """ & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt") & """"
