@@ -38,8 +38,8 @@ Partial Public Class Rental
             i = LoadRentalNo()
         End If
 
-        ' Captured from the number on screen before the add-mode renumbering below. Moving this
-        ' line after that step changes the narration text.
+        ' Captured from the number on screen. A new bill builds it again after the add-mode
+        ' renumbering below.
         Dim reforder As String = "As Per Rental Bill No :" & Trim(TextEdit26.Text)
         Dim drcr As String = ""
 
@@ -71,7 +71,7 @@ Partial Public Class Rental
                 For j = 0 To 1
                     If j = 0 Then
                         Dim index As Integer = .Items.IndexOf(j)
-                        atta1 = index.ToString
+                        atta1 = .Items(j).ToString
                     ElseIf j = 1 AndAlso .Items.Count > 1 Then
                         ' The second attachment is taken only when the list holds at least two
                         ' entries. Otherwise atta2 stays empty.
@@ -95,6 +95,7 @@ Partial Public Class Rental
             ' A new bill takes its number from NextOrderNo just before saving. This replaces the
             ' number shown while the form was being filled.
             TextEdit26.Text = NextOrderNo()
+            reforder = "As Per Rental Bill No :" & Trim(TextEdit26.Text)
             TextEdit26.Focus()
         End If
 
@@ -105,6 +106,10 @@ Partial Public Class Rental
             'ADD MODE
             If GeneralSetting.HaveRight(Me.Name, "RSave") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                tran.Rollback()
+                tran2.Rollback()
+                conn.Dispose()
+                conn2.Dispose()
                 Exit Sub
             End If
 
@@ -396,6 +401,10 @@ Partial Public Class Rental
 
             If GeneralSetting.HaveRight(Me.Name, "RModify") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                tran.Rollback()
+                tran2.Rollback()
+                conn.Dispose()
+                conn2.Dispose()
                 Exit Sub
             End If
 
@@ -462,7 +471,7 @@ Partial Public Class Rental
                 cmd.Parameters.AddWithValue("@vname", ComboBoxEdit11.Text)
                 ' Old accounting rows are matched by TransRefNumber and posted again below under
                 ' the same number, so the entry reference stays the same across edits.
-                cmd.CommandText = "DELETE from transdata WHERE entrydirectly='False' and entryrefno=" & TransRefNumber & " and vouchertype='Rental' and vouchername=@vname and compid=" & MyCompanyID & " and year='" & CurAcYear & "'"
+                cmd.CommandText = "DELETE from transdata WHERE entrydirectly='False' and entryrefno=" & TransRefNumber & " and vouchertype='Rental' and compid=" & MyCompanyID & " and year='" & CurAcYear & "'"
                 cmd.ExecuteNonQuery()
 
 
@@ -781,12 +790,14 @@ Partial Public Class Rental
 
 
         Exit Sub
-' Reached on any runtime error in this method. Both transactions are rolled back, then the error
-' number and description are shown.
+' Reached on any runtime error in this method. Any transaction still open is rolled back and the
+' connections are released, then the error number and description are shown.
 ex:
         'rollback and exit..
-        If tran IsNot Nothing Then tran.Rollback()
-        If tran2 IsNot Nothing Then tran2.Rollback()
+        If tran IsNot Nothing AndAlso tran.Connection IsNot Nothing Then tran.Rollback()
+        If tran2 IsNot Nothing AndAlso tran2.Connection IsNot Nothing Then tran2.Rollback()
+        If conn IsNot Nothing Then conn.Dispose()
+        If conn2 IsNot Nothing Then conn2.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
 
     End Sub
