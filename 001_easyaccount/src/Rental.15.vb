@@ -52,7 +52,7 @@ Partial Public Class Rental
                     PStr = PStr + vbCrLf
                     ' The header counts as 23 for the padding below; every detail, sub and blank
                     ' row after this adds one.
-                    lnecnt = 23 : Dim SlNo As Integer = 0
+                    lnecnt = 23 : Dim SlNo As Decimal = 0
                     'FILL DATA GRID FORMAT
                     cmd1 = New SqlCommand("SELECT * FROM RentalDetail WHERE RentalBillID=@RentalBillID ORDER BY slno", cn)
                     cmd1.Parameters.AddWithValue("@RentalBillID", ExRentalBillID)
@@ -68,7 +68,7 @@ Partial Public Class Rental
                                 ' keep their column. The amount is right-aligned in 9, so an
                                 ' 8-character amount gets one leading space.
                                 PStr &= CurBalance.Replicate(" ", 3) & Format(Slp, "0") & CurBalance.Replicate(" ", 3 - Slp.ToString.Length) & Microsoft.VisualBasic.Left(!itemname, 25) & CurBalance.Replicate(" ", 25 - Microsoft.VisualBasic.Left(!itemname, 25).ToString.Length) & ":" & Microsoft.VisualBasic.Left(!description, 8) & _
-                                    CurBalance.Replicate(" ", 8 - !description.ToString.Length) & CurBalance.Replicate(" ", 8 - !qty.ToString.Length) & FormatNumber(!qty, 3) & CurBalance.Replicate(" ", 8 - !price.ToString.Length) & _
+                                    CurBalance.Replicate(" ", 8 - Microsoft.VisualBasic.Left(!description, 8).ToString.Length) & CurBalance.Replicate(" ", 8 - FormatNumber(!qty, 3).ToString.Length) & FormatNumber(!qty, 3) & CurBalance.Replicate(" ", 8 - Format(!price, CSGenDecNos).ToString.Length) & _
                                     Format(!price, CSGenDecNos) & Microsoft.VisualBasic.Left(dr1!priceunit, 3) & CurBalance.Replicate(" ", 9 - FormatNumber(!amount, 2).ToString.Length) & FormatNumber(!amount, 2) & vbCrLf
                                 SlNo = SlNo + dr1!qty
                                 Slp = Slp + 1
@@ -172,6 +172,7 @@ Partial Public Class Rental
     End Sub
 
     Private Sub ComboBoxEdit1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.SelectedIndexChanged
+        If ComboBoxEdit1.SelectedIndex < 0 Then Exit Sub
         Dim ListItem As LedList = CType(ComboBoxEdit1.Properties.Items(ComboBoxEdit1.SelectedIndex), LedList)
         RentalExID = ListItem.ItemData
     End Sub
