@@ -164,6 +164,7 @@ Partial Public Class Rental
         Exit Sub
 TrapErr:
         If objTrans2 IsNot Nothing Then objTrans2.Rollback()
+        If conInsert IsNot Nothing Then conInsert.Close() : conInsert.Dispose()
         MsgBox((Err.Number & " - " & Err.Description))
     End Sub
     '###########################################################
@@ -171,7 +172,7 @@ TrapErr:
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             ' Mode 1 only copies the code and moves to the name column. Mode 2 fills the whole
             ' item line.
-            If Me.ItemMasterGridIDX = 1 Then
+            If Me.ItemMasterGridIDX = 1 AndAlso Me.DGVPOItems.CurrentRow IsNot Nothing Then
                 Me.TextEdit18.Text = Me.DGVPOItems("ItemCodeCol2", Me.DGVPOItems.CurrentRow.Index).Value
                 Me.DataGridView1.CurrentCell = Me.DataGridView1("ItemNameCol", Me.DataGridView1.CurrentRow.Index)
                 Timer1.Enabled = False : Me.ToolStripStatusLabel1.Visible = False
@@ -364,8 +365,8 @@ TrapErr:
             ' Commission is asked for only when an agent is chosen. Without an agent, focus skips
             ' to ComboBoxEdit18.
             If AgentLedgerID > 0 Then
-                ' Negative percentages are rejected and reset to 0.00.
-                If Val(Me.TextEdit15.Text) < 0 Then
+                ' Empty, non-numeric and negative percentages are rejected and reset to 0.00.
+                If Not IsNumeric(Me.TextEdit15.Text) OrElse Val(Me.TextEdit15.Text) < 0 Then
                     ToolStripStatusLabel1.Text = "Please Type AGENT COMMISSION PERCENTAGE..!!"
                     Timer1.Enabled = True
                     XtraMessageBox.Show("Please Type AGENT COMMISSION PERCENTAGE..!!", "AGENT COMMISSION..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
