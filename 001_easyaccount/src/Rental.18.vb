@@ -92,6 +92,7 @@ Partial Public Class Rental
     ''' Each list item is a LedList whose ItemData holds the ledger id.
     ''' </summary>
     Private Sub ComboBoxEdit17_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit17.SelectedIndexChanged
+        If ComboBoxEdit17.SelectedIndex < 0 Then Exit Sub
         Dim cbLi As LedList = Me.ComboBoxEdit17.Properties.Items.Item(ComboBoxEdit17.SelectedIndex)
         AgentComLedgerID = cbLi.ItemData
     End Sub
@@ -152,7 +153,7 @@ Partial Public Class Rental
     Private Sub TextEdit16_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit16.KeyDown
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             If AgentLedgerID > 0 Then
-                If TextEdit16.Text <= 0 Then
+                If Val(TextEdit16.Text) <= 0 Then
                     ToolStripStatusLabel1.Text = "Please Type AGENT COMMISSION AMOUNT..!!"
                     Timer1.Enabled = True
                     XtraMessageBox.Show("Please Type AGENT COMMISSION AMOUNT..!!", "AGENT COMMISSION AMOUNT..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -175,7 +176,7 @@ Partial Public Class Rental
     ''' </summary>
     Private Sub TextEdit16_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TextEdit16.Validating
         If AgentLedgerID > 0 Then
-            If TextEdit16.Text <= 0 Then
+            If Val(TextEdit16.Text) <= 0 Then
                 e.Cancel = True
                 TextEdit16.Focus()
             End If
@@ -446,8 +447,8 @@ DskErr:
             MsgBox("SALES BILL CANCELLED SUCCESSFULLY..!!")
         End If
 
-        ' The accounting side commits first. If the stock commit then fails, the handler tries to
-        ' roll back both transactions.
+        ' The accounting side commits first. If the stock commit then fails, the handler can only
+        ' roll back the stock transaction.
         MyTrans.Commit()
         StkTrans.Commit()
 
@@ -462,8 +463,10 @@ DskErr:
         StkCon.Dispose()
         Exit Sub
 DskErr:
-        If MyTrans IsNot Nothing Then MyTrans.Rollback()
-        If StkTrans IsNot Nothing Then StkTrans.Rollback()
+        If MyTrans IsNot Nothing AndAlso MyTrans.Connection IsNot Nothing Then MyTrans.Rollback()
+        If StkTrans IsNot Nothing AndAlso StkTrans.Connection IsNot Nothing Then StkTrans.Rollback()
+        If MyCning IsNot Nothing Then MyCning.Dispose()
+        If StkCon IsNot Nothing Then StkCon.Dispose()
 
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
@@ -482,6 +485,7 @@ DskErr:
     ''' The chosen bank ledger id is kept in BankID.
     ''' </summary>
     Private Sub ComboBoxEdit18_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit18.SelectedIndexChanged
+        If ComboBoxEdit18.SelectedIndex < 0 Then Exit Sub
         Dim cbLi As LedList = Me.ComboBoxEdit18.Properties.Items.Item(ComboBoxEdit18.SelectedIndex)
         BankID = cbLi.ItemData
     End Sub
@@ -545,9 +549,8 @@ DskErr:
 
     Private Sub SimpleButton5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton5.Click
         With ListBoxControl1
-            OpenFileDialog1.FileName = .Items(.SelectedIndex)
-            OpenFileDialog1.ShowDialog()
-            .Items.Add(OpenFileDialog1.FileName)
+            If .SelectedIndex >= 0 Then OpenFileDialog1.FileName = .Items(.SelectedIndex)
+            If OpenFileDialog1.ShowDialog() = DialogResult.OK Then .Items.Add(OpenFileDialog1.FileName)
         End With
     End Sub
 
