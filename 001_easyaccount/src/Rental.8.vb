@@ -186,6 +186,8 @@ Partial Public Class Rental
                         TotalCalc()
                         If CSInvUseDealerOpt Then
                             .CurrentCell = .Item("schemediscol", .CurrentRow.Index)
+                            Timer1.Enabled = False
+                            ToolStripStatusLabel1.Visible = False
                         Else
                             If ComboBoxEdit10.Text <> "DC Bill" Then
                                 ' A new row is added only from the last row, and its olditemidcol
