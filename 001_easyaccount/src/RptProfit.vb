@@ -242,8 +242,8 @@ Public Class RptProfit
                     ' not cross-checked, so a From date later than the To date selects no rows.
                     .CrystalReportViewer1.SelectionFormula = " {SalesBillMain.CompID}=" & GeneralSetting.MyCompanyID & " and {SalesBillMain.Year}='" & CompSetModule.CurAcYear & _
                                                                                                 "' and {SalesBillMain.SalesDate} >=#" & _
-                                                                                    Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {SalesBillMain.SalesDate} <=#" & _
-                                                                                    Format(DateEdit2.DateTime, "MM/dd/yyyy") & "#"
+                                                                                    Format(DateEdit1.DateTime, "MM\/dd\/yyyy") & "# and {SalesBillMain.SalesDate} <=#" & _
+                                                                                    Format(DateEdit2.DateTime, "MM\/dd\/yyyy") & "#"
                 ElseIf RadioGroup1.SelectedIndex = 1 Then 'Selected Item Name
                     strcap = "From " & Format(DateEdit1.DateTime, CompSetModule.CSDateFormat) & " To " & Format(DateEdit2.DateTime, CompSetModule.CSDateFormat) & " Profit Details..."
                     ' Single quotes are doubled so that a name containing an apostrophe stays
