@@ -24,7 +24,7 @@ Public Class RptPurOrder
     End Sub
 
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
-        ' Reload rebuilds the whole screen. It disposes the container, removes every control, and
+        ' Reload rebuilds the whole screen. It disposes the container and every control, and
         ' re-runs InitializeComponent, which reassigns the WithEvents fields so the Handles
         ' clauses rewire. LoadDefault then reapplies the date limits. The combo lists come back
         ' empty, while ItemID and PartyID keep their last values.
