@@ -236,6 +236,9 @@ Partial Public Class PurchaseOrder
             End If
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
+        Finally
+            If sqlReader IsNot Nothing Then sqlReader.Close()
+            If sqlconn IsNot Nothing Then sqlconn.Dispose()
         End Try
     End Sub
 
