@@ -26,9 +26,8 @@ Partial Public Class PurchaseOrder
             ' The @orderno parameter stays on Cmd2 and serves all three DELETE statements below.
             Cmd2.Parameters.AddWithValue("@orderno", TextEdit1.Text)
             ' Detail and sub rows are removed before the main row, all in one transaction, so
-            ' either the whole order goes or, through the rollback at L0, none of it. Only the
-            ' detail delete also filters on the supplier.
-            Cmd2.CommandText = "DELETE from purorderdetail WHERE purordid=" & PurchaseOrderID & " and purorderno=@orderno and supplierid=" & SupplierID & " and compid=" & MyCompanyID & " and year='" & CurAcYear & "'" : Cmd2.ExecuteNonQuery()
+            ' either the whole order goes or, through the rollback at L0, none of it.
+            Cmd2.CommandText = "DELETE from purorderdetail WHERE purordid=" & PurchaseOrderID & " and purorderno=@orderno and compid=" & MyCompanyID & " and year='" & CurAcYear & "'" : Cmd2.ExecuteNonQuery()
             Cmd2.CommandText = "DELETE from purordersub WHERE purordid=" & PurchaseOrderID & " and purorderno=@orderno and compid=" & MyCompanyID & " and year='" & CurAcYear & "'" : Cmd2.ExecuteNonQuery()
             Cmd2.CommandText = "DELETE from purordermain WHERE purordid=" & PurchaseOrderID & " and purorderno=@orderno and compid=" & MyCompanyID & " and year='" & CurAcYear & "'" : Cmd2.ExecuteNonQuery()
             MsgBox("Deleted Successfully..!!", MsgBoxStyle.OkOnly)
