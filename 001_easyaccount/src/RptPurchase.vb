@@ -89,6 +89,7 @@ Public Class RptPurchase
     Private Sub ComboBoxEdit1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.SelectedIndexChanged
         ' The cast holds because LoadItemNames adds only LedList entries. ItemData is the itemID
         ' read together with the name.
+        If ComboBoxEdit1.SelectedIndex < 0 Then Exit Sub
         Dim item As LedList = ComboBoxEdit1.Properties.Items.Item(ComboBoxEdit1.SelectedIndex)
         ItemID = item.ItemData
     End Sub
@@ -104,6 +105,7 @@ Public Class RptPurchase
     Private Sub ComboBoxEdit2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit2.SelectedIndexChanged
         ' The cast holds because LoadParty adds only LedList entries. ItemData is the partyID read
         ' together with the name.
+        If ComboBoxEdit2.SelectedIndex < 0 Then Exit Sub
         Dim item As LedList = ComboBoxEdit2.Properties.Items.Item(ComboBoxEdit2.SelectedIndex)
         PartyID = item.ItemData
     End Sub
@@ -396,22 +398,22 @@ Public Class RptPurchase
                         ' Item and supplier filters match on the text shown in the combo box, not
                         ' on ItemID or PartyID. The shown name must equal the stored
                         ' PURBILLDETAIL.Itemname or PURBILLMAIN.SUPPLIERNAME.
-                        .CrystalReportViewer1.SelectionFormula = "  {PURBILLMAIN.CompID}=" & MyCompanyID & " and {PURBILLMAIN.Year}='" & CurAcYear & "' and {PURBILLMAIN.PURCHASEDATE} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {PURBILLMAIN.PURCHASEDATE} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {PURBILLDETAIL.Itemname}='" & ComboBoxEdit1.Text & "'"
+                        .CrystalReportViewer1.SelectionFormula = "  {PURBILLMAIN.CompID}=" & MyCompanyID & " and {PURBILLMAIN.Year}='" & CurAcYear & "' and {PURBILLMAIN.PURCHASEDATE} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {PURBILLMAIN.PURCHASEDATE} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {PURBILLDETAIL.Itemname}='" & ComboBoxEdit1.Text.Replace("'", "''") & "'"
                     ElseIf RadioGroup1.SelectedIndex = 2 Then
                         ReportTitle = "From " & Format(DateEdit1.DateTime, CSDateFormat) & " To " & Format(DateEdit2.DateTime, CSDateFormat) & " PURCHASE Details..."
-                        .CrystalReportViewer1.SelectionFormula = "  {PURBILLMAIN.CompID}=" & MyCompanyID & " and {PURBILLMAIN.Year}='" & CurAcYear & "' and {PURBILLMAIN.PURCHASEDATE} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {PURBILLMAIN.PURCHASEDATE} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {PURBILLDETAIL.Itemcode}='" & ComboBoxEdit3.Text & "'"
+                        .CrystalReportViewer1.SelectionFormula = "  {PURBILLMAIN.CompID}=" & MyCompanyID & " and {PURBILLMAIN.Year}='" & CurAcYear & "' and {PURBILLMAIN.PURCHASEDATE} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {PURBILLMAIN.PURCHASEDATE} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {PURBILLDETAIL.Itemcode}='" & ComboBoxEdit3.Text.Replace("'", "''") & "'"
                     End If
 
                 ElseIf RadioGroup2.SelectedIndex = 1 Then
                     If RadioGroup1.SelectedIndex = 0 Then
                         ReportTitle = "From " & Format(DateEdit1.DateTime, CSDateFormat) & " To " & Format(DateEdit2.DateTime, CSDateFormat) & " PURCHASE Details..."
-                        .CrystalReportViewer1.SelectionFormula = "  {PURBILLMAIN.CompID}=" & MyCompanyID & " and {PURBILLMAIN.Year}='" & CurAcYear & "' and {PURBILLMAIN.PURCHASEDATE} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {PURBILLMAIN.PURCHASEDATE} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {PURBILLMAIN.SUPPLIERNAME}='" & ComboBoxEdit2.Text & "'"
+                        .CrystalReportViewer1.SelectionFormula = "  {PURBILLMAIN.CompID}=" & MyCompanyID & " and {PURBILLMAIN.Year}='" & CurAcYear & "' and {PURBILLMAIN.PURCHASEDATE} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {PURBILLMAIN.PURCHASEDATE} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {PURBILLMAIN.SUPPLIERNAME}='" & ComboBoxEdit2.Text.Replace("'", "''") & "'"
                     ElseIf RadioGroup1.SelectedIndex = 1 Then
                         ReportTitle = "From " & Format(DateEdit1.DateTime, CSDateFormat) & " To " & Format(DateEdit2.DateTime, CSDateFormat) & " PURCHASE Details..."
-                        .CrystalReportViewer1.SelectionFormula = "  {PURBILLMAIN.CompID}=" & MyCompanyID & " and {PURBILLMAIN.Year}='" & CurAcYear & "' and {PURBILLMAIN.PURCHASEDATE} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {PURBILLMAIN.PURCHASEDATE} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {PURBILLDETAIL.Itemname}='" & ComboBoxEdit1.Text & "' and {PURBILLMAIN.SUPPLIERNAME}='" & ComboBoxEdit2.Text & "'"
+                        .CrystalReportViewer1.SelectionFormula = "  {PURBILLMAIN.CompID}=" & MyCompanyID & " and {PURBILLMAIN.Year}='" & CurAcYear & "' and {PURBILLMAIN.PURCHASEDATE} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {PURBILLMAIN.PURCHASEDATE} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {PURBILLDETAIL.Itemname}='" & ComboBoxEdit1.Text.Replace("'", "''") & "' and {PURBILLMAIN.SUPPLIERNAME}='" & ComboBoxEdit2.Text.Replace("'", "''") & "'"
                     ElseIf RadioGroup1.SelectedIndex = 2 Then
                         ReportTitle = "From " & Format(DateEdit1.DateTime, CSDateFormat) & " To " & Format(DateEdit2.DateTime, CSDateFormat) & " PURCHASE Details..."
-                        .CrystalReportViewer1.SelectionFormula = "  {PURBILLMAIN.CompID}=" & MyCompanyID & " and {PURBILLMAIN.Year}='" & CurAcYear & "' and {PURBILLMAIN.PURCHASEDATE} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {PURBILLMAIN.PURCHASEDATE} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {PURBILLDETAIL.Itemcode}='" & ComboBoxEdit3.Text & "' and {PURBILLMAIN.SUPPLIERNAME}='" & ComboBoxEdit2.Text & "'"
+                        .CrystalReportViewer1.SelectionFormula = "  {PURBILLMAIN.CompID}=" & MyCompanyID & " and {PURBILLMAIN.Year}='" & CurAcYear & "' and {PURBILLMAIN.PURCHASEDATE} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {PURBILLMAIN.PURCHASEDATE} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {PURBILLDETAIL.Itemcode}='" & ComboBoxEdit3.Text.Replace("'", "''") & "' and {PURBILLMAIN.SUPPLIERNAME}='" & ComboBoxEdit2.Text.Replace("'", "''") & "'"
 
                     End If
 
@@ -429,22 +431,22 @@ Public Class RptPurchase
                         .CrystalReportViewer1.SelectionFormula = " {PURBILLMAIN.CompID}=" & MyCompanyID & " and {PURBILLMAIN.Year}='" & CurAcYear & "' and {PURBILLMAIN.PURCHASEDATE} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {PURBILLMAIN.PURCHASEDATE} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "#"
                     ElseIf RadioGroup1.SelectedIndex = 1 Then
                         ReportTitle = "From " & Format(DateEdit1.DateTime, CSDateFormat) & " To " & Format(DateEdit2.DateTime, CSDateFormat) & " PURCHASE Details..."
-                        .CrystalReportViewer1.SelectionFormula = "  {PURBILLMAIN.CompID}=" & MyCompanyID & " and {PURBILLMAIN.Year}='" & CurAcYear & "' and {PURBILLMAIN.PURCHASEDATE} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {PURBILLMAIN.PURCHASEDATE} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {PURBILLDETAIL.Itemname}='" & ComboBoxEdit1.Text & "'"
+                        .CrystalReportViewer1.SelectionFormula = "  {PURBILLMAIN.CompID}=" & MyCompanyID & " and {PURBILLMAIN.Year}='" & CurAcYear & "' and {PURBILLMAIN.PURCHASEDATE} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {PURBILLMAIN.PURCHASEDATE} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {PURBILLDETAIL.Itemname}='" & ComboBoxEdit1.Text.Replace("'", "''") & "'"
                     ElseIf RadioGroup1.SelectedIndex = 2 Then
                         ReportTitle = "From " & Format(DateEdit1.DateTime, CSDateFormat) & " To " & Format(DateEdit2.DateTime, CSDateFormat) & " PURCHASE Details..."
-                        .CrystalReportViewer1.SelectionFormula = "  {PURBILLMAIN.CompID}=" & MyCompanyID & " and {PURBILLMAIN.Year}='" & CurAcYear & "' and {PURBILLMAIN.PURCHASEDATE} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {PURBILLMAIN.PURCHASEDATE} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {PURBILLDETAIL.Itemcode}='" & ComboBoxEdit3.Text & "'"
+                        .CrystalReportViewer1.SelectionFormula = "  {PURBILLMAIN.CompID}=" & MyCompanyID & " and {PURBILLMAIN.Year}='" & CurAcYear & "' and {PURBILLMAIN.PURCHASEDATE} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {PURBILLMAIN.PURCHASEDATE} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {PURBILLDETAIL.Itemcode}='" & ComboBoxEdit3.Text.Replace("'", "''") & "'"
                     End If
 
                 ElseIf RadioGroup2.SelectedIndex = 1 Then
                     If RadioGroup1.SelectedIndex = 0 Then
                         ReportTitle = "From " & Format(DateEdit1.DateTime, CSDateFormat) & " To " & Format(DateEdit2.DateTime, CSDateFormat) & " PURCHASE Details..."
-                        .CrystalReportViewer1.SelectionFormula = "  {PURBILLMAIN.CompID}=" & MyCompanyID & " and {PURBILLMAIN.Year}='" & CurAcYear & "' and {PURBILLMAIN.PURCHASEDATE} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {PURBILLMAIN.PURCHASEDATE} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {PURBILLMAIN.SUPPLIERNAME}='" & ComboBoxEdit2.Text & "'"
+                        .CrystalReportViewer1.SelectionFormula = "  {PURBILLMAIN.CompID}=" & MyCompanyID & " and {PURBILLMAIN.Year}='" & CurAcYear & "' and {PURBILLMAIN.PURCHASEDATE} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {PURBILLMAIN.PURCHASEDATE} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {PURBILLMAIN.SUPPLIERNAME}='" & ComboBoxEdit2.Text.Replace("'", "''") & "'"
                     ElseIf RadioGroup1.SelectedIndex = 1 Then
                         ReportTitle = "From " & Format(DateEdit1.DateTime, CSDateFormat) & " To " & Format(DateEdit2.DateTime, CSDateFormat) & " PURCHASE Details..."
-                        .CrystalReportViewer1.SelectionFormula = "  {PURBILLMAIN.CompID}=" & MyCompanyID & " and {PURBILLMAIN.Year}='" & CurAcYear & "' and {PURBILLMAIN.PURCHASEDATE} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {PURBILLMAIN.PURCHASEDATE} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {PURBILLDETAIL.Itemname}='" & ComboBoxEdit1.Text & "' and {PURBILLMAIN.SUPPLIERNAME}='" & ComboBoxEdit2.Text & "'"
+                        .CrystalReportViewer1.SelectionFormula = "  {PURBILLMAIN.CompID}=" & MyCompanyID & " and {PURBILLMAIN.Year}='" & CurAcYear & "' and {PURBILLMAIN.PURCHASEDATE} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {PURBILLMAIN.PURCHASEDATE} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {PURBILLDETAIL.Itemname}='" & ComboBoxEdit1.Text.Replace("'", "''") & "' and {PURBILLMAIN.SUPPLIERNAME}='" & ComboBoxEdit2.Text.Replace("'", "''") & "'"
                     ElseIf RadioGroup1.SelectedIndex = 2 Then
                         ReportTitle = "From " & Format(DateEdit1.DateTime, CSDateFormat) & " To " & Format(DateEdit2.DateTime, CSDateFormat) & " PURCHASE Details..."
-                        .CrystalReportViewer1.SelectionFormula = "  {PURBILLMAIN.CompID}=" & MyCompanyID & " and {PURBILLMAIN.Year}='" & CurAcYear & "' and {PURBILLMAIN.PURCHASEDATE} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {PURBILLMAIN.PURCHASEDATE} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {PURBILLDETAIL.Itemcode}='" & ComboBoxEdit3.Text & "' and {PURBILLMAIN.SUPPLIERNAME}='" & ComboBoxEdit2.Text & "'"
+                        .CrystalReportViewer1.SelectionFormula = "  {PURBILLMAIN.CompID}=" & MyCompanyID & " and {PURBILLMAIN.Year}='" & CurAcYear & "' and {PURBILLMAIN.PURCHASEDATE} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {PURBILLMAIN.PURCHASEDATE} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {PURBILLDETAIL.Itemcode}='" & ComboBoxEdit3.Text.Replace("'", "''") & "' and {PURBILLMAIN.SUPPLIERNAME}='" & ComboBoxEdit2.Text.Replace("'", "''") & "'"
 
                     End If
 
@@ -470,13 +472,13 @@ Public Class RptPurchase
                 ElseIf RadioGroup2.SelectedIndex = 1 Then
                     If RadioGroup1.SelectedIndex = 0 Then
                         ReportTitle = "From " & Format(DateEdit1.DateTime, CSDateFormat) & " To " & Format(DateEdit2.DateTime, CSDateFormat) & " PURCHASE Details..."
-                        .CrystalReportViewer1.SelectionFormula = "  {PURBILLMAIN.CompID}=" & MyCompanyID & " and {PURBILLMAIN.Year}='" & CurAcYear & "' and {PURBILLMAIN.PURCHASEDATE} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {PURBILLMAIN.PURCHASEDATE} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {PURBILLMAIN.SUPPLIERNAME}='" & ComboBoxEdit2.Text & "'"
+                        .CrystalReportViewer1.SelectionFormula = "  {PURBILLMAIN.CompID}=" & MyCompanyID & " and {PURBILLMAIN.Year}='" & CurAcYear & "' and {PURBILLMAIN.PURCHASEDATE} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {PURBILLMAIN.PURCHASEDATE} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {PURBILLMAIN.SUPPLIERNAME}='" & ComboBoxEdit2.Text.Replace("'", "''") & "'"
                     ElseIf RadioGroup1.SelectedIndex = 1 Then
                         ReportTitle = "From " & Format(DateEdit1.DateTime, CSDateFormat) & " To " & Format(DateEdit2.DateTime, CSDateFormat) & " PURCHASE Details..."
-                        .CrystalReportViewer1.SelectionFormula = "  {PURBILLMAIN.CompID}=" & MyCompanyID & " and {PURBILLMAIN.Year}='" & CurAcYear & "' and {PURBILLMAIN.PURCHASEDATE} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {PURBILLMAIN.PURCHASEDATE} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {PURBILLMAIN.SUPPLIERNAME}='" & ComboBoxEdit2.Text & "'"
+                        .CrystalReportViewer1.SelectionFormula = "  {PURBILLMAIN.CompID}=" & MyCompanyID & " and {PURBILLMAIN.Year}='" & CurAcYear & "' and {PURBILLMAIN.PURCHASEDATE} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {PURBILLMAIN.PURCHASEDATE} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {PURBILLMAIN.SUPPLIERNAME}='" & ComboBoxEdit2.Text.Replace("'", "''") & "'"
                     ElseIf RadioGroup1.SelectedIndex = 2 Then
                         ReportTitle = "From " & Format(DateEdit1.DateTime, CSDateFormat) & " To " & Format(DateEdit2.DateTime, CSDateFormat) & " PURCHASE Details..."
-                        .CrystalReportViewer1.SelectionFormula = "  {PURBILLMAIN.CompID}=" & MyCompanyID & " and {PURBILLMAIN.Year}='" & CurAcYear & "' and {PURBILLMAIN.PURCHASEDATE} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {PURBILLMAIN.PURCHASEDATE} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {PURBILLMAIN.SUPPLIERNAME}='" & ComboBoxEdit2.Text & "'"
+                        .CrystalReportViewer1.SelectionFormula = "  {PURBILLMAIN.CompID}=" & MyCompanyID & " and {PURBILLMAIN.Year}='" & CurAcYear & "' and {PURBILLMAIN.PURCHASEDATE} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {PURBILLMAIN.PURCHASEDATE} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {PURBILLMAIN.SUPPLIERNAME}='" & ComboBoxEdit2.Text.Replace("'", "''") & "'"
                     End If
 
                 End If
@@ -491,22 +493,22 @@ Public Class RptPurchase
                         .CrystalReportViewer1.SelectionFormula = " {PURBILLMAIN.CompID}=" & MyCompanyID & " and {PURBILLMAIN.Year}='" & CurAcYear & "' and {PURBILLMAIN.PURCHASEDATE} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {PURBILLMAIN.PURCHASEDATE} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "#"
                     ElseIf RadioGroup1.SelectedIndex = 1 Then
                         ReportTitle = "From " & Format(DateEdit1.DateTime, CSDateFormat) & " To " & Format(DateEdit2.DateTime, CSDateFormat) & " PURCHASE Details..."
-                        .CrystalReportViewer1.SelectionFormula = "  {PURBILLMAIN.CompID}=" & MyCompanyID & " and {PURBILLMAIN.Year}='" & CurAcYear & "' and {PURBILLMAIN.PURCHASEDATE} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {PURBILLMAIN.PURCHASEDATE} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {PURBILLDETAIL.Itemname}='" & ComboBoxEdit1.Text & "'"
+                        .CrystalReportViewer1.SelectionFormula = "  {PURBILLMAIN.CompID}=" & MyCompanyID & " and {PURBILLMAIN.Year}='" & CurAcYear & "' and {PURBILLMAIN.PURCHASEDATE} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {PURBILLMAIN.PURCHASEDATE} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {PURBILLDETAIL.Itemname}='" & ComboBoxEdit1.Text.Replace("'", "''") & "'"
                     ElseIf RadioGroup1.SelectedIndex = 2 Then
                         ReportTitle = "From " & Format(DateEdit1.DateTime, CSDateFormat) & " To " & Format(DateEdit2.DateTime, CSDateFormat) & " PURCHASE Details..."
-                        .CrystalReportViewer1.SelectionFormula = "  {PURBILLMAIN.CompID}=" & MyCompanyID & " and {PURBILLMAIN.Year}='" & CurAcYear & "' and {PURBILLMAIN.PURCHASEDATE} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {PURBILLMAIN.PURCHASEDATE} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {PURBILLDETAIL.Itemcode}='" & ComboBoxEdit3.Text & "'"
+                        .CrystalReportViewer1.SelectionFormula = "  {PURBILLMAIN.CompID}=" & MyCompanyID & " and {PURBILLMAIN.Year}='" & CurAcYear & "' and {PURBILLMAIN.PURCHASEDATE} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {PURBILLMAIN.PURCHASEDATE} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {PURBILLDETAIL.Itemcode}='" & ComboBoxEdit3.Text.Replace("'", "''") & "'"
                     End If
 
                 ElseIf RadioGroup2.SelectedIndex = 1 Then
                     If RadioGroup1.SelectedIndex = 0 Then
                         ReportTitle = "From " & Format(DateEdit1.DateTime, CSDateFormat) & " To " & Format(DateEdit2.DateTime, CSDateFormat) & " PURCHASE Details..."
-                        .CrystalReportViewer1.SelectionFormula = "  {PURBILLMAIN.CompID}=" & MyCompanyID & " and {PURBILLMAIN.Year}='" & CurAcYear & "' and {PURBILLMAIN.PURCHASEDATE} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {PURBILLMAIN.PURCHASEDATE} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {PURBILLMAIN.SUPPLIERNAME}='" & ComboBoxEdit2.Text & "'"
+                        .CrystalReportViewer1.SelectionFormula = "  {PURBILLMAIN.CompID}=" & MyCompanyID & " and {PURBILLMAIN.Year}='" & CurAcYear & "' and {PURBILLMAIN.PURCHASEDATE} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {PURBILLMAIN.PURCHASEDATE} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {PURBILLMAIN.SUPPLIERNAME}='" & ComboBoxEdit2.Text.Replace("'", "''") & "'"
                     ElseIf RadioGroup1.SelectedIndex = 1 Then
                         ReportTitle = "From " & Format(DateEdit1.DateTime, CSDateFormat) & " To " & Format(DateEdit2.DateTime, CSDateFormat) & " PURCHASE Details..."
-                        .CrystalReportViewer1.SelectionFormula = "  {PURBILLMAIN.CompID}=" & MyCompanyID & " and {PURBILLMAIN.Year}='" & CurAcYear & "' and {PURBILLMAIN.PURCHASEDATE} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {PURBILLMAIN.PURCHASEDATE} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {PURBILLDETAIL.Itemname}='" & ComboBoxEdit1.Text & "' and {PURBILLMAIN.SUPPLIERNAME}='" & ComboBoxEdit2.Text & "'"
+                        .CrystalReportViewer1.SelectionFormula = "  {PURBILLMAIN.CompID}=" & MyCompanyID & " and {PURBILLMAIN.Year}='" & CurAcYear & "' and {PURBILLMAIN.PURCHASEDATE} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {PURBILLMAIN.PURCHASEDATE} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {PURBILLDETAIL.Itemname}='" & ComboBoxEdit1.Text.Replace("'", "''") & "' and {PURBILLMAIN.SUPPLIERNAME}='" & ComboBoxEdit2.Text.Replace("'", "''") & "'"
                     ElseIf RadioGroup1.SelectedIndex = 2 Then
                         ReportTitle = "From " & Format(DateEdit1.DateTime, CSDateFormat) & " To " & Format(DateEdit2.DateTime, CSDateFormat) & " PURCHASE Details..."
-                        .CrystalReportViewer1.SelectionFormula = "  {PURBILLMAIN.CompID}=" & MyCompanyID & " and {PURBILLMAIN.Year}='" & CurAcYear & "' and {PURBILLMAIN.PURCHASEDATE} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {PURBILLMAIN.PURCHASEDATE} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {PURBILLDETAIL.Itemcode}='" & ComboBoxEdit3.Text & "' and {PURBILLMAIN.SUPPLIERNAME}='" & ComboBoxEdit2.Text & "'"
+                        .CrystalReportViewer1.SelectionFormula = "  {PURBILLMAIN.CompID}=" & MyCompanyID & " and {PURBILLMAIN.Year}='" & CurAcYear & "' and {PURBILLMAIN.PURCHASEDATE} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {PURBILLMAIN.PURCHASEDATE} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {PURBILLDETAIL.Itemcode}='" & ComboBoxEdit3.Text.Replace("'", "''") & "' and {PURBILLMAIN.SUPPLIERNAME}='" & ComboBoxEdit2.Text.Replace("'", "''") & "'"
                     End If
                 End If
 
