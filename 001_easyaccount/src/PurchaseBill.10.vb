@@ -76,6 +76,7 @@ Partial Public Class PurchaseBill
                     ComboBoxEdit1.Properties.Items.Add(MaxPurchaseReader.Item("purbillrefno"))
                 Loop
             End If
+            MaxPurchaseReader.Close() : newConnection.Close()
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
         End Try
