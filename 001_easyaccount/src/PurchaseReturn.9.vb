@@ -411,6 +411,7 @@ Partial Public Class PurchaseReturn
                     Me.ComboBoxEdit1.Properties.Items.Add(dr.Item("purreturnrefno"))
                 Loop
             End If
+            dr.Close() : sqlconn.Close()
         Catch exp As Exception
             MsgBox(Err.Description & " - " & Err.Number)
         End Try
