@@ -240,6 +240,7 @@ Partial Public Class SalesOrder
                     ComboBoxEdit1.Properties.Items.Add(DSr("salesorderno"))
                 End While
             End If
+            DSr.Close() : myConnection.Close()
         Catch ex As Exception
             MsgBox(Err.Description + " - " + CStr(Err.Number))
         End Try
