@@ -302,6 +302,9 @@ Partial Public Class SubOutDC
             End If
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
+        Finally
+            If myreader IsNot Nothing Then myreader.Close()
+            If sqlCnn IsNot Nothing Then sqlCnn.Dispose()
         End Try
     End Sub
 
