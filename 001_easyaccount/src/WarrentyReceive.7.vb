@@ -155,6 +155,9 @@ Partial Public Class WarrentyReceive
             End If
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
+        Finally
+            If Reader IsNot Nothing Then Reader.Close()
+            If Con IsNot Nothing Then Con.Dispose()
         End Try
     End Sub
 
