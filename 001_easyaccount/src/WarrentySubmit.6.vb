@@ -323,6 +323,7 @@ Errorhandler:
                     Me.ComboBoxEdit1.Properties.Items.Add(MyReader.Item("ClaimRefNo"))
                 Loop
             End If
+            MyReader.Close() : Con.Close()
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
         End Try
