@@ -317,7 +317,7 @@ Partial Public Class SaleBill
 
     Private Sub SimpleButton10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton10.Click
         With DataGridView2
-            If .CurrentRow.Index >= 0 And .RowCount > 1 Then
+            If .CurrentRow.Index >= 0 And .CurrentRow.Index < .RowCount - 1 And .RowCount > 1 Then
                 Dim rownumber As Integer
                 Dim rowvalue As DataGridViewRow
                 rownumber = DataGridView2.CurrentCell.RowIndex
