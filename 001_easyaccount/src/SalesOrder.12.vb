@@ -184,7 +184,7 @@ Partial Public Class SalesOrder
     Private Sub SimpleButton10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton10.Click
         With DataGridView2
             ' With one row or fewer there is nothing to swap with.
-            If .CurrentRow.Index >= 0 And .RowCount > 1 Then
+            If .CurrentRow.Index >= 0 And .CurrentRow.Index < .RowCount - 1 And .RowCount > 1 Then
                 Dim rowIndex As Integer = DataGridView2.CurrentCell.RowIndex
                 Dim rowToMove As DataGridViewRow = DataGridView2.CurrentRow
                 ' Removing the row shifts the rows below it up by one. Inserting at the old index
