@@ -24,9 +24,8 @@ Partial Public Class SalesQuote
                     ' line's description cell before the duplicate check runs.
                     TextEdit29.Text = .Item("purdesccol", .CurrentRow.Index).Value
                     DataGridView1.Item("descriptioncol", DataGridView1.CurrentRow.Index).Value = TextEdit29.Text
-                    ' The duplicate check runs only from the second line on. A pick on the first
-                    ' line is always accepted.
-                    If DataGridView1.CurrentRow.Index > 0 Then
+                    ' The duplicate check runs only when the grid holds more than one line.
+                    If DataGridView1.RowCount > 1 Then
                         For i As Integer = 0 To DataGridView1.RowCount - 1
                             ' The current line is skipped by comparing row indexes, so it is never
                             ' matched against itself.
@@ -106,7 +105,7 @@ Partial Public Class SalesQuote
                 With DGVPurBillDetailDesc
                     TextEdit29.Text = .Item("purdesccol", .CurrentRow.Index).Value
                     DataGridView1.Item("descriptioncol", DataGridView1.CurrentRow.Index).Value = TextEdit29.Text
-                    If DataGridView1.CurrentRow.Index > 0 Then
+                    If DataGridView1.RowCount > 1 Then
                         For i As Integer = 0 To DataGridView1.RowCount - 1
                             If Not DataGridView1.CurrentRow.Index = DataGridView1.Item(1, i).RowIndex Then
                                 If DataGridView1.Item(20, i).Value = DataGridView1.Item(20, DataGridView1.CurrentRow.Index).Value Then
@@ -232,7 +231,7 @@ Partial Public Class SalesQuote
         Dim cR As Integer
         Dim R As DataGridViewRow
         With Me.DataGridView2
-            If .CurrentRow.Index >= 0 And .RowCount > 1 Then
+            If .CurrentRow.Index >= 0 And .CurrentRow.Index < .RowCount - 1 And .RowCount > 1 Then
                 cR = Me.DataGridView2.CurrentCell.RowIndex
                 R = Me.DataGridView2.CurrentRow
                 ' After Remove the rows below shift up one, so inserting at cR + 1 puts the row
