@@ -59,14 +59,15 @@ Partial Public Class PurchaseBillCash
                 DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster.Item("ItemCodeCol1", DGVItemMaster.CurrentRow.Index).Value
                 DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
 
-                ' The duplicate check runs only when the current line is not the first. Lines
-                ' match when both column 0 and column 1 agree. On a match, column 1 is blanked and
-                ' the handler returns before itemidcol, stock or price are filled in.
-                If DataGridView1.CurrentRow.Index > 0 Then
+                ' The duplicate check runs only when the grid holds more than one line. Lines
+                ' match when both the item code and the item name agree. On a match, column 1 (the
+                ' code) is blanked and the handler returns before itemidcol, stock or price are
+                ' filled in.
+                If DataGridView1.RowCount > 1 Then
                     For i As Integer = 0 To DataGridView1.RowCount - 1
                         If DataGridView1.CurrentRow.Index <> DataGridView1.Item(1, i).RowIndex Then
-                            If DataGridView1.Item(0, i).Value = DataGridView1.Item(0, DataGridView1.CurrentRow.Index).Value Then
-                                If DataGridView1.Item(1, i).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value Then
+                            If DataGridView1.Item("itemcodecol", i).Value = DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value Then
+                                If DataGridView1.Item("itemnamecol", i).Value = DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value Then
                                     ToolStripStatusLabel1.Text = "Already Selected this ITEM NAME..! Not able to Select Same Again..!!"
                                     ' Timer1 is started with each status message and stopped once
                                     ' a line is accepted or abandoned.
