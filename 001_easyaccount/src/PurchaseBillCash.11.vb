@@ -103,6 +103,10 @@ Partial Public Class PurchaseBillCash
             If HaveRight(Me.Name, "RSave") Then
             Else
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                InsertBillTrans.Rollback()
+                StockTrans.Rollback()
+                myconnection3.Dispose()
+                StockConnection.Dispose()
                 Exit Sub
             End If
 
@@ -395,6 +399,10 @@ Partial Public Class PurchaseBillCash
             If HaveRight(Me.Name, "RModify") Then
             Else
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                InsertBillTrans.Rollback()
+                StockTrans.Rollback()
+                myconnection3.Dispose()
+                StockConnection.Dispose()
                 Exit Sub
             End If
 
@@ -744,8 +752,8 @@ Partial Public Class PurchaseBillCash
         ' The accounts transaction is committed first, then the stock one. Both commits are
         ' reached only if every statement above ran without error.
         InsertBillTrans.Commit()
-        StockTrans.Commit()
         InsertBillTrans = Nothing
+        StockTrans.Commit()
         mycommand3 = Nothing
         myconnection3.Close()
         myconnection3.Dispose()
@@ -768,6 +776,8 @@ InsertError:
         ' stock changes are undone as one.
         If InsertBillTrans IsNot Nothing Then InsertBillTrans.Rollback()
         If StockTrans IsNot Nothing Then StockTrans.Rollback()
+        If myconnection3 IsNot Nothing Then myconnection3.Dispose()
+        If StockConnection IsNot Nothing Then StockConnection.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
