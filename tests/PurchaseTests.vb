@@ -155,6 +155,13 @@ Public Class PurchaseTests
                    F.ToolStripButton2.PerformClick()
                    Assert.Equal(0, Session.Scalar("SELECT COUNT(*) FROM purbillmain WHERE purbillno='CB-4'"))
                    Assert.Equal(100D, Stock("Stapler"))
+                   ' Move-down on the last add/less row keeps the row where it is.
+                   F.SimpleButton11.PerformClick()
+                   F.DataGridView2.CurrentCell = F.DataGridView2.Item("addlesscol", 0)
+                   F.SimpleButton11.PerformClick()
+                   F.DataGridView2.CurrentCell = F.DataGridView2.Item("addlesscol", 1)
+                   F.SimpleButton10.PerformClick()
+                   Assert.Equal(2, F.DataGridView2.RowCount)
                End Sub)
     End Sub
 
