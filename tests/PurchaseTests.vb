@@ -137,7 +137,8 @@ Public Class PurchaseTests
                                                                          End Sub)
                    Dim F = Entry.Opened(Of PurchaseBillCash)()
                    Assert.All(New Control() {F.DateEdit3, F.DateEdit4, F.PopupContainerEdit1}, Sub(C) Assert.IsAssignableFrom(Of ToolStrip)(C.Parent))
-                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Cash Seller", "TextEdit26=CB-4", "TextEdit19=Stapler", "TextEdit20=5", "TextEdit22=20", "TextEdit19=")
+                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Cash Seller", "TextEdit26=CB-4", "TextEdit19=Stapler", "TextEdit20=5", "TextEdit22=20", "TextEdit19=Stapler", "TextEdit19=")
+                   Assert.Contains("Already Selected this ITEM NAME..! Not able to Select Same Again..!!", Ui.Shown)
                    F.TextEdit10.Text = "100.00"
                    F.SimpleButton1.PerformClick()
                    Assert.Contains("Please Verify BILL AMOUNT..!!", Ui.Shown)
