@@ -162,6 +162,9 @@ Public Class ReportTests
                                                          Picks.AddParty("Ledger Supplier", "Supplier"), GeneralSetting.MyCompanyID, CompSetModule.CurAcYear))
                    Dim Grid = Session.Forms.PurLedger.DataGridView1
                    Assert.Equal("P-71", Grid.Item("BillNoCol", Picks.RowOf(Grid, "NameCol", "Ledger Supplier")).Value)
+                   ' The print counts each bill once, so it closes on the grid's total balance: the TOTAL AMOUNT row is not a bill.
+                   Session.Forms.PurLedger.ToolStripButton2.PerformClick()
+                   Assert.EndsWith(" " & CStr(Grid.Item("BalAmtCol", Grid.RowCount - 1).Value), Session.Forms.PurLedger.TextBox1.Text.Split(vbLf(0)).First(Function(Line) Line.Contains("Closing Balance...")).TrimEnd())
                End Sub)
     End Sub
 
