@@ -368,8 +368,11 @@ Public Class PayrollTests
         Ui.Run(Sub()
                    Session.SignIn()
                    Dim EmpID = AddEmployee("Revathi", 31)
-                   Dim PayID = Session.Scalar("INSERT INTO salstatement1 (date, year, compid, empname, empid, designation, salarydays, grosssalary, lessdebit, lessdeposit, epf, esi, otherded, netsalary) OUTPUT INSERTED.PayID VALUES ('07/31/2026', @p0, @p1, 'Revathi', @p2, 'Clerk', 31, 2600, 0, 0, 100, 0, 0, 2500)", CompSetModule.CurAcYear, GeneralSetting.MyCompanyID, EmpID)
+                   Dim PayID = Session.Scalar("INSERT INTO salstatement1 (date, year, compid, empname, empid, designation, salarydays, basic, da, hra, lss, grosssalary, lessdebit, lessdeposit, epf, esi, otherded, netsalary) OUTPUT INSERTED.PayID VALUES ('07/31/2026', @p0, @p1, 'Revathi', @p2, 'Clerk', 31, 2000, 400, 200, 0, 2600, 0, 0, 100, 0, 0, 2500)", CompSetModule.CurAcYear, GeneralSetting.MyCompanyID, EmpID)
                    Session.Scalar("INSERT INTO payslip (slipno, empid, compid, date, payid, year) VALUES (4, @p0, @p1, '07/31/2026', @p2, @p3)", EmpID, GeneralSetting.MyCompanyID, PayID, CompSetModule.CurAcYear)
+                   ' August's slip, a copy of July's pay entered after it.
+                   Dim AugustPayID = Session.Scalar("INSERT INTO salstatement1 (date, year, compid, empname, empid, designation, salarydays, basic, da, hra, lss, grosssalary, lessdebit, lessdeposit, epf, esi, otherded, netsalary) OUTPUT INSERTED.PayID SELECT '08/31/2026', year, compid, empname, empid, designation, salarydays, basic, da, hra, lss, grosssalary, lessdebit, lessdeposit, epf, esi, otherded, netsalary FROM salstatement1 WHERE payid=@p0", PayID)
+                   Session.Scalar("INSERT INTO payslip (slipno, empid, compid, date, payid, year) VALUES (5, @p0, @p1, '08/31/2026', @p2, @p3)", EmpID, GeneralSetting.MyCompanyID, AugustPayID, CompSetModule.CurAcYear)
                    Session.Forms.Main.Show()
                    Session.Forms.Main.PayslipPrintToolStripMenuItem.PerformClick()
                    Dim F = Session.Forms.PaySlip
@@ -380,6 +383,9 @@ Public Class PayrollTests
                    Assert.Equal(1, F.DataGridView1.RowCount)
                    Assert.Equal(4, CInt(F.DataGridView1.Item("PaySlipNoCol", 0).Value))
                    Assert.Equal(2500D, CDec(F.DataGridView1.Item("NetSalaryCol", 0).Value))
+                   ' The printed slip is July's own, not another of the employee's.
+                   F.ToolStripButton2.PerformClick()
+                   Assert.Contains("SLIP NO.4" & vbTab, F.TextBox1.Text)
                    F.ToolStripButton3.PerformClick()
                    Assert.Contains(Application.OpenForms.Cast(Of Form)(), Function(Shown) Shown.Name = "RptForm")
                End Sub)
