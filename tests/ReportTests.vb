@@ -90,12 +90,13 @@ Public Class ReportTests
                                                                                          Sale("Profit", 603)
                                                                                          VoucherTests.Post("Journal", 609, New Date(2026, 4, 21), Picks.GroupLedger("Tailoring Profit", "Job Work Expense"), VoucherTests.Ledger("Profit Worker", "Sundry Creditors"), 120)
                                                                                          VoucherTests.Post("Journal", 610, New Date(2026, 4, 21), VoucherTests.Ledger("Profit Client", "Sundry Debtors"), Picks.GroupLedger("Upkeep Profit", "Service Income"), 120)
+                                                                                         VoucherTests.Post("Journal", 611, New Date(2026, 4, 21), Picks.GroupLedger("Commission Profit", "Agent Commission"), VoucherTests.Ledger("Profit Agent", "Sundry Creditors"), 120)
                                                                                      End Sub)
                    Assert.Same(Session.Forms.PLAc.ToolStrip1, Session.Forms.PLAc.DateEdit1.Parent)
                    Session.Forms.PLAc.ToolStripButton2.PerformClick()
                    Assert.True(Has(Session.Forms.PLAc.DGVIncome, "InAccountCol", "By Profit Sales"))
-                   ' A named group's row holds the total of the ledgers listed under it, on either side.
-                   For Each Side In {New With {.Grid = Session.Forms.PLAc.DGVExpense, .Col = "Ex", .Group = "Job Work Expense"}, New With {.Grid = Session.Forms.PLAc.DGVIncome, .Col = "In", .Group = "Service Income"}}
+                   ' A named group's row holds the total of the ledgers listed under it, on either side and in either section.
+                   For Each Side In {New With {.Grid = Session.Forms.PLAc.DGVExpense, .Col = "Ex", .Group = "Job Work Expense"}, New With {.Grid = Session.Forms.PLAc.DGVIncome, .Col = "In", .Group = "Service Income"}, New With {.Grid = Session.Forms.PLAc.DGVExpense, .Col = "Ex", .Group = "Agent Commission"}}
                        Dim Rows = Side.Grid.Rows.Cast(Of DataGridViewRow).ToList()
                        Dim At = Rows.FindIndex(Function(R) Trim(CStr(R.Cells(Side.Col & "AccountCol").Value)) = Side.Group)
                        Dim Ledgers = Rows.Skip(At + 1).TakeWhile(Function(R) CStr(R.Cells(Side.Col & "GrpTypeCol").Value) = "Ledger").Sum(Function(R) CDec(R.Cells(Side.Col & "AmountCol").Value))
