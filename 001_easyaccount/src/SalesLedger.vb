@@ -458,7 +458,7 @@ Public Class SalesLedger
             PrnStr = PrnStr & DayBookHeader(PgCount, TotDebit, TotCredit)
             With DataGridView1
                 ' PgNumber carries the grid row position across pages and is not reset per page.
-                For tr As Integer = 1 To LineSpace
+                For tr As Integer = 1 To Math.Min(LineSpace, .RowCount - 1)
                     If Trim(.Item(0, PgNumber).Value) <> "" Then
                         PrnStr = PrnStr & FT(2, Trim(.Item(0, PgNumber).Value), 12)
                     Else
@@ -471,9 +471,9 @@ Public Class SalesLedger
                         PrnStr = PrnStr & FT(32)
                     End If
 
-                    If Trim(.Item(2, PgNumber).Value) <> "" Then
-                        PrnStr = PrnStr & FT(3, Format(.Item(2, PgNumber).Value, CSGenDecNos), 19)
-                        TotDebit = TotDebit + CDec(.Item(2, PgNumber).Value)
+                    If Trim(.Item(4, PgNumber).Value) <> "" Then
+                        PrnStr = PrnStr & FT(3, Format(.Item(4, PgNumber).Value, CSGenDecNos), 19)
+                        TotDebit = TotDebit + CDec(.Item(4, PgNumber).Value)
                     Else
                         PrnStr = PrnStr & FT(19)
                     End If
@@ -487,9 +487,9 @@ Public Class SalesLedger
 
                     PrnStr = PrnStr & vbCrLf
 
-                    ' The row index stops at the last grid row, so the last page may hold fewer
+                    ' The row index stops at the last bill row, so the last page may hold fewer
                     ' than LineSpace lines.
-                    If PgNumber = .RowCount - 1 Then
+                    If PgNumber = .RowCount - 2 Then
                         Exit For
                     Else
                         PgNumber = PgNumber + 1
