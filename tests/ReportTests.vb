@@ -152,6 +152,9 @@ Public Class ReportTests
                    Dim Frm = Session.Forms.SalesLedger
                    Picks.Pick(Frm.ComboBoxEdit1, "Ledger Customer")
                    Assert.Equal("900.00", Frm.DataGridView1.Item("BillAmountCol", Picks.RowOf(Frm.DataGridView1, "NameCol", "Ledger Customer")).Value)
+                   ' The print counts each bill once, so it closes on the grid's total balance: the TOTAL AMOUNT row is not a bill.
+                   Frm.ToolStripButton2.PerformClick()
+                   Assert.EndsWith(" " & CStr(Frm.DataGridView1.Item("BalAmtCol", Frm.DataGridView1.RowCount - 1).Value), Frm.TextBox1.Text.Split(vbLf(0)).First(Function(Line) Line.Contains("Closing Balance...")).TrimEnd())
                End Sub)
     End Sub
 
