@@ -368,9 +368,8 @@ Partial Public Class SalesQuote
 
     Private Sub ToolStripButton9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton9.Click
         Dim fname As String = ""
-        ' A writer named after the form is opened before the dialog. Finally closes whichever
-        ' writer is current, including after an error.
-        Dim sw As New System.IO.StreamWriter(Me.Name)
+        ' Finally closes the writer, when one was opened, including after an error.
+        Dim sw As System.IO.StreamWriter = Nothing
         Try
             With SaveFileDialog1
                 ' The suggested file name is the form name followed by today's date as ddMMyyyy.
@@ -378,7 +377,6 @@ Partial Public Class SalesQuote
                 .Filter = "Text files (*.txt)|*.txt"
                 If .ShowDialog() = Windows.Forms.DialogResult.OK Then
                     fname = .FileName
-                    sw.Close()
                     sw = New System.IO.StreamWriter(.FileName)
                     sw.Write(TextBox1.Text)
                 End If
