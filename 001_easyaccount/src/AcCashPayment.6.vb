@@ -341,7 +341,7 @@ Partial Public Class AcCashPayment
     ''' date as ddMMyyyy.
     ''' </summary>
     Private Sub ToolStripButton9_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton9.Click
-        Dim txtstream2 As New System.IO.StreamWriter(Me.Name)
+        Dim txtstream2 As System.IO.StreamWriter = Nothing
         Dim filnam As String
         filnam = ""
         Try
@@ -350,7 +350,6 @@ Partial Public Class AcCashPayment
                 .Filter = "Text files (*.txt)|*.txt"
                 If .ShowDialog() = Windows.Forms.DialogResult.OK Then
                     filnam = .FileName
-                    txtstream2.Close()
                     txtstream2 = New System.IO.StreamWriter(.FileName)
                     txtstream2.Write(TextBox1.Text)
                 End If
