@@ -97,10 +97,17 @@ Public Class PurchaseTests
                    Entry.Fill(F, F.GroupControl5, "TextEdit20=2")
                    F.SimpleButton1.PerformClick()
                    Assert.Equal(102D, Stock("Scale"))
-                   Entry.Fill(F, F.GroupControl5, "TextEdit2=DC Seller", "TextEdit7=PDC-1")
+                   Session.Scalar("INSERT INTO godownmast (compid, godownname, street, area, place, pincode) VALUES (@p0, 'DC Store', '', '', '', '')", GeneralSetting.MyCompanyID)
+                   CompSetModule.CSInvUseMultiGodown = True
+                   Try
+                       Entry.Fill(F, F.GroupControl5, "TextEdit2=DC Seller", "TextEdit7=PDC-1")
+                   Finally
+                       CompSetModule.CSInvUseMultiGodown = False
+                   End Try
                    F.TextEdit7.Text = "PDC-2" : Session.Press(F.TextEdit7, Keys.Enter)
                    F.SimpleButton1.PerformClick()
                    Assert.Equal(102D, Stock("Scale"))
+                   Assert.Equal("DC Store", Session.Scalar("SELECT godname FROM purdcsub WHERE itemname='Scale'"))
                    Recall(F, F.ToolStripButton4, "supnamecol", "DC Seller")
                    F.ToolStripButton2.PerformClick()
                    Assert.Equal(100D, Stock("Scale"))
