@@ -49,6 +49,8 @@ Partial Public Class AcCashReceipt
                 ''''''''''''''''''NEW CODE FOR CENTRAL DELETE UPDATE FOR OTHER YEAR'''''''''
                 If GeneralSetting.HaveRight(Me.Name, "RModify") = False Then
                     MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                    trans.Rollback()
+                    con.Dispose()
                     Exit Sub
                 End If
                 ''''''''''''''''''NEW CODE FOR CENTRAL DELETE UPDATE FOR OTHER YEAR'''''''''
@@ -122,6 +124,8 @@ Partial Public Class AcCashReceipt
                 ' RModify.
                 If GeneralSetting.HaveRight(Me.Name, "RSave") = False Then
                     MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                    trans.Rollback()
+                    con.Dispose()
                     Exit Sub
                 End If
                 Dim nowdate As String = Format(Now, "dd/MM/yyyy hh:mm:ss tt")
