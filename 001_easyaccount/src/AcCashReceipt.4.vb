@@ -109,6 +109,8 @@ Partial Public Class AcCashReceipt
         If DirectEntry = True Then
             If HaveRight(Me.Name, "RDelete") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                sqltran.Rollback()
+                conn.Dispose()
                 Exit Sub
             End If
         End If
