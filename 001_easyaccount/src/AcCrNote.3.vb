@@ -40,6 +40,8 @@ Partial Public Class AcCrNote
                 ' Saving a new note needs the RSave right, while changing one needs RModify.
                 If GeneralSetting.HaveRight(Me.Name, "RSave") = False Then
                     MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                    tran.Rollback()
+                    MyConnect.Dispose()
                     Exit Sub
                 End If
 
@@ -93,6 +95,8 @@ Partial Public Class AcCrNote
                 'MOdifying..
                 If GeneralSetting.HaveRight(Me.Name, "RModify") = False Then
                     MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                    tran.Rollback()
+                    MyConnect.Dispose()
                     Exit Sub
                 End If
 
@@ -242,6 +246,8 @@ L0:
         If DirectEntry.Equals(True) Then
             If GeneralSetting.HaveRight(Me.Name, "RDelete") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                tran.Rollback()
+                MyConnect.Dispose()
                 Exit Sub
             End If
 
