@@ -344,6 +344,8 @@ Public Class FBTTypeList
         If FBTTypeID = 0 Then
             If HaveRight(Me.Name, "RSave") = False Then
                 MsgBox("You Have No Rights for this Command..!!", vbInformation + vbOKOnly, "NO RIGHTS..!!")
+                xtrans.Rollback()
+                xcn.Dispose()
                 Exit Sub
             End If
             ' Only the type name goes in as a parameter. CDec turns each percentage text into a
@@ -361,6 +363,8 @@ Public Class FBTTypeList
         Else
             If HaveRight(Me.Name, "RModify") = False Then
                 MsgBox("You Have No Rights for this Command..!!", vbInformation + vbOKOnly, "NO RIGHTS..!!")
+                xtrans.Rollback()
+                xcn.Dispose()
                 Exit Sub
             End If
             ' Both keys must match, so with FBTTypeID still 0 the update only reaches a row whose
