@@ -187,6 +187,8 @@ Partial Public Class JobCard
             ' Modifying needs RModify, and a new save needs RSave.
             If HaveRight(Me.Name, "RModify") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                MyTrans.Rollback()
+                MyConnection.Dispose()
                 Exit Sub
             End If
             '******************************************* CHECK IF JOB CARD COMPLETED
@@ -278,6 +280,8 @@ Partial Public Class JobCard
 
             If HaveRight(Me.Name, "RSave") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                MyTrans.Rollback()
+                MyConnection.Dispose()
                 Exit Sub
             End If
 
