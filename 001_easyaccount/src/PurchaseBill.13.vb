@@ -85,6 +85,10 @@ Partial Public Class PurchaseBill
 
             If HaveRight(Me.Name, "RSave") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                Mytransaction.Rollback()
+                StockMyTransaction.Rollback()
+                MySqlConnection.Dispose()
+                StockMySqlConnection.Dispose()
                 Exit Sub
             End If
             Dim newrow As Integer
@@ -218,6 +222,10 @@ Partial Public Class PurchaseBill
         ElseIf PurchaseBillID > 0 Then
             If HaveRight(Me.Name, "RModify") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                Mytransaction.Rollback()
+                StockMyTransaction.Rollback()
+                MySqlConnection.Dispose()
+                StockMySqlConnection.Dispose()
                 Exit Sub
             End If
             MySqlCommand.CommandText = "DELETE from purbilldetail WHERE purbillid=" & PurchaseBillID & " and purbillrefno=" & Label3.Text & " and compid=" & MyCompanyID & " and year='" & CurAcYear & "'"
@@ -384,8 +392,8 @@ Partial Public Class PurchaseBill
             MsgBox("Saved Successfully..!!")
         End If
         Mytransaction.Commit()
-        StockMyTransaction.Commit()
         Mytransaction = Nothing
+        StockMyTransaction.Commit()
         MySqlCommand = Nothing
         MySqlConnection.Close()
         MySqlConnection.Dispose()
@@ -398,6 +406,8 @@ Partial Public Class PurchaseBill
 Err_:
         If Mytransaction IsNot Nothing Then Mytransaction.Rollback()
         If StockMyTransaction IsNot Nothing Then StockMyTransaction.Rollback()
+        If MySqlConnection IsNot Nothing Then MySqlConnection.Dispose()
+        If StockMySqlConnection IsNot Nothing Then StockMySqlConnection.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
