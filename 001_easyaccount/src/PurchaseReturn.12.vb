@@ -73,6 +73,10 @@ Partial Public Class PurchaseReturn
         If modkey = 1 Then
             If HaveRight(Me.Name, "RSave") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                tran.Rollback()
+                sqltran.Rollback()
+                conn.Dispose()
+                sqlconn.Dispose()
                 Exit Sub
             End If
 
@@ -210,6 +214,10 @@ Partial Public Class PurchaseReturn
         ElseIf modkey = 2 Then
             If HaveRight(Me.Name, "RModify") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                tran.Rollback()
+                sqltran.Rollback()
+                conn.Dispose()
+                sqlconn.Dispose()
                 Exit Sub
             End If
 
