@@ -89,6 +89,8 @@ Partial Public Class SalaryStmnt
 
         If HaveRight(Me.Name, "RSave") = False And HaveRight(Me.Name, "RModify") = False Then
             MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+            dbTrans.Rollback()
+            Con.Dispose()
             Exit Sub
         End If
         If DGVSalaryStatement.RowCount > 0 Then
