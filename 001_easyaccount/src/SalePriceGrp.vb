@@ -356,6 +356,8 @@ RBck:
         ' Save goes ahead if either RSave or RModify is granted.
         If HaveRight(Me.Name, "RSave") = False And HaveRight(Me.Name, "RModify") = False Then
             MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+            MySqlTrans.Rollback()
+            MyConnection2.Dispose()
             Exit Sub
         End If
 
