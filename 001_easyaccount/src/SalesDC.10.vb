@@ -46,6 +46,10 @@ Partial Public Class SalesDC
         If SalesDCID = 0 Then
             If Not GeneralSetting.HaveRight(Me.Name, "RSave") Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                trans.Rollback()
+                trans1.Rollback()
+                Vconn.Dispose()
+                vcon.Dispose()
                 Exit Sub
             End If
             '********************SAVE CODE**************************
@@ -192,6 +196,10 @@ Partial Public Class SalesDC
             '********************MODIFY CODE**************************
             If Not GeneralSetting.HaveRight(Me.Name, "RModify") Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                trans.Rollback()
+                trans1.Rollback()
+                Vconn.Dispose()
+                vcon.Dispose()
                 Exit Sub
             End If
             If DCUsed = False Then
