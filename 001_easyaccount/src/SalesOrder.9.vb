@@ -48,6 +48,8 @@ Partial Public Class SalesOrder
             ' other branch.
             If GeneralSetting.HaveRight(Me.Name, "RSave") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                transaction.Rollback()
+                connection.Dispose()
                 Exit Sub
             End If
             'insert
@@ -164,6 +166,8 @@ Partial Public Class SalesOrder
         Else
             If GeneralSetting.HaveRight(Me.Name, "RModify") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                transaction.Rollback()
+                connection.Dispose()
                 Exit Sub
             End If
             'edit
