@@ -57,6 +57,10 @@ Partial Public Class SalesQuote
             ' RModify.
             If HaveRight(Me.Name, "RSave") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "NO RIGHTS..!!")
+                dbTrans.Rollback()
+                dbTranst.Rollback()
+                dbConn.Dispose()
+                dbConnst.Dispose()
                 Exit Sub
             End If
 
@@ -213,6 +217,10 @@ Partial Public Class SalesQuote
 
             If HaveRight(Me.Name, "RModify") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "NO RIGHTS..!!")
+                dbTrans.Rollback()
+                dbTranst.Rollback()
+                dbConn.Dispose()
+                dbConnst.Dispose()
                 Exit Sub
             End If
 
