@@ -566,6 +566,8 @@ Public Class SalesRepTour
         If modkey = 1 Then       '###################################### for Add ##########################################
             If GeneralSetting.HaveRight(Me.Name, "RSave") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                sqltran.Rollback()
+                myconnection.Dispose()
                 Exit Sub
             End If
             With Me.DataGridView1
@@ -591,6 +593,8 @@ Public Class SalesRepTour
         ElseIf modkey = 2 Then   '**************************************** for Modify ******************************
             If GeneralSetting.HaveRight(Me.Name, "RModify") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                sqltran.Rollback()
+                myconnection.Dispose()
                 Exit Sub
             End If
             Dim i As Integer          'ROWS
