@@ -74,6 +74,10 @@ Partial Public Class SalesReturn
             ' below.
             If GeneralSetting.HaveRight(Me.Name, "RSave") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                MyTrans2.Rollback()
+                MyTrans3.Rollback()
+                MyConnection2.Dispose()
+                MyConnection3.Dispose()
                 Exit Sub
             End If
 
@@ -281,6 +285,10 @@ Partial Public Class SalesReturn
 
             If GeneralSetting.HaveRight(Me.Name, "RModify") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                MyTrans2.Rollback()
+                MyTrans3.Rollback()
+                MyConnection2.Dispose()
+                MyConnection3.Dispose()
                 Exit Sub
             End If
 
