@@ -33,6 +33,8 @@ Partial Public Class SubOrder
         If SubOrdID > 0 Then
             If HaveRight(Me.Name, "RModify") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                tran.Rollback()
+                con.Dispose()
                 Exit Sub
             End If
             ' Completed orders are never changed from this screen. The same rule guards deletion.
@@ -92,6 +94,8 @@ Partial Public Class SubOrder
         Else
             If HaveRight(Me.Name, "RSave") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                tran.Rollback()
+                con.Dispose()
                 Exit Sub
             End If
             ' New headers always start with IsSelected and IsCompleted set to 'False'. OUTPUT
