@@ -55,6 +55,10 @@ Partial Public Class SubOutDC
                 style = MsgBoxStyle.Information
                 title = "NO RIGHTS..!!"
                 MsgBox(msg, style, title)
+                trans.Rollback()
+                stktrans.Rollback()
+                cmn.Dispose()
+                stkcon.Dispose()
                 Exit Sub
             End If
             'insert but ledgerid
@@ -186,6 +190,10 @@ Partial Public Class SubOutDC
                 style = MsgBoxStyle.Information
                 title = "NO RIGHTS..!!"
                 MsgBox(msg, style, title)
+                trans.Rollback()
+                stktrans.Rollback()
+                cmn.Dispose()
+                stkcon.Dispose()
                 Exit Sub
             End If
             'update inside but ledgerid
