@@ -66,6 +66,8 @@ Partial Public Class SubPayment
         If PaymentID = 0 Then
             If HaveRight(Me.Name, "RSave") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                SQLtransaction.Rollback()
+                mySqlConnection.Dispose()
                 Exit Sub
             End If
             ' The debit row for the contractor ledger always has slno 0. The bank/cash credit is
@@ -189,6 +191,8 @@ Partial Public Class SubPayment
 
             If HaveRight(Me.Name, "RModify") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                SQLtransaction.Rollback()
+                mySqlConnection.Dispose()
                 Exit Sub
             End If
             ' The WHERE clause also matches paymentrefno, ContractorID, company and year. If any
