@@ -373,6 +373,8 @@ Public Class TCSCategory
         If TCSPayeeID = 0 Then
             If HaveRight(Me.Name, "RSave") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                trans.Rollback()
+                objConn.Dispose()
                 Exit Sub
             End If
             ' On insert, thresholdlimitfrom is always written as '0' because this form has no
@@ -391,6 +393,8 @@ Public Class TCSCategory
         Else
             If HaveRight(Me.Name, "RModify") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                trans.Rollback()
+                objConn.Dispose()
                 Exit Sub
             End If
             ' The update is keyed on both TCSid and payeeid. It changes only the row with that
