@@ -400,6 +400,8 @@ Public Class TDSCategory
 
             If GeneralSetting.HaveRight(Me.Name, "RSave") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                CMDTRANS.Rollback()
+                DBCon.Dispose()
                 Exit Sub
             Else
                 With CMD
@@ -429,6 +431,8 @@ Public Class TDSCategory
         Else
             If GeneralSetting.HaveRight(Me.Name, "RModify") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                CMDTRANS.Rollback()
+                DBCon.Dispose()
                 Exit Sub
             Else
                 With CMD
