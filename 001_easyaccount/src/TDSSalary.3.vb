@@ -249,6 +249,8 @@ Partial Public Class TDSSalary
         If TDSPayeeID = Nothing Then
             If Not (GeneralSetting.HaveRight(Me.Name, "RSave")) Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                trans.Rollback()
+                Sqlconn.Dispose()
                 Exit Sub
             End If
 
@@ -269,6 +271,8 @@ Partial Public Class TDSSalary
         Else
             If Not (GeneralSetting.HaveRight(Me.Name, "RModify")) Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                trans.Rollback()
+                Sqlconn.Dispose()
                 Exit Sub
             End If
 
