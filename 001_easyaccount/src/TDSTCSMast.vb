@@ -237,6 +237,8 @@ Public Class TDSTCSMast
         If TDSTCSID = 0 Then
             If HaveRight(Me.Name, "RSave") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                cmdt.Rollback()
+                cn.Dispose()
                 Exit Sub
             End If
             ' The combo has text editing disabled and only the items TDS and TCS, defaulting to
@@ -250,6 +252,8 @@ Public Class TDSTCSMast
         Else
             If HaveRight(Me.Name, "RModify") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                cmdt.Rollback()
+                cn.Dispose()
                 Exit Sub
             End If
             If ComboBoxEdit1.Text = "TCS" Then
