@@ -555,6 +555,8 @@ Public Class UnitMaster
         ' are missing.
         If Not GeneralSetting.HaveRight(Me.Name, "RSave") And Not GeneralSetting.HaveRight(Me.Name, "RModify") Then
             MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+            trans.Rollback()
+            sqlConnection1.Dispose()
             Exit Sub
 
         End If
