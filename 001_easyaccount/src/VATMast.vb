@@ -298,6 +298,8 @@ L0:     If Transaction IsNot Nothing Then Transaction.Rollback()
         If modkey = 1 Then
             If (HaveRight(Me.Name, "RSave") = False) Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                Transaction.Rollback()
+                connection.Dispose()
                 Exit Sub
             End If
             ' New rows are stored with reserved 'False', so the delete command can remove them
@@ -315,6 +317,8 @@ L0:     If Transaction IsNot Nothing Then Transaction.Rollback()
         ElseIf modkey = 2 Then
             If (HaveRight(Me.Name, "RModify") = False) Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                Transaction.Rollback()
+                connection.Dispose()
                 Exit Sub
             End If
             ' taxtype is part of the match and is never changed. The grid only lists rows of the
