@@ -808,6 +808,8 @@ Public Class VoucherType
 
         If GeneralSetting.HaveRight(Me.Name, "RSave") = False And GeneralSetting.HaveRight(Me.Name, "RModify") = False Then
             MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+            tran.Rollback()
+            myConnection.Dispose()
             Exit Sub
         Else
             ' Replacing rather than updating: every row matching both this voucher name and this
