@@ -52,6 +52,8 @@ Partial Public Class WarrentyDelivery
         If DeliveryID = 0 Then
             If Not GeneralSetting.HaveRight(Me.Name, "RSave") Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                Trans.Rollback()
+                cn.Dispose()
                 Exit Sub
             End If
             ' OUTPUT INSERTED.DeliveryID returns the new key to ExecuteScalar. Both entry numbers
@@ -101,6 +103,8 @@ Partial Public Class WarrentyDelivery
         ElseIf DeliveryID > 0 Then
             If Not GeneralSetting.HaveRight(Me.Name, "RModify") Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                Trans.Rollback()
+                cn.Dispose()
                 Exit Sub
             End If
             ' The ledgers are flagged before their rows are deleted, because after the delete this
