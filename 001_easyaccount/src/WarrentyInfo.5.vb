@@ -24,6 +24,8 @@ Partial Public Class WarrentyInfo
             'new save
             If HaveRight(Me.Name, "RSave") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                mytrans.Rollback()
+                MyConnection4update.Dispose()
                 Exit Sub
             End If
             mycommand4update.CommandText = "INSERT INTO [dbo].[claimmain] ([ClaimRefNo], [date], [Customername], [CustomerID], " & _
@@ -121,6 +123,8 @@ Partial Public Class WarrentyInfo
             'modify
             If HaveRight(Me.Name, "RModify") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                mytrans.Rollback()
+                MyConnection4update.Dispose()
                 Exit Sub
             End If
             mycommand4update.CommandText = "DELETE from claimsub WHERE ClaimID=" & Me.ClaimID & " and ClaimRefNo=" & Label3.Text & " and compid=" & GeneralSetting.MyCompanyID & " and year='" & CurAcYear & "'"
