@@ -61,6 +61,8 @@ Partial Public Class WarrentyReceive
 
             If GeneralSetting.HaveRight(Me.Name, "RSave") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                trans.Rollback()
+                con.Dispose()
                 Exit Sub
             End If
 
@@ -122,6 +124,8 @@ Partial Public Class WarrentyReceive
 
 
             If GeneralSetting.HaveRight(Me.Name, "RModify") = False Then
+                trans.Rollback()
+                con.Dispose()
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!") : Exit Sub
             End If
 
