@@ -61,6 +61,8 @@ Partial Public Class comp
         If modkey = 1 Then
             If GeneralSetting.HaveRight(Me.Name, "RSave") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                tran.Rollback()
+                conn.Dispose()
                 Exit Sub
             End If
             cmd.CommandText = "INSERT INTO [dbo].[compmast] ([compname], [street], [area], [place], [pincode], [state], [country], [phone], [fax], [mobile], [web], [email], [FinYearFrom], [FinYearTo], [BooksBeginFrom], [active], [EnableVAT], [VATCountry], [VATState], [TIN], [cst], [CurrencyName], [CurrencySymbol], [DecSymbol], [DigitFormat], [NoOfDec], [Security], [Password], [FromYear], [ToYear], [CurYear], [inexorpl], [UseDrCr], [PurAlert], [PrintCashBillImm], [DealerOpt], [MultiGodown], [UsePOStoCash], [UpdateSalesPrice], [UpdatePurPrice], [AdjustOutCSTinVAT], [EnableST], [STEnableEduCess], [STEnableSheCess], [EnableTDS], [TDSSurchargeEnable], [TDSEduCessEnable], [TDSSheCessEnable], [EnableTCS], [TCSSurchargeEnable], [TCSEduCessEnable], [TCSSheCessEnable], [EnableExcise], [ExSurchargeEnable], [ExEduCessEnable], [ExSheCessEnable], [EnableFBT], [FBTSurchargeEnable], [FBTEduCessEnable], [FBTSheCessEnable], [EnableBCTT], [curculinfo], [issample], [compshort], [FirstInTime], [FirstOutTime], [SecondInTime], [SecondOutTime], [LessDepositFrom], [pan], [tan], [UseDiffSalesCompany], [ShowLedBalOnEntryDate], [showitemdescription], [usecrdrentry], [issrallitems], [shortname], [usepurchaseitems], [puritemdescription], [salesdescfrpurchase], [ledgermonthlyview], [printformat], [usesupcustlisttogether], [purchaseagent], [salesagent], [materialprefix], [serviceprefix], [rentalprefix], [useitemfilter], [Singlenumbersystem], [dateformat], [invcopytype], [showpreyrunpaidrecd], [sepcashbillslno], [UseSubUnit], [showtransinfo], [showgenitemdesc], [showagentinfo], [isvisible], [usepartydiscount], [UsePurTax], [UseSalesTax], [cashbillprice]) OUTPUT INSERTED.CompID VALUES (@compname, @street, @area, @place, @pincode, @state, @country, @phone, @fax, @mobile, @web, @email, '" & Format(dtFYear, "MM/dd/yyyy") & "', '" & Format(dtFrom, "MM/dd/yyyy") & "', '" & Format(dtTo, "MM/dd/yyyy") & "', '" & CheckEdit1.Checked & "', '" & CheckEdit3.Checked & "', @vatcountry, @vatstate, @tin, @cst, @currencyname, @currencysymbol, @decsymbol, @digitformat, " & noofdecimal & ", '" & CheckEdit2.Checked & "', @password, '" & Format(dtFYear, "MM/dd/yyyy") & "', '" & Format(NewFinYear, "MM/dd/yyyy") & "', '" & MyFinYear & "', 'True', 'True', 'False', 'False', 'False', 'False', 'False', 'False', 'False', 'False', 'False', 'False', 'False', 'False', 'False', 'False', 'False', 'False', 'False', 'False', 'False', 'False', 'False', 'False', 'False', 'False', 'False', 'False', 'False', 'False', 'False', 'False', @compshort, '9:00 AM', '1:30 PM', '2:30 PM', '8:00 PM', 'Nett Salary', "
@@ -113,6 +115,8 @@ Partial Public Class comp
         ElseIf modkey = 2 Then
             If GeneralSetting.HaveRight(Me.Name, "RModify") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                tran.Rollback()
+                conn.Dispose()
                 Exit Sub
             End If
 
