@@ -36,6 +36,8 @@ Partial Public Class WarrentySubmit
 
             If HaveRight(Me.Name, "RSave") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                sqltran.Rollback()
+                sqlConnection1.Dispose()
                 Exit Sub
             End If
 
@@ -127,6 +129,8 @@ Partial Public Class WarrentySubmit
         ElseIf modkey = 2 Then  'for update
             If HaveRight(Me.Name, "RModify") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                sqltran.Rollback()
+                sqlConnection1.Dispose()
                 Exit Sub
             End If
 
