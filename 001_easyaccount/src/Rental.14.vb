@@ -73,6 +73,9 @@ Partial Public Class Rental
             End If
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            If sqlConnection1 IsNot Nothing Then sqlConnection1.Close()
         End Try
     End Sub
 
@@ -100,6 +103,9 @@ Partial Public Class Rental
             End If
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            If sqlConnection1 IsNot Nothing Then sqlConnection1.Close()
         End Try
     End Sub
 
