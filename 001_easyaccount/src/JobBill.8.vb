@@ -68,6 +68,7 @@ Partial Public Class JobBill
             ' every refno and JobBillRefNo value below is read from that box.
             JobBillNumber = NextOrderNo()
             TextEdit26.Text = JobBillNumber
+            narr = "As Per Job Work Bill No :" & Trim(TextEdit26.Text)
         End If
 
 
