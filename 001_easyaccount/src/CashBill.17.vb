@@ -85,6 +85,7 @@ Partial Public Class CashBill
         If SalesBillID = 0 Then
             If IsNextSalesBillNoFound(CInt((TextEdit26.Text))) Then
                 TextEdit26.Text = NextOrderNo()
+                ERefNo = "As Per Sales Bill No :" & Trim(TextEdit26.Text)
             End If
             TransRefNo = LoadSalesNo()
 
