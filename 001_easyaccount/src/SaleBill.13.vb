@@ -85,12 +85,17 @@ Partial Public Class SaleBill
             ' a non-numeric bill number and sends control to ErrVen.
             If IsNextSalesBillNoFound(CInt(TextEdit26.Text)) Then
                 TextEdit26.Text = CStr(NextOrderNo())
+                narrationstr = "As Per Sales Bill No :" & Trim(TextEdit26.Text)
             End If
         End If
 
         If SalesBillID = 0 Then
             If GeneralSetting.HaveRight(Name, "RSave") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                tran.Rollback()
+                trans.Rollback()
+                conn.Dispose()
+                msconn.Dispose()
                 Exit Sub
             End If
             Dim refno1 As Integer = 0
@@ -442,6 +447,10 @@ Partial Public Class SaleBill
             ' New bills need the RSave right; existing bills need RModify.
             If GeneralSetting.HaveRight(Name, "RModify") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                tran.Rollback()
+                trans.Rollback()
+                conn.Dispose()
+                msconn.Dispose()
                 Exit Sub
             End If
             ' A bill with payment received is not touched; only the warning is shown. The
