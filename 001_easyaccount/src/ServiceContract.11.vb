@@ -106,6 +106,7 @@ Partial Public Class ServiceContract
         ' @refno and @billrefno read it at that point.
         If ServiceBillID = 0 Then
             TextEdit26.Text = NextOrderNo()
+            EntryRefNo = "As Per Sales Bill No :" & Trim(TextEdit26.Text)
             TextEdit26.Focus()
         End If
 
