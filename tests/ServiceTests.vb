@@ -27,6 +27,8 @@ Public Class ServiceTests
                    F.SimpleButton1.PerformClick()
                    Ui.Answer = "Yes"
                    Assert.Equal(100D, CDec(Session.Scalar("SELECT billamount FROM rentalmain WHERE customername='Rent Buyer'")))
+                   ' The new bill that follows the save shows the month's rental total.
+                   Assert.Equal("100.00", F.LabelControl25.Text)
                    Assert.Equal(100D, CDec(Session.Scalar("SELECT SUM(debit) FROM transdata WHERE vouchertype='Rental' and ledgername='Rent Buyer'")))
                    Assert.Equal(100D, CDec(Session.Scalar("SELECT SUM(credit) FROM transdata WHERE vouchertype='Rental' and ledgername='Rent Income'")))
                    For Each Change In {"Edit", "Delete"}
