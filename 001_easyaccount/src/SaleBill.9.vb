@@ -128,11 +128,13 @@ Partial Public Class SaleBill
                     .Item("amountcol", .CurrentRow.Index).Style.Format = CurBalance.GridMask(2)
                     FindTaxLedger()
                     Call TotalCalc()
-                    ' With the dealer option on, entry goes to the scheme discount, and the status
-                    ' message is not cleared here.
+                    ' With the dealer option on, entry goes to the scheme discount. Both branches
+                    ' clear the status message.
                     If CSInvUseDealerOpt Then
 
                         .CurrentCell = .Item("schemediscol", .CurrentRow.Index)
+                        Timer1.Enabled = False
+                        ToolStripStatusLabel1.Visible = False
                     Else
 
                         If ComboBoxEdit10.Text <> "DC Bill" Then
