@@ -30,6 +30,7 @@ Partial Public Class ServiceContract
                     ' instead of a new line.
                     If CompSetModule.CSInvUseDealerOpt = True Then
                         .CurrentCell = .Item("schemediscol", .CurrentRow.Index)
+                        Me.Timer1.Enabled = False : Me.ToolStripStatusLabel1.Visible = False
                     Else
                         ' Only on the last row is a new row appended, so the cursor always has a
                         ' next row to move to. The new row gets olditemidcol 0.
