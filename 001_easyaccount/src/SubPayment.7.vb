@@ -150,11 +150,10 @@ Partial Public Class SubPayment
                     Dim rsSData As SqlDataReader
                     Dim cmd12 As SqlCommand
                     Dim ssSData As String = ""
-                    ' The year filter works in opposite ways for the two bill queries. When
-                    ' CSShowPreYearEntries is False, settled bills come from any year and unpaid
-                    ' bills only from CurAcYear. When it is True, settled bills come only from
-                    ' CurAcYear and unpaid bills from any year.
-                    If CSShowPreYearEntries = False Then
+                    ' The year filter works the same way for the two bill queries. When
+                    ' CSShowPreYearEntries is False, settled and unpaid bills come only from
+                    ' CurAcYear. When it is True, both come from any year.
+                    If CSShowPreYearEntries = True Then
                         ssSData = "SELECT CONVERT(varchar(10), subbillrefno, 103) as subbillrefno, year, subbilldate, billamount, ispaid, subbillid, partamt, 'True' as EntryDirectly, 'Sub Order' as VType  FROM subbillmain WHERE creditcash='Credit Bill' and ispaid='True' and paymentrefno=@PaymentRefNo and PaymentID=@PaymentID and compid=@CompID ORDER BY subbilldate"
                     Else
                         ssSData = "SELECT CONVERT(varchar(10), subbillrefno, 103) as subbillrefno, year, subbilldate, billamount, ispaid, subbillid, partamt, 'True' as EntryDirectly, 'Sub Order' as VType  FROM subbillmain WHERE creditcash='Credit Bill' and year=@Year and ispaid='True' and paymentrefno=@PaymentRefNo and PaymentID=@PaymentID and compid=@CompID  ORDER BY subbilldate"
