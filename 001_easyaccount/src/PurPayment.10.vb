@@ -328,7 +328,7 @@ Partial Public Class PurPayment
                             tmpCommand.ExecuteNonQuery()
                         ElseIf Not CBool(.Item("holdchqcol4", j).Value) Then
                             tmpCommand.CommandText = "INSERT INTO [dbo].[transdata] ([entryrefno], [date], [DrCr], [ledgername], [debit], [credit], [ledgerid], " & _
-                                  " [compid], [entrydirectly], [year], [slno], [narration], [taxtype], [taxper], [vouchertype], [vouchername], [refno], [isselected], [selid], [selvtype], [partamt]) VALUES(" & CInt(.Item("entryrefnocol4", j).Value) & ", '" & Format(CDate(.Item("chqdddatecol4", j).Value), "MM/dd/yyyy") & "', 'Cr', @ledgername, '0', " & CDec(.Item("amountcol4", j).Value) & ", " & CInt(.Item("bankcashledgeridcol4", j).Value) & ", " & MyCompanyID & ", 'False', '" & CurAcYear & "', '1', @narration, '', '0', 'Payment', 'Payment', " & CInt(.Item("receiptrefnocol4", j).Value) & ", 'False', '0', '', '0');"
+                                  " [compid], [entrydirectly], [year], [slno], [narration], [taxtype], [taxper], [vouchertype], [vouchername], [refno], [isselected], [selid], [selvtype], [partamt]) VALUES(" & CInt(.Item("entryrefnocol4", j).Value) & ", '" & Format(DateTime.ParseExact(CStr(.Item("chqdddatecol4", j).Value), "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture), "MM/dd/yyyy") & "', 'Cr', @ledgername, '0', " & CDec(.Item("amountcol4", j).Value) & ", " & CInt(.Item("bankcashledgeridcol4", j).Value) & ", " & MyCompanyID & ", 'False', '" & CurAcYear & "', '1', @narration, '', '0', 'Payment', 'Payment', " & CInt(.Item("receiptrefnocol4", j).Value) & ", 'False', '0', '', '0');"
                             ' The parameters are cleared before this insert and again after it, so
                             ' the UPDATE statements that reuse tmpCommand carry no leftover
                             ' @ledgername or @narration values.
@@ -371,7 +371,7 @@ L0:
             If e.RowIndex >= 0 AndAlso (e.ColumnIndex < 3 Or e.ColumnIndex > 4) Then
                 Exit Sub
             ElseIf e.ColumnIndex = 3 Then
-                DateEdit7.DateTime = CDate(.Item(e.ColumnIndex, e.RowIndex).Value)
+                DateEdit7.DateTime = DateTime.ParseExact(CStr(.Item(e.ColumnIndex, e.RowIndex).Value), "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture)
                 ' The cell rectangle is relative to the grid, so the grid's Left and Top are added
                 ' to lay the editor over the cell.
                 DateEdit7.SetBounds(.GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False).X + .Left, .GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False).Y + .Top, _
