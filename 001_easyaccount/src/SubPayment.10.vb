@@ -290,7 +290,7 @@ Partial Public Class SubPayment
                             ' Releasing a cheque writes the ledger entry back from the grid
                             ' values, so the cheque date, amount and narration come from the row
                             ' as shown, including any edits.
-                            myCommand.CommandText = "INSERT INTO [dbo].[transdata] ([entryrefno], [date], [DrCr], [ledgername], [debit], [credit], [ledgerid],  [compid], [entrydirectly], [year], [slno], [narration], [taxtype], [taxper], [vouchertype], [vouchername], [refno], [isselected], [selid], [selvtype], [partamt]) VALUES(" & CInt(.Item("entryrefnocol4", I).Value) & ", '" & Format(CDate(.Item("chqdddatecol4", I).Value), "MM/dd/yyyy") & "', 'Cr', @ledgername, " & CDec(.Item("amountcol4", I).Value) & ", '0', " & CInt(.Item("bankcashledgeridcol4", I).Value) & ", " & MyCompanyID & ", 'False', '" & CurAcYear & "', '1', @narration, '', '0', 'Sub Payment', 'Sub Payment', " & CInt(.Item("receiptrefnocol4", I).Value) & ", 'False', '0', '', '0');"
+                            myCommand.CommandText = "INSERT INTO [dbo].[transdata] ([entryrefno], [date], [DrCr], [ledgername], [debit], [credit], [ledgerid],  [compid], [entrydirectly], [year], [slno], [narration], [taxtype], [taxper], [vouchertype], [vouchername], [refno], [isselected], [selid], [selvtype], [partamt]) VALUES(" & CInt(.Item("entryrefnocol4", I).Value) & ", '" & Format(DateTime.ParseExact(CStr(.Item("chqdddatecol4", I).Value), "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture), "MM/dd/yyyy") & "', 'Cr', @ledgername, '0', " & CDec(.Item("amountcol4", I).Value) & ", " & CInt(.Item("bankcashledgeridcol4", I).Value) & ", " & MyCompanyID & ", 'False', '" & CurAcYear & "', '1', @narration, '', '0', 'Sub Payment', 'Sub Payment', " & CInt(.Item("receiptrefnocol4", I).Value) & ", 'False', '0', '', '0');"
                             ' Ledger name and narration are free text and go in as parameters; the
                             ' numeric values are converted with CInt or CDec first, so a
                             ' non-numeric cell raises an error and rolls everything back.
@@ -307,13 +307,13 @@ Partial Public Class SubPayment
                         End If
                     End If
                 Next
-                MsgBox("Saved Successfully..!!")
             End If
         End With
 
         ' Commit also runs when the grid is empty, and ToolStripButton1 is clicked only after a
         ' successful commit.
         objTrans.Commit()
+        If DataGridView4.RowCount > 0 Then MsgBox("Saved Successfully..!!")
         objTrans = Nothing
         myCommand = Nothing
         conn.Close()
@@ -322,6 +322,7 @@ Partial Public Class SubPayment
         Exit Sub
 InstErr:
         If objTrans IsNot Nothing Then objTrans.Rollback()
+        If conn IsNot Nothing Then conn.Dispose()
 
         MsgBox(Err.Number & " - " & Err.Description)
 
@@ -337,7 +338,7 @@ InstErr:
 
             If e.ColumnIndex = 3 Then
                 'For Cheque/DD Date   col ColumnIndex = 3
-                DateEdit7.DateTime = .Item(e.ColumnIndex, e.RowIndex).Value ' for date control assignment value must be datetime
+                DateEdit7.DateTime = DateTime.ParseExact(CStr(.Item(e.ColumnIndex, e.RowIndex).Value), "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture) ' for date control assignment value must be datetime
                 ' The cell rectangle is relative to the grid, so the grid's Left and Top are added
                 ' to place the editor over the cell in the parent container.
                 DateEdit7.SetBounds(.GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False).X + DataGridView4.Left, .GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False).Y + DataGridView4.Top, .CurrentCell.Size.Width, .CurrentCell.Size.Height)
@@ -364,7 +365,7 @@ InstErr:
             End If
             If e.ColumnIndex = 3 Then
                 'For Cheque/DD Date   col ColumnIndex = 3
-                DateEdit7.DateTime = .Item(e.ColumnIndex, e.RowIndex).Value ' for date control assignment value must be datetime
+                DateEdit7.DateTime = DateTime.ParseExact(CStr(.Item(e.ColumnIndex, e.RowIndex).Value), "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture) ' for date control assignment value must be datetime
                 DateEdit7.SetBounds(.GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False).X + DataGridView4.Left, .GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False).Y + DataGridView4.Top, .CurrentCell.Size.Width, .CurrentCell.Size.Height)
                 DateEdit7.Visible = True
                 DateEdit7.Focus()
