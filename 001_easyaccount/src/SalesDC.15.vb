@@ -11,22 +11,21 @@ Partial Public Class SalesDC
                     If .RowCount > 0 Then
                         ComboBoxEdit18.Text = .Item("purdesccol", .CurrentRow.Index).Value
                         DataGridView1.Item("descriptioncol", DataGridView1.CurrentRow.Index).Value = ComboBoxEdit18.Text
-                        ' The duplicate check runs only when the current row is not the first grid
-                        ' row.
-                        If DataGridView1.CurrentRow.Index > 0 Then
+                        ' The duplicate check runs for every row being edited, row 0 included.
+                        If DataGridView1.CurrentRow.Index >= 0 Then
                             For i = 0 To DataGridView1.RowCount - 1
                                 ' Item(1, i).RowIndex is always i, so this skips only the current
                                 ' row and compares it with every other row.
                                 If DataGridView1.CurrentRow.Index <> DataGridView1.Item(1, i).RowIndex Then
-                                    ' Column 15 of the current row is compared with every other
+                                    ' The description of the current row is compared with every other
                                     ' row; on a match it is blanked and the handler exits, leaving
                                     ' the popup and status timer active.
-                                    If DataGridView1.Item(15, i).Value = DataGridView1.Item(15, DataGridView1.CurrentRow.Index).Value Then
+                                    If DataGridView1.Item("descriptioncol", i).Value = DataGridView1.Item("descriptioncol", DataGridView1.CurrentRow.Index).Value Then
                                         ToolStripStatusLabel1.Text = "Already Selected this DESCRIPTION..! Not able to Select Same Again..!!"
                                         Timer1.Enabled = True
                                         Me.ErrorProvider1.SetError(Me.TextEdit19, "Already Selected this DESCRIPTION..! Not able to Select Same Again..!!")
                                         MessageBox.Show("Already Selected this DESCRIPTION..! Not able to Select Same Again..!!", "WRONG  SELECTION..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                                        DataGridView1.Item(15, DataGridView1.CurrentRow.Index).Value = ""
+                                        DataGridView1.Item("descriptioncol", DataGridView1.CurrentRow.Index).Value = ""
                                         ComboBoxEdit18.Text = ""
                                         ComboBoxEdit18.Focus()
                                         Exit Sub
