@@ -48,15 +48,14 @@ Partial Class SubOutDC
                         TextEdit19.Text = Me.DGVAllItemMaster.Item("ItemnameCol2", Me.DGVAllItemMaster.CurrentRow.Index).Value
                         DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = Me.DGVAllItemMaster.Item("ItemCodeCol2", Me.DGVAllItemMaster.CurrentRow.Index).Value
                         DataGridView1.Item("itemnamecol", Me.DataGridView1.CurrentRow.Index).Value = Me.DGVAllItemMaster.Item("ItemnameCol2", Me.DGVAllItemMaster.CurrentRow.Index).Value
-                        ' When the current row is row 0, the duplicate scan is skipped. A repeat
-                        ' is caught only from the second row on. Each other row is compared on
-                        ' columns 0 and 1, and both must match the current row to count as a
-                        ' duplicate.
-                        If DataGridView1.CurrentRow.Index > 0 Then
+                        ' The duplicate scan runs for every row, row 0 included. Each other row
+                        ' is compared on the item code and name, and both must match the current
+                        ' row to count as a duplicate.
+                        If DataGridView1.CurrentRow.Index >= 0 Then
                             For i = 0 To DataGridView1.RowCount - 1
                                 If DataGridView1.CurrentRow.Index <> DataGridView1(1, i).RowIndex Then
-                                    If DataGridView1(0, i).Value = DataGridView1(0, Me.DataGridView1.CurrentRow.Index).Value Then
-                                        If DataGridView1(1, i).Value = DataGridView1(1, Me.DataGridView1.CurrentRow.Index).Value Then
+                                    If DataGridView1("itemcodecol", i).Value = DataGridView1("itemcodecol", Me.DataGridView1.CurrentRow.Index).Value Then
+                                        If DataGridView1("itemnamecol", i).Value = DataGridView1("itemnamecol", Me.DataGridView1.CurrentRow.Index).Value Then
                                             ' On a duplicate the item id has not been written yet,
                                             ' and the Itemmaster lookup below never runs. Column 1
                                             ' and the search text are cleared so the user can
@@ -190,12 +189,12 @@ Partial Class SubOutDC
                         TextEdit19.Text = Me.DGVItemMaster.Item("ItemnameCol1", Me.DGVItemMaster.CurrentRow.Index).Value
                         DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = Me.DGVItemMaster.Item("ItemCodeCol1", Me.DGVItemMaster.CurrentRow.Index).Value
                         DataGridView1.Item("itemnamecol", Me.DataGridView1.CurrentRow.Index).Value = Me.DGVItemMaster.Item("ItemnameCol1", Me.DGVItemMaster.CurrentRow.Index).Value
-                        ' Row 0 is not checked for duplicates here either.
-                        If DataGridView1.CurrentRow.Index > 0 Then
+                        ' Row 0 is checked for duplicates here too.
+                        If DataGridView1.CurrentRow.Index >= 0 Then
                             For i = 0 To DataGridView1.RowCount - 1
                                 If DataGridView1.CurrentRow.Index <> DataGridView1(1, i).RowIndex Then
-                                    If DataGridView1(0, i).Value = DataGridView1(0, Me.DataGridView1.CurrentRow.Index).Value Then
-                                        If DataGridView1(1, i).Value = DataGridView1(1, Me.DataGridView1.CurrentRow.Index).Value Then
+                                    If DataGridView1("itemcodecol", i).Value = DataGridView1("itemcodecol", Me.DataGridView1.CurrentRow.Index).Value Then
+                                        If DataGridView1("itemnamecol", i).Value = DataGridView1("itemnamecol", Me.DataGridView1.CurrentRow.Index).Value Then
                                             ToolStripStatusLabel1.Text = "Already Selected this ITEM NAME..! Not able to Select Same Again..!!"
                                             Timer1.Enabled = True
                                             ErrorProvider1.SetError(TextEdit19, "Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
