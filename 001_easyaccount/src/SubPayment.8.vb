@@ -127,7 +127,7 @@ Partial Public Class SubPayment
         PgHead = PgHead & FT(2, GetCompanyAddress, 80) & vbCrLf
         PgHead = PgHead & vbCrLf
         Dim pageNumber As String
-        Tit1 = "CONTRACTOR RECEIPT Details" & " From " & Format(DateEdit3.DateTime, CSDateFormat) & " To " & Format(DateEdit4.DateTime, CSDateFormat) & "..."
+        Tit1 = "CONTRACTOR PAYMENT Details" & " From " & Format(DateEdit3.DateTime, CSDateFormat) & " To " & Format(DateEdit4.DateTime, CSDateFormat) & "..."
         pageNumber = "Page No : " & PgNumber
         ' The padding is 80 minus the title and page label lengths, so the page number ends at
         ' column 80. This assumes both fit on one line together. The Chr(27) sequences are outside
