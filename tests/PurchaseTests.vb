@@ -252,6 +252,21 @@ Public Class PurchaseTests
                    Ui.Answer = "Yes"
                    Assert.Equal("123456", Session.Scalar("SELECT chqddno FROM supplierpayment WHERE suppliername='Paid Seller'"))
                    Assert.Equal(-300D, Owed("Paid Seller"))
+                   ' The cheque held from the Hold Cheque panel, then released: its bank or cash ledger is credited again.
+                   For Each Held In {True, False}
+                       F.ToolStripButton10.PerformClick()
+                       F.RadioGroup1.SelectedIndex = 1
+                       F.DateEdit5.DateTime = CDate(Session.Scalar("SELECT chqdddate FROM supplierpayment WHERE suppliername='Paid Seller'"))
+                       F.DateEdit6.DateTime = F.DateEdit5.DateTime
+                       F.SimpleButton4.PerformClick()
+                       For Each Row As DataGridViewRow In F.DataGridView4.Rows
+                           Session.Press(F.DateEdit7, Keys.Enter)
+                           If Equals(Row.Cells("customernamecol4").Value, "Paid Seller") Then F.CheckEdit3.Checked = Held
+                           Session.Press(F.CheckEdit3, Keys.Enter)
+                       Next
+                       F.SimpleButton7.PerformClick()
+                       Assert.Equal(If(Held, 0D, 300D), CDec(Session.Scalar("SELECT COALESCE(SUM(t.credit - t.debit), 0) FROM transdata t JOIN supplierpayment p ON t.ledgerid = p.bankcashledgerid and t.entryrefno = p.entryrefno WHERE p.suppliername='Paid Seller' and t.vouchertype='Payment'")))
+                   Next
                    Recall(F, F.ToolStripButton5, "customernamecol", "Paid Seller", Format(300D, CompSetModule.CSGenDecNos))
                    F.ToolStripButton3.PerformClick()
                    Assert.Equal(0D, Owed("Paid Seller"))
