@@ -295,6 +295,12 @@ Public Class SalesTests
                    F.TextEdit1.Text = No
                    Session.Press(F.TextEdit1, Keys.Enter)
                    Assert.Equal("33.00", F.DataGridView1.Item("pricecol", Picks.RowOf(F.DataGridView1, "itemnamecol", "Pencil Box")).Value)
+                   ' A new list two past it, with none between, is offered a copy of the nearest earlier list.
+                   F.TextEdit1.Text = CStr(CInt(No) + 2)
+                   Session.Press(F.TextEdit1, Keys.Enter)
+                   Assert.Equal("33.00", F.DataGridView1.Item("pricecol", Picks.RowOf(F.DataGridView1, "itemnamecol", "Pencil Box")).Value)
+                   F.TextEdit1.Text = No
+                   Session.Press(F.TextEdit1, Keys.Enter)
                    F.ToolStripButton3.PerformClick()
                    Assert.Equal(0, Session.Scalar("SELECT COUNT(*) FROM pricelist WHERE pricelistno=@p0", CInt(No)))
                End Sub)
