@@ -252,6 +252,21 @@ Public Class SubContractTests
                    Assert.True(CBool(Session.Scalar("SELECT ispaid FROM subbillmain WHERE contractorname='Pay Works'")))
                    Assert.Equal(96D, CDec(Session.Scalar("SELECT SUM(debit) FROM transdata WHERE ledgername='Pay Works'")))
                    Assert.Equal(96D, CDec(Session.Scalar("SELECT SUM(credit) FROM transdata WHERE ledgername='Cash' and vouchertype='Sub Payment'")))
+                   ' The payment held from the Hold Cheque panel, then released: its cash or bank ledger is credited again.
+                   For Each Held In {True, False}
+                       F.ToolStripButton10.PerformClick()
+                       F.RadioGroup1.SelectedIndex = 1
+                       F.DateEdit5.DateTime = CDate(Session.Scalar("SELECT chqdddate FROM subpayment WHERE contractorname='Pay Works'"))
+                       F.DateEdit6.DateTime = F.DateEdit5.DateTime
+                       F.SimpleButton4.PerformClick()
+                       For Each Row As DataGridViewRow In F.DataGridView4.Rows
+                           Session.Press(F.DateEdit7, Keys.Enter)
+                           If Equals(Row.Cells("customernamecol4").Value, "Pay Works") Then F.CheckEdit3.Checked = Held
+                           Session.Press(F.CheckEdit3, Keys.Enter)
+                       Next
+                       F.SimpleButton7.PerformClick()
+                       Assert.Equal(If(Held, 0D, 96D), CDec(Session.Scalar("SELECT COALESCE(SUM(t.credit - t.debit), 0) FROM transdata t JOIN subpayment p ON t.ledgerid = p.bankcashledgerid and t.entryrefno = p.entryrefno WHERE p.contractorname='Pay Works' and t.vouchertype='Sub Payment'")))
+                   Next
                    F.ComboBoxEdit1.Focus()
                    Picks.Pick(F.ComboBoxEdit1, CStr(Session.Scalar("SELECT paymentrefno FROM subpayment WHERE contractorname='Pay Works'")))
                    Assert.Equal("Pay Works", F.TextEdit2.Text)
