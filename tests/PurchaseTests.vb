@@ -199,6 +199,14 @@ Public Class PurchaseTests
                    F.ToolStripButton2.PerformClick()
                    Assert.Equal(0D, Owed("Return Seller"))
                    Assert.Equal(100D, Stock("Glue"))
+                   ' A return against a bill, of an item picked from that bill, keeps the bill's price, whatever
+                   ' price type the supplier has (Ledger Master's default here).
+                   Session.Scalar("UPDATE partymast SET pricetype='Purchase Price' WHERE name='Return Seller'")
+                   Session.Scalar("INSERT INTO purbillmain (purbillrefno, purchasedate, purbilldate, supplierid, ledgerid, suppliername, purbillno, creditcash, subtotal, billamount, partamt, billreturnamt, ispaid, compid, year) SELECT 805, @p0, @p0, partyid, ledgerid, name, 'PB-805', 'Credit Bill', 150, 150, 150, 0, 'False', compid, @p1 FROM partymast WHERE name='Return Seller'", CompSetModule.CSLastDate, CompSetModule.CurAcYear)
+                   Session.Scalar("INSERT INTO purbilldetail (purbillid, itemid, itemcode, itemname, price, priceunit, compid, year) SELECT purbillid, itemid, itemcode, itemname, 15, 'Nos', itemmaster.compid, purbillmain.year FROM purbillmain, itemmaster WHERE purbillno='PB-805' and itemname='Glue'")
+                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Return Seller", "TextEdit10=PB-805", "TextEdit11=15", "TextEdit10=", "TextEdit19=Glue", "TextEdit20=1", "TextEdit19=")
+                   F.SimpleButton1.PerformClick()
+                   Assert.Equal(15D, CDec(Session.Scalar("SELECT price FROM purreturndetail WHERE itemname='Glue'")))
                End Sub)
     End Sub
 
