@@ -204,9 +204,12 @@ Public Class PurchaseTests
                    Session.Scalar("UPDATE partymast SET pricetype='Purchase Price' WHERE name='Return Seller'")
                    Session.Scalar("INSERT INTO purbillmain (purbillrefno, purchasedate, purbilldate, supplierid, ledgerid, suppliername, purbillno, creditcash, subtotal, billamount, partamt, billreturnamt, ispaid, compid, year) SELECT 805, @p0, @p0, partyid, ledgerid, name, 'PB-805', 'Credit Bill', 150, 150, 150, 0, 'False', compid, @p1 FROM partymast WHERE name='Return Seller'", CompSetModule.CSLastDate, CompSetModule.CurAcYear)
                    Session.Scalar("INSERT INTO purbilldetail (purbillid, itemid, itemcode, itemname, price, priceunit, compid, year) SELECT purbillid, itemid, itemcode, itemname, 15, 'Nos', itemmaster.compid, purbillmain.year FROM purbillmain, itemmaster WHERE purbillno='PB-805' and itemname='Glue'")
-                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Return Seller", "TextEdit10=PB-805", "TextEdit11=15", "TextEdit10=", "TextEdit19=Glue", "TextEdit20=1", "TextEdit19=")
+                   ' The same item picked again on the next line is refused.
+                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Return Seller", "TextEdit10=PB-805", "TextEdit11=15", "TextEdit10=", "TextEdit19=Glue", "TextEdit20=1", "TextEdit19=Glue", "TextEdit19=")
+                   Assert.Contains("Already Selected this ITEM NAME..! Not able to Select Same Again..!!", Ui.Shown)
                    F.SimpleButton1.PerformClick()
                    Assert.Equal(15D, CDec(Session.Scalar("SELECT price FROM purreturndetail WHERE itemname='Glue'")))
+                   Assert.Equal(1, CInt(Session.Scalar("SELECT COUNT(*) FROM purreturndetail WHERE itemname='Glue'")))
                End Sub)
     End Sub
 
