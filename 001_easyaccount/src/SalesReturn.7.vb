@@ -23,7 +23,7 @@ Partial Public Class SalesReturn
             If DGVBills.RowCount > 0 Then
                 If ISSalesReturnAllItems = False Then
 
-                    If (DGVBills.RowCount > 0) Then
+                    If (DGVSalesBillDetail.RowCount > 0) Then
                         ItemMasterGridIDX = 2
 
                         DGVSalesBillDetail.Focus()
@@ -92,24 +92,25 @@ Partial Public Class SalesReturn
                             TextEdit19.Text = DGVSalesBillDetail.Item("ItemnameCol2", DGVSalesBillDetail.CurrentRow.Index).Value
                             DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = (DGVSalesBillDetail.Item("ItemCodeCol2", DGVSalesBillDetail.CurrentRow.Index).Value)
                             DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = DGVSalesBillDetail.Item("ItemnameCol2", DGVSalesBillDetail.CurrentRow.Index).Value
-                            ' The duplicate check is skipped on the first row. It runs after the
-                            ' picked code and name have been written into this row, and it
-                            ' compares cells 0 and 1, by position, against every other row. The
+                            ' The duplicate check runs on every row, the first included. It runs after
+                            ' the picked code and name have been written into this row, and it
+                            ' compares cells 1 and 2 (code and name), by position, against every other row. The
                             ' current row is excluded by its RowIndex.
-                            If DataGridView1.CurrentRow.Index > 0 Then
+                            If DataGridView1.CurrentRow.Index >= 0 Then
                                 For i As Integer = 0 To DataGridView1.RowCount - 1
                                     If DataGridView1.CurrentRow.Index <> DataGridView1.Item(1, i).RowIndex Then
-                                        If DataGridView1.Item(0, i).Value = DataGridView1.Item(0, DataGridView1.CurrentRow.Index).Value Then
-                                            If DataGridView1.Item(1, i).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value Then
+                                        If DataGridView1.Item(1, i).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value Then
+                                            If DataGridView1.Item(2, i).Value = DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value Then
                                                 ToolStripStatusLabel1.Text = "Already Selected this ITEM NAME..! Not able to Select Same Again..!!"
                                                 Timer1.Enabled = True
                                                 ErrorProvider1.SetError(TextEdit19, "Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
                                                 MessageBox.Show("Already Selected this ITEM NAME..! Not able to Select Same Again..!!", "WRONG  SELECTION..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                                                ' On a duplicate, cell 1 and the text box are
+                                                ' On a duplicate, cells 1 and 2 and the text box are
                                                 ' cleared and the handler exits before itemidcol is
                                                 ' written, so itemidcol keeps whatever it held
                                                 ' before.
                                                 DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value = ""
+                                                DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value = ""
                                                 TextEdit19.Text = ""
                                                 TextEdit19.Focus()
                                                 Exit Sub
@@ -121,11 +122,8 @@ Partial Public Class SalesReturn
                             ' The item id is written only after the duplicate check has passed.
                             DataGridView1.Item("itemidcol", DataGridView1.CurrentRow.Index).Value = (DGVSalesBillDetail.Item("itemidcol2", DGVSalesBillDetail.CurrentRow.Index).Value)
 
-                            ' Price and price unit are copied from the sold bill line. Both are
-                            ' overwritten below when the item differs from olditemidcol, so the
-                            ' bill's price stays only when the row already carried this item, or
-                            ' when the customer's price type matches none of the three listed
-                            ' values.
+                            ' Price and price unit are copied from the sold bill line, and put
+                            ' back after the defaults below, so the return keeps the bill's rate.
                             DataGridView1.Item("pricecol", DataGridView1.CurrentRow.Index).Value = DGVSalesBillDetail.Item("pricecol2", DGVSalesBillDetail.CurrentRow.Index).Value
                             DataGridView1.Item("priceunitcol", DataGridView1.CurrentRow.Index).Value = DGVSalesBillDetail.Item("priceunitcol2", DGVSalesBillDetail.CurrentRow.Index).Value
                             If IsSingleStkSystem = False Then
@@ -241,6 +239,8 @@ Partial Public Class SalesReturn
                                             ' as the text "0.00" and "False".
                                             .Item("schemediscol", .CurrentRow.Index).Value = "0.00"
                                             .Item("isdescselectedcol", .CurrentRow.Index).Value = "False"
+                                            .Item("pricecol", .CurrentRow.Index).Value = DGVSalesBillDetail.Item("pricecol2", DGVSalesBillDetail.CurrentRow.Index).Value
+                                            .Item("priceunitcol", .CurrentRow.Index).Value = DGVSalesBillDetail.Item("priceunitcol2", DGVSalesBillDetail.CurrentRow.Index).Value
                                         End If
                                         ' Unit, decimal and Salesper data are refreshed on every
                                         ' pick, whether or not the item changed.
@@ -295,13 +295,13 @@ Partial Public Class SalesReturn
                             TextEdit19.Text = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
                             DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster.Item("ItemCodeCol1", DGVItemMaster.CurrentRow.Index).Value
                             DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
-                            ' Same duplicate rule as in the bill branch: the first row is skipped,
-                            ' and cells 0 and 1 are compared by position.
-                            If DataGridView1.CurrentRow.Index > 0 Then
+                            ' Same duplicate rule as in the bill branch: every row is checked,
+                            ' and cells 1 and 2 are compared by position.
+                            If DataGridView1.CurrentRow.Index >= 0 Then
                                 For i As Integer = 0 To DataGridView1.RowCount - 1
                                     If DataGridView1.CurrentRow.Index <> DataGridView1.Item(1, i).RowIndex Then
-                                        If DataGridView1.Item(0, i).Value = DataGridView1.Item(0, DataGridView1.CurrentRow.Index).Value Then
-                                            If DataGridView1.Item(1, i).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value Then
+                                        If DataGridView1.Item(1, i).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value Then
+                                            If DataGridView1.Item(2, i).Value = DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value Then
                                                 ToolStripStatusLabel1.Text = "Already Selected this ITEM NAME..! Not able to Select Same Again..!!"
                                                 Timer1.Enabled = True
                                                 ErrorProvider1.SetError(TextEdit19, "Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
@@ -309,6 +309,7 @@ Partial Public Class SalesReturn
                                                 ' The exit here happens before itemidcol is written,
                                                 ' so that cell keeps its previous value.
                                                 DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value = ""
+                                                DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value = ""
                                                 TextEdit19.Text = ""
                                                 TextEdit19.Focus()
                                                 Exit Sub
@@ -462,18 +463,19 @@ Partial Public Class SalesReturn
                         TextEdit19.Text = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
                         DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster.Item("ItemCodeCol1", DGVItemMaster.CurrentRow.Index).Value
                         DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
-                        ' The duplicate check runs only after the first row and compares cells 0
-                        ' and 1 of every other row.
-                        If DataGridView1.CurrentRow.Index > 0 Then
+                        ' The duplicate check runs on every row and compares cells 1 and 2 of
+                        ' every other row.
+                        If DataGridView1.CurrentRow.Index >= 0 Then
                             For i As Integer = 0 To DataGridView1.RowCount - 1
                                 If DataGridView1.CurrentRow.Index <> DataGridView1.Item(1, i).RowIndex Then
-                                    If DataGridView1.Item(0, i).Value = DataGridView1.Item(0, DataGridView1.CurrentRow.Index).Value Then
-                                        If DataGridView1.Item(1, i).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value Then
+                                    If DataGridView1.Item(1, i).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value Then
+                                        If DataGridView1.Item(2, i).Value = DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value Then
                                             ToolStripStatusLabel1.Text = "Already Selected this ITEM NAME..! Not able to Select Same Again..!!"
                                             Timer1.Enabled = True
                                             ErrorProvider1.SetError(TextEdit19, "Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
                                             MessageBox.Show("Already Selected this ITEM NAME..! Not able to Select Same Again..!!", "WRONG  SELECTION..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
                                             DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value = ""
+                                            DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value = ""
                                             TextEdit19.Text = ""
                                             TextEdit19.Focus()
                                             Exit Sub
