@@ -22,23 +22,24 @@ Partial Public Class SalesReturn
                 DataGridView1("itemcodecol", DataGridView1.CurrentRow.Index).Value = DGVSalesBillDetail("ItemCodeCol2", DGVSalesBillDetail.CurrentRow.Index).Value
                 DataGridView1("itemnamecol", DataGridView1.CurrentRow.Index).Value = DGVSalesBillDetail("ItemnameCol2", DGVSalesBillDetail.CurrentRow.Index).Value
                 Dim i As Integer
-                ' The duplicate check is skipped when the current line is the first row.
-                If DataGridView1.CurrentRow.Index > 0 Then
+                ' The duplicate check runs on every line, the first row included.
+                If DataGridView1.CurrentRow.Index >= 0 Then
                     For i = 0 To DataGridView1.RowCount - 1
                         ' This skips the current line itself, so it is never reported as its own
                         ' duplicate.
                         If DataGridView1.CurrentRow.Index <> DataGridView1(1, i).RowIndex Then
-                            ' A duplicate is another row with the same value in both column 0 and
-                            ' column 1 as the current line.
-                            If DataGridView1(0, i).Value = DataGridView1(0, DataGridView1.CurrentRow.Index).Value Then
-                                If DataGridView1(1, i).Value = DataGridView1(1, DataGridView1.CurrentRow.Index).Value Then
+                            ' A duplicate is another row with the same value in both column 1 (code)
+                            ' and column 2 (name) as the current line.
+                            If DataGridView1(1, i).Value = DataGridView1(1, DataGridView1.CurrentRow.Index).Value Then
+                                If DataGridView1(2, i).Value = DataGridView1(2, DataGridView1.CurrentRow.Index).Value Then
                                     ToolStripStatusLabel1.Text = "Already Selected this ITEM NAME..! Not able to Select Same Again..!!"
                                     Timer1.Enabled = True
                                     ErrorProvider1.SetError(TextEdit19, "Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
                                     MessageBox.Show("Already Selected this ITEM NAME..! Not able to Select Same Again..!!", "WRONG  SELECTION..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                                    ' Only the name cell is cleared, and focus returns to the name
+                                    ' The code and name cells are cleared, and focus returns to the name
                                     ' box for another pick.
                                     DataGridView1(1, DataGridView1.CurrentRow.Index).Value = ""
+                                    DataGridView1(2, DataGridView1.CurrentRow.Index).Value = ""
                                     TextEdit19.Text = ""
                                     TextEdit19.Focus()
                                     Exit Sub
@@ -152,6 +153,8 @@ Partial Public Class SalesReturn
                                 End If
                                 .Item("schemediscol", .CurrentRow.Index).Value = "0.00"
                                 .Item("isdescselectedcol", .CurrentRow.Index).Value = "False"
+                                .Item("pricecol", .CurrentRow.Index).Value = DGVSalesBillDetail("pricecol2", DGVSalesBillDetail.CurrentRow.Index).Value
+                                .Item("priceunitcol", .CurrentRow.Index).Value = DGVSalesBillDetail("priceunitcol2", DGVSalesBillDetail.CurrentRow.Index).Value
                             End If
                             .Item("mainunitcol", .CurrentRow.Index).Value = UnitReader("mainunit")
                             .Item("innerunitcol", .CurrentRow.Index).Value = UnitReader("innerunit")
@@ -320,9 +323,9 @@ FinalHandle:
         If (e.KeyCode = Keys.Enter) Or (e.KeyCode = Keys.Tab) Then
             With DataGridView1
                 If GodownMastDataGridView.RowCount > 0 Then
-                    ComboBoxEdit21.Text = GodownMastDataGridView("godownnamecol", GodownMastDataGridView.CurrentRow.Index).Value
                     .Item("godidcol", .CurrentRow.Index).Value = GodownMastDataGridView("godownidcol", GodownMastDataGridView.CurrentRow.Index).Value
                     .Item("godnamecol", .CurrentRow.Index).Value = GodownMastDataGridView("godownnamecol", GodownMastDataGridView.CurrentRow.Index).Value
+                    ComboBoxEdit21.Text = .Item("godnamecol", .CurrentRow.Index).Value
 
                     ' The next cell depends on unit type: Multiple goes to qtyunit, and Single
                     ' goes to free with the dealer option or to price without it. Any other unit
@@ -387,9 +390,9 @@ FinalHandle:
         If (e.KeyCode = Keys.Enter) Or (e.KeyCode = Keys.Tab) Then
             With DataGridView1
                 If GodownMastDataGridView.RowCount > 0 Then
-                    ComboBoxEdit21.Text = GodownMastDataGridView("godownnamecol", GodownMastDataGridView.CurrentRow.Index).Value
                     .Item("godidcol", .CurrentRow.Index).Value = GodownMastDataGridView("godownidcol", GodownMastDataGridView.CurrentRow.Index).Value
                     .Item("godnamecol", .CurrentRow.Index).Value = GodownMastDataGridView("godownnamecol", GodownMastDataGridView.CurrentRow.Index).Value
+                    ComboBoxEdit21.Text = .Item("godnamecol", .CurrentRow.Index).Value
 
                     If .Item("unittypecol", .CurrentRow.Index).Value = "Multiple" Then
                         .CurrentCell = .Item("qtyunitcol", .CurrentRow.Index)
@@ -411,7 +414,7 @@ FinalHandle:
     ''' </summary>
     Private Sub SimpleButton10_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SimpleButton10.Click
         With DataGridView2
-            If .CurrentRow.Index >= 0 And .RowCount > 1 Then
+            If .CurrentRow IsNot Nothing AndAlso .CurrentRow.Index >= 0 AndAlso .CurrentRow.Index < .RowCount - 1 AndAlso .RowCount > 1 Then
                 Dim Index As Integer
                 Dim row As DataGridViewRow
                 Index = DataGridView2.CurrentCell.RowIndex
@@ -429,7 +432,7 @@ FinalHandle:
         With DataGridView2
             If .RowCount = 0 Then
                 .Rows.Add()
-            Else
+            ElseIf .CurrentRow IsNot Nothing Then
                 If .CurrentRow.Index = 0 Then
                     .Rows.Insert(0, 1)
                     .CurrentCell = .Item("addlesscol", 0)
@@ -449,7 +452,7 @@ FinalHandle:
     ''' </summary>
     Private Sub SimpleButton9_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SimpleButton9.Click
         With DataGridView2
-            If .CurrentRow.Index >= 1 And .RowCount > 1 Then
+            If .CurrentRow IsNot Nothing AndAlso .CurrentRow.Index >= 1 AndAlso .RowCount > 1 Then
                 Dim Index As Integer
                 Dim row As DataGridViewRow
                 Index = DataGridView2.CurrentCell.RowIndex
