@@ -61,7 +61,9 @@ Partial Public Class SalesReturn
                 Timer1.Enabled = False : ToolStripStatusLabel1.Visible = False
             ElseIf PartyMastQueryDataGridView.RowCount > 0 Then
                 With PartyMastQueryDataGridView
-                    TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
+                    CustomerID = 0
+                    LedgerID = 0
+                    CustDisPer = 0
                     TextEdit3.Text = .Item("streetcol", .CurrentRow.Index).Value
                     TextEdit4.Text = .Item("areacol", .CurrentRow.Index).Value
                     TextEdit5.Text = .Item("placecol", .CurrentRow.Index).Value
@@ -71,6 +73,8 @@ Partial Public Class SalesReturn
                     PriceGrp = .Item("pricegroupcol", .CurrentRow.Index).Value
                     CustDisPer = .Item("discountcol", .CurrentRow.Index).Value
                     DisType = .Item("distypecol", .CurrentRow.Index).Value
+                    ' The name is set last: TextChanged refills the list and moves its current row.
+                    TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
                     If DGVBills.RowCount <= 0 Then
                         ' Only the customer paths clear DGVBillLoad before adding the first bill
                         ' row. The cash path adds its row without clearing it.
@@ -105,9 +109,9 @@ Partial Public Class SalesReturn
         Exit Sub
 Herr:
         ' Error 13 is a type mismatch, such as a null cell converted to text or a number. Resume
-        ' Next skips only that assignment, so the field keeps its value from the previous
-        ' selection. Any other error shows its number and ends the handler, leaving later steps
-        ' such as hiding the list undone.
+        ' Next skips only that assignment, so the field stays 0 (CustomerID, LedgerID, CustDisPer)
+        ' or keeps the previous selection's value. Any other error shows its number and ends the
+        ' handler, leaving later steps such as hiding the list undone.
         If Err.Number = 13 Then
             Resume Next
         End If
@@ -174,7 +178,9 @@ Herr:
         On Error GoTo Herr
         If e.KeyCode = Keys.Return Or e.KeyCode = Keys.Tab Then
             With PartyMastQueryDataGridView
-                TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
+                CustomerID = 0
+                LedgerID = 0
+                CustDisPer = 0
                 TextEdit3.Text = .Item("streetcol", .CurrentRow.Index).Value
                 TextEdit4.Text = .Item("areacol", .CurrentRow.Index).Value
                 TextEdit5.Text = .Item("placecol", .CurrentRow.Index).Value
@@ -184,6 +190,8 @@ Herr:
                 PriceGrp = .Item("pricegroupcol", .CurrentRow.Index).Value
                 CustDisPer = .Item("discountcol", .CurrentRow.Index).Value
                 DisType = .Item("distypecol", .CurrentRow.Index).Value
+                ' The name is set last: TextChanged refills the list and moves its current row.
+                TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
                 If DGVBills.RowCount <= 0 Then
                     DGVBillLoad = False
                     DGVBills.Rows.Add()
