@@ -195,11 +195,11 @@ Partial Public Class SalesReturn
                 With DGVBills
                     ' The chosen bill is copied from the current row of the lookup list. Date and
                     ' amount are stored as formatted text, not as raw values.
-                    TextEdit11.Text = DGVSalesBillMain.Item("billnocol2", DGVSalesBillMain.CurrentRow.Index).Value
                     .Item("billnocol1", .CurrentRow.Index).Value = DGVSalesBillMain.Item("billnocol2", DGVSalesBillMain.CurrentRow.Index).Value
                     .Item("Billdatecol1", .CurrentRow.Index).Value = Format(DGVSalesBillMain.Item("Billdatecol2", DGVSalesBillMain.CurrentRow.Index).Value, CSDateFormat)
                     .Item("Billamtcol1", .CurrentRow.Index).Value = Format(DGVSalesBillMain.Item("Billamtcol2", DGVSalesBillMain.CurrentRow.Index).Value, CSGenDecNos)
                     .Item("billidcol1", .CurrentRow.Index).Value = DGVSalesBillMain.Item("billidcol2", DGVSalesBillMain.CurrentRow.Index).Value
+                    TextEdit11.Text = .Item("billnocol1", .CurrentRow.Index).Value
                     ' Moving to the return amount cell fires CellEnter, so the matching overlay
                     ' editor opens there.
                     .CurrentCell = .Item("returnamtcol1", .CurrentRow.Index)
@@ -325,6 +325,11 @@ ErrGoto:
             ' An empty return amount counts as zero, so the bill stays in the list with nothing
             ' returned.
             If Trim(TextEdit12.Text) = "" Then TextEdit12.Text = "0.00"
+            If Not IsNumeric(TextEdit12.Text) Then
+                XtraMessageBox.Show("Please Enter a Valid AMOUNT..!!", "AMOUNT..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                TextEdit12.Focus()
+                Exit Sub
+            End If
 
             With DGVBills
                 ' The bill amount was stored as text formatted with CSGenDecNos and is parsed back
