@@ -12,11 +12,11 @@ Partial Public Class SalesReturn
             With DGVBills
                 ' Copies the chosen bill's number, date, amount and id into the current return
                 ' row. Date and amount use the CSDateFormat and CSGenDecNos formats.
-                TextEdit11.Text = DGVSalesBillMain.Item("billnocol2", DGVSalesBillMain.CurrentRow.Index).Value
                 .Item("billnocol1", .CurrentRow.Index).Value = DGVSalesBillMain.Item("billnocol2", DGVSalesBillMain.CurrentRow.Index).Value
                 .Item("Billdatecol1", .CurrentRow.Index).Value = Format(DGVSalesBillMain.Item("Billdatecol2", DGVSalesBillMain.CurrentRow.Index).Value, CSDateFormat)
                 .Item("Billamtcol1", .CurrentRow.Index).Value = Format(DGVSalesBillMain.Item("Billamtcol2", DGVSalesBillMain.CurrentRow.Index).Value, CSGenDecNos)
                 .Item("billidcol1", .CurrentRow.Index).Value = DGVSalesBillMain.Item("billidcol2", DGVSalesBillMain.CurrentRow.Index).Value
+                TextEdit11.Text = .Item("billnocol1", .CurrentRow.Index).Value
                 ' Focus moves to the return amount cell, so the user types the returned value
                 ' next.
                 .CurrentCell = .Item("returnamtcol1", .CurrentRow.Index)
