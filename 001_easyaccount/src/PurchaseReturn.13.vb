@@ -61,10 +61,10 @@ Partial Public Class PurchaseReturn
                 With verdr
                     If .HasRows = True Then
                         While .Read
-                            ' Reverses this return's effect on each bill: billreturnamt drops and
-                            ' partamt rises by the same returnamount. Example: billreturnamt 500,
-                            ' partamt 2000 and returnamount 200 become 300 and 2200.
-                            myCMD.CommandText = "UPDATE purbillmain SET billreturnamt= (billreturnamt- " & verdr("returnamount") & "), partamt=(partamt + " & verdr("returnamount") & ") WHERE purbillid=" & verdr("purbillid")
+                            ' Reverses this return's effect on each bill: billreturnamt and partamt
+                            ' drop by the same returnamount, as a save's undo does. Example:
+                            ' billreturnamt 500, partamt 2000 and returnamount 200 become 300 and 1800.
+                            myCMD.CommandText = "UPDATE purbillmain SET billreturnamt= (billreturnamt- " & verdr("returnamount") & "), partamt=(partamt - " & verdr("returnamount") & ") WHERE purbillid=" & verdr("purbillid")
                             myCMD.ExecuteNonQuery()
                             ' A bill whose billamount no longer equals partamt is marked unpaid.
                             ' Bills where the two are equal are left as they are.

@@ -73,13 +73,13 @@ Partial Public Class SalesReturn
                         cmd.Parameters.Clear()
                         cmd.Parameters.AddWithValue("@returnamount", dread2("returnamount"))
                         cmd.Parameters.AddWithValue("@salesbillid", dread2("salesbillid"))
-                        ' Moves the returned amount back from billreturnamt into partamt. Example:
-                        ' billamount 1000, partamt 700, return 200 gives partamt 900 and
+                        ' Takes the returned amount off billreturnamt and partamt, as the save added it.
+                        ' Example: billamount 1000, partamt 900, return 200 gives partamt 700 and
                         ' billreturnamt lower by 200.
-                        cmd.CommandText = "UPDATE salesbillmain SET billreturnamt= billreturnamt- @returnamount, partamt=partamt + @returnamount WHERE salesbillid=@salesbillid"
+                        cmd.CommandText = "UPDATE salesbillmain SET billreturnamt= billreturnamt- @returnamount, partamt=partamt - @returnamount WHERE salesbillid=@salesbillid"
                         cmd.ExecuteNonQuery()
                         ' Must follow the previous UPDATE because it tests the new partamt. In the
-                        ' example, 900 <> 1000, so the bill is no longer marked as paid.
+                        ' example, 700 <> 1000, so the bill is no longer marked as paid.
                         cmd.CommandText = "UPDATE salesbillmain SET ispaymentrecd='False' WHERE billamount<>partamt and salesbillid=@salesbillid"
                         cmd.ExecuteNonQuery()
                     Loop
