@@ -10,6 +10,7 @@ Partial Public Class PurchaseBill
             e.Handled = True
             Dim intCount As Integer = 0
             With LedMastQueryDataGridView
+                Dim SelLedgerID As Object = .Item("LedgerIDCol2", .CurrentRow.Index).Value
                 TextEdit24.Text = Trim(.Item("LedgerNamecol", .CurrentRow.Index).Value)
                 DataGridView2.Item(1, DataGridView2.CurrentRow.Index).Value = TextEdit24.Text
                 ' The duplicate scan runs for every row, the first included.
@@ -35,7 +36,7 @@ Partial Public Class PurchaseBill
                 End If
 
                 ' The ledger ID is copied only after the name has passed the duplicate check.
-                DataGridView2.Item("LedgerIDCol1", DataGridView2.CurrentRow.Index).Value = .Item("LedgerIDCol2", .CurrentRow.Index).Value
+                DataGridView2.Item("LedgerIDCol1", DataGridView2.CurrentRow.Index).Value = SelLedgerID
 
                 Dim ConStr As String
                 ConStr = ConfigurationManager.AppSettings("MyConnectionString")
@@ -50,7 +51,7 @@ Partial Public Class PurchaseBill
                             "WHERE ledgermastyear.year=@year and LedgerMast.ledgerid=@ledgerid and LedgerMast.ledgername=@ledgername and LedgerMast.CompID =@compid"
                     Dim cmd1 As New SqlCommand(sSQL, CON1)
                     cmd1.Parameters.AddWithValue("@year", CurAcYear)
-                    cmd1.Parameters.AddWithValue("@ledgerid", .Item("LedgerIDCol2", .CurrentRow.Index).Value)
+                    cmd1.Parameters.AddWithValue("@ledgerid", SelLedgerID)
                     cmd1.Parameters.AddWithValue("@ledgername", Trim(TextEdit24.Text))
                     cmd1.Parameters.AddWithValue("@compid", MyCompanyID)
                     Dim dr1 As SqlDataReader
