@@ -52,7 +52,7 @@ Partial Public Class JobBill
                         DataGridView1("itemnamecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
 
                         'TO SELECT ITEM NAME AS SAME
-                        If DataGridView1.CurrentRow.Index > 0 Then
+                        If DataGridView1.CurrentRow.Index >= 0 Then
                             For i As Integer = 0 To DataGridView1.RowCount - 1
                                 If DataGridView1.CurrentRow.Index <> DataGridView1(1, i).RowIndex Then
                                     ' A duplicate needs both column 1 and column 2 to match
@@ -197,7 +197,7 @@ Partial Public Class JobBill
                 DataGridView1("itemnamecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
 
                 'TO SELECT ITEM NAME AS SAME
-                If DataGridView1.CurrentRow.Index > 0 Then
+                If DataGridView1.CurrentRow.Index >= 0 Then
                     For i As Integer = 0 To DataGridView1.RowCount - 1
                         If DataGridView1.CurrentRow.Index <> DataGridView1(1, i).RowIndex Then
                             ' A duplicate needs both column 1 and column 2 to match another row.
