@@ -180,23 +180,24 @@ Partial Public Class JobCard
             ElseIf ItemMasterGridIDX = 4 Then
                 TextEdit22.Text = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
 
-                ' Only the code is written before the duplicate check. Name and id are written
-                ' after the check passes, so a rejected pick leaves the name cell cleared and the
-                ' id unchanged.
+                ' Code and name are written before the duplicate check, which compares the row's
+                ' own cells. The id is written after the check passes, so a rejected pick leaves
+                ' the name cell cleared and the id unchanged.
                 DGVRaw.Item("itemcodecol2", DGVRaw.CurrentRow.Index).Value = DGVItemMaster.Item("ItemCodeCol1", DGVItemMaster.CurrentRow.Index).Value
-                ' The first grid row is never checked. Later rows are compared with every other
-                ' row on columns 0 and 1.
-                If DGVRaw.CurrentRow.Index > 0 Then
+                DGVRaw.Item("itemnamecol2", DGVRaw.CurrentRow.Index).Value = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
+                ' Every grid row, the first included, is compared with every other
+                ' row on columns 1 and 2.
+                If DGVRaw.CurrentRow.Index >= 0 Then
                     Dim J As Integer
                     For J = 0 To DGVRaw.RowCount - 1
                         If Not DGVRaw.CurrentRow.Index = DGVRaw.Item(1, J).RowIndex Then
-                            If DGVRaw.Item(0, J).Value = DGVRaw.Item(0, DGVRaw.CurrentRow.Index).Value Then
-                                If DGVRaw.Item(1, J).Value = DGVRaw.Item(1, DGVRaw.CurrentRow.Index).Value Then
+                            If DGVRaw.Item(1, J).Value = DGVRaw.Item(1, DGVRaw.CurrentRow.Index).Value Then
+                                If DGVRaw.Item(2, J).Value = DGVRaw.Item(2, DGVRaw.CurrentRow.Index).Value Then
                                     ToolStripStatusLabel1.Text = "Already Selected this ITEM NAME..! Not able to Select Same Again..!!"
                                     Timer1.Enabled = True
                                     ErrorProvider1.SetError(TextEdit19, "Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
                                     MessageBox.Show("Already Selected this ITEM NAME..! Not able to Select Same Again..!!", "WRONG  SELECTION..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                                    DGVRaw.Item(1, DGVRaw.CurrentRow.Index).Value = ""
+                                    DGVRaw.Item(2, DGVRaw.CurrentRow.Index).Value = ""
                                     TextEdit22.Text = ""
                                     TextEdit22.Focus()
                                     Exit Sub
@@ -205,7 +206,6 @@ Partial Public Class JobCard
                         End If
                     Next
                 End If
-                DGVRaw.Item("itemnamecol2", DGVRaw.CurrentRow.Index).Value = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
                 DGVRaw.Item("itemidcol2", DGVRaw.CurrentRow.Index).Value = DGVItemMaster.Item("itemidcol1", DGVItemMaster.CurrentRow.Index).Value
 
                 DGVRaw.CurrentCell = DGVRaw.Item("lotCol2", DGVRaw.CurrentRow.Index)
