@@ -121,30 +121,31 @@ Partial Public Class JobCard
                     ' the check compares the row's own cells.
                     TextEdit22.Text = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
                     DGVRaw.Item("itemcodecol2", DGVRaw.CurrentRow.Index).Value = DGVItemMaster.Item("ItemCodeCol1", DGVItemMaster.CurrentRow.Index).Value
+                    DGVRaw.Item("itemnamecol2", DGVRaw.CurrentRow.Index).Value = TextEdit22.Text
 
                     'DUPLICATE CHECKING
                     Dim duprow As Integer
-                    ' The check runs only while the current row is not the first row. A selection
-                    ' made on row 0 is never compared with the other rows.
-                    If DGVRaw.CurrentRow.Index > 0 Then
+                    ' The check runs for every current row, the first row included, so a selection
+                    ' made on row 0 is compared with the other rows too.
+                    If DGVRaw.CurrentRow.Index >= 0 Then
                         ' duprow is an Integer, so the loop covers every row.
                         For duprow = 0 To DGVRaw.RowCount - 1
                             ' Each cell's RowIndex equals duprow, so this skips comparing the
                             ' current row with itself.
                             If DGVRaw.CurrentRow.Index <> DGVRaw.Item(1, duprow).RowIndex Then
-                                ' A row counts as a duplicate only when both column 0 and column 1
+                                ' A row counts as a duplicate only when both column 1 and column 2
                                 ' equal the current row's values. A match on one column alone is
                                 ' allowed.
-                                If DGVRaw.Item(0, duprow).Value = DGVRaw.Item(0, DGVRaw.CurrentRow.Index).Value AndAlso DGVRaw.Item(1, duprow).Value = DGVRaw.Item(1, DGVRaw.CurrentRow.Index).Value Then
+                                If DGVRaw.Item(1, duprow).Value = DGVRaw.Item(1, DGVRaw.CurrentRow.Index).Value AndAlso DGVRaw.Item(2, duprow).Value = DGVRaw.Item(2, DGVRaw.CurrentRow.Index).Value Then
                                     ToolStripStatusLabel1.Text = "Already Selected this ITEM NAME..! Not able to Select Same Again..!!"
                                     ' The timer is switched on with each warning and switched off
                                     ' again when the step succeeds.
                                     Timer1.Enabled = True
                                     ErrorProvider1.SetError(TextEdit19, "Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
                                     MessageBox.Show("Already Selected this ITEM NAME..! Not able to Select Same Again..!!", "WRONG  SELECTION..?!", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
-                                    ' Column 1 of the current row is cleared so the rejected item
+                                    ' Column 2 of the current row is cleared so the rejected item
                                     ' is not kept.
-                                    DGVRaw.Item(1, DGVRaw.CurrentRow.Index).Value = ""
+                                    DGVRaw.Item(2, DGVRaw.CurrentRow.Index).Value = ""
                                     TextEdit22.Text = ""
                                     TextEdit22.Focus()
                                     Exit Sub
@@ -391,8 +392,8 @@ Partial Public Class JobCard
                 'DUPLICATE CHECKING
                 Dim duprow As Integer
                 ' Lot numbers must be unique across all rows whatever the item. As with items, the
-                ' check is skipped while the first row is current.
-                If DGVRaw.CurrentRow.Index > 0 Then
+                ' check runs while the first row is current too.
+                If DGVRaw.CurrentRow.Index >= 0 Then
                     For duprow = 0 To DGVRaw.RowCount - 1
                         If DGVRaw.CurrentRow.Index <> DGVRaw.Item(1, duprow).RowIndex Then
                             If DGVRaw.Item("lotcol2", duprow).Value = DGVRaw.Item("lotcol2", DGVRaw.CurrentRow.Index).Value Then
