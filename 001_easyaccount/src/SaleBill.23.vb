@@ -29,20 +29,20 @@ Partial Public Class SaleBill
                     DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = DGVPOItems.Item("ItemnameCol2", DGVPOItems.CurrentRow.Index).Value
 
                     'below code will make to check if we select same item again mistakely, if yes than clear it'
-                    If DataGridView1.CurrentRow.Index > 0 Then
+                    If DataGridView1.CurrentRow.Index >= 0 Then
                         For r As Integer = 0 To DataGridView1.RowCount - 1
                             If Not DataGridView1.CurrentRow.Index = DataGridView1.Item(1, r).RowIndex Then ' if current row not equal to compare row than ok
-                                ' Columns 0 and 1 are item code and item name; a row counts as a
+                                ' Columns 1 and 2 are item code and item name; a row counts as a
                                 ' repeat only when both match another row.
-                                If DataGridView1.Item(0, r).Value = DataGridView1.Item(0, DataGridView1.CurrentRow.Index).Value Then 'if item code equal then check item name
-                                    If DataGridView1.Item(1, r).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value Then ' if item name equal then show msg same item id detect
+                                If DataGridView1.Item(1, r).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value Then 'if item code equal then check item name
+                                    If DataGridView1.Item(2, r).Value = DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value Then ' if item name equal then show msg same item id detect
                                         ToolStripStatusLabel1.Text = "Already Selected this ITEM NAME..! Not able to Select Same Again..!!"
                                         Timer1.Enabled = True
                                         ErrorProvider1.SetError(TextEdit19, "Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
                                         MessageBox.Show("Already Selected this ITEM NAME..! Not able to Select Same Again..!!", "WRONG  SELECTION..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
                                         ' Only the name cell is cleared; the code copied above
                                         ' stays in the row.
-                                        DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value = ""
+                                        DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value = ""
                                         TextEdit19.Text = ""
                                         TextEdit19.Focus()
                                         Exit Sub
