@@ -73,20 +73,20 @@ Partial Public Class SaleBill
                     If DGVItemMaster.RowCount > 0 Then
                         Dim I As Int32
                         ' Code and name are written into the bill row first. The duplicate check
-                        ' below compares columns 0 and 1 by index, so it only sees this selection
+                        ' below compares columns 1 and 2 by index, so it only sees this selection
                         ' if those are the cells just filled.
                         TextEdit19.Text = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
                         DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster.Item("ItemCodeCol1", DGVItemMaster.CurrentRow.Index).Value
                         DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
-                        ' The check runs only when the current row is not row 0. A selection made
-                        ' on the first row is never compared with other rows.
-                        If DataGridView1.CurrentRow.Index > 0 Then
+                        ' The check runs for every current row, row 0 included, so a selection made
+                        ' on the first row is compared with other rows too.
+                        If DataGridView1.CurrentRow.Index >= 0 Then
                             For I = 0 To DataGridView1.RowCount - 1
                                 ' This skips the current row itself. A row counts as a duplicate
-                                ' only when both column 0 and column 1 match.
+                                ' only when both column 1 and column 2 match.
                                 If DataGridView1.CurrentRow.Index <> DataGridView1(1, I).RowIndex Then
-                                    If DataGridView1(0, I).Value = DataGridView1.Item(0, DataGridView1.CurrentRow.Index).Value Then
-                                        If DataGridView1(1, I).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value Then
+                                    If DataGridView1(1, I).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value Then
+                                        If DataGridView1(2, I).Value = DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value Then
                                             ToolStripStatusLabel1.Text = "Already Selected this ITEM NAME..! Not able to Select Same Again..!!"
                                             ' Timer1 stays on after the duplicate message. The
                                             ' success path and the missing-item path turn it off
@@ -94,11 +94,11 @@ Partial Public Class SaleBill
                                             Timer1.Enabled = True
                                             ErrorProvider1.SetError(TextEdit19, "Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
                                             MessageBox.Show("Already Selected this ITEM NAME..! Not able to Select Same Again..!!", "WRONG  SELECTION..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                                            ' On a duplicate, only column 1 and the box are
+                                            ' On a duplicate, only column 2 and the box are
                                             ' cleared. The id, price and unit columns are written
                                             ' after this loop, so a rejected pick never reaches
                                             ' them.
-                                            DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value = ""
+                                            DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value = ""
                                             TextEdit19.Text = ""
                                             TextEdit19.Focus()
                                             Exit Sub
@@ -338,18 +338,18 @@ Partial Public Class SaleBill
                             TextEdit19.Text = DGVPOItems.Item("ItemnameCol2", DGVPOItems.CurrentRow.Index).Value
                             DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = DGVPOItems.Item("ItemCodeCol2", DGVPOItems.CurrentRow.Index).Value
                             DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = DGVPOItems.Item("ItemnameCol2", DGVPOItems.CurrentRow.Index).Value
-                            ' This is the same duplicate rule as for direct bills. Row 0 is not
-                            ' checked, and a match needs both column 0 and column 1.
-                            If DataGridView1.CurrentRow.Index > 0 Then
+                            ' This is the same duplicate rule as for direct bills. Row 0 is
+                            ' checked too, and a match needs both column 1 and column 2.
+                            If DataGridView1.CurrentRow.Index >= 0 Then
                                 For I = 0 To DataGridView1.RowCount - 1
                                     If DataGridView1.CurrentRow.Index <> DataGridView1(1, I).RowIndex Then
-                                        If DataGridView1(0, I).Value = DataGridView1.Item(0, DataGridView1.CurrentRow.Index).Value Then
-                                            If DataGridView1(1, I).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value Then
+                                        If DataGridView1(1, I).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value Then
+                                            If DataGridView1(2, I).Value = DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value Then
                                                 ToolStripStatusLabel1.Text = "Already Selected this ITEM NAME..! Not able to Select Same Again..!!"
                                                 Timer1.Enabled = True
                                                 ErrorProvider1.SetError(TextEdit19, "Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
                                                 MessageBox.Show("Already Selected this ITEM NAME..! Not able to Select Same Again..!!", "WRONG  SELECTION..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                                                DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value = ""
+                                                DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value = ""
                                                 TextEdit19.Text = ""
                                                 TextEdit19.Focus()
                                                 Exit Sub
