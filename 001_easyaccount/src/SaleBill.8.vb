@@ -60,10 +60,10 @@ Partial Public Class SaleBill
                 DataGridView1("itemnamecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
 
                 'Checking for same item existence in datagridview
-                If DataGridView1.CurrentRow.Index > 0 Then
-                    ' The scan runs only when the current row index is above 0, so a pick on the
-                    ' first row is never compared with later rows. It matches on the first two
-                    ' grid columns by position, so reordering the columns changes what counts as a
+                If DataGridView1.CurrentRow.Index >= 0 Then
+                    ' The scan runs for every current row, so a pick on the
+                    ' first row is compared with later rows too. It matches on the code and
+                    ' name columns by position, so reordering the columns changes what counts as a
                     ' duplicate.
                     Dim RowIdx As Integer
                     For RowIdx = 0 To DataGridView1.RowCount - 1
@@ -71,7 +71,7 @@ Partial Public Class SaleBill
                         If DataGridView1.CurrentRow.Index = DataGridView1.Item(1, RowIdx).RowIndex Then
                             'no need cheking for itself the same item
 
-                        ElseIf DataGridView1.Item(0, RowIdx).Value = DataGridView1.Item(0, DataGridView1.CurrentRow.Index).Value AndAlso DataGridView1.Item(1, RowIdx).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value Then
+                        ElseIf DataGridView1.Item(1, RowIdx).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value AndAlso DataGridView1.Item(2, RowIdx).Value = DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value Then
 
                             ToolStripStatusLabel1.Text = "Already Selected this ITEM NAME..! Not able to Select Same Again..!!"
                             Timer1.Enabled = True
@@ -82,7 +82,7 @@ Partial Public Class SaleBill
 
                             ' Exits before itemidcol, prices, units and tax are touched, so those
                             ' cells keep whatever the row held before the rejected pick.
-                            DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value = ""
+                            DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value = ""
                             TextEdit19.Text = ""
                             TextEdit19.Focus()
                             Exit Sub
