@@ -16,21 +16,21 @@ Partial Public Class SalesDC
                 TextEdit19.Text = DGVSalesItems.Item("ItemnameCol2", DGVSalesItems.CurrentRow.Index).Value
                 DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = DGVSalesItems.Item("ItemCodeCol2", DGVSalesItems.CurrentRow.Index).Value
                 DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = DGVSalesItems.Item("ItemnameCol2", DGVSalesItems.CurrentRow.Index).Value
-                ' The duplicate check is skipped when the current row is the first row. From any
-                ' other row, every other row is compared on columns 0 and 1 together, so the same
+                ' The duplicate check runs for every current row, the first included. From any
+                ' row, every other row is compared on columns 1 and 2 together, so the same
                 ' name under a different code is allowed.
-                If DataGridView1.CurrentRow.Index > 0 Then
+                If DataGridView1.CurrentRow.Index >= 0 Then
                     For I As Integer = 0 To (DataGridView1.RowCount) - 1
                         If DataGridView1.CurrentRow.Index <> DataGridView1.Item(1, I).RowIndex Then
-                            If DataGridView1.Item(0, I).Value = DataGridView1.Item(0, DataGridView1.CurrentRow.Index).Value AndAlso _
-                                    DataGridView1.Item(1, I).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value Then
+                            If DataGridView1.Item(1, I).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value AndAlso _
+                                    DataGridView1.Item(2, I).Value = DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value Then
                                 ToolStripStatusLabel1.Text = "Already Selected this ITEM NAME..! Not able to Select Same Again..!!"
                                 Timer1.Enabled = True
                                 ErrorProvider1.SetError(TextEdit19, "Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
                                 MessageBox.Show("Already Selected this ITEM NAME..! Not able to Select Same Again..!!", "WRONG  SELECTION..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                                ' Only column 1 is cleared on a duplicate; the item code written
+                                ' Only column 2 is cleared on a duplicate; the item code written
                                 ' above stays in the row.
-                                DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value = ""
+                                DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value = ""
                                 TextEdit19.Text = ""
                                 TextEdit19.Focus()
                                 Return
