@@ -203,24 +203,24 @@ Partial Public Class SalesDC
                 TextEdit19.Text = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
                 DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster.Item("ItemCodeCol1", DGVItemMaster.CurrentRow.Index).Value
                 DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
-                ' The duplicate check runs only when the current row is not the first. When it
+                ' The duplicate check runs for every current row, the first included. When it
                 ' runs, it compares against every other row, above and below. A row counts as a
-                ' duplicate only if both column 0 and column 1 match.
-                If DataGridView1.CurrentRow.Index > 0 Then
+                ' duplicate only if both column 1 and column 2 match.
+                If DataGridView1.CurrentRow.Index >= 0 Then
                     Dim y As Integer
                     For y = 0 To DataGridView1.RowCount - 1
                         If DataGridView1.CurrentRow.Index <> DataGridView1.Item(1, y).RowIndex Then
-                            If DataGridView1.Item(0, y).Value = DataGridView1.Item(0, DataGridView1.CurrentRow.Index).Value Then
-                                If DataGridView1.Item(1, y).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value Then
+                            If DataGridView1.Item(1, y).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value Then
+                                If DataGridView1.Item(2, y).Value = DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value Then
                                     ToolStripStatusLabel1.Text = "Already Selected this ITEM NAME..! Not able to Select Same Again..!!"
                                     Timer1.Enabled = True
                                     ErrorProvider1.SetError(TextEdit19, "Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
                                     MessageBox.Show("Already Selected this ITEM NAME..! Not able to Select Same Again..!!", "WRONG  SELECTION..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                                    ' Only column 1 and the name box are cleared, and itemcodecol
+                                    ' Only column 2 and the name box are cleared, and itemcodecol
                                     ' keeps the value just written. Exit Sub leaves itemidcol and
                                     ' the unit, tax and discount cells as they were before this
                                     ' pick.
-                                    DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value = ""
+                                    DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value = ""
                                     TextEdit19.Text = ""
                                     TextEdit19.Focus()
                                     Exit Sub
