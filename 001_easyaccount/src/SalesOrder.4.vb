@@ -119,15 +119,15 @@ Partial Public Class SalesOrder
                     TextEdit19.Text = ItemMasterDataGridView.Item("ItemnameCol1", ItemMasterDataGridView.CurrentRow.Index).Value
                     DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = ItemMasterDataGridView.Item("ItemCodeCol1", ItemMasterDataGridView.CurrentRow.Index).Value
                     DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = ItemMasterDataGridView.Item("ItemnameCol1", ItemMasterDataGridView.CurrentRow.Index).Value
-                    If DataGridView1.CurrentRow.Index > 0 Then
-                        ' A duplicate is another row whose columns 0 and 1 both match the current
+                    If DataGridView1.CurrentRow.Index >= 0 Then
+                        ' A duplicate is another row whose columns 1 and 2 both match the current
                         ' row's. The check runs only after the code and name are written and
                         ' before itemidcol is set, so a rejected pick leaves the old item id on
                         ' the row.
                         For nosel = 0 To DataGridView1.RowCount - 1
                             If DataGridView1.CurrentRow.Index <> DataGridView1.Item(1, nosel).RowIndex Then
-                                If DataGridView1.Item(0, nosel).Value = DataGridView1.Item(0, DataGridView1.CurrentRow.Index).Value Then
-                                    If DataGridView1.Item(1, nosel).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value Then
+                                If DataGridView1.Item(1, nosel).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value Then
+                                    If DataGridView1.Item(2, nosel).Value = DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value Then
                                         ToolStripStatusLabel1.Text = "Already Selected this ITEM NAME..! Not able to Select Same Again..!!"
                                         Timer1.Enabled = True
                                         ErrorProvider1.SetError(Me.TextEdit19, "Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
@@ -135,7 +135,7 @@ Partial Public Class SalesOrder
                                         ' Only the name cell and the editor are cleared. The user
                                         ' must pick again before the row gets an item id, stock or
                                         ' price.
-                                        DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value = ""
+                                        DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value = ""
                                         TextEdit19.Text = ""
                                         TextEdit19.Focus()
                                         Exit Sub
