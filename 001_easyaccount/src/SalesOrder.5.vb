@@ -25,22 +25,22 @@ Partial Public Class SalesOrder
                 DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = (ItemMasterDataGridView.Item("ItemnameCol1", ItemMasterDataGridView.CurrentRow.Index).Value)
 
                 Dim dgcounter As Integer
-                ' The duplicate scan runs only when the current row index is above 0, so a pick on
-                ' the first row is never checked here.
-                If DataGridView1.CurrentRow.Index > 0 Then
+                ' The duplicate scan runs for every current row, so a pick on
+                ' the first row is checked here too.
+                If DataGridView1.CurrentRow.Index >= 0 Then
                     For dgcounter = 0 To DataGridView1.RowCount - 1
-                        ' A row counts as a duplicate only when both its first and second columns
+                        ' A row counts as a duplicate only when both its code and name columns
                         ' match the current row's. A different row with only one of them equal is
                         ' accepted.
-                        If (DataGridView1.CurrentRow.Index <> DataGridView1.Item(1, dgcounter).RowIndex) AndAlso (DataGridView1.Item(0, dgcounter).Value = DataGridView1.Item(0, DataGridView1.CurrentRow.Index).Value) AndAlso (DataGridView1.Item(1, dgcounter).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value) Then
+                        If (DataGridView1.CurrentRow.Index <> DataGridView1.Item(1, dgcounter).RowIndex) AndAlso (DataGridView1.Item(1, dgcounter).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value) AndAlso (DataGridView1.Item(2, dgcounter).Value = DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value) Then
                             'Time Interval for status label
                             ToolStripStatusLabel1.Text = "Already Selected this ITEM NAME..! Not able to Select Same Again..!!"
                             Timer1.Enabled = True
                             ErrorProvider1.SetError(TextEdit19, "Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
                             MessageBox.Show("Already Selected this ITEM NAME..! Not able to Select Same Again..!!", "WRONG  SELECTION..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                            ' Only column 1 is cleared. The other cells written above keep the
+                            ' Only column 2 is cleared. The other cells written above keep the
                             ' rejected item's values.
-                            DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value = ""
+                            DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value = ""
                             TextEdit19.Text = ""
                             TextEdit19.Focus()
                             Exit Sub
