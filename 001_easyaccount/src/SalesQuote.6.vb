@@ -124,23 +124,23 @@ Partial Public Class SalesQuote
                     TextEdit19.Text = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
                     DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster.Item("ItemCodeCol1", DGVItemMaster.CurrentRow.Index).Value
                     DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
-                    ' The duplicate check is skipped on the first row. For any other row, a
-                    ' rejection needs both of the first two columns to match another row. It
-                    ' clears column 1 of this row and stops before itemidcol and the prices are
+                    ' The duplicate check runs on every row, the first included. For any row, a
+                    ' rejection needs both the code and name columns to match another row. It
+                    ' clears column 2 of this row and stops before itemidcol and the prices are
                     ' written.
-                    If DataGridView1.CurrentRow.Index > 0 Then
+                    If DataGridView1.CurrentRow.Index >= 0 Then
                         Dim I As Integer
                         For I = 0 To DataGridView1.RowCount - 1
                             ' Item(1, I).RowIndex is I, so this test only keeps the current row
                             ' from matching itself.
                             If DataGridView1.CurrentRow.Index <> DataGridView1.Item(1, I).RowIndex Then
-                                If DataGridView1.Item(0, I).Value = DataGridView1.Item(0, DataGridView1.CurrentRow.Index).Value Then
-                                    If DataGridView1.Item(1, I).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value Then
+                                If DataGridView1.Item(1, I).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value Then
+                                    If DataGridView1.Item(2, I).Value = DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value Then
                                         ToolStripStatusLabel1.Text = "Already Selected this ITEM NAME..! Not able to Select Same Again..!!"
                                         Timer1.Enabled = True
                                         ErrorProvider1.SetError(TextEdit19, "Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
                                         MessageBox.Show("Already Selected this ITEM NAME..! Not able to Select Same Again..!!", "WRONG  SELECTION..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                                        DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value = ""
+                                        DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value = ""
                                         TextEdit19.Text = ""
                                         TextEdit19.Focus()
                                         Exit Sub
