@@ -58,22 +58,22 @@ Partial Public Class SalesQuote
                 TextEdit19.Text = DGVItemMaster("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
                 DataGridView1("itemcodecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster("ItemCodeCol1", DGVItemMaster.CurrentRow.Index).Value
                 DataGridView1("itemnamecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
-                ' The duplicate scan runs only when the current row index is above 0.
-                If DataGridView1.CurrentRow.Index > 0 Then
+                ' The duplicate scan runs for every current row, the first included.
+                If DataGridView1.CurrentRow.Index >= 0 Then
                     For I As Integer = 0 To DataGridView1.RowCount - 1
                         If DataGridView1.CurrentRow.Index <> DataGridView1.Item(1, I).RowIndex Then
-                            ' A row counts as a duplicate only when both column 0 and column 1
+                            ' A row counts as a duplicate only when both column 1 and column 2
                             ' equal the current row's values.
-                            If DataGridView1.Item(0, I).Value = DataGridView1.Item(0, DataGridView1.CurrentRow.Index).Value Then
-                                If DataGridView1.Item(1, I).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value Then
+                            If DataGridView1.Item(1, I).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value Then
+                                If DataGridView1.Item(2, I).Value = DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value Then
                                     ToolStripStatusLabel1.Text = "Already Selected this ITEM NAME..! Not able to Select Same Again..!!"
                                     Timer1.Enabled = True
                                     ErrorProvider1.SetError(TextEdit19, "Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
                                     MessageBox.Show("Already Selected this ITEM NAME..! Not able to Select Same Again..!!", "WRONG  SELECTION..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                                    ' Clearing column 1 and the name box forces a new pick. Exit
+                                    ' Clearing column 2 and the name box forces a new pick. Exit
                                     ' Sub returns before the item id, prices or units are written
                                     ' to the line.
-                                    DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value = ""
+                                    DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value = ""
                                     TextEdit19.Text = ""
                                     TextEdit19.Focus()
                                     Exit Sub
