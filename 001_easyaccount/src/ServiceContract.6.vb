@@ -57,25 +57,25 @@ Partial Public Class ServiceContract
                     DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster.Item("ItemCodeCol1", DGVItemMaster.CurrentRow.Index).Value
                     DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
                     Dim j As Integer
-                    ' The duplicate check is skipped when the first row is current. Otherwise
-                    ' every other row is compared on columns 0 and 1 by position. The code and
+                    ' The duplicate check runs for every current row, the first included:
+                    ' every other row is compared on columns 1 and 2 by position. The code and
                     ' name written just above are already in the row, so a match means the same
                     ' item is already selected.
-                    If DataGridView1.CurrentRow.Index > 0 Then
+                    If DataGridView1.CurrentRow.Index >= 0 Then
                         For j = 0 To DataGridView1.RowCount - 1
                             ' Row j's own RowIndex is j. This skips the current row so it never
                             ' matches itself.
                             If DataGridView1.CurrentRow.Index <> DataGridView1.Item(1, j).RowIndex Then
-                                If DataGridView1.Item(0, j).Value = DataGridView1.Item(0, DataGridView1.CurrentRow.Index).Value Then
-                                    If DataGridView1.Item(1, j).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value Then
+                                If DataGridView1.Item(1, j).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value Then
+                                    If DataGridView1.Item(2, j).Value = DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value Then
                                         ToolStripStatusLabel1.Text = "Already Selected this ITEM NAME..! Not able to Select Same Again..!!"
                                         Timer1.Enabled = True
                                         ErrorProvider1.SetError(TextEdit19, "Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
                                         MessageBox.Show("Already Selected this ITEM NAME..! Not able to Select Same Again..!!", "WRONG  SELECTION..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                                        ' On a duplicate only column 1 is blanked. Item id, price
+                                        ' On a duplicate only column 2 is blanked. Item id, price
                                         ' and units are not written for this row because the sub
                                         ' exits here.
-                                        DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value = ""
+                                        DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value = ""
                                         TextEdit19.Text = ""
                                         TextEdit19.Focus()
                                         Exit Sub
