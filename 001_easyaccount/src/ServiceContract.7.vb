@@ -27,24 +27,24 @@ Partial Public Class ServiceContract
                 TextEdit19.Text = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
                 DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster.Item("ItemCodeCol1", DGVItemMaster.CurrentRow.Index).Value
                 DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
-                ' When the current row is the first row, no duplicate check runs.
-                If DataGridView1.CurrentRow.Index > 0 Then
+                ' The duplicate check runs for every current row, the first included.
+                If DataGridView1.CurrentRow.Index >= 0 Then
                     Dim rowIndex As Integer
                     For rowIndex = 0 To DataGridView1.RowCount - 1
                         ' Skips the current row so it is not compared with itself.
                         If DataGridView1.CurrentRow.Index <> DataGridView1.Item(1, rowIndex).RowIndex Then
-                            ' A row counts as a duplicate only when both column 0 and column 1
+                            ' A row counts as a duplicate only when both column 1 and column 2
                             ' match the current row. These columns are read by position, so
                             ' reordering grid columns changes what is compared.
-                            If DataGridView1.Item(0, rowIndex).Value = DataGridView1.Item(0, DataGridView1.CurrentRow.Index).Value Then
-                                If DataGridView1.Item(1, rowIndex).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value Then
+                            If DataGridView1.Item(1, rowIndex).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value Then
+                                If DataGridView1.Item(2, rowIndex).Value = DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value Then
                                     ToolStripStatusLabel1.Text = "Already Selected this ITEM NAME..! Not able to Select Same Again..!!"
                                     Timer1.Enabled = True
                                     ErrorProvider1.SetError(TextEdit19, "Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
                                     MessageBox.Show("Already Selected this ITEM NAME..! Not able to Select Same Again..!!", "WRONG  SELECTION..?!", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
                                     ' Only the name cell is cleared. The code cell keeps the code
                                     ' that was just picked.
-                                    DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value = ""
+                                    DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value = ""
                                     TextEdit19.Text = ""
                                     TextEdit19.Focus()
                                     Exit Sub
