@@ -66,7 +66,7 @@ Partial Public Class SubBill
 
                         'Check Same Item
 
-                        If DataGridView1.CurrentRow.Index > 0 Then
+                        If DataGridView1.CurrentRow.Index >= 0 Then
                             For i As Integer = 0 To DataGridView1.RowCount - 1
                                 ' Skip the current row, or it would always match itself.
                                 If Not DataGridView1.CurrentRow.Index = DataGridView1.Item(1, i).RowIndex Then
@@ -265,7 +265,7 @@ Partial Public Class SubBill
 
                 'Check Same Item
 
-                If DataGridView1.CurrentRow.Index > 0 Then
+                If DataGridView1.CurrentRow.Index >= 0 Then
                     For i As Integer = 0 To DataGridView1.RowCount - 1
                         If Not DataGridView1.CurrentRow.Index = DataGridView1.Item(1, i).RowIndex Then
                             ' As there, both columns 1 and 2 must match to count as a duplicate.
