@@ -58,26 +58,27 @@ Partial Public Class SubOrder
             ElseIf ItemMasterGridIDX = 4 Then
                 '----------------------------------------- FOR SELECTING ITEM---------------------------------------
                 TextEdit22.Text = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
-                ' The duplicate check below compares grid columns 0 and 1 by position, not by
+                ' The duplicate check below compares grid columns 1 and 2 by position, not by
                 ' name. Reordering the DGVRaw columns changes what counts as a duplicate. The code
-                ' is written into the row before the check so the current row can be compared.
+                ' and name are written into the row before the check so the current row can be
+                ' compared.
                 DGVRaw.Item("itemcodecol2", DGVRaw.CurrentRow.Index).Value = DGVItemMaster.Item("ItemCodeCol1", DGVItemMaster.CurrentRow.Index).Value
-                ' The check is skipped when the current row is the first row.
-                If DGVRaw.CurrentRow.Index > 0 Then
+                DGVRaw.Item("itemnamecol2", DGVRaw.CurrentRow.Index).Value = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
+                ' The check runs when the current row is the first row too.
+                If DGVRaw.CurrentRow.Index >= 0 Then
                     Dim i As Int32
                     For i = 0 To DGVRaw.RowCount - 1
                         ' This skips the current row itself, because the cell's RowIndex equals i.
                         If DGVRaw.CurrentRow.Index <> DGVRaw.Item(1, i).RowIndex Then
-                            If DGVRaw(0, i).Value = DGVRaw(0, DGVRaw.CurrentRow.Index).Value Then
-                                If DGVRaw(1, i).Value = DGVRaw(1, DGVRaw.CurrentRow.Index).Value Then
+                            If DGVRaw(1, i).Value = DGVRaw(1, DGVRaw.CurrentRow.Index).Value Then
+                                If DGVRaw(2, i).Value = DGVRaw(2, DGVRaw.CurrentRow.Index).Value Then
                                     ToolStripStatusLabel1.Text = "Already Selected this ITEM NAME..! Not able to Select Same Again..!!"
                                     Timer1.Enabled = True
                                     ErrorProvider1.SetError(TextEdit19, "Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
                                     MessageBox.Show("Already Selected this ITEM NAME..! Not able to Select Same Again..!!", "WRONG  SELECTION..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
                                     ' On a duplicate the name cell and the name box are cleared,
-                                    ' and the sub exits before the item name and id are written.
-                                    ' The row therefore takes nothing from this pick.
-                                    DGVRaw.Item(1, DGVRaw.CurrentRow.Index).Value = ""
+                                    ' and the sub exits before the item id is written.
+                                    DGVRaw.Item(2, DGVRaw.CurrentRow.Index).Value = ""
                                     TextEdit22.Text = ""
                                     TextEdit22.Focus()
                                     Exit Sub
@@ -86,7 +87,6 @@ Partial Public Class SubOrder
                         End If
                     Next
                 End If
-                DGVRaw.Item("itemnamecol2", DGVRaw.CurrentRow.Index).Value = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
                 DGVRaw.Item("itemidcol2", DGVRaw.CurrentRow.Index).Value = DGVItemMaster.Item("itemidcol1", DGVItemMaster.CurrentRow.Index).Value
                 DGVRaw.CurrentCell = DGVRaw("qtyCol2", DGVRaw.CurrentRow.Index)
                 ' This must run after itemidcol2 is written, because the stock lookup reads it.
