@@ -70,6 +70,9 @@ Partial Public Class LedgerMast
         ' Rebuilds the form from its designer state, so every field and panel goes back to its
         ' default. LoadSettings then reapplies the settings.
         components.Dispose()
+        Do While Controls.Count > 0
+            Controls(0).Dispose()
+        Loop
         Controls.Clear()
         InitializeComponent()
         LoadSettings()
