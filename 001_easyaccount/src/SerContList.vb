@@ -60,6 +60,9 @@ Public Class SerContList
         ' Refresh rebuilds the form from scratch. Load does not run again, so its setup steps are
         ' repeated below.
         components.Dispose()
+        Do While Controls.Count > 0
+            Controls(0).Dispose()
+        Loop
         Controls.Clear()
         InitializeComponent()
         Me.Text = FText("Clients Service List")
