@@ -150,6 +150,9 @@ Partial Public Class StockLedgerSingle
         ' Refresh rebuilds every control from scratch and reloads settings, so ItemID returns to 0
         ' and the dates go back to the full range.
         components.Dispose()
+        Do While Controls.Count > 0
+            Controls(0).Dispose()
+        Loop
         Controls.Clear()
         InitializeComponent()
         LoadSettings()
