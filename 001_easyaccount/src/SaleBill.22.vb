@@ -311,6 +311,7 @@ Partial Public Class SaleBill
         Exit Sub
 RollbackTrans:
         If trnTrans IsNot Nothing Then trnTrans.Rollback()
+        If ObjConn IsNot Nothing Then ObjConn.Dispose()
         MsgBox(Err.Number & " - " & Err.Description, MsgBoxStyle.OkOnly)
     End Sub
 
@@ -393,6 +394,7 @@ RollbackTrans:
         Exit Sub
 RollbackTrans:
         If trnTrans IsNot Nothing Then trnTrans.Rollback()
+        If ObjConn IsNot Nothing Then ObjConn.Dispose()
         MsgBox(Err.Number & " - " & Err.Description, MsgBoxStyle.OkOnly)
     End Sub
 End Class
