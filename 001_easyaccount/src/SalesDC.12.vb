@@ -435,6 +435,7 @@ Partial Public Class SalesDC
         Exit Sub
 ErrHandler:
         If transaction IsNot Nothing Then transaction.Rollback()
+        If connection IsNot Nothing Then connection.Dispose()
         MsgBox(Err.Number & " - " & Err.Description, MsgBoxStyle.OkOnly)
     End Sub
     Private Sub ComboBoxEdit6_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit6.SelectedIndexChanged
