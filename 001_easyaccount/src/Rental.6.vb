@@ -68,28 +68,28 @@ Partial Public Class Rental
                         ' check reads them back from this row.
                         DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster.Item("ItemCodeCol1", DGVItemMaster.CurrentRow.Index).Value
                         DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
-                        ' Row 0 is never checked for duplicates. Any later row is compared against
+                        ' Every row, row 0 included, is compared against
                         ' every other row, before and after it.
-                        If DataGridView1.CurrentRow.Index > 0 Then
+                        If DataGridView1.CurrentRow.Index >= 0 Then
 
                             Dim i As Integer
                             For i = 0 To DataGridView1.RowCount - 1
 
-                                ' The check compares cells by position (columns 0 and 1), so it
+                                ' The check compares cells by position (columns 1 and 2), so it
                                 ' works only if those positions hold the code and name written
                                 ' above. Moving grid columns changes what counts as a duplicate.
                                 If (DataGridView1.CurrentRow.Index <> DataGridView1.Item(1, i).RowIndex) Then
-                                    If (DataGridView1.Item(0, i).Value = DataGridView1.Item(0, DataGridView1.CurrentRow.Index).Value) Then
-                                        If (DataGridView1.Item(1, i).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value) Then
+                                    If (DataGridView1.Item(1, i).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value) Then
+                                        If (DataGridView1.Item(2, i).Value = DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value) Then
 
                                             ToolStripStatusLabel1.Text = "Already Selected this ITEM NAME..! Not able to Select Same Again..!!"
                                             Timer1.Enabled = True
                                             ErrorProvider1.SetError(TextEdit19, "Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
                                             MessageBox.Show("Already Selected this ITEM NAME..! Not able to Select Same Again..!!", "WRONG  SELECTION..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                                            ' Only column 1 of this row is cleared. The method
+                                            ' Only column 2 of this row is cleared. The method
                                             ' leaves before itemid, price and units are written,
                                             ' so those keep whatever the row held.
-                                            DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value = ""
+                                            DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value = ""
                                             TextEdit19.Text = ""
                                             TextEdit19.Focus()
                                             Exit Sub
@@ -270,20 +270,20 @@ Partial Public Class Rental
                         DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = DGVPOItems.Item("ItemCodeCol2", DGVPOItems.CurrentRow.Index).Value
                         DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = DGVPOItems.Item("ItemnameCol2", DGVPOItems.CurrentRow.Index).Value
 
-                        If DataGridView1.CurrentRow.Index > 0 Then
+                        If DataGridView1.CurrentRow.Index >= 0 Then
 
                             Dim i As Integer
                             For i = 0 To DataGridView1.RowCount - 1
 
                                 If (DataGridView1.CurrentRow.Index <> DataGridView1.Item(1, i).RowIndex) Then
-                                    If (DataGridView1.Item(0, i).Value = DataGridView1.Item(0, DataGridView1.CurrentRow.Index).Value) Then
-                                        If (DataGridView1.Item(1, i).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value) Then
+                                    If (DataGridView1.Item(1, i).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value) Then
+                                        If (DataGridView1.Item(2, i).Value = DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value) Then
 
                                             ToolStripStatusLabel1.Text = "Already Selected this ITEM NAME..! Not able to Select Same Again..!!"
                                             Timer1.Enabled = True
                                             ErrorProvider1.SetError(TextEdit19, "Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
                                             MessageBox.Show("Already Selected this ITEM NAME..! Not able to Select Same Again..!!", "WRONG  SELECTION..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                                            DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value = ""
+                                            DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value = ""
                                             TextEdit19.Text = ""
                                             TextEdit19.Focus()
                                             Exit Sub
