@@ -226,25 +226,25 @@ Partial Public Class Rental
                 DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster.Item("ItemCodeCol1", DGVItemMaster.CurrentRow.Index).Value
                 DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
                 With DataGridView1
-                    ' The duplicate check runs only when the current row is not the first row. A
+                    ' The duplicate check runs for every row, the first included. A
                     ' duplicate clears the name and exits before the item id, price or units are
                     ' written.
-                    If .CurrentRow.Index > 0 Then
+                    If .CurrentRow.Index >= 0 Then
                         Dim i As Integer
                         For i = 0 To .RowCount - 1
                             ' .Item(1, i).RowIndex equals i, so this skips comparing the current
                             ' row with itself.
                             If .CurrentRow.Index <> .Item(1, i).RowIndex Then
-                                ' Columns 0 and 1 are compared by position. A row counts as a
+                                ' Columns 1 and 2 (code and name) are compared by position. A row counts as a
                                 ' duplicate only when both values match, and reordering the grid's
                                 ' columns changes what is compared.
-                                If .Item(0, i).Value = .Item(0, .CurrentRow.Index).Value AndAlso .Item(1, i).Value = .Item(1, .CurrentRow.Index).Value Then
+                                If .Item(1, i).Value = .Item(1, .CurrentRow.Index).Value AndAlso .Item(2, i).Value = .Item(2, .CurrentRow.Index).Value Then
                                     ToolStripStatusLabel1.Text = "Already Selected this ITEM NAME..! Not able to Select Same Again..!!"
                                     Timer1.Enabled = True
                                     ErrorProvider1.SetError(TextEdit19, "Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
                                     MessageBox.Show("Already Selected this ITEM NAME..! Not able to Select Same Again..!!", "WRONG  SELECTION..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
-                                    .Item(1, .CurrentRow.Index).Value = ""
+                                    .Item(2, .CurrentRow.Index).Value = ""
                                     TextEdit19.Text = ""
                                     TextEdit19.Focus()
                                     Exit Sub
