@@ -181,20 +181,20 @@ TrapErr:
                     Me.TextEdit19.Text = Me.DGVPOItems("ItemnameCol2", Me.DGVPOItems.CurrentRow.Index).Value
                     Me.DataGridView1("itemcodecol", Me.DataGridView1.CurrentRow.Index).Value = Me.DGVPOItems("ItemCodeCol2", Me.DGVPOItems.CurrentRow.Index).Value
                     Me.DataGridView1("itemnamecol", Me.DataGridView1.CurrentRow.Index).Value = Me.DGVPOItems("ItemnameCol2", Me.DGVPOItems.CurrentRow.Index).Value
-                    ' The duplicate check is skipped on the first grid row. A duplicate is another
-                    ' row with the same column 0 and column 1 values. It clears the name and exits
+                    ' The duplicate check runs on every grid row, the first too. A duplicate is another
+                    ' row with the same column 1 and column 2 values (code and name). It clears the name and exits
                     ' before the item id, price and units are set.
-                    If Me.DataGridView1.CurrentRow.Index > 0 Then
+                    If Me.DataGridView1.CurrentRow.Index >= 0 Then
                         Dim RowIndex2 As Integer
                         For RowIndex2 = 0 To Me.DataGridView1.RowCount - 1
-                            If Me.DataGridView1.CurrentRow.Index <> Me.DataGridView1.Item(1, RowIndex2).RowIndex Then : If Me.DataGridView1.Item(0, RowIndex2).Value = _
-                                   Me.DataGridView1.Item(0, Me.DataGridView1.CurrentRow.Index).Value Then : If Me.DataGridView1.Item(1, RowIndex2).Value = _
-                                   Me.DataGridView1.Item(1, Me.DataGridView1.CurrentRow.Index).Value Then
+                            If Me.DataGridView1.CurrentRow.Index <> Me.DataGridView1.Item(1, RowIndex2).RowIndex Then : If Me.DataGridView1.Item(1, RowIndex2).Value = _
+                                   Me.DataGridView1.Item(1, Me.DataGridView1.CurrentRow.Index).Value Then : If Me.DataGridView1.Item(2, RowIndex2).Value = _
+                                   Me.DataGridView1.Item(2, Me.DataGridView1.CurrentRow.Index).Value Then
                                         ToolStripStatusLabel1.Text = "Already Selected this ITEM NAME..! Not able to Select Same Again..!!"
                                         Timer1.Enabled = True
                                         Me.ErrorProvider1.SetError(Me.TextEdit19, "Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
                                         MessageBox.Show("Already Selected this ITEM NAME..! Not able to Select Same Again..!!", "WRONG  SELECTION..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                                        Me.DataGridView1.Item(1, Me.DataGridView1.CurrentRow.Index).Value = "" : Me.TextEdit19.Text = ""
+                                        Me.DataGridView1.Item(2, Me.DataGridView1.CurrentRow.Index).Value = "" : Me.TextEdit19.Text = ""
                                         Me.TextEdit19.Focus()
                                         Exit Sub
                                     End If : End If
