@@ -58,8 +58,9 @@ Public Class PurchaseTests
                                                                                         Data("Order Seller", "P01", "Pencil") : Tax("Pencil") : Picks.AddParty("Order Seller Two", "Supplier")
                                                                                     End Sub)
                    Dim F = Session.Forms.PurchaseOrder
-                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Order Seller", "TextEdit19=Pencil", "TextEdit20=5", "TextEdit22=", "TextEdit22=20", "TextEdit19=")
+                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Order Seller", "TextEdit19=Pencil", "TextEdit20=5", "TextEdit22=", "TextEdit22=20", "TextEdit19=Pencil", "TextEdit19=")
                    Assert.Contains("Please Type Pencil PRICE..!!", Ui.Shown)
+                   Assert.Contains("Already Selected this ITEM NAME..! Not able to Select Same Again..!!", Ui.Shown)
                    F.SimpleButton1.PerformClick()
                    Assert.Equal(105D, CDec(Session.Scalar("SELECT purorderamount FROM purordermain WHERE suppliername='Order Seller'")))
                    Recall(F, F.ToolStripButton4, "billnamecol", "Order Seller")
