@@ -229,17 +229,17 @@ L0:
                     With DGVPurBillDetailDesc
                         ComboBoxEdit18.Text = .Item("purdesccol", .CurrentRow.Index).Value
                         DataGridView1.Item("descriptioncol", DataGridView1.CurrentRow.Index).Value = ComboBoxEdit18.Text
-                        If DataGridView1.CurrentRow.Index > 0 Then
+                        If DataGridView1.CurrentRow.Index >= 0 Then
                             For I As Integer = 0 To (DataGridView1.RowCount) - 1
                                 If DataGridView1.CurrentRow.Index <> DataGridView1.Item(1, I).RowIndex Then
-                                    ' Column 15 is compared by position, not by name. A blank
+                                    ' The description column is compared by name. A blank
                                     ' description matches any other blank one.
-                                    If DataGridView1.Item(15, I).Value = DataGridView1.Item(15, DataGridView1.CurrentRow.Index).Value Then
+                                    If DataGridView1.Item("descriptioncol", I).Value = DataGridView1.Item("descriptioncol", DataGridView1.CurrentRow.Index).Value Then
                                         ToolStripStatusLabel1.Text = "Already Selected this DESCRIPTION..! Not able to Select Same Again..!!"
                                         Timer1.Enabled = True
                                         ErrorProvider1.SetError(TextEdit19, "Already Selected this DESCRIPTION..! Not able to Select Same Again..!!")
                                         MessageBox.Show("Already Selected this DESCRIPTION..! Not able to Select Same Again..!!", "WRONG  SELECTION..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                                        DataGridView1.Item(15, DataGridView1.CurrentRow.Index).Value = ""
+                                        DataGridView1.Item("descriptioncol", DataGridView1.CurrentRow.Index).Value = ""
                                         ComboBoxEdit18.Text = ""
                                         ComboBoxEdit18.Focus()
                                         Exit Sub
