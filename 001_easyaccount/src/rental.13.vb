@@ -58,7 +58,7 @@ Partial Public Class Rental
 
                         ' This must follow the DateEdit1 assignment, because the month total is
                         ' taken for the bill's date.
-                        LabelControl25.Text = Format(CurBalance.TotalSalesOfMonth(DateEdit1.DateTime), CSGenDecNos)
+                        LabelControl25.Text = Format(CurBalance.TotalRentalOfMonth(DateEdit1.DateTime), CSGenDecNos)
                         CustomerID = !CustomerID
                         Dim cmdPartyMast As New SqlCommand("SELECT street, area, place, pincode, pricegroup, distype FROM partymast WHERE partyid=" & CustomerID, con)
                         Dim readerPartyMast As SqlDataReader
