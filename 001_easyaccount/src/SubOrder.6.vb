@@ -273,26 +273,26 @@ Partial Public Class SubOrder
 
 
                     TextEdit22.Text = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
-                    ' The code is written into the row before the duplicate scan below, so the
-                    ' scan compares against the newly picked item.
+                    ' The code and name are written into the row before the duplicate scan below,
+                    ' so the scan compares against the newly picked item.
                     DGVRaw.Item("itemcodecol2", DGVRaw.CurrentRow.Index).Value = DGVItemMaster.Item("ItemCodeCol1", DGVItemMaster.CurrentRow.Index).Value
+                    DGVRaw.Item("itemnamecol2", DGVRaw.CurrentRow.Index).Value = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
 
-                    ' Row 0 has no earlier rows to clash with, so the duplicate scan is skipped
-                    ' there.
-                    If DGVRaw.CurrentRow.Index > 0 Then
+                    ' The duplicate scan runs when the current row is the first row too.
+                    If DGVRaw.CurrentRow.Index >= 0 Then
                         For I = 0 To DGVRaw.RowCount - 1
                             ' The current row is skipped so it never matches itself. A duplicate
-                            ' needs both column 0 and column 1 equal in another row.
+                            ' needs both column 1 and column 2 equal in another row.
                             If DGVRaw.CurrentRow.Index <> DGVRaw.Item(1, I).RowIndex Then
-                                If DGVRaw.Item(0, I).Value = DGVRaw.Item(0, DGVRaw.CurrentRow.Index).Value Then
-                                    If DGVRaw.Item(1, I).Value = DGVRaw.Item(1, DGVRaw.CurrentRow.Index).Value Then
+                                If DGVRaw.Item(1, I).Value = DGVRaw.Item(1, DGVRaw.CurrentRow.Index).Value Then
+                                    If DGVRaw.Item(2, I).Value = DGVRaw.Item(2, DGVRaw.CurrentRow.Index).Value Then
                                         ToolStripStatusLabel1.Text = "Already Selected this ITEM NAME..! Not able to Select Same Again..!!"
                                         Timer1.Enabled = True
                                         ErrorProvider1.SetError(TextEdit19, "Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
                                         MessageBox.Show("Already Selected this ITEM NAME..! Not able to Select Same Again..!!", "WRONG  SELECTION..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                                        ' Only column 1 of the row is cleared and focus returns to
+                                        ' Only column 2 of the row is cleared and focus returns to
                                         ' the name editor for another pick.
-                                        DGVRaw.Item(1, DGVRaw.CurrentRow.Index).Value = ""
+                                        DGVRaw.Item(2, DGVRaw.CurrentRow.Index).Value = ""
 
                                         TextEdit22.Text = ""
                                         TextEdit22.Focus()
