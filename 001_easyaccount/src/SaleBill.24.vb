@@ -416,21 +416,20 @@ ToolStripMenuItem4ClickErr:
                     If .RowCount > 0 Then
                         TextEdit29.Text = .Item("purdesccol", .CurrentRow.Index).Value
                         DataGridView1.Item("descriptioncol", DataGridView1.CurrentRow.Index).Value = TextEdit29.Text
-                        ' The duplicate check only runs when the current row is not the first
-                        ' row.
-                        If DataGridView1.CurrentRow.Index > 0 Then
+                        ' The duplicate check runs for every current row, the first included.
+                        If DataGridView1.CurrentRow.Index >= 0 Then
                             Dim j As Integer
                             For j = 0 To DataGridView1.RowCount - 1
-                                ' Compares grid column 20 of every other row with the current
-                                ' row's. A match clears that cell and the text and stops
+                                ' Compares the description column of every other row with the
+                                ' current row's. A match clears that cell and the text and stops
                                 ' before the quantity is copied or focus moves on.
                                 If DataGridView1.CurrentRow.Index <> DataGridView1.Item(1, j).RowIndex Then
-                                    If DataGridView1.Item(20, j).Value = DataGridView1.Item(20, DataGridView1.CurrentRow.Index).Value Then
+                                    If DataGridView1.Item("descriptioncol", j).Value = DataGridView1.Item("descriptioncol", DataGridView1.CurrentRow.Index).Value Then
                                         ToolStripStatusLabel1.Text = "Already Selected this DESCRIPTION..! Not able to Select Same Again..!!"
                                         Timer1.Enabled = True
                                         ErrorProvider1.SetError(TextEdit19, "Already Selected this DESCRIPTION..! Not able to Select Same Again..!!")
                                         MessageBox.Show("Already Selected this DESCRIPTION..! Not able to Select Same Again..!!", "WRONG  SELECTION..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                                        DataGridView1.Item(20, DataGridView1.CurrentRow.Index).Value = ""
+                                        DataGridView1.Item("descriptioncol", DataGridView1.CurrentRow.Index).Value = ""
                                         TextEdit29.Text = ""
                                         TextEdit29.Focus()
                                         Exit Sub
@@ -494,16 +493,16 @@ ToolStripMenuItem4ClickErr:
                     With DGVPurBillDetailDesc
                         TextEdit29.Text = .Item("purdesccol", .CurrentRow.Index).Value
                         DataGridView1.Item("descriptioncol", DataGridView1.CurrentRow.Index).Value = TextEdit29.Text
-                        If DataGridView1.CurrentRow.Index > 0 Then
+                        If DataGridView1.CurrentRow.Index >= 0 Then
                             Dim j As Integer
                             For j = 0 To DataGridView1.RowCount - 1
                                 If DataGridView1.CurrentRow.Index <> DataGridView1.Item(1, j).RowIndex Then
-                                    If DataGridView1.Item(20, j).Value = DataGridView1.Item(20, DataGridView1.CurrentRow.Index).Value Then
+                                    If DataGridView1.Item("descriptioncol", j).Value = DataGridView1.Item("descriptioncol", DataGridView1.CurrentRow.Index).Value Then
                                         ToolStripStatusLabel1.Text = "Already Selected this DESCRIPTION..! Not able to Select Same Again..!!"
                                         Timer1.Enabled = True
                                         ErrorProvider1.SetError(TextEdit19, "Already Selected this DESCRIPTION..! Not able to Select Same Again..!!")
                                         MessageBox.Show("Already Selected this DESCRIPTION..! Not able to Select Same Again..!!", "WRONG  SELECTION..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                                        DataGridView1.Item(20, DataGridView1.CurrentRow.Index).Value = ""
+                                        DataGridView1.Item("descriptioncol", DataGridView1.CurrentRow.Index).Value = ""
                                         TextEdit29.Text = ""
                                         TextEdit29.Focus()
                                         Exit Sub
