@@ -80,27 +80,27 @@ Partial Public Class SalesDC
                         DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster.Item("ItemCodeCol1", DGVItemMaster.CurrentRow.Index).Value
                         DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
 
-                        ' The check runs only when the current line is not row 0. A first-row
-                        ' entry is never compared against other rows.
-                        If Not DataGridView1.CurrentRow.Index <= 0 Then
+                        ' The check runs for every current line, row 0 included, so a first-row
+                        ' entry is compared against other rows too.
+                        If Not DataGridView1.CurrentRow.Index < 0 Then
                             For i = 0 To DataGridView1.RowCount - 1
                                 ' This skips the row being filled, so it is not compared with
                                 ' itself.
                                 If Not DataGridView1.CurrentRow.Index = DataGridView1.Item(1, i).RowIndex Then
-                                    ' A duplicate means columns 0 and 1 both match. The columns
+                                    ' A duplicate means columns 1 and 2 both match. The columns
                                     ' are picked by position, so reordering grid columns changes
                                     ' what counts as a duplicate.
-                                    If DataGridView1.Item(0, i).Value = DataGridView1.Item(0, DataGridView1.CurrentRow.Index).Value Then
+                                    If DataGridView1.Item(1, i).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value Then
 
-                                        If DataGridView1.Item(1, i).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value Then
+                                        If DataGridView1.Item(2, i).Value = DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value Then
                                             ToolStripStatusLabel1.Text = "Already Selected this ITEM NAME..! Not able to Select Same Again..!!"
                                             Timer1.Enabled = True
                                             ErrorProvider1.SetError(Me.TextEdit19, "Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
                                             MessageBox.Show("Already Selected this ITEM NAME..! Not able to Select Same Again..!!", "WRONG  SELECTION..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                                            ' Only column 1 and the item field are cleared. The
+                                            ' Only column 2 and the item field are cleared. The
                                             ' item code just copied stays in the row until the
                                             ' next pick overwrites it.
-                                            DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value = ""
+                                            DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value = ""
                                             TextEdit19.Text = ""
                                             TextEdit19.Focus()
                                             Exit Sub
@@ -269,17 +269,17 @@ Partial Public Class SalesDC
                             DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = DGVSalesItems.Item("ItemCodeCol2", DGVSalesItems.CurrentRow.Index).Value
                             DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = DGVSalesItems.Item("ItemnameCol2", DGVSalesItems.CurrentRow.Index).Value
 
-                            If Not DataGridView1.CurrentRow.Index <= 0 Then
+                            If Not DataGridView1.CurrentRow.Index < 0 Then
                                 For i = 0 To DataGridView1.RowCount - 1
                                     If Not DataGridView1.CurrentRow.Index = DataGridView1.Item(1, i).RowIndex Then
-                                        If DataGridView1.Item(0, i).Value = DataGridView1.Item(0, DataGridView1.CurrentRow.Index).Value Then
+                                        If DataGridView1.Item(1, i).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value Then
 
-                                            If DataGridView1.Item(1, i).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value Then
+                                            If DataGridView1.Item(2, i).Value = DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value Then
                                                 ToolStripStatusLabel1.Text = "Already Selected this ITEM NAME..! Not able to Select Same Again..!!"
                                                 Timer1.Enabled = True
                                                 ErrorProvider1.SetError(Me.TextEdit19, "Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
                                                 MessageBox.Show("Already Selected this ITEM NAME..! Not able to Select Same Again..!!", "WRONG  SELECTION..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                                                DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value = ""
+                                                DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value = ""
                                                 TextEdit19.Text = ""
                                                 TextEdit19.Focus()
                                                 Exit Sub
