@@ -1140,8 +1140,7 @@ SB:     MsgBox(Err.Number & Err.Description)
         ' e.Argument converts implicitly to the Byte parameter.
         LoadExcelChart(e.Argument, worker, e)
         ' Releases the chart's Excel objects once LoadExcelChart has returned, so the hidden Excel ends.
-        GC.Collect()
-        GC.WaitForPendingFinalizers()
+        MemoryManagement.FlushMemory()
     End Sub
 
     ''' <summary>

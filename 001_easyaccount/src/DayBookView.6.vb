@@ -147,8 +147,7 @@ ChartFailed:
         Dim worker As System.ComponentModel.BackgroundWorker = CType(sender, System.ComponentModel.BackgroundWorker)
         LoadExcelChart(e.Argument, worker, e)
         ' Releases the chart's Excel objects once LoadExcelChart has returned, so the hidden Excel ends.
-        GC.Collect()
-        GC.WaitForPendingFinalizers()
+        MemoryManagement.FlushMemory()
     End Sub
 
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted

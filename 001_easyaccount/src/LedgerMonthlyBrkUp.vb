@@ -272,8 +272,7 @@ Public Class LedgerMonthlyBrkUp
         worker = sender
         Me.Invoke(New ChartLoader(AddressOf LoadExcelChart), Convert.ToByte(e.Argument), worker, e)
         ' Releases the chart's Excel objects once LoadExcelChart has returned, so the hidden Excel ends.
-        GC.Collect()
-        GC.WaitForPendingFinalizers()
+        MemoryManagement.FlushMemory()
     End Sub
 
     Private Sub LoadExcelChart(ByVal n As Byte, ByVal worker As System.ComponentModel.BackgroundWorker, ByVal e As System.ComponentModel.DoWorkEventArgs)

@@ -134,8 +134,7 @@ Partial Public Class LedgerView
             System.Runtime.InteropServices.Marshal.ReleaseComObject(worksheet)
             System.Runtime.InteropServices.Marshal.ReleaseComObject(workbook)
             System.Runtime.InteropServices.Marshal.ReleaseComObject(xlApp)
-            GC.Collect()
-            GC.WaitForPendingFinalizers()
+            MemoryManagement.FlushMemory()
             e.Result = filepatch
         End With
     End Sub
