@@ -138,7 +138,6 @@ Partial Public Class JobOutDC
             ' Lines are replaced, not merged: old rows for this note are removed here and the grid
             ' is written again below with slno renumbered from 1.
             mycom.CommandText = "DELETE from JobOutDCSub WHERE JobDCID=" + CStr(JobDCID) + " and dcrefno=" + Label3.Text + " and compid=" + CStr(MyCompanyID) + " and year='" + CurAcYear + "'"
-            mycom.Parameters.AddWithValue("@dcno", Trim(TextEdit7.Text))
             mycom.ExecuteNonQuery()
 
             If IsSingleStkSystem = True Then

@@ -177,7 +177,6 @@ Partial Public Class Kit
         cmd.CommandText = "DELETE from kitmaster WHERE kitid=@kitid and compid=@compid"
         cmd.Parameters.Clear()
         cmd.Parameters.AddWithValue("@kitid", KitID)
-        cmd.Parameters.AddWithValue("@kitname", Trim(TextEdit1.Text))
         cmd.Parameters.AddWithValue("@compid", MyCompanyID)
         cmd.ExecuteNonQuery()
         Dim mcst As Integer = 0

@@ -229,7 +229,6 @@ Partial Public Class PurchaseOrder
             cmANY.Parameters.Clear()
             cmANY.Parameters.AddWithValue("@purordid", PurchaseOrderID)
             cmANY.Parameters.AddWithValue("@purorderno", TextEdit1.Text)
-            cmANY.Parameters.AddWithValue("@supplierid", SupplierID)
             cmANY.Parameters.AddWithValue("@compid", MyCompanyID)
             cmANY.Parameters.AddWithValue("@year", CurAcYear)
             cmANY.ExecuteNonQuery()
