@@ -201,12 +201,10 @@ Partial Public Class JobOutDC
         mytran1.Commit()
         mytran1 = Nothing
 
-        mytran = Nothing
         mycom = Nothing
         mycon.Close()
         mycon.Dispose()
 
-        mytran1 = Nothing
         mycom1 = Nothing
         mycon1.Close()
         mycon1.Dispose()

@@ -70,7 +70,6 @@ Partial Public Class Rental
             If .Items.Count > 0 Then
                 For j = 0 To 1
                     If j = 0 Then
-                        Dim index As Integer = .Items.IndexOf(j)
                         atta1 = .Items(j).ToString
                     ElseIf j = 1 AndAlso .Items.Count > 1 Then
                         ' The second attachment is taken only when the list holds at least two
