@@ -28,17 +28,6 @@ Partial Public Class LeaveAppL
                         ' Builds the next day by adding one day, which rolls over month and year
                         ' ends under any short date format.
                         .Item("datecol", .CurrentRow.Index + 1).Value = DateCell.AddDays(1)
-                    Catch ex1 As InvalidCastException
-                        ' Any failed cast in December goes to 1 January of the next year, e.g.
-                        ' 31/12/2024 gives 01/01/2025. This check runs before the day check, so
-                        ' December never reaches it.
-                        If DateCell.Month + 1 > 12 Then
-                            .Item("datecol", .CurrentRow.Index + 1).Value = CDate("01/01/" & DateCell.Year + 1)
-                        ElseIf DateCell.Day + 1 > Date.DaysInMonth(DateCell.Year, DateCell.Month) Then
-                            .Item("datecol", .CurrentRow.Index + 1).Value = CDate("01/" & DateCell.Month + 1 & "/" & DateCell.Year)
-                        Else
-                            MsgBox(ex1.Message)
-                        End If
                     Catch ex As Exception
                         MsgBox(ex.Message)
                     End Try

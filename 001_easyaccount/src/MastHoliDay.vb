@@ -107,18 +107,6 @@ Public Class MastHoliDay
                         ' Builds the next row's date by adding one day, which rolls over month
                         ' and year ends under any short date format.
                         .Item(DateCol.Index, .CurrentRow.Index + 1).Value = l_Date.AddDays(1)
-                    Catch ae As InvalidCastException
-                        ' Roll-over examples: 31/12/2024 gives 01/01/2025 and 30/11/2024 gives
-                        ' 01/12/2024. In December every cast failure goes to 1 January of the next
-                        ' year. Any other failure is only reported, and the new row's date stays
-                        ' empty.
-                        If l_Date.Month + 1 > 12 Then
-                            .Item(DateCol.Index, .CurrentRow.Index + 1).Value = CDate("01/01/" & l_Date.Year + 1)
-                        ElseIf l_Date.Day + 1 > Date.DaysInMonth(l_Date.Year, l_Date.Month) Then
-                            .Item(DateCol.Index, .CurrentRow.Index + 1).Value = CDate("01/" & l_Date.Month + 1 & "/" & l_Date.Year)
-                        Else
-                            MsgBox(ae.Message)
-                        End If
                     Catch ex As Exception
                         MsgBox(ex.Message)
                     End Try
