@@ -149,15 +149,14 @@ Public Class RptPurCC
     Private Sub LoadSettings()
         Me.Text = GeneralSetting.FText("Purchase & Sales Credit/Cash Bills List")
 
-        ' Formatting through CSDateFormat and parsing back with that same format keeps only what
-        ' that format shows. The picker is then limited to the current financial year.
-        DateEdit1.Properties.MinValue = DateTime.ParseExact(Format(CSFromDate, CSDateFormat), CSDateFormat, Globalization.CultureInfo.CurrentCulture)
-        DateEdit1.Properties.MaxValue = DateTime.ParseExact(Format(CSToDate, CSDateFormat), CSDateFormat, Globalization.CultureInfo.CurrentCulture)
+        ' The picker is limited to the current financial year.
+        DateEdit1.Properties.MinValue = CSFromDate
+        DateEdit1.Properties.MaxValue = CSToDate
         ' By default the range covers the whole financial year.
         DateEdit1.DateTime = CSFromDate
 
-        DateEdit2.Properties.MinValue = DateTime.ParseExact(Format(CSFromDate, CSDateFormat), CSDateFormat, Globalization.CultureInfo.CurrentCulture)
-        DateEdit2.Properties.MaxValue = DateTime.ParseExact(Format(CSToDate, CSDateFormat), CSDateFormat, Globalization.CultureInfo.CurrentCulture)
+        DateEdit2.Properties.MinValue = CSFromDate
+        DateEdit2.Properties.MaxValue = CSToDate
         DateEdit2.DateTime = CSToDate
 
     End Sub
