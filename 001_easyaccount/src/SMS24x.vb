@@ -41,7 +41,7 @@ Public Class SMS24x
             Return Response
         Catch ex As System.Net.WebException
             Response = (ex.Message.ToString)
-            Return Response
+            Return ex.Message.ToString
         End Try
 
     End Function
