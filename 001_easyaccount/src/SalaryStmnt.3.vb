@@ -246,10 +246,10 @@ Partial Public Class SalaryStmnt
                                 ' week-off and reserved days, and never goes below zero. For
                                 ' example, in 30 days with 22 present, 4 off and 2 reserved, LOP
                                 ' is 2 and 28 days are paid.
-                                If CDec(MonthDays - (.Item("presentdayscol", SalStmntCount).Value + .Item("weekoffcol", SalStmntCount).Value + .Item("lverescol", SalStmntCount).Value)) <= 0 Then
+                                If CDec(MonthDays - (CDec(.Item("presentdayscol", SalStmntCount).Value) + CDec(.Item("weekoffcol", SalStmntCount).Value) + CDec(.Item("lverescol", SalStmntCount).Value))) <= 0 Then
                                     .Item("lopcol", SalStmntCount).Value = "0.0"
                                 Else
-                                    .Item("lopcol", SalStmntCount).Value = CDec(MonthDays - (.Item("presentdayscol", SalStmntCount).Value + .Item("weekoffcol", SalStmntCount).Value + .Item("lverescol", SalStmntCount).Value))
+                                    .Item("lopcol", SalStmntCount).Value = CDec(MonthDays - (CDec(.Item("presentdayscol", SalStmntCount).Value) + CDec(.Item("weekoffcol", SalStmntCount).Value) + CDec(.Item("lverescol", SalStmntCount).Value)))
                                 End If
                                 .Item("salarydayscol", SalStmntCount).Value = Format(CDec(MonthDays - .Item("lopcol", SalStmntCount).Value), "0")
                             End If
@@ -296,7 +296,7 @@ Partial Public Class SalaryStmnt
                                 End If
                             Loop
                         End If
-                        .Item("totsalarycol", SalStmntCount).Value = FormatNumber(.Item("basiccol", SalStmntCount).Value + .Item("dacol", SalStmntCount).Value + .Item("hracol", SalStmntCount).Value, 0)
+                        .Item("totsalarycol", SalStmntCount).Value = FormatNumber(CDec(.Item("basiccol", SalStmntCount).Value) + CDec(.Item("dacol", SalStmntCount).Value) + CDec(.Item("hracol", SalStmntCount).Value), 0)
                         ' When reserved leave exceeds the leave taken and clearreserveleave is
                         ' set, the unused days are paid at totsalary / MonthDays each. For
                         ' example, 18000 / 30 * 2 = 1200. Overdrawn or equal leave adds nothing
@@ -312,7 +312,7 @@ Partial Public Class SalaryStmnt
 
                             End If
                         End If
-                        .Item("grosssalarycol", SalStmntCount).Value = FormatNumber(.Item("totsalarycol", SalStmntCount).Value + .Item("lsscol", SalStmntCount).Value, 0)
+                        .Item("grosssalarycol", SalStmntCount).Value = FormatNumber(CDec(.Item("totsalarycol", SalStmntCount).Value) + CDec(.Item("lsscol", SalStmntCount).Value), 0)
                         ' PF and ESIC are read in a second pass because their base needs the final
                         ' DA from the first pass.
                         Dim SelLoadSalExprPFESIC As String = "SELECT per, mode, effectin, netamount FROM empsalary " & _
@@ -328,7 +328,7 @@ Partial Public Class SalaryStmnt
                                             ' A percentage applies to pro-rated basic + DA. A
                                             ' fixed amount is taken in full, not pro-rated. If the
                                             ' employee's flag is off, the deduction is 0.
-                                            .Item("epfcol", SalStmntCount).Value = Format((((.Item("basiccol", SalStmntCount).Value + .Item("dacol", SalStmntCount).Value) / 100) * LoadSalReaderPFESIC.Item("per")), "0")
+                                            .Item("epfcol", SalStmntCount).Value = Format((((CDec(.Item("basiccol", SalStmntCount).Value) + CDec(.Item("dacol", SalStmntCount).Value)) / 100) * LoadSalReaderPFESIC.Item("per")), "0")
                                         ElseIf LoadSalReaderPFESIC.Item("mode") = "Rs" Then
                                             .Item("epfcol", SalStmntCount).Value = Format(LoadSalReaderPFESIC.Item("netamount"), "0")
                                         End If
@@ -338,7 +338,7 @@ Partial Public Class SalaryStmnt
                                 ElseIf LoadSalReaderPFESIC.Item("effectin") = "ESIC" Then
                                     If CbEsi = True Then
                                         If LoadSalReaderPFESIC.Item("mode") = "%" Then
-                                            .Item("esicol", SalStmntCount).Value = Format((((.Item("basiccol", SalStmntCount).Value + .Item("dacol", SalStmntCount).Value) / 100) * LoadSalReaderPFESIC.Item("per")), "0")
+                                            .Item("esicol", SalStmntCount).Value = Format((((CDec(.Item("basiccol", SalStmntCount).Value) + CDec(.Item("dacol", SalStmntCount).Value)) / 100) * LoadSalReaderPFESIC.Item("per")), "0")
                                         ElseIf LoadSalReaderPFESIC.Item("mode") = "Rs" Then
                                             .Item("esicol", SalStmntCount).Value = Format(LoadSalReaderPFESIC.Item("netamount"), "0")
                                         End If
