@@ -53,7 +53,7 @@ Partial Public Class SaleBill
                     .Read()
                     '===> Start Company Address
                     TmpCmd = New SqlClient.SqlCommand("SELECT street, area, place, pincode, phone, mobile FROM compmast WHERE compid=" & GeneralSetting.MyCompanyID, MyConnection)
-                    TmpDataRead = TmpCmd.ExecuteReader(CommandBehavior.CloseConnection)
+                    TmpDataRead = TmpCmd.ExecuteReader()
                     With TmpDataRead
                         If TmpDataRead.HasRows = True Then
                             TmpDataRead.Read()
@@ -69,6 +69,7 @@ Partial Public Class SaleBill
                             PStr = PStr & GeneralSetting.FT(2, TmpStr, 79) & vbCrLf
                         End If
                     End With
+                    TmpDataRead.Close()
                     '===> End Company Address
 
                     PStr = PStr & "|-----------------------------------------------------------------------------|" & vbCrLf
@@ -101,7 +102,7 @@ Partial Public Class SaleBill
                     TmpQty = Nothing
                     TmpSubUnit = 0
                     TmpCmd1 = New SqlClient.SqlCommand("SELECT * FROM salesbillDetail WHERE salesbillid=" & ExSalesBillID & " ORDER BY slno", MyConnection)
-                    TmpDataRead1 = TmpCmd1.ExecuteReader(CommandBehavior.CloseConnection)
+                    TmpDataRead1 = TmpCmd1.ExecuteReader()
                     If TmpDataRead1.HasRows = True Then
 
                         ' TmpCon is 1 only for the first detail row. So the item name and price
@@ -138,8 +139,9 @@ Partial Public Class SaleBill
                     PStr = PStr & "|" & GeneralSetting.FT(3, " ", 8) & "|" & GeneralSetting.FT(3, "SUB TOTAL ", 37) & "|" & GeneralSetting.FT(3, TmpSubUnit, 4) & " |" & GeneralSetting.FT(3, FormatNumber(TmpQty, 2), 8) & " |" & GeneralSetting.FT(3, FormatNumber(MyDataReader.Item("subtotal"), 2), 13) & " |" & vbCrLf
                     PStr = PStr & "|        |                                     |     |         |              |" & vbCrLf
                     'BillSub Details
+                    TmpDataRead1.Close()
                     TmpCmd1 = New SqlClient.SqlCommand("SELECT * FROM salesbillsub WHERE salesbillid=" & ExSalesBillID & " ORDER BY slno", MyConnection)
-                    TmpDataRead1 = TmpCmd1.ExecuteReader(CommandBehavior.CloseConnection)
+                    TmpDataRead1 = TmpCmd1.ExecuteReader()
                     With TmpDataRead1
                         If TmpDataRead1.HasRows = True Then
                             While TmpDataRead1.Read()
@@ -148,6 +150,7 @@ Partial Public Class SaleBill
                             End While
                         End If
                     End With
+                    TmpDataRead1.Close()
 
                     ' The sign of roff picks the label, and the value prints with its own sign. A
                     ' zero round-off still prints an empty row, so the page keeps the same number
@@ -167,10 +170,10 @@ Partial Public Class SaleBill
                     TmpCon = Len(UCase(AmtInWord(MyDataReader.Item("billamount"), True)))
                     ' Only the first 59 characters fit after the label on this row.
                     PStr = PStr & "| AMOUNT IN WORDS :" & GeneralSetting.FT(1, Strings.Left(UCase(AmtInWord(MyDataReader.Item("billamount"), True)), 59), 59) & "|" & vbCrLf
-                    ' A second row is added only when the words run past 75 characters. It carries
+                    ' A second row is added only when the words run past 59 characters. It carries
                     ' everything after the 59th character; for example, 90 characters give 59 here
                     ' and the last 31 below.
-                    If TmpCon > 75 Then
+                    If TmpCon > 59 Then
                         PStr = PStr & "|                  " & GeneralSetting.FT(1, Strings.Right(UCase(AmtInWord(MyDataReader.Item("billamount"), True)), TmpCon - 59), 59) & "|" & vbCrLf
                     End If
                     PStr = PStr & "|" & GeneralSetting.FT(1, " ", 77) & "|" & vbCrLf
