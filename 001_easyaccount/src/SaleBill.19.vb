@@ -146,7 +146,7 @@ Partial Public Class SaleBill
         PStr = ""
 
         Dim g As String
-        Dim ItemQty As Integer
+        Dim ItemQty As Decimal
         Dim CountLine As Integer
         CountLine = 0
         g = System.Configuration.ConfigurationManager.AppSettings("MyConnectionString")
