@@ -91,9 +91,9 @@ Partial Public Class SaleBill
         End If
 
         sqlTrns.Commit()
+        sqlTrns = Nothing
         sqlTrns2.Commit()
 
-        sqlTrns = Nothing
         sqlCmd = Nothing
         sqlCon.Close() : sqlCon.Dispose() : sqlCon = Nothing
 
@@ -104,6 +104,8 @@ Partial Public Class SaleBill
 e1:
         If sqlTrns IsNot Nothing Then sqlTrns.Rollback()
         If sqlTrns2 IsNot Nothing Then sqlTrns2.Rollback()
+        If sqlCon IsNot Nothing Then sqlCon.Dispose()
+        If sqlCon2 IsNot Nothing Then sqlCon2.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
