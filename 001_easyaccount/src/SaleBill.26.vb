@@ -85,7 +85,7 @@ Partial Public Class SaleBill
                     PStr = PStr & "--------------------------------------------------------------------------------" & vbCrLf
                     LineCount = LineCount + 3
 
-                    Dim TotalQty As Integer = 0
+                    Dim TotalQty As Decimal = 0
                     Dim ItemCount As Integer = 0
                     Dim SqlCmd3 As SqlCommand = New SqlCommand("SELECT salesbillDetail.vatper, salesbillDetail.itemname, salesbillDetail.qty, salesbillDetail.qtyunit, salesbillDetail.price, salesbillDetail.amount, itemmaster.manufacturer, itemmaster.localname, salesbilldetail.itemcode, salesbilldetail.description, salesbilldetail.unittype, salesbilldetail.decplace FROM salesbillDetail INNER JOIN itemmaster ON salesbilldetail.itemid=itemmaster.itemid WHERE salesbilldetail.salesbillid=" & CStr(ExSalesBillID) & " ORDER BY salesbilldetail.slno", cnn)
                     Dim sqlReader3 As SqlDataReader = SqlCmd3.ExecuteReader(CommandBehavior.CloseConnection)
