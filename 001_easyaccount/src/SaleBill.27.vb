@@ -71,7 +71,7 @@ Partial Public Class SaleBill
                     Dim SaleReader As SqlDataReader
                     Dim SaleCmd As SqlCommand
 
-                    Dim RecTot As Integer = 0
+                    Dim RecTot As Decimal = 0
                     Dim RowCounter As Integer = 0
 
                     SaleCmd = New SqlCommand("SELECT salesbillDetail.vatper, salesbillDetail.itemname, salesbillDetail.qty, salesbillDetail.qtyunit, salesbillDetail.price, salesbillDetail.amount, itemmaster.manufacturer, salesbilldetail.itemcode, salesbilldetail.description, salesbilldetail.unittype, salesbilldetail.decplace FROM salesbillDetail INNER JOIN itemmaster ON salesbilldetail.itemid=itemmaster.itemid WHERE salesbilldetail.salesbillid=" & ExSalesBillID & " ORDER BY salesbilldetail.slno", Conn1)
@@ -89,7 +89,7 @@ Partial Public Class SaleBill
                                     PStr = PStr & FT(3, p, 4) & "  " & FT(1, SaleReader("itemcode") & " " & SaleReader("itemname") & " " & SaleReader("description"), 42) & FT(3, FormatNumber(SaleReader("qty"), 0), 7) & " " & FT(1, SaleReader("qtyunit"), 4) _
                                 & FT(3, FormatNumber(SaleReader("price"), 2), 9) & FT(3, FormatNumber(SaleReader("amount"), 2), 11) & Chr(13) & Chr(10)
                                 End If
-                                ' RecTot is an Integer, so a fractional quantity total is rounded
+                                ' RecTot is a Decimal, so a fractional quantity total is kept
                                 ' when it is stored.
                                 RecTot = RecTot + SaleReader("qty")
                                 p = p + 1
