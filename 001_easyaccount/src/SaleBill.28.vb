@@ -8,6 +8,7 @@ Partial Public Class SaleBill
     Private Sub GenerateSMSSalesBill(ByVal ExSalesBillID As Integer)
         TextBox1.Text = ""
         TextBox2.Text = ""
+        PStr = ""
 
         ' Each ESC j n is a reverse paper feed in ESC/P, so these five stack before the bill
         ' starts.
