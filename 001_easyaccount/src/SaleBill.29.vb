@@ -29,7 +29,7 @@ Partial Public Class SaleBill
                         If drCom.HasRows Then
                             drCom.Read()
                             CompanyCityPincode = UCase(drCom!place & " - " & drCom!pincode)
-                            PStr = PStr & FT(2, UCase(drCom!street & " " & CompanyCityPincode), 50) & vbNewLine
+                            PStr = PStr & FT(2, UCase(drCom!street & " " & drCom!area), 50) & vbNewLine
                             PStr = PStr & FT(2, CompanyCityPincode, 50) & vbNewLine
                             PStr = PStr & FT(2, "PHONE :" & drCom!phone, 50) & vbNewLine
                             PStr = PStr & FT(2, "MOBILE :" & drCom!mobile, 50) & vbNewLine
