@@ -60,8 +60,10 @@ Partial Public Class SaleBill
                     If rscustomer.HasRows = True Then
                         rscustomer.Read()
                         ' ESC F ends the bold begun on the company name; when the customer has no
-                        ' partymast row this line is skipped and bold carries on into the items.
+                        ' partymast row this line still prints, with the TIN left blank.
                         PStr = PStr & "     " & FT(1, "TIN : " & rscustomer("tin"), 50) & "Bill Type : " & UCase(salesreader("creditcash")) & Chr(27) & Chr(70) & vbNewLine
+                    Else
+                        PStr = PStr & "     " & FT(1, "TIN : ", 50) & "Bill Type : " & UCase(salesreader("creditcash")) & Chr(27) & Chr(70) & vbNewLine
                     End If
                     '******************************************************************************************************************
                     '---------Items 
@@ -118,7 +120,7 @@ Partial Public Class SaleBill
                                         ' 240.
                                         GrossAmount = rsitem("qty") * (rsitem("price") * rsitem("unitnos"))
                                         Dis = (GrossAmount / 100) * rsitem("dis")
-                                        SDis = (((rsitem("qty") * rsitem("price")) - Dis) / 100) * rsitem("sdis")
+                                        SDis = ((GrossAmount - Dis) / 100) * rsitem("sdis")
                                         VatAmount = ((GrossAmount - Dis - SDis) / 100) * rsitem("vatper")
                                         NetAmount = GrossAmount - Dis - SDis + VatAmount
                                         PStr = PStr & FT(1, SNo, 4) & " " & FT(1, rsitem("itemname"), 28) & FT(3, FormatNumber(CDec(rsitem("mrp") / rsitem("unitnos")), 2, , , ), 9) & FT(3, FormatNumber(PriceRate, 2, , , ), 10) & FT(3, FormatNumber(rsitem("qty"), 0, , , ), 7) & " " & FT(1, rsitem("qtyunit"), 5) & FT(3, FormatNumber(rsitem("free"), 0, , , ), 8) & FT(3, FormatNumber(GrossAmount, 2, , , ), 13) & FT(3, FormatNumber(rsitem("sdis"), 2, , , ), 9) & FT(3, FormatNumber(SDis, 2, , , ), 11) & FT(3, FormatNumber(rsitem("vatper"), 2, , , ), 8) & FT(3, FormatNumber(VatAmount, 2, , , ), 10) & FT(3, FormatNumber(NetAmount, 2, , , ), 12) & vbNewLine
@@ -127,7 +129,7 @@ Partial Public Class SaleBill
                                         ' Example: 6 pieces at 120 a box of 12 give 60.
                                         GrossAmount = rsitem("qty") * (rsitem("price") / rsitem("unitnos"))
                                         Dis = (GrossAmount / 100) * rsitem("dis")
-                                        SDis = (((rsitem("qty") * rsitem("price")) - Dis) / 100) * rsitem("sdis")
+                                        SDis = ((GrossAmount - Dis) / 100) * rsitem("sdis")
                                         VatAmount = ((GrossAmount - Dis - SDis) / 100) * rsitem("vatper")
                                         NetAmount = GrossAmount - Dis - SDis + VatAmount
                                         PStr = PStr & FT(1, SNo, 4) & " " & FT(1, rsitem("itemname"), 28) & FT(3, FormatNumber(CDec(rsitem("mrp") / rsitem("unitnos")), 2, , , ), 9) & FT(3, FormatNumber(PriceRate, 2, , , ), 10) & FT(3, FormatNumber(rsitem("qty"), 0, , , ), 7) & " " & FT(1, rsitem("qtyunit"), 5) & FT(3, FormatNumber(rsitem("free"), 0, , , ), 8) & FT(3, FormatNumber(GrossAmount, 2, , , ), 13) & FT(3, FormatNumber(rsitem("sdis"), 2, , , ), 9) & FT(3, FormatNumber(SDis, 2, , , ), 11) & FT(3, FormatNumber(rsitem("vatper"), 2, , , ), 8) & FT(3, FormatNumber(VatAmount, 2, , , ), 10) & FT(3, FormatNumber(NetAmount, 2, , , ), 12) & vbNewLine
