@@ -98,7 +98,7 @@ Partial Public Class SaleBill
                     PStr = PStr & "SNo.  Particulars                                   Qty          Rate     Amount" & vbCrLf
                     PStr = PStr & "--------------------------------------------------------------------------------" & vbCrLf
                     ReportLines = ReportLines + 3
-                    Dim TotalQty As Integer = 0
+                    Dim TotalQty As Decimal = 0
                     Dim TotItems As Integer = 0
                     Dim ocomm3 As New SqlCommand("SELECT salesbillDetail.vatper, salesbillDetail.itemname, salesbillDetail.qty, salesbillDetail.qtyunit, salesbillDetail.price, salesbillDetail.amount, itemmaster.manufacturer, itemmaster.localname, salesbilldetail.itemcode, salesbilldetail.description, salesbilldetail.unittype, salesbilldetail.decplace FROM salesbillDetail INNER JOIN itemmaster ON salesbilldetail.itemid=itemmaster.itemid WHERE salesbilldetail.salesbillid=@SalesBillID ORDER BY salesbilldetail.slno", oconn)
                     ocomm3.Parameters.AddWithValue("@SalesBillID", ExSalesBillID)
