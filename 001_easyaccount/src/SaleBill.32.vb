@@ -64,7 +64,7 @@ Partial Public Class SaleBill
                 PStr = PStr & "SNo.  Particulars                                   Qty          Rate     Amount" & vbCrLf
                 PStr = PStr & "--------------------------------------------------------------------------------" & vbCrLf
                 LnCntr = LnCntr + 3
-                Dim TotalQty As Integer = 0
+                Dim TotalQty As Decimal = 0
                 Dim ItemCount As Integer = 0
 
 
