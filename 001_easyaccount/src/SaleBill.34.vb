@@ -69,6 +69,7 @@ Partial Public Class SaleBill
                     printspool.StartInfo.WindowStyle = ProcessWindowStyle.Minimized
                     ' The process is not waited on, so this handler returns before printing ends.
                     printspool.Start()
+                    printspool.Dispose()
                 End If
             ElseIf SalesPrintFormat = "Plain A4" Or SalesPrintFormat = "Report" Then
                 Dim rptDoc As New ReportDocument
@@ -102,7 +103,10 @@ Partial Public Class SaleBill
                     ' ShowDialog blocks until the viewer is closed.
                     .CrystalReportViewer1.PrintReport()
                     .ShowDialog()
+                    .CrystalReportViewer1.ReportSource = Nothing
                 End With
+                rptDoc.Close()
+                rptDoc.Dispose()
             End If
         End If
 
