@@ -4,13 +4,26 @@ Partial Public Class SaleBill
 
     Private Sub PartyMastQueryDataGridView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles PartyMastQueryDataGridView.KeyDown
         ' Error 13 is also raised when a cell holding DBNull is assigned to a String or Integer.
-        ' Resume Next then skips only that field and carries on, so a customer with a blank column
-        ' still gets the other fields filled and the lookup closed. A skipped field keeps whatever
-        ' the previously chosen customer left in it.
+        ' For any field other than the customer ID or ledger ID, Resume Next then skips only that
+        ' field and carries on, so a customer with such a blank column still gets the other fields
+        ' filled and the lookup closed. A skipped field is left as a new bill has it, not as the
+        ' previously chosen customer left it.
+        Dim KeyField As Boolean = False
         On Error GoTo ErrHandler
         ' Enter and Tab both accept the highlighted customer. Other keys pass through to the grid
         ' unchanged.
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
+            TextEdit3.Text = ""
+            TextEdit4.Text = ""
+            TextEdit5.Text = ""
+            TextEdit6.Text = ""
+            TextEdit8.Text = ""
+            CustomerID = 0
+            LedgerID = 0
+            PriceGrp = ""
+            CustDisPer = 0
+            DisType = "LESS"
+            DateEdit6.DateTime = DateEdit1.DateTime
             With PartyMastQueryDataGridView
 
                 TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
@@ -20,8 +33,10 @@ Partial Public Class SaleBill
                 TextEdit6.Text = .Item("pincodecol", .CurrentRow.Index).Value
                 ' These values are held in form fields and are not shown on screen. In this file
                 ' they are set only here.
+                KeyField = True
                 CustomerID = .Item("partyidcol", .CurrentRow.Index).Value
                 LedgerID = .Item("ledgeridcol", .CurrentRow.Index).Value
+                KeyField = False
                 PriceGrp = .Item("pricegroupcol", .CurrentRow.Index).Value
                 DisType = .Item("distypecol", .CurrentRow.Index).Value
                 TextEdit8.Text = .Item("transportcol", .CurrentRow.Index).Value
@@ -54,9 +69,10 @@ Partial Public Class SaleBill
 
         Exit Sub
 ErrHandler:
-        ' Any other error shows its number and text and leaves the sub, so the lookup grid, the
-        ' timer and the status label stay as they were.
-        If Err.Number = 13 Then 'Type Mismatch
+        ' Any other error, or a mismatch on the customer ID or ledger ID, shows its number
+        ' and text and leaves the sub, so the lookup grid, the timer and the status label stay as
+        ' they were.
+        If Err.Number = 13 And Not KeyField Then 'Type Mismatch
             Resume Next
         Else
             MsgBox(Err.Number & " - " & Err.Description) 'Display any other errors
