@@ -274,7 +274,7 @@ Partial Public Class SalesDC
 
             MyCommand = "SELECT * FROM SalesDCMain WHERE SalesDCID=@SalesDCID"
             MySqlCmd1 = New SqlCommand(MyCommand, Myconn)
-            MySqlCmd1.Parameters.AddWithValue("@SalesDCID", SalesDCID)
+            MySqlCmd1.Parameters.AddWithValue("@SalesDCID", ExSalesDCID)
 
             MySqlDataReader1 = MySqlCmd1.ExecuteReader(CommandBehavior.CloseConnection)
 
@@ -300,7 +300,7 @@ Partial Public Class SalesDC
                     Dim I As Integer
 
                     MySqlCmd2 = New SqlCommand("SELECT * FROM salesdcsub WHERE salesdcid=@salesdcid ORDER BY slno", Myconn)
-                    MySqlCmd2.Parameters.AddWithValue("@salesdcid", SalesDCID)
+                    MySqlCmd2.Parameters.AddWithValue("@salesdcid", ExSalesDCID)
                     Dim MySqlDataReader3 As SqlDataReader = MySqlCmd2.ExecuteReader(CommandBehavior.CloseConnection)
 
                     With MySqlDataReader3
