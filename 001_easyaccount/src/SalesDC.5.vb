@@ -60,8 +60,10 @@ Partial Public Class SalesDC
                         End With
                     End If
                     ' The cell's own value is applied last, so it replaces the unit set just above
-                    ' whenever this column is entered.
-                    ComboBoxEdit4.Text = .Item(e.ColumnIndex, e.RowIndex).Value
+                    ' whenever the cell already holds a unit.
+                    If Convert.ToString(.Item(e.ColumnIndex, e.RowIndex).Value) <> "" Then
+                        ComboBoxEdit4.Text = .Item(e.ColumnIndex, e.RowIndex).Value
+                    End If
                     ComboBoxEdit4.SetBounds(.GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False).X + .Left, .GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False).Y + .Top, .CurrentCell.Size.Width, .CurrentCell.Size.Height)
                     ComboBoxEdit4.Visible = True
                     ComboBoxEdit4.Focus()
@@ -97,7 +99,9 @@ Partial Public Class SalesDC
                             .Text = DataGridView1.Item("priceunitcol", DataGridView1.CurrentRow.Index).Value
                         End With
                     End If
-                    ComboBoxEdit7.Text = .Item(e.ColumnIndex, e.RowIndex).Value
+                    If Convert.ToString(.Item(e.ColumnIndex, e.RowIndex).Value) <> "" Then
+                        ComboBoxEdit7.Text = .Item(e.ColumnIndex, e.RowIndex).Value
+                    End If
                     ComboBoxEdit7.SetBounds(.GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False).X + .Left, .GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False).Y + .Top, .CurrentCell.Size.Width, .CurrentCell.Size.Height)
                     ComboBoxEdit7.Visible = True
                     ComboBoxEdit7.Focus()
