@@ -345,10 +345,9 @@ Partial Public Class SalesOrder
         ' With the filter on, the F-variants run instead, and each receives "Sales Order" in both
         ' filter arguments.
         If Not CSUseItemFilter Then
-            ' Whether the LIKE query runs depends on TextEdit2 being blank, not on what has been
-            ' typed in TextEdit18. The LIKE pattern, though, is TextEdit18.Text exactly as
-            ' entered, with no wildcards added here.
-            If Trim(TextEdit2.Text) = "" Then
+            ' Whether the LIKE query runs depends on what has been typed in TextEdit18. The LIKE
+            ' pattern is TextEdit18.Text exactly as entered, with no wildcards added here.
+            If Trim(TextEdit18.Text) = "" Then
                 Try
                     Me.TAItemMaster.FillByItemCode(Me.EasyaccountDataSet.ItemMaster, MyCompanyID, CurAcYear)
                 Catch ex As System.Exception
@@ -364,7 +363,7 @@ Partial Public Class SalesOrder
                 End Try
             End If
         Else
-            If Trim(TextEdit2.Text) = "" Then
+            If Trim(TextEdit18.Text) = "" Then
                 Try
                     Me.TAItemMaster.FillByFItemCode(Me.EasyaccountDataSet.ItemMaster, MyCompanyID, CurAcYear, "Sales Order", "Sales Order")
                 Catch ex As System.Exception
@@ -387,7 +386,7 @@ Partial Public Class SalesOrder
     ''' </summary>
     Private Sub TextEdit18_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextEdit18.TextChanged
         If Not CSUseItemFilter Then
-            If Trim(TextEdit2.Text) = "" Then
+            If Trim(TextEdit18.Text) = "" Then
                 Try
                     Me.TAItemMaster.FillByItemCode(Me.EasyaccountDataSet.ItemMaster, MyCompanyID, CurAcYear)
                 Catch ex As System.Exception
@@ -401,7 +400,7 @@ Partial Public Class SalesOrder
                 End Try
             End If
         Else
-            If Trim(TextEdit2.Text) = "" Then
+            If Trim(TextEdit18.Text) = "" Then
                 Try
                     Me.TAItemMaster.FillByFItemCode(Me.EasyaccountDataSet.ItemMaster, MyCompanyID, CurAcYear, "Sales Order", "Sales Order")
                 Catch ex As System.Exception
