@@ -102,6 +102,7 @@ Partial Public Class SalesQuote
 
     Private Sub ComboBoxEdit12_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit12.SelectedIndexChanged
         ' Each item is a LedList added by LoadAgents, and its ItemData holds the LedgerID.
+        If ComboBoxEdit12.SelectedIndex < 0 Then Exit Sub
         Dim SupLst As LedList : SupLst = ComboBoxEdit12.Properties.Items(ComboBoxEdit12.SelectedIndex)
         AgentLedgerID = SupLst.ItemData
     End Sub
@@ -195,6 +196,7 @@ Partial Public Class SalesQuote
     End Sub
 
     Private Sub ComboBoxEdit17_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit17.SelectedIndexChanged
+        If ComboBoxEdit17.SelectedIndex < 0 Then Exit Sub
         Dim SupLst As LedList : SupLst = ComboBoxEdit17.Properties.Items(ComboBoxEdit17.SelectedIndex)
         AgentComLedgerID = SupLst.ItemData
     End Sub
@@ -216,7 +218,7 @@ Partial Public Class SalesQuote
             If AgentLedgerID > 0 Then
                 ' The amount must be above zero, unlike the percentage. When it fails, the amount
                 ' is worked out again from the percentage and Label1.
-                If CDbl(TextEdit16.Text) <= 0 Then
+                If Trim(TextEdit16.Text) = "" OrElse CDbl(TextEdit16.Text) <= 0 Then
                     ToolStripStatusLabel1.Text = "Please Type AGENT COMMISSION AMOUNT..!!"
                     Timer1.Enabled = True
                     XtraMessageBox.Show("Please Type AGENT COMMISSION AMOUNT..!!", "AGENT COMMISSION AMOUNT..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -236,7 +238,7 @@ Partial Public Class SalesQuote
     ''' </summary>
     Private Sub TextEdit16_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TextEdit16.Validating
         If AgentLedgerID > 0 Then
-            If CDbl(TextEdit16.Text) <= 0 Then
+            If Trim(TextEdit16.Text) = "" OrElse CDbl(TextEdit16.Text) <= 0 Then
                 e.Cancel = True : TextEdit16.Focus()
             End If
         End If
