@@ -121,9 +121,12 @@ Partial Public Class SalesQuote
                 If DGVItemMaster.RowCount > 0 Then
                     ' Code and name go into the row before the duplicate check, because the check
                     ' reads them back from the row.
-                    TextEdit19.Text = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
-                    DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster.Item("ItemCodeCol1", DGVItemMaster.CurrentRow.Index).Value
-                    DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
+                    Dim PickedName As Object = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
+                    Dim PickedCode As Object = DGVItemMaster.Item("ItemCodeCol1", DGVItemMaster.CurrentRow.Index).Value
+                    Dim PickedID As Object = DGVItemMaster.Item("itemidcol1", DGVItemMaster.CurrentRow.Index).Value
+                    DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = PickedCode
+                    DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = PickedName
+                    TextEdit19.Text = PickedName
                     ' The duplicate check runs on every row, the first included. For any row, a
                     ' rejection needs both the code and name columns to match another row. It
                     ' clears column 2 of this row and stops before itemidcol and the prices are
@@ -149,7 +152,7 @@ Partial Public Class SalesQuote
                             End If
                         Next
                     End If
-                    DataGridView1.Item("itemidcol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster.Item("itemidcol1", DGVItemMaster.CurrentRow.Index).Value
+                    DataGridView1.Item("itemidcol", DataGridView1.CurrentRow.Index).Value = PickedID
                     ' The purchase price is taken for this item at the quote date in DateEdit1.
                     DataGridView1.Item("purpricecol", DataGridView1.CurrentRow.Index).Value = GetPurchasePrice(DataGridView1.Item("itemidcol", DataGridView1.CurrentRow.Index).Value, DateEdit1.DateTime)
 
@@ -169,7 +172,7 @@ Partial Public Class SalesQuote
                     ' Stock lookup depends on the stock mode. The multi-stock path uses the item
                     ' id, name and CSToDate. The single-stock path uses the row's name and code.
                     If IsSingleStkSystem = False Then
-                        LabelControl29.Text = GetCurStock(DGVItemMaster.Item("itemidcol1", DGVItemMaster.CurrentRow.Index).Value, TextEdit19.Text, CompSetModule.CSToDate, False)
+                        LabelControl29.Text = GetCurStock(PickedID, TextEdit19.Text, CompSetModule.CSToDate, False)
                     Else
                         LabelControl29.Text = GetSingleItemStock(DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value, DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value, False)
                     End If
