@@ -264,14 +264,14 @@ Partial Public Class SalesQuote
         Dim DebitGrd As Boolean = False
         Dim CreditGrd As Boolean = False
         Dim AddLess As String = ""
-        ' DataGridView2 must have a current row here, because CurrentRow is Nothing after loading
-        ' clears the current cell. An Add charge looks up credit-side ledgers and a Less charge
-        ' debit-side ones. Any other value leaves both flags False and AddLess empty.
-        If DataGridView2.Item(0, DataGridView2.CurrentRow.Index).Value = "Add" Then
+        ' CurrentRow is Nothing after loading clears the current cell or when DataGridView2 has no
+        ' rows. An Add charge looks up credit-side ledgers and a Less charge debit-side ones. No
+        ' current row or any other value leaves both flags False and AddLess empty.
+        If DataGridView2.CurrentRow IsNot Nothing AndAlso DataGridView2.Item(0, DataGridView2.CurrentRow.Index).Value = "Add" Then
             DebitGrd = False
             CreditGrd = True
             AddLess = "Credit"
-        ElseIf DataGridView2.Item(0, DataGridView2.CurrentRow.Index).Value = "Less" Then
+        ElseIf DataGridView2.CurrentRow IsNot Nothing AndAlso DataGridView2.Item(0, DataGridView2.CurrentRow.Index).Value = "Less" Then
             DebitGrd = True
             CreditGrd = False
             AddLess = "Debit"
@@ -340,12 +340,12 @@ Partial Public Class SalesQuote
         Dim DebitGrd As Boolean = False
         Dim CreditGrd As Boolean = False
         Dim AddLess As String = ""
-        ' This needs a current row in DataGridView2, just as on focus.
-        If DataGridView2.Item(0, DataGridView2.CurrentRow.Index).Value = "Add" Then
+        ' With no current row in DataGridView2 both flags stay False, just as on focus.
+        If DataGridView2.CurrentRow IsNot Nothing AndAlso DataGridView2.Item(0, DataGridView2.CurrentRow.Index).Value = "Add" Then
             DebitGrd = False
             CreditGrd = True
             AddLess = "Credit"
-        ElseIf DataGridView2.Item(0, DataGridView2.CurrentRow.Index).Value = "Less" Then
+        ElseIf DataGridView2.CurrentRow IsNot Nothing AndAlso DataGridView2.Item(0, DataGridView2.CurrentRow.Index).Value = "Less" Then
             DebitGrd = True
             CreditGrd = False
             AddLess = "Debit"
