@@ -59,8 +59,8 @@ Partial Public Class SalesReturn
         If SalesPrintFormat = "Dos Print" Then
             GroupControl11.Visible = True
             ' VB does not fall through between cases, so 1 to 4 and 6 to 8 do nothing. Only 5 and
-            ' 9 add to PStr, and any other number, including 0, prints whatever PStr already
-            ' holds.
+            ' 9 add to PStr, and any other number, including 0, prints an empty PStr.
+            PStr = ""
             Select Case (GetDosPrintNumber())
                 Case 1
                 Case 2
@@ -96,6 +96,7 @@ Partial Public Class SalesReturn
                 myProcess.StartInfo.ErrorDialog = False
                 myProcess.StartInfo.WindowStyle = ProcessWindowStyle.Minimized
                 myProcess.Start()
+                myProcess.Dispose()
             End If
             ' Exit Sub here and in the Plain A4 or Report branch means those formats do nothing on
             ' this screen.
