@@ -93,7 +93,7 @@ Partial Public Class SalesReturn
                     ' Counts the three heading lines.
                     MyRow = MyRow + 3
                     Dim I As Integer
-                    Dim MyQtyTotal As Integer = 0
+                    Dim MyQtyTotal As Decimal = 0
                     Dim NoItems As Integer = 0
 
                     Dim cmdsub As New SqlCommand("SELECT SalesReturnDetail.vatper, SalesReturnDetail.itemname, SalesReturnDetail.qty, SalesReturnDetail.qtyunit, SalesReturnDetail.price, SalesReturnDetail.amount, itemmaster.manufacturer, itemmaster.localname, SalesReturndetail.itemcode, SalesReturndetail.description, SalesReturndetail.unittype, SalesReturndetail.decplace FROM SalesReturnDetail " & _
@@ -120,9 +120,8 @@ Partial Public Class SalesReturn
                                                                 FT(3, FormatNumber(drsub.Item("price"), 2, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault), 9) & _
                                                                 FT(3, FormatNumber(drsub.Item("amount"), 2, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault), 11) & vbCrLf
                                 End If
-                                ' MyQtyTotal is an Integer, so each sum is rounded back to a whole
-                                ' number with banker's rounding. Two quantities of 2.5 give 2,
-                                ' then 4, not 5.
+                                ' MyQtyTotal is a Decimal, so fractional quantities are kept in
+                                ' the running sum. Two quantities of 2.5 give 5.
                                 MyQtyTotal = MyQtyTotal + drsub.Item("qty")
                                 I = I + 1
                                 MyRow = MyRow + 1
@@ -187,7 +186,7 @@ Partial Public Class SalesReturn
     End Sub
 
     Private Sub SimpleButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton4.Click
-        Dim MyProcess As New System.Diagnostics.Process
+        Using MyProcess As New System.Diagnostics.Process
         With MyProcess
             .StartInfo.FileName = "cmd.exe"
             ' type copies the file byte for byte to the PRN device, so the escape codes reach the
@@ -200,6 +199,7 @@ Partial Public Class SalesReturn
             ' Start does not wait, so a missing file or a printer error is not reported back.
             .Start()
         End With
+        End Using
     End Sub
 
     Private Sub SimpleButton6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton6.Click
