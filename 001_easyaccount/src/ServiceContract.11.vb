@@ -57,9 +57,9 @@ Partial Public Class ServiceContract
                 j = 0
                 Do Until j > 1
                     If j = 0 Then
-                        att1 = CType(.Items.IndexOf(j), String).ToString
-                    ElseIf j = 1 Then
-                        att2 = CType(.Items.IndexOf(j), String).ToString
+                        att1 = CType(.Items(j), String).ToString
+                    ElseIf j = 1 AndAlso .Items.Count > 1 Then
+                        att2 = CType(.Items(j), String).ToString
                     End If
                     j += 1
                 Loop
@@ -137,6 +137,9 @@ Partial Public Class ServiceContract
             'save mode
             If GeneralSetting.HaveRight(Me.Name, "RSave") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.OkOnly + MsgBoxStyle.Information, "NO RIGHTS..!!")
+                tran.Rollback()
+                cn.Close()
+                cn.Dispose()
                 Exit Sub
             End If
 
@@ -303,6 +306,9 @@ Partial Public Class ServiceContract
             'modify mode
             If GeneralSetting.HaveRight(Me.Name, "RModify") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.OkOnly + MsgBoxStyle.Information, "NO RIGHTS..!!")
+                tran.Rollback()
+                cn.Close()
+                cn.Dispose()
                 Exit Sub
             End If
 
@@ -332,8 +338,9 @@ Partial Public Class ServiceContract
                 cmd.ExecuteNonQuery()
 
                 ' Only entries posted by this form for this bill are removed: not entered
-                ' directly, voucher type Service, the same ref number and the same voucher name.
-                cmd.CommandText = "DELETE from transdata WHERE entrydirectly='False' and entryrefno=" & TransRefNumber & " and vouchertype='Service' and vouchername=@vouchername and compid=" & GeneralSetting.MyCompanyID & " and year=@year"
+                ' directly, voucher type Service, the same ref number and either the current voucher
+                ' name or the one on the bill's earlier debit entry.
+                cmd.CommandText = "DELETE from transdata WHERE entrydirectly='False' and entryrefno=" & TransRefNumber & " and vouchertype='Service' and (vouchername=@vouchername or vouchername=(SELECT vouchername FROM transdata WHERE TransID=(SELECT transid FROM SerContractMain WHERE ServiceBillID=" & ServiceBillID & " and compid=" & GeneralSetting.MyCompanyID & "))) and compid=" & GeneralSetting.MyCompanyID & " and year=@year"
                 cmd.ExecuteNonQuery()
 
                 ' Edit mode posts under TransRefNumber instead of a new LoadSalesNo value, so the
@@ -506,6 +513,10 @@ L0:
         ' An error raised before BeginTransaction leaves tran as Nothing, so only the message is
         ' shown.
         If tran IsNot Nothing Then tran.Rollback()
+        If cn IsNot Nothing Then
+            cn.Close()
+            cn.Dispose()
+        End If
         MsgBox(Err.Number & " - " & Err.Description)
 
 
