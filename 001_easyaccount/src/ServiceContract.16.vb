@@ -4,7 +4,7 @@ Partial Public Class ServiceContract
 
     Private Sub ListBoxControl1_MouseHover(sender As Object, e As System.EventArgs) Handles ListBoxControl1.MouseHover
         With ListBoxControl1
-            .ToolTip = .Items.IndexOf(.SelectedIndex).ToString
+            .ToolTip = Convert.ToString(.SelectedItem)
         End With
     End Sub
 
