@@ -147,8 +147,9 @@ Partial Public Class ServiceContract
                 OpenFileDialog1.FileName = .Items (.SelectedIndex)
             End If
 
-            OpenFileDialog1.ShowDialog()
-            .Items.Add(OpenFileDialog1.FileName)
+            If OpenFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+                .Items.Add(OpenFileDialog1.FileName)
+            End If
 
         End With
     End Sub
@@ -169,7 +170,7 @@ Partial Public Class ServiceContract
         With DataGridView2
             ' The current row must not be the last one, otherwise there is nothing below it to
             ' swap with.
-            If .CurrentRow.Index >= 0 And .CurrentRow.Index < .RowCount - 1 And .RowCount > 1 Then
+            If .CurrentRow IsNot Nothing AndAlso .CurrentRow.Index >= 0 AndAlso .CurrentRow.Index < .RowCount - 1 AndAlso .RowCount > 1 Then
                 Dim tndex As Integer = DataGridView2.CurrentCell.RowIndex
                 Dim tRow As DataGridViewRow = DataGridView2.CurrentRow
                 DataGridView2.Rows.Remove(tRow)
@@ -203,7 +204,7 @@ Partial Public Class ServiceContract
     Private Sub SimpleButton9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton9.Click
         With DataGridView2
             ' Row 0 is already at the top, so only rows from index 1 onward can move up.
-            If .CurrentRow.Index >= 1 And .RowCount > 1 Then
+            If .CurrentRow IsNot Nothing AndAlso .CurrentRow.Index >= 1 AndAlso .RowCount > 1 Then
                 Dim tndex As Integer = DataGridView2.CurrentCell.RowIndex
                 Dim tRow As DataGridViewRow = DataGridView2.CurrentRow
                 DataGridView2.Rows.Remove(tRow)
