@@ -53,9 +53,12 @@ Partial Public Class ServiceContract
                     ' Assigning the text raises TextEdit19_TextChanged, which refills the lookup
                     ' and makes DGVItemMaster visible again. That is why the grid is hidden again
                     ' further down.
-                    TextEdit19.Text = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
-                    DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster.Item("ItemCodeCol1", DGVItemMaster.CurrentRow.Index).Value
-                    DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
+                    Dim selName As Object = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
+                    Dim selCode As Object = DGVItemMaster.Item("ItemCodeCol1", DGVItemMaster.CurrentRow.Index).Value
+                    Dim selId As Object = DGVItemMaster.Item("itemidcol1", DGVItemMaster.CurrentRow.Index).Value
+                    TextEdit19.Text = selName
+                    DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = selCode
+                    DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = selName
                     Dim j As Integer
                     ' The duplicate check runs for every current row, the first included:
                     ' every other row is compared on columns 1 and 2 by position. The code and
@@ -84,7 +87,7 @@ Partial Public Class ServiceContract
                             End If
                         Next
                     End If
-                    DataGridView1.Item("itemidcol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster.Item("itemidcol1", DGVItemMaster.CurrentRow.Index).Value
+                    DataGridView1.Item("itemidcol", DataGridView1.CurrentRow.Index).Value = selId
                     ' Each new pick starts with no sales order link and a zero purchase price.
                     DataGridView1.Item("salesordidcol", DataGridView1.CurrentRow.Index).Value = 0
                     DataGridView1.Item("purpricecol", DataGridView1.CurrentRow.Index).Value = 0
