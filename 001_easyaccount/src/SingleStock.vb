@@ -79,7 +79,7 @@ Module SingleStock
                                 If RdItem("unittype") = "Multiple" Then
                                     ' Outward movements are taken away using the same main.inner
                                     ' borrowing rules.
-                                    Output = SingleItemLess(RdOut("qty") + RdOut("free"), RdOut("qtyunit"), Output, RdOut("mainunit"), ItName, ItCode)
+                                    Output = SingleItemLess(Output, RdOut("mainunit"), RdOut("qty") + RdOut("free"), RdOut("qtyunit"), ItName, ItCode)
                                 Else
                                     Output -= RdOut("qty") + RdOut("free")
                                 End If
@@ -94,9 +94,9 @@ Module SingleStock
                     End If
                 Else
                     If ShowQtyOnly = True Then
-                        StockStr = " " & ItName & " : 0"
-                    Else
                         StockStr = CStr(0)
+                    Else
+                        StockStr = " " & ItName & " : 0"
                     End If
                 End If
             End With
@@ -262,22 +262,12 @@ Module SingleStock
                                     Exit For
                                 End If
                             Next
-                            ' The cases below depend on whether any whole main units exist and how
-                            ' the two inner counts compare. Each one gives its own result.
+                            ' The cases below depend on whether any whole main units exist.
                             If qty > 0 Then
-                                If dec > innerQty Then
-                                    If qty > 1 Then
-                                        Output = dec - (innerQty + (qty * Rd("unitnos")))
-                                        Output = Output / Rd("unitnos")
-                                    Else
-                                        Output = dec - ((innerQty + Rd("unitnos")) / Rd("unitnos"))
-                                    End If
-                                ElseIf dec < innerQty Then
-                                    Output = (dec - innerQty) - (qty * Rd("unitnos"))
-                                    Output = Output / Rd("unitnos")
-                                Else
-                                    Output = Int(qty) & "." & Int(dec - innerQty)
-                                End If
+                                ' Both amounts are counted in inner units, and the difference is
+                                ' written back as main.inner, with a leading minus when negative.
+                                Dim total As Decimal = dec - (innerQty + (qty * Rd("unitnos")))
+                                Output = IIf(total < 0, "-", "") & Int(Math.Abs(total) / Rd("unitnos")) & "." & Int(Math.Abs(total) Mod Rd("unitnos"))
                             Else
                                 Output = "0." & Int(dec - innerQty)
                             End If
