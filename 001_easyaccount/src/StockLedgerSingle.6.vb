@@ -557,7 +557,7 @@ Partial Public Class StockLedgerSingle
                   & " SubInDCMain.DCRefDate, SubInDCMain.ContractorName, SubInDCSub.Qty, SubInDCSub.QtyUnit," _
                   & " SubInDCSub.MainUnit, SubInDCSub.InnerUnit, SubInDCSub.UnitType, SubInDCSub.UnitNos, SubInDCSub.Decimal FROM SubInDCMain INNER JOIN SubInDCSub ON " _
                   & "SubInDCMain.SubDCID = SubInDCSub.SubDCID WHERE (SubInDCMain.CompID =@compid" _
-                  & ") AND (SubInDCSub.ItemID =@itemid) AND (SubInDCMain.DCDate =" _
+                  & ") AND (SubInDCSub.ItemID =@itemid) AND (SubInDCMain.DCRefDate =" _
                   & "@date) AND (SubInDCMain.Year =@year" _
                   & ")"
                         Dim readerCommand8a As SqlCommand = New SqlCommand(readerCommand9, readerConnection)
@@ -799,7 +799,7 @@ Partial Public Class StockLedgerSingle
       & " JobInDCMain.DCRefDate, JobInDCMain.CustomerName, JobInDCSub.Qty, JobInDCSub.QtyUnit," _
       & " JobInDCSub.MainUnit, JobInDCSub.InnerUnit, JobInDCSub.UnitType, JobInDCSub.UnitNos, JobInDCSub.Decimal FROM JobInDCMain INNER JOIN JobInDCSub ON " _
       & "JobInDCMain.JobInDCID = JobInDCSub.JobInDCID WHERE (JobInDCMain.CompID =@compid" _
-      & ") AND (JobInDCSub.ItemID =@itemid) AND (JobInDCMain.DCDate =" _
+      & ") AND (JobInDCSub.ItemID =@itemid) AND (JobInDCMain.DCRefDate =" _
       & "@date) AND (JobInDCMain.Year =@year" _
       & ")"
                         Dim readerCommand13a As SqlCommand = New SqlCommand(readerCommand17, readerConnection)
@@ -975,15 +975,15 @@ Partial Public Class StockLedgerSingle
                                 .Item("partynamecol", i).Value = readerConnection16("CustomerName")
                                 If readerConnection16("unittype") = "Multiple" Then
                                     If readerConnection16("qtyunit") = readerConnection16("mainunit") Then
-                                        .Item("inqtycol", i).Value = FormatNumber(readerConnection16("qty"), readerConnection16("DecPlace"))
+                                        .Item("outqtycol", i).Value = FormatNumber(readerConnection16("qty"), readerConnection16("DecPlace"))
                                     Else
-                                        .Item("inqtycol", i).Value = FormatNumber(readerConnection16("qty"), 0)
+                                        .Item("outqtycol", i).Value = FormatNumber(readerConnection16("qty"), 0)
                                     End If
                                 Else
-                                    .Item("inqtycol", i).Value = FormatNumber(readerConnection16("qty"), 0)
+                                    .Item("outqtycol", i).Value = FormatNumber(readerConnection16("qty"), 0)
                                 End If
-                                .Item("inunitcol", i).Value = readerConnection16("qtyunit")
-                                .Item("balqtycol", i).Value = FormatNumber(ItemLess(.Item("balqtycol", i - 1).Value, .Item("balunitcol", i - 1).Value, .Item("inqtycol", i).Value, readerConnection16("QtyUnit"), ItemID), readerConnection16("DecPlace"))
+                                .Item("outunitcol", i).Value = readerConnection16("qtyunit")
+                                .Item("balqtycol", i).Value = FormatNumber(ItemLess(.Item("balqtycol", i - 1).Value, .Item("balunitcol", i - 1).Value, .Item("outqtycol", i).Value, readerConnection16("QtyUnit"), ItemID), readerConnection16("DecPlace"))
                                 If readerConnection16("unittype") = "Multiple" Then
                                     .Item("balunitcol", i).Value = readerConnection16("mainunit")
                                 Else
@@ -999,7 +999,7 @@ Partial Public Class StockLedgerSingle
                             Loop
 
                         End If
-                        Dim readerCommand21 As String = "SELECT OrderDate, Qty, QtyUnit, MainUnit, InnerUnit, UnitNos, UnitType, Decimal" _
+                        Dim readerCommand21 As String = "SELECT OrderDate, JobCardNo, CustomerName, Qty, QtyUnit, MainUnit, InnerUnit, UnitNos, UnitType, Decimal" _
                         & " FROM JobCardMain" _
                         & " WHERE (OrderDate =@date" _
                         & ") AND (CompID =@compid) AND (ItemID =@itemid" _
@@ -1032,7 +1032,7 @@ Partial Public Class StockLedgerSingle
                                 If readerConnection17("unittype") = "Multiple" Then
                                     .Item("balunitcol", i).Value = readerConnection17("mainunit")
                                 Else
-                                    .Item("balunitcol", i).Value = readerConnection17("prounit")
+                                    .Item("balunitcol", i).Value = readerConnection17("Qtyunit")
                                 End If
                                 .Item("billtypecol", i).Value = "JobCard Inward"
                                 .Item("compidcol", i).Value = MyCompanyID
