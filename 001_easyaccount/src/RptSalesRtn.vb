@@ -231,7 +231,12 @@ Public Class RptSalesRtn
             Dim Title As String = ""
             With RptForm
                 .Text = "SALES RETURN REPORT BILLWISE..."
+                Dim oldRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(.CrystalReportViewer1.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
                 .CrystalReportViewer1.ReportSource = oRpt
+                If oldRpt IsNot Nothing AndAlso oldRpt IsNot oRpt Then
+                    oldRpt.Close()
+                    oldRpt.Dispose()
+                End If
                 ' RadioGroup2 index 0 means all customers and index 1 means one customer. Inside
                 ' each, RadioGroup1 chooses between all items (0), item by name (1) and item by
                 ' code (2).
@@ -296,7 +301,12 @@ Public Class RptSalesRtn
             Dim Title As String = ""
             With RptForm
                 .Text = "SALES RETURN REPORT ITEMWISE..."
+                Dim oldRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(.CrystalReportViewer1.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
                 .CrystalReportViewer1.ReportSource = oRpt
+                If oldRpt IsNot Nothing AndAlso oldRpt IsNot oRpt Then
+                    oldRpt.Close()
+                    oldRpt.Dispose()
+                End If
                 If RadioGroup2.SelectedIndex = 0 Then
                     If RadioGroup1.SelectedIndex = 0 Then
                         Title = "From " + Format(DateEdit1.DateTime, CSDateFormat) + " To " + Format(DateEdit2.DateTime, CSDateFormat) + " Sales Return Details..."
