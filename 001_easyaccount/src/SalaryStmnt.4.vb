@@ -286,9 +286,9 @@ Partial Public Class SalaryStmnt
         Dim WorkedDaysBefore As Byte = 0
         Dim OffDays As Byte = 1
 
-        ' Dates are built as day/month/year strings, so CDate reads them as intended only under a
-        ' day-first culture.
-        StartDate = CDate(CStr(1) & "/" & CStr(Month(DateEdit1.DateTime)) & "/" & CStr(Year(DateEdit1.DateTime)))
+        ' Dates are built from the year, month and day numbers, so they do not depend on the
+        ' culture.
+        StartDate = DateSerial(Year(DateEdit1.DateTime), Month(DateEdit1.DateTime), 1)
         Dim MyConnectionString As String = ConfigurationManager.AppSettings("MyConnectionString")
         Using Conn As New SqlClient.SqlConnection(MyConnectionString)
 
@@ -302,21 +302,24 @@ Partial Public Class SalaryStmnt
                 ' Only the day equal to StartDate is checked. After a week-off, StartDate jumps to
                 ' NextAttendDate, so the days in between are skipped. After a day with attendance,
                 ' StartDate moves on by one day.
-                If CheckDate = CDate(CStr(I) & "/" & CStr(Month(DateEdit1.DateTime)) & "/" & CStr(Year(DateEdit1.DateTime))) Then
+                If CheckDate = DateSerial(Year(DateEdit1.DateTime), Month(DateEdit1.DateTime), I) Then
                     ' This looks for attendance by any employee on the date. A date with no rows
                     ' at all is treated as a week-off.
                     Dim strSQL As String = "SELECT date FROM attendance WHERE date=@Date"
                     cmd = New SqlClient.SqlCommand(strSQL, Conn)
-                    cmd.Parameters.AddWithValue("@Date", CDate(CStr(I) & "/" & CStr(Month(DateEdit1.DateTime)) & "/" & CStr(Year(DateEdit1.DateTime))).Date)
+                    cmd.Parameters.AddWithValue("@Date", DateSerial(Year(DateEdit1.DateTime), Month(DateEdit1.DateTime), I).Date)
                     rdr = cmd.ExecuteReader(CommandBehavior.CloseConnection)
                     If Not rdr.HasRows Then
 
                         'Find Week Off Date
-                        WeekOffDate = CDate(CStr(I) & "/" & CStr(Month(DateEdit1.DateTime)) & "/" & CStr(Year(DateEdit1.DateTime)))
+                        WeekOffDate = DateSerial(Year(DateEdit1.DateTime), Month(DateEdit1.DateTime), I)
                         ' For the 1st of the month this is the last day of the previous month.
                         EndDate = DateAdd(DateInterval.Day, -1, WeekOffDate)
 
                         StartDate = NextAttendDate(WeekOffDate)
+                        ' With no later attendance date the run has no next day to check, so it is
+                        ' not paid, and no later day of the month is checked.
+                        If StartDate = Nothing Then Exit For
 
                         'Find the WeekOff Days
                         OffDays = DateDiff(DateInterval.Day, WeekOffDate, StartDate, Microsoft.VisualBasic.FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
@@ -370,7 +373,7 @@ Partial Public Class SalaryStmnt
                         ' neighbouring days.
                         WorkedDaysBefore = 0
                     Else
-                        StartDate = DateAdd(DateInterval.Day, 1, CDate(CStr(I) & "/" & CStr(Month(DateEdit1.DateTime)) & "/" & CStr(Year(DateEdit1.DateTime))))
+                        StartDate = DateAdd(DateInterval.Day, 1, DateSerial(Year(DateEdit1.DateTime), Month(DateEdit1.DateTime), I))
                     End If
                 End If
             Next
