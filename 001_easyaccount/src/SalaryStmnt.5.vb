@@ -11,14 +11,13 @@ Partial Public Class SalaryStmnt
     ''' on the day before the run or on the next attended day.
     ''' </summary>
     Private Function GetWeekOffDaysFlex(ByVal EmpID As Integer) As Decimal
-        On Error Resume Next
         Dim ConnStr As String, WeekOffDays As Decimal, DayShift As Byte, blnShift As Boolean = False
         Dim AttendDate, WorkDate, PrevDate As Date
         Dim HalfDay As Byte = 0
         DayShift = 1
-        ' The string is day/month/year, so CDate yields the first of the month only under a
-        ' day-first date culture. The same holds for every date built from i below.
-        AttendDate = CDate(1 & "/" & Month(DateEdit1.DateTime) & "/" & Year(DateEdit1.DateTime))
+        ' The date is built from its parts, so it is the first of the month under any date
+        ' culture. The same holds for every date built from i below.
+        AttendDate = New Date(Year(DateEdit1.DateTime), Month(DateEdit1.DateTime), 1)
         ConnStr = System.Configuration.ConfigurationManager.AppSettings("MyConnectionString")
         Using ConnPurBak As New SqlConnection(ConnStr)
             ConnPurBak.Open()
@@ -28,41 +27,47 @@ Partial Public Class SalaryStmnt
             ' DayShift. Example: days 7 and 8 have no rows and day 9 has. At day 7, AttendDate
             ' becomes the 9th and DayShift is 2, so day 8 is skipped.
             For i = 1 To Date.DaysInMonth(Year(DateEdit1.DateTime), Month(DateEdit1.DateTime))
-                If AttendDate = CDate(i & "/" & Month(DateEdit1.DateTime) & "/" & Year(DateEdit1.DateTime)) Then
-                    Dim SQLStr = "SELECT date FROM attendance WHERE date='" & Format(CDate(i & "/" & Month(DateEdit1.DateTime) & "/" & Year(DateEdit1.DateTime)), "MM/dd/yyyy") & "'"
+                If AttendDate = New Date(Year(DateEdit1.DateTime), Month(DateEdit1.DateTime), i) Then
+                    Dim SQLStr = "SELECT date FROM attendance WHERE date='" & Format(New Date(Year(DateEdit1.DateTime), Month(DateEdit1.DateTime), i), "MM/dd/yyyy") & "'"
                     Dim SQLCmd As New SqlCommand(SQLStr, ConnPurBak)
-                    Dim SQLdr As SqlDataReader = SQLCmd.ExecuteReader(CommandBehavior.CloseConnection)
-                    If Not SQLdr.HasRows Then
-                        WorkDate = CDate(i & "/" & Month(DateEdit1.DateTime) & "/" & Year(DateEdit1.DateTime))
+                    Dim SQLdr As SqlDataReader = SQLCmd.ExecuteReader()
+                    Dim DayAttended As Boolean = SQLdr.HasRows
+                    SQLdr.Close()
+                    If Not DayAttended Then
+                        WorkDate = New Date(Year(DateEdit1.DateTime), Month(DateEdit1.DateTime), i)
                         PrevDate = DateAdd(DateInterval.Day, -1, WorkDate)
                         ' When no later attendance date exists, NextAttendDate returns the default
                         ' Date, so no later day of this loop matches AttendDate again.
                         AttendDate = NextAttendDate(WorkDate)
-                        DayShift = CByte(DateDiff(DateInterval.Day, WorkDate, AttendDate))
+                        If AttendDate = Nothing Then DayShift = CByte(Date.DaysInMonth(Year(DateEdit1.DateTime), Month(DateEdit1.DateTime)) - i + 1) Else DayShift = CByte(DateDiff(DateInterval.Day, WorkDate, AttendDate))
                         Dim sqlstring As String
                         ' GROUP BY date makes this query return no row when nothing matches, so
                         ' HasRows is false for an employee with no partial-day entry on that date.
                         sqlstring = "SELECT SUM(days) as RecNo FROM Attendance WHERE Date ='" & Format(PrevDate, "MM/dd/yyyy") & "' AND (Present = 'First Half' OR Present = 'Second Half' OR  Present = 'Tour') AND EmpID = " & EmpID & " GROUP BY date"
                         Dim sqlCommand As New SqlCommand(sqlstring, ConnPurBak)
-                        Dim sqlDatareader As SqlDataReader = sqlCommand.ExecuteReader(CommandBehavior.CloseConnection)
+                        Dim sqlDatareader As SqlDataReader = sqlCommand.ExecuteReader()
                         If sqlDatareader.HasRows Then
                             sqlDatareader.Read()
                             ' SUM is NULL when every matching days value is NULL, so the DBNull
                             ' check must come before the comparison.
                             If Not IsDBNull(sqlDatareader("RecNo")) Then If sqlDatareader("RecNo") > 0 Then HalfDay = HalfDay + 1
                         End If
-                        sqlstring = "SELECT SUM(days) as RecNo FROM Attendance WHERE Date ='" & Format(AttendDate, "MM/dd/yyyy") & "' AND (Present = 'First Half' OR Present = 'Second Half' OR  Present = 'Tour') AND EmpID = " & EmpID & " GROUP BY date"
-                        sqlCommand = New SqlCommand(sqlstring, ConnPurBak)
-                        sqlDatareader = sqlCommand.ExecuteReader(CommandBehavior.CloseConnection)
-                        If sqlDatareader.HasRows Then
-                            sqlDatareader.Read()
-                            If Not IsDBNull(sqlDatareader("RecNo")) Then If sqlDatareader("RecNo") > 0 Then HalfDay = HalfDay + 1
+                        sqlDatareader.Close()
+                        If AttendDate <> Nothing Then
+                            sqlstring = "SELECT SUM(days) as RecNo FROM Attendance WHERE Date ='" & Format(AttendDate, "MM/dd/yyyy") & "' AND (Present = 'First Half' OR Present = 'Second Half' OR  Present = 'Tour') AND EmpID = " & EmpID & " GROUP BY date"
+                            sqlCommand = New SqlCommand(sqlstring, ConnPurBak)
+                            sqlDatareader = sqlCommand.ExecuteReader()
+                            If sqlDatareader.HasRows Then
+                                sqlDatareader.Read()
+                                If Not IsDBNull(sqlDatareader("RecNo")) Then If sqlDatareader("RecNo") > 0 Then HalfDay = HalfDay + 1
+                            End If
+                            sqlDatareader.Close()
                         End If
                         If HalfDay > 0 Then WeekOffDays = WeekOffDays + DayShift
                         ' Reset so the next run starts with no checks counted.
                         HalfDay = 0
                     Else
-                        AttendDate = DateAdd(DateInterval.Day, 1, CDate(i & "/" & Month(DateEdit1.DateTime) & "/" & Year(DateEdit1.DateTime)))
+                        AttendDate = DateAdd(DateInterval.Day, 1, New Date(Year(DateEdit1.DateTime), Month(DateEdit1.DateTime), i))
                     End If
                 End If
             Next
@@ -87,27 +92,33 @@ Partial Public Class SalaryStmnt
                 If AttendDate = CDate(i & "/" & Month(DateEdit1.DateTime) & "/" & Year(DateEdit1.DateTime)) Then
                     Dim SQLStr = "SELECT date FROM attendance WHERE date='" & Format(CDate(i & "/" & Month(DateEdit1.DateTime) & "/" & Year(DateEdit1.DateTime)), "MM/dd/yyyy") & "'"
                     Dim SQLCmd As New SqlCommand(SQLStr, ConnPurBak)
-                    Dim SQLdr As SqlDataReader = SQLCmd.ExecuteReader(CommandBehavior.CloseConnection)
-                    If Not SQLdr.HasRows Then
+                    Dim SQLdr As SqlDataReader = SQLCmd.ExecuteReader()
+                    Dim DayAttended As Boolean = SQLdr.HasRows
+                    SQLdr.Close()
+                    If Not DayAttended Then
                         WorkDate = CDate(i & "/" & Month(DateEdit1.DateTime) & "/" & Year(DateEdit1.DateTime))
                         PrevDate = DateAdd(DateInterval.Day, -1, WorkDate)
                         AttendDate = NextAttendDate(WorkDate)
-                        DayShift = CByte(DateDiff(DateInterval.Day, WorkDate, AttendDate))
+                        If AttendDate = Nothing Then DayShift = CByte(Date.DaysInMonth(Year(DateEdit1.DateTime), Month(DateEdit1.DateTime)) - i + 1) Else DayShift = CByte(DateDiff(DateInterval.Day, WorkDate, AttendDate))
 
                         ' COUNT(*) without GROUP BY always returns one row, even with no match, so
                         ' HasRows is true whenever the query executes.
                         Dim sqlCommand As New SqlCommand("SELECT COUNT(*) / 2 as ReCo FROM Attendance WHERE Date ='" & Format(PrevDate, "MM/dd/yyyy") & "' AND (Present = 'First Half' OR Present = 'Second Half' OR  Present = 'Tour') AND EmpID = " & EmpID, ConnPurBak)
-                        Dim sqlDataReader As SqlDataReader = sqlCommand.ExecuteReader(CommandBehavior.CloseConnection)
+                        Dim sqlDataReader As SqlDataReader = sqlCommand.ExecuteReader()
                         If sqlDataReader.HasRows Then
                             sqlDataReader.Read()
-                            HalfDay = HalfDay + 1
+                            If CInt(sqlDataReader("ReCo")) > 0 Then HalfDay = HalfDay + 1
                         End If
+                        sqlDataReader.Close()
 
-                        Dim sqlCommand1 As New SqlCommand("SELECT COUNT(*) / 2 as ReCo FROM Attendance WHERE Date ='" & Format(PrevDate, "MM/dd/yyyy") & "' AND (Present = 'First Half' OR Present = 'Second Half' OR  Present = 'Tour') AND EmpID = " & EmpID, ConnPurBak)
-                        Dim sqlDataReader1 As SqlDataReader = sqlCommand1.ExecuteReader(CommandBehavior.CloseConnection)
-                        If sqlDataReader1.HasRows Then
-                            sqlDataReader1.Read()
-                            HalfDay = HalfDay + 1
+                        If AttendDate <> Nothing Then
+                            Dim sqlCommand1 As New SqlCommand("SELECT COUNT(*) / 2 as ReCo FROM Attendance WHERE Date ='" & Format(AttendDate, "MM/dd/yyyy") & "' AND (Present = 'First Half' OR Present = 'Second Half' OR  Present = 'Tour') AND EmpID = " & EmpID, ConnPurBak)
+                            Dim sqlDataReader1 As SqlDataReader = sqlCommand1.ExecuteReader()
+                            If sqlDataReader1.HasRows Then
+                                sqlDataReader1.Read()
+                                If CInt(sqlDataReader1("ReCo")) > 0 Then HalfDay = HalfDay + 1
+                            End If
+                            sqlDataReader1.Close()
                         End If
 
                         If HalfDay <> 2 Then WeekOffDays = WeekOffDays + DayShift
