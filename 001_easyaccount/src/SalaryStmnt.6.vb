@@ -162,6 +162,7 @@ Partial Public Class SalaryStmnt
         End If
         dbTrans.Commit()
         dbTrans.Dispose()
+        dbTrans = Nothing
         Cmd.Dispose()
         Con.Close()
         Con.Dispose()
@@ -172,6 +173,7 @@ Partial Public Class SalaryStmnt
         Exit Sub
 L0:
         If dbTrans IsNot Nothing Then dbTrans.Rollback()
+        Con.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -254,6 +256,7 @@ L0:
         Exit Sub
 L0:
         If dbTrans IsNot Nothing Then dbTrans.Rollback()
+        Con.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
