@@ -33,13 +33,13 @@ Partial Public Class SalaryStmnt
                         .Item("designcol", Count).Value = my_reader.Item("designation")
                         ' Day columns with a value of zero or less stay blank. Leave reserve and
                         ' leave days use <> 0 instead, so their negative values are still shown.
-                        If my_reader.Item("presentdays") > 0 Then .Item("presentdayscol", Count).Value = Format(my_reader.Item("presentdays"), 1)
+                        If my_reader.Item("presentdays") > 0 Then .Item("presentdayscol", Count).Value = FormatNumber(my_reader.Item("presentdays"), 1)
 
-                        If my_reader.Item("weekoffs") > 0 Then .Item("weekoffcol", Count).Value = Format(my_reader.Item("weekoffs"), 1)
-                        If my_reader.Item("lvereserve") <> 0 Then .Item("lverescol", Count).Value = Format(my_reader.Item("lvereserve"), 1)
-                        If my_reader.Item("lvedays") <> 0 Then .Item("lvedayscol", Count).Value = Format(my_reader.Item("lvedays"), 1)
-                        If my_reader.Item("lop") > 0 Then .Item("lopcol", Count).Value = Format(my_reader.Item("lop"), 1)
-                        If my_reader.Item("salarydays") > 0 Then .Item("salarydayscol", Count).Value = Format(my_reader.Item("salarydays"), 1)
+                        If my_reader.Item("weekoffs") > 0 Then .Item("weekoffcol", Count).Value = FormatNumber(my_reader.Item("weekoffs"), 1)
+                        If my_reader.Item("lvereserve") <> 0 Then .Item("lverescol", Count).Value = FormatNumber(my_reader.Item("lvereserve"), 1)
+                        If my_reader.Item("lvedays") <> 0 Then .Item("lvedayscol", Count).Value = FormatNumber(my_reader.Item("lvedays"), 1)
+                        If my_reader.Item("lop") > 0 Then .Item("lopcol", Count).Value = FormatNumber(my_reader.Item("lop"), 1)
+                        If my_reader.Item("salarydays") > 0 Then .Item("salarydayscol", Count).Value = FormatNumber(my_reader.Item("salarydays"), 1)
 
                         ' The "0" format rounds money to whole units, so 1234.6 shows as "1235". A
                         ' zero amount leaves the cell blank.
@@ -119,6 +119,7 @@ Partial Public Class SalaryStmnt
 
         SQLT.Commit()
         SQLT.Dispose()
+        SQLT = Nothing
         commd.Dispose()
         my_connection.Close()
         my_connection.Dispose()
@@ -128,6 +129,8 @@ Err:
         ' This undoes every statement of this transaction that ran before the error.
         If SQLT IsNot Nothing Then SQLT.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
+        If commd IsNot Nothing Then commd.Dispose()
+        If my_connection IsNot Nothing Then my_connection.Dispose()
     End Sub
 
     ''' <summary>
