@@ -46,13 +46,14 @@ Partial Public Class SalaryStmnt
                 ' The date is built as day/month/year text, so CDate needs a day-first current
                 ' culture. It is then passed to SQL Server as MM/dd/yyyy text, not as a Date.
                 Cmd.Parameters.AddWithValue("@date", Format(CDate(H & "/" & Month(DateEdit1.DateTime) & "/" & Year(DateEdit1.DateTime)), "MM/dd/yyyy"))
-                R = Cmd.ExecuteReader(CommandBehavior.CloseConnection)
+                R = Cmd.ExecuteReader()
                 If R.HasRows Then
                     Do While R.Read
                         ' Each distinct SlNo row counts as half a day, so one row is a half day
                         ' and two rows are a full day.
                         DayType = DayType + 0.5
                     Loop
+                    R.Close()
                     With DGVWorkDays
                         .Rows.Add()
                         .Item("datecol1", x).Value = Format(CDate(H & "/" & Month(DateEdit1.DateTime) & "/" & Year(DateEdit1.DateTime)), CSDateFormat)
@@ -71,10 +72,11 @@ Partial Public Class SalaryStmnt
                         x = x + 1
                     End With
                 Else
+                    R.Close()
                     Sql1 = "SELECT * FROM holimaster WHERE date=@date"
                     Cmd1 = New SqlCommand(Sql1, conn)
                     Cmd1.Parameters.AddWithValue("@date", Format(CDate(H & "/" & Month(DateEdit1.DateTime) & "/" & Year(DateEdit1.DateTime)), "MM/dd/yyyy"))
-                    R1 = Cmd1.ExecuteReader(CommandBehavior.CloseConnection)
+                    R1 = Cmd1.ExecuteReader()
                     If R1.HasRows Then
                         ' Only the first holimaster row for the date is used.
                         R1.Read()
@@ -120,6 +122,7 @@ Partial Public Class SalaryStmnt
                             End With
                         End If
                     End If
+                    R1.Close()
                 End If
             Next
             DataLoad = False
