@@ -872,10 +872,10 @@ Partial Public Class SaleBill
 
         ' The accounts transaction commits first, then the stock transaction.
         tran.Commit()
+        tran = Nothing
         trans.Commit()
         ' Clearing the references after the commits means ErrVen skips any transaction set to
         ' Nothing.
-        tran = Nothing
         cmdtemp = Nothing
         conn.Close()
         conn.Dispose()
@@ -906,6 +906,8 @@ ErrVen:
         ' Only transactions that are still set are rolled back.
         If tran IsNot Nothing Then tran.Rollback()
         If trans IsNot Nothing Then trans.Rollback()
+        If conn IsNot Nothing Then conn.Dispose()
+        If msconn IsNot Nothing Then msconn.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
