@@ -123,6 +123,7 @@ Public Class SaleBillTests
                    Assert.Contains("Deleted Successfully..!!", Ui.Shown)
                    Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM salesbillmain WHERE salesbillid=@p0", Bill)))
                    Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM transdata WHERE vouchertype='Sales' and entryrefno=@p0", Voucher)))
+                   Assert.Equal(0D, CDec(Session.Scalar("SELECT curbalance FROM ledgermastyear y JOIN ledgermast l ON l.ledgerid=y.ledgerid WHERE l.ledgername=@p0", "Mani Stores")))
                End Sub)
     End Sub
 

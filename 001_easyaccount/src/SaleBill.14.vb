@@ -54,6 +54,8 @@ Partial Public Class SaleBill
         stkconn.BeginTransaction
         stkcmd.Transaction = stkTrans
 
+        Dim billDeleted As Boolean = False
+
 
         If SalesBillID > 0 Then
             If IsPaid = False Then
@@ -118,13 +120,13 @@ Partial Public Class SaleBill
                 transcmd.CommandText = "Update SalesDCMain SET IsDCUsed = 'False', SalesBillID='0' WHERE isdcused='True' and compid=" & MyCompanyID & " and salesbillid=" & SalesBillID
                 transcmd.ExecuteNonQuery()
 
+                transcmd.CommandText = "Update LedgerMastYear SET IsModified = 'True' FROM LedgerMastYear INNER JOIN TransData ON LedgerMastYear.LedgerID = TransData.LedgerID WHERE transdata.ledgerid=ledgermastyear.ledgerid and (TransData.VoucherType = 'Sales') AND (TransData.EntryRefno = " & ExTransRefNumber & ") AND (TransData.EntryDirectly = 'False') and TransData.CompID =" & MyCompanyID & " AND (TransData.Year =@Year)"
+                transcmd.ExecuteNonQuery()
                 transcmd.CommandText = "DELETE from transdata WHERE entrydirectly='False' and refno=@RefNo and entryrefno=" & ExTransRefNumber & " and vouchertype='Sales' and compid=" & MyCompanyID & " and year=@Year"
                 transcmd.ExecuteNonQuery()
                 ' The main row is removed only when isotherbill is False. Otherwise it stays, but
                 ' its detail, sub and extra rows are already gone.
                 transcmd.CommandText = "DELETE from Salesbillmain WHERE isotherbill='False' and Salesbillid=" & SalesBillID & " and compid=" & MyCompanyID & " and year=@Year"
-                transcmd.ExecuteNonQuery()
-                transcmd.CommandText = "Update LedgerMastYear SET IsModified = 'True' FROM LedgerMastYear INNER JOIN TransData ON LedgerMastYear.LedgerID = TransData.LedgerID WHERE transdata.ledgerid=ledgermastyear.ledgerid and (TransData.VoucherType = 'Sales') AND (TransData.EntryRefno = " & ExTransRefNumber & ") AND (TransData.EntryDirectly = 'False') and TransData.CompID =" & MyCompanyID & " AND (TransData.Year =@Year)"
                 transcmd.ExecuteNonQuery()
 
                 ' A journal posting exists only when ExJournalNumber is above 0, so zero skips
@@ -144,30 +146,34 @@ Partial Public Class SaleBill
                     stkcmd.ExecuteNonQuery()
                 End If
 
-                MsgBox("Deleted Successfully..!!")
+                billDeleted = True
 
             End If
         End If
 
         transTrans.Commit()
-        stkTrans.Commit()
-
         transTrans = Nothing
+        stkTrans.Commit()
+        stkTrans = Nothing
+
         transcmd = Nothing
         transConn.Close()
         transConn.Dispose()
 
-        stkTrans = Nothing
         stkcmd = Nothing
         stkconn.Close()
         stkconn.Dispose()
 
+        If billDeleted Then MsgBox("Deleted Successfully..!!")
+
         ToolStripButton1.PerformClick()
         Exit Sub
-' Both transactions are rolled back together, so neither database keeps part of the delete.
+' Any transaction not yet committed is rolled back, and both connections are closed.
 L0:
         If transTrans IsNot Nothing Then transTrans.Rollback()
         If stkTrans IsNot Nothing Then stkTrans.Rollback()
+        If transConn IsNot Nothing Then transConn.Dispose()
+        If stkconn IsNot Nothing Then stkconn.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
