@@ -163,6 +163,7 @@ Partial Public Class SaleBill
             Dim Myconnection As SqlConnection
             myConnectionString = System.Configuration.ConfigurationManager.AppSettings("MyConnectionString")
             Myconnection = New SqlConnection(myConnectionString)
+            Using Myconnection
             Myconnection.Open()
 
             Dim MyReader As SqlDataReader
@@ -181,6 +182,7 @@ Partial Public Class SaleBill
                     ComboBoxEdit2.Properties.Items.Add(MyReader.Item("customername"))
                 Loop
             End If
+            End Using
 
         Catch myerror As Exception
             MsgBox(Err.Description & " - " & Err.Number)
@@ -203,6 +205,7 @@ Partial Public Class SaleBill
             Dim Myconnection As SqlConnection
             myConnectionString = System.Configuration.ConfigurationManager.AppSettings("MyConnectionString")
             Myconnection = New SqlConnection(myConnectionString)
+            Using Myconnection
             Myconnection.Open()
 
             Dim MyReader As SqlDataReader
@@ -221,6 +224,7 @@ Partial Public Class SaleBill
                     ComboBoxEdit3.Properties.Items.Add(MyReader.Item("Salesbillrefno"))
                 Loop
             End If
+            End Using
 
         Catch myerror As Exception
             MsgBox(Err.Description & " - " & Err.Number)
