@@ -137,12 +137,12 @@ Partial Public Class SaleBill
             sCrryFrwd = "Carried down..."
             ' "Carried down..." starts at column 32 and "Total..." starts at column 39, so both
             ' labels end at column 46 and the amounts line up in the two footer forms.
-            DayBookFooter = DayBookFooter & CurBalance.Replicate(" ", 31) & sCrryFrwd & FT(3, Format(DrTot, CSGenDecNos), 18) & FT(3, Format(CrTot, CSGenDecNos), 15) & vbNewLine
+            DayBookFooter = DayBookFooter & CurBalance.Replicate(" ", 31) & sCrryFrwd & FT(3, Format(DrTot, CSGenDecNos), 19) & FT(3, Format(CrTot, CSGenDecNos), 15) & vbNewLine
             DayBookFooter = DayBookFooter & CurBalance.Replicate("-", 80) & vbNewLine
         Else
             DayBookFooter = DayBookFooter & CurBalance.Replicate("=", 80) & vbNewLine
             sCrryFrwd = "Total..."
-            DayBookFooter = DayBookFooter & CurBalance.Replicate(" ", 38) & sCrryFrwd & FT(3, Format(DrTot, CSGenDecNos), 18) & FT(3, Format(CrTot, CSGenDecNos), 15) & vbNewLine
+            DayBookFooter = DayBookFooter & CurBalance.Replicate(" ", 38) & sCrryFrwd & FT(3, Format(DrTot, CSGenDecNos), 19) & FT(3, Format(CrTot, CSGenDecNos), 15) & vbNewLine
             DayBookFooter = DayBookFooter & CurBalance.Replicate("=", 80) & vbNewLine
         End If
     End Function
