@@ -17,7 +17,7 @@ Partial Public Class SaleBill
             ' Index 1 means the popup was opened from the code search: only the code is copied and
             ' the cursor moves on to the name cell. Index 2 fills the whole bill line.
             If ItemMasterGridIDX = 1 Then
-                TextEdit18.Text = DGVPOItems.Item("ItemCodeCol2", DGVPOItems.CurrentRow.Index).Value
+                If DGVPOItems.CurrentRow IsNot Nothing Then TextEdit18.Text = DGVPOItems.Item("ItemCodeCol2", DGVPOItems.CurrentRow.Index).Value
                 DataGridView1.CurrentCell = DataGridView1("ItemNameCol", DataGridView1.CurrentRow.Index)
                 Timer1.Enabled = False
                 ToolStripStatusLabel1.Visible = False
@@ -40,8 +40,8 @@ Partial Public Class SaleBill
                                         Timer1.Enabled = True
                                         ErrorProvider1.SetError(TextEdit19, "Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
                                         MessageBox.Show("Already Selected this ITEM NAME..! Not able to Select Same Again..!!", "WRONG  SELECTION..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                                        ' Only the name cell is cleared; the code copied above
-                                        ' stays in the row.
+                                        ' The code and name copied above are cleared again.
+                                        DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value = ""
                                         DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value = ""
                                         TextEdit19.Text = ""
                                         TextEdit19.Focus()
@@ -88,7 +88,7 @@ Partial Public Class SaleBill
 
 
                     If CompSetModule.UseItemDescription = False Then
-                        DataGridView1.CurrentCell = DataGridView1("qtyCol", DataGridView1.CurrentRow.Index)
+                        If UseSubUnit = False Then DataGridView1.CurrentCell = DataGridView1("qtyCol", DataGridView1.CurrentRow.Index)
                         DataGridView1.Item("descriptioncol", DataGridView1.CurrentRow.Index).Value = ""
                     Else
                         GroupControl10.Visible = True
@@ -165,7 +165,7 @@ Partial Public Class SaleBill
                                     ' price group, then the party's price type, with the item
                                     ' master sales rate as the last fallback.
                                     If Val(ComboBoxEdit19.Text) > 0 Then
-                                        Dim cmd As New SqlClient.SqlCommand("SELECT price FROM pricelist where pricelistno=" & CInt(ComboBoxEdit19.Text) & " and compid=" & MyCompanyID & " and itemid=" & CInt(.Item("itemidcol", .CurrentRow.Index).Value), cn)
+                                        Dim cmd As New SqlClient.SqlCommand("SELECT price, mrp FROM pricelist where pricelistno=" & CInt(ComboBoxEdit19.Text) & " and compid=" & MyCompanyID & " and itemid=" & CInt(.Item("itemidcol", .CurrentRow.Index).Value), cn)
                                         Dim rd As SqlClient.SqlDataReader = cmd.ExecuteReader(CommandBehavior.CloseConnection)
                                         ' When the price list has no row for this item, the line
                                         ' takes the item master sales rate instead.
@@ -317,7 +317,7 @@ Partial Public Class SaleBill
 
                     ' FormatNumber rounds the percent to two places before it is used in the
                     ' amount.
-                    TextEdit15.Text = FormatNumber(TextEdit15.Text, 2)
+                    TextEdit15.Text = FormatNumber(Val(TextEdit15.Text), 2)
 
                     If SalesBillID = 0 Then
                         ' Commission amount = percent × Label1 / 100, e.g. 2.50 on 10000.00 gives
