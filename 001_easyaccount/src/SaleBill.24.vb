@@ -102,7 +102,7 @@ Partial Public Class SaleBill
     Private Sub TextEdit16_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit16.KeyDown
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             If AgentLedgerID > 0 Then
-                If CDbl(TextEdit16.Text) <= 0 Then
+                If Not IsNumeric(TextEdit16.Text) OrElse CDbl(TextEdit16.Text) <= 0 Then
                     ToolStripStatusLabel1.Text = "Please Type AGENT COMMISSION AMOUNT..!!"
                     Timer1.Enabled = True
                     XtraMessageBox.Show("Please Type AGENT COMMISSION AMOUNT..!!", "AGENT COMMISSION AMOUNT..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -127,7 +127,7 @@ Partial Public Class SaleBill
     ''' </summary>
     Private Sub TextEdit16_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TextEdit16.Validating
         If AgentLedgerID > 0 Then
-            If CDbl(TextEdit16.Text) <= 0 Then
+            If Not IsNumeric(TextEdit16.Text) OrElse CDbl(TextEdit16.Text) <= 0 Then
                 e.Cancel = True
                 TextEdit16.Focus()
             End If
@@ -231,7 +231,7 @@ ToolStripMenuItem4ClickErr:
     End Sub
 
     Private Sub SimpleButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton4.Click
-        Dim P As New Process()
+        Using P As New Process()
 
         P.StartInfo.FileName = "cmd.exe"
         ' Sends the text file straight to the printer device through the command shell. The
@@ -241,6 +241,7 @@ ToolStripMenuItem4ClickErr:
         P.StartInfo.ErrorDialog = False
         P.StartInfo.WindowStyle = ProcessWindowStyle.Minimized
         P.Start()
+        End Using
         SimpleButton6.Focus()
     End Sub
 
@@ -517,9 +518,13 @@ ToolStripMenuItem4ClickErr:
                 End If
             End If
             DataGridView1.Item("descriptioncol", DataGridView1.CurrentRow.Index).Value = TextEdit29.Text
-            ' Unlike the text box path, this always moves on to qtyCol, whatever UseSubUnit
-            ' says.
-            DataGridView1.CurrentCell = DataGridView1("qtyCol", DataGridView1.CurrentRow.Index)
+            ' Like the text box path, the next cell is the quantity, or the sub-unit when
+            ' sub-units are in use.
+            If UseSubUnit = False Then
+                DataGridView1.CurrentCell = DataGridView1("qtyCol", DataGridView1.CurrentRow.Index)
+            Else
+                DataGridView1.CurrentCell = DataGridView1("subunitCol", DataGridView1.CurrentRow.Index)
+            End If
             GroupControl10.Visible = False
             DGVPurBillDetailDesc.Visible = False
             Timer1.Enabled = False
@@ -549,7 +554,7 @@ ToolStripMenuItem4ClickErr:
                     ' 118 with 18 VAT gives 118 / 118 × 100 = 100.
                     TextEdit22.Text = FormatNumber(((CDec(TextEdit30.Text) / (100 + CDec(.Item("vatpercol", .CurrentRow.Index).Value))) * 100))
                 End With
-                Timer1.Enabled = True
+                Timer1.Enabled = False
                 ToolStripStatusLabel1.Visible = False
                 GroupControl12.Visible = False
                 TextEdit22.Focus()
