@@ -128,6 +128,22 @@ Public Class SaleBillTests
     End Sub
 
     <Fact>
+    Public Sub SaleBillPricesAnItemAtItsPriceListMrpForAnMrpPriceCustomer()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.SaleBillToolStripMenuItem, Sub()
+                                                                                   Session.Scalar("UPDATE partymast SET pricetype='MRP Price' WHERE partyid=@p0", Picks.AddParty("Mrp Buyer", "Customer"))
+                                                                                   SalesTests.Accounts() : SalesTests.Item("S05", "Mug", 25)
+                                                                                   Session.Scalar("INSERT INTO pricelist (itemcode, itemname, price, mrp, compid, itemid, pricelistno) SELECT itemcode, itemname, 20, 30, compid, itemid, 41 FROM itemmaster WHERE itemname='Mug'")
+                                                                               End Sub)
+                   Dim F = Entry.Opened(Of SaleBill)()
+                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Mrp Buyer", "ComboBoxEdit19=41", "TextEdit19=Mug", "TextEdit20=1", "TextEdit19=")
+                   ' The list goes again: Price List offers a new list a copy of any earlier one.
+                   Session.Scalar("DELETE FROM pricelist WHERE pricelistno=41")
+                   Assert.Equal("30.00", F.DataGridView1.Item("pricecol", 0).Value)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SaleBillLeavesABillWhosePaymentIsReceivedAsItWas()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.SaleBillToolStripMenuItem, Sub()

@@ -94,10 +94,11 @@ Partial Public Class SaleBill
                                             Timer1.Enabled = True
                                             ErrorProvider1.SetError(TextEdit19, "Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
                                             MessageBox.Show("Already Selected this ITEM NAME..! Not able to Select Same Again..!!", "WRONG  SELECTION..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                                            ' On a duplicate, only column 2 and the box are
+                                            ' On a duplicate, columns 1 and 2 and the box are
                                             ' cleared. The id, price and unit columns are written
                                             ' after this loop, so a rejected pick never reaches
                                             ' them.
+                                            DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value = ""
                                             DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value = ""
                                             TextEdit19.Text = ""
                                             TextEdit19.Focus()
@@ -204,7 +205,7 @@ Partial Public Class SaleBill
                                             Dim cm3 As SqlClient.SqlCommand
                                             Dim dr2 As SqlClient.SqlDataReader
                                             Dim dr3 As SqlClient.SqlDataReader
-                                            cm2 = New SqlClient.SqlCommand("SELECT price FROM pricelist where pricelistno=" & CInt(ComboBoxEdit19.Text) & " and compid=" & MyCompanyID & " and itemid=" & CInt(.Item("itemidcol", .CurrentRow.Index).Value), cn1)
+                                            cm2 = New SqlClient.SqlCommand("SELECT price, mrp FROM pricelist where pricelistno=" & CInt(ComboBoxEdit19.Text) & " and compid=" & MyCompanyID & " and itemid=" & CInt(.Item("itemidcol", .CurrentRow.Index).Value), cn1)
                                             dr2 = cm2.ExecuteReader(CommandBehavior.CloseConnection)
                                             ' Without a matching price list row, the master sales
                                             ' rate is used.
@@ -349,6 +350,7 @@ Partial Public Class SaleBill
                                                 Timer1.Enabled = True
                                                 ErrorProvider1.SetError(TextEdit19, "Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
                                                 MessageBox.Show("Already Selected this ITEM NAME..! Not able to Select Same Again..!!", "WRONG  SELECTION..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                                DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value = ""
                                                 DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value = ""
                                                 TextEdit19.Text = ""
                                                 TextEdit19.Focus()
@@ -448,7 +450,7 @@ Partial Public Class SaleBill
                                                 Dim cm3 As SqlClient.SqlCommand
                                                 Dim dr2 As SqlClient.SqlDataReader
                                                 Dim dr3 As SqlClient.SqlDataReader
-                                                cm2 = New SqlClient.SqlCommand("SELECT price FROM pricelist where pricelistno=" & CInt(ComboBoxEdit19.Text) & " and compid=" & MyCompanyID & " and itemid=" & CInt(.Item("itemidcol", .CurrentRow.Index).Value), cn1)
+                                                cm2 = New SqlClient.SqlCommand("SELECT price, mrp FROM pricelist where pricelistno=" & CInt(ComboBoxEdit19.Text) & " and compid=" & MyCompanyID & " and itemid=" & CInt(.Item("itemidcol", .CurrentRow.Index).Value), cn1)
                                                 dr2 = cm2.ExecuteReader(CommandBehavior.CloseConnection)
                                                 If dr2.HasRows = True Then
                                                     dr2.Read()
