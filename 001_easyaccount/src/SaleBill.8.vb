@@ -82,6 +82,7 @@ Partial Public Class SaleBill
 
                             ' Exits before itemidcol, prices, units and tax are touched, so those
                             ' cells keep whatever the row held before the rejected pick.
+                            DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value = ""
                             DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value = ""
                             TextEdit19.Text = ""
                             TextEdit19.Focus()
@@ -134,9 +135,13 @@ Partial Public Class SaleBill
 
 
                 ' This repeats the description/focus branch above, after the stock and last-price
-                ' lookups. Its qtyCol assignment is the one that stands, whatever UseSubUnit is.
+                ' lookups. Its focus choice, qtyCol or subunitCol by UseSubUnit, is the one that stands.
                 If UseItemDescription = False Then
-                    DataGridView1.CurrentCell = DataGridView1("qtyCol", DataGridView1.CurrentRow.Index)
+                    If UseSubUnit = False Then
+                        DataGridView1.CurrentCell = DataGridView1("qtyCol", DataGridView1.CurrentRow.Index)
+                    Else
+                        DataGridView1.CurrentCell = DataGridView1("subunitCol", DataGridView1.CurrentRow.Index)
+                    End If
                     DataGridView1("descriptioncol", DataGridView1.CurrentRow.Index).Value = ""
                 Else
                     GroupControl10.Visible = True
@@ -218,7 +223,7 @@ Partial Public Class SaleBill
 
                                     Dim command As SqlCommand
                                     Dim reader As SqlDataReader
-                                    command = New SqlCommand("SELECT price FROM pricelist where pricelistno=" & CInt(ComboBoxEdit19.Text) & " and compid=" & MyCompanyID & " and itemid=" & CInt(.Item("itemidcol", .CurrentRow.Index).Value), myConnection)
+                                    command = New SqlCommand("SELECT price, mrp FROM pricelist where pricelistno=" & CInt(ComboBoxEdit19.Text) & " and compid=" & MyCompanyID & " and itemid=" & CInt(.Item("itemidcol", .CurrentRow.Index).Value), myConnection)
                                     reader = command.ExecuteReader(CommandBehavior.CloseConnection)
                                     If reader.HasRows = True Then
                                         reader.Read()
