@@ -315,6 +315,7 @@ Public Class SalePriceGrp
         Exit Sub
 RBck:
         If Trn IsNot Nothing Then Trn.Rollback()
+        If Cnn IsNot Nothing Then Cnn.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -407,6 +408,7 @@ RBck:
         Exit Sub
 TrnBck:
         If MySqlTrans IsNot Nothing Then MySqlTrans.Rollback()
+        If MyConnection2 IsNot Nothing Then MyConnection2.Dispose()
         'just to show err msg acc to Err number
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
@@ -530,12 +532,12 @@ TrnBck:
         gtotal = ""
         recount = 47
 
-        ' This splits the report into pages of recount rows, counting from RowCount - 1. Example:
-        ' with 95 rows, 94 mod 47 = 0, giving 2 pages. With 50 rows, 49 \ 47 + 1 = 2 pages.
-        If (PDGV.RowCount - 1) Mod recount = 0 Then
-            totalpages = (PDGV.RowCount - 1) / recount
+        ' This splits the report into pages of recount rows, rounding up. Example: with 94 rows,
+        ' 94 mod 47 = 0, giving 2 pages. With 95 rows, 95 \ 47 + 1 = 3 pages. An empty grid gets 1 page.
+        If PDGV.RowCount Mod recount = 0 AndAlso PDGV.RowCount > 0 Then
+            totalpages = PDGV.RowCount \ recount
         Else
-            totalpages = (PDGV.RowCount - 1) \ recount + 1
+            totalpages = PDGV.RowCount \ recount + 1
         End If
 
         i = 0
