@@ -138,18 +138,18 @@ Partial Public Class SalesDC
 
     Private Sub PrintLedgerBook()
         ' On Error Resume Next lets report building and printing carry on past any statement that
-        ' throws. A failing cell, file write or process start leaves the rest of the text in
-        ' place.
+        ' throws. A failing cell or process start leaves the rest of the text in place; a failed
+        ' file write stops the print.
         On Error Resume Next
         Dim I As Integer, TP As Integer, PF As String, J As Integer, PgSize As Integer, DrTot As Decimal = 0.0, CrTot As Decimal = 0.0
         TP = 0 : PF = "" : PgSize = 47
-        ' TP is the page count from RowCount - 1 rows at PgSize per page, rounded up. For example
-        ' 95 grid rows give 94, and 94 Mod 47 = 0, so TP = 2. With 96 rows TP = 3. The next line
+        ' TP is the page count from RowCount rows at PgSize per page, rounded up. For example
+        ' 94 grid rows give 94 Mod 47 = 0, so TP = 2. With 95 rows TP = 3. The next line
         ' forces at least one page, so an empty grid still prints a header and footer.
-        If (DataGridView3.RowCount - 1) Mod PgSize = 0 Then
-            TP = ((DataGridView3.RowCount - 1) \ PgSize)
+        If DataGridView3.RowCount Mod PgSize = 0 Then
+            TP = (DataGridView3.RowCount \ PgSize)
         Else
-            TP = ((DataGridView3.RowCount - 1) \ PgSize) + 1
+            TP = (DataGridView3.RowCount \ PgSize) + 1
         End If
         J = 0 : If TP = 0 Then TP = 1
         For I = 1 To TP
@@ -180,9 +180,14 @@ Partial Public Class SalesDC
             GroupControl4.Visible = True
         Else
             Dim PrintFile As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt")
+            Err.Clear()
             Dim writer As New StreamWriter(PrintFile)
             writer.WriteLine((TextBox1.Text))
             writer.Close()
+            If Err.Number <> 0 Then
+                MsgBox(Err.Number & " - " & Err.Description, MsgBoxStyle.OkOnly)
+                Exit Sub
+            End If
             Dim newprocess As New Process()
             newprocess.StartInfo.FileName = "cmd.exe"
             newprocess.StartInfo.Arguments = "/c print """ & PrintFile & """"
