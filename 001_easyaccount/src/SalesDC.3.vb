@@ -97,9 +97,9 @@ Partial Public Class SalesDC
 
     Private Sub LoadCustomerNames()
         Dim SalesDCConnectionString As String
-        Dim SalesDCReader As SqlDataReader
+        Dim SalesDCReader As SqlDataReader = Nothing
         Dim SalesDCCommand As SqlCommand
-        Dim SalesDCCon As SqlConnection
+        Dim SalesDCCon As SqlConnection = Nothing
         Try
             SalesDCConnectionString = System.Configuration.ConfigurationManager.AppSettings("MyConnectionString")
             SalesDCCon = New SqlConnection(SalesDCConnectionString)
@@ -130,15 +130,18 @@ Partial Public Class SalesDC
 
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
+        Finally
+            If SalesDCReader IsNot Nothing Then SalesDCReader.Close()
+            If SalesDCCon IsNot Nothing Then SalesDCCon.Close()
         End Try
 
     End Sub
 
     Private Sub LoadCustomerDCs()
         Dim SalesDCConnectionString As String
-        Dim SalesDCReader As SqlDataReader
+        Dim SalesDCReader As SqlDataReader = Nothing
         Dim SalesDCCommand As SqlCommand
-        Dim SalesDCCon As SqlConnection
+        Dim SalesDCCon As SqlConnection = Nothing
         Try
             SalesDCConnectionString = System.Configuration.ConfigurationManager.AppSettings("MyConnectionString")
             SalesDCCon = New SqlConnection(SalesDCConnectionString)
@@ -170,6 +173,9 @@ Partial Public Class SalesDC
 
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
+        Finally
+            If SalesDCReader IsNot Nothing Then SalesDCReader.Close()
+            If SalesDCCon IsNot Nothing Then SalesDCCon.Close()
         End Try
     End Sub
 
