@@ -7,7 +7,7 @@ Partial Public Class SalesDC
     Private Sub ComboBoxEdit1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.Click
         Try
             Dim ConnectionString As String = ConfigurationManager.AppSettings("MyConnectionString")
-            Dim SqlConnectionOBJ = New SqlConnection(ConnectionString)
+            Using SqlConnectionOBJ = New SqlConnection(ConnectionString)
             SqlConnectionOBJ.Open()
 
             ' Descending order puts the newest challan number first in the list.
@@ -26,6 +26,7 @@ Partial Public Class SalesDC
                 End While
             End If
             SqlConnectionOBJ.Close()
+            End Using
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
         End Try
@@ -130,7 +131,7 @@ Partial Public Class SalesDC
                 DGVLoad = True
                 ' Lines must match both the id and the ref number taken from the header, and dcno
                 ' as shown in TextEdit7 after trimming.
-                Dim datareadersql1 As String = "SELECT * FROM Salesdcsub WHERE Salesdcid=" & SalesDCID & " and dcrefno=" & SalesNo & " and dcno=@DCNo and CompID =@CompID and year=@Year order by slno"
+                Dim datareadersql1 As String = "SELECT * FROM Salesdcsub WHERE Salesdcid=" & SalesDCID & " and dcrefno=" & SalesDCNumber & " and dcno=@DCNo and CompID =@CompID and year=@Year order by slno"
                 Dim sqlcmddatareadersql1 As New SqlClient.SqlCommand(datareadersql1, sqlConnection1)
                 sqlcmddatareadersql1.Parameters.AddWithValue("@DCNo", Trim(TextEdit7.Text))
                 sqlcmddatareadersql1.Parameters.AddWithValue("@CompID", MyCompanyID)
