@@ -471,16 +471,16 @@ Public Class SalesLedger
                         PrnStr = PrnStr & FT(32)
                     End If
 
-                    If Trim(.Item(4, PgNumber).Value) <> "" Then
-                        PrnStr = PrnStr & FT(3, Format(.Item(4, PgNumber).Value, CSGenDecNos), 19)
-                        TotDebit = TotDebit + CDec(.Item(4, PgNumber).Value)
+                    If Trim(.Item("billamountcol", PgNumber).Value) <> "" Then
+                        PrnStr = PrnStr & FT(3, Format(.Item("billamountcol", PgNumber).Value, CSGenDecNos), 19)
+                        TotDebit = TotDebit + CDec(.Item("billamountcol", PgNumber).Value)
                     Else
                         PrnStr = PrnStr & FT(19)
                     End If
 
-                    If Trim(.Item(3, PgNumber).Value) <> "" Then
-                        PrnStr = PrnStr & FT(3, Format(.Item(3, PgNumber).Value, CSGenDecNos), 17)
-                        TotCredit = TotCredit + CDec(.Item(3, PgNumber).Value)
+                    If Trim(.Item("recdamtcol", PgNumber).Value) <> "" Then
+                        PrnStr = PrnStr & FT(3, Format(.Item("recdamtcol", PgNumber).Value, CSGenDecNos), 17)
+                        TotCredit = TotCredit + CDec(.Item("recdamtcol", PgNumber).Value)
                     Else
                         PrnStr = PrnStr & FT(17)
                     End If
@@ -670,7 +670,7 @@ Public Class SalesLedger
         If (e.KeyCode = Windows.Forms.Keys.Return) Or (e.KeyCode = Windows.Forms.Keys.Tab) Then
             With DataGridView1
                 ' Only rows with a positive bill id open a bill, which skips the total row.
-                If CInt(.Item("salesbillidcol", .CurrentRow.Index).Value) > 0 Then
+                If .CurrentRow IsNot Nothing AndAlso CInt(.Item("salesbillidcol", .CurrentRow.Index).Value) > 0 Then
                     e.Handled = True
                     SB = New SaleBill
                     ' The bill opens in a separate non-modal SaleBill window.
