@@ -40,8 +40,8 @@ Partial Public Class SalesOrder
         dbCmd.ExecuteNonQuery()
         dbCmd.CommandText = ("DELETE from salesordermain WHERE salesordid=" & Me.SalesOrderID & " and salesorderno=@salesorderno and compid=" & MyCompanyID & " and year=@year")
         dbCmd.ExecuteNonQuery()
-        MsgBox("Deleted Successfully..!!")
         trn.Commit()
+        MsgBox("Deleted Successfully..!!")
         trn = Nothing
         dbCmd = Nothing
 
@@ -54,6 +54,7 @@ ErrHand:
         ' Reached for any error raised after BeginTransaction, undoing whichever deletes had
         ' already run.
         If trn IsNot Nothing Then trn.Rollback()
+        If dbCon IsNot Nothing Then dbCon.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
     Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click 'Back
@@ -239,7 +240,7 @@ ErrHand:
             TotalPages = (DataGridView3.RowCount - 1) \ PgRows + 1
         End If
         ro = 0
-        ' A single grid row gives 0 pages here, so at least one page is always produced.
+        ' An empty grid gives 0 pages here, so at least one page is always produced.
         If TotalPages = 0 Then TotalPages = 1
         For CurrentPgNo = 1 To TotalPages
             retStr = retStr & DayBookHeader(CurrentPgNo)
@@ -284,9 +285,9 @@ ErrHand:
         Else
             ' The same file is overwritten on every print.
             Dim PrintFile As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt")
-            Dim SW As New StreamWriter(PrintFile)
-            SW.WriteLine(TextBox1.Text)
-            SW.Close()
+            Using SW As New StreamWriter(PrintFile)
+                SW.WriteLine(TextBox1.Text)
+            End Using
             Dim p As New Process
             p.StartInfo.FileName = "cmd.exe"
             ' Passes the file to the Windows print command in a hidden console.
