@@ -286,6 +286,10 @@ Partial Public Class SalesOrder
 
                 ' Takes the highlighted grid row as the chosen customer, copying its address,
                 ' price group and discount into the form.
+                LedgerID = 0
+                PriceGrp = ""
+                CustDisPer = 0
+                DisType = "LESS"
                 With PartyMastQueryDataGridView
                     TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
                     TextEdit3.Text = .Item("streetcol", .CurrentRow.Index).Value
@@ -314,9 +318,12 @@ Partial Public Class SalesOrder
 
 
                 TextEdit3.Focus()
-                ' LedgerID, CustDisPer and DisType are not reset on this path, so they keep
-                ' whatever an earlier selection set.
+                ' LedgerID, CustDisPer and DisType go back to their defaults on this path, so
+                ' nothing from an earlier selection is kept.
                 CustomerID = 0
+                LedgerID = 0
+                CustDisPer = 0
+                DisType = "LESS"
                 FindCashLedgerID()
                 PriceGrp = ""
 
@@ -433,8 +440,11 @@ MyerrorHandler:
     Private Sub PartyMastQueryDataGridView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles PartyMastQueryDataGridView.KeyDown
         On Error GoTo MyerrorHandler
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
+            LedgerID = 0
+            PriceGrp = ""
+            CustDisPer = 0
+            DisType = "LESS"
             With PartyMastQueryDataGridView
-                TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
                 TextEdit3.Text = .Item("streetcol", .CurrentRow.Index).Value
                 TextEdit4.Text = .Item("areacol", .CurrentRow.Index).Value
                 TextEdit5.Text = .Item("placecol", .CurrentRow.Index).Value
@@ -444,6 +454,7 @@ MyerrorHandler:
                 PriceGrp = .Item("pricegroupcol", .CurrentRow.Index).Value
                 CustDisPer = .Item("discountcol", .CurrentRow.Index).Value
                 DisType = .Item("distypecol", .CurrentRow.Index).Value
+                TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
 
                 TextEdit7.Focus()
                 PartyMastQueryDataGridView.Visible = False
