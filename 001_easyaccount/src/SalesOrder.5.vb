@@ -289,10 +289,26 @@ Partial Public Class SalesOrder
                 Else
                     With DataGridView1
                         ' When the quantity unit is the inner unit, the quantity is cut to a whole
-                        ' number, e.g. 2.75 becomes 2. This handler does not recompute amountcol
-                        ' or the totals.
+                        ' number, e.g. 2.75 becomes 2, and amountcol and the totals are
+                        ' recomputed from it.
                         If .Item("qtyunitcol", .CurrentRow.Index).Value = .Item("innerunitcol", .CurrentRow.Index).Value Then
                             .Item("qtycol", .CurrentRow.Index).Value = Int(.Item("qtycol", .CurrentRow.Index).Value)
+                            .Item("amountcol", .CurrentRow.Index).Value = _
+                                    CurBalance.AmountCalc(.Item("qtyunitcol", .CurrentRow.Index).Value, _
+                                                          .Item("priceunitcol", .CurrentRow.Index).Value, _
+                                                          .Item("qtycol", .CurrentRow.Index).Value, _
+                                                          .Item("pricecol", .CurrentRow.Index).Value, _
+                                                          .Item("mainunitcol", .CurrentRow.Index).Value, _
+                                                          .Item("innerunitcol", .CurrentRow.Index).Value, _
+                                                          .Item("unitnoscol", .CurrentRow.Index).Value, _
+                                                          .Item("unittypecol", .CurrentRow.Index).Value, _
+                                                          .Item("discol", .CurrentRow.Index).Value, _
+                                                          0, _
+                                                          .Item("decplacecol", .CurrentRow.Index).Value, _
+                                                          DisType)
+                            .Item("amountcol", .CurrentRow.Index).Style.Format = CurBalance.GridMask(2)
+                            FindTaxLedger()
+                            TotalCalc()
                         End If
                         .CurrentCell = .Item("pricecol", .CurrentRow.Index)
                         Timer1.Enabled = False
