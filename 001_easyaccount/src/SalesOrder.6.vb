@@ -18,6 +18,7 @@ Partial Public Class SalesOrder
                 Else
                     With DataGridView1
                         TextEdit23.Properties.Mask.EditMask = CurBalance.TextMask(2)
+                        If Trim(TextEdit23.Text) = "" Then TextEdit23.Text = "0"
                         ' The discount is taken from this box and passed to AmountCalc together
                         ' with the row's units, price and decimal places. DisType is the
                         ' customer's discount type read in DataReload.
@@ -225,7 +226,7 @@ Partial Public Class SalesOrder
     Private Sub ComboBoxEdit1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.Click
         Try
             Dim Constr As String = ConfigurationManager.AppSettings("MyConnectionString")
-            Dim myConnection As New SqlConnection(Constr)
+            Using myConnection As New SqlConnection(Constr)
             myConnection.Open()
 
             Dim DSr As SqlDataReader
@@ -241,6 +242,7 @@ Partial Public Class SalesOrder
                 End While
             End If
             DSr.Close() : myConnection.Close()
+            End Using
         Catch ex As Exception
             MsgBox(Err.Description + " - " + CStr(Err.Number))
         End Try
