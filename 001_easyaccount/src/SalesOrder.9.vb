@@ -206,9 +206,9 @@ Partial Public Class SalesOrder
             command.Parameters.AddWithValue("@year", CurAcYear)
             n = command.ExecuteNonQuery()
             ' An edit does not update lines in place. All detail rows of this order are deleted
-            ' and then rebuilt from DataGridView1. This delete also filters on Customerid, so it
-            ' only removes rows that carry the CustomerID current at save time.
-            command.CommandText = "DELETE from salesorderdetail WHERE salesordid=@salesordid and salesorderno=@salesorderno and Customerid=@customerid and compid=@compid and year=@year"
+            ' and then rebuilt from DataGridView1. This delete does not filter on Customerid, so it
+            ' also removes rows saved under a previous customer.
+            command.CommandText = "DELETE from salesorderdetail WHERE salesordid=@salesordid and salesorderno=@salesorderno and compid=@compid and year=@year"
             command.Parameters.Clear()
             command.Parameters.AddWithValue("@salesordid", SalesOrderID)
             command.Parameters.AddWithValue("@salesorderno", Label3.Text)
@@ -317,6 +317,10 @@ L0:
         ' to roll back an order that is already committed.
         If transaction IsNot Nothing Then
             transaction.Rollback()
+        End If
+        If connection IsNot Nothing Then
+            connection.Close()
+            connection.Dispose()
         End If
         ' Err.Number and Err.Description come from the error that triggered the jump to L0.
         MsgBox("" & Err.Number & " - " & Err.Description)
