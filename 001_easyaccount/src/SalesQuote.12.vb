@@ -47,7 +47,7 @@ Partial Public Class SalesQuote
         StockCMD.Transaction = StockTrans
         '///////////
         ACCMD.Parameters.AddWithValue("@billid", SalesBillID)
-        ACCMD.Parameters.AddWithValue("@refno", TextEdit26.Text)
+        ACCMD.Parameters.AddWithValue("@refno", Val(TextEdit26.Text))
         ACCMD.Parameters.AddWithValue("@compid", MyCompanyID)
         ACCMD.Parameters.AddWithValue("@year", CurAcYear)
         ' All three deletes run on ACTrans, so an error in any of them reaches L0 and rolls back
@@ -58,9 +58,9 @@ Partial Public Class SalesQuote
         ACCMD.ExecuteNonQuery()
         ACCMD.CommandText = "DELETE from SalesProMain WHERE Salesbillid=@billid and Salesbillrefno=@refno and compid=@compid and year=@year"
         ACCMD.ExecuteNonQuery()
-        MsgBox("Deleted Successfully..!!")
         ACTrans.Commit()
         StockTrans.Commit()
+        MsgBox("Deleted Successfully..!!")
         ACTrans = Nothing
         ACCMD = Nothing
         ACConn.Close()
@@ -73,10 +73,13 @@ Partial Public Class SalesQuote
         ToolStripButton1.PerformClick()
         Exit Sub
 L0:
-        ' This handler is reached from any failing line after On Error GoTo L0. It rolls back both
-        ' transactions and then reports Err.Number and Err.Description.
-        If ACTrans IsNot Nothing Then ACTrans.Rollback()
-        If StockTrans IsNot Nothing Then StockTrans.Rollback()
+        ' This handler is reached from any failing line after On Error GoTo L0. It rolls back
+        ' whichever transactions are still open, releases both connections, and then reports
+        ' Err.Number and Err.Description.
+        If ACTrans IsNot Nothing AndAlso ACTrans.Connection IsNot Nothing Then ACTrans.Rollback()
+        If StockTrans IsNot Nothing AndAlso StockTrans.Connection IsNot Nothing Then StockTrans.Rollback()
+        If ACConn IsNot Nothing Then ACConn.Dispose()
+        If StockConn IsNot Nothing Then StockConn.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
     Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
@@ -240,7 +243,7 @@ L0:
                     sSql = "SELECT * FROM SalesProDetail WHERE Salesbillid=@billid and Salesbillrefno=@refno and CompID =@compid and year=@year order by slno"
                     sCmd = New SqlCommand(sSql, Conn)
                     sCmd.Parameters.AddWithValue("@billid", SalesBillID)
-                    sCmd.Parameters.AddWithValue("@refno", TextEdit26.Text)
+                    sCmd.Parameters.AddWithValue("@refno", Val(TextEdit26.Text))
                     sCmd.Parameters.AddWithValue("@compid", MyCompanyID)
                     sCmd.Parameters.AddWithValue("@year", CurAcYear)
                     sReader = sCmd.ExecuteReader
