@@ -10,7 +10,7 @@ Partial Public Class SalesQuote
     Private Sub ComboBoxEdit2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit2.Click
         Try
             Dim connectionString As String = ConfigurationManager.AppSettings("MyConnectionString")
-            Dim conn As New SqlConnection(connectionString)
+            Using conn As New SqlConnection(connectionString)
             conn.Open()
             Dim cmr As SqlCommand
             cmr = New SqlCommand("SELECT customername FROM SalesProMain WHERE year=@year and compid=@compid group by customername", conn)
@@ -31,6 +31,7 @@ Partial Public Class SalesQuote
 
                 Loop
             End If
+            End Using
         Catch ex As Exception
             MsgBox(Err.Description + " - " + CStr(Err.Number))
         End Try
@@ -41,7 +42,7 @@ Partial Public Class SalesQuote
         If ComboBoxEdit2.Text = "" Then Exit Sub
         Try
             Dim connectionString As String = ConfigurationManager.AppSettings("MyConnectionString")
-            Dim conn As New SqlConnection(connectionString)
+            Using conn As New SqlConnection(connectionString)
             conn.Open()
             Dim cmr As SqlCommand
             cmr = New SqlCommand("SELECT Salesbillrefno FROM SalesProMain WHERE customername=@customername and year=@year and compid=@compid group by Salesbillrefno", conn)
@@ -59,6 +60,7 @@ Partial Public Class SalesQuote
 
                 Loop
             End If
+            End Using
         Catch ex As Exception
             MsgBox(Err.Description + " - " + CStr(Err.Number))
         End Try
@@ -462,6 +464,7 @@ Partial Public Class SalesQuote
 Handles ComboBoxEdit1.SelectedIndexChanged
         Dim Led As LedList
         ' Items are expected to be LedList entries, and their ItemData becomes SalesExID.
+        If ComboBoxEdit1.SelectedIndex < 0 Then Exit Sub
         Led = CType(ComboBoxEdit1.Properties.Items.Item(ComboBoxEdit1.SelectedIndex), LedList)
         SalesExID = Led.ItemData
     End Sub
