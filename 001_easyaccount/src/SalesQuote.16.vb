@@ -139,7 +139,7 @@ Partial Public Class SalesQuote
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             ' Zero, negative or non-numeric price keeps the cursor here with the price reset to
             ' "0.00".
-            If Val(TextEdit30.Text) <= 0 Then
+            If Not IsNumeric(TextEdit30.Text) OrElse Val(TextEdit30.Text) <= 0 Then
                 ToolStripStatusLabel1.Text = "Please Type PRICE INCLUDE TAX..!!"
                 Timer1.Enabled = True
                 XtraMessageBox.Show("Please Type PRICE INCLUDE TAX..!!", "PRICE..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)

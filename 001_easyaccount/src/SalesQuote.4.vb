@@ -378,7 +378,7 @@ TextEdit2KeyDownErrorTrap:
                 DisType = .Item("distypecol", .CurrentRow.Index).Value
                 ' The due date is the entry date plus the customer's due days, so a value of 0
                 ' makes it the entry date itself.
-                DateEdit6.DateTime = DateAdd(DateInterval.Day, .Item("duedayscol", .CurrentRow.Index).Value, DateEdit1.DateTime)
+                DateEdit6.DateTime = DateAdd(DateInterval.Day, If(IsDBNull(.Item("duedayscol", .CurrentRow.Index).Value), 0, .Item("duedayscol", .CurrentRow.Index).Value), DateEdit1.DateTime)
 
                 ' The voucher name choice feeds NextOrderNo. It is only enabled and focused when
                 ' there is more than one choice; otherwise focus goes straight to ComboBoxEdit8.
