@@ -277,6 +277,28 @@ Public Class SalesTests
     End Sub
 
     <Fact>
+    Public Sub SalesReturnEditedUnderAnotherSalesTypeIsPostedOnce()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.SalesReturnToolStripMenuItem, Sub()
+                                                                                      Accounts() : Picks.AddParty("Retype Buyer", "Customer") : Item("R22", "Rope", 10)
+                                                                                      Session.Scalar("INSERT INTO vtypestru SELECT 'Counter Return', vouchertype, groupname, issubgroup, subprimary, debit, credit, slno, grptype FROM vtypestru WHERE vouchername='Sales Return'")
+                                                                                  End Sub)
+                   Try
+                       Dim F = Session.Forms.SalesReturn
+                       Entry.Fill(F, F.GroupControl5, "TextEdit2=Retype Buyer", "ComboBoxEdit11=Sales Return", "TextEdit19=Rope", "TextEdit20=2", "TextEdit22=10", "TextEdit19=")
+                       Save(F.SimpleButton1)
+                       Recall(F.ToolStripButton4, F.DataGridView3, "billidcol", Session.Scalar("SELECT salesreturnid FROM salesreturnmain WHERE customername='Retype Buyer'"))
+                       Entry.Fill(F, F.GroupControl5, "ComboBoxEdit11=Counter Return", "TextEdit19=Rope", "TextEdit20=2", "TextEdit19=")
+                       Save(F.SimpleButton1)
+                       Assert.Equal("Counter Return", Session.Scalar("SELECT salestype FROM salesreturnmain WHERE customername='Retype Buyer'"))
+                       Assert.Equal(20D, Posted("Retype Buyer", "credit"))
+                   Finally
+                       Session.Scalar("DELETE FROM vtypestru WHERE vouchername='Counter Return'")
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub PriceListRefusesAnEmptyNumberAndIsMadeFromTheItemsSavedRecalledAndDeleted()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.ToolStripMenuItem39, Sub() Item("P71", "Pencil Box", 40))

@@ -346,9 +346,11 @@ Partial Public Class SalesReturn
 
 
             ' This removes only rows posted by this screen (entrydirectly 'False') under
-            ' TransRefNumber whose vouchername equals the current ComboBoxEdit11 text.
-            MyCommand2.CommandText = "DELETE from transdata WHERE entrydirectly='False' and entryrefno=" & TransRefNumber & " and vouchertype='Sales Return' and vouchername=@vouchername and compid=" & GeneralSetting.MyCompanyID & " and year='" & CurAcYear & "'"
+            ' TransRefNumber whose vouchername equals the current ComboBoxEdit11 text or the sales
+            ' type saved on this return.
+            MyCommand2.CommandText = "DELETE from transdata WHERE entrydirectly='False' and entryrefno=" & TransRefNumber & " and vouchertype='Sales Return' and (vouchername=@vouchername or vouchername=(SELECT SalesType FROM Salesreturnmain WHERE SalesReturnID=@salesreturnid)) and compid=" & GeneralSetting.MyCompanyID & " and year='" & CurAcYear & "'"
             MyCommand2.Parameters.AddWithValue("@vouchername", ComboBoxEdit11.Text)
+            MyCommand2.Parameters.AddWithValue("@salesreturnid", SalesReturnID)
             MyCommand2.ExecuteNonQuery()
             MyCommand2.Parameters.Clear()
 
@@ -537,8 +539,8 @@ Partial Public Class SalesReturn
 
         ' The ledger transaction commits first, then the stock transaction.
         MyTrans2.Commit()
-        MyTrans3.Commit()
         MyTrans2 = Nothing
+        MyTrans3.Commit()
         MyCommand2 = Nothing
         MyConnection2.Close()
         MyConnection2.Dispose()
@@ -568,6 +570,8 @@ L0:
         ' transaction.
         If MyTrans2 IsNot Nothing Then MyTrans2.Rollback()
         If MyTrans3 IsNot Nothing Then MyTrans3.Rollback()
+        If MyConnection2 IsNot Nothing Then MyConnection2.Dispose()
+        If MyConnection3 IsNot Nothing Then MyConnection3.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
 
     End Sub
