@@ -270,6 +270,7 @@ Public Class SalesTests
                    F.ToolStripButton4.PerformClick()
                    F.ToolStripButton7.PerformClick()
                    Assert.Contains("Return Buyer", F.TextBox1.Text)
+                   Assert.Contains("Total..." & GeneralSetting.FT(3, F.DataGridView3.Item("subtotalcol", F.DataGridView3.RowCount - 1).Value, 18), F.TextBox1.Text)
                    Recall(F.ToolStripButton4, F.DataGridView3, "billidcol", ID)
                    F.ToolStripButton2.PerformClick()
                    Assert.Equal(0D, Posted("Return Buyer", "credit"))

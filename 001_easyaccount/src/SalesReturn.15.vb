@@ -294,13 +294,13 @@ Partial Public Class SalesReturn
                     End If
                     If Trim(.Item(3, currow).Value) <> "" Then
                         PrintText += GeneralSetting.FT(3, Format(.Item(3, currow).Value, CSGenDecNos), 15)
-                        DrTot += CDec(.Item(3, currow).Value)
+                        If currow < .RowCount - 1 Then DrTot += CDec(.Item(3, currow).Value)
                     Else
                         PrintText += GeneralSetting.FT(15)
                     End If
                     If Trim(.Item(4, currow).Value) <> "" Then
                         PrintText += GeneralSetting.FT(3, Format(.Item(4, currow).Value, CSGenDecNos), 15)
-                        CrTot += CDec(.Item(4, currow).Value)
+                        If currow < .RowCount - 1 Then CrTot += CDec(.Item(4, currow).Value)
                     Else
                         PrintText += GeneralSetting.FT(15)
                     End If
@@ -336,6 +336,7 @@ Partial Public Class SalesReturn
             process.StartInfo.ErrorDialog = False
             process.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
             process.Start()
+            process.Dispose()
         End If
     End Sub
 
