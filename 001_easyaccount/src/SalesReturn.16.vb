@@ -275,6 +275,7 @@ Partial Public Class SalesReturn
 ErrGoto:
         If ExTransaction IsNot Nothing Then ExTransaction.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
+        If ApCompany IsNot Nothing Then ApCompany.Dispose()
     End Sub
 
     Private Sub TextEdit11_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextEdit11.KeyPress
