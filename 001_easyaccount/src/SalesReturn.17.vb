@@ -202,18 +202,20 @@ Partial Public Class SalesReturn
     Private Sub ComboBoxEdit1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.Click
         Try
             Dim connectionString As String = ConfigurationManager.AppSettings("MyConnectionString")
-            Dim DebtorsConnection As New SqlConnection(connectionString)
-            DebtorsConnection.Open()
-            Dim SelectedCustomerSqlCommand As New SqlCommand("SELECT salesreturnrefno FROM salesreturnmain WHERE year=@year and compid=@compid order by salesreturnrefno DESC", DebtorsConnection)
-            SelectedCustomerSqlCommand.Parameters.AddWithValue("@year", CurAcYear & "")
-            SelectedCustomerSqlCommand.Parameters.AddWithValue("@compid", MyCompanyID)
-            Dim CustomerRecReader As SqlDataReader = SelectedCustomerSqlCommand.ExecuteReader
-            If CustomerRecReader.HasRows = True Then
-                ComboBoxEdit1.Properties.Items.Clear()
-                While CustomerRecReader.Read
-                    ComboBoxEdit1.Properties.Items.Add(CustomerRecReader("salesreturnrefno"))
-                End While
-            End If
+            Using DebtorsConnection As New SqlConnection(connectionString)
+                DebtorsConnection.Open()
+                Dim SelectedCustomerSqlCommand As New SqlCommand("SELECT salesreturnrefno FROM salesreturnmain WHERE year=@year and compid=@compid order by salesreturnrefno DESC", DebtorsConnection)
+                SelectedCustomerSqlCommand.Parameters.AddWithValue("@year", CurAcYear & "")
+                SelectedCustomerSqlCommand.Parameters.AddWithValue("@compid", MyCompanyID)
+                Using CustomerRecReader As SqlDataReader = SelectedCustomerSqlCommand.ExecuteReader
+                    If CustomerRecReader.HasRows = True Then
+                        ComboBoxEdit1.Properties.Items.Clear()
+                        While CustomerRecReader.Read
+                            ComboBoxEdit1.Properties.Items.Add(CustomerRecReader("salesreturnrefno"))
+                        End While
+                    End If
+                End Using
+            End Using
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
         End Try
