@@ -199,8 +199,8 @@ L0:
     End Sub
 
     Private Sub DateEdit2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DateEdit2.KeyDown
-        If DateEdit1.SelectionLength = DateEdit1.Text.Length Then
-            DateEdit1.SelectionLength = 0
+        If DateEdit2.SelectionLength = DateEdit2.Text.Length Then
+            DateEdit2.SelectionLength = 0
         End If
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             ' DaysInMonth handles month length, so February 2012 becomes 29/2/2012.
@@ -272,20 +272,22 @@ L0:
                         colPos = 4
                         For i As Integer = 1 To imonth + 1
                             Dim lsql As String = "SELECT SerContractMonths.SerType FROM SerContractMonths INNER JOIN SerContractMain ON SerContractMain.ServiceBillID=SerContractMonths.ServiceBillID WHERE Month(SerContractMonths.month) = @Month And Year(SerContractMonths.month) = @Year and sercontractmain.servicebillid = @ServiceBillID and SerContractMain.CompID = @CompID"
-                            Dim lcommand As New SqlCommand(lsql, connection)
+                            Using lcommand As New SqlCommand(lsql, connection)
                             ' CDate parses "01/" plus the "MMM-yy" header using the current
                             ' culture, so it expects the day first.
                             lcommand.Parameters.AddWithValue("@Month", Month(CDate("01/" & .Columns(colPos).HeaderText)))
                             lcommand.Parameters.AddWithValue("@Year", Year(CDate("01/" & .Columns(colPos).HeaderText)))
                             lcommand.Parameters.AddWithValue("@ServiceBillID", dataReader("servicebillid"))
                             lcommand.Parameters.AddWithValue("@CompID", MyCompanyID)
-                            Dim ldatareader As SqlDataReader = lcommand.ExecuteReader(CommandBehavior.CloseConnection)
+                            Using ldatareader As SqlDataReader = lcommand.ExecuteReader()
                             If ldatareader.HasRows Then
                                 ldatareader.Read()
                                 ' Only the first SerType row is shown for a month. If there is no
                                 ' row, the cell stays empty.
                                 .Item(colPos, rowPos).Value = ldatareader("sertype")
                             End If
+                            End Using
+                            End Using
                             colPos = colPos + 1
                         Next
                         rowPos = rowPos + 1
