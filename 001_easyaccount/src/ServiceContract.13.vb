@@ -85,7 +85,7 @@ Partial Public Class ServiceContract
     Private Sub ComboBoxEdit2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit2.Click
         Try
             Dim connectionString As String = ConfigurationManager.AppSettings("MyConnectionString")
-            Dim MyCon As SqlClient.SqlConnection = New SqlClient.SqlConnection(connectionString)
+            Using MyCon As New SqlClient.SqlConnection(connectionString)
             MyCon.Open()
             ' group by gives each customer name once.
             Dim MyCmd As SqlClient.SqlCommand = New SqlClient.SqlCommand("SELECT customername FROM SerContractMain WHERE year=@year and compid=@compid group by customername", MyCon)
@@ -102,6 +102,7 @@ Partial Public Class ServiceContract
                     ComboBoxEdit2.Properties.Items.Add(MyDr("customername"))
                 Loop
             End If
+            End Using
         Catch ex As Exception
             MsgBox((Err.Description & " - " & Err.Number))
         End Try
@@ -112,7 +113,7 @@ Partial Public Class ServiceContract
         If ComboBoxEdit2.Text = "" Then Exit Sub
         Try
             Dim connectionString As String = ConfigurationManager.AppSettings("MyConnectionString")
-            Dim MyCon As SqlClient.SqlConnection = New SqlClient.SqlConnection(connectionString)
+            Using MyCon As New SqlClient.SqlConnection(connectionString)
             MyCon.Open()
             Dim MyCmd As SqlClient.SqlCommand = New SqlClient.SqlCommand("SELECT ServiceBillRefno FROM SerContractMain WHERE customername=@customername and year=@year and compid=@compid group by ServiceBillRefno", MyCon)
             MyCmd.Parameters.AddWithValue("@customername", ComboBoxEdit2.Text)
@@ -125,6 +126,7 @@ Partial Public Class ServiceContract
                     ComboBoxEdit3.Properties.Items.Add(MyDr("ServiceBillRefno"))
                 Loop
             End If
+            End Using
         Catch ex As Exception
             MsgBox((Err.Description & " - " & Err.Number))
         End Try
