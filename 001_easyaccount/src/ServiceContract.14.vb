@@ -327,6 +327,7 @@ Partial Public Class ServiceContract
         Dim MyGAmtTotal As Decimal = 0
         Dim MyGAmt1Total As Decimal = 0
         Dim MyRowIndex As Integer = 0
+        Dim TotalledBills As New System.Collections.Generic.List(Of String)
 
         Dim ConString As String = System.Configuration.ConfigurationManager.AppSettings("MyConnectionString") 'MAKE SURE OF ConnectionString NAME Exists in  config file (inside bin\Debug)
         Using ConInv As New SqlConnection(ConString)
@@ -362,15 +363,18 @@ Partial Public Class ServiceContract
                             .Item("itemnamecol99", MyRowIndex).Value = ItemDr.Item("itemname")
                             .Item("qtycol99", MyRowIndex).Value = ItemDr.Item("qty")
                             .Item("subtotalcol", MyRowIndex).Value = Format(ItemDr.Item("subtotal"), CSGenDecNos)
-                            ' The totals add SubTotal and BillAmount from every row read, in the
-                            ' same order the rows are shown.
-                            MyGAmtTotal += ItemDr.Item("subtotal")
+                            ' The totals add SubTotal and BillAmount once for each bill, from the
+                            ' first row read for that bill.
+                            If Not TotalledBills.Contains(CStr(ItemDr.Item("ServiceBillID"))) Then
+                                TotalledBills.Add(CStr(ItemDr.Item("ServiceBillID")))
+                                MyGAmtTotal += ItemDr.Item("subtotal")
+                                MyGAmt1Total += ItemDr.Item("billamount")
+                            End If
                             .Item("billamountcol", MyRowIndex).Value = Format(ItemDr.Item("billamount"), CSGenDecNos)
                             .Item("recdamtcol", MyRowIndex).Value = Format(ItemDr.Item("partamt"), CSGenDecNos)
                             ' The balance is the bill amount less the part amount received, e.g.
                             ' 1500.00 - 600.00 = 900.00, formatted with CSGenDecNos.
                             .Item("balamtcol", MyRowIndex).Value = Format(ItemDr.Item("billamount") - ItemDr.Item("partamt"), CSGenDecNos)
-                            MyGAmt1Total += ItemDr.Item("billamount")
                             .Item("billidcol", MyRowIndex).Value = ItemDr.Item("ServiceBillID")
                             .Item("ServiceVNamecol", MyRowIndex).Value = ItemDr.Item("ServiceVName")
                             MyRowIndex += 1
@@ -461,7 +465,6 @@ Partial Public Class ServiceContract
                         RptForm.Text = "SALES BILL NO : " & CInt(.Item("billnocol", .CurrentRow.Index).Value) & " PRINT"
                         MyReportdoc.SetParameterValue("LedBankID", BankID)
                         With RptForm
-                            .Text = "SALES BILL NO : " & TextEdit26.Text & " PRINT"
                             .CrystalReportViewer1.ReportSource = MyReportdoc
                             .Show()
                         End With
