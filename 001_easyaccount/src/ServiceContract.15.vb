@@ -347,7 +347,7 @@ AfterShow:
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             ' Zero, negative or non-numeric prices are rejected, since Val gives 0 for non-numeric
             ' text. The box resets to 0.00 and keeps focus.
-            If Val(TextEdit30.Text) <= 0 Then
+            If Val(TextEdit30.Text) <= 0 OrElse Not IsNumeric(TextEdit30.Text) Then
                 ToolStripStatusLabel1.Text = "Please Type PRICE INCLUDE TAX..!!"
                 Timer1.Enabled = True
                 DevExpress.XtraEditors.XtraMessageBox.Show("Please Type PRICE INCLUDE TAX..!!", "PRICE..?!", _
@@ -388,10 +388,11 @@ AfterShow:
         Dim CnfVal As MsgBoxResult
         Dim SqlTra As SqlTransaction
         Dim SqlStockTrans As SqlTransaction
+        Dim MyConnection As SqlConnection
+        Dim StockConnection As SqlConnection
         CnfVal = MsgBox("Are You Sure to CANCEL this Entry..??", MsgBoxStyle.YesNo, "CANCEL,,?!")
         If CnfVal = MsgBoxResult.Yes Then
             Dim ConStr As String = ConfigurationManager.AppSettings("MyConnectionString")
-            Dim MyConnection As SqlConnection
             Dim MyCommand As SqlCommand
             MyConnection = New SqlConnection(ConStr)
             MyConnection.Open()
@@ -404,7 +405,6 @@ AfterShow:
             MyCommand.Transaction = SqlTra
 
             'Transaction for STOCK
-            Dim StockConnection As SqlConnection
             StockConnection = New SqlConnection(StockConStr)
             StockConnection.Open()
             Dim StockCommand As SqlCommand
@@ -422,6 +422,7 @@ AfterShow:
                 MyCommand.Parameters.AddWithValue("@Year", CurAcYear)
                 MyCommand.Parameters.AddWithValue("@VoucherName", ComboBoxEdit11.Text)
                 MyCommand.Parameters.AddWithValue("@ServiceBillID", ServiceBillID)
+                MyCommand.Parameters.AddWithValue("@TransID", TransID)
                 MyCommand.Parameters.AddWithValue("@BillRefNo", TextEdit26.Text)
 
                 ' This must run before the DELETE below. It finds the affected ledgers through
@@ -432,7 +433,7 @@ AfterShow:
 
                 ' Only entries created by this bill are removed. Rows with EntryDirectly = 'True'
                 ' or another voucher name are kept.
-                MyCommand.CommandText = "DELETE from transdata WHERE entrydirectly='False' and entryrefno=@RefNo and vouchername=@VoucherName and vouchertype='Service' and compid=@CompID and year=@Year"
+                MyCommand.CommandText = "DELETE from transdata WHERE entrydirectly='False' and entryrefno=@RefNo and (vouchername=@VoucherName or vouchername=(SELECT vouchername FROM transdata WHERE TransID=@TransID)) and vouchertype='Service' and compid=@CompID and year=@Year"
                 MyCommand.ExecuteNonQuery()
 
                 ' The bill and its detail lines are flagged as cancelled rather than deleted, so
@@ -465,6 +466,8 @@ AfterShow:
 AfterCheck:
         If SqlTra IsNot Nothing Then SqlTra.Rollback()
         If SqlStockTrans IsNot Nothing Then SqlStockTrans.Rollback()
+        If MyConnection IsNot Nothing Then MyConnection.Dispose()
+        If StockConnection IsNot Nothing Then StockConnection.Dispose()
         If Err.Number <> 0 Then MsgBox(CStr(Err.Number) & " - " & Err.Description)
     End Sub
 
@@ -481,6 +484,7 @@ AfterCheck:
 
     Private Sub ComboBoxEdit18_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit18.SelectedIndexChanged
         Dim Li As LedList
+        If ComboBoxEdit18.SelectedIndex < 0 Then Exit Sub
         Li = CType(ComboBoxEdit18.Properties.Items.Item(ComboBoxEdit18.SelectedIndex), LedList)
         BankID = Li.ItemData
     End Sub
