@@ -56,8 +56,8 @@ Partial Public Class StockLedgerSingle
             Next
         End With
         ' ColIndx counts the written rows, so the border covers the header row and the rows below
-        ' it that hold data.
-        oRange = oSheet.Range("A" & (HdrRowIndx - 1), "K" & (HdrRowIndx - 1)).Resize(ColIndx + 1)
+        ' it that hold data, across the exported columns.
+        oRange = oSheet.Range("A" & (HdrRowIndx - 1), "A" & (HdrRowIndx - 1)).Resize(ColIndx + 1, DGV.ColumnCount - 1)
         oRange.Borders.Weight = Microsoft.Office.Interop.Excel.XlBorderWeight.xlThin
         oRange = oSheet.Range("A1", "A1").Resize(, DGV.ColumnCount - 1)
         oRange.EntireColumn.AutoFit()
@@ -165,6 +165,7 @@ Partial Public Class StockLedgerSingle
             End If
 
             DataGridView2.Visible = False
+            DataGridView1.Visible = True
         ElseIf CheckEdit2.Checked = True Then
             ' The group grid is given DataGridView1's size and position so it takes the same place
             ' on the form, then DataGridView1 is hidden.
