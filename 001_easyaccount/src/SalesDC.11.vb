@@ -162,6 +162,8 @@ Partial Public Class SalesDC
 ErrHand:
         If tran IsNot Nothing Then tran.Rollback()
         If stocktran IsNot Nothing Then stocktran.Rollback()
+        If con IsNot Nothing Then con.Dispose()
+        If stockcon IsNot Nothing Then stockcon.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
 
     End Sub
