@@ -132,6 +132,29 @@ Public Class SalesTests
     End Sub
 
     <Fact>
+    Public Sub DeliveryChallanMadeAfterADeleteIsRecalledFromTheListWithItsLinesAndTheListPrintsEveryRow()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.DeliveryChallanToolStripMenuItem, Sub()
+                                                                                          Accounts() : Picks.AddParty("DC Taker", "Customer") : Item("D02", "Mop", 8)
+                                                                                      End Sub)
+                   Dim F = Entry.Opened(Of SalesDC)()
+                   For Each No In {"SDC-2", "SDC-3"}
+                       Entry.Fill(F, F.GroupControl5, "TextEdit2=DC Taker", "TextEdit7=" & No, "ComboBoxEdit6=Direct DC", "TextEdit1=PO 13", "TextEdit19=Mop", "TextEdit20=2", "TextEdit22=8", "TextEdit19=")
+                       Save(F.SimpleButton1)
+                       Dim ID = Session.Scalar("SELECT salesdcid FROM salesdcmain WHERE dcno=@p0", No)
+                       Recall(F.ToolStripButton4, F.DataGridView3, "purdcidcol", ID)
+                       Assert.Equal("Mop", F.DataGridView1.Item("itemnamecol", 0).Value)
+                       If No = "SDC-2" Then F.ToolStripButton2.PerformClick()
+                   Next
+                   For n = F.DataGridView3.RowCount + 1 To 48
+                       F.DataGridView3.Rows.Add("", "Row" & n)
+                   Next
+                   F.ToolStripButton7.PerformClick()
+                   Assert.Contains("Row48", F.TextBox1.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub CustomerReceiptRefusesAnEmptyAmountTakesABillwisePaymentIntoCashAndIsRecalledPrintedAndDeleted()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.ReToolStripMenuItem, Sub()
