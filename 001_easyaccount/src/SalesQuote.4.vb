@@ -256,6 +256,10 @@ Partial Public Class SalesQuote
 
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             If PartyMastQueryDataGridView.RowCount > 0 Then
+                LedgerID = 0
+                PriceGrp = ""
+                CustDisPer = 0
+                DisType = "LESS"
                 With PartyMastQueryDataGridView
                     TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
                     TextEdit3.Text = .Item("streetcol", .CurrentRow.Index).Value
@@ -365,8 +369,11 @@ TextEdit2KeyDownErrorTrap:
     Private Sub PartyMastQueryDataGridView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles PartyMastQueryDataGridView.KeyDown
         On Error GoTo PartyMastQueryDataGridViewKeyDownErrorTrap
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
+            LedgerID = 0
+            PriceGrp = ""
+            CustDisPer = 0
+            DisType = "LESS"
             With PartyMastQueryDataGridView
-                TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
                 TextEdit3.Text = .Item("streetcol", .CurrentRow.Index).Value
                 TextEdit4.Text = .Item("areacol", .CurrentRow.Index).Value
                 TextEdit5.Text = .Item("placecol", .CurrentRow.Index).Value
@@ -378,7 +385,8 @@ TextEdit2KeyDownErrorTrap:
                 DisType = .Item("distypecol", .CurrentRow.Index).Value
                 ' The due date is the entry date plus the customer's due days, so a value of 0
                 ' makes it the entry date itself.
-                DateEdit6.DateTime = DateAdd(DateInterval.Day, If(IsDBNull(.Item("duedayscol", .CurrentRow.Index).Value), 0, .Item("duedayscol", .CurrentRow.Index).Value), DateEdit1.DateTime)
+                DateEdit6.DateTime = DateAdd(DateInterval.Day, .Item("duedayscol", .CurrentRow.Index).Value, DateEdit1.DateTime)
+                TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
 
                 ' The voucher name choice feeds NextOrderNo. It is only enabled and focused when
                 ' there is more than one choice; otherwise focus goes straight to ComboBoxEdit8.
