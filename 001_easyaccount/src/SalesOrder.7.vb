@@ -18,11 +18,11 @@ Partial Public Class SalesOrder
         DrCrStatus = ""
         ' An "Add" row only lists credit-side ledgers and a "Less" row only debit-side ones. Any
         ' other value in column 0 leaves both flags False and DrCrStatus empty.
-        If Me.DataGridView2.Item(0, Me.DataGridView2.CurrentRow.Index).Value = "Add" Then
+        If Me.DataGridView2.CurrentRow IsNot Nothing AndAlso Me.DataGridView2.Item(0, Me.DataGridView2.CurrentRow.Index).Value = "Add" Then
             IsDebit = False
             IsCredit = True
             DrCrStatus = "Credit"
-        ElseIf Me.DataGridView2.Item(0, Me.DataGridView2.CurrentRow.Index).Value = "Less" Then
+        ElseIf Me.DataGridView2.CurrentRow IsNot Nothing AndAlso Me.DataGridView2.Item(0, Me.DataGridView2.CurrentRow.Index).Value = "Less" Then
             IsDebit = True
             IsCredit = False
             DrCrStatus = "Debit"
@@ -99,11 +99,11 @@ Partial Public Class SalesOrder
         IsDebit = False
         IsCredit = False
         DrCrStatus = ""
-        If Me.DataGridView2.Item(0, Me.DataGridView2.CurrentRow.Index).Value = "Add" Then
+        If Me.DataGridView2.CurrentRow IsNot Nothing AndAlso Me.DataGridView2.Item(0, Me.DataGridView2.CurrentRow.Index).Value = "Add" Then
             IsDebit = False
             IsCredit = True
             DrCrStatus = "Credit"
-        ElseIf Me.DataGridView2.Item(0, Me.DataGridView2.CurrentRow.Index).Value = "Less" Then
+        ElseIf Me.DataGridView2.CurrentRow IsNot Nothing AndAlso Me.DataGridView2.Item(0, Me.DataGridView2.CurrentRow.Index).Value = "Less" Then
             IsDebit = True
             IsCredit = False
             DrCrStatus = "Debit"
