@@ -20,9 +20,12 @@ Partial Public Class SalesOrder
                 Timer1.Enabled = False
                 ToolStripStatusLabel1.Visible = False
             ElseIf ItemMasterGridIDX = 2 Then
-                TextEdit19.Text = CStr(ItemMasterDataGridView.Item("ItemnameCol1", ItemMasterDataGridView.CurrentRow.Index).Value)
-                DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = (ItemMasterDataGridView.Item("ItemCodeCol1", ItemMasterDataGridView.CurrentRow.Index).Value)
-                DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = (ItemMasterDataGridView.Item("ItemnameCol1", ItemMasterDataGridView.CurrentRow.Index).Value)
+                Dim PickedName As Object = ItemMasterDataGridView.Item("ItemnameCol1", ItemMasterDataGridView.CurrentRow.Index).Value
+                Dim PickedCode As Object = ItemMasterDataGridView.Item("ItemCodeCol1", ItemMasterDataGridView.CurrentRow.Index).Value
+                Dim PickedID As Object = ItemMasterDataGridView.Item("itemidcol1", ItemMasterDataGridView.CurrentRow.Index).Value
+                DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = PickedCode
+                DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = PickedName
+                TextEdit19.Text = CStr(PickedName)
 
                 Dim dgcounter As Integer
                 ' The duplicate scan runs for every current row, so a pick on
@@ -50,10 +53,10 @@ Partial Public Class SalesOrder
 
                 ' itemidcol is written only after the duplicate scan has passed, so a rejected
                 ' pick never reaches itemidcol or the price lookups below.
-                DataGridView1.Item("itemidcol", DataGridView1.CurrentRow.Index).Value = (ItemMasterDataGridView.Item("itemidcol1", ItemMasterDataGridView.CurrentRow.Index).Value)
+                DataGridView1.Item("itemidcol", DataGridView1.CurrentRow.Index).Value = PickedID
                 DataGridView1.CurrentCell = DataGridView1.Item("qtyCol", DataGridView1.CurrentRow.Index)
                 If GeneralSetting.IsSingleStkSystem = False Then
-                    LabelControl29.Text = CurStockFunctions.GetCurStock(ItemMasterDataGridView.Item("itemidcol1", ItemMasterDataGridView.CurrentRow.Index).Value, TextEdit19.Text, CompSetModule.CSToDate, False)
+                    LabelControl29.Text = CurStockFunctions.GetCurStock(PickedID, TextEdit19.Text, CompSetModule.CSToDate, False)
                 Else
                     LabelControl29.Text = SingleStock.GetSingleItemStock(DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value, DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value, False)
                 End If
