@@ -116,9 +116,12 @@ Partial Public Class SalesOrder
                 If ItemMasterDataGridView.RowCount > 0 Then
                     ' Enter or Tab takes the highlighted row of the filtered list, not an exact
                     ' match of the typed text. The editor's text is replaced by that row's name.
-                    TextEdit19.Text = ItemMasterDataGridView.Item("ItemnameCol1", ItemMasterDataGridView.CurrentRow.Index).Value
-                    DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = ItemMasterDataGridView.Item("ItemCodeCol1", ItemMasterDataGridView.CurrentRow.Index).Value
-                    DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = ItemMasterDataGridView.Item("ItemnameCol1", ItemMasterDataGridView.CurrentRow.Index).Value
+                    Dim PickedName As Object = ItemMasterDataGridView.Item("ItemnameCol1", ItemMasterDataGridView.CurrentRow.Index).Value
+                    Dim PickedCode As Object = ItemMasterDataGridView.Item("ItemCodeCol1", ItemMasterDataGridView.CurrentRow.Index).Value
+                    Dim PickedID As Object = ItemMasterDataGridView.Item("itemidcol1", ItemMasterDataGridView.CurrentRow.Index).Value
+                    DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = PickedCode
+                    DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = PickedName
+                    TextEdit19.Text = PickedName
                     If DataGridView1.CurrentRow.Index >= 0 Then
                         ' A duplicate is another row whose columns 1 and 2 both match the current
                         ' row's. The check runs only after the code and name are written and
@@ -144,14 +147,14 @@ Partial Public Class SalesOrder
                             End If
                         Next
                     End If
-                    DataGridView1.Item("itemidcol", DataGridView1.CurrentRow.Index).Value = ItemMasterDataGridView.Item("itemidcol1", ItemMasterDataGridView.CurrentRow.Index).Value
+                    DataGridView1.Item("itemidcol", DataGridView1.CurrentRow.Index).Value = PickedID
                     ' Once the item is accepted, the cursor moves to the quantity cell of the same
                     ' row.
                     DataGridView1.CurrentCell = DataGridView1.Item("qtyCol", DataGridView1.CurrentRow.Index)
                     ' Stock is taken by item id up to CSToDate, or by name and code when
                     ' IsSingleStkSystem is set.
                     If IsSingleStkSystem = False Then
-                        LabelControl29.Text = GetCurStock(ItemMasterDataGridView.Item("itemidcol1", ItemMasterDataGridView.CurrentRow.Index).Value, TextEdit19.Text, CSToDate, False)
+                        LabelControl29.Text = GetCurStock(PickedID, TextEdit19.Text, CSToDate, False)
                     Else
                         LabelControl29.Text = GetSingleItemStock(DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value, DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value, False)
                     End If
