@@ -24,6 +24,7 @@ Partial Public Class PurchaseOrder
                     TextEdit23.Focus()
                 Else
                     TextEdit23.Properties.Mask.EditMask = TextMask(2)
+                    If Trim(TextEdit23.Text) = "" Then TextEdit23.Text = "0"
                     ' The row amount is rebuilt from the row's units, quantity, price and the
                     ' typed discount. DisType comes from the supplier record that DataReload
                     ' loaded.
