@@ -181,6 +181,7 @@ Partial Public Class PurchaseReturn
                 Else
                     With Me.DataGridView1
                         TextEdit23.Properties.Mask.EditMask = TextMask(2)
+                        If Trim(TextEdit23.Text) = "" Then TextEdit23.Text = "0"
                         .Item("amountcol", .CurrentRow.Index).Value = AmountCalc(.Item("qtyunitcol", .CurrentRow.Index).Value, .Item("priceunitcol", .CurrentRow.Index).Value, .Item("qtycol", .CurrentRow.Index).Value, .Item("pricecol", .CurrentRow.Index).Value, .Item("mainunitcol", .CurrentRow.Index).Value, .Item("innerunitcol", .CurrentRow.Index).Value, .Item("unitnoscol", .CurrentRow.Index).Value, .Item("unittypecol", .CurrentRow.Index).Value, CDec(TextEdit23.Text), 0, .Item("decplacecol", .CurrentRow.Index).Value, DisType)
 
                         .Item("amountcol", .CurrentRow.Index).Style.Format = GridMask(2)
