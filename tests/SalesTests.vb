@@ -107,6 +107,23 @@ Public Class SalesTests
     End Sub
 
     <Fact>
+    Public Sub OrderEstimateForANewNameAfterAPickedCustomerGoesToCashAndTakesABlankDiscountAsNone()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.OrderEstimateToolStripMenuItem, Sub()
+                                                                                        Accounts() : Picks.AddParty("Known Buyer", "Customer") : Item("E02", "Set Square", 5)
+                                                                                    End Sub)
+                   Dim F = Session.Forms.SalesOrder
+                   F.TextEdit2.Text = "Known Buyer"
+                   Session.Press(F.TextEdit2, Keys.Enter)
+                   F.TextEdit2.Focus()
+                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Walk In Buyer", "TextEdit19=Set Square", "TextEdit20=4", "TextEdit22=5", "TextEdit23=", "TextEdit19=")
+                   Save(F.SimpleButton1)
+                   Assert.Equal(20D, CDec(Session.Scalar("SELECT salesorderamount FROM salesordermain WHERE customername='Walk In Buyer'")))
+                   Assert.Equal("Cash on Hand", Session.Scalar("SELECT g.subgroup FROM salesordermain s INNER JOIN ledgermast l ON l.ledgerid=s.ledgerid INNER JOIN grpmast g ON g.groupid=l.groupid WHERE s.customername='Walk In Buyer'"))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub DeliveryChallanRefusesAnEmptyChallanNumberTakesStockOutAndIsRecalledEditedPrintedAndDeleted()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.DeliveryChallanToolStripMenuItem, Sub()
