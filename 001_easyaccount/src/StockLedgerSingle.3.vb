@@ -243,7 +243,7 @@ Partial Public Class StockLedgerSingle
                             Loop
                         End If
                         ' SubInDCs are inward and add to the balance.
-                        Dim MySubInDCQuery As String = "SELECT SubInDCMain.DCRefNo, SubInDCMain.DCRefDate, Sum(SubInDCSub.Qty) as TotQty FROM SubInDCMain INNER JOIN SubInDCSub ON SubInDCMain.SubDCID = SubInDCSub.SubDCID WHERE (SubInDCMain.CompID =@CompID) AND (SubInDCSub.ItemID =@ItemID) AND (SubInDCMain.DCDate =@Date) AND (SubInDCMain.Year =@Year) GROUP BY SubInDCMain.DCRefNo, SubInDCMain.DCRefDate"
+                        Dim MySubInDCQuery As String = "SELECT SubInDCMain.DCRefNo, SubInDCMain.DCRefDate, Sum(SubInDCSub.Qty) as TotQty FROM SubInDCMain INNER JOIN SubInDCSub ON SubInDCMain.SubDCID = SubInDCSub.SubDCID WHERE (SubInDCMain.CompID =@CompID) AND (SubInDCSub.ItemID =@ItemID) AND (SubInDCMain.DCRefDate =@Date) AND (SubInDCMain.Year =@Year) GROUP BY SubInDCMain.DCRefNo, SubInDCMain.DCRefDate"
                         Dim MySubInDCCommand As New SqlCommand(MySubInDCQuery, MyConnection)
                         MySubInDCCommand.Parameters.AddWithValue("@CompID", GeneralSetting.MyCompanyID)
                         MySubInDCCommand.Parameters.AddWithValue("@ItemID", ItemID)
@@ -363,7 +363,7 @@ Partial Public Class StockLedgerSingle
                             Loop
                         End If
                         ' JobInDCs are inward and add to the balance.
-                        Dim MyJobInDCQuery As String = "SELECT JobInDCMain.DCRefNo, JobInDCMain.DCRefDate, Sum(JobInDCSub.Qty) as TotQty FROM JobInDCMain INNER JOIN JobInDCSub ON JobInDCMain.JobInDCID = JobInDCSub.JobInDCID WHERE (JobInDCMain.CompID =@CompID) AND (JobInDCSub.ItemID =@ItemID) AND (JobInDCMain.DCDate =@Date) AND (JobInDCMain.Year =@Year) GROUP BY JobInDCMain.DCRefNo, JobInDCMain.DCRefDate"
+                        Dim MyJobInDCQuery As String = "SELECT JobInDCMain.DCRefNo, JobInDCMain.DCRefDate, Sum(JobInDCSub.Qty) as TotQty FROM JobInDCMain INNER JOIN JobInDCSub ON JobInDCMain.JobInDCID = JobInDCSub.JobInDCID WHERE (JobInDCMain.CompID =@CompID) AND (JobInDCSub.ItemID =@ItemID) AND (JobInDCMain.DCRefDate =@Date) AND (JobInDCMain.Year =@Year) GROUP BY JobInDCMain.DCRefNo, JobInDCMain.DCRefDate"
                         Dim MyJobInDCCommand As New SqlCommand(MyJobInDCQuery, MyConnection)
                         MyJobInDCCommand.Parameters.AddWithValue("@CompID", GeneralSetting.MyCompanyID)
                         MyJobInDCCommand.Parameters.AddWithValue("@ItemID", ItemID)
@@ -470,9 +470,9 @@ Partial Public Class StockLedgerSingle
                                     .Add()
                                     DataGridView2.Item("datecol1", a).Value = Format(MyJobBillReader.Item("JobBillRefDate"), CSDateFormat)
                                     DataGridView2.Item("billnocol1", a).Value = MyJobBillReader.Item("JobBillrefNo")
-                                    DataGridView2.Item("inqtycol1", a).Value = FormatNumber(MyJobBillReader.Item("totqty"), IDecimal)
-                                    DataGridView2.Item("inunitcol1", a).Value = IUnit
-                                    DataGridView2.Item("balqtycol1", a).Value = FormatNumber(ItemLess(DataGridView2.Item("balqtycol1", a - 1).Value, IUnit, DataGridView2.Item("inqtycol1", a).Value, IUnit, ItemID), IDecimal)
+                                    DataGridView2.Item("outqtycol1", a).Value = FormatNumber(MyJobBillReader.Item("totqty"), IDecimal)
+                                    DataGridView2.Item("outunitcol1", a).Value = IUnit
+                                    DataGridView2.Item("balqtycol1", a).Value = FormatNumber(ItemLess(DataGridView2.Item("balqtycol1", a - 1).Value, IUnit, DataGridView2.Item("outqtycol1", a).Value, IUnit, ItemID), IDecimal)
                                     DataGridView2.Item("balunitcol1", a).Value = IUnit
                                     DataGridView2.Item("billtypecol1", a).Value = "Job Bill"
                                 End With
