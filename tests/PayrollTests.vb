@@ -610,6 +610,67 @@ Public Class PayrollTests
                End Sub)
     End Sub
 
+    ''' <summary>
+    ''' The statement adds basic and DA as amounts, not as the texts their cells hold, and a saved
+    ''' statement loads back with its day counts (issue 41).
+    ''' </summary>
+    <Fact>
+    Public Sub SalaryStatementAddsTheDAToTheBasicAndLoadsTheSavedDays()
+        Ui.Run(Sub()
+                   Session.SignIn()
+                   Dim EmpID = CInt(Session.Scalar("INSERT INTO empmaster (compid, compname, empname, empcode, designation, department, grade, active, slno, doj, basicsalary, da, hra, netsalary, salarytype, applypf, applyesi, isaccountable, allowleave, clearreserveleave, deductamt, deductper) OUTPUT INSERTED.EmpID VALUES (@p0, 'Demo Company', 'Vimal', 'V1', 'Clerk', 'Office', 'A', 'True', 98, '04/01/2020', 3000, 0, 0, 3000, 'Monthly', 'False', 'False', 'True', 0, 'False', 0, 0)", GeneralSetting.MyCompanyID))
+                   Session.Scalar("INSERT INTO empsalary (empid, effectin, mode, netamount, per) VALUES (@p0, 'DA', 'Rs', 300, 0)", EmpID)
+                   For Each Day In {"09/07/2026", "09/08/2026"}
+                       For Each Half In {1, 2}
+                           Session.Scalar("INSERT INTO attendance (date, compid, empid, present, intime, outtime, comments, ispaid, paidid, leaveappid, days, slno, year, tourno) VALUES (@p0, @p1, @p2, @p3, '9:00 AM', '1:30 PM', '', 'False', 0, 0, 0.5, @p4, @p5, 0)", Day, GeneralSetting.MyCompanyID, EmpID, If(Half = 1, "First Half", "Second Half"), Half, CompSetModule.CurAcYear)
+                       Next
+                   Next
+                   Session.Forms.Main.Show()
+                   Session.Forms.Main.SalaryStatementToolStripMenuItem.PerformClick()
+                   Dim F = Session.Forms.SalaryStmnt
+                   F.DateEdit1.DateTime = New Date(2026, 9, 30)
+                   F.RadioGroup2.SelectedIndex = 3
+                   F.SimpleButton3.PerformClick()
+                   Assert.Equal(3300D, CDec(F.DGVSalaryStatement.Item("TotSalaryCol", RowOf(F.DGVSalaryStatement, "EmpNameCol", "Vimal")).Value))
+                   F.DGVSalaryStatement.CurrentCell = F.DGVSalaryStatement.Item("OtherDedCol", F.DGVSalaryStatement.RowCount - 1)
+                   F.TxtDed1.Text = "0"
+                   Session.Press(F.TxtDed1, Keys.Enter)
+                   F.SimpleButton1.PerformClick()
+                   F.DateEdit1.DateTime = New Date(2026, 9, 30)
+                   F.SimpleButton3.PerformClick()
+                   Assert.Equal("2.0", F.DGVSalaryStatement.Item("PresentDaysCol", RowOf(F.DGVSalaryStatement, "EmpNameCol", "Vimal")).Value)
+               End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' With week-offs paid only between two worked days, the off day between worked days is paid,
+    ''' and the month's last days, with no attendance after them, end the count (issue 41).
+    ''' </summary>
+    <Fact>
+    Public Sub SalaryStatementPaysTheWeekOffBetweenWorkedDaysUpToTheLastAttendance()
+        Ui.Run(Sub()
+                   Session.SignIn()
+                   Dim EmpID = CInt(Session.Scalar("INSERT INTO empmaster (compid, compname, empname, empcode, designation, department, grade, active, slno, doj, basicsalary, da, hra, netsalary, salarytype, applypf, applyesi, isaccountable, allowleave, clearreserveleave, deductamt, deductper) OUTPUT INSERTED.EmpID VALUES (@p0, 'Demo Company', 'Kumar', 'K1', 'Clerk', 'Office', 'A', 'True', 97, '04/01/2020', 3100, 0, 0, 3100, 'Monthly', 'False', 'False', 'True', 0, 'False', 0, 0)", GeneralSetting.MyCompanyID))
+                   For Each Day In {"03/01/2027", "03/02/2027", "03/04/2027"}
+                       For Each Half In {1, 2}
+                           Session.Scalar("INSERT INTO attendance (date, compid, empid, present, intime, outtime, comments, ispaid, paidid, leaveappid, days, slno, year, tourno) VALUES (@p0, @p1, @p2, @p3, '9:00 AM', '1:30 PM', '', 'False', 0, 0, 0.5, @p4, @p5, 0)", Day, GeneralSetting.MyCompanyID, EmpID, If(Half = 1, "First Half", "Second Half"), Half, CompSetModule.CurAcYear)
+                       Next
+                   Next
+                   Session.Scalar("UPDATE genoptions SET cancelweekoff='True'")
+                   Try
+                       Session.Forms.Main.Show()
+                       Session.Forms.Main.SalaryStatementToolStripMenuItem.PerformClick()
+                       Dim F = Session.Forms.SalaryStmnt
+                       F.DateEdit1.DateTime = New Date(2027, 3, 31)
+                       F.RadioGroup2.SelectedIndex = 3
+                       F.SimpleButton3.PerformClick()
+                       Assert.Equal(1D, CDec(F.DGVSalaryStatement.Item("WeekOffCol", RowOf(F.DGVSalaryStatement, "EmpNameCol", "Kumar")).Value))
+                   Finally
+                       Session.Scalar("UPDATE genoptions SET cancelweekoff='False'")
+                   End Try
+               End Sub)
+    End Sub
+
     <Fact>
     Public Sub AttendanceSummaryCountsPresentAndAbsentDaysOfTheMonth()
         Ui.Run(Sub()
