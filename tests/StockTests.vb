@@ -203,6 +203,26 @@ Public Class StockTests
                End Sub)
     End Sub
 
+    ''' <summary>A job card of the item is listed in its ledger as inward, with its customer (issue 41).</summary>
+    <Fact>
+    Public Sub SingleItemStockLedgerListsTheItemsJobCardAsInward()
+        Ui.Run(Sub()
+                   Dim M = Main(Sub()
+                                    AddUnit("Card Pcs")
+                                    AddItem("J5", "Gear Box", "Card Pcs", 10)
+                                    Session.Scalar("INSERT INTO jobcardmain (jobcardno, orderdate, customername, compid, year, itemcode, itemname, qty, qtyunit, mainunit, innerunit, unittype, unitnos, decimal, itemid) SELECT 41, @p0, 'Card Customer', compid, @p1, itemcode, itemname, 4, 'Card Pcs', 'Card Pcs', '', 'Single', 1, 0, itemid FROM itemmaster WHERE itemname='Gear Box'", CompSetModule.CSFromDate.AddDays(1), CompSetModule.CurAcYear)
+                                End Sub)
+                   M.ToolStripMenuItem42.PerformClick()
+                   Dim F = Session.Forms.StockLedgerSingle
+                   F.TextEdit1.Text = "Gear Box"
+                   Session.Press(F.TextEdit1, Keys.Enter)
+                   F.SimpleButton2.PerformClick()
+                   Dim Row = RowOf(F.DataGridView1, "billtypecol", "JobCard Inward")
+                   Assert.Equal("Card Customer", F.DataGridView1.Item("partynamecol", Row).Value)
+                   Assert.Equal("14", F.DataGridView1.Item("balqtycol", Row).Value)
+               End Sub)
+    End Sub
+
     <Fact>
     Public Sub ProductionAndUsageReportsTotalTheEntriesBetweenTheDatesAndRefuseCrossedDates()
         Ui.Run(Sub()
