@@ -238,4 +238,24 @@ Public Class SaleBillTests
                    Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM itemtrans WHERE transtype='Sales Bill' and transid=@p0", Bill)))
                End Sub)
     End Sub
+
+    ''' <summary>
+    ''' Under the single stock system the retail bill shows a pack item's stock as its opening less
+    ''' what went out, not what went out less the opening (issue 41).
+    ''' </summary>
+    <Fact>
+    Public Sub RetailBillShowsAPackItemsStockLessItsSalesUnderTheSingleStockSystem()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.RetailSaleBillToolStripMenuItem, Sub()
+                                                                                          TaxedItem("O14", "Packed Salt", 40)
+                                                                                          Session.Scalar("UPDATE itemmaster SET unit='Salt Pack', mainunit='Salt Pack', innerunit='Salt Pkt', unitnos=6, decimal=1, unittype='Multiple' WHERE itemname='Packed Salt'")
+                                                                                          Session.Scalar("INSERT INTO itemmastyear (year, opstock, compid, itemname, itemcode) VALUES (@p0, 10, @p1, 'Packed Salt', 'O14')", CompSetModule.CurAcYear, GeneralSetting.MyCompanyID)
+                                                                                          Session.Scalar("INSERT INTO itemtrans (year, compid, transid, transdate, transtype, isinput, slno, itemname, itemcode, qty, qtyunit, free, mainunit, innerunit, unittype, decimal, unitnos) VALUES (@p0, @p1, 0, @p2, 'Sales Bill', 'False', 1, 'Packed Salt', 'O14', 2, 'Salt Pack', 0, 'Salt Pack', 'Salt Pkt', 'Multiple', 1, 6)", CompSetModule.CurAcYear, GeneralSetting.MyCompanyID, CompSetModule.CSFromDate)
+                                                                                          GeneralSetting.IsSingleStkSystem = True
+                                                                                      End Sub)
+                   Dim F = Entry.Opened(Of CashBill)()
+                   Entry.Fill(F, F.GroupControl5, "TextEdit19=Packed Salt")
+                   Assert.Equal(" Packed Salt : 8.0 Salt Pack ", F.LabelControl29.Text)
+               End Sub)
+    End Sub
 End Class
