@@ -38,7 +38,7 @@ Partial Public Class SaleBill
                 Dim dtr1, dtr2, dtr3 As SqlDataReader
                 Dim Flen As Integer
                 Dim mycmd1, mycmd2, mycmd3 As SqlCommand
-                Dim TotQty As Integer
+                Dim TotQty As Decimal
                 Dim Sno, I As Integer
 
                 mycmd1 = New SqlCommand("SELECT mobile FROM compmast WHERE compid=@compid", Mycon)
