@@ -54,7 +54,7 @@ Partial Public Class SaleBill
                     PStr = PStr & "SNo.  Particulars                                   Qty/Unit     Rate     Amount" & vbNewLine
                     PStr = PStr & "--------------------------------------------------------------------------------" & vbNewLine
                     RowCnt = RowCnt + 3
-                    Dim TtlQty As Integer = 0
+                    Dim TtlQty As Decimal = 0
                     Dim i As Integer = 0
                     SqlStr = ""
                     SqlStr = "SELECT salesbillDetail.vatper, salesbillDetail.itemname, salesbillDetail.qty, salesbillDetail.qtyunit, salesbillDetail.price, salesbillDetail.amount, itemmaster.manufacturer, salesbilldetail.itemcode, salesbilldetail.description, salesbilldetail.unittype, salesbilldetail.decplace FROM salesbillDetail INNER JOIN itemmaster ON salesbilldetail.itemid=itemmaster.itemid WHERE salesbilldetail.salesbillid=" & ExSalesBillID & " ORDER BY salesbilldetail.slno"
