@@ -83,7 +83,7 @@ Partial Public Class CashBill
                     ' Counts the separator, column heading and separator lines.
                     FndLineCount += 3
 
-                    Dim TotQty As Integer = 0
+                    Dim TotQty As Decimal = 0
                     Dim count, xx As Integer
 
                     xx = 0
@@ -108,7 +108,7 @@ Partial Public Class CashBill
                                 End If
 
 
-                                ' TotQty is an Integer, so a fractional quantity does not carry
+                                ' TotQty is a Decimal, so a fractional quantity carries
                                 ' into the total as entered.
                                 TotQty = TotQty + MyReader2!qty
 
