@@ -647,6 +647,7 @@ TrnBck:
         proc.StartInfo.ErrorDialog = False
         proc.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
         proc.Start()
+        proc.Dispose()
     End Sub
 
     Private Sub SimpleButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton3.Click
