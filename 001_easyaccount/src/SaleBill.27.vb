@@ -200,6 +200,7 @@ Partial Public Class SaleBill
                 myProcess.StartInfo.ErrorDialog = False ' Dont Display Dialog
                 myProcess.StartInfo.WindowStyle = ProcessWindowStyle.Minimized
                 myProcess.Start()
+                myProcess.Dispose()
 
             End If
 
@@ -252,7 +253,10 @@ Partial Public Class SaleBill
                 .Text = "SALES BILL NO : " & TextEdit26.Text & " PRINT"
                 .CrystalReportViewer1.ReportSource = repdoc
                 .ShowDialog()
+                .CrystalReportViewer1.ReportSource = Nothing
             End With
+            repdoc.Close()
+            repdoc.Dispose()
 
         End If
 
