@@ -24,6 +24,7 @@ Partial Public Class SalesQuote
 
         ' The row loops use i as an Integer, so they handle every row.
         Dim i As Integer = 0
+        Dim IsNewBill As Boolean = (SalesBillID = 0)
 
         Dim constr As String
         constr = ConfigurationManager.AppSettings("MyConnectionString")
@@ -420,8 +421,11 @@ Partial Public Class SalesQuote
         Exit Sub
 L0:
         ' Both transactions are rolled back together so neither keeps part of a save.
+        If IsNewBill AndAlso dbTrans IsNot Nothing Then SalesBillID = 0
         If dbTrans IsNot Nothing Then dbTrans.Rollback()
         If dbTranst IsNot Nothing Then dbTranst.Rollback()
+        If dbConn IsNot Nothing Then dbConn.Dispose()
+        If dbConnst IsNot Nothing Then dbConnst.Dispose()
         ' Err still holds the error that caused the jump, so the message shows its number and
         ' description.
         MsgBox(Err.Number & " - " & Err.Description)
