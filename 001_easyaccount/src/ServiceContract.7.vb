@@ -24,9 +24,12 @@ Partial Public Class ServiceContract
                 Timer1.Enabled = False
                 ToolStripStatusLabel1.Visible = False
             ElseIf ItemMasterGridIDX = 2 Then
-                TextEdit19.Text = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
-                DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster.Item("ItemCodeCol1", DGVItemMaster.CurrentRow.Index).Value
-                DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
+                Dim selName As Object = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
+                Dim selCode As Object = DGVItemMaster.Item("ItemCodeCol1", DGVItemMaster.CurrentRow.Index).Value
+                Dim selId As Object = DGVItemMaster.Item("itemidcol1", DGVItemMaster.CurrentRow.Index).Value
+                TextEdit19.Text = selName
+                DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = selCode
+                DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = selName
                 ' The duplicate check runs for every current row, the first included.
                 If DataGridView1.CurrentRow.Index >= 0 Then
                     Dim rowIndex As Integer
@@ -53,7 +56,7 @@ Partial Public Class ServiceContract
                         End If
                     Next
                 End If
-                DataGridView1.Item("itemidcol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster.Item("itemidcol1", DGVItemMaster.CurrentRow.Index).Value
+                DataGridView1.Item("itemidcol", DataGridView1.CurrentRow.Index).Value = selId
                 ' Service lines carry no sales order and no purchase price.
                 DataGridView1.Item("salesordidcol", DataGridView1.CurrentRow.Index).Value = 0
                 DataGridView1.Item("purpricecol", DataGridView1.CurrentRow.Index).Value = 0
