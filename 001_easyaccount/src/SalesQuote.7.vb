@@ -55,9 +55,12 @@ Partial Public Class SalesQuote
                 Timer1.Enabled = False
                 ToolStripStatusLabel1.Visible = False
             ElseIf ItemMasterGridIDX = 2 Then
-                TextEdit19.Text = DGVItemMaster("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
-                DataGridView1("itemcodecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster("ItemCodeCol1", DGVItemMaster.CurrentRow.Index).Value
-                DataGridView1("itemnamecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
+                Dim PickedName As Object = DGVItemMaster("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
+                Dim PickedCode As Object = DGVItemMaster("ItemCodeCol1", DGVItemMaster.CurrentRow.Index).Value
+                Dim PickedID As Object = DGVItemMaster("itemidcol1", DGVItemMaster.CurrentRow.Index).Value
+                TextEdit19.Text = PickedName
+                DataGridView1("itemcodecol", DataGridView1.CurrentRow.Index).Value = PickedCode
+                DataGridView1("itemnamecol", DataGridView1.CurrentRow.Index).Value = PickedName
                 ' The duplicate scan runs for every current row, the first included.
                 If DataGridView1.CurrentRow.Index >= 0 Then
                     For I As Integer = 0 To DataGridView1.RowCount - 1
@@ -83,7 +86,7 @@ Partial Public Class SalesQuote
                     Next
                 End If
 
-                DataGridView1("itemidcol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster("itemidcol1", DGVItemMaster.CurrentRow.Index).Value
+                DataGridView1("itemidcol", DataGridView1.CurrentRow.Index).Value = PickedID
                 ' The purchase price is looked up as of the quote date in DateEdit1.
                 DataGridView1("purpricecol", DataGridView1.CurrentRow.Index).Value = GetPurchasePrice(CInt(DataGridView1("itemidcol", DataGridView1.CurrentRow.Index).Value), DateEdit1.DateTime)
 
@@ -101,7 +104,7 @@ Partial Public Class SalesQuote
                 ' The stock lookup depends on the stock mode. One path uses item id, name and
                 ' CSToDate, the other uses name and code.
                 If IsSingleStkSystem = False Then
-                    LabelControl29.Text = GetCurStock(DGVItemMaster("itemidcol1", DGVItemMaster.CurrentRow.Index).Value, TextEdit19.Text, CSToDate, False)
+                    LabelControl29.Text = GetCurStock(PickedID, TextEdit19.Text, CSToDate, False)
                 Else : LabelControl29.Text = GetSingleItemStock(DataGridView1("itemnamecol", DataGridView1.CurrentRow.Index).Value, DataGridView1("itemcodecol", DataGridView1.CurrentRow.Index).Value, False)
                 End If
 
