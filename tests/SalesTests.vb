@@ -80,6 +80,25 @@ Public Class SalesTests
     End Sub
 
     <Fact>
+    Public Sub CustomerQuotationRefusesAnEmptyAgentCommissionAmountAndSavesTheOneWorkedOut()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.CustomerQuotationToolStripMenuItem, Sub()
+                                                                                            Accounts() : Picks.AddParty("Agent Quote Buyer", "Customer") : Item("Q02", "Quoted Ink", 50) : Picks.GroupLedger("Quote Agent", "Agents")
+                                                                                        End Sub)
+                   Dim F = Session.Forms.SalesQuote
+                   Try
+                       Entry.Fill(F, F.GroupControl5, "TextEdit2=Agent Quote Buyer", "TextEdit19=Quoted Ink", "TextEdit20=2", "TextEdit22=50", "TextEdit19=", "ComboBoxEdit12=Quote Agent", "TextEdit15=2", "TextEdit16=")
+                       Assert.Contains("Please Type AGENT COMMISSION AMOUNT..!!", Ui.Shown)
+                       Save(F.SimpleButton1)
+                       Assert.Equal(2D, CDec(Session.Scalar("SELECT agentamt FROM salespromain WHERE customername='Agent Quote Buyer'")))
+                   Finally
+                       ' The agent lists of other tests' entries stay empty.
+                       Session.Scalar("UPDATE ledgermast SET active='False' WHERE ledgername='Quote Agent'")
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub OrderEstimateRefusesAnEmptyCustomerAndIsSavedWithTaxRecalledEditedPrintedAndDeleted()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.OrderEstimateToolStripMenuItem, Sub()
