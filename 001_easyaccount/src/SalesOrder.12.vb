@@ -103,7 +103,7 @@ Partial Public Class SalesOrder
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             ' A zero or negative price is rejected. The box is reset to 0.00 and focus stays here
             ' until a positive price is typed.
-            If Val(TextEdit30.Text) <= 0 Then
+            If Not IsNumeric(TextEdit30.Text) OrElse Val(TextEdit30.Text) <= 0 Then
                 ToolStripStatusLabel1.Text = "Please Type PRICE INCLUDE TAX..!!"
                 Timer1.Enabled = True
                 XtraMessageBox.Show("Please Type PRICE INCLUDE TAX..!!", "PRICE..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
