@@ -333,7 +333,7 @@ DskErr:
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
 
             ' Zero or blank is rejected. The field is reset to 0.00 and keeps focus.
-            If Val(TextEdit30.Text) <= 0 Then
+            If Not IsNumeric(TextEdit30.Text) OrElse Val(TextEdit30.Text) <= 0 Then
                 ToolStripStatusLabel1.Text = "Please Type PRICE INCLUDE TAX..!!"
                 Timer1.Enabled = True
                 XtraMessageBox.Show("Please Type PRICE INCLUDE TAX..!!", "PRICE..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
