@@ -99,8 +99,8 @@ Partial Public Class SubOutDC
             MyStkCmd.CommandText = "DELETE FROM itemtrans WHERE compname=@compname and compid=" & MyCompanyID & " and year=@year and transtype='SubOut DC' and transid=" & SubDCID & ""
             MyStkCmd.ExecuteNonQuery()
         End If
-        MsgBox("Deleted Successfully..!!")
         MyTrans.Commit() : MyStkTrans.Commit()
+        MsgBox("Deleted Successfully..!!")
         MyTrans = Nothing : MyCmd = Nothing : MyConn.Close() : MyConn.Dispose()
         MyStkTrans = Nothing : MyStkCmd = Nothing : MyStkConn.Close() : MyStkConn.Dispose()
 
@@ -112,8 +112,10 @@ Partial Public Class SubOutDC
 10:
         ' Both transactions are rolled back here, so a failure in either database leaves both
         ' unchanged up to the commit.
-        If MyTrans IsNot Nothing Then MyTrans.Rollback()
-        If MyStkTrans IsNot Nothing Then MyStkTrans.Rollback()
+        If MyTrans IsNot Nothing AndAlso MyTrans.Connection IsNot Nothing Then MyTrans.Rollback()
+        If MyStkTrans IsNot Nothing AndAlso MyStkTrans.Connection IsNot Nothing Then MyStkTrans.Rollback()
+        If MyConn IsNot Nothing Then MyConn.Dispose()
+        If MyStkConn IsNot Nothing Then MyStkConn.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
 
     End Sub
