@@ -71,7 +71,7 @@ Partial Public Class ServiceContract
             ' Only entries with EntryDirectly False are removed, so ledger entries for the same
             ' reference that were not generated from this bill stay. Unlike the flagging query
             ' above, this one also filters on the voucher name.
-            sqlComm.CommandText = "DELETE from transdata WHERE entrydirectly='False' and entryrefno=" & TransRefNumber & " and vouchername=@vname and vouchertype='Service' and compid=" & MyCompanyID & " and year='" & CurAcYear & "'"
+            sqlComm.CommandText = "DELETE from transdata WHERE entrydirectly='False' and entryrefno=" & TransRefNumber & " and (vouchername=@vname or vouchername=(SELECT vouchername FROM transdata WHERE TransID=" & TransID & ")) and vouchertype='Service' and compid=" & MyCompanyID & " and year='" & CurAcYear & "'"
             sqlComm.ExecuteNonQuery()
 
             MsgBox("Deleted Successfully..!!")
@@ -91,6 +91,7 @@ Partial Public Class ServiceContract
 ' so far in this transaction.
 L0:
         If sqlTrans IsNot Nothing Then sqlTrans.Rollback()
+        If sqlConn IsNot Nothing Then sqlConn.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
     ''' <summary>
