@@ -161,6 +161,48 @@ Public Class ServiceTests
     End Sub
 
     <Fact>
+    Public Sub MaintenanceContractOfTwoItemsIsListedOnceKeepsItsAttachmentAndIsDeletedOrEditedUnderAnotherVoucherWithItsLedgerEntries()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.AnnualMaintenanceContractToolStripMenuItem,
+                                    Sub()
+                                        ClaimData("Contract Buyer", "Customer", "B01", "Shredder") : SalesTests.Item("B02", "Scanner", 1000)
+                                        Session.Scalar("INSERT INTO vtypestru (vouchername, vouchertype, groupname, issubgroup, subprimary, debit, credit, slno, grptype) SELECT 'AMC', vouchertype, groupname, issubgroup, subprimary, debit, credit, slno, grptype FROM vtypestru WHERE vouchername='Service'")
+                                    End Sub)
+                   Try
+                       Dim F = Session.Forms.ServiceContract
+                       For Each Change In {"Delete", "Edit"}
+                           F.ListBoxControl1.Items.Add("C:\Docs\Contract.pdf")
+                           Entry.Fill(F, F.GroupControl5, "TextEdit2=Contract Buyer", "DateEdit7=01/12/2026", "DateEdit8=01/01/2027", "TextEdit19=Shredder", "TextEdit20=1", "TextEdit22=1200", "TextEdit19=Scanner", "TextEdit20=1", "TextEdit22=800", "TextEdit19=")
+                           Ui.Answer = "No"
+                           F.SimpleButton1.PerformClick()
+                           Ui.Answer = "Yes"
+                           F.ToolStripButton4.PerformClick()
+                           ' The list's total counts each bill once, whatever its number of items.
+                           Dim Listed = CDec(Session.Scalar("SELECT SUM(billamount) FROM sercontractmain WHERE date BETWEEN @p0 AND @p1", F.DateEdit4.DateTime.Date, F.DateEdit5.DateTime.Date))
+                           Assert.Equal(Listed, CDec(F.DataGridView3.Item("billamountcol", F.DataGridView3.RowCount - 1).Value))
+                           F.DataGridView3.CurrentCell = F.DataGridView3.Item(0, RowOf(F.DataGridView3, "BillNameCol", "Contract Buyer"))
+                           Session.Press(F.DataGridView3, Keys.Enter)
+                           ' The voucher box stays open beside the recalled bill, and the other voucher is picked in it.
+                           Pick(F.ComboBoxEdit11, CStr(F.ComboBoxEdit11.Properties.Items(1)))
+                           If Change = "Delete" Then
+                               F.ToolStripButton2.PerformClick()
+                               Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM transdata WHERE ledgername='Contract Buyer'")))
+                           Else
+                               Assert.Equal("C:\Docs\Contract.pdf", Session.Scalar("SELECT attdoc1 FROM sercontractmain WHERE customername='Contract Buyer'"))
+                               Entry.Fill(F, F.GroupControl5)
+                               Ui.Answer = "No"
+                               F.SimpleButton1.PerformClick()
+                               Ui.Answer = "Yes"
+                               Assert.Equal(2000D, CDec(Session.Scalar("SELECT SUM(debit) FROM transdata WHERE ledgername='Contract Buyer'")))
+                           End If
+                       Next
+                   Finally
+                       Session.Scalar("DELETE FROM vtypestru WHERE vouchername='AMC'")
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub CalendarScheduleAddsAnEventThroughCalEventAndListsIt()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.ToolStripMenuItem118, Sub() Session.Scalar("INSERT INTO calendarmast (calendar, description, shared, active, username, userid, year) VALUES ('Service', '', 'True', 'True', 'admin', @p0, @p1)", GeneralSetting.MyUserID, CompSetModule.CurAcYear))
