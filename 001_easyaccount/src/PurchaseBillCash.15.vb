@@ -77,7 +77,7 @@ Partial Public Class PurchaseBillCash
 
     Private Sub SimpleButton10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton10.Click
         With DataGridView2
-            If .CurrentRow.Index >= 0 And .CurrentRow.Index < .RowCount - 1 And .RowCount > 1 Then
+            If .CurrentRow IsNot Nothing AndAlso .CurrentRow.Index >= 0 AndAlso .CurrentRow.Index < .RowCount - 1 AndAlso .RowCount > 1 Then
                 Dim i As Integer
                 Dim row As DataGridViewRow
                 ' The index is read before Remove, because after Remove the current row is a
@@ -114,7 +114,7 @@ Partial Public Class PurchaseBillCash
     Private Sub SimpleButton9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton9.Click
         With DataGridView2
             ' The first row cannot move up.
-            If .CurrentRow.Index >= 1 And .RowCount > 1 Then
+            If .CurrentRow IsNot Nothing AndAlso .CurrentRow.Index >= 1 AndAlso .RowCount > 1 Then
                 Dim i As Integer
                 Dim row As DataGridViewRow
                 i = DataGridView2.CurrentCell.RowIndex
