@@ -309,7 +309,7 @@ L0:     MsgBox(Err.Number & " - " & Err.Description)
         Dim TargetRow As Integer
 
         With DataGridView2
-            If .CurrentRow.Index >= 0 And .CurrentRow.Index < .RowCount - 1 And .RowCount > 1 Then
+            If .CurrentRow IsNot Nothing AndAlso .CurrentRow.Index >= 0 AndAlso .CurrentRow.Index < .RowCount - 1 AndAlso .RowCount > 1 Then
                 ' Removing the row shifts the rows below it up by one. Inserting at the old index
                 ' + 1 therefore puts it one place lower: row 2 of 5 ends at index 3.
                 TargetRow = DataGridView2.CurrentCell.RowIndex
@@ -342,7 +342,7 @@ L0:     MsgBox(Err.Number & " - " & Err.Description)
         Dim TargetRow As Integer
         With DataGridView2
             ' Index >= 1 keeps the top row from being moved above index 0.
-            If .CurrentRow.Index >= 1 And .RowCount > 1 Then
+            If .CurrentRow IsNot Nothing AndAlso .CurrentRow.Index >= 1 AndAlso .RowCount > 1 Then
                 TargetRow = DataGridView2.CurrentCell.RowIndex
                 RowToMove = DataGridView2.CurrentRow
                 DataGridView2.Rows.Remove(RowToMove)
