@@ -139,7 +139,7 @@ Partial Public Class Rental
     Private Sub SimpleButton10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton10.Click
 
         With DataGridView2
-            If .CurrentRow.Index >= 0 And .CurrentRow.Index < .RowCount - 1 And .RowCount > 1 Then
+            If .CurrentRow IsNot Nothing AndAlso .CurrentRow.Index >= 0 AndAlso .CurrentRow.Index < .RowCount - 1 AndAlso .RowCount > 1 Then
                 Dim a As Integer = DataGridView2.CurrentCell.RowIndex
                 Dim r As DataGridViewRow = DataGridView2.CurrentRow
                 DataGridView2.Rows.Remove(r)
@@ -178,7 +178,7 @@ Partial Public Class Rental
     Private Sub SimpleButton9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton9.Click
 
         With DataGridView2
-            If .CurrentRow.Index >= 1 And .RowCount > 1 Then
+            If .CurrentRow IsNot Nothing AndAlso .CurrentRow.Index >= 1 AndAlso .RowCount > 1 Then
                 Dim a As Integer = DataGridView2.CurrentCell.RowIndex
                 Dim r As DataGridViewRow = DataGridView2.CurrentRow
                 DataGridView2.Rows.Remove(r)
