@@ -117,6 +117,10 @@ Partial Public Class CashBill
         If SalesBillID = 0 Then
             If GeneralSetting.HaveRight(Me.Name, "RSave") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                myTrans.Rollback()
+                StockTrans.Rollback()
+                FinCon.Dispose()
+                StockCon.Dispose()
                 Exit Sub
             End If
             '1.complete cashbill entry
@@ -351,6 +355,10 @@ CashLedgerID & ", @CustomerName, @Street, " & _
 
             If GeneralSetting.HaveRight(Me.Name, "RModify") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+                myTrans.Rollback()
+                StockTrans.Rollback()
+                FinCon.Dispose()
+                StockCon.Dispose()
                 Exit Sub
             End If
 
