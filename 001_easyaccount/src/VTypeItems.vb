@@ -454,6 +454,8 @@ Public Class VTypeItems
         ' Either RSave or RModify is enough to save.
         If HaveRight(Me.Name, "RSave") = False And HaveRight(Me.Name, "RModify") = False Then
             MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+            tran.Rollback()
+            conn.Dispose()
             Exit Sub
         End If
 
