@@ -359,6 +359,33 @@ Public Class SalesTests
     End Sub
 
     <Fact>
+    Public Sub SalesReturnDosPrintedTwiceHoldsOneNoteWithItsFractionalQuantity()
+        Dim Format, PrintNo As Object
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.SalesReturnToolStripMenuItem, Sub()
+                                                                                      Accounts() : Picks.AddParty("Slip Buyer", "Customer") : Item("R23", "Twine", 10)
+                                                                                      Format = Session.Scalar("SELECT printformat FROM compmast WHERE compid=@p0", GeneralSetting.MyCompanyID)
+                                                                                      PrintNo = Session.Scalar("SELECT dosprintno FROM genoptions")
+                                                                                      Session.Scalar("UPDATE compmast SET printformat='Dos Print' WHERE compid=@p0", GeneralSetting.MyCompanyID)
+                                                                                      Session.Scalar("UPDATE genoptions SET dosprintno=5")
+                                                                                  End Sub)
+                   Try
+                       Dim F = Session.Forms.SalesReturn
+                       Entry.Fill(F, F.GroupControl5, "TextEdit2=Slip Buyer", "TextEdit19=Twine", "TextEdit20=2.5", "TextEdit22=10", "TextEdit19=")
+                       Save(F.SimpleButton1)
+                       Recall(F.ToolStripButton4, F.DataGridView3, "billidcol", Session.Scalar("SELECT salesreturnid FROM salesreturnmain WHERE customername='Slip Buyer'"))
+                       F.ToolStripButton10.PerformClick()
+                       F.ToolStripButton10.PerformClick()
+                       Assert.Equal(F.TextBox2.Text.IndexOf("SALES RETURN"), F.TextBox2.Text.LastIndexOf("SALES RETURN"))
+                       Assert.Contains("TOTAL AMOUNT  2.500", F.TextBox2.Text)
+                   Finally
+                       Session.Scalar("UPDATE compmast SET printformat=@p0 WHERE compid=@p1", Format, GeneralSetting.MyCompanyID)
+                       Session.Scalar("UPDATE genoptions SET dosprintno=@p0", PrintNo)
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub PriceListRefusesAnEmptyNumberAndIsMadeFromTheItemsSavedRecalledAndDeleted()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.ToolStripMenuItem39, Sub() Item("P71", "Pencil Box", 40))
