@@ -302,9 +302,11 @@ Partial Public Class PurchaseReturn
             comm.ExecuteNonQuery()
 
             ' Only lines this form posted (entrydirectly False) are removed, matched on the stored
-            ' reference, the current voucher name, company and year.
-            comm.CommandText = "DELETE from transdata WHERE entrydirectly='False' and entryrefno=" & TransRefNumber & " and vouchername='" & SqlText(Me.ComboBoxEdit12.Text) & "' and vouchertype='Purchase Return' and compid=" & MyCompanyID & " and year='" & CurAcYear & "'"
+            ' reference, the current voucher name or the one saved on this return, company and year.
+            comm.CommandText = "DELETE from transdata WHERE entrydirectly='False' and entryrefno=" & TransRefNumber & " and (vouchername='" & SqlText(Me.ComboBoxEdit12.Text) & "' or vouchername=(SELECT purchasetype FROM purreturnmain WHERE purreturnid=@purreturnid)) and vouchertype='Purchase Return' and compid=" & MyCompanyID & " and year='" & CurAcYear & "'"
+            comm.Parameters.AddWithValue("@purreturnid", PurchaseReturnID)
             comm.ExecuteNonQuery()
+            comm.Parameters.Clear()
 
             If IsSingleStkSystem = True Then
                 ' Stock rows are found by the same keys the insert writes: company name, company,
