@@ -237,8 +237,10 @@ Partial Public Class PurchaseBill
             MySqlCommand.ExecuteNonQuery()
 
             'Delete purchase Entries From Transdata
-            MySqlCommand.CommandText = "DELETE from transdata WHERE entrydirectly='False' and entryrefno=" & TransRefNumber & " and vouchername='" & QuoteSqlText(CType(ComboBoxEdit11, ComboBoxEdit).Text) & "' and vouchertype='Purchase' and compid=" & MyCompanyID & " and year='" & CurAcYear & "'"
+            MySqlCommand.CommandText = "DELETE from transdata WHERE entrydirectly='False' and entryrefno=" & TransRefNumber & " and (vouchername='" & QuoteSqlText(CType(ComboBoxEdit11, ComboBoxEdit).Text) & "' or vouchername=(SELECT purchasevname FROM purbillmain WHERE purbillid=@purbillid)) and vouchertype='Purchase' and compid=" & MyCompanyID & " and year='" & CurAcYear & "'"
+            MySqlCommand.Parameters.AddWithValue("@purbillid", PurchaseBillID)
             MySqlCommand.ExecuteNonQuery()
+            MySqlCommand.Parameters.Clear()
 
             If GeneralSetting.IsSingleStkSystem = True Then
                 StockSqlCommand.CommandText = "DELETE FROM itemtrans WHERE compname='" & QuoteSqlText(GeneralSetting.MyCompanyName) & "' and compid=" & GeneralSetting.MyCompanyID & " and year='" & CurAcYear & "' and transtype='Purchase Bill' and transid=" & PurchaseBillID
