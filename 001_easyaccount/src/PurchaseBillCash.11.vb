@@ -430,10 +430,11 @@ Partial Public Class PurchaseBillCash
             If Not IsDummyBill Then
                 mycommand3.Parameters.Clear()
                 ' The old purchase postings are matched by the bill's entry number, the current
-                ' voucher name and entrydirectly='False'. This leaves alone entries made directly
-                ' in the ledger under the same number.
-                mycommand3.CommandText = "DELETE from transdata WHERE entrydirectly='False' and entryrefno=" & TransRefNumber & " and vouchername=@vouchername and vouchertype='Purchase' and compid=" & MyCompanyID & " and year='" & CurAcYear & "'"
+                ' or saved voucher name and entrydirectly='False'. This leaves alone entries made
+                ' directly in the ledger under the same number.
+                mycommand3.CommandText = "DELETE from transdata WHERE entrydirectly='False' and entryrefno=" & TransRefNumber & " and (vouchername=@vouchername or vouchername=(SELECT purchasevname FROM purbillmain WHERE purbillid=@purbillid)) and vouchertype='Purchase' and compid=" & MyCompanyID & " and year='" & CurAcYear & "'"
                 mycommand3.Parameters.AddWithValue("@vouchername", ComboBoxEdit11.Text)
+                mycommand3.Parameters.AddWithValue("@purbillid", PurchaseBillID)
 
                 mycommand3.ExecuteNonQuery()
             End If
