@@ -381,7 +381,7 @@ ErrHand:
                                 Dim cmdPriceListPrice As SqlClient.SqlCommand
                                 Dim rsitems As SqlClient.SqlDataReader
                                 Dim strsql1 As String
-                                strsql1 = "SELECT price FROM pricelist where pricelistno=@PriceListNo and compid=@CompID and itemid=@ItemID"
+                                strsql1 = "SELECT price, mrp FROM pricelist where pricelistno=@PriceListNo and compid=@CompID and itemid=@ItemID"
                                 cmdPriceListPrice = New SqlClient.SqlCommand(strsql1, cn)
                                 cmdPriceListPrice.Parameters.AddWithValue("@PriceListNo", CInt(ComboBoxEdit19.Text))
                                 cmdPriceListPrice.Parameters.AddWithValue("@CompID", MyCompanyID)
