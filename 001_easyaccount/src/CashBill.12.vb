@@ -240,7 +240,7 @@ Partial Public Class CashBill
                                 ' Val gives 0 for blank text, so an empty list box skips the price
                                 ' list.
                                 If Val(ComboBoxEdit19.Text) > 0 Then
-                                    Dim selcmd4 As New SqlCommand("SELECT price FROM pricelist where pricelistno=" & CInt(ComboBoxEdit19.Text) & " and compid=" & MyCompanyID & " and itemid=" & CInt(.Item("itemidcol", .CurrentRow.Index).Value), ItemMstrCon)
+                                    Dim selcmd4 As New SqlCommand("SELECT price, mrp FROM pricelist where pricelistno=" & CInt(ComboBoxEdit19.Text) & " and compid=" & MyCompanyID & " and itemid=" & CInt(.Item("itemidcol", .CurrentRow.Index).Value), ItemMstrCon)
                                     Dim ItmPrcRdr As SqlDataReader = selcmd4.ExecuteReader(CommandBehavior.CloseConnection)
                                     If ItmPrcRdr.HasRows = True Then
                                         ItmPrcRdr.Read()
