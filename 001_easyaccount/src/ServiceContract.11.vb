@@ -340,7 +340,9 @@ Partial Public Class ServiceContract
                 ' Only entries posted by this form for this bill are removed: not entered
                 ' directly, voucher type Service, the same ref number and either the current voucher
                 ' name or the one on the bill's earlier debit entry.
-                cmd.CommandText = "DELETE from transdata WHERE entrydirectly='False' and entryrefno=" & TransRefNumber & " and vouchertype='Service' and (vouchername=@vouchername or vouchername=(SELECT vouchername FROM transdata WHERE TransID=(SELECT transid FROM SerContractMain WHERE ServiceBillID=" & ServiceBillID & " and compid=" & GeneralSetting.MyCompanyID & "))) and compid=" & GeneralSetting.MyCompanyID & " and year=@year"
+                cmd.CommandText = "DELETE from transdata WHERE entrydirectly='False' and entryrefno=" & TransRefNumber & " and vouchertype='Service' and (vouchername=@vouchername or vouchername=(SELECT vouchername FROM transdata WHERE TransID=(SELECT transid FROM SerContractMain WHERE ServiceBillID=@servicebillid and compid=@compid))) and compid=" & GeneralSetting.MyCompanyID & " and year=@year"
+                SetSqlParameter(cmd, "@servicebillid", ServiceBillID)
+                SetSqlParameter(cmd, "@compid", GeneralSetting.MyCompanyID)
                 cmd.ExecuteNonQuery()
 
                 ' Edit mode posts under TransRefNumber instead of a new LoadSalesNo value, so the

@@ -41,6 +41,7 @@ Partial Public Class ServiceContract
         If IsPaid = False Then
             sqlComm.Parameters.AddWithValue("@refno", TextEdit26.Text)
             sqlComm.Parameters.AddWithValue("@vname", ComboBoxEdit11.Text)
+            sqlComm.Parameters.AddWithValue("@transid", TransID)
 
             ' All four bill tables are matched on the same bill id, reference number, company and
             ' year, and SerContractMain goes last. Every statement shares one transaction, so the
@@ -71,7 +72,7 @@ Partial Public Class ServiceContract
             ' Only entries with EntryDirectly False are removed, so ledger entries for the same
             ' reference that were not generated from this bill stay. Unlike the flagging query
             ' above, this one also filters on the voucher name.
-            sqlComm.CommandText = "DELETE from transdata WHERE entrydirectly='False' and entryrefno=" & TransRefNumber & " and (vouchername=@vname or vouchername=(SELECT vouchername FROM transdata WHERE TransID=" & TransID & ")) and vouchertype='Service' and compid=" & MyCompanyID & " and year='" & CurAcYear & "'"
+            sqlComm.CommandText = "DELETE from transdata WHERE entrydirectly='False' and entryrefno=" & TransRefNumber & " and (vouchername=@vname or vouchername=(SELECT vouchername FROM transdata WHERE TransID=@transid)) and vouchertype='Service' and compid=" & MyCompanyID & " and year='" & CurAcYear & "'"
             sqlComm.ExecuteNonQuery()
 
             MsgBox("Deleted Successfully..!!")
