@@ -169,7 +169,7 @@ err_Renamed:
     ''' </summary>
     Private Sub SimpleButton10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton10.Click
         With DataGridView2
-            If .CurrentRow IsNot Nothing AndAlso .CurrentRow.Index >= 0 And .CurrentRow.Index < .RowCount - 1 And .RowCount > 1 Then
+            If .CurrentRow IsNot Nothing AndAlso .CurrentRow.Index >= 0 AndAlso .CurrentRow.Index < .RowCount - 1 AndAlso .RowCount > 1 Then
                 Dim index As Integer = DataGridView2.CurrentCell.RowIndex
                 Dim selrow As DataGridViewRow = DataGridView2.CurrentRow
                 DataGridView2.Rows.Remove(selrow)
