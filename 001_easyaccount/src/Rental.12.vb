@@ -467,7 +467,6 @@ Partial Public Class Rental
                 cmd.ExecuteNonQuery()
 
                 cmd.Parameters.Clear()
-                cmd.Parameters.AddWithValue("@vname", ComboBoxEdit11.Text)
                 ' Old accounting rows are matched by TransRefNumber and posted again below under
                 ' the same number, so the entry reference stays the same across edits.
                 cmd.CommandText = "DELETE from transdata WHERE entrydirectly='False' and entryrefno=" & TransRefNumber & " and vouchertype='Rental' and compid=" & MyCompanyID & " and year='" & CurAcYear & "'"
