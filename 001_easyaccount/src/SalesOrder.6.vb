@@ -241,7 +241,6 @@ Partial Public Class SalesOrder
                     ComboBoxEdit1.Properties.Items.Add(DSr("salesorderno"))
                 End While
             End If
-            DSr.Close() : myConnection.Close()
             End Using
         Catch ex As Exception
             MsgBox(Err.Description + " - " + CStr(Err.Number))
