@@ -233,7 +233,7 @@ Public Class RptSalesRtn
                 .Text = "SALES RETURN REPORT BILLWISE..."
                 Dim oldRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(.CrystalReportViewer1.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
                 .CrystalReportViewer1.ReportSource = oRpt
-                If oldRpt IsNot Nothing AndAlso oldRpt IsNot oRpt Then
+                If oldRpt IsNot Nothing Then
                     oldRpt.Close()
                     oldRpt.Dispose()
                 End If
@@ -303,7 +303,7 @@ Public Class RptSalesRtn
                 .Text = "SALES RETURN REPORT ITEMWISE..."
                 Dim oldRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(.CrystalReportViewer1.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
                 .CrystalReportViewer1.ReportSource = oRpt
-                If oldRpt IsNot Nothing AndAlso oldRpt IsNot oRpt Then
+                If oldRpt IsNot Nothing Then
                     oldRpt.Close()
                     oldRpt.Dispose()
                 End If
