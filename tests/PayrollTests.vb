@@ -9,6 +9,17 @@ Public Class PayrollTests
                                    GeneralSetting.MyCompanyID, Name, "E" & SlNo, SlNo))
     End Function
 
+    ''' <summary>A monthly-paid employee with no PF or ESI, present both halves of each day given; returns the new empid.</summary>
+    Private Shared Function AddWorker(ByVal Name As String, ByVal Code As String, ByVal SlNo As Integer, ByVal Basic As Decimal, ByVal ParamArray Days() As String) As Integer
+        Dim EmpID = CInt(Session.Scalar("INSERT INTO empmaster (compid, compname, empname, empcode, designation, department, grade, active, slno, doj, basicsalary, da, hra, netsalary, salarytype, applypf, applyesi, isaccountable, allowleave, clearreserveleave, deductamt, deductper) OUTPUT INSERTED.EmpID VALUES (@p0, 'Demo Company', @p1, @p2, 'Clerk', 'Office', 'A', 'True', @p3, '04/01/2020', @p4, 0, 0, @p4, 'Monthly', 'False', 'False', 'True', 0, 'False', 0, 0)", GeneralSetting.MyCompanyID, Name, Code, SlNo, Basic))
+        For Each Day In Days
+            For Each Half In {1, 2}
+                Session.Scalar("INSERT INTO attendance (date, compid, empid, present, intime, outtime, comments, ispaid, paidid, leaveappid, days, slno, year, tourno) VALUES (@p0, @p1, @p2, @p3, '9:00 AM', '1:30 PM', '', 'False', 0, 0, 0.5, @p4, @p5, 0)", Day, GeneralSetting.MyCompanyID, EmpID, If(Half = 1, "First Half", "Second Half"), Half, CompSetModule.CurAcYear)
+            Next
+        Next
+        Return EmpID
+    End Function
+
     <Fact>
     Public Sub EmployeeDebitIsSavedForTheSalaryDeletedAndAnEmptyAmountRefused()
         Ui.Run(Sub()
@@ -573,12 +584,7 @@ Public Class PayrollTests
     Public Sub SalaryStatementSavesTheMonthWithItsDeductionIsPrintedAndDeletedAndRefusesANegativeOne()
         Ui.Run(Sub()
                    Session.SignIn()
-                   Dim EmpID = CInt(Session.Scalar("INSERT INTO empmaster (compid, compname, empname, empcode, designation, department, grade, active, slno, doj, basicsalary, da, hra, netsalary, salarytype, applypf, applyesi, isaccountable, allowleave, clearreserveleave, deductamt, deductper) OUTPUT INSERTED.EmpID VALUES (@p0, 'Demo Company', 'Hari', 'H1', 'Clerk', 'Office', 'A', 'True', 99, '04/01/2020', 3100, 0, 0, 3100, 'Monthly', 'False', 'False', 'True', 0, 'False', 0, 0)", GeneralSetting.MyCompanyID))
-                   For Each Day In {"10/05/2026", "10/06/2026"}
-                       For Each Half In {1, 2}
-                           Session.Scalar("INSERT INTO attendance (date, compid, empid, present, intime, outtime, comments, ispaid, paidid, leaveappid, days, slno, year, tourno) VALUES (@p0, @p1, @p2, @p3, '9:00 AM', '1:30 PM', '', 'False', 0, 0, 0.5, @p4, @p5, 0)", Day, GeneralSetting.MyCompanyID, EmpID, If(Half = 1, "First Half", "Second Half"), Half, CompSetModule.CurAcYear)
-                       Next
-                   Next
+                   Dim EmpID = AddWorker("Hari", "H1", 99, 3100, "10/05/2026", "10/06/2026")
                    Session.Forms.Main.Show()
                    Session.Forms.Main.SalaryStatementToolStripMenuItem.PerformClick()
                    Dim F = Session.Forms.SalaryStmnt
@@ -618,13 +624,8 @@ Public Class PayrollTests
     Public Sub SalaryStatementAddsTheDAToTheBasicAndLoadsTheSavedDays()
         Ui.Run(Sub()
                    Session.SignIn()
-                   Dim EmpID = CInt(Session.Scalar("INSERT INTO empmaster (compid, compname, empname, empcode, designation, department, grade, active, slno, doj, basicsalary, da, hra, netsalary, salarytype, applypf, applyesi, isaccountable, allowleave, clearreserveleave, deductamt, deductper) OUTPUT INSERTED.EmpID VALUES (@p0, 'Demo Company', 'Vimal', 'V1', 'Clerk', 'Office', 'A', 'True', 98, '04/01/2020', 3000, 0, 0, 3000, 'Monthly', 'False', 'False', 'True', 0, 'False', 0, 0)", GeneralSetting.MyCompanyID))
+                   Dim EmpID = AddWorker("Vimal", "V1", 98, 3000, "09/07/2026", "09/08/2026")
                    Session.Scalar("INSERT INTO empsalary (empid, effectin, mode, netamount, per) VALUES (@p0, 'DA', 'Rs', 300, 0)", EmpID)
-                   For Each Day In {"09/07/2026", "09/08/2026"}
-                       For Each Half In {1, 2}
-                           Session.Scalar("INSERT INTO attendance (date, compid, empid, present, intime, outtime, comments, ispaid, paidid, leaveappid, days, slno, year, tourno) VALUES (@p0, @p1, @p2, @p3, '9:00 AM', '1:30 PM', '', 'False', 0, 0, 0.5, @p4, @p5, 0)", Day, GeneralSetting.MyCompanyID, EmpID, If(Half = 1, "First Half", "Second Half"), Half, CompSetModule.CurAcYear)
-                       Next
-                   Next
                    Session.Forms.Main.Show()
                    Session.Forms.Main.SalaryStatementToolStripMenuItem.PerformClick()
                    Dim F = Session.Forms.SalaryStmnt
@@ -650,12 +651,7 @@ Public Class PayrollTests
     Public Sub SalaryStatementPaysTheWeekOffBetweenWorkedDaysUpToTheLastAttendance()
         Ui.Run(Sub()
                    Session.SignIn()
-                   Dim EmpID = CInt(Session.Scalar("INSERT INTO empmaster (compid, compname, empname, empcode, designation, department, grade, active, slno, doj, basicsalary, da, hra, netsalary, salarytype, applypf, applyesi, isaccountable, allowleave, clearreserveleave, deductamt, deductper) OUTPUT INSERTED.EmpID VALUES (@p0, 'Demo Company', 'Kumar', 'K1', 'Clerk', 'Office', 'A', 'True', 97, '04/01/2020', 3100, 0, 0, 3100, 'Monthly', 'False', 'False', 'True', 0, 'False', 0, 0)", GeneralSetting.MyCompanyID))
-                   For Each Day In {"03/01/2027", "03/02/2027", "03/04/2027"}
-                       For Each Half In {1, 2}
-                           Session.Scalar("INSERT INTO attendance (date, compid, empid, present, intime, outtime, comments, ispaid, paidid, leaveappid, days, slno, year, tourno) VALUES (@p0, @p1, @p2, @p3, '9:00 AM', '1:30 PM', '', 'False', 0, 0, 0.5, @p4, @p5, 0)", Day, GeneralSetting.MyCompanyID, EmpID, If(Half = 1, "First Half", "Second Half"), Half, CompSetModule.CurAcYear)
-                       Next
-                   Next
+                   Dim EmpID = AddWorker("Kumar", "K1", 97, 3100, "03/01/2027", "03/02/2027", "03/04/2027")
                    Session.Scalar("UPDATE genoptions SET cancelweekoff='True'")
                    Try
                        Session.Forms.Main.Show()
