@@ -332,17 +332,7 @@ Partial Public Class SaleBill
 
                 ' Picking a customer always switches the bill to a credit bill.
                 ComboBoxEdit9.Text = "Credit Bill"
-                Me.TextEdit3.Text = ""
-                Me.TextEdit4.Text = ""
-                Me.TextEdit5.Text = ""
-                Me.TextEdit6.Text = ""
-                Me.TextEdit8.Text = ""
-                CustomerID = 0
-                Me.LedgerID = 0
-                PriceGrp = ""
-                CustDisPer = 0
-                DisType = "LESS"
-                Me.DateEdit6.DateTime = Me.DateEdit1.DateTime
+                ClearCustomerFields()
 
                 With PartyMastQueryDataGridView
 

@@ -13,17 +13,7 @@ Partial Public Class SaleBill
         ' Enter and Tab both accept the highlighted customer. Other keys pass through to the grid
         ' unchanged.
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
-            TextEdit3.Text = ""
-            TextEdit4.Text = ""
-            TextEdit5.Text = ""
-            TextEdit6.Text = ""
-            TextEdit8.Text = ""
-            CustomerID = 0
-            LedgerID = 0
-            PriceGrp = ""
-            CustDisPer = 0
-            DisType = "LESS"
-            DateEdit6.DateTime = DateEdit1.DateTime
+            ClearCustomerFields()
             With PartyMastQueryDataGridView
 
                 TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
@@ -77,6 +67,24 @@ ErrHandler:
         Else
             MsgBox(Err.Number & " - " & Err.Description) 'Display any other errors
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Before a customer is taken from the list, the fields it fills go back to how a new bill
+    ''' has them, so a field skipped on a type mismatch never keeps the previous customer's value.
+    ''' </summary>
+    Private Sub ClearCustomerFields()
+        TextEdit3.Text = ""
+        TextEdit4.Text = ""
+        TextEdit5.Text = ""
+        TextEdit6.Text = ""
+        TextEdit8.Text = ""
+        CustomerID = 0
+        LedgerID = 0
+        PriceGrp = ""
+        CustDisPer = 0
+        DisType = "LESS"
+        DateEdit6.DateTime = DateEdit1.DateTime
     End Sub
 
     ''' <summary>
