@@ -37,7 +37,7 @@ Partial Public Class PurchaseOrder
         Exit Sub
 L0:
         If Tr2 IsNot Nothing Then Tr2.Rollback()
-        If Cn2 IsNot Nothing Then Cn2.Close() : Cn2.Dispose()
+        If Cn2 IsNot Nothing Then Cn2.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
