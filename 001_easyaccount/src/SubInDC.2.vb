@@ -292,10 +292,10 @@ Partial Public Class SubInDC
             Me.DataGridView1.Item("itemcodecol", Me.DataGridView1.CurrentRow.Index).Value = Me.DGVItemMaster.Item("ItemCodeCol1", Me.DGVItemMaster.CurrentRow.Index).Value
             Me.DataGridView1.Item("itemnamecol", Me.DataGridView1.CurrentRow.Index).Value = Me.DGVItemMaster.Item("ItemnameCol1", Me.DGVItemMaster.CurrentRow.Index).Value
 
-            ' The duplicate scan runs only when the current row index is above 0, so an item
-            ' picked on the first row is never checked. It runs after the new code and name are
-            ' written into the current row, so the new choice is what gets compared.
-            If Me.DataGridView1.CurrentRow.Index > 0 Then
+            ' The duplicate scan runs for every row, the first row included. It runs after the
+            ' new code and name are written into the current row, so the new choice is what gets
+            ' compared.
+            If Me.DataGridView1.CurrentRow.Index >= 0 Then
                 For i As Integer = 0 To Me.DataGridView1.RowCount - 1
                     If Not Me.DataGridView1.CurrentRow.Index = Me.DataGridView1.Item(1, i).RowIndex Then
                         ' A row counts as a duplicate only when columns 0, 1 and 2 all match the
@@ -307,10 +307,12 @@ Partial Public Class SubInDC
                                     Me.Timer1.Enabled = True
                                     Me.ErrorProvider1.SetError(Me.TextEdit19, "Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
                                     MessageBox.Show("Already Selected this ITEM NAME..! Not able to Select Same Again..!!", "WRONG  SELECTION..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                                    ' On a duplicate, column 1 and the editor are cleared and the
-                                    ' handler returns before the item id, stock and units are
-                                    ' loaded for this row.
+                                    ' On a duplicate, column 1, the item code and name, and the
+                                    ' editor are cleared and the handler returns before the item
+                                    ' id, stock and units are loaded for this row.
                                     Me.DataGridView1.Item(1, Me.DataGridView1.CurrentRow.Index).Value = ""
+                                    Me.DataGridView1.Item("itemcodecol", Me.DataGridView1.CurrentRow.Index).Value = ""
+                                    Me.DataGridView1.Item("itemnamecol", Me.DataGridView1.CurrentRow.Index).Value = ""
                                     Me.TextEdit19.Text = ""
                                     Me.TextEdit19.Focus()
                                     Exit Sub
