@@ -18,9 +18,9 @@ Partial Public Class SubInDC
                 If Me.GodownMastDataGridView.RowCount > 0 Then
                     ' Assigning the text fires TextChanged, which shows the list again, so the
                     ' hiding below must stay after this assignment.
-                    ComboBoxEdit21.Text = CType(Me.GodownMastDataGridView.Item("godownnamecol", Me.GodownMastDataGridView.CurrentRow.Index).Value, String)
                     .Item("godidcol", .CurrentRow.Index).Value = Me.GodownMastDataGridView.Item("godownidcol", Me.GodownMastDataGridView.CurrentRow.Index).Value
                     .Item("godnamecol", .CurrentRow.Index).Value = Me.GodownMastDataGridView.Item("godownnamecol", Me.GodownMastDataGridView.CurrentRow.Index).Value
+                    ComboBoxEdit21.Text = CType(Me.GodownMastDataGridView.Item("godownnamecol", Me.GodownMastDataGridView.CurrentRow.Index).Value, String)
 
                     ' A unit type other than Multiple or Single leaves the current cell where it
                     ' is, but the list is still hidden.
@@ -92,9 +92,9 @@ Partial Public Class SubInDC
 
             With Me.DataGridView1
                 If Me.GodownMastDataGridView.RowCount > 0 Then
-                    ComboBoxEdit21.Text = CType(Me.GodownMastDataGridView.Item("godownnamecol", Me.GodownMastDataGridView.CurrentRow.Index).Value, String)
                     .Item("godidcol", .CurrentRow.Index).Value = Me.GodownMastDataGridView.Item("godownidcol", Me.GodownMastDataGridView.CurrentRow.Index).Value
                     .Item("godnamecol", .CurrentRow.Index).Value = Me.GodownMastDataGridView.Item("godownnamecol", Me.GodownMastDataGridView.CurrentRow.Index).Value
+                    ComboBoxEdit21.Text = CType(Me.GodownMastDataGridView.Item("godownnamecol", Me.GodownMastDataGridView.CurrentRow.Index).Value, String)
                     If .Item("unittypecol", .CurrentRow.Index).Value = "Multiple" Then
                         .CurrentCell = .Item("qtyunitcol", .CurrentRow.Index)
                     ElseIf .Item("unittypecol", .CurrentRow.Index).Value = "Single" Then
