@@ -10,8 +10,8 @@ Partial Public Class SubOrder
 
     Private Sub PrintLedgerBook()
 
-        ' A failing statement is skipped and execution carries on with the next one, so no error
-        ' ever reaches the caller, including from the file write or the print process.
+        ' A failing statement is skipped and execution carries on with the next one; an error
+        ' from the file write or the print process is shown to the user.
         On Error Resume Next
 
         Dim PgLnCnt As Integer
@@ -26,18 +26,18 @@ Partial Public Class SubOrder
         PrintDataStr = ""
         PgLnCnt = 47
 
-        ' The page count is (RowCount - 1) / 47 rounded up: 95 grid rows give 94, which divides
-        ' evenly into 2 pages, while 96 rows give 95 and so 3 pages.
-        If (DataGridView3.RowCount - 1) Mod PgLnCnt = 0 Then
-            PageCount = ((DataGridView3.RowCount - 1) \ PgLnCnt)
+        ' The page count is RowCount / 47 rounded up, as each page prints 47 rows: 94 grid rows
+        ' divide evenly into 2 pages, while 95 rows take 3 pages.
+        If DataGridView3.RowCount Mod PgLnCnt = 0 Then
+            PageCount = (DataGridView3.RowCount \ PgLnCnt)
         Else
-            PageCount = ((DataGridView3.RowCount - 1) \ PgLnCnt) + 1
+            PageCount = (DataGridView3.RowCount \ PgLnCnt) + 1
         End If
 
         ' RowNo is not reset per page, so each page carries on from the row where the previous
         ' page stopped.
         RowNo = 0
-        ' With one grid row or none the count comes out 0, so it is forced to 1 and a header and
+        ' With no grid rows the count comes out 0, so it is forced to 1 and a header and
         ' footer are still produced.
         If PageCount = 0 Then
             PageCount = 1
@@ -116,6 +116,7 @@ Partial Public Class SubOrder
             ' The same file is overwritten on every print and handed to the shell's print command;
             ' the process is started and not waited on.
             Dim PrintFile As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt")
+            Err.Clear()
             Dim sw As New StreamWriter(PrintFile)
             sw.WriteLine(TextBox1.Text)
             sw.Close()
@@ -128,6 +129,7 @@ Partial Public Class SubOrder
                 .StartInfo.WindowStyle = ProcessWindowStyle.Hidden
                 .Start()
             End With
+            If Err.Number <> 0 Then MsgBox(Err.Description)
         End If
 
 
