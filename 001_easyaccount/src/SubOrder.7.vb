@@ -76,8 +76,8 @@ Partial Public Class SubOrder
             Else
                 If DGVSubOrder.RowCount > 0 Then
                     With DGVSubOrder
-                        TextEdit1.Text = .Item("dcrefnocol3", .CurrentRow.Index).Value
                         ReInputDCID = .Item("subdcidcol3", .CurrentRow.Index).Value
+                        TextEdit1.Text = .Item("dcrefnocol3", .CurrentRow.Index).Value
                     End With
                     Timer1.Enabled = False
                     ToolStripStatusLabel1.Visible = False
