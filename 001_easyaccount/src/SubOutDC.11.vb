@@ -57,10 +57,17 @@ Partial Public Class SubOutDC
     End Sub
 
     Private Sub TextEdit22_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit22.KeyDown
-        ' Up and Down move focus into the order grid and set AllItemGridIDX to 1, but only when
-        ' that grid has rows. Otherwise focus stays in this field.
+        ' Up and Down move focus into the lookup grid of the challan type and set AllItemGridIDX
+        ' to 1, but only when that grid has rows. Otherwise focus stays in this field.
         If e.KeyCode = Keys.Up Or e.KeyCode = Keys.Down Then
-            If DGVSubOrderFinishItem.RowCount > 0 Then
+            If ComboBoxEdit6.Text = "Direct DC" Then
+                If DGVAllItemMaster.RowCount > 0 Then
+                    DGVAllItemMaster.Focus()
+                    AllItemGridIDX = 1
+                Else
+                    TextEdit22.Focus()
+                End If
+            ElseIf DGVSubOrderFinishItem.RowCount > 0 Then
                 DGVSubOrderFinishItem.Focus()
                 AllItemGridIDX = 1
             Else
@@ -100,7 +107,8 @@ Partial Public Class SubOutDC
                             sdr.Read()
                             ' A Multiple unit type offers both the main and inner units and
                             ' defaults to the main unit. A Single type offers its one unit. Any
-                            ' other value leaves the unit list unchanged.
+                            ' other value leaves the unit list empty.
+                            ComboBoxEdit9.Properties.Items.Clear()
                             If sdr.Item("Unittype") = "Multiple" Then
                                 ComboBoxEdit9.Properties.Items.Add(sdr.Item("mainunit"))
                                 ComboBoxEdit9.Properties.Items.Add(sdr.Item("innerunit"))
@@ -119,7 +127,7 @@ Partial Public Class SubOutDC
                             ' to quantity. The selection stays incomplete until a valid item is
                             ' picked.
                             MsgBox("Please RESTORE THIS ITEM AGAIN IN ITEM MASTER..!!", MsgBoxStyle.Critical, "CURREPT IN ITEM MASTER..!?")
-                            DataGridView1.CurrentCell = DataGridView1("itemnameCol", DataGridView1.CurrentRow.Index)
+                            If DataGridView1.CurrentRow IsNot Nothing Then DataGridView1.CurrentCell = DataGridView1("itemnameCol", DataGridView1.CurrentRow.Index)
                             Timer1.Enabled = False
                             ToolStripStatusLabel1.Visible = False
                             Exit Sub
