@@ -77,14 +77,14 @@ Partial Public Class SubOutDC
                 TextEdit19.Text = DGVAllItemMaster.Item("ItemnameCol2", DGVAllItemMaster.CurrentRow.Index).Value
                 DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = DGVAllItemMaster.Item("ItemCodeCol2", DGVAllItemMaster.CurrentRow.Index).Value
                 DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = DGVAllItemMaster.Item("ItemnameCol2", DGVAllItemMaster.CurrentRow.Index).Value
-                ' The duplicate scan runs only when the current row is not the first. A row counts
-                ' as the same item when both of its first two columns match the current row.
-                If DataGridView1.CurrentRow.Index > 0 Then
+                ' The duplicate scan runs for every row, including the first. A row counts
+                ' as the same item when its code and name columns (1 and 2) match the current row.
+                If DataGridView1.CurrentRow.Index >= 0 Then
                     For i As Integer = 0 To DataGridView1.RowCount - 1
                         ' This skips the current row itself, since a cell's RowIndex is always its
                         ' loop index i.
                         If DataGridView1.CurrentRow.Index <> DataGridView1.Item(1, i).RowIndex Then
-                            If DataGridView1.Item(0, i).Value = DataGridView1.Item(0, DataGridView1.CurrentRow.Index).Value Then
+                            If DataGridView1.Item(2, i).Value = DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value Then
                                 If DataGridView1.Item(1, i).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value Then
                                     ToolStripStatusLabel1.Text() = "Already Selected this ITEM NAME..! Not able to Select Same Again..!!"
                                     Timer1.Enabled = True
