@@ -86,11 +86,11 @@ Partial Public Class SubOutDC
             With DataGridView1
                 ' With no matching godown nothing is written and both panels stay open.
                 If Me.GodownMastDataGridView.RowCount > 0 Then
+                    .Item("godidcol", .CurrentRow.Index).Value = Me.GodownMastDataGridView.Item("godownidcol", GodownMastDataGridView.CurrentRow.Index).Value
+                    .Item("godnamecol", .CurrentRow.Index).Value = Me.GodownMastDataGridView.Item("godownnamecol", GodownMastDataGridView.CurrentRow.Index).Value
                     ' Setting this text raises TextChanged, which refills GodownMast and shows the
                     ' grid again, so the hide below must stay after it.
                     ComboBoxEdit21.Text = GodownMastDataGridView.Item("godownnamecol", GodownMastDataGridView.CurrentRow.Index).Value
-                    .Item("godidcol", .CurrentRow.Index).Value = Me.GodownMastDataGridView.Item("godownidcol", GodownMastDataGridView.CurrentRow.Index).Value
-                    .Item("godnamecol", .CurrentRow.Index).Value = Me.GodownMastDataGridView.Item("godownnamecol", GodownMastDataGridView.CurrentRow.Index).Value
                     ' A unit type other than Multiple or Single leaves the current cell where it
                     ' is.
                     If .Item("unittypecol", .CurrentRow.Index).Value = "Multiple" Then      'IF UNIT TYPE MULTIPLE
