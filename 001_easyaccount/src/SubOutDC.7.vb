@@ -135,6 +135,7 @@ Partial Public Class SubOutDC
                 ' The row counter restarts because the party rows go into a different grid.
                 rowIndex = 0
                 'PARTY
+                DGVParty.Rows.Clear()
                 sqlstring = "SELECT * FROM suboutdcparty WHERE Subdcid=@subdcid and dcrefno=@dcrefno and CompID =@compid and year=@year ORDER BY slno"
                 Dim cmd3 As SqlCommand = New SqlCommand(sqlstring, con)
                 cmd3.Parameters.AddWithValue("@subdcid", SubDCID)
