@@ -222,6 +222,7 @@ Partial Public Class SubPayment
                     CheckEdit1.Checked = True
                 End If
             End If
+            GetTotSelAmount()
             CalcBalPaidAmt()
         End With
         Timer1.Enabled = False
