@@ -104,8 +104,8 @@ Partial Public Class SubPayment
         SqlCom.ExecuteNonQuery()
         SqlCom.CommandText = "DELETE from transdata WHERE entrydirectly='False' and entryrefno=@TransRefNumber and vouchername='Sub Payment' and vouchertype='Sub Payment' and compid=@CompID and year=@Year"
         SqlCom.ExecuteNonQuery()
-        MsgBox("DELETED Successfully..!!")
         SqlRef.Commit()
+        MsgBox("DELETED Successfully..!!")
         SqlRef = Nothing
         SqlCom = Nothing
         conn.Close()
@@ -114,6 +114,7 @@ Partial Public Class SubPayment
 Exit Sub
 ERR1:
         If SqlRef IsNot Nothing Then SqlRef.Rollback()
+        If conn IsNot Nothing Then conn.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
