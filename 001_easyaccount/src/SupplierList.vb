@@ -280,9 +280,9 @@ Public Class SupplierList
         Next
         With RptForm
             .Text = "SUPPLIER ADDRESS PRINT"
-            ' This formula filters on the supplier type only, without the company, active or year
-            ' conditions used for the grid.
-            .CrystalReportViewer1.SelectionFormula = " {PartyMast.Type}='Supplier'"
+            ' This formula filters on the supplier type, the current company and active suppliers,
+            ' without the year condition used for the grid.
+            .CrystalReportViewer1.SelectionFormula = " {PartyMast.Type}='Supplier' AND {PartyMast.CompID}=" & MyCompanyID & " AND {PartyMast.Active}=True"
             .CrystalReportViewer1.ReportSource = rpt
             .Show()
         End With
