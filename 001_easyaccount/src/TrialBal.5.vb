@@ -150,9 +150,9 @@ Partial Public Class TrialBal
 
         End If
 
-        ' XRW now sits two rows past the first data row, so CNT + 2 rows from XRW - 1 end on the
+        ' XRW now sits two rows past the first data row, so CNT + 3 rows from XRW - 2 end on the
         ' DIFFERENCE row.
-        xlRange = xlwos.Range("B" & XRW - 1, "E" & XRW - 1).Resize(CNT + 2)
+        xlRange = xlwos.Range("B" & XRW - 2, "E" & XRW - 2).Resize(CNT + 3)
         xlRange.NumberFormat = "0.00"
 
         xlRange = xlwos.Range("A1", "A1").Resize(, DGV.ColumnCount - 1)
