@@ -52,9 +52,9 @@ Partial Public Class TrialBal
                         CmdDrOp.Parameters.AddWithValue("@Year", CurAcYear)
                         CmdDrOp.Parameters.AddWithValue("@CompID", MyCompanyID)
                         CmdDrOp.Parameters.AddWithValue("@GroupID", drgrp.Item("GroupID"))
-                        ' With CloseConnection, closing this reader also closes MyConnection, and
+                        ' Without CloseConnection, closing this reader leaves MyConnection open, and
                         ' every later command in the loop still needs that connection.
-                        drop = CmdDrOp.ExecuteReader(CommandBehavior.CloseConnection)
+                        drop = CmdDrOp.ExecuteReader
                         With drop
                             If .HasRows Then
                                 .Read()
@@ -68,13 +68,14 @@ Partial Public Class TrialBal
                                 End If
                             End If
                         End With
+                        drop.Close()
                         drop = Nothing
 
                         CmdCrOp = New SqlClient.SqlCommand("SELECT SUM(LedgerMastYear.OpBalance) AS CrOpBal FROM GrpMast INNER JOIN LedgerMast ON GrpMast.GroupID = LedgerMast.GroupID INNER JOIN LedgerMastYear ON LedgerMast.LedgerID = LedgerMastYear.LedgerID WHERE (LedgerMastYear.Year = @Year) AND (LedgerMast.CompID = @CompID) AND (GrpMast.GroupID = @GroupID) AND (LedgerMastYear.DrCr = 'Cr')", MyConnection)
                         CmdCrOp.Parameters.AddWithValue("@Year", CurAcYear)
                         CmdCrOp.Parameters.AddWithValue("@CompID", MyCompanyID)
                         CmdCrOp.Parameters.AddWithValue("@GroupID", drgrp.Item("GroupID"))
-                        drop = CmdCrOp.ExecuteReader(CommandBehavior.CloseConnection)
+                        drop = CmdCrOp.ExecuteReader
                         With drop
                             If .HasRows Then
                                 .Read()
@@ -85,19 +86,20 @@ Partial Public Class TrialBal
                                 End If
                             End If
                         End With
+                        drop.Close()
                         drop = Nothing
                         ' BALAMT is credit minus debit, so a positive value is a net credit
                         ' movement. The WHERE filters on TransData drop groups with no
                         ' transactions up to ToDate. Such a group returns no row, and BalAmount
                         ' stays at 0.
-                        CmdCrOp = New SqlClient.SqlCommand("SELECT SUM(transdata.credit-transdata.debit)BALAMT FROM GrpMast INNER JOIN LedgerMast ON GrpMast.GroupID = LedgerMast.GroupID INNER JOIN LedgerMastYear ON LedgerMast.LedgerID = LedgerMastYear.LedgerID LEFT OUTER JOIN TransData ON LedgerMast.LedgerID = TransData.LedgerID WHERE grpmast.groupid=@GroupID and transdata.date <= @ToDate and transdata.Year =@Year AND LedgerMast.CompID =@CompID GROUP BY GrpMast.SubGroup", MyConnection)
+                        CmdCrOp = New SqlClient.SqlCommand("SELECT SUM(transdata.credit-transdata.debit)BALAMT FROM GrpMast INNER JOIN LedgerMast ON GrpMast.GroupID = LedgerMast.GroupID INNER JOIN LedgerMastYear ON LedgerMast.LedgerID = LedgerMastYear.LedgerID LEFT OUTER JOIN TransData ON LedgerMast.LedgerID = TransData.LedgerID WHERE grpmast.groupid=@GroupID and transdata.date <= @ToDate and transdata.Year =@Year AND LedgerMastYear.Year =@Year AND LedgerMast.CompID =@CompID GROUP BY GrpMast.SubGroup", MyConnection)
                         CmdCrOp.Parameters.AddWithValue("@GroupID", drgrp.Item("groupid"))
                         ' ToDate.Date is midnight. Transactions dated ToDate with a later time of
                         ' day fail the <= test and are left out.
                         CmdCrOp.Parameters.AddWithValue("@ToDate", ToDate.Date)
                         CmdCrOp.Parameters.AddWithValue("@Year", CurAcYear)
                         CmdCrOp.Parameters.AddWithValue("@CompID", MyCompanyID)
-                        drop = CmdCrOp.ExecuteReader(CommandBehavior.CloseConnection)
+                        drop = CmdCrOp.ExecuteReader
                         With drop
                             If .HasRows Then
                                 .Read()
@@ -106,6 +108,7 @@ Partial Public Class TrialBal
                                 BalAmount = drop.Item("balamt")
                             End If
                         End With
+                        drop.Close()
                         drop = Nothing
 
                         ' The net position is the credit opening plus the movement minus the debit
@@ -183,7 +186,7 @@ Partial Public Class TrialBal
                                             CmdDrOp.Parameters.AddWithValue("@Year", CurAcYear)
                                             CmdDrOp.Parameters.AddWithValue("@CompID", MyCompanyID)
                                             CmdDrOp.Parameters.AddWithValue("@GroupID", drgrpsg.Item("GroupID"))
-                                            drop = CmdDrOp.ExecuteReader(CommandBehavior.CloseConnection)
+                                            drop = CmdDrOp.ExecuteReader
                                             With drop
                                                 If .HasRows Then
                                                     .Read()
@@ -194,13 +197,14 @@ Partial Public Class TrialBal
                                                     End If
                                                 End If
                                             End With
+                                            drop.Close()
                                             drop = Nothing
 
                                             CmdCrOp = New SqlClient.SqlCommand("SELECT SUM(LedgerMastYear.OpBalance) AS CrOpBal FROM GrpMast INNER JOIN LedgerMast ON GrpMast.GroupID = LedgerMast.GroupID INNER JOIN LedgerMastYear ON LedgerMast.LedgerID = LedgerMastYear.LedgerID WHERE (LedgerMastYear.Year = @Year) AND (LedgerMast.CompID = @CompID) AND (GrpMast.GroupID = @GroupID) AND (LedgerMastYear.DrCr = 'Cr')", MyConnection)
                                             CmdCrOp.Parameters.AddWithValue("@Year", CurAcYear)
                                             CmdCrOp.Parameters.AddWithValue("@CompID", MyCompanyID)
                                             CmdCrOp.Parameters.AddWithValue("@GroupID", drgrpsg.Item("GroupID"))
-                                            drop = CmdCrOp.ExecuteReader(CommandBehavior.CloseConnection)
+                                            drop = CmdCrOp.ExecuteReader
                                             With drop
                                                 If .HasRows Then
                                                     .Read()
@@ -211,14 +215,15 @@ Partial Public Class TrialBal
                                                     End If
                                                 End If
                                             End With
+                                            drop.Close()
                                             drop = Nothing
-                                            CmdCrOp = New SqlClient.SqlCommand("SELECT SUM(transdata.credit-transdata.debit)BALAMT FROM GrpMast INNER JOIN LedgerMast ON GrpMast.GroupID = LedgerMast.GroupID INNER JOIN LedgerMastYear ON LedgerMast.LedgerID = LedgerMastYear.LedgerID LEFT OUTER JOIN TransData ON LedgerMast.LedgerID = TransData.LedgerID WHERE grpmast.groupid=@GroupID and transdata.date <= @ToDate and transdata.Year =@Year AND LedgerMast.CompID =@CompID GROUP BY GrpMast.SubGroup", MyConnection)
+                                            CmdCrOp = New SqlClient.SqlCommand("SELECT SUM(transdata.credit-transdata.debit)BALAMT FROM GrpMast INNER JOIN LedgerMast ON GrpMast.GroupID = LedgerMast.GroupID INNER JOIN LedgerMastYear ON LedgerMast.LedgerID = LedgerMastYear.LedgerID LEFT OUTER JOIN TransData ON LedgerMast.LedgerID = TransData.LedgerID WHERE grpmast.groupid=@GroupID and transdata.date <= @ToDate and transdata.Year =@Year AND LedgerMastYear.Year =@Year AND LedgerMast.CompID =@CompID GROUP BY GrpMast.SubGroup", MyConnection)
                                             CmdCrOp.Parameters.AddWithValue("@GroupID", drgrpsg.Item("groupid"))
                                             CmdCrOp.Parameters.AddWithValue("@ToDate", ToDate.Date)
                                             CmdCrOp.Parameters.AddWithValue("@Year", CurAcYear)
                                             CmdCrOp.Parameters.AddWithValue("@CompID", MyCompanyID)
 
-                                            drop = CmdCrOp.ExecuteReader(CommandBehavior.CloseConnection)
+                                            drop = CmdCrOp.ExecuteReader
                                             With drop
                                                 If .HasRows Then
                                                     .Read()
@@ -229,6 +234,7 @@ Partial Public Class TrialBal
                                                     End If
                                                 End If
                                             End With
+                                            drop.Close()
                                             drop = Nothing
 
                                             ' The sub-group total uses the same net as the group
@@ -246,7 +252,7 @@ Partial Public Class TrialBal
                                             ElseIf BalAmount < 0 Then
                                                 If (Math.Abs(BalAmount) + MyDrOpBalSG) > MyCrOpBalSG Then
                                                     .Item("GrpTotCol", RowIndex).Value = (Math.Abs(BalAmount) + MyDrOpBalSG) - MyCrOpBalSG
-                                                    .Item("GrpTotCol", RowIndex).Style.ForeColor = Color.DarkGoldenrod
+                                                    .Item("GrpTotCol", RowIndex).Style.ForeColor = Color.Blue
                                                 ElseIf MyCrOpBalSG > (MyDrOpBalSG + Math.Abs(BalAmount)) Then
                                                     .Item("GrpTotCol", RowIndex).Value = (MyCrOpBalSG - (Math.Abs(BalAmount) + MyDrOpBalSG))
                                                     .Item("GrpTotCol", RowIndex).Style.ForeColor = Color.Blue
@@ -303,7 +309,7 @@ Partial Public Class TrialBal
                                                         CmdCrOp.Parameters.AddWithValue("@ToDate", ToDate.Date)
                                                         CmdCrOp.Parameters.AddWithValue("@Year", CurAcYear)
                                                         CmdCrOp.Parameters.AddWithValue("@CompID", MyCompanyID)
-                                                        drop = CmdCrOp.ExecuteReader(CommandBehavior.CloseConnection)
+                                                        drop = CmdCrOp.ExecuteReader
                                                         With drop
                                                             If .HasRows Then
                                                                 .Read()
@@ -314,6 +320,7 @@ Partial Public Class TrialBal
                                                                 End If
                                                             End If
                                                         End With
+                                                        drop.Close()
                                                         drop = Nothing
 
                                                         ' The ledger balance is built as text in the
@@ -354,12 +361,14 @@ Partial Public Class TrialBal
                                                         End If
                                                     Loop
                                                 End If
+                                                drled.Close()
                                                 drled = Nothing
                                             End If
                                         End With
                                     End If
                                 Loop
                             End If
+                            drgrpsg.Close()
                             drgrpsg = Nothing
                         ElseIf TrBalGrpType <> "SubGroup" Then
                             '--- Fill Ledger in Group Type
@@ -395,7 +404,7 @@ Partial Public Class TrialBal
                                     CmdCrOp.Parameters.AddWithValue("@ToDate", ToDate.Date)
                                     CmdCrOp.Parameters.AddWithValue("@Year", CurAcYear)
                                     CmdCrOp.Parameters.AddWithValue("@CompID", MyCompanyID)
-                                    drop = CmdCrOp.ExecuteReader(CommandBehavior.CloseConnection)
+                                    drop = CmdCrOp.ExecuteReader
                                     With drop
                                         If .HasRows Then
                                             .Read()
@@ -406,6 +415,7 @@ Partial Public Class TrialBal
                                             End If
                                         End If
                                     End With
+                                    drop.Close()
                                     drop = Nothing
 
                                     If OpBalAmt > 0 Then
@@ -441,6 +451,7 @@ Partial Public Class TrialBal
                                     End If
                                 Loop
                             End If
+                            drled.Close()
                             drled = Nothing
                         End If
                         ' Moves one past the last row added for this group, so the next group row
@@ -449,6 +460,7 @@ Partial Public Class TrialBal
                     Loop
                 End With
             End If
+            drgrp.Close()
             drgrp = Nothing
 
             Dim ijk As Integer, TDebitTot, TCreditTot As Decimal
