@@ -33,6 +33,7 @@ Partial Public Class TrialBal
         Dim MyTransReader, MyDrCrReader As SqlClient.SqlDataReader
 
         MyConnection = New SqlClient.SqlConnection(MyConnStr)
+        On Error GoTo Prob
         ' Several readers stay open on MyConnection at the same time: the sub-group reader, the
         ' group and ledger readers, and the transaction readers nested inside them. SqlClient
         ' allows that only when the connection string enables MultipleActiveResultSets. Without
@@ -147,11 +148,9 @@ Partial Public Class TrialBal
                             CrBalamt1 = 0
                             Dim SqlTrans As New SqlClient.SqlCommand("SELECT * FROM TransData INNER JOIN LedgerMast ON LedgerMast.LedgerID=Transdata.LedgerID INNER JOIN GrpMast ON GrpMast.GroupID = LedgerMast.GroupID WHERE grpmast.groupid=@GroupID and transdata.date <= @ToDate and transdata.Year =@Year AND LedgerMast.CompID =@CompID", MyConnection)
                             SqlTrans.Parameters.AddWithValue("@GroupID", MyReader("groupid"))
-                            ' ToDate is sent as month/day/year text rather than a date value, and
-                            ' any time part is dropped. SQL Server converts the text under the
-                            ' session's date format, so it matches only where that format reads
-                            ' the month first.
-                            SqlTrans.Parameters.AddWithValue("@ToDate", Format(ToDate, "MM/dd/yyyy"))
+                            ' ToDate is sent as a date value with any time part dropped, so the
+                            ' session's date format does not affect how it is read.
+                            SqlTrans.Parameters.AddWithValue("@ToDate", ToDate.Date)
                             SqlTrans.Parameters.AddWithValue("@Year", CurAcYear)
                             SqlTrans.Parameters.AddWithValue("@CompID", MyCompanyID)
                             Dim TransReader As SqlClient.SqlDataReader = SqlTrans.ExecuteReader()
@@ -200,7 +199,7 @@ Partial Public Class TrialBal
                             ' the zero set above rather than reading NULL.
                             SqlCmd1 = New SqlClient.SqlCommand("SELECT SUM(transdata.credit-transdata.debit)BALAMT FROM TransData INNER JOIN LedgerMast ON LedgerMast.LedgerID=Transdata.LedgerID INNER JOIN GrpMast ON GrpMast.GroupID = LedgerMast.GroupID WHERE grpmast.groupid=@GroupID and transdata.date <= @ToDate and transdata.Year =@Year AND LedgerMast.CompID =@CompID GROUP BY GrpMast.SubGroup", MyConnection)
                             SqlCmd1.Parameters.AddWithValue("@GroupID", MyReader("groupid"))
-                            SqlCmd1.Parameters.AddWithValue("@ToDate", Format(ToDate, "MM/dd/yyyy"))
+                            SqlCmd1.Parameters.AddWithValue("@ToDate", ToDate.Date)
                             SqlCmd1.Parameters.AddWithValue("@Year", CurAcYear)
                             SqlCmd1.Parameters.AddWithValue("@CompID", MyCompanyID)
                             MyDrCrReader = SqlCmd1.ExecuteReader(CommandBehavior.CloseConnection)
@@ -214,14 +213,14 @@ Partial Public Class TrialBal
                         End If
                         ' The sub-group's net goes in ledtotcol, with CurrentBal set against the
                         ' two opening sums. With CurrentBal 500, Drbalamt 200 and CrBalamt 100,
-                        ' the cell shows 600 formatted with CSGenDecNos plus " Dr". When both
+                        ' the cell shows 600 formatted with CSGenDecNos plus " Cr". When both
                         ' sides come out equal, nothing is written and the cell stays empty.
                         If CurrentBal > 0 Then
                             If CurrentBal + DrBalamt > CrBalamt Then
-                                .Item("ledtotcol", rowcount).Value = Format((DrBalamt + CurrentBal - CrBalamt), CSGenDecNos) & " Dr"
+                                .Item("ledtotcol", rowcount).Value = Format((DrBalamt + CurrentBal - CrBalamt), CSGenDecNos) & IIf(IsCash, " Dr", " Cr")
                                 .Item("ledtotcol", rowcount).Style.ForeColor = Color.DarkGoldenrod
                             ElseIf CrBalamt > DrBalamt + CurrentBal Then
-                                .Item("ledtotcol", rowcount).Value = Format((CrBalamt - (CurrentBal + DrBalamt)), CSGenDecNos) & " Cr"
+                                .Item("ledtotcol", rowcount).Value = Format((CrBalamt - (CurrentBal + DrBalamt)), CSGenDecNos) & IIf(IsCash, " Cr", " Dr")
                                 .Item("ledtotcol", rowcount).Style.ForeColor = Color.DarkGoldenrod
                             End If
                         ElseIf CurrentBal < 0 Then
@@ -350,7 +349,7 @@ Partial Public Class TrialBal
                                                     ' starting at zero.
                                                     Dim SqlTrans As New SqlClient.SqlCommand("SELECT * FROM TransData INNER JOIN LedgerMast ON TransData.LedgerID = LedgerMast.LedgerID INNER JOIN GrpMast ON GrpMast.GroupID = LedgerMast.GroupID WHERE grpmast.groupid=@GroupID and transdata.date <= @ToDate and transdata.Year =@Year AND LedgerMast.CompID =@CompID", MyConnection)
                                                     SqlTrans.Parameters.AddWithValue("@GroupID", MyReader1("groupid"))
-                                                    SqlTrans.Parameters.AddWithValue("@ToDate", Format(ToDate, "MM/dd/yyyy"))
+                                                    SqlTrans.Parameters.AddWithValue("@ToDate", ToDate.Date)
                                                     SqlTrans.Parameters.AddWithValue("@Year", CurAcYear)
                                                     SqlTrans.Parameters.AddWithValue("@CompID", MyCompanyID)
                                                     Dim TransReader As SqlClient.SqlDataReader = SqlTrans.ExecuteReader()
@@ -390,7 +389,7 @@ Partial Public Class TrialBal
                                                     ' credit and debit in the sum is NULL.
                                                     SqlCmd1 = New SqlClient.SqlCommand("SELECT SUM(transdata.credit-transdata.debit)BALAMT FROM TransData INNER JOIN LedgerMast ON LedgerMast.LedgerID=Transdata.LedgerID INNER JOIN GrpMast ON GrpMast.GroupID = LedgerMast.GroupID WHERE grpmast.groupid=@GroupID and transdata.date <= @ToDate and transdata.Year =@Year AND LedgerMast.CompID =@CompID GROUP BY GrpMast.SubGroup", MyConnection)
                                                     SqlCmd1.Parameters.AddWithValue("@GroupID", MyReader1("groupid"))
-                                                    SqlCmd1.Parameters.AddWithValue("@ToDate", Format(ToDate, "MM/dd/yyyy"))
+                                                    SqlCmd1.Parameters.AddWithValue("@ToDate", ToDate.Date)
                                                     SqlCmd1.Parameters.AddWithValue("@Year", CurAcYear)
                                                     SqlCmd1.Parameters.AddWithValue("@CompID", MyCompanyID)
                                                     MyDrCrReader = SqlCmd1.ExecuteReader(CommandBehavior.CloseConnection)
@@ -412,6 +411,13 @@ Partial Public Class TrialBal
                                                 ' example: CrBalamt 1,000 and CurrentBal 250 give
                                                 ' 1,250 in creditcol. CrBalamt 0, Drbalamt 1,000 and
                                                 ' CurrentBal 250 give 750 in debitcol.
+                                                If CrBalamt > Drbalamt Then
+                                                    CrBalamt = CrBalamt - Drbalamt
+                                                    Drbalamt = 0
+                                                Else
+                                                    Drbalamt = Drbalamt - CrBalamt
+                                                    CrBalamt = 0
+                                                End If
                                                 If CurrentBal > 0 Then
                                                     If CrBalamt > 0 Then
                                                         If (IsCash) Then
@@ -552,7 +558,7 @@ Partial Public Class TrialBal
                                                                         ' LedgerMast.CompID through the join.
                                                                         Dim SqlTrans As New SqlClient.SqlCommand("SELECT * FROM TransData WHERE LedgerID=@LedgerID and transdata.date <= @ToDate and transdata.Year =@Year AND TransData.CompID =@CompID", MyConnection)
                                                                         SqlTrans.Parameters.AddWithValue("@LedgerID", LedReader("ledgerid"))
-                                                                        SqlTrans.Parameters.AddWithValue("@ToDate", Format(ToDate, "MM/dd/yyyy"))
+                                                                        SqlTrans.Parameters.AddWithValue("@ToDate", ToDate.Date)
                                                                         SqlTrans.Parameters.AddWithValue("@Year", CurAcYear)
                                                                         SqlTrans.Parameters.AddWithValue("@CompID", MyCompanyID)
                                                                         Dim TransReader As SqlClient.SqlDataReader = SqlTrans.ExecuteReader()
@@ -592,7 +598,7 @@ Partial Public Class TrialBal
                                                                         ' NULL, which is read as zero below.
                                                                         SqlCmd1 = New SqlClient.SqlCommand("SELECT SUM(transdata.credit-transdata.debit)BALAMT FROM TransData WHERE LedgerID=@LedgerID and transdata.date <= @ToDate and transdata.Year =@Year AND TransData.CompID =@CompID", MyConnection)
                                                                         SqlCmd1.Parameters.AddWithValue("@LedgerID", LedReader("ledgerid"))
-                                                                        SqlCmd1.Parameters.AddWithValue("@ToDate", Format(ToDate, "MM/dd/yyyy"))
+                                                                        SqlCmd1.Parameters.AddWithValue("@ToDate", ToDate.Date)
                                                                         SqlCmd1.Parameters.AddWithValue("@Year", CurAcYear)
                                                                         SqlCmd1.Parameters.AddWithValue("@CompID", MyCompanyID)
                                                                         MyDrCrReader = SqlCmd1.ExecuteReader(CommandBehavior.CloseConnection)
@@ -676,15 +682,15 @@ Partial Public Class TrialBal
                                                                     Else
                                                                         If OpBalLed > 0 Then
                                                                             If IsCash Then
-                                                                                .Item("creditcol", rowcount).Value = Format(OpBalLed, CSGenDecNos)
-                                                                            Else
                                                                                 .Item("debitcol", rowcount).Value = Format(OpBalLed, CSGenDecNos)
+                                                                            Else
+                                                                                .Item("creditcol", rowcount).Value = Format(OpBalLed, CSGenDecNos)
                                                                             End If
                                                                         ElseIf OpBalGrp > 0 Then
                                                                             If IsCash Then
-                                                                                .Item("debitcol", rowcount).Value = Format(OpBalGrp, CSGenDecNos)
-                                                                            Else
                                                                                 .Item("creditcol", rowcount).Value = Format(OpBalGrp, CSGenDecNos)
+                                                                            Else
+                                                                                .Item("debitcol", rowcount).Value = Format(OpBalGrp, CSGenDecNos)
                                                                             End If
                                                                         End If
                                                                     End If
@@ -741,7 +747,7 @@ Partial Public Class TrialBal
                                                                 Dim CrBalamt1, DrBalamt1 As Decimal
                                                                 Dim SqlTrans As New SqlClient.SqlCommand("SELECT * FROM TransData WHERE LedgerID=@LedgerID and transdata.date <= @ToDate and transdata.Year =@Year AND TransData.CompID =@CompID", MyConnection)
                                                                 SqlTrans.Parameters.AddWithValue("@LedgerID", LedReader("ledgerid"))
-                                                                SqlTrans.Parameters.AddWithValue("@ToDate", Format(ToDate, "MM/dd/yyyy"))
+                                                                SqlTrans.Parameters.AddWithValue("@ToDate", ToDate.Date)
                                                                 SqlTrans.Parameters.AddWithValue("@Year", CurAcYear)
                                                                 SqlTrans.Parameters.AddWithValue("@CompID", MyCompanyID)
                                                                 Dim TransReader As SqlClient.SqlDataReader = SqlTrans.ExecuteReader()
@@ -778,7 +784,7 @@ Partial Public Class TrialBal
                                                             Else
                                                                 SqlCmd1 = New SqlClient.SqlCommand("SELECT SUM(transdata.credit-transdata.debit)BALAMT FROM TransData WHERE LedgerID=@LedgerID and transdata.date <= @ToDate and transdata.Year =@Year AND TransData.CompID =@CompID", MyConnection)
                                                                 SqlCmd1.Parameters.AddWithValue("@LedgerID", LedReader("ledgerid"))
-                                                                SqlCmd1.Parameters.AddWithValue("@ToDate", Format(ToDate, "MM/dd/yyyy"))
+                                                                SqlCmd1.Parameters.AddWithValue("@ToDate", ToDate.Date)
                                                                 SqlCmd1.Parameters.AddWithValue("@Year", CurAcYear)
                                                                 SqlCmd1.Parameters.AddWithValue("@CompID", MyCompanyID)
                                                                 MyDrCrReader = SqlCmd1.ExecuteReader(CommandBehavior.CloseConnection)
@@ -855,15 +861,15 @@ Partial Public Class TrialBal
                                                             Else
                                                                 If OpBalLed > 0 Then
                                                                     If IsCash Then
-                                                                        .Item("creditcol", rowcount).Value = Format(OpBalLed, CSGenDecNos)
-                                                                    Else
                                                                         .Item("debitcol", rowcount).Value = Format(OpBalLed, CSGenDecNos)
+                                                                    Else
+                                                                        .Item("creditcol", rowcount).Value = Format(OpBalLed, CSGenDecNos)
                                                                     End If
                                                                 ElseIf OpBalGrp > 0 Then
                                                                     If IsCash Then
-                                                                        .Item("debitcol", rowcount).Value = Format(OpBalGrp, CSGenDecNos)
-                                                                    Else
                                                                         .Item("creditcol", rowcount).Value = Format(OpBalGrp, CSGenDecNos)
+                                                                    Else
+                                                                        .Item("debitcol", rowcount).Value = Format(OpBalGrp, CSGenDecNos)
                                                                     End If
                                                                 End If
                                                             End If
@@ -968,6 +974,7 @@ Prob:
         If Err.Number = 13 Then
             Resume Next
         Else
+            MyConnection.Dispose()
             MsgBox(Err.Number & " - " & Err.Description)
             Exit Sub
         End If
