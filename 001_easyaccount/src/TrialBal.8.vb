@@ -79,7 +79,7 @@ Partial Public Class TrialBal
                         ' SqlReader1 stays open while this and the other inner readers run on the
                         ' same connection, so the connection string must enable
                         ' MultipleActiveResultSets.
-                        SqlReader3 = SqlCommand2.ExecuteReader(CommandBehavior.CloseConnection)
+                        SqlReader3 = SqlCommand2.ExecuteReader
                         With SqlReader3
                             If .HasRows Then
                                 .Read()
@@ -103,6 +103,7 @@ Partial Public Class TrialBal
                                 End If
                             End If
                         End With
+                        SqlReader3.Close()
 
                         ' Same sum for ledgers marked Cr. It goes into the variable the Dr sum did
                         ' not use, so both are set before the comparison below.
@@ -115,7 +116,7 @@ Partial Public Class TrialBal
                         SqlCommand2.Parameters.AddWithValue("@Year", If(CurAcYear, ""))
                         SqlCommand2.Parameters.AddWithValue("@CompID", MyCompanyID)
                         SqlCommand2.Parameters.AddWithValue("@GroupID", SqlReader1("GroupID"))
-                        SqlReader3 = SqlCommand2.ExecuteReader(CommandBehavior.CloseConnection)
+                        SqlReader3 = SqlCommand2.ExecuteReader
                         With SqlReader3
                             If .HasRows Then
                                 .Read()
@@ -136,6 +137,7 @@ Partial Public Class TrialBal
                                 End If
                             End If
                         End With
+                        SqlReader3.Close()
 
 
                         ' The variable names do not match their contents. For an ordinary
@@ -205,7 +207,7 @@ Partial Public Class TrialBal
                                             SqlCommand3.Parameters.AddWithValue("@CompID", MyCompanyID)
                                             SqlCommand3.Parameters.AddWithValue("@GroupID", SqlReader2("GroupID"))
 
-                                            SqlReader5 = SqlCommand3.ExecuteReader(CommandBehavior.CloseConnection)
+                                            SqlReader5 = SqlCommand3.ExecuteReader
                                             With SqlReader5
                                                 If .HasRows Then
                                                     .Read()
@@ -224,6 +226,7 @@ Partial Public Class TrialBal
                                                     End If
                                                 End If
                                             End With
+                                            SqlReader5.Close()
 
                                             SqlCommand2 = New SqlCommand("SELECT SUM(LedgerMastYear.CurBalance) AS CrOpBal FROM GrpMast INNER JOIN " &
                                                                          "LedgerMast ON GrpMast.GroupID = LedgerMast.GroupID INNER JOIN LedgerMastYear ON LedgerMast.LedgerID = LedgerMastYear.LedgerID " &
@@ -233,7 +236,7 @@ Partial Public Class TrialBal
                                             SqlCommand2.Parameters.AddWithValue("@Year", If(CurAcYear, ""))
                                             SqlCommand2.Parameters.AddWithValue("@CompID", MyCompanyID)
                                             SqlCommand2.Parameters.AddWithValue("@GroupID", SqlReader2("GroupID"))
-                                            SqlReader3 = SqlCommand2.ExecuteReader(CommandBehavior.CloseConnection)
+                                            SqlReader3 = SqlCommand2.ExecuteReader
                                             With SqlReader3
                                                 If .HasRows Then
                                                     .Read()
@@ -252,6 +255,7 @@ Partial Public Class TrialBal
                                                     End If
                                                 End If
                                             End With
+                                            SqlReader3.Close()
 
                                             ' Unlike the subgroup row, the group total carries no
                                             ' Dr or Cr suffix, so its side is not shown. Equal
@@ -312,6 +316,7 @@ Partial Public Class TrialBal
                                                         My.Application.DoEvents()
                                                     End While
                                                 End If
+                                                SqlReader4.Close()
                                             End If
                                         End With
 
@@ -352,9 +357,11 @@ Partial Public Class TrialBal
                                                 My.Application.DoEvents()
                                             End While
                                         End If
+                                        SqlReader6.Close()
                                     End If
                                 End While
                             End If
+                            SqlReader2.Close()
                         End If
                         ' Moves RowCnt past the last row written for this subgroup, so the next
                         ' subgroup's Rows.Add lands on the new index.
