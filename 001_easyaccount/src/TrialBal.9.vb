@@ -15,9 +15,9 @@ Partial Public Class TrialBal
         ' ledger row and once after each group, and every cell write depends on it matching that
         ' row.
         Dim i As Integer = 0
-        ' This is True after a Cash on Hand group row has written a balance and False after any
-        ' other group did. Only the group-level branches set it, and the ledger rows read it to
-        ' decide which opening side is which.
+        ' This is True while a Cash on Hand group is listed and False for any other group. Only
+        ' the group level sets it, and the ledger rows read it to decide which opening side is
+        ' which.
         Dim BalanceIsDR As Boolean = False
         Dim StrSql As String
 
@@ -79,6 +79,8 @@ Partial Public Class TrialBal
                         Dim DropBal As Decimal = 0
 
                         Dim BalAmt As Decimal = 0
+
+                        BalanceIsDR = (drGrpMast.Item("subgroup") = "Cash on Hand")
 
                         '[BALANCES]
                         '----------
@@ -371,8 +373,7 @@ Partial Public Class TrialBal
                         Else  'very special case when both at SubGroup Level [OP] and [BALANCE] are Equal
                             ' With no movement only the openings decide the balance. For example,
                             ' DropBal 4000 and CropBal 1000 give 3000. Equal openings write
-                            ' nothing, and BalanceIsDR then keeps the value the previous group
-                            ' left.
+                            ' nothing, and BalanceIsDR then keeps the value set for this group.
                             If DropBal > CropBal Then
                                 If drGrpMast.Item("subgroup") = "Cash on Hand" Then
 
