@@ -143,13 +143,15 @@ Partial Public Class WarrentyDelivery
             Else
                 With DataGridView1
                     If DGVClaimSubmitSub.RowCount > 0 Then
+                        RemoveHandler TextEdit19.TextChanged, AddressOf TextEdit19_TextChanged
                         TextEdit19.Text = DGVClaimSubmitSub.Item("ItemnameCol1", DGVClaimSubmitSub.CurrentRow.Index).Value
+                        AddHandler TextEdit19.TextChanged, AddressOf TextEdit19_TextChanged
                         DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = DGVClaimSubmitSub.Item("ItemCodeCol1", DGVClaimSubmitSub.CurrentRow.Index).Value
                         DataGridView1.Item("itemNamecol", DataGridView1.CurrentRow.Index).Value = DGVClaimSubmitSub.Item("ItemnameCol1", DGVClaimSubmitSub.CurrentRow.Index).Value
 
-                        ' Row 0 never runs the duplicate check, so the first line is always
-                        ' accepted.
-                        If DataGridView1.CurrentRow.Index > 0 Then
+                        ' The duplicate check runs whenever there are other rows to compare
+                        ' against.
+                        If DataGridView1.RowCount > 1 Then
                             For k = 0 To .RowCount - 1
                                 ' Item(1, k).RowIndex is k, so this skips only the row being
                                 ' edited. Every other row, above or below, is compared.
@@ -404,7 +406,7 @@ Partial Public Class WarrentyDelivery
                     ExReceiptEntryRefNumber = CInt(.Item("receipttransrefno"))
                     ExEntryRefNumber = CInt(.Item("transrefno"))
                     ComboBoxEdit6.Text = CStr(.Item("paymentby"))
-                    DateEdit7.DateTime = Format(.Item("chqdddate"), "dd/MM/yyyy")
+                    DateEdit7.DateTime = CDate(.Item("chqdddate"))
                     ComboBoxEdit4.Text = CStr(.Item("custbank"))
 
                     CheckEdit1.Checked = CBool(.Item("isreceipt"))
