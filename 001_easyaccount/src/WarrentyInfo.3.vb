@@ -224,15 +224,18 @@ Partial Public Class WarrentyInfo
             ' The pick is taken from the highlighted result row, not from the typed text.
             If DGVBills.RowCount > 0 Then
                 If DGVSalesBillDetail.RowCount > 0 Then
-                    TextEdit19.Text = DGVSalesBillDetail.Item("ItemnameCol2", DGVSalesBillDetail.CurrentRow.Index).Value
-                    DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = DGVSalesBillDetail.Item("ItemCodeCol2", DGVSalesBillDetail.CurrentRow.Index).Value
-                    DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = DGVSalesBillDetail.Item("ItemnameCol2", DGVSalesBillDetail.CurrentRow.Index).Value
-                    ' Duplicate check runs only when the current row is not the first. Another row
+                    Dim PickName As Object = DGVSalesBillDetail.Item("ItemnameCol2", DGVSalesBillDetail.CurrentRow.Index).Value
+                    Dim PickCode As Object = DGVSalesBillDetail.Item("ItemCodeCol2", DGVSalesBillDetail.CurrentRow.Index).Value
+                    Dim PickID As Object = DGVSalesBillDetail.Item("itemidcol2", DGVSalesBillDetail.CurrentRow.Index).Value
+                    TextEdit19.Text = PickName
+                    DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = PickCode
+                    DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = PickName
+                    ' Duplicate check runs for every row, the first included. Another row
                     ' that matches the current one in both column 0 and column 1 rejects the pick.
                     ' The check then clears column 1 and keeps focus in the name editor. Example:
                     ' rows 0 and 2 both hold X in column 0 and Y in column 1, so row 2 is
                     ' rejected.
-                    If DataGridView1.CurrentRow.Index > 0 Then
+                    If DataGridView1.CurrentRow.Index >= 0 Then
                         For I As Integer = 0 To DataGridView1.RowCount - 1
                             ' Item(1, I).RowIndex equals I, so this skips only the current row.
                             If DataGridView1.CurrentRow.Index <> DataGridView1.Item(1, I).RowIndex Then
@@ -254,11 +257,11 @@ Partial Public Class WarrentyInfo
                         Next
                     End If
                     ' The item id is written only after the duplicate check passes.
-                    DataGridView1.Item("itemidcol", DataGridView1.CurrentRow.Index).Value = DGVSalesBillDetail.Item("itemidcol2", DGVSalesBillDetail.CurrentRow.Index).Value
+                    DataGridView1.Item("itemidcol", DataGridView1.CurrentRow.Index).Value = PickID
                     ' IsSingleStkSystem chooses the stock call: either by item id and name up to
                     ' CSToDate, or by name and code.
                     If IsSingleStkSystem = False Then
-                        LabelControl29.Text = GetCurStock(DGVSalesBillDetail.Item("itemidcol2", DGVSalesBillDetail.CurrentRow.Index).Value, TextEdit19.Text, CSToDate, False)
+                        LabelControl29.Text = GetCurStock(PickID, TextEdit19.Text, CSToDate, False)
                     Else
                         LabelControl29.Text = GetSingleItemStock(DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value, DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value, False)
                     End If
