@@ -230,8 +230,8 @@ Partial Public Class WarrentyInfo
                         End With
                     Loop
                     DGVBills.CurrentCell = Nothing
-                    DGVBillLoad = False
                 End If
+                DGVBillLoad = False
 
                 ' This clears any status warning left over from earlier editing.
                 Timer1.Enabled = False
