@@ -14,11 +14,11 @@ Partial Public Class WarrentyInfo
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             With DataGridView1
                 If Me.GodownMastDataGridView.RowCount > 0 Then
-                    ' Setting the text raises TextChanged, which refills the list and makes it
-                    ' visible again, so the list must be hidden only after this line.
-                    Me.ComboBoxEdit21.Text = GodownMastDataGridView.Item("godownnamecol", GodownMastDataGridView.CurrentRow.Index).Value
                     .Item("godidcol", .CurrentRow.Index).Value = GodownMastDataGridView.Item("godownidcol", GodownMastDataGridView.CurrentRow.Index).Value
                     .Item("godnamecol", .CurrentRow.Index).Value = GodownMastDataGridView.Item("godownnamecol", GodownMastDataGridView.CurrentRow.Index).Value
+                    ' Setting the text raises TextChanged, which refills the list and makes it
+                    ' visible again, so the list must be hidden only after this line.
+                    Me.ComboBoxEdit21.Text = .Item("godnamecol", .CurrentRow.Index).Value
                     ' A "Multiple" unit type goes to the quantity-unit cell and "Single" goes to
                     ' the description cell; any other value leaves the current cell where it is.
                     If .Item("unittypecol", .CurrentRow.Index).Value = "Multiple" Then
@@ -80,9 +80,9 @@ Partial Public Class WarrentyInfo
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             With DataGridView1
                 If Me.GodownMastDataGridView.RowCount > 0 Then
-                    Me.ComboBoxEdit21.Text = GodownMastDataGridView.Item("godownnamecol", GodownMastDataGridView.CurrentRow.Index).Value
                     .Item("godidcol", .CurrentRow.Index).Value = GodownMastDataGridView.Item("godownidcol", GodownMastDataGridView.CurrentRow.Index).Value
                     .Item("godnamecol", .CurrentRow.Index).Value = GodownMastDataGridView.Item("godownnamecol", GodownMastDataGridView.CurrentRow.Index).Value
+                    Me.ComboBoxEdit21.Text = .Item("godnamecol", .CurrentRow.Index).Value
                     If .Item("unittypecol", .CurrentRow.Index).Value = "Multiple" Then
                         .CurrentCell = .Item("qtyunitcol", .CurrentRow.Index)
                     ElseIf .Item("unittypecol", .CurrentRow.Index).Value = "Single" Then
