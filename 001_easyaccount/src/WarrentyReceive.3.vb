@@ -126,14 +126,16 @@ Partial Public Class WarrentyReceive
             Else
                 With DataGridView1
                     If DGVClaimSubmitSub.RowCount > 0 Then
+                        RemoveHandler TextEdit19.TextChanged, AddressOf TextEdit19_TextChanged
                         TextEdit19.Text = DGVClaimSubmitSub.Item("ItemnameCol1", DGVClaimSubmitSub.CurrentRow.Index).Value
+                        AddHandler TextEdit19.TextChanged, AddressOf TextEdit19_TextChanged
                         ' Code and name are written into the row before the duplicate scan, so the
                         ' scan compares the freshly chosen values.
                         DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = DGVClaimSubmitSub.Item("ItemCodeCol1", DGVClaimSubmitSub.CurrentRow.Index).Value
                         DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = DGVClaimSubmitSub.Item("ItemnameCol1", DGVClaimSubmitSub.CurrentRow.Index).Value
-                        ' Row 0 has nothing earlier to clash with, so the scan only runs from the
-                        ' second row on.
-                        If DataGridView1.CurrentRow.Index > 0 Then
+                        ' A single row has nothing to clash with, so the scan only runs when the
+                        ' grid holds more than one row.
+                        If DataGridView1.RowCount > 1 Then
                             For i As Integer = 0 To DataGridView1.RowCount - 1
                                 ' Skips the current row itself. A duplicate needs both column 0
                                 ' and column 1, taken by position, to match another row.
@@ -359,7 +361,7 @@ Partial Public Class WarrentyReceive
                     ExReceiptEntryRefNumber = .Item("receipttransrefno")
                     ExEntryRefNumber = .Item("transrefno")
                     ComboBoxEdit6.Text = .Item("paymentby")
-                    DateEdit7.DateTime = Format(.Item("chqdddate"), "dd/MM/yyyy")
+                    DateEdit7.DateTime = CDate(.Item("chqdddate")).Date
                     ' The bank/cash ledger, payment mode and cheque date fields are enabled only
                     ' when the receipt was saved as a payment.
                     CheckEdit1.Checked = .Item("ispayment")
