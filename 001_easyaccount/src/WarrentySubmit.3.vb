@@ -272,13 +272,16 @@ Partial Public Class WarrentySubmit
                 If DGVBills.RowCount > 0 Then
                     If DGVPurBillDetail.RowCount > 0 Then
 
-                        TextEdit19.Text = DGVPurBillDetail.Item("ItemnameCol2", DGVPurBillDetail.CurrentRow.Index).Value
-                        DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = DGVPurBillDetail.Item("ItemCodeCol2", DGVPurBillDetail.CurrentRow.Index).Value
-                        DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = DGVPurBillDetail.Item("ItemnameCol2", DGVPurBillDetail.CurrentRow.Index).Value
+                        Dim pickedName As Object = DGVPurBillDetail.Item("ItemnameCol2", DGVPurBillDetail.CurrentRow.Index).Value
+                        Dim pickedCode As Object = DGVPurBillDetail.Item("ItemCodeCol2", DGVPurBillDetail.CurrentRow.Index).Value
+                        Dim pickedId As Object = DGVPurBillDetail.Item("itemidcol2", DGVPurBillDetail.CurrentRow.Index).Value
 
-                        ' The first row skips the duplicate check. For any other row, every row
-                        ' above or below it is compared.
-                        If DataGridView1.CurrentRow.Index > 0 Then
+                        TextEdit19.Text = pickedName
+                        DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = pickedCode
+                        DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = pickedName
+
+                        ' For every row, each row above or below it is compared.
+                        If DataGridView1.CurrentRow.Index >= 0 Then
                             'Prevent Adding Same Item Name Again
                             For i As Integer = 0 To DataGridView1.RowCount - 1
                                 ' Item(1, i).RowIndex is i, so this only excludes the current row
@@ -312,12 +315,12 @@ Partial Public Class WarrentySubmit
                         End If
                         ' The item id is written only after the duplicate check passes. On a
                         ' duplicate, the row keeps its earlier id.
-                        DataGridView1.Item("itemidcol", DataGridView1.CurrentRow.Index).Value = DGVPurBillDetail.Item("itemidcol2", DGVPurBillDetail.CurrentRow.Index).Value
+                        DataGridView1.Item("itemidcol", DataGridView1.CurrentRow.Index).Value = pickedId
 
                         ' With separate stock, stock is looked up by item id and name up to
                         ' CSToDate. Otherwise it is looked up by name and code.
                         If Not IsSingleStkSystem Then
-                            LabelControl29.Text = GetCurStock(DGVPurBillDetail.Item("itemidcol2", DGVPurBillDetail.CurrentRow.Index).Value, TextEdit19.Text, CSToDate, False)
+                            LabelControl29.Text = GetCurStock(pickedId, TextEdit19.Text, CSToDate, False)
                         Else
                             LabelControl29.Text = GetSingleItemStock(DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value, DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value, False)
                         End If
