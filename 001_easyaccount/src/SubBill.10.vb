@@ -36,7 +36,7 @@ Partial Public Class SubBill
                     Using SelectConnection As New SqlConnection(ConnectionString)
                         SelectConnection.Open()
                         Dim cmdstring1 As String
-                        cmdstring1 = "SELECT description, itemid FROM salesbilldetail WHERE subbillid=" & SubBillID & " and subbillrefno=" & Label3.Text & " and compid=" & GeneralSetting.MyCompanyID & " and year='" & CompSetModule.CurAcYear & "'"
+                        cmdstring1 = "SELECT description, itemid FROM subbilldetail WHERE subbillid=" & SubBillID & " and subbillrefno=" & Label3.Text & " and compid=" & GeneralSetting.MyCompanyID & " and year='" & CompSetModule.CurAcYear & "'"
                         Dim SelectCommand1 As New SqlCommand(cmdstring1, SelectConnection)
                         Dim SelectReader1 As SqlDataReader
                         SelectReader1 = SelectCommand1.ExecuteReader(CommandBehavior.CloseConnection)
@@ -207,6 +207,7 @@ ErrorHandler:
                         ComboBoxEdit7.Text = !freight
                         TextEdit1.Text = !packingdetails
                     End With
+                    SelectReader.Close()
 
                     'DG1 LOAD
                     DataGridView1.Rows.Clear()
@@ -256,6 +257,7 @@ ErrorHandler:
                         DataGridView1.CurrentCell = Nothing
                     End If
 
+                    SelectCheckPOitemReader.Close()
                     'DG2 LOAD
                     rowIndexCount = 0
                     DataGridView2.Rows.Clear()
