@@ -92,6 +92,7 @@ Partial Public Class SubBill
 ' On any error the update is rolled back and the error number and text are shown.
 ErrLoop:
         If MyTro IsNot Nothing Then MyTro.Rollback()
+        If con IsNot Nothing Then con.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Function
 
@@ -228,7 +229,7 @@ ErrLoop:
         ' The last grid row is the total row, so only RowCount - 1 rows are paged. Whole pages
         ' are counted with \ and one added; 50 data rows give 50 \ 47 + 1 = 2 pages.
         If (DataGridView3.RowCount - 1) Mod RowPerPage = 0 Then
-            PageNo = (DataGridView3.RowCount - 1) / RowPerPage
+            PageNo = (DataGridView3.RowCount - 1) \ RowPerPage
         Else
             PageNo = ((DataGridView3.RowCount - 1) \ RowPerPage) + 1
         End If
