@@ -304,6 +304,10 @@ Partial Public Class SubBill
 
             If PartyMastQueryDataGridView.RowCount > 0 Then
                 With PartyMastQueryDataGridView
+                    ContractorID = 0
+                    LedgerID = 0
+                    PriceGrp = ""
+                    DisType = "LESS"
                     TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
                     TextEdit3.Text = .Item("streetcol", .CurrentRow.Index).Value
                     TextEdit4.Text = .Item("areacol", .CurrentRow.Index).Value
@@ -350,7 +354,7 @@ Partial Public Class SubBill
 L0:
         ' Error 13 is a type mismatch, raised for example when a grid cell holds DBNull and is
         ' assigned to a String or Integer. Resume Next skips only that assignment, so the rest of
-        ' the contractor's fields still load and the skipped one keeps its previous value. Any
+        ' the contractor's fields still load and the skipped one keeps the value it was reset to. Any
         ' other error shows its number and description and ends the handler.
         If Err.Number = 13 Then
             Resume Next
@@ -393,6 +397,10 @@ L0:
         On Error GoTo L0
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             With PartyMastQueryDataGridView
+                ContractorID = 0
+                LedgerID = 0
+                PriceGrp = ""
+                DisType = "LESS"
                 TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
                 TextEdit3.Text = .Item("streetcol", .CurrentRow.Index).Value
                 TextEdit4.Text = .Item("areacol", .CurrentRow.Index).Value
