@@ -106,6 +106,7 @@ Partial Public Class SubBill
                     MsgBox("Duty Tax Ledger for " & myLedgerName & " " & Format(myTaxPer, CSGenDecNos) & "% NOT FOUND..! Please Create New Ledger for " & myLedgerName & " " & Format(myTaxPer, CSGenDecNos) & "%..!!", MsgBoxStyle.Critical, "TAX LEDGER NOT FOUND..!!")
                 End If
             End Using
+            DataLoad = False
         End If
     End Function
 #End Region
