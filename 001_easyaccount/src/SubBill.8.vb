@@ -113,6 +113,8 @@ Partial Public Class SubBill
                             ElseIf MyReader.Item("indirectaffect") = True Then
                                 If MyReader.Item("indirectaffcalcfrom") = "Sub Total" Then
                                     DataGridView2.Item("amountcol1", DataGridView2.CurrentRow.Index).Value = (CDec(Label2.Text) / 100) * MyReader.Item("indirectaffper")
+                                ElseIf MyReader.Item("indirectaffcalcfrom") = "Till Previous Row" Then
+                                    DataGridView2.Item("amountcol1", DataGridView2.CurrentRow.Index).Value = (GetPreRowAmtTotal(DataGridView2.CurrentRow.Index) / 100) * MyReader.Item("indirectaffper")
                                 End If
                                 ' Non-tax rows always show a tax percent of 0.00, even when an
                                 ' amount was filled.
