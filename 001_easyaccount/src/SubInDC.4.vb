@@ -337,10 +337,12 @@ Partial Public Class SubInDC
 
         Exit Sub
 
-' Both transactions are rolled back before the error number and description are shown.
+' Any open transaction is rolled back and both connections are released before the error number and description are shown.
 ErrHand:
-        If sqlTrans IsNot Nothing Then sqlTrans.Rollback()
-        If conTrans IsNot Nothing Then conTrans.Rollback()
+        If sqlTrans IsNot Nothing AndAlso sqlTrans.Connection IsNot Nothing Then sqlTrans.Rollback()
+        If conTrans IsNot Nothing AndAlso conTrans.Connection IsNot Nothing Then conTrans.Rollback()
+        If con IsNot Nothing Then con.Dispose()
+        If con1 IsNot Nothing Then con1.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
