@@ -18,16 +18,16 @@ Partial Public Class SubInDC
         Dim i As Integer = 0
         TotalDrAmount = 0 : TotalCrAmount = 0
         TotRowNo = 47
-        ' RowCount - 1 leaves the last grid row out of the page count. For example, 95 rows give
-        ' 94, which is an exact multiple of 47, so there are 2 pages.
-        If (DataGridView3.RowCount - 1) Mod TotRowNo = 0 Then
-            i = (DataGridView3.RowCount - 1) / TotRowNo
+        ' Each page holds TotRowNo rows, so the count is rounded up. For example, 94 rows
+        ' are an exact multiple of 47, so there are 2 pages.
+        If DataGridView3.RowCount Mod TotRowNo = 0 Then
+            i = DataGridView3.RowCount \ TotRowNo
         Else
             i = ((DataGridView3.RowCount - 1) \ TotRowNo) + 1
         End If
         j = 0
 
-        ' With one grid row or none the count comes out 0; forcing 1 still prints a header and a
+        ' With no grid rows the count comes out 0; forcing 1 still prints a header and a
         ' footer.
         If i = 0 Then i = 1
         For PgNumber = 1 To i
@@ -93,9 +93,12 @@ Partial Public Class SubInDC
         Else
             ' The file is written to a fixed path and overwritten on every print.
             Dim PrintFile As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt")
+            Err.Clear()
             Dim sw As New StreamWriter(PrintFile)
+            If Err.Number <> 0 Then MsgBox(Err.Description) : Exit Sub
             sw.WriteLine(TextBox1.Text)
             sw.Close()
+            If Err.Number <> 0 Then MsgBox(Err.Description) : Exit Sub
             Dim prc As New Process()
             prc.StartInfo.FileName = "cmd.exe"
             ' The DOS print command sends the file to the print device. Start returns without
