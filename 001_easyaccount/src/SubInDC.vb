@@ -202,7 +202,6 @@ Partial Public Class SubInDC
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             If PartyMastQueryDataGridView.RowCount > 0 Then
                 With PartyMastQueryDataGridView
-                    TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
                     TextEdit3.Text = .Item("streetcol", .CurrentRow.Index).Value
                     TextEdit4.Text = .Item("areacol", .CurrentRow.Index).Value
                     TextEdit5.Text = .Item("placecol", .CurrentRow.Index).Value
@@ -211,6 +210,7 @@ Partial Public Class SubInDC
                     ' leaves the earlier IDs in place.
                     ContractorID = .Item("partyidcol", .CurrentRow.Index).Value
                     LedgerID = .Item("ledgeridcol", .CurrentRow.Index).Value
+                    TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
                     TextEdit7.Focus()
                     PartyMastQueryDataGridView.Visible = False
                     Timer1.Enabled = False
@@ -273,13 +273,13 @@ LINE1:
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             With PartyMastQueryDataGridView
 
-                TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
                 TextEdit3.Text = .Item("streetcol", .CurrentRow.Index).Value
                 TextEdit4.Text = .Item("areacol", .CurrentRow.Index).Value
                 TextEdit5.Text = .Item("placecol", .CurrentRow.Index).Value
                 TextEdit6.Text = .Item("pincodecol", .CurrentRow.Index).Value
                 ContractorID = .Item("partyidcol", .CurrentRow.Index).Value
                 LedgerID = .Item("ledgeridcol", .CurrentRow.Index).Value
+                TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
                 TextEdit7.Focus()
                 PartyMastQueryDataGridView.Visible = False
                 Timer1.Enabled = False
