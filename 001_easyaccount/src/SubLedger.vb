@@ -155,6 +155,12 @@ Public Class SubLedger
     Private Sub LoadFirstData()
         Dim RowNumber As Integer = 0
         Me.DataGridView1.Rows.Clear()
+        Label1.Text = "0.00"
+        Label2.Text = "0.00"
+        Label3.Text = "0.00"
+        Label4.Text = "0.00"
+        Label5.Text = "0.00"
+        Label6.Text = "0.00"
         Dim ConString As String
         ConString = ConfigurationManager.AppSettings.Item("MyConnectionString")
         Using MyConnection As New SqlConnection(ConString)
