@@ -367,6 +367,7 @@ PROC_ERR:
                     MyDataReader = MySqlComm.ExecuteReader
                     If MyDataReader.HasRows = True Then
                         MyDataReader.Read()
+                        ComboBoxEdit4.Properties.Items.Clear()
                         ' A "Single" unit type offers one unit. Any other type offers both the
                         ' main unit and the inner unit.
                         If MyDataReader!unittype = "Single" Then
