@@ -15,11 +15,13 @@ Partial Public Class SubOrder
                 ToolStripStatusLabel1.Visible = False
             ElseIf ItemMasterGridIDX = 2 Then
                 '----------------------------------------- FOR SELECTING ITEM---------------------------------------
-                TextEdit19.Text = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
-                ' The lookup below matches id, code, name and company together. If the code box
-                ' does not match the picked row, no row is read and the unit settings from the
-                ' previous item stay in place.
+                ' The lookup below matches id, code, name and company together. The code box is
+                ' taken from the picked row, so it matches the picked item. Setting either box
+                ' refills this grid, so the picked row is read before the boxes are set.
+                Dim PickedName As String = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
                 FinishItemID = DGVItemMaster.Item("itemidcol1", DGVItemMaster.CurrentRow.Index).Value
+                TextEdit18.Text = DGVItemMaster.Item("ItemCodeCol1", DGVItemMaster.CurrentRow.Index).Value
+                TextEdit19.Text = PickedName
                 TextEdit20.Focus()
                 '=================Taking Values refering Itemmaster and Party Master ==============================
                 Dim myConnectionString As String = ConfigurationManager.AppSettings("MyConnectionString")
@@ -51,7 +53,7 @@ Partial Public Class SubOrder
                 Timer1.Enabled = False
                 ToolStripStatusLabel1.Visible = False
             ElseIf ItemMasterGridIDX = 3 Then
-                TextEdit18.Text = DGVItemMaster.Item("ItemCodeCol1", DGVItemMaster.CurrentRow.Index).Value
+                DGVRaw.Item("itemcodecol2", DGVRaw.CurrentRow.Index).Value = DGVItemMaster.Item("ItemCodeCol1", DGVItemMaster.CurrentRow.Index).Value
                 DGVRaw.CurrentCell = DGVRaw("ItemNameCol2", DGVRaw.CurrentRow.Index)
                 Timer1.Enabled = False
                 ToolStripStatusLabel1.Visible = False
@@ -76,8 +78,9 @@ Partial Public Class SubOrder
                                     Timer1.Enabled = True
                                     ErrorProvider1.SetError(TextEdit19, "Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
                                     MessageBox.Show("Already Selected this ITEM NAME..! Not able to Select Same Again..!!", "WRONG  SELECTION..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                                    ' On a duplicate the name cell and the name box are cleared,
-                                    ' and the sub exits before the item id is written.
+                                    ' On a duplicate the code cell, the name cell and the name box
+                                    ' are cleared, and the sub exits before the item id is written.
+                                    DGVRaw.Item("itemcodecol2", DGVRaw.CurrentRow.Index).Value = ""
                                     DGVRaw.Item(2, DGVRaw.CurrentRow.Index).Value = ""
                                     TextEdit22.Text = ""
                                     TextEdit22.Focus()
@@ -198,9 +201,9 @@ Partial Public Class SubOrder
     Private Sub ComboBoxEdit1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.Click
         '----------------------------------------- To take suborder Nos-------------------------------------------
         Dim myConnectionString As String
-        Dim SqlRd As SqlDataReader
+        Dim SqlRd As SqlDataReader = Nothing
         Dim SqlCmd As SqlCommand
-        Dim SqlCon As SqlConnection
+        Dim SqlCon As SqlConnection = Nothing
         Try
             myConnectionString = ConfigurationManager.AppSettings("MyConnectionString")
             SqlCon = New SqlConnection(myConnectionString)
@@ -219,6 +222,9 @@ Partial Public Class SubOrder
             End If
         Catch ex As Exception
             MsgBox(Err.Description + " - " + CStr(Err.Number))
+        Finally
+            If SqlRd IsNot Nothing Then SqlRd.Close()
+            If SqlCon IsNot Nothing Then SqlCon.Dispose()
         End Try
     End Sub
     Private Sub ComboBoxEdit1_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.GotFocus
@@ -279,7 +285,7 @@ Partial Public Class SubOrder
                     TextEdit19.Text = .Item("itemname")
                     '----------To load decimal places of quantity-------------
                     If .Item("unittype") = "Single" Then
-                        TextEdit20.Text = FormatNumber(.Item("qty"), 0)
+                        TextEdit20.Text = FormatNumber(.Item("qty"), .Item("decimal"))
                     Else
                         TextEdit20.Text = FormatNumber(.Item("qty"), .Item("decimal"))
                     End If
