@@ -88,6 +88,7 @@ Partial Public Class SubOrder
                 msg("Existing JOB WORK ORDER SAVED Successfully..!!", "MODIFIED..!!")
             Else
                 msg("JOB WORK ORDER ALREADY COMPLETED..! NOT ABLE TO MODIFY/DELETE..!!", "WRONG DATA..!!")
+                con.Dispose()
                 Exit Sub
             End If
 
@@ -157,6 +158,7 @@ L0:
         ' tran is set to Nothing only after a successful commit, so a rollback is attempted only
         ' for a transaction still open.
         If tran IsNot Nothing Then tran.Rollback()
+        If con IsNot Nothing Then con.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -192,6 +194,7 @@ L0:
                 MsgBox("Deleted Successfully..!!")
             Else
                 msg("JOB WORK ORDER ALREADY COMPLETED..! NOT ABLE TO MODIFY/DELETE..!!", "WRONG DATA..!!")
+                con.Dispose()
                 Exit Sub
             End If
         End If
@@ -204,6 +207,7 @@ L0:
         Exit Sub
 L0:
         If tran IsNot Nothing Then tran.Rollback()
+        If con IsNot Nothing Then con.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
     Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
