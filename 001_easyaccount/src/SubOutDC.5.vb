@@ -7,9 +7,12 @@ Partial Class SubOutDC
         ' i is an Integer, so the duplicate scans below cover every row of the grid.
         Dim i As Integer = 0
         If e.KeyCode = Keys.Up Or e.KeyCode = Keys.Down Then
-            ' Up and Down hand focus to DGVItemMaster whenever it has rows, in either mode. With
-            ' no rows, focus stays in the search box.
-            If DGVItemMaster.RowCount > 0 Then
+            ' Up and Down hand focus to the pick list of the current mode whenever it has rows.
+            ' With no rows, focus stays in the search box.
+            If ComboBoxEdit6.Text = "Direct DC" And DGVAllItemMaster.RowCount > 0 Then
+                AllItemGridIDX = 3
+                DGVAllItemMaster.Focus()
+            ElseIf ComboBoxEdit6.Text <> "Direct DC" And DGVItemMaster.RowCount > 0 Then
                 ItemMasterGridIDX = 2
                 DGVItemMaster.Focus()
             Else
