@@ -85,12 +85,12 @@ Partial Public Class SubOutDC
                 ' ignores case.
                 DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = Me.DGVItemMaster.Item("ItemCodeCol1", DGVItemMaster.CurrentRow.Index).Value
                 DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = Me.DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
-                If DataGridView1.CurrentRow.Index > 0 Then
+                If DataGridView1.CurrentRow.Index >= 0 Then
                     For J As Integer = 0 To DataGridView1.RowCount - 1
-                        ' Rows are compared by position on columns 0 and 1. Index J is the row
-                        ' itself, so the current row is skipped. The check runs only when the
-                        ' current row is not the first one.
-                        If (DataGridView1.CurrentRow.Index <> DataGridView1.Item(1, J).RowIndex) AndAlso DataGridView1.Item(0, J).Value = DataGridView1.Item(0, DataGridView1.CurrentRow.Index).Value AndAlso DataGridView1.Item(1, J).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value Then
+                        ' Rows are compared by position on columns 1 and 2, the item code and
+                        ' name. Index J is the row itself, so the current row is skipped. The
+                        ' check runs for every current row, the first one included.
+                        If (DataGridView1.CurrentRow.Index <> DataGridView1.Item(1, J).RowIndex) AndAlso DataGridView1.Item(2, J).Value = DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value AndAlso DataGridView1.Item(1, J).Value = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value Then
                             ToolStripStatusLabel1.Text = "Already Selected this ITEM NAME..! Not able to Select Same Again..!!"
                             Timer1.Enabled = True
                             Me.ErrorProvider1.SetError(TextEdit19, "Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
@@ -278,9 +278,9 @@ Partial Public Class SubOutDC
 
     Private Sub ComboBoxEdit1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.Click
         Dim connectionString As String
-        Dim myreader As SqlDataReader
+        Dim myreader As SqlDataReader = Nothing
         Dim mycommand As SqlCommand
-        Dim sqlCnn As SqlConnection
+        Dim sqlCnn As SqlConnection = Nothing
         Try
             connectionString = ConfigurationManager.AppSettings("MyConnectionString")
             sqlCnn = New SqlConnection(connectionString)
