@@ -278,9 +278,8 @@ Partial Public Class SubOutDC
             cmd.ExecuteNonQuery()
             'delete here inside suboutdcsub
             cmd.Parameters.Clear()
-            cmd.Parameters.AddWithValue("@dcno", Trim(TextEdit7.Text))
             cmd.Parameters.AddWithValue("@year", CurAcYear)
-            cmd.CommandText = "DELETE from SubOutDCSub WHERE Subdcid=" & SubDCID & " and dcrefno=" & Label3.Text & " and dcno=@dcno and compid=" & MyCompanyID & " and year=@year"
+            cmd.CommandText = "DELETE from SubOutDCSub WHERE Subdcid=" & SubDCID & " and dcrefno=" & Label3.Text & " and compid=" & MyCompanyID & " and year=@year"
             cmd.ExecuteNonQuery()
             If IsSingleStkSystem = True Then
                 'delete from itemtrans
@@ -392,6 +391,8 @@ ErrHandler:
         ' error number and text are shown.
         If trans IsNot Nothing Then trans.Rollback()
         If stktrans IsNot Nothing Then stktrans.Rollback()
+        If cmn IsNot Nothing Then cmn.Dispose()
+        If stkcon IsNot Nothing Then stkcon.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
