@@ -92,19 +92,20 @@ Partial Public Class SubPayment
             If dr.HasRows = True Then
                 Do While dr.Read
                     ComboBoxEdit8.Properties.Items.Add(New LedList(dr.Item("ledgername"), dr.Item("ledgerid")))
+                    ' A loaded payment selects its saved ledger.
+                    If PaymentID > 0 AndAlso dr.Item("ledgerid") = BankCashLedgerID Then ComboBoxEdit8.SelectedIndex = ComboBoxEdit8.Properties.Items.Count - 1
                 Loop
-                ' Selecting index 0 raises SelectedIndexChanged, which sets BankCashLedgerID to
-                ' the first ledger unless data is loading.
-                ComboBoxEdit8.SelectedIndex = 0
+                ' For a new payment, selecting index 0 raises SelectedIndexChanged, which sets
+                ' BankCashLedgerID to the first ledger unless data is loading.
+                If PaymentID = 0 Then ComboBoxEdit8.SelectedIndex = 0
             End If
         End Using
         ' Callers use only the side effect of filling the combo.
         Return Nothing
     End Function
     Private Sub ComboBoxEdit8_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit8.GotFocus
-        ' The list is reloaded on every focus, so the selection returns to the first ledger each
-        ' time.
-        FindCashBankLedgers()
+        ' The list is loaded only while it is empty, so a chosen ledger is kept on later focus.
+        If ComboBoxEdit8.Properties.Items.Count = 0 Then FindCashBankLedgers()
         ComboBoxEdit8.ShowPopup()
     End Sub
     Private Sub ComboBoxEdit8_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ComboBoxEdit8.KeyDown
@@ -402,6 +403,7 @@ Partial Public Class SubPayment
         Exit Sub
 err_gen:
         If trans IsNot Nothing Then trans.Rollback()
+        If MyConnection IsNot Nothing Then MyConnection.Dispose()
         MsgBox(Err.Number & " - " & Err.Description, MsgBoxStyle.OkOnly)
     End Sub
     Private Sub DataGridView1_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellClick
