@@ -312,6 +312,7 @@ Partial Public Class SubPayment
             ' Marks Enter and Tab as handled, so they open the selected entry instead of moving to
             ' another cell.
             e.Handled = True
+            If DataGridView3.CurrentRow Is Nothing Then Exit Sub
             LoadExData(CInt(Me.DataGridView3.Item("receiptidcol", DataGridView3.CurrentRow.Index).Value), 1)
             GroupControl7.Visible = False
         End If
