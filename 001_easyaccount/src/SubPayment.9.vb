@@ -163,23 +163,21 @@ Partial Public Class SubPayment
                     DataGridView2.Item(1, DataGridView2.CurrentRow.Index).Value = TextEdit24.Text
                     If DataGridView2.CurrentRow.Index >= 0 Then
                         For i2 As Integer = 0 To DataGridView2.RowCount - 1
-                            ' A repeated ledger name is checked only against rows at an even
-                            ' index. The check runs for the first row too.
-                            If i2 Mod 2 = 0 Then
-                                If DataGridView2.CurrentRow.Index <> DataGridView2.Item(1, i2).RowIndex Then
-                                    If DataGridView2.Item(1, i2).Value = DataGridView2.Item(1, DataGridView2.CurrentRow.Index).Value Then
-                                        ToolStripStatusLabel1.Text = "Already Selected this LEDGER NAME..! Not able to Select Same Again..!!"
-                                        Timer1.Enabled = True
-                                        ErrorProvider1.SetError(TextEdit1, "Already Selected this LEDGER NAME..! Not able to Select Same Again..!!")
-                                        MessageBox.Show("Already Selected this LEDGER NAME..! Not able to Select Same Again..!!", "WRONG  SELECTION..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                                        ' A repeated ledger is blanked and the handler returns
-                                        ' before the ledger ID is copied or any amount is
-                                        ' computed.
-                                        DataGridView2.Item(1, DataGridView2.CurrentRow.Index).Value = ""
-                                        TextEdit24.Text = ""
-                                        TextEdit24.Focus()
-                                        Exit Sub
-                                    End If
+                            ' A repeated ledger name is checked against every other row, the
+                            ' first row included.
+                            If DataGridView2.CurrentRow.Index <> DataGridView2.Item(1, i2).RowIndex Then
+                                If DataGridView2.Item(1, i2).Value = DataGridView2.Item(1, DataGridView2.CurrentRow.Index).Value Then
+                                    ToolStripStatusLabel1.Text = "Already Selected this LEDGER NAME..! Not able to Select Same Again..!!"
+                                    Timer1.Enabled = True
+                                    ErrorProvider1.SetError(TextEdit1, "Already Selected this LEDGER NAME..! Not able to Select Same Again..!!")
+                                    MessageBox.Show("Already Selected this LEDGER NAME..! Not able to Select Same Again..!!", "WRONG  SELECTION..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                    ' A repeated ledger is blanked and the handler returns
+                                    ' before the ledger ID is copied or any amount is
+                                    ' computed.
+                                    DataGridView2.Item(1, DataGridView2.CurrentRow.Index).Value = ""
+                                    TextEdit24.Text = ""
+                                    TextEdit24.Focus()
+                                    Exit Sub
                                 End If
                             End If
                         Next
@@ -317,20 +315,18 @@ Partial Public Class SubPayment
                 DataGridView2.Item(1, DataGridView2.CurrentRow.Index).Value = TextEdit24.Text
                 If DataGridView2.CurrentRow.Index >= 0 Then
                     For i3 As Integer = 0 To DataGridView2.RowCount - 1
-                        ' Same duplicate rule as in TextEdit24_KeyDown: only even-indexed rows are
+                        ' Same duplicate rule as in TextEdit24_KeyDown: every other row is
                         ' compared, the first row included.
-                        If i3 Mod 2 = 0 Then
-                            If DataGridView2.CurrentRow.Index <> DataGridView2.Item(1, i3).RowIndex Then
-                                If DataGridView2.Item(1, i3).Value = DataGridView2.Item(1, DataGridView2.CurrentRow.Index).Value Then
-                                    ToolStripStatusLabel1.Text = "Already Selected this LEDGER NAME..! Not able to Select Same Again..!!"
-                                    Timer1.Enabled = True
-                                    ErrorProvider1.SetError(TextEdit1, "Already Selected this LEDGER NAME..! Not able to Select Same Again..!!")
-                                    MessageBox.Show("Already Selected this LEDGER NAME..! Not able to Select Same Again..!!", "WRONG  SELECTION..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                                    DataGridView2.Item(1, DataGridView2.CurrentRow.Index).Value = ""
-                                    TextEdit24.Text = ""
-                                    TextEdit24.Focus()
-                                    Exit Sub
-                                End If
+                        If DataGridView2.CurrentRow.Index <> DataGridView2.Item(1, i3).RowIndex Then
+                            If DataGridView2.Item(1, i3).Value = DataGridView2.Item(1, DataGridView2.CurrentRow.Index).Value Then
+                                ToolStripStatusLabel1.Text = "Already Selected this LEDGER NAME..! Not able to Select Same Again..!!"
+                                Timer1.Enabled = True
+                                ErrorProvider1.SetError(TextEdit1, "Already Selected this LEDGER NAME..! Not able to Select Same Again..!!")
+                                MessageBox.Show("Already Selected this LEDGER NAME..! Not able to Select Same Again..!!", "WRONG  SELECTION..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                DataGridView2.Item(1, DataGridView2.CurrentRow.Index).Value = ""
+                                TextEdit24.Text = ""
+                                TextEdit24.Focus()
+                                Exit Sub
                             End If
                         End If
                     Next
@@ -385,6 +381,7 @@ Partial Public Class SubPayment
                 TextEdit9.Text = "0.00"
                 TextEdit9.Focus()
             Else
+                If Trim(TextEdit9.Text) = "" Then TextEdit9.Text = "0"
                 TextEdit9.Text = FormatNumber(TextEdit9.Text, 2)
                 CalcBalPaidAmt()
                 Dim i As Integer
