@@ -161,7 +161,7 @@ Public Class SubProFullList
                         cmd1.Parameters.AddWithValue("@compid", MyCompanyID)
                         cmd1.Parameters.AddWithValue("@contractorid", ContractorID)
                         cmd1.Parameters.AddWithValue("@orderid", rdr!subOrderID)
-                        Dim rdr1 As SqlDataReader = cmd1.ExecuteReader(CommandBehavior.CloseConnection)
+                        Dim rdr1 As SqlDataReader = cmd1.ExecuteReader()
                         ' Only the first matching issue row is shown, even when several out-DCs
                         ' reference the same order.
                         If rdr1.HasRows Then
@@ -176,6 +176,7 @@ Public Class SubProFullList
                             End If
                             Me.DataGridView1.Item("issunitcol", recpos).Value = rdr1!qtyunit
                         End If
+                        rdr1.Close()
                         ' Check whether info stored in InDC table or not
                         Dim cmd2 As SqlCommand = New SqlCommand("SELECT Qty, QtyUnit, DamageQty, " & _
                                     "DamageUnit, unittype, decimal, subindcsub.subdcid " & _
@@ -185,7 +186,7 @@ Public Class SubProFullList
                         cmd2.Parameters.AddWithValue("@compid", MyCompanyID)
                         cmd2.Parameters.AddWithValue("@orderid", rdr!suborderid)
                         cmd2.Parameters.AddWithValue("@contractorid", ContractorID)
-                        Dim rdr2 As SqlDataReader = cmd2.ExecuteReader(CommandBehavior.CloseConnection)
+                        Dim rdr2 As SqlDataReader = cmd2.ExecuteReader()
                         ' With no receipt row, the OK, damage, short, net, rate, amount and paid
                         ' columns stay empty for this order.
                         If rdr2.HasRows Then
@@ -237,7 +238,7 @@ Public Class SubProFullList
                             cmd4.Parameters.AddWithValue("@compid", MyCompanyID)
                             cmd4.Parameters.AddWithValue("@contractorid", ContractorID)
                             cmd4.Parameters.AddWithValue("@subdcid", rdr2!subdcid)
-                            Dim rdr4 As SqlDataReader = cmd4.ExecuteReader(CommandBehavior.CloseConnection)
+                            Dim rdr4 As SqlDataReader = cmd4.ExecuteReader()
                             If rdr4.HasRows Then
                                 rdr4.Read()
                                 Me.DataGridView1.Item("ratecol", recpos).Value = Format(rdr4!price, CSGenDecNos)
@@ -251,13 +252,16 @@ Public Class SubProFullList
                                 ' The payment date appears only when the bill's paymentid matches
                                 ' a payment row for this company and contractor.
                                 cmd5.Parameters.AddWithValue("@paymentid", rdr4.Item("paymentid"))
-                                Dim rdr5 As SqlDataReader = cmd5.ExecuteReader(CommandBehavior.CloseConnection)
+                                Dim rdr5 As SqlDataReader = cmd5.ExecuteReader()
                                 If rdr5.HasRows Then
                                     rdr5.Read()
                                     Me.DataGridView1.Item("paiddatecol", recpos).Value = Format(rdr5!date, CSDateFormat)
                                 End If
+                                rdr5.Close()
                             End If
+                            rdr4.Close()
                         End If
+                        rdr2.Close()
                     End With
                     ' recpos must advance exactly once per order, because every cell write
                     ' addresses the row just appended by Rows.Add.
