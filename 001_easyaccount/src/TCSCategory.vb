@@ -137,13 +137,14 @@ Public Class TCSCategory
             Else
                 Try
                     Dim strConnection As String = ConfigurationManager.AppSettings("MyConnectionString")
-                    Dim objConn As New sqlConnection(strConnection)
+                    Using objConn As New sqlConnection(strConnection)
                     Dim reader1 As SqlDataReader
                     Dim cmd1 As SqlCommand
                     objConn.Open()
-                    ' The lookup matches on collectee category alone. Only the first row read
-                    ' supplies the values and the payeeid.
-                    cmd1 = New SqlCommand("SELECT * FROM TCSpayeelist WHERE payeecat=@payeecat", objConn)
+                    ' The lookup matches on collectee category within the chosen TCS category. Only
+                    ' the first row read supplies the values and the payeeid.
+                    cmd1 = New SqlCommand("SELECT * FROM TCSpayeelist WHERE TCSid=@TCSid AND payeecat=@payeecat", objConn)
+                    cmd1.Parameters.AddWithValue("@TCSid", TaxDedID)
                     cmd1.Parameters.AddWithValue("@payeecat", Trim(ComboBoxEdit1.Text))
                     reader1 = cmd1.ExecuteReader()
                     If reader1.HasRows Then
@@ -167,6 +168,8 @@ Public Class TCSCategory
                         Timer1.Enabled = False
                         ToolStripStatusLabel1.Text = ""
                     End If
+                    reader1.Close()
+                    End Using
 
                 Catch ex As Exception
                     MsgBox(Err.Description & " - " & Err.Number, MsgBoxStyle.OkOnly)
@@ -424,6 +427,7 @@ Public Class TCSCategory
         Exit Sub
 L0:
         If trans IsNot Nothing Then trans.Rollback()
+        objConn.Close()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -439,6 +443,10 @@ L0:
         ' The rights check and the confirmation both come before any connection is opened.
         If HaveRight(Me.Name, "RDelete") = False Then
             MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
+            Exit Sub
+        End If
+        If TCSPayeeID = 0 Then
+            MsgBox("Please Select COLLECTEE GATEGORY..!!", MsgBoxStyle.Information, "COLLECTEE GATEGORY..?!")
             Exit Sub
         End If
         Dim result As MsgBoxResult
@@ -469,6 +477,7 @@ L0:
         Exit Sub
 L0:
         If trans IsNot Nothing Then trans.Rollback()
+        If objConn IsNot Nothing Then objConn.Close()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -511,11 +520,12 @@ L0:
     Private Sub ComboBoxEdit1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.SelectedIndexChanged
         Try
             Dim strConnection As String = ConfigurationManager.AppSettings("MyConnectionString")
-            Dim objConn As New sqlConnection(strConnection)
+            Using objConn As New sqlConnection(strConnection)
             Dim reader1 As SqlDataReader
             Dim cmd1 As SqlCommand
             objConn.Open()
-            cmd1 = New SqlCommand("SELECT * FROM TCSpayeelist WHERE payeecat=@payeecat", objConn)
+            cmd1 = New SqlCommand("SELECT * FROM TCSpayeelist WHERE TCSid=@TCSid AND payeecat=@payeecat", objConn)
+            cmd1.Parameters.AddWithValue("@TCSid", TaxDedID)
             cmd1.Parameters.AddWithValue("@payeecat", Trim(ComboBoxEdit1.Text))
             reader1 = cmd1.ExecuteReader()
             If reader1.HasRows Then
@@ -536,6 +546,8 @@ L0:
                 Timer1.Enabled = False
                 ToolStripStatusLabel1.Text = ""
             End If
+            reader1.Close()
+            End Using
 
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number, MsgBoxStyle.OkOnly)
