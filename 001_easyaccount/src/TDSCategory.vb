@@ -148,7 +148,7 @@ Public Class TDSCategory
             Else
                 Try
                     Dim MyConnectionString As String = System.Configuration.ConfigurationManager.AppSettings("MyConnectionString")
-                    Dim QueryConnection As New SqlClient.SqlConnection(MyConnectionString)
+                    Using QueryConnection As New SqlClient.SqlConnection(MyConnectionString)
                     QueryConnection.Open()
                     ' Looks for an existing row for this category and deductee type. If one is
                     ' found, its values are loaded and TDSPayeeID is set, so Yes updates it. If
@@ -178,6 +178,7 @@ Public Class TDSCategory
                         Me.Timer1.Enabled = False
                         Me.ToolStripStatusLabel1.Text = ""
                     End If
+                    End Using
                 Catch ex As Exception
                     MsgBox(Err.Description & " - " & Err.Number)
                 End Try
@@ -301,7 +302,7 @@ Public Class TDSCategory
 
     Private Sub TextEdit7_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit7.KeyDown
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
-            If Val(Me.TextEdit7.Text) < 0 Then
+            If Not IsNumeric(Me.TextEdit7.Text) OrElse Val(Me.TextEdit7.Text) < 0 Then
                 Me.ToolStripStatusLabel1.Text = "Please Type SURCHARGE %..!!"
                 Me.Timer1.Enabled = True
                 Me.DxErrorProvider1.SetError(Me.TextEdit7, "Please Type SURCHARGE %..!!", DevExpress.XtraEditors.DXErrorProvider.ErrorType.Information)
@@ -465,6 +466,7 @@ Public Class TDSCategory
         Exit Sub
 L0:
         If CMDTRANS IsNot Nothing Then CMDTRANS.Rollback()
+        If DBCon IsNot Nothing Then DBCon.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -517,6 +519,7 @@ L0:
         Exit Sub
 L0:
         If CMDTRANS IsNot Nothing Then CMDTRANS.Rollback()
+        If DBCon IsNot Nothing Then DBCon.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
