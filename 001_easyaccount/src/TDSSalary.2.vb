@@ -40,17 +40,18 @@ Partial Public Class TDSSalary
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             If TDSCatQueryDataGridView.RowCount > 0 Then
                 With Me.TDSCatQueryDataGridView
-                    Me.TextEdit1.Text = .Item("tdscatcol1", .CurrentRow.Index).Value
                     Me.TextEdit2.Text = .Item("sectioncodecol1", .CurrentRow.Index).Value
                     Me.TextEdit3.Text = .Item("paymentcodecol1", .CurrentRow.Index).Value
                     ' The chosen category's ID is kept here. Every payee lookup in TextEdit4
                     ' filters by it, so a payee can only be listed after this is set.
                     TaxDedID = .Item("TDSIDCol1", .CurrentRow.Index).Value
+                    Me.TextEdit1.Text = .Item("tdscatcol1", .CurrentRow.Index).Value
                     Me.TextEdit4.Focus()
                     Me.TDSCatQueryDataGridView.Visible = False
                     ' The category box is locked once a category is picked. Only the reset button,
                     ' which rebuilds the controls, makes it editable again.
                     Me.TextEdit1.Enabled = False
+                    Me.DxErrorProvider1.ClearErrors()
                     ' The timer is stopped and the label hidden so a warning from an earlier
                     ' failed attempt stops blinking.
                     Me.Timer1.Enabled = False
@@ -105,10 +106,10 @@ Partial Public Class TDSSalary
             ' needs only one.
             If Me.TDSCatQueryDataGridView.RowCount > 1 Then
                 With Me.TDSCatQueryDataGridView
-                    Me.TextEdit1.Text = .Item("tdscatcol1", .CurrentRow.Index).Value
                     Me.TextEdit2.Text = .Item("sectioncodecol1", .CurrentRow.Index).Value
                     Me.TextEdit3.Text = .Item("paymentcodecol1", .CurrentRow.Index).Value
                     TaxDedID = .Item("TDSIDCol1", .CurrentRow.Index).Value
+                    Me.TextEdit1.Text = .Item("tdscatcol1", .CurrentRow.Index).Value
                     Me.TextEdit4.Focus()
                     Me.TDSCatQueryDataGridView.Visible = False
                     Me.TextEdit1.Enabled = False
@@ -152,13 +153,13 @@ Partial Public Class TDSSalary
                 Me.TextEdit4.Focus()
             ElseIf Me.TDSPayeeListQueryDataGridView.RowCount > 0 Then
                 With Me.TDSPayeeListQueryDataGridView
-                    Me.TextEdit4.Text = .Item("payeecatcol", .CurrentRow.Index).Value
                     TDSPayeeID = .Item("payeeidcol", .CurrentRow.Index).Value
                     ' The surcharge and cess rates are copied from the selected payee row for
                     ' display only. They are formatted with CSGenDecNos.
                     Me.TextEdit7.Text = Format(.Item("surchargecol", .CurrentRow.Index).Value, CSGenDecNos)
                     Me.TextEdit8.Text = Format(.Item("educesscol", .CurrentRow.Index).Value, CSGenDecNos)
                     Me.TextEdit9.Text = Format(.Item("shecesscol", .CurrentRow.Index).Value, CSGenDecNos)
+                    Me.TextEdit4.Text = .Item("payeecatcol", .CurrentRow.Index).Value
                     ' Item(0, 0) throws on a grid with no rows, so one blank row is added first.
                     If Me.TDSSalaryListDataGridView.RowCount = 0 Then
                         Me.TDSSalaryListDataGridView.Rows.Add()
