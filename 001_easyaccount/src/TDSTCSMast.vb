@@ -189,7 +189,8 @@ Public Class TDSTCSMast
                     End With
                 Else
                     ' With no matching rows, the typed text is kept as a new category and TDSTCSID
-                    ' is left as it was.
+                    ' is reset to zero.
+                    TDSTCSID = 0
                     Me.TextEdit2.Focus()
                     Me.Timer1.Enabled = False
                     Me.ToolStripStatusLabel1.Visible = False
@@ -208,6 +209,7 @@ Public Class TDSTCSMast
                         Me.DxErrorProvider1.ClearErrors()
                     End With
                 Else
+                    TDSTCSID = 0
                     Me.TextEdit2.Focus()
                     Me.Timer1.Enabled = False
                     Me.ToolStripStatusLabel1.Visible = False
@@ -281,6 +283,7 @@ Public Class TDSTCSMast
 L0:
         If cmdt IsNot Nothing Then cmdt.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
+        If cn IsNot Nothing Then cn.Dispose()
     End Sub
 
     Private Sub TextEdit2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit2.KeyDown
@@ -380,7 +383,12 @@ L0:
         ElseIf Me.ComboBoxEdit1.Text = "TDS" Then
             cmd.CommandText = "DELETE FROM tdscat WHERE tdsid=" + CStr(TDSTCSID) + " and tdscat=@cat"
         End If
-        cmd.ExecuteNonQuery()
+        If cmd.ExecuteNonQuery() = 0 Then
+            cmdt.Rollback()
+            cn.Dispose()
+            MsgBox("No Matching Entry Found..!!", MsgBoxStyle.Information, "DELETE..?!")
+            Exit Sub
+        End If
         cmdt.Commit()
         MsgBox("Deleted Successfully..!!")
         cmdt = Nothing
@@ -392,6 +400,7 @@ L0:
 L0:
         If cmdt IsNot Nothing Then cmdt.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
+        If cn IsNot Nothing Then cn.Dispose()
     End Sub
 
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
