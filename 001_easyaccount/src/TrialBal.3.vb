@@ -26,7 +26,7 @@ Partial Public Class TrialBal
             ' The subgroup and group queries sum credit minus debit, so a positive BALAMT is a
             ' credit balance. For example, debit 500 and credit 800 gives 300, which goes in
             ' CreditCol.
-            Dim cmd As New SqlCommand("SELECT GrpMast.SubGroup, SUM(transdata.credit-transdata.debit)BALAMT FROM GrpMast INNER JOIN LedgerMast ON GrpMast.GroupID = LedgerMast.GroupID INNER JOIN LedgerMastYear ON LedgerMast.LedgerID = LedgerMastYear.LedgerID LEFT OUTER JOIN TransData ON LedgerMast.LedgerID = TransData.LedgerID WHERE transdata.date <= @ToDate and transdata.Year = @Year AND LedgerMast.CompID = @CompID GROUP BY GrpMast.SubGroup", cn)
+            Dim cmd As New SqlCommand("SELECT GrpMast.SubGroup, SUM(transdata.credit-transdata.debit)BALAMT FROM GrpMast INNER JOIN LedgerMast ON GrpMast.GroupID = LedgerMast.GroupID INNER JOIN LedgerMastYear ON LedgerMast.LedgerID = LedgerMastYear.LedgerID LEFT OUTER JOIN TransData ON LedgerMast.LedgerID = TransData.LedgerID WHERE transdata.date <= @ToDate and transdata.Year = @Year AND LedgerMastYear.Year = @Year AND LedgerMast.CompID = @CompID GROUP BY GrpMast.SubGroup", cn)
             ' Passing ToDate.Date drops the time part, so the comparison is against the start of
             ' the chosen day.
             cmd.Parameters.AddWithValue("@ToDate", ToDate.Date)
@@ -42,7 +42,6 @@ Partial Public Class TrialBal
                         .Rows.Add()
 
                         .Item("DetailsCol", myrow).Value = dr("SubGroup")
-                        MsgBox(dr("SubGroup"))
                         .Item("DetailsCol", myrow).Style.ForeColor = Color.DarkGoldenrod
 
                         If dr("balamt") > 0 Then
@@ -448,9 +447,15 @@ InitErrorHandler:
         TextBox1.Text = myText
 
         ' Each print overwrites the same file.
-        Dim objWriter As New System.IO.StreamWriter("C:\" & "TBText.txt")
-        objWriter.WriteLine(TextBox1.Text)
-        objWriter.Close()
+        Try
+            Using objWriter As New System.IO.StreamWriter("C:\" & "TBText.txt")
+                objWriter.WriteLine(TextBox1.Text)
+            End Using
+        Catch ex As UnauthorizedAccessException
+            MsgBox(ex.Message)
+        Catch ex As IOException
+            MsgBox(ex.Message)
+        End Try
 
     End Sub
 
