@@ -407,7 +407,7 @@ Public Class UnitMaster
 
         Else
             Try
-                TAUnitMast.FillByUnit(EasyaccountDataSet.UnitMast, TextEdit4.Text, "Single")
+                TAUnitMast.FillByUnit(EasyaccountDataSet.UnitMast, ComboBoxEdit1.Text, TextEdit4.Text)
             Catch ex As Exception
                 MessageBox.Show(ex.Message)
             End Try
@@ -597,6 +597,7 @@ Public Class UnitMaster
 ' undone together.
 L0:     If trans IsNot Nothing Then trans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
+        If sqlConnection1 IsNot Nothing Then sqlConnection1.Dispose()
     End Sub
 
     Private Sub SimpleButton2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SimpleButton2.Click
@@ -644,6 +645,7 @@ L0:     If trans IsNot Nothing Then trans.Rollback()
 
 L0:     If trans IsNot Nothing Then trans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
+        If sqlConnection1 IsNot Nothing Then sqlConnection1.Dispose()
 
     End Sub
 
