@@ -68,6 +68,7 @@ Partial Public Class UserRights
         Exit Sub
 Err:
         If tn IsNot Nothing Then tn.Rollback()
+        If conn IsNot Nothing Then conn.Close()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
     ''' <summary>
@@ -88,11 +89,12 @@ Err:
         Return MyBase.ProcessDialogKey(keyData)
     End Function
     ''' <summary>
-    ''' Expects an empty grid. cntr is used as the index of the row just added, which matches only
-    ''' when rows start at 0, as after a refresh.
+    ''' Empties the grid first. cntr is used as the index of the row just added, which matches
+    ''' because rows then start at 0.
     ''' </summary>
     Private Sub LoadForms()
         Dim cntr As Integer = 0
+        DataGridView1.Rows.Clear()
 
         ProgressBarControl1.Properties.Step = 1
         ProgressBarControl1.Properties.PercentView = True
@@ -569,6 +571,8 @@ Err:
 
         If Not GeneralSetting.MyUserGrp = "Admin" And Not GeneralSetting.MyUserGrp = "Owner" Then
             CurBalance.msg("Not Able to MODIFY/DELETE by this USER RIGHTS..!!", "NO RIGHTS..!!")
+            tn.Rollback()
+            conn.Close()
             Exit Sub
         End If
 
@@ -613,6 +617,7 @@ Err:
         Exit Sub
 Err:
         If tn IsNot Nothing Then tn.Rollback()
+        If conn IsNot Nothing Then conn.Close()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
     ''' <summary>
