@@ -79,6 +79,7 @@ Public Class VATMast
             MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
             Exit Sub
         End If
+        If modkey <> 2 Then Exit Sub
         Dim result As MsgBoxResult = MsgBox("Are You Sure to DELETE this Entry..??", MsgBoxStyle.YesNo, "DELETE,,?!")
         If result = MsgBoxResult.No Then Exit Sub
 
@@ -111,6 +112,7 @@ Public Class VATMast
         ToolStripButton1.PerformClick()
         Exit Sub
 L0:     If Transaction IsNot Nothing Then Transaction.Rollback()
+        If connection IsNot Nothing Then connection.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -345,6 +347,7 @@ L0:     If Transaction IsNot Nothing Then Transaction.Rollback()
         Exit Sub
 ' Any runtime error after the transaction has begun lands here and undoes the work.
 L0:     If Transaction IsNot Nothing Then Transaction.Rollback()
+        If connection IsNot Nothing Then connection.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
