@@ -494,6 +494,7 @@ Public Class VTypeItems
         Exit Sub
 ERR1:
         If tran IsNot Nothing Then tran.Rollback()
+        If conn IsNot Nothing Then conn.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
         Exit Sub
     End Sub
@@ -528,6 +529,7 @@ ERR1:
         cmd.ExecuteNonQuery()
 
 
+        DataGridView1.Rows.Clear()
         'INSERT INTO NEW
         With DataGridView1
             For it = 0 To .RowCount - 1
@@ -551,6 +553,7 @@ ERR1:
         Exit Sub
 ERR1:
         If tran IsNot Nothing Then tran.Rollback()
+        If conn IsNot Nothing Then conn.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
         Exit Sub
     End Sub
