@@ -278,10 +278,10 @@ Partial Public Class WarrentyDelivery
             If PartyMastQueryDataGridView.RowCount > 0 Then
                 With PartyMastQueryDataGridView
                     TextEdit2.Text = .Item(namecol.Index, .CurrentRow.Index).Value
-                    TextEdit3.Text = .Item(streetcol.Index, .CurrentRow.Index).Value
-                    TextEdit4.Text = .Item(areacol.Index, .CurrentRow.Index).Value
-                    TextEdit5.Text = .Item(placecol.Index, .CurrentRow.Index).Value
-                    TextEdit6.Text = .Item(pincodecol.Index, .CurrentRow.Index).Value
+                    TextEdit3.Text = .Item(streetcol.Index, .CurrentRow.Index).Value & ""
+                    TextEdit4.Text = .Item(areacol.Index, .CurrentRow.Index).Value & ""
+                    TextEdit5.Text = .Item(placecol.Index, .CurrentRow.Index).Value & ""
+                    TextEdit6.Text = .Item(pincodecol.Index, .CurrentRow.Index).Value & ""
                     CustomerID = .Item(partyidcol.Index, .CurrentRow.Index).Value
                     LedgerID = .Item(ledgeridcol.Index, .CurrentRow.Index).Value
                     TextEdit8.Focus()
@@ -351,13 +351,13 @@ MyErrorHandler:
 
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             With PartyMastQueryDataGridView
-                TextEdit2.Text = .Item(namecol.Index, .CurrentRow.Index).Value
-                TextEdit3.Text = .Item(streetcol.Index, .CurrentRow.Index).Value
-                TextEdit4.Text = .Item(areacol.Index, .CurrentRow.Index).Value
-                TextEdit5.Text = .Item(placecol.Index, .CurrentRow.Index).Value
-                TextEdit6.Text = .Item(pincodecol.Index, .CurrentRow.Index).Value
+                TextEdit3.Text = .Item(streetcol.Index, .CurrentRow.Index).Value & ""
+                TextEdit4.Text = .Item(areacol.Index, .CurrentRow.Index).Value & ""
+                TextEdit5.Text = .Item(placecol.Index, .CurrentRow.Index).Value & ""
+                TextEdit6.Text = .Item(pincodecol.Index, .CurrentRow.Index).Value & ""
                 CustomerID = .Item(partyidcol.Index, .CurrentRow.Index).Value
                 LedgerID = .Item(ledgeridcol.Index, .CurrentRow.Index).Value
+                TextEdit2.Text = .Item(namecol.Index, .CurrentRow.Index).Value
                 TextEdit8.Focus()
                 PartyMastQueryDataGridView.Visible = False
                 Timer1.Enabled = False
