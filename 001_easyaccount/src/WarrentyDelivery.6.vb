@@ -93,6 +93,7 @@ Partial Public Class WarrentyDelivery
 Box:
         If SQLTrans IsNot Nothing Then SQLTrans.Rollback()
         MsgBox(Err.Number & " - " & Err.Description)
+        If Not CN Is Nothing Then CN.Dispose()
     End Sub
 
     Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
@@ -109,7 +110,7 @@ Box:
             Dim myReader As SqlDataReader
 
             myConnection = ConfigurationManager.AppSettings("MyConnectionString")
-            Dim CN As New SqlConnection(myConnection)
+            Using CN As New SqlConnection(myConnection)
             CN.Open()
 
             ' GROUP BY gives each customer name once for the current year and company.
@@ -126,6 +127,8 @@ Box:
                     ComboBoxEdit2.Properties.Items.Add(myReader("Customername"))
                 Loop
             End If
+            myReader.Close()
+            End Using
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
         End Try
@@ -141,7 +144,7 @@ Box:
             Dim myReader As SqlDataReader
 
             myConnection = ConfigurationManager.AppSettings("MyConnectionString")
-            Dim CN As New SqlConnection(myConnection)
+            Using CN As New SqlConnection(myConnection)
             CN.Open()
 
             myCmd = New SqlCommand("SELECT DeliveryRefNo FROM ClaimDelivery WHERE Customername=@CustomerName" _
@@ -156,6 +159,8 @@ Box:
                     ComboBoxEdit3.Properties.Items.Add(myReader("DeliveryRefNo"))
                 Loop
             End If
+            myReader.Close()
+            End Using
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
         End Try
