@@ -128,7 +128,7 @@ Partial Public Class WarrentyDelivery
     Private Sub ComboBoxEdit1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.Click
         Try
             Dim constr As String = ConfigurationManager.AppSettings("MyConnectionString")
-            Dim conn As New SqlConnection(constr)
+            Using conn As New SqlConnection(constr)
             conn.Open()
 
             ' Reference numbers are listed for the current accounting year and company only,
@@ -145,6 +145,8 @@ Partial Public Class WarrentyDelivery
                     ComboBoxEdit1.Properties.Items.Add(dr.Item("DeliveryRefNo"))
                 End While
             End If
+            dr.Close()
+            End Using
 
         Catch ex As Exception
             MsgBox(Err.Description + " - " + CStr(Err.Number))
@@ -363,14 +365,16 @@ ErrorHandler:
 
                 With DataGridView1
                     Dim i As Integer
+                    RemoveHandler TextEdit19.TextChanged, AddressOf TextEdit19_TextChanged
                     TextEdit19.Text = DGVClaimSubmitSub.Item("ItemnameCol1", DGVClaimSubmitSub.CurrentRow.Index).Value
+                    AddHandler TextEdit19.TextChanged, AddressOf TextEdit19_TextChanged
                     ' The code and name are written into the row before the duplicate scan,
                     ' because the scan compares the other rows against these new values.
                     DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = DGVClaimSubmitSub.Item("ItemCodeCol1", DGVClaimSubmitSub.CurrentRow.Index).Value
                     DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = DGVClaimSubmitSub.Item("ItemnameCol1", DGVClaimSubmitSub.CurrentRow.Index).Value
 
-                    ' The duplicate scan is skipped when the current row is the first one.
-                    If DataGridView1.CurrentRow.Index > 0 Then
+                    ' The duplicate scan runs whenever there are other rows to compare against.
+                    If DataGridView1.RowCount > 1 Then
                         For i = 0 To DataGridView1.RowCount - 1
                             ' A row counts as a duplicate when its first two cells match the
                             ' current row's. On a match, the name cell is cleared and focus stays
@@ -462,10 +466,13 @@ ErrorHandler:
 
     Private Sub TextEdit12_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit12.KeyDown
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
-            ' CDec throws on text that is not a number. A charge of zero or less is accepted only
+            ' Text that is not a number is reset to 0.00 and treated as a zero charge. A charge of
+            ' zero or less is accepted only
             ' when the service type text equals "Warrenty Without Charge" exactly, spelling and
             ' case included.
-            If CDec(TextEdit12.Text) <= 0 Then
+            Dim charge As Decimal
+            If Not Decimal.TryParse(TextEdit12.Text, charge) Then TextEdit12.Text = "0.00"
+            If charge <= 0 Then
                 If ComboBoxEdit9.Text = "Warrenty Without Charge" Then
                     TextEdit11.Focus()
                     Timer1.Enabled = False
@@ -490,7 +497,9 @@ ErrorHandler:
     Private Sub TextEdit12_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TextEdit12.Validating
         ' This applies the same rule as the Enter/Tab path. Cancelling keeps focus in the charge
         ' box until a positive charge is typed or the free warranty type is chosen.
-        If CDec(TextEdit12.Text) <= 0 Then
+        Dim charge As Decimal
+        If Not Decimal.TryParse(TextEdit12.Text, charge) Then TextEdit12.Text = "0.00"
+        If charge <= 0 Then
 
             If ComboBoxEdit9.Text = "Warrenty Without Charge" Then
 
