@@ -224,13 +224,13 @@ Partial Public Class WarrentyInfo
         If e.KeyCode = Keys.Return Or e.KeyCode = Keys.Tab Then
             If PartyMastQueryDataGridView.RowCount > 0 Then
                 With PartyMastQueryDataGridView
-                    TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
                     TextEdit3.Text = .Item("streetcol", .CurrentRow.Index).Value
                     TextEdit4.Text = .Item("areacol", .CurrentRow.Index).Value
                     TextEdit5.Text = .Item("placecol", .CurrentRow.Index).Value
                     TextEdit6.Text = .Item("pincodecol", .CurrentRow.Index).Value
                     CustomerID = .Item("partyidcol", .CurrentRow.Index).Value
                     PriceGrp = .Item("pricegroupcol", .CurrentRow.Index).Value
+                    TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
                     ' DGVBills needs at least one row before the current cell can be set to row 0
                     ' below; otherwise the Item call fails.
                     If DGVBills.RowCount <= 0 Then
@@ -317,13 +317,13 @@ L0:
         On Error GoTo L0
         If e.KeyCode = Keys.Return Or e.KeyCode = Keys.Tab Then
             With PartyMastQueryDataGridView
-                TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
                 TextEdit3.Text = .Item("streetcol", .CurrentRow.Index).Value
                 TextEdit4.Text = .Item("areacol", .CurrentRow.Index).Value
                 TextEdit5.Text = .Item("placecol", .CurrentRow.Index).Value
                 TextEdit6.Text = .Item("pincodecol", .CurrentRow.Index).Value
                 CustomerID = .Item("partyidcol", .CurrentRow.Index).Value
                 PriceGrp = .Item("pricegroupcol", .CurrentRow.Index).Value
+                TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
                 ' DGVBills needs at least one row before the current cell can be set to row 0
                 ' below.
                 If DGVBills.RowCount <= 0 Then
