@@ -232,6 +232,7 @@ Partial Public Class WarrentyInfo
         Exit Sub
 A1:
         If mytrans IsNot Nothing Then mytrans.Rollback()
+        If MyConnection4update IsNot Nothing Then MyConnection4update.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -280,6 +281,7 @@ A1:
         Exit Sub
 A1:
         If mytrans IsNot Nothing Then mytrans.Rollback()
+        If MyConnection IsNot Nothing Then MyConnection.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -311,6 +313,8 @@ A1:
                     Me.ComboBoxEdit2.Properties.Items.Add(MyReader2("customername"))
                 End While
             End If
+            MyReader2.Close()
+            MyConnection2.Close()
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
         End Try
