@@ -9,9 +9,9 @@ Partial Public Class WarrentyInfo
     Private Sub ComboBoxEdit3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit3.Click
         If ComboBoxEdit2.Text = "" Then Exit Sub
 
-        Dim MyConn2 As SqlConnection
+        Dim MyConn2 As SqlConnection = Nothing
         Dim MyCmd2 As SqlCommand
-        Dim MyData2 As SqlDataReader
+        Dim MyData2 As SqlDataReader = Nothing
         Dim local_mydbtable As String
         Try
             local_mydbtable = ConfigurationManager.AppSettings("MyConnectionString")
@@ -33,6 +33,9 @@ Partial Public Class WarrentyInfo
             End If
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
+        Finally
+            If MyData2 IsNot Nothing Then MyData2.Close()
+            If MyConn2 IsNot Nothing Then MyConn2.Close()
         End Try
     End Sub
     Private Sub ComboBoxEdit3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit3.SelectedIndexChanged
