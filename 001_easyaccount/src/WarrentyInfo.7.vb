@@ -160,6 +160,7 @@ PRIVERR:
         ' A failure during the update loop rolls back every update made so far, so no partial set
         ' of bills stays marked.
         If msqltrans IsNot Nothing Then msqltrans.Rollback()
+        If SqlCon IsNot Nothing Then SqlCon.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -335,7 +336,7 @@ PRIVERR:
         Dim ObjSqlDataCmd As SqlClient.SqlCommand
         Try
             ConStr = System.Configuration.ConfigurationManager.AppSettings("MyConnectionString")
-            Dim SqlCon As New SqlClient.SqlConnection(ConStr)
+            Using SqlCon As New SqlClient.SqlConnection(ConStr)
             SqlCon.Open()
             SelCmd = "SELECT ClaimRefNo FROM claimmain WHERE year=@year and compid=@compid order by ClaimRefNo DESC"
             ObjSqlDataCmd = New SqlClient.SqlCommand(SelCmd, SqlCon)
@@ -351,6 +352,8 @@ PRIVERR:
                     Me.ComboBoxEdit1.Properties.Items.Add(ObjReader.Item("ClaimRefNo"))
                 End While
             End If
+            ObjReader.Close()
+            End Using
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
         End Try
