@@ -323,7 +323,7 @@ ProcError:
     Private Sub TextEdit2_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TextEdit2.Validating
         If PartyMastQueryDataGridView.RowCount <= 0 Or _
                 Trim(TextEdit2.Text) = "" Then
-            ' A blank supplier name keeps focus in the box until a name is entered.
+            ' A blank or unmatched supplier name keeps focus in the box until a name is entered.
             e.Cancel = True
             TextEdit2.Focus()
         End If
