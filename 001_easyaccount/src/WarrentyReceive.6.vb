@@ -80,6 +80,7 @@ Partial Public Class WarrentyReceive
 ' or starting the transaction failed, so a rollback happens only when a transaction exists.
 line:
         If tr IsNot Nothing Then tr.Rollback()
+        If mycon IsNot Nothing Then mycon.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
     Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
@@ -90,7 +91,7 @@ line:
     Private Sub ComboBoxEdit2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit2.Click
         Try
             Dim ConnectionString As String = ConfigurationManager.AppSettings("MyConnectionString")
-            Dim conn As New SqlConnection(ConnectionString)
+            Using conn As New SqlConnection(ConnectionString)
             Dim command As SqlCommand
             Dim RE As SqlDataReader
             conn.Open()
@@ -108,6 +109,8 @@ line:
 
                 End While
             End If
+            RE.Close()
+            End Using
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
         End Try
@@ -118,7 +121,7 @@ line:
         If ComboBoxEdit2.Text = "" Then Exit Sub
         Try
             Dim ConnectionString As String = ConfigurationManager.AppSettings("MyConnectionString")
-            Dim conn As New SqlConnection(ConnectionString)
+            Using conn As New SqlConnection(ConnectionString)
             Dim command As SqlCommand
             Dim RE As SqlDataReader
             conn.Open()
@@ -135,6 +138,8 @@ line:
                     ComboBoxEdit3.Properties.Items.Add(RE!ReceiveRefNo)
                 End While
             End If
+            RE.Close()
+            End Using
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
         End Try
