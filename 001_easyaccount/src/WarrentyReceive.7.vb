@@ -132,9 +132,9 @@ Partial Public Class WarrentyReceive
 
     Private Sub ComboBoxEdit1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.Click
         Dim ConString As String
-        Dim Reader As SqlDataReader
+        Dim Reader As SqlDataReader = Nothing
         Dim Cmd As SqlCommand
-        Dim Con As SqlConnection
+        Dim Con As SqlConnection = Nothing
         Try
             ConString = ConfigurationManager.AppSettings("MyConnectionString")
             Con = New SqlConnection(ConString)
@@ -411,14 +411,16 @@ L0:
             If ItemMasterGridIDX = 2 Then
 
                 With DataGridView1
+                    RemoveHandler TextEdit19.TextChanged, AddressOf TextEdit19_TextChanged
                     TextEdit19.Text = DGVClaimSubmitSub.Item("ItemnameCol1", DGVClaimSubmitSub.CurrentRow.Index).Value
+                    AddHandler TextEdit19.TextChanged, AddressOf TextEdit19_TextChanged
 
                     DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = DGVClaimSubmitSub.Item("ItemCodeCol1", DGVClaimSubmitSub.CurrentRow.Index).Value
                     DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = DGVClaimSubmitSub.Item("ItemnameCol1", DGVClaimSubmitSub.CurrentRow.Index).Value
-                    ' The duplicate check is skipped when editing the first row. It compares
+                    ' The duplicate check is skipped when the grid has a single row. It compares
                     ' columns 0 and 1 by position, so moving grid columns changes what counts as a
                     ' duplicate.
-                    If DataGridView1.CurrentRow.Index > 0 Then
+                    If DataGridView1.RowCount > 1 Then
                         For i As Integer = 0 To DataGridView1.RowCount - 1
                             If DataGridView1.CurrentRow.Index <> DataGridView1(1, i).RowIndex Then
                                 If DataGridView1.Item(0, i).Value = DataGridView1.Item(0, DataGridView1.CurrentRow.Index).Value Then
@@ -517,9 +519,9 @@ L0:
 
     Private Sub TextEdit12_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit12.KeyDown
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
-            ' CDec throws if the text is not a number. A charge of zero or less is accepted only
+            ' A blank charge counts as zero. A charge of zero or less is accepted only
             ' for the exact service type text "Warrenty Without Charge".
-            If CDec(TextEdit12.Text) <= 0 Then
+            If Trim(TextEdit12.Text) = "" OrElse CDec(TextEdit12.Text) <= 0 Then
                 If ComboBoxEdit9.Text = "Warrenty Without Charge" Then
                     TextEdit11.Focus()
                     Timer1.Enabled = False
@@ -546,7 +548,7 @@ L0:
     Private Sub TextEdit12_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TextEdit12.Validating
         ' Same rule as the Enter key path: a non-positive charge keeps focus here unless the
         ' service type is "Warrenty Without Charge".
-        If CDec(TextEdit12.Text) <= 0 Then
+        If Trim(TextEdit12.Text) = "" OrElse CDec(TextEdit12.Text) <= 0 Then
             If ComboBoxEdit9.Text <> "Warrenty Without Charge" Then
                 e.Cancel = True
                 TextEdit12.Focus()
