@@ -80,9 +80,12 @@ Partial Public Class SubInDC
         ToolStripButton1.PerformClick()
         Exit Sub
 ErrHand1:
-        ' Any error rolls back both transactions, so neither database keeps a partial delete.
-        If sqltrans IsNot Nothing Then sqltrans.Rollback()
-        If StkSqlTrans IsNot Nothing Then StkSqlTrans.Rollback()
+        ' Any error rolls back whichever transactions are still open and closes the connections, so
+        ' neither database keeps a partial delete.
+        If sqltrans IsNot Nothing AndAlso sqltrans.Connection IsNot Nothing Then sqltrans.Rollback()
+        If StkSqlTrans IsNot Nothing AndAlso StkSqlTrans.Connection IsNot Nothing Then StkSqlTrans.Rollback()
+        If Cnn IsNot Nothing Then Cnn.Dispose()
+        If StkCnn IsNot Nothing Then StkCnn.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
         Exit Sub
 
