@@ -213,6 +213,26 @@ Public Class SubContractTests
                End Sub)
     End Sub
 
+    ''' <summary>Two contractors share a name: the one picked in the list gives the address, though the name put into the box refills the list.</summary>
+    <Fact>
+    Public Sub InputDCTakesTheAddressOfTheContractorPickedWhenAnotherHasTheSameName()
+        Ui.Run(Sub()
+                   StockTests.Main(Sub()
+                                       Data("Twin Works", "Contractor")
+                                       Session.Scalar("UPDATE partymast SET street='9 South St' WHERE partyid=@p0", Picks.AddParty("Twin Works", "Contractor"))
+                                   End Sub).InputDCToolStripMenuItem.PerformClick()
+                   Dim F = Session.Forms.SubInDC
+                   F.TextEdit2.Focus() : F.TextEdit2.Text = "Twin"
+                   With F.PartyMastQueryDataGridView
+                       Dim Street = .Item("streetcol", 1).Value
+                       .CurrentCell = .Item("namecol", 1)
+                       Session.Press(F.PartyMastQueryDataGridView, Keys.Enter)
+                       Assert.Equal("Twin Works", F.TextEdit2.Text)
+                       Assert.Equal(Street, F.TextEdit3.Text)
+                   End With
+               End Sub)
+    End Sub
+
     <Fact>
     Public Sub SubOrderBillSavesACreditBillPostsPrintsRecallsAndDeletesItAndRefusesANoughtQuantity()
         Ui.Run(Sub()
