@@ -233,6 +233,26 @@ Public Class SubContractTests
                End Sub)
     End Sub
 
+    ''' <summary>The find list's print of 48 challans, one more than a page holds, prints every one of them.</summary>
+    <Fact>
+    Public Sub InputDCListPrintsEveryChallanOnItsPages()
+        Ui.Run(Sub()
+                   Dim Day As Date
+                   StockTests.Main(Sub()
+                                       Day = CompSetModule.CSFromDate.AddDays(3)
+                                       For No = 1 To 48
+                                           Session.Scalar("INSERT INTO subindcmain (dcrefno, dcno, dcdate, contractorname, isbilled, billid, isselected, subbillid, compid, year) VALUES (@p0, @p1, @p2, 'Page Works', 'False', 0, 'False', 0, @p3, @p4)", 900 + No, CStr(No), Day, GeneralSetting.MyCompanyID, CompSetModule.CurAcYear)
+                                       Next
+                                   End Sub).InputDCToolStripMenuItem.PerformClick()
+                   Dim F = Session.Forms.SubInDC
+                   F.ToolStripButton4.PerformClick()
+                   F.DateEdit5.DateTime = Day : F.DateEdit6.DateTime = Day
+                   F.ToolStripButton11.PerformClick()
+                   F.ToolStripButton7.PerformClick()
+                   Assert.Equal(48, Text.RegularExpressions.Regex.Matches(F.TextBox1.Text, "Page Works").Count)
+               End Sub)
+    End Sub
+
     <Fact>
     Public Sub SubOrderBillSavesACreditBillPostsPrintsRecallsAndDeletesItAndRefusesANoughtQuantity()
         Ui.Run(Sub()
