@@ -343,13 +343,13 @@ L0:
     Private Sub PartyMastQueryDataGridView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles PartyMastQueryDataGridView.KeyDown
         If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab) AndAlso PartyMastQueryDataGridView.CurrentRow IsNot Nothing Then
             With PartyMastQueryDataGridView
-                TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
                 TextEdit3.Text = .Item("streetcol", .CurrentRow.Index).Value & ""
                 TextEdit4.Text = .Item("areacol", .CurrentRow.Index).Value & ""
                 TextEdit5.Text = .Item("placecol", .CurrentRow.Index).Value
                 TextEdit6.Text = .Item("pincodecol", .CurrentRow.Index).Value & ""
                 CustomerID = .Item("partyidcol", .CurrentRow.Index).Value
                 LedgerID = .Item("ledgeridcol", .CurrentRow.Index).Value
+                TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
             End With
             MemoEdit1.Focus()
             PartyMastQueryDataGridView.Visible = False
