@@ -422,7 +422,6 @@ err1:
         On Error GoTo err1
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             With PartyMastQueryDataGridView
-                TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
                 TextEdit3.Text = .Item("streetcol", .CurrentRow.Index).Value
                 TextEdit4.Text = .Item("areacol", .CurrentRow.Index).Value
                 TextEdit5.Text = .Item("placecol", .CurrentRow.Index).Value
@@ -431,6 +430,7 @@ err1:
                 LedgerID = .Item("ledgeridcol", .CurrentRow.Index).Value
                 PriceGrp = .Item("pricegroupcol", .CurrentRow.Index).Value
                 DisType = .Item("distypecol", .CurrentRow.Index).Value
+                TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
                 ' The balance basis follows the same ShowBalOnEntryDate rule as the name box.
                 If ShowBalOnEntryDate Then
                     Dim AmtTO As Dictionary(Of Decimal, String) = CurLedBalance(LedgerID, _
