@@ -302,13 +302,13 @@ err_Renamed:
 
         If e.KeyCode = 13 Or e.KeyCode = 9 Then
             With DGVPartyMastQuery
-                TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
                 TextEdit3.Text = .Item("streetcol", .CurrentRow.Index).Value
                 TextEdit4.Text = .Item("areacol", .CurrentRow.Index).Value
                 TextEdit5.Text = .Item("placecol", .CurrentRow.Index).Value
                 TextEdit6.Text = .Item("pincodecol", .CurrentRow.Index).Value
                 CustomerID = .Item("partyidcol", .CurrentRow.Index).Value
                 LedgerID = .Item("ledgeridcol", .CurrentRow.Index).Value
+                TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
                 DGVPartyMastQuery.Visible = False
                 Timer1.Enabled = False
                 ToolStripStatusLabel1.Visible = False
