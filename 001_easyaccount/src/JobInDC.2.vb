@@ -350,7 +350,6 @@ ErrorHandler:
         On Error GoTo ErrorHandler
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             With PartyMastQueryDataGridView
-                TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
                 TextEdit3.Text = .Item("streetcol", .CurrentRow.Index).Value
                 TextEdit4.Text = .Item("areacol", .CurrentRow.Index).Value
                 TextEdit5.Text = .Item("placecol", .CurrentRow.Index).Value
@@ -358,6 +357,7 @@ ErrorHandler:
 
                 CustomerID = .Item("partyidcol", .CurrentRow.Index).Value
                 LedgerID = .Item("ledgeridcol", .CurrentRow.Index).Value
+                TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
 
 
                 TextEdit7.Focus()
