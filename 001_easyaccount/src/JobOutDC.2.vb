@@ -268,13 +268,13 @@ es:
         'Trap for Enter Key pressed and pick party information from dgpartymast gridview
         If (e.KeyCode = Keys.Return) Or (e.KeyCode = Keys.Tab) Then
             With PartyMastQueryDataGridView
-                TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
                 TextEdit3.Text = .Item("streetcol", .CurrentRow.Index).Value
                 TextEdit4.Text = .Item("areacol", .CurrentRow.Index).Value
                 TextEdit5.Text = .Item("placecol", .CurrentRow.Index).Value
                 TextEdit6.Text = .Item("pincodecol", .CurrentRow.Index).Value
                 CustomerID = .Item("partyidcol", .CurrentRow.Index).Value
                 LedgerID = .Item("ledgeridcol", .CurrentRow.Index).Value
+                TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
                 TextEdit7.Focus()
                 PartyMastQueryDataGridView.Visible = False
                 Timer1.Enabled = False
