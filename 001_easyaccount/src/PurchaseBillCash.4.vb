@@ -59,7 +59,6 @@ Partial Public Class PurchaseBillCash
         ' Enter or Tab on the supplier list copies the current row into the bill header.
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             With PartyMastQueryDataGridView
-                TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
                 TextEdit3.Text = .Item("streetcol", .CurrentRow.Index).Value
                 TextEdit4.Text = .Item("areacol", .CurrentRow.Index).Value
                 TextEdit5.Text = .Item("placecol", .CurrentRow.Index).Value
@@ -71,6 +70,7 @@ Partial Public Class PurchaseBillCash
                 ' LedgerID.
                 FindCashLedgerID()
                 PriceGrp = .Item("pricegroupcol", .CurrentRow.Index).Value
+                TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
 
                 ' These are cleared on every supplier pick, so a round-off from the earlier
                 ' supplier is not carried over.
