@@ -322,7 +322,6 @@ ErrHandler:
         On Error GoTo ErrHandler
         If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab) Then
             With DGVPartyMast
-                TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
                 TextEdit3.Text = .Item("streetcol", .CurrentRow.Index).Value
                 TextEdit4.Text = .Item("areacol", .CurrentRow.Index).Value
                 TextEdit5.Text = .Item("placecol", .CurrentRow.Index).Value
@@ -331,6 +330,7 @@ ErrHandler:
                 LedgerID = .Item("ledgeridcol", .CurrentRow.Index).Value
                 PriceGrp = .Item("pricegroupcol", .CurrentRow.Index).Value
                 supDisPer = .Item("discountcol", .CurrentRow.Index).Value
+                TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
 
                 TextEdit7.Focus()
                 DGVPartyMast.Visible = False
