@@ -201,7 +201,6 @@ err1:
             With Me.PartyMastQueryDataGridView
 
 
-                TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
                 Me.TextEdit3.Text = .Item("streetcol", .CurrentRow.Index).Value
                 Me.TextEdit4.Text = .Item("areacol", .CurrentRow.Index).Value
                 Me.TextEdit5.Text = .Item("placecol", .CurrentRow.Index).Value
@@ -213,6 +212,7 @@ err1:
                 DisType = .Item("distypecol", .CurrentRow.Index).Value
                 Me.TextEdit8.Text = .Item("transportcol", .CurrentRow.Index).Value
                 Me.DateEdit6.DateTime = DateAdd(DateInterval.Day, CInt(.Item("duedayscol", .CurrentRow.Index).Value), Me.DateEdit1.DateTime)
+                TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
                 Me.ComboBoxEdit8.Focus()
 
             End With
