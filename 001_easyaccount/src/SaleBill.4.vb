@@ -16,7 +16,6 @@ Partial Public Class SaleBill
             ClearCustomerFields()
             With PartyMastQueryDataGridView
 
-                TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
                 TextEdit3.Text = .Item("streetcol", .CurrentRow.Index).Value
                 TextEdit4.Text = .Item("areacol", .CurrentRow.Index).Value
                 TextEdit5.Text = .Item("placecol", .CurrentRow.Index).Value
@@ -35,6 +34,7 @@ Partial Public Class SaleBill
                 ' plus 30 calendar days. Changing the bill date afterwards does not move it.
                 DateEdit6.DateTime = DateAdd(DateInterval.Day, CInt(.Item("duedayscol", .CurrentRow.Index).Value), DateEdit1.DateTime)
                 CustDisPer = .Item("pdiscountcol", .CurrentRow.Index).Value
+                TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
                 ComboBoxEdit8.Focus()
                 If ShowBalOnEntryDate Then
                     ' Balance as of the bill date. The label shows the amount formatted with
