@@ -223,7 +223,6 @@ ErrHand:
 
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             With PartyMastQueryDataGridView
-                TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
                 TextEdit3.Text = .Item("streetcol", .CurrentRow.Index).Value
                 TextEdit4.Text = .Item("areacol", .CurrentRow.Index).Value
                 TextEdit5.Text = .Item("placecol", .CurrentRow.Index).Value
@@ -232,6 +231,7 @@ ErrHand:
                 LedgerID = .Item("ledgeridcol", .CurrentRow.Index).Value
                 CustDisPer = .Item("discountcol", .CurrentRow.Index).Value
                 DisType = .Item("distypecol", .CurrentRow.Index).Value
+                TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
                 TextEdit7.Focus()
                 PartyMastQueryDataGridView.Visible = False
                 Timer1.Enabled = False
