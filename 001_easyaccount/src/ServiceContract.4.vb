@@ -180,7 +180,6 @@ ErrHand:
         ' Up and Down keys keep their normal grid behaviour here; only Enter and Tab pick a row.
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             With PartyMastQueryDataGridView
-                TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value()
                 TextEdit3.Text = .Item("streetcol", .CurrentRow.Index).Value()
                 TextEdit4.Text = .Item("areacol", .CurrentRow.Index).Value()
                 TextEdit5.Text = .Item("placecol", .CurrentRow.Index).Value()
@@ -190,6 +189,7 @@ ErrHand:
                 PriceGrp = .Item("pricegroupcol", .CurrentRow.Index).Value()
                 DisType = .Item("distypecol", .CurrentRow.Index).Value()
                 DateEdit6.DateTime = DateAdd(DateInterval.Day, CInt(.Item("duedayscol", .CurrentRow.Index).Value()), DateEdit1.DateTime)
+                TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value()
                 ComboBoxEdit8.Focus()
                 Dim balance As Dictionary(Of Decimal, String)
                 If ShowBalOnEntryDate = True Then
