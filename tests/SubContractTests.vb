@@ -333,6 +333,23 @@ Public Class SubContractTests
                End Sub)
     End Sub
 
+    ''' <summary>After a party's ledger, the all-contractors view of a day without entries shows no closing balance, not the party's.</summary>
+    <Fact>
+    Public Sub SubOrderPartyLedgerOfAllContractorsDropsTheLastPartysClosingBalance()
+        Ui.Run(Sub()
+                   Dim M = StockTests.Main(Sub() Data("Even Works", "Contractor"))
+                   AddSubBill(M, "Even Works")
+                   M.SubOrderPartyLedgerToolStripMenuItem.PerformClick()
+                   Dim G = Session.Forms.SubLedger
+                   G.ComboBoxEdit1.Focus()
+                   Picks.Pick(G.ComboBoxEdit1, "Even Works")
+                   Assert.Equal("96.00", G.Label6.Text)
+                   G.DateEdit1.DateTime = CompSetModule.CSToDate : G.DateEdit2.DateTime = CompSetModule.CSToDate
+                   G.RadioGroup1.SelectedIndex = 0
+                   Assert.Equal("0.00", G.Label6.Text)
+               End Sub)
+    End Sub
+
     <Fact>
     Public Sub IssueReceiveListShowsEachOpenOrderWithTheQuantityReceived()
         Ui.Run(Sub()
