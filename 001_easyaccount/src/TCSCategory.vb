@@ -285,7 +285,7 @@ Public Class TCSCategory
     Private Sub TextEdit7_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit7.KeyDown
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             ' Surcharge may be zero but not negative. Both cess fields follow the same rule.
-            If Val(TextEdit7.Text) < 0.0 Then
+            If Not IsNumeric(TextEdit7.Text) OrElse Val(TextEdit7.Text) < 0.0 Then
                 ToolStripStatusLabel1.Text = "Please Type SURCHARGE %..!!"
                 Timer1.Enabled = True
                 DxErrorProvider1.SetError(TextEdit7, "Please Type SURCHARGE %..!!", ErrorType.Information)
