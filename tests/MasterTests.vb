@@ -265,6 +265,23 @@ Public Class MasterTests
     End Sub
 
     <Fact>
+    Public Sub InventoryVoucherTypeDeletesItsItems()
+        Ui.Run(Sub()
+                   Open(Function(M) M.CreateInventoryVoucherTypeToolStripMenuItem,
+                        Sub() Session.Scalar("INSERT INTO vtypeitems (vouchertype, vouchername, itemcode, compid) VALUES ('Sales Order', 'Sales Order', 'VT-002', @p0)", GeneralSetting.MyCompanyID))
+                   Dim Frm = Session.Forms.VTypeItems
+                   Frm.ComboBoxEdit1.Text = "Sales Order"
+                   Frm.ComboBoxEdit1.ClosePopup()
+                   Session.Press(Frm.ComboBoxEdit1, Keys.Enter)
+                   Frm.ComboBoxEdit2.Text = "Sales Order"
+                   Frm.ComboBoxEdit2.ClosePopup()
+                   Session.Press(Frm.ComboBoxEdit2, Keys.Enter)
+                   Frm.ToolStripButton2.PerformClick()
+                   Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM vtypeitems WHERE vouchertype = 'Sales Order' AND vouchername = 'Sales Order'")))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub BudgetIsSavedForAPeriodAndRefusesAnEmptyName()
         Ui.Run(Sub()
                    Open(Function(M) M.CreateABudgetToolStripMenuItem)
