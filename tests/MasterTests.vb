@@ -148,6 +148,18 @@ Public Class MasterTests
     End Sub
 
     <Fact>
+    Public Sub TCSPayeeCategorySavesACollecteeKeptUnderAnotherCategory()
+        Ui.Run(Sub()
+                   Session.Scalar("INSERT INTO tcscat (tcscat, sectioncode, paymentcode) VALUES ('Other TCS Category', '206C', '6CE')")
+                   Session.Scalar("INSERT INTO tcspayeelist (tcsid, payeecat, thresholdlimitfrom, limitto, tcs, surcharge, educess, shecess, tcscat) SELECT tcsid, 'Firm', 0, 1000, 1, 0, 0, 0, tcscat FROM tcscat WHERE tcscat = 'Other TCS Category'")
+                   Session.Scalar("INSERT INTO tcscat (tcscat, sectioncode, paymentcode) VALUES ('Chosen TCS Category', '206C', '6CF')")
+                   Open(Function(M) M.TCSPayeeCategoryMasterToolStripMenuItem)
+                   SavePayee(Session.Forms.TCSCategory, "Chosen TCS Category", "Firm")
+                   Assert.Equal(2D, CDec(Session.Scalar("SELECT tcs FROM tcspayeelist WHERE tcscat = 'Chosen TCS Category' AND payeecat = 'Firm'")))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub LedgerOpeningEntryChangesAnOpeningAndRefusesANegativeOne()
         Ui.Run(Sub()
                    Dim ID As Integer
