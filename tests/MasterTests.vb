@@ -160,6 +160,17 @@ Public Class MasterTests
     End Sub
 
     <Fact>
+    Public Sub TDSPayeeCategoryRefusesAnEmptySurcharge()
+        Ui.Run(Sub()
+                   Open(Function(M) M.ToolStripMenuItem75)
+                   Dim Frm = Session.Forms.TDSCategory
+                   Frm.TextEdit7.Text = ""
+                   Session.Press(Frm.TextEdit7, Keys.Enter)
+                   Assert.Contains("Please Type SURCHARGE %..!!", Ui.Shown)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub LedgerOpeningEntryChangesAnOpeningAndRefusesANegativeOne()
         Ui.Run(Sub()
                    Dim ID As Integer
