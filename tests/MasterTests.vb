@@ -476,6 +476,26 @@ Public Class MasterTests
     End Sub
 
     <Fact>
+    Public Sub TDSTCSCategoryMasterSavesANewCategoryTypedAfterPickingAnother()
+        Ui.Run(Sub()
+                   Session.Scalar("INSERT INTO tdscat (tdscat, sectioncode, paymentcode) VALUES ('Picked TDS Category', '194A', '94A')")
+                   Open(Function(M) M.TCSCategoryMasterToolStripMenuItem)
+                   Dim Frm = Session.Forms.TDSTCSMast
+                   Session.Press(Frm.ComboBoxEdit1, Keys.Enter)
+                   Frm.TextEdit1.Text = "Picked TDS Category"
+                   Session.Press(Frm.TextEdit1, Keys.Enter)
+                   Frm.TextEdit1.Text = "Unpicked TDS Category"
+                   Session.Press(Frm.TextEdit1, Keys.Enter)
+                   Frm.TextEdit2.Text = "194I"
+                   Session.Press(Frm.TextEdit2, Keys.Enter)
+                   Frm.TextEdit3.Text = "94I"
+                   Session.Press(Frm.TextEdit3, Keys.Enter)
+                   Frm.SimpleButton1.PerformClick()
+                   Assert.Equal("194I", Session.Scalar("SELECT sectioncode FROM tdscat WHERE tdscat = 'Unpicked TDS Category'"))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ExciseMasterRecallsADutyWithItsDecimalsAndDeletesIt()
         Ui.Run(Sub()
                    Session.Scalar("INSERT INTO excisemast (exciseduty, tax, calcmethod, active) VALUES ('Decimal Excise Duty', 8.24, 'On Total', 'True')")
