@@ -487,6 +487,10 @@ L0:
             MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
             Exit Sub
         End If
+        If TDSPayeeID = 0 Then
+            MsgBox("Please Select DEDUCTEE GATEGORY..!!", MsgBoxStyle.Information, "DEDUCTEE GATEGORY..?!")
+            Exit Sub
+        End If
         Dim VarAns As MsgBoxResult
         ' Only an explicit No cancels. The Yes/No box offers no other answer.
         VarAns = MsgBox("Are You Sure to DELETE this Entry..??", MsgBoxStyle.YesNo, "DELETE,,?!")
@@ -501,8 +505,7 @@ L0:
         CMDTRANS = DBCon.BeginTransaction
         CMD.Transaction = CMDTRANS
         With CMD
-            ' Deletes the row that was loaded by the deductee lookup. With nothing loaded,
-            ' TDSPayeeID is 0 and the statement targets payeeid 0.
+            ' Deletes the row that was loaded by the deductee lookup.
             .CommandText = "DELETE FROM tdspayeelist WHERE tdsid=@tdsid and payeeid=@payeeid"
             .Parameters.AddWithValue("@tdsid", TaxDedID)
             .Parameters.AddWithValue("@payeeid", TDSPayeeID)
