@@ -5,7 +5,7 @@ Public Class StockTests
 
     ''' <summary>A unit as UnitMaster keeps it, for the items a test makes.</summary>
     Friend Shared Sub AddUnit(ByVal Unit As String)
-        Session.Scalar("INSERT INTO unitmast (unit, decimal, mainunit, innerunit, unitnos, unittype, active) VALUES (@p0, 0, @p0, '', 1, 'Single', 'True')", Unit)
+        If Session.Scalar("SELECT COUNT(*) FROM unitmast WHERE unit=@p0", Unit) = 0 Then Session.Scalar("INSERT INTO unitmast (unit, decimal, mainunit, innerunit, unitnos, unittype, active) VALUES (@p0, 0, @p0, '', 1, 'Single', 'True')", Unit)
     End Sub
 
     ''' <summary>An item with its opening stock, made through ItemMaster as a user makes it.</summary>
@@ -269,6 +269,27 @@ Public Class StockTests
                    F.ToolStripButton2.PerformClick()
                    Assert.Contains("Successfully Deleted..!!", Ui.Shown)
                    Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM unitmast WHERE unit='Carton'")))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub UnitMasterRecallsACompoundUnitWithItsDecimals()
+        Ui.Run(Sub()
+                   Main(Sub()
+                            AddUnit("Crate")
+                            AddUnit("Bottle")
+                            Session.Scalar("INSERT INTO unitmast (unit, decimal, mainunit, innerunit, unitnos, unittype, active) VALUES ('Crate (24 Bottle)', 4, 'Crate', 'Bottle', 24, 'Multiple', 'True')")
+                        End Sub).ToolStripMenuItem4.PerformClick()
+                   Dim F = Session.Forms.UnitMaster
+                   F.ComboBoxEdit1.Text = "Multiple"
+                   Session.Press(F.ComboBoxEdit1, Keys.Enter)
+                   F.TextEdit1.Text = "Crate"
+                   Session.Press(F.TextEdit1, Keys.Enter)
+                   F.TextEdit2.Text = "24"
+                   Session.Press(F.TextEdit2, Keys.Enter)
+                   F.TextEdit3.Text = "Bottle"
+                   Session.Press(F.TextEdit3, Keys.Enter)
+                   Assert.Equal(4, CInt(F.TextEdit6.Text))
                End Sub)
     End Sub
 
