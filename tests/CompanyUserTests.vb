@@ -153,6 +153,21 @@ Public Class CompanyUserTests
     End Sub
 
     <Fact>
+    Public Sub UserSettingsLoadAnotherUserTypeWithoutBlankRows()
+        Ui.Run(Sub()
+                   Main().UserSettingsToolStripMenuItem.PerformClick()
+                   Dim Rights = Session.Forms.UserRights
+                   Rights.ComboBoxEdit1.ClosePopup()
+                   Rights.ComboBoxEdit1.SelectedIndex = 2
+                   Session.Press(Rights.ComboBoxEdit1, Keys.Enter)
+                   Dim Count = Rights.DataGridView1.RowCount
+                   Rights.ComboBoxEdit1.SelectedIndex = 1
+                   Session.Press(Rights.ComboBoxEdit1, Keys.Enter)
+                   Assert.Equal(Count, Rights.DataGridView1.RowCount)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub AdminSettingsChangeThePasswordOnlyWithTheOldOne()
         Ui.Run(Sub()
                    Session.Scalar("INSERT INTO usermast (username, pass, usertype) VALUES (@p0, @p1, 'Admin')", "owner01", MastUser.EncodePass("first1"))
