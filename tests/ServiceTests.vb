@@ -502,4 +502,31 @@ Public Class ServiceTests
                    End Try
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub WarrantyDeliveryTakesTheAddressOfTheSameNamedCustomerPickedInTheList()
+        Ui.Run(Sub()
+                   Dim Second As Integer
+                   MasterTests.Open(Function(M) M.CustomerSubmissionToolStripMenuItem,
+                                    Sub()
+                                        Picks.AddParty("Twin Traders", "Customer")
+                                        Second = Picks.AddParty("Twin Traders", "Customer")
+                                        Session.Scalar("UPDATE partymast SET area=NULL, pincode='600099' WHERE partyid=@p0", Second)
+                                    End Sub)
+                   Dim D = Session.Forms.WarrentyDelivery
+                   Try
+                       D.TextEdit2.Text = "Twin"
+                       Session.Press(D.TextEdit2, Keys.Enter)
+                       Assert.Equal("Anna Nagar", D.TextEdit4.Text)
+                       D.TextEdit2.Text = "Twin"
+                       D.PartyMastQueryDataGridView.CurrentCell = D.PartyMastQueryDataGridView.Item(0, RowOf(D.PartyMastQueryDataGridView, "PartyIDCol", Second))
+                       Session.Press(D.PartyMastQueryDataGridView, Keys.Enter)
+                       Assert.Equal("", D.TextEdit4.Text)
+                       Assert.Equal("600099", D.TextEdit6.Text)
+                   Finally
+                       ' The customer list of other tests reads every party's address as text.
+                       Session.Scalar("UPDATE partymast SET area='' WHERE partyid=@p0", Second)
+                   End Try
+               End Sub)
+    End Sub
 End Class
