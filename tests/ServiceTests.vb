@@ -529,4 +529,19 @@ Public Class ServiceTests
                    End Try
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub WarrantyDeliveryAndReceiveAskForAServiceChargeLeftBlank()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.CustomerSubmissionToolStripMenuItem)
+                   Session.Forms.Main.ReplacementReceiveToolStripMenuItem.PerformClick()
+                   For Each Charge In {Session.Forms.WarrentyDelivery.TextEdit12, Session.Forms.WarrentyReceive.TextEdit12}
+                       Ui.Shown.Clear()
+                       Charge.Text = ""
+                       Session.Press(Charge, Keys.Enter)
+                       Assert.Contains("Please Type SERVICE CHARGE..!!", Ui.Shown)
+                       Assert.Equal("0.00", Charge.Text)
+                   Next
+               End Sub)
+    End Sub
 End Class
