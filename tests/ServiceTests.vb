@@ -544,4 +544,25 @@ Public Class ServiceTests
                    Next
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub WarrantyDeliveryTakesTheClaimLinePickedAmongLinesOfTheSameItem()
+        Ui.Run(Sub()
+                   Dim PartyID As Integer
+                   MasterTests.Open(Function(M) M.CustomerSubmissionToolStripMenuItem,
+                                    Sub()
+                                        PartyID = Picks.AddParty("Two Claims", "Customer")
+                                        For Each RefNo In {61, 62}
+                                            Session.Scalar("INSERT INTO claimsub (claimid, claimrefno, customerid, itemcode, itemname, qty, qtyunit, itemid, slno, compid, year, description, godid, godname, isreturn, returnid, isdelivery, deliveryid) VALUES (@p0, @p0, @p1, 'K01', 'Kettle', 1, 'Nos', 0, 1, @p2, @p3, '', 0, '', 'False', 0, 'False', 0)", RefNo, PartyID, GeneralSetting.MyCompanyID, CompSetModule.CurAcYear)
+                                        Next
+                                    End Sub)
+                   Dim D = Session.Forms.WarrentyDelivery
+                   Entry.Fill(D, D.TextEdit19, "TextEdit2=Two Claims", "TextEdit9=TN01", "TextEdit7=RC-61")
+                   D.TextEdit19.Text = "Ket"
+                   Session.Press(D.TextEdit19, Keys.Down)
+                   D.DGVClaimSubmitSub.CurrentCell = D.DGVClaimSubmitSub.Item(0, RowOf(D.DGVClaimSubmitSub, "ClaimRefNoCol1", 62))
+                   Session.Press(D.DGVClaimSubmitSub, Keys.Enter)
+                   Assert.Equal(62, CInt(D.DataGridView1.Item("claimrefnocol", 0).Value))
+               End Sub)
+    End Sub
 End Class
