@@ -290,8 +290,9 @@ Partial Public Class SubOrder
                                         Timer1.Enabled = True
                                         ErrorProvider1.SetError(TextEdit19, "Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
                                         MessageBox.Show("Already Selected this ITEM NAME..! Not able to Select Same Again..!!", "WRONG  SELECTION..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                                        ' Only column 2 of the row is cleared and focus returns to
-                                        ' the name editor for another pick.
+                                        ' The code cell and column 2 of the row are cleared and focus
+                                        ' returns to the name editor for another pick.
+                                        DGVRaw.Item("itemcodecol2", DGVRaw.CurrentRow.Index).Value = ""
                                         DGVRaw.Item(2, DGVRaw.CurrentRow.Index).Value = ""
 
                                         TextEdit22.Text = ""
