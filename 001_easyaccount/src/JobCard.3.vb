@@ -182,7 +182,7 @@ Partial Public Class JobCard
 
                 ' Code and name are written before the duplicate check, which compares the row's
                 ' own cells. The id is written after the check passes, so a rejected pick leaves
-                ' the name cell cleared and the id unchanged.
+                ' the code and name cells cleared and the id unchanged.
                 DGVRaw.Item("itemcodecol2", DGVRaw.CurrentRow.Index).Value = DGVItemMaster.Item("ItemCodeCol1", DGVItemMaster.CurrentRow.Index).Value
                 DGVRaw.Item("itemnamecol2", DGVRaw.CurrentRow.Index).Value = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
                 ' Every grid row, the first included, is compared with every other
@@ -197,6 +197,7 @@ Partial Public Class JobCard
                                     Timer1.Enabled = True
                                     ErrorProvider1.SetError(TextEdit19, "Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
                                     MessageBox.Show("Already Selected this ITEM NAME..! Not able to Select Same Again..!!", "WRONG  SELECTION..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                    DGVRaw.Item("itemcodecol2", DGVRaw.CurrentRow.Index).Value = ""
                                     DGVRaw.Item(2, DGVRaw.CurrentRow.Index).Value = ""
                                     TextEdit22.Text = ""
                                     TextEdit22.Focus()
@@ -340,9 +341,9 @@ Partial Public Class JobCard
 
     Private Sub ComboBoxEdit1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.Click
         Dim connectionString As String
-        Dim sqlConnection As SqlConnection
+        Dim sqlConnection As SqlConnection = Nothing
         Dim cmd As SqlCommand
-        Dim reader As SqlDataReader
+        Dim reader As SqlDataReader = Nothing
         Try
             connectionString = ConfigurationManager.AppSettings("MyConnectionString")
             sqlConnection = New SqlConnection(connectionString)
@@ -362,6 +363,9 @@ Partial Public Class JobCard
             End If
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            If sqlConnection IsNot Nothing Then sqlConnection.Dispose()
         End Try
     End Sub
 
