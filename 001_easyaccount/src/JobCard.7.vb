@@ -143,8 +143,9 @@ Partial Public Class JobCard
                                     Timer1.Enabled = True
                                     ErrorProvider1.SetError(TextEdit19, "Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
                                     MessageBox.Show("Already Selected this ITEM NAME..! Not able to Select Same Again..!!", "WRONG  SELECTION..?!", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
-                                    ' Column 2 of the current row is cleared so the rejected item
-                                    ' is not kept.
+                                    ' The code cell and column 2 of the current row are cleared so
+                                    ' the rejected item is not kept.
+                                    DGVRaw.Item("itemcodecol2", DGVRaw.CurrentRow.Index).Value = ""
                                     DGVRaw.Item(2, DGVRaw.CurrentRow.Index).Value = ""
                                     TextEdit22.Text = ""
                                     TextEdit22.Focus()
