@@ -175,6 +175,22 @@ Public Class SubContractTests
     End Sub
 
     <Fact>
+    Public Sub SubOrderRecallsTheFractionalQuantityOfASingleUnitItem()
+        Ui.Run(Sub()
+                   StockTests.Main(Sub()
+                                       Data("Yarn Works", "Contractor") : SalesTests.Item("J03", "Yarn", 30)
+                                       Session.Scalar("UPDATE itemmaster SET decimal=2 WHERE itemcode='J03'")
+                                   End Sub).SubOrderToolStripMenuItem.PerformClick()
+                   Dim F = Session.Forms.SubOrder
+                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Yarn Works", "TextEdit18=J03", "TextEdit19=Yarn", "TextEdit20=2.5", "ComboBoxEdit5=Stitching", "TextEdit10=J02", "TextEdit22=Cloth", "TextEdit23=5", "TextEdit10=")
+                   F.SimpleButton1.PerformClick()
+                   Recall(F.ComboBoxEdit1, Session.Scalar("SELECT suborderno FROM subordermain WHERE contractorname='Yarn Works'"))
+                   ' The item keeps 2 decimals: a whole number here would be saved again as the quantity.
+                   Assert.Equal("2.50", F.TextEdit20.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ItemIssueSavesADirectChallanToTheContractorRecallsAndDeletesItAndRefusesANoughtQuantity()
         Ui.Run(Sub()
                    StockTests.Main(Sub() Data("Issue Works", "Contractor")).ItemReturnToolStripMenuItem.PerformClick()
