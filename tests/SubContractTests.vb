@@ -191,6 +191,30 @@ Public Class SubContractTests
     End Sub
 
     <Fact>
+    Public Sub SubOrderListPrintsEachOrderOnceOnPagesOf47()
+        Ui.Run(Sub()
+                   StockTests.Main().SubOrderToolStripMenuItem.PerformClick()
+                   Dim F = Session.Forms.SubOrder
+                   ' Orders on a day of their own: 96 fill two pages of 47 and two rows of a third, 95 one row of it.
+                   Dim Day = CompSetModule.CSFromDate.AddDays(5)
+                   For n = 1 To 96
+                       Session.Scalar("INSERT INTO subordermain (suborderno, orderdate, contractorname, preparedby, iscompleted, compid, year) VALUES (@p0, @p1, @p2, '', 'False', @p3, @p4)", 900 + n, Day, "Lister " & n, GeneralSetting.MyCompanyID, CompSetModule.CurAcYear)
+                   Next
+                   F.DateEdit5.DateTime = Day : F.DateEdit6.DateTime = Day
+                   F.ToolStripButton4.PerformClick()
+                   For Each Count In {96, 95}
+                       Session.Scalar("DELETE FROM subordermain WHERE suborderno > @p0 and contractorname LIKE 'Lister %'", 900 + Count)
+                       F.ToolStripButton6.PerformClick()
+                       F.ToolStripButton7.PerformClick()
+                       For n = 1 To Count
+                           Assert.Equal(1, Text.RegularExpressions.Regex.Matches(F.TextBox1.Text, "Lister " & n & "\b").Count)
+                       Next
+                   Next
+                   Session.Scalar("DELETE FROM subordermain WHERE contractorname LIKE 'Lister %'")
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ItemIssueSavesADirectChallanToTheContractorRecallsAndDeletesItAndRefusesANoughtQuantity()
         Ui.Run(Sub()
                    StockTests.Main(Sub() Data("Issue Works", "Contractor")).ItemReturnToolStripMenuItem.PerformClick()
