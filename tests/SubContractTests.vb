@@ -191,6 +191,23 @@ Public Class SubContractTests
     End Sub
 
     <Fact>
+    Public Sub SubOrderTakesTheFinishedItemPickedInTheListWithItsCodeAndUnit()
+        Ui.Run(Sub()
+                   StockTests.Main(Sub() Data("Pick Works", "Contractor")).SubOrderToolStripMenuItem.PerformClick()
+                   Dim F = Session.Forms.SubOrder
+                   F.TextEdit18.Text = "J01" : F.TextEdit19.Text = "Sh"
+                   Session.Press(F.TextEdit19, Keys.Down)
+                   ' The code box is cleared while the name list is open, which lists every item; Cloth is picked there.
+                   F.TextEdit18.Text = ""
+                   F.DGVItemMaster.CurrentCell = F.DGVItemMaster.Rows(Picks.RowOf(F.DGVItemMaster, "ItemnameCol1", "Cloth")).Cells("ItemnameCol1")
+                   Session.Press(F.DGVItemMaster, Keys.Enter)
+                   Assert.Equal("J02", F.TextEdit18.Text)
+                   Assert.Equal("Cloth", F.TextEdit19.Text)
+                   Assert.Equal("Nos", F.ComboBoxEdit4.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SubOrderListPrintsEachOrderOnceOnPagesOf47()
         Ui.Run(Sub()
                    StockTests.Main().SubOrderToolStripMenuItem.PerformClick()
