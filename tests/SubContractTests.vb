@@ -208,6 +208,19 @@ Public Class SubContractTests
     End Sub
 
     <Fact>
+    Public Sub SubOrderRefusesARawItemTwiceAndTakesAnotherOnThatLine()
+        Ui.Run(Sub()
+                   StockTests.Main(Sub() Data("Twice Works", "Contractor")).SubOrderToolStripMenuItem.PerformClick()
+                   Dim F = Session.Forms.SubOrder
+                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Twice Works", "TextEdit18=J01", "TextEdit19=Shirt", "TextEdit20=10", "ComboBoxEdit5=Stitching", "TextEdit10=J02", "TextEdit22=Cloth", "TextEdit23=5", "TextEdit10=J02", "TextEdit22=Cloth", "TextEdit22=Shirt", "TextEdit23=2", "TextEdit10=")
+                   Saw("Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
+                   F.SimpleButton1.PerformClick()
+                   ' The refused Cloth leaves no code on its line, so the name list offers every item again.
+                   Assert.Equal("J01", Session.Scalar("SELECT subordersub.itemcode FROM subordersub INNER JOIN subordermain ON subordermain.suborderid=subordersub.suborderid WHERE contractorname='Twice Works' and subordersub.itemname='Shirt'"))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SubOrderListPrintsEachOrderOnceOnPagesOf47()
         Ui.Run(Sub()
                    StockTests.Main().SubOrderToolStripMenuItem.PerformClick()
