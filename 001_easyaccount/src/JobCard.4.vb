@@ -59,11 +59,10 @@ Partial Public Class JobCard
                     ComboBoxEdit5.Text = .Item("Process")
                     TextEdit18.Text = .Item("itemcode")
                     TextEdit19.Text = .Item("itemname")
-                    ' Single unit types show the quantity with no decimals, and other types use
-                    ' the stored decimal places. For example, with decimal 3 a quantity of 2.5
-                    ' shows as 2.500.
+                    ' The quantity shows the stored decimal places. For example, with decimal 3 a
+                    ' quantity of 2.5 shows as 2.500.
                     If .Item("unittype") = "Single" Then
-                        TextEdit20.Text = FormatNumber(.Item("qty"), 0)
+                        TextEdit20.Text = FormatNumber(.Item("qty"), .Item("decimal"))
                     Else
                         TextEdit20.Text = FormatNumber(.Item("qty"), .Item("decimal"))
                     End If
