@@ -260,8 +260,9 @@ Public Class CustomerList
         Next
         With RptForm
             .Text = "CUSTOMER ADDRESS PRINT"
-            ' The report filters only on party type, not on company or year.
-            .CrystalReportViewer1.SelectionFormula = " {PartyMast.Type}='Customer'"
+            ' The report filters on party type, the current company and active customers, not on
+            ' year.
+            .CrystalReportViewer1.SelectionFormula = " {PartyMast.Type}='Customer' AND {PartyMast.CompID}=" & MyCompanyID & " AND {PartyMast.Active}=True"
             .CrystalReportViewer1.ReportSource = rpt
             .Show()
         End With
