@@ -387,6 +387,27 @@ Public Class SubContractTests
     End Sub
 
     <Fact>
+    Public Sub SubOrderPaymentRecalledKeepsItsBankLedger()
+        Ui.Run(Sub()
+                   Dim M = StockTests.Main(Sub() Data("Bank Works", "Contractor"))
+                   Dim Bank = VoucherTests.Ledger("Works Bank", "Bank Accounts")
+                   AddSubBill(M, "Bank Works")
+                   M.PaymentToolStripMenuItem1.PerformClick()
+                   Dim F = Session.Forms.SubPayment
+                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Bank Works", "ComboBoxEdit8=Works Bank", "TextEdit7=96", "ComboBoxEdit2=Billwise", "CheckEdit1=", "CheckEdit1=[x]")
+                   F.SimpleButton3.PerformClick()
+                   Saw("Saved Successfully..!!")
+                   Assert.Equal(Bank, CInt(Session.Scalar("SELECT bankcashledgerid FROM subpayment WHERE contractorname='Bank Works'")))
+                   ' Recalled, the payment goes from its date to the ledger box and on, which keeps the saved bank.
+                   F.ComboBoxEdit1.Focus()
+                   Picks.Pick(F.ComboBoxEdit1, CStr(Session.Scalar("SELECT paymentrefno FROM subpayment WHERE contractorname='Bank Works'")))
+                   Session.Press(F.DateEdit1, Keys.Enter)
+                   Session.Press(F.ComboBoxEdit8, Keys.Enter)
+                   Assert.Equal("Works Bank", F.ComboBoxEdit8.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SubOrderPartyListAndLedgerShowTheContractorsBillBalance()
         Ui.Run(Sub()
                    Dim M = StockTests.Main(Sub() Data("List Works", "Contractor"))
