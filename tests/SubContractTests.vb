@@ -408,6 +408,21 @@ Public Class SubContractTests
     End Sub
 
     <Fact>
+    Public Sub SubOrderPaymentRefusesALedgerAddedTwiceInItsAdjustments()
+        Ui.Run(Sub()
+                   Dim M = StockTests.Main(Sub() Data("Adjust Works", "Contractor"))
+                   VoucherTests.Ledger("Adjust One", "Sundry Creditors") : VoucherTests.Ledger("Adjust Two", "Sundry Creditors")
+                   Session.Scalar("UPDATE ledgermast SET indirectaffect='False' WHERE ledgername LIKE 'Adjust %'")
+                   AddSubBill(M, "Adjust Works")
+                   M.PaymentToolStripMenuItem1.PerformClick()
+                   Dim F = Session.Forms.SubPayment
+                   ' The repeat is on the third row, against the second.
+                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Adjust Works", "TextEdit7=96", "ComboBoxEdit2=Billwise", "CheckEdit1=", "CheckEdit1=[x]", "TextEdit24=Adjust One", "TextEdit25=1", "TextEdit24=Adjust Two", "TextEdit25=1", "TextEdit24=Adjust Two")
+                   Saw("Already Selected this LEDGER NAME..! Not able to Select Same Again..!!")
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SubOrderPartyListAndLedgerShowTheContractorsBillBalance()
         Ui.Run(Sub()
                    Dim M = StockTests.Main(Sub() Data("List Works", "Contractor"))
