@@ -177,6 +177,7 @@ Partial Public Class WarrentyDelivery
         ' This undoes every statement since BeginTransaction, including the delivery insert and
         ' the claim item links.
         If Trans IsNot Nothing Then Trans.Rollback()
+        If cn IsNot Nothing Then cn.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 End Class
