@@ -222,6 +222,7 @@ Err:
         ' Undoes the receipt, the item marks and all ledger lines written since the transaction
         ' began.
         If trans IsNot Nothing Then trans.Rollback()
+        If con IsNot Nothing Then con.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
