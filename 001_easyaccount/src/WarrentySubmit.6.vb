@@ -147,6 +147,7 @@ Partial Public Class WarrentySubmit
         Exit Sub
 Errorhandler:
         If TrstmtGotApp IsNot Nothing Then TrstmtGotApp.Rollback()
+        If con IsNot Nothing Then con.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
         Exit Sub
     End Sub
