@@ -50,6 +50,22 @@ Public Class ReportTests
     End Sub
 
     <Fact>
+    Public Sub TrialBalanceDetailsShowCreditsOnTheCreditSide()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.ToolStripMenuItem47, Sub()
+                                                                          Session.Scalar("UPDATE LedgerMastYear SET DrCr = 'Cr' WHERE LedgerID = @p0", VoucherTests.Ledger("Opening Creditor", "Sundry Creditors", 300))
+                                                                          VoucherTests.Post("Journal", 612, New Date(2026, 4, 20), VoucherTests.Ledger("Capital Drawer", "Sundry Debtors"), VoucherTests.Ledger("Capital Owner", "Capital Account"), 500)
+                                                                      End Sub)
+                   Dim Frm = Session.Forms.TrialBal
+                   Frm.AllDetailsToolStripMenuItem.PerformClick()
+                   Dim Row = Function(Name As String) Frm.DataGridView1.Rows.Cast(Of DataGridViewRow).First(Function(R) Trim(CStr(R.Cells("DetailsCol").Value)) = Name)
+                   ' A Cr opening with no entries stays on the credit side; a sub-group whose credits lead is marked Cr.
+                   Assert.Equal("300.00", Row("Opening Creditor").Cells("CreditCol").Value)
+                   Assert.Equal("500.00 Cr", Row("Capital Account").Cells("LedTotCol").Value)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub TrialBalancePrintLeavesThePreviewedPageInThePrintFolder()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.ToolStripMenuItem47, Sub() Sale("Paper", 606))
