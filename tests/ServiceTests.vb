@@ -100,6 +100,26 @@ Public Class ServiceTests
     End Sub
 
     <Fact>
+    Public Sub ClaimTakesTheAddressOfThePartyPickedInTheListWhenTwoShareItsName()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.WarrentyInfoRecordToolStripMenuItem, Sub()
+                                                                                          SalesTests.Accounts()
+                                                                                          For Each Name In {"Twin Claimer One", "Twin Claimer Two"}
+                                                                                              Session.Scalar("UPDATE partymast SET name='Twin Claimer', street=@p1 WHERE partyid=@p0", Picks.AddParty(Name, "Customer"), Name)
+                                                                                          Next
+                                                                                      End Sub)
+                   Dim F = Session.Forms.WarrentyInfo
+                   Dim G = F.PartyMastQueryDataGridView
+                   F.TextEdit2.Focus()
+                   F.TextEdit2.Text = "Twin"
+                   G.CurrentCell = G.Item("namecol", 1)
+                   Dim Picked = G.Item("streetcol", 1).Value
+                   Session.Press(G, Keys.Enter)
+                   Assert.Equal(Picked, F.TextEdit3.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ItemSubmittedToItsSupplierIsReceivedBackAsReplacementWithTheServiceChargeAndBothAreDeleted()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.PurchaseBillToolStripMenuItem, Sub() ClaimData("Claim Seller", "Supplier", "W02", "Grinder"))
