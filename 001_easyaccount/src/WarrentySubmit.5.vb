@@ -29,6 +29,8 @@ Partial Public Class WarrentySubmit
                     ComboBoxEdit3.Properties.Items.Add(dr.Item("ClaimRefNo"))
                 End While
             End If
+            dr.Close()
+            conn.Close()
         Catch ex As Exception
             MsgBox(Err.Description & " - " & CStr(Err.Number))
         End Try
