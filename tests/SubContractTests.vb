@@ -348,6 +348,27 @@ Public Class SubContractTests
     End Sub
 
     <Fact>
+    Public Sub SubOrderBillAddsTheTaxRowOfA5PercentItemToTheBillAmount()
+        Ui.Run(Sub()
+                   StockTests.Main(Sub()
+                                       Data("Taxed Works", "Contractor")
+                                       SalesTests.Item("J05", "Vest", 10, 5)
+                                       If CInt(Session.Scalar("SELECT COUNT(*) FROM ledgermast WHERE ledgername='Input VAT 5'")) = 0 Then Session.Scalar("UPDATE ledgermast SET isdutytax='True', dttax=5, dutytaxtype='VAT', dtissalestax='False', calcmethod='VAT Rate', indirectaffect='False' WHERE ledgerid=@p0", VoucherTests.Ledger("Input VAT 5", "Duties & Taxes"))
+                                       Picks.GroupLedger("Stitching Charges", "Job Work Expense")
+                                   End Sub).SubOrderBillToolStripMenuItem.PerformClick()
+                   Dim F = Session.Forms.SubBill
+                   F.ComboBoxEdit9.SelectedIndex = 1
+                   Dim Resting = Cursor.Position
+                   Cursor.Position = F.ComboBoxEdit9.PointToScreen(New Drawing.Point(5, F.ComboBoxEdit9.Height + 5))
+                   Entry.Fill(F, F.LedMastQueryDataGridView, "TextEdit2=Taxed Works", "TextEdit26=CB-5", "TextEdit19=Vest", "TextEdit20=8", "TextEdit22=12", "TextEdit19=")
+                   Cursor.Position = Resting
+                   Assert.Equal("Input VAT 5", F.DataGridView2.Item("detailscol", 0).Value)
+                   Assert.Equal(4.8D, CDec(F.DataGridView2.Item("amountcol1", 0).Value))
+                   Assert.Equal(100.8D, CDec(F.Label1.Text))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SubOrderPaymentPaysTheBillByCashRecallsAndDeletesItAndRefusesNoBillTicked()
         Ui.Run(Sub()
                    Dim M = StockTests.Main(Sub() Data("Pay Works", "Contractor"))
