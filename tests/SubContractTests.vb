@@ -369,6 +369,29 @@ Public Class SubContractTests
     End Sub
 
     <Fact>
+    Public Sub SubOrderBillDeleteReleasesThePurchaseDescriptionItsLineTook()
+        Ui.Run(Sub()
+                   Try
+                       AddSubBill(StockTests.Main(Sub()
+                                                      Data("Described Works", "Contractor")
+                                                      Session.Scalar("UPDATE compmast SET salesdescfrpurchase='True', puritemdescription='True' WHERE compid=@p0", GeneralSetting.MyCompanyID)
+                                                      Session.Scalar("INSERT INTO purbilldetail (compid, itemid, description, isdescselected) SELECT compid, itemid, 'LOT-7', 'False' FROM itemmaster WHERE itemname='Shirt'")
+                                                  End Sub), "Described Works", "ComboBoxEdit18=LOT-7")
+                       Saw("Saved Successfully..!!")
+                       Assert.True(CBool(Session.Scalar("SELECT isdescselected FROM purbilldetail WHERE description='LOT-7'")))
+                       Dim F = Session.Forms.SubBill
+                       Recall(F.ComboBoxEdit1, Session.Scalar("SELECT subbillrefno FROM subbillmain WHERE contractorname='Described Works'"))
+                       F.ToolStripButton2.PerformClick()
+                       Saw("Deleted Successfully..!!")
+                       Assert.False(CBool(Session.Scalar("SELECT isdescselected FROM purbilldetail WHERE description='LOT-7'")))
+                   Finally
+                       Session.Scalar("UPDATE compmast SET salesdescfrpurchase='False', puritemdescription='False' WHERE compid=@p0", GeneralSetting.MyCompanyID)
+                       Session.Scalar("DELETE FROM purbilldetail WHERE description='LOT-7'")
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SubOrderPaymentPaysTheBillByCashRecallsAndDeletesItAndRefusesNoBillTicked()
         Ui.Run(Sub()
                    Dim M = StockTests.Main(Sub() Data("Pay Works", "Contractor"))
