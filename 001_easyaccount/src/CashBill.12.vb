@@ -139,6 +139,8 @@ Partial Public Class CashBill
                 ToolStripStatusLabel1.Visible = False
             ElseIf ItemMasterGridIDX = 2 Then
                 TextEdit19.Text = CStr(ItemMasterDataGridView.Item("ItemnameCol1", ItemMasterDataGridView.CurrentRow.Index).Value)
+                Dim PrevItemCode As Object = DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value
+                Dim PrevItemName As Object = DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value
                 DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = ItemMasterDataGridView.Item("ItemCodeCol1", ItemMasterDataGridView.CurrentRow.Index).Value
                 DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = ItemMasterDataGridView.Item("ItemnameCol1", ItemMasterDataGridView.CurrentRow.Index).Value
                 ' Every bill row, the first included, is checked for duplicates. The check compares columns 0
@@ -153,8 +155,9 @@ Partial Public Class CashBill
                             Timer1.Enabled = True
                             ErrorProvider1.SetError(TextEdit19, "Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
                             MessageBox.Show("Already Selected this ITEM NAME..! Not able to Select Same Again..!!", "WRONG  SELECTION..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                            ' Column 1 and the name box are blanked so the user has to pick again.
-                            DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value = ""
+                            ' The row gets back its code and name and the name box is blanked, so the user picks again.
+                            DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = PrevItemCode
+                            DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = PrevItemName
                             TextEdit19.Text = ""
                             TextEdit19.Focus()
                             Exit Sub
