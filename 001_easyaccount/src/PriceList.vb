@@ -708,6 +708,8 @@ Public Class PriceList
             Else
                 If DGVItemMaster.RowCount > 0 Then
                     TextEdit3.Text = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
+                    Dim PrevItemCode As Object = DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value
+                    Dim PrevItemName As Object = DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value
                     DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster.Item("ItemCodeCol1", DGVItemMaster.CurrentRow.Index).Value
                     DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
                     Dim Conn As String
@@ -724,7 +726,8 @@ Public Class PriceList
                                         Timer1.Enabled = True
                                         DxErrorProvider1.SetError(TextEdit3, "Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
                                         MessageBox.Show("Already Selected this ITEM NAME..! Not able to Select Same Again..!!", "WRONG  SELECTION..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                                        DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value = ""
+                                        DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = PrevItemCode
+                                        DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = PrevItemName
                                         TextEdit3.Text = ""
                                         TextEdit3.Focus()
                                         Exit Sub
@@ -1035,6 +1038,8 @@ L0:
 
         If ItemMasterGridIDX = 2 Then
             TextEdit3.Text = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
+            Dim PrevItemCode As Object = DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value
+            Dim PrevItemName As Object = DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value
             DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster.Item("ItemCodeCol1", DGVItemMaster.CurrentRow.Index).Value
             DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
             Dim Conn As String
@@ -1048,7 +1053,8 @@ L0:
                                 Timer1.Enabled = True
                                 DxErrorProvider1.SetError(TextEdit3, "Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
                                 MessageBox.Show("Already Selected this ITEM NAME..! Not able to Select Same Again..!!", "WRONG  SELECTION..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                                DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value = ""
+                                DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = PrevItemCode
+                                DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = PrevItemName
                                 TextEdit3.Text = ""
                                 TextEdit3.Focus()
                                 Exit Sub
