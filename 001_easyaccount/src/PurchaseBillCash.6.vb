@@ -56,12 +56,14 @@ Partial Public Class PurchaseBillCash
                 ' The line's code and name come from the highlighted list row, not from the
                 ' partial text typed.
                 TextEdit19.Text = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
+                Dim PrevItemCode As Object = DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value
+                Dim PrevItemName As Object = DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value
                 DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster.Item("ItemCodeCol1", DGVItemMaster.CurrentRow.Index).Value
                 DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
 
                 ' The duplicate check runs only when the grid holds more than one line. Lines
-                ' match when both the item code and the item name agree. On a match, column 1 (the
-                ' code) is blanked and the handler returns before itemidcol, stock or price are
+                ' match when both the item code and the item name agree. On a match, the line gets
+                ' back its code and name and the handler returns before itemidcol, stock or price are
                 ' filled in.
                 If DataGridView1.RowCount > 1 Then
                     For i As Integer = 0 To DataGridView1.RowCount - 1
@@ -74,7 +76,8 @@ Partial Public Class PurchaseBillCash
                                     Timer1.Enabled = True
                                     ErrorProvider1.SetError(TextEdit19, "Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
                                     MessageBox.Show("Already Selected this ITEM NAME..! Not able to Select Same Again..!!", "WRONG  SELECTION..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                                    DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value = ""
+                                    DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = PrevItemCode
+                                    DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = PrevItemName
                                     TextEdit19.Text = ""
                                     TextEdit19.Focus()
                                     Exit Sub
