@@ -15,6 +15,8 @@ Partial Public Class PurchaseBillCash
             ElseIf ItemMasterGridIDX = 2 Then
                 TextEdit19.Text = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
                 'chkitem code is exist or not?
+                Dim PrevItemCode As Object = DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value
+                Dim PrevItemName As Object = DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value
                 DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster.Item("ItemCodeCol1", DGVItemMaster.CurrentRow.Index).Value
                 DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = DGVItemMaster.Item("ItemnameCol1", DGVItemMaster.CurrentRow.Index).Value
                 ' The duplicate check runs only when the grid holds more than one row.
@@ -33,7 +35,8 @@ Partial Public Class PurchaseBillCash
                                     MessageBox.Show("Already Selected this ITEM NAME..! Not able to Select Same Again..!!", "WRONG  SELECTION..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
                                     ' This exits before itemidcol is written, so the row keeps
                                     ' whatever item id it held before this pick.
-                                    DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value = ""
+                                    DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = PrevItemCode
+                                    DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = PrevItemName
                                     TextEdit19.Text = ""
                                     TextEdit19.Focus()
                                     Exit Sub
