@@ -392,6 +392,33 @@ Public Class SubContractTests
     End Sub
 
     <Fact>
+    Public Sub SubOrderBillKeepsARowsItemWhenItsNewPickIsRefusedAsADuplicate()
+        Ui.Run(Sub()
+                   StockTests.Main(Sub()
+                                       Data("Repick Works", "Contractor")
+                                       Picks.GroupLedger("Stitching Charges", "Job Work Expense")
+                                   End Sub).SubOrderBillToolStripMenuItem.PerformClick()
+                   Dim F = Session.Forms.SubBill
+                   F.ComboBoxEdit9.SelectedIndex = 1
+                   Dim Resting = Cursor.Position
+                   Cursor.Position = F.ComboBoxEdit9.PointToScreen(New Drawing.Point(5, F.ComboBoxEdit9.Height + 5))
+                   Entry.Fill(F, F.ComboBoxEdit6, "TextEdit2=Repick Works", "TextEdit26=CB-7", "TextEdit19=Shirt", "TextEdit20=1", "TextEdit22=5", "TextEdit19=Cloth", "TextEdit20=1", "TextEdit22=5", "TextEdit19=")
+                   Cursor.Position = Resting
+                   F.DataGridView1.CurrentCell = F.DataGridView1.Item("itemcodecol", 0)
+                   Ui.Pump()
+                   F.TextEdit18.Text = ""
+                   Session.Press(F.TextEdit18, Keys.Enter)
+                   Ui.Pump()
+                   F.TextEdit19.Text = "Cloth"
+                   Ui.Pump()
+                   Session.Press(F.TextEdit19, Keys.Enter)
+                   Ui.Pump()
+                   Saw("Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
+                   Assert.Equal("Shirt", F.DataGridView1.Item("itemnamecol", 0).Value)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SubOrderPaymentPaysTheBillByCashRecallsAndDeletesItAndRefusesNoBillTicked()
         Ui.Run(Sub()
                    Dim M = StockTests.Main(Sub() Data("Pay Works", "Contractor"))
