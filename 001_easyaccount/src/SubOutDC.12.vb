@@ -39,7 +39,8 @@ Partial Public Class SubOutDC
                         Dr1.Read()
                         ' Multiple offers both the main and inner unit and defaults to the main
                         ' unit. Single offers only unit. Any other unittype value adds nothing to
-                        ' the combo.
+                        ' the combo, which is emptied first.
+                        ComboBoxEdit9.Properties.Items.Clear()
                         If Dr1("Unittype") = "Multiple" Then
                             ComboBoxEdit9.Properties.Items.Add(Dr1("mainunit"))
                             ComboBoxEdit9.Properties.Items.Add(Dr1("innerunit"))
@@ -56,7 +57,7 @@ Partial Public Class SubOutDC
                         MsgBox("Please RESTORE THIS ITEM AGAIN IN ITEM MASTER..!!", MsgBoxStyle.Critical, "CURREPT IN ITEM MASTER..!?")
                         ' This branch exits before the lookup grid is hidden, so it stays on
                         ' screen while focus returns to the item name cell.
-                        DataGridView1.CurrentCell = Me.DataGridView1.Item("itemnameCol", DataGridView1.CurrentRow.Index)
+                        If DataGridView1.CurrentRow IsNot Nothing Then DataGridView1.CurrentCell = Me.DataGridView1.Item("itemnameCol", DataGridView1.CurrentRow.Index)
                         Timer1.Enabled = 0
                         ToolStripStatusLabel1.Visible = 0
                         Exit Sub
