@@ -200,6 +200,7 @@ Partial Public Class SubOutDC
         Exit Sub
 err1:
         If MyTrans IsNot Nothing Then MyTrans.Rollback()
+        If MyConnection IsNot Nothing Then MyConnection.Dispose()
 
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
