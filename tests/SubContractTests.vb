@@ -265,6 +265,36 @@ Public Class SubContractTests
     End Sub
 
     <Fact>
+    Public Sub ItemIssuePicksADirectItemFromItsListWithTheArrowKeysAndRefusesItAgainOnTheFirstRow()
+        Ui.Run(Sub()
+                   StockTests.Main(Sub() Data("Arrow Works", "Contractor")).ItemReturnToolStripMenuItem.PerformClick()
+                   Dim F = Session.Forms.SubOutDC
+                   Entry.Fill(F, F.DGVAllItemMaster, "TextEdit2=Arrow Works", "TextEdit7=OUT-8")
+                   ' In the finished item box and in the item name box alike, Down leaves the box for the direct pick list, Down again moves to its second item and Enter picks that.
+                   Dim Second = F.DGVAllItemMaster.Item("itemnamecol2", 1).Value, First = F.DGVAllItemMaster.Item("itemnamecol2", 0).Value
+                   For Each Key In {Keys.Down, Keys.Down, Keys.Enter}
+                       Session.Press(Entry.Focused(F), Key) : Ui.Pump()
+                   Next
+                   Assert.Equal(Second, F.TextEdit22.Text)
+                   Entry.Fill(F, F.TextEdit19, "TextEdit17=10", "ComboBoxEdit10=Stitching")
+                   For Each Key In {Keys.Down, Keys.Down, Keys.Enter}
+                       Session.Press(Entry.Focused(F), Key) : Ui.Pump()
+                   Next
+                   Assert.Equal(Second, F.DataGridView1.Item("itemnamecol", 0).Value)
+                   Entry.Fill(F, F.TextEdit19, "TextEdit20=5", "TextEdit18=")
+                   Entry.Fill(F, F.TextEdit16, "TextEdit19=" & First)
+                   ' Back on the first row, the first item of the list, now on the second row, is refused.
+                   F.DataGridView1.CurrentCell = F.DataGridView1.Item("itemcodecol", 0) : Ui.Pump()
+                   Entry.Fill(F, F.TextEdit19, "TextEdit18=")
+                   F.TextEdit19.Text = First : Ui.Pump()
+                   For Each Key In {Keys.Down, Keys.Enter}
+                       Session.Press(Entry.Focused(F), Key) : Ui.Pump()
+                   Next
+                   Saw("Already Selected this ITEM NAME..! Not able to Select Same Again..!!")
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub InputDCSavesTheFinishedItemsReceivedAgainstTheOrderRecallsAndDeletesThemAndRefusesANoughtQuantity()
         Ui.Run(Sub()
                    Dim M = StockTests.Main(Sub() Data("Receipt Works", "Contractor"))
