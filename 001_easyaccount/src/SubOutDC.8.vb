@@ -181,7 +181,6 @@ Partial Public Class SubOutDC
                 Next
             End If
             CurBalance.LastDate(CDate(Format(DateEdit1.DateTime, CSDateFormat)))
-            MsgBox("Saved Successfully..!!")
 
         Else
             If HaveRight(Me.Name, "RModify") = False Then
@@ -367,14 +366,13 @@ Partial Public Class SubOutDC
                 Next
             End If
             CurBalance.LastDate(CDate(Format(DateEdit1.DateTime, CSDateFormat)))
-
-            MsgBox("Saved Successfully..!!")
         End If
 
 
         ' Company data is committed before stock data.
         trans.Commit()
         stktrans.Commit()
+        MsgBox("Saved Successfully..!!")
         trans = Nothing
         cmd = Nothing
         cmn.Close()
@@ -389,8 +387,8 @@ Partial Public Class SubOutDC
 ErrHandler:
         ' Both transactions are rolled back, so neither database keeps part of this save, and the
         ' error number and text are shown.
-        If trans IsNot Nothing Then trans.Rollback()
-        If stktrans IsNot Nothing Then stktrans.Rollback()
+        If trans IsNot Nothing AndAlso trans.Connection IsNot Nothing Then trans.Rollback()
+        If stktrans IsNot Nothing AndAlso stktrans.Connection IsNot Nothing Then stktrans.Rollback()
         If cmn IsNot Nothing Then cmn.Dispose()
         If stkcon IsNot Nothing Then stkcon.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
