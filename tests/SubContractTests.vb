@@ -295,6 +295,23 @@ Public Class SubContractTests
     End Sub
 
     <Fact>
+    Public Sub ItemIssueRecallsAChallanWithoutOtherPartiesAfterOneWithThemAndShowsNoneOfTheirRows()
+        Ui.Run(Sub()
+                   StockTests.Main(Sub() Data("Party Works", "Contractor")).ItemReturnToolStripMenuItem.PerformClick()
+                   Dim F = Session.Forms.SubOutDC
+                   Dim Challan = {"TextEdit2=Party Works", "TextEdit22=Shirt", "TextEdit17=10", "ComboBoxEdit10=Stitching", "TextEdit19=Cloth", "TextEdit20=5", "TextEdit18="}
+                   Entry.Fill(F, F.GroupControl5, Challan.Concat({"TextEdit7=OUT-6", "CheckEdit1=[x]", "TextEdit1=Party Works", "ComboBoxEdit7=Stitching", "TextEdit10=2", "TextEdit12=2", "TextEdit1="}).ToArray())
+                   F.SimpleButton1.PerformClick()
+                   Entry.Fill(F, F.GroupControl5, Challan.Concat({"TextEdit7=OUT-7"}).ToArray())
+                   F.SimpleButton1.PerformClick()
+                   Recall(F.ComboBoxEdit1, Session.Scalar("SELECT dcrefno FROM suboutdcmain WHERE dcno='OUT-6'"))
+                   Assert.Equal("Party Works", F.DGVParty.Item("partynamecol1", 0).Value)
+                   Recall(F.ComboBoxEdit1, Session.Scalar("SELECT dcrefno FROM suboutdcmain WHERE dcno='OUT-7'"))
+                   Assert.Equal(0, F.DGVParty.RowCount)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub InputDCSavesTheFinishedItemsReceivedAgainstTheOrderRecallsAndDeletesThemAndRefusesANoughtQuantity()
         Ui.Run(Sub()
                    Dim M = StockTests.Main(Sub() Data("Receipt Works", "Contractor"))
