@@ -92,8 +92,8 @@ Partial Public Class WarrentyDelivery
         Exit Sub
 Box:
         If SQLTrans IsNot Nothing Then SQLTrans.Rollback()
+        If CN IsNot Nothing Then CN.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
-        If Not CN Is Nothing Then CN.Dispose()
     End Sub
 
     Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
