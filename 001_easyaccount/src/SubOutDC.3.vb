@@ -123,8 +123,7 @@ Partial Public Class SubOutDC
     Private Sub ToolStripButton1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         ' Rebuilds the form in place to give a blank challan. LoadSettings must run after
         ' InitializeComponent because it sets properties on the controls that call creates.
-        Dim OldControls(Me.Controls.Count - 1) As Control : Me.Controls.CopyTo(OldControls, 0)
-        components.Dispose() : Me.Controls.Clear() : For Each OldControl As Control In OldControls : OldControl.Dispose() : Next : InitializeComponent() : LoadSettings()
+        components.Dispose() : Do While Me.Controls.Count > 0 : Me.Controls(0).Dispose() : Loop : Me.Controls.Clear() : InitializeComponent() : LoadSettings()
     End Sub
 
     Private Sub ExitToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
