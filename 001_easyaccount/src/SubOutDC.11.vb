@@ -60,15 +60,9 @@ Partial Public Class SubOutDC
         ' Up and Down move focus into the lookup grid of the challan type and set AllItemGridIDX
         ' to 1, but only when that grid has rows. Otherwise focus stays in this field.
         If e.KeyCode = Keys.Up Or e.KeyCode = Keys.Down Then
-            If ComboBoxEdit6.Text = "Direct DC" Then
-                If DGVAllItemMaster.RowCount > 0 Then
-                    DGVAllItemMaster.Focus()
-                    AllItemGridIDX = 1
-                Else
-                    TextEdit22.Focus()
-                End If
-            ElseIf DGVSubOrderFinishItem.RowCount > 0 Then
-                DGVSubOrderFinishItem.Focus()
+            Dim LookupGrid As DataGridView = If(ComboBoxEdit6.Text = "Direct DC", DGVAllItemMaster, DGVSubOrderFinishItem)
+            If LookupGrid.RowCount > 0 Then
+                LookupGrid.Focus()
                 AllItemGridIDX = 1
             Else
                 TextEdit22.Focus()
