@@ -92,12 +92,12 @@ Partial Public Class SubPayment
             If dr.HasRows = True Then
                 Do While dr.Read
                     ComboBoxEdit8.Properties.Items.Add(New LedList(dr.Item("ledgername"), dr.Item("ledgerid")))
-                    ' A loaded payment selects its saved ledger.
-                    If PaymentID > 0 AndAlso dr.Item("ledgerid") = BankCashLedgerID Then ComboBoxEdit8.SelectedIndex = ComboBoxEdit8.Properties.Items.Count - 1
                 Loop
                 ' For a new payment, selecting index 0 raises SelectedIndexChanged, which sets
-                ' BankCashLedgerID to the first ledger unless data is loading.
+                ' BankCashLedgerID to the first ledger unless data is loading. A loaded payment
+                ' selects its saved ledger.
                 If PaymentID = 0 Then ComboBoxEdit8.SelectedIndex = 0
+                If PaymentID > 0 Then SelectLedger(ComboBoxEdit8, BankCashLedgerID)
             End If
         End Using
         ' Callers use only the side effect of filling the combo.
