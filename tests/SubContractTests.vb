@@ -51,17 +51,22 @@ Public Class SubContractTests
         F.SimpleButton1.PerformClick()
     End Sub
 
+    ''' <summary>SubBill filled as a credit bill from the keyboard until Done shows.</summary>
+    Private Shared Sub FillCreditBill(ByVal F As SubBill, ByVal Done As Control, ParamArray Values() As String)
+        F.ComboBoxEdit9.SelectedIndex = 1
+        ' The mouse rests where the Cash Bill row of its list drops, as the cascaded windows can leave it: Enter keeps Credit Bill.
+        Dim Resting = Cursor.Position
+        Cursor.Position = F.ComboBoxEdit9.PointToScreen(New Drawing.Point(5, F.ComboBoxEdit9.Height + 5))
+        Entry.Fill(F, Done, Values)
+        Cursor.Position = Resting
+    End Sub
+
     ''' <summary>The contractor's credit bill CB-1 for 8 shirts at 12, charged to Stitching Charges, made through SubBill as a user makes it.</summary>
     Friend Shared Sub AddSubBill(ByVal M As Main, ByVal Party As String, ParamArray Values() As String)
         Picks.GroupLedger("Stitching Charges", "Job Work Expense")
         M.SubOrderBillToolStripMenuItem.PerformClick()
         Dim F = Session.Forms.SubBill
-        F.ComboBoxEdit9.SelectedIndex = 1
-        ' The mouse rests where the Cash Bill row of its list drops, as the cascaded windows can leave it: Enter keeps Credit Bill.
-        Dim Resting = Cursor.Position
-        Cursor.Position = F.ComboBoxEdit9.PointToScreen(New Drawing.Point(5, F.ComboBoxEdit9.Height + 5))
-        Entry.Fill(F, F.GroupControl5, {"TextEdit2=" & Party, "TextEdit26=CB-1", "TextEdit19=Shirt"}.Concat(Values).Concat({"TextEdit20=8", "TextEdit22=12", "TextEdit19="}).ToArray())
-        Cursor.Position = Resting
+        FillCreditBill(F, F.GroupControl5, {"TextEdit2=" & Party, "TextEdit26=CB-1", "TextEdit19=Shirt"}.Concat(Values).Concat({"TextEdit20=8", "TextEdit22=12", "TextEdit19="}).ToArray())
         F.SimpleButton1.PerformClick()
     End Sub
 
@@ -404,11 +409,7 @@ Public Class SubContractTests
                                        Picks.GroupLedger("Stitching Charges", "Job Work Expense")
                                    End Sub).SubOrderBillToolStripMenuItem.PerformClick()
                    Dim F = Session.Forms.SubBill
-                   F.ComboBoxEdit9.SelectedIndex = 1
-                   Dim Resting = Cursor.Position
-                   Cursor.Position = F.ComboBoxEdit9.PointToScreen(New Drawing.Point(5, F.ComboBoxEdit9.Height + 5))
-                   Entry.Fill(F, F.LedMastQueryDataGridView, "TextEdit2=Taxed Works", "TextEdit26=CB-5", "TextEdit19=Vest", "TextEdit20=8", "TextEdit22=12", "TextEdit19=")
-                   Cursor.Position = Resting
+                   FillCreditBill(F, F.LedMastQueryDataGridView, "TextEdit2=Taxed Works", "TextEdit26=CB-5", "TextEdit19=Vest", "TextEdit20=8", "TextEdit22=12", "TextEdit19=")
                    Assert.Equal("Input VAT 5", F.DataGridView2.Item("detailscol", 0).Value)
                    Assert.Equal(4.8D, CDec(F.DataGridView2.Item("amountcol1", 0).Value))
                    Assert.Equal(100.8D, CDec(F.Label1.Text))
@@ -446,11 +447,7 @@ Public Class SubContractTests
                                        Picks.GroupLedger("Stitching Charges", "Job Work Expense")
                                    End Sub).SubOrderBillToolStripMenuItem.PerformClick()
                    Dim F = Session.Forms.SubBill
-                   F.ComboBoxEdit9.SelectedIndex = 1
-                   Dim Resting = Cursor.Position
-                   Cursor.Position = F.ComboBoxEdit9.PointToScreen(New Drawing.Point(5, F.ComboBoxEdit9.Height + 5))
-                   Entry.Fill(F, F.ComboBoxEdit6, "TextEdit2=Repick Works", "TextEdit26=CB-7", "TextEdit19=Shirt", "TextEdit20=1", "TextEdit22=5", "TextEdit19=Cloth", "TextEdit20=1", "TextEdit22=5", "TextEdit19=")
-                   Cursor.Position = Resting
+                   FillCreditBill(F, F.ComboBoxEdit6, "TextEdit2=Repick Works", "TextEdit26=CB-7", "TextEdit19=Shirt", "TextEdit20=1", "TextEdit22=5", "TextEdit19=Cloth", "TextEdit20=1", "TextEdit22=5", "TextEdit19=")
                    F.DataGridView1.CurrentCell = F.DataGridView1.Item("itemcodecol", 0)
                    Ui.Pump()
                    F.TextEdit18.Text = ""
