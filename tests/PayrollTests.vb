@@ -583,10 +583,8 @@ Public Class PayrollTests
     <Fact>
     Public Sub SalaryStatementSavesTheMonthWithItsDeductionIsPrintedAndDeletedAndRefusesANegativeOne()
         Ui.Run(Sub()
-                   Session.SignIn()
-                   Dim EmpID = AddWorker("Hari", "H1", 99, 3100, "10/05/2026", "10/06/2026")
-                   Session.Forms.Main.Show()
-                   Session.Forms.Main.SalaryStatementToolStripMenuItem.PerformClick()
+                   Dim EmpID As Integer
+                   MasterTests.Open(Function(M) M.SalaryStatementToolStripMenuItem, Sub() EmpID = AddWorker("Hari", "H1", 99, 3100, "10/05/2026", "10/06/2026"))
                    Dim F = Session.Forms.SalaryStmnt
                    F.DateEdit1.DateTime = New Date(2026, 10, 31)
                    F.RadioGroup2.SelectedIndex = 3
@@ -623,11 +621,11 @@ Public Class PayrollTests
     <Fact>
     Public Sub SalaryStatementAddsTheDAToTheBasicAndLoadsTheSavedDays()
         Ui.Run(Sub()
-                   Session.SignIn()
-                   Dim EmpID = AddWorker("Vimal", "V1", 98, 3000, "09/07/2026", "09/08/2026")
-                   Session.Scalar("INSERT INTO empsalary (empid, effectin, mode, netamount, per) VALUES (@p0, 'DA', 'Rs', 300, 0)", EmpID)
-                   Session.Forms.Main.Show()
-                   Session.Forms.Main.SalaryStatementToolStripMenuItem.PerformClick()
+                   MasterTests.Open(Function(M) M.SalaryStatementToolStripMenuItem,
+                                    Sub()
+                                        Dim EmpID = AddWorker("Vimal", "V1", 98, 3000, "09/07/2026", "09/08/2026")
+                                        Session.Scalar("INSERT INTO empsalary (empid, effectin, mode, netamount, per) VALUES (@p0, 'DA', 'Rs', 300, 0)", EmpID)
+                                    End Sub)
                    Dim F = Session.Forms.SalaryStmnt
                    F.DateEdit1.DateTime = New Date(2026, 9, 30)
                    F.RadioGroup2.SelectedIndex = 3
@@ -650,12 +648,12 @@ Public Class PayrollTests
     <Fact>
     Public Sub SalaryStatementPaysTheWeekOffBetweenWorkedDaysUpToTheLastAttendance()
         Ui.Run(Sub()
-                   Session.SignIn()
-                   Dim EmpID = AddWorker("Kumar", "K1", 97, 3100, "03/01/2027", "03/02/2027", "03/04/2027")
-                   Session.Scalar("UPDATE genoptions SET cancelweekoff='True'")
                    Try
-                       Session.Forms.Main.Show()
-                       Session.Forms.Main.SalaryStatementToolStripMenuItem.PerformClick()
+                       MasterTests.Open(Function(M) M.SalaryStatementToolStripMenuItem,
+                                        Sub()
+                                            AddWorker("Kumar", "K1", 97, 3100, "03/01/2027", "03/02/2027", "03/04/2027")
+                                            Session.Scalar("UPDATE genoptions SET cancelweekoff='True'")
+                                        End Sub)
                        Dim F = Session.Forms.SalaryStmnt
                        F.DateEdit1.DateTime = New Date(2027, 3, 31)
                        F.RadioGroup2.SelectedIndex = 3
