@@ -146,26 +146,22 @@ Public Class SaleBillTests
     <Fact>
     Public Sub SaleBillPrintedTwiceAsTextShowsTheBillOnceWithItsFractionalTotalQuantity()
         Ui.Run(Sub()
-                   ' The company's Dos Print format in the SMS text layout (7), as Company Settings and the general options store them.
-                   Dim Format = Session.Scalar("SELECT printformat FROM compmast WHERE compname='Demo Company'"), Layout = Session.Scalar("SELECT dosprintno FROM genoptions")
-                   Session.Scalar("UPDATE compmast SET printformat='Dos Print' WHERE compname='Demo Company'") : Session.Scalar("UPDATE genoptions SET dosprintno=7")
-                   Try
-                       MasterTests.Open(Function(M) M.SaleBillToolStripMenuItem, Sub()
-                                                                                       Picks.AddParty("Text Print Buyer", "Customer") : TaxedItem("S04", "Rice Kilo", 40)
-                                                                                   End Sub)
-                       Dim F = Entry.Opened(Of SaleBill)()
-                       F.DateEdit1.DateTime = ListedDay()
-                       Entry.Fill(F, F.GroupControl5, "TextEdit2=Text Print Buyer", "TextEdit19=Rice Kilo", "TextEdit20=2.5", "TextEdit19=")
-                       Save(F.SimpleButton1)
-                       Recall(F.ToolStripButton4, F.DataGridView3, BillOf("Rice Kilo"))
-                       F.ToolStripButton5.PerformClick()
-                       F.ToolStripButton5.PerformClick()
-                       Dim Text = F.TextBox2.Text
-                       Assert.Equal(Text.IndexOf("TOTAL AMOUNT"), Text.LastIndexOf("TOTAL AMOUNT"))
-                       Assert.Contains(" TOTAL AMOUNT  2.500", Text)
-                   Finally
-                       Session.Scalar("UPDATE compmast SET printformat=@p0 WHERE compname='Demo Company'", Format) : Session.Scalar("UPDATE genoptions SET dosprintno=@p0", Layout)
-                   End Try
+                   ' The SMS text layout (7).
+                   SalesTests.DosPrint(7, Sub()
+                                              MasterTests.Open(Function(M) M.SaleBillToolStripMenuItem, Sub()
+                                                                                                              Picks.AddParty("Text Print Buyer", "Customer") : TaxedItem("S04", "Rice Kilo", 40)
+                                                                                                          End Sub)
+                                              Dim F = Entry.Opened(Of SaleBill)()
+                                              F.DateEdit1.DateTime = ListedDay()
+                                              Entry.Fill(F, F.GroupControl5, "TextEdit2=Text Print Buyer", "TextEdit19=Rice Kilo", "TextEdit20=2.5", "TextEdit19=")
+                                              Save(F.SimpleButton1)
+                                              Recall(F.ToolStripButton4, F.DataGridView3, BillOf("Rice Kilo"))
+                                              F.ToolStripButton5.PerformClick()
+                                              F.ToolStripButton5.PerformClick()
+                                              Dim Text = F.TextBox2.Text
+                                              Assert.Equal(Text.IndexOf("TOTAL AMOUNT"), Text.LastIndexOf("TOTAL AMOUNT"))
+                                              Assert.Contains(" TOTAL AMOUNT  2.500", Text)
+                                          End Sub)
                End Sub)
     End Sub
 

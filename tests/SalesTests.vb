@@ -18,6 +18,17 @@ Public Class SalesTests
         Session.Scalar("INSERT INTO itemmasteryear (itemid, year, opstock, opdamagestock, compid) VALUES (@p0, @p1, 100, 0, @p2)", ID, CompSetModule.CurAcYear, GeneralSetting.MyCompanyID)
     End Sub
 
+    ''' <summary>Runs the steps with the company's print format at Dos Print in this text layout, as Company Settings and the general options store them, then puts both back.</summary>
+    Friend Shared Sub DosPrint(ByVal Layout As Integer, ByVal Steps As Action)
+        Dim Format = Session.Scalar("SELECT printformat FROM compmast WHERE compname='Demo Company'"), Was = Session.Scalar("SELECT dosprintno FROM genoptions")
+        Session.Scalar("UPDATE compmast SET printformat='Dos Print' WHERE compname='Demo Company'") : Session.Scalar("UPDATE genoptions SET dosprintno=@p0", Layout)
+        Try
+            Steps()
+        Finally
+            Session.Scalar("UPDATE compmast SET printformat=@p0 WHERE compname='Demo Company'", Format) : Session.Scalar("UPDATE genoptions SET dosprintno=@p0", Was)
+        End Try
+    End Sub
+
     ''' <summary>A 5% output VAT ledger among Duties &amp; Taxes, which the sales entries add for an item of 5% VAT.</summary>
     Friend Shared Sub TaxLedger()
         If Session.Scalar("SELECT COUNT(*) FROM ledgermast WHERE ledgername='Output VAT 5'") > 0 Then Exit Sub
@@ -360,28 +371,20 @@ Public Class SalesTests
 
     <Fact>
     Public Sub SalesReturnDosPrintedTwiceHoldsOneNoteWithItsFractionalQuantity()
-        Dim Format, PrintNo As Object
         Ui.Run(Sub()
-                   MasterTests.Open(Function(M) M.SalesReturnToolStripMenuItem, Sub()
-                                                                                      Accounts() : Picks.AddParty("Slip Buyer", "Customer") : Item("R23", "Twine", 10)
-                                                                                      Format = Session.Scalar("SELECT printformat FROM compmast WHERE compid=@p0", GeneralSetting.MyCompanyID)
-                                                                                      PrintNo = Session.Scalar("SELECT dosprintno FROM genoptions")
-                                                                                      Session.Scalar("UPDATE compmast SET printformat='Dos Print' WHERE compid=@p0", GeneralSetting.MyCompanyID)
-                                                                                      Session.Scalar("UPDATE genoptions SET dosprintno=5")
-                                                                                  End Sub)
-                   Try
-                       Dim F = Session.Forms.SalesReturn
-                       Entry.Fill(F, F.GroupControl5, "TextEdit2=Slip Buyer", "TextEdit19=Twine", "TextEdit20=2.5", "TextEdit22=10", "TextEdit19=")
-                       Save(F.SimpleButton1)
-                       Recall(F.ToolStripButton4, F.DataGridView3, "billidcol", Session.Scalar("SELECT salesreturnid FROM salesreturnmain WHERE customername='Slip Buyer'"))
-                       F.ToolStripButton10.PerformClick()
-                       F.ToolStripButton10.PerformClick()
-                       Assert.Equal(F.TextBox2.Text.IndexOf("SALES RETURN"), F.TextBox2.Text.LastIndexOf("SALES RETURN"))
-                       Assert.Contains("TOTAL AMOUNT  2.500", F.TextBox2.Text)
-                   Finally
-                       Session.Scalar("UPDATE compmast SET printformat=@p0 WHERE compid=@p1", Format, GeneralSetting.MyCompanyID)
-                       Session.Scalar("UPDATE genoptions SET dosprintno=@p0", PrintNo)
-                   End Try
+                   DosPrint(5, Sub()
+                                   MasterTests.Open(Function(M) M.SalesReturnToolStripMenuItem, Sub()
+                                                                                                      Accounts() : Picks.AddParty("Slip Buyer", "Customer") : Item("R23", "Twine", 10)
+                                                                                                  End Sub)
+                                   Dim F = Session.Forms.SalesReturn
+                                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Slip Buyer", "TextEdit19=Twine", "TextEdit20=2.5", "TextEdit22=10", "TextEdit19=")
+                                   Save(F.SimpleButton1)
+                                   Recall(F.ToolStripButton4, F.DataGridView3, "billidcol", Session.Scalar("SELECT salesreturnid FROM salesreturnmain WHERE customername='Slip Buyer'"))
+                                   F.ToolStripButton10.PerformClick()
+                                   F.ToolStripButton10.PerformClick()
+                                   Assert.Equal(F.TextBox2.Text.IndexOf("SALES RETURN"), F.TextBox2.Text.LastIndexOf("SALES RETURN"))
+                                   Assert.Contains("TOTAL AMOUNT  2.500", F.TextBox2.Text)
+                               End Sub)
                End Sub)
     End Sub
 
