@@ -318,10 +318,7 @@ L0:
         If transaction IsNot Nothing Then
             transaction.Rollback()
         End If
-        If connection IsNot Nothing Then
-            connection.Close()
-            connection.Dispose()
-        End If
+        If connection IsNot Nothing Then connection.Dispose()
         ' Err.Number and Err.Description come from the error that triggered the jump to L0.
         MsgBox("" & Err.Number & " - " & Err.Description)
     End Sub
