@@ -138,7 +138,6 @@ Partial Public Class ServiceContract
             If GeneralSetting.HaveRight(Me.Name, "RSave") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.OkOnly + MsgBoxStyle.Information, "NO RIGHTS..!!")
                 tran.Rollback()
-                cn.Close()
                 cn.Dispose()
                 Exit Sub
             End If
@@ -307,7 +306,6 @@ Partial Public Class ServiceContract
             If GeneralSetting.HaveRight(Me.Name, "RModify") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.OkOnly + MsgBoxStyle.Information, "NO RIGHTS..!!")
                 tran.Rollback()
-                cn.Close()
                 cn.Dispose()
                 Exit Sub
             End If
@@ -515,10 +513,7 @@ L0:
         ' An error raised before BeginTransaction leaves tran as Nothing, so only the message is
         ' shown.
         If tran IsNot Nothing Then tran.Rollback()
-        If cn IsNot Nothing Then
-            cn.Close()
-            cn.Dispose()
-        End If
+        If cn IsNot Nothing Then cn.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
 
 
