@@ -327,7 +327,7 @@ Partial Public Class ServiceContract
         Dim MyGAmtTotal As Decimal = 0
         Dim MyGAmt1Total As Decimal = 0
         Dim MyRowIndex As Integer = 0
-        Dim TotalledBills As New System.Collections.Generic.List(Of String)
+        Dim TotalledBills As New System.Collections.Generic.HashSet(Of Integer)
 
         Dim ConString As String = System.Configuration.ConfigurationManager.AppSettings("MyConnectionString") 'MAKE SURE OF ConnectionString NAME Exists in  config file (inside bin\Debug)
         Using ConInv As New SqlConnection(ConString)
@@ -365,8 +365,7 @@ Partial Public Class ServiceContract
                             .Item("subtotalcol", MyRowIndex).Value = Format(ItemDr.Item("subtotal"), CSGenDecNos)
                             ' The totals add SubTotal and BillAmount once for each bill, from the
                             ' first row read for that bill.
-                            If Not TotalledBills.Contains(CStr(ItemDr.Item("ServiceBillID"))) Then
-                                TotalledBills.Add(CStr(ItemDr.Item("ServiceBillID")))
+                            If TotalledBills.Add(ItemDr.Item("ServiceBillID")) Then
                                 MyGAmtTotal += ItemDr.Item("subtotal")
                                 MyGAmt1Total += ItemDr.Item("billamount")
                             End If
