@@ -97,7 +97,7 @@ Partial Public Class SalesDC
 
     Private Sub LoadCustomerNames()
         Dim SalesDCConnectionString As String
-        Dim SalesDCReader As SqlDataReader = Nothing
+        Dim SalesDCReader As SqlDataReader
         Dim SalesDCCommand As SqlCommand
         Dim SalesDCCon As SqlConnection = Nothing
         Try
@@ -131,7 +131,6 @@ Partial Public Class SalesDC
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
         Finally
-            If SalesDCReader IsNot Nothing Then SalesDCReader.Close()
             If SalesDCCon IsNot Nothing Then SalesDCCon.Close()
         End Try
 
@@ -139,7 +138,7 @@ Partial Public Class SalesDC
 
     Private Sub LoadCustomerDCs()
         Dim SalesDCConnectionString As String
-        Dim SalesDCReader As SqlDataReader = Nothing
+        Dim SalesDCReader As SqlDataReader
         Dim SalesDCCommand As SqlCommand
         Dim SalesDCCon As SqlConnection = Nothing
         Try
@@ -174,7 +173,6 @@ Partial Public Class SalesDC
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
         Finally
-            If SalesDCReader IsNot Nothing Then SalesDCReader.Close()
             If SalesDCCon IsNot Nothing Then SalesDCCon.Close()
         End Try
     End Sub
