@@ -297,14 +297,16 @@ Partial Public Class comp
         ' what makes the two entries differ. The value 999999999 becomes "999,999,999.00" under
         ' en-US and "99,99,99,999.00" under ta-IN, which groups by two after the last three
         ' digits.
+        Dim prevCulture As CultureInfo = Thread.CurrentThread.CurrentCulture
         Dim Culture1 As CultureInfo = New CultureInfo("en-US", False)
         Thread.CurrentThread.CurrentCulture = Culture1
         ComboBoxEdit3.Properties.Items.Add(Format(999999999, "standard"))
-        ' The thread culture is still ta-IN when this handler returns. Any later culture-dependent
-        ' formatting or parsing on this thread uses ta-IN until something sets the culture again.
+        ' The thread culture is ta-IN only while the second entry is built, and the previous
+        ' culture is put back before this handler returns.
         Dim Culture As CultureInfo = New CultureInfo("ta-IN", False)
         Thread.CurrentThread.CurrentCulture = Culture
         ComboBoxEdit3.Properties.Items.Add(Format(999999999, "standard"))
+        Thread.CurrentThread.CurrentCulture = prevCulture
         ComboBoxEdit3.ShowPopup()
     End Sub
 
