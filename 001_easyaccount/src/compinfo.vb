@@ -9,9 +9,9 @@ Partial Public Class comp
         ' January to March ends the same year. For example, 15/06/2023 gives 31/03/2024, and
         ' 10/02/2023 gives 31/03/2023.
         If Month(DateEdit1.DateTime) >= 4 Then
-            DateEdit2.DateTime = Format(CDate("31/03/" & Year(DateEdit1.DateTime) + 1 & ""), CSDateFormat)
+            DateEdit2.DateTime = New Date(Year(DateEdit1.DateTime) + 1, 3, 31)
         ElseIf Month(DateEdit1.DateTime) <= 3 Then
-            DateEdit2.DateTime = Format(CDate("31/03/" & Year(DateEdit1.DateTime) & ""), CSDateFormat)
+            DateEdit2.DateTime = New Date(Year(DateEdit1.DateTime), 3, 31)
         End If
         ' This limits DateEdit3 to the financial year just worked out.
         DateEdit3.Properties.MaxValue = DateEdit2.DateTime
@@ -85,7 +85,7 @@ Partial Public Class comp
         End If
     End Sub
     Private Sub TextEdit13_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextEdit13.KeyPress
-        e.KeyChar = TCase(e.KeyChar, TextEdit7.Text)
+        e.KeyChar = TCase(e.KeyChar, TextEdit13.Text)
     End Sub
 
     Private Sub ExitToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem1.Click
