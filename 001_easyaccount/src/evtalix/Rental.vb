@@ -41,7 +41,7 @@ Partial Public Class Rental
 220:    If IsPaid = False Then
             ' These parameters are added once per click and shared by every statement on Cmd.
             Cmd.Parameters.AddWithValue("@RentalBillID", Me.RentalBillID)
-            Cmd.Parameters.AddWithValue("@RefNo", Me.TextEdit26.Text)
+            Cmd.Parameters.AddWithValue("@RefNo", Val(Me.TextEdit26.Text))
             Cmd.Parameters.AddWithValue("@CompID", GeneralSetting.MyCompanyID)
             ' A missing year is sent as an empty string so the parameter is always supplied.
             Cmd.Parameters.AddWithValue("@Year", If(CompSetModule.CurAcYear, String.Empty))
@@ -81,11 +81,13 @@ Partial Public Class Rental
 390:            StockCmd.ExecuteNonQuery()
 400:        End If
 
-410:        MsgBox("Deleted Successfully..!!")
 420:    End If
 
 430:    Tran.Commit()
+435:    Tran = Nothing
 440:    StockTran.Commit()
+445:    StockTran = Nothing
+446:    If IsPaid = False Then MsgBox("Deleted Successfully..!!")
 450:    Tran = Nothing
 460:    Cmd = Nothing
 470:    Con.Close()
@@ -101,6 +103,8 @@ Errhand:
 550:    If Tran IsNot Nothing Then Tran.Rollback()
 560:    If StockTran IsNot Nothing Then StockTran.Rollback()
 570:    MsgBox(Err.Number & " - " & Err.Description)
+575:    If Con IsNot Nothing Then Con.Dispose()
+576:    If StockCon IsNot Nothing Then StockCon.Dispose()
 580: End Sub
 
 
