@@ -32,6 +32,7 @@ Partial Public Class LedgerMast
                 CheckEdit15.Checked = False
                 IsDutyTaxLedger = False
                 Dim PrimaryName As String = ""
+                Dim GroupIsNull As Boolean = False
                 Try
                     Dim StrSQL As String
 
@@ -69,6 +70,7 @@ Partial Public Class LedgerMast
                                     Else
                                         Me.ComboBoxEdit3.Text = .Item("subgroup")
                                         GrpID = .Item("groupid")
+                                        GroupIsNull = True
                                     End If
                                     Label50.Text = .Item("subprimary")
                                     Label51.Text = .Item("subgroup")
@@ -77,9 +79,9 @@ Partial Public Class LedgerMast
                             Dim srtsql2 As String = ""
                             Dim cmd2 As SqlCommand
                             Dim opDataRead2 As SqlDataReader
-                            ' An empty group combo selects the row whose groupname is NULL.
+                            ' A null groupname above selects the row whose groupname is NULL.
                             ' Otherwise the row must match all four names plus the company.
-                            If ComboBoxEdit3.Text = "" Then
+                            If GroupIsNull Then
                                 srtsql2 = "SELECT * FROM grpmast WHERE primarygrp=@primarygrp and subprimary=@subprimary and subgroup=@subgroup and groupname IS NULL and compid=" & Val(MyCompanyID)
                             Else
                                 srtsql2 = "SELECT * FROM grpmast WHERE primarygrp=@primarygrp and subprimary=@subprimary and subgroup=@subgroup and groupname=@groupname and compid=" & Val(MyCompanyID)
@@ -231,7 +233,7 @@ Partial Public Class LedgerMast
                                         ComboBoxEdit12.Text = .Item("tdssection")
                                         TextEdit12.Text = Format(.Item("tdslowerrate"), CSGenDecNos)
                                         CheckEdit17.Checked = .Item("tdsignorelimit")
-                                        TextEdit41.Text = Format(.Item("tdsloweramt"), 2)
+                                        TextEdit41.Text = Format(.Item("tdsloweramt"), CSGenDecNos)
                                         CheckEdit10.Checked = .Item("isexcise")
                                         TextEdit3.Text = .Item("exreg")
                                         TextEdit8.Text = .Item("exrange")
@@ -273,8 +275,7 @@ Partial Public Class LedgerMast
 
                                         ' The opening balance is per ledger, per company and per
                                         ' accounting year, and only CurAcYear is read. With no row
-                                        ' for that year, TextEdit2 and ComboBoxEdit4 keep whatever
-                                        ' they held before.
+                                        ' for that year, they show the form's start values, 0.00 Dr.
                                         cmdStr = New SqlCommand("SELECT LedgerMastYear.OpBalance, LedgerMastYear.DrCr FROM LedgerMastYEar WHERE ledgerid=" & LedgerID & " and year=@year and compid=" & MyCompanyID, cn1)
                                         cmdStr.Parameters.AddWithValue("@year", CurAcYear)
                                         DataReadStr = cmdStr.ExecuteReader(CommandBehavior.CloseConnection)
@@ -283,6 +284,9 @@ Partial Public Class LedgerMast
                                                 .Read()
                                                 TextEdit2.Text = Format(.Item("opbalance"), CSGenDecNos)
                                                 ComboBoxEdit4.Text = .Item("drcr")
+                                            Else
+                                                TextEdit2.Text = "0.00"
+                                                ComboBoxEdit4.Text = "Dr"
                                             End If
                                         End With
                                     End Using
