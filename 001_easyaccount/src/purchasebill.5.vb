@@ -19,7 +19,7 @@ Partial Public Class PurchaseBill
             MyConnection.Open()
             Dim Com As New SqlCommand("SELECT isTds, TDSID, tdsdedcoltype FROM LedgerMast WHERE ledgerid=@ledgerid", MyConnection)
             Com.Parameters.AddWithValue("@ledgerid", LedgerID)
-            Dim DR As SqlDataReader = Com.ExecuteReader(CommandBehavior.CloseConnection)
+            Dim DR As SqlDataReader = Com.ExecuteReader()
             With DR
                 If .HasRows Then
                     .Read()
@@ -27,6 +27,7 @@ Partial Public Class PurchaseBill
                     TDSLedgerType = DR!tdsdedcoltype
                 End If
             End With
+            DR.Close()
             ' The TDS ledger is the one whose dutytaxid equals the party's TDS ID and whose dtname
             ' equals the party's deduction type. Both values must be read first, since this lookup
             ' depends on them.
@@ -34,7 +35,7 @@ Partial Public Class PurchaseBill
             Com1.Parameters.AddWithValue("@dutytaxid", PartyTDSID)
             ' A Nothing type is sent as an empty string, so the parameter always carries a value.
             Com1.Parameters.AddWithValue("@dtname", If(TDSLedgerType, ""))
-            Dim DR1 As SqlDataReader = Com1.ExecuteReader(CommandBehavior.CloseConnection)
+            Dim DR1 As SqlDataReader = Com1.ExecuteReader()
             With DR1
                 If .HasRows Then
                     .Read()
@@ -48,6 +49,7 @@ Partial Public Class PurchaseBill
                     XtraMessageBox.Show("Please Create TDS LEDGER FOR " & TDSLedgerType & "..!!", "TAX LEDGER NOT FOUND..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
             End With
+            DR1.Close()
             ' The bill being edited is excluded so its own amount is not counted twice when a
             ' saved bill is reopened. With PurchaseBillID 0, only a row with ID 0 is left out. The
             ' totals cover this company, this ledger and the current year only.
