@@ -11,7 +11,7 @@ Partial Public Class WarrentySubmit
         Try
 
             Dim ConnectionString As String = Configuration.ConfigurationManager.AppSettings("MyConnectionString")
-            Dim conn As New SqlClient.SqlConnection(ConnectionString)
+            Using conn As New SqlClient.SqlConnection(ConnectionString)
             conn.Open()
             ' GROUP BY yields each claim reference once, even when a claim has several rows.
             Dim cmd As New SqlClient.SqlCommand("SELECT ClaimRefNo FROM claimsubmitmain WHERE suppliername=@suppliername and year=@year and compid=@compid group by ClaimRefNo", conn)
@@ -21,16 +21,16 @@ Partial Public Class WarrentySubmit
             cmd.Parameters.AddWithValue("@year", If(CurAcYear, ""))
             cmd.Parameters.AddWithValue("@compid", GeneralSetting.MyCompanyID)
             Dim dr As SqlClient.SqlDataReader = cmd.ExecuteReader
-            ' The list is cleared only when rows come back, so a supplier with no claims leaves
-            ' the previous supplier's references in place.
+            ' The list is cleared before reading, so a supplier with no claims leaves it empty.
+            ComboBoxEdit3.Properties.Items.Clear()
             If dr.HasRows Then
-                ComboBoxEdit3.Properties.Items.Clear()
                 While dr.Read
                     ComboBoxEdit3.Properties.Items.Add(dr.Item("ClaimRefNo"))
                 End While
             End If
             dr.Close()
             conn.Close()
+            End Using
         Catch ex As Exception
             MsgBox(Err.Description & " - " & CStr(Err.Number))
         End Try
@@ -155,8 +155,8 @@ Partial Public Class WarrentySubmit
             Dim cmd As New SqlClient.SqlCommand("SELECT claimsubmitmain.date, claimsubmitmain.ClaimRefNo, claimsubmitmain.suppliername, claimsubmitmain.ClaimID, claimsubmitsub.itemname, claimsubmitsub.description FROM claimsubmitmain INNER JOIN claimSubmitsub ON claimsubmitmain.claimid=claimsubmitsub.claimid WHERE claimsubmitmain.date>=@fromdate and claimsubmitmain.date<=@todate and claimsubmitmain.year=@year and claimsubmitmain.compid=@compid ORDER BY claimsubmitmain.date DESC", conn)
             ' Only the date part of each bound is sent; the time of day from the editors is
             ' dropped.
-            cmd.Parameters.AddWithValue("@fromdate", Format(DateEdit4.DateTime, "MM/dd/yyyy"))
-            cmd.Parameters.AddWithValue("@todate", Format(DateEdit5.DateTime, "MM/dd/yyyy"))
+            cmd.Parameters.AddWithValue("@fromdate", DateEdit4.DateTime.Date)
+            cmd.Parameters.AddWithValue("@todate", DateEdit5.DateTime.Date)
             cmd.Parameters.AddWithValue("@year", If(CurAcYear, ""))
             cmd.Parameters.AddWithValue("@compid", GeneralSetting.MyCompanyID)
             Dim dr As SqlClient.SqlDataReader = cmd.ExecuteReader(CommandBehavior.CloseConnection)
@@ -213,10 +213,10 @@ Partial Public Class WarrentySubmit
         Dim TotPages As Integer = 0
         StrToPrint = ""
         RowNum = 47
-        ' The page count leaves out the grid's last row. Whole pages are
-        ' counted with \ and one added: 100 rows gives 99 \ 47 + 1 = 3 pages; 94 rows divides evenly, so 2
-        ' pages.
-        If (DataGridView3.RowCount - 1) Mod RowNum = 0 Then TotPages = CInt((DataGridView3.RowCount - 1) / RowNum) Else TotPages = (DataGridView3.RowCount - 1) \ RowNum + 1
+        ' The page count covers every row of the grid, which has no new row. Whole pages are
+        ' counted with \ and one added: 100 rows gives 100 \ 47 + 1 = 3 pages; 94 rows divides
+        ' evenly, so 2 pages.
+        If DataGridView3.RowCount Mod RowNum = 0 Then TotPages = DataGridView3.RowCount \ RowNum Else TotPages = DataGridView3.RowCount \ RowNum + 1
         PrintRow = 0
         If TotPages = 0 Then TotPages = 1
         For Pg = 1 To TotPages
@@ -230,19 +230,19 @@ Partial Public Class WarrentySubmit
                     If Trim(.Item(0, PrintRow).Value) <> "" Then StrToPrint = StrToPrint & FT(1, Trim(.Item(0, PrintRow).Value), 11) Else StrToPrint = StrToPrint & FT(11)
                     If Trim(.Item(1, PrintRow).Value) <> "" Then StrToPrint = StrToPrint & FT(2, Trim(.Item(1, PrintRow).Value), 10) Else StrToPrint = StrToPrint & FT(10)
                     If Trim(.Item(2, PrintRow).Value) <> "" Then StrToPrint = StrToPrint & FT(1, Trim(.Item(2, PrintRow).Value), 28) Else StrToPrint = StrToPrint & FT(28)
-                    ' Columns 3 and 4 are summed with CDec, so any non-blank value there must
-                    ' convert to Decimal or the whole report fails.
+                    ' Columns 3 and 4 are formatted and summed only when the value is numeric;
+                    ' other text, such as the item name and description, is printed as it is.
                     If Trim(.Item(3, PrintRow).Value) <> "" Then
-                        StrToPrint = StrToPrint & FT(3, Format(.Item(3, PrintRow).Value, CSGenDecNos), 15)
+                        StrToPrint = StrToPrint & FT(3, If(IsNumeric(.Item(3, PrintRow).Value), Format(.Item(3, PrintRow).Value, CSGenDecNos), Trim(.Item(3, PrintRow).Value)), 15)
                         ' The totals are never reset per page, so each non-last footer shows the
                         ' running total carried down so far.
-                        DebitTot = DebitTot + CDec(.Item(3, PrintRow).Value)
+                        If IsNumeric(.Item(3, PrintRow).Value) Then DebitTot = DebitTot + CDec(.Item(3, PrintRow).Value)
                     Else
                         StrToPrint = StrToPrint & FT(15)
                     End If
                     If Trim(.Item(4, PrintRow).Value) <> "" Then
-                        StrToPrint = StrToPrint & FT(3, Format(.Item(4, PrintRow).Value, CSGenDecNos), 15)
-                        CreditTot += CDec(.Item(4, PrintRow).Value)
+                        StrToPrint = StrToPrint & FT(3, If(IsNumeric(.Item(4, PrintRow).Value), Format(.Item(4, PrintRow).Value, CSGenDecNos), Trim(.Item(4, PrintRow).Value)), 15)
+                        If IsNumeric(.Item(4, PrintRow).Value) Then CreditTot += CDec(.Item(4, PrintRow).Value)
                     Else
                         StrToPrint = StrToPrint & FT(15)
                     End If
