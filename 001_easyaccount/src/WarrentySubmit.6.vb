@@ -86,13 +86,13 @@ Partial Public Class WarrentySubmit
             Else
                 If DGVPurBillMain.RowCount > 0 Then
                     With DGVBills
-                        ' Setting this text raises TextChanged, which runs the bill list query
-                        ' again with the new text.
-                        TextEdit11.Text = DGVPurBillMain.Item("billnocol2", DGVPurBillMain.CurrentRow.Index).Value
                         .Item("billnocol1", .CurrentRow.Index).Value = DGVPurBillMain.Item("billnocol2", DGVPurBillMain.CurrentRow.Index).Value
                         .Item("Billdatecol1", .CurrentRow.Index).Value = Format(DGVPurBillMain.Item("Billdatecol2", DGVPurBillMain.CurrentRow.Index).Value, CSDateFormat)
                         .Item("Billamtcol1", .CurrentRow.Index).Value = Format(DGVPurBillMain.Item("Billamtcol2", DGVPurBillMain.CurrentRow.Index).Value, CSGenDecNos)
                         .Item("billidcol1", .CurrentRow.Index).Value = DGVPurBillMain.Item("billidcol2", DGVPurBillMain.CurrentRow.Index).Value
+                        ' Setting this text raises TextChanged, which runs the bill list query
+                        ' again with the new text.
+                        TextEdit11.Text = .Item("billnocol1", .CurrentRow.Index).Value
                         ' A new row is added only when the last row has just been filled;
                         ' otherwise the pick moves on to the next existing row.
                         If .CurrentRow.Index = .RowCount - 1 Then
@@ -205,9 +205,9 @@ Errorhandler:
                 TextEdit19.Text = DGVPurBillDetail.Item("ItemnameCol2", DGVPurBillDetail.CurrentRow.Index).Value
                 DataGridView1.Item("itemcodecol", DataGridView1.CurrentRow.Index).Value = DGVPurBillDetail.Item("ItemCodeCol2", DGVPurBillDetail.CurrentRow.Index).Value
                 DataGridView1.Item("itemnamecol", DataGridView1.CurrentRow.Index).Value = DGVPurBillDetail.Item("ItemnameCol2", DGVPurBillDetail.CurrentRow.Index).Value
-                ' The first row has nothing before it to clash with, so the duplicate check starts
-                ' from the second row.
-                If DataGridView1.CurrentRow.Index > 0 Then
+                ' A single row has nothing to clash with, so the duplicate check runs only when
+                ' the grid holds more than one row.
+                If DataGridView1.RowCount > 1 Then
                     For i As Integer = 0 To DataGridView1.RowCount - 1
                         ' The current row is skipped so it is not reported as a duplicate of
                         ' itself.
@@ -307,7 +307,7 @@ Errorhandler:
             Dim constr As String
             Dim MyReader As SqlDataReader
             constr = System.Configuration.ConfigurationManager.AppSettings("MyConnectionString")
-            Dim Con As New SqlConnection(constr)
+            Using Con As New SqlConnection(constr)
             Con.Open()
             ' Claim numbers come newest first, for the current year and company only.
             Dim cmd As New SqlCommand("SELECT ClaimRefNo FROM claimmain WHERE year=@year and compid=@compid order by ClaimRefNo DESC", Con)
@@ -325,6 +325,7 @@ Errorhandler:
                 Loop
             End If
             MyReader.Close() : Con.Close()
+            End Using
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
         End Try
