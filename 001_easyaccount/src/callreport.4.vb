@@ -139,7 +139,6 @@ Partial Public Class CallReport
                     command.ExecuteNonQuery()
                 End If
             End If
-            MsgBox("CALL REPORT SAVED SUCCESSFULLY..!!", MsgBoxStyle.OkOnly, "SAVED..!!")
         Else
             ' @refno holds the earlier bill number, so the old postings are still found after the
             ' user changes the bill number in TextEdit6.
@@ -232,11 +231,11 @@ Partial Public Class CallReport
                     command.ExecuteNonQuery()
                 End If
             End If
-            MsgBox("CALL REPORT SAVED SUCCESSFULLY..!!", MsgBoxStyle.OkOnly, "SAVED..!!")
         End If
         ' Nothing is committed until every statement in the chosen branch has run, so a failure
         ' partway through undoes the report and all of its postings together.
         trans.Commit()
+        MsgBox("CALL REPORT SAVED SUCCESSFULLY..!!", MsgBoxStyle.OkOnly, "SAVED..!!")
         trans = Nothing
         command = Nothing
         connection.Close()
