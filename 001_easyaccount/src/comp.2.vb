@@ -73,9 +73,10 @@ Partial Public Class comp
                         TextEdit6.Focus() : TextEdit1.Enabled = False : modkey = 2
                     Else : TextEdit6.Focus() : modkey = 1 : Timer1.Enabled = False : ToolStripStatusLabel1.Text = ""
                     End If
+                    mydataread.Close() : mydb.Close()
                 Catch ex As Exception
                     MsgBox(Err.Description & " - " & Err.Number)
-                    MessageBox.Show("NO COMPANY INFORMATION FOUND...!!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                    MessageBox.Show("UNABLE TO LOAD COMPANY INFORMATION...!!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 End Try
             End If
         End If
@@ -92,9 +93,9 @@ Partial Public Class comp
         Me.TextEdit1.Focus() : modkey = 0
         DateEdit1.DateTime = Today : DateEdit3.DateTime = Today
         If Month(DateEdit1.DateTime) >= 4 Then
-            DateEdit2.DateTime = CDate(Format(CDate("31/03/" & CStr(Year((DateEdit1.DateTime)) + 1)), CSDateFormat))
+            DateEdit2.DateTime = New Date(Year(DateEdit1.DateTime) + 1, 3, 31)
         ElseIf Month(DateEdit1.DateTime) <= 3 Then
-            DateEdit2.DateTime = CDate(Format(CDate("31/03/" & CStr(Year((DateEdit1.DateTime)))), CSDateFormat))
+            DateEdit2.DateTime = New Date(Year(DateEdit1.DateTime), 3, 31)
         End If
     End Sub
 
