@@ -29,10 +29,10 @@ Partial Public Class comp
 
 
         If Month(DateEdit1.DateTime) >= 4 Then
-            NewFinYear = "31/03/" & Year(DateEdit1.DateTime) + 1
+            NewFinYear = New DateTime(Year(DateEdit1.DateTime) + 1, 3, 31)
             MyFinYear = Year(DateEdit1.DateTime) & "-" & Year(DateEdit1.DateTime) + 1
         ElseIf Month(DateEdit1.DateTime) <= 3 Then
-            NewFinYear = "31/03/" & Year(DateEdit1.DateTime)
+            NewFinYear = New DateTime(Year(DateEdit1.DateTime), 3, 31)
             MyFinYear = Val(Year(DateEdit1.DateTime) - 1) & "-" & Year(DateEdit1.DateTime)
         End If
 
@@ -190,6 +190,7 @@ Partial Public Class comp
 
 Errhand:
         If Not tran Is Nothing Then tran.Rollback()
+        If Not conn Is Nothing Then conn.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
 
     End Sub
@@ -327,9 +328,9 @@ Errhand:
         DateEdit1.DateTime = Today
         DateEdit3.DateTime = Today
         If Month(DateEdit1.DateTime) >= 4 Then
-            DateEdit2.DateTime = Format(CDate("31/03/" & Year(DateEdit1.DateTime) + 1), CSDateFormat)
+            DateEdit2.DateTime = New DateTime(Year(DateEdit1.DateTime) + 1, 3, 31)
         ElseIf Month(DateEdit1.DateTime) <= 3 Then
-            DateEdit2.DateTime = Format(CDate("31/03/" & Year(DateEdit1.DateTime)), CSDateFormat)
+            DateEdit2.DateTime = New DateTime(Year(DateEdit1.DateTime), 3, 31)
         End If
     End Sub
 
@@ -341,9 +342,9 @@ Errhand:
         If DateEdit1.SelectionLength = DateEdit1.Text.Length Then DateEdit1.SelectionLength = 0
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             If Month(DateEdit1.DateTime) >= 4 Then
-                DateEdit2.DateTime = Format(CDate("31/03/" & Year(DateEdit1.DateTime) + 1), CSDateFormat)
+                DateEdit2.DateTime = New DateTime(Year(DateEdit1.DateTime) + 1, 3, 31)
             ElseIf Month(DateEdit1.DateTime) <= 3 Then
-                DateEdit2.DateTime = Format(CDate("31/03/" & Year(DateEdit1.DateTime)), CSDateFormat)
+                DateEdit2.DateTime = New DateTime(Year(DateEdit1.DateTime), 3, 31)
             End If
             DateEdit3.Properties.MaxValue = DateEdit2.DateTime
             DateEdit3.Properties.MinValue = DateEdit1.DateTime
