@@ -59,9 +59,9 @@ Partial Public Class CompSel
                         End If
                     End With
                 End Using
-                Main.WebBrowser1.Navigate("http://www.vendor.example/softview.html?compname=" & compname & "-" & place)
+                Main.WebBrowser1.Navigate("http://www.vendor.example/softview.html?compname=" & Uri.EscapeDataString(compname & "-" & place))
             Else
-                Main.WebBrowser1.Navigate("http://www.vendor.example/softview.html?compname=" & MyCompanyName)
+                Main.WebBrowser1.Navigate("http://www.vendor.example/softview.html?compname=" & Uri.EscapeDataString(If(MyCompanyName, "")))
             End If
         End If
     End Sub
@@ -187,10 +187,10 @@ Partial Public Class CompSel
         Dim rscldr As SqlDataReader
         Dim blcode As Byte = 0
         Dim tmpConStr As String = System.Configuration.ConfigurationManager.AppSettings("MyConnectionString")
-        Dim VcwCon As New SqlConnection(tmpConStr)
+        Using VcwCon As New SqlConnection(tmpConStr)
         VcwCon.Open()
         Dim cmd As SqlCommand
-        ' This connection and reader are not in a Using block, so they stay open after the method
+        ' The Using block closes this connection, and with it the reader, when the method
         ' returns.
         cmd = New SqlCommand("SELECT * FROM finyear WHERE compid=@compid and year=@year", VcwCon)
         cmd.Parameters.AddWithValue("@compid", MyCompanyID)
@@ -216,13 +216,14 @@ Partial Public Class CompSel
             ' load, so the chart then waits for it.
             If Main.BackgroundWorker1.IsBusy Then Main.ChartPending = True Else Main.BackgroundWorker1.RunWorkerAsync(1)
         End If
+        End Using
 
     End Sub
 
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
-        ' Rebuilds every control from scratch. Components are disposed, the controls are cleared
-        ' and InitializeComponent runs again, so the WithEvents fields point to the new controls
-        ' and the Handles clauses follow them.
+        ' Rebuilds every control from scratch. Components and controls are disposed, the controls
+        ' are cleared and InitializeComponent runs again, so the WithEvents fields point to the new
+        ' controls and the Handles clauses follow them.
         components.Dispose()
         Do While Me.Controls.Count > 0
             Me.Controls(0).Dispose()
@@ -382,9 +383,9 @@ Partial Public Class CompSel
                                 End If
                             End With
                         End Using
-                        Main.WebBrowser1.Navigate("http://www.vendor.example/softview.html?compname=" & compname & "-" & place)
+                        Main.WebBrowser1.Navigate("http://www.vendor.example/softview.html?compname=" & Uri.EscapeDataString(compname & "-" & place))
                     Else
-                        Main.WebBrowser1.Navigate("http://www.vendor.example/softview.html?compname=" & MyCompanyName)
+                        Main.WebBrowser1.Navigate("http://www.vendor.example/softview.html?compname=" & Uri.EscapeDataString(If(MyCompanyName, "")))
                     End If
                 End If
             End If
@@ -416,9 +417,9 @@ Partial Public Class CompSel
                             End If
                         End With
                     End Using
-                    Main.WebBrowser1.Navigate("http://www.vendor.example/softview.html?compname=" & compname & "-" & place)
+                    Main.WebBrowser1.Navigate("http://www.vendor.example/softview.html?compname=" & Uri.EscapeDataString(compname & "-" & place))
                 Else
-                    Main.WebBrowser1.Navigate("http://www.vendor.example/softview.html?compname=" & MyCompanyName)
+                    Main.WebBrowser1.Navigate("http://www.vendor.example/softview.html?compname=" & Uri.EscapeDataString(If(MyCompanyName, "")))
                 End If
             End If
         End If
