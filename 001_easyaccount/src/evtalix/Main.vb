@@ -281,6 +281,8 @@ Partial Public Class Main
         End If
     End Sub
 
+    Private PendingItemRpt As ReportDocument
+
     Private Sub PendingBoxInfoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PendingBoxInfoToolStripMenuItem.Click
         Dim con As TableLogOnInfo
         Dim tab As Table
@@ -305,6 +307,11 @@ Partial Public Class Main
             ' RptForm is the shared default instance, so this replaces whatever report it was
             ' already showing.
             .CrystalReportViewer1.ReportSource = MyRpt
+            If PendingItemRpt IsNot Nothing Then
+                PendingItemRpt.Close()
+                PendingItemRpt.Dispose()
+            End If
+            PendingItemRpt = MyRpt
             header = "PENDING INWARD ITEM Details..."
             ' The report must define a parameter named "Title". The title on the report comes from
             ' this value, not from the window caption set above.
@@ -351,8 +358,9 @@ Partial Public Class Main
             ' backup on the same day replaces the first. STATS = 10 only reports progress in
             ' ten-percent steps.
             Dim cmd As New SqlClient.SqlCommand("BACKUP DATABASE [" & Replace(objConnection.Database, "]", "]]") & "] TO DISK = 'C:\Program Files\Microsoft SQL Server\MSSQL.1\MSSQL\Backup\easy" & Format(Today, "ddMMyyyy") & ".MDF.bak' WITH NOFORMAT, INIT,  NAME = 'E:\EVTALIX\EVTALIX\BIN\RELEASE\EVTALIX.MDF-Full Database Backup', SKIP, NOREWIND, NOUNLOAD,  STATS = 10", objConnection)
-            ' This blocks the UI thread until the backup finishes. It is bound by the SqlCommand's
-            ' default 30-second timeout, because CommandTimeout is not set.
+            ' This blocks the UI thread until the backup finishes. It is not bound by a command
+            ' timeout, because CommandTimeout is set to 0.
+            cmd.CommandTimeout = 0
             cmd.ExecuteNonQuery()
             objConnection.Close()
             ' BACKUP TO DISK writes on the SQL Server's file system, while this copy reads the
@@ -379,7 +387,7 @@ Partial Public Class Main
                 ' string.
                 If .HasRows Then
                     .Read()
-                    result = CStr(dr("backuppath"))
+                    If Not IsDBNull(dr("backuppath")) Then result = CStr(dr("backuppath"))
                 End If
             End With
         End Using
