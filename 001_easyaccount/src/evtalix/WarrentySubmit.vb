@@ -230,7 +230,8 @@ Partial Public Class WarrentySubmit
         ToolStripButton1.PerformClick()
         Exit Sub
 err_release:
-        sqltran.Rollback()
+        If sqltran IsNot Nothing Then sqltran.Rollback()
+        If sqlConnection1 IsNot Nothing Then sqlConnection1.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -291,7 +292,8 @@ err_release:
         Exit Sub
 
 err_release:
-        sqltran.Rollback()
+        If sqltran IsNot Nothing Then sqltran.Rollback()
+        If sqlConnection1 IsNot Nothing Then sqlConnection1.Dispose()
         MsgBox(Err.Number & " - " & Err.Description)
     End Sub
 
@@ -329,6 +331,8 @@ err_release:
                 Loop
             End If
 
+            reader.Close()
+            sqlConnection1.Close()
             Exit Sub
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
