@@ -200,7 +200,7 @@ Partial Public Class Rental
 
                     Dim Cmd1 As New SqlCommand(Query, con)
                     Cmd1.Parameters.AddWithValue("@RentalBillID", RentalBillID)
-                    Cmd1.Parameters.AddWithValue("@RentalBillRefNo", If(TextEdit26.Text, ""))
+                    Cmd1.Parameters.AddWithValue("@RentalBillRefNo", Val(TextEdit26.Text))
                     Cmd1.Parameters.AddWithValue("@CompID", MyCompanyID)
                     Cmd1.Parameters.AddWithValue("@Year", If(CurAcYear, ""))
                     Dim Reader1 As SqlDataReader
