@@ -91,6 +91,7 @@ Public Class RptSales
         Dim Lt As LedList
         ' Items in this list are LedList entries, and ItemData holds the item ID that was loaded
         ' with the name.
+        If ComboBoxEdit1.SelectedIndex < 0 Then Exit Sub
         Lt = ComboBoxEdit1.Properties.Items.Item(ComboBoxEdit1.SelectedIndex)
         ItemID = Lt.ItemData
     End Sub
@@ -105,6 +106,7 @@ Public Class RptSales
         Dim Lt As LedList
         ' Items in this list are LedList entries, and ItemData holds the partyID that was loaded
         ' with the name.
+        If ComboBoxEdit2.SelectedIndex < 0 Then Exit Sub
         Lt = ComboBoxEdit2.Properties.Items.Item(ComboBoxEdit2.SelectedIndex)
         PartyID = Lt.ItemData
     End Sub
@@ -374,23 +376,23 @@ Public Class RptSales
                         MyTitle = "From " & Format(DateEdit1.DateTime, "dd/MM/yyyy") & " To " & Format(DateEdit2.DateTime, "dd/MM/yyyy") & " Sales Details..."
                         ' The item filter compares against the item name text shown in
                         ' ComboBoxEdit1, not against ItemID.
-                        .CrystalReportViewer1.SelectionFormula = "  {SalesBillMain.CompID}=" & MyCompanyID & " and {SalesBillMain.Year}='" & CurAcYear & "' and {SalesBillMain.SalesDate} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {SalesBillMain.SalesDate} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {salesbilldetail.Itemname}='" & Me.ComboBoxEdit1.Text & "'"
+                        .CrystalReportViewer1.SelectionFormula = "  {SalesBillMain.CompID}=" & MyCompanyID & " and {SalesBillMain.Year}='" & CurAcYear & "' and {SalesBillMain.SalesDate} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {SalesBillMain.SalesDate} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {salesbilldetail.Itemname}='" & FormulaText(Me.ComboBoxEdit1.Text) & "'"
                     ElseIf RadioGroup1.SelectedIndex = 2 Then
                         MyTitle = "From " & Format(DateEdit1.DateTime, "dd/MM/yyyy") & " To " & Format(DateEdit2.DateTime, "dd/MM/yyyy") & " Sales Details..."
-                        .CrystalReportViewer1.SelectionFormula = "  {SalesBillMain.CompID}=" & MyCompanyID & " and {SalesBillMain.Year}='" & CurAcYear & "' and {SalesBillMain.SalesDate} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {SalesBillMain.SalesDate} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {salesbilldetail.Itemcode}='" & Me.ComboBoxEdit3.Text & "'"
+                        .CrystalReportViewer1.SelectionFormula = "  {SalesBillMain.CompID}=" & MyCompanyID & " and {SalesBillMain.Year}='" & CurAcYear & "' and {SalesBillMain.SalesDate} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {SalesBillMain.SalesDate} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {salesbilldetail.Itemcode}='" & FormulaText(Me.ComboBoxEdit3.Text) & "'"
                     End If
                 ElseIf RadioGroup2.SelectedIndex = 1 Then
                     If RadioGroup1.SelectedIndex = 0 Then
                         MyTitle = "From " & Format(DateEdit1.DateTime, "dd/MM/yyyy") & " To " & Format(DateEdit2.DateTime, "dd/MM/yyyy") & " Sales Details..."
                         ' The customer filter compares against the name text shown in
                         ' ComboBoxEdit2, not against PartyID.
-                        .CrystalReportViewer1.SelectionFormula = "  {SalesBillMain.CompID}=" & MyCompanyID & " and {SalesBillMain.Year}='" & CurAcYear & "' and {SalesBillMain.SalesDate} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {SalesBillMain.SalesDate} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {salesbillmain.customername}='" & Me.ComboBoxEdit2.Text & "'"
+                        .CrystalReportViewer1.SelectionFormula = "  {SalesBillMain.CompID}=" & MyCompanyID & " and {SalesBillMain.Year}='" & CurAcYear & "' and {SalesBillMain.SalesDate} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {SalesBillMain.SalesDate} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {salesbillmain.customername}='" & FormulaText(Me.ComboBoxEdit2.Text) & "'"
                     ElseIf RadioGroup1.SelectedIndex = 1 Then
                         MyTitle = "From " & Format(DateEdit1.DateTime, "dd/MM/yyyy") & " To " & Format(DateEdit2.DateTime, "dd/MM/yyyy") & " Sales Details..."
-                        .CrystalReportViewer1.SelectionFormula = "  {SalesBillMain.CompID}=" & MyCompanyID & " and {SalesBillMain.Year}='" & CurAcYear & "' and {SalesBillMain.SalesDate} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {SalesBillMain.SalesDate} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {salesbilldetail.Itemname}='" & Me.ComboBoxEdit1.Text & "' and {salesbillmain.customername}='" & Me.ComboBoxEdit2.Text & "'"
+                        .CrystalReportViewer1.SelectionFormula = "  {SalesBillMain.CompID}=" & MyCompanyID & " and {SalesBillMain.Year}='" & CurAcYear & "' and {SalesBillMain.SalesDate} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {SalesBillMain.SalesDate} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {salesbilldetail.Itemname}='" & FormulaText(Me.ComboBoxEdit1.Text) & "' and {salesbillmain.customername}='" & FormulaText(Me.ComboBoxEdit2.Text) & "'"
                     ElseIf RadioGroup1.SelectedIndex = 2 Then
                         MyTitle = "From " & Format(DateEdit1.DateTime, "dd/MM/yyyy") & " To " & Format(DateEdit2.DateTime, "dd/MM/yyyy") & " Sales Details..."
-                        .CrystalReportViewer1.SelectionFormula = "  {SalesBillMain.CompID}=" & MyCompanyID & " and {SalesBillMain.Year}='" & CurAcYear & "' and {SalesBillMain.SalesDate} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {SalesBillMain.SalesDate} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {salesbilldetail.Itemcode}='" & Me.ComboBoxEdit3.Text & "' and {salesbillmain.customername}='" & Me.ComboBoxEdit2.Text & "'"
+                        .CrystalReportViewer1.SelectionFormula = "  {SalesBillMain.CompID}=" & MyCompanyID & " and {SalesBillMain.Year}='" & CurAcYear & "' and {SalesBillMain.SalesDate} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {SalesBillMain.SalesDate} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {salesbilldetail.Itemcode}='" & FormulaText(Me.ComboBoxEdit3.Text) & "' and {salesbillmain.customername}='" & FormulaText(Me.ComboBoxEdit2.Text) & "'"
                     End If
                 End If
             ElseIf RadioGroup4.SelectedIndex = 1 Then
@@ -401,21 +403,21 @@ Public Class RptSales
                         .CrystalReportViewer1.SelectionFormula = " {SalesBillMain.CompID}=" & MyCompanyID & " and {SalesBillMain.Year}='" & CurAcYear & "' and {SalesBillMain.SalesDate} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {SalesBillMain.SalesDate} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "#"
                     ElseIf RadioGroup1.SelectedIndex = 1 Then
                         MyTitle = "From " & Format(DateEdit1.DateTime, "dd/MM/yyyy") & " To " & Format(DateEdit2.DateTime, "dd/MM/yyyy") & " Sales Details..."
-                        .CrystalReportViewer1.SelectionFormula = "  {SalesBillMain.CompID}=" & MyCompanyID & " and {SalesBillMain.Year}='" & CurAcYear & "' and {SalesBillMain.SalesDate} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {SalesBillMain.SalesDate} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {salesbilldetail.Itemname}='" & Me.ComboBoxEdit1.Text & "'"
+                        .CrystalReportViewer1.SelectionFormula = "  {SalesBillMain.CompID}=" & MyCompanyID & " and {SalesBillMain.Year}='" & CurAcYear & "' and {SalesBillMain.SalesDate} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {SalesBillMain.SalesDate} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {salesbilldetail.Itemname}='" & FormulaText(Me.ComboBoxEdit1.Text) & "'"
                     ElseIf RadioGroup1.SelectedIndex = 2 Then
                         MyTitle = "From " & Format(DateEdit1.DateTime, "dd/MM/yyyy") & " To " & Format(DateEdit2.DateTime, "dd/MM/yyyy") & " Sales Details..."
-                        .CrystalReportViewer1.SelectionFormula = "  {SalesBillMain.CompID}=" & MyCompanyID & " and {SalesBillMain.Year}='" & CurAcYear & "' and {SalesBillMain.SalesDate} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {SalesBillMain.SalesDate} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {salesbilldetail.Itemcode}='" & Me.ComboBoxEdit3.Text & "'"
+                        .CrystalReportViewer1.SelectionFormula = "  {SalesBillMain.CompID}=" & MyCompanyID & " and {SalesBillMain.Year}='" & CurAcYear & "' and {SalesBillMain.SalesDate} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {SalesBillMain.SalesDate} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {salesbilldetail.Itemcode}='" & FormulaText(Me.ComboBoxEdit3.Text) & "'"
                     End If
                 ElseIf RadioGroup2.SelectedIndex = 1 Then
                     If RadioGroup1.SelectedIndex = 0 Then
                         MyTitle = "From " & Format(DateEdit1.DateTime, "dd/MM/yyyy") & " To " & Format(DateEdit2.DateTime, "dd/MM/yyyy") & " Sales Details..."
-                        .CrystalReportViewer1.SelectionFormula = "  {SalesBillMain.CompID}=" & MyCompanyID & " and {SalesBillMain.Year}='" & CurAcYear & "' and {SalesBillMain.SalesDate} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {SalesBillMain.SalesDate} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {salesbillmain.customername}='" & Me.ComboBoxEdit2.Text & "'"
+                        .CrystalReportViewer1.SelectionFormula = "  {SalesBillMain.CompID}=" & MyCompanyID & " and {SalesBillMain.Year}='" & CurAcYear & "' and {SalesBillMain.SalesDate} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {SalesBillMain.SalesDate} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {salesbillmain.customername}='" & FormulaText(Me.ComboBoxEdit2.Text) & "'"
                     ElseIf RadioGroup1.SelectedIndex = 1 Then
                         MyTitle = "From " & Format(DateEdit1.DateTime, "dd/MM/yyyy") & " To " & Format(DateEdit2.DateTime, "dd/MM/yyyy") & " Sales Details..."
-                        .CrystalReportViewer1.SelectionFormula = "  {SalesBillMain.CompID}=" & MyCompanyID & " and {SalesBillMain.Year}='" & CurAcYear & "' and {SalesBillMain.SalesDate} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {SalesBillMain.SalesDate} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {salesbilldetail.Itemname}='" & Me.ComboBoxEdit1.Text & "' and {salesbillmain.customername}='" & Me.ComboBoxEdit2.Text & "'"
+                        .CrystalReportViewer1.SelectionFormula = "  {SalesBillMain.CompID}=" & MyCompanyID & " and {SalesBillMain.Year}='" & CurAcYear & "' and {SalesBillMain.SalesDate} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {SalesBillMain.SalesDate} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {salesbilldetail.Itemname}='" & FormulaText(Me.ComboBoxEdit1.Text) & "' and {salesbillmain.customername}='" & FormulaText(Me.ComboBoxEdit2.Text) & "'"
                     ElseIf RadioGroup1.SelectedIndex = 2 Then
                         MyTitle = "From " & Format(DateEdit1.DateTime, "dd/MM/yyyy") & " To " & Format(DateEdit2.DateTime, "dd/MM/yyyy") & " Sales Details..."
-                        .CrystalReportViewer1.SelectionFormula = "  {SalesBillMain.CompID}=" & MyCompanyID & " and {SalesBillMain.Year}='" & CurAcYear & "' and {SalesBillMain.SalesDate} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {SalesBillMain.SalesDate} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {salesbilldetail.Itemcode}='" & Me.ComboBoxEdit3.Text & "' and {salesbillmain.customername}='" & Me.ComboBoxEdit2.Text & "'"
+                        .CrystalReportViewer1.SelectionFormula = "  {SalesBillMain.CompID}=" & MyCompanyID & " and {SalesBillMain.Year}='" & CurAcYear & "' and {SalesBillMain.SalesDate} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {SalesBillMain.SalesDate} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {salesbilldetail.Itemcode}='" & FormulaText(Me.ComboBoxEdit3.Text) & "' and {salesbillmain.customername}='" & FormulaText(Me.ComboBoxEdit2.Text) & "'"
                     End If
                 End If
             ElseIf RadioGroup4.SelectedIndex = 2 Then
@@ -436,38 +438,38 @@ Public Class RptSales
                 ElseIf RadioGroup2.SelectedIndex = 1 Then
                     If RadioGroup1.SelectedIndex = 0 Then
                         MyTitle = "From " & Format(DateEdit1.DateTime, "dd/MM/yyyy") & " To " & Format(DateEdit2.DateTime, "dd/MM/yyyy") & " Sales Details..."
-                        .CrystalReportViewer1.SelectionFormula = "  {SalesBillMain.CompID}=" & MyCompanyID & " and {SalesBillMain.Year}='" & CurAcYear & "' and {SalesBillMain.SalesDate} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {SalesBillMain.SalesDate} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {salesbillmain.customername}='" & Me.ComboBoxEdit2.Text & "'"
+                        .CrystalReportViewer1.SelectionFormula = "  {SalesBillMain.CompID}=" & MyCompanyID & " and {SalesBillMain.Year}='" & CurAcYear & "' and {SalesBillMain.SalesDate} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {SalesBillMain.SalesDate} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {salesbillmain.customername}='" & FormulaText(Me.ComboBoxEdit2.Text) & "'"
                     ElseIf RadioGroup1.SelectedIndex = 1 Then
                         MyTitle = "From " & Format(DateEdit1.DateTime, "dd/MM/yyyy") & " To " & Format(DateEdit2.DateTime, "dd/MM/yyyy") & " Sales Details..."
-                        .CrystalReportViewer1.SelectionFormula = "  {SalesBillMain.CompID}=" & MyCompanyID & " and {SalesBillMain.Year}='" & CurAcYear & "' and {SalesBillMain.SalesDate} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {SalesBillMain.SalesDate} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {salesbillmain.customername}='" & Me.ComboBoxEdit2.Text & "'"
+                        .CrystalReportViewer1.SelectionFormula = "  {SalesBillMain.CompID}=" & MyCompanyID & " and {SalesBillMain.Year}='" & CurAcYear & "' and {SalesBillMain.SalesDate} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {SalesBillMain.SalesDate} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {salesbillmain.customername}='" & FormulaText(Me.ComboBoxEdit2.Text) & "'"
                     ElseIf RadioGroup1.SelectedIndex = 2 Then
                         MyTitle = "From " & Format(DateEdit1.DateTime, "dd/MM/yyyy") & " To " & Format(DateEdit2.DateTime, "dd/MM/yyyy") & " Sales Details..."
-                        .CrystalReportViewer1.SelectionFormula = "  {SalesBillMain.CompID}=" & MyCompanyID & " and {SalesBillMain.Year}='" & CurAcYear & "' and {SalesBillMain.SalesDate} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {SalesBillMain.SalesDate} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {salesbillmain.customername}='" & Me.ComboBoxEdit2.Text & "'"
+                        .CrystalReportViewer1.SelectionFormula = "  {SalesBillMain.CompID}=" & MyCompanyID & " and {SalesBillMain.Year}='" & CurAcYear & "' and {SalesBillMain.SalesDate} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {SalesBillMain.SalesDate} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {salesbillmain.customername}='" & FormulaText(Me.ComboBoxEdit2.Text) & "'"
                     End If
                 End If
             ElseIf RadioGroup4.SelectedIndex = 3 Then
-                .Text = "DETAIL SALES REPORT..."
+                .Text = "ABSTRACT SALES REPORT..."
                 If RadioGroup2.SelectedIndex = 0 Then
                     If RadioGroup1.SelectedIndex = 0 Then
                         MyTitle = "From " & Format(DateEdit1.DateTime, "dd/MM/yyyy") & " To " & Format(DateEdit2.DateTime, "dd/MM/yyyy") & " Sales Details..."
                         .CrystalReportViewer1.SelectionFormula = " {SalesBillMain.CompID}=" & MyCompanyID & " and {SalesBillMain.Year}='" & CurAcYear & "' and {SalesBillMain.SalesDate} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {SalesBillMain.SalesDate} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "#"
                     ElseIf RadioGroup1.SelectedIndex = 1 Then
                         MyTitle = "From " & Format(DateEdit1.DateTime, "dd/MM/yyyy") & " To " & Format(DateEdit2.DateTime, "dd/MM/yyyy") & " Sales Details..."
-                        .CrystalReportViewer1.SelectionFormula = "  {SalesBillMain.CompID}=" & MyCompanyID & " and {SalesBillMain.Year}='" & CurAcYear & "' and {SalesBillMain.SalesDate} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {SalesBillMain.SalesDate} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {salesbilldetail.Itemname}='" & Me.ComboBoxEdit1.Text & "'"
+                        .CrystalReportViewer1.SelectionFormula = "  {SalesBillMain.CompID}=" & MyCompanyID & " and {SalesBillMain.Year}='" & CurAcYear & "' and {SalesBillMain.SalesDate} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {SalesBillMain.SalesDate} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {salesbilldetail.Itemname}='" & FormulaText(Me.ComboBoxEdit1.Text) & "'"
                     ElseIf RadioGroup1.SelectedIndex = 2 Then
                         MyTitle = "From " & Format(DateEdit1.DateTime, "dd/MM/yyyy") & " To " & Format(DateEdit2.DateTime, "dd/MM/yyyy") & " Sales Details..."
-                        .CrystalReportViewer1.SelectionFormula = "  {SalesBillMain.CompID}=" & MyCompanyID & " and {SalesBillMain.Year}='" & CurAcYear & "' and {SalesBillMain.SalesDate} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {SalesBillMain.SalesDate} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {salesbilldetail.Itemcode}='" & Me.ComboBoxEdit3.Text & "'"
+                        .CrystalReportViewer1.SelectionFormula = "  {SalesBillMain.CompID}=" & MyCompanyID & " and {SalesBillMain.Year}='" & CurAcYear & "' and {SalesBillMain.SalesDate} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {SalesBillMain.SalesDate} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {salesbilldetail.Itemcode}='" & FormulaText(Me.ComboBoxEdit3.Text) & "'"
                     End If
                 ElseIf RadioGroup2.SelectedIndex = 1 Then
                     If RadioGroup1.SelectedIndex = 0 Then
                         MyTitle = "From " & Format(DateEdit1.DateTime, "dd/MM/yyyy") & " To " & Format(DateEdit2.DateTime, "dd/MM/yyyy") & " Sales Details..."
-                        .CrystalReportViewer1.SelectionFormula = "  {SalesBillMain.CompID}=" & MyCompanyID & " and {SalesBillMain.Year}='" & CurAcYear & "' and {SalesBillMain.SalesDate} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {SalesBillMain.SalesDate} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {salesbillmain.customername}='" & Me.ComboBoxEdit2.Text & "'"
+                        .CrystalReportViewer1.SelectionFormula = "  {SalesBillMain.CompID}=" & MyCompanyID & " and {SalesBillMain.Year}='" & CurAcYear & "' and {SalesBillMain.SalesDate} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {SalesBillMain.SalesDate} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {salesbillmain.customername}='" & FormulaText(Me.ComboBoxEdit2.Text) & "'"
                     ElseIf RadioGroup1.SelectedIndex = 1 Then
                         MyTitle = "From " & Format(DateEdit1.DateTime, "dd/MM/yyyy") & " To " & Format(DateEdit2.DateTime, "dd/MM/yyyy") & " Sales Details..."
-                        .CrystalReportViewer1.SelectionFormula = "  {SalesBillMain.CompID}=" & MyCompanyID & " and {SalesBillMain.Year}='" & CurAcYear & "' and {SalesBillMain.SalesDate} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {SalesBillMain.SalesDate} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {salesbilldetail.Itemname}='" & Me.ComboBoxEdit1.Text & "' and {salesbillmain.customername}='" & Me.ComboBoxEdit2.Text & "'"
+                        .CrystalReportViewer1.SelectionFormula = "  {SalesBillMain.CompID}=" & MyCompanyID & " and {SalesBillMain.Year}='" & CurAcYear & "' and {SalesBillMain.SalesDate} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {SalesBillMain.SalesDate} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {salesbilldetail.Itemname}='" & FormulaText(Me.ComboBoxEdit1.Text) & "' and {salesbillmain.customername}='" & FormulaText(Me.ComboBoxEdit2.Text) & "'"
                     ElseIf RadioGroup1.SelectedIndex = 2 Then
                         MyTitle = "From " & Format(DateEdit1.DateTime, "dd/MM/yyyy") & " To " & Format(DateEdit2.DateTime, "dd/MM/yyyy") & " Sales Details..."
-                        .CrystalReportViewer1.SelectionFormula = "  {SalesBillMain.CompID}=" & MyCompanyID & " and {SalesBillMain.Year}='" & CurAcYear & "' and {SalesBillMain.SalesDate} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {SalesBillMain.SalesDate} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {salesbilldetail.Itemcode}='" & Me.ComboBoxEdit3.Text & "' and {salesbillmain.customername}='" & Me.ComboBoxEdit2.Text & "'"
+                        .CrystalReportViewer1.SelectionFormula = "  {SalesBillMain.CompID}=" & MyCompanyID & " and {SalesBillMain.Year}='" & CurAcYear & "' and {SalesBillMain.SalesDate} >=#" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "# and {SalesBillMain.SalesDate} <=#" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "# and {salesbilldetail.Itemcode}='" & FormulaText(Me.ComboBoxEdit3.Text) & "' and {salesbillmain.customername}='" & FormulaText(Me.ComboBoxEdit2.Text) & "'"
                     End If
                 End If
             End If
@@ -491,4 +493,8 @@ Public Class RptSales
         RadioGroup1.SelectedIndex = 2
         ComboBoxEdit3.ShowPopup()
     End Sub
+
+    Private Function FormulaText(ByVal Value As String) As String
+        Return If(Value, "").Replace("'", "''")
+    End Function
 End Class
