@@ -149,6 +149,30 @@ Public Class ServiceTests
                End Sub)
     End Sub
 
+    ''' <summary>An item submitted to its supplier against the supplier's purchase bill, through Supplier Submission.</summary>
+    Private Shared Function SubmittedClaim(ByVal Party As String, ByVal Code As String, ByVal ItemName As String) As WarrentySubmit
+        MasterTests.Open(Function(M) M.PurchaseBillToolStripMenuItem, Sub() ClaimData(Party, "Supplier", Code, ItemName))
+        Dim P = Entry.Opened(Of PurchaseBill)()
+        Entry.Fill(P, P.GroupControl5, "TextEdit2=" & Party, "TextEdit26=SB-" & Code, "TextEdit14=2000", "TextEdit19=" & ItemName, "TextEdit20=1", "TextEdit22=2000", "TextEdit19=")
+        P.SimpleButton1.PerformClick()
+        P.Close()
+        Session.Forms.Main.SupplierSubmissionToolStripMenuItem.PerformClick()
+        Dim F = Session.Forms.WarrentySubmit
+        Entry.Fill(F, F.SimpleButton1, "TextEdit2=" & Party, "TextEdit11=SB-" & Code, "TextEdit11=", "TextEdit19=" & ItemName, "TextEdit20=1", "TextEdit19=")
+        F.SimpleButton1.PerformClick()
+        Return F
+    End Function
+
+    <Fact>
+    Public Sub SupplierClaimListPrintsTheItemNamesOfItsClaims()
+        Ui.Run(Sub()
+                   Dim F = SubmittedClaim("Print Claim Seller", "W03", "Juicer")
+                   F.ToolStripButton4.PerformClick()
+                   F.ToolStripButton7.PerformClick()
+                   Assert.Contains("Juicer", F.TextBox1.Text)
+               End Sub)
+    End Sub
+
     <Fact>
     Public Sub MaintenanceContractBillsTheCustomerAndTheContractListShowsItsServiceMonths()
         Ui.Run(Sub()
