@@ -174,6 +174,20 @@ Public Class ServiceTests
     End Sub
 
     <Fact>
+    Public Sub SupplierClaimReferencesOfASupplierWithoutClaimsListNoneOfTheSupplierBefore()
+        Ui.Run(Sub()
+                   Dim F = SubmittedClaim("Ref Claim Seller", "W04", "Kettle")
+                   Dim ClickRefs = Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F.ComboBoxEdit3, {EventArgs.Empty})
+                   F.ComboBoxEdit2.Text = "Ref Claim Seller"
+                   ClickRefs()
+                   Assert.Equal(1, F.ComboBoxEdit3.Properties.Items.Count)
+                   F.ComboBoxEdit2.Text = "Claimless Seller"
+                   ClickRefs()
+                   Assert.Equal(0, F.ComboBoxEdit3.Properties.Items.Count)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub MaintenanceContractBillsTheCustomerAndTheContractListShowsItsServiceMonths()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.AnnualMaintenanceContractToolStripMenuItem, Sub() ClaimData("AMC Buyer", "Customer", "A01", "Copier"))
