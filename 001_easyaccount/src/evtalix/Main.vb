@@ -507,8 +507,8 @@ Partial Public Class Main
         Dim Tname As String = ""
         Dim Tplace As String = ""
         ' In demo mode the panel is passed the company name and place from genoptions, joined by
-        ' "-". Otherwise MyCompanyName is passed. Either way the value is placed into the query
-        ' string as is.
+        ' "-". Otherwise MyCompanyName is passed. Either way the value is escaped for the query
+        ' string.
         If IsDemo Then
             Dim constr As String = ConfigurationManager.AppSettings("MyConnectionString")
             Using objConnection As New SqlClient.SqlConnection(constr)
@@ -526,11 +526,11 @@ Partial Public Class Main
                 End With
             End Using
             ' Exit Sub keeps the non-demo navigation below from overwriting the demo one.
-            Me.WebBrowser1.Navigate("http://www.vendorhome.example/softview.html?compname=" & Tname & "-" & Tplace)
+            Me.WebBrowser1.Navigate("http://www.vendorhome.example/softview.html?compname=" & Uri.EscapeDataString(Tname & "-" & Tplace))
             Exit Sub
         End If
         ' Navigation repeats on every Timer1 tick, reloading the panel each time.
-        Me.WebBrowser1.Navigate("http://www.vendorhome.example/softview.html?compname=" & MyCompanyName)
+        Me.WebBrowser1.Navigate("http://www.vendorhome.example/softview.html?compname=" & Uri.EscapeDataString(If(MyCompanyName, "")))
     End Sub
 
     Private Sub ToolStripMenuItem25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem25.Click
