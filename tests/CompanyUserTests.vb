@@ -64,6 +64,27 @@ Public Class CompanyUserTests
     End Sub
 
     <Fact>
+    Public Sub CompanyDigitGroupingChoiceKeepsTheDateTextOfTheSession()
+        Ui.Run(Sub()
+                   Dim Frm = Main()
+                   Dim Comp = Session.Forms.comp
+                   Dim Choices = 0, Dated = ""
+                   WhenShown(Comp, Sub()
+                                       Comp.TextEdit1.Text = "Grouping Traders"
+                                       Comp.TextEdit19.Text = "."
+                                       Session.Press(Comp.TextEdit19, Keys.Enter)
+                                       Ui.Pump()
+                                       Choices = Comp.ComboBoxEdit3.Properties.Items.Count
+                                       Dated = Format(New Date(2027, 3, 31), CompSetModule.CSDateFormat)
+                                       Comp.ToolStripButton3.PerformClick()
+                                   End Sub)
+                   Frm.SimpleButton43.PerformClick()
+                   Assert.Equal(2, Choices)
+                   Assert.Equal("31/03/2027", Dated)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub CompanySettingsAreSavedAndTakeEffect()
         Ui.Run(Sub()
                    Dim Frm = Main()
