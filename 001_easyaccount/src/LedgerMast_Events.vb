@@ -285,7 +285,7 @@ Partial Public Class LedgerMast
                                 End If
                                 ' The opening balance comes from a separate connection, filtered
                                 ' by ledger, company and the current accounting year. When no row
-                                ' exists for that year, the balance fields are left as set above.
+                                ' exists for that year, they show the form's start values, 0.00 Dr.
                                 Dim mycn3 As SqlConnection
                                 Dim mDR3 As SqlDataReader
                                 Dim cmd3 As SqlCommand
@@ -302,6 +302,9 @@ Partial Public Class LedgerMast
                                             mDR3.Read()
                                             TextEdit2.Text = Format(mDR3("opbalance"), CSGenDecNos) 'OpBalance
                                             ComboBoxEdit4.Text = mDR3("drcr") 'DrCr
+                                        Else
+                                            TextEdit2.Text = "0.00"
+                                            ComboBoxEdit4.Text = "Dr"
                                         End If
                                     End With
                                 Finally
