@@ -454,6 +454,44 @@ Public Class MasterTests
                End Sub)
     End Sub
 
+    ''' <summary>Ledger master: a ledger with no balance row for the year, taken from the name list or typed after one with an opening, shows 0.00 Dr, not that opening.</summary>
+    <Fact>
+    Public Sub LedgerMasterShowsNoOpeningOfTheLedgerBeforeForALedgerWithoutAYearRow()
+        Ui.Run(Sub()
+                   Session.SignIn()
+                   Session.Forms.Main.Show()
+                   For Each Name In {"Opening Debtor", "Yearless Debtor"}
+                       OnDialog(Of LedgerMast)(Sub() Session.Forms.Main.jouToolStripMenuItem.PerformClick(),
+                                               Sub(Frm)
+                                                   Frm.TextEdit30.Text = Name
+                                                   Session.Press(Frm.TextEdit30, Keys.Enter)
+                                                   Picks.Pick(Frm.ComboBoxEdit3, "Sundry Debtors")
+                                                   Frm.ComboBoxEdit3.ClosePopup()
+                                                   Session.Press(Frm.ComboBoxEdit3, Keys.Enter)
+                                                   Frm.TextEdit2.Text = "250"
+                                                   Session.Press(Frm.TextEdit2, Keys.Enter)
+                                                   Frm.ComboBoxEdit4.Text = "Cr"
+                                                   Session.Press(Frm.ComboBoxEdit4, Keys.Enter)
+                                                   Session.Press(Frm.CheckEdit1, Keys.Enter)
+                                                   Frm.SimpleButton1.PerformClick()
+                                               End Sub)
+                   Next
+                   Session.Scalar("DELETE FROM ledgermastyear WHERE ledgerid = (SELECT ledgerid FROM ledgermast WHERE ledgername = 'Yearless Debtor')")
+                   OnDialog(Of LedgerMast)(Sub() Session.Forms.Main.jouToolStripMenuItem.PerformClick(),
+                                           Sub(Frm)
+                                               For Each Taken In {Frm.TextEdit30, DirectCast(Frm.DGVLedMastQuery, Control)}
+                                                   Frm.TextEdit30.Text = "Opening Debtor"
+                                                   Session.Press(Frm.TextEdit30, Keys.Enter)
+                                                   Assert.Equal("250.00 Cr", Frm.TextEdit2.Text & " " & Frm.ComboBoxEdit4.Text)
+                                                   Frm.TextEdit30.Text = "Yearless Debtor"
+                                                   Session.Press(Taken, Keys.Enter)
+                                                   Assert.Equal("0.00 Dr", Frm.TextEdit2.Text & " " & Frm.ComboBoxEdit4.Text)
+                                               Next
+                                               Assert.Equal("0.00", Frm.TextEdit41.Text)
+                                           End Sub)
+               End Sub)
+    End Sub
+
     <Fact>
     Public Sub TDSTCSCategoryMasterSavesANewCategoryTypedAfterEditingAnother()
         Ui.Run(Sub()
