@@ -373,13 +373,13 @@ Partial Public Class AcAdjustment
                     If Dated > CSToDate Then Exit For
                 Next
             End If
-            MsgBox("Saved Successfully..!!")
         Else
             ToolStripStatusLabel1.Text = "THIS EXPENSE ENTRY MADE BY OTHER SCREEN..! NOT ABLE TO MODIFY DIRECTLY FROM HERE...!!"
             Timer1.Enabled = True
             MessageBox.Show("THIS EXPENSE ENTRY MADE BY OTHER SCREEN..! NOT ABLE TO MODIFY DIRECTLY FROM HERE...!!", "NOT ABLE TO DELETE..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
         trans.Commit()
+        If DirectEntry = True Then MsgBox("Saved Successfully..!!")
         trans = Nothing
         cmd = Nothing
         c.Close()
