@@ -93,8 +93,6 @@ Partial Public Class AcAdjustment
                 cmd.Parameters.AddWithValue("@CompID", MyCompanyID)
                 cmd.Parameters.AddWithValue("@Year", If(CurAcYear, ""))
                 cmd.ExecuteNonQuery()
-
-                MsgBox("Deleted Successfully..!!")
             Else
                 ToolStripStatusLabel1.Text = "THIS JOURNAL ENTRY MADE BY INVENTORY SECTION..! NOT ABLE TO DELETE DIRECTLY FROM HERE...!!"
                 Timer1.Enabled = True
@@ -102,6 +100,7 @@ Partial Public Class AcAdjustment
             End If
 
             trn.Commit()
+            If DirectEntry = True Then MsgBox("Deleted Successfully..!!")
             trn = Nothing
             cmd = Nothing
             objcon.Close()
