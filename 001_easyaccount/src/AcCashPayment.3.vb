@@ -186,7 +186,6 @@ Partial Public Class AcCashPayment
                 Next
 
 
-                MsgBox("Saved Successfully..!!")
                 CurBalance.LastDate(DateEdit1.DateTime)
             Else
                 ' Editing needs the modify right instead of the save right, and it is refused the
@@ -321,7 +320,6 @@ Partial Public Class AcCashPayment
                         End With
                     End If
                 Next
-                MsgBox("Saved Successfully..!!")
                 CurBalance.LastDate(DateEdit1.DateTime)
             End If
         Else
@@ -333,6 +331,7 @@ Partial Public Class AcCashPayment
         ' This is also reached when DirectEntry is False. Nothing was written in that case, so the
         ' commit has no effect on the data.
         myTrpt.Commit()
+        If DirectEntry = True Then MsgBox("Saved Successfully..!!")
         myTrpt = Nothing
         komando = Nothing
         kone.Close()
