@@ -469,7 +469,6 @@ Partial Public Class AcCashPayment
             ' entered directly and vouchers of other types are never removed from here.
             mycmd.CommandText = "DELETE from transdata WHERE entrydirectly='True' and entryrefno=@entryrefno and vouchertype='Cash Payment' and compid=@compid and year=@year"
             mycmd.ExecuteNonQuery()
-            MsgBox("Deleted Successfully..!!")
         Else
             ToolStripStatusLabel1.Text = "THIS JOURNAL ENTRY MADE BY INVENTORY SECTION..! NOT ABLE TO DELETE DIRECTLY FROM HERE...!!"
             Timer1.Enabled = True
@@ -477,6 +476,7 @@ Partial Public Class AcCashPayment
         End If
 
         MyTran.Commit()
+        If DirectEntry = True Then MsgBox("Deleted Successfully..!!")
         MyTran = Nothing
         mycmd = Nothing
         MyCn.Close()
