@@ -117,7 +117,6 @@ Partial Public Class AcCashReceipt
                         End With
                     End If
                 Next
-                MsgBox("Saved Successfully..!!")
                 LastDate(DateEdit1.DateTime)
             Else
                 ' A new entry needs the RSave right, and modifying an existing entry needs
@@ -168,7 +167,6 @@ Partial Public Class AcCashReceipt
                         End With
                     End If
                 Next
-                MsgBox("Saved Successfully..!!")
                 LastDate(DateEdit1.DateTime)
             End If
         Else
@@ -179,6 +177,7 @@ Partial Public Class AcCashReceipt
         ' The commit runs only after the cash line and every written grid row have gone in without
         ' error.
         trans.Commit()
+        If DirectEntry = True Then MsgBox("Saved Successfully..!!")
         trans = Nothing
         mycmd = Nothing
 
