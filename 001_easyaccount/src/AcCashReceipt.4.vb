@@ -135,8 +135,6 @@ Partial Public Class AcCashReceipt
             command.CommandText = "DELETE from transdata WHERE entrydirectly='True' and entryrefno=@refno and vouchertype='Cash Receipt' and compid=@compid and year=@year"
             command.ExecuteNonQuery()
 
-            MsgBox("Deleted Successfully..!!", MsgBoxStyle.OkOnly)
-
         Else
             ToolStripStatusLabel1.Text = "THIS JOURNAL ENTRY MADE BY INVENTORY SECTION..! NOT ABLE TO DELETE DIRECTLY FROM HERE...!!"
             Timer1.Enabled = True
@@ -146,6 +144,7 @@ Partial Public Class AcCashReceipt
 
         ' In the non-direct branch nothing was executed, so this commit applies no changes.
         sqltran.Commit()
+        If DirectEntry = True Then MsgBox("Deleted Successfully..!!", MsgBoxStyle.OkOnly)
 
         sqltran = Nothing
         command = Nothing
