@@ -126,7 +126,7 @@ Partial Public Class AcContra
 
                     ' Reached only after every row has been inserted, and before the commit.
                     CurBalance.LastDate(DateEdit1.DateTime)
-                    MsgBox("Saved Successfully..!!")
+                    msg = "Saved Successfully..!!"
 
                 Else
                     ToolStripStatusLabel1.Text = "THIS CONTRA ENTRY MADE BY OTHER SCREEN..! NOT ABLE TO MODIFY DIRECTLY FROM HERE...!!"
@@ -186,7 +186,7 @@ Partial Public Class AcContra
                     End With
 
                     CurBalance.LastDate(DateEdit1.DateTime)
-                    MsgBox("Saved Successfully..!!")
+                    msg = "Saved Successfully..!!"
 
                 Else
                     ToolStripStatusLabel1.Text = "THIS CONTRA ENTRY MADE BY OTHER SCREEN..! NOT ABLE TO MODIFY DIRECTLY FROM HERE...!!"
@@ -201,6 +201,7 @@ Partial Public Class AcContra
         ' Also reached when rights are missing or the entry is not direct. The commit then has
         ' nothing to apply, and ToolStripLabel4 is still clicked.
         trans.Commit()
+        If msg <> "" Then MsgBox(msg)
         trans = Nothing
         cmd = Nothing
         con.Close()
@@ -268,6 +269,7 @@ DbErrorHandler:
 
         Dim trans As SqlTransaction
         Dim con As SqlConnection
+        Dim msg As String = ""
 
         Dim q As Integer = 0
         q = MsgBox("Are You Sure to DELETE this Entry..??", MsgBoxStyle.YesNo, "DELETE,,?!")
@@ -316,7 +318,7 @@ DbErrorHandler:
 
                     cmd.ExecuteNonQuery()
 
-                    MsgBox("Deleted Successfully..!!")
+                    msg = "Deleted Successfully..!!"
 
                 Else
                     ToolStripStatusLabel1.Text = "THIS CONTRA ENTRY MADE BY OTHER SCREEN..! NOT ABLE TO DELETE DIRECTLY FROM HERE...!!"
@@ -328,6 +330,7 @@ DbErrorHandler:
             End If
 
             trans.Commit()
+            If msg <> "" Then MsgBox(msg)
             trans = Nothing
             cmd = Nothing
             con.Close()
