@@ -87,7 +87,6 @@ Partial Public Class AcCrNote
                         End With
                     End If
                 Next
-                MsgBox("Saved Successfully..!!")
                 ' Passes the note date to CurBalance only after all lines and ledger flags are
                 ' sent.
                 CurBalance.LastDate(DateEdit1.DateTime)
@@ -147,7 +146,6 @@ Partial Public Class AcCrNote
                         End With
                     End If
                 Next
-                MsgBox("Saved Successfully..!!")
                 CurBalance.LastDate(DateEdit1.DateTime)
             End If
         Else
@@ -162,6 +160,7 @@ Partial Public Class AcCrNote
         ' Reached in both branches, so a refused inventory note still commits an empty
         ' transaction.
         tran.Commit()
+        If DirectEntry.Equals(True) Then MsgBox("Saved Successfully..!!")
 
         tran = Nothing
         cm = Nothing
@@ -263,8 +262,6 @@ L0:
 
             cm.CommandText = "DELETE from transdata WHERE entrydirectly='True' and entryrefno=@entryrefno and vouchertype='Credit Note' and compid=@compid and year=@year"
             cm.ExecuteNonQuery()
-
-            MsgBox("Deleted Successfully..!!")
         Else
             ToolStripStatusLabel1.Text = "THIS CREDIT NOTE ENTRY MADE BY INVENTORY SECTION..! NOT ABLE TO DELETE DIRECTLY FROM HERE...!!"
             Timer1.Enabled = True
@@ -275,6 +272,7 @@ L0:
         End If
 
         tran.Commit()
+        If DirectEntry.Equals(True) Then MsgBox("Deleted Successfully..!!")
 
         tran = Nothing
         cm = Nothing
