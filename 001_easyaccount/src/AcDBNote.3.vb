@@ -105,8 +105,6 @@ Partial Public Class AcDBNote
 
                 Next J
 
-                MsgBox("Saved Successfully..!!")
-
 
                 CurBalance.LastDate(Me.DateEdit1.DateTime)
             Else
@@ -172,7 +170,6 @@ Partial Public Class AcDBNote
                         End If
                     End With
                 Next J
-                MsgBox("Saved Successfully..!!")
 
                 CurBalance.LastDate(Me.DateEdit1.DateTime)
             End If
@@ -189,6 +186,7 @@ Partial Public Class AcDBNote
         ' Reached on both the saved path and the inventory-entry path. ToolStripSplitButton1 is
         ' clicked only after this commit, never from the error path.
         myTrans.Commit()
+        If DirectEntry = True Then MsgBox("Saved Successfully..!!")
         myTrans = Nothing
         command = Nothing
         sqlConnection1.Close()
@@ -256,7 +254,6 @@ ErrorHandle:
             command.CommandText = "DELETE from transdata WHERE entrydirectly='True' and entryrefno=@entryrefno and vouchertype='Debit Note' and " & _
                    "compid=@compid and year=@year"
             command.ExecuteNonQuery()
-            MsgBox("Deleted Successfully..!!")
         Else
             ToolStripStatusLabel1.Text = "THIS DEBIT NOTE ENTRY MADE BY INVENTORY SECTION..! NOT ABLE TO DELETE DIRECTLY FROM HERE...!!"
             Timer1.Enabled = True
@@ -266,6 +263,7 @@ ErrorHandle:
         End If
 
         myTrans.Commit()
+        If DirectEntry = True Then MsgBox("Deleted Successfully..!!")
         myTrans = Nothing
         command = Nothing
         sqlConnection1.Close()
