@@ -92,8 +92,6 @@ Partial Public Class AcJournal
                     End If
                 Next
 
-                ' The success message is shown before tran.Commit runs below.
-                MsgBox("Saved Successfully..!!")
                 'set last date as the first record date
                 CurBalance.LastDate(DateEdit1.DateTime)
 
@@ -159,7 +157,6 @@ Partial Public Class AcJournal
 
                     End If
                 Next
-                MsgBox("Saved Successfully..!!")
                 'set last date as the first record date
                 CurBalance.LastDate(DateEdit1.DateTime)
             End If
@@ -170,6 +167,7 @@ Partial Public Class AcJournal
         End If
         ' The commit also runs on the inventory-entry branch, where no statement was executed.
         tran.Commit()
+        If DirectEntry = True Then MsgBox("Saved Successfully..!!")
         tran = Nothing
         sql = Nothing
         cnn.Close()
@@ -267,13 +265,13 @@ MyEH:
             sql.Parameters.AddWithValue("@compid", MyCompanyID)
             sql.Parameters.AddWithValue("@year", CurAcYear)
             sql.ExecuteNonQuery()
-            MsgBox("Deleted Successfully..!!")
         Else
             ToolStripStatusLabel1.Text = "THIS JOURNAL ENTRY MADE BY INVENTORY SECTION..! NOT ABLE TO DELETE DIRECTLY FROM HERE...!!"
             Timer1.Enabled = True
             MessageBox.Show("THIS JOURNAL ENTRY MADE BY INVENTORY SECTION..! NOT ABLE TO DELETE DIRECTLY FROM HERE...!!", "NOT ABLE TO DELETE..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
         tran.Commit()
+        If DirectEntry = True Then MsgBox("Deleted Successfully..!!")
         tran = Nothing
         sql = Nothing
         cnn.Close()
