@@ -264,7 +264,6 @@ L0:
 
             cmd.CommandText = "DELETE from transdata WHERE entrydirectly='True' and entryrefno=@entryrefno and vouchertype='Payment' and compid=@compid and year=@year"
             cmd.ExecuteNonQuery()
-            MsgBox("Deleted Successfully..!!")
         Else
             ToolStripStatusLabel1.Text = "THIS PAYMENT ENTRY MADE BY INVENTORY SECTION..! NOT ABLE TO DELETE DIRECTLY FROM HERE...!!"
             Timer1.Enabled = True
@@ -281,6 +280,7 @@ L0:
         cmd = Nothing
         sqlCn.Close()
         sqlCn.Dispose()
+        MsgBox("Deleted Successfully..!!")
         ToolStripSplitButton1.PerformClick()
         Exit Sub
 L0:
