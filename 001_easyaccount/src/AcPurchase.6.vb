@@ -78,7 +78,6 @@ Partial Public Class AcPurchase
             ' IsModified update used.
             myCommand.CommandText = "DELETE from transdata WHERE entrydirectly='True' and entryrefno=@entryrefno and vouchertype='Purchase' and vouchername=@vouchername and compid=@compid and year=@year"
             myCommand.ExecuteNonQuery()
-            MsgBox("Deleted Successfully..!!")
         Else
             ToolStripStatusLabel1.Text = "THIS PURCHASE ENTRY MADE BY INVENTORY SECTION..! NOT ABLE TO DELETE DIRECTLY FROM HERE...!!"
             Timer1.Enabled = True
@@ -88,6 +87,7 @@ Partial Public Class AcPurchase
 
         ' Commit also runs when the else branch deleted nothing, closing an empty transaction.
         myTrans.Commit()
+        If DirectEntry = True Then MsgBox("Deleted Successfully..!!")
 
         myTrans = Nothing
         myCommand = Nothing
