@@ -86,7 +86,6 @@ Partial Public Class AcReceipt
                         End With
                     End If
                 Next
-                MsgBox("Saved Successfully..!!", MsgBoxStyle.OkOnly)
                 LastDate(DateEdit1.DateTime)
             Else
                 If HaveRight(Me.Name, "RModify") = False Then
@@ -143,7 +142,6 @@ Partial Public Class AcReceipt
                         End With
                     End If
                 Next
-                MsgBox("Saved Successfully..!!", MsgBoxStyle.OkOnly)
                 LastDate(DateEdit1.DateTime)
 
             End If
@@ -161,6 +159,7 @@ Partial Public Class AcReceipt
         ' Commit is reached only on the direct-entry path, after all inserts and ledger flags have
         ' succeeded.
         SqlTrans.Commit()
+        MsgBox("Saved Successfully..!!", MsgBoxStyle.OkOnly)
         SqlTrans = Nothing
         myCommand = Nothing
         ConString.Close()
@@ -258,7 +257,6 @@ L0:
 
             myCommand.CommandText = "DELETE from transdata WHERE entrydirectly='True' and entryrefno=@EntryRefNo and vouchertype='Receipt' and compid=" & GeneralSetting.MyCompanyID & " and year='" & CurAcYear & "'"
             myCommand.ExecuteNonQuery()
-            MsgBox("Deleted Successfully..!!", MsgBoxStyle.OkOnly)
         Else
             ToolStripStatusLabel1.Text = "THIS RECEIPT ENTRY MADE BY INVENTORY SECTION..! NOT ABLE TO DELETE DIRECTLY FROM HERE...!!"
             Timer1.Enabled = True
@@ -270,6 +268,7 @@ L0:
 
 
         SqlTrans.Commit()
+        MsgBox("Deleted Successfully..!!", MsgBoxStyle.OkOnly)
         SqlTrans = Nothing
         myCommand = Nothing
         ConString.Close()
