@@ -108,7 +108,6 @@ Partial Public Class AcSales
 
                 End If
 
-                MsgBox("Saved Successfully..!!")
                 LastDate(DateEdit1.DateTime)
             Else
 
@@ -193,7 +192,6 @@ Partial Public Class AcSales
 
                 End If
 
-                MsgBox("Saved Successfully..!!")
                 LastDate(DateEdit1.DateTime)
             End If
         Else
@@ -207,6 +205,7 @@ Partial Public Class AcSales
 
         ' Commit also runs on the inventory path, where the transaction holds no changes.
         objTrans.Commit()
+        If DirectEntry = True Then MsgBox("Saved Successfully..!!")
         objTrans = Nothing
 
         objcmd = Nothing
