@@ -100,8 +100,6 @@ Partial Public Class AcSales
             acCommand.CommandText = "DELETE from transdata WHERE vouchername=@vouchername and entrydirectly='True' and entryrefno=@entryrefno and vouchertype='Sales' and compid=@compid and year=@year"
             acCommand.ExecuteNonQuery()
 
-            MsgBox("Deleted Successfully..!!")
-
         Else
             ToolStripStatusLabel1.Text = "THIS SALES ENTRY MADE BY INVENTORY SECTION..! NOT ABLE TO DELETE DIRECTLY FROM HERE...!!"
             Timer1.Enabled = True
@@ -112,6 +110,7 @@ Partial Public Class AcSales
         End If
 
         acTrans.Commit()
+        MsgBox("Deleted Successfully..!!")
         acTrans = Nothing
         acCommand = Nothing
         acConnection.Close()
