@@ -66,10 +66,10 @@ Public Class CalendarNew
             Sqlcmd.Parameters.AddWithValue("@calendarid", CalendarID)
             Sqlcmd.Parameters.AddWithValue("@year", CurAcYear)
             Sqlcmd.ExecuteNonQuery()
-            MsgBox("Deleted Successfully...!", , "DELETED..!!")
         End If
 
         sqltran.Commit()
+        If CalendarID > 0 Then MsgBox("Deleted Successfully...!", , "DELETED..!!")
         sqltran = Nothing
         Sqlcmd = Nothing
         Sqlconn.Close()
@@ -147,7 +147,6 @@ Merr:
             Sqlcmd.Parameters.AddWithValue("@year", CurAcYear)
 
             Sqlcmd.ExecuteNonQuery()
-            MsgBox("Saved Successfully...!", , "SAVED..!!")
         Else
             ' The calendar name is not in the SET list, so an edited name is never saved. Username
             ' and userid are overwritten with the user who saves.
@@ -161,9 +160,9 @@ Merr:
             Sqlcmd.Parameters.AddWithValue("@calendarid", CalendarID)
             Sqlcmd.Parameters.AddWithValue("@year", CurAcYear)
             Sqlcmd.ExecuteNonQuery()
-            MsgBox("Modified Successfully...!", , "MODIFIED..!!")
         End If
         sqltran.Commit()
+        If CalendarID = 0 Then MsgBox("Saved Successfully...!", , "SAVED..!!") Else MsgBox("Modified Successfully...!", , "MODIFIED..!!")
         sqltran = Nothing
         Sqlcmd = Nothing
         Sqlconn.Close()
