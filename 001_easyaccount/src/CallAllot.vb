@@ -353,9 +353,9 @@ Public Class CallAllot
                     End If
                 Next
             End With
-            MsgBox("Call Allotment SAVED Successfully..!!", MsgBoxStyle.OkOnly, "SAVED..!!")
         End If
         myTrans.Commit()
+        If DataGridView3.RowCount > 0 Then MsgBox("Call Allotment SAVED Successfully..!!", MsgBoxStyle.OkOnly, "SAVED..!!")
         myTrans = Nothing
         MyCommand = Nothing
         MyConnection.Close()
