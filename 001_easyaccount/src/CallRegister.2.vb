@@ -91,7 +91,6 @@ Partial Public Class CallRegister
                     cmd.ExecuteNonQuery()
                 Next
             End With
-            MsgBox("Saved Successfully..!!", MsgBoxStyle.OkOnly, "SAVED..!!")
         Else
             If HaveRight(Me.Name, "RModify") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
@@ -158,11 +157,11 @@ Partial Public Class CallRegister
                     cmd.ExecuteNonQuery()
                 Next
             End With
-            MsgBox("Saved Successfully..!!", MsgBoxStyle.OkOnly, "SAVED..!!")
         End If
 
         ' Commit is reached only when no statement raised an error.
         trans.Commit()
+        MsgBox("Saved Successfully..!!", MsgBoxStyle.OkOnly, "SAVED..!!")
         trans = Nothing
         cmd = Nothing
         sqlConnection1.Close()
@@ -229,11 +228,10 @@ L0:
             ' values.
             cmd.CommandText = "DELETE callmain WHERE callid=@callid and compid=@compid and year=@year"
             cmd.ExecuteNonQuery()
-
-            MsgBox("Deleted Successfully..!!", MsgBoxStyle.OkOnly, "DELETED..!!")
         End If
 
         trans.Commit()
+        If CallID > 0 Then MsgBox("Deleted Successfully..!!", MsgBoxStyle.OkOnly, "DELETED..!!")
         trans = Nothing
         cmd = Nothing
         sqlConnection1.Close()
