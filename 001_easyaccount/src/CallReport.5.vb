@@ -120,11 +120,10 @@ Partial Public Class CallReport
             ' report is lost.
             MyCommand.CommandText = "DELETE callreport WHERE callid=@CallID and reportid=@ReportID"
             MyCommand.ExecuteNonQuery()
-
-            MsgBox("CALL REPORT DELETED SUCCESSFULLY..!!", MsgBoxStyle.OkOnly, "DELETED..!!")
         End If
         ' The refresh below runs only after a successful commit. The error path skips it.
         objTrans.Commit()
+        If ReportID > 0 Then MsgBox("CALL REPORT DELETED SUCCESSFULLY..!!", MsgBoxStyle.OkOnly, "DELETED..!!")
         objTrans = Nothing
         MyCommand = Nothing
         MyConnection1.Close()
