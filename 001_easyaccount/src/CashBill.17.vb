@@ -347,8 +347,6 @@ CashLedgerID & ", @CustomerName, @Street, " & _
             ''5. calculate bill entry monthly cash (+ve)
             CurBalance.LastDate(CDate(Format(DateEdit1.DateTime, CSDateFormat)))
 
-            MsgBox("Saved Successfully..!!", MsgBoxStyle.OkOnly)
-
         Else
 
             ''Modify Cash Bill
@@ -586,8 +584,6 @@ CashLedgerID & ", @CustomerName, @Street, " & _
                 ''5. calculate bill entry monthly cash (+ve)
                 CurBalance.LastDate(CDate(Format(DateEdit1.DateTime, CSDateFormat)))
 
-                MsgBox("Saved Successfully..!!", MsgBoxStyle.OkOnly)
-
             ElseIf (IsPaid = True) Then
                 ToolStripStatusLabel1.Text = "PAYMENT RECEIVED for this BILL..! First Remove Payment Received Entry for this Bill..! After You Can Delete this bill..!!"
                 Timer1.Enabled = True
@@ -599,6 +595,7 @@ CashLedgerID & ", @CustomerName, @Street, " & _
         ' The finance transaction commits first, then stock.
         myTrans.Commit()
         StockTrans.Commit()
+        If SalesBillID = 0 Or IsPaid = False Then MsgBox("Saved Successfully..!!", MsgBoxStyle.OkOnly)
 
         ' Connections are closed only after both commits.
         myTrans = Nothing
