@@ -104,8 +104,6 @@ Partial Public Class CashBill
                 comto.ExecuteNonQuery()
             End If
 
-            MsgBox("Deleted Successfully..!!")
-
         End If
 
         ' Sales data and stock data live on separate connections with separate transactions. The
@@ -113,6 +111,7 @@ Partial Public Class CashBill
         SaleTransaction.Commit()
         SaleTransaction = Nothing
         StockTransaction.Commit()
+        If IsPaid = False Then MsgBox("Deleted Successfully..!!")
         ' Both transactions are set to Nothing right after commit, so an error during cleanup or
         ' the later click does not reach Rollback on a committed transaction.
         SaleCommand = Nothing
