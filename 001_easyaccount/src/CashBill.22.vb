@@ -250,14 +250,13 @@ Partial Public Class CashBill
             MyComm.ExecuteNonQuery()
             MyComm.CommandText = "UPDATE SalesBillDetail SET iscancelled='True' WHERE  Salesbillid=" & SalesBillID & " and Salesbillrefno=@BillRefNo and compid=" & GeneralSetting.MyCompanyID & " and year=@Year"
             MyComm.ExecuteNonQuery()
-
-            MsgBox("SALES BILL CANCELLED SUCCESSFULLY..!!")
         End If
         ' The main transaction commits before the stock one. Each is committed on its own
         ' connection.
         MyTrans.Commit()
         MyTrans = Nothing
         MyTrans1.Commit()
+        If IsPaid = False Then MsgBox("SALES BILL CANCELLED SUCCESSFULLY..!!")
         MyComm = Nothing
         MyCon.Close()
         MyCon.Dispose()
