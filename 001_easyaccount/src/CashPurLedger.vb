@@ -686,13 +686,11 @@ Public Class CashPurLedger
                         End If
                     End If
                 Next
-                ' This message appears before the commit below, so a commit failure follows it
-                ' with the error box.
-                MsgBox("PAID AMOUNT SAVED SUCCESSFULLY..!!", MsgBoxStyle.OkOnly, "SAVED..!!")
             End If
         End With
 
         myTrans.Commit()
+        If DataGridView1.RowCount > 0 Then MsgBox("PAID AMOUNT SAVED SUCCESSFULLY..!!", MsgBoxStyle.OkOnly, "SAVED..!!")
         myTrans.Dispose()
         myTrans = Nothing
         myCmd = Nothing
