@@ -655,10 +655,10 @@ Public Class CashSalesLedger
                         End If
                     End If
                 Next
-                MsgBox("RECEIVED AMOUNT SAVED SUCCESSFULLY..!!", MsgBoxStyle.OkOnly, "SAVED..!!")
             End If
         End With
         sqlTran.Commit()
+        If DataGridView1.RowCount > 0 Then MsgBox("RECEIVED AMOUNT SAVED SUCCESSFULLY..!!", MsgBoxStyle.OkOnly, "SAVED..!!")
         sqlTran = Nothing
         sqlCmd = Nothing
         sqlCon.Close()
