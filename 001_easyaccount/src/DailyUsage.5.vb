@@ -114,11 +114,11 @@ Partial Public Class DailyUsage
                 End If
             Next
         End With
-        MsgBox("Saved Successfully..!!")
         ' The stock transaction commits before the main one. If the main commit then fails,
         ' ErrHand rolls back only the main side, and the stock rows stay saved.
         MyTrans1.Commit()
         MyTrans.Commit()
+        MsgBox("Saved Successfully..!!")
         MyTrans = Nothing
         MyCmd = Nothing
         MyCon.Close()
@@ -183,10 +183,10 @@ ErrHand:
                 MyCmd1.Parameters.AddWithValue("@transdate", Format(DateEdit1.DateTime, "MM/dd/yyyy"))
                 MyCmd1.ExecuteNonQuery()
             End If
-            MsgBox("DELETED Successfully..!!")
         End If
         MyTrans1.Commit()
         MyTrans.Commit()
+        If modkey = 2 Then MsgBox("DELETED Successfully..!!")
         MyTrans = Nothing
         MyCmd = Nothing
         MyCon.Close()
