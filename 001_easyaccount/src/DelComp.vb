@@ -385,7 +385,6 @@ Partial Public Class DelComp
             sqlComm.ExecuteNonQuery()
             sqlComm.CommandText = "DELETE FROM leaveapply FROM leaveapply INNER JOIN EmpMaster ON leaveapply.EmpID = EmpMaster.EmpID WHERE EmpMaster.CompID = " & SelectedCompID & " and leaveapply.year=@year"
             sqlComm.ExecuteNonQuery()
-            MsgBox(ComboBoxEdit1.Text & " - " & ComboBoxEdit2.Text & " DELETED SUCCESSFULLY..!!", , "DELETED..!!")
 
         ElseIf RadioGroup1.SelectedIndex = 1 Then
 
@@ -581,7 +580,6 @@ Partial Public Class DelComp
             sqlComm.ExecuteNonQuery()
             sqlComm.CommandText = "DELETE FROM leaveapply FROM leaveapply INNER JOIN EmpMaster ON leaveapply.EmpID = EmpMaster.EmpID WHERE EmpMaster.CompID = " & SelectedCompID & " and leaveapply.year=@year"
             sqlComm.ExecuteNonQuery()
-            MsgBox(ComboBoxEdit1.Text & " - " & ComboBoxEdit3.Text & " DELETED SUCCESSFULLY..!!", , "DELETED..!!")
 
         ElseIf RadioGroup1.SelectedIndex = 2 Then
 
@@ -821,10 +819,12 @@ Partial Public Class DelComp
             sqlComm.ExecuteNonQuery()
             sqlComm.CommandText = "DELETE FROM compmast WHERE compid=" & SelectedCompID
             sqlComm.ExecuteNonQuery()
-            MsgBox(ComboBoxEdit1.Text & " COMPANY DELETED SUCCESSFULLY..!!", , "DELETED..!!")
 
         End If
         sqlTran.Commit()
+        If RadioGroup1.SelectedIndex = 0 Then MsgBox(ComboBoxEdit1.Text & " - " & ComboBoxEdit2.Text & " DELETED SUCCESSFULLY..!!", , "DELETED..!!")
+        If RadioGroup1.SelectedIndex = 1 Then MsgBox(ComboBoxEdit1.Text & " - " & ComboBoxEdit3.Text & " DELETED SUCCESSFULLY..!!", , "DELETED..!!")
+        If RadioGroup1.SelectedIndex = 2 Then MsgBox(ComboBoxEdit1.Text & " COMPANY DELETED SUCCESSFULLY..!!", , "DELETED..!!")
         sqlTran = Nothing
         sqlComm = Nothing
         sqlConn.Close()
