@@ -419,10 +419,8 @@ L0:
         Dim num As Integer = xcs.ExecuteNonQuery()
 
         ' When no row matched, nothing is reported and the empty transaction is still committed.
-        If num > 0 Then
-            MsgBox("Deleted Successfully..!!")
-        End If
         xtrans.Commit()
+        If num > 0 Then MsgBox("Deleted Successfully..!!")
         xtrans = Nothing : xcs = Nothing : xcn.Close() : xcn.Dispose()
 
         ToolStripButton1.PerformClick()
