@@ -238,9 +238,9 @@ ListError:
             cmd.Parameters.AddWithValue("@transid", TransID)
             cmd.Parameters.AddWithValue("@compid", MyCompanyID)
             cmd.ExecuteNonQuery()
-            MsgBox("DELETED Successfully..!!")
         End If
         MyTrans.Commit()
+        If TransID > 0 Then MsgBox("DELETED Successfully..!!")
         MyTrans = Nothing
         cmd = Nothing
         cn.Close()
