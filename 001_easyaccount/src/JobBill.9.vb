@@ -79,9 +79,9 @@ Partial Public Class JobBill
             " WHERE JobBillID=" & JobBillID & " and JobBillRefNo=@RefNo and CustomerID=" & CustomerID & _
             " and  compid=" & MyCompanyID & " and year=@Year"
             cmd.ExecuteNonQuery()
-            MsgBox("Deleted Successfully..!!")
         End If
         Trans.Commit()
+        If modkey = 2 Then MsgBox("Deleted Successfully..!!")
         Trans = Nothing
         cmd = Nothing
         cn.Close()
