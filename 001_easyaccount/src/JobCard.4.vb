@@ -269,7 +269,6 @@ Partial Public Class JobCard
                         MySubCommand.ExecuteNonQuery()
                     Next
                 End With
-                MsgBox("Existing JOB WORK ORDER SAVED Successfully..!!", MsgBoxStyle.Information, "MODIFIED..!!")
             Else
                 MsgBox("THIS JOB CARD WORK COMPLETED..! NOT ABLE TO MODIFY/DELETE..!!", MsgBoxStyle.Information, "WRONG..!!")
             End If
@@ -350,11 +349,12 @@ Partial Public Class JobCard
                     MySubCommand.ExecuteNonQuery()
                 Next
             End With
-            MsgBox("New JOB WORK ORDER SAVED Successfully..!!", MsgBoxStyle.Information, "SAVED..!!")
         End If
 
         ' Reached after the modify, save and completed branches, and only if no error occurred.
         MyTrans.Commit()
+        If JobCardID > 0 AndAlso IsJobCardComplete = False Then MsgBox("Existing JOB WORK ORDER SAVED Successfully..!!", MsgBoxStyle.Information, "MODIFIED..!!")
+        If JobCardID <= 0 Then MsgBox("New JOB WORK ORDER SAVED Successfully..!!", MsgBoxStyle.Information, "SAVED..!!")
         MyTrans = Nothing
         MySubCommand = Nothing
         MyConnection.Close()
