@@ -58,8 +58,6 @@ Partial Public Class JobCard
                 MyCommand.CommandText = "DELETE from JobCardMain WHERE JobCardID=@JobCardID and JobCardNo=@JobCardNo and compid=@CompID and year=@Year"
                 MyCommand.ExecuteNonQuery()
                 '=============================================================================
-
-                MsgBox("Deleted Successfully..!!")
             Else
                 MsgBox("THIS JOB CARD WORK COMPLETED..! NOT ABLE TO MODIFY/DELETE..!!", MsgBoxStyle.Information, "WRONG..!!")
             End If
@@ -67,6 +65,7 @@ Partial Public Class JobCard
 
         '000000000000000000000000000000000000
         MyTrans.Commit()
+        If JobCardID > 0 AndAlso IsJobCardComplete = False Then MsgBox("Deleted Successfully..!!")
         MyTrans = Nothing
         MyCommand = Nothing
         MyConnection.Close()
