@@ -147,7 +147,6 @@ Partial Public Class JobInDC
                     End With
                 Next
             End If
-            MsgBox("Saved Successfully..!!")
         Else
             If HaveRight(Me.Name, "RModify") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
@@ -258,13 +257,13 @@ Partial Public Class JobInDC
                     End With
                 Next
             End If
-            MsgBox("Saved Successfully..!!")
         End If
         ' Both commits run only after every statement on both connections has succeeded. The main
         ' database is committed first, then the stock database.
         tran.Commit()
         tran = Nothing
         stocktran.Commit()
+        MsgBox("Saved Successfully..!!")
         ' Clearing the transaction variables after commit makes ErrHand skip the rollback if a
         ' later step fails. This includes the click handler run below.
         cmd = Nothing
