@@ -175,11 +175,10 @@ err1:
                 cmd.Parameters.Clear()
                 cmd.Parameters.AddWithValue("@year", If(CurAcYear, ""))
                 cmd.ExecuteNonQuery()
-
-                MsgBox("DELETED Successfully..!!")
             End If
         End If
         trans.Commit() : trans = Nothing
+        If KitProID > 0 AndAlso IsPaid = False Then MsgBox("DELETED Successfully..!!")
         cmd = Nothing
         con.Close()
         con.Dispose()
