@@ -188,8 +188,6 @@ Partial Public Class LedgerMast
                 sCmd.ExecuteNonQuery()
             End If
 
-            MsgBox("Saved Successfully..!!")
-
         Else
             ' The update path. LedgerID names an existing ledger of the current company.
             If Not GeneralSetting.HaveRight(Me.Name, "RModify") Then
@@ -586,13 +584,12 @@ Partial Public Class LedgerMast
                 End If
             End If
 
-            MsgBox("Saved Successfully..!!")
-
         End If
 
 
         ' Every insert, update and rename above becomes visible only at this commit.
         strans.Commit()
+        MsgBox("Saved Successfully..!!")
         strans = Nothing
         sCmd = Nothing
 
