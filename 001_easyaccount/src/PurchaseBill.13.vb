@@ -218,7 +218,6 @@ Partial Public Class PurchaseBill
             End If
 
             CurBalance.LastDate(CDate(Format(DateEdit1.DateTime, CSDateFormat)))
-            MsgBox("Saved Successfully..!!")
         ElseIf PurchaseBillID > 0 Then
             If HaveRight(Me.Name, "RModify") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
@@ -391,11 +390,11 @@ Partial Public Class PurchaseBill
                 End If
             End If
             CurBalance.LastDate(CDate(Format(DateEdit1.DateTime, CSDateFormat)))
-            MsgBox("Saved Successfully..!!")
         End If
         Mytransaction.Commit()
         Mytransaction = Nothing
         StockMyTransaction.Commit()
+        MsgBox("Saved Successfully..!!")
         MySqlCommand = Nothing
         MySqlConnection.Close()
         MySqlConnection.Dispose()
