@@ -89,13 +89,13 @@ Partial Public Class PurchaseBill
                 Cmd.Parameters.AddWithValue("@compname", GeneralSetting.MyCompanyName)
                 Cmd.ExecuteNonQuery()
             End If
-            MsgBox("Deleted Successfully..!!")
         End If
 
         ' The main-database transaction commits first and the stock transaction second, as two
-        ' separate commits. The success message has already been shown before either commit.
+        ' separate commits. The success message is shown only after both commits.
         Tran2.Commit()
         Tran.Commit()
+        If PurchaseBillID > 0 Then MsgBox("Deleted Successfully..!!")
         Tran2 = Nothing
         Cmd2 = Nothing
         Conn.Close()
