@@ -392,7 +392,6 @@ Partial Public Class PurchaseBillCash
             End If
 
             LastDate(Format(DateEdit1.DateTime, CSDateFormat))
-            MsgBox("Saved Successfully..!!")
 
         ElseIf (PurchaseBillID > 0) Then
 
@@ -746,7 +745,6 @@ Partial Public Class PurchaseBillCash
 
             ' The last-used date is recorded in CSDateFormat, not in the SQL date format.
             LastDate(Format(DateEdit1.DateTime, CSDateFormat))
-            MsgBox("Saved Successfully..!!")
         End If
 
 
@@ -755,6 +753,7 @@ Partial Public Class PurchaseBillCash
         InsertBillTrans.Commit()
         InsertBillTrans = Nothing
         StockTrans.Commit()
+        MsgBox("Saved Successfully..!!")
         mycommand3 = Nothing
         myconnection3.Close()
         myconnection3.Dispose()
