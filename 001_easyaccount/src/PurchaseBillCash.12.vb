@@ -89,11 +89,11 @@ Partial Public Class PurchaseBillCash
                 cmd.CommandText = "DELETE FROM itemtrans WHERE compname=@compname and compid=@compid and year=@year and transtype='Purchase Bill' and transid=@transid"
                 cmd.ExecuteNonQuery()
             End If
-            MsgBox("Deleted Successfully..!!")
         End If
         sqlTrans.Commit()
         sqlTrans = Nothing
         SSqlTrans.Commit()
+        If PurchaseBillID > 0 Then MsgBox("Deleted Successfully..!!")
         cmd1 = Nothing
         mycon.Close()
         mycon.Dispose()
