@@ -166,10 +166,9 @@ Partial Public Class PurchaseDC
                     End With
                 Next
             End If
-            ' This runs and the success message shows before the commits below. A failed commit
+            ' This runs before the commits below, the success message after them. A failed commit
             ' still reaches the rollback handler.
             CurBalance.LastDate(Format(DateEdit1.DateTime, CSDateFormat))
-            MsgBox("Saved Successfully..!!")
         Else
             If HaveRight(Me.Name, "RModify") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
@@ -264,7 +263,6 @@ Partial Public Class PurchaseDC
                     Next
                 End If
                 CurBalance.LastDate(Format(DateEdit1.DateTime, CSDateFormat))
-                MsgBox("Saved Successfully..!!")
 
             Else
                 MsgBox("This PURCHASE DC Already Used in Purchase Bill..! Not able to MODIFY/DELETE..!!", MsgBoxStyle.Information, "DC USED..!!")
@@ -275,6 +273,7 @@ Partial Public Class PurchaseDC
         transaction.Commit()
         transaction = Nothing
         Stocktransaction.Commit()
+        If PurDCID = 0 Or DCUsed = False Then MsgBox("Saved Successfully..!!")
         command = Nothing
         connection.Close()
         connection.Dispose()
