@@ -70,7 +70,6 @@ Partial Public Class PurchaseDC
                 Cmd.Parameters.AddWithValue("@year", If(CurAcYear, ""))
                 Cmd.ExecuteNonQuery()
             End If
-            MsgBox("Deleted Successfully..!!")
 
         Else
             MsgBox("This PURCHASE DC Already Used in Purchase Bill..! Not able to MODIFY/DELETE..!!", MsgBoxStyle.Information, "DC USED..!!")
@@ -80,6 +79,7 @@ Partial Public Class PurchaseDC
         Trans.Commit()
         Trans = Nothing
         Trans2.Commit()
+        If DCUsed = False Then MsgBox("Deleted Successfully..!!")
         CmdMain = Nothing
         Con.Close()
         Con.Dispose()
