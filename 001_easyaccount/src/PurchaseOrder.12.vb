@@ -30,9 +30,9 @@ Partial Public Class PurchaseOrder
             Cmd2.CommandText = "DELETE from purorderdetail WHERE purordid=" & PurchaseOrderID & " and purorderno=@orderno and compid=" & MyCompanyID & " and year='" & CurAcYear & "'" : Cmd2.ExecuteNonQuery()
             Cmd2.CommandText = "DELETE from purordersub WHERE purordid=" & PurchaseOrderID & " and purorderno=@orderno and compid=" & MyCompanyID & " and year='" & CurAcYear & "'" : Cmd2.ExecuteNonQuery()
             Cmd2.CommandText = "DELETE from purordermain WHERE purordid=" & PurchaseOrderID & " and purorderno=@orderno and compid=" & MyCompanyID & " and year='" & CurAcYear & "'" : Cmd2.ExecuteNonQuery()
-            MsgBox("Deleted Successfully..!!", MsgBoxStyle.OkOnly)
         End If
         Tr2.Commit() : Tr2 = Nothing : Cmd2 = Nothing : Cn2.Close() : Cn2.Dispose()
+        If PurchaseOrderID > 0 Then MsgBox("Deleted Successfully..!!", MsgBoxStyle.OkOnly)
         ToolStripButton1.PerformClick()
         Exit Sub
 L0:
