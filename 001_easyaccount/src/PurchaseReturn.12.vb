@@ -210,7 +210,6 @@ Partial Public Class PurchaseReturn
             ' This is still inside the error handler and before the commits, so a failure here
             ' rolls back the whole save.
             CurBalance.LastDate(CDate(Format(DateEdit1.DateTime, CSDateFormat)))
-            MsgBox("Saved Successfully..!!", MsgBoxStyle.OkOnly)
         ElseIf modkey = 2 Then
             If HaveRight(Me.Name, "RModify") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
@@ -409,7 +408,6 @@ Partial Public Class PurchaseReturn
             End If
 
             CurBalance.LastDate(CDate(Format(DateEdit1.DateTime, CSDateFormat)))
-            MsgBox("Saved Successfully..!!", MsgBoxStyle.OkOnly)
 
         End If
 
@@ -418,6 +416,7 @@ Partial Public Class PurchaseReturn
         ' transactions on separate connections.
         tran.Commit()
         sqltran.Commit()
+        MsgBox("Saved Successfully..!!", MsgBoxStyle.OkOnly)
 
         ' The connections are closed only after both commits.
         tran = Nothing : comm = Nothing : conn.Close() : conn.Dispose() : sqltran = Nothing : sqlcomm = Nothing : sqlconn.Close() : sqlconn.Dispose()
