@@ -164,13 +164,11 @@ Partial Public Class PurchaseReturn
                 End With
                 StkCMD.ExecuteNonQuery()
             End If
-
-            ' This message appears before either transaction is committed.
-            MsgBox("Deleted Successfully..!!")
         End If
 
         tran.Commit()
         StkTrns.Commit()
+        If modkey = 2 Then MsgBox("Deleted Successfully..!!")
 
         tran = Nothing
         myCMD = Nothing
