@@ -393,8 +393,6 @@ Partial Public Class Rental
             End If
 
             CurBalance.LastDate(CDate(Format(DateEdit1.DateTime, CSDateFormat)))
-
-            MsgBox("Saved Successfully..!!")
         Else
             'MODIFY MODE
 
@@ -742,8 +740,6 @@ Partial Public Class Rental
                     End If
                 End If
                 CurBalance.LastDate(CDate(Format(DateEdit1.DateTime, CSDateFormat)))
-
-                MsgBox("Saved Successfully..!!")
             Else
 
                 ' Paid bills are refused. The status text and the message both tell the user to
@@ -764,6 +760,7 @@ Partial Public Class Rental
         ' stock.
         tran.Commit()
         tran2.Commit()
+        If RentalBillID = 0 Or Not IsPaid Then MsgBox("Saved Successfully..!!")
 
         tran = Nothing
         cmd = Nothing
