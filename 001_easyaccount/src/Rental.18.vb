@@ -443,14 +443,13 @@ DskErr:
             cmd.ExecuteNonQuery()
             cmd.CommandText = "UPDATE RentalDetail SET iscancelled='True' WHERE  RentalBillID=" & RentalBillID & " and RentalBillRefNo=@RefNo and compid=" & MyCompanyID & " and year=@Year"
             cmd.ExecuteNonQuery()
-
-            MsgBox("SALES BILL CANCELLED SUCCESSFULLY..!!")
         End If
 
         ' The accounting side commits first. If the stock commit then fails, the handler can only
         ' roll back the stock transaction.
         MyTrans.Commit()
         StkTrans.Commit()
+        If IsPaid = False Then MsgBox("SALES BILL CANCELLED SUCCESSFULLY..!!")
 
         MyTrans = Nothing
         cmd = Nothing
