@@ -440,9 +440,6 @@ Partial Public Class SaleBill
             ' Called with the bill date passed through CSDateFormat while both transactions
             ' are still open.
             CurBalance.LastDate(CDate(Format(DateEdit1.DateTime, CSDateFormat)))
-            ' The message is modal and appears before the commit at the end, so both
-            ' transactions stay open until it is dismissed.
-            MsgBox("Saved Successfully..!!")
         Else ''update part
             ' New bills need the RSave right; existing bills need RModify.
             If GeneralSetting.HaveRight(Name, "RModify") = False Then
@@ -859,7 +856,6 @@ Partial Public Class SaleBill
                     End If
                 End If
                 CurBalance.LastDate(CDate(Format(DateEdit1.DateTime, CSDateFormat)))
-                MsgBox("Saved Successfully..!!")
             ElseIf IsPaid = True Then
                 ' The status bar shows the same text as the message box, and Timer1 is enabled
                 ' afterwards.
@@ -874,6 +870,7 @@ Partial Public Class SaleBill
         tran.Commit()
         tran = Nothing
         trans.Commit()
+        If SalesBillID = 0 Or IsPaid = False Then MsgBox("Saved Successfully..!!")
         ' Clearing the references after the commits means ErrVen skips any transaction set to
         ' Nothing.
         cmdtemp = Nothing
