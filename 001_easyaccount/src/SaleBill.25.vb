@@ -87,12 +87,12 @@ Partial Public Class SaleBill
 
             sqlCmd.CommandText = "UPDATE SalesBillDetail SET iscancelled='True' WHERE  Salesbillid=" & SalesBillID & " and compid=" & GeneralSetting.MyCompanyID & " and year=@Year"
             sqlCmd.ExecuteNonQuery()
-            MsgBox("SALES BILL CANCELLED SUCCESSFULLY..!!")
         End If
 
         sqlTrns.Commit()
         sqlTrns = Nothing
         sqlTrns2.Commit()
+        If IsPaid = False Then MsgBox("SALES BILL CANCELLED SUCCESSFULLY..!!")
 
         sqlCmd = Nothing
         sqlCon.Close() : sqlCon.Dispose() : sqlCon = Nothing
