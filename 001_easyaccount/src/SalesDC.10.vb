@@ -191,7 +191,6 @@ Partial Public Class SalesDC
             CurBalance.LastDate(Format(Me.DateEdit1.DateTime, CSDateFormat))
 
 
-            MsgBox("Saved Successfully..!!")
         Else
             '********************MODIFY CODE**************************
             If Not GeneralSetting.HaveRight(Me.Name, "RModify") Then
@@ -381,7 +380,6 @@ Partial Public Class SalesDC
                     Next
                 End If
                 CurBalance.LastDate(Format(Me.DateEdit1.DateTime, CSDateFormat))
-                MsgBox("Saved Successfully..!!")
 
 
             Else
@@ -391,6 +389,7 @@ Partial Public Class SalesDC
 
         trans.Commit()
         trans1.Commit()
+        If SalesDCID = 0 OrElse DCUsed = False Then MsgBox("Saved Successfully..!!")
         trans = Nothing
         Vcmd = Nothing
         Vconn.Close()
