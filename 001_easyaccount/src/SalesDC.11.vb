@@ -130,7 +130,6 @@ Partial Public Class SalesDC
                 stockcmd.ExecuteNonQuery()
             End If
 
-            MsgBox("Deleted Successfully..!!")
         Else
             MsgBox("This Sales DC Already Used in Sales Bill..! Not able to MODIFY/DELETE..!!", MsgBoxStyle.Information, "DC USED..!!")
         End If
@@ -139,6 +138,7 @@ Partial Public Class SalesDC
         ' path also reaches here, with nothing changed.
         tran.Commit()
         stocktran.Commit()
+        If Not DCUsed Then MsgBox("Deleted Successfully..!!")
 
         tran = Nothing
         cmd = Nothing
