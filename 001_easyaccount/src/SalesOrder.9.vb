@@ -162,7 +162,6 @@ Partial Public Class SalesOrder
                 End With
             End If
             CurBalance.LastDate(Format(DateEdit1.DateTime, CSDateFormat))
-            MsgBox("Saved Successfully..!!")
         Else
             If GeneralSetting.HaveRight(Me.Name, "RModify") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
@@ -285,11 +284,11 @@ Partial Public Class SalesOrder
                 End With
             End If
             CurBalance.LastDate(Format(DateEdit1.DateTime, CSDateFormat))
-            MsgBox("Saved Successfully..!!")
         End If
         ' This is reached only if every statement above succeeded. Until then, other connections
         ' do not see the new or changed rows.
         transaction.Commit()
+        MsgBox("Saved Successfully..!!")
         transaction = Nothing
         command = Nothing
         connection.Close()
