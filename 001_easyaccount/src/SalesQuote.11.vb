@@ -213,7 +213,6 @@ Partial Public Class SalesQuote
             ' current culture. The two must agree, or CDate raises an error and the save rolls
             ' back.
             Call CurBalance.LastDate(CDate(Format(DateEdit1.DateTime, CSDateFormat)))
-            MsgBox("Saved Successfully..!!")
         Else 'code for modifying existing record(s)
 
             If HaveRight(Me.Name, "RModify") = False Then
@@ -392,12 +391,12 @@ Partial Public Class SalesQuote
                 Next
             End If
             Call CurBalance.LastDate(CDate(Format(DateEdit1.DateTime, CSDateFormat)))
-            MsgBox("Saved Successfully..!!")
         End If
         ' Both transactions are committed only after every statement has run, so any earlier error
         ' leaves the tables as they were through L0.
         dbTrans.Commit()
         dbTranst.Commit()
+        MsgBox("Saved Successfully..!!")
         dbTrans = Nothing
         dbCmd = Nothing
         dbConn.Close()
