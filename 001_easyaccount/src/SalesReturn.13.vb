@@ -279,7 +279,6 @@ Partial Public Class SalesReturn
             End If
 
             CurBalance.LastDate(Format(DateEdit1.DateTime, CSDateFormat))
-            MsgBox("Saved Successfully..!!")
 
         ElseIf modkey = 2 Then
 
@@ -533,7 +532,6 @@ Partial Public Class SalesReturn
             End If
 
             CurBalance.LastDate(Format(DateEdit1.DateTime, CSDateFormat))
-            MsgBox("Saved Successfully..!!")
 
         End If
 
@@ -541,6 +539,7 @@ Partial Public Class SalesReturn
         MyTrans2.Commit()
         MyTrans2 = Nothing
         MyTrans3.Commit()
+        If modkey = 1 OrElse modkey = 2 Then MsgBox("Saved Successfully..!!")
         MyCommand2 = Nothing
         MyConnection2.Close()
         MyConnection2.Dispose()
