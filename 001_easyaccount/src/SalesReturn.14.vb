@@ -144,8 +144,6 @@ Partial Public Class SalesReturn
             cmd.CommandText = "DELETE from Salesreturnmain WHERE SalesReturnID=@SalesReturnID and Salesreturnrefno=@Salesreturnrefno and compid=@compid and year=@year"
             cmd.ExecuteNonQuery()
 
-            MsgBox("Deleted Successfully..!!")
-
         End If
 
         ' The two transactions commit one after the other, main first. No single transaction spans
@@ -153,6 +151,7 @@ Partial Public Class SalesReturn
         trans.Commit()
         trans = Nothing
         Strans.Commit()
+        If modkey = 2 Then MsgBox("Deleted Successfully..!!")
 
         cmd = Nothing
         cn.Close()
