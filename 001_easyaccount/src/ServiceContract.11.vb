@@ -298,8 +298,6 @@ Partial Public Class ServiceContract
             'curbal last date and balance
             LastDate(Format(DateEdit1.DateTime, CSDateFormat))
 
-            MsgBox("Saved Successfully..!!")
-
         Else
 
             'modify mode
@@ -473,7 +471,6 @@ Partial Public Class ServiceContract
                 'curbal last date and balance
                 LastDate(Format(DateEdit1.DateTime, CSDateFormat))
 
-                MsgBox("Saved Successfully..!!")
             Else
                 ' For a paid bill no table is changed; only the warning is shown.
                 If IsPaid = True Then
@@ -487,6 +484,7 @@ Partial Public Class ServiceContract
         ' The headers, lines, charges, months and ledger entries become visible together only at
         ' this commit.
         tran.Commit()
+        If IsPaid = False Then MsgBox("Saved Successfully..!!")
         ' Clearing tran matters for L0. An error in the print step still jumps there, and the
         ' Nothing check then skips Rollback on a transaction that is already committed.
         tran = Nothing
