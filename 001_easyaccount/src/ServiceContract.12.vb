@@ -75,10 +75,10 @@ Partial Public Class ServiceContract
             sqlComm.CommandText = "DELETE from transdata WHERE entrydirectly='False' and entryrefno=" & TransRefNumber & " and (vouchername=@vname or vouchername=(SELECT vouchername FROM transdata WHERE TransID=@transid)) and vouchertype='Service' and compid=" & MyCompanyID & " and year='" & CurAcYear & "'"
             sqlComm.ExecuteNonQuery()
 
-            MsgBox("Deleted Successfully..!!")
         End If
 
         sqlTrans.Commit()
+        If IsPaid = False Then MsgBox("Deleted Successfully..!!")
         sqlTrans = Nothing
         sqlComm = Nothing
         sqlConn.Close()
