@@ -444,11 +444,11 @@ AfterShow:
                 MyCommand.CommandText = "UPDATE SerContractDetail SET iscancelled='True' WHERE  ServiceBillID=@ServiceBillID and ServiceBillRefno=@BillRefNo and compid=@CompID and year=@Year"
                 MyCommand.ExecuteNonQuery()
 
-                MsgBox("SERVICE CONTRACT BILL CANCELLED SUCCESSFULLY..!!", MsgBoxStyle.OkOnly, "")
             End If
 
             SqlTra.Commit()
             SqlStockTrans.Commit()
+            If IsPaid = False Then MsgBox("SERVICE CONTRACT BILL CANCELLED SUCCESSFULLY..!!", MsgBoxStyle.OkOnly, "")
 
             SqlTra = Nothing
             MyCommand = Nothing
