@@ -104,12 +104,12 @@ Partial Public Class SubBill
             CommandMain.CommandText = "DELETE from subbillmain WHERE subbillid=" & SubBillID & " and subbillrefno=" & Label3.Text & " and contractorid=" & ContractorID & " and  compid=" & GeneralSetting.MyCompanyID & " and year='" & CompSetModule.CurAcYear & "'"
             CommandMain.ExecuteNonQuery()
 
-            MsgBox("Deleted Successfully..!!")
         End If
 
         ' Commit also runs when no bill is loaded (modkey not 2), which commits an empty
         ' transaction.
         TransactionMain.Commit()
+        If modkey = 2 Then MsgBox("Deleted Successfully..!!")
         TransactionMain = Nothing
         CommandMain = Nothing
         ConnectionMain.Close()
