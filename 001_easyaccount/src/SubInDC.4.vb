@@ -168,8 +168,6 @@ Partial Public Class SubInDC
                 Next
             End If
 
-            MsgBox("Saved Successfully..!!")
-
         Else
 
             ' Editing an existing challan needs the modify right rather than the save right.
@@ -307,8 +305,6 @@ Partial Public Class SubInDC
                     Next
                 End If
 
-                MsgBox("Saved Successfully..!!")
-
             Else
 
                 MsgBox("This SUB ORDER INWARD DC Already Used in SUB ORDER BILL..! Not able to MODIFY/DELETE..!!", MsgBoxStyle.Information, "DC ALREADY USED..!!")
@@ -322,6 +318,7 @@ Partial Public Class SubInDC
         ' nothing.
         sqlTrans.Commit()
         conTrans.Commit()
+        If SubInDCID = 0 OrElse IsBilled = False Then MsgBox("Saved Successfully..!!")
         sqlTrans = Nothing
         cmd = Nothing
         con.Close()
