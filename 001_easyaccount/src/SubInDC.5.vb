@@ -60,7 +60,6 @@ Partial Public Class SubInDC
                 StkCmd.CommandText = "DELETE FROM itemtrans WHERE compname=@compname and compid=" & MyCompanyID & " and year=@year and transtype='SubIn DC' and transid=" & SubInDCID
                 StkCmd.ExecuteNonQuery()
             End If
-            MsgBox("Deleted Successfully..!!")
         Else
             MsgBox("This SUB ORDER INWARD DC Already Used in SUB ORDER BILL..! Not able to MODIFY/DELETE..!!", MsgBoxStyle.Information, "DC ALREADY USED..!!")
         End If
@@ -68,6 +67,7 @@ Partial Public Class SubInDC
         ' connections are still closed normally.
         sqltrans.Commit()
         StkSqlTrans.Commit()
+        If IsBilled = False Then MsgBox("Deleted Successfully..!!")
         sqltrans = Nothing
         Cmd = Nothing
         Cnn.Close()
