@@ -85,7 +85,6 @@ Partial Public Class SubOrder
                         cmd.ExecuteNonQuery()
                     Next
                 End With
-                msg("Existing JOB WORK ORDER SAVED Successfully..!!", "MODIFIED..!!")
             Else
                 msg("JOB WORK ORDER ALREADY COMPLETED..! NOT ABLE TO MODIFY/DELETE..!!", "WRONG DATA..!!")
                 con.Dispose()
@@ -141,11 +140,9 @@ Partial Public Class SubOrder
                     cmd.ExecuteNonQuery()
                 Next
             End With
-            ' The success message appears before Commit. A failure during commit still reaches L0
-            ' and rolls back.
-            msg("New JOB WORK ORDER SAVED Successfully..!!", "SAVED..!!")
         End If
         tran.Commit()
+        If SubOrdID > 0 Then msg("Existing JOB WORK ORDER SAVED Successfully..!!", "MODIFIED..!!") Else msg("New JOB WORK ORDER SAVED Successfully..!!", "SAVED..!!")
         tran = Nothing
         cmd = Nothing
         con.Close()
@@ -191,7 +188,6 @@ L0:
                 cmd.ExecuteNonQuery()
                 cmd.CommandText = "DELETE from SubOrderMain WHERE SubOrderID=" & SubOrdID & " and suborderno=" & Label3.Text & " and compid=" & MyCompanyID & " and year='" & CurAcYear & "'"
                 cmd.ExecuteNonQuery()
-                MsgBox("Deleted Successfully..!!")
             Else
                 msg("JOB WORK ORDER ALREADY COMPLETED..! NOT ABLE TO MODIFY/DELETE..!!", "WRONG DATA..!!")
                 con.Dispose()
@@ -199,6 +195,7 @@ L0:
             End If
         End If
         tran.Commit()
+        If SubOrdID > 0 Then MsgBox("Deleted Successfully..!!")
         tran = Nothing
         cmd = Nothing
         con.Close()
