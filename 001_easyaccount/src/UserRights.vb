@@ -52,11 +52,8 @@ Partial Public Class UserRights
         cmd.Parameters.AddWithValue("@usertype", ComboBoxEdit1.Text)
         cmd.ExecuteNonQuery()
 
-        ' The message box blocks before Commit, so the delete stays uncommitted until it is
-        ' dismissed.
-        MsgBox("DELETED Successfully..!!")
-
         tn.Commit()
+        MsgBox("DELETED Successfully..!!")
         tn = Nothing
         cmd = Nothing
         conn.Close()
@@ -604,9 +601,9 @@ Err:
                 Next
             End With
 
-            MsgBox("Saved Successfully..!!")
         End If
         tn.Commit()
+        If DataGridView1.RowCount > 0 Then MsgBox("Saved Successfully..!!")
         tn = Nothing
         cmd = Nothing
         conn.Close()
