@@ -483,8 +483,8 @@ Public Class VTypeItems
         End With
 
 
-        MsgBox("SAVED Successfully..!!", MsgBoxStyle.OkOnly, "SAVED...!!")
         tran.Commit()
+        MsgBox("SAVED Successfully..!!", MsgBoxStyle.OkOnly, "SAVED...!!")
         tran = Nothing
         cmd = Nothing
         conn.Close()
