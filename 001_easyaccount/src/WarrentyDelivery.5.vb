@@ -99,7 +99,6 @@ Partial Public Class WarrentyDelivery
                 End If
             End If
             Call CurBalance.LastDate(Format(DateEdit1.DateTime, CompSetModule.CSDateFormat))
-            MsgBox("Saved Successfully..!!")
         ElseIf DeliveryID > 0 Then
             If Not GeneralSetting.HaveRight(Me.Name, "RModify") Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
@@ -163,10 +162,10 @@ Partial Public Class WarrentyDelivery
                 End If
             End If
             Call CurBalance.LastDate(Format(DateEdit1.DateTime, CompSetModule.CSDateFormat))
-            MsgBox("Saved Successfully..!!")
         End If
         ' Nothing above is permanent until this commit.
         Trans.Commit()
+        MsgBox("Saved Successfully..!!")
         Trans = Nothing
         cm = Nothing
         cn.Close()
