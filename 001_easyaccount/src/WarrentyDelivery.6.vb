@@ -75,11 +75,11 @@ Partial Public Class WarrentyDelivery
              & " and compid=" & GeneralSetting.MyCompanyID & " and year=@Year"
             myCmd.ExecuteNonQuery()
 
-            MsgBox("Deleted Successfully..!!")
         End If
         ' Commit runs even when DeliveryID is zero or less. In that case no statement was executed
         ' and nothing changes.
         SQLTrans.Commit()
+        If DeliveryID > 0 Then MsgBox("Deleted Successfully..!!")
 
         SQLTrans = Nothing
         myCmd = Nothing
