@@ -118,7 +118,6 @@ Partial Public Class WarrentyInfo
                 End If
             End With
             CurBalance.LastDate(Format(Me.DateEdit1.DateTime, CSDateFormat))
-            MsgBox("Saved Successfully..!!")
         ElseIf modkey = 2 Then
             'modify
             If HaveRight(Me.Name, "RModify") = False Then
@@ -220,10 +219,10 @@ Partial Public Class WarrentyInfo
                 End If
             End With
             CurBalance.LastDate(Format(Me.DateEdit1.DateTime, CSDateFormat))
-            MsgBox("Saved Successfully..!!")
         End If
 
         mytrans.Commit()
+        If modkey = 1 OrElse modkey = 2 Then MsgBox("Saved Successfully..!!")
         mytrans = Nothing
         mycommand4update = Nothing
         MyConnection4update.Close()
@@ -268,11 +267,11 @@ A1:
             mycommand.ExecuteNonQuery()
             mycommand.CommandText = "DELETE claimmain WHERE ClaimID=" & Me.ClaimID & " and ClaimRefNo=" & Label3.Text & " and compid=" & GeneralSetting.MyCompanyID & " and year='" & CurAcYear & "'"
             mycommand.ExecuteNonQuery()
-            MsgBox("Deleted Successfully..!!")
 
         End If
 
         mytrans.Commit()
+        If modkey = 2 Then MsgBox("Deleted Successfully..!!")
         mytrans = Nothing
         mycommand = Nothing
         MyConnection.Close()
