@@ -118,8 +118,6 @@ Partial Public Class WarrentyReceive
 
             LastDate(CDate(Format(DateEdit1.DateTime, CSDateFormat)))
 
-            MsgBox("Saved Successfully..!!")
-
         ElseIf ReceiveID > 0 Then
 
 
@@ -203,12 +201,10 @@ Partial Public Class WarrentyReceive
 
             LastDate(CDate(Format(DateEdit1.DateTime, CSDateFormat)))
 
-            MsgBox("Saved Successfully..!!")
-
         End If
-        ' Nothing is committed until every statement has run, although the saved message has
-        ' already been shown.
+        ' Nothing is committed until every statement has run.
         trans.Commit()
+        MsgBox("Saved Successfully..!!")
         trans = Nothing
         cmd = Nothing
         con.Close()
