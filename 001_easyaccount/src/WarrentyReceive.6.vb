@@ -63,11 +63,10 @@ Partial Public Class WarrentyReceive
             myCmd.CommandText = "DELETE claimReceive WHERE ReceiveID=" & ReceiveID & " and ReceiveRefNo=@ReceiveRefNo and compid=" & MyCompanyID & " and year=@Year"
             myCmd.ExecuteNonQuery()
 
-            MsgBox("Deleted Successfully..!!")
-
 
         End If
         tr.Commit()
+        If Me.ReceiveID > 0 Then MsgBox("Deleted Successfully..!!")
         tr = Nothing
         myCmd = Nothing
         mycon.Close()
