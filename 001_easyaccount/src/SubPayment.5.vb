@@ -185,8 +185,6 @@ Partial Public Class SubPayment
                 CSLastDate = CDate(Format(DateEdit1.DateTime, CSDateFormat))
             End If
 
-            MsgBox("Saved Successfully..!!")
-
         Else
 
             If HaveRight(Me.Name, "RModify") = False Then
@@ -326,12 +324,11 @@ Partial Public Class SubPayment
                 CSLastDate = CDate(Format(DateEdit1.DateTime, CSDateFormat))
             End If
 
-            MsgBox("Saved Successfully..!!")
-
         End If
 
         ' Commit runs only after every statement of the chosen branch has succeeded.
         SQLtransaction.Commit()
+        MsgBox("Saved Successfully..!!")
 
         SQLtransaction = Nothing
         myCommand = Nothing
