@@ -157,7 +157,7 @@ Partial Public Class Rental
             End If
 
             cmd.Parameters.Clear()
-            cmd.Parameters.AddWithValue("@billrefno", TextEdit26.Text)
+            cmd.Parameters.AddWithValue("@billrefno", Val(TextEdit26.Text))
             cmd.Parameters.AddWithValue("@custname", "" & ledgername)
             cmd.Parameters.AddWithValue("@street", Trim(TextEdit3.Text))
             cmd.Parameters.AddWithValue("@area", Trim(TextEdit4.Text))
@@ -297,7 +297,7 @@ Partial Public Class Rental
 
 
                         cmd.Parameters.Clear()
-                        cmd.Parameters.AddWithValue("@billrefno", TextEdit26.Text)
+                        cmd.Parameters.AddWithValue("@billrefno", Val(TextEdit26.Text))
                         cmd.Parameters.AddWithValue("@ledgerid", .Item("ledgeridcol1", j).Value)
                         cmd.Parameters.AddWithValue("@ledgername", Trim(.Item("detailscol", j).Value))
                         cmd.Parameters.AddWithValue("@addless", Trim(.Item("addlesscol", j).Value))
@@ -437,7 +437,7 @@ Partial Public Class Rental
                 cmd.Parameters.AddWithValue("@payterms", Trim(TextEdit13.Text))
                 cmd.Parameters.AddWithValue("@attdoc1", atta1)
                 cmd.Parameters.AddWithValue("@attdoc2", atta2)
-                cmd.Parameters.AddWithValue("@billrefno", TextEdit26.Text)
+                cmd.Parameters.AddWithValue("@billrefno", Val(TextEdit26.Text))
                 ' journalno is set to the previous number here. It is rewritten below only when a
                 ' commission journal is posted.
                 cmd.CommandText = "UPDATE RentalMain SET rentalfromdate='" & Format(DateEdit7.DateTime, "MM/dd/yyyy") & "', rentaltodate='" & Format(DateEdit8.DateTime, "MM/dd/yyyy") & "', duedate='" & Format(DateEdit6.DateTime, "MM/dd/yyyy") & "', bankid=" & BankID & ", bankname=@bankname, iscancelled='False', remarks=@remarks, manpo=@manpo, AgentAmt=" & CDec(TextEdit16.Text) & ", journalno=" & ExJournalNumber & ", agentcomledger=@agentcomledger, agentcomledgerid=" & AgentComLedgerID & ",  agent=@agent, agentid=" & AgentLedgerID & ", agentper=" & CDec(TextEdit15.Text) & ", rentaldate='" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "', Customername=@custname, street=@street, area=@area, place=@place, pincode=@pincode, ledgerid=" & LedgerID & ", CustomerID=" & CustomerID & ", Rentalledger=@rentalledger, Rentalledgerid=" & RentalLedgerID & ", RentalVName=@vname, creditcash=@creditcash, billtype=@billtype, ponos=@ponos, ponosid=@ponosid, podate=@podate, subtotal=" & CDec(Label2.Text) & ", roff=" & CDec(TextEdit17.Text) & ", billamount=" & CDec(Label1.Text) & ", transportname=@transportname, vehicleno=@vehicleno, receiptno=@receiptno, freight=@freight, packingdetails=@packingdetails, transrefno=" & TransRefNumber & ", salesmanname=@salesmanname, salesmanempid=" & RentalExID & ", cashledgerid=" & CashLedgerId & ", cashledgername=@cashledgername, destination=@destination, payterms=@payterms, attdoc1=@attdoc1, attdoc2=@attdoc2 WHERE RentalBillID=" & RentalBillID & " and RentalBillRefNo=@billrefno and compid=" & MyCompanyID & " and year='" & CurAcYear & "'"
@@ -446,11 +446,11 @@ Partial Public Class Rental
                 ' Detail and add/less rows are replaced in full rather than matched row by row.
                 ' The grids hold the complete new content of the bill.
                 cmd.Parameters.Clear()
-                cmd.Parameters.AddWithValue("@billrefno", TextEdit26.Text)
+                cmd.Parameters.AddWithValue("@billrefno", Val(TextEdit26.Text))
                 cmd.CommandText = "DELETE from RentalDetail WHERE RentalBillID=" & RentalBillID & " and RentalBillRefNo=@billrefno and compid=" & MyCompanyID & " and year='" & CurAcYear & "'"
                 cmd.ExecuteNonQuery()
                 cmd.Parameters.Clear()
-                cmd.Parameters.AddWithValue("@billrefno", TextEdit26.Text)
+                cmd.Parameters.AddWithValue("@billrefno", Val(TextEdit26.Text))
                 cmd.CommandText = "DELETE from RentalSub WHERE RentalBillID=" & RentalBillID & " and RentalBillRefNo=@billrefno and compid=" & MyCompanyID & " and year='" & CurAcYear & "'"
                 cmd.ExecuteNonQuery()
 
@@ -526,7 +526,7 @@ Partial Public Class Rental
                 End If
 
                 cmd.Parameters.Clear()
-                cmd.Parameters.AddWithValue("@billrefno", TextEdit26.Text)
+                cmd.Parameters.AddWithValue("@billrefno", Val(TextEdit26.Text))
                 ' transid must point to the newly inserted customer or cash row, because the old
                 ' row was deleted above. It is 0 when the bill is neither Cash Bill nor Credit
                 ' Bill.
@@ -617,7 +617,7 @@ Partial Public Class Rental
                             cmd.ExecuteNonQuery()
 
                             cmd.Parameters.Clear()
-                            cmd.Parameters.AddWithValue("@billrefno", TextEdit26.Text)
+                            cmd.Parameters.AddWithValue("@billrefno", Val(TextEdit26.Text))
                             cmd.Parameters.AddWithValue("@ledgerid", .Item("ledgeridcol1", j).Value)
                             cmd.Parameters.AddWithValue("@ledgername", Trim(.Item("detailscol", j).Value))
                             cmd.Parameters.AddWithValue("@addless", Trim(.Item("addlesscol", j).Value))
