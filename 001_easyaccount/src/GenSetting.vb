@@ -15,7 +15,7 @@ Public Class GenSetting
                     TextEdit1.Text = Dr("username")
                     TextEdit2.Text = Dr("password")
                     TextEdit3.Text = Dr("stkconstr")
-                    TextEdit4.Text = Dr("backuppath")
+                    TextEdit4.Text = Dr("backuppath") & ""
                     TextEdit5.Text = Dr("calcpath")
                     CheckEdit1.Checked = CBool(Dr("issinglestock"))
                     CheckEdit2.Checked = CBool(Dr("minglecompstock"))
