@@ -51,6 +51,35 @@ Public Class ServiceTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub RentalBillNumberTypedWithTextAfterItLoadsTheBillWhichIsEditedAndDeleted()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.MaterialRentalToolStripMenuItem,
+                                    Sub()
+                                        SalesTests.Accounts() : Picks.AddParty("Typed Renter", "Customer") : SalesTests.Item("T02", "Canopy", 100) : Picks.GroupLedger("Rent Income", "Rental Income")
+                                    End Sub)
+                   Dim F = Session.Forms.Rental
+                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Typed Renter", "TextEdit19=Canopy", "TextEdit20=1", "TextEdit22=100", "TextEdit19=")
+                   Ui.Answer = "No"
+                   F.SimpleButton1.PerformClick()
+                   Ui.Answer = "Yes"
+                   Dim RefNo = Session.Scalar("SELECT rentalbillrefno FROM rentalmain WHERE customername='Typed Renter'")
+                   F.TextEdit26.Text = RefNo & "a"
+                   Session.Press(F.TextEdit26, Keys.Enter)
+                   Assert.Equal("Canopy", F.DataGridView1.Item("itemnamecol", 0).Value)
+                   Entry.Fill(F, F.GroupControl5, "TextEdit20=2")
+                   Ui.Answer = "No"
+                   F.SimpleButton1.PerformClick()
+                   Ui.Answer = "Yes"
+                   Assert.Equal(200D, CDec(Session.Scalar("SELECT billamount FROM rentalmain WHERE customername='Typed Renter'")))
+                   F.TextEdit26.Text = RefNo & "a"
+                   Session.Press(F.TextEdit26, Keys.Enter)
+                   F.ToolStripButton2.PerformClick()
+                   Assert.Contains("Deleted Successfully..!!", Ui.Shown)
+                   Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM rentalmain WHERE customername='Typed Renter'")))
+               End Sub)
+    End Sub
+
     ''' <summary>The party, the item it bought or sold, and the service ledger that warranty charges go to.</summary>
     Private Shared Sub ClaimData(ByVal Party As String, ByVal Type As String, ByVal Code As String, ByVal ItemName As String)
         SalesTests.Accounts() : Picks.AddParty(Party, Type) : SalesTests.Item(Code, ItemName, 2000)
