@@ -345,6 +345,24 @@ Public Class CompanyUserTests
     End Sub
 
     <Fact>
+    Public Sub BackUpWithNoFolderSetSaysSoAndTheSettingsStillOpen()
+        Ui.Run(Sub()
+                   Dim Frm = Main()
+                   Dim Was = Session.Scalar("SELECT backuppath FROM genoptions")
+                   Session.Scalar("UPDATE genoptions SET backuppath=NULL")
+                   Try
+                       Frm.BackUpToolStripMenuItem.PerformClick()
+                       Assert.Contains("SELECTED BACK-UP DIRECTORY DOES NOT EXIST..!!", Ui.Shown)
+                       Dim Settings = Session.Forms.GenSetting
+                       WhenShown(Settings, Sub() Settings.Close())
+                       Frm.ToolStripMenuItem27.PerformClick()
+                   Finally
+                       Session.Scalar("UPDATE genoptions SET backuppath=@p0", Was)
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub LoginAgainSignsTheUserIn()
         Ui.Run(Sub()
                    Dim Frm = Main()
