@@ -321,6 +321,20 @@ Public Class SalesTests
     End Sub
 
     <Fact>
+    Public Sub SalesReportOfACustomerTypedPastTheListKeepsTheQuoteInItsName()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.DatewiseSalesToolStripMenuItem, Sub() Picks.AddParty("D'Souza", "Customer"))
+                   Dim Dialog = Session.Forms.RptSales
+                   Dim Customer = CType(Member(Dialog, "ComboBoxEdit2"), DevExpress.XtraEditors.ComboBoxEdit)
+                   Customer.Focus()
+                   Customer.Text = "D'Souza"
+                   Customer.Text = "D'Souza & Co"
+                   CType(Member(Dialog, "SimpleButton2"), DevExpress.XtraEditors.SimpleButton).PerformClick()
+                   Assert.Contains("{salesbillmain.customername}='D''Souza & Co'", Application.OpenForms.OfType(Of RptForm)().Last().CrystalReportViewer1.SelectionFormula)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SalesReturnRefusesAnEmptyQuantityPostsTheReturnWithTaxAndIsRecalledEditedPrintedAndDeleted()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.SalesReturnToolStripMenuItem, Sub()
