@@ -126,6 +126,7 @@ Partial Public Class AcSales
     Private Sub ComboBoxEdit5_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit5.SelectedIndexChanged
         Dim cv As LedList
         ' Every item in ComboBoxEdit5 must be a LedList, since the cast would fail otherwise.
+        If Me.ComboBoxEdit5.SelectedIndex < 0 Then Exit Sub
         cv = CType(Me.ComboBoxEdit5.Properties.Items.Item(Me.ComboBoxEdit5.SelectedIndex), LedList)
         Me.SelLedID = cv.ItemData
     End Sub
