@@ -8,6 +8,7 @@ Partial Public Class CashBill
 
     Private Sub ComboBoxEdit8_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit8.SelectedIndexChanged
         ' The selected item is a LedList, and its ItemData becomes SalesLedgerID.
+        If ComboBoxEdit8.SelectedIndex < 0 Then Exit Sub
         Dim LedListItem As LedList = ComboBoxEdit8.Properties.Items.Item(ComboBoxEdit8.SelectedIndex)
 
         SalesLedgerID = LedListItem.ItemData
@@ -355,6 +356,7 @@ Partial Public Class CashBill
     End Sub
 
     Private Sub ComboBoxEdit1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.SelectedIndexChanged
+        If ComboBoxEdit1.SelectedIndex < 0 Then Exit Sub
         Dim LedListItem As LedList = ComboBoxEdit1.Properties.Items.Item(ComboBoxEdit1.SelectedIndex)
 
         SalesExID = LedListItem.ItemData
