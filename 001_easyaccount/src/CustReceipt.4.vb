@@ -307,6 +307,7 @@ ErrHandler:
         If IsDataLoading = True Then Exit Sub
 
         ' This assumes the index points to a LedList added by FindCashBankLedgers.
+        If ComboBoxEdit8.SelectedIndex < 0 Then Exit Sub
         Dim item As LedList = ComboBoxEdit8.Properties.Items.Item(ComboBoxEdit8.SelectedIndex)
         BankCashLedgerID = item.ItemData()
     End Sub
