@@ -347,6 +347,7 @@ Public Class EmpPermit
 
     Private Sub ComboBoxEdit1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.SelectedIndexChanged
 
+        If Me.ComboBoxEdit1.SelectedIndex < 0 Then Exit Sub
         Dim Data As LedList = Me.ComboBoxEdit1.Properties.Items.Item(Me.ComboBoxEdit1.SelectedIndex)
 
         CompID = Data.ItemData
@@ -767,6 +768,7 @@ err_Renamed:
 
     Private Sub ComboBoxEdit4_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit4.SelectedIndexChanged
 
+        If Me.ComboBoxEdit4.SelectedIndex < 0 Then Exit Sub
         Dim Data As LedList = Me.ComboBoxEdit4.Properties.Items.Item(Me.ComboBoxEdit4.SelectedIndex)
 
         TempCompID = Data.ItemData
@@ -775,6 +777,7 @@ err_Renamed:
 
     Private Sub ComboBoxEdit3_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit3.SelectedIndexChanged
 
+        If Me.ComboBoxEdit3.SelectedIndex < 0 Then Exit Sub
         Dim Data As LedList = Me.ComboBoxEdit3.Properties.Items.Item(Me.ComboBoxEdit3.SelectedIndex)
 
         TempEmpID = Data.ItemData
