@@ -45,6 +45,7 @@ Partial Public Class Kit
         Me.ComboBoxEdit3.ShowPopup()
     End Sub
     Private Sub ComboBoxEdit3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit3.SelectedIndexChanged
+        If ComboBoxEdit3.SelectedIndex < 0 Then Exit Sub
         Dim selectedLed As LedList = CType(ComboBoxEdit3.Properties.Items(ComboBoxEdit3.SelectedIndex), LedList)
         KitID = selectedLed.ItemData
         Call DataLoad(ComboBoxEdit3.Text, KitID)
