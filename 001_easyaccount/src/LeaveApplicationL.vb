@@ -339,6 +339,7 @@ Partial Public Class LeaveAppL
     ''' </summary>
     Private Sub ComboBoxEdit3_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit3.SelectedIndexChanged
         Dim Li As LedList
+        If ComboBoxEdit3.SelectedIndex < 0 Then Exit Sub
         Li = ComboBoxEdit3.Properties.Items(ComboBoxEdit3.SelectedIndex)
         TempEmpID = Li.ItemData
         FindDesignation(TempEmpID)
