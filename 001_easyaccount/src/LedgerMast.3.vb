@@ -469,6 +469,7 @@ ErrHandel:
     Private Sub ComboBoxEdit3_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit3.SelectedIndexChanged
         Dim ledobj As LedList
         ' Expects a selected item. SelectedIndex -1 would fail the Items lookup.
+        If ComboBoxEdit3.SelectedIndex < 0 Then Exit Sub
         ledobj = ComboBoxEdit3.Properties.Items(ComboBoxEdit3.SelectedIndex)
         GrpID = ledobj.ItemData
 
