@@ -411,6 +411,7 @@ Public Class LedgersList
     Private Sub ComboBoxEdit3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit3.SelectedIndexChanged
         ' The items are the LedList objects added in LoadAllGroups, and ItemData holds their
         ' GroupID.
+        If ComboBoxEdit3.SelectedIndex < 0 Then Exit Sub
         Dim myitem As LedList = ComboBoxEdit3.Properties.Items.Item(ComboBoxEdit3.SelectedIndex)
         GroupID = myitem.ItemData
         LoadGroupData(GroupID)
