@@ -222,6 +222,7 @@ Partial Public Class PurchaseBill
     Private Sub ComboBoxEdit12_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit12.SelectedIndexChanged
         ' Each item is a LedList whose ItemData holds the agent ledger id. A value above 0
         ' switches on commission entry.
+        If ComboBoxEdit12.SelectedIndex < 0 Then Exit Sub
         Dim item As LedList = ComboBoxEdit12.Properties.Items(ComboBoxEdit12.SelectedIndex)
         AgentLedgerID = item.ItemData
 
@@ -298,6 +299,7 @@ Partial Public Class PurchaseBill
 
     Private Sub ComboBoxEdit13_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit13.SelectedIndexChanged
         ' ItemData here holds the ledger the commission is posted to.
+        If ComboBoxEdit13.SelectedIndex < 0 Then Exit Sub
         Dim item2 As LedList = ComboBoxEdit13.Properties.Items(ComboBoxEdit13.SelectedIndex)
         AgentComLedgerID = item2.ItemData
     End Sub
