@@ -218,6 +218,7 @@ ERR1:
         End If
     End Sub
     Private Sub ComboBoxEdit8_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit8.SelectedIndexChanged
+        If ComboBoxEdit8.SelectedIndex < 0 Then Exit Sub
         Dim List1 As LedList = CType(ComboBoxEdit8.Properties.Items.Item(ComboBoxEdit8.SelectedIndex), LedList)
         PurChaseLedgerID = List1.ItemData
     End Sub
