@@ -95,6 +95,7 @@ Partial Public Class SalesOrder
     End Sub
 
     Private Sub ComboBoxEdit7_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit7.SelectedIndexChanged
+        If ComboBoxEdit7.SelectedIndex < 0 Then Exit Sub
         Dim lv As LedList = CType(ComboBoxEdit7.Properties.Items.Item(ComboBoxEdit7.SelectedIndex), LedList)
         SalesExID = lv.ItemData
     End Sub
