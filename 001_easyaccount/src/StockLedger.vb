@@ -1084,6 +1084,7 @@ Public Class StockLedger
     End Sub
 
     Private Sub ComboBoxEdit1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.SelectedIndexChanged
+        If Me.ComboBoxEdit1.SelectedIndex < 0 Then Exit Sub
         Dim ItemName As LedList = Me.ComboBoxEdit1.Properties.Items.Item(Me.ComboBoxEdit1.SelectedIndex)
         Me.ItemID = ItemName.ItemData
     End Sub
