@@ -124,7 +124,6 @@ Partial Public Class WarrentySubmit
 
             'update CurBal
             Call LastDate(CDate(Format(DateEdit1.DateTime, CSDateFormat)))
-            MsgBox("Saved Successfully..!!")
 
         ElseIf modkey = 2 Then  'for update
             If HaveRight(Me.Name, "RModify") = False Then
@@ -213,13 +212,12 @@ Partial Public Class WarrentySubmit
             'update CurBal
             Call LastDate(CDate(Format(DateEdit1.DateTime, CSDateFormat)))
 
-
-            MsgBox("Saved Successfully..!!")
         End If
 
         ' The commit comes after every header, line and bill write for the chosen mode. If modkey
         ' is neither 1 nor 2, nothing is written and an empty transaction is committed.
         sqltran.Commit()
+        If modkey = 1 OrElse modkey = 2 Then MsgBox("Saved Successfully..!!")
         sqltran = Nothing
         cmd = Nothing
         sqlConnection1.Close()
@@ -278,12 +276,11 @@ err_release:
             cmd.CommandText = "DELETE claimsubmitmain WHERE ClaimID=" & ClaimID & " and ClaimRefNo=@claimrefno and compid=" & MyCompanyID & " and year='" & CurAcYear & "'"
             cmd.ExecuteNonQuery()
 
-            MsgBox("Deleted Successfully..!!")
-
         End If
 
 
         sqltran.Commit()
+        If modkey = 2 Then MsgBox("Deleted Successfully..!!")
         sqltran = Nothing
         cmd = Nothing
         sqlConnection1.Close()
