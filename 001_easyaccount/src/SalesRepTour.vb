@@ -589,7 +589,6 @@ Public Class SalesRepTour
                     sql3.ExecuteNonQuery()
                 Next
             End With
-            CurBalance.msg("New TOUR DETAILS SAVED Successfully..!!", "SAVED..!!")
         ElseIf modkey = 2 Then   '**************************************** for Modify ******************************
             If GeneralSetting.HaveRight(Me.Name, "RModify") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
@@ -647,10 +646,11 @@ Public Class SalesRepTour
                     End If
                 Next
             End With
-            CurBalance.msg("TOUR DETAILS MODIFIED Successfully..!!", "MODIFIED..!!")
         End If
 
         sqltran.Commit()
+        If modkey = 1 Then CurBalance.msg("New TOUR DETAILS SAVED Successfully..!!", "SAVED..!!")
+        If modkey = 2 Then CurBalance.msg("TOUR DETAILS MODIFIED Successfully..!!", "MODIFIED..!!")
         sqltran.Dispose()
         sql3.Dispose()
         myconnection.Close()
@@ -700,9 +700,9 @@ ErrorHandler:
                     sql3.ExecuteNonQuery()
                 Next
             End With
-            CurBalance.msg("TOUR DETAILS DELETED Successfully..!!", "DELETED..!!")
         End If
         sqltran.Commit()
+        If modkey = 2 Then CurBalance.msg("TOUR DETAILS DELETED Successfully..!!", "DELETED..!!")
         sqltran.Dispose()
         sql3.Dispose()
         myconnection.Close()
