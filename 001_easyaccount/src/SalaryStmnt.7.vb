@@ -114,10 +114,10 @@ Partial Public Class SalaryStmnt
 
             commd.CommandText = "DELETE FROM salstatement1 WHERE (MONTH(salstatement1.Date) = MONTH(@StmtDate)) and (YEAR(salstatement1.Date) = YEAR(@StmtDate))"
             commd.ExecuteNonQuery()
-            msg("SALARY STATEMENT FOR " & Me.DateEdit1.Text & " DELETED SUCCESFULLY..!!", "DELETED..!!")
         End If
 
         SQLT.Commit()
+        If DGVSalaryStatement.RowCount > 0 Then msg("SALARY STATEMENT FOR " & Me.DateEdit1.Text & " DELETED SUCCESFULLY..!!", "DELETED..!!")
         SQLT.Dispose()
         SQLT = Nothing
         commd.Dispose()
