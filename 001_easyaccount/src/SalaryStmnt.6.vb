@@ -154,13 +154,13 @@ Partial Public Class SalaryStmnt
                         Cmd.CommandText = "INSERT INTO [dbo].[payslip] ([slipno], [empid], [compid], [date], [payid], [year])" & "VALUES ('0', @empid, @compid, @date, @salid, @year);"
                         Cmd.ExecuteNonQuery()
                     Next
-                    msg("SALARY STATEMENT FOR " & DateEdit1.Text & " SAVED SUCCESFULLY..!!", "SAVED..!!")
                 End With
             Else
                 msg("SALARY STATEMENT FOR " & Month(DateAdd(DateInterval.Month, -1, DateEdit1.DateTime)) & " - " & Year(DateAdd(DateInterval.Month, -1, DateEdit1.DateTime)) & " FOUND..! NOT ABLE TO MODIFY/DELETE " & DateEdit1.Text & " SALARY STATEMENT..!!", "NO PERMISSION..!!")
             End If
         End If
         dbTrans.Commit()
+        If DGVSalaryStatement.RowCount > 0 And IsLastMonthAcFound = False Then msg("SALARY STATEMENT FOR " & DateEdit1.Text & " SAVED SUCCESFULLY..!!", "SAVED..!!")
         dbTrans.Dispose()
         dbTrans = Nothing
         Cmd.Dispose()
