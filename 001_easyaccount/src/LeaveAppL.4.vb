@@ -112,8 +112,6 @@ Partial Public Class LeaveAppL
 
             Next
 
-            CurBalance.msg("New LEAVE DETAILS SAVED Successfully..!!", "SAVED..!!")
-
         ElseIf modkey = 2 Then
             If GeneralSetting.HaveRight(Me.Name, "RModify") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
@@ -182,8 +180,6 @@ Partial Public Class LeaveAppL
                     End If
 
                 Next
-
-                CurBalance.msg("LEAVE DETAILS MODIFIED Successfully..!!", "MODIFIED..!!")
             Else
                 CurBalance.msg("SALARY ACCOUNT CLOSED FOR THIS EMPLOYEE..! NOT ABLE TO MODIFY/DELETE..!!", "WRONG ENTRY..!!")
             End If
@@ -193,6 +189,8 @@ Partial Public Class LeaveAppL
         ' The commit runs only after every row and attendance update has succeeded. The header,
         ' sub rows and attendance are saved together or not at all.
         mytrans.Commit()
+        If modkey = 1 Then CurBalance.msg("New LEAVE DETAILS SAVED Successfully..!!", "SAVED..!!")
+        If modkey = 2 And IsAccountClosed = False Then CurBalance.msg("LEAVE DETAILS MODIFIED Successfully..!!", "MODIFIED..!!")
         mytrans.Dispose()
         mycmd.Dispose()
 
@@ -257,13 +255,13 @@ err1:
                 ' As in modify, the header delete is limited to the current accounting year.
                 mycmd.CommandText = "DELETE FROM leaveapply WHERE year='" & CurAcYear & "' and leaveapplid=" & LeaveApplicationID & " and empid=" & EmpID
                 mycmd.ExecuteNonQuery()
-                CurBalance.msg("LEAVE DETAILS DELETED Successfully..!!", "DELETED..!!")
             Else
                 CurBalance.msg("SALARY ACCOUNT CLOSED FOR THIS EMPLOYEE..! NOT ABLE TO MODIFY/DELETE..!!", "WRONG ENTRY..!!")
             End If
         End If
 
         mytrans.Commit()
+        If modkey = 2 And IsAccountClosed = False Then CurBalance.msg("LEAVE DETAILS DELETED Successfully..!!", "DELETED..!!")
         mytrans.Dispose()
         mycmd.Dispose()
 
