@@ -65,7 +65,6 @@ Partial Public Class Attendance
                     End If
                     rowsaffected = 0
                 Next gridrow
-                msg("ATTENDANCE ON " & CType(DateEdit2.DateTime, String) & " SAVED SUCCESSFULLY..!!", "SAVED..!!")
             End With
         Else
             If HaveRight(Me.Name, "RModify") = False Then
@@ -107,10 +106,10 @@ Partial Public Class Attendance
                     End If
                     rowsaffected = 0
                 Next gridrow
-                msg("ATTENDANCE ON " & CType(DateEdit2.DateTime, String) & " SAVED SUCCESSFULLY..!!", "SAVED..!!")
             End With
         End If
         sqlTran.Commit()
+        msg("ATTENDANCE ON " & CType(DateEdit2.DateTime, String) & " SAVED SUCCESSFULLY..!!", "SAVED..!!")
         sqlTran.Dispose()
         SqlCmd.Dispose()
         Con.Close()
@@ -174,8 +173,8 @@ ErrMessage:
         ' Paid rows for the date are kept; only rows with ispaid 'False' are removed.
         SqlCmd.CommandText = "DELETE FROM attendance WHERE date='" & Format(DateEdit2.DateTime, "MM/dd/yyyy") & "' and ispaid='False'"
         SqlCmd.ExecuteNonQuery()
-        msg("ATTENDANCE ON " & CType(DateEdit2.DateTime, String) & " DELETED SUCCESSFULLY..!!", "DELETED..!!")
         sqlTran.Commit()
+        msg("ATTENDANCE ON " & CType(DateEdit2.DateTime, String) & " DELETED SUCCESSFULLY..!!", "DELETED..!!")
         sqlTran.Dispose()
         SqlCmd.Dispose()
         Con.Close()
