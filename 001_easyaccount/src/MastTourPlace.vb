@@ -167,10 +167,9 @@ Public Class MastTourPlace
                 cmd.CommandText = "INSERT INTO [dbo].[mastplace]([place]) VALUES (@place);"
                 cmd.ExecuteNonQuery()
             End If
-            CurBalance.msg("TOUR PLACE SAVED Successfully..!!", "SAVED..!!")
-
         End If
         trans.Commit()
+        If Not Trim(TextEdit1.Text) = "" Then CurBalance.msg("TOUR PLACE SAVED Successfully..!!", "SAVED..!!")
         trans.Dispose()
         cmd.Dispose()
         conn.Close()
@@ -210,10 +209,9 @@ L0:
             cmd.Parameters.AddWithValue("@place", Trim(TextEdit1.Text))
             cmd.ExecuteNonQuery()
 
-            CurBalance.msg("TOUR PLACE SAVED Successfully..!!", "SAVED..!!")
-
         End If
         trans.Commit()
+        If Not Trim(TextEdit1.Text) = "" Then CurBalance.msg("TOUR PLACE SAVED Successfully..!!", "SAVED..!!")
         trans.Dispose()
         cmd.Dispose()
         conn.Close()
