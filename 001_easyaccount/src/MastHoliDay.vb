@@ -475,9 +475,9 @@ Public Class MastHoliDay
                     l_Cmd.ExecuteNonQuery()
                 End If
             Next
-            msg("HOLIDAY Details SAVED Successfully..!!", "SAVED..!!")
         End With
         trans.Commit()
+        msg("HOLIDAY Details SAVED Successfully..!!", "SAVED..!!")
         trans.Dispose()
         l_Cmd.Dispose()
         l_cn.Close()
