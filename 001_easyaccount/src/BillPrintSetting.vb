@@ -480,8 +480,8 @@ Partial Public Class BillPrintSetting
                 MyCommand2.ExecuteNonQuery()
             Next
         End With
-        CurBalance.msg("SAVED..!!", "SAVED..!!")
         MyTrans.Commit()
+        CurBalance.msg("SAVED..!!", "SAVED..!!")
         MyTrans = Nothing
         MyCommand2 = Nothing
         MyConnection3.Close()
