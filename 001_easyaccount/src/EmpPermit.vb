@@ -597,8 +597,6 @@ Public Class EmpPermit
             MySqlCommand.Parameters.AddWithValue("@year", CurAcYear)
             MySqlCommand.ExecuteNonQuery()
 
-            msg("New EMPLOYEE PERMISSION SAVED Successfully..!!", "SAVED..!!")
-
         ElseIf modkey = 2 Then
             If HaveRight(Me.Name, "RModify") = False Then
                 MsgBox("You Have No Rights for this Command..!!", MsgBoxStyle.Information, "NO RIGHTS..!!")
@@ -621,13 +619,12 @@ Public Class EmpPermit
             MySqlCommand.Parameters.AddWithValue("@permitid", PermitID)
             MySqlCommand.ExecuteNonQuery()
 
-            msg("EMPLOYEE PERMISSION MODIFIED Successfully..!!", "MODIFIED..!!")
-
         End If
 
         ' The commit happens before the reset below, because the reset rebuilds the form and calls
         ' LoadSettings.
         MySqlTransaction.Commit()
+        If modkey = 1 Then msg("New EMPLOYEE PERMISSION SAVED Successfully..!!", "SAVED..!!") Else If modkey = 2 Then msg("EMPLOYEE PERMISSION MODIFIED Successfully..!!", "MODIFIED..!!")
         MySqlTransaction.Dispose()
         MySqlCommand.Dispose()
         MyConnection.Close()
@@ -677,11 +674,10 @@ err_Renamed:
             MySqlCommand.Parameters.AddWithValue("@permitid", PermitID)
             MySqlCommand.ExecuteNonQuery()
 
-            msg("EMPLOYEE PERMISSION DELETED Successfully..!!", "DELETED..!!")
-
         End If
 
         MySqlTransaction.Commit()
+        If modkey = 2 Then msg("EMPLOYEE PERMISSION DELETED Successfully..!!", "DELETED..!!")
         MySqlTransaction.Dispose()
         MySqlCommand.Dispose()
         MyConnection.Close()
