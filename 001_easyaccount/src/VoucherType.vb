@@ -879,10 +879,9 @@ Public Class VoucherType
                 Next
             End With
 
-            CurBalance.msg(Me.ComboBoxEdit1.Text & " " & "VOUCHER MODIFIED SUCCESSFULLY..!!", "MODIFIED..!!")
-
             ' The rows become visible to others only here, after every insert has run.
             tran.Commit()
+            CurBalance.msg(Me.ComboBoxEdit1.Text & " " & "VOUCHER MODIFIED SUCCESSFULLY..!!", "MODIFIED..!!")
             tran.Dispose()
             myCommand.Dispose()
             myConnection.Close()
