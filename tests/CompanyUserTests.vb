@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.Reflection
 Imports easyaccount
 
-''' <summary>The company, user and settings jobs of Main (issue 6), each opened from Main.</summary>
+''' <summary>The company, user and settings jobs of Main, each opened from Main.</summary>
 Public Class CompanyUserTests
     ''' <summary>Runs the steps inside a form that the next command shows modally (ShowDialog), once it is up.</summary>
     Private Shared Sub WhenShown(ByVal Frm As Form, ByVal Steps As Action)

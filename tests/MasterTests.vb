@@ -1,6 +1,6 @@
 Imports easyaccount
 
-''' <summary>Ledgers, groups, voucher types, budgets and tax masters (issue 8), each opened from Main's menu.</summary>
+''' <summary>Ledgers, groups, voucher types, budgets and tax masters, each opened from Main's menu.</summary>
 Public Class MasterTests
     ''' <summary>Signs in, makes the rows a test needs (Data), and presses one of Main's menu items.</summary>
     Friend Shared Sub Open(ByVal Item As Func(Of Main, ToolStripItem), Optional ByVal Data As Action = Nothing)

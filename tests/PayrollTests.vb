@@ -1,6 +1,6 @@
 Imports easyaccount
 
-''' <summary>Employees, attendance, leave and payroll (issue 16).</summary>
+''' <summary>Employees, attendance, leave and payroll.</summary>
 Public Class PayrollTests
 
     ''' <summary>An employee as the employee master keeps it; returns the new empid.</summary>
@@ -616,7 +616,7 @@ Public Class PayrollTests
 
     ''' <summary>
     ''' The statement adds basic and DA as amounts, not as the texts their cells hold, and a saved
-    ''' statement loads back with its day counts (issue 41).
+    ''' statement loads back with its day counts.
     ''' </summary>
     <Fact>
     Public Sub SalaryStatementAddsTheDAToTheBasicAndLoadsTheSavedDays()
@@ -643,7 +643,7 @@ Public Class PayrollTests
 
     ''' <summary>
     ''' With week-offs paid only between two worked days, the off day between worked days is paid,
-    ''' and the month's last days, with no attendance after them, end the count (issue 41).
+    ''' and the month's last days, with no attendance after them, end the count.
     ''' </summary>
     <Fact>
     Public Sub SalaryStatementPaysTheWeekOffBetweenWorkedDaysUpToTheLastAttendance()
@@ -690,7 +690,7 @@ Public Class PayrollTests
     ''' <summary>
     ''' An employee as a user makes one (Ledger Master, a ledger under a Staff group) with a salary
     ''' structure from Main's Salary Structure item is listed by the attendance sheet; two days marked
-    ''' absent in January leave 29 of 31 days of the basic 3100, less the deduction amount (issue 24).
+    ''' absent in January leave 29 of 31 days of the basic 3100, less the deduction amount.
     ''' </summary>
     <Fact>
     Public Sub EmployeeMadeInLedgerMasterIsMarkedAndPaidFromItsSalaryStructure()

@@ -1,7 +1,7 @@
 Imports System.Reflection
 Imports easyaccount
 
-''' <summary>Purchase orders, challans, bills, returns, payments and lists (issue 12), each opened from Main.</summary>
+''' <summary>Purchase orders, challans, bills, returns, payments and lists, each opened from Main.</summary>
 Public Class PurchaseTests
 
     Private Shared Sub Data(ByVal Supplier As String, ByVal Code As String, ByVal ItemName As String)

@@ -1,6 +1,6 @@
 Imports easyaccount
 
-''' <summary>Financial statements and account reports (issue 9), each opened from Main's menu.</summary>
+''' <summary>Financial statements and account reports, each opened from Main's menu.</summary>
 Public Class ReportTests
     <Fact>
     Public Sub ServiceTaxMasterSavesAServiceAndRefusesAnEmptyName()

@@ -1,7 +1,7 @@
 Imports easyaccount
 Imports CrystalDecisions.CrystalReports.Engine
 
-''' <summary>Sale bills and retail (cash) bills (issue 10), each opened from Main.</summary>
+''' <summary>Sale bills and retail (cash) bills, each opened from Main.</summary>
 Public Class SaleBillTests
 
     ''' <summary>The bill that sold an item (each test sells its own item).</summary>
@@ -263,7 +263,7 @@ Public Class SaleBillTests
 
     ''' <summary>
     ''' Under the single stock system the retail bill shows a pack item's stock as its opening less
-    ''' what went out, not what went out less the opening (issue 41).
+    ''' what went out, not what went out less the opening.
     ''' </summary>
     <Fact>
     Public Sub RetailBillShowsAPackItemsStockLessItsSalesUnderTheSingleStockSystem()

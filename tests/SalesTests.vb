@@ -1,6 +1,6 @@
 Imports easyaccount
 
-''' <summary>Quotations, orders, challans, returns, receipts, customers, price lists and sales reports (issue 11), each opened from Main.</summary>
+''' <summary>Quotations, orders, challans, returns, receipts, customers, price lists and sales reports, each opened from Main.</summary>
 Public Class SalesTests
 
     ''' <summary>The ledgers the bills post to, each made once as Ledger Master makes it.</summary>

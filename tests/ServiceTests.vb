@@ -1,6 +1,6 @@
 Imports easyaccount
 
-''' <summary>Rental, service contracts, warranty, calls, calendar and sales tours (issue 15).</summary>
+''' <summary>Rental, service contracts, warranty, calls, calendar and sales tours.</summary>
 Public Class ServiceTests
 
     ''' <summary>Runs the steps once the dialog that the next click opens is showing.</summary>

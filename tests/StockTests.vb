@@ -1,6 +1,6 @@
 Imports easyaccount
 
-''' <summary>Stock items, godowns, units, stock reports, kits and production (issue 13), each opened from Main.</summary>
+''' <summary>Stock items, godowns, units, stock reports, kits and production, each opened from Main.</summary>
 Public Class StockTests
 
     ''' <summary>A unit as UnitMaster keeps it, for the items a test makes.</summary>
@@ -203,7 +203,7 @@ Public Class StockTests
                End Sub)
     End Sub
 
-    ''' <summary>A job card of the item is listed in its ledger as inward, with its customer (issue 41).</summary>
+    ''' <summary>A job card of the item is listed in its ledger as inward, with its customer.</summary>
     <Fact>
     Public Sub SingleItemStockLedgerListsTheItemsJobCardAsInward()
         Ui.Run(Sub()

@@ -1,6 +1,6 @@
 Imports easyaccount
 
-''' <summary>Sub-contract orders and job work (issue 14), each opened from Main.</summary>
+''' <summary>Sub-contract orders and job work, each opened from Main.</summary>
 Public Class SubContractTests
 
     ''' <summary>The message box with this text was shown (the failure lists those that were).</summary>

@@ -1,6 +1,6 @@
 Imports easyaccount
 
-''' <summary>The accounting vouchers (issue 7), each opened from Main's menu.</summary>
+''' <summary>The accounting vouchers, each opened from Main's menu.</summary>
 Public Class VoucherTests
     ''' <summary>A ledger of the seeded company under a sub-group, with its row for the year; gives its ID.</summary>
     Friend Shared Function Ledger(ByVal Name As String, ByVal SubGroup As String, Optional ByVal Opening As Decimal = 0) As Integer
