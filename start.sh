@@ -4,11 +4,11 @@
 set -e
 cd "$(dirname "$0")"
 bash stubs/SqlServer/start.sh
-[ -f 001_easyaccount/src/bin/Debug/easyaccount.exe ] || dotnet build easyaccount.slnx -nologo -v q
+[ -f easyaccount/src/bin/Debug/easyaccount.exe ] || dotnet build easyaccount.slnx -nologo -v q
 # The print command's stand-in (stubs/Cmd) is found as cmd.exe in the PATH, where Mono's Process.Start looks.
 [ -f stubs/Cmd/bin/Debug/cmd.exe ] || dotnet build stubs/Cmd/Cmd.vbproj -nologo -v q
 export PATH="$PWD/stubs/Cmd/bin/Debug:$PATH"
-cd 001_easyaccount/src/bin/Debug
+cd easyaccount/src/bin/Debug
 # The program names files on drive C: (the backup it copies); here C: is the root folder.
 ln -sfn / C:
 # Dates are read and written as dd/MM/yyyy text, as under the regional settings the program was

@@ -1,6 +1,6 @@
 #!/bin/bash
 # Starts easyaccount's database: PostgreSQL (Debian's) in a folder of its own, the database made
-# anew from 001_easyaccount/db/schema.sql and seed.sql through the SQL Server replacement's --load,
+# anew from easyaccount/db/schema.sql and seed.sql through the SQL Server replacement's --load,
 # then the replacement itself in the background on 127.0.0.1,14330 (the port of its App.config).
 # Run again, it stops what it started before and begins afresh.
 set -e
@@ -12,7 +12,7 @@ if [ "$(id -u)" = 0 ] && ! runuser -u postgres -- test -x "$repo"; then root=/tm
 pgbin=/usr/lib/postgresql/15/bin
 pgport=54330
 port=14330
-db=$repo/001_easyaccount/db
+db=$repo/easyaccount/db
 
 as_pg() { if [ "$(id -u)" = 0 ]; then runuser -u postgres -- "$@"; else "$@"; fi; }
 
