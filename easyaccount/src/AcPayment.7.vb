@@ -390,7 +390,7 @@ Partial Public Class AcPayment
     End Sub
 
     Private Sub TextEdit4_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextEdit4.KeyPress
-        e.KeyChar = TCase(e.KeyChar, CType(Me.TextEdit4.Text, String))
+        e.KeyChar = TCase(e.KeyChar, Me.TextEdit4.Text)
     End Sub
 
     Private Sub TextEdit5_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit5.KeyDown

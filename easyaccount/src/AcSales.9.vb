@@ -7,18 +7,18 @@ Partial Public Class AcSales
     Private Sub TextEdit13_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit13.KeyDown
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             If Not IsNumeric(TextEdit13.Text) Then
-                ToolStripStatusLabel1.Text = "Please Type " & CStr(ComboBoxEdit2.Text) & " %..!!"
+                ToolStripStatusLabel1.Text = "Please Type " & ComboBoxEdit2.Text & " %..!!"
                 Timer1.Enabled = True
-                ErrorProvider1.SetError(TextEdit13, "Please Type " & CStr(ComboBoxEdit2.Text) & " %..!!")
-                MessageBox.Show("Please Type " & CStr(ComboBoxEdit2.Text) & " %..!!", "DUTY %..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                ErrorProvider1.SetError(TextEdit13, "Please Type " & ComboBoxEdit2.Text & " %..!!")
+                MessageBox.Show("Please Type " & ComboBoxEdit2.Text & " %..!!", "DUTY %..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 TextEdit13.Focus()
                 Exit Sub
             End If
             If Val(TextEdit13.Text) < 0 Then
-                ToolStripStatusLabel1.Text = "Please Type " & CStr(ComboBoxEdit2.Text) & " %..!!"
+                ToolStripStatusLabel1.Text = "Please Type " & ComboBoxEdit2.Text & " %..!!"
                 Timer1.Enabled = True
-                ErrorProvider1.SetError(TextEdit13, "Please Type " & CStr(ComboBoxEdit2.Text) & " %..!!")
-                MessageBox.Show("Please Type " & CStr(ComboBoxEdit2.Text) & " %..!!", "DUTY %..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                ErrorProvider1.SetError(TextEdit13, "Please Type " & ComboBoxEdit2.Text & " %..!!")
+                MessageBox.Show("Please Type " & ComboBoxEdit2.Text & " %..!!", "DUTY %..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 TextEdit13.Focus()
                 Exit Sub
             End If
@@ -45,18 +45,18 @@ Partial Public Class AcSales
     Private Sub TextEdit12_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit12.KeyDown
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             If Not IsNumeric(TextEdit12.Text) Then
-                ToolStripStatusLabel1.Text = "Please Type " & CStr(ComboBoxEdit3.Text) & " %..!!"
+                ToolStripStatusLabel1.Text = "Please Type " & ComboBoxEdit3.Text & " %..!!"
                 Timer1.Enabled = True
-                ErrorProvider1.SetError(TextEdit12, "Please Type " & CStr(ComboBoxEdit3.Text) & " %..!!")
-                MessageBox.Show("Please Type " & CStr(ComboBoxEdit3.Text) & " %..!!", "DUTY %..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                ErrorProvider1.SetError(TextEdit12, "Please Type " & ComboBoxEdit3.Text & " %..!!")
+                MessageBox.Show("Please Type " & ComboBoxEdit3.Text & " %..!!", "DUTY %..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 TextEdit12.Focus()
                 Exit Sub
             End If
             If Val(TextEdit12.Text) < 0 Then
-                ToolStripStatusLabel1.Text = "Please Type " & CStr(ComboBoxEdit3.Text) & " %..!!"
+                ToolStripStatusLabel1.Text = "Please Type " & ComboBoxEdit3.Text & " %..!!"
                 Timer1.Enabled = True
-                ErrorProvider1.SetError(TextEdit12, "Please Type " & CStr(ComboBoxEdit3.Text) & " %..!!")
-                MessageBox.Show("Please Type " & CStr(ComboBoxEdit3.Text) & " %..!!", "DUTY %..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                ErrorProvider1.SetError(TextEdit12, "Please Type " & ComboBoxEdit3.Text & " %..!!")
+                MessageBox.Show("Please Type " & ComboBoxEdit3.Text & " %..!!", "DUTY %..?!", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 TextEdit12.Focus()
                 Exit Sub
             End If
@@ -241,7 +241,7 @@ Partial Public Class AcSales
             With SaveFileDialog1
                 ' The default file name is the form name followed by today's date as day, month
                 ' and year digits.
-                .FileName = Me.Name & Format(Today(), CStr("ddMMyyyy"))
+                .FileName = Me.Name & Format(Today(), "ddMMyyyy")
                 .Filter = "Text files (*.txt)|*.txt"
                 If .ShowDialog() = Windows.Forms.DialogResult.OK Then
                     SaveFile = .FileName

@@ -128,7 +128,7 @@ Partial Public Class JobOutDC
             mycom.Parameters.AddWithValue("@transportname", Trim(TextEdit8.Text))
             mycom.Parameters.AddWithValue("@vehicleno", Trim(TextEdit9.Text))
             mycom.Parameters.AddWithValue("@receiptno", Trim(TextEdit24.Text))
-            mycom.Parameters.AddWithValue("@freight", CStr(ComboBoxEdit5.Text))
+            mycom.Parameters.AddWithValue("@freight", ComboBoxEdit5.Text)
             mycom.Parameters.AddWithValue("@packingdetails", Trim(TextEdit25.Text))
             mycom.Parameters.AddWithValue("@remarks", Trim(TextEdit15.Text))
             mycom.Parameters.AddWithValue("@dcby", Trim(TextEdit11.Text))

@@ -235,7 +235,7 @@ Partial Public Class SaleBill
 
             Dim MyCommand As New SqlCommand(strsql, MyConnection)
             MyCommand.Parameters.AddWithValue("@billno", ExSalesBillNo)
-            MyCommand.Parameters.AddWithValue("@vname", CStr(ComboBoxEdit11.Text))
+            MyCommand.Parameters.AddWithValue("@vname", ComboBoxEdit11.Text)
             MyCommand.Parameters.AddWithValue("@compid", GeneralSetting.MyCompanyID)
             MyCommand.Parameters.AddWithValue("@year", CStr(CompSetModule.CurAcYear))
 

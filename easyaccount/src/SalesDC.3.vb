@@ -150,7 +150,7 @@ Partial Public Class SalesDC
             SalesDCCommand = New SqlCommand("SELECT dcrefno, salesdcid FROM salesdcmain WHERE customername=@customername and year=@year and compid=@compid group by dcrefno, salesdcid", SalesDCCon)
             ' Challans are matched on the customer name shown in ComboBoxEdit2, not on an ID, so
             ' that text must hold a name exactly as it is stored.
-            SalesDCCommand.Parameters.AddWithValue("@customername", CStr(ComboBoxEdit2.Text))
+            SalesDCCommand.Parameters.AddWithValue("@customername", ComboBoxEdit2.Text)
             SalesDCCommand.Parameters.AddWithValue("@year", CStr(CurAcYear))
             SalesDCCommand.Parameters.AddWithValue("@compid", CStr(MyCompanyID))
 

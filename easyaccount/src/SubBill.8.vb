@@ -291,7 +291,7 @@ Partial Public Class SubBill
             End If
             TextEdit25.Properties.Mask.EditMask = CurBalance.TextMask(2)
             ' The amount is stored as text. GetPreRowAmtTotal converts it back with CDec.
-            DataGridView2.Item("amountcol1", DataGridView2.CurrentRow.Index).Value = CStr(TextEdit25.Text)
+            DataGridView2.Item("amountcol1", DataGridView2.CurrentRow.Index).Value = TextEdit25.Text
 
             FindTaxLedger()
             TotalCalc()
