@@ -74,7 +74,7 @@ Partial Public Class AcAdjustment
     ''' Cash payment and receipt numbers are rearranged on every close, whether or not anything was
     ''' saved in this form.
     ''' </summary>
-    Private Sub AcJournal_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub AcAdjustment_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         ArrangeCashPaymentNumbers()
         ArrangeCashReceiptNumbers()
         Me.Dispose()

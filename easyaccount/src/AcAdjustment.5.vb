@@ -452,7 +452,7 @@ ErrFromDelete:
         End If
     End Sub
 
-    Private Sub AcJournal_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub AcAdjustment_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' A form opened with LoadFrom set skips LoadSettings and starts with the ledger editor and
         ' suggestion list hidden.
         If LoadFrom = False Then

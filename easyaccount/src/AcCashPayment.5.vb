@@ -309,7 +309,7 @@ Partial Public Class AcCashPayment
             End Try
         End If
     End Sub
-    Private Sub AcJournal_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub AcCashPayment_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Settings are loaded only when LoadFrom is False.
         If LoadFrom = False Then
             LoadSettings()

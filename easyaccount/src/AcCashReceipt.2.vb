@@ -97,7 +97,7 @@ Partial Public Class AcCashReceipt
         ComboBoxEdit2.Focus()
     End Sub
 
-    Private Sub AcJournal_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub AcCashReceipt_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Me.Dispose()
     End Sub
 

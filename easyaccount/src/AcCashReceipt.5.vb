@@ -334,7 +334,7 @@ Partial Public Class AcCashReceipt
         End If
     End Sub
 
-    Private Sub AcJournal_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub AcCashReceipt_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' When LoadFrom is set, LoadSettings is skipped and the lookup and TextBox1 are hidden.
         If LoadFrom = False Then
             LoadSettings()

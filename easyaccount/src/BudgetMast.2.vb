@@ -27,7 +27,7 @@ Partial Public Class BudgetMast
         MemoryManagement.FlushMemory()
     End Sub
 
-    Private Sub Budget_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub BudgetMast_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Text = GeneralSetting.FText("Budget Master")
     End Sub
 

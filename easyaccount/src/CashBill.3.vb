@@ -209,7 +209,7 @@ Partial Public Class CashBill
         End If
     End Sub
 
-    Private Sub SalesBill_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub CashBill_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Me.Dispose()
         FlushMemory()
     End Sub

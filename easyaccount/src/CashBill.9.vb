@@ -223,7 +223,7 @@ Partial Public Class CashBill
 
     End Function
 
-    Private Sub SalesBill_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub CashBill_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' LoadSettings runs only when LoadFrom is False. Otherwise focus goes straight to
         ' TextEdit26.
         If LoadFrom = False Then

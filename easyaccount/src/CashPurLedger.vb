@@ -36,12 +36,12 @@ Public Class CashPurLedger
         Return MyBase.ProcessDialogKey(keyData)
     End Function
 
-    Private Sub PurLedger_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub CashPurLedger_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Me.Dispose()
         MemoryManagement.FlushMemory()
     End Sub
 
-    Private Sub PurLedger_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub CashPurLedger_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         LoadSettings()
     End Sub
 

@@ -39,12 +39,12 @@ Public Class CashSalesLedger
         Return MyBase.ProcessDialogKey(keyData)
     End Function
 
-    Private Sub PurLedger_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub CashSalesLedger_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Me.Dispose()
         MemoryManagement.FlushMemory()
     End Sub
 
-    Private Sub PurLedger_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub CashSalesLedger_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         LoadSettings()
     End Sub
 

@@ -23,12 +23,12 @@ Partial Public Class DailyPro
         MemoryManagement.FlushMemory()
     End Sub
 
-    Private Sub KitYield_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub DailyPro_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Me.Dispose()
         MemoryManagement.FlushMemory()
     End Sub
 
-    Private Sub KitYield_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub DailyPro_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         LoadSettings()
     End Sub
 

@@ -127,12 +127,12 @@ Partial Public Class GodItemTracking
             End With
         End Using
     End Sub
-    Private Sub StockLedgerSingle_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub GodItemTracking_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dispose()
         FlushMemory()
     End Sub
 
-    Private Sub StockLedgerSingle_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub GodItemTracking_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' When opened from the stock ledger, LoadFromStockLedger has already set everything up, so
         ' only the lookup grid is hidden here.
         If LoadFrom = False Then

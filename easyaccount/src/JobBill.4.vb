@@ -126,13 +126,13 @@ Partial Public Class JobBill
         Return False
     End Function
 
-    Private Sub PurchaseBill_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub JobBill_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ReleaseDC()
         Me.Dispose()
         FlushMemory()
     End Sub
 
-    Private Sub PurchaseBill_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub JobBill_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         LoadSettings()
     End Sub

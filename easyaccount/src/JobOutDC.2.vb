@@ -87,13 +87,13 @@ Partial Public Class JobOutDC
     ''' <summary>
     ''' The form is disposed and memory is flushed whenever it closes.
     ''' </summary>
-    Private Sub SalesDC_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub JobOutDC_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Me.Dispose()
         MemoryManagement.FlushMemory()
     End Sub
 
 
-    Private Sub SalesDC_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub JobOutDC_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         LoadSettings()
 
     End Sub

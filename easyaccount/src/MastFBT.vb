@@ -310,11 +310,11 @@ L0:
         Me.Dispose()
         MemoryManagement.FlushMemory()
     End Sub
-    Private Sub FBTMast_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub MastFBT_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         Me.Dispose()
         MemoryManagement.FlushMemory()
     End Sub
-    Private Sub FBTMast_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub MastFBT_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         TAFBTCatQuery.Connection.ConnectionString = System.Configuration.ConfigurationManager.AppSettings("MyConnectionString")
         TAFBTCatQuery.FillByFBTCat(Me.EasyaccountDataSet.FBTCatQuery)
     End Sub

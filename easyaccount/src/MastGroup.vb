@@ -77,12 +77,12 @@ Public Class MastGroup
     ''' <summary>
     ''' FormClosing disposes the form directly, just as the Exit button and Escape do.
     ''' </summary>
-    Private Sub GroupMast_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub MastGroup_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Me.Dispose()
         MemoryManagement.FlushMemory()
     End Sub
 
-    Private Sub GroupMast_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub MastGroup_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         TreeLoad1()
         RadioGroup1.Focus()
     End Sub

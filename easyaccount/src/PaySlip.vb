@@ -35,7 +35,7 @@ Public Class PaySlip
     End Function
 #End Region
 
-    Private Sub frmPaySlip_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub PaySlip_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Call LoadSettings()
     End Sub
 

@@ -51,7 +51,7 @@ Partial Public Class PurPayment
         FlushMemory()
     End Sub
 
-    Private Sub CustReceipt_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub PurPayment_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Me.Dispose()
         FlushMemory()
     End Sub

@@ -239,7 +239,7 @@ Partial Public Class PurPayment
         End If
     End Sub
 
-    Private Sub CustReceipt_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub PurPayment_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Opened from a purchase or sales tab, settings are not loaded and ComboBoxEdit6 is
         ' hidden.
         If LoadFrom = False Then ' This is for open this form not from pur or sales tab

@@ -197,13 +197,13 @@ Partial Public Class PurchaseBillCash
     ''' <summary>
     ''' Releases the purchase data first, then disposes the form.
     ''' </summary>
-    Private Sub PurchaseBill_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub PurchaseBillCash_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ReleasePurDC()
         Me.Dispose()
         FlushMemory()
     End Sub
 
-    Private Sub PurchaseBill_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub PurchaseBillCash_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         If LoadFrom = False Then
             LoadSettings()

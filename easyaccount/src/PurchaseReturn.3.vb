@@ -118,7 +118,7 @@ Partial Public Class PurchaseReturn
         FlushMemory()
     End Sub
 
-    Private Sub PurchaseBill_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub PurchaseReturn_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' LoadFrom is True only on the daybook path. There LoadSettings has already run, and
         ' running it again would reset the IDs and the return number that DataReload loaded.

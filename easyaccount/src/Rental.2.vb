@@ -39,7 +39,7 @@ Partial Public Class Rental
     ''' </summary>
     Friend Sub LoadFromDaybook(ByVal ExEntryRefNo As Integer, ByVal VType As String, ByVal CallFrom As Byte)
         Call LoadSettings()
-        ' Tells SalesBill_Load that settings are already loaded and an existing bill is shown.
+        ' Tells Rental_Load that settings are already loaded and an existing bill is shown.
         LoadFrom = True
         Call DataReload(ExEntryRefNo, CallFrom, VType)
     End Sub
@@ -155,11 +155,11 @@ Partial Public Class Rental
             ToolStripStatusLabel1.Visible = False
         End If
     End Sub
-    Private Sub SalesBill_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub Rental_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dispose()
         FlushMemory()
     End Sub
-    Private Sub SalesBill_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Rental_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' When LoadFrom is True, LoadFromDaybook has already run LoadSettings, so it is not
         ' repeated, and the bill number stays locked.
         If LoadFrom = False Then

@@ -19,7 +19,7 @@ Public Class RptInvVAT
         MemoryManagement.FlushMemory()
     End Sub
 
-    Private Sub InvVATRpt_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub RptInvVAT_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Me.Dispose()
         MemoryManagement.FlushMemory()
     End Sub
@@ -52,7 +52,7 @@ Public Class RptInvVAT
         Me.Dispose()
     End Sub
 
-    Private Sub InvVATRpt_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub RptInvVAT_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Text = FText("Purchase && Sales VAT Report")
         LoadSetting()
     End Sub

@@ -39,12 +39,12 @@ Public Class RptProfit
         DateEdit1.Focus()
     End Sub
 
-    Private Sub SalesRpt_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub RptProfit_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Me.Dispose()
         MemoryManagement.FlushMemory()
     End Sub
 
-    Private Sub SalesRpt_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub RptProfit_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         LoadDefault()
     End Sub
 

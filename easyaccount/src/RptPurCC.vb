@@ -25,7 +25,7 @@ Public Class RptPurCC
         Me.Dispose()
         MemoryManagement.FlushMemory()
     End Sub
-    Private Sub PurCCRpt_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub RptPurCC_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         Me.Dispose()
         MemoryManagement.FlushMemory()
     End Sub
@@ -142,7 +142,7 @@ Public Class RptPurCC
 
     End Sub
 
-    Private Sub PurCCRpt_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub RptPurCC_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Text = GeneralSetting.FText("Purchase & Sales Credit/Cash Bills List")
         LoadSettings()
     End Sub

@@ -52,11 +52,11 @@ Public Class RptPurDC
     ''' <summary>
     ''' Closing the window from the title bar goes through the same cleanup as the exit buttons.
     ''' </summary>
-    Private Sub SalesRpt_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub RptPurDC_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Me.Dispose()
         Call FlushMemory()
     End Sub
-    Private Sub SalesRpt_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub RptPurDC_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         LoadDefault()
     End Sub
 

@@ -38,12 +38,12 @@ Public Class RptPurOrder
         DateEdit1.Focus()
     End Sub
 
-    Private Sub SalesRpt_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub RptPurOrder_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Me.Dispose()
         MemoryManagement.FlushMemory()
     End Sub
 
-    Private Sub SalesRpt_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub RptPurOrder_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         LoadDefault()
     End Sub
 

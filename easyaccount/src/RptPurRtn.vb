@@ -34,14 +34,14 @@ Public Class RptPurRtn
         Me.DateEdit1.Focus()
     End Sub
 
-    Private Sub SalesRpt_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub RptPurRtn_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Me.Dispose()
         MemoryManagement.FlushMemory()
     End Sub
 #End Region
 
 #Region "Form_Load"
-    Private Sub SalesRpt_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub RptPurRtn_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         LoadDefault()
     End Sub
     Private Sub LoadDefault()

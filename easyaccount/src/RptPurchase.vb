@@ -47,12 +47,12 @@ Public Class RptPurchase
         Call LoadDefault()
         DateEdit1.Focus()
     End Sub
-    Private Sub SalesRpt_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub RptPurchase_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Call Me.Dispose()
         Call FlushMemory()
     End Sub
 
-    Private Sub SalesRpt_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub RptPurchase_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Call LoadDefault()
     End Sub
 

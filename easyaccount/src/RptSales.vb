@@ -51,12 +51,12 @@ Public Class RptSales
     ''' Closing from the title bar goes through the same Dispose and FlushMemory steps as the Exit
     ''' commands.
     ''' </summary>
-    Private Sub SalesRpt_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub RptSales_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Me.Dispose()
         FlushMemory()
     End Sub
 
-    Private Sub SalesRpt_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub RptSales_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         LoadDefault()
     End Sub
     ''' <summary>

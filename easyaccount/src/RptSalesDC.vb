@@ -44,12 +44,12 @@ Public Class RptSalesDC
 
     End Sub
 
-    Private Sub SalesRpt_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub RptSalesDC_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Me.Dispose()
         MemoryManagement.FlushMemory()
     End Sub
 
-    Private Sub SalesRpt_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub RptSalesDC_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         LoadDefault()
     End Sub
 

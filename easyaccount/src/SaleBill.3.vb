@@ -145,14 +145,14 @@ Partial Public Class SaleBill
         End If
     End Sub
 
-    Private Sub SalesBill_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub SaleBill_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ReleaseSalesDC()
         ReleaseSalesBills()
         Me.Dispose()
         FlushMemory()
     End Sub
 
-    Private Sub SalesBill_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub SaleBill_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' When the form is opened from the daybook, settings were loaded by LoadFromDaybook. The
         ' bill number is disabled so the loaded bill keeps its number.
         If Not LoadFrom Then

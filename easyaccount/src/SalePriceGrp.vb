@@ -4,12 +4,12 @@ Imports System.IO
 Imports Microsoft.Office.Interop
 Imports DevExpress.XtraEditors
 Public Class SalePriceGrp
-    Private Sub PurPriceGrp_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub SalePriceGrp_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         Dispose()
         FlushMemory()
     End Sub
 
-    Private Sub PurPriceGrp_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub SalePriceGrp_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         LoadData()
         ComboBoxEdit1.Focus()
     End Sub

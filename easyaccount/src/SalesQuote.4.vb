@@ -63,7 +63,7 @@ Partial Public Class SalesQuote
         End If
     End Sub
 
-    Private Sub SalesBill_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub SalesQuote_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Held sales DCs and bills are released before the form is disposed. The Exit menu item
         ' repeats the same steps.
         ReleaseSalesDC()
@@ -72,7 +72,7 @@ Partial Public Class SalesQuote
         FlushMemory()
     End Sub
 
-    Private Sub SalesBill_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub SalesQuote_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' When LoadFrom is True, LoadSettings is skipped, the voucher selector is hidden,
         ' TextEdit26 is disabled and the entry date gets focus.
         If LoadFrom = False Then

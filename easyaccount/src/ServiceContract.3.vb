@@ -175,12 +175,12 @@ Partial Public Class ServiceContract
 
     End Sub
 
-    Private Sub SalesBill_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub ServiceContract_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dispose()
         MemoryManagement.FlushMemory()
     End Sub
 
-    Private Sub SalesBill_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub ServiceContract_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If LoadFrom = False Then
             LoadSettings()
         Else

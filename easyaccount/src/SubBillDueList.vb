@@ -29,12 +29,12 @@ Public Class SubBillDueList
         AllBillToolStripMenuItem.PerformClick()
     End Sub
 
-    Private Sub SupBillList_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub SubBillDueList_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         Me.Dispose()
         MemoryManagement.FlushMemory()
     End Sub
 
-    Private Sub SupBillList_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub SubBillDueList_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Text = FText("Sub Order Bills Due Days List")
         ' Opening the form always starts with the unpaid list.
         PendingBillsToolStripMenuItem.PerformClick()

@@ -61,7 +61,7 @@ Partial Public Class SubPayment
         FlushMemory()
     End Sub
 
-    Private Sub CustReceipt_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub SubPayment_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         'Close Form
         Me.Dispose()
         FlushMemory()

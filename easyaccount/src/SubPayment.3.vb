@@ -147,7 +147,7 @@ Partial Public Class SubPayment
             TextEdit7.Focus()
         End If
     End Sub
-    Private Sub CustReceipt_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub SubPayment_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' When LoadFrom is set, settings are not loaded; ComboBoxEdit6 is hidden and DataGridView2
         ' keeps no current cell.
         If LoadFrom = False Then

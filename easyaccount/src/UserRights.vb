@@ -9,7 +9,7 @@ Imports Microsoft.Office.Interop
 Partial Public Class UserRights
     Dim DataLoad As Boolean
 
-    Private Sub UserGroupSet_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub UserRights_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Me.Dispose()
         MemoryManagement.FlushMemory()
     End Sub
@@ -520,7 +520,7 @@ Err:
             End With
         End If
     End Sub
-    Private Sub UserGroupSet_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub UserRights_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Text = GeneralSetting.FText("User Group Rights Settings")
     End Sub
     ''' <summary>

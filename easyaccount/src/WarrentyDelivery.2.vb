@@ -164,7 +164,7 @@ Partial Public Class WarrentyDelivery
         FlushMemory()
     End Sub
 
-    Private Sub SalesReturn_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub WarrentyDelivery_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If Not LoadFrom Then
             LoadSettings()
         Else

@@ -7,7 +7,7 @@ Partial Public Class WarrentyReceive
 
     Friend Sub LoadFromDaybook(ByVal ExEntryRefNo As Integer, ByVal VType As String, ByVal CallFrom As Byte)
         LoadSettings()
-        ' This must be set before the form's Load event runs. Otherwise SalesReturn_Load would
+        ' This must be set before the form's Load event runs. Otherwise WarrentyReceive_Load would
         ' call LoadSettings a second time and reset the IDs and number chosen here.
         LoadFrom = True
         DataReload(ExEntryRefNo, CallFrom)
@@ -154,12 +154,12 @@ Partial Public Class WarrentyReceive
         End If
     End Sub
 
-    Private Sub SalesReturn_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub WarrentyReceive_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Me.Dispose()
         FlushMemory()
     End Sub
 
-    Private Sub SalesReturn_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub WarrentyReceive_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' When the form was opened through LoadFromDaybook, LoadSettings has already run. Only the
         ' claim-submit grid is hidden here.
         If LoadFrom = False Then

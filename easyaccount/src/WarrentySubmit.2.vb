@@ -109,12 +109,12 @@ Partial Public Class WarrentySubmit
     ''' <summary>
     ''' Closing the form disposes it straight away, then FlushMemory runs.
     ''' </summary>
-    Private Sub SalesReturn_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub WarrentySubmit_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Me.Dispose()
         FlushMemory()
     End Sub
 
-    Private Sub SalesReturn_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub WarrentySubmit_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If LoadFrom Then
             Me.TextEdit11.Visible = False
             Me.DGVBills.CurrentCell = Nothing
