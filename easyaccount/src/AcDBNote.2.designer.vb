@@ -1,4 +1,0 @@
-Partial Class AcDBNote
-    Inherits System.Windows.Forms.Form
-
-End Class
