@@ -1,4 +1,0 @@
-Partial Public Class Kit
-    Inherits System.Windows.Forms.Form
-
-End Class
