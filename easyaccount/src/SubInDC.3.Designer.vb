@@ -1,4 +1,0 @@
-Partial Class SubInDC
-    Inherits System.Windows.Forms.Form
-
-End Class
