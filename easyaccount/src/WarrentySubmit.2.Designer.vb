@@ -1,4 +1,0 @@
-Partial Class WarrentySubmit
-    Inherits System.Windows.Forms.Form
-
-End Class
