@@ -14,11 +14,11 @@ Partial Class CashBill
         Me.ErrorProvider1 = New System.Windows.Forms.ErrorProvider(Me.components)
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
         Me.FileToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.NewPurchaseOrderToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.NewCashBillToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem7 = New System.Windows.Forms.ToolStripMenuItem()
         Me.DeleteOrderToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.FindSalesOrderToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ViewSalesBillToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem3 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem4 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem5 = New System.Windows.Forms.ToolStripMenuItem()
@@ -336,18 +336,18 @@ Partial Class CashBill
         '
         'FileToolStripMenuItem
         '
-        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewPurchaseOrderToolStripMenuItem, Me.ToolStripMenuItem2, Me.ToolStripMenuItem7, Me.DeleteOrderToolStripMenuItem, Me.FindSalesOrderToolStripMenuItem, Me.ToolStripMenuItem3, Me.ToolStripMenuItem4, Me.ToolStripMenuItem5, Me.ToolStripMenuItem6, Me.ToolStripMenuItem1, Me.ExitToolStripMenuItem})
+        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewCashBillToolStripMenuItem, Me.ToolStripMenuItem2, Me.ToolStripMenuItem7, Me.DeleteOrderToolStripMenuItem, Me.ViewSalesBillToolStripMenuItem, Me.ToolStripMenuItem3, Me.ToolStripMenuItem4, Me.ToolStripMenuItem5, Me.ToolStripMenuItem6, Me.ToolStripMenuItem1, Me.ExitToolStripMenuItem})
         Me.FileToolStripMenuItem.Name = "FileToolStripMenuItem"
         Me.FileToolStripMenuItem.Size = New System.Drawing.Size(35, 20)
         Me.FileToolStripMenuItem.Text = "&File"
         '
-        'NewPurchaseOrderToolStripMenuItem
+        'NewCashBillToolStripMenuItem
         '
-        Me.NewPurchaseOrderToolStripMenuItem.Image = My.Resources.Resources.Shopping
-        Me.NewPurchaseOrderToolStripMenuItem.Name = "NewPurchaseOrderToolStripMenuItem"
-        Me.NewPurchaseOrderToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.N), System.Windows.Forms.Keys)
-        Me.NewPurchaseOrderToolStripMenuItem.Size = New System.Drawing.Size(189, 22)
-        Me.NewPurchaseOrderToolStripMenuItem.Text = "New Cash Bill"
+        Me.NewCashBillToolStripMenuItem.Image = My.Resources.Resources.Shopping
+        Me.NewCashBillToolStripMenuItem.Name = "NewCashBillToolStripMenuItem"
+        Me.NewCashBillToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.N), System.Windows.Forms.Keys)
+        Me.NewCashBillToolStripMenuItem.Size = New System.Drawing.Size(189, 22)
+        Me.NewCashBillToolStripMenuItem.Text = "New Cash Bill"
         '
         'ToolStripMenuItem2
         '
@@ -371,13 +371,13 @@ Partial Class CashBill
         Me.DeleteOrderToolStripMenuItem.Size = New System.Drawing.Size(189, 22)
         Me.DeleteOrderToolStripMenuItem.Text = "Delete Bill"
         '
-        'FindSalesOrderToolStripMenuItem
+        'ViewSalesBillToolStripMenuItem
         '
-        Me.FindSalesOrderToolStripMenuItem.Image = My.Resources.Resources.find
-        Me.FindSalesOrderToolStripMenuItem.Name = "FindSalesOrderToolStripMenuItem"
-        Me.FindSalesOrderToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.V), System.Windows.Forms.Keys)
-        Me.FindSalesOrderToolStripMenuItem.Size = New System.Drawing.Size(189, 22)
-        Me.FindSalesOrderToolStripMenuItem.Text = "View Sales Bill"
+        Me.ViewSalesBillToolStripMenuItem.Image = My.Resources.Resources.find
+        Me.ViewSalesBillToolStripMenuItem.Name = "ViewSalesBillToolStripMenuItem"
+        Me.ViewSalesBillToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.V), System.Windows.Forms.Keys)
+        Me.ViewSalesBillToolStripMenuItem.Size = New System.Drawing.Size(189, 22)
+        Me.ViewSalesBillToolStripMenuItem.Text = "View Sales Bill"
         '
         'ToolStripMenuItem3
         '

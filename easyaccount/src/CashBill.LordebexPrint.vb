@@ -250,7 +250,7 @@ Partial Public Class CashBill
         ToolStripButton2.PerformClick()
     End Sub
 
-    Private Sub FindSalesOrderToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FindSalesOrderToolStripMenuItem.Click
+    Private Sub ViewSalesBillToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewSalesBillToolStripMenuItem.Click
         ComboBoxEdit2.Focus()
     End Sub
 

@@ -414,7 +414,7 @@ Partial Public Class CashBill
         End If
     End Sub
 
-    Private Sub NewPurchaseOrderToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles NewPurchaseOrderToolStripMenuItem.Click
+    Private Sub NewCashBillToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles NewCashBillToolStripMenuItem.Click
         Me.ToolStripButton1.PerformClick()
     End Sub
 

@@ -152,7 +152,7 @@ Partial Public Class JobBill
         LoadSettings()
     End Sub
 
-    Private Sub ViewPurchaseOrderToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewPurchaseOrderToolStripMenuItem.Click
+    Private Sub ViewBillToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewBillToolStripMenuItem.Click
         ComboBoxEdit1.Focus()
     End Sub
 
@@ -160,7 +160,7 @@ Partial Public Class JobBill
         ToolStripButton2.PerformClick()
     End Sub
 
-    Private Sub FindPurchaseOrderToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FindPurchaseOrderToolStripMenuItem.Click
+    Private Sub FindBillToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FindBillToolStripMenuItem.Click
         ToolStripButton4.PerformClick()
     End Sub
 

@@ -329,7 +329,7 @@ err1:
         Return 0
     End Function
 
-    Private Sub NewPurchaseOrderToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewPurchaseOrderToolStripMenuItem.Click
+    Private Sub NewBillToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewBillToolStripMenuItem.Click
         ToolStripButton1.PerformClick()
     End Sub
 

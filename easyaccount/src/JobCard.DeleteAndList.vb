@@ -85,16 +85,16 @@ L0:
         Me.Dispose()
         MemoryManagement.FlushMemory()
     End Sub
-    Private Sub NewSalesDCMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewSalesDCMenuItem.Click
+    Private Sub NewJobCardMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewJobCardMenuItem.Click
         ToolStripButton1.PerformClick()
     End Sub
-    Private Sub ViewSalesDCMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewSalesDCMenuItem.Click
+    Private Sub ViewJobCardMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewJobCardMenuItem.Click
         ComboBoxEdit1.Focus()
     End Sub
     Private Sub DeleteDCMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteDCMenuItem.Click
         ToolStripButton2.PerformClick()
     End Sub
-    Private Sub FindSalesDCMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FindSalesDCMenuItem.Click
+    Private Sub FindJobCardMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FindJobCardMenuItem.Click
         ToolStripButton4.PerformClick()
     End Sub
     Private Sub TextEdit25_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextEdit25.KeyDown

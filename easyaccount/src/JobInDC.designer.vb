@@ -146,10 +146,10 @@ Partial Class JobInDC
         Me.ToolStripSeparator4 = New System.Windows.Forms.ToolStripSeparator
         Me.ComboBoxEdit3 = New DevExpress.XtraEditors.ComboBoxEdit
         Me.ComboBoxEdit2 = New DevExpress.XtraEditors.ComboBoxEdit
-        Me.NewPurchaseDCMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.ViewPurchaseDCMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.NewDCMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ViewDCMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.DeleteDCMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.FindPurchaseDCMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.FindDCMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripSeparator
         Me.ToolStripSeparator9 = New System.Windows.Forms.ToolStripSeparator
         Me.ToolStripButton9 = New System.Windows.Forms.ToolStripButton
@@ -215,7 +215,7 @@ Partial Class JobInDC
         Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButton1, Me.ToolStripSeparator1, Me.ToolStripLabel1, Me.ToolStripSeparator2, Me.ToolStripButton2, Me.ToolStripSeparator3, Me.ToolStripButton3, Me.ToolStripSeparator4, Me.ToolStripButton4})
         Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripStatusLabel1})
         Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileToolStripMenuItem})
-        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ExitToolStripMenuItem, Me.NewPurchaseDCMenuItem, Me.ViewPurchaseDCMenuItem, Me.DeleteDCMenuItem, Me.FindPurchaseDCMenuItem, Me.ToolStripMenuItem1, Me.ToolStripMenuItem2, Me.ToolStripMenuItem3, Me.ToolStripMenuItem4})
+        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ExitToolStripMenuItem, Me.NewDCMenuItem, Me.ViewDCMenuItem, Me.DeleteDCMenuItem, Me.FindDCMenuItem, Me.ToolStripMenuItem1, Me.ToolStripMenuItem2, Me.ToolStripMenuItem3, Me.ToolStripMenuItem4})
         Me.ExitToolStripMenuItem.Name = "ExitToolStripMenuItem"
         Me.ExitToolStripMenuItem.Text = "Exit"
         Me.ToolStripButton1.Name = "ToolStripButton1"
@@ -254,14 +254,14 @@ Partial Class JobInDC
         Me.ToolStripButton3.Name = "ToolStripButton3"
         Me.ToolStripButton3.Text = "Exit"
         Me.ToolStripSeparator4.Name = "ToolStripSeparator4"
-        Me.NewPurchaseDCMenuItem.Name = "NewPurchaseDCMenuItem"
-        Me.NewPurchaseDCMenuItem.Text = "New DC"
-        Me.ViewPurchaseDCMenuItem.Name = "ViewPurchaseDCMenuItem"
-        Me.ViewPurchaseDCMenuItem.Text = "View DC"
+        Me.NewDCMenuItem.Name = "NewDCMenuItem"
+        Me.NewDCMenuItem.Text = "New DC"
+        Me.ViewDCMenuItem.Name = "ViewDCMenuItem"
+        Me.ViewDCMenuItem.Text = "View DC"
         Me.DeleteDCMenuItem.Name = "DeleteDCMenuItem"
         Me.DeleteDCMenuItem.Text = "Delete DC"
-        Me.FindPurchaseDCMenuItem.Name = "FindPurchaseDCMenuItem"
-        Me.FindPurchaseDCMenuItem.Text = "Find DC"
+        Me.FindDCMenuItem.Name = "FindDCMenuItem"
+        Me.FindDCMenuItem.Text = "Find DC"
         Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
         Me.ToolStripSeparator9.Name = "ToolStripSeparator9"
         Me.ToolStripButton9.Name = "ToolStripButton9"

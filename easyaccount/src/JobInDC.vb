@@ -68,10 +68,10 @@ Partial Public Class JobInDC
     Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ComboBoxEdit3 As DevExpress.XtraEditors.ComboBoxEdit
     Friend WithEvents ComboBoxEdit2 As DevExpress.XtraEditors.ComboBoxEdit
-    Friend WithEvents NewPurchaseDCMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ViewPurchaseDCMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NewDCMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ViewDCMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents DeleteDCMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents FindPurchaseDCMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FindDCMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
 
     ''' <summary>

@@ -150,10 +150,10 @@ Partial Class JobOutDC
         Me.ToolStripSeparator4 = New System.Windows.Forms.ToolStripSeparator
         Me.ComboBoxEdit3 = New DevExpress.XtraEditors.ComboBoxEdit
         Me.ComboBoxEdit2 = New DevExpress.XtraEditors.ComboBoxEdit
-        Me.NewSalesDCMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.ViewSalesDCMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.NewDCMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ViewDCMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.DeleteDCMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.FindSalesDCMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.FindDCMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripSeparator
         Me.ExitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.TextEdit19 = New DevExpress.XtraEditors.TextEdit
@@ -224,7 +224,7 @@ Partial Class JobOutDC
         Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButton1, Me.ToolStripButton5, Me.ToolStripSeparator5, Me.ToolStripSeparator1, Me.ToolStripLabel1, Me.ToolStripSeparator2, Me.ToolStripButton2, Me.ToolStripSeparator3, Me.ToolStripButton3, Me.ToolStripSeparator4, Me.ToolStripButton4})
         Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripStatusLabel1})
         Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileToolStripMenuItem})
-        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem2, Me.NewSalesDCMenuItem, Me.ViewSalesDCMenuItem, Me.DeleteDCMenuItem, Me.FindSalesDCMenuItem, Me.ToolStripMenuItem1, Me.ExitToolStripMenuItem, Me.ToolStripMenuItem3})
+        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem2, Me.NewDCMenuItem, Me.ViewDCMenuItem, Me.DeleteDCMenuItem, Me.FindDCMenuItem, Me.ToolStripMenuItem1, Me.ExitToolStripMenuItem, Me.ToolStripMenuItem3})
         Me.ToolStripButton1.Name = "ToolStripButton1"
         Me.ToolStripButton1.Text = "New DC"
         Me.ToolStripButton5.Name = "ToolStripButton5"
@@ -265,14 +265,14 @@ Partial Class JobOutDC
         Me.ToolStripButton3.Name = "ToolStripButton3"
         Me.ToolStripButton3.Text = "Exit"
         Me.ToolStripSeparator4.Name = "ToolStripSeparator4"
-        Me.NewSalesDCMenuItem.Name = "NewSalesDCMenuItem"
-        Me.NewSalesDCMenuItem.Text = "New DC"
-        Me.ViewSalesDCMenuItem.Name = "ViewSalesDCMenuItem"
-        Me.ViewSalesDCMenuItem.Text = "View DC"
+        Me.NewDCMenuItem.Name = "NewDCMenuItem"
+        Me.NewDCMenuItem.Text = "New DC"
+        Me.ViewDCMenuItem.Name = "ViewDCMenuItem"
+        Me.ViewDCMenuItem.Text = "View DC"
         Me.DeleteDCMenuItem.Name = "DeleteDCMenuItem"
         Me.DeleteDCMenuItem.Text = "Delete DC"
-        Me.FindSalesDCMenuItem.Name = "FindSalesDCMenuItem"
-        Me.FindSalesDCMenuItem.Text = "Find DC"
+        Me.FindDCMenuItem.Name = "FindDCMenuItem"
+        Me.FindDCMenuItem.Text = "Find DC"
         Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
         Me.ExitToolStripMenuItem.Name = "ExitToolStripMenuItem"
         Me.ExitToolStripMenuItem.Text = "Exit"

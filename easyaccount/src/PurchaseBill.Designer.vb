@@ -14,10 +14,10 @@ Partial Class PurchaseBill
         Me.ErrorProvider1 = New System.Windows.Forms.ErrorProvider(Me.components)
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip
         Me.FileToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.NewPurchaseOrderToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.ViewPurchaseOrderToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.NewPurchaseBillToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.OpenPurchaseBillToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.DeleteOrderToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.FindPurchaseOrderToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ViewPurchaseBillToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem3 = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem4 = New System.Windows.Forms.ToolStripMenuItem
@@ -366,26 +366,26 @@ Partial Class PurchaseBill
         '
         'FileToolStripMenuItem
         '
-        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewPurchaseOrderToolStripMenuItem, Me.ViewPurchaseOrderToolStripMenuItem, Me.DeleteOrderToolStripMenuItem, Me.FindPurchaseOrderToolStripMenuItem, Me.ToolStripMenuItem2, Me.ToolStripMenuItem3, Me.ToolStripMenuItem4, Me.ToolStripMenuItem1, Me.ExitToolStripMenuItem})
+        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewPurchaseBillToolStripMenuItem, Me.OpenPurchaseBillToolStripMenuItem, Me.DeleteOrderToolStripMenuItem, Me.ViewPurchaseBillToolStripMenuItem, Me.ToolStripMenuItem2, Me.ToolStripMenuItem3, Me.ToolStripMenuItem4, Me.ToolStripMenuItem1, Me.ExitToolStripMenuItem})
         Me.FileToolStripMenuItem.Name = "FileToolStripMenuItem"
         Me.FileToolStripMenuItem.Size = New System.Drawing.Size(35, 20)
         Me.FileToolStripMenuItem.Text = "&File"
         '
-        'NewPurchaseOrderToolStripMenuItem
+        'NewPurchaseBillToolStripMenuItem
         '
-        Me.NewPurchaseOrderToolStripMenuItem.Image = My.Resources.Resources.Shopping
-        Me.NewPurchaseOrderToolStripMenuItem.Name = "NewPurchaseOrderToolStripMenuItem"
-        Me.NewPurchaseOrderToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.N), System.Windows.Forms.Keys)
-        Me.NewPurchaseOrderToolStripMenuItem.Size = New System.Drawing.Size(202, 22)
-        Me.NewPurchaseOrderToolStripMenuItem.Text = "New Purchase Bill"
+        Me.NewPurchaseBillToolStripMenuItem.Image = My.Resources.Resources.Shopping
+        Me.NewPurchaseBillToolStripMenuItem.Name = "NewPurchaseBillToolStripMenuItem"
+        Me.NewPurchaseBillToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.N), System.Windows.Forms.Keys)
+        Me.NewPurchaseBillToolStripMenuItem.Size = New System.Drawing.Size(202, 22)
+        Me.NewPurchaseBillToolStripMenuItem.Text = "New Purchase Bill"
         '
-        'ViewPurchaseOrderToolStripMenuItem
+        'OpenPurchaseBillToolStripMenuItem
         '
-        Me.ViewPurchaseOrderToolStripMenuItem.Image = My.Resources.Resources.open
-        Me.ViewPurchaseOrderToolStripMenuItem.Name = "ViewPurchaseOrderToolStripMenuItem"
-        Me.ViewPurchaseOrderToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.O), System.Windows.Forms.Keys)
-        Me.ViewPurchaseOrderToolStripMenuItem.Size = New System.Drawing.Size(202, 22)
-        Me.ViewPurchaseOrderToolStripMenuItem.Text = "Open Purchase Bill"
+        Me.OpenPurchaseBillToolStripMenuItem.Image = My.Resources.Resources.open
+        Me.OpenPurchaseBillToolStripMenuItem.Name = "OpenPurchaseBillToolStripMenuItem"
+        Me.OpenPurchaseBillToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.O), System.Windows.Forms.Keys)
+        Me.OpenPurchaseBillToolStripMenuItem.Size = New System.Drawing.Size(202, 22)
+        Me.OpenPurchaseBillToolStripMenuItem.Text = "Open Purchase Bill"
         '
         'DeleteOrderToolStripMenuItem
         '
@@ -395,13 +395,13 @@ Partial Class PurchaseBill
         Me.DeleteOrderToolStripMenuItem.Size = New System.Drawing.Size(202, 22)
         Me.DeleteOrderToolStripMenuItem.Text = "Delete Bill"
         '
-        'FindPurchaseOrderToolStripMenuItem
+        'ViewPurchaseBillToolStripMenuItem
         '
-        Me.FindPurchaseOrderToolStripMenuItem.Image = My.Resources.Resources.find
-        Me.FindPurchaseOrderToolStripMenuItem.Name = "FindPurchaseOrderToolStripMenuItem"
-        Me.FindPurchaseOrderToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.V), System.Windows.Forms.Keys)
-        Me.FindPurchaseOrderToolStripMenuItem.Size = New System.Drawing.Size(202, 22)
-        Me.FindPurchaseOrderToolStripMenuItem.Text = "View Purchase Bill"
+        Me.ViewPurchaseBillToolStripMenuItem.Image = My.Resources.Resources.find
+        Me.ViewPurchaseBillToolStripMenuItem.Name = "ViewPurchaseBillToolStripMenuItem"
+        Me.ViewPurchaseBillToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.V), System.Windows.Forms.Keys)
+        Me.ViewPurchaseBillToolStripMenuItem.Size = New System.Drawing.Size(202, 22)
+        Me.ViewPurchaseBillToolStripMenuItem.Text = "View Purchase Bill"
         '
         'ToolStripMenuItem2
         '

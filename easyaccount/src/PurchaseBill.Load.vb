@@ -204,7 +204,7 @@ Partial Public Class PurchaseBill
         End Using
     End Function
 
-    Private Sub ViewPurchaseOrderToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewPurchaseOrderToolStripMenuItem.Click
+    Private Sub OpenPurchaseBillToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenPurchaseBillToolStripMenuItem.Click
         ComboBoxEdit1.Focus()
     End Sub
 
@@ -212,7 +212,7 @@ Partial Public Class PurchaseBill
         ToolStripButton2.PerformClick()
     End Sub
 
-    Private Sub FindPurchaseOrderToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FindPurchaseOrderToolStripMenuItem.Click
+    Private Sub ViewPurchaseBillToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewPurchaseBillToolStripMenuItem.Click
         ComboBoxEdit2.Focus()
     End Sub
 

@@ -387,7 +387,7 @@ Partial Public Class PurchaseBill
         Return Nothing
     End Function
 
-    Private Sub NewPurchaseOrderToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewPurchaseOrderToolStripMenuItem.Click
+    Private Sub NewPurchaseBillToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewPurchaseBillToolStripMenuItem.Click
         ' The menu item does the same thing as clicking ToolStripButton1.
         ToolStripButton1.PerformClick()
     End Sub

@@ -1,7 +1,7 @@
 Partial Class PurchaseBillCash
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents FindPurchaseOrderToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ViewPurchaseBillToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents TextEdit19 As DevExpress.XtraEditors.TextEdit
@@ -46,10 +46,10 @@ Partial Class PurchaseBillCash
         Me.ErrorProvider1 = New System.Windows.Forms.ErrorProvider(Me.components)
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip
         Me.FileToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.NewPurchaseOrderToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.ViewPurchaseOrderToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.NewPurchaseBillToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.OpenPurchaseBillToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.DeleteOrderToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.FindPurchaseOrderToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ViewPurchaseBillToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem3 = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem4 = New System.Windows.Forms.ToolStripMenuItem
@@ -256,17 +256,17 @@ Partial Class PurchaseBillCash
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.Size = New System.Drawing.Size(941, 24)
         Me.MenuStrip1.Text = "MenuStrip1"
-        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewPurchaseOrderToolStripMenuItem, Me.ViewPurchaseOrderToolStripMenuItem, Me.DeleteOrderToolStripMenuItem, Me.FindPurchaseOrderToolStripMenuItem, Me.ToolStripMenuItem2, Me.ToolStripMenuItem3, Me.ToolStripMenuItem4, Me.ToolStripMenuItem1, Me.ExitToolStripMenuItem})
+        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewPurchaseBillToolStripMenuItem, Me.OpenPurchaseBillToolStripMenuItem, Me.DeleteOrderToolStripMenuItem, Me.ViewPurchaseBillToolStripMenuItem, Me.ToolStripMenuItem2, Me.ToolStripMenuItem3, Me.ToolStripMenuItem4, Me.ToolStripMenuItem1, Me.ExitToolStripMenuItem})
         Me.FileToolStripMenuItem.Name = "FileToolStripMenuItem"
         Me.FileToolStripMenuItem.Text = "&File"
-        Me.NewPurchaseOrderToolStripMenuItem.Name = "NewPurchaseOrderToolStripMenuItem"
-        Me.NewPurchaseOrderToolStripMenuItem.Text = "New Purchase Bill"
-        Me.ViewPurchaseOrderToolStripMenuItem.Name = "ViewPurchaseOrderToolStripMenuItem"
-        Me.ViewPurchaseOrderToolStripMenuItem.Text = "Open Purchase Bill"
+        Me.NewPurchaseBillToolStripMenuItem.Name = "NewPurchaseBillToolStripMenuItem"
+        Me.NewPurchaseBillToolStripMenuItem.Text = "New Purchase Bill"
+        Me.OpenPurchaseBillToolStripMenuItem.Name = "OpenPurchaseBillToolStripMenuItem"
+        Me.OpenPurchaseBillToolStripMenuItem.Text = "Open Purchase Bill"
         Me.DeleteOrderToolStripMenuItem.Name = "DeleteOrderToolStripMenuItem"
         Me.DeleteOrderToolStripMenuItem.Text = "Delete Bill"
-        Me.FindPurchaseOrderToolStripMenuItem.Name = "FindPurchaseOrderToolStripMenuItem"
-        Me.FindPurchaseOrderToolStripMenuItem.Text = "View Purchase Bill"
+        Me.ViewPurchaseBillToolStripMenuItem.Name = "ViewPurchaseBillToolStripMenuItem"
+        Me.ViewPurchaseBillToolStripMenuItem.Text = "View Purchase Bill"
         Me.ToolStripMenuItem2.Name = "ToolStripMenuItem2"
         Me.ToolStripMenuItem2.Text = "Ledger Master"
         Me.ToolStripMenuItem3.Name = "ToolStripMenuItem3"

@@ -250,7 +250,7 @@ Partial Public Class PurchaseBillCash
 
     End Function
 
-    Private Sub ViewPurchaseOrderToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewPurchaseOrderToolStripMenuItem.Click
+    Private Sub OpenPurchaseBillToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenPurchaseBillToolStripMenuItem.Click
         ComboBoxEdit1.Focus()
     End Sub
 
@@ -258,7 +258,7 @@ Partial Public Class PurchaseBillCash
         ToolStripButton2.PerformClick()
     End Sub
 
-    Private Sub FindPurchaseOrderToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FindPurchaseOrderToolStripMenuItem.Click
+    Private Sub ViewPurchaseBillToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewPurchaseBillToolStripMenuItem.Click
         ComboBoxEdit2.Focus()
     End Sub
 

@@ -186,7 +186,7 @@ Partial Public Class PurchaseBillCash
         End Using
     End Function
 
-    Private Sub NewPurchaseOrderToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewPurchaseOrderToolStripMenuItem.Click
+    Private Sub NewPurchaseBillToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewPurchaseBillToolStripMenuItem.Click
         ToolStripButton1.PerformClick()
     End Sub
 

@@ -65,8 +65,8 @@ Partial Public Class PurchaseBillCash
     Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ComboBoxEdit3 As DevExpress.XtraEditors.ComboBoxEdit
     Friend WithEvents ComboBoxEdit2 As DevExpress.XtraEditors.ComboBoxEdit
-    Friend WithEvents NewPurchaseOrderToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ViewPurchaseOrderToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NewPurchaseBillToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpenPurchaseBillToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents DeleteOrderToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents StreetCol As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents AreaCol As System.Windows.Forms.DataGridViewTextBoxColumn

@@ -13,10 +13,10 @@ Partial Class PurchaseReturn
         Me.ErrorProvider1 = New System.Windows.Forms.ErrorProvider(Me.components)
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip
         Me.FileToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.NewPurchaseOrderToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.ViewPurchaseOrderToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.NewPurchaseReturnToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.OpenPurchaseReturnToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.DeleteOrderToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.FindPurchaseOrderToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ViewPurchaseReturnToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripSeparator
         Me.ExitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
@@ -335,26 +335,26 @@ Partial Class PurchaseReturn
         '
         'FileToolStripMenuItem
         '
-        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewPurchaseOrderToolStripMenuItem, Me.ViewPurchaseOrderToolStripMenuItem, Me.DeleteOrderToolStripMenuItem, Me.FindPurchaseOrderToolStripMenuItem, Me.ToolStripMenuItem2, Me.ToolStripMenuItem1, Me.ExitToolStripMenuItem})
+        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewPurchaseReturnToolStripMenuItem, Me.OpenPurchaseReturnToolStripMenuItem, Me.DeleteOrderToolStripMenuItem, Me.ViewPurchaseReturnToolStripMenuItem, Me.ToolStripMenuItem2, Me.ToolStripMenuItem1, Me.ExitToolStripMenuItem})
         Me.FileToolStripMenuItem.Name = "FileToolStripMenuItem"
         Me.FileToolStripMenuItem.Size = New System.Drawing.Size(35, 20)
         Me.FileToolStripMenuItem.Text = "&File"
         '
-        'NewPurchaseOrderToolStripMenuItem
+        'NewPurchaseReturnToolStripMenuItem
         '
-        Me.NewPurchaseOrderToolStripMenuItem.Image = My.Resources.Resources.Shopping
-        Me.NewPurchaseOrderToolStripMenuItem.Name = "NewPurchaseOrderToolStripMenuItem"
-        Me.NewPurchaseOrderToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.N), System.Windows.Forms.Keys)
-        Me.NewPurchaseOrderToolStripMenuItem.Size = New System.Drawing.Size(223, 22)
-        Me.NewPurchaseOrderToolStripMenuItem.Text = "New Purchase Return"
+        Me.NewPurchaseReturnToolStripMenuItem.Image = My.Resources.Resources.Shopping
+        Me.NewPurchaseReturnToolStripMenuItem.Name = "NewPurchaseReturnToolStripMenuItem"
+        Me.NewPurchaseReturnToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.N), System.Windows.Forms.Keys)
+        Me.NewPurchaseReturnToolStripMenuItem.Size = New System.Drawing.Size(223, 22)
+        Me.NewPurchaseReturnToolStripMenuItem.Text = "New Purchase Return"
         '
-        'ViewPurchaseOrderToolStripMenuItem
+        'OpenPurchaseReturnToolStripMenuItem
         '
-        Me.ViewPurchaseOrderToolStripMenuItem.Image = My.Resources.Resources.open
-        Me.ViewPurchaseOrderToolStripMenuItem.Name = "ViewPurchaseOrderToolStripMenuItem"
-        Me.ViewPurchaseOrderToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.O), System.Windows.Forms.Keys)
-        Me.ViewPurchaseOrderToolStripMenuItem.Size = New System.Drawing.Size(223, 22)
-        Me.ViewPurchaseOrderToolStripMenuItem.Text = "Open Purchase Return"
+        Me.OpenPurchaseReturnToolStripMenuItem.Image = My.Resources.Resources.open
+        Me.OpenPurchaseReturnToolStripMenuItem.Name = "OpenPurchaseReturnToolStripMenuItem"
+        Me.OpenPurchaseReturnToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.O), System.Windows.Forms.Keys)
+        Me.OpenPurchaseReturnToolStripMenuItem.Size = New System.Drawing.Size(223, 22)
+        Me.OpenPurchaseReturnToolStripMenuItem.Text = "Open Purchase Return"
         '
         'DeleteOrderToolStripMenuItem
         '
@@ -364,13 +364,13 @@ Partial Class PurchaseReturn
         Me.DeleteOrderToolStripMenuItem.Size = New System.Drawing.Size(223, 22)
         Me.DeleteOrderToolStripMenuItem.Text = "Delete Return"
         '
-        'FindPurchaseOrderToolStripMenuItem
+        'ViewPurchaseReturnToolStripMenuItem
         '
-        Me.FindPurchaseOrderToolStripMenuItem.Image = My.Resources.Resources.find
-        Me.FindPurchaseOrderToolStripMenuItem.Name = "FindPurchaseOrderToolStripMenuItem"
-        Me.FindPurchaseOrderToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.V), System.Windows.Forms.Keys)
-        Me.FindPurchaseOrderToolStripMenuItem.Size = New System.Drawing.Size(223, 22)
-        Me.FindPurchaseOrderToolStripMenuItem.Text = "View Purchase Return"
+        Me.ViewPurchaseReturnToolStripMenuItem.Image = My.Resources.Resources.find
+        Me.ViewPurchaseReturnToolStripMenuItem.Name = "ViewPurchaseReturnToolStripMenuItem"
+        Me.ViewPurchaseReturnToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.V), System.Windows.Forms.Keys)
+        Me.ViewPurchaseReturnToolStripMenuItem.Size = New System.Drawing.Size(223, 22)
+        Me.ViewPurchaseReturnToolStripMenuItem.Text = "View Purchase Return"
         '
         'ToolStripMenuItem2
         '

@@ -29,8 +29,8 @@ Partial Public Class PurchaseReturn
         ' The result is held in the two fields; the return value is always 0.
         Return 0
     End Function
-    Private Sub NewPurchaseOrderToolStripMenuItem_Click(ByVal sender As Object, _
-                        ByVal e As System.EventArgs) Handles NewPurchaseOrderToolStripMenuItem.Click
+    Private Sub NewPurchaseReturnToolStripMenuItem_Click(ByVal sender As Object, _
+                        ByVal e As System.EventArgs) Handles NewPurchaseReturnToolStripMenuItem.Click
         ToolStripButton1.PerformClick()
     End Sub
     Private Sub ComboBoxEdit12_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ComboBoxEdit12.KeyDown

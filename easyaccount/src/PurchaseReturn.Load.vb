@@ -149,7 +149,7 @@ Partial Public Class PurchaseReturn
         LoadSettings()
     End Sub
 
-    Private Sub ViewPurchaseOrderToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewPurchaseOrderToolStripMenuItem.Click
+    Private Sub OpenPurchaseReturnToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenPurchaseReturnToolStripMenuItem.Click
         Me.ComboBoxEdit1.Focus()
     End Sub
 
@@ -157,7 +157,7 @@ Partial Public Class PurchaseReturn
         ToolStripButton2.PerformClick()
     End Sub
 
-    Private Sub FindPurchaseOrderToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FindPurchaseOrderToolStripMenuItem.Click
+    Private Sub ViewPurchaseReturnToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewPurchaseReturnToolStripMenuItem.Click
         ToolStripButton4.PerformClick()
     End Sub
 

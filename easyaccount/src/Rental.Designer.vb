@@ -10,10 +10,10 @@ Partial Class Rental
         Me.ErrorProvider1 = New System.Windows.Forms.ErrorProvider(Me.components)
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip
         Me.FileToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.NewPurchaseOrderToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.NewSalesBillToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem
         Me.DeleteOrderToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.FindSalesOrderToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ViewSalesBillToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem3 = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem4 = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem5 = New System.Windows.Forms.ToolStripMenuItem
@@ -396,18 +396,18 @@ Partial Class Rental
         '
         'FileToolStripMenuItem
         '
-        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewPurchaseOrderToolStripMenuItem, Me.ToolStripMenuItem2, Me.DeleteOrderToolStripMenuItem, Me.FindSalesOrderToolStripMenuItem, Me.ToolStripMenuItem3, Me.ToolStripMenuItem4, Me.ToolStripMenuItem5, Me.ToolStripMenuItem6, Me.ToolStripMenuItem1, Me.ExitToolStripMenuItem})
+        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewSalesBillToolStripMenuItem, Me.ToolStripMenuItem2, Me.DeleteOrderToolStripMenuItem, Me.ViewSalesBillToolStripMenuItem, Me.ToolStripMenuItem3, Me.ToolStripMenuItem4, Me.ToolStripMenuItem5, Me.ToolStripMenuItem6, Me.ToolStripMenuItem1, Me.ExitToolStripMenuItem})
         Me.FileToolStripMenuItem.Name = "FileToolStripMenuItem"
         Me.FileToolStripMenuItem.Size = New System.Drawing.Size(35, 20)
         Me.FileToolStripMenuItem.Text = "&File"
         '
-        'NewPurchaseOrderToolStripMenuItem
+        'NewSalesBillToolStripMenuItem
         '
-        Me.NewPurchaseOrderToolStripMenuItem.Image = My.Resources.Resources.Shopping
-        Me.NewPurchaseOrderToolStripMenuItem.Name = "NewPurchaseOrderToolStripMenuItem"
-        Me.NewPurchaseOrderToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.N), System.Windows.Forms.Keys)
-        Me.NewPurchaseOrderToolStripMenuItem.Size = New System.Drawing.Size(189, 22)
-        Me.NewPurchaseOrderToolStripMenuItem.Text = "New Sales Bill"
+        Me.NewSalesBillToolStripMenuItem.Image = My.Resources.Resources.Shopping
+        Me.NewSalesBillToolStripMenuItem.Name = "NewSalesBillToolStripMenuItem"
+        Me.NewSalesBillToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.N), System.Windows.Forms.Keys)
+        Me.NewSalesBillToolStripMenuItem.Size = New System.Drawing.Size(189, 22)
+        Me.NewSalesBillToolStripMenuItem.Text = "New Sales Bill"
         '
         'ToolStripMenuItem2
         '
@@ -424,13 +424,13 @@ Partial Class Rental
         Me.DeleteOrderToolStripMenuItem.Size = New System.Drawing.Size(189, 22)
         Me.DeleteOrderToolStripMenuItem.Text = "Delete Bill"
         '
-        'FindSalesOrderToolStripMenuItem
+        'ViewSalesBillToolStripMenuItem
         '
-        Me.FindSalesOrderToolStripMenuItem.Image = My.Resources.Resources.find
-        Me.FindSalesOrderToolStripMenuItem.Name = "FindSalesOrderToolStripMenuItem"
-        Me.FindSalesOrderToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.V), System.Windows.Forms.Keys)
-        Me.FindSalesOrderToolStripMenuItem.Size = New System.Drawing.Size(189, 22)
-        Me.FindSalesOrderToolStripMenuItem.Text = "View Sales Bill"
+        Me.ViewSalesBillToolStripMenuItem.Image = My.Resources.Resources.find
+        Me.ViewSalesBillToolStripMenuItem.Name = "ViewSalesBillToolStripMenuItem"
+        Me.ViewSalesBillToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.V), System.Windows.Forms.Keys)
+        Me.ViewSalesBillToolStripMenuItem.Size = New System.Drawing.Size(189, 22)
+        Me.ViewSalesBillToolStripMenuItem.Text = "View Sales Bill"
         '
         'ToolStripMenuItem3
         '
@@ -758,9 +758,9 @@ Partial Class Rental
 
     Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
     Friend WithEvents FileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents NewPurchaseOrderToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NewSalesBillToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents DeleteOrderToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents FindSalesOrderToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ViewSalesBillToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip

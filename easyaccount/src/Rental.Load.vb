@@ -187,7 +187,7 @@ Partial Public Class Rental
     Private Sub DeleteOrderToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteOrderToolStripMenuItem.Click
         ToolStripButton2.PerformClick() 'Delete BT
     End Sub
-    Private Sub FindSalesOrderToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FindSalesOrderToolStripMenuItem.Click
+    Private Sub ViewSalesBillToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewSalesBillToolStripMenuItem.Click
         ToolStripButton4.PerformClick() 'Find BT
     End Sub
     Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click

@@ -398,7 +398,7 @@ Partial Public Class Rental
     ''' <summary>
     ''' The menu item reuses the toolbar button's Click handler, so both run the same code.
     ''' </summary>
-    Private Sub NewPurchaseOrderToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewPurchaseOrderToolStripMenuItem.Click
+    Private Sub NewSalesBillToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewSalesBillToolStripMenuItem.Click
         ToolStripButton1.PerformClick()
     End Sub
 End Class

@@ -123,10 +123,10 @@ Partial Class SubBill
         Me.ToolStripSeparator4 = New System.Windows.Forms.ToolStripSeparator
         Me.ComboBoxEdit3 = New DevExpress.XtraEditors.ComboBoxEdit
         Me.ComboBoxEdit2 = New DevExpress.XtraEditors.ComboBoxEdit
-        Me.NewPurchaseOrderToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.ViewPurchaseOrderToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.NewBillToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ViewBillToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.DeleteOrderToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.FindPurchaseOrderToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.FindBillToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripSeparator
         Me.ExitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.DGVItemMaster = New System.Windows.Forms.DataGridView
@@ -250,7 +250,7 @@ Partial Class SubBill
         Me.ToolStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButton6, Me.ToolStripSeparator5, Me.ToolStripLabel2, Me.ToolStripLabel3, Me.ToolStripButton11, Me.ToolStripSeparator7, Me.ToolStripButton7, Me.ToolStripSeparator8, Me.ToolStripButton12, Me.ToolStripSeparator6, Me.ToolStripButton9, Me.ToolStripSeparator9, Me.ToolStripLabel4, Me.ToolStripSeparator10, Me.ToolStripButton8})
         Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripStatusLabel1})
         Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileToolStripMenuItem})
-        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewPurchaseOrderToolStripMenuItem, Me.ViewPurchaseOrderToolStripMenuItem, Me.DeleteOrderToolStripMenuItem, Me.FindPurchaseOrderToolStripMenuItem, Me.ToolStripMenuItem1, Me.ExitToolStripMenuItem, Me.ToolStripMenuItem3, Me.ToolStripMenuItem4, Me.ToolStripMenuItem2})
+        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewBillToolStripMenuItem, Me.ViewBillToolStripMenuItem, Me.DeleteOrderToolStripMenuItem, Me.FindBillToolStripMenuItem, Me.ToolStripMenuItem1, Me.ExitToolStripMenuItem, Me.ToolStripMenuItem3, Me.ToolStripMenuItem4, Me.ToolStripMenuItem2})
         Me.ToolStrip1.Name = "ToolStrip1"
         Me.StatusStrip1.Name = "StatusStrip1"
         Me.ToolStripStatusLabel1.Name = "ToolStripStatusLabel1"
@@ -267,14 +267,14 @@ Partial Class SubBill
         Me.ToolStripButton3.Name = "ToolStripButton3"
         Me.ToolStripButton3.Text = "Exit"
         Me.ToolStripSeparator4.Name = "ToolStripSeparator4"
-        Me.NewPurchaseOrderToolStripMenuItem.Name = "NewPurchaseOrderToolStripMenuItem"
-        Me.NewPurchaseOrderToolStripMenuItem.Text = "New Bill"
-        Me.ViewPurchaseOrderToolStripMenuItem.Name = "ViewPurchaseOrderToolStripMenuItem"
-        Me.ViewPurchaseOrderToolStripMenuItem.Text = "View Bill"
+        Me.NewBillToolStripMenuItem.Name = "NewBillToolStripMenuItem"
+        Me.NewBillToolStripMenuItem.Text = "New Bill"
+        Me.ViewBillToolStripMenuItem.Name = "ViewBillToolStripMenuItem"
+        Me.ViewBillToolStripMenuItem.Text = "View Bill"
         Me.DeleteOrderToolStripMenuItem.Name = "DeleteOrderToolStripMenuItem"
         Me.DeleteOrderToolStripMenuItem.Text = "Delete Bill"
-        Me.FindPurchaseOrderToolStripMenuItem.Name = "FindPurchaseOrderToolStripMenuItem"
-        Me.FindPurchaseOrderToolStripMenuItem.Text = "Find Bill"
+        Me.FindBillToolStripMenuItem.Name = "FindBillToolStripMenuItem"
+        Me.FindBillToolStripMenuItem.Text = "Find Bill"
         Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
         Me.ExitToolStripMenuItem.Name = "ExitToolStripMenuItem"
         Me.ExitToolStripMenuItem.Text = "Exit"

@@ -82,7 +82,7 @@ Partial Public Class SaleBill
         End Using
     End Function
 
-    Private Sub NewPurchaseOrderToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewPurchaseOrderToolStripMenuItem.Click
+    Private Sub NewSalesBillToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewSalesBillToolStripMenuItem.Click
         ' The menu item does the same work as ToolStripButton1.
         ToolStripButton1.PerformClick()
     End Sub

@@ -207,7 +207,7 @@ Partial Public Class SaleBill
         ToolStripButton2.PerformClick()
     End Sub
 
-    Private Sub FindSalesOrderToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles FindSalesOrderToolStripMenuItem.Click
+    Private Sub ViewSalesBillToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ViewSalesBillToolStripMenuItem.Click
         ToolStripButton4.PerformClick()
     End Sub
 

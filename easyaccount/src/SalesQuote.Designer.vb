@@ -14,10 +14,10 @@ Partial Class SalesQuote
         Me.ErrorProvider1 = New System.Windows.Forms.ErrorProvider(Me.components)
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip
         Me.FileToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.NewPurchaseOrderToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.NewProformaToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem
         Me.DeleteOrderToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.FindSalesOrderToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ViewPFInvoicesToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem3 = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem4 = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem5 = New System.Windows.Forms.ToolStripMenuItem
@@ -368,18 +368,18 @@ Partial Class SalesQuote
         '
         'FileToolStripMenuItem
         '
-        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewPurchaseOrderToolStripMenuItem, Me.ToolStripMenuItem2, Me.DeleteOrderToolStripMenuItem, Me.FindSalesOrderToolStripMenuItem, Me.ToolStripMenuItem3, Me.ToolStripMenuItem4, Me.ToolStripMenuItem5, Me.ToolStripMenuItem1, Me.ExitToolStripMenuItem})
+        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewProformaToolStripMenuItem, Me.ToolStripMenuItem2, Me.DeleteOrderToolStripMenuItem, Me.ViewPFInvoicesToolStripMenuItem, Me.ToolStripMenuItem3, Me.ToolStripMenuItem4, Me.ToolStripMenuItem5, Me.ToolStripMenuItem1, Me.ExitToolStripMenuItem})
         Me.FileToolStripMenuItem.Name = "FileToolStripMenuItem"
         Me.FileToolStripMenuItem.Size = New System.Drawing.Size(35, 20)
         Me.FileToolStripMenuItem.Text = "&File"
         '
-        'NewPurchaseOrderToolStripMenuItem
+        'NewProformaToolStripMenuItem
         '
-        Me.NewPurchaseOrderToolStripMenuItem.Image = My.Resources.Resources.Shopping
-        Me.NewPurchaseOrderToolStripMenuItem.Name = "NewPurchaseOrderToolStripMenuItem"
-        Me.NewPurchaseOrderToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.N), System.Windows.Forms.Keys)
-        Me.NewPurchaseOrderToolStripMenuItem.Size = New System.Drawing.Size(192, 22)
-        Me.NewPurchaseOrderToolStripMenuItem.Text = "New Proforma"
+        Me.NewProformaToolStripMenuItem.Image = My.Resources.Resources.Shopping
+        Me.NewProformaToolStripMenuItem.Name = "NewProformaToolStripMenuItem"
+        Me.NewProformaToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.N), System.Windows.Forms.Keys)
+        Me.NewProformaToolStripMenuItem.Size = New System.Drawing.Size(192, 22)
+        Me.NewProformaToolStripMenuItem.Text = "New Proforma"
         '
         'ToolStripMenuItem2
         '
@@ -396,13 +396,13 @@ Partial Class SalesQuote
         Me.DeleteOrderToolStripMenuItem.Size = New System.Drawing.Size(192, 22)
         Me.DeleteOrderToolStripMenuItem.Text = "Delete"
         '
-        'FindSalesOrderToolStripMenuItem
+        'ViewPFInvoicesToolStripMenuItem
         '
-        Me.FindSalesOrderToolStripMenuItem.Image = My.Resources.Resources.find
-        Me.FindSalesOrderToolStripMenuItem.Name = "FindSalesOrderToolStripMenuItem"
-        Me.FindSalesOrderToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.V), System.Windows.Forms.Keys)
-        Me.FindSalesOrderToolStripMenuItem.Size = New System.Drawing.Size(192, 22)
-        Me.FindSalesOrderToolStripMenuItem.Text = "View PF Invoices"
+        Me.ViewPFInvoicesToolStripMenuItem.Image = My.Resources.Resources.find
+        Me.ViewPFInvoicesToolStripMenuItem.Name = "ViewPFInvoicesToolStripMenuItem"
+        Me.ViewPFInvoicesToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.V), System.Windows.Forms.Keys)
+        Me.ViewPFInvoicesToolStripMenuItem.Size = New System.Drawing.Size(192, 22)
+        Me.ViewPFInvoicesToolStripMenuItem.Text = "View PF Invoices"
         '
         'ToolStripMenuItem3
         '

@@ -81,7 +81,7 @@ Partial Public Class SalesQuote
         End If
     End Sub
 
-    Private Sub NewPurchaseOrderToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewPurchaseOrderToolStripMenuItem.Click
+    Private Sub NewProformaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewProformaToolStripMenuItem.Click
         ToolStripButton1.PerformClick()
     End Sub
 

@@ -127,7 +127,7 @@ Partial Public Class SalesQuote
         ToolStripButton2.PerformClick()
     End Sub
 
-    Private Sub FindSalesOrderToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FindSalesOrderToolStripMenuItem.Click
+    Private Sub ViewPFInvoicesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewPFInvoicesToolStripMenuItem.Click
         ToolStripButton4.PerformClick()
     End Sub
 

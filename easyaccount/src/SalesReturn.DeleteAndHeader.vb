@@ -571,7 +571,7 @@ PROC_ERR:
     End Function
 
 
-    Private Sub NewPurchaseOrderToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewPurchaseOrderToolStripMenuItem.Click
+    Private Sub NewSalesReturnToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewSalesReturnToolStripMenuItem.Click
         ToolStripButton1.PerformClick()
     End Sub
 

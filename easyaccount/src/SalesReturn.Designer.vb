@@ -10,10 +10,10 @@ Partial Class SalesReturn
         Me.ErrorProvider1 = New System.Windows.Forms.ErrorProvider(Me.components)
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip
         Me.FileToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.NewPurchaseOrderToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.NewSalesReturnToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem3 = New System.Windows.Forms.ToolStripMenuItem
         Me.DeleteOrderToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.FindSalesOrderToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ViewSalesReturnToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripSeparator
         Me.ExitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
@@ -338,18 +338,18 @@ Partial Class SalesReturn
         '
         'FileToolStripMenuItem
         '
-        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewPurchaseOrderToolStripMenuItem, Me.ToolStripMenuItem3, Me.DeleteOrderToolStripMenuItem, Me.FindSalesOrderToolStripMenuItem, Me.ToolStripMenuItem2, Me.ToolStripMenuItem1, Me.ExitToolStripMenuItem})
+        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewSalesReturnToolStripMenuItem, Me.ToolStripMenuItem3, Me.DeleteOrderToolStripMenuItem, Me.ViewSalesReturnToolStripMenuItem, Me.ToolStripMenuItem2, Me.ToolStripMenuItem1, Me.ExitToolStripMenuItem})
         Me.FileToolStripMenuItem.Name = "FileToolStripMenuItem"
         Me.FileToolStripMenuItem.Size = New System.Drawing.Size(35, 20)
         Me.FileToolStripMenuItem.Text = "&File"
         '
-        'NewPurchaseOrderToolStripMenuItem
+        'NewSalesReturnToolStripMenuItem
         '
-        Me.NewPurchaseOrderToolStripMenuItem.Image = My.Resources.Resources.Shopping
-        Me.NewPurchaseOrderToolStripMenuItem.Name = "NewPurchaseOrderToolStripMenuItem"
-        Me.NewPurchaseOrderToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.N), System.Windows.Forms.Keys)
-        Me.NewPurchaseOrderToolStripMenuItem.Size = New System.Drawing.Size(204, 22)
-        Me.NewPurchaseOrderToolStripMenuItem.Text = "New Sales Return"
+        Me.NewSalesReturnToolStripMenuItem.Image = My.Resources.Resources.Shopping
+        Me.NewSalesReturnToolStripMenuItem.Name = "NewSalesReturnToolStripMenuItem"
+        Me.NewSalesReturnToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.N), System.Windows.Forms.Keys)
+        Me.NewSalesReturnToolStripMenuItem.Size = New System.Drawing.Size(204, 22)
+        Me.NewSalesReturnToolStripMenuItem.Text = "New Sales Return"
         '
         'ToolStripMenuItem3
         '
@@ -366,13 +366,13 @@ Partial Class SalesReturn
         Me.DeleteOrderToolStripMenuItem.Size = New System.Drawing.Size(204, 22)
         Me.DeleteOrderToolStripMenuItem.Text = "Delete Return"
         '
-        'FindSalesOrderToolStripMenuItem
+        'ViewSalesReturnToolStripMenuItem
         '
-        Me.FindSalesOrderToolStripMenuItem.Image = My.Resources.Resources.find
-        Me.FindSalesOrderToolStripMenuItem.Name = "FindSalesOrderToolStripMenuItem"
-        Me.FindSalesOrderToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.V), System.Windows.Forms.Keys)
-        Me.FindSalesOrderToolStripMenuItem.Size = New System.Drawing.Size(204, 22)
-        Me.FindSalesOrderToolStripMenuItem.Text = "View Sales Return"
+        Me.ViewSalesReturnToolStripMenuItem.Image = My.Resources.Resources.find
+        Me.ViewSalesReturnToolStripMenuItem.Name = "ViewSalesReturnToolStripMenuItem"
+        Me.ViewSalesReturnToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.V), System.Windows.Forms.Keys)
+        Me.ViewSalesReturnToolStripMenuItem.Size = New System.Drawing.Size(204, 22)
+        Me.ViewSalesReturnToolStripMenuItem.Text = "View Sales Return"
         '
         'ToolStripMenuItem2
         '

@@ -242,7 +242,7 @@ Partial Public Class SalesReturn
 
     End Sub
 
-    Private Sub FindSalesOrderToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FindSalesOrderToolStripMenuItem.Click
+    Private Sub ViewSalesReturnToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewSalesReturnToolStripMenuItem.Click
         ToolStripButton4.PerformClick()
     End Sub
 

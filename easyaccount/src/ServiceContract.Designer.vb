@@ -635,9 +635,9 @@ Partial Class ServiceContract
         Me.ToolStripSeparator4 = New System.Windows.Forms.ToolStripSeparator
         Me.ComboBoxEdit3 = New DevExpress.XtraEditors.ComboBoxEdit
         Me.ComboBoxEdit2 = New DevExpress.XtraEditors.ComboBoxEdit
-        Me.NewPurchaseOrderToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.NewContractToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.DeleteOrderToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.FindSalesOrderToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.FindContractToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripSeparator
         Me.ExitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.TextEdit19 = New DevExpress.XtraEditors.TextEdit
@@ -841,7 +841,7 @@ Partial Class ServiceContract
         Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButton2, Me.ToolStripButton3, Me.ToolStripSeparator4, Me.ToolStripButton5, Me.ToolStripSeparator5, Me.ToolStripButton1, Me.ToolStripButton4, Me.ToolStripButton10})
         Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripStatusLabel1})
         Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileToolStripMenuItem})
-        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewPurchaseOrderToolStripMenuItem, Me.DeleteOrderToolStripMenuItem, Me.FindSalesOrderToolStripMenuItem, Me.ToolStripMenuItem1, Me.ExitToolStripMenuItem, Me.ToolStripMenuItem2, Me.ToolStripMenuItem3, Me.ToolStripMenuItem4, Me.ToolStripMenuItem5, Me.ToolStripMenuItem6})
+        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewContractToolStripMenuItem, Me.DeleteOrderToolStripMenuItem, Me.FindContractToolStripMenuItem, Me.ToolStripMenuItem1, Me.ExitToolStripMenuItem, Me.ToolStripMenuItem2, Me.ToolStripMenuItem3, Me.ToolStripMenuItem4, Me.ToolStripMenuItem5, Me.ToolStripMenuItem6})
         Me.ToolStrip1.Name = "ToolStrip1"
         Me.StatusStrip1.Name = "StatusStrip1"
         Me.ToolStripStatusLabel1.Name = "ToolStripStatusLabel1"
@@ -853,12 +853,12 @@ Partial Class ServiceContract
         Me.ToolStripButton3.Name = "ToolStripButton3"
         Me.ToolStripButton3.Text = "Exit"
         Me.ToolStripSeparator4.Name = "ToolStripSeparator4"
-        Me.NewPurchaseOrderToolStripMenuItem.Name = "NewPurchaseOrderToolStripMenuItem"
-        Me.NewPurchaseOrderToolStripMenuItem.Text = "New Contract"
+        Me.NewContractToolStripMenuItem.Name = "NewContractToolStripMenuItem"
+        Me.NewContractToolStripMenuItem.Text = "New Contract"
         Me.DeleteOrderToolStripMenuItem.Name = "DeleteOrderToolStripMenuItem"
         Me.DeleteOrderToolStripMenuItem.Text = "Delete Contract"
-        Me.FindSalesOrderToolStripMenuItem.Name = "FindSalesOrderToolStripMenuItem"
-        Me.FindSalesOrderToolStripMenuItem.Text = "Find Contract"
+        Me.FindContractToolStripMenuItem.Name = "FindContractToolStripMenuItem"
+        Me.FindContractToolStripMenuItem.Text = "Find Contract"
         Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
         Me.ExitToolStripMenuItem.Name = "ExitToolStripMenuItem"
         Me.ExitToolStripMenuItem.Text = "Exit"

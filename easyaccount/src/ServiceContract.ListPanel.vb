@@ -154,7 +154,7 @@ Partial Public Class ServiceContract
             End If
         End If
     End Sub
-    Private Sub NewPurchaseOrderToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles NewPurchaseOrderToolStripMenuItem.Click
+    Private Sub NewContractToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles NewContractToolStripMenuItem.Click
         ToolStripButton1.PerformClick()
     End Sub
     ''' <summary>

@@ -211,7 +211,7 @@ Partial Public Class ServiceContract
         ToolStripButton2.PerformClick()
     End Sub
 
-    Private Sub FindSalesOrderToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FindSalesOrderToolStripMenuItem.Click
+    Private Sub FindContractToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FindContractToolStripMenuItem.Click
         ToolStripButton4.PerformClick()
     End Sub
 

@@ -409,7 +409,7 @@ XP:
         Return 0
     End Function
 
-    Private Sub NewPurchaseOrderToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewPurchaseOrderToolStripMenuItem.Click
+    Private Sub NewBillToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewBillToolStripMenuItem.Click
         ' Runs the same handler as the toolbar button.
         ToolStripButton1.PerformClick()
     End Sub

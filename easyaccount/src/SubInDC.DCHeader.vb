@@ -96,11 +96,11 @@ ErrHand1:
         MemoryManagement.FlushMemory()
     End Sub
 
-    Private Sub NewPurchaseDCMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewPurchaseDCMenuItem.Click
+    Private Sub NewDCMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewDCMenuItem.Click
         ToolStripButton1.PerformClick()
     End Sub
 
-    Private Sub ViewPurchaseDCMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewPurchaseDCMenuItem.Click
+    Private Sub ViewDCMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewDCMenuItem.Click
         ComboBoxEdit1.Focus()
     End Sub
 
@@ -108,7 +108,7 @@ ErrHand1:
         ToolStripButton2.PerformClick()
     End Sub
 
-    Private Sub FindPurchaseDCMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FindPurchaseDCMenuItem.Click
+    Private Sub FindDCMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FindDCMenuItem.Click
         ToolStripButton4.PerformClick()
     End Sub
 

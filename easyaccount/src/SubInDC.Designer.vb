@@ -56,10 +56,10 @@ Partial Public Class SubInDC
     Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ComboBoxEdit3 As DevExpress.XtraEditors.ComboBoxEdit
     Friend WithEvents ComboBoxEdit2 As DevExpress.XtraEditors.ComboBoxEdit
-    Friend WithEvents NewPurchaseDCMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ViewPurchaseDCMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NewDCMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ViewDCMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents DeleteDCMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents FindPurchaseDCMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FindDCMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents TextEdit19 As DevExpress.XtraEditors.TextEdit
@@ -235,10 +235,10 @@ Partial Public Class SubInDC
         Me.ToolStripSeparator4 = New System.Windows.Forms.ToolStripSeparator
         Me.ComboBoxEdit3 = New DevExpress.XtraEditors.ComboBoxEdit
         Me.ComboBoxEdit2 = New DevExpress.XtraEditors.ComboBoxEdit
-        Me.NewPurchaseDCMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.ViewPurchaseDCMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.NewDCMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ViewDCMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.DeleteDCMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.FindPurchaseDCMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.FindDCMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripSeparator
         Me.ExitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.TextEdit19 = New DevExpress.XtraEditors.TextEdit
@@ -359,7 +359,7 @@ Partial Public Class SubInDC
         Me.ToolStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButton6, Me.ToolStripSeparator6, Me.ToolStripLabel2, Me.ToolStripLabel3, Me.ToolStripButton11, Me.ToolStripSeparator7, Me.ToolStripButton7, Me.ToolStripSeparator8, Me.ToolStripButton12, Me.ToolStripSeparator9, Me.ToolStripButton9, Me.ToolStripSeparator10, Me.ToolStripLabel4, Me.ToolStripSeparator11, Me.ToolStripButton8})
         Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripStatusLabel1})
         Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileToolStripMenuItem})
-        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewPurchaseDCMenuItem, Me.ViewPurchaseDCMenuItem, Me.DeleteDCMenuItem, Me.FindPurchaseDCMenuItem, Me.ToolStripMenuItem1, Me.ExitToolStripMenuItem, Me.ToolStripMenuItem2})
+        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewDCMenuItem, Me.ViewDCMenuItem, Me.DeleteDCMenuItem, Me.FindDCMenuItem, Me.ToolStripMenuItem1, Me.ExitToolStripMenuItem, Me.ToolStripMenuItem2})
         Me.ToolStrip1.Name = "ToolStrip1"
         Me.StatusStrip1.Name = "StatusStrip1"
         Me.ToolStripStatusLabel1.Name = "ToolStripStatusLabel1"
@@ -376,14 +376,14 @@ Partial Public Class SubInDC
         Me.ToolStripButton3.Name = "ToolStripButton3"
         Me.ToolStripButton3.Text = "Exit"
         Me.ToolStripSeparator4.Name = "ToolStripSeparator4"
-        Me.NewPurchaseDCMenuItem.Name = "NewPurchaseDCMenuItem"
-        Me.NewPurchaseDCMenuItem.Text = "New DC"
-        Me.ViewPurchaseDCMenuItem.Name = "ViewPurchaseDCMenuItem"
-        Me.ViewPurchaseDCMenuItem.Text = "View DC"
+        Me.NewDCMenuItem.Name = "NewDCMenuItem"
+        Me.NewDCMenuItem.Text = "New DC"
+        Me.ViewDCMenuItem.Name = "ViewDCMenuItem"
+        Me.ViewDCMenuItem.Text = "View DC"
         Me.DeleteDCMenuItem.Name = "DeleteDCMenuItem"
         Me.DeleteDCMenuItem.Text = "Delete DC"
-        Me.FindPurchaseDCMenuItem.Name = "FindPurchaseDCMenuItem"
-        Me.FindPurchaseDCMenuItem.Text = "Find DC"
+        Me.FindDCMenuItem.Name = "FindDCMenuItem"
+        Me.FindDCMenuItem.Text = "Find DC"
         Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
         Me.ExitToolStripMenuItem.Name = "ExitToolStripMenuItem"
         Me.ExitToolStripMenuItem.Text = "Exit"

@@ -154,10 +154,10 @@ Partial Class SubOrder
         Me.ToolStripSeparator4 = New System.Windows.Forms.ToolStripSeparator
         Me.ComboBoxEdit3 = New DevExpress.XtraEditors.ComboBoxEdit
         Me.ComboBoxEdit2 = New DevExpress.XtraEditors.ComboBoxEdit
-        Me.NewSalesDCMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.ViewSalesDCMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.NewOrderMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ViewOrderMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.DeleteDCMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.FindSalesDCMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.FindOrderMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripSeparator
         Me.ExitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.TextEdit19 = New DevExpress.XtraEditors.TextEdit
@@ -230,7 +230,7 @@ Partial Class SubOrder
         Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButton1, Me.ToolStripButton5, Me.ToolStripSeparator5, Me.ToolStripSeparator1, Me.ToolStripLabel1, Me.ToolStripSeparator2, Me.ToolStripButton2, Me.ToolStripSeparator3, Me.ToolStripButton3, Me.ToolStripSeparator4, Me.ToolStripButton4})
         Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripStatusLabel1})
         Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileToolStripMenuItem})
-        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem2, Me.NewSalesDCMenuItem, Me.ViewSalesDCMenuItem, Me.DeleteDCMenuItem, Me.FindSalesDCMenuItem, Me.ToolStripMenuItem1, Me.ExitToolStripMenuItem, Me.ToolStripMenuItem3})
+        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem2, Me.NewOrderMenuItem, Me.ViewOrderMenuItem, Me.DeleteDCMenuItem, Me.FindOrderMenuItem, Me.ToolStripMenuItem1, Me.ExitToolStripMenuItem, Me.ToolStripMenuItem3})
         Me.ToolStripButton1.Name = "ToolStripButton1"
         Me.ToolStripButton1.Text = "New Order"
         Me.ToolStripButton5.Name = "ToolStripButton5"
@@ -265,14 +265,14 @@ Partial Class SubOrder
         Me.ToolStripButton3.Name = "ToolStripButton3"
         Me.ToolStripButton3.Text = "Exit"
         Me.ToolStripSeparator4.Name = "ToolStripSeparator4"
-        Me.NewSalesDCMenuItem.Name = "NewSalesDCMenuItem"
-        Me.NewSalesDCMenuItem.Text = "New Order"
-        Me.ViewSalesDCMenuItem.Name = "ViewSalesDCMenuItem"
-        Me.ViewSalesDCMenuItem.Text = "View Order"
+        Me.NewOrderMenuItem.Name = "NewOrderMenuItem"
+        Me.NewOrderMenuItem.Text = "New Order"
+        Me.ViewOrderMenuItem.Name = "ViewOrderMenuItem"
+        Me.ViewOrderMenuItem.Text = "View Order"
         Me.DeleteDCMenuItem.Name = "DeleteDCMenuItem"
         Me.DeleteDCMenuItem.Text = "Delete Order"
-        Me.FindSalesDCMenuItem.Name = "FindSalesDCMenuItem"
-        Me.FindSalesDCMenuItem.Text = "Find Order"
+        Me.FindOrderMenuItem.Name = "FindOrderMenuItem"
+        Me.FindOrderMenuItem.Text = "Find Order"
         Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
         Me.ExitToolStripMenuItem.Name = "ExitToolStripMenuItem"
         Me.ExitToolStripMenuItem.Text = "Exit"

@@ -148,7 +148,7 @@ Partial Public Class SubOrder
         con.Close()
         con.Dispose()
         ' After a successful save, this runs the ToolStripButton1 action, the same one
-        ' NewSalesDCMenuItem triggers.
+        ' NewOrderMenuItem triggers.
         ToolStripButton1.PerformClick()
         Exit Sub
 L0:
@@ -211,10 +211,10 @@ L0:
         Me.Dispose()
         FlushMemory()
     End Sub
-    Private Sub NewSalesDCMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewSalesDCMenuItem.Click
+    Private Sub NewOrderMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewOrderMenuItem.Click
         ToolStripButton1.PerformClick()
     End Sub
-    Private Sub ViewSalesDCMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewSalesDCMenuItem.Click
+    Private Sub ViewOrderMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewOrderMenuItem.Click
         ComboBoxEdit1.Focus()
     End Sub
 
@@ -222,7 +222,7 @@ L0:
         ToolStripButton2.PerformClick()
     End Sub
 
-    Private Sub FindSalesDCMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FindSalesDCMenuItem.Click
+    Private Sub FindOrderMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FindOrderMenuItem.Click
         ToolStripButton4.PerformClick()
     End Sub
     ''' <summary>

@@ -65,10 +65,10 @@ Partial Public Class SubOrder
     Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ComboBoxEdit3 As DevExpress.XtraEditors.ComboBoxEdit
     Friend WithEvents ComboBoxEdit2 As DevExpress.XtraEditors.ComboBoxEdit
-    Friend WithEvents NewSalesDCMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ViewSalesDCMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NewOrderMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ViewOrderMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents DeleteDCMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents FindSalesDCMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FindOrderMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents TextEdit19 As DevExpress.XtraEditors.TextEdit

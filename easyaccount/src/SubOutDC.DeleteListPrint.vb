@@ -124,16 +124,16 @@ Partial Public Class SubOutDC
         Dispose()
         FlushMemory()
     End Sub
-    Private Sub NewSalesDCMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewSalesDCMenuItem.Click
+    Private Sub NewDCMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewDCMenuItem.Click
         ToolStripButton1.PerformClick()
     End Sub
-    Private Sub ViewSalesDCMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewSalesDCMenuItem.Click
+    Private Sub ViewDCMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewDCMenuItem.Click
         ComboBoxEdit1.Focus()
     End Sub
     Private Sub DeleteDCMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteDCMenuItem.Click
         ToolStripButton2.PerformClick()
     End Sub
-    Private Sub FindSalesDCMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FindSalesDCMenuItem.Click
+    Private Sub FindDCMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FindDCMenuItem.Click
         ToolStripButton4.PerformClick()
     End Sub
 

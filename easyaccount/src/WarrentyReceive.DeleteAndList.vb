@@ -236,7 +236,7 @@ line:
         e.KeyChar = CurBalance.TCase(e.KeyChar, TextEdit1.Text)
     End Sub
 
-    Private Sub NewPurchaseOrderToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewPurchaseOrderToolStripMenuItem.Click
+    Private Sub NewEntryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewEntryToolStripMenuItem.Click
         ToolStripButton1.PerformClick()
     End Sub
 

@@ -183,7 +183,7 @@ Partial Public Class WarrentyReceive
         ToolStripButton2.PerformClick()
     End Sub
 
-    Private Sub FindSalesOrderToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FindSalesOrderToolStripMenuItem.Click
+    Private Sub FindEntryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FindEntryToolStripMenuItem.Click
         ToolStripButton4.PerformClick()
     End Sub
 

@@ -121,7 +121,7 @@ Partial Public Class WarrentySubmit
         e.KeyChar = TCase(e.KeyChar, TextEdit1.Text)
     End Sub
 
-    Private Sub NewPurchaseOrderToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles NewPurchaseOrderToolStripMenuItem.Click
+    Private Sub NewEntryToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles NewEntryToolStripMenuItem.Click
         ' The menu item reuses the toolbar button's handler instead of repeating its code.
         ToolStripButton1.PerformClick()
     End Sub
