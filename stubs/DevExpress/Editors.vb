@@ -317,7 +317,7 @@ Namespace DevExpress.XtraEditors
     Friend Class PopupList
         Inherits Control
 
-        Private Const VisibleRows As Integer = 10
+        Friend Const VisibleRows As Integer = 10
         Private ReadOnly _bar As New VScrollBar With {.Dock = DockStyle.Right, .TabStop = False}
         Private _items As IList = New ArrayList
         Private _top As Integer
@@ -508,7 +508,7 @@ Namespace DevExpress.XtraEditors
         End Function
 
         Protected Overrides Sub PopupKey(ByVal key As Keys)
-            _list.MoveBy(If(key = Keys.Up, -1, If(key = Keys.Down, 1, If(key = Keys.PageUp, -10, 10))))
+            _list.MoveBy(If(key = Keys.Up, -1, If(key = Keys.Down, 1, If(key = Keys.PageUp, -PopupList.VisibleRows, PopupList.VisibleRows))))
         End Sub
 
         Protected Overrides Sub AcceptPopup()
@@ -690,13 +690,13 @@ Namespace DevExpress.XtraEditors
                 _list = New CheckedListBoxControl(_items) With {.Visible = False, .IntegralHeight = False}
                 _list.SetSelectable(False)
             End If
-            _list.Size = New Size(Width, Math.Max(1, Math.Min(_items.Count, 10)) * _list.ItemHeight + 6)
+            _list.Size = New Size(Width, Math.Max(1, Math.Min(_items.Count, PopupList.VisibleRows)) * _list.ItemHeight + 6)
             Return _list
         End Function
 
         Protected Overrides Sub PopupKey(ByVal key As Keys)
             If _list.Items.Count = 0 Then Return
-            Dim delta = If(key = Keys.Up, -1, If(key = Keys.Down, 1, If(key = Keys.PageUp, -10, 10)))
+            Dim delta = If(key = Keys.Up, -1, If(key = Keys.Down, 1, If(key = Keys.PageUp, -PopupList.VisibleRows, PopupList.VisibleRows)))
             _list.SelectedIndex = Math.Max(0, Math.Min(_list.Items.Count - 1, _list.SelectedIndex + delta))
         End Sub
 
