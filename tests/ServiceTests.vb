@@ -376,6 +376,31 @@ Public Class ServiceTests
     End Sub
 
     <Fact>
+    Public Sub CallAllotmentClearsTheEngineerWhenTheTypedNameMatchesNone()
+        Ui.Run(Sub()
+                   Dim CallID As Integer
+                   MasterTests.Open(Function(M) M.CallAllotmentToolStripMenuItem,
+                                    Sub()
+                                        Dim EmpID = CInt(Session.Scalar("INSERT INTO empmaster (compid, empname, empcode, emptype, department, designation, grade, active, slno) OUTPUT INSERTED.EmpID VALUES (@p0, 'Kumar', 'K1', 'Service Engineer', 'Service', 'Engineer', 'A', 'True', 1)", GeneralSetting.MyCompanyID))
+                                        For Each Number In {91, 92}
+                                            CallID = CInt(Session.Scalar("INSERT INTO callmain (callnumber, customerid, customername, street, area, place, pincode, date, complaint, callreceivedby, calltype, ismaterialrecd, compid, year, reportid, serviceengineer, empid, callnumberstr, ledgerid) OUTPUT INSERTED.CallID VALUES (@p0, 0, 'Walk In', '', '', '', '', '06/02/2026', 'No Display', 'Mani', 'Paid', 'False', @p1, @p2, 0, 'Kumar', @p3, @p4, 0)", Number, GeneralSetting.MyCompanyID, CompSetModule.CurAcYear, EmpID, CStr(Number)))
+                                        Next
+                                    End Sub)
+                   Dim F = Session.Forms.CallAllot
+                   F.RadioGroup1.SelectedIndex = 1
+                   F.DateEdit1.DateTime = CompSetModule.CSFromDate
+                   F.DateEdit2.DateTime = CompSetModule.CSToDate
+                   F.SimpleButton2.PerformClick()
+                   F.DataGridView3.CurrentCell = F.DataGridView3.Item("ServiceEngCol", RowOf(F.DataGridView3, "CallIDCol", CallID))
+                   F.TextEdit1.Text = "Zzz"
+                   Session.Press(F.TextEdit1, Keys.Enter)
+                   F.ToolStripButton4.PerformClick()
+                   Assert.Equal("", Session.Scalar("SELECT serviceengineer FROM callmain WHERE callid=@p0", CallID))
+                   Assert.Equal(0, CInt(Session.Scalar("SELECT empid FROM callmain WHERE callid=@p0", CallID)))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub CallReportPostsTheServiceChargeKeepsItsCallFromDeletionIsPrintedAndDeletedAndRefusesNoCharge()
         Ui.Run(Sub()
                    Session.SignIn()

@@ -190,6 +190,8 @@ Public Class CallAllot
                 With DataGridView3
                     ' An empty search or no matches clears the assignment. EmpID 0 is what the
                     ' unallotted query selects, so Save returns the call to the unallotted list.
+                    ' The overlay is cleared too, as CellLeave copies its text into the cell.
+                    TextEdit1.Text = ""
                     .Item("serviceengcol", .CurrentRow.Index).Value = ""
                     .Item("empidcol", .CurrentRow.Index).Value = 0
                     If .RowCount - 1 = .CurrentRow.Index Then
