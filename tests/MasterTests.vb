@@ -89,6 +89,29 @@ Public Class MasterTests
     End Sub
 
     <Fact>
+    Public Sub FBTListMasterAddsATypeThatAnotherCategoryHolds()
+        Ui.Run(Sub()
+                   Dim OtherID = CInt(Session.Scalar("INSERT INTO fbtcat (fbtcat, sectioncode, percentage) OUTPUT INSERTED.FBTID VALUES ('Other FBT Category', '115WB', 30)"))
+                   Session.Scalar("INSERT INTO fbtlist (fbtid, typename, fbt, surcharge, educess, shecess) VALUES (@p0, 'Shared Assessee Type', 10, 0, 0, 0)", OtherID)
+                   Session.Scalar("INSERT INTO fbtcat (fbtcat, sectioncode, percentage) VALUES ('Second FBT Category', '115WB', 20)")
+                   Open(Function(M) M.FBTListMasterToolStripMenuItem)
+                   Dim Frm = Session.Forms.FBTTypeList
+                   Frm.TextEdit1.Text = "Second FBT Category"
+                   Frm.TextEdit1.Focus()
+                   Session.Press(Frm.TextEdit1, Keys.Enter)
+                   Frm.TextEdit4.Text = "Shared Assessee Type"
+                   Session.Press(Frm.TextEdit4, Keys.Enter)
+                   Frm.TextEdit6.Text = "25"
+                   For Each Edit In {Frm.TextEdit6, Frm.TextEdit7, Frm.TextEdit8, Frm.TextEdit9}
+                       Session.Press(Edit, Keys.Enter)
+                   Next
+                   Frm.SimpleButton1.PerformClick()
+                   Assert.Equal(25D, CDec(Session.Scalar("SELECT fbt FROM fbtlist INNER JOIN fbtcat ON fbtlist.fbtid = fbtcat.fbtid WHERE typename = 'Shared Assessee Type' AND fbtcat.fbtcat = 'Second FBT Category'")))
+                   Assert.Equal(10D, CDec(Session.Scalar("SELECT fbt FROM fbtlist WHERE typename = 'Shared Assessee Type' AND fbtid = @p0", OtherID)))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub TDSTCSCategoryMasterSavesATdsCategoryAndRefusesAnEmptyName()
         Ui.Run(Sub()
                    Open(Function(M) M.TCSCategoryMasterToolStripMenuItem)

@@ -10,12 +10,13 @@ Imports DevExpress.XtraEditors.DXErrorProvider
 Public Class FBTTypeList
     ''' <summary>
     ''' Id of the category picked from the category grid. It is 0 until a row is picked and after
-    ''' every reset. Saving inserts when it is 0 and updates otherwise.
+    ''' every reset.
     ''' </summary>
     Dim FBTID As Integer
     ''' <summary>
-    ''' The typeid read from FBTlist when the typed assessee type matches a row. It stays 0 when
-    ''' there is no match.
+    ''' The typeid read from FBTlist when the typed assessee type matches a row of the picked
+    ''' category. It stays 0 when there is no match. Saving inserts when it is 0 and updates
+    ''' otherwise.
     ''' </summary>
     Dim FBTTypeID As Integer
 
@@ -130,10 +131,11 @@ Public Class FBTTypeList
                 Dim xcs As SqlCommand
                 Dim xcr As SqlDataReader
                 xcn.Open()
-                ' The match is on typename only. The first row found supplies the rates and
-                ' FBTTypeID.
-                xcs = New SqlCommand("SELECT * FROM FBTlist WHERE typename=@typename", xcn)
+                ' The match is on typename within the picked category. The first row found
+                ' supplies the rates and FBTTypeID.
+                xcs = New SqlCommand("SELECT * FROM FBTlist WHERE typename=@typename and fbtid=@fbtid", xcn)
                 xcs.Parameters.AddWithValue("@typename", Trim(TextEdit4.Text))
+                xcs.Parameters.AddWithValue("@fbtid", FBTID)
                 xcr = xcs.ExecuteReader
                 If xcr.HasRows Then
                     xcr.Read()
@@ -339,7 +341,7 @@ Public Class FBTTypeList
         xtrans = xcn.BeginTransaction
         xcs.Transaction = xtrans
 
-        ' The branch depends on FBTID alone. Insert needs the "RSave" right and update needs
+        ' The branch depends on FBTTypeID alone. Insert needs the "RSave" right and update needs
         ' "RModify", both checked against this form's name.
         If FBTTypeID = 0 Then
             If HaveRight(Me.Name, "RSave") = False Then
@@ -367,8 +369,7 @@ Public Class FBTTypeList
                 xcn.Dispose()
                 Exit Sub
             End If
-            ' Both keys must match, so with FBTTypeID still 0 the update only reaches a row whose
-            ' typeid is 0.
+            ' Both keys must match: the picked category and the type found under it.
             xcs.CommandText = "UPDATE FBTlist SET " & _
             "fbt=" & CDec(TextEdit6.Text) & ", " & _
             "surcharge=" & CDec(TextEdit7.Text) & ", " & _
