@@ -140,6 +140,45 @@ Public Class ReportTests
                End Sub)
     End Sub
 
+    ''' <summary>The workbook the day book's export adds, kept for the test to read its cells.</summary>
+    Private Shared Exported As Microsoft.Office.Interop.Excel.Workbook
+
+    Private Shared Sub WorkbookAdded(ByVal __result As Microsoft.Office.Interop.Excel.Workbook)
+        Exported = __result
+    End Sub
+
+    ''' <summary>
+    ''' On a day with no entries the opening cash balance is also the closing one, so the export
+    ''' writes both amounts in the same column, as the screen shows the balance on that side.
+    ''' </summary>
+    <Fact>
+    Public Sub DayBookExportsTheOpeningBalanceInTheColumnOfTheClosingBalance()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.DayBookToolStripMenuItem, Sub()
+                                                                             VoucherTests.CashLedger()
+                                                                             Dim Cash = Session.Scalar("SELECT TOP 1 LedgerMast.LedgerID FROM LedgerMast INNER JOIN GrpMast ON LedgerMast.GroupID = GrpMast.GroupID WHERE GrpMast.SubGroup = 'Cash on Hand' AND LedgerMast.Active = 'True' AND LedgerMast.CompID = @p0 ORDER BY LedgerMast.LedgerName", GeneralSetting.MyCompanyID)
+                                                                             VoucherTests.Post("Payment", 649, New Date(2027, 3, 29), VoucherTests.Ledger("Export Expense", "Indirect Expenses"), CInt(Cash), 1234.56D)
+                                                                         End Sub)
+                   Dim Frm = Session.Forms.DayBookView
+                   Frm.DateEdit1.DateTime = New Date(2027, 3, 30)
+                   Frm.DateEdit2.DateTime = New Date(2027, 3, 30)
+                   Frm.SimpleButton5.PerformClick()
+                   Dim Patcher As New HarmonyLib.Harmony("DayBookExport")
+                   Patcher.Patch(GetType(Microsoft.Office.Interop.Excel.Workbooks).GetMethod("Add"), postfix:=New HarmonyLib.HarmonyMethod(GetType(ReportTests).GetMethod("WorkbookAdded", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)))
+                   Try
+                       Frm.ToolStripButton4.PerformClick()
+                   Finally
+                       Patcher.UnpatchAll("DayBookExport")
+                   End Try
+                   ' Row 6 holds the opening balance, under the header row 5.
+                   Dim Sheet = Exported.ActiveSheet
+                   Dim Closing = Enumerable.Range(7, 10).First(Function(Row) CStr(Sheet.Cells(Row, 2).Value) = "CLOSING BALANCE...")
+                   Dim Side = If(Sheet.Cells(6, 3).Value Is Nothing, 4, 3)
+                   Assert.NotNull(Sheet.Cells(6, Side).Value)
+                   Assert.Equal(Sheet.Cells(6, Side).Value, Sheet.Cells(Closing, Side).Value)
+               End Sub)
+    End Sub
+
     <Fact>
     Public Sub CashBookShowsTheCashEntriesAndRefusesFromAfterTo()
         Ui.Run(Sub()

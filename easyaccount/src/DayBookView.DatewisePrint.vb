@@ -297,16 +297,16 @@ Partial Public Class DayBookView
             .Font.Bold = True
         End With
 
-        ' A debit opening balance goes in column D and a credit one in column C.
+        ' A debit opening balance goes in column C and a credit one in column D.
         If CashOpDrCr = "Dr" Then
-            With oSheet.Cells(CurrentRow, 4)
+            With oSheet.Cells(CurrentRow, 3)
                 .value = FormatNumber(CashOpBal, 2)
                 .font.bold = True
             End With
         End If
 
         If CashOpDrCr = "Cr" Then
-            With oSheet.Cells(CurrentRow, 3)
+            With oSheet.Cells(CurrentRow, 4)
                 .value = FormatNumber(CashOpBal, 2)
                 .font.bold = True
             End With
