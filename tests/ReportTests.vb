@@ -242,12 +242,12 @@ Public Class ReportTests
                End Sub)
     End Sub
 
-    ''' <summary>Presses a report button and closes each report viewer it opens, as a user does; gives their selection formulas.</summary>
+    ''' <summary>Presses a report button and closes each report viewer it opens, as a user does; gives what each shows: report file, selection formula and parameters.</summary>
     Private Shared Function Reports(ByVal Button As Button) As List(Of String)
         Dim Seen As New List(Of String)
         Dim Close = Sub()
                         For Each Viewer In Application.OpenForms.OfType(Of RptForm)().Where(Function(F) F.Visible).ToList()
-                            Seen.Add(Viewer.CrystalReportViewer1.SelectionFormula)
+                            Seen.Add(Viewer.CrystalReportViewer1.Controls(0).Text)
                             Viewer.Close()
                         Next
                     End Sub
@@ -279,7 +279,7 @@ Public Class ReportTests
                    Frm.RadioGroup1.SelectedIndex = 0
                    Frm.RadioGroup2.SelectedIndex = 1
                    Frm.ComboBoxEdit2.Text = "Profit Customer"
-                   Assert.Contains(Reports(Frm.SimpleButton2), Function(F) F.Contains("{salesbillmain.customername}='Profit Customer'"))
+                   Assert.Contains(Reports(Frm.SimpleButton2), Function(F) F.Contains("{salesbillmain.customername}='Profit Customer'") And F.Contains("ReportProfitBillwise.rpt"))
                End Sub)
     End Sub
 

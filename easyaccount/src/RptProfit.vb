@@ -198,11 +198,11 @@ Public Class RptProfit
         End If
 
         ' Index 1 is the second option, "Billwise Qty", and this branch loads
-        ' ReportProfitItemwise.rpt; index 0 below loads ReportProfitBillwise.rpt. If neither
+        ' ReportProfitBillwise.rpt; index 0 below loads ReportProfitItemwise.rpt. If neither
         ' option is chosen, no branch runs and nothing is shown.
         If RadioGroup3.SelectedIndex = 1 Then
             Dim rptdoc As New CrystalDecisions.CrystalReports.Engine.ReportDocument
-            rptdoc.FileName = (Application.StartupPath & "\Reports\ReportProfitItemwise.rpt")
+            rptdoc.FileName = (Application.StartupPath & "\Reports\ReportProfitBillwise.rpt")
             ' Stops the report from using any data saved inside the .rpt, so rows are read from
             ' the database each time it is viewed.
             rptdoc.ReportOptions.EnableSaveDataWithReport = False
@@ -273,10 +273,10 @@ Public Class RptProfit
             .Show()
             End With
         ElseIf RadioGroup3.SelectedIndex = 0 Then
-            ' Index 0 is "Itemwise Total Qty" and loads the Billwise .rpt. The steps below repeat
+            ' Index 0 is "Itemwise Total Qty" and loads the Itemwise .rpt. The steps below repeat
             ' the branch above; any change to the filters or logon must be made in both places.
             Dim rptdoc As New CrystalDecisions.CrystalReports.Engine.ReportDocument
-            rptdoc.FileName = (Application.StartupPath & "\Reports\ReportProfitBillwise.rpt")
+            rptdoc.FileName = (Application.StartupPath & "\Reports\ReportProfitItemwise.rpt")
             rptdoc.ReportOptions.EnableSaveDataWithReport = False
             For Each table As CrystalDecisions.CrystalReports.Engine.Table In rptdoc.Database.Tables
                 Dim logon As CrystalDecisions.Shared.TableLogOnInfo = table.LogOnInfo
