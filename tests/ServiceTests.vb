@@ -248,6 +248,24 @@ Public Class ServiceTests
     End Sub
 
     <Fact>
+    Public Sub MaintenanceContractTakesTheAddressOfTheSameNamedPartyHighlightedWhenEnterIsPressedInTheName()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.AnnualMaintenanceContractToolStripMenuItem,
+                                    Sub()
+                                        Picks.GroupLedger("Service Charges", "Service Income")
+                                        Picks.AddParty("Twin Servicer", "Customer")
+                                        Session.Scalar("UPDATE partymast SET street='Contractor St' WHERE partyid=@p0", Picks.AddParty("Twin Servicer", "Contractor"))
+                                    End Sub)
+                   Dim F = Session.Forms.ServiceContract
+                   Dim G = F.PartyMastQueryDataGridView
+                   F.TextEdit2.Text = "Twin Serv"
+                   G.CurrentCell = G.Item("namecol", RowOf(G, "streetcol", "Contractor St"))
+                   Session.Press(F.TextEdit2, Keys.Enter)
+                   Assert.Equal("Contractor St", F.TextEdit3.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub MaintenanceContractOfTwoItemsIsListedOnceKeepsItsAttachmentAndIsDeletedOrEditedUnderAnotherVoucherWithItsLedgerEntries()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.AnnualMaintenanceContractToolStripMenuItem,

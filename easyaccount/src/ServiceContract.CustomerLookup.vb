@@ -64,9 +64,6 @@ Partial Public Class ServiceContract
                 ' own Enter/Tab handler does not set this.
                 ComboBoxEdit9.Text = "Credit Bill"
                 With PartyMastQueryDataGridView
-                    ' Setting the name raises TextChanged, which refills the list using that name
-                    ' before the remaining columns are read from the current row.
-                    TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value()
                     TextEdit3.Text = .Item("streetcol", .CurrentRow.Index).Value()
                     TextEdit4.Text = .Item("areacol", .CurrentRow.Index).Value()
                     TextEdit5.Text = .Item("placecol", .CurrentRow.Index).Value()
@@ -79,6 +76,9 @@ Partial Public Class ServiceContract
                     ' due days gives a date 30 days after DateEdit1. A non-numeric due-days value
                     ' fails CInt and is skipped by the error handler.
                     DateEdit6.DateTime = DateAdd(DateInterval.Day, CInt(.Item("duedayscol", .CurrentRow.Index).Value()), DateEdit1.DateTime)
+                    ' Setting the name raises TextChanged, which refills the list using that name,
+                    ' so it is set after the other columns are read from the picked row.
+                    TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value()
                     ComboBoxEdit8.Focus()
                     Dim balance As Dictionary(Of Decimal, String)
                     ' ShowBalOnEntryDate chooses whether the balance is taken as of the bill's
