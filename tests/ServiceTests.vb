@@ -653,6 +653,10 @@ Public Class ServiceTests
                        Session.Press(D.PartyMastQueryDataGridView, Keys.Enter)
                        Assert.Equal("", D.TextEdit4.Text)
                        Assert.Equal("600099", D.TextEdit6.Text)
+                       D.TextEdit2.Text = "Twin"
+                       D.PartyMastQueryDataGridView.CurrentCell = D.PartyMastQueryDataGridView.Item(0, RowOf(D.PartyMastQueryDataGridView, "PartyIDCol", Second))
+                       Session.Press(D.TextEdit2, Keys.Enter)
+                       Assert.Equal("600099", D.TextEdit6.Text)
                    Finally
                        ' The customer list of other tests reads every party's address as text.
                        Session.Scalar("UPDATE partymast SET area='' WHERE partyid=@p0", Second)

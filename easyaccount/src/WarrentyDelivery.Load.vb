@@ -277,13 +277,14 @@ Partial Public Class WarrentyDelivery
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             If PartyMastQueryDataGridView.RowCount > 0 Then
                 With PartyMastQueryDataGridView
-                    TextEdit2.Text = .Item(namecol.Index, .CurrentRow.Index).Value
                     TextEdit3.Text = .Item(streetcol.Index, .CurrentRow.Index).Value & ""
                     TextEdit4.Text = .Item(areacol.Index, .CurrentRow.Index).Value & ""
                     TextEdit5.Text = .Item(placecol.Index, .CurrentRow.Index).Value & ""
                     TextEdit6.Text = .Item(pincodecol.Index, .CurrentRow.Index).Value & ""
                     CustomerID = .Item(partyidcol.Index, .CurrentRow.Index).Value
                     LedgerID = .Item(ledgeridcol.Index, .CurrentRow.Index).Value
+                    ' The name is set last: its TextChanged refills the list and moves the current row.
+                    TextEdit2.Text = .Item(namecol.Index, .CurrentRow.Index).Value
                     TextEdit8.Focus()
                     PartyMastQueryDataGridView.Visible = False
                     Timer1.Enabled = False
