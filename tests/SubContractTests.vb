@@ -260,6 +260,10 @@ Public Class SubContractTests
                    Saw("Saved Successfully..!!")
                    Assert.Equal(5D, CDec(Session.Scalar("SELECT suboutdcsub.qty FROM suboutdcsub INNER JOIN suboutdcmain ON suboutdcmain.subdcid=suboutdcsub.subdcid WHERE suboutdcmain.dcno='OUT-9' and suboutdcsub.itemname='Cloth'")))
                    Assert.Equal(0, CInt(Session.Scalar("SELECT subbillid FROM suboutdcmain WHERE dcno='OUT-9'")))
+                   ' The challan list shows the saved challan.
+                   F.ToolStripButton4.PerformClick()
+                   Assert.Equal("OUT-9", F.DataGridView3.Item("dcnocol", 0).Value)
+                   F.ToolStripButton4.PerformClick()
                    Recall(F.ComboBoxEdit1, Session.Scalar("SELECT dcrefno FROM suboutdcmain WHERE dcno='OUT-9'"))
                    Assert.Equal("Shirt", F.TextEdit22.Text)
                    Assert.Equal("Cloth", F.DataGridView1.Item("itemnamecol", 0).Value)

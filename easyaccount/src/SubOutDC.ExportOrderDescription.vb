@@ -102,8 +102,9 @@ Partial Public Class SubOutDC
             Dim Mycommand As SqlClient.SqlCommand
 
             ' Newest challans come first. The left join keeps challans that have no matching
-            ' inward challan.
-            Mycommand = New SqlClient.SqlCommand("SELECT SubOutDCMain.DCNo, SubOutDCMain.DCDate, SubOutDCMain.ContractorName, SubInDCMain.DCNo, SubInDCMain.DCDate, SubOutDCMain.SubDCID FROM SubOutDCMain LEFT OUTER JOIN SubInDCMain ON SubOutDCMain.SubDCID = SubInDCMain.SubDCID WHERE SubOutDCMain.compid=@compid and SubOutDCMain.year=@year and SubOutDCMain.dcdate>=@fromdate and SubOutDCMain.dcdate<=@todate order by SubOutDCMain.dcdate DESC", MyConnection)
+            ' inward challan; the inward challan's number and date fill the bill columns, and
+            ' such a challan counts as used.
+            Mycommand = New SqlClient.SqlCommand("SELECT SubOutDCMain.DCNo, SubOutDCMain.DCDate, SubOutDCMain.ContractorName, CASE WHEN SubInDCMain.SubDCID IS NULL THEN 'False' ELSE 'True' END AS isdcused, SubInDCMain.DCNo AS salesbillrefno, SubInDCMain.DCDate AS salesdate, SubOutDCMain.SubDCID AS salesdcid FROM SubOutDCMain LEFT OUTER JOIN SubInDCMain ON SubOutDCMain.SubDCID = SubInDCMain.SubDCID WHERE SubOutDCMain.compid=@compid and SubOutDCMain.year=@year and SubOutDCMain.dcdate>=@fromdate and SubOutDCMain.dcdate<=@todate order by SubOutDCMain.dcdate DESC", MyConnection)
             Mycommand.Parameters.AddWithValue("@compid", MyCompanyID)
             Mycommand.Parameters.AddWithValue("@year", CurAcYear)
             ' Only the date parts are passed, so the time in the editors does not affect the
