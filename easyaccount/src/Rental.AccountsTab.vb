@@ -370,8 +370,9 @@ DskErr:
 
     ''' <summary>
     ''' Cancels the current rental bill. Accounting rows and stock rows sit on two connections, each
-    ''' with its own transaction, and both are committed or both rolled back. If IsPaid is True, no
-    ''' statement runs, both empty transactions are committed and no message is shown.
+    ''' with its own transaction: an error before the commits rolls both back, and the stock
+    ''' commit follows the accounting one. If IsPaid is True, no statement runs, both empty
+    ''' transactions are committed and no message is shown.
     ''' </summary>
     Private Sub ToolStripButton10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton10.Click
         On Error GoTo DskErr
