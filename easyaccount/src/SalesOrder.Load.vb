@@ -291,7 +291,6 @@ Partial Public Class SalesOrder
                 CustDisPer = 0
                 DisType = "LESS"
                 With PartyMastQueryDataGridView
-                    TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
                     TextEdit3.Text = .Item("streetcol", .CurrentRow.Index).Value
                     TextEdit4.Text = .Item("areacol", .CurrentRow.Index).Value
                     TextEdit5.Text = .Item("placecol", .CurrentRow.Index).Value
@@ -301,6 +300,8 @@ Partial Public Class SalesOrder
                     PriceGrp = .Item("pricegroupcol", .CurrentRow.Index).Value
                     CustDisPer = .Item("discountcol", .CurrentRow.Index).Value
                     DisType = .Item("distypecol", .CurrentRow.Index).Value
+                    ' The name is set last: TextChanged refills the list and moves its current row.
+                    TextEdit2.Text = .Item("namecol", .CurrentRow.Index).Value
 
                     TextEdit7.Focus()
                     PartyMastQueryDataGridView.Visible = False
