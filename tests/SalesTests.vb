@@ -110,6 +110,26 @@ Public Class SalesTests
     End Sub
 
     <Fact>
+    Public Sub CustomerQuotationTakesTheItemsPriceFromThePriceListChosen()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.CustomerQuotationToolStripMenuItem, Sub()
+                                                                                            Accounts() : Picks.AddParty("List Buyer", "Customer") : Item("Q03", "Listed Pen", 10)
+                                                                                            For Each L In {1, 2}
+                                                                                                Session.Scalar("INSERT INTO pricelist (pricelistno, itemid, itemname, price, compid) SELECT @p0, itemid, itemname, @p1, compid FROM itemmaster WHERE itemname='Listed Pen'", L, 10 + L)
+                                                                                            Next
+                                                                                        End Sub)
+                   Dim F = Session.Forms.SalesQuote
+                   Picks.Pick(F.ComboBoxEdit19, "2")
+                   Entry.Fill(F, F.DGVItemMaster, "TextEdit2=List Buyer")
+                   Session.Press(F.TextEdit18, Keys.Enter)
+                   F.TextEdit19.Text = "Listed Pen"
+                   Session.Press(F.TextEdit19, Keys.Down)
+                   Session.Press(F.DGVItemMaster, Keys.Enter)
+                   Assert.Equal(12D, CDec(F.DataGridView1.Item("pricecol", 0).Value))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub OrderEstimateRefusesAnEmptyCustomerAndIsSavedWithTaxRecalledEditedPrintedAndDeleted()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.OrderEstimateToolStripMenuItem, Sub()

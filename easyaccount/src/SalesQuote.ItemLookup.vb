@@ -151,8 +151,9 @@ Partial Public Class SalesQuote
                                 ' The item's Salesrate is the fallback when the price list has no
                                 ' row for the item.
                                 If Val(ComboBoxEdit19.Text) > 0.0 Then
-                                    Dim str1qty As String = "SELECT price FROM pricelist where compid=@compid and itemid=@itemid"
+                                    Dim str1qty As String = "SELECT price FROM pricelist where pricelistno=@pricelistno and compid=@compid and itemid=@itemid"
                                     Dim cmd1qty = New SqlClient.SqlCommand(str1qty, con)
+                                    cmd1qty.Parameters.AddWithValue("@pricelistno", Val(ComboBoxEdit19.Text))
                                     cmd1qty.Parameters.AddWithValue("@compid", MyCompanyID)
                                     cmd1qty.Parameters.AddWithValue("@itemid", CInt(.Item("itemidcol", .CurrentRow.Index).Value))
                                     ' reader1 is still open on this connection, so opening a

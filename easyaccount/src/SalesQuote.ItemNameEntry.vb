@@ -222,7 +222,8 @@ Partial Public Class SalesQuote
                                     ' list.
                                     If Val(ComboBoxEdit19.Text) > 0 Then
                                         'we have got Pricelist from combobox search for that.
-                                        Dim readsale1 As New SqlCommand("SELECT price FROM pricelist where compid=" & MyCompanyID & " and itemid=" & CInt(.Item("itemidcol", .CurrentRow.Index).Value), SQLConnection)
+                                        Dim readsale1 As New SqlCommand("SELECT price FROM pricelist where pricelistno=@pricelistno and compid=" & MyCompanyID & " and itemid=" & CInt(.Item("itemidcol", .CurrentRow.Index).Value), SQLConnection)
+                                        readsale1.Parameters.AddWithValue("@pricelistno", Val(ComboBoxEdit19.Text))
                                         ' CommandBehavior.CloseConnection closes SQLConnection
                                         ' when this reader is closed.
                                         Dim myreader1 As SqlDataReader = readsale1.ExecuteReader(CommandBehavior.CloseConnection)
