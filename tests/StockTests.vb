@@ -485,6 +485,32 @@ Public Class StockTests
                End Sub)
     End Sub
 
+    ''' <summary>Kit production: a kit without a code picked from the name list keeps its own id, though its name, a percent sign in it, also matches a kit listed before it.</summary>
+    <Fact>
+    Public Sub KitProductionKeepsTheKitPickedFromTheNameList()
+        Ui.Run(Sub()
+                   Main(Sub()
+                            AddUnit("Tin")
+                            For Each Name In {"Milk 3% Fat", "Milk 3 Low Fat"}
+                                AddItem("", Name, "Tin", 0)
+                            Next
+                            Session.Scalar("UPDATE itemmaster SET iskit='True'")
+                        End Sub).ToolStripMenuItem30.PerformClick()
+                   Dim F = Session.Forms.KitYield
+                   F.DateEdit1.DateTime = New Date(2026, 11, 2)
+                   Session.Press(F.DateEdit1, Keys.Enter)
+                   Session.Press(F.ComboBoxEdit4, Keys.Enter)
+                   Session.Press(F.ComboBoxEdit4, Keys.Enter)
+                   Session.Press(F.TextEdit6, Keys.Enter)
+                   Session.Press(F.TextEdit4, Keys.Enter)
+                   Session.Press(F.TextEdit1, Keys.Enter)
+                   F.TextEdit2.Text = "Milk"
+                   F.ItemMasterQueryDataGridView.CurrentCell = F.ItemMasterQueryDataGridView.Item("itemnamecol1", 1)
+                   Session.Press(F.TextEdit2, Keys.Enter)
+                   Assert.Equal(CInt(Session.Scalar("SELECT itemid FROM itemmaster WHERE itemname='Milk 3% Fat'")), CInt(F.DataGridView1.Item("itemidcol", 0).Value))
+               End Sub)
+    End Sub
+
     <Fact>
     Public Sub EveryKitProductionTakesItsPartsOutOfTheStockAnEntryScreenShows()
         Ui.Run(Sub()

@@ -20,11 +20,11 @@ Partial Public Class KitYield
             If Me.ItemMasterQueryDataGridView.RowCount > 0 Then
                 With DataGridView1
                     .Item("itemcodecol", .CurrentRow.Index).Value = Me.ItemMasterQueryDataGridView.Item("itemcodecol1", Me.ItemMasterQueryDataGridView.CurrentRow.Index).Value
-                    ' Setting this text raises TextChanged, which reloads the lookup by the code
-                    ' just written and shows the lookup again. So the item id on the next line is
-                    ' read after that reload, and hiding the lookup must stay after this line.
-                    Me.TextEdit2.Text = Me.ItemMasterQueryDataGridView.Item("itemnamecol1", Me.ItemMasterQueryDataGridView.CurrentRow.Index).Value
+                    ' Setting the name raises TextChanged, which reloads the lookup by the code
+                    ' just written and shows the lookup again. So the item id is read before that
+                    ' reload, and hiding the lookup must stay after the name is set.
                     .Item("itemidcol", .CurrentRow.Index).Value = Me.ItemMasterQueryDataGridView.Item("itemidcol1", Me.ItemMasterQueryDataGridView.CurrentRow.Index).Value
+                    Me.TextEdit2.Text = Me.ItemMasterQueryDataGridView.Item("itemnamecol1", Me.ItemMasterQueryDataGridView.CurrentRow.Index).Value
 
                     ' The single-stock branch reads name and code from the grid row, not from
                     ' TextEdit2.
@@ -159,10 +159,10 @@ Partial Public Class KitYield
             If GridPos = 2 Then
                 With DataGridView1
                     .Item("itemcodecol", .CurrentRow.Index).Value = Me.ItemMasterQueryDataGridView.Item("itemcodecol1", Me.ItemMasterQueryDataGridView.CurrentRow.Index).Value
-                    ' Same order rule as the Enter path in TextEdit2_KeyDown. That setting of the
-                    ' text reloads the lookup before itemidcol1 is read. Keep both paths in step.
-                    Me.TextEdit2.Text = Me.ItemMasterQueryDataGridView.Item("itemnamecol1", Me.ItemMasterQueryDataGridView.CurrentRow.Index).Value
+                    ' Same order rule as the Enter path in TextEdit2_KeyDown. itemidcol1 is read
+                    ' before the setting of the text reloads the lookup. Keep both paths in step.
                     .Item("itemidcol", .CurrentRow.Index).Value = Me.ItemMasterQueryDataGridView.Item("itemidcol1", Me.ItemMasterQueryDataGridView.CurrentRow.Index).Value
+                    Me.TextEdit2.Text = Me.ItemMasterQueryDataGridView.Item("itemnamecol1", Me.ItemMasterQueryDataGridView.CurrentRow.Index).Value
 
                     If Not GeneralSetting.IsSingleStkSystem Then
                         LabelControl29.Text = GetCurStock(CInt(.Item("itemidcol", .CurrentRow.Index).Value), TextEdit2.Text, CSToDate, False)
