@@ -477,6 +477,36 @@ Public Class MasterTests
                End Sub)
     End Sub
 
+    ''' <summary>Ledger master: a debtor recalled and saved under a new name with the rename option keeps its one party row, under the new name.</summary>
+    <Fact>
+    Public Sub LedgerMasterRenamesADebtorAndItsPartyRowWithoutAddingAnother()
+        Ui.Run(Sub()
+                   Session.SignIn()
+                   Session.Forms.Main.Show()
+                   For Each Name In {"Old Debtor", "New Debtor"}
+                       OnDialog(Of LedgerMast)(Sub() Session.Forms.Main.jouToolStripMenuItem.PerformClick(),
+                                               Sub(Frm)
+                                                   Frm.TextEdit30.Text = "Old Debtor"
+                                                   Session.Press(Frm.TextEdit30, Keys.Enter)
+                                                   If Name = "Old Debtor" Then
+                                                       Picks.Pick(Frm.ComboBoxEdit3, "Sundry Debtors")
+                                                       Frm.ComboBoxEdit3.ClosePopup()
+                                                   Else
+                                                       Frm.CheckEdit2.Checked = True
+                                                       Frm.TextEdit30.Text = Name
+                                                   End If
+                                                   Session.Press(Frm.ComboBoxEdit3, Keys.Enter)
+                                                   Frm.TextEdit2.Text = "250"
+                                                   Session.Press(Frm.TextEdit2, Keys.Enter)
+                                                   Session.Press(Frm.ComboBoxEdit4, Keys.Enter)
+                                                   Session.Press(Frm.CheckEdit1, Keys.Enter)
+                                                   Frm.SimpleButton1.PerformClick()
+                                               End Sub)
+                   Next
+                   Assert.Equal("New Debtor", Session.Scalar("SELECT STRING_AGG(name, ',') FROM partymast WHERE ledgerid = (SELECT ledgerid FROM ledgermast WHERE ledgername = 'New Debtor')"))
+               End Sub)
+    End Sub
+
     ''' <summary>Ledger master: a ledger with no balance row for the year, taken from the name list or typed after one with an opening, shows 0.00 Dr, not that opening.</summary>
     <Fact>
     Public Sub LedgerMasterShowsNoOpeningOfTheLedgerBeforeForALedgerWithoutAYearRow()

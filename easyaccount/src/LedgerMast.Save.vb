@@ -228,9 +228,9 @@ Partial Public Class LedgerMast
             If Label51.Text = "Sundry Debtors" Or Label51.Text = "Sundry Creditors" Then
                 Dim val3 As Integer = 0
                 sCmd.Parameters.Clear()
-                ' The party row is matched on the current name together with ledgerid and
-                ' compid.
-                sCmd.CommandText = "UPDATE partymast SET distype=@distype, pricetype=@pricetype, duedays=" & CInt(TextEdit38.Text) & ", address3=@address3, printname=@printname, transport=@transport, discount=" & CDec(TextEdit31.Text) & ", line=@line, pan=@pan, type=@type, partyno=@partyno, street=@street, area=@area, place=@place, pincode=@pincode, phone=@phone, mobile=@mobile, fax=@fax, email=@email, web=@web, tin=@tin, cst=@cst, crlimit=" & CDec(TextEdit15.Text) & ", active='" & CheckEdit1.Checked & "', pricegroup=@pricegroup WHERE name=@name and compid=" & GeneralSetting.MyCompanyID & " and ledgerid=" & LedgerID
+                ' The party row is matched on ledgerid and compid. Its name changes only
+                ' through the rename block further down.
+                sCmd.CommandText = "UPDATE partymast SET distype=@distype, pricetype=@pricetype, duedays=" & CInt(TextEdit38.Text) & ", address3=@address3, printname=@printname, transport=@transport, discount=" & CDec(TextEdit31.Text) & ", line=@line, pan=@pan, type=@type, partyno=@partyno, street=@street, area=@area, place=@place, pincode=@pincode, phone=@phone, mobile=@mobile, fax=@fax, email=@email, web=@web, tin=@tin, cst=@cst, crlimit=" & CDec(TextEdit15.Text) & ", active='" & CheckEdit1.Checked & "', pricegroup=@pricegroup WHERE compid=" & GeneralSetting.MyCompanyID & " and ledgerid=" & LedgerID
                 sCmd.Parameters.AddWithValue("@distype", ComboBoxEdit9.Text)
                 sCmd.Parameters.AddWithValue("@pricetype", ComboBoxEdit14.Text)
                 sCmd.Parameters.AddWithValue("@address3", Trim(TextEdit33.Text))
@@ -252,7 +252,6 @@ Partial Public Class LedgerMast
                 sCmd.Parameters.AddWithValue("@tin", Trim(TextEdit4.Text))
                 sCmd.Parameters.AddWithValue("@cst", Trim(TextEdit13.Text))
                 sCmd.Parameters.AddWithValue("@pricegroup", ComboBoxEdit10.Text)
-                sCmd.Parameters.AddWithValue("@name", TextEdit30.Text)
                 val3 = sCmd.ExecuteNonQuery()
 
                 ' If no party row matched, one is inserted. This way a ledger moved into a
@@ -465,6 +464,9 @@ Partial Public Class LedgerMast
                     ' This is the only statement in the save that changes the ledger's own
                     ' name.
                     sCmd.CommandText = "UPDATE LedgerMAst SET LedgerName=@newname WHERE ledgerid=" & LedgerID & " and compid=" & GeneralSetting.MyCompanyID
+                    sCmd.ExecuteNonQuery()
+
+                    sCmd.CommandText = "UPDATE PartyMast SET Name=@newname WHERE ledgerid=" & LedgerID & " and compid=" & GeneralSetting.MyCompanyID
                     sCmd.ExecuteNonQuery()
 
                     sCmd.CommandText = "UPDATE PurBillMain SET SupplierName=@newname WHERE ledgerid=" & LedgerID & " and compid=" & GeneralSetting.MyCompanyID
