@@ -485,7 +485,7 @@ Public Class StockTests
                End Sub)
     End Sub
 
-    ''' <summary>Kit production: a kit without a code picked from the name list keeps its own id, though its name, a percent sign in it, also matches a kit listed before it.</summary>
+    ''' <summary>Kit production: a kit without a code picked from the name list keeps its own id, though its name, a percent sign in it, also matches a kit listed before it; so does the second of two workers of one name.</summary>
     <Fact>
     Public Sub KitProductionKeepsTheKitPickedFromTheNameList()
         Ui.Run(Sub()
@@ -495,6 +495,9 @@ Public Class StockTests
                                 AddItem("", Name, "Tin", 0)
                             Next
                             Session.Scalar("UPDATE itemmaster SET iskit='True'")
+                            For Each Code In {"W1", "W2"}
+                                Session.Scalar("INSERT INTO empmaster (compid, empname, empcode, salarytype, department, designation, grade, active, slno) VALUES (@p0, 'Ravi', @p1, 'Cooli', 'Packing', 'Worker', 'B', 'True', 60)", GeneralSetting.MyCompanyID, Code)
+                            Next
                         End Sub).ToolStripMenuItem30.PerformClick()
                    Dim F = Session.Forms.KitYield
                    F.DateEdit1.DateTime = New Date(2026, 11, 2)
@@ -502,7 +505,11 @@ Public Class StockTests
                    Session.Press(F.ComboBoxEdit4, Keys.Enter)
                    Session.Press(F.ComboBoxEdit4, Keys.Enter)
                    Session.Press(F.TextEdit6, Keys.Enter)
+                   F.TextEdit4.Text = "Rav"
+                   F.DGVEmployee.CurrentCell = F.DGVEmployee.Item("EmpNameCol", 1)
+                   Dim Second = CInt(F.DGVEmployee.Item("empidcol", 1).Value)
                    Session.Press(F.TextEdit4, Keys.Enter)
+                   Assert.Equal(Second, CInt(F.DataGridView1.Item("employeeidcol", 0).Value))
                    Session.Press(F.TextEdit1, Keys.Enter)
                    F.TextEdit2.Text = "Milk"
                    F.ItemMasterQueryDataGridView.CurrentCell = F.ItemMasterQueryDataGridView.Item("itemnamecol1", 1)

@@ -219,10 +219,10 @@ Partial Public Class KitYield
                 If DGVEmployee.RowCount > 0 Then
                     With DataGridView1
                         ' Writing the name back raises TextChanged, which makes the list visible
-                        ' again and refills it. The hide on the following lines must come after
-                        ' this assignment.
-                        TextEdit4.Text = DGVEmployee.Item("EmpNameCol", DGVEmployee.CurrentRow.Index).Value
+                        ' again and refills it, so the worker's id is read first. The hide on the
+                        ' following lines must come after this assignment.
                         .Item("employeeidcol", .CurrentRow.Index).Value = DGVEmployee.Item("empidcol", DGVEmployee.CurrentRow.Index).Value
+                        TextEdit4.Text = DGVEmployee.Item("EmpNameCol", DGVEmployee.CurrentRow.Index).Value
                         .CurrentCell = .Item("itemcodecol", .CurrentRow.Index)
                         DGVEmployee.Visible = False
                     End With
@@ -315,14 +315,15 @@ Partial Public Class KitYield
                 Else
                     With DGVSubInDCMain
                         If .RowCount > 0 Then
-                            ' Setting the text raises TextChanged and shows the list again. It is
-                            ' hidden at the end of this branch.
-                            TextEdit6.Text = .Item("dcrefnocol2", .CurrentRow.Index).Value
+                            ' The row is read before the text is set: setting it raises TextChanged,
+                            ' which refills the list and shows it again. It is hidden at the end
+                            ' of this branch.
                             InputDCID = .Item("subdcidcol2", .CurrentRow.Index).Value
                             LabelControl8.Text = .Item("contractornamecol2", .CurrentRow.Index).Value
                             LabelControl9.Text = .Item("itemcodecol2", .CurrentRow.Index).Value
                             LabelControl10.Text = .Item("itemnamecol2", .CurrentRow.Index).Value
                             LabelControl11.Text = .Item("qtycol2", .CurrentRow.Index).Value & " " & .Item("qtyunitcol2", .CurrentRow.Index).Value
+                            TextEdit6.Text = .Item("dcrefnocol2", .CurrentRow.Index).Value
                             LoadData()
                             With DataGridView1
                                 ' A starter row is added only when the grid is still empty after
@@ -405,12 +406,12 @@ Partial Public Class KitYield
     Private Sub DGVSubInDCMain_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DGVSubInDCMain.KeyDown
         If e.KeyCode = Keys.Return Or e.KeyCode = Keys.Tab Then
             With DGVSubInDCMain
-                TextEdit6.Text = .Item("dcrefnocol2", .CurrentRow.Index).Value
                 InputDCID = .Item("subdcidcol2", .CurrentRow.Index).Value
                 LabelControl8.Text = .Item("contractornamecol2", .CurrentRow.Index).Value
                 LabelControl9.Text = .Item("itemcodecol2", .CurrentRow.Index).Value
                 LabelControl10.Text = .Item("itemnamecol2", .CurrentRow.Index).Value
                 LabelControl11.Text = .Item("qtycol2", .CurrentRow.Index).Value & " " & .Item("qtyunitcol2", .CurrentRow.Index).Value
+                TextEdit6.Text = .Item("dcrefnocol2", .CurrentRow.Index).Value
                 LoadData()
                 With DataGridView1
                     If .RowCount <= 0 Then
@@ -432,8 +433,8 @@ Partial Public Class KitYield
     Private Sub DGVEmployee_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DGVEmployee.KeyDown
         If e.KeyCode = Keys.Return Or e.KeyCode = Keys.Tab Then
             With DataGridView1
-                TextEdit4.Text = DGVEmployee.Item("empnamecol", DGVEmployee.CurrentRow.Index).Value
                 .Item("employeeidcol", .CurrentRow.Index).Value = DGVEmployee.Item("empidcol", DGVEmployee.CurrentRow.Index).Value
+                TextEdit4.Text = DGVEmployee.Item("empnamecol", DGVEmployee.CurrentRow.Index).Value
                 .CurrentCell = .Item("itemcodecol", .CurrentRow.Index)
                 DGVEmployee.Visible = False
             End With
