@@ -272,8 +272,8 @@ Public Class VoucherType
         If DataLoad = True Then Exit Sub
         With Me.DGVInGrp
             ' Columns 0 to 2 are name, debit and credit; the columns after them are hidden flags
-            ' and are never edited.
-            If e.RowIndex >= 0 And e.ColumnIndex > 2 Then Exit Sub
+            ' and are never edited, nor is the header row (-1).
+            If e.RowIndex < 0 Or e.ColumnIndex > 2 Then Exit Sub
             If e.ColumnIndex = 0 Then
                 TextEdit1.Text = .Item(e.ColumnIndex, e.RowIndex).Value
                 ' The cell rectangle is relative to the grid. Adding the grid's Left and Top
@@ -332,7 +332,7 @@ Public Class VoucherType
     Private Sub DataGridView2_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGVExGrp.CellClick
         If DataLoad = True Then Exit Sub
         With Me.DGVExGrp
-            If e.RowIndex >= 0 And e.ColumnIndex > 0 Then Exit Sub
+            If e.RowIndex < 0 Or e.ColumnIndex > 0 Then Exit Sub
             If e.ColumnIndex = 0 Then
                 TextEdit2.Text = .Item(e.ColumnIndex, e.RowIndex).Value
                 TextEdit2.SetBounds(((.GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False).X)) + .Left, ((.GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False).Y)) + .Top, .CurrentCell.Size.Width, .CurrentCell.Size.Height)
@@ -899,7 +899,7 @@ L0:
     Private Sub DGVTax_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGVTaxGrp.CellClick
         If DataLoad = True Then Exit Sub
         With Me.DGVTaxGrp
-            If e.RowIndex >= 0 And e.ColumnIndex > 2 Then Exit Sub
+            If e.RowIndex < 0 Or e.ColumnIndex > 2 Then Exit Sub
             If e.ColumnIndex = 0 Then
                 TextEdit3.Text = .Item(e.ColumnIndex, e.RowIndex).Value
                 TextEdit3.SetBounds(((.GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False).X)) + .Left, ((.GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False).Y)) + .Top, .CurrentCell.Size.Width, .CurrentCell.Size.Height)
