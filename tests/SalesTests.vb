@@ -453,6 +453,26 @@ Public Class SalesTests
     End Sub
 
     <Fact>
+    Public Sub PriceListTakesTheItemLookupRowMovedToWithTheArrowKeys()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.ToolStripMenuItem39, Sub()
+                                                                           Item("C81", "Crayon Box", 30) : Item("C82", "Crayon Case", 35)
+                                                                       End Sub)
+                   Dim F = Session.Forms.PriceList
+                   ' The offers of an earlier list or of all items are declined, so the list starts empty.
+                   Ui.Answer = "No"
+                   Session.Press(F.TextEdit1, Keys.Enter)
+                   Session.Press(F.DateEdit1, Keys.Enter)
+                   Session.Press(F.TextEdit2, Keys.Enter)
+                   F.TextEdit3.Text = "Crayon"
+                   Session.Press(F.TextEdit3, Keys.Down)
+                   Session.Press(F.DGVItemMaster, Keys.Down)
+                   Session.Press(F.DGVItemMaster, Keys.Enter)
+                   Assert.Equal("Crayon Case", F.DataGridView1.Item("itemnamecol", 0).Value)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SalesPriceLevelRefusesANegativePriceAndSavesRecallsAndDeletesAGroupPrice()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.PriceLevelsToolStripMenuItem, Sub() Item("W31", "Whistle", 40))

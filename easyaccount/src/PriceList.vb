@@ -1022,11 +1022,12 @@ L0:
     End Sub
 
     ''' <summary>
-    ''' No key is filtered here, so any key pressed in the lookup applies its current row. Moving
-    ''' CurrentCell afterwards opens the next editor through CellEnter, which takes focus out of the
-    ''' lookup.
+    ''' Enter or Tab in the lookup applies its current row; other keys, such as the arrows, move
+    ''' within it. Moving CurrentCell afterwards opens the next editor through CellEnter, which takes
+    ''' focus out of the lookup.
     ''' </summary>
     Private Sub DGVItemMaster_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DGVItemMaster.KeyDown
+        If Not (e.KeyCode = 13 Or e.KeyCode = Keys.Tab) Then Exit Sub
         If ItemMasterGridIDX = 1 Then
             With DataGridView1
                 TextEdit2.Text = DGVItemMaster.Item("itemcodecol1", DGVItemMaster.CurrentRow.Index).Value
