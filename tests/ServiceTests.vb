@@ -380,6 +380,9 @@ Public Class ServiceTests
                                         CallID = CInt(Session.Scalar("INSERT INTO callmain (callnumber, customerid, customername, street, area, place, pincode, date, complaint, callreceivedby, calltype, ismaterialrecd, compid, year, reportid, serviceengineer, empid, callnumberstr, ledgerid) OUTPUT INSERTED.CallID VALUES (90, 0, 'Walk In', '', '', '', '', '06/02/2026', 'No Display', 'Mani', 'Paid', 'False', @p0, @p1, 0, '', 0, '90', 0)", GeneralSetting.MyCompanyID, CompSetModule.CurAcYear))
                                     End Sub)
                    Dim F = Session.Forms.CallAllot
+                   ' A letter rubbed out of the engineer picked in the combo leaves a text that is no entry of its list.
+                   Picks.Pick(F.ComboBoxEdit1, "Sekar")
+                   F.ComboBoxEdit1.Text = "Seka"
                    F.RadioGroup1.SelectedIndex = 0
                    F.SimpleButton2.PerformClick()
                    Dim Row = RowOf(F.DataGridView3, "CallIDCol", CallID)

@@ -258,6 +258,7 @@ Public Class CallAllot
 
     Private Sub ComboBoxEdit1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.SelectedIndexChanged
         ' Items are LedList entries built from empname and empid, so ItemData gives the EmpID.
+        If ComboBoxEdit1.SelectedIndex < 0 Then Exit Sub
         Dim itm As LedList = ComboBoxEdit1.Properties.Items.Item(ComboBoxEdit1.SelectedIndex())
         EmpID = itm.ItemData
     End Sub
