@@ -587,4 +587,39 @@ Public Class VoucherTests
                    Assert.Equal(3, CInt(Session.Scalar("SELECT COUNT(*) FROM transdata WHERE ledgerid = @p0 AND date IN (@p1, @p2, @p3)", Expense, New Date(2026, 7, 13), New Date(2026, 8, 12), New Date(2026, 9, 12))))
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub CashAdjustmentSearchesEachLaterMonthForItsWeekdayFromTheFirst()
+        Ui.Run(Sub()
+                   Dim Expense As Integer
+                   MasterTests.Open(Function(M) M.NewToolStripMenuItem5, Sub()
+                                                                            CashLedger()
+                                                                            Expense = Ledger("Monday Expense", "Indirect Expenses")
+                                                                        End Sub)
+                   Dim Frm = Session.Forms.AcAdjustment
+                   Frm.DateEdit1.DateTime = New Date(2026, 4, 15)
+                   Session.Press(Frm.DateEdit1, Keys.Enter)
+                   Frm.DateEdit4.DateTime = New Date(2026, 6, 30)
+                   Session.Press(Frm.DateEdit4, Keys.Enter)
+                   Frm.RadioGroup1.SelectedIndex = 1
+                   Session.Press(Frm.RadioGroup1, Keys.Enter)
+                   For Each Limit In {Frm.TextEdit5, Frm.TextEdit6}
+                       Limit.Text = "100"
+                       Session.Press(Limit, Keys.Enter)
+                   Next
+                   ' The day box keeps its zero when the schedule needs no day.
+                   Frm.SpinEdit1.Text = "0"
+                   Frm.RadioGroup2.SelectedIndex = 1
+                   Session.Press(Frm.RadioGroup2, Keys.Enter)
+                   Frm.ComboBoxEdit1.Text = "1st"
+                   Session.Press(Frm.ComboBoxEdit1, Keys.Enter)
+                   Frm.ComboBoxEdit5.Text = "Monday"
+                   Session.Press(Frm.ComboBoxEdit5, Keys.Enter)
+                   Session.Press(Frm.CheckEdit1, Keys.Enter)
+                   PickLedger(Frm.TextEdit1, "Monday Expense")
+                   Session.Press(Frm.TextEdit4, Keys.Enter)
+                   Frm.SimpleButton1.PerformClick()
+                   Assert.Equal(2, CInt(Session.Scalar("SELECT COUNT(*) FROM transdata WHERE ledgerid = @p0 AND date IN (@p1, @p2)", Expense, New Date(2026, 5, 4), New Date(2026, 6, 1))))
+               End Sub)
+    End Sub
 End Class

@@ -257,9 +257,9 @@ Partial Public Class AcAdjustment
                         cmd.ExecuteNonQuery()
                     End With
                     adjamt += randomnumber
-                    ' The next month is counted from the start date, not from the date just
-                    ' posted, so the weekday search does not carry its offset forward.
-                    Dated = DateAdd(DateInterval.Month, CInt(c1), DateEdit1.DateTime)
+                    ' The next month is counted from the 1st of the start month, not from the
+                    ' date just posted, so the weekday search does not carry its offset forward.
+                    Dated = DateAdd(DateInterval.Month, CInt(c1), CDate("01/" & Month(DateEdit1.DateTime) & "/" & Year(DateEdit1.DateTime)))
                     If Dated > CSToDate Then Exit For
                 Next
 
