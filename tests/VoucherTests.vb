@@ -622,4 +622,40 @@ Public Class VoucherTests
                    Assert.Equal(2, CInt(Session.Scalar("SELECT COUNT(*) FROM transdata WHERE ledgerid = @p0 AND date IN (@p1, @p2)", Expense, New Date(2026, 5, 4), New Date(2026, 6, 1))))
                End Sub)
     End Sub
+
+    ''' <summary>A monthly day that rolls the first entry into the next month, and daily entries that skip a Sunday, stop at the end date.</summary>
+    <Fact>
+    Public Sub CashAdjustmentPostsNothingAfterItsEndDate()
+        For Each Kind In {New With {.Schedule = 0, .From = New Date(2026, 4, 20), .Till = New Date(2026, 6, 30), .Count = 2},
+                          New With {.Schedule = 3, .From = New Date(2026, 7, 1), .Till = New Date(2026, 7, 10), .Count = 9}}
+            Ui.Run(Sub()
+                       Dim Expense As Integer
+                       MasterTests.Open(Function(M) M.NewToolStripMenuItem5, Sub()
+                                                                                CashLedger()
+                                                                                Expense = Ledger("Ended Expense " & Kind.Schedule, "Indirect Expenses")
+                                                                            End Sub)
+                       Dim Frm = Session.Forms.AcAdjustment
+                       Frm.DateEdit1.DateTime = Kind.From
+                       Session.Press(Frm.DateEdit1, Keys.Enter)
+                       Frm.DateEdit4.DateTime = Kind.Till
+                       Session.Press(Frm.DateEdit4, Keys.Enter)
+                       Frm.RadioGroup1.SelectedIndex = 1
+                       Session.Press(Frm.RadioGroup1, Keys.Enter)
+                       For Each Limit In {Frm.TextEdit5, Frm.TextEdit6}
+                           Limit.Text = "100"
+                           Session.Press(Limit, Keys.Enter)
+                       Next
+                       Frm.SpinEdit1.Text = "12"
+                       Frm.RadioGroup2.SelectedIndex = Kind.Schedule
+                       Session.Press(Frm.RadioGroup2, Keys.Enter)
+                       If Kind.Schedule = 0 Then Session.Press(Frm.SpinEdit1, Keys.Enter)
+                       Session.Press(Frm.CheckEdit1, Keys.Enter)
+                       PickLedger(Frm.TextEdit1, "Ended Expense " & Kind.Schedule)
+                       Session.Press(Frm.TextEdit4, Keys.Enter)
+                       Frm.SimpleButton1.PerformClick()
+                       Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM transdata WHERE ledgerid = @p0 AND date > @p1", Expense, Kind.Till)))
+                       Assert.Equal(Kind.Count, CInt(Session.Scalar("SELECT COUNT(*) FROM transdata WHERE ledgerid = @p0", Expense)))
+                   End Sub)
+        Next
+    End Sub
 End Class

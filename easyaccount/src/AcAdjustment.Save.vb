@@ -100,7 +100,8 @@ Partial Public Class AcAdjustment
                 Dim adjamt As Integer = 0
                 Dim Dates As Date
                 ' DateDiff counts month boundaries crossed, so a start in January and an end in
-                ' March give 2 + 1 = 3 occurrences. The loop can stop earlier at CSToDate.
+                ' March give 2 + 1 = 3 occurrences. The loop can stop earlier at the end date
+                ' or CSToDate.
                 Dim cmns As Integer = DateDiff(DateInterval.Month, DateEdit1.DateTime, DateEdit4.DateTime) + 1
                 ' The text is in day/month/year order and is converted with the current culture. A
                 ' day the month does not have, such as 31 in a 30-day month, raises an error and
@@ -119,6 +120,8 @@ Partial Public Class AcAdjustment
                     End If
                 End If
                 For P As Integer = 1 To cmns
+                    ' A date past the chosen end date is not posted.
+                    If Dates > DateEdit4.DateTime Then Exit For
                     Dim r As New BetterRandom
                     ' Amounts are whole numbers. CInt rounds half to even, so a limit of "10.5"
                     ' becomes 10, while the schedule row keeps the limits as decimals.
@@ -220,6 +223,7 @@ Partial Public Class AcAdjustment
                             Dated = DateAdd(DateInterval.Day, -1, Dated)
                         Loop
                     End If
+                    If Dated > DateEdit4.DateTime Then Exit For
 
                     Dim r As New BetterRandom
                     Dim randomnumber As Integer = r.GetNextInteger(CInt(TextEdit5.Text), CInt(TextEdit6.Text))
@@ -277,6 +281,7 @@ Partial Public Class AcAdjustment
                 Loop
 
                 For c2 As Integer = 1 To cmns
+                    If Dated > DateEdit4.DateTime Then Exit For
                     Dim r As New BetterRandom
                     Dim randomnumber As Integer = r.GetNextInteger(CInt(TextEdit5.Text), CInt(TextEdit6.Text))
                     If RadioGroup1.SelectedIndex = 0 Then
@@ -319,7 +324,7 @@ Partial Public Class AcAdjustment
             ElseIf RadioGroup2.SelectedIndex = 3 Then
                 Dim adjamt As Integer = 0
                 ' One occurrence per calendar day, both ends included, so the 1st to the 10th
-                ' gives 10.
+                ' gives 10, or 9 when a Sunday between them is skipped.
                 Dim cmns As Integer = DateDiff(DateInterval.Day, DateEdit1.DateTime, DateEdit4.DateTime) + 1
                 Dim Dated As Date = DateEdit1.DateTime
                 If CheckEdit1.Checked = False Then
@@ -328,6 +333,7 @@ Partial Public Class AcAdjustment
                     End If
                 End If
                 For c3 As Integer = 1 To cmns
+                    If Dated > DateEdit4.DateTime Then Exit For
                     Dim r As New BetterRandom
                     Dim randomnumber As Integer = r.GetNextInteger(CInt(TextEdit5.Text), CInt(TextEdit6.Text))
                     If RadioGroup1.SelectedIndex = 0 Then
