@@ -199,6 +199,27 @@ Public Class SalesTests
     End Sub
 
     <Fact>
+    Public Sub DeliveryChallanFoundByItsNumberAndRenumberedKeepsOnlyItsLinesUnderTheNewNumber()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.DeliveryChallanToolStripMenuItem, Sub()
+                                                                                          Accounts() : Picks.AddParty("DC Renumberer", "Customer") : Item("D03", "Broom", 8)
+                                                                                      End Sub)
+                   Dim F = Entry.Opened(Of SalesDC)()
+                   Entry.Fill(F, F.GroupControl5, "TextEdit2=DC Renumberer", "TextEdit7=SDC-4", "ComboBoxEdit6=Direct DC", "TextEdit1=PO 14", "TextEdit19=Broom", "TextEdit20=3", "TextEdit22=8", "TextEdit19=")
+                   Save(F.SimpleButton1)
+                   Dim ID = Session.Scalar("SELECT salesdcid FROM salesdcmain WHERE dcno='SDC-4'")
+                   ' The number typed in the customer's challan box finds the challan; a new number then renames it.
+                   F.TextEdit2.Focus() : F.TextEdit2.Text = "DC Renumberer" : Session.Press(F.TextEdit2, Keys.Enter)
+                   F.TextEdit7.Text = "SDC-4" : Session.Press(F.TextEdit7, Keys.Enter)
+                   F.TextEdit7.Focus() : F.TextEdit7.Text = "SDC-5" : Session.Press(F.TextEdit7, Keys.Enter)
+                   Entry.Fill(F, F.GroupControl5, "TextEdit19=Broom", "TextEdit19=")
+                   Save(F.SimpleButton1)
+                   Assert.Equal(1, Session.Scalar("SELECT COUNT(*) FROM salesdcsub WHERE salesdcid=@p0", ID))
+                   Assert.Equal("SDC-5", Session.Scalar("SELECT dcno FROM salesdcsub WHERE salesdcid=@p0", ID))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub DeliveryChallanMadeAfterADeleteIsRecalledFromTheListWithItsLinesAndTheListPrintsEveryRow()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.DeliveryChallanToolStripMenuItem, Sub()

@@ -266,7 +266,7 @@ Partial Public Class SalesDC
                 End If
 
                 Vcmd.CommandText = "DELETE from Salesdcsub WHERE Salesdcid=" & SalesDCID & " and dcrefno=" & Me.TextEdit15.Text & _
-                " and dcno='" & Replace(Trim(Me.TextEdit7.Text), "'", "''") & "' and compid=" & GeneralSetting.MyCompanyID & " and year='" & CurAcYear & "'"
+                " and compid=" & GeneralSetting.MyCompanyID & " and year='" & CurAcYear & "'"
                 Vcmd.ExecuteNonQuery()
 
                 If IsSingleStkSystem = True Then
