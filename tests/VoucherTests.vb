@@ -607,8 +607,6 @@ Public Class VoucherTests
                        Limit.Text = "100"
                        Session.Press(Limit, Keys.Enter)
                    Next
-                   ' The day box keeps its zero when the schedule needs no day.
-                   Frm.SpinEdit1.Text = "0"
                    Frm.RadioGroup2.SelectedIndex = 1
                    Session.Press(Frm.RadioGroup2, Keys.Enter)
                    Frm.ComboBoxEdit1.Text = "1st"

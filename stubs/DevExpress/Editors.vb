@@ -110,6 +110,11 @@ Namespace DevExpress.XtraEditors
 
     Public Class SpinEdit
         Inherits TextEdit
+
+        ' A spin editor shows its value, 0 until one is set.
+        Public Sub New()
+            Text = "0"
+        End Sub
     End Class
 
     ''' <summary>A text box with the editor's buttons on its right; pressing one raises ButtonClick.</summary>
