@@ -216,6 +216,12 @@ Public Class SalesTests
                    Save(F.SimpleButton1)
                    Assert.Equal(1, Session.Scalar("SELECT COUNT(*) FROM salesdcsub WHERE salesdcid=@p0", ID))
                    Assert.Equal("SDC-5", Session.Scalar("SELECT dcno FROM salesdcsub WHERE salesdcid=@p0", ID))
+                   ' Found again, given another number and deleted: the challan goes, not only its stock.
+                   F.TextEdit2.Focus() : F.TextEdit2.Text = "DC Renumberer" : Session.Press(F.TextEdit2, Keys.Enter)
+                   F.TextEdit7.Text = "SDC-5" : Session.Press(F.TextEdit7, Keys.Enter)
+                   F.TextEdit7.Focus() : F.TextEdit7.Text = "SDC-6" : Session.Press(F.TextEdit7, Keys.Enter)
+                   F.ToolStripButton2.PerformClick()
+                   Assert.Equal(0, Session.Scalar("SELECT COUNT(*) FROM salesdcmain WHERE salesdcid=@p0", ID))
                End Sub)
     End Sub
 

@@ -108,12 +108,12 @@ Partial Public Class SalesDC
             cmd.Parameters.AddWithValue("@dcno", Trim(Me.TextEdit7.Text))
             cmd.Parameters.AddWithValue("@year", CurAcYear)
 
-            ' The line rows are removed before the header, using the same id, ref no, DC no,
-            ' company and year filter.
-            cmd.CommandText = "DELETE from Salesdcsub WHERE Salesdcid=" & SalesDCID & " and dcrefno=@dcrefno and dcno=@dcno and compid=" & MyCompanyID & " and year=@year"
+            ' The line rows are removed before the header, using the same id, ref no, company
+            ' and year filter; the DC no box may hold a number the challan is being renamed to.
+            cmd.CommandText = "DELETE from Salesdcsub WHERE Salesdcid=" & SalesDCID & " and dcrefno=@dcrefno and compid=" & MyCompanyID & " and year=@year"
             cmd.ExecuteNonQuery()
 
-            cmd.CommandText = "DELETE from Salesdcmain WHERE Salesdcid=" & SalesDCID & " and dcrefno=@dcrefno and dcno=@dcno and compid=" & MyCompanyID & " and year=@year"
+            cmd.CommandText = "DELETE from Salesdcmain WHERE Salesdcid=" & SalesDCID & " and dcrefno=@dcrefno and compid=" & MyCompanyID & " and year=@year"
             cmd.ExecuteNonQuery()
 
 
