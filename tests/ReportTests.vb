@@ -179,6 +179,21 @@ Public Class ReportTests
                End Sub)
     End Sub
 
+    ''' <summary>The two lines of one day after the start date print under the last page's total alone, with no day's total between them.</summary>
+    <Fact>
+    Public Sub DayBookPrintTotalsADayOnlyWhenTheDateChanges()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.DayBookToolStripMenuItem, Sub() VoucherTests.Post("Journal", 652, New Date(2027, 3, 26), VoucherTests.Ledger("Print Day Debtor", "Sundry Debtors"), VoucherTests.Ledger("Print Day Sales", "Sales Account"), 300))
+                   Dim Frm = Session.Forms.DayBookView
+                   Frm.DateEdit1.DateTime = New Date(2027, 3, 25)
+                   Frm.DateEdit2.DateTime = New Date(2027, 3, 26)
+                   Frm.SimpleButton5.PerformClick()
+                   Assert.Equal(2, Frm.TransDataQueryDataGridView.RowCount)
+                   Frm.ToolStripButton2.PerformClick()
+                   Assert.Equal(1, Split(Frm.TextBox1.Text, "Closing Balance...").Length - 1)
+               End Sub)
+    End Sub
+
     <Fact>
     Public Sub CashBookShowsTheCashEntriesAndRefusesFromAfterTo()
         Ui.Run(Sub()

@@ -75,11 +75,11 @@ Partial Public Class DayBookView
                     j = j + 10
                 End If
 
-                ' The first row takes both dates from DateEdit1, so no date total is printed
-                ' before the first entry.
+                ' The first row takes its own date as the previous date too, so no date total
+                ' is printed before the first entry.
                 If i = 0 Then
-                    dt = DateEdit1.DateTime
-                    PrevDate = DateEdit1.DateTime
+                    dt = CDate(.Item(0, i).Value)
+                    PrevDate = dt
                 Else
                     dt = CDate(.Item(0, i).Value)
                 End If
