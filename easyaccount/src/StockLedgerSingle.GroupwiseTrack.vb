@@ -99,7 +99,7 @@ Partial Public Class StockLedgerSingle
                         ' The outer date is cut to midnight, so it matches the date-only equality
                         ' in the query.
                         MyPurSubDCCommand.Parameters.AddWithValue("@Date", CDate(MyPurDataReader.Item("Date")).Date)
-                        Dim MyPurSubDCReader As SqlDataReader = MyPurSubDCCommand.ExecuteReader(CommandBehavior.CloseConnection)
+                        Dim MyPurSubDCReader As SqlDataReader = MyPurSubDCCommand.ExecuteReader()
                         If MyPurSubDCReader.HasRows Then
                             Do While MyPurSubDCReader.Read
                                 With DataGridView2.Rows
@@ -120,6 +120,7 @@ Partial Public Class StockLedgerSingle
                                 a += 1
                             Loop
                         End If
+                        MyPurSubDCReader.Close()
                         ' Bills of type 'DC Bill' are skipped, so such a bill adds no row of its
                         ' own to the ledger.
                         Dim MyPurBillQuery As String = "SELECT PurBillMain.PurchaseDate, PurBillMain.PurBillNo, Sum(PurBillDetail.Qty) as TOTQty FROM PurBillMain INNER JOIN PurBillDetail ON PurBillMain.PurBillID = PurBillDetail.PurBillID WHERE (PurBillMain.BillType <>'DC Bill') AND (PurBillMain.CompID =@CompID) AND (PurBillMain.Year =@Year) AND (PurBillDetail.ItemID =@ItemID) AND (PurBillMain.PurchaseDate = @Date) GROUP BY PurBillMain.PurchaseDate, PurBillMain.PurBillNo"
@@ -129,7 +130,7 @@ Partial Public Class StockLedgerSingle
                         MyPurBillCommand.Parameters.AddWithValue("@Year", If(CurAcYear, ""))
                         MyPurBillCommand.Parameters.AddWithValue("@ItemID", ItemID)
                         MyPurBillCommand.Parameters.AddWithValue("@Date", CDate(MyPurDataReader.Item("date")).Date)
-                        Dim MyPurBillReader As SqlDataReader = MyPurBillCommand.ExecuteReader(CommandBehavior.CloseConnection)
+                        Dim MyPurBillReader As SqlDataReader = MyPurBillCommand.ExecuteReader()
                         If MyPurBillReader.HasRows Then
                             Do While MyPurBillReader.Read
                                 With DataGridView2.Rows
@@ -145,6 +146,7 @@ Partial Public Class StockLedgerSingle
                                 a += 1
                             Loop
                         End If
+                        MyPurBillReader.Close()
 
                         ' A purchase return lowers the balance through ItemLess.
                         Dim MyPurReturnQuery As String = "SELECT PurReturnMain.PurReturnRefNo, PurReturnMain.ReturnDate, Sum(PurReturnDetail.Qty) as TOTQty FROM PurReturnDetail INNER JOIN PurReturnMain ON PurReturnDetail.PurReturnID = PurReturnMain.PurReturnID WHERE (PurReturnDetail.Year =@Year) AND (PurReturnDetail.ItemID =@ItemID) AND (PurReturnDetail.CompID = @CompID) AND (PurReturnMain.ReturnDate =@Date) GROUP BY PurReturnMain.PurReturnRefNo, PurReturnMain.ReturnDate"
@@ -154,7 +156,7 @@ Partial Public Class StockLedgerSingle
                         MyPurReturnCommand.Parameters.AddWithValue("@ItemID", ItemID)
                         MyPurReturnCommand.Parameters.AddWithValue("@CompID", GeneralSetting.MyCompanyID)
                         MyPurReturnCommand.Parameters.AddWithValue("@Date", CDate(MyPurDataReader.Item("date")).Date)
-                        Dim MyPurReturnReader As SqlDataReader = MyPurReturnCommand.ExecuteReader(CommandBehavior.CloseConnection)
+                        Dim MyPurReturnReader As SqlDataReader = MyPurReturnCommand.ExecuteReader()
                         If MyPurReturnReader.HasRows Then
                             Do While MyPurReturnReader.Read
                                 With DataGridView2.Rows
@@ -170,6 +172,7 @@ Partial Public Class StockLedgerSingle
                                 a += 1
                             Loop
                         End If
+                        MyPurReturnReader.Close()
 
                         ' Sales DCs are outward and subtract from the balance.
                         Dim MySalesDCQuery As String = "SELECT SalesDCMain.DCRefNo, SalesDCMain.DCRefDate, SUM(SalesDCSub.Qty) as TOtQty FROM SalesDCMain INNER JOIN SalesDCSub ON SalesDCMain.SalesDCID = SalesDCSub.SalesDCID WHERE (SalesDCSub.ItemID =@ItemID) AND (SalesDCMain.CompID =@CompID) AND (SalesDCMain.Year =@Year) AND (SalesDCMain.DCRefDate =@Date) GROUP BY SalesDCMain.DCRefNo, SalesDCMain.DCRefDate"
@@ -178,7 +181,7 @@ Partial Public Class StockLedgerSingle
                         MySalesDCCommand.Parameters.AddWithValue("@CompID", GeneralSetting.MyCompanyID)
                         MySalesDCCommand.Parameters.AddWithValue("@Year", If(CurAcYear, ""))
                         MySalesDCCommand.Parameters.AddWithValue("@Date", CDate(MyPurDataReader.Item("date")).Date)
-                        Dim MySalesDCReader As SqlDataReader = MySalesDCCommand.ExecuteReader(CommandBehavior.CloseConnection)
+                        Dim MySalesDCReader As SqlDataReader = MySalesDCCommand.ExecuteReader()
                         If MySalesDCReader.HasRows Then
                             Do While MySalesDCReader.Read
                                 With DataGridView2.Rows
@@ -194,6 +197,7 @@ Partial Public Class StockLedgerSingle
                                 a += 1
                             Loop
                         End If
+                        MySalesDCReader.Close()
 
                         ' As with purchases, 'DC Bill' sales bills give no row here.
                         Dim MySalesBillQuery As String = "SELECT SalesBillMain.SalesBillRefNo, SalesBillMain.SalesDate, SUM(SalesBillDetail.Qty) as TotQty FROM SalesBillMain INNER JOIN SalesBillDetail ON SalesBillMain.SalesBillID = SalesBillDetail.SalesBillID WHERE (SalesBillMain.BillType <> 'DC Bill') AND (SalesBillMain.CompID =@CompID) AND (SalesBillDetail.ItemID =@ItemID) AND (SalesBillMain.Year =@Year) AND (SalesBillMain.SalesDate = @Date) GROUP BY SalesBillMain.SalesBillRefNo, SalesBillMain.SalesDate"
@@ -202,7 +206,7 @@ Partial Public Class StockLedgerSingle
                         MySalesBillCommand.Parameters.AddWithValue("@ItemID", ItemID)
                         MySalesBillCommand.Parameters.AddWithValue("@Year", If(CurAcYear, ""))
                         MySalesBillCommand.Parameters.AddWithValue("@Date", CDate(MyPurDataReader.Item("date")).Date)
-                        Dim MySalesBillReader As SqlDataReader = MySalesBillCommand.ExecuteReader(CommandBehavior.CloseConnection)
+                        Dim MySalesBillReader As SqlDataReader = MySalesBillCommand.ExecuteReader()
                         If MySalesBillReader.HasRows Then
                             Do While MySalesBillReader.Read
                                 With DataGridView2.Rows
@@ -218,6 +222,7 @@ Partial Public Class StockLedgerSingle
                                 a += 1
                             Loop
                         End If
+                        MySalesBillReader.Close()
 
                         ' Sales returns bring stock back and add to the balance.
                         Dim MySalesReturnQuery As String = "SELECT SalesReturnMain.SalesReturnRefNo, SalesReturnMain.ReturnDate, SUM(SalesReturnDetail.Qty) as TotQty FROM SalesReturnDetail INNER JOIN SalesReturnMain ON SalesReturnDetail.SalesReturnID = SalesReturnMain.SalesReturnID WHERE (SalesReturnDetail.ItemID =@ItemID) AND (SalesReturnDetail.CompID =@CompID) AND (SalesReturnDetail.Year =@Year) AND (SalesReturnMain.ReturnDate = @Date) GROUP BY SalesReturnMain.SalesReturnRefNo, SalesReturnMain.ReturnDate"
@@ -226,7 +231,7 @@ Partial Public Class StockLedgerSingle
                         MySalesReturnCommand.Parameters.AddWithValue("@CompID", GeneralSetting.MyCompanyID)
                         MySalesReturnCommand.Parameters.AddWithValue("@Year", If(CurAcYear, ""))
                         MySalesReturnCommand.Parameters.AddWithValue("@Date", CDate(MyPurDataReader.Item("Date")).Date)
-                        Dim MySalesReturnReader As SqlDataReader = MySalesReturnCommand.ExecuteReader(CommandBehavior.CloseConnection)
+                        Dim MySalesReturnReader As SqlDataReader = MySalesReturnCommand.ExecuteReader()
                         If MySalesReturnReader.HasRows Then
                             Do While MySalesReturnReader.Read
                                 With DataGridView2.Rows
@@ -242,6 +247,7 @@ Partial Public Class StockLedgerSingle
                                 a += 1
                             Loop
                         End If
+                        MySalesReturnReader.Close()
                         ' SubInDCs are inward and add to the balance.
                         Dim MySubInDCQuery As String = "SELECT SubInDCMain.DCRefNo, SubInDCMain.DCRefDate, Sum(SubInDCSub.Qty) as TotQty FROM SubInDCMain INNER JOIN SubInDCSub ON SubInDCMain.SubDCID = SubInDCSub.SubDCID WHERE (SubInDCMain.CompID =@CompID) AND (SubInDCSub.ItemID =@ItemID) AND (SubInDCMain.DCRefDate =@Date) AND (SubInDCMain.Year =@Year) GROUP BY SubInDCMain.DCRefNo, SubInDCMain.DCRefDate"
                         Dim MySubInDCCommand As New SqlCommand(MySubInDCQuery, MyConnection)
@@ -249,7 +255,7 @@ Partial Public Class StockLedgerSingle
                         MySubInDCCommand.Parameters.AddWithValue("@ItemID", ItemID)
                         MySubInDCCommand.Parameters.AddWithValue("@Date", CDate(MyPurDataReader.Item("date")).Date)
                         MySubInDCCommand.Parameters.AddWithValue("@Year", If(CurAcYear, ""))
-                        Dim MySubInDCReader As SqlDataReader = MySubInDCCommand.ExecuteReader(CommandBehavior.CloseConnection)
+                        Dim MySubInDCReader As SqlDataReader = MySubInDCCommand.ExecuteReader()
                         If MySubInDCReader.HasRows Then
                             Do While MySubInDCReader.Read
                                 With DataGridView2.Rows
@@ -265,6 +271,7 @@ Partial Public Class StockLedgerSingle
                                 a += 1
                             Loop
                         End If
+                        MySubInDCReader.Close()
                         ' SubOutDCs are outward and subtract from the balance.
                         Dim MySubOutDCQuery As String = "SELECT SubOutDCMain.DCRefNo, SubOutDCMain.DCRefDate, Sum(SubOutDCSub.Qty) as TotQty FROM SubOutDCSub INNER JOIN SubOutDCMain ON SubOutDCSub.SubDCID = SubOutDCMain.SubDCID WHERE (SubOutDCSub.ItemID =@ItemID) AND (SubOutDCSub.Year =@Year) AND (SubOutDCSub.CompID =@CompID) AND (SubOutDCMain.DCRefDate =@Date) GROUP BY SubOutDCMain.DCRefNo, SubOutDCMain.DCRefDate"
                         Dim MySubOutDCCommand As New SqlCommand(MySubOutDCQuery, MyConnection)
@@ -272,7 +279,7 @@ Partial Public Class StockLedgerSingle
                         MySubOutDCCommand.Parameters.AddWithValue("@Year", If(CurAcYear, ""))
                         MySubOutDCCommand.Parameters.AddWithValue("@CompID", GeneralSetting.MyCompanyID)
                         MySubOutDCCommand.Parameters.AddWithValue("@Date", CDate(MyPurDataReader.Item("date")).Date)
-                        Dim MySubOutDCReader As SqlDataReader = MySubOutDCCommand.ExecuteReader(CommandBehavior.CloseConnection)
+                        Dim MySubOutDCReader As SqlDataReader = MySubOutDCCommand.ExecuteReader()
                         If MySubOutDCReader.HasRows Then
                             Do While MySubOutDCReader.Read
                                 With DataGridView2.Rows
@@ -288,6 +295,7 @@ Partial Public Class StockLedgerSingle
                                 a += 1
                             Loop
                         End If
+                        MySubOutDCReader.Close()
                         ' Only 'Direct Bill' sub bills are counted. This is an allow-list, so any
                         ' other or new BillType is left out, unlike the "<> 'DC Bill'" filters
                         ' above.
@@ -297,7 +305,7 @@ Partial Public Class StockLedgerSingle
                         MySubBillCommand.Parameters.AddWithValue("@ItemID", ItemID)
                         MySubBillCommand.Parameters.AddWithValue("@Year", If(CurAcYear, ""))
                         MySubBillCommand.Parameters.AddWithValue("@Date", CDate(MyPurDataReader.Item("date")).Date)
-                        Dim MySubBillReader As SqlDataReader = MySubBillCommand.ExecuteReader(CommandBehavior.CloseConnection)
+                        Dim MySubBillReader As SqlDataReader = MySubBillCommand.ExecuteReader()
                         If MySubBillReader.HasRows Then
                             Do While MySubBillReader.Read
                                 With DataGridView2.Rows
@@ -313,6 +321,7 @@ Partial Public Class StockLedgerSingle
                                 a += 1
                             Loop
                         End If
+                        MySubBillReader.Close()
 
 
                         ' Grouped by cost centre, so each cost centre gives one outward row per
@@ -323,7 +332,7 @@ Partial Public Class StockLedgerSingle
                         MyDailyUsageCommand.Parameters.AddWithValue("@CompID", GeneralSetting.MyCompanyID)
                         MyDailyUsageCommand.Parameters.AddWithValue("@ItemID", ItemID)
                         MyDailyUsageCommand.Parameters.AddWithValue("@Year", If(CurAcYear, ""))
-                        Dim MyDailyUsageReader As SqlDataReader = MyDailyUsageCommand.ExecuteReader(CommandBehavior.CloseConnection)
+                        Dim MyDailyUsageReader As SqlDataReader = MyDailyUsageCommand.ExecuteReader()
                         If MyDailyUsageReader.HasRows Then
                             Do While MyDailyUsageReader.Read
                                 With DataGridView2.Rows
@@ -339,6 +348,7 @@ Partial Public Class StockLedgerSingle
                                 a += 1
                             Loop
                         End If
+                        MyDailyUsageReader.Close()
                         ' Grouped by date alone, so all production of the item on a day gives one
                         ' inward row, with no bill number.
                         Dim MyDailyProQuery As String = "SELECT Date, sum(proQty) as TotQty FROM DailyPro WHERE (Date =@Date) AND (CompID =@CompID) AND (ItemID =@ItemID) AND (Year =@Year) GROUP BY Date"
@@ -347,7 +357,7 @@ Partial Public Class StockLedgerSingle
                         MyDailyProCommand.Parameters.AddWithValue("@CompID", GeneralSetting.MyCompanyID)
                         MyDailyProCommand.Parameters.AddWithValue("@ItemID", ItemID)
                         MyDailyProCommand.Parameters.AddWithValue("@Year", If(CurAcYear, ""))
-                        Dim MyDailyProReader As SqlDataReader = MyDailyProCommand.ExecuteReader(CommandBehavior.CloseConnection)
+                        Dim MyDailyProReader As SqlDataReader = MyDailyProCommand.ExecuteReader()
                         If MyDailyProReader.HasRows Then
                             Do While MyDailyProReader.Read
                                 With DataGridView2.Rows
@@ -362,6 +372,7 @@ Partial Public Class StockLedgerSingle
                                 a += 1
                             Loop
                         End If
+                        MyDailyProReader.Close()
                         ' JobInDCs are inward and add to the balance.
                         Dim MyJobInDCQuery As String = "SELECT JobInDCMain.DCRefNo, JobInDCMain.DCRefDate, Sum(JobInDCSub.Qty) as TotQty FROM JobInDCMain INNER JOIN JobInDCSub ON JobInDCMain.JobInDCID = JobInDCSub.JobInDCID WHERE (JobInDCMain.CompID =@CompID) AND (JobInDCSub.ItemID =@ItemID) AND (JobInDCMain.DCRefDate =@Date) AND (JobInDCMain.Year =@Year) GROUP BY JobInDCMain.DCRefNo, JobInDCMain.DCRefDate"
                         Dim MyJobInDCCommand As New SqlCommand(MyJobInDCQuery, MyConnection)
@@ -369,7 +380,7 @@ Partial Public Class StockLedgerSingle
                         MyJobInDCCommand.Parameters.AddWithValue("@ItemID", ItemID)
                         MyJobInDCCommand.Parameters.AddWithValue("@Date", CDate(MyPurDataReader.Item("date")).Date)
                         MyJobInDCCommand.Parameters.AddWithValue("@Year", If(CurAcYear, ""))
-                        Dim MyJobInDCReader As SqlDataReader = MyJobInDCCommand.ExecuteReader(CommandBehavior.CloseConnection)
+                        Dim MyJobInDCReader As SqlDataReader = MyJobInDCCommand.ExecuteReader()
                         If MyJobInDCReader.HasRows Then
                             Do While MyJobInDCReader.Read
                                 With DataGridView2.Rows
@@ -385,6 +396,7 @@ Partial Public Class StockLedgerSingle
                                 a += 1
                             Loop
                         End If
+                        MyJobInDCReader.Close()
                         ' Consumption of this item as a kit component. KitMaster rows whose ItemID
                         ' is this item are joined to productions of their kit (KitProSub.ItemID =
                         ' KitMaster.KitID) on the given day. There is no GROUP BY, so each kit
@@ -395,7 +407,7 @@ Partial Public Class StockLedgerSingle
                         MyKitProsubCommand.Parameters.AddWithValue("@ItemID", ItemID)
                         MyKitProsubCommand.Parameters.AddWithValue("@CompID", GeneralSetting.MyCompanyID)
                         MyKitProsubCommand.Parameters.AddWithValue("@Year", If(CurAcYear, ""))
-                        Dim MyKitProsubReader As SqlDataReader = MyKitProsubCommand.ExecuteReader(CommandBehavior.CloseConnection)
+                        Dim MyKitProsubReader As SqlDataReader = MyKitProsubCommand.ExecuteReader()
                         If MyKitProsubReader.HasRows Then
                             Do While MyKitProsubReader.Read
                                 With DataGridView2.Rows
@@ -432,6 +444,7 @@ Partial Public Class StockLedgerSingle
                                 a += 1
                             Loop
                         End If
+                        MyKitProsubReader.Close()
                         ' Kits of this item produced on the day are summed into one inward row.
                         Dim MyKitProMainQuery As String = "SELECT KitProMain.Date, Sum(KitProSub.proQty) as TotQty FROM KitProMain INNER JOIN KitProSub ON KitProMain.ProID=KitProSub.ProID WHERE (KitProMain.Date =@Date) AND (KitProMain.CompID =@CompID) AND (KitProSub.ItemID =@ItemID) AND (KitProMain.Year =@Year) GROUP BY KitProMain.Date"
                         Dim MyKitProMainCommand As New SqlCommand(MyKitProMainQuery, MyConnection)
@@ -439,7 +452,7 @@ Partial Public Class StockLedgerSingle
                         MyKitProMainCommand.Parameters.AddWithValue("@CompID", GeneralSetting.MyCompanyID)
                         MyKitProMainCommand.Parameters.AddWithValue("@ItemID", ItemID)
                         MyKitProMainCommand.Parameters.AddWithValue("@Year", If(CurAcYear, ""))
-                        Dim MyKitProMainReader As SqlDataReader = MyKitProMainCommand.ExecuteReader(CommandBehavior.CloseConnection)
+                        Dim MyKitProMainReader As SqlDataReader = MyKitProMainCommand.ExecuteReader()
                         If MyKitProMainReader.HasRows Then
                             Do While MyKitProMainReader.Read
                                 With DataGridView2.Rows
@@ -454,6 +467,7 @@ Partial Public Class StockLedgerSingle
                                 a += 1
                             Loop
                         End If
+                        MyKitProMainReader.Close()
 
 
                         ' Only 'Direct Bill' job bills are counted.
@@ -463,7 +477,7 @@ Partial Public Class StockLedgerSingle
                         MyJobBillCommand.Parameters.AddWithValue("@ItemID", ItemID)
                         MyJobBillCommand.Parameters.AddWithValue("@Year", If(CurAcYear, ""))
                         MyJobBillCommand.Parameters.AddWithValue("@Date", CDate(MyPurDataReader.Item("date")).Date)
-                        Dim MyJobBillReader As SqlDataReader = MyJobBillCommand.ExecuteReader(CommandBehavior.CloseConnection)
+                        Dim MyJobBillReader As SqlDataReader = MyJobBillCommand.ExecuteReader()
                         If MyJobBillReader.HasRows Then
                             Do While MyJobBillReader.Read
                                 With DataGridView2.Rows
@@ -479,6 +493,7 @@ Partial Public Class StockLedgerSingle
                                 a += 1
                             Loop
                         End If
+                        MyJobBillReader.Close()
 
 
 
@@ -490,7 +505,7 @@ Partial Public Class StockLedgerSingle
                         MyJobCardCommand.Parameters.AddWithValue("@CompID", GeneralSetting.MyCompanyID)
                         MyJobCardCommand.Parameters.AddWithValue("@ItemID", ItemID)
                         MyJobCardCommand.Parameters.AddWithValue("@Year", If(CurAcYear, ""))
-                        Dim MyJobCardReader As SqlDataReader = MyJobCardCommand.ExecuteReader(CommandBehavior.CloseConnection)
+                        Dim MyJobCardReader As SqlDataReader = MyJobCardCommand.ExecuteReader()
                         If MyJobCardReader.HasRows Then
                             Do While MyJobCardReader.Read
                                 With DataGridView2.Rows
@@ -506,6 +521,7 @@ Partial Public Class StockLedgerSingle
                                 a += 1
                             Loop
                         End If
+                        MyJobCardReader.Close()
                         ' JobOutDCs are outward and subtract from the balance.
                         Dim MyJobOutDCQuery As String = "SELECT JobOutDcMain.DCRefNo, JobOutDcMain.DCRefDate, Sum(JobOutDcSub.Qty) as TotQty FROM JobOutDcSub INNER JOIN JobOutDcMain ON JobOutDcSub.JobDCID = JobOutDcMain.JobDCID WHERE (JobOutDcSub.ItemID =@ItemID) AND (JobOutDcSub.Year =@Year) AND (JobOutDcSub.CompID =@CompID) AND (JobOutDcMain.DCRefDate =@Date) GROUP BY JobOutDcMain.DCRefNo, JobOutDcMain.DCRefDate"
                         Dim MyJobOutDCCommand As New SqlCommand(MyJobOutDCQuery, MyConnection)
@@ -513,7 +529,7 @@ Partial Public Class StockLedgerSingle
                         MyJobOutDCCommand.Parameters.AddWithValue("@Year", If(CurAcYear, ""))
                         MyJobOutDCCommand.Parameters.AddWithValue("@CompID", GeneralSetting.MyCompanyID)
                         MyJobOutDCCommand.Parameters.AddWithValue("@Date", CDate(MyPurDataReader.Item("date")).Date)
-                        Dim MyJobOutDCReader As SqlDataReader = MyJobOutDCCommand.ExecuteReader(CommandBehavior.CloseConnection)
+                        Dim MyJobOutDCReader As SqlDataReader = MyJobOutDCCommand.ExecuteReader()
                         If MyJobOutDCReader.HasRows Then
                             Do While MyJobOutDCReader.Read
                                 With DataGridView2.Rows
@@ -529,6 +545,7 @@ Partial Public Class StockLedgerSingle
                                 a += 1
                             Loop
                         End If
+                        MyJobOutDCReader.Close()
                         ' As with purchases, 'DC Bill' rental bills give no row here. Every other
                         ' rental bill counts as outward stock.
                         Dim MyRentalBillQuery As String = "SELECT RentalMain.RentalBillRefNo, RentalMain.RentalDate, Sum(RentalDetail.Qty) as TotQty FROM RentalMain INNER JOIN RentalDetail ON RentalMain.RentalBillID = RentalDetail.RentalBillID WHERE (RentalMain.BillType <> 'DC Bill') AND (RentalMain.CompID =@CompID) AND (RentalDetail.ItemID =@ItemID) AND (RentalMain.Year =@Year) AND (RentalMain.RentalDate = @Date) GROUP BY RentalMain.RentalBillRefNo, RentalMain.RentalDate"
@@ -537,7 +554,7 @@ Partial Public Class StockLedgerSingle
                         MyRentalBillCommand.Parameters.AddWithValue("@ItemID", ItemID)
                         MyRentalBillCommand.Parameters.AddWithValue("@Year", If(CurAcYear, ""))
                         MyRentalBillCommand.Parameters.AddWithValue("@Date", CDate(MyPurDataReader.Item("date")).Date)
-                        Dim MyRentalBillReader As SqlDataReader = MyRentalBillCommand.ExecuteReader(CommandBehavior.CloseConnection)
+                        Dim MyRentalBillReader As SqlDataReader = MyRentalBillCommand.ExecuteReader()
                         If MyRentalBillReader.HasRows Then
                             Do While MyRentalBillReader.Read
                                 With DataGridView2.Rows
@@ -553,6 +570,7 @@ Partial Public Class StockLedgerSingle
                                 a += 1
                             Loop
                         End If
+                        MyRentalBillReader.Close()
 
 
                     Loop

@@ -194,8 +194,8 @@ Partial Public Class StockLedgerSingle
                 Dim readerConnection2 As SqlDataReader
 
                 ' CloseConnection ties the shared connection to this reader, so once the reader is
-                ' closed the connection is closed too. Every inner reader below is opened the same
-                ' way on the same connection.
+                ' closed the connection is closed too. Every inner reader below is opened on the
+                ' same connection without it, and closed once its rows are read.
                 readerConnection2 = readerCommand2.ExecuteReader(CommandBehavior.CloseConnection)
 
                 ' When no movement falls in the range, no movement rows and no stock-value row are
@@ -227,7 +227,7 @@ Partial Public Class StockLedgerSingle
                         ' below builds @date the same way, so the date values all take one form.
                         readerCommand6.Parameters.AddWithValue("@date", Format(readerConnection2("Date"), "MM/dd/yyyy"))
                         Dim readerConnection5 As SqlDataReader
-                        readerConnection5 = readerCommand6.ExecuteReader(CommandBehavior.CloseConnection)
+                        readerConnection5 = readerCommand6.ExecuteReader()
                         If readerConnection5.HasRows Then
                             Do While readerConnection5.Read
                                 .Rows.Add()
@@ -268,6 +268,7 @@ Partial Public Class StockLedgerSingle
                                 i = i + 1
                             Loop
                         End If
+                        readerConnection5.Close()
                         ' Lines on purchase bills of type 'DC Bill' never reach the grid or the
                         ' running balance. The sales bill and rental bill queries apply the same
                         ' exclusion.
@@ -286,7 +287,7 @@ Partial Public Class StockLedgerSingle
                         readerCommand4.Parameters.AddWithValue("@itemid", ItemID)
                         readerCommand4.Parameters.AddWithValue("@date", Format(readerConnection2("date"), "MM/dd/yyyy"))
                         Dim readerConnection4 As SqlDataReader
-                        readerConnection4 = readerCommand4.ExecuteReader(CommandBehavior.CloseConnection)
+                        readerConnection4 = readerCommand4.ExecuteReader()
 
                         If readerConnection4.HasRows Then
                             Do While readerConnection4.Read
@@ -338,6 +339,7 @@ Partial Public Class StockLedgerSingle
                                 i = i + 1
                             Loop
                         End If
+                        readerConnection4.Close()
                         Dim readerCommand11 As String = "SELECT PurReturnMain.PurReturnRefNo," _
                    & " PurReturnMain.ReturnDate, PurReturnMain.SupplierName," _
                    & " PurReturnDetail.Qty, PurReturnDetail.QtyUnit, PurReturnDetail.MainUnit, " _
@@ -354,7 +356,7 @@ Partial Public Class StockLedgerSingle
                         readerCommand2a.Parameters.AddWithValue("@itemid", ItemID)
                         readerCommand2a.Parameters.AddWithValue("@date", Format(readerConnection2("date"), "MM/dd/yyyy"))
                         Dim readerConnection2d As SqlDataReader
-                        readerConnection2d = readerCommand2a.ExecuteReader(CommandBehavior.CloseConnection)
+                        readerConnection2d = readerCommand2a.ExecuteReader()
 
                         If readerConnection2d.HasRows Then
                             Do While readerConnection2d.Read
@@ -394,6 +396,7 @@ Partial Public Class StockLedgerSingle
                             Loop
 
                         End If
+                        readerConnection2d.Close()
 
 
                         Dim readerCommand12 As String = "SELECT salesdcmain.dcrefdate, SalesDCMain.DCRefNo, SalesDCMain.DCRefDate, SalesDCMain.CustomerName, " _
@@ -409,7 +412,7 @@ Partial Public Class StockLedgerSingle
                         readerCommand5.Parameters.AddWithValue("@itemid", ItemID)
                         readerCommand5.Parameters.AddWithValue("@date", Format(readerConnection2("date"), "MM/dd/yyyy"))
                         Dim readerConnection5a As SqlDataReader
-                        readerConnection5a = readerCommand5.ExecuteReader(CommandBehavior.CloseConnection)
+                        readerConnection5a = readerCommand5.ExecuteReader()
 
                         If readerConnection5a.HasRows Then
                             Do While readerConnection5a.Read
@@ -443,6 +446,7 @@ Partial Public Class StockLedgerSingle
                                 i = i + 1
                             Loop
                         End If
+                        readerConnection5a.Close()
                         Dim readerCommand13 As String = "SELECT SalesBillMain.Screen, SalesBillMain.SalesVName, " _
                           & "SalesBillMain.SalesBillRefNo, SalesBillMain.SalesDate" _
                           & ", SalesBillMain.CustomerName, SalesBillDetail.Qty, SalesBillDetail.QtyUnit, SalesBillDetail.MainUnit, SalesBillDetail.InnerUnit, SalesBillDetail.UnitNos," _
@@ -458,7 +462,7 @@ Partial Public Class StockLedgerSingle
                         readerCommand6a.Parameters.AddWithValue("@itemid", ItemID)
                         readerCommand6a.Parameters.AddWithValue("@date", Format(readerConnection2("date"), "MM/dd/yyyy"))
                         Dim readerConnection5x As SqlDataReader
-                        readerConnection5x = readerCommand6a.ExecuteReader(CommandBehavior.CloseConnection)
+                        readerConnection5x = readerCommand6a.ExecuteReader()
 
                         If readerConnection5x.HasRows Then
                             Do While readerConnection5x.Read
@@ -497,6 +501,7 @@ Partial Public Class StockLedgerSingle
                                 i = i + 1
                             Loop
                         End If
+                        readerConnection5x.Close()
                         Dim readerCommand8 As String = "SELECT SalesReturnMain.SalesReturnRefNo," _
                     & " SalesReturnMain.ReturnDate, SalesReturnMain.CustomerName," _
                     & " SalesReturnDetail.Qty, SalesReturnDetail.QtyUnit, SalesReturnDetail.DecPlace, SalesReturnDetail.UnitType, SalesReturnDetail.MainUnit, " _
@@ -512,7 +517,7 @@ Partial Public Class StockLedgerSingle
                         readerCommand7.Parameters.AddWithValue("@itemid", ItemID)
                         readerCommand7.Parameters.AddWithValue("@date", Format(readerConnection2("Date"), "MM/dd/yyyy"))
                         Dim readerConnection7 As SqlDataReader
-                        readerConnection7 = readerCommand7.ExecuteReader(CommandBehavior.CloseConnection)
+                        readerConnection7 = readerCommand7.ExecuteReader()
 
                         If readerConnection7.HasRows Then
                             Do While readerConnection7.Read
@@ -552,6 +557,7 @@ Partial Public Class StockLedgerSingle
                             Loop
 
                         End If
+                        readerConnection7.Close()
 
                         Dim readerCommand9 As String = "SELECT SubInDCMain.DCRefNo," _
                   & " SubInDCMain.DCRefDate, SubInDCMain.ContractorName, SubInDCSub.Qty, SubInDCSub.QtyUnit," _
@@ -566,7 +572,7 @@ Partial Public Class StockLedgerSingle
                         readerCommand8a.Parameters.AddWithValue("@itemid", ItemID)
                         readerCommand8a.Parameters.AddWithValue("@date", Format(readerConnection2("date"), "MM/dd/yyyy"))
                         Dim readerConnection8 As SqlDataReader
-                        readerConnection8 = readerCommand8a.ExecuteReader(CommandBehavior.CloseConnection)
+                        readerConnection8 = readerCommand8a.ExecuteReader()
 
                         If readerConnection8.HasRows Then
                             Do While readerConnection8.Read
@@ -602,6 +608,7 @@ Partial Public Class StockLedgerSingle
                             Loop
 
                         End If
+                        readerConnection8.Close()
                         Dim readerCommand10 As String = "SELECT SubOutDCMain.DCRefNo," _
                & " SubOutDCMain.DCRefDate, SubOutDCMain.ContractorName, " _
                & "SubOutDCSub.Qty, SubOutDCSub.QtyUnit, SubOutDCSub.MainUnit, SubOutDCSub.InnerUnit," _
@@ -616,7 +623,7 @@ Partial Public Class StockLedgerSingle
                         readerCommand9a.Parameters.AddWithValue("@itemid", ItemID)
                         readerCommand9a.Parameters.AddWithValue("@date", Format(readerConnection2("date"), "MM/dd/yyyy"))
                         Dim readerConnection9 As SqlDataReader
-                        readerConnection9 = readerCommand9a.ExecuteReader(CommandBehavior.CloseConnection)
+                        readerConnection9 = readerCommand9a.ExecuteReader()
 
                         If readerConnection9.HasRows Then
                             Do While readerConnection9.Read
@@ -652,6 +659,7 @@ Partial Public Class StockLedgerSingle
                             Loop
 
                         End If
+                        readerConnection9.Close()
                         ' Only sub-contract bills of type 'Direct Bill' add rows. No VAT rate is
                         ' selected, so the plain stored price is written and CheckEdit1 has no
                         ' effect on these rows.
@@ -670,7 +678,7 @@ Partial Public Class StockLedgerSingle
                         readerCommand10a.Parameters.AddWithValue("@itemid", ItemID)
                         readerCommand10a.Parameters.AddWithValue("@date", Format(readerConnection2("date"), "MM/dd/yyyy"))
                         Dim readerConnection10 As SqlDataReader
-                        readerConnection10 = readerCommand10a.ExecuteReader(CommandBehavior.CloseConnection)
+                        readerConnection10 = readerCommand10a.ExecuteReader()
 
                         If readerConnection10.HasRows Then
                             Do While readerConnection10.Read
@@ -705,6 +713,7 @@ Partial Public Class StockLedgerSingle
                             Loop
 
                         End If
+                        readerConnection10.Close()
                         ' Daily usage rows have no party or bill number; they only reduce the
                         ' balance.
                         Dim readerCommand15 As String = "SELECT Date, Qty, QtyUnit, MainUnit, InnerUnit, UnitNos" _
@@ -718,7 +727,7 @@ Partial Public Class StockLedgerSingle
                         readerCommand11a.Parameters.AddWithValue("@itemid", ItemID)
                         readerCommand11a.Parameters.AddWithValue("@date", Format(readerConnection2("date"), "MM/dd/yyyy"))
                         Dim readerConnection11 As SqlDataReader
-                        readerConnection11 = readerCommand11a.ExecuteReader(CommandBehavior.CloseConnection)
+                        readerConnection11 = readerCommand11a.ExecuteReader()
 
                         If readerConnection11.HasRows Then
                             Do While readerConnection11.Read
@@ -748,6 +757,7 @@ Partial Public Class StockLedgerSingle
                             Loop
 
                         End If
+                        readerConnection11.Close()
                         ' Daily production reads ProQty and ProUnit instead of Qty and QtyUnit,
                         ' and adds the quantity to the balance.
                         Dim readerCommand16 As String = "SELECT Date, proQty, proUnit, MainUnit, InnerUnit, UnitNos" _
@@ -761,7 +771,7 @@ Partial Public Class StockLedgerSingle
                         readerCommand12a.Parameters.AddWithValue("@itemid", ItemID)
                         readerCommand12a.Parameters.AddWithValue("@date", Format(readerConnection2("date"), "MM/dd/yyyy"))
                         Dim readerConnection12a As SqlDataReader
-                        readerConnection12a = readerCommand12a.ExecuteReader(CommandBehavior.CloseConnection)
+                        readerConnection12a = readerCommand12a.ExecuteReader()
 
                         If readerConnection12a.HasRows Then
                             Do While readerConnection12a.Read
@@ -795,6 +805,7 @@ Partial Public Class StockLedgerSingle
                             Loop
 
                         End If
+                        readerConnection12a.Close()
                         Dim readerCommand17 As String = "SELECT JobInDCMain.DCRefNo," _
       & " JobInDCMain.DCRefDate, JobInDCMain.CustomerName, JobInDCSub.Qty, JobInDCSub.QtyUnit," _
       & " JobInDCSub.MainUnit, JobInDCSub.InnerUnit, JobInDCSub.UnitType, JobInDCSub.UnitNos, JobInDCSub.Decimal FROM JobInDCMain INNER JOIN JobInDCSub ON " _
@@ -808,7 +819,7 @@ Partial Public Class StockLedgerSingle
                         readerCommand13a.Parameters.AddWithValue("@itemid", ItemID)
                         readerCommand13a.Parameters.AddWithValue("@date", Format(readerConnection2("date"), "MM/dd/yyyy"))
                         Dim readerConnection13 As SqlDataReader
-                        readerConnection13 = readerCommand13a.ExecuteReader(CommandBehavior.CloseConnection)
+                        readerConnection13 = readerCommand13a.ExecuteReader()
 
                         If readerConnection13.HasRows Then
                             Do While readerConnection13.Read
@@ -844,6 +855,7 @@ Partial Public Class StockLedgerSingle
                             Loop
 
                         End If
+                        readerConnection13.Close()
                         ' This covers kit usage, where the item is a component of a kit
                         ' (KitMaster.ItemID) that was produced on this date. The quantity consumed
                         ' is the component quantity per kit times the number of kits produced, and
@@ -861,7 +873,7 @@ Partial Public Class StockLedgerSingle
                         readerCommand14a.Parameters.AddWithValue("@itemid", ItemID)
                         readerCommand14a.Parameters.AddWithValue("@date", Format(readerConnection2("date"), "MM/dd/yyyy"))
                         Dim readerConnection14 As SqlDataReader
-                        readerConnection14 = readerCommand14a.ExecuteReader(CommandBehavior.CloseConnection)
+                        readerConnection14 = readerCommand14a.ExecuteReader()
 
                         If readerConnection14.HasRows Then
                             Do While readerConnection14.Read
@@ -899,6 +911,7 @@ Partial Public Class StockLedgerSingle
                             Loop
 
                         End If
+                        readerConnection14.Close()
                         ' This covers kit production, where the produced kit itself
                         ' (KitProSub.ItemID) is added to the balance as inward stock. Like daily
                         ' production, it reads ProQty and ProUnit.
@@ -915,7 +928,7 @@ Partial Public Class StockLedgerSingle
                         readerCommand15a.Parameters.AddWithValue("@itemid", ItemID)
                         readerCommand15a.Parameters.AddWithValue("@date", Format(readerConnection2("date"), "MM/dd/yyyy"))
                         Dim readerConnection15 As SqlDataReader
-                        readerConnection15 = readerCommand15a.ExecuteReader(CommandBehavior.CloseConnection)
+                        readerConnection15 = readerCommand15a.ExecuteReader()
 
                         If readerConnection15.HasRows Then
                             Do While readerConnection15.Read
@@ -947,6 +960,7 @@ Partial Public Class StockLedgerSingle
                             Loop
 
                         End If
+                        readerConnection15.Close()
 
                         ' Only job bills of type 'Direct Bill' add rows. No VAT rate is selected,
                         ' so CheckEdit1 has no effect on the price shown.
@@ -965,7 +979,7 @@ Partial Public Class StockLedgerSingle
                         readerCommand16a.Parameters.AddWithValue("@itemid", ItemID)
                         readerCommand16a.Parameters.AddWithValue("@date", Format(readerConnection2("date"), "MM/dd/yyyy"))
                         Dim readerConnection16 As SqlDataReader
-                        readerConnection16 = readerCommand16a.ExecuteReader(CommandBehavior.CloseConnection)
+                        readerConnection16 = readerCommand16a.ExecuteReader()
 
                         If readerConnection16.HasRows Then
                             Do While readerConnection16.Read
@@ -999,6 +1013,7 @@ Partial Public Class StockLedgerSingle
                             Loop
 
                         End If
+                        readerConnection16.Close()
                         Dim readerCommand21 As String = "SELECT OrderDate, JobCardNo, CustomerName, Qty, QtyUnit, MainUnit, InnerUnit, UnitNos, UnitType, Decimal" _
                         & " FROM JobCardMain" _
                         & " WHERE (OrderDate =@date" _
@@ -1010,7 +1025,7 @@ Partial Public Class StockLedgerSingle
                         readerCommand17a.Parameters.AddWithValue("@itemid", ItemID)
                         readerCommand17a.Parameters.AddWithValue("@date", Format(readerConnection2("date"), "MM/dd/yyyy"))
                         Dim readerConnection17 As SqlDataReader
-                        readerConnection17 = readerCommand17a.ExecuteReader(CommandBehavior.CloseConnection)
+                        readerConnection17 = readerCommand17a.ExecuteReader()
 
                         If readerConnection17.HasRows Then
                             Do While readerConnection17.Read
@@ -1042,6 +1057,7 @@ Partial Public Class StockLedgerSingle
                             Loop
 
                         End If
+                        readerConnection17.Close()
                         Dim readerCommand22 As String = "SELECT JobOutDcMain.DCRefNo," _
           & " JobOutDcMain.DCRefDate, JobOutDcMain.CustomerNAme, JobOutDcSub.Qty, JobOutDcSub.QtyUnit," _
           & " JobOutDcSub.MainUnit, JobOutDcSub.InnerUnit, JobOutDcSub.UnitType, JobOutDcSub.UnitNos, JobOutDcSub.Decimal" _
@@ -1055,7 +1071,7 @@ Partial Public Class StockLedgerSingle
                         readerCommand18a.Parameters.AddWithValue("@itemid", ItemID)
                         readerCommand18a.Parameters.AddWithValue("@date", Format(readerConnection2("date"), "MM/dd/yyyy"))
                         Dim readerConnection18 As SqlDataReader
-                        readerConnection18 = readerCommand18a.ExecuteReader(CommandBehavior.CloseConnection)
+                        readerConnection18 = readerCommand18a.ExecuteReader()
 
                         If readerConnection18.HasRows Then
                             Do While readerConnection18.Read
@@ -1093,6 +1109,7 @@ Partial Public Class StockLedgerSingle
                             Loop
 
                         End If
+                        readerConnection18.Close()
                         Dim readerCommand23 As String = "SELECT RentalMain.RentalVName, RentalMain.RentalBillRefNo," _
                        & " RentalMain.RentalDate, RentalMain.CustomerName, RentalDetail.Qty, RentalDetail.QtyUnit," _
                        & " RentalDetail.MainUnit, RentalDetail.InnerUnit, RentalDetail.UnitNos, RentalDetail.UnitType," _
@@ -1107,7 +1124,7 @@ Partial Public Class StockLedgerSingle
                         readerCommand19a.Parameters.AddWithValue("@itemid", ItemID)
                         readerCommand19a.Parameters.AddWithValue("@date", Format(readerConnection2("date"), "MM/dd/yyyy"))
                         Dim readerConnection19 As SqlDataReader
-                        readerConnection19 = readerCommand19a.ExecuteReader(CommandBehavior.CloseConnection)
+                        readerConnection19 = readerCommand19a.ExecuteReader()
 
                         If readerConnection19.HasRows Then
                             Do While readerConnection19.Read
@@ -1148,6 +1165,7 @@ Partial Public Class StockLedgerSingle
                                 i = i + 1
                             Loop
                         End If
+                        readerConnection19.Close()
 
                     Loop
 
