@@ -229,6 +229,33 @@ Public Class SaleBillTests
     End Sub
 
     <Fact>
+    Public Sub RetailBillEditedPostsItsAgentCommissionJournalAgain()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.RetailSaleBillToolStripMenuItem, Sub()
+                                                                                          TaxedItem("O15", "Agent Soap", 100)
+                                                                                          Picks.GroupLedger("Cash Agent", "Agents") : Picks.GroupLedger("Cash Agent Commission", "Agent Commission")
+                                                                                          Session.Scalar("UPDATE compmast SET salesagent='True', showagentinfo='True' WHERE compname='Demo Company'")
+                                                                                      End Sub)
+                   Try
+                       Dim F = Entry.Opened(Of CashBill)()
+                       F.DateEdit1.DateTime = ListedDay()
+                       Entry.Fill(F, F.GroupControl5, "TextEdit19=Agent Soap", "TextEdit20=2", "TextEdit19=", "ComboBoxEdit12=Cash Agent", "TextEdit15=5", "ComboBoxEdit17=Cash Agent Commission")
+                       Save(F.SimpleButton1)
+                       Dim Bill = BillOf("Agent Soap"), Journal = Header(Bill, "journalno")
+                       Recall(F.ToolStripButton10, F.DataGridView3, Bill)
+                       F.DataGridView1.CurrentCell = F.DataGridView1.Item("qtycol", 0)
+                       Entry.Fill(F, F.GroupControl5, "TextEdit20=4", "TextEdit19=")
+                       Save(F.SimpleButton1)
+                       Assert.Equal(Journal, Header(Bill, "journalno"))
+                       Assert.Equal(10.5D, CDec(Session.Scalar("SELECT debit FROM transdata WHERE ledgername='Cash Agent Commission' and vouchertype='Journal' and entryrefno=@p0", Journal)))
+                   Finally
+                       Session.Scalar("UPDATE compmast SET salesagent='False', showagentinfo='False' WHERE compname='Demo Company'")
+                       Session.Scalar("UPDATE ledgermast SET active='False' WHERE ledgername IN ('Cash Agent', 'Cash Agent Commission')")
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub RetailBillOpensThePointOfSaleWhenTheCompanyUsesIt()
         Ui.Run(Sub()
                    ' Company Settings' "Use POS for Cash Bill", as it sets it for the session.

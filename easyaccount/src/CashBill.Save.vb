@@ -581,6 +581,34 @@ CashLedgerID & ", @CustomerName, @Street, " & _
                     Next
 
                 End If
+
+                If IsTransaction = True Then
+                    If AgentLedgerID > 0 And CDec(TextEdit16.Text) > 0 And AgentComLedgerID > 0 Then
+                        ' The commission journal deleted above is posted again under the bill's
+                        ' journal number. A bill that had none takes the number read at the start.
+                        If ExJournalNumber > 0 Then JournalNo = ExJournalNumber
+                        transCR.CommandText = "INSERT INTO [dbo].[transdata] ([entryrefno], [date], [DrCr], [ledgername], [debit], [credit], [ledgerid], " & _
+                            "[compid], [entrydirectly], [year], [slno], [narration], [taxtype], [taxper], [vouchertype], [vouchername], [refno], [isselected], [selid], [selvtype], [partamt]) VALUES(" & _
+                            JournalNo & ", '" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "', 'Cr', @AgentName, '0', " & CDec(TextEdit16.Text) & _
+                            ", " & AgentLedgerID & ", " & GeneralSetting.MyCompanyID & ", " & "'False', '" & CurAcYear & "', '1', @ERefNo, '', '0', 'Journal', 'Journal', @RefNo, 'False', '0', '', '0');"
+                        transCR.ExecuteNonQuery()
+
+                        transCR.CommandText = "UPDATE ledgermastyear SET ismodified='True' WHERE ledgerid=" & AgentLedgerID & " and compid=" & GeneralSetting.MyCompanyID & " and year='" & CurAcYear & "'"
+                        transCR.ExecuteNonQuery()
+
+                        transCR.CommandText = "INSERT INTO [dbo].[transdata] ([entryrefno], [date], [DrCr], [ledgername], [debit], [credit], [ledgerid], " & _
+                            "[compid], [entrydirectly], [year], [slno], [narration], [taxtype], [taxper], [vouchertype], [vouchername], [refno], [isselected], [selid], [selvtype], [partamt]) VALUES(" & _
+                            JournalNo & ", '" & Format(DateEdit1.DateTime, "MM/dd/yyyy") & "', 'Dr', @AgentComLedger, " & CDec(TextEdit16.Text) & ", " & "'0', " & AgentComLedgerID & _
+                            ", " & GeneralSetting.MyCompanyID & ", " & "'False', '" & CurAcYear & "', '0', @ERefNo, '', '0', 'Journal', 'Journal', @RefNo, 'False', '0', '', '0');"
+                        transCR.ExecuteNonQuery()
+
+                        transCR.CommandText = "UPDATE ledgermastyear SET ismodified='True' WHERE ledgerid=" & AgentComLedgerID & " and compid=" & GeneralSetting.MyCompanyID & " and year='" & CurAcYear & "'"
+                        transCR.ExecuteNonQuery()
+
+                        transCR.CommandText = "UPDATE salesbillmain SET journalno=" & JournalNo & " WHERE salesbillid=" & SalesBillID
+                        transCR.ExecuteNonQuery()
+                    End If
+                End If
                 ''5. calculate bill entry monthly cash (+ve)
                 CurBalance.LastDate(CDate(Format(DateEdit1.DateTime, CSDateFormat)))
 
