@@ -256,6 +256,25 @@ Public Class SaleBillTests
     End Sub
 
     <Fact>
+    Public Sub RetailBillForAPartyWithNoPriceGroupAfterOneWithAGroupTakesItsSalesRate()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.RetailSaleBillToolStripMenuItem, Sub()
+                                                                                          TaxedItem("O16", "Plain Soap", 100)
+                                                                                          Session.Scalar("UPDATE partymast SET pricegroup='Cash Gold' WHERE partyid=@p0", Picks.AddParty("Gold Cash Buyer", "Customer"))
+                                                                                          Session.Scalar("UPDATE partymast SET pricegroup=NULL, pricetype='Sales Price' WHERE partyid=@p0", Picks.AddParty("Plain Cash Buyer", "Customer"))
+                                                                                          Session.Scalar("INSERT INTO salespricegroup (groupname, itemid, itemcode, itemname, price, compid) SELECT 'Cash Gold', itemid, itemcode, itemname, 70, compid FROM itemmaster WHERE itemname='Plain Soap'")
+                                                                                      End Sub)
+                   Dim F = Entry.Opened(Of CashBill)()
+                   F.TextEdit2.Text = "Gold Cash Buyer"
+                   Session.Press(F.TextEdit2, Keys.Enter)
+                   F.TextEdit2.Focus()
+                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Plain Cash Buyer", "TextEdit19=Plain Soap", "TextEdit20=1", "TextEdit19=")
+                   Session.Scalar("DELETE FROM salespricegroup WHERE groupname='Cash Gold'")
+                   Assert.Equal("100.00", F.DataGridView1.Item("pricecol", 0).Value)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub RetailBillOpensThePointOfSaleWhenTheCompanyUsesIt()
         Ui.Run(Sub()
                    ' Company Settings' "Use POS for Cash Bill", as it sets it for the session.

@@ -62,6 +62,12 @@ Partial Public Class CashBill
             Else
                 If PartyMastQueryDataGridView.RowCount > 0 Then
                     With PartyMastQueryDataGridView
+                        ' A null cell skips its assignment below, so these start from a party
+                        ' with no ID, price group or discount rather than the previous party's.
+                        CustomerID = 0
+                        PriceGrp = "None"
+                        CustDisPer = 0
+                        DisType = "LESS"
                         ' Assigning the name raises TextChanged, which refills PartyMastQuery from
                         ' the new text, so the name is assigned only after the remaining columns
                         ' of the current row are read here.
@@ -132,8 +138,9 @@ Partial Public Class CashBill
         End If
         Exit Sub
 ' Error 13 is a type mismatch, which a cell holding DBNull raises when copied into a text box or
-' numeric field. Resume Next skips only that statement, so that field keeps whatever it held
-' before and the remaining columns are still read.
+' numeric field. Resume Next skips only that statement, so an ID, price group or discount keeps the
+' value set before the row is read, an address box keeps its text, and the remaining columns are
+' still read.
 ERR1:   If Err.Number = 13 Then Resume Next
         MsgBox(Err.Number & " - " & Err.Description, MsgBoxStyle.OkOnly)
     End Sub
@@ -195,6 +202,11 @@ ERR1:   If Err.Number = 13 Then Resume Next
         On Error GoTo ERR1
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             With PartyMastQueryDataGridView
+                ' As in TextEdit2_KeyDown, a null cell leaves these at no party's values.
+                CustomerID = 0
+                PriceGrp = "None"
+                CustDisPer = 0
+                DisType = "LESS"
                 ' Assigning the name raises TextChanged, which refills PartyMastQuery, so the name
                 ' is assigned only after the other columns of this row are read.
                 TextEdit3.Text = .Item("streetcol", .CurrentRow.Index).Value
@@ -234,7 +246,7 @@ ERR1:   If Err.Number = 13 Then Resume Next
         End If
         Exit Sub
 ' Error 13, a type mismatch such as a DBNull cell, skips just the failing assignment and leaves
-' that field at its previous value.
+' that field at the value set before the row is read.
 ERR1:   If Err.Number = 13 Then Resume Next
         MsgBox(Err.Number & " - " & Err.Description, MsgBoxStyle.OkOnly)
     End Sub
