@@ -409,6 +409,28 @@ Public Class SalesTests
     End Sub
 
     <Fact>
+    Public Sub SalesReturnForAPartyWithNoPriceGroupAfterOneWithAGroupTakesItsSalesRate()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.SalesReturnToolStripMenuItem, Sub()
+                                                                                      Accounts() : Item("R24", "Tape Roll", 10)
+                                                                                      Session.Scalar("UPDATE partymast SET pricegroup='Return Gold' WHERE partyid=@p0", Picks.AddParty("Gold Return Buyer", "Customer"))
+                                                                                      Session.Scalar("UPDATE partymast SET pricegroup=NULL, pricetype='Sales Price' WHERE partyid=@p0", Picks.AddParty("Plain Return Buyer", "Customer"))
+                                                                                      Session.Scalar("INSERT INTO salespricegroup (groupname, itemid, itemcode, itemname, price, compid) SELECT 'Return Gold', itemid, itemcode, itemname, 7, compid FROM itemmaster WHERE itemname='Tape Roll'")
+                                                                                  End Sub)
+                   Dim F = Session.Forms.SalesReturn
+                   For Each Name In {"Gold Return Buyer", "Plain Return Buyer"}
+                       F.TextEdit2.Text = Name
+                       Session.Press(F.TextEdit2, Keys.Enter)
+                   Next
+                   ' The bill number cell is current already, so the second pick leaves the focus in the name box.
+                   F.TextEdit11.Focus()
+                   Entry.Fill(F, F.GroupControl5, "TextEdit19=Tape Roll", "TextEdit20=1", "TextEdit19=")
+                   Session.Scalar("DELETE FROM salespricegroup WHERE groupname='Return Gold'")
+                   Assert.Equal("10.00", F.DataGridView1.Item("pricecol", 0).Value)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SalesReturnEditedUnderAnotherSalesTypeIsPostedOnce()
         Ui.Run(Sub()
                    MasterTests.Open(Function(M) M.SalesReturnToolStripMenuItem, Sub()

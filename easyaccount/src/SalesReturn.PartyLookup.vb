@@ -64,6 +64,8 @@ Partial Public Class SalesReturn
                     CustomerID = 0
                     LedgerID = 0
                     CustDisPer = 0
+                    PriceGrp = ""
+                    DisType = "LESS"
                     TextEdit3.Text = .Item("streetcol", .CurrentRow.Index).Value
                     TextEdit4.Text = .Item("areacol", .CurrentRow.Index).Value
                     TextEdit5.Text = .Item("placecol", .CurrentRow.Index).Value
@@ -109,8 +111,9 @@ Partial Public Class SalesReturn
         Exit Sub
 Herr:
         ' Error 13 is a type mismatch, such as a null cell converted to text or a number. Resume
-        ' Next skips only that assignment, so the field stays 0 (CustomerID, LedgerID, CustDisPer)
-        ' or keeps the previous selection's value. Any other error shows its number and ends the
+        ' Next skips only that assignment, so the field stays 0 (CustomerID, LedgerID, CustDisPer),
+        ' "" (PriceGrp), "LESS" (DisType) or, for an address box, keeps the previous selection's
+        ' text. Any other error shows its number and ends the
         ' handler, leaving later steps such as hiding the list undone.
         If Err.Number = 13 Then
             Resume Next
@@ -181,6 +184,8 @@ Herr:
                 CustomerID = 0
                 LedgerID = 0
                 CustDisPer = 0
+                PriceGrp = ""
+                DisType = "LESS"
                 TextEdit3.Text = .Item("streetcol", .CurrentRow.Index).Value
                 TextEdit4.Text = .Item("areacol", .CurrentRow.Index).Value
                 TextEdit5.Text = .Item("placecol", .CurrentRow.Index).Value
