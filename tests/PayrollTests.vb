@@ -585,6 +585,9 @@ Public Class PayrollTests
         Ui.Run(Sub()
                    Dim EmpID As Integer
                    MasterTests.Open(Function(M) M.SalaryStatementToolStripMenuItem, Sub() EmpID = AddWorker("Hari", "H1", 99, 3100, "10/05/2026", "10/06/2026"))
+                   ' Another company's statement and payslip of the same month, which this company's save and delete leave.
+                   Dim OtherPayID = Session.Scalar("INSERT INTO salstatement1 (date, year, compid, empname, empid, netsalary) OUTPUT INSERTED.PayID VALUES ('10/31/2026', @p0, @p1, 'Other Hari', 0, 500)", CompSetModule.CurAcYear, GeneralSetting.MyCompanyID + 1)
+                   Session.Scalar("INSERT INTO payslip (slipno, empid, compid, date, payid, year) VALUES (1, 0, @p0, '10/31/2026', @p1, @p2)", GeneralSetting.MyCompanyID + 1, OtherPayID, CompSetModule.CurAcYear)
                    Dim F = Session.Forms.SalaryStmnt
                    F.DateEdit1.DateTime = New Date(2026, 10, 31)
                    F.RadioGroup2.SelectedIndex = 3
@@ -611,6 +614,7 @@ Public Class PayrollTests
                    F.ToolStripButton2.PerformClick()
                    Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM salstatement1 WHERE empid=@p0", EmpID)))
                    Assert.False(CBool(Session.Scalar("SELECT ispaid FROM attendance WHERE empid=@p0 and date='10/05/2026' and slno=1", EmpID)))
+                   Assert.Equal(1, CInt(Session.Scalar("SELECT COUNT(*) FROM payslip INNER JOIN salstatement1 ON salstatement1.payid=payslip.payid WHERE salstatement1.payid=@p0", OtherPayID)))
                End Sub)
     End Sub
 

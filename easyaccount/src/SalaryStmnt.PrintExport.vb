@@ -18,10 +18,12 @@ Partial Public Class SalaryStmnt
             Dim my_reader As SqlDataReader
             Dim my_command As SqlCommand
             ' Only the month and year of @StmtDate are compared, so any day picked in the editor
-            ' selects every statement row of that month. Rows come back in payid order.
-            Dim QueryRet As String = "SELECT salstatement1.*, empmaster.empcode FROM salstatement1 INNER JOIN empmaster ON salstatement1.empid=empmaster.empid WHERE (MONTH(salstatement1.Date) = MONTH(@StmtDate)) and (YEAR(salstatement1.Date) = YEAR(@StmtDate)) ORDER BY salstatement1.payid"
+            ' selects every statement row of the current company for that month. Rows come back in
+            ' payid order.
+            Dim QueryRet As String = "SELECT salstatement1.*, empmaster.empcode FROM salstatement1 INNER JOIN empmaster ON salstatement1.empid=empmaster.empid WHERE (MONTH(salstatement1.Date) = MONTH(@StmtDate)) and (YEAR(salstatement1.Date) = YEAR(@StmtDate)) and salstatement1.compid=@CompID ORDER BY salstatement1.payid"
             my_command = New SqlCommand(QueryRet, my_connection)
             my_command.Parameters.AddWithValue("@StmtDate", DateEdit1.DateTime)
+            my_command.Parameters.AddWithValue("@CompID", MyCompanyID)
             my_reader = my_command.ExecuteReader(CommandBehavior.CloseConnection)
             If my_reader.HasRows Then
                 Do While my_reader.Read()
@@ -95,24 +97,26 @@ Partial Public Class SalaryStmnt
         ' The grid's row count is the only gate. The deletes below use the editor's current month,
         ' not the month last loaded. With an empty grid, the empty transaction still commits.
         If DGVSalaryStatement.RowCount > 0 Then
-            ' One parameter is shared by all four statements on this command.
+            ' The two parameters are shared by all four statements on this command, which touch only
+            ' the current company's rows of the month.
             commd.Parameters.AddWithValue("@StmtDate", DateEdit1.DateTime)
+            commd.Parameters.AddWithValue("@CompID", MyCompanyID)
 
             ' Debit and attendance links are reset before the statement rows are deleted. All four
             ' statements share SQLT, so a failure in any of them rolls back the earlier ones too.
-            commd.CommandText = "UPDATE empdebit SET payid='0' WHERE (MONTH(empdebit.Date) = MONTH(@StmtDate)) and (YEAR(empdebit.Date) = YEAR(@StmtDate))"
+            commd.CommandText = "UPDATE empdebit SET payid='0' WHERE (MONTH(empdebit.Date) = MONTH(@StmtDate)) and (YEAR(empdebit.Date) = YEAR(@StmtDate)) and empdebit.compid=@CompID"
             commd.ExecuteNonQuery()
 
-            commd.CommandText = "UPDATE attendance SET ispaid='False', paidid='0' WHERE (MONTH(attendance.Date) = MONTH(@StmtDate)) and (YEAR(attendance.Date) = YEAR(@StmtDate))"
+            commd.CommandText = "UPDATE attendance SET ispaid='False', paidid='0' WHERE (MONTH(attendance.Date) = MONTH(@StmtDate)) and (YEAR(attendance.Date) = YEAR(@StmtDate)) and attendance.compid=@CompID"
             commd.ExecuteNonQuery()
 
             ' Payslips for the month are removed along with the statement, so neither table keeps
             ' rows for a statement that no longer exists.
-            commd.CommandText = "DELETE FROM payslip WHERE (MONTH(payslip.Date) = MONTH(@StmtDate)) and (YEAR(payslip.Date) = YEAR(@StmtDate))"
+            commd.CommandText = "DELETE FROM payslip WHERE (MONTH(payslip.Date) = MONTH(@StmtDate)) and (YEAR(payslip.Date) = YEAR(@StmtDate)) and payslip.compid=@CompID"
             commd.ExecuteNonQuery()
 
 
-            commd.CommandText = "DELETE FROM salstatement1 WHERE (MONTH(salstatement1.Date) = MONTH(@StmtDate)) and (YEAR(salstatement1.Date) = YEAR(@StmtDate))"
+            commd.CommandText = "DELETE FROM salstatement1 WHERE (MONTH(salstatement1.Date) = MONTH(@StmtDate)) and (YEAR(salstatement1.Date) = YEAR(@StmtDate)) and salstatement1.compid=@CompID"
             commd.ExecuteNonQuery()
         End If
 

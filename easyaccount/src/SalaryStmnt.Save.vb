@@ -71,8 +71,8 @@ Partial Public Class SalaryStmnt
     End Function
 
     ''' <summary>
-    ''' The whole month is saved inside one transaction. The month's previous statement, payslips
-    ''' and paid marks are cleared, then every grid row is inserted again. Any failure jumps to L0,
+    ''' The whole month is saved inside one transaction. The company's previous statement, payslips
+    ''' and paid marks for the month are cleared, then every grid row is inserted again. Any failure jumps to L0,
     ''' which rolls all of it back.
     ''' </summary>
     Private Sub SimpleButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton1.Click
@@ -96,15 +96,16 @@ Partial Public Class SalaryStmnt
         If DGVSalaryStatement.RowCount > 0 Then
             If IsLastMonthAcFound = False Then
                 ' The queries match on MONTH and YEAR only, so the day part of the date has no
-                ' effect.
+                ' effect. Only the current company's rows of the month are cleared.
                 Cmd.Parameters.AddWithValue("@date", Format(DateEdit1.DateTime, "MM/dd/yyyy"))
-                Cmd.CommandText = "UPDATE empdebit SET payid='0' WHERE (MONTH(empdebit.Date) = MONTH(@date)) and (YEAR(empdebit.Date) = YEAR(@date))"
+                Cmd.Parameters.AddWithValue("@CompID", MyCompanyID)
+                Cmd.CommandText = "UPDATE empdebit SET payid='0' WHERE (MONTH(empdebit.Date) = MONTH(@date)) and (YEAR(empdebit.Date) = YEAR(@date)) and empdebit.compid=@CompID"
                 Cmd.ExecuteNonQuery()
-                Cmd.CommandText = "UPDATE attendance SET ispaid='False', paidid='0' WHERE (MONTH(attendance.Date) = MONTH(@date)) and (YEAR(attendance.Date) = YEAR(@date))"
+                Cmd.CommandText = "UPDATE attendance SET ispaid='False', paidid='0' WHERE (MONTH(attendance.Date) = MONTH(@date)) and (YEAR(attendance.Date) = YEAR(@date)) and attendance.compid=@CompID"
                 Cmd.ExecuteNonQuery()
-                Cmd.CommandText = "DELETE FROM payslip WHERE (MONTH(payslip.Date) = MONTH(@date)) and (YEAR(payslip.Date) = YEAR(@date))"
+                Cmd.CommandText = "DELETE FROM payslip WHERE (MONTH(payslip.Date) = MONTH(@date)) and (YEAR(payslip.Date) = YEAR(@date)) and payslip.compid=@CompID"
                 Cmd.ExecuteNonQuery()
-                Cmd.CommandText = "DELETE FROM salstatement1 WHERE (MONTH(salstatement1.Date) = MONTH(@date)) and (YEAR(salstatement1.Date) = YEAR(@date))"
+                Cmd.CommandText = "DELETE FROM salstatement1 WHERE (MONTH(salstatement1.Date) = MONTH(@date)) and (YEAR(salstatement1.Date) = YEAR(@date)) and salstatement1.compid=@CompID"
                 Cmd.ExecuteNonQuery()
                 Dim i, SalID As Integer
                 With Me.DGVSalaryStatement
@@ -261,7 +262,8 @@ L0:
     End Sub
 
     ''' <summary>
-    ''' Returns True when any statement row exists in the month and year of the selected date.
+    ''' Returns True when any statement row of the current company exists in the month and year of
+    ''' the selected date.
     ''' </summary>
     Private Function IsSalStatementFound() As Boolean
         Dim ConnectionString As String = ConfigurationManager.AppSettings("MyConnectionString")
@@ -269,8 +271,9 @@ L0:
             Con.Open()
             Dim myReader As SqlDataReader
             Dim mysqlCommand As SqlCommand
-            mysqlCommand = New SqlCommand("SELECT date FROM salstatement1 WHERE (MONTH(salstatement1.Date) = MONTH(@date)) and (YEAR(salstatement1.Date) = YEAR(@date))", Con)
+            mysqlCommand = New SqlCommand("SELECT date FROM salstatement1 WHERE (MONTH(salstatement1.Date) = MONTH(@date)) and (YEAR(salstatement1.Date) = YEAR(@date)) and salstatement1.compid=@CompID", Con)
             mysqlCommand.Parameters.AddWithValue("@date", Format(DateEdit1.DateTime, "MM/dd/yyyy"))
+            mysqlCommand.Parameters.AddWithValue("@CompID", MyCompanyID)
             myReader = mysqlCommand.ExecuteReader(CommandBehavior.CloseConnection)
             With myReader
                 If .HasRows Then
