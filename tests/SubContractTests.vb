@@ -82,6 +82,12 @@ Public Class SubContractTests
                    Recall(F.ComboBoxEdit1, Session.Scalar("SELECT jobcardno FROM jobcardmain WHERE partyrefno='PR-1'"))
                    Assert.Equal("Card Buyer", F.TextEdit2.Text)
                    Assert.Equal("L1", F.DGVRaw.Item("lotcol2", 0).Value)
+                   ' The list's print file, which a folder of that name keeps from being written, is not printed unsaid.
+                   Dim PrintFile = IO.Path.Combine(IO.Path.GetTempPath(), "LBText.txt")
+                   IO.Directory.CreateDirectory(PrintFile)
+                   F.ToolStripButton4.PerformClick() : F.ToolStripButton7.PerformClick() : F.ToolStripButton7.PerformClick()
+                   IO.Directory.Delete(PrintFile)
+                   Assert.Contains(Ui.Shown, Function(Text) Text.StartsWith("Unable to prepare the print file..!"))
                    F.ToolStripButton2.PerformClick()
                    Saw("Deleted Successfully..!!")
                    Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM jobcardsub WHERE lot='L1'")))

@@ -233,8 +233,9 @@ L0:
     End Sub
     '------------------------------------------------------------------------------------------
     Private Sub PrintLedgerBook()
-        ' Any error, such as a failed cell read or file write, is skipped and the next statement
-        ' runs. The report may then be partial with no message.
+        ' Any error in laying out the text, such as a cell read past the rows of an empty grid, is
+        ' skipped and the next statement runs. An error in writing the print file stops the print
+        ' with a message.
         On Error Resume Next
         Dim f As Integer
         Dim K As Integer
@@ -323,9 +324,14 @@ L0:
             GroupControl4.Visible = True
         Else
             'PRINT LEDGER BOOK
+            Err.Clear()
             Dim objWriter As New System.IO.StreamWriter(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt"))
             objWriter.WriteLine(TextBox1.Text)
             objWriter.Close()
+            If Err.Number <> 0 Then
+                MsgBox("Unable to prepare the print file..! " & Err.Description, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "PRINT FAILED..!!")
+                Exit Sub
+            End If
             Dim myProcess As New Process()
             myProcess.StartInfo.FileName = "cmd.exe"
             myProcess.StartInfo.Arguments = "/c print """ & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "LBText.txt") & """"
