@@ -642,6 +642,12 @@ Public Class PayrollTests
                    F.DateEdit1.DateTime = New Date(2026, 9, 30)
                    F.SimpleButton3.PerformClick()
                    Assert.Equal("2.0", F.DGVSalaryStatement.Item("PresentDaysCol", RowOf(F.DGVSalaryStatement, "EmpNameCol", "Vimal")).Value)
+                   ' Saved again as loaded, the statement stays the company's.
+                   F.DGVSalaryStatement.CurrentCell = F.DGVSalaryStatement.Item("OtherDedCol", F.DGVSalaryStatement.RowCount - 1)
+                   F.TxtDed1.Text = "0"
+                   Session.Press(F.TxtDed1, Keys.Enter)
+                   F.SimpleButton1.PerformClick()
+                   Assert.Equal(GeneralSetting.MyCompanyID, CInt(Session.Scalar("SELECT compid FROM salstatement1 WHERE empname='Vimal'")))
                End Sub)
     End Sub
 

@@ -32,6 +32,7 @@ Partial Public Class SalaryStmnt
                         .Item("empnamecol", Count).Value = my_reader.Item("empname")
                         .Item("empcodecol", Count).Value = my_reader.Item("empcode")
                         .Item("empidcol", Count).Value = my_reader.Item("empid")
+                        .Item("compidcol", Count).Value = my_reader.Item("compid")
                         .Item("designcol", Count).Value = my_reader.Item("designation")
                         ' Day columns with a value of zero or less stay blank. Leave reserve and
                         ' leave days use <> 0 instead, so their negative values are still shown.
