@@ -224,6 +224,20 @@ Public Class CompanyUserTests
                End Sub)
     End Sub
 
+    ''' <summary>The damage stock that the year end carries forward, recomputed as its posting does before it (demo mode refuses the posting itself).</summary>
+    <Fact>
+    Public Sub YearEndDamageStockStartsFromTheCurrentYearsOpeningDamage()
+        Ui.Run(Sub()
+                   Main()
+                   StockTests.AddUnit("Bag")
+                   StockTests.AddItem("D8", "Cement Bag", "Bag", 10)
+                   Session.Scalar("UPDATE itemmasteryear SET opdamagestock=3 WHERE itemid=(SELECT itemid FROM itemmaster WHERE itemname='Cement Bag')")
+                   Session.Scalar("INSERT INTO itemmasteryear (itemid, year, opstock, opdamagestock, compid) SELECT itemid, '2027-2028', 0, 9, compid FROM itemmaster WHERE itemname='Cement Bag'")
+                   CurStockFunctions.UpdateDamageStock()
+                   Assert.Equal(3D, CDec(Session.Scalar("SELECT curdamagestock FROM itemmaster WHERE itemname='Cement Bag'")))
+               End Sub)
+    End Sub
+
     <Fact>
     Public Sub DeleteCompanyAsksThePasswordAndDemoModeKeepsTheCompany()
         Ui.Run(Sub()

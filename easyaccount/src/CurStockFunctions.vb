@@ -57,7 +57,8 @@ terror:
     End Function
     ''' <summary>
     ''' Recomputes curdamagestock for every item of the company. It starts from each item's opening
-    ''' damage stock and subtracts the current year's damage returns. It always returns Nothing.
+    ''' damage stock of the current year and subtracts the current year's damage returns. It always
+    ''' returns Nothing.
     ''' </summary>
     Public Function UpdateDamageStock()
         Dim strConnString As String
@@ -73,11 +74,12 @@ terror:
 
             Dim sql As String
 
-            sql = "SELECT itemmaster.*, itemmasteryear.opdamagestock FROM itemmaster INNER JOIN itemmasteryear ON itemmaster.itemid=itemmasteryear.itemid WHERE itemmaster.CompID =" & MyCompanyID & " order by itemmaster.itemid"
+            sql = "SELECT itemmaster.*, itemmasteryear.opdamagestock FROM itemmaster INNER JOIN itemmasteryear ON itemmaster.itemid=itemmasteryear.itemid WHERE itemmaster.CompID =" & MyCompanyID & " and itemmasteryear.year=@year order by itemmaster.itemid"
 
             Dim sqlDa As SqlDataReader
 
             Dim cmd = New SqlCommand(sql, conn)
+            cmd.Parameters.AddWithValue("@year", If(curAcyear, ""))
             sqlDa = cmd.ExecuteReader
 
             If sqlDa.HasRows Then
