@@ -603,4 +603,20 @@ Public Class StockTests
                    Assert.Contains("Juice Bottle : 8.2 Kit Pack", F.LabelControl29.Text)
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub AnEntryScreenShowsLooseBottlesUsedBeyondTheStockAsAShortfallOfBottles()
+        Ui.Run(Sub()
+                   Dim M = Main(Sub()
+                                    Session.Scalar("INSERT INTO unitmast (unit, decimal, mainunit, innerunit, unitnos, unittype, active) VALUES ('Tin Pack', 1, 'Tin Pack', 'Tin', 6, 'Multiple', 'True')")
+                                    AddItem("T9", "Paint Tin", "Tin Pack", 0)
+                                End Sub)
+                   M.ToolStripMenuItem112.PerformClick()
+                   Dim F = Session.Forms.DailyUsage
+                   F.DateEdit1.DateTime = CompSetModule.CSFromDate.AddDays(5)
+                   AddUsage(M, "Paint Tin", "TextEdit3=2", "ComboBoxEdit1=Tin")
+                   Entry.Fill(F, F.TextEdit3, "TextEdit2=Paint Tin")
+                   Assert.Contains("Paint Tin : -0.2 Tin Pack", F.LabelControl29.Text)
+               End Sub)
+    End Sub
 End Class

@@ -714,17 +714,22 @@ Partial Module CurStockFunctions
                     bQty = bQty + Math.Truncate(bQtyM / myReader("unitnos"))
                     bQtyM = bQtyM Mod myReader("unitnos")
                     ' Borrowing one main unit brings the inner count back to between 0 and
-                    ' unitnos−1 when the counts are whole.
-                    If bQtyM < 0 Then
+                    ' unitnos−1 when the counts are whole. A balance below nought keeps both
+                    ' counts at or below nought instead: main -2 and inner 5 give -1 and -7.
+                    If bQtyM < 0 And bQty > 0 Then
                         bQty = bQty - 1
                         bQtyM = bQtyM + myReader("unitnos")
+                    ElseIf bQtyM > 0 And bQty < 0 Then
+                        bQty = bQty + 1
+                        bQtyM = bQtyM - myReader("unitnos")
                     End If
 
                     ' The balance is saved as text: main count, a point, then inner count. 4 main
                     ' and 5 inner becomes "4.5". With unitnos 12, 4 main and 11 inner becomes
                     ' "4.11", so the digits after the point are a count of inner units, not a
-                    ' decimal fraction.
-                    UpdateItem(myReader.Item("itemid"), Int(bQty) & "." & Int(bQtyM))
+                    ' decimal fraction. A balance below nought takes a leading minus: -1 main and
+                    ' -7 inner becomes "-1.7".
+                    UpdateItem(myReader.Item("itemid"), IIf(bQty < 0 Or bQtyM < 0, "-", "") & Math.Abs(Int(bQty)) & "." & Math.Abs(Int(bQtyM)))
                 Else
                     ' Int rounds down, so a single-unit balance of 7.5 is saved as 7 and -2.5 as
                     ' -3.

@@ -141,10 +141,16 @@ terror:
                         ' of 1.2 gives 4 and 6 pieces, which is written as 4.6.
                         decStockQty = decStockQty + Int(decDamageStock / sqlDa.Item("unitnos"))
                         decDamageStock = decDamageStock - Int(decDamageStock / sqlDa.Item("unitnos")) * sqlDa.Item("unitnos")
+                        ' A stock below nought keeps both counts at or below nought: -2 and 7
+                        ' pieces with unitnos 12 give -1 and -5.
+                        If decStockQty < 0 And decDamageStock > 0 Then
+                            decStockQty = decStockQty + 1
+                            decDamageStock = decDamageStock - sqlDa.Item("unitnos")
+                        End If
 
-                        ' Builds the "main.pieces" form as a string, which is converted to Decimal
-                        ' for the Qty parameter.
-                        UpdateDamageItem(sqlDa.Item("itemid"), decStockQty & "." & Int(decDamageStock))
+                        ' Builds the "main.pieces" form as a string, with a leading minus when
+                        ' below nought, which is converted to Decimal for the Qty parameter.
+                        UpdateDamageItem(sqlDa.Item("itemid"), IIf(decStockQty < 0 Or decDamageStock < 0, "-", "") & Math.Abs(decStockQty) & "." & Math.Abs(Int(decDamageStock)))
                     Else
 
                         UpdateDamageItem(sqlDa.Item("itemid"), decStockQty)
