@@ -619,4 +619,29 @@ Public Class StockTests
                    Assert.Contains("Paint Tin : -0.2 Tin Pack", F.LabelControl29.Text)
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub AnEntryScreenCarriesTheLooseSheetsOfSeveralEntriesIntoReamsWhenCompaniesMingleTheirStock()
+        Ui.Run(Sub()
+                   Dim M = Main(Sub()
+                                    Session.Scalar("INSERT INTO unitmast (unit, decimal, mainunit, innerunit, unitnos, unittype, active) VALUES ('Paper Ream', 3, 'Paper Ream', 'Sheet', 500, 'Multiple', 'True')")
+                                    AddItem("R5", "Copier Paper", "Paper Ream", 0)
+                                    For Each Day In {1, 2, 3}
+                                        Session.Scalar("INSERT INTO dailypro (date, itemcode, itemname, itemid, proqty, prounit, compid, year) SELECT @p0, itemcode, itemname, itemid, 1.4, 'Paper Ream', compid, @p1 FROM itemmaster WHERE itemname='Copier Paper'", CompSetModule.CSFromDate.AddDays(Day), CompSetModule.CurAcYear)
+                                    Next
+                                    Session.Scalar("UPDATE genoptions SET minglecompstock='True'")
+                                    CompSetModule.SqlUPSettings()
+                                End Sub)
+                   Try
+                       M.ToolStripMenuItem112.PerformClick()
+                       Dim F = Session.Forms.DailyUsage
+                       F.DateEdit1.DateTime = CompSetModule.CSFromDate.AddDays(6)
+                       Entry.Fill(F, F.TextEdit3, "TextEdit2=Copier Paper")
+                       Assert.Contains("Copier Paper : 5.200 Paper Ream", F.LabelControl29.Text)
+                   Finally
+                       Session.Scalar("UPDATE genoptions SET minglecompstock='False'")
+                       CompSetModule.SqlUPSettings()
+                   End Try
+               End Sub)
+    End Sub
 End Class

@@ -65,7 +65,7 @@ Partial Module CurStockFunctions
             If ProRd.HasRows Then
                 ProRd.Read()
                 If MingleCompStock = True Then
-                    Dim cmd4 As New SqlCommand("SELECT sum(ItemMasterYear.OpStock) as OpStock FROM itemmaster" _
+                    Dim cmd4 As New SqlCommand("SELECT ItemMasterYear.OpStock FROM itemmaster" _
                                              & " INNER JOIN itemmasteryear ON ItemMaster.ItemID=ItemMasterYear.ItemID" _
                                              & " WHERE itemmaster.itemcode=@ItemCode and ItemMaster.itemname=@IName and ItemMasterYear.year=@AcYear", ProCn)
                     ' The current company's item code is the pooling key. An item in another
@@ -78,17 +78,16 @@ Partial Module CurStockFunctions
                     ' stay open until the last section has run.
                     Dim Myrd4 As SqlDataReader = cmd4.ExecuteReader(CommandBehavior.CloseConnection)
                     With Myrd4
-                        If .HasRows Then
-                            .Read()
-                            ' The pooled sum covers the same code and name in every company, this
-                            ' one included. It is split the same way as a single company's opening
+                        Do While .Read()
+                            ' The pool covers the same code and name in every company, this one
+                            ' included. Each row is split the same way as a single company's opening
                             ' stock: the whole part goes to main units and the DecExtract result
                             ' to inner units.
-                            PrvOpeningStock = Int(Myrd4.Item("opstock"))
+                            PrvOpeningStock = PrvOpeningStock + Int(Myrd4.Item("opstock"))
                             If ProRd.Item("unittype") = "Multiple" Then
-                                PrvOpeningStockQ = DecExtract(Myrd4.Item("opstock"), ProRd.Item("decimal"))
+                                PrvOpeningStockQ = PrvOpeningStockQ + DecExtract(Myrd4.Item("opstock"), ProRd.Item("decimal"))
                             End If
-                        End If
+                        Loop
                     End With
                 Else
                     ' Opening stock for this company only. Int is applied for every unit type, so
@@ -99,16 +98,16 @@ Partial Module CurStockFunctions
                         PrvOpeningStockQ = DecExtract(ProRd.Item("opstock"), ProRd.Item("decimal"))
                     End If
                 End If
-                ' Purchase challans add to stock. In the pooled branch rows are summed per unit,
-                ' so each row read is one unit's total. In the company branch each challan line is
-                ' its own row. The date goes in as an MM/dd/yyyy literal, so it is read correctly
-                ' only where the SQL Server session parses month before day.
+                ' Purchase challans add to stock. In either branch each challan line is its own
+                ' row, as main.inner values do not add as numbers. The date goes in as an
+                ' MM/dd/yyyy literal, so it is read correctly only where the SQL Server session
+                ' parses month before day.
                 Dim PrvPurChallanQuery As String = ""
                 If MingleCompStock = True Then
-                    PrvPurChallanQuery = "SELECT sum(purdcsub.qty) as qty, purdcsub.qtyunit, sum(purdcsub.free) as free" _
+                    PrvPurChallanQuery = "SELECT purdcsub.qty, purdcsub.qtyunit, purdcsub.free" _
                                          & " FROM purdcsub" _
                                          & " INNER JOIN PurDCMain ON PurDCMain.PurDCID = PurDCSub.PurDCID" _
-                                         & " WHERE PurDCMain.DCRefDate <'" & Format(CurDate, "MM/dd/yyyy") & "' and purdcsub.itemcode=@ItemCode and purdcsub.itemname=@IName and purdcsub.year=@AcYear GROUP BY purdcsub.qtyunit"
+                                         & " WHERE PurDCMain.DCRefDate <'" & Format(CurDate, "MM/dd/yyyy") & "' and purdcsub.itemcode=@ItemCode and purdcsub.itemname=@IName and purdcsub.year=@AcYear"
                 Else
                     PrvPurChallanQuery = "SELECT purdcsub.qty, purdcsub.qtyunit, purdcsub.free" _
                                          & " FROM purdcsub" _
@@ -149,10 +148,10 @@ Partial Module CurStockFunctions
                 ' bill types count here, alongside the challan lines above.
                 Dim PrvPBillChallanQuery As String = ""
                 If MingleCompStock = True Then
-                    PrvPBillChallanQuery = "SELECT sum(PurBillDetail.Qty) as qty, PurBillDetail.QtyUnit, sum(PurBillDetail.Free) as free " _
+                    PrvPBillChallanQuery = "SELECT PurBillDetail.Qty, PurBillDetail.QtyUnit, PurBillDetail.Free " _
                                              & "FROM PurBillDetail " _
                                              & "INNER JOIN PurBillMain ON PurBillDetail.PurBillID = PurBillMain.PurBillID " _
-                                             & "WHERE PurBillMain.PurchaseDate <'" & Format(CurDate, "MM/dd/yyyy") & "' AND PurBillMain.Year = @AcYear AND PurBillDetail.itemcode=@ItemCode and purbilldetail.itemname=@IName AND PurBillMain.BillType <>'DC Bill' GROUP BY PurBillDetail.QtyUnit"
+                                             & "WHERE PurBillMain.PurchaseDate <'" & Format(CurDate, "MM/dd/yyyy") & "' AND PurBillMain.Year = @AcYear AND PurBillDetail.itemcode=@ItemCode and purbilldetail.itemname=@IName AND PurBillMain.BillType <>'DC Bill'"
                 Else
                     PrvPBillChallanQuery = "SELECT PurBillDetail.Qty, PurBillDetail.QtyUnit, PurBillDetail.Free FROM PurBillDetail" _
                                            & " INNER JOIN PurBillMain" _
@@ -184,10 +183,10 @@ Partial Module CurStockFunctions
                 ' and rows with any other ReturnType are ignored.
                 Dim PrvPurRetQuery As String = ""
                 If MingleCompStock = True Then
-                    PrvPurRetQuery = "SELECT sum(PurReturnDetail.Qty) as qty, PurReturnDetail.QtyUnit, sum(PurReturnDetail.Free) as free" _
+                    PrvPurRetQuery = "SELECT PurReturnDetail.Qty, PurReturnDetail.QtyUnit, PurReturnDetail.Free" _
                                      & " FROM PurReturnDetail" _
                                      & " INNER JOIN PurReturnMain ON PurReturnDetail.PurReturnID = PurReturnMain.PurReturnID" _
-                                     & " WHERE PurReturnMain.ReturnDate <'" & Format(CurDate, "MM/dd/yyyy") & "' and PurReturnMain.ReturnType = 'Purchase Return' AND PurReturnDetail.Year = @AcYear AND PurReturnDetail.itemcode=@ItemCode and PurReturnDetail.itemname=@IName GROUP BY PurReturnDetail.QtyUnit"
+                                     & " WHERE PurReturnMain.ReturnDate <'" & Format(CurDate, "MM/dd/yyyy") & "' and PurReturnMain.ReturnType = 'Purchase Return' AND PurReturnDetail.Year = @AcYear AND PurReturnDetail.itemcode=@ItemCode and PurReturnDetail.itemname=@IName"
                 Else
                     PrvPurRetQuery = "SELECT PurReturnDetail.Qty, PurReturnDetail.QtyUnit, PurReturnDetail.Free" _
                                         & " FROM PurReturnDetail" _
@@ -218,10 +217,10 @@ Partial Module CurStockFunctions
                 ' Sales challans subtract from stock, with free quantity counted as issued.
                 Dim PrvSalChallanQuery As String = ""
                 If MingleCompStock = True Then
-                    PrvSalChallanQuery = "SELECT sum(salesdcsub.qty) as Qty, salesdcsub.qtyunit, sum(salesdcsub.free) as free" _
+                    PrvSalChallanQuery = "SELECT salesdcsub.qty, salesdcsub.qtyunit, salesdcsub.free" _
                                          & " FROM salesdcsub" _
                                          & " INNER JOIN SalesDCMain ON SalesDCMain.SalesDCID = SalesDCSub.SalesDCID" _
-                                         & " WHERE SalesDCMain.DCRefDate <'" & Format(CurDate, "MM/dd/yyyy") & "' and Salesdcsub.itemcode=@ItemCode and SalesDCSub.itemname=@IName and Salesdcsub.year=@AcYear GROUP BY salesdcsub.qtyunit"
+                                         & " WHERE SalesDCMain.DCRefDate <'" & Format(CurDate, "MM/dd/yyyy") & "' and Salesdcsub.itemcode=@ItemCode and SalesDCSub.itemname=@IName and Salesdcsub.year=@AcYear"
                 Else
                     PrvSalChallanQuery = "SELECT salesdcsub.qty, salesdcsub.qtyunit, salesdcsub.free" _
                                          & " FROM salesdcsub" _
@@ -251,12 +250,12 @@ Partial Module CurStockFunctions
                 ' of type 'DC Bill'.
                 Dim PrvSBillChallanQuery As String = ""
                 If MingleCompStock = True Then
-                    PrvSBillChallanQuery = "SELECT sum(SalesBillDetail.Qty) as qty, SalesBillDetail.QtyUnit, sum(SalesBillDetail.Free) as free" _
+                    PrvSBillChallanQuery = "SELECT SalesBillDetail.Qty, SalesBillDetail.QtyUnit, SalesBillDetail.Free" _
                                              & " FROM SalesBillDetail" _
                                              & " INNER JOIN SalesBillMain ON SalesBillDetail.SalesBillID = SalesBillMain.SalesBillID" _
                                              & " WHERE SalesBillDetail.IsCancelled='False' and SalesBillMain.SalesDate <'" & Format(CurDate, "MM/dd/yyyy") & "'" _
                                              & " AND SalesBillMain.Year = @AcYear" _
-                                             & " AND SalesBillDetail.itemcode=@ItemCode and SalesBillDetail.itemname=@IName AND SalesBillMain.BillType <>'DC Bill' GROUP BY SalesBillDetail.QtyUnit"
+                                             & " AND SalesBillDetail.itemcode=@ItemCode and SalesBillDetail.itemname=@IName AND SalesBillMain.BillType <>'DC Bill'"
                 Else
                     PrvSBillChallanQuery = "SELECT SalesBillDetail.Qty, SalesBillDetail.QtyUnit, SalesBillDetail.Free" _
                                            & " FROM SalesBillDetail" _
@@ -287,10 +286,10 @@ Partial Module CurStockFunctions
                 ' Sales returns add back. Only rows with ReturnType 'Sales Return' count.
                 Dim PrvSalRetQuery As String = ""
                 If MingleCompStock = True Then
-                    PrvSalRetQuery = "SELECT sum(SalesReturnDetail.Qty) as qty, SalesReturnDetail.QtyUnit, sum(SalesReturnDetail.Free) as free" _
+                    PrvSalRetQuery = "SELECT SalesReturnDetail.Qty, SalesReturnDetail.QtyUnit, SalesReturnDetail.Free" _
                                      & " FROM SalesReturnDetail" _
                                      & " INNER JOIN SalesReturnMain ON SalesReturnDetail.SalesReturnID = SalesReturnMain.SalesReturnID" _
-                                     & " WHERE SalesReturnMain.ReturnDate <'" & Format(CurDate, "MM/dd/yyyy") & "' and SalesReturnMain.ReturnType = 'Sales Return' AND SalesReturnDetail.Year = @AcYear AND SalesReturnDetail.itemcode=@ItemCode and SalesReturnDetail.itemname=@IName GROUP BY SalesReturnDetail.QtyUnit"
+                                     & " WHERE SalesReturnMain.ReturnDate <'" & Format(CurDate, "MM/dd/yyyy") & "' and SalesReturnMain.ReturnType = 'Sales Return' AND SalesReturnDetail.Year = @AcYear AND SalesReturnDetail.itemcode=@ItemCode and SalesReturnDetail.itemname=@IName"
                 Else
                     PrvSalRetQuery = "SELECT SalesReturnDetail.Qty, SalesReturnDetail.QtyUnit, SalesReturnDetail.Free" _
                                         & " FROM SalesReturnDetail" _
@@ -322,9 +321,9 @@ Partial Module CurStockFunctions
                 ' proqty, in prounit, to stock. These rows carry no free quantity.
                 Dim PrvProdDCQuery As String = "" 'KitPro DC Other
                 If MingleCompStock = True Then
-                    PrvProdDCQuery = "SELECT sum(proqty) as proqty, prounit" _
+                    PrvProdDCQuery = "SELECT proqty, prounit" _
                                      & " FROM kitprosub INNER JOIN kitpromain ON kitprosub.proid=kitpromain.proid" _
-                                     & " WHERE kitpromain.date <'" & Format(CurDate, "MM/dd/yyyy") & "' AND kitpromain.Year = @AcYear AND kitprosub.itemcode=@ItemCode and KitProSub.itemname=@IName GROUP BY prounit"
+                                     & " WHERE kitpromain.date <'" & Format(CurDate, "MM/dd/yyyy") & "' AND kitpromain.Year = @AcYear AND kitprosub.itemcode=@ItemCode and KitProSub.itemname=@IName"
                 Else
                     PrvProdDCQuery = "SELECT proqty, prounit" _
                                      & " FROM kitprosub INNER JOIN kitpromain ON kitprosub.proid=kitpromain.proid" _
@@ -410,10 +409,10 @@ Partial Module CurStockFunctions
                 ' Subcontract inward challans add to stock. They have no free quantity column.
                 Dim PrvSubInChallanQuery As String = ""
                 If MingleCompStock = True Then
-                    PrvSubInChallanQuery = "SELECT sum(SubInDCSub.qty) as qty, SubInDCSub.qtyunit" _
+                    PrvSubInChallanQuery = "SELECT SubInDCSub.qty, SubInDCSub.qtyunit" _
                                            & " FROM SubInDCSub" _
                                            & " INNER JOIN SubInDCMain ON SubInDCMain.SubDCID = SubInDCSub.SubDCID" _
-                                           & " WHERE SubInDCMain.DCRefDate <'" & Format(CurDate, "MM/dd/yyyy") & "' and SubInDCSub.itemcode=@ItemCode and SubInDCSub.itemname=@IName and SubInDCSub.year=@AcYear GROUP BY SubInDCSub.qtyunit"
+                                           & " WHERE SubInDCMain.DCRefDate <'" & Format(CurDate, "MM/dd/yyyy") & "' and SubInDCSub.itemcode=@ItemCode and SubInDCSub.itemname=@IName and SubInDCSub.year=@AcYear"
                 Else
                     PrvSubInChallanQuery = "SELECT SubInDCSub.qty, SubInDCSub.qtyunit" _
                                            & " FROM SubInDCSub" _
@@ -442,10 +441,10 @@ Partial Module CurStockFunctions
                 ' Subcontract outward challans subtract from stock.
                 Dim PrvSubOutChallanQuery As String = ""
                 If MingleCompStock = True Then
-                    PrvSubOutChallanQuery = "SELECT sum(SubOutDCSub.qty) as qty, SubOutDCSub.qtyunit" _
+                    PrvSubOutChallanQuery = "SELECT SubOutDCSub.qty, SubOutDCSub.qtyunit" _
                                            & " FROM SubOutDCSub" _
                                            & " INNER JOIN SubOutDCMain ON SubOutDCMain.SubDCID = SubOutDCSub.SubDCID" _
-                                           & " WHERE SubOutDCMain.DCRefDate <'" & Format(CurDate, "MM/dd/yyyy") & "' and SubOutDCSub.itemcode=@ItemCode and SubOutDCSub.itemname=@IName and SubOutDCSub.year=@AcYear GROUP BY SubOutDCSub.qtyunit"
+                                           & " WHERE SubOutDCMain.DCRefDate <'" & Format(CurDate, "MM/dd/yyyy") & "' and SubOutDCSub.itemcode=@ItemCode and SubOutDCSub.itemname=@IName and SubOutDCSub.year=@AcYear"
                 Else
                     PrvSubOutChallanQuery = "SELECT SubOutDCSub.qty, SubOutDCSub.qtyunit" _
                                            & " FROM SubOutDCSub" _
@@ -475,9 +474,9 @@ Partial Module CurStockFunctions
                 ' no join is needed.
                 Dim PrvDailyUsageQuery As String = ""
                 If MingleCompStock = True Then
-                    PrvDailyUsageQuery = "SELECT sum(qty) as qty, qtyunit" _
+                    PrvDailyUsageQuery = "SELECT qty, qtyunit" _
                                          & " FROM dailyusage" _
-                                         & " WHERE Date <'" & Format(CurDate, "MM/dd/yyyy") & "' and itemcode=@ItemCode and itemname=@IName and year=@AcYear GROUP BY qtyunit"
+                                         & " WHERE Date <'" & Format(CurDate, "MM/dd/yyyy") & "' and itemcode=@ItemCode and itemname=@IName and year=@AcYear"
                 Else
                     PrvDailyUsageQuery = "SELECT qty, qtyunit" _
                                          & " FROM dailyusage" _
@@ -505,10 +504,10 @@ Partial Module CurStockFunctions
                 ' Job inward challans add to stock.
                 Dim PrvJobInDCQuery As String = ""
                 If MingleCompStock = True Then
-                    PrvJobInDCQuery = "SELECT sum(JobInDCSub.qty) as qty, JobInDCSub.qtyunit" _
+                    PrvJobInDCQuery = "SELECT JobInDCSub.qty, JobInDCSub.qtyunit" _
                                      & " FROM JobInDCSub" _
                                      & " INNER JOIN JobInDCMain ON JobInDCMain.JobInDCID = JobInDCSub.JobInDCID" _
-                                     & " WHERE JobInDCMain.DCRefDate <'" & Format(CurDate, "MM/dd/yyyy") & "' and JobInDCSub.itemcode=@ItemCode and JobInDCSub.itemname=@IName and JobInDCSub.year=@AcYear GROUP BY JobInDCSub.qtyunit"
+                                     & " WHERE JobInDCMain.DCRefDate <'" & Format(CurDate, "MM/dd/yyyy") & "' and JobInDCSub.itemcode=@ItemCode and JobInDCSub.itemname=@IName and JobInDCSub.year=@AcYear"
                 Else
                     PrvJobInDCQuery = "SELECT JobInDCSub.qty, JobInDCSub.qtyunit" _
                                      & " FROM JobInDCSub" _
@@ -537,8 +536,8 @@ Partial Module CurStockFunctions
                 ' Daily production entries add to stock and are read from DailyPro by date.
                 Dim PrvProdDCQueryRun As String = ""
                 If MingleCompStock = True Then
-                    PrvProdDCQueryRun = "SELECT sum(proqty) as proqty, prounit" _
-                                     & " FROM DailyPro WHERE Date <'" & Format(CurDate, "MM/dd/yyyy") & "' and itemcode=@ItemCode and itemname=@IName and year=@AcYear GROUP BY prounit"
+                    PrvProdDCQueryRun = "SELECT proqty, prounit" _
+                                     & " FROM DailyPro WHERE Date <'" & Format(CurDate, "MM/dd/yyyy") & "' and itemcode=@ItemCode and itemname=@IName and year=@AcYear"
                 Else
                     PrvProdDCQueryRun = "SELECT proqty, prounit" _
                                      & " FROM DailyPro" _
@@ -570,11 +569,11 @@ Partial Module CurStockFunctions
                 ' bill type is ignored.
                 Dim PrvJobBillQuery As String = ""
                 If MingleCompStock = True Then
-                    PrvJobBillQuery = "SELECT sum(JobBillDetail.Qty) as qty, JobBillDetail.QtyUnit" _
+                    PrvJobBillQuery = "SELECT JobBillDetail.Qty, JobBillDetail.QtyUnit" _
                                       & " FROM JobBillDetail" _
                                       & " INNER JOIN JobBillMain ON JobBillDetail.JobBillID = JobBillMain.JobBillID" _
                                       & " WHERE JobBillMain.BillType='Direct Bill' and JobBillMain.JobBillRefDate <'" & Format(CurDate, "MM/dd/yyyy") & "'" _
-                                      & " AND JobBillMain.Year = @AcYear AND JobBillDetail.itemcode=@ItemCode and JobBillDetail.itemname=@IName GROUP BY JobBillDetail.QtyUnit"
+                                      & " AND JobBillMain.Year = @AcYear AND JobBillDetail.itemcode=@ItemCode and JobBillDetail.itemname=@IName"
                 Else
                     PrvJobBillQuery = "SELECT JobBillDetail.Qty, JobBillDetail.QtyUnit" _
                                       & " FROM JobBillDetail" _
@@ -607,8 +606,8 @@ Partial Module CurStockFunctions
                 ' the PrvRunStock pair.
                 Dim PrvJobCardQuery As String = ""
                 If MingleCompStock = True Then
-                    PrvJobCardQuery = "SELECT sum(qty) as qty, qtyunit" _
-                                         & " FROM JobCardMain WHERE OrderDate <'" & Format(CurDate, "MM/dd/yyyy") & "' and itemcode=@ItemCode and itemname=@IName and year=@AcYear GROUP BY qtyunit"
+                    PrvJobCardQuery = "SELECT qty, qtyunit" _
+                                         & " FROM JobCardMain WHERE OrderDate <'" & Format(CurDate, "MM/dd/yyyy") & "' and itemcode=@ItemCode and itemname=@IName and year=@AcYear"
                 Else
                     PrvJobCardQuery = "SELECT qty, qtyunit" _
                                          & " FROM JobCardMain WHERE OrderDate <'" & Format(CurDate, "MM/dd/yyyy") & "' and itemid=" & ProRd!itemid & " and CompID =" & MyCompanyID & " and year=@AcYear"
@@ -635,10 +634,10 @@ Partial Module CurStockFunctions
                 ' Job outward challans subtract from stock.
                 Dim PrvJobOutDCQuery As String = ""
                 If MingleCompStock = True Then
-                    PrvJobOutDCQuery = "SELECT sum(JobOutDCSub.qty) as qty, JobOutDCSub.qtyunit" _
+                    PrvJobOutDCQuery = "SELECT JobOutDCSub.qty, JobOutDCSub.qtyunit" _
                                        & " FROM JobOutDCSub" _
                                        & " INNER JOIN JobOutDCMain ON JobOutDCMain.JobDCID = JobOutDCSub.JobDCID" _
-                                       & " WHERE JobOutDCMain.DCRefDate <'" & Format(CurDate, "MM/dd/yyyy") & "' and JobOutDCSub.itemcode=@ItemCode and JobOutDCSub.itemname=@IName and JobOutDCSub.year=@AcYear GROUP BY JobOutDCSub.qtyunit"
+                                       & " WHERE JobOutDCMain.DCRefDate <'" & Format(CurDate, "MM/dd/yyyy") & "' and JobOutDCSub.itemcode=@ItemCode and JobOutDCSub.itemname=@IName and JobOutDCSub.year=@AcYear"
                 Else
                     PrvJobOutDCQuery = "SELECT JobOutDCSub.qty, JobOutDCSub.qtyunit" _
                                        & " FROM JobOutDCSub" _
@@ -667,11 +666,11 @@ Partial Module CurStockFunctions
                 ' Rental bills subtract. Cancelled lines and bills of type 'DC Bill' are left out.
                 Dim PrvRentalBillQuery As String = ""
                 If MingleCompStock = True Then
-                    PrvRentalBillQuery = "SELECT sum(RentalDetail.Qty) as qty, RentalDetail.QtyUnit" _
+                    PrvRentalBillQuery = "SELECT RentalDetail.Qty, RentalDetail.QtyUnit" _
                                          & " FROM RentalDetail" _
                                          & " INNER JOIN RentalMain ON RentalDetail.RentalBillID = RentalMain.RentalBillID" _
                                          & " WHERE RentalDetail.IsCancelled='False' and RentalMain.RentalDate <'" & Format(CurDate, "MM/dd/yyyy") & "'" _
-                                         & " AND RentalMain.Year = @AcYear AND RentalDetail.itemcode=@ItemCode and RentalDetail.itemname=@IName AND RentalMain.BillType <>'DC Bill' GROUP BY RentalDetail.QtyUnit"
+                                         & " AND RentalMain.Year = @AcYear AND RentalDetail.itemcode=@ItemCode and RentalDetail.itemname=@IName AND RentalMain.BillType <>'DC Bill'"
                 Else
                     PrvRentalBillQuery = "SELECT RentalDetail.Qty, RentalDetail.QtyUnit" _
                                  & " FROM RentalDetail" _
@@ -702,12 +701,12 @@ Partial Module CurStockFunctions
                 ' Subcontract bills subtract. Bills of type 'DC Bill' are left out.
                 Dim PrvSubBillQuery As String = ""
                 If MingleCompStock = True Then
-                    PrvSubBillQuery = "SELECT sum(SubBillDetail.Qty) as qty, SubBillDetail.QtyUnit" _
+                    PrvSubBillQuery = "SELECT SubBillDetail.Qty, SubBillDetail.QtyUnit" _
                                     & " FROM SubBillDetail" _
                                     & " INNER JOIN SubBillMain ON SubBillDetail.SubBillID = SubBillMain.SubBillID" _
                                     & " WHERE SubBillMain.SubBillRefDate <'" & Format(CurDate, "MM/dd/yyyy") & "'" _
                                     & " AND SubBillMain.Year = @AcYear" _
-                                    & " AND SubBillDetail.itemcode=@ItemCode and SubBillDetail.itemname=@IName AND SubBillMain.BillType <>'DC Bill' GROUP BY SubBillDetail.QtyUnit"
+                                    & " AND SubBillDetail.itemcode=@ItemCode and SubBillDetail.itemname=@IName AND SubBillMain.BillType <>'DC Bill'"
                 Else
                     PrvSubBillQuery = "SELECT SubBillDetail.Qty, SubBillDetail.QtyUnit" _
                                  & " FROM SubBillDetail" _

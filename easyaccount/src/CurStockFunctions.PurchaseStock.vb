@@ -61,15 +61,14 @@ Partial Module CurStockFunctions
                 Dim PurKitConsumedReader As SqlDataReader
                 Dim purbillkititem As String = ""
                 ' With MingleCompStock on, the item is matched by code and name in every company,
-                ' with no CompID filter. Rows are summed per unit, so each unit comes back as one
-                ' row. Otherwise the item is matched by itemid in the current company only, and
-                ' each line comes back as its own row.
+                ' with no CompID filter. Otherwise the item is matched by itemid in the current
+                ' company only. Either way each line comes back as its own row, as main.inner
+                ' values do not add as numbers.
                 If MingleCompStock Then
-                    purbillkititem = "SELECT sum(purdcsub.qty) as qty, purdcsub.qtyunit, sum(purdcsub.free) as free " & _
+                    purbillkititem = "SELECT purdcsub.qty, purdcsub.qtyunit, purdcsub.free " & _
                         "FROM purdcsub " & _
                         "INNER JOIN PurDCMain ON PurDCMain.PurDCID = PurDCSub.PurDCID " & _
-                        "WHERE PurDCMain.DCRefDate >='" & Format(FromDate, "MM/dd/yyyy") & "' and PurDCMain.DCRefDate <='" & Format(ToDate, "MM/dd/yyyy") & "' and purdcsub.itemcode=@ItemCode and purdcsub.itemname=@IName and purdcsub.year=@Year " & _
-                        "GROUP BY purdcsub.qtyunit"
+                        "WHERE PurDCMain.DCRefDate >='" & Format(FromDate, "MM/dd/yyyy") & "' and PurDCMain.DCRefDate <='" & Format(ToDate, "MM/dd/yyyy") & "' and purdcsub.itemcode=@ItemCode and purdcsub.itemname=@IName and purdcsub.year=@Year "
                 Else
                     purbillkititem = "SELECT purdcsub.qty, purdcsub.qtyunit, purdcsub.free " & _
                         "FROM purdcsub " & _
@@ -91,10 +90,6 @@ Partial Module CurStockFunctions
                         ' unit adds nothing.
                         If ItemSqlDataReader("unittype") = "Multiple" Then
                             If PurKitConsumedReader("qtyunit") = ItemSqlDataReader("mainunit") Then
-                                ' In the summed branch, Int is applied after SUM, so fractional
-                                ' parts from several lines can carry into whole main units. For
-                                ' example, 2.5 and 3.5 sum to 6, where the per-row branch takes 2
-                                ' and 3.
                                 PurBillKitQty = PurBillKitQty + Int(PurKitConsumedReader("qty")) + Int(PurKitConsumedReader("free"))
                                 PurQty = PurQty + DecExtract(PurKitConsumedReader("qty"), ItemSqlDataReader("decimal"))
                                 PurQty = PurQty + DecExtract(PurKitConsumedReader("free"), ItemSqlDataReader("decimal"))
@@ -116,14 +111,13 @@ Partial Module CurStockFunctions
                 If MingleCompStock Then
                     ' Purchase bills of type 'DC Bill' are left out. Only the other bill types add
                     ' stock here.
-                    kitpro = "SELECT sum(PurBillDetail.Qty) as qty, PurBillDetail.QtyUnit, sum(PurBillDetail.Free) as free " & _
+                    kitpro = "SELECT PurBillDetail.Qty, PurBillDetail.QtyUnit, PurBillDetail.Free " & _
                          "FROM PurBillDetail " & _
                          "INNER JOIN PurBillMain ON PurBillDetail.PurBillID = PurBillMain.PurBillID " & _
                          "WHERE PurBillMain.PurchaseDate >='" & Format(FromDate, "MM/dd/yyyy") & "' and PurBillMain.PurchaseDate <='" & Format(ToDate, "MM/dd/yyyy") & "' " & _
                          "AND PurBillMain.Year = @Year " & _
                          "AND PurBillDetail.itemcode=@ItemCode and PurBillDetail.itemname=@IName " & _
-                         "AND PurBillMain.BillType <>'DC Bill' " & _
-                         "GROUP BY PurBillDetail.QtyUnit"
+                         "AND PurBillMain.BillType <>'DC Bill' "
                 Else
                     kitpro = "SELECT PurBillDetail.Qty, PurBillDetail.QtyUnit, PurBillDetail.Free " & _
                          "FROM PurBillDetail " & _
@@ -161,13 +155,12 @@ Partial Module CurStockFunctions
                 If MingleCompStock Then
                     ' Kit production counts the produced quantity (proqty) in its production unit
                     ' (prounit). There is no free quantity in this source.
-                    kititem = "SELECT sum(proqty) as proqty, prounit " & _
+                    kititem = "SELECT proqty, prounit " & _
                         "FROM kitprosub " & _
                         "INNER JOIN kitpromain ON kitpromain.proid=kitprosub.proid " & _
                         "WHERE kitpromain.date >='" & Format(FromDate, "MM/dd/yyyy") & "' and kitpromain.date <='" & Format(ToDate, "MM/dd/yyyy") & "' " & _
                         "AND kitpromain.Year = @Year " & _
-                        "AND kitprosub.itemcode=@ItemCode and KitProSub.itemname=@IName " & _
-                        "GROUP BY prounit"
+                        "AND kitprosub.itemcode=@ItemCode and KitProSub.itemname=@IName "
                 Else
                     kititem = "SELECT proqty, prounit " & _
                         "FROM kitprosub " & _
@@ -202,11 +195,10 @@ Partial Module CurStockFunctions
                 If MingleCompStock Then
                     ' Subcontract inward delivery notes carry no free quantity, so only qty is
                     ' counted.
-                    SubInDCItem = "SELECT sum(SubInDCSub.qty) as qty, SubInDCSub.qtyunit " & _
+                    SubInDCItem = "SELECT SubInDCSub.qty, SubInDCSub.qtyunit " & _
                                 "FROM SubInDCSub " & _
                                 "INNER JOIN SubInDCMain ON SubInDCMain.SubDCID = SubInDCSub.SubDCID " & _
-                                "WHERE SubInDCMain.DCRefDate >='" & Format(FromDate, "MM/dd/yyyy") & "' and SubInDCMain.DCRefDate <='" & Format(ToDate, "MM/dd/yyyy") & "' and SubInDCSub.itemcode=@ItemCode and SubInDCSub.itemname=@IName and SubInDCSub.year=@Year " & _
-                                "GROUP BY SubInDCSub.qtyunit"
+                                "WHERE SubInDCMain.DCRefDate >='" & Format(FromDate, "MM/dd/yyyy") & "' and SubInDCMain.DCRefDate <='" & Format(ToDate, "MM/dd/yyyy") & "' and SubInDCSub.itemcode=@ItemCode and SubInDCSub.itemname=@IName and SubInDCSub.year=@Year "
 
                 Else
                     SubInDCItem = "SELECT SubInDCSub.qty, SubInDCSub.qtyunit " & _
@@ -242,10 +234,9 @@ Partial Module CurStockFunctions
                 If MingleCompStock Then
                     ' Daily production is read from a single table with no header join, so the
                     ' date, year and company filters apply to DailyPro directly.
-                    salesAmmendmentitem = "SELECT sum(proqty) as proqty, prounit " & _
+                    salesAmmendmentitem = "SELECT proqty, prounit " & _
                       "FROM DailyPro " & _
-                      "WHERE Date >='" & Format(FromDate, "MM/dd/yyyy") & "' and Date <='" & Format(ToDate, "MM/dd/yyyy") & "' and itemcode=@ItemCode and itemname=@IName and year=@Year " & _
-                      "GROUP BY prounit"
+                      "WHERE Date >='" & Format(FromDate, "MM/dd/yyyy") & "' and Date <='" & Format(ToDate, "MM/dd/yyyy") & "' and itemcode=@ItemCode and itemname=@IName and year=@Year "
                 Else
                     salesAmmendmentitem = "SELECT proqty, prounit " & _
                     "FROM DailyPro " & _
@@ -278,11 +269,10 @@ Partial Module CurStockFunctions
                 If MingleCompStock Then
                     ' Job-work inward delivery notes are dated by the header's DCRefDate, the same
                     ' as the purchase and subcontract notes.
-                    JobInDCitem = "SELECT sum(JobInDCSub.qty) as qty, JobInDCSub.qtyunit " & _
+                    JobInDCitem = "SELECT JobInDCSub.qty, JobInDCSub.qtyunit " & _
                                 "FROM JobInDCSub " & _
                                 "INNER JOIN JobInDCMain ON JobInDCMain.JobInDCID = JobInDCSub.JobInDCID " & _
-                                "WHERE JobInDCMain.DCRefDate >='" & Format(FromDate, "MM/dd/yyyy") & "' and JobInDCMain.DCRefDate <='" & Format(ToDate, "MM/dd/yyyy") & "' and JobInDCSub.itemcode=@ItemCode and JobInDCSub.itemname=@IName and JobInDCSub.year=@Year " & _
-                                "GROUP BY JobInDCSub.qtyunit"
+                                "WHERE JobInDCMain.DCRefDate >='" & Format(FromDate, "MM/dd/yyyy") & "' and JobInDCMain.DCRefDate <='" & Format(ToDate, "MM/dd/yyyy") & "' and JobInDCSub.itemcode=@ItemCode and JobInDCSub.itemname=@IName and JobInDCSub.year=@Year "
                 Else
                     JobInDCitem = "SELECT JobInDCSub.qty, JobInDCSub.qtyunit " & _
                                 "FROM JobInDCSub " & _
@@ -315,12 +305,11 @@ Partial Module CurStockFunctions
                 If MingleCompStock Then
                     ' Only returns whose ReturnType is 'Sales Return' add stock. The year and
                     ' company filters are on the detail rows, not the header.
-                    salesreturnitem = "SELECT sum(SalesReturnDetail.Qty) as qty, SalesReturnDetail.QtyUnit, sum(SalesReturnDetail.Free) as free " & _
+                    salesreturnitem = "SELECT SalesReturnDetail.Qty, SalesReturnDetail.QtyUnit, SalesReturnDetail.Free " & _
                     "FROM SalesReturnDetail " & _
                     "INNER JOIN SalesReturnMain ON SalesReturnDetail.SalesReturnID = SalesReturnMain.SalesReturnID " & _
                     "WHERE SalesReturnMain.ReturnDate >='" & Format(FromDate, "MM/dd/yyyy") & "' and SalesReturnMain.ReturnDate <='" & Format(ToDate, "MM/dd/yyyy") & "' " & _
-                    "and SalesReturnMain.ReturnType = 'Sales Return' AND SalesReturnDetail.Year = @Year AND SalesReturnDetail.itemcode=@ItemCode and SalesReturnDetail.itemname=@IName " & _
-                    "GROUP BY SalesReturnDetail.QtyUnit"
+                    "and SalesReturnMain.ReturnType = 'Sales Return' AND SalesReturnDetail.Year = @Year AND SalesReturnDetail.itemcode=@ItemCode and SalesReturnDetail.itemname=@IName "
                 Else
                     salesreturnitem = "SELECT SalesReturnDetail.Qty, SalesReturnDetail.QtyUnit, SalesReturnDetail.Free " & _
                      "FROM SalesReturnDetail " & _

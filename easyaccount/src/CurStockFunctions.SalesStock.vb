@@ -90,11 +90,11 @@ Partial Module CurStockFunctions
 
                 mySalDCQtyUnit = ""
 
-                ' In combined mode, rows are matched by item code and name across all companies
-                ' and summed into one row per unit. Otherwise, rows are matched by this company's
-                ' item id, one row per document line.
+                ' In combined mode, rows are matched by item code and name across all companies.
+                ' Otherwise, rows are matched by this company's item id. Either way each document
+                ' line is its own row, as main.inner values do not add as numbers.
                 If MingleCompStock Then
-                    mySalDCQtyUnit = "SELECT sum(salesdcsub.qty) as qty, salesdcsub.qtyunit, sum(salesdcsub.free) as free FROM salesdcsub INNER JOIN SalesDCMain ON SalesDCMain.SalesDCID = SalesDCSub.SalesDCID WHERE SalesDCMain.DCRefDate >=@FromDate and SalesDCMain.DCRefDate <=@ToDate and Salesdcsub.itemcode=@ItemCode and Salesdcsub.itemname=@ItemName and Salesdcsub.year=@Year GROUP BY salesdcsub.qtyunit"
+                    mySalDCQtyUnit = "SELECT salesdcsub.qty, salesdcsub.qtyunit, salesdcsub.free FROM salesdcsub INNER JOIN SalesDCMain ON SalesDCMain.SalesDCID = SalesDCSub.SalesDCID WHERE SalesDCMain.DCRefDate >=@FromDate and SalesDCMain.DCRefDate <=@ToDate and Salesdcsub.itemcode=@ItemCode and Salesdcsub.itemname=@ItemName and Salesdcsub.year=@Year"
                 Else
                     mySalDCQtyUnit = "SELECT salesdcsub.qty, salesdcsub.qtyunit, salesdcsub.free FROM salesdcsub INNER JOIN SalesDCMain ON SalesDCMain.SalesDCID = SalesDCSub.SalesDCID WHERE SalesDCMain.DCRefDate >=@FromDate and SalesDCMain.DCRefDate <=@ToDate and Salesdcsub.itemid=" & rd.Item("itemid") & " and Salesdcsub.CompID =" & MyCompanyID & " and Salesdcsub.year=@Year"
                 End If
@@ -138,7 +138,7 @@ Partial Module CurStockFunctions
                 If MingleCompStock Then
                     ' Cancelled lines are excluded. Bills of type 'DC Bill' are excluded here;
                     ' delivery notes are counted by the sales DC query above.
-                    mySalQtyUnit = "SELECT sum(SalesBillDetail.Qty) as qty, SalesBillDetail.QtyUnit, sum(SalesBillDetail.Free) as free FROM SalesBillDetail INNER JOIN SalesBillMain ON SalesBillDetail.SalesBillID = SalesBillMain.SalesBillID WHERE SalesBillDetail.IsCancelled='False' and SalesBillMain.SalesDate >=@FromDate and SalesBillMain.SalesDate <=@ToDate AND SalesBillMain.Year = @Year AND SalesBillDetail.itemcode=@ItemCode and SalesBillDetail.itemname=@ItemName AND SalesBillMain.BillType <>'DC Bill' GROUP BY SalesBillDetail.QtyUnit"
+                    mySalQtyUnit = "SELECT SalesBillDetail.Qty, SalesBillDetail.QtyUnit, SalesBillDetail.Free FROM SalesBillDetail INNER JOIN SalesBillMain ON SalesBillDetail.SalesBillID = SalesBillMain.SalesBillID WHERE SalesBillDetail.IsCancelled='False' and SalesBillMain.SalesDate >=@FromDate and SalesBillMain.SalesDate <=@ToDate AND SalesBillMain.Year = @Year AND SalesBillDetail.itemcode=@ItemCode and SalesBillDetail.itemname=@ItemName AND SalesBillMain.BillType <>'DC Bill'"
                 Else
                     mySalQtyUnit = "SELECT SalesBillDetail.Qty, SalesBillDetail.QtyUnit, SalesBillDetail.Free FROM SalesBillDetail INNER JOIN SalesBillMain ON SalesBillDetail.SalesBillID = SalesBillMain.SalesBillID WHERE SalesBillDetail.IsCancelled='False' and SalesBillMain.SalesDate >=@FromDate and SalesBillMain.SalesDate <=@ToDate AND SalesBillMain.CompID = " & GeneralSetting.MyCompanyID & " AND SalesBillMain.Year = @Year AND SalesBillDetail.ItemID = " & rd.Item("itemid") & " AND SalesBillMain.BillType <>'DC Bill'"
                 End If
@@ -219,7 +219,7 @@ Partial Module CurStockFunctions
                 mySubOutQtyUnit = ""
 
                 If MingleCompStock Then
-                    mySubOutQtyUnit = "SELECT sum(SubOutDCSub.qty) as qty, SubOutDCSub.qtyunit FROM SubOutDCSub INNER JOIN SubOutDCMain ON SubOutDCMain.SubDCID = SubOutDCSub.SubDCID WHERE SubOutDCMain.DCRefDate >=@FromDate and SubOutDCMain.DCRefDate <=@ToDate and SubOutDCSub.itemcode=@ItemCode and SubOutDCSub.itemname=@ItemName and SubOutDCSub.year=@Year GROUP BY SubOutDCSub.qtyunit"
+                    mySubOutQtyUnit = "SELECT SubOutDCSub.qty, SubOutDCSub.qtyunit FROM SubOutDCSub INNER JOIN SubOutDCMain ON SubOutDCMain.SubDCID = SubOutDCSub.SubDCID WHERE SubOutDCMain.DCRefDate >=@FromDate and SubOutDCMain.DCRefDate <=@ToDate and SubOutDCSub.itemcode=@ItemCode and SubOutDCSub.itemname=@ItemName and SubOutDCSub.year=@Year"
                 Else
                     mySubOutQtyUnit = "SELECT SubOutDCSub.qty, SubOutDCSub.qtyunit FROM SubOutDCSub INNER JOIN SubOutDCMain ON SubOutDCMain.SubDCID = SubOutDCSub.SubDCID WHERE SubOutDCMain.DCRefDate >=@FromDate and SubOutDCMain.DCRefDate <=@ToDate and SubOutDCSub.itemid=" & rd.Item("itemid") & " and SubOutDCSub.CompID =" & MyCompanyID & " and SubOutDCSub.year=@Year"
                 End If
@@ -258,7 +258,7 @@ Partial Module CurStockFunctions
                 myDailyUsageQtyUnit = ""
 
                 If MingleCompStock Then
-                    myDailyUsageQtyUnit = "SELECT sum(qty) as qty, qtyunit FROM dailyusage WHERE Date >=@FromDate and Date <=@ToDate and itemcode=@ItemCode and itemname=@ItemName and year=@Year GROUP BY qtyunit"
+                    myDailyUsageQtyUnit = "SELECT qty, qtyunit FROM dailyusage WHERE Date >=@FromDate and Date <=@ToDate and itemcode=@ItemCode and itemname=@ItemName and year=@Year"
                 Else
                     myDailyUsageQtyUnit = "SELECT qty, qtyunit FROM dailyusage WHERE Date >=@FromDate and Date <=@ToDate and itemid=" & rd.Item("itemid") & " and CompID =" & MyCompanyID & " and year=@Year"
                 End If
@@ -298,7 +298,7 @@ Partial Module CurStockFunctions
 
                 If MingleCompStock Then
                     ' Only job bills of type 'Direct Bill' are counted.
-                    myJobBillQtyUnit = "SELECT sum(JobBillDetail.Qty) as qty, JobBillDetail.QtyUnit FROM JobBillDetail INNER JOIN JobBillMain ON JobBillDetail.JobBillID = JobBillMain.JobBillID WHERE JobBillMain.BillType='Direct Bill' and JobBillMain.JobBillRefDate >=@FromDate and JobBillMain.JobBillRefDate <=@ToDate AND JobBillMain.Year = @Year AND JobBillDetail.itemcode=@ItemCode and JobBillDetail.itemname=@ItemName GROUP BY JobBillDetail.QtyUnit"
+                    myJobBillQtyUnit = "SELECT JobBillDetail.Qty, JobBillDetail.QtyUnit FROM JobBillDetail INNER JOIN JobBillMain ON JobBillDetail.JobBillID = JobBillMain.JobBillID WHERE JobBillMain.BillType='Direct Bill' and JobBillMain.JobBillRefDate >=@FromDate and JobBillMain.JobBillRefDate <=@ToDate AND JobBillMain.Year = @Year AND JobBillDetail.itemcode=@ItemCode and JobBillDetail.itemname=@ItemName"
                 Else
                     myJobBillQtyUnit = "SELECT JobBillDetail.Qty, JobBillDetail.QtyUnit FROM JobBillDetail INNER JOIN JobBillMain ON JobBillDetail.JobBillID = JobBillMain.JobBillID WHERE JobBillMain.BillType='Direct Bill' and JobBillMain.JobBillRefDate >=@FromDate and JobBillMain.JobBillRefDate <=@ToDate AND JobBillMain.CompID = " & GeneralSetting.MyCompanyID & " AND JobBillMain.Year = @Year AND JobBillDetail.ItemID = " & rd.Item("itemid")
                 End If
@@ -337,7 +337,7 @@ Partial Module CurStockFunctions
                 myJobCardQtyUnit = ""
 
                 If MingleCompStock Then
-                    myJobCardQtyUnit = "SELECT sum(qty) as qty, qtyunit FROM JobCardMain WHERE OrderDate >=@FromDate and OrderDate <=@ToDate and itemcode=@ItemCode and itemname=@ItemName and year=@Year GROUP BY qtyunit"
+                    myJobCardQtyUnit = "SELECT qty, qtyunit FROM JobCardMain WHERE OrderDate >=@FromDate and OrderDate <=@ToDate and itemcode=@ItemCode and itemname=@ItemName and year=@Year"
                 Else
                     myJobCardQtyUnit = "SELECT qty, qtyunit FROM JobCardMain WHERE OrderDate >=@FromDate and OrderDate <=@ToDate and itemid=" & rd.Item("itemid") & " and CompID =" & MyCompanyID & " and year=@Year"
                 End If
@@ -376,7 +376,7 @@ Partial Module CurStockFunctions
                 myJobOutQtyUnit = ""
 
                 If MingleCompStock Then
-                    myJobOutQtyUnit = "SELECT sum(JobOutDCSub.qty) as qty, JobOutDCSub.qtyunit FROM JobOutDCSub INNER JOIN JobOutDCMain ON JobOutDCMain.JobDCID = JobOutDCSub.JobDCID WHERE JobOutDCMain.DCRefDate >=@FromDate and JobOutDCMain.DCRefDate <=@ToDate and JobOutDCSub.itemcode=@ItemCode and JobOutDCSub.itemname=@ItemName and JobOutDCSub.year=@Year GROUP BY JobOutDCSub.qtyunit"
+                    myJobOutQtyUnit = "SELECT JobOutDCSub.qty, JobOutDCSub.qtyunit FROM JobOutDCSub INNER JOIN JobOutDCMain ON JobOutDCMain.JobDCID = JobOutDCSub.JobDCID WHERE JobOutDCMain.DCRefDate >=@FromDate and JobOutDCMain.DCRefDate <=@ToDate and JobOutDCSub.itemcode=@ItemCode and JobOutDCSub.itemname=@ItemName and JobOutDCSub.year=@Year"
                 Else
                     myJobOutQtyUnit = "SELECT JobOutDCSub.qty, JobOutDCSub.qtyunit FROM JobOutDCSub INNER JOIN JobOutDCMain ON JobOutDCMain.JobDCID = JobOutDCSub.JobDCID WHERE JobOutDCMain.DCRefDate >=@FromDate and JobOutDCMain.DCRefDate <=@ToDate and JobOutDCSub.itemid=" & rd.Item("itemid") & " and JobOutDCSub.CompID =" & MyCompanyID & " and JobOutDCSub.year=@Year"
                 End If
@@ -416,7 +416,7 @@ Partial Module CurStockFunctions
 
                 If MingleCompStock Then
                     ' Cancelled rental lines and rentals of type 'DC Bill' are excluded.
-                    myRentalQtyUnit = "SELECT sum(RentalDetail.Qty) as qty, RentalDetail.QtyUnit FROM RentalDetail INNER JOIN RentalMain ON RentalDetail.RentalBillID = RentalMain.RentalBillID WHERE RentalDetail.IsCancelled='False' and RentalMain.RentalDate >=@FromDate and RentalMain.RentalDate <=@ToDate AND RentalMain.Year = @Year AND RentalDetail.itemcode=@ItemCode and RentalDetail.itemname=@ItemName AND RentalMain.BillType <>'DC Bill' GROUP BY RentalDetail.QtyUnit"
+                    myRentalQtyUnit = "SELECT RentalDetail.Qty, RentalDetail.QtyUnit FROM RentalDetail INNER JOIN RentalMain ON RentalDetail.RentalBillID = RentalMain.RentalBillID WHERE RentalDetail.IsCancelled='False' and RentalMain.RentalDate >=@FromDate and RentalMain.RentalDate <=@ToDate AND RentalMain.Year = @Year AND RentalDetail.itemcode=@ItemCode and RentalDetail.itemname=@ItemName AND RentalMain.BillType <>'DC Bill'"
                 Else
                     myRentalQtyUnit = "SELECT RentalDetail.Qty, RentalDetail.QtyUnit FROM RentalDetail INNER JOIN RentalMain ON RentalDetail.RentalBillID = RentalMain.RentalBillID WHERE RentalDetail.IsCancelled='False' and RentalMain.RentalDate >=@FromDate and RentalMain.RentalDate <=@ToDate AND RentalMain.CompID = " & GeneralSetting.MyCompanyID & " AND RentalMain.Year = @Year AND RentalDetail.ItemID = " & rd.Item("itemid") & " AND RentalMain.BillType <>'DC Bill'"
                 End If
@@ -455,7 +455,7 @@ Partial Module CurStockFunctions
                 mySubBillQtyUnit = ""
 
                 If MingleCompStock Then
-                    mySubBillQtyUnit = "SELECT sum(SubBillDetail.Qty) as qty, SubBillDetail.QtyUnit FROM SubBillDetail INNER JOIN SubBillMain ON SubBillDetail.SubBillID = SubBillMain.SubBillID WHERE SubBillMain.SubBillRefDate >=@FromDate and SubBillMain.SubBillRefDate <=@ToDate AND SubBillMain.Year = @Year AND SubBillDetail.itemcode=@ItemCode and SubBillDetail.itemname=@ItemName AND SubBillMain.BillType <>'DC Bill' GROUP BY SubBillDetail.QtyUnit"
+                    mySubBillQtyUnit = "SELECT SubBillDetail.Qty, SubBillDetail.QtyUnit FROM SubBillDetail INNER JOIN SubBillMain ON SubBillDetail.SubBillID = SubBillMain.SubBillID WHERE SubBillMain.SubBillRefDate >=@FromDate and SubBillMain.SubBillRefDate <=@ToDate AND SubBillMain.Year = @Year AND SubBillDetail.itemcode=@ItemCode and SubBillDetail.itemname=@ItemName AND SubBillMain.BillType <>'DC Bill'"
                 Else
                     mySubBillQtyUnit = "SELECT SubBillDetail.Qty, SubBillDetail.QtyUnit FROM SubBillDetail INNER JOIN SubBillMain ON SubBillDetail.SubBillID = SubBillMain.SubBillID WHERE SubBillMain.SubBillRefDate >=@FromDate and SubBillMain.SubBillRefDate <=@ToDate AND SubBillMain.CompID = " & GeneralSetting.MyCompanyID & " AND SubBillMain.Year = @Year AND SubBillDetail.ItemID = " & rd.Item("itemid") & " AND SubBillMain.BillType <>'DC Bill'"
                 End If
@@ -494,7 +494,7 @@ Partial Module CurStockFunctions
                 If MingleCompStock Then
                     ' Only returns whose ReturnType is 'Purchase Return' are counted as stock
                     ' going out.
-                    myPurRetQtyUnit = "SELECT sum(PurReturnDetail.Qty) as qty, PurReturnDetail.QtyUnit, sum(PurReturnDetail.Free) as free FROM PurReturnDetail INNER JOIN PurReturnMain ON PurReturnDetail.PurReturnID = PurReturnMain.PurReturnID WHERE PurReturnMain.ReturnDate >=@FromDate and PurReturnMain.ReturnDate <=@ToDate and PurReturnMain.ReturnType = 'Purchase Return' AND PurReturnDetail.Year = @Year AND PurReturnDetail.itemcode=@ItemCode and PurReturnDetail.itemname=@ItemName GROUP BY PurReturnDetail.QtyUnit"
+                    myPurRetQtyUnit = "SELECT PurReturnDetail.Qty, PurReturnDetail.QtyUnit, PurReturnDetail.Free FROM PurReturnDetail INNER JOIN PurReturnMain ON PurReturnDetail.PurReturnID = PurReturnMain.PurReturnID WHERE PurReturnMain.ReturnDate >=@FromDate and PurReturnMain.ReturnDate <=@ToDate and PurReturnMain.ReturnType = 'Purchase Return' AND PurReturnDetail.Year = @Year AND PurReturnDetail.itemcode=@ItemCode and PurReturnDetail.itemname=@ItemName"
                 Else
                     myPurRetQtyUnit = "SELECT PurReturnDetail.Qty, PurReturnDetail.QtyUnit, PurReturnDetail.Free FROM PurReturnDetail INNER JOIN PurReturnMain ON PurReturnDetail.PurReturnID = PurReturnMain.PurReturnID WHERE PurReturnMain.ReturnDate >=@FromDate and PurReturnMain.ReturnDate <=@ToDate and PurReturnMain.ReturnType = 'Purchase Return' AND PurReturnDetail.CompID = " & GeneralSetting.MyCompanyID & " AND PurReturnDetail.Year = @Year AND PurReturnDetail.ItemID =" & rd.Item("itemid")
                 End If

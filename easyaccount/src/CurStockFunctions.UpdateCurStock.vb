@@ -110,10 +110,10 @@ Partial Module CurStockFunctions
                 ' OPENING STOCK SECTION
 
                 If MingleCompStock Then
-                    ' With MingleCompStock on, the opening stock is summed over every company's
+                    ' With MingleCompStock on, the opening stock is added up over every company's
                     ' year row for the same item code and name, not only the current company's
-                    ' row.
-                    myCommand3A = New SqlCommand("SELECT sum(ItemMasterYear.OpStock) as OpStock FROM itemmaster INNER JOIN itemmasteryear ON ItemMaster.ItemID=ItemMasterYear.ItemID WHERE itemmaster.itemcode=@ItemCode and ItemMaster.itemname=@IName and ItemMasterYear.year='" & CurAcYear & "'", myConnection)
+                    ' row. Each row is split on its own, as main.inner values do not add as numbers.
+                    myCommand3A = New SqlCommand("SELECT ItemMasterYear.OpStock FROM itemmaster INNER JOIN itemmasteryear ON ItemMaster.ItemID=ItemMasterYear.ItemID WHERE itemmaster.itemcode=@ItemCode and ItemMaster.itemname=@IName and ItemMasterYear.year='" & CurAcYear & "'", myConnection)
                     myCommand3A.Parameters.AddWithValue("@ItemCode", myReader.Item("itemcode").ToString())
                     myCommand3A.Parameters.AddWithValue("@IName", If(IName, ""))
                     ' Because of CloseConnection, closing this reader would also close
@@ -121,18 +121,17 @@ Partial Module CurStockFunctions
                     myReader3A = myCommand3A.ExecuteReader(CommandBehavior.CloseConnection)
 
                     With myReader3A
-                        If .HasRows Then
-                            .Read()
+                        Do While .Read()
                             ' Int keeps the whole main-unit part of the stored quantity. For
                             ' Multiple items, the inner part is taken separately by DecExtract
                             ' using the item's decimal setting.
-                            decStockOpStock = Int(myReader3A.Item("opstock"))
+                            decStockOpStock = decStockOpStock + Int(myReader3A.Item("opstock"))
                             ' Only Multiple items carry an inner opening count; for other unit
                             ' types it stays zero.
                             If myReader.Item("unittype") = "Multiple" Then
-                                decStockOpStockM = DecExtract(myReader3A.Item("opstock"), myReader.Item("decimal"))
+                                decStockOpStockM = decStockOpStockM + DecExtract(myReader3A.Item("opstock"), myReader.Item("decimal"))
                             End If
-                        End If
+                        Loop
                     End With
 
                 Else
@@ -145,12 +144,12 @@ Partial Module CurStockFunctions
                 ' PURCHASE DELIVERY CHALLAN SECTION
                 sql = ""
                 If MingleCompStock Then
-                    ' Mingled mode matches by item code and name across all companies and returns
-                    ' one summed row per unit. The per-company mode returns one row per document
-                    ' line, matched by item id. The loop below handles both shapes the same way.
+                    ' Mingled mode matches by item code and name across all companies; the
+                    ' per-company mode matches by item id. Both return one row per document line,
+                    ' as main.inner values do not add as numbers, and the loop below splits each.
                     ' Dates are embedded as month/day/year text and compared with <=, so documents
                     ' dated on CurDate itself are included.
-                    sql = "SELECT sum(purdcsub.qty) as Qty, purdcsub.qtyunit, sum(purdcsub.free) as free FROM purdcsub INNER JOIN PurDCMain ON PurDCMain.PurDCID = PurDCSub.PurDCID WHERE PurDCMain.DCRefDate <='" & Format(CurDate, "MM/dd/yyyy") & "' and purdcsub.itemcode=@ItemCode and purdcsub.itemname=@IName and purdcsub.year='" & CurAcYear & "' GROUP BY purdcsub.qtyunit"
+                    sql = "SELECT purdcsub.qty, purdcsub.qtyunit, purdcsub.free FROM purdcsub INNER JOIN PurDCMain ON PurDCMain.PurDCID = PurDCSub.PurDCID WHERE PurDCMain.DCRefDate <='" & Format(CurDate, "MM/dd/yyyy") & "' and purdcsub.itemcode=@ItemCode and purdcsub.itemname=@IName and purdcsub.year='" & CurAcYear & "'"
                 Else
                     sql = "SELECT purdcsub.qty, purdcsub.qtyunit, purdcsub.free FROM purdcsub INNER JOIN PurDCMain ON PurDCMain.PurDCID = PurDCSub.PurDCID WHERE PurDCMain.DCRefDate <='" & Format(CurDate, "MM/dd/yyyy") & "' and purdcsub.itemid=" & myReader.Item("itemid") & " and purdcsub.CompID =" & MyCompanyID & " and purdcsub.year='" & CurAcYear & "'"
                 End If
@@ -190,7 +189,7 @@ Partial Module CurStockFunctions
                 If MingleCompStock Then
                     ' Bills of type 'DC Bill' are left out; delivery challans are counted in the
                     ' challan section above.
-                    sql = "SELECT sum(PurBillDetail.Qty)as qty, PurBillDetail.QtyUnit, sum(PurBillDetail.Free) as free FROM PurBillDetail INNER JOIN PurBillMain ON PurBillDetail.PurBillID = PurBillMain.PurBillID WHERE PurBillMain.PurchaseDate <='" & Format(CurDate, "MM/dd/yyyy") & "' AND PurBillMain.Year = '" & CurAcYear & "' AND PurBillDetail.itemcode=@ItemCode and purbilldetail.itemname=@IName and PurBillMain.BillType <>'DC Bill' GROUP BY PurBillDetail.QtyUnit"
+                    sql = "SELECT PurBillDetail.Qty, PurBillDetail.QtyUnit, PurBillDetail.Free FROM PurBillDetail INNER JOIN PurBillMain ON PurBillDetail.PurBillID = PurBillMain.PurBillID WHERE PurBillMain.PurchaseDate <='" & Format(CurDate, "MM/dd/yyyy") & "' AND PurBillMain.Year = '" & CurAcYear & "' AND PurBillDetail.itemcode=@ItemCode and purbilldetail.itemname=@IName and PurBillMain.BillType <>'DC Bill'"
                 Else
                     sql = "SELECT PurBillDetail.Qty, PurBillDetail.QtyUnit, PurBillDetail.Free FROM PurBillDetail INNER JOIN PurBillMain ON PurBillDetail.PurBillID = PurBillMain.PurBillID WHERE PurBillMain.PurchaseDate <='" & Format(CurDate, "MM/dd/yyyy") & "'" & " AND PurBillMain.CompID = " & MyCompanyID & " AND PurBillMain.Year = '" & CurAcYear & "' AND PurBillDetail.ItemID = " & myReader.Item("itemid") & " AND PurBillMain.BillType <>'DC Bill'"
                 End If
@@ -219,7 +218,7 @@ Partial Module CurStockFunctions
                 sql = ""
                 If MingleCompStock Then
                     ' Only returns typed 'Purchase Return' reduce stock here.
-                    sql = "SELECT sum(PurReturnDetail.Qty) as qty, PurReturnDetail.QtyUnit, sum(PurReturnDetail.Free) as free FROM PurReturnDetail INNER JOIN PurReturnMain ON PurReturnDetail.PurReturnID = PurReturnMain.PurReturnID WHERE PurReturnMain.ReturnDate <='" & Format(CurDate, "MM/dd/yyyy") & "' and PurReturnMain.ReturnType = 'Purchase Return' AND PurReturnDetail.Year = '" & CurAcYear & "' AND PurReturnDetail.itemcode=@ItemCode and purreturndetail.itemname=@IName GROUP BY PurReturnDetail.QtyUnit"
+                    sql = "SELECT PurReturnDetail.Qty, PurReturnDetail.QtyUnit, PurReturnDetail.Free FROM PurReturnDetail INNER JOIN PurReturnMain ON PurReturnDetail.PurReturnID = PurReturnMain.PurReturnID WHERE PurReturnMain.ReturnDate <='" & Format(CurDate, "MM/dd/yyyy") & "' and PurReturnMain.ReturnType = 'Purchase Return' AND PurReturnDetail.Year = '" & CurAcYear & "' AND PurReturnDetail.itemcode=@ItemCode and purreturndetail.itemname=@IName"
                 Else
                     sql = "SELECT PurReturnDetail.Qty, PurReturnDetail.QtyUnit, PurReturnDetail.Free FROM PurReturnDetail INNER JOIN PurReturnMain ON PurReturnDetail.PurReturnID = PurReturnMain.PurReturnID WHERE PurReturnMain.ReturnDate <='" & Format(CurDate, "MM/dd/yyyy") & "' and PurReturnMain.ReturnType = 'Purchase Return' AND PurReturnDetail.CompID = " & MyCompanyID & " AND PurReturnDetail.Year = '" & CurAcYear & "' AND PurReturnDetail.ItemID =" & myReader.Item("itemid")
                 End If
@@ -248,7 +247,7 @@ Partial Module CurStockFunctions
                 ' SALES DELIVERY CHALLAN SECTION
                 sql = ""
                 If MingleCompStock Then
-                    sql = "SELECT sum(salesdcsub.qty) as qty, salesdcsub.qtyunit, sum(salesdcsub.free) as free FROM salesdcsub INNER JOIN SalesDCMain ON SalesDCMain.SalesDCID = SalesDCSub.SalesDCID WHERE SalesDCMain.DCRefDate <='" & Format(CurDate, "MM/dd/yyyy") & "' and Salesdcsub.itemcode=@ItemCode and salesdcsub.itemname=@IName and Salesdcsub.year='" & CurAcYear & "' GROUP BY salesdcsub.qtyunit"
+                    sql = "SELECT salesdcsub.qty, salesdcsub.qtyunit, salesdcsub.free FROM salesdcsub INNER JOIN SalesDCMain ON SalesDCMain.SalesDCID = SalesDCSub.SalesDCID WHERE SalesDCMain.DCRefDate <='" & Format(CurDate, "MM/dd/yyyy") & "' and Salesdcsub.itemcode=@ItemCode and salesdcsub.itemname=@IName and Salesdcsub.year='" & CurAcYear & "'"
                 Else
                     sql = "SELECT salesdcsub.qty, salesdcsub.qtyunit, salesdcsub.free FROM salesdcsub INNER JOIN SalesDCMain ON SalesDCMain.SalesDCID = SalesDCSub.SalesDCID WHERE SalesDCMain.DCRefDate <='" & Format(CurDate, "MM/dd/yyyy") & "' and Salesdcsub.itemid=" & myReader.Item("itemid") & " and Salesdcsub.CompID =" & MyCompanyID & " and Salesdcsub.year='" & CurAcYear & "'"
                 End If
@@ -278,7 +277,7 @@ Partial Module CurStockFunctions
                 If MingleCompStock Then
                     ' Only lines with IsCancelled='False' count, and bills of type 'DC Bill' are
                     ' left out.
-                    sql = "SELECT sum(SalesBillDetail.Qty) as qty, SalesBillDetail.QtyUnit, sum(SalesBillDetail.Free) as free FROM SalesBillDetail INNER JOIN SalesBillMain ON SalesBillDetail.SalesBillID = SalesBillMain.SalesBillID WHERE  SalesBillDetail.IsCancelled='False' and SalesBillMain.SalesDate <='" & Format(CurDate, "MM/dd/yyyy") & "' AND SalesBillMain.Year = '" & CurAcYear & "' AND SalesBillDetail.itemcode=@ItemCode and SalesBillDetail.itemname=@IName and SalesBillMain.BillType <>'DC Bill' GROUP BY SalesBillDetail.QtyUnit"
+                    sql = "SELECT SalesBillDetail.Qty, SalesBillDetail.QtyUnit, SalesBillDetail.Free FROM SalesBillDetail INNER JOIN SalesBillMain ON SalesBillDetail.SalesBillID = SalesBillMain.SalesBillID WHERE  SalesBillDetail.IsCancelled='False' and SalesBillMain.SalesDate <='" & Format(CurDate, "MM/dd/yyyy") & "' AND SalesBillMain.Year = '" & CurAcYear & "' AND SalesBillDetail.itemcode=@ItemCode and SalesBillDetail.itemname=@IName and SalesBillMain.BillType <>'DC Bill'"
                 Else
                     sql = "SELECT SalesBillDetail.Qty, SalesBillDetail.QtyUnit, SalesBillDetail.Free FROM SalesBillDetail INNER JOIN SalesBillMain ON SalesBillDetail.SalesBillID = SalesBillMain.SalesBillID WHERE  SalesBillDetail.IsCancelled='False' and SalesBillMain.SalesDate <='" & Format(CurDate, "MM/dd/yyyy") & "' AND SalesBillMain.CompID = " & MyCompanyID & " AND SalesBillMain.Year = '" & CurAcYear & "' AND SalesBillDetail.ItemID = " & myReader.Item("itemid") & " AND SalesBillMain.BillType <>'DC Bill'"
                 End If
@@ -307,7 +306,7 @@ Partial Module CurStockFunctions
                 sql = ""
                 If MingleCompStock Then
                     ' Only returns typed 'Sales Return' add back to stock here.
-                    sql = "SELECT sum(SalesReturnDetail.Qty) as qty, SalesReturnDetail.QtyUnit, sum(SalesReturnDetail.Free)as free FROM SalesReturnDetail INNER JOIN SalesReturnMain ON SalesReturnDetail.SalesReturnID = SalesReturnMain.SalesReturnID WHERE SalesReturnMain.ReturnDate <='" & Format(CurDate, "MM/dd/yyyy") & "' and SalesReturnMain.ReturnType = 'Sales Return' AND SalesReturnDetail.Year = '" & CurAcYear & "' AND SalesReturnDetail.itemcode=@ItemCode and SalesReturnDetail.itemname=@IName GROUP BY SalesReturnDetail.QtyUnit"
+                    sql = "SELECT SalesReturnDetail.Qty, SalesReturnDetail.QtyUnit, SalesReturnDetail.Free FROM SalesReturnDetail INNER JOIN SalesReturnMain ON SalesReturnDetail.SalesReturnID = SalesReturnMain.SalesReturnID WHERE SalesReturnMain.ReturnDate <='" & Format(CurDate, "MM/dd/yyyy") & "' and SalesReturnMain.ReturnType = 'Sales Return' AND SalesReturnDetail.Year = '" & CurAcYear & "' AND SalesReturnDetail.itemcode=@ItemCode and SalesReturnDetail.itemname=@IName"
                 Else
                     sql = "SELECT SalesReturnDetail.Qty, SalesReturnDetail.QtyUnit, SalesReturnDetail.Free FROM SalesReturnDetail INNER JOIN SalesReturnMain ON SalesReturnDetail.SalesReturnID = SalesReturnMain.SalesReturnID WHERE SalesReturnMain.ReturnDate <='" & Format(CurDate, "MM/dd/yyyy") & "' and SalesReturnMain.ReturnType = 'Sales Return' AND SalesReturnDetail.CompID = " & MyCompanyID & " AND SalesReturnDetail.Year = '" & CurAcYear & "' AND SalesReturnDetail.ItemID =" & myReader.Item("itemid")
                 End If
@@ -337,7 +336,7 @@ Partial Module CurStockFunctions
                 ' PRODUCTION SECTION
                 sql = ""
                 If MingleCompStock Then
-                    sql = "SELECT sum(proqty)as proqty, prounit FROM kitprosub INNER JOIN kitpromain ON kitprosub.proid=kitpromain.proid WHERE kitpromain.date <='" & Format(CurDate, "MM/dd/yyyy") & "' AND kitprosub.Year = '" & CurAcYear & "' AND kitprosub.itemcode=@ItemCode and KitProSub.itemname=@IName GROUP BY prounit"
+                    sql = "SELECT proqty, prounit FROM kitprosub INNER JOIN kitpromain ON kitprosub.proid=kitpromain.proid WHERE kitpromain.date <='" & Format(CurDate, "MM/dd/yyyy") & "' AND kitprosub.Year = '" & CurAcYear & "' AND kitprosub.itemcode=@ItemCode and KitProSub.itemname=@IName"
                 Else
                     sql = "SELECT proqty, prounit FROM kitprosub INNER JOIN kitpromain ON kitprosub.proid=kitpromain.proid WHERE kitpromain.date <='" & Format(CurDate, "MM/dd/yyyy") & "' AND kitprosub.CompID = " & MyCompanyID & " AND kitprosub.Year = '" & CurAcYear & "' AND kitprosub.itemID = " & myReader.Item("itemid")
                 End If
@@ -412,7 +411,7 @@ Partial Module CurStockFunctions
                 ' SUB-IN DELIVERY CHALLAN SECTION
                 sql = ""
                 If MingleCompStock Then
-                    sql = "SELECT sum(SubInDCSub.qty) as qty, SubInDCSub.qtyunit FROM SubInDCSub INNER JOIN SubInDCMain ON SubInDCMain.SubDCID = SubInDCSub.SubDCID WHERE SubInDCMain.DCRefDate <='" & Format(CurDate, "MM/dd/yyyy") & "' and SubInDCSub.itemcode=@ItemCode and subInDCSub.itemname=@IName and SubInDCSub.year='" & CurAcYear & "' GROUP BY SubInDCSub.qtyunit"
+                    sql = "SELECT SubInDCSub.qty, SubInDCSub.qtyunit FROM SubInDCSub INNER JOIN SubInDCMain ON SubInDCMain.SubDCID = SubInDCSub.SubDCID WHERE SubInDCMain.DCRefDate <='" & Format(CurDate, "MM/dd/yyyy") & "' and SubInDCSub.itemcode=@ItemCode and subInDCSub.itemname=@IName and SubInDCSub.year='" & CurAcYear & "'"
                 Else
                     sql = "SELECT SubInDCSub.qty, SubInDCSub.qtyunit FROM SubInDCSub INNER JOIN SubInDCMain ON SubInDCMain.SubDCID = SubInDCSub.SubDCID WHERE SubInDCMain.DCRefDate <='" & Format(CurDate, "MM/dd/yyyy") & "' and SubInDCSub.itemid=" & myReader.Item("itemid") & " and SubInDCSub.CompID =" & MyCompanyID & " and SubInDCSub.year='" & CurAcYear & "'"
                 End If
@@ -441,7 +440,7 @@ Partial Module CurStockFunctions
                 ' SUB-OUT DELIVERY CHALLAN SECTION
                 sql = ""
                 If MingleCompStock Then
-                    sql = "SELECT sum(SubOutDCSub.qty) as qty, SubOutDCSub.qtyunit FROM SubOutDCSub INNER JOIN SubOutDCMain ON SubOutDCMain.SubDCID = SubOutDCSub.SubDCID WHERE SubOutDCMain.DCRefDate <='" & Format(CurDate, "MM/dd/yyyy") & "' and SubOutDCSub.itemcode=@ItemCode and SubOutDCSub.itemname=@IName and SubOutDCSub.year='" & CurAcYear & "' GROUP BY SubOutDCSub.qtyunit"
+                    sql = "SELECT SubOutDCSub.qty, SubOutDCSub.qtyunit FROM SubOutDCSub INNER JOIN SubOutDCMain ON SubOutDCMain.SubDCID = SubOutDCSub.SubDCID WHERE SubOutDCMain.DCRefDate <='" & Format(CurDate, "MM/dd/yyyy") & "' and SubOutDCSub.itemcode=@ItemCode and SubOutDCSub.itemname=@IName and SubOutDCSub.year='" & CurAcYear & "'"
                 Else
                     sql = "SELECT SubOutDCSub.qty, SubOutDCSub.qtyunit FROM SubOutDCSub INNER JOIN SubOutDCMain ON SubOutDCMain.SubDCID = SubOutDCSub.SubDCID WHERE SubOutDCMain.DCRefDate <='" & Format(CurDate, "MM/dd/yyyy") & "' and SubOutDCSub.itemid=" & myReader.Item("itemid") & " and SubOutDCSub.CompID =" & MyCompanyID & " and SubOutDCSub.year='" & CurAcYear & "'"
                 End If
@@ -470,7 +469,7 @@ Partial Module CurStockFunctions
                 sql = ""
                 If MingleCompStock Then
                     ' Daily usage rows are subtracted from stock.
-                    sql = "SELECT sum(qty) as qty, qtyunit FROM dailyusage WHERE Date <='" & Format(CurDate, "MM/dd/yyyy") & "' and itemcode=@ItemCode and itemname=@IName and year='" & CurAcYear & "' GROUP BY qtyunit"
+                    sql = "SELECT qty, qtyunit FROM dailyusage WHERE Date <='" & Format(CurDate, "MM/dd/yyyy") & "' and itemcode=@ItemCode and itemname=@IName and year='" & CurAcYear & "'"
                 Else
                     sql = "SELECT qty, qtyunit FROM dailyusage WHERE Date <='" & Format(CurDate, "MM/dd/yyyy") & "' and itemid=" & myReader.Item("itemid") & " and CompID =" & MyCompanyID & " and year='" & CurAcYear & "'"
                 End If
@@ -500,7 +499,7 @@ Partial Module CurStockFunctions
                 sql = ""
                 If MingleCompStock Then
                     ' Job-in challans sit on the inflow side of the balance and add to stock.
-                    sql = "SELECT sum(JobInDCSub.qty) as qty, JobInDCSub.qtyunit FROM JobInDCSub INNER JOIN JobInDCMain ON JobInDCMain.JobInDCID = JobInDCSub.JobInDCID WHERE JobInDCMain.DCRefDate <='" & Format(CurDate, "MM/dd/yyyy") & "' and JobInDCSub.itemcode=@ItemCode and JobInDCSub.itemname=@IName and JobInDCSub.year='" & CurAcYear & "' GROUP BY JobInDCSub.qtyunit"
+                    sql = "SELECT JobInDCSub.qty, JobInDCSub.qtyunit FROM JobInDCSub INNER JOIN JobInDCMain ON JobInDCMain.JobInDCID = JobInDCSub.JobInDCID WHERE JobInDCMain.DCRefDate <='" & Format(CurDate, "MM/dd/yyyy") & "' and JobInDCSub.itemcode=@ItemCode and JobInDCSub.itemname=@IName and JobInDCSub.year='" & CurAcYear & "'"
                 Else
                     sql = "SELECT JobInDCSub.qty, JobInDCSub.qtyunit FROM JobInDCSub INNER JOIN JobInDCMain ON JobInDCMain.JobInDCID = JobInDCSub.JobInDCID WHERE JobInDCMain.DCRefDate <='" & Format(CurDate, "MM/dd/yyyy") & "' and JobInDCSub.itemid=" & myReader.Item("itemid") & " and JobInDCSub.CompID =" & MyCompanyID & " and JobInDCSub.year='" & CurAcYear & "'"
                 End If
@@ -529,7 +528,7 @@ Partial Module CurStockFunctions
                 If MingleCompStock Then
                     ' DailyPro rows add produced quantity to stock, unlike the dailyusage rows
                     ' above, which are subtracted.
-                    sql = "SELECT sum(proqty) as proqty, prounit FROM DailyPro WHERE Date <='" & Format(CurDate, "MM/dd/yyyy") & "' and itemcode=@ItemCode and itemname=@IName and year='" & CurAcYear & "' GROUP BY prounit"
+                    sql = "SELECT proqty, prounit FROM DailyPro WHERE Date <='" & Format(CurDate, "MM/dd/yyyy") & "' and itemcode=@ItemCode and itemname=@IName and year='" & CurAcYear & "'"
                 Else
                     sql = "SELECT proqty, prounit FROM DailyPro WHERE Date <='" & Format(CurDate, "MM/dd/yyyy") & "' and itemid=" & myReader.Item("itemid") & " and CompID =" & MyCompanyID & " and year='" & CurAcYear & "'"
                 End If
@@ -557,7 +556,7 @@ Partial Module CurStockFunctions
                 sql = ""
                 If MingleCompStock Then
                     ' Only job bills of type 'Direct Bill' reduce stock here.
-                    sql = "SELECT sum(JobBillDetail.Qty) as qty, JobBillDetail.QtyUnit FROM JobBillDetail INNER JOIN JobBillMain ON JobBillDetail.JobBillID = JobBillMain.JobBillID WHERE JobBillMain.BillType='Direct Bill' and JobBillMain.JobBillRefDate <='" & Format(CurDate, "MM/dd/yyyy") & "' AND JobBillMain.Year = '" & CurAcYear & "' AND JobBillDetail.itemcode=@ItemCode and JobBillDetail.itemname=@IName GROUP BY JobBillDetail.QtyUnit"
+                    sql = "SELECT JobBillDetail.Qty, JobBillDetail.QtyUnit FROM JobBillDetail INNER JOIN JobBillMain ON JobBillDetail.JobBillID = JobBillMain.JobBillID WHERE JobBillMain.BillType='Direct Bill' and JobBillMain.JobBillRefDate <='" & Format(CurDate, "MM/dd/yyyy") & "' AND JobBillMain.Year = '" & CurAcYear & "' AND JobBillDetail.itemcode=@ItemCode and JobBillDetail.itemname=@IName"
                 Else
                     sql = "SELECT JobBillDetail.Qty, JobBillDetail.QtyUnit FROM JobBillDetail INNER JOIN JobBillMain ON JobBillDetail.JobBillID = JobBillMain.JobBillID WHERE JobBillMain.BillType='Direct Bill' and JobBillMain.JobBillRefDate <='" & Format(CurDate, "MM/dd/yyyy") & "'" & " AND JobBillMain.CompID = " & MyCompanyID & " AND JobBillMain.Year = '" & CurAcYear & "' AND JobBillDetail.ItemID = " & myReader.Item("itemid")
                 End If
@@ -585,7 +584,7 @@ Partial Module CurStockFunctions
                 sql = ""
                 If MingleCompStock Then
                     ' Job cards reduce stock as of their OrderDate.
-                    sql = "SELECT sum(qty) as qty, qtyunit FROM JobCardMain WHERE OrderDate <='" & Format(CurDate, "MM/dd/yyyy") & "' and itemcode=@ItemCode and itemname=@IName and year='" & CurAcYear & "' GROUP BY qtyunit"
+                    sql = "SELECT qty, qtyunit FROM JobCardMain WHERE OrderDate <='" & Format(CurDate, "MM/dd/yyyy") & "' and itemcode=@ItemCode and itemname=@IName and year='" & CurAcYear & "'"
                 Else
                     sql = "SELECT qty, qtyunit FROM JobCardMain WHERE OrderDate <='" & Format(CurDate, "MM/dd/yyyy") & "' and itemid=" & myReader.Item("itemid") & " and CompID =" & MyCompanyID & " and year='" & CurAcYear & "'"
                 End If
@@ -614,7 +613,7 @@ Partial Module CurStockFunctions
                 ' JOB_OUT DELIVERY CHALLAN SECTION
                 sql = ""
                 If MingleCompStock Then
-                    sql = "SELECT sum(JobOutDCSub.qty) as qty, JobOutDCSub.qtyunit FROM JobOutDCSub INNER JOIN JobOutDCMain ON JobOutDCMain.JobDCID = JobOutDCSub.JobDCID WHERE JobOutDCMain.DCRefDate <='" & Format(CurDate, "MM/dd/yyyy") & "' and JobOutDCSub.itemcode=@ItemCode and JobOutDCSub.itemname=@IName and JobOutDCSub.year='" & CurAcYear & "' GROUP BY JobOutDCSub.qtyunit"
+                    sql = "SELECT JobOutDCSub.qty, JobOutDCSub.qtyunit FROM JobOutDCSub INNER JOIN JobOutDCMain ON JobOutDCMain.JobDCID = JobOutDCSub.JobDCID WHERE JobOutDCMain.DCRefDate <='" & Format(CurDate, "MM/dd/yyyy") & "' and JobOutDCSub.itemcode=@ItemCode and JobOutDCSub.itemname=@IName and JobOutDCSub.year='" & CurAcYear & "'"
                 Else
                     sql = "SELECT JobOutDCSub.qty, JobOutDCSub.qtyunit FROM JobOutDCSub INNER JOIN JobOutDCMain ON JobOutDCMain.JobDCID = JobOutDCSub.JobDCID WHERE JobOutDCMain.DCRefDate <='" & Format(CurDate, "MM/dd/yyyy") & "' and JobOutDCSub.itemid=" & myReader.Item("itemid") & " and JobOutDCSub.CompID =" & MyCompanyID & " and JobOutDCSub.year='" & CurAcYear & "'"
                 End If
@@ -642,7 +641,7 @@ Partial Module CurStockFunctions
                 sql = ""
                 If MingleCompStock Then
                     ' Cancelled rental lines and bills of type 'DC Bill' are left out.
-                    sql = "SELECT sum(RentalDetail.Qty) as qty, RentalDetail.QtyUnit FROM RentalDetail INNER JOIN RentalMain ON RentalDetail.RentalBillID = RentalMain.RentalBillID WHERE RentalDetail.IsCancelled='False' and RentalMain.RentalDate <='" & Format(CurDate, "MM/dd/yyyy") & "' AND RentalMain.Year = '" & CurAcYear & "' AND RentalDetail.itemcode=@ItemCode and RentalDetail.itemname=@IName AND RentalMain.BillType <>'DC Bill' GROUP BY RentalDetail.QtyUnit"
+                    sql = "SELECT RentalDetail.Qty, RentalDetail.QtyUnit FROM RentalDetail INNER JOIN RentalMain ON RentalDetail.RentalBillID = RentalMain.RentalBillID WHERE RentalDetail.IsCancelled='False' and RentalMain.RentalDate <='" & Format(CurDate, "MM/dd/yyyy") & "' AND RentalMain.Year = '" & CurAcYear & "' AND RentalDetail.itemcode=@ItemCode and RentalDetail.itemname=@IName AND RentalMain.BillType <>'DC Bill'"
                 Else
                     sql = "SELECT RentalDetail.Qty, RentalDetail.QtyUnit FROM RentalDetail INNER JOIN RentalMain ON RentalDetail.RentalBillID = RentalMain.RentalBillID WHERE RentalDetail.IsCancelled='False' and RentalMain.RentalDate <='" & Format(CurDate, "MM/dd/yyyy") & "'" & " AND RentalMain.CompID = " & MyCompanyID & " AND RentalMain.Year = '" & CurAcYear & "' AND RentalDetail.ItemID = " & myReader.Item("itemid") & " AND RentalMain.BillType <>'DC Bill'"
                 End If
@@ -670,7 +669,7 @@ Partial Module CurStockFunctions
                 sql = ""
                 If MingleCompStock Then
                     ' Sub bills of type 'DC Bill' are left out, and the rest reduce stock.
-                    sql = "SELECT sum(SubBillDetail.Qty) as qty, SubBillDetail.QtyUnit FROM SubBillDetail INNER JOIN SubBillMain ON SubBillDetail.SubBillID = SubBillMain.SubBillID WHERE SubBillMain.SubBillRefDate <='" & Format(CurDate, "MM/dd/yyyy") & "' AND SubBillMain.Year = '" & CurAcYear & "' AND SubBillDetail.itemcode=@ItemCode and SubBillDetail.itemname=@IName AND SubBillMain.BillType <>'DC Bill' GROUP BY SubBillDetail.QtyUnit"
+                    sql = "SELECT SubBillDetail.Qty, SubBillDetail.QtyUnit FROM SubBillDetail INNER JOIN SubBillMain ON SubBillDetail.SubBillID = SubBillMain.SubBillID WHERE SubBillMain.SubBillRefDate <='" & Format(CurDate, "MM/dd/yyyy") & "' AND SubBillMain.Year = '" & CurAcYear & "' AND SubBillDetail.itemcode=@ItemCode and SubBillDetail.itemname=@IName AND SubBillMain.BillType <>'DC Bill'"
                 Else
                     sql = "SELECT SubBillDetail.Qty, SubBillDetail.QtyUnit FROM SubBillDetail INNER JOIN SubBillMain ON SubBillDetail.SubBillID = SubBillMain.SubBillID WHERE SubBillMain.SubBillRefDate <='" & Format(CurDate, "MM/dd/yyyy") & "'" & " AND SubBillMain.CompID = " & MyCompanyID & " AND SubBillMain.Year = '" & CurAcYear & "' AND SubBillDetail.ItemID = " & myReader.Item("itemid") & " AND SubBillMain.BillType <>'DC Bill'"
                 End If
