@@ -84,6 +84,7 @@ Public Class SubContractTests
                    Assert.Equal("L1", F.DGVRaw.Item("lotcol2", 0).Value)
                    ' The list's print file, which a folder of that name keeps from being written, is not printed unsaid.
                    Dim PrintFile = IO.Path.Combine(IO.Path.GetTempPath(), "LBText.txt")
+                   IO.File.Delete(PrintFile)
                    IO.Directory.CreateDirectory(PrintFile)
                    F.ToolStripButton4.PerformClick() : F.ToolStripButton7.PerformClick() : F.ToolStripButton7.PerformClick()
                    IO.Directory.Delete(PrintFile)
