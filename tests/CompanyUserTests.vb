@@ -244,7 +244,7 @@ Public Class CompanyUserTests
                    Main()
                    Session.Scalar("INSERT INTO unitmast (unit, decimal, mainunit, innerunit, unitnos, unittype, active) VALUES ('Tile Box', 1, 'Tile Box', 'Tile', 6, 'Multiple', 'True')")
                    StockTests.AddItem("D9", "Floor Tile", "Tile Box", 0)
-                   Dim ReturnID = Session.Scalar("INSERT INTO purreturnmain (returntype, compid, year) OUTPUT INSERTED.purreturnid VALUES ('Damage Return', @p0, @p1)", GeneralSetting.MyCompanyID, CompSetModule.CurAcYear)
+                   Dim ReturnID = Session.Scalar("INSERT INTO purreturnmain (purreturnrefno, returntype, compid, year) OUTPUT INSERTED.purreturnid SELECT ISNULL(MAX(purreturnrefno), 0) + 1, 'Damage Return', @p0, @p1 FROM purreturnmain", GeneralSetting.MyCompanyID, CompSetModule.CurAcYear)
                    Session.Scalar("INSERT INTO purreturndetail (purreturnid, itemid, qty, qtyunit, free, compid, year) SELECT @p0, itemid, 2, 'Tile', 0, compid, @p1 FROM itemmaster WHERE itemname='Floor Tile'", ReturnID, CompSetModule.CurAcYear)
                    CurStockFunctions.UpdateDamageStock()
                    Assert.Equal(-0.2D, CDec(Session.Scalar("SELECT curdamagestock FROM itemmaster WHERE itemname='Floor Tile'")))
