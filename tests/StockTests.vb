@@ -496,7 +496,7 @@ Public Class StockTests
                             Next
                             Session.Scalar("UPDATE itemmaster SET iskit='True'")
                             For Each Code In {"W1", "W2"}
-                                Session.Scalar("INSERT INTO empmaster (compid, empname, empcode, salarytype, department, designation, grade, active, slno) VALUES (@p0, 'Ravi', @p1, 'Cooli', 'Packing', 'Worker', 'B', 'True', 60)", GeneralSetting.MyCompanyID, Code)
+                                Session.Scalar("INSERT INTO empmaster (compid, empname, empcode, salarytype, department, designation, grade, active, slno) VALUES (@p0, 'Kathir', @p1, 'Cooli', 'Packing', 'Worker', 'B', 'True', 60)", GeneralSetting.MyCompanyID, Code)
                             Next
                         End Sub).ToolStripMenuItem30.PerformClick()
                    Dim F = Session.Forms.KitYield
@@ -505,7 +505,7 @@ Public Class StockTests
                    Session.Press(F.ComboBoxEdit4, Keys.Enter)
                    Session.Press(F.ComboBoxEdit4, Keys.Enter)
                    Session.Press(F.TextEdit6, Keys.Enter)
-                   F.TextEdit4.Text = "Rav"
+                   F.TextEdit4.Text = "Kath"
                    F.DGVEmployee.CurrentCell = F.DGVEmployee.Item("EmpNameCol", 1)
                    Dim Second = CInt(F.DGVEmployee.Item("empidcol", 1).Value)
                    Session.Press(F.TextEdit4, Keys.Enter)
