@@ -299,7 +299,10 @@ Public Class PurchaseTests
                        Entry.Fill(F, F.TextEdit1, "ComboBoxEdit1=Dealer")
                        Dim Row = Picks.RowOf(F.DataGridView, "itemnamecol", "Gum")
                        If Price = "11.00" Then Assert.Equal("10.00", F.DataGridView.Item("purpricecol", Row).Value)
-                       F.DataGridView.Item("purpricecol", Row).Value = Price
+                       ' Typed in the price cell's editor, as the user does, then Enter.
+                       F.DataGridView.CurrentCell = F.DataGridView.Item("purpricecol", Row)
+                       F.TextEdit1.Text = Price
+                       Session.Press(F.TextEdit1, Keys.Enter)
                        Entry.Fill(F, F.GroupControl5)
                        F.SimpleButton1.PerformClick()
                        Assert.Equal(CDec(Price), CDec(Session.Scalar("SELECT price FROM purpricegroup WHERE groupname='Dealer' and itemname='Gum'")))
