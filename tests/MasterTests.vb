@@ -287,6 +287,18 @@ Public Class MasterTests
                    Session.Press(Frm.TextEdit1, Keys.Enter)
                    Frm.SimpleButton1.PerformClick()
                    Assert.Equal("Sundry Debtors", Session.Scalar("SELECT groupname FROM vtypestru WHERE vouchername = 'Staff Journal' AND vouchertype = 'Journal' AND credit = 'True'"))
+                   ' Loaded again by name and saved under another type, the name keeps only the new type's rows.
+                   Frm.ComboBoxEdit2.Text = "Staff Journal"
+                   Session.Press(Frm.ComboBoxEdit2, Keys.Enter)
+                   Frm.ComboBoxEdit1.Text = "Payment"
+                   Session.Press(Frm.ComboBoxEdit1, Keys.Enter)
+                   Session.Press(Frm.TextEdit1, Keys.Enter)
+                   Session.Press(Frm.CheckEdit1, Keys.Enter)
+                   Session.Press(Frm.CheckEdit2, Keys.Enter)
+                   Session.Press(Frm.TextEdit1, Keys.Enter)
+                   Frm.SimpleButton1.PerformClick()
+                   Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM vtypestru WHERE vouchername = 'Staff Journal' AND vouchertype = 'Journal'")))
+                   Assert.Equal(1, CInt(Session.Scalar("SELECT COUNT(*) FROM vtypestru WHERE vouchername = 'Staff Journal' AND vouchertype = 'Payment'")))
                End Sub)
     End Sub
 

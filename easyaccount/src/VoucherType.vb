@@ -812,12 +812,11 @@ Public Class VoucherType
             myConnection.Dispose()
             Exit Sub
         Else
-            ' Replacing rather than updating: every row matching both this voucher name and this
-            ' voucher type is deleted, then all three grids are written back in full.
-            myCommand.CommandText = "DELETE FROM vtypestru WHERE vouchername=@vouchername and vouchertype=@vouchertype"
+            ' Replacing rather than updating: every row of this voucher name is deleted, whatever
+            ' type it was saved under, then all three grids are written back in full.
+            myCommand.CommandText = "DELETE FROM vtypestru WHERE vouchername=@vouchername"
             myCommand.Parameters.Clear()
             myCommand.Parameters.AddWithValue("@vouchername", Trim(ComboBoxEdit2.Text))
-            myCommand.Parameters.AddWithValue("@vouchertype", If(Me.ComboBoxEdit1.Text, ""))
             myCommand.ExecuteNonQuery()
 
 
