@@ -454,6 +454,9 @@ Public Class PayrollTests
                    Session.Press(F.TextEdit1, Keys.Enter)
                    F.TextEdit4.Text = "Men"
                    Session.Press(F.TextEdit4, Keys.Enter)
+                   Dim LeaveEmptyFrom As New System.ComponentModel.CancelEventArgs
+                   GetType(Control).GetMethod("OnValidating", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F.TextEdit5, {LeaveEmptyFrom})
+                   Assert.True(LeaveEmptyFrom.Cancel, "an empty From left the first row, and the To check then converted it")
                    F.TextEdit5.Text = "0"
                    Session.Press(F.TextEdit5, Keys.Enter)
                    F.TextEdit6.Text = "150000"

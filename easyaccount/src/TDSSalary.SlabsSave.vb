@@ -77,11 +77,11 @@ Partial Public Class TDSSalary
     End Sub
 
     ''' <summary>
-    ''' This mirrors the KeyDown checks. Negatives are refused on every row, and zero is refused on
-    ''' every row except the first. Cancelling the event keeps focus in the field.
+    ''' This mirrors the KeyDown checks. An empty box and negatives are refused on every row, and
+    ''' zero is refused on every row except the first. Cancelling the event keeps focus in the field.
     ''' </summary>
     Private Sub TextEdit5_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TextEdit5.Validating
-        If Val(TextEdit5.Text) < 0 Then
+        If Trim(TextEdit5.Text) = "" Or Val(TextEdit5.Text) < 0 Then
             e.Cancel = True
             TextEdit5.Focus()
         ElseIf TDSSalaryListDataGridView.CurrentRow.Index > 0 Then
