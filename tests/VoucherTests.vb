@@ -490,6 +490,27 @@ Public Class VoucherTests
         CashVoucher(Function(M) M.ToolStripMenuItem94, Function() Session.Forms.AcCashReceipt, "Cash Receipt", "Indirect Incomes", "CREDIT")
     End Sub
 
+    ''' <summary>File, Change Dr/Cr on a receipt line turns it to Dr and carries its credit amount into the debit column.</summary>
+    <Fact>
+    Public Sub CashReceiptChangeDrCrKeepsTheLineAmount()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.ToolStripMenuItem94, Sub()
+                                                                         CashLedger()
+                                                                         Ledger("Side Change Hall Rent", "Indirect Incomes")
+                                                                     End Sub)
+                   Dim Frm = Session.Forms.AcCashReceipt
+                   Session.Press(Frm.DateEdit1, Keys.Enter)
+                   PickLedger(Frm.TextEdit1, "Side Change Hall Rent")
+                   Frm.TextEdit2.Text = "300"
+                   Session.Press(Frm.TextEdit2, Keys.Enter)
+                   Frm.DataGridView1.CurrentCell = Frm.DataGridView1.Item(0, 0)
+                   Frm.ToolStripMenuItem4.PerformClick()
+                   Assert.Equal("Dr", Frm.DataGridView1.Item(0, 0).Value)
+                   Assert.Equal(300D, CDec(Frm.DataGridView1.Item("DebitCol", 0).Value))
+                   Assert.Equal(0D, Val(Frm.DataGridView1.Item("CreditCol", 0).Value))
+               End Sub)
+    End Sub
+
     ''' <summary>An amount past the ledger's balance on the other side turns the balance shown under the line to the amount's side.</summary>
     <Fact>
     Public Sub CashVouchersShowABalanceTurnedToTheOtherSide()

@@ -420,14 +420,14 @@ Partial Public Class AcCashReceipt
         With DataGridView1
 
             If .CurrentRow.Index Mod 2 = 0 Then
-                If .Item(0, .CurrentRow.Index).Value = "Cr" Then
-                    .Item(0, .CurrentRow.Index).Value = "Dr"
+                If .Item(0, .CurrentRow.Index).Value = "Dr" Then
+                    .Item(0, .CurrentRow.Index).Value = "Cr"
                     If Val(.Item(2, .CurrentRow.Index).Value) >= 0.0 Then
                         .Item(3, .CurrentRow.Index).Value = .Item(2, .CurrentRow.Index).Value
                         .Item(2, .CurrentRow.Index).Value = Nothing
                     End If
-                ElseIf .Item(0, .CurrentRow.Index).Value = "Dr" Then
-                    .Item(0, .CurrentRow.Index).Value = "Cr"
+                ElseIf .Item(0, .CurrentRow.Index).Value = "Cr" Then
+                    .Item(0, .CurrentRow.Index).Value = "Dr"
                     If Val(.Item(3, .CurrentRow.Index).Value) >= 0.0 Then
                         .Item(2, .CurrentRow.Index).Value = .Item(3, .CurrentRow.Index).Value
                         .Item(3, .CurrentRow.Index).Value = Nothing
