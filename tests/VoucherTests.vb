@@ -35,6 +35,28 @@ Public Class VoucherTests
                End Sub)
     End Sub
 
+    ''' <summary>Opening the side of a credit line while the debits still exceed the credits offers its own side again: the line keeps its amount.</summary>
+    <Fact>
+    Public Sub JournalSideAlreadyInUseKeepsTheLineAmount()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.ToolStripMenuItem52, Sub()
+                                                                         Ledger("Side Kept Debtor", "Sundry Debtors")
+                                                                         Ledger("Side Kept Sales", "Sales Account")
+                                                                     End Sub)
+                   Dim Frm = Session.Forms.AcJournal
+                   Session.Press(Frm.DateEdit1, Keys.Enter)
+                   PickLedger(Frm.TextEdit1, "Side Kept Debtor")
+                   Frm.TextEdit2.Text = "250"
+                   Session.Press(Frm.TextEdit2, Keys.Enter)
+                   PickLedger(Frm.TextEdit1, "Side Kept Sales")
+                   Frm.TextEdit3.Text = "100"
+                   Session.Press(Frm.TextEdit3, Keys.Enter)
+                   Frm.DataGridView1.CurrentCell = Frm.DataGridView1.Item(0, 2)
+                   Assert.Equal(CompSetModule.CrBy, Frm.ComboBoxEdit1.Text)
+                   Assert.Equal(100D, CDec(Frm.DataGridView1.Item("creditcol", 2).Value))
+               End Sub)
+    End Sub
+
     <Fact>
     Public Sub JournalShowsABalanceOnTheSideALineTurnsItTo()
         BalanceTurns(Function(M) M.ToolStripMenuItem52, Function() Session.Forms.AcJournal, "Journal")

@@ -309,8 +309,8 @@ Partial Public Class AcJournal
     Private Sub ComboBoxEdit1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.SelectedIndexChanged
         With DataGridView1
             If ComboBoxEdit1.Text = DrTo Then
-                ' Unlike the key handler, this uses >= 0. A blank cell (Val gives 0) is still
-                ' copied, which blanks the other column. A negative amount stays where it is.
+                ' As in the key handler, only a positive amount is moved, so a blank cell (Val
+                ' gives 0) never blanks the amount in the other column.
                 If Val(.Item(3, .CurrentRow.Index).Value) > 0 Then
                     .Item(2, .CurrentRow.Index).Value = .Item(3, .CurrentRow.Index).Value
                     .Item(3, .CurrentRow.Index).Value = ""
