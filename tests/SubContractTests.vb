@@ -82,6 +82,12 @@ Public Class SubContractTests
                    Recall(F.ComboBoxEdit1, Session.Scalar("SELECT jobcardno FROM jobcardmain WHERE partyrefno='PR-1'"))
                    Assert.Equal("Card Buyer", F.TextEdit2.Text)
                    Assert.Equal("L1", F.DGVRaw.Item("lotcol2", 0).Value)
+                   ' Saved again as it was loaded, the card keeps its finished item.
+                   Session.Press(F.TextEdit11, Keys.Enter)
+                   F.SimpleButton1.PerformClick()
+                   Saw("Existing JOB WORK ORDER SAVED Successfully..!!")
+                   Assert.Equal(Session.Scalar("SELECT itemid FROM itemmaster WHERE itemname='Shirt' and compid=@p0", GeneralSetting.MyCompanyID), Session.Scalar("SELECT itemid FROM jobcardmain WHERE partyrefno='PR-1'"))
+                   Recall(F.ComboBoxEdit1, Session.Scalar("SELECT jobcardno FROM jobcardmain WHERE partyrefno='PR-1'"))
                    ' The list's print file, which a folder of that name keeps from being written, is not printed unsaid.
                    Dim PrintFile = IO.Path.Combine(IO.Path.GetTempPath(), "LBText.txt")
                    IO.File.Delete(PrintFile)

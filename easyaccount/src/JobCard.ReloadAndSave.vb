@@ -76,6 +76,7 @@ Partial Public Class JobCard
                     IUnitNos = .Item("unitnos")
                     IUnitType = .Item("unittype")
                     IDecPlace = .Item("decimal")
+                    RawItemID = .Item("itemid")
                     ' This flag decides whether SimpleButton1 may rewrite the card.
                     IsJobCardComplete = .Item("iscomplete")
                     TextEdit1.Text = .Item("partyrefno")
