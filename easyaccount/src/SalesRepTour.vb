@@ -122,7 +122,8 @@ Public Class SalesRepTour
         Return Nothing
     End Function
     ''' <summary>
-    ''' GROUP BY lists each tour number once. This list is not limited to the current year.
+    ''' GROUP BY lists each tour number once. Only the current year's tours are listed, as LoadExData
+    ''' loads from that year.
     ''' </summary>
     Private Function LoadTempTourNos()
         Me.ComboBoxEdit6.Properties.Items.Clear()
@@ -133,10 +134,11 @@ Public Class SalesRepTour
             myconnection.Open()
 
             Dim p As SqlClient.SqlDataReader
-            Dim sqlstring As String = "SELECT tourno FROM salesreptour WHERE compid=@compid and empid=@empid GROUP BY tourno"
+            Dim sqlstring As String = "SELECT tourno FROM salesreptour WHERE compid=@compid and empid=@empid and year=@year GROUP BY tourno"
             Dim sql2 As New SqlClient.SqlCommand(sqlstring, myconnection)
             sql2.Parameters.AddWithValue("@compid", TempCompID)
             sql2.Parameters.AddWithValue("@empid", TempEmpID)
+            sql2.Parameters.AddWithValue("@year", If(CurAcYear, ""))
             p = sql2.ExecuteReader(CommandBehavior.CloseConnection)
             With p
                 If .HasRows Then
