@@ -272,6 +272,30 @@ Public Class SalesTests
                End Sub)
     End Sub
 
+    ''' <summary>Customer receipt opened while the company's cash and bank ledgers are all inactive warns that none is found.</summary>
+    <Fact>
+    Public Sub CustomerReceiptWarnsOfNoCashOrBankLedgerWhileTheCompanysCashLedgerIsInactive()
+        Dim Idle As New List(Of Object)
+        Try
+            Ui.Run(Sub()
+                       MasterTests.Open(Function(M) M.ReToolStripMenuItem, Sub()
+                                                                                VoucherTests.CashLedger()
+                                                                                Do
+                                                                                    Dim ID = Session.Scalar("SELECT TOP 1 ledgermast.ledgerid FROM ledgermast INNER JOIN grpmast ON grpmast.groupid = ledgermast.groupid WHERE grpmast.subgroup IN ('Bank Accounts', 'Cash on Hand') AND ledgermast.active = 'True' AND ledgermast.compid = @p0", GeneralSetting.MyCompanyID)
+                                                                                    If ID Is Nothing Then Exit Do
+                                                                                    Idle.Add(ID)
+                                                                                    Session.Scalar("UPDATE ledgermast SET active = 'False' WHERE ledgerid = @p0", ID)
+                                                                                Loop
+                                                                            End Sub)
+                       Assert.Contains("Cash/Bank Ledger Not Found..! Please Create NEW CASH/BANK LEDGER in Accounts>Ledger Master..!!", Ui.Shown)
+                   End Sub)
+        Finally
+            For Each ID In Idle
+                Session.Scalar("UPDATE ledgermast SET active = 'True' WHERE ledgerid = @p0", ID)
+            Next
+        End Try
+    End Sub
+
     <Fact>
     Public Sub CustomerListShowsACustomersBalance()
         Ui.Run(Sub()

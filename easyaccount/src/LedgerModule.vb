@@ -242,7 +242,7 @@ Module LedgerModule
         End Using
     End Function
     ''' <summary>
-    ''' True when an active Bank Accounts ledger of this company or a Cash on Hand ledger exists.
+    ''' True when an active Bank Accounts or Cash on Hand ledger of this company exists.
     ''' </summary>
     Public Function IsCashBankLedgerFound() As Boolean
         Dim connetionString As String
@@ -257,13 +257,11 @@ Module LedgerModule
             Dim mcount As Byte = 0
 
 
-            ' AND binds tighter than OR, so this reads as active Bank Accounts ledgers of this
-            ' company OR any Cash on Hand row. The Cash on Hand branch is not limited by Active or
-            ' CompID, so one such ledger anywhere in the table makes this True.
+            ' Both subgroups are limited by Active and CompID, so a cash ledger of another company
+            ' or an inactive one does not count.
             sqlqry = "SELECT GrpMast.SubGroup, LedgerMast.LedgerID, LedgerMast.LedgerName FROM LedgerMast INNER JOIN GrpMast ON " & _
-                                        "LedgerMast.GroupID = GrpMast.GroupID WHERE GrpMast.SubGroup IN ('Bank Accounts') AND " & _
-                                        "(LedgerMast.Active = 'True') AND (LedgerMast.CompID = @CompID) " & _
-                                        "OR (GrpMast.SubGroup IN ('Cash on Hand'))ORDER BY LedgerMast.LedgerName"
+                                        "LedgerMast.GroupID = GrpMast.GroupID WHERE GrpMast.SubGroup IN ('Bank Accounts', 'Cash on Hand') AND " & _
+                                        "(LedgerMast.Active = 'True') AND (LedgerMast.CompID = @CompID) ORDER BY LedgerMast.LedgerName"
 
             sqlcmd = New SqlCommand(sqlqry, cnn)
             sqlcmd.Parameters.AddWithValue("@CompID", MyCompanyID)
@@ -290,8 +288,7 @@ Module LedgerModule
             Dim mcount As Byte = 0
 
 
-            ' Unlike IsCashBankLedgerFound, there is no OR here, so every condition applies to
-            ' every row.
+            ' As in IsCashBankLedgerFound, every condition applies to every row.
             sqlqry = "SELECT GrpMast.SubGroup, LedgerMast.LedgerID, LedgerMast.LedgerName FROM LedgerMast INNER JOIN GrpMast ON " & _
                                         "LedgerMast.GroupID = GrpMast.GroupID WHERE GrpMast.SubGroup IN ('Bank Accounts') AND " & _
                                         "LedgerMast.Active = 'True' AND LedgerMast.CompID = @CompID ORDER BY LedgerMast.LedgerName"
