@@ -489,6 +489,29 @@ Public Class MasterTests
                End Sub)
     End Sub
 
+    ''' <summary>Ledger master: a debtor whose party row the database refuses (due days beyond the column) is not saved in part, and success is not shown.</summary>
+    <Fact>
+    Public Sub LedgerMasterSavesNoPartOfADebtorWhosePartyRowIsRefused()
+        Ui.Run(Sub()
+                   Session.SignIn()
+                   Session.Forms.Main.Show()
+                   OnDialog(Of LedgerMast)(Sub() Session.Forms.Main.jouToolStripMenuItem.PerformClick(),
+                                           Sub(Frm)
+                                               Frm.TextEdit30.Text = "Far Due Debtor"
+                                               Session.Press(Frm.TextEdit30, Keys.Enter)
+                                               Picks.Pick(Frm.ComboBoxEdit3, "Sundry Debtors")
+                                               Frm.ComboBoxEdit3.ClosePopup()
+                                               Session.Press(Frm.ComboBoxEdit3, Keys.Enter)
+                                               Frm.TextEdit38.Text = "40000"
+                                               Session.Press(Frm.ComboBoxEdit4, Keys.Enter)
+                                               Session.Press(Frm.CheckEdit1, Keys.Enter)
+                                               Frm.SimpleButton1.PerformClick()
+                                           End Sub)
+                   Assert.DoesNotContain("Saved Successfully..!!", Ui.Shown)
+                   Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM ledgermast WHERE ledgername = 'Far Due Debtor'")))
+               End Sub)
+    End Sub
+
     ''' <summary>Ledger master: a debtor recalled and saved under a new name with the rename option keeps its one party row, under the new name.</summary>
     <Fact>
     Public Sub LedgerMasterRenamesADebtorAndItsPartyRowWithoutAddingAnother()

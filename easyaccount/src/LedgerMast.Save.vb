@@ -12,8 +12,7 @@ Partial Public Class LedgerMast
     ''' failure at any step leaves no partial ledger behind.
     ''' </summary>
     Private Sub SimpleButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton1.Click
-        ' Any run-time error below jumps to L3. Error 5 resumes at the next statement, and
-        ' every other error rolls the transaction back.
+        ' Any run-time error below jumps to L3, which rolls the transaction back.
         On Error GoTo L3
         ' Only an empty string is rejected here. Text made only of spaces passes, and that is
         ' the value stored as the name.
@@ -602,9 +601,6 @@ Partial Public Class LedgerMast
         ToolStripButton1.PerformClick()
         Exit Sub
 L3:
-        ' Resume Next continues with the statement after the one that raised error 5, so that
-        ' step is skipped and the save goes on.
-        If Err.Number = 5 Then Resume Next
         ' strans is assigned as soon as the connection opens, so any error after that point
         ' discards every statement executed so far.
         If strans IsNot Nothing Then strans.Rollback()
