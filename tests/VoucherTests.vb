@@ -354,6 +354,34 @@ Public Class VoucherTests
         Voucher(Function(M) M.ToolStripMenuItem53, Function() Session.Forms.AcSales, "Sales", "Sundry Debtors", "Sales Account", False, False)
     End Sub
 
+    ''' <summary>
+    ''' The sales voucher's recall lists (entry numbers, ledgers, the chosen ledger's entries) give
+    ''' their connections back once filled: clicking them holds no connection to the server open.
+    ''' </summary>
+    <Fact>
+    Public Sub SalesRecallListsGiveTheirConnectionsBack()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.ToolStripMenuItem53, Sub() Post("Sales", 961, New Date(2026, 5, 12), Ledger("Recall List Buyer", "Sundry Debtors"), Ledger("Recall List Sales", "Sales Account"), 640))
+                   Dim Frm = Session.Forms.AcSales
+                   Dim Click = Sub(Box As Control) GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Box, {EventArgs.Empty})
+                   ' The sockets open to the server's port, as the system lists them.
+                   Dim Port = Split(New SqlClient.SqlConnectionStringBuilder(Configuration.ConfigurationManager.AppSettings("MyConnectionString")).DataSource, ",")(1)
+                   Dim Held = Function() IO.File.ReadAllLines("/proc/net/tcp").Count(Function(L) L.Contains(":" & CInt(Port).ToString("X4") & " 01 "))
+                   SqlClient.SqlConnection.ClearAllPools()
+                   Session.Scalar("SELECT 1")
+                   Dim Before = Held()
+                   ' A second round finds a list that held on to the one connection the pool had.
+                   For Round = 1 To 2
+                       Click(Frm.ComboBoxEdit4)
+                       Click(Frm.ComboBoxEdit5)
+                       Picks.Pick(Frm.ComboBoxEdit5, "Recall List Buyer")
+                       Click(Frm.ComboBoxEdit6)
+                   Next
+                   Assert.Contains(961, Frm.ComboBoxEdit6.Properties.Items.Cast(Of Object)().Select(Function(No) CInt(No)))
+                   Assert.Equal(Before, Held())
+               End Sub)
+    End Sub
+
     ''' <summary>Under regional settings with a decimal comma the sales voucher saves its amounts.</summary>
     <Fact>
     Public Sub SalesVoucherIsSavedUnderADecimalComma()

@@ -30,6 +30,7 @@ Partial Public Class AcSales
                     ComboBoxEdit4.Properties.Items.Add(Reader.Item("entryrefno"))
                 End While
             End If
+            acConnection.Close()
 
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
@@ -149,6 +150,7 @@ lineerr:
                     ComboBoxEdit5.Properties.Items.Add(New LedList(Reader.Item("ledgername"), Reader.Item("ledgerid")))
                 End While
             End If
+            acConnection.Close()
 
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
@@ -183,6 +185,7 @@ lineerr:
                     ComboBoxEdit6.Properties.Items.Add(Reader.Item("entryrefno"))
                 End While
             End If
+            acConnection.Close()
 
         Catch ex As Exception
             MsgBox(Err.Description & " - " & Err.Number)
