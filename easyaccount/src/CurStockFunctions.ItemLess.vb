@@ -284,9 +284,9 @@ Partial Module CurStockFunctions
         UpdateCurStockValue()
     End Sub
     ''' <summary>
-    ''' Values each item's opening stock for the current year at its purchase rate, or at its sales
-    ''' rate when the purchase rate is not above zero, and stores the value in curstockval. Items
-    ''' with no itemmasteryear row for the year are not touched.
+    ''' Values each item's current stock at its purchase rate, or at its sales rate when the
+    ''' purchase rate is not above zero, and stores the value in curstockval. Items with no
+    ''' itemmasteryear row for the year are not touched.
     ''' </summary>
     Public Sub UpdateCurStockValue()
         Dim connectectionstring As String
@@ -308,16 +308,16 @@ Partial Module CurStockFunctions
             If Rdr.HasRows = True Then
                 While Rdr.Read
 
-                    curPro = Int(Rdr("OpStock"))
+                    curPro = Int(Rdr("curstock"))
                     If Rdr("unittype") = "Multiple" Then
-                        curProIn = DecExtract(Rdr("OpStock"), Rdr("decimal"))
+                        curProIn = DecExtract(Rdr("curstock"), Rdr("decimal"))
                     End If
                     '------------------------------------------------------------------
                     If Rdr("unittype") = "Multiple" Then
                         If Rdr("purchaserate") > 0 Then
                             If Rdr("mainunit") = Rdr("purper") Then
                                 ' purper says which unit the rate is per. Per main unit, inner
-                                ' units cost rate / unitnos: OpStock 5.3 at 120 with unitnos 12
+                                ' units cost rate / unitnos: a stock of 5.3 at 120 with unitnos 12
                                 ' and an inner part of 3 gives 5 * 120 + 3 * 10 = 630.
                                 ToAmt = (curPro * Rdr("purchaserate")) + (curProIn * (Rdr("purchaserate") / Rdr("unitnos")))
                             ElseIf Rdr("innerunit") = Rdr("purper") Then
