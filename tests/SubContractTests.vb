@@ -61,12 +61,12 @@ Public Class SubContractTests
         Cursor.Position = Resting
     End Sub
 
-    ''' <summary>The contractor's credit bill CB-1 for 8 shirts at 12, charged to Stitching Charges, made through SubBill as a user makes it.</summary>
+    ''' <summary>The contractor's credit bill CB-1 (or the number given) for 8 shirts at 12, charged to Stitching Charges, made through SubBill as a user makes it.</summary>
     Friend Shared Sub AddSubBill(ByVal M As Main, ByVal Party As String, ParamArray Values() As String)
         Picks.GroupLedger("Stitching Charges", "Job Work Expense")
         M.SubOrderBillToolStripMenuItem.PerformClick()
         Dim F = Session.Forms.SubBill
-        FillCreditBill(F, F.GroupControl5, {"TextEdit2=" & Party, "TextEdit26=CB-1", "TextEdit19=Shirt"}.Concat(Values).Concat({"TextEdit20=8", "TextEdit22=12", "TextEdit19="}).ToArray())
+        FillCreditBill(F, F.GroupControl5, {"TextEdit2=" & Party, "TextEdit19=Shirt"}.Concat(Values).Concat({"TextEdit26=CB-1", "TextEdit20=8", "TextEdit22=12", "TextEdit19="}).ToArray())
         F.SimpleButton1.PerformClick()
     End Sub
 
@@ -515,6 +515,37 @@ Public Class SubContractTests
                    F.ToolStripButton3.PerformClick()
                    Saw("DELETED Successfully..!!")
                    Assert.False(CBool(Session.Scalar("SELECT ispaid FROM subbillmain WHERE contractorname='Pay Works'")))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SubOrderPaymentEditedToLeaveOutABillTakesItsAmountOffThatBill()
+        Ui.Run(Sub()
+                   Dim M = StockTests.Main(Sub() Data("Split Works", "Contractor"))
+                   VoucherTests.Ledger("Split Bank", "Bank Accounts")
+                   AddSubBill(M, "Split Works")
+                   AddSubBill(M, "Split Works", "TextEdit26=CB-2")
+                   M.PaymentToolStripMenuItem1.PerformClick()
+                   Dim F = Session.Forms.SubPayment
+                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Split Works", "ComboBoxEdit8=Split Bank", "TextEdit7=192", "ComboBoxEdit2=Billwise", "CheckEdit1=[x]", "CheckEdit1=[x]")
+                   F.SimpleButton3.PerformClick()
+                   Saw("Saved Successfully..!!")
+                   Assert.Equal(192D, CDec(Session.Scalar("SELECT SUM(partamt) FROM subbillmain WHERE contractorname='Split Works'")))
+                   ' Recalled, the payment is cut to 96 and the second bill's amount typed as 0.
+                   F.ComboBoxEdit1.Focus()
+                   Picks.Pick(F.ComboBoxEdit1, CStr(Session.Scalar("SELECT paymentrefno FROM subpayment WHERE contractorname='Split Works'")))
+                   F.TextEdit7.Text = "96"
+                   Session.Press(F.TextEdit7, Keys.Enter)
+                   Dim Dropped = F.DataGridView1.Item("salesbillidcol", 1).Value
+                   F.DataGridView1.CurrentCell = F.DataGridView1.Item("curamountcol", 1)
+                   Ui.Pump()
+                   F.TextEdit9.Text = "0"
+                   Session.Press(F.TextEdit9, Keys.Enter)
+                   Entry.Fill(F, F.GroupControl5)
+                   F.SimpleButton3.PerformClick()
+                   Assert.Equal(96D, CDec(Session.Scalar("SELECT SUM(debit) FROM transdata WHERE ledgername='Split Works' and vouchertype='Sub Payment'")))
+                   Assert.Equal(0D, CDec(Session.Scalar("SELECT partamt FROM subbillmain WHERE subbillid=@p0", Dropped)))
+                   Assert.Equal(96D, CDec(Session.Scalar("SELECT SUM(partamt) FROM subbillmain WHERE contractorname='Split Works'")))
                End Sub)
     End Sub
 

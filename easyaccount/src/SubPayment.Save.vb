@@ -54,6 +54,8 @@ Partial Public Class SubPayment
         myCommand.Parameters.AddWithValue("@billid", String.Empty)
         myCommand.Parameters.AddWithValue("@accountyear", String.Empty)
         myCommand.Parameters.AddWithValue("@vtype", String.Empty)
+        myCommand.Parameters.AddWithValue("@paymentid", PaymentID)
+        myCommand.Parameters.AddWithValue("@compid", MyCompanyID)
 
         ' A new voucher takes the next receipt number. Label1.Text is written into the SQL without
         ' quotes as paymentrefno, so it must hold a number.
@@ -217,6 +219,13 @@ Partial Public Class SubPayment
             ' Only rows posted through this voucher are removed (entrydirectly='False'). Direct
             ' entries are left alone and only unlinked at 176.
             myCommand.CommandText = "DELETE from transdata WHERE entrydirectly='False' and entryrefno=" & TransRefNumber & " and vouchername='Sub Payment' and vouchertype='Sub Payment' and compid=" & MyCompanyID & " and year='" & CurAcYear & "'"
+            myCommand.ExecuteNonQuery()
+
+            ' What this payment paid on each sub bill is taken off the bill's part amount, as the
+            ' opening-balance allocations are above, while SubPaymentSub still holds it. The loop
+            ' below puts back only the rows that still carry an amount.
+            myCommand.CommandText = "Update SubBillMain SET PartAmt = SubBillMain.PartAmt - SubPaymentSub.PaidAmt FROM SubBillMain INNER JOIN SubPaymentSub ON SubBillMain.SubBillID = SubPaymentSub.SubBillID " & _
+                                    "WHERE (SubPaymentSub.VType = 'Sub Order') AND (SubPaymentSub.PaymentID = @paymentid) AND (SubBillMain.CompID = @compid)"
             myCommand.ExecuteNonQuery()
 
             ' Every sub bill linked to this payment is released. The loop below can then link
