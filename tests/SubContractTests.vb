@@ -515,6 +515,7 @@ Public Class SubContractTests
                    F.ToolStripButton3.PerformClick()
                    Saw("DELETED Successfully..!!")
                    Assert.False(CBool(Session.Scalar("SELECT ispaid FROM subbillmain WHERE contractorname='Pay Works'")))
+                   Assert.Equal(0D, CDec(Session.Scalar("SELECT partamt FROM subbillmain WHERE contractorname='Pay Works'")))
                End Sub)
     End Sub
 

@@ -87,6 +87,10 @@ Partial Public Class SubPayment
         ' Marks the bills this payment settled as unpaid again and clears their link to it.
         SqlCom.CommandText = "UPDATE Subbillmain SET PaymentID='0', ispaid='False', paymentrefno='0' WHERE PaymentID=@PaymentID and compid=@CompID"
         SqlCom.ExecuteNonQuery()
+        ' Takes what this payment paid on each sub bill off the bill's part amount. Runs before
+        ' the SubPaymentSub rows are deleted because it reads their PaidAmt.
+        SqlCom.CommandText = "Update SubBillMain SET PartAmt = SubBillMain.PartAmt - SubPaymentSub.PaidAmt FROM SubBillMain INNER JOIN SubPaymentSub ON SubBillMain.SubBillID = SubPaymentSub.SubBillID WHERE (SubPaymentSub.VType = 'Sub Order') AND (SubPaymentSub.PaymentID = @PaymentID) AND (SubBillMain.CompID = @CompID)"
+        SqlCom.ExecuteNonQuery()
         ' Runs before the SubPaymentSub rows are deleted because it reads their PaidAmt. It takes
         ' back amounts this payment put against the ledger's opening balance for this year,
         ' meaning rows with VType 'Opening' and no bill.
