@@ -269,6 +269,33 @@ Public Class SalesTests
                    F.ToolStripButton3.PerformClick()
                    Assert.Equal(0D, Posted("Paying Buyer", "credit"))
                    Assert.Equal(False, Session.Scalar("SELECT ispaymentrecd FROM salesbillmain WHERE customername='Paying Buyer'"))
+                   Assert.Equal(0D, CDec(Session.Scalar("SELECT partamt FROM salesbillmain WHERE customername='Paying Buyer'")))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CustomerReceiptMovedOntoAnotherBillTakesItsAmountOffTheBillItLeaves()
+        Dim Left As Object = Nothing, Taken As Object = Nothing
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.ReToolStripMenuItem, Sub()
+                                                                            Accounts() : Picks.AddParty("Switching Buyer", "Customer")
+                                                                            Dim Bill = "INSERT INTO salesbillmain (salesbillrefno, salesdate, customerid, ledgerid, customername, creditcash, billamount, partamt, ispaymentrecd, isotherbill, iscancelled, compid, year, salesmanname, salesmanempid) OUTPUT INSERTED.salesbillid SELECT @p2, @p0, partyid, ledgerid, name, 'Credit Bill', @p3, 0, 'False', 'False', 'False', compid, @p1, '', 0 FROM partymast WHERE name='Switching Buyer'"
+                                                                            Left = Session.Scalar(Bill, CompSetModule.CSLastDate.AddDays(-1), CompSetModule.CurAcYear, 911, 300)
+                                                                            Taken = Session.Scalar(Bill, CompSetModule.CSLastDate, CompSetModule.CurAcYear, 912, 200)
+                                                                        End Sub)
+                   Dim F = Session.Forms.CustReceipt
+                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Switching Buyer", "TextEdit7=300", "ComboBoxEdit2=Billwise", "CheckEdit1=[x]")
+                   Save(F.SimpleButton3)
+                   Assert.Equal(300D, CDec(Session.Scalar("SELECT partamt FROM salesbillmain WHERE salesbillid=@p0", Left)))
+                   Recall(F.ToolStripButton5, F.DataGridView3, "receiptidcol", Session.Scalar("SELECT receiptid FROM custreceipt WHERE customername='Switching Buyer'"))
+                   Entry.Fill(F, F.CheckEdit1, "TextEdit7=200")
+                   F.DataGridView1.CurrentCell = F.DataGridView1.Item("curamountcol", Picks.RowOf(F.DataGridView1, "salesbillidcol", Left))
+                   F.TextEdit9.Text = "0"
+                   Session.Press(F.TextEdit9, Keys.Enter)
+                   Entry.Fill(F, F.GroupControl5, "CheckEdit1=[x]")
+                   Save(F.SimpleButton3)
+                   Assert.Equal(200D, CDec(Session.Scalar("SELECT partamt FROM salesbillmain WHERE salesbillid=@p0", Taken)))
+                   Assert.Equal(0D, CDec(Session.Scalar("SELECT partamt FROM salesbillmain WHERE salesbillid=@p0", Left)))
                End Sub)
     End Sub
 

@@ -90,9 +90,19 @@ Partial Public Class CustReceipt
 
 
         ' This must run before the custreceiptsub delete below because it reads RecdAmt from those
-        ' rows. Only opening-balance lines with no sales bill are subtracted from PartAmt.
+        ' rows. Only opening-balance lines with no sales bill are subtracted from the ledger's PartAmt.
         cmd.CommandText = "Update LedgerMastYear SET IsPaymentRecd = 'False', PartAmt = LedgerMastYear.PartAmt - CustReceiptSub.RecdAmt" _
             & " FROM LedgerMastYear CROSS JOIN CustReceiptSub WHERE (LedgerMastYear.CompID = @CompID ) AND (LedgerMastYear.LedgerID =@LedgerID) AND (LedgerMastYear.Year =@Year) AND (CustReceiptSub.SalesBillID = 0) AND (custreceiptsub.salesbillrefno = 0) AND (CustReceiptSub.VType = 'Opening') AND (CustReceiptSub.ReceiptID = @ReceiptID)"
+        cmd.ExecuteNonQuery()
+        ' The bills, rental and service bills and account entries take this receipt's amounts off
+        ' their part amounts the same way.
+        cmd.CommandText = "Update SalesBillMain SET PartAmt = SalesBillMain.PartAmt - CustReceiptSub.RecdAmt FROM SalesBillMain INNER JOIN CustReceiptSub ON SalesBillMain.SalesBillID = CustReceiptSub.SalesBillID WHERE (CustReceiptSub.VType = 'Sales') AND (CustReceiptSub.ReceiptID = @ReceiptID) AND (CustReceiptSub.CompID = @CompID)"
+        cmd.ExecuteNonQuery()
+        cmd.CommandText = "Update RentalMain SET PartAmt = RentalMain.PartAmt - CustReceiptSub.RecdAmt FROM RentalMain INNER JOIN CustReceiptSub ON RentalMain.RentalBillID = CustReceiptSub.SalesBillID WHERE (CustReceiptSub.VType = 'Rental') AND (CustReceiptSub.ReceiptID = @ReceiptID) AND (CustReceiptSub.CompID = @CompID)"
+        cmd.ExecuteNonQuery()
+        cmd.CommandText = "Update SerContractMain SET PartAmt = SerContractMain.PartAmt - CustReceiptSub.RecdAmt FROM SerContractMain INNER JOIN CustReceiptSub ON SerContractMain.ServiceBillID = CustReceiptSub.SalesBillID WHERE (CustReceiptSub.VType = 'Service') AND (CustReceiptSub.ReceiptID = @ReceiptID) AND (CustReceiptSub.CompID = @CompID)"
+        cmd.ExecuteNonQuery()
+        cmd.CommandText = "Update TransData SET PartAmt = TransData.PartAmt - CustReceiptSub.RecdAmt FROM TransData INNER JOIN CustReceiptSub ON TransData.TransID = CustReceiptSub.SalesBillID WHERE (CustReceiptSub.VType = 'Accounts') AND (CustReceiptSub.ReceiptID = @ReceiptID) AND (CustReceiptSub.CompID = @CompID)"
         cmd.ExecuteNonQuery()
 
         cmd.CommandText = "DELETE FROM custreceiptsub WHERE receiptid=@ReceiptID and compid=@CompID"
