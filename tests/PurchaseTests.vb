@@ -285,6 +285,37 @@ Public Class PurchaseTests
                    F.ToolStripButton3.PerformClick()
                    Assert.Equal(0D, Owed("Paid Seller"))
                    Assert.False(CBool(Session.Scalar("SELECT ispaid FROM purbillmain WHERE purbillno='PB-801'")))
+                   Assert.Equal(0D, CDec(Session.Scalar("SELECT partamt FROM purbillmain WHERE purbillno='PB-801'")))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SupplierPaymentMovedOntoAnotherBillTakesItsAmountOffTheBillItLeaves()
+        Ui.Run(Sub()
+                   MasterTests.Open(Function(M) M.PaymentToolStripMenuItem, Sub()
+                                                                                  SalesTests.Accounts() : Picks.AddParty("Switching Seller", "Supplier")
+                                                                                  For Each Bill In {"811|1|300", "812|0|200"}
+                                                                                      Dim B = Bill.Split("|"c)
+                                                                                      Session.Scalar("INSERT INTO purbillmain (purbillrefno, purchasedate, supplierid, ledgerid, suppliername, purbillno, creditcash, subtotal, billamount, partamt, ispaid, compid, year) SELECT @p2, @p0, partyid, ledgerid, name, @p4, 'Credit Bill', @p3, @p3, 0, 'False', compid, @p1 FROM partymast WHERE name='Switching Seller'", CompSetModule.CSLastDate.AddDays(-CInt(B(1))), CompSetModule.CurAcYear, CInt(B(0)), CDec(B(2)), "PB-" & B(0))
+                                                                                  Next
+                                                                              End Sub)
+                   Dim F = Session.Forms.PurPayment
+                   Entry.Fill(F, F.GroupControl5, "TextEdit2=Switching Seller", "TextEdit7=300", "ComboBoxEdit2=Billwise", "CheckEdit1=[x]")
+                   Ui.Answer = "No"
+                   F.SimpleButton3.PerformClick()
+                   Ui.Answer = "Yes"
+                   Assert.Equal(300D, CDec(Session.Scalar("SELECT partamt FROM purbillmain WHERE purbillno='PB-811'")))
+                   Recall(F, F.ToolStripButton5, "customernamecol", "Switching Seller", Format(300D, CompSetModule.CSGenDecNos))
+                   Entry.Fill(F, F.CheckEdit1, "TextEdit7=200")
+                   F.DataGridView1.CurrentCell = F.DataGridView1.Item("curamountcol", Picks.RowOf(F.DataGridView1, "salesbillrefnocol", "811"))
+                   F.TextEdit9.Text = "0"
+                   Session.Press(F.TextEdit9, Keys.Enter)
+                   Entry.Fill(F, F.GroupControl5, "CheckEdit1=[x]")
+                   Ui.Answer = "No"
+                   F.SimpleButton3.PerformClick()
+                   Ui.Answer = "Yes"
+                   Assert.Equal(200D, CDec(Session.Scalar("SELECT partamt FROM purbillmain WHERE purbillno='PB-812'")))
+                   Assert.Equal(0D, CDec(Session.Scalar("SELECT partamt FROM purbillmain WHERE purbillno='PB-811'")))
                End Sub)
     End Sub
 

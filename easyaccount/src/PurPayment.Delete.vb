@@ -73,6 +73,15 @@ Partial Public Class PurPayment
         cmd.CommandText = "Update LedgerMastYear SET IsPaymentRecd = 'False', PartAmt = LedgerMastYear.PartAmt - SupplierPaymentSub.PaidAmt FROM LedgerMastYear CROSS JOIN SupplierPaymentSub WHERE (LedgerMastYear.CompID = " & MyCompanyID & " ) AND (LedgerMastYear.LedgerID =" & LedgerID & ") AND (LedgerMastYear.Year =@Year) AND (SupplierPaymentSub.PurchaseBillID = 0) AND (SupplierPaymentSub.PurBillRefno = 0) AND (SupplierPaymentSub.VType = 'Opening') AND (SupplierPaymentSub.PaymentID = " & PaymentID & ")"
         cmd.ExecuteNonQuery()
 
+        ' The purchase bills and account entries take this payment's amounts off their part amounts
+        ' the same way.
+        cmd.Parameters.AddWithValue("@PaymentID", PaymentID)
+        cmd.Parameters.AddWithValue("@CompID", MyCompanyID)
+        cmd.CommandText = "Update PurBillMain SET PartAmt = PurBillMain.PartAmt - SupplierPaymentSub.PaidAmt FROM PurBillMain INNER JOIN SupplierPaymentSub ON PurBillMain.PurBillID = SupplierPaymentSub.PurchaseBillID WHERE (SupplierPaymentSub.VType = 'Purchase') AND (SupplierPaymentSub.PaymentID = @PaymentID) AND (SupplierPaymentSub.CompID = @CompID)"
+        cmd.ExecuteNonQuery()
+        cmd.CommandText = "Update TransData SET PartAmt = TransData.PartAmt - SupplierPaymentSub.PaidAmt FROM TransData INNER JOIN SupplierPaymentSub ON TransData.TransID = SupplierPaymentSub.PurchaseBillID WHERE (SupplierPaymentSub.VType = 'Accounts') AND (SupplierPaymentSub.PaymentID = @PaymentID) AND (SupplierPaymentSub.CompID = @CompID)"
+        cmd.ExecuteNonQuery()
+
         cmd.CommandText = "DELETE FROM supplierpaymentsub WHERE PaymentID=" & PaymentID & " and compid=" & MyCompanyID
         cmd.ExecuteNonQuery()
 
