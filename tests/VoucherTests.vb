@@ -370,7 +370,8 @@ Public Class VoucherTests
                    SqlClient.SqlConnection.ClearAllPools()
                    Session.Scalar("SELECT 1")
                    Dim Before = Held()
-                   ' A second round finds a list that held on to the one connection the pool had.
+                   ' A second round finds a list that held on to the one connection the pool had. A connection
+                   ' that an earlier test left may be reclaimed meanwhile, so fewer is no fault.
                    For Round = 1 To 2
                        Click(Frm.ComboBoxEdit4)
                        Click(Frm.ComboBoxEdit5)
@@ -378,7 +379,7 @@ Public Class VoucherTests
                        Click(Frm.ComboBoxEdit6)
                    Next
                    Assert.Contains(961, Frm.ComboBoxEdit6.Properties.Items.Cast(Of Object)().Select(Function(No) CInt(No)))
-                   Assert.Equal(Before, Held())
+                   Assert.InRange(Held(), 0, Before)
                End Sub)
     End Sub
 
