@@ -19,6 +19,8 @@
 ' the ThreadExceptionDialog, as on .NET: Continue (Ignore) goes on, Quit (Abort) ends the program. Mono shows it only when
 ' Environment.UserInteractive, false off Windows, and otherwise wrote the error to the console and ended the program.
 ' A tool strip's text box keeps the width it is given, as on .NET (its preferred size is its own width); Mono's asked its TextBox, 4 pixels.
+' A form once shown stacks its controls in the order of its Controls, the first on top, as on .NET; under Mono its menu and tool
+' strips came up over the editors the form lays on its tool strip (Sales Rep Tour's Open Tour and Find Tour), which a click could not reach.
 Imports System.Reflection
 Imports System.Windows.Forms
 Imports HarmonyLib
@@ -44,6 +46,7 @@ Public Module WinFormsCompat
         Patcher.Patch(GetType(ToolStripControlHost).GetConstructor(New Type() {GetType(Control)}), postfix:=Prefix("HostNotFinalized"))
         Patcher.Patch(GetType(Application).GetMethod("OnThreadException"), Prefix("ErrorDialog"))
         Patcher.Patch(GetType(ToolStripTextBox).GetMethod("GetPreferredSize"), postfix:=Prefix("TextBoxKeepsWidth"))
+        Patcher.Patch(GetType(Form).GetMethod("OnShown", BindingFlags.NonPublic Or BindingFlags.Instance), postfix:=Prefix("StackAsControlsAre"))
     End Sub
 
     Private Function Prefix(ByVal Name As String) As HarmonyMethod
@@ -105,6 +108,10 @@ Public Module WinFormsCompat
     Private Function KeepFontOnFinalizerThread() As Boolean
         Return False
     End Function
+
+    Private Sub StackAsControlsAre(ByVal __instance As Form)
+        __instance.BeginInvoke(New Windows.Forms.MethodInvoker(Sub() GetType(Control).GetMethod("UpdateChildrenZOrder", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(__instance, Nothing)))
+    End Sub
 
     Private Sub TextBoxKeepsWidth(ByVal __instance As ToolStripTextBox, ByRef __result As Drawing.Size)
         __result = New Drawing.Size(__instance.TextBox.Width, __result.Height)
