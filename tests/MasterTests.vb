@@ -299,6 +299,8 @@ Public Class MasterTests
                    Frm.SimpleButton1.PerformClick()
                    Assert.Equal(0, CInt(Session.Scalar("SELECT COUNT(*) FROM vtypestru WHERE vouchername = 'Staff Journal' AND vouchertype = 'Journal'")))
                    Assert.Equal(1, CInt(Session.Scalar("SELECT COUNT(*) FROM vtypestru WHERE vouchername = 'Staff Journal' AND vouchertype = 'Payment'")))
+                   ' Back under Journal, so the payment entries of the tests after this offer no second payment voucher name.
+                   Session.Scalar("UPDATE vtypestru SET vouchertype = 'Journal' WHERE vouchername = 'Staff Journal'")
                End Sub)
     End Sub
 
