@@ -42,10 +42,11 @@ Public Module Ui
             End Sub)
         Worker.SetApartmentState(ApartmentState.STA)
         Worker.Start()
-        ' A step that waits for a window no test answers ends the test instead of the run.
-        If Not Worker.Join(TimeSpan.FromMinutes(2)) Then
+        ' A step that waits for a window no test answers ends the test instead of the run. All Ledger Print
+        ' takes near two minutes over the ledgers a whole run has made.
+        If Not Worker.Join(TimeSpan.FromMinutes(4)) Then
             Worker.Abort()
-            Throw New TimeoutException("The steps did not finish within two minutes; message boxes shown: " & String.Join(" | ", Shown))
+            Throw New TimeoutException("The steps did not finish within four minutes; message boxes shown: " & String.Join(" | ", Shown))
         End If
         If Failure IsNot Nothing Then Throw New Exception(Failure.Message, Failure)
     End Sub
