@@ -160,7 +160,7 @@ Public Class PayrollTests
     Public Sub AttendanceReportsCountPresentDaysListInOutTimesAndRefuseAStartAfterTheEnd()
         Ui.Run(Sub()
                    Session.SignIn()
-                   Dim EmpID = AddEmployee("Kumar", 3)
+                   Dim EmpID = AddEmployee("Kumaravel", 3)
                    Dim Comp = GeneralSetting.MyCompanyID, Yr = CompSetModule.CurAcYear
                    Session.Scalar("INSERT INTO attendance (date, compid, empid, present, intime, outtime, days, slno, year) VALUES ('05/04/2026', @p0, @p1, 'First Half', '09:00', '13:00', 0.5, 1, @p2)", Comp, EmpID, Yr)
                    Session.Scalar("INSERT INTO attendance (date, compid, empid, present, intime, outtime, days, slno, year) VALUES ('05/04/2026', @p0, @p1, 'Second Half', '14:00', '18:00', 0.5, 2, @p2)", Comp, EmpID, Yr)
@@ -187,7 +187,7 @@ Public Class PayrollTests
                    E.Show()
                    E.SimpleButton1.PerformClick()
                    Assert.Contains("Please Select EMPLOYEE NAME..!!", Ui.Shown)
-                   Pick(E.ComboBoxEdit1, "Kumar")
+                   Pick(E.ComboBoxEdit1, "Kumaravel")
                    E.DateEdit1.DateTime = New Date(2026, 5, 1) : E.DateEdit2.DateTime = New Date(2026, 5, 31)
                    E.SimpleButton1.PerformClick()
                    Assert.Equal(3, E.DataGridView1.RowCount)
