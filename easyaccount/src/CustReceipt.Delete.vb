@@ -96,14 +96,7 @@ Partial Public Class CustReceipt
         cmd.ExecuteNonQuery()
         ' The bills, rental and service bills and account entries take this receipt's amounts off
         ' their part amounts the same way.
-        cmd.CommandText = "Update SalesBillMain SET PartAmt = SalesBillMain.PartAmt - CustReceiptSub.RecdAmt FROM SalesBillMain INNER JOIN CustReceiptSub ON SalesBillMain.SalesBillID = CustReceiptSub.SalesBillID WHERE (CustReceiptSub.VType = 'Sales') AND (CustReceiptSub.ReceiptID = @ReceiptID) AND (CustReceiptSub.CompID = @CompID)"
-        cmd.ExecuteNonQuery()
-        cmd.CommandText = "Update RentalMain SET PartAmt = RentalMain.PartAmt - CustReceiptSub.RecdAmt FROM RentalMain INNER JOIN CustReceiptSub ON RentalMain.RentalBillID = CustReceiptSub.SalesBillID WHERE (CustReceiptSub.VType = 'Rental') AND (CustReceiptSub.ReceiptID = @ReceiptID) AND (CustReceiptSub.CompID = @CompID)"
-        cmd.ExecuteNonQuery()
-        cmd.CommandText = "Update SerContractMain SET PartAmt = SerContractMain.PartAmt - CustReceiptSub.RecdAmt FROM SerContractMain INNER JOIN CustReceiptSub ON SerContractMain.ServiceBillID = CustReceiptSub.SalesBillID WHERE (CustReceiptSub.VType = 'Service') AND (CustReceiptSub.ReceiptID = @ReceiptID) AND (CustReceiptSub.CompID = @CompID)"
-        cmd.ExecuteNonQuery()
-        cmd.CommandText = "Update TransData SET PartAmt = TransData.PartAmt - CustReceiptSub.RecdAmt FROM TransData INNER JOIN CustReceiptSub ON TransData.TransID = CustReceiptSub.SalesBillID WHERE (CustReceiptSub.VType = 'Accounts') AND (CustReceiptSub.ReceiptID = @ReceiptID) AND (CustReceiptSub.CompID = @CompID)"
-        cmd.ExecuteNonQuery()
+        TakeReceiptOffBills(cmd)
 
         cmd.CommandText = "DELETE FROM custreceiptsub WHERE receiptid=@ReceiptID and compid=@CompID"
         cmd.ExecuteNonQuery()
@@ -173,5 +166,19 @@ errhandle:
     Private Sub ComboBoxEdit1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.SelectedIndexChanged
         Dim SelRefno As Integer
         If Integer.TryParse(Me.ComboBoxEdit1.Text, SelRefno) Then LoadExData(SelRefno, 0)
+    End Sub
+    ''' <summary>
+    ''' Takes this receipt's amounts off the part amounts of the bills, rental and service bills and
+    ''' account entries it paid, while custreceiptsub still holds them. cmd carries @ReceiptID and @CompID.
+    ''' </summary>
+    Private Sub TakeReceiptOffBills(ByVal cmd As SqlCommand)
+        cmd.CommandText = "Update SalesBillMain SET PartAmt = SalesBillMain.PartAmt - CustReceiptSub.RecdAmt FROM SalesBillMain INNER JOIN CustReceiptSub ON SalesBillMain.SalesBillID = CustReceiptSub.SalesBillID WHERE (CustReceiptSub.VType = 'Sales') AND (CustReceiptSub.ReceiptID = @ReceiptID) AND (CustReceiptSub.CompID = @CompID)"
+        cmd.ExecuteNonQuery()
+        cmd.CommandText = "Update RentalMain SET PartAmt = RentalMain.PartAmt - CustReceiptSub.RecdAmt FROM RentalMain INNER JOIN CustReceiptSub ON RentalMain.RentalBillID = CustReceiptSub.SalesBillID WHERE (CustReceiptSub.VType = 'Rental') AND (CustReceiptSub.ReceiptID = @ReceiptID) AND (CustReceiptSub.CompID = @CompID)"
+        cmd.ExecuteNonQuery()
+        cmd.CommandText = "Update SerContractMain SET PartAmt = SerContractMain.PartAmt - CustReceiptSub.RecdAmt FROM SerContractMain INNER JOIN CustReceiptSub ON SerContractMain.ServiceBillID = CustReceiptSub.SalesBillID WHERE (CustReceiptSub.VType = 'Service') AND (CustReceiptSub.ReceiptID = @ReceiptID) AND (CustReceiptSub.CompID = @CompID)"
+        cmd.ExecuteNonQuery()
+        cmd.CommandText = "Update TransData SET PartAmt = TransData.PartAmt - CustReceiptSub.RecdAmt FROM TransData INNER JOIN CustReceiptSub ON TransData.TransID = CustReceiptSub.SalesBillID WHERE (CustReceiptSub.VType = 'Accounts') AND (CustReceiptSub.ReceiptID = @ReceiptID) AND (CustReceiptSub.CompID = @CompID)"
+        cmd.ExecuteNonQuery()
     End Sub
 End Class

@@ -188,16 +188,9 @@ Partial Public Class CustReceipt
             cmd.ExecuteNonQuery()
             ' The bills, rental and service bills and account entries take this receipt's old amounts
             ' off their part amounts the same way, so one left out below keeps only the other receipts.
-            cmd.Parameters.AddWithValue("@receiptid", ReceiptID)
-            cmd.Parameters.AddWithValue("@compid", MyCompanyID)
-            cmd.CommandText = "Update SalesBillMain SET PartAmt = SalesBillMain.PartAmt - CustReceiptSub.RecdAmt FROM SalesBillMain INNER JOIN CustReceiptSub ON SalesBillMain.SalesBillID = CustReceiptSub.SalesBillID WHERE (CustReceiptSub.VType = 'Sales') AND (CustReceiptSub.ReceiptID = @receiptid) AND (CustReceiptSub.CompID = @compid)"
-            cmd.ExecuteNonQuery()
-            cmd.CommandText = "Update RentalMain SET PartAmt = RentalMain.PartAmt - CustReceiptSub.RecdAmt FROM RentalMain INNER JOIN CustReceiptSub ON RentalMain.RentalBillID = CustReceiptSub.SalesBillID WHERE (CustReceiptSub.VType = 'Rental') AND (CustReceiptSub.ReceiptID = @receiptid) AND (CustReceiptSub.CompID = @compid)"
-            cmd.ExecuteNonQuery()
-            cmd.CommandText = "Update SerContractMain SET PartAmt = SerContractMain.PartAmt - CustReceiptSub.RecdAmt FROM SerContractMain INNER JOIN CustReceiptSub ON SerContractMain.ServiceBillID = CustReceiptSub.SalesBillID WHERE (CustReceiptSub.VType = 'Service') AND (CustReceiptSub.ReceiptID = @receiptid) AND (CustReceiptSub.CompID = @compid)"
-            cmd.ExecuteNonQuery()
-            cmd.CommandText = "Update TransData SET PartAmt = TransData.PartAmt - CustReceiptSub.RecdAmt FROM TransData INNER JOIN CustReceiptSub ON TransData.TransID = CustReceiptSub.SalesBillID WHERE (CustReceiptSub.VType = 'Accounts') AND (CustReceiptSub.ReceiptID = @receiptid) AND (CustReceiptSub.CompID = @compid)"
-            cmd.ExecuteNonQuery()
+            cmd.Parameters.AddWithValue("@ReceiptID", ReceiptID)
+            cmd.Parameters.AddWithValue("@CompID", MyCompanyID)
+            TakeReceiptOffBills(cmd)
             ' The ledgers of the old voucher rows are flagged as modified before those rows are
             ' deleted below. After the delete, this join would find nothing to flag.
             cmd.CommandText = "Update LedgerMastYear SET IsModified = 'True' FROM LedgerMastYear INNER JOIN TransData ON LedgerMastYear.LedgerID = TransData.LedgerID WHERE transdata.ledgerid=ledgermastyear.ledgerid and (TransData.VoucherType = 'Receipt') AND (TransData.EntryRefno = " & TransRefNumber & ") AND (TransData.EntryDirectly = 'False') and TransData.CompID =" & MyCompanyID & " AND (TransData.Year ='" & CurAcYear & "')"

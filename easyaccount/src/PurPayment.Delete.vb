@@ -77,10 +77,7 @@ Partial Public Class PurPayment
         ' the same way.
         cmd.Parameters.AddWithValue("@PaymentID", PaymentID)
         cmd.Parameters.AddWithValue("@CompID", MyCompanyID)
-        cmd.CommandText = "Update PurBillMain SET PartAmt = PurBillMain.PartAmt - SupplierPaymentSub.PaidAmt FROM PurBillMain INNER JOIN SupplierPaymentSub ON PurBillMain.PurBillID = SupplierPaymentSub.PurchaseBillID WHERE (SupplierPaymentSub.VType = 'Purchase') AND (SupplierPaymentSub.PaymentID = @PaymentID) AND (SupplierPaymentSub.CompID = @CompID)"
-        cmd.ExecuteNonQuery()
-        cmd.CommandText = "Update TransData SET PartAmt = TransData.PartAmt - SupplierPaymentSub.PaidAmt FROM TransData INNER JOIN SupplierPaymentSub ON TransData.TransID = SupplierPaymentSub.PurchaseBillID WHERE (SupplierPaymentSub.VType = 'Accounts') AND (SupplierPaymentSub.PaymentID = @PaymentID) AND (SupplierPaymentSub.CompID = @CompID)"
-        cmd.ExecuteNonQuery()
+        TakePaymentOffBills(cmd)
 
         cmd.CommandText = "DELETE FROM supplierpaymentsub WHERE PaymentID=" & PaymentID & " and compid=" & MyCompanyID
         cmd.ExecuteNonQuery()
@@ -153,5 +150,15 @@ Err1:
 
         Dim SelRefno As Integer
         If Integer.TryParse(ComboBoxEdit1.Text, SelRefno) Then LoadExData(SelRefno, 0)
+    End Sub
+    ''' <summary>
+    ''' Takes this payment's amounts off the part amounts of the purchase bills and account entries it
+    ''' paid, while supplierpaymentsub still holds them. cmd carries @PaymentID and @CompID.
+    ''' </summary>
+    Private Sub TakePaymentOffBills(ByVal cmd As SqlCommand)
+        cmd.CommandText = "Update PurBillMain SET PartAmt = PurBillMain.PartAmt - SupplierPaymentSub.PaidAmt FROM PurBillMain INNER JOIN SupplierPaymentSub ON PurBillMain.PurBillID = SupplierPaymentSub.PurchaseBillID WHERE (SupplierPaymentSub.VType = 'Purchase') AND (SupplierPaymentSub.PaymentID = @PaymentID) AND (SupplierPaymentSub.CompID = @CompID)"
+        cmd.ExecuteNonQuery()
+        cmd.CommandText = "Update TransData SET PartAmt = TransData.PartAmt - SupplierPaymentSub.PaidAmt FROM TransData INNER JOIN SupplierPaymentSub ON TransData.TransID = SupplierPaymentSub.PurchaseBillID WHERE (SupplierPaymentSub.VType = 'Accounts') AND (SupplierPaymentSub.PaymentID = @PaymentID) AND (SupplierPaymentSub.CompID = @CompID)"
+        cmd.ExecuteNonQuery()
     End Sub
 End Class

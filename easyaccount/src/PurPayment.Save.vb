@@ -209,12 +209,9 @@ Partial Public Class PurPayment
             myCMD.ExecuteNonQuery()
             ' The purchase bills and account entries take this payment's old amounts off their part
             ' amounts the same way, so one left out below keeps only the other payments.
-            myCMD.Parameters.AddWithValue("@paymentid", Me.PaymentID)
-            myCMD.Parameters.AddWithValue("@compid", GeneralSetting.MyCompanyID)
-            myCMD.CommandText = "Update PurBillMain SET PartAmt = PurBillMain.PartAmt - SupplierPaymentSub.PaidAmt FROM PurBillMain INNER JOIN SupplierPaymentSub ON PurBillMain.PurBillID = SupplierPaymentSub.PurchaseBillID WHERE (SupplierPaymentSub.VType = 'Purchase') AND (SupplierPaymentSub.PaymentID = @paymentid) AND (SupplierPaymentSub.CompID = @compid)"
-            myCMD.ExecuteNonQuery()
-            myCMD.CommandText = "Update TransData SET PartAmt = TransData.PartAmt - SupplierPaymentSub.PaidAmt FROM TransData INNER JOIN SupplierPaymentSub ON TransData.TransID = SupplierPaymentSub.PurchaseBillID WHERE (SupplierPaymentSub.VType = 'Accounts') AND (SupplierPaymentSub.PaymentID = @paymentid) AND (SupplierPaymentSub.CompID = @compid)"
-            myCMD.ExecuteNonQuery()
+            myCMD.Parameters.AddWithValue("@PaymentID", Me.PaymentID)
+            myCMD.Parameters.AddWithValue("@CompID", GeneralSetting.MyCompanyID)
+            TakePaymentOffBills(myCMD)
             'To modify Bills used for payment
             myCMD.CommandText = "Update LedgerMastYear SET IsModified = 'True' FROM LedgerMastYear INNER JOIN TransData ON LedgerMastYear.LedgerID = TransData.LedgerID WHERE transdata.ledgerid=ledgermastyear.ledgerid and (TransData.VoucherType = 'Payment') AND (TransData.EntryRefno = " & TransRefNumber & ") AND (TransData.EntryDirectly = 'False') and TransData.CompID =" & GeneralSetting.MyCompanyID & " AND (TransData.Year ='" & CurAcYear & "')"
 
